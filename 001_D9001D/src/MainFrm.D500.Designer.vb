@@ -1,0 +1,70 @@
+Namespace D9001D
+Partial Class MainFrm_D500
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Cnfg_UsrIp3Pnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp2Pnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp2Pnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp2Pnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp1Pnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp1Pnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_GwyIpPnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_GwyIpPnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_GwyIpPnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_NtwIpPnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_NtwIpPnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_NtwIpPnt1 As System.Windows.Forms.Label
+    Friend WithEvents TbPg_General As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Gnrl_Mains As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_GnrlMains_Val_V_L3L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L2L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L1L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L3L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L2L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L1L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L3N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L2N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L1N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L3N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L2N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L1N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Val_Prc_FlLvl As System.Windows.Forms.Label
+End Class
+End Namespace

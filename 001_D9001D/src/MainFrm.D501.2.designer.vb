@@ -1,0 +1,76 @@
+Namespace D9001D
+Partial Class MainFrm_D501
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Output_No_12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_11 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_10 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_9 As System.Windows.Forms.Label
+    Friend WithEvents Label372 As System.Windows.Forms.Label
+    Friend WithEvents Label373 As System.Windows.Forms.Label
+    Friend WithEvents Label374 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Output_3 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Output_stt_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_25 As System.Windows.Forms.Label
+    Friend WithEvents Label447 As System.Windows.Forms.Label
+    Friend WithEvents Label448 As System.Windows.Forms.Label
+    Friend WithEvents Label449 As System.Windows.Forms.Label
+    Friend WithEvents btn_EngineRunHours_write As System.Windows.Forms.Button
+    Friend WithEvents Lbl_Cntrs_Cnt_No13 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cntrs_Genset_On_Load_Str As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cntrs_Genset_On_Load_Val As System.Windows.Forms.Label
+    Friend WithEvents ChckBx_Cnfg_SmsCommandsEnb As System.Windows.Forms.CheckBox
+    Friend WithEvents ChckBx_Cnfg_OpenWithLastMode As System.Windows.Forms.CheckBox
+    Friend WithEvents Lbl_Cnfg_PriotToTransfer_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_PriorToTransfer_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_PriorToTransfer_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_PriorToTransfer_Tmr As System.Windows.Forms.Label
+    Friend WithEvents ChckBx_Cnfg_CheckAutoNotReady As System.Windows.Forms.CheckBox
+End Class
+End Namespace

@@ -1,0 +1,70 @@
+Namespace D9001D
+Partial Class MainFrm_Basic_Template
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Btn_THD_Graph_Scl_Dwn As System.Windows.Forms.Button
+    Friend WithEvents ScopeChart As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents Btn_Scope_Graph_Scl_Dwn As System.Windows.Forms.Button
+    Friend WithEvents Btn_Scope_Graph_Scl_Up As System.Windows.Forms.Button
+    Friend WithEvents Btn_WrToDev As System.Windows.Forms.Button
+    Friend WithEvents Btn_RdFrmDev As System.Windows.Forms.Button
+    Friend WithEvents MnStrp_Main As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PaswordProtectionTlStrpMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnableTlStrpMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisableTlStrpMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TlStrp_MainBot As System.Windows.Forms.ToolStrip
+    Friend WithEvents TlStrpLbl1_DataSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpSprtr1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TlStrpLbl1_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl1_DeviceID As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpSprtr4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TbCntrl_MainsCnfg As System.Windows.Forms.TabControl
+    Friend WithEvents TbPg_MainsCnfgVolt As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Mains_VltLim As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MnLVltLim_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_VltLim_UntPrc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim_ValLN As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MnHVltLim As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_MnHVltLim As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_MnHVltLim_ValLN As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MnLVltLim As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_MnLVltLim As System.Windows.Forms.TrackBar
+    Friend WithEvents TbPg_MainsCnfgFrq As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Mains_FrqLim As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_FrqLLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FrqHLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FrqLim_UntPrc As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_FrqHLim As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_FrqHLim As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_FrqLLim As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_FrqLLim As System.Windows.Forms.TrackBar
+    Friend WithEvents TlStrpPrgrssBr As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents Lbl_Cnfg_VltLim_Unt2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_VltLim_Unt1 As System.Windows.Forms.Label
+    Friend WithEvents TbPg_MainsCnfgTmr As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Mains_Tmrs As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MnFrqFl_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltFl_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MnFrqFl_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_MnFrqFl_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_MnVltFl_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_MnFrqFl_Tmr As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MnVltFl_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_MnVltFl_Tmr As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Mains_VltFail As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MnVltFl_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MnVltFl As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_MnVltFl As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_MnVltFl As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Mains_FrqFail As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_FrqFlTmr_Unt As System.Windows.Forms.Label
+End Class
+End Namespace

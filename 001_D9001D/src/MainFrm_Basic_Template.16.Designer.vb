@@ -1,0 +1,72 @@
+Namespace D9001D
+Partial Class MainFrm_Basic_Template
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NumUpDwn_Cnfg_FrqFlTmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_FrqFlTmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_FrqFlTmr As System.Windows.Forms.Label
+    Friend WithEvents TbPg_MainsCnfgCnt As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Mains_ConTyp As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckBx_Cnfg_Mains_PhsOrdr As System.Windows.Forms.CheckBox
+    Friend WithEvents PctrBx_Cnfg_Mains_ConTyp As System.Windows.Forms.PictureBox
+    Friend WithEvents CmbBx_Cnfg_Mains_ConTyp As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLN As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MnVltDrp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_MnVltDrp As System.Windows.Forms.TrackBar
+    Friend WithEvents CmbBx_HarmChnIx As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_ScdHarmChnSlct As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AnIN_Val2_IN3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AnIN_Val2_IN2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AnIN_Val2_IN1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AnIN_Cap_Val2 As System.Windows.Forms.Label
+    Friend WithEvents BtMdTlStrpMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TblLytPnl_Engine_CnpTemp As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Engine_Val_F_CnpTemp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Engine_Val_C_CnpTemp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Engine_Cap_CnpTemp As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Engine_ChrgV As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Engine_Val_V_ChrgV As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Engine_Cap_ChrgV As System.Windows.Forms.Label
+    Friend WithEvents TlStrpLbl2_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TbPg_General As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Gnrl_Mains As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_GnrlMains_Val_V_L3L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L2L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L1L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L3L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L2L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L1L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L3N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L2N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_V_L1N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L3N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L2N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L1N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Val_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Val_Prc_FlLvl As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Cap_FlLvl As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Val_C_OilTemp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Val_Bar_OilPrs As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Val_C_EngTemp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Cap_OilTempC As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Cap_OilPrsBar As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Cap_EngTempC As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Val_Rpm_EngSpd As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlEng_Val_V_BatV As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,80 @@
+Namespace D9001D
+Partial Class MainFrm_Basic_Template
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_GnrlGens_Val_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlGens_Val_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlGens_Nm_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Gens As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mains As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Engn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Alrms As System.Windows.Forms.Label
+    Friend WithEvents TlStrpLbl_CnctType As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl3_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl4_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl5_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl6_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents UploadLogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabCntrl_Scada_Input As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel_Input_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents TabCntrl_Scada_Output As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel_Output_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Output_stt_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label345 As System.Windows.Forms.Label
+    Friend WithEvents Label346 As System.Windows.Forms.Label
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents TlStrp_ReadState As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Lbl_Cnfg_MnVltDrp2_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim2_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim2_ValLN As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp2_ValLN As System.Windows.Forms.Label
+    Friend WithEvents Label218 As System.Windows.Forms.Label
+    Friend WithEvents Label219 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim2_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim2_ValLN As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp1_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim1_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim1_ValLN As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp1_ValLN As System.Windows.Forms.Label
+    Friend WithEvents Label209 As System.Windows.Forms.Label
+    Friend WithEvents Label211 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim1_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim1_ValLN As System.Windows.Forms.Label
+    Friend WithEvents Label189 As System.Windows.Forms.Label
+    Friend WithEvents Label190 As System.Windows.Forms.Label
+    Friend WithEvents Label191 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FrqHLim_Val2 As System.Windows.Forms.Label
+    Friend WithEvents Label228 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FrqLLim_Val2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FrqHLim_Val1 As System.Windows.Forms.Label
+
+End Class
+End Namespace

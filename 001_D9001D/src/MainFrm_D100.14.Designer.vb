@@ -1,0 +1,52 @@
+Namespace D9001D
+Partial Class MainFrm_D100
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NumUpDwn_Cnfg_GnLdShLLim As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnLdShLLim As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnLdShLLim As System.Windows.Forms.Label
+    Friend WithEvents TbPg_EngineCnfgSpd As System.Windows.Forms.TabPage
+    Friend WithEvents Lbl_Cnfg_FlTmr_Rpm_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_FlTmr_Rpm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_FlTmr_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_FlTmr_Rpm As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Rpm As System.Windows.Forms.GroupBox
+    Friend WithEvents TrckBr_Cnfg_ShtDwnHLim_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_WrnHLim_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_WrnLLim_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_ShtDwnHLim_Rpm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_WrnHLim_Rpm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_WrnLLim_Rpm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_ShtDwnHLim_Rpm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_WrnHLim_Rpm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_WrnLLim_Rpm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_ShtDwnLLim_Rpm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_RpmLim_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_RpmLim_Unt As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_ShtDwnLLim_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_ShtDwnLLim_Rpm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ChckBx_RpmSns_FFreq As System.Windows.Forms.CheckBox
+    Friend WithEvents CmbBx_PolNum_Rpm As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_PolNum_Rpm As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_RpmMeas As System.Windows.Forms.GroupBox
+    Friend WithEvents TbPg_EngineCnfgSrvc As System.Windows.Forms.TabPage
+    Friend WithEvents TbPg_EngineCnfgCan As System.Windows.Forms.TabPage
+    Friend WithEvents TbPg_EngineCnfgCrnk As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Eng_Srvc1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MtTSrvc1_Unt As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Srvc1_AlrmL As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_HrTSrvc1_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HrTSrvc1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_HrTSrvc1 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HrTSrvc1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MtTSrvc1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_MtTSrvc1 As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MtTSrvc1 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_Srvc1_AlrmL As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Srvc3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MtTSrvc3_Unt As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Srvc3_AlrmL As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_HrTSrvc3_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HrTSrvc3 As System.Windows.Forms.NumericUpDown
+End Class
+End Namespace

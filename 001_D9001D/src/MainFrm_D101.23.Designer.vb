@@ -1,0 +1,71 @@
+Namespace D9001D
+Partial Class MainFrm_D101
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Btn_Pnl_GC As Button
+    Friend WithEvents PctrBx_Lcd As PictureBox
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents PctrBx_SnglLine As PictureBox
+    Friend WithEvents Lbl_PnlBtn_Stop As Label
+    Friend WithEvents Lbl_PnlBtn_Auto As Label
+    Friend WithEvents Lbl_PnlBtn_Run As Label
+    Friend WithEvents Lbl_PnlBtn_Test As Label
+    Friend WithEvents Lbl_PnlBtn_Gens As Label
+    Friend WithEvents Lbl_PnlBtn_Mains As Label
+    Friend WithEvents Lbl_GnrlEng_Cap_DaySrv1 As Label
+    Friend WithEvents Lbl_GnrlEng_Cap_HrsSrv1 As Label
+    Friend WithEvents Lbl_GnrlEng_Cap_RunHrs As Label
+    Friend WithEvents Lbl_GnrlEng_Cap_DaySrv2 As Label
+    Friend WithEvents Lbl_GnrlEng_Cap_HrsSrv2 As Label
+    Friend WithEvents Lbl_GnrlEng_Val_DaySrv2 As Label
+    Friend WithEvents Lbl_GnrlEng_Val_HrsSrv2 As Label
+    Friend WithEvents Lbl_GnrlEng_Val_DaySrv1 As Label
+    Friend WithEvents Lbl_GnrlEng_Val_HrsSrv1 As Label
+    Friend WithEvents Lbl_GnrlEng_Val_RunHrs As Label
+    Friend WithEvents Lbl_GnrlEng_Val_DaySrv3 As Label
+    Friend WithEvents Lbl_GnrlEng_Val_HrsSrv3 As Label
+    Friend WithEvents Lbl_GnrlEng_Cap_DaySrv3 As Label
+    Friend WithEvents Lbl_GnrlEng_Cap_HrsSrv3 As Label
+    Friend WithEvents PctrBx_MnsIcn As PictureBox
+    Friend WithEvents PctrBx_AlrmIcn As PictureBox
+    Friend WithEvents PctrBx_EngIcn As PictureBox
+    Friend WithEvents PctrBx_GnsIcn As PictureBox
+    Friend WithEvents Lbl_GnrlGens_Val_TotkWh As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_TotkWh As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_V_L1N As Label
+    Friend WithEvents Lbl_GnrlGens_Val_Pf_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_V_L2N As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_Pf_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_V_L3N As Label
+    Friend WithEvents Lbl_GnrlGens_Val_Hz_NA As Label
+    Friend WithEvents Lbl_GnrlGens_Val_V_L1N As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_Hz_NA As Label
+    Friend WithEvents Lbl_GnrlGens_Val_V_L2N As Label
+    Friend WithEvents Lbl_GnrlGens_Val_kVA_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Val_V_L3N As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_kVA_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_V_L1L2 As Label
+    Friend WithEvents Lbl_GnrlGens_Val_kVAr_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_V_L2L3 As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_kVar_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_V_L3L1 As Label
+    Friend WithEvents Lbl_GnrlGens_Val_kW_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Val_V_L1L2 As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_kW_Tot As Label
+    Friend WithEvents Lbl_GnrlGens_Val_V_L2L3 As Label
+    Friend WithEvents Lbl_GnrlGens_Val_A_L3 As Label
+    Friend WithEvents Lbl_GnrlGens_Val_V_L3L1 As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_A_L3 As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_A_L1 As Label
+    Friend WithEvents Lbl_GnrlGens_Val_A_L2 As Label
+    Friend WithEvents Lbl_GnrlGens_Val_A_L1 As Label
+    Friend WithEvents Lbl_GnrlGens_Nm_A_L2 As Label
+    Friend WithEvents Lbl_Gnrl_Gens As Label
+    Friend WithEvents Lbl_Gnrl_Mains As Label
+    Friend WithEvents Lbl_Gnrl_Engn As Label
+    Friend WithEvents Lbl_Gnrl_Alrms As Label
+    Friend WithEvents TlStrpLbl_CnctType As ToolStripLabel
+    Friend WithEvents TlStrpLbl3_ConSts As ToolStripLabel
+End Class
+End Namespace

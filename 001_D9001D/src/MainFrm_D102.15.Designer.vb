@@ -1,0 +1,53 @@
+Namespace D9001D
+Partial Class MainFrm_D102
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrckBr_Cnfg_HrTSrvc3 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HrTSrvc3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MtTSrvc3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_MtTSrvc3 As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MtTSrvc3 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_Srvc3_AlrmL As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Srvc2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MtTSrvc2_Unt As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Srvc2_AlrmL As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_HrTSrvc2_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HrTSrvc2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_HrTSrvc2 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HrTSrvc2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MtTSrvc2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_MtTSrvc2 As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MtTSrvc2 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_Srvc2_AlrmL As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_NomVal1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_Rpm1_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_Rpm1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_Rpm1 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_Rpm1 As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_J1939Tmp As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_HAirShd_J1939_Unt As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_HAir_J1939_AlrmL As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_HAirWrn_J1939_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HAirWrn_J1939 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_HAirWrn_J1939 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HAirWrn_J1939 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HAirShd_J1939 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_HAirShd_J1939 As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_HAirShd_J1939 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HAir_J1939_AlrmL As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_J1939Cool As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_LColShd_J1939_Unt As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_LCol_J1939_AlrmL As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_LColWrn_J1939_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_LColWrn_J1939 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_LColWrn_J1939 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg__LColWrn_J1939 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_LColShd_J1939 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg__LColShd_J1939 As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg__LColShd_J1939 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_LCol_J1939_AlrmL As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_J1939 As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbBx_EngBrnd_J1939 As System.Windows.Forms.ComboBox
+    Friend WithEvents ChckBx_CanEnb_J1939 As System.Windows.Forms.CheckBox
+End Class
+End Namespace

@@ -1,0 +1,55 @@
+Namespace D9001D
+Partial Class MainFrm_D102
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GrpBx_Cnfg_Eng_CrnkCutOil As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckBx_CrnkCtWOilPrs As System.Windows.Forms.CheckBox
+    Friend WithEvents Lbl_Cnfg_DlyOilPrs_CrnkC As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_DlyOilPrs_CrnkC As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_DlyOilPrs_CrnkC_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_DlyOilPrs_CrnkC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_RestTmr_Crnk_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Tmr_Crnk_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_RestTmr_Crnk As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_Tmr_Crnk As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_RestTmr_Crnk As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_Tmr_Crnk As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_OvrSpdOvrSht_Rpm_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Heat As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_HtTemp_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HtTemp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_HtTemp As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HtTemp As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Strts As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_StrtNum As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_StrtNum As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_StrtNum As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_HeatMth As System.Windows.Forms.GroupBox
+    Friend WithEvents RdBtn_Cnfg_HtMth_Tmp As System.Windows.Forms.RadioButton
+    Friend WithEvents RdBtn_Cnfg_HtMth_Tmr As System.Windows.Forms.RadioButton
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLN As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MnVltDrp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_MnVltDrp As System.Windows.Forms.TrackBar
+    Friend WithEvents GrpBx_Cnfg_Comm_SmsNo As System.Windows.Forms.GroupBox
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum2 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum3 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_MsgNum1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MsgNum3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MsgNum4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MsgNum2 As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum4 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TbPg_ComCnfgOpt1 As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Comm_Mdm As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbBx_Cnfg_MdmSlct As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_MdmSlct As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Comm_Apn As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_ApnNm As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_ApnUsrNm As System.Windows.Forms.MaskedTextBox
+End Class
+End Namespace

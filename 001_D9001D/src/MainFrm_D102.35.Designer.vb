@@ -1,0 +1,72 @@
+Namespace D9001D
+Partial Class MainFrm_D102
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrckBr_Cnfg_DtLogPeriod As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_DtLogPeriod As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_DtLogPeriod As System.Windows.Forms.Label
+    Friend WithEvents ChckBx_Cnfg_EvntPrdc As System.Windows.Forms.CheckBox
+    Friend WithEvents DtGrdVw_Event As System.Windows.Forms.DataGridView
+    Friend WithEvents DtGrd_Col_EventNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_Event As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_Date As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_Mode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_State As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_MVolt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_MFrq As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GVolt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GCur As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GFrq As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GWatt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GPf As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_OilPrs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_FlLvl As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_OilTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_CnpyTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AmbTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngSpd As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_BatVolt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_ChrgVlt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngRunHours As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AirDifPrs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AmbAirTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_ExGasTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_SPN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_FMI As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Lbl_Output_stt_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT4 As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT04 As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT5 As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT05 As System.Windows.Forms.ComboBox
+    Friend WithEvents GrpBx_Cnfg_Comm_WIFI As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_WifiPass As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_WifiPass As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_SSID As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_SSID As System.Windows.Forms.Label
+    Friend WithEvents TbPg_ComCnfgRS485 As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Comm_RS485 As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckBx_Cnfg_MdbMstrAct As System.Windows.Forms.CheckBox
+    Friend WithEvents CmbBx_Cnfg_Rs485_Baud As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_Rs485_Baud As System.Windows.Forms.Label
+    Friend WithEvents ChckBx_Cnfg_Rs485Enb As System.Windows.Forms.CheckBox
+    Friend WithEvents GrpBx_Cnfg_Comm_RS232 As System.Windows.Forms.GroupBox
+    Friend WithEvents TblLytPnl_Cnfg_Comm_Basic_Modem_2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Cnfg_MdmBaud As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_MdmBaud As System.Windows.Forms.ComboBox
+    Friend WithEvents TbPg_ComCnfgEthr As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Comm_IPAdr As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt1 As System.Windows.Forms.Label
+End Class
+End Namespace

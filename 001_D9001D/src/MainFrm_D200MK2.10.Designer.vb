@@ -1,0 +1,51 @@
+Namespace D9001D
+Partial Class MainFrm_D200MK2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NumUpDwn_Cnfg_MnVltFl_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_MnFrqFl_Tmr As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MnVltFl_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_MnVltFl_Tmr As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Gens_Dlys As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_GnLdAdSb_Dly_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnLdAd_Dly_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnLdAdSb_Dly As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnLdAdSb_Dly As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_GnLdAd_Dly As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_GnLdAdSb_Dly As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_GnLdAd_Dly As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnLdAd_Dly As System.Windows.Forms.Label
+    Friend WithEvents TbPg_EngineCnfgTmr As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Gens_Over As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_GnOvrCurAct As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_GnOvrCurAct As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_GnOvrCur1_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnOvrCur1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnOvrCur1 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnOvrCur1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnOvrCurMul As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnOvrCurMul As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_GnOvrCur2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnOvrCurMul As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_GnOvrCur2 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnOvrCur2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnOvrCur2_Unt As System.Windows.Forms.Label
+    Friend WithEvents TbPg_GensCnfgLoad As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Gens_OvrLd As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_GnOvrLdLDmp_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnOvrLdLDmp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnOvrLdLDmp As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnOvrLdLDmp As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Gens_RevPow As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_GnRvPwLdDmp_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnRvPwLdDmp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnRvPwLdDmp As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnRvPwLdDmp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnRvPwWrn_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnRvPwWrn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnRvPwWrn As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnRvPwWrn As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Gens_VltTrf As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_GnVltTrns As System.Windows.Forms.NumericUpDown
+End Class
+End Namespace

@@ -1,0 +1,53 @@
+Namespace D9001D
+Partial Class MainFrm_D200MK2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Cnfg_GnNomVlt1 As System.Windows.Forms.Label
+    Friend WithEvents TbPg_GensCnfgCnt As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Gens_ConTyp As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckBx_Cnfg_Gens_PhsOrdr As System.Windows.Forms.CheckBox
+    Friend WithEvents PctrBx_Cnfg_Gens_ConTyp As System.Windows.Forms.PictureBox
+    Friend WithEvents CmbBx_Cnfg_Gens_ConTyp As System.Windows.Forms.ComboBox
+    Friend WithEvents TrckBr_Cnfg_GnNomFrq2 As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_GnNomVlt2 As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_GnVltTrns As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_GnVltHys As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnCTSec As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnCTSec_Unt As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_GnCTSec As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_GnCTPrm As System.Windows.Forms.TrackBar
+    Friend WithEvents TbPg_MainsCnfgCnt As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Mains_ConTyp As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckBx_Cnfg_Mains_PhsOrdr As System.Windows.Forms.CheckBox
+    Friend WithEvents PctrBx_Cnfg_Mains_ConTyp As System.Windows.Forms.PictureBox
+    Friend WithEvents CmbBx_Cnfg_Mains_ConTyp As System.Windows.Forms.ComboBox
+    Friend WithEvents GrpBx_Cnfg_Eng_Tmrs As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_IdlSpd_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Chk_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_IdlSpd_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_Chk_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_IdlSpd_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_Chk_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_IdlSpd_Tmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Chk_Tmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_StpSlnd_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_StpSlnd_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_StpSlnd_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_StpSlnd_Tmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FlWait_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_RpmFail_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_FlWait_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_ColDwn_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_FlWait_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_RpmFail_Tmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_FlWait_Tmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_EngHt_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_RpmFail_Tmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_WtSqCrnk_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_RpmFail_Tmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Crnk_Tmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_ColDwn_Tmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_EngHt_Tmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_WtSqCrnk_Tmr As System.Windows.Forms.Label
+End Class
+End Namespace

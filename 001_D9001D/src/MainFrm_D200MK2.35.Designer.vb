@@ -1,0 +1,73 @@
+Namespace D9001D
+Partial Class MainFrm_D200MK2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrackBar4 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_DigOUTStdCnfg_Tbl As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT01 As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTStdCnfg_Cap_Fnc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTStdCnfg_Cap_No As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT02 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT03 As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel_Output_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Output_stt_8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label345 As System.Windows.Forms.Label
+    Friend WithEvents Label346 As System.Windows.Forms.Label
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents TlStrpLbl5_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl6_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TlStrpLbl3_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl4_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TlStrpLbl1_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpLbl1_DeviceID As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpSprtr4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TlStrpPrgrssBr As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents TlStrpLbl2_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrpSprtr1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TlStrpLbl_CnctType As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TlStrpLbl1_DataSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrp_ReadState As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrp_MainBot As System.Windows.Forms.ToolStrip
+    Friend WithEvents TbPg_ComCnfgWifi As System.Windows.Forms.TabPage
+    Friend WithEvents TbPg_ComCnfgEthr As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Comm_WIFI As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_WifiPass As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_WifiPass As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_SSID As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_SSID As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Comm_RS485 As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckBx_Cnfg_MdbMstrAct As System.Windows.Forms.CheckBox
+    Friend WithEvents CmbBx_Cnfg_Rs485_Baud As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_Rs485_Baud As System.Windows.Forms.Label
+    Friend WithEvents ChckBx_Cnfg_Rs485Enb As System.Windows.Forms.CheckBox
+    Friend WithEvents GrpBx_Cnfg_Comm_Eth_SNTP As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_SNTP_RfrshRt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_SNTP_RfrshRt As System.Windows.Forms.NumericUpDown
+End Class
+End Namespace

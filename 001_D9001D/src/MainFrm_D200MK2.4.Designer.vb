@@ -1,0 +1,53 @@
+Namespace D9001D
+Partial Class MainFrm_D200MK2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Gen_Val_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gen_Nm_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gen_Val_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gen_Nm_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gen_Val_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gen_Nm_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents THDChart As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents Btn_THD_Graph_Scl_Up As System.Windows.Forms.Button
+    Friend WithEvents Btn_THD_Graph_Scl_Dwn As System.Windows.Forms.Button
+    Friend WithEvents ScopeChart As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents Btn_Scope_Graph_Scl_Dwn As System.Windows.Forms.Button
+    Friend WithEvents Btn_Scope_Graph_Scl_Up As System.Windows.Forms.Button
+    Friend WithEvents Btn_WrToDev As System.Windows.Forms.Button
+    Friend WithEvents Btn_RdFrmDev As System.Windows.Forms.Button
+    Friend WithEvents MnStrp_Main As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PaswordProtectionTlStrpMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnableTlStrpMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisableTlStrpMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TbCntrl_CommCnfg As System.Windows.Forms.TabControl
+    Friend WithEvents TbCntrl_GensCnfg As System.Windows.Forms.TabControl
+    Friend WithEvents TbPg_GensCnfgOpt As System.Windows.Forms.TabPage
+    Friend WithEvents TbPg_GensCnfgVolt As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Gens_VltLim As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_GnHVltShd As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnHVltShd As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_GnHVltWrn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnHVltWrn As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnVltLim_UntPrc As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_GnLVltShd As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_GnLVltShd As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_GnLVltWrn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnLVltWrn As System.Windows.Forms.TrackBar
+    Friend WithEvents TbPg_GensCnfgFrq As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Gens_FrqLim As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_GnHFrqShd_Val As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnHFrqShd As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnHFrqShd As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnHFrqWrn_Val As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnHFrqWrn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_GnHFrqWrn As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnFrqLim_UntPrc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnFrqLim_Unt As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,61 @@
+Namespace D9001D
+Partial Class MainFrm_D300
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrckBr_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Heat As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_HtTemp_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HtTemp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_HtTemp As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HtTemp As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Strts As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_StrtNum As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_StrtNum As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_StrtNum As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_HeatMth As System.Windows.Forms.GroupBox
+    Friend WithEvents RdBtn_Cnfg_HtMth_Tmp As System.Windows.Forms.RadioButton
+    Friend WithEvents RdBtn_Cnfg_HtMth_Tmr As System.Windows.Forms.RadioButton
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLN As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_MnVltDrp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_MnVltDrp As System.Windows.Forms.TrackBar
+    Friend WithEvents GrpBx_Cnfg_Comm_SmsNo As System.Windows.Forms.GroupBox
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum2 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum3 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_MsgNum1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MsgNum3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MsgNum4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MsgNum2 As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum4 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_MsgNum1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TbPg_ComCnfgOpt1 As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Comm_Mdm As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbBx_Cnfg_MdmSlct As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_MdmSlct As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Comm_Apn As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_ApnNm As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_ApnUsrNm As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_ApnUsrNm As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_ApnNm As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_GnHFrqShd As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnHFrqWrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnLFrqWrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnLFrqShd As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnHVltShd As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnHVltWrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnLVltWrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnLVltShd As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_ShtDwnHLim_Rpm_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_WrnHLim_Rpm_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_WrnLLim_Rpm_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_ShtDwnLLim_Rpm_Val As System.Windows.Forms.Label
+    Friend WithEvents TbPg_EngineCnfgMpu As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Eng_MPU As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbBx_LosSgnl_AlrmLvl As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Cnfg_LosSgnlDly_Mpu_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_LosSgnlDly_Mpu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_LosSgnlDly_Mpu As System.Windows.Forms.TrackBar
+End Class
+End Namespace

@@ -1,0 +1,77 @@
+Namespace D9001D
+Partial Class MainFrm_D300
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DtGrd_Col_GWatt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GPf As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_OilPrs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_FlLvl As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_OilTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_CnpyTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AmbTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngSpd As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_BatVolt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_ChrgVlt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngRunHours As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AirDifPrs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AmbAirTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_ExGasTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_SPN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_FMI As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UploadLogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabCntrl_Scada_Input As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel_Input_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_6 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_6 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_6 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents TabCntrl_Scada_Output As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel_Output_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Output_stt_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label345 As System.Windows.Forms.Label
+    Friend WithEvents Label346 As System.Windows.Forms.Label
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents btn_EngineRunHours_write As System.Windows.Forms.Button
+    Friend WithEvents Lbl_Cntrs_Cnt_No13 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cntrs_Genset_On_Load_Str As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cntrs_Genset_On_Load_Val As System.Windows.Forms.Label
+    Friend WithEvents ChckBx_Cnfg_SmsCommandsEnb As System.Windows.Forms.CheckBox
+End Class
+End Namespace

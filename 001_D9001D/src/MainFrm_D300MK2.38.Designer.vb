@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class MainFrm_D300MK2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CmbBx_Cnfg_Alrm_DigIN35 As ComboBox
+    Friend WithEvents Mskd_TxtBx_Cnfg_DigIN31 As MaskedTextBox
+    Friend WithEvents CmbBx_Cnfg_Smpl_DigIN35 As ComboBox
+    Friend WithEvents Mskd_TxtBx_Cnfg_DigIN30 As MaskedTextBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN35 As ComboBox
+    Friend WithEvents Mskd_TxtBx_Cnfg_DigIN29 As MaskedTextBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN35 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Alrm_DigIN34 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Smpl_DigIN34 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN34 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN34 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Alrm_DigIN33 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Smpl_DigIN33 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN33 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN33 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Alrm_DigIN32 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Smpl_DigIN32 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN32 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN32 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Alrm_DigIN31 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Smpl_DigIN31 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN31 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN31 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Alrm_DigIN30 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Smpl_DigIN30 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN30 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN30 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN30 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN29 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN29 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Alrm_DigIN29 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN36 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Smpl_DigIN29 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN35 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN29 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN34 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN29 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN33 As ComboBox
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_Smpl As Label
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN32 As ComboBox
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_IDly As Label
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_Cntc As Label
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_Alrm As Label
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_Ltch As Label
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_LcdStr As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN31 As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN30 As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN29 As Label
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_Fnc As Label
+    Friend WithEvents Lbl_DigINExt3Cnfg_Cap_No As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN32 As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN33 As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN34 As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN35 As Label
+    Friend WithEvents Lbl_DigINCnfg_No_IN36 As Label
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN30 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN31 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN32 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN33 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN34 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN35 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigIN36 As ComboBox
+    Friend WithEvents CmbBx_Cnfg_Ltch_DigIN31 As ComboBox
+End Class
+End Namespace

@@ -1,0 +1,72 @@
+Namespace D9001D
+Partial Class MainFrm_D470
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN02 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Swtc_DigIN02 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN02 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Cntc_DigIN01 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_IDly_DigIN01 As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_DigINStd1Cnfg_Cap_IDly As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Swtc_DigIN01 As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_DigINStd1Cnfg_Cap_Cntc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigINStd1Cnfg_Cap_Swtc As System.Windows.Forms.Label
+    Friend WithEvents TbPg_ComCnfgWifi As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Comm_WIFI As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_WifiPass As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_WifiPass As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_SSID As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_SSID As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Opt As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_Eng_LLim_Pmp As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_Eng_LLim_Pmp As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_Eng_LLim_Pmp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_Eng_CrnkThtCnt_Mpu As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_Eng_CrnkThtCnt_Mpu As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_CrnkThtCnt_Mpu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ChckBx_Cnfg_Eng_FahDispp As System.Windows.Forms.CheckBox
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_GnrlInp_Nm_Freq As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Nm_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Nm_kVar_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Nm_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Nm_Pf_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_Pf_Tot As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Gnrl_Sens1Temp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Sens1Temp_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Sens2Temp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Sens2Temp_Val As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Sens3Temp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Sens3Temp_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_WorkHours As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_WorkHours_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mt1ServTime As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mt1ServTime_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mt2ServTime As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mt2ServTime_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Nm_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Nm_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Nm_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mt3ServTime As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mt3ServTime_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Serv1Time As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Serv1Time_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Serv2Time As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Serv2Time_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_6 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_3 As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,52 @@
+Namespace D9001D
+Partial Class MainFrm_D500
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NumUpDwn_Cnfg_Rpm_CrnkCt As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_Frq_CrnkCt As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_ChrgVlt_CrnkCt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Rpm_CrnkCt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Frq_CrnkCt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Vlt_CrnkCt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_ChrgVlt_CrnkCt_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Rpm_CrnkCt_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Vlt_CrnkCt_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Frq_CrnkCt_Unt As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_Vlt_CrnkCt As System.Windows.Forms.TrackBar
+    Friend WithEvents NumUpDwn_Cnfg_Vlt_CrnkCt As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GrpBx_Cnfg_Eng_Crnk As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_RestTmr_Crnk As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Tmr_Crnk As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_CrnkCutOil As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckBx_CrnkCtWOilPrs As System.Windows.Forms.CheckBox
+    Friend WithEvents Lbl_Cnfg_DlyOilPrs_CrnkC As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_DlyOilPrs_CrnkC As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_DlyOilPrs_CrnkC_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_DlyOilPrs_CrnkC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_RestTmr_Crnk_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Tmr_Crnk_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_RestTmr_Crnk As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_Tmr_Crnk As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_RestTmr_Crnk As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_Tmr_Crnk As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_OvrSpdOvrSht_Rpm_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_OvrSpdOvrSht_Rpm As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Heat As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_HtTemp_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_HtTemp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_HtTemp As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_HtTemp As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_Strts As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_StrtNum As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_StrtNum As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_StrtNum As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Eng_HeatMth As System.Windows.Forms.GroupBox
+    Friend WithEvents RdBtn_Cnfg_HtMth_Tmp As System.Windows.Forms.RadioButton
+    Friend WithEvents RdBtn_Cnfg_HtMth_Tmr As System.Windows.Forms.RadioButton
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnVltDrp_ValLN As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,82 @@
+Namespace D9001D
+Partial Class MainFrm_D500
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Output_stt_12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_11 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_10 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_9 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_16 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_15 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_14 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_13 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_11 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_10 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_9 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_16 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_15 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_14 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_13 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_11 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_10 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_9 As System.Windows.Forms.Label
+    Friend WithEvents Label372 As System.Windows.Forms.Label
+    Friend WithEvents Label373 As System.Windows.Forms.Label
+    Friend WithEvents Label374 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Output_3 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Output_stt_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_25 As System.Windows.Forms.Label
+    Friend WithEvents Label447 As System.Windows.Forms.Label
+    Friend WithEvents Label448 As System.Windows.Forms.Label
+    Friend WithEvents Label449 As System.Windows.Forms.Label
+
+End Class
+End Namespace

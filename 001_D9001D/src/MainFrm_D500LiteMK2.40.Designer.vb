@@ -1,0 +1,76 @@
+Namespace D9001D
+Partial Class MainFrm_D500LiteMK2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTExt2Cnfg_Cap_Fnc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTExt2Cnfg_Cap_No1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT32 As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT24 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT25 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT26 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT27 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT28 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT29 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT30 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT33 As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT36 As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_DigOUTStdCnfg_Tbl As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT01 As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTStdCnfg_Cap_Fnc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTStdCnfg_Cap_No As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DigOUTCnfg_No_OUT4 As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT02 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT03 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Cnfg_Fnc_DigOUT04 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel_Input_4 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_24 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_22 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_21 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_24 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_22 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_21 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_24 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_22 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_21 As System.Windows.Forms.Label
+    Friend WithEvents Label279 As System.Windows.Forms.Label
+    Friend WithEvents Label280 As System.Windows.Forms.Label
+    Friend WithEvents Label281 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Input_5 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_31 As System.Windows.Forms.Label
+End Class
+End Namespace

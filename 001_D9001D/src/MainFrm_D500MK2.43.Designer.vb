@@ -1,0 +1,61 @@
+Namespace D9001D
+Partial Class MainFrm_D500MK2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NumUpDwn_Cnfg_Eng_BatChrgTmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_Eng_BatChrgTmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_Eng_BatChrgTmr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Eng_ChrgVlt_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_Eng_BatChrgVlt As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_Eng_BatChrgVlt As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_Eng_BatChrgVlt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FillOutTmr_Unt As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_FillOutTmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Cnfg_FillOutTmr As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_FillOutTmr As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DtGrd_Col_EventNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_Event As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_Date As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_Mode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_State As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_MVolt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_MFrq As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GVolt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GCur As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GFrq As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GWatt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_GPf As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_OilPrs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_FlLvl As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_OilTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_CnpyTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AmbTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngSpd As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_BatVolt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_ChrgVlt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_EngRunHours As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AirDifPrs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_AmbAirTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_ExGasTemp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_SPN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DtGrd_Col_FMI As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents UploadLogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TbCntrl_Synchronization As System.Windows.Forms.TabControl
+    Friend WithEvents TbPg_NoBrakeTransfer As System.Windows.Forms.TabPage
+    Friend WithEvents GrBxCnt_NoBrakeTransfer_Frame As System.Windows.Forms.GroupBox
+    Friend WithEvents chkBx_NoBrakeTransferEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents nmUpDown_PhaseOfset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents trcBr_PhaseOfset As System.Windows.Forms.TrackBar
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents nmUpDown_MaxAngleDifference As System.Windows.Forms.NumericUpDown
+    Friend WithEvents trcBr_MaxAngleDifference As System.Windows.Forms.TrackBar
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents nmUpDown_MaxVoltageDifference As System.Windows.Forms.NumericUpDown
+    Friend WithEvents trcBr_MaxVoltageDifference As System.Windows.Forms.TrackBar
+End Class
+End Namespace

@@ -1,0 +1,82 @@
+Namespace D9001D
+Partial Class MainFrm_D510
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Input_stt_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_24 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_22 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_21 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_24 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_22 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_21 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_28 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_27 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_26 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_25 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_24 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_22 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_21 As System.Windows.Forms.Label
+    Friend WithEvents Label279 As System.Windows.Forms.Label
+    Friend WithEvents Label280 As System.Windows.Forms.Label
+    Friend WithEvents Label281 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Input_5 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_29 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_36 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_35 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_32 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_30 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_29 As System.Windows.Forms.Label
+    Friend WithEvents Label306 As System.Windows.Forms.Label
+    Friend WithEvents Label307 As System.Windows.Forms.Label
+    Friend WithEvents Label308 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Input_6 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_44 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_43 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_42 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_41 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_44 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_43 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_42 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_41 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_44 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_43 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_42 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_41 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_40 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_39 As System.Windows.Forms.Label
+
+End Class
+End Namespace

@@ -1,0 +1,50 @@
+Namespace D9001D
+    Partial Class MainFrm_D700MK2
+        Inherits System.Windows.Forms.Form
+
+        Friend WithEvents TrckBr_Cnfg_TOf_Colr As System.Windows.Forms.TrackBar
+        Friend WithEvents GrpBx_Cnfg_Eng_Heater As System.Windows.Forms.GroupBox
+        Friend WithEvents Lbl_Cnfg_TOf_Htr_Unt As System.Windows.Forms.Label
+        Friend WithEvents Lbl_Cnfg_TOn_Htr_Unt As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_TOn_Htr As System.Windows.Forms.NumericUpDown
+        Friend WithEvents TrckBr_Cnfg_TOn_Htr As System.Windows.Forms.TrackBar
+        Friend WithEvents Lbl_Cnfg_TOn_Htr As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_TOf_Htr As System.Windows.Forms.NumericUpDown
+        Friend WithEvents Lbl_Cnfg_TOf_Htr As System.Windows.Forms.Label
+        Friend WithEvents TrckBr_Cnfg_TOf_Htr As System.Windows.Forms.TrackBar
+        Friend WithEvents GrpBx_Cnfg_Eng_FanOvr As System.Windows.Forms.GroupBox
+        Friend WithEvents Lbl_Cnfg_OvrRnTmr_Fan As System.Windows.Forms.Label
+        Friend WithEvents TrckBr_Cnfg_OvrRnTmr_Fan As System.Windows.Forms.TrackBar
+        Friend WithEvents Lbl_Cnfg_OvrRnTmr_Fan_Unt As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_OvrRnTmr_Fan As System.Windows.Forms.NumericUpDown
+        Friend WithEvents GrpBx_Cnfg_Eng_CnpyFan As System.Windows.Forms.GroupBox
+        Friend WithEvents Lbl_Cnfg_FnTOf_Cnpy_Unt As System.Windows.Forms.Label
+        Friend WithEvents Lbl_Cnfg_FnTOn_Cnpy_Unt As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_FnTOn_Cnpy As System.Windows.Forms.NumericUpDown
+        Friend WithEvents TrckBr_Cnfg_FnTOn_Cnpy As System.Windows.Forms.TrackBar
+        Friend WithEvents Lbl_Cnfg_FnTOn_Cnpy As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_FnTOf_Cnpy As System.Windows.Forms.NumericUpDown
+        Friend WithEvents Lbl_Cnfg_FnTOf_Cnpy As System.Windows.Forms.Label
+        Friend WithEvents TrckBr_Cnfg_FnTOf_Cnpy As System.Windows.Forms.TrackBar
+        Friend WithEvents GrpBx_Cnfg_Eng_AmbFan As System.Windows.Forms.GroupBox
+        Friend WithEvents Lbl_Cnfg__FnTOf_Amb_Unt As System.Windows.Forms.Label
+        Friend WithEvents Lbl_Cnfg_FnTOn_Amb_Unt As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_FnTOn_Amb As System.Windows.Forms.NumericUpDown
+        Friend WithEvents TrckBr_Cnfg_FnTOn_Amb As System.Windows.Forms.TrackBar
+        Friend WithEvents Lbl_Cnfg_FnTOn_Amb As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_FnTOf_Amb As System.Windows.Forms.NumericUpDown
+        Friend WithEvents Lbl_Cnfg__FnTOf_Amb As System.Windows.Forms.Label
+        Friend WithEvents TrckBr_Cnfg_FnTOf_Amb As System.Windows.Forms.TrackBar
+        Friend WithEvents GrpBx_Cnfg_Eng_FlPmp As System.Windows.Forms.GroupBox
+        Friend WithEvents Lbl_Cnfg_HLim_Pmp_Unt As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_HLim_Pmp As System.Windows.Forms.NumericUpDown
+        Friend WithEvents TrckBr_Cnfg_HLim_Pmp As System.Windows.Forms.TrackBar
+        Friend WithEvents Lbl_Cnfg_HLim_Pmp As System.Windows.Forms.Label
+        Friend WithEvents Lbl_Cnfg_LLim_Pmp_Unt As System.Windows.Forms.Label
+        Friend WithEvents NumUpDwn_Cnfg_LLim_Pmp As System.Windows.Forms.NumericUpDown
+        Friend WithEvents TrckBr_Cnfg_LLim_Pmp As System.Windows.Forms.TrackBar
+        Friend WithEvents Lbl_Cnfg_LLim_Pmp As System.Windows.Forms.Label
+        Friend WithEvents GrpBx_Cnfg_Eng_FlTnk As System.Windows.Forms.GroupBox
+        Friend WithEvents Lbl_Cnfg_Vlm_Tnk_Unt As System.Windows.Forms.Label
+    End Class
+End Namespace

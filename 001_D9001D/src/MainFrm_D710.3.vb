@@ -1,0 +1,81 @@
+Namespace D9001D
+Partial Public Class MainFrm_D710
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' The eight schedule user-page parameter boxes are declared from Prm8 down to Prm1. Field
+    ''' order in a class has no effect on layout or tab order, so reordering these lines changes
+    ''' nothing on screen.
+    ''' </summary>
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm8 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm7 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm6 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm5 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm4 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBx_Scd_UsrPg_Prm1 As System.Windows.Forms.ComboBox
+    ''' <summary>
+    ''' WithEvents lets methods attach to these controls through Handles clauses. Assigning a
+    ''' different control to one of these fields moves those handlers to the new control and
+    ''' detaches them from the old one.
+    ''' </summary>
+    Friend WithEvents TblLytPnl_Engine_ChrgV As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Engine_Val_V_ChrgV As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Engine_Cap_ChrgV As System.Windows.Forms.Label
+    Friend WithEvents TlStrpLbl2_ConSts As System.Windows.Forms.ToolStripLabel
+    ''' <summary>
+    ''' Each address is entered as four NumericUpDown octets, Oct1 to Oct4, with the Pnt1 to Pnt3
+    ''' labels as the dots between them. This label is declared away from its group but belongs to
+    ''' the first user address.
+    ''' </summary>
+    Friend WithEvents Lbl_Cnfg_UsrIp1Pnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp3Oct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp3Pnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp3Oct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp3Oct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp3Pnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp3Oct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp3Pnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp2Pnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp2Pnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp2Oct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp2Pnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp1Pnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_UsrIp1Pnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_UsrIp1Oct1 As System.Windows.Forms.NumericUpDown
+    ''' <summary>
+    ''' The subnet mask uses the same four-octet layout as the addresses, so the same octet order
+    ''' applies.
+    ''' </summary>
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_SubMskOct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_SubMskPnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_GwyIpPnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_GwyIpPnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GwyIpOct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_GwyIpPnt1 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_NtwIpPnt3 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_NtwIpPnt2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_NtwIpOct1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_NtwIpPnt1 As System.Windows.Forms.Label
+    Friend WithEvents TbPg_General As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Gnrl_Mains As System.Windows.Forms.GroupBox
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace D9001D
+Partial Class MainFrm_DKM450
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Comm_Server1_SendType As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Comm_Server1_FileType As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Comm_Server1_DataFileType As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Comm_Server1_SendDirection As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Comm_Server1_SendDirection As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Comm_Server1_Password As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Comm_Server1_Password As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Comm_Server1_UserName As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Comm_Server1_UserName As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Comm_Server2_Password As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Comm_Server2_Password As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Comm_Server2_UserName As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Comm_Server2_UserName As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CmbBx_Comm_Server2_FileType As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Comm_Server2_DataFileType As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Comm_Server2_SendDirection As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Comm_Server2_SendDirection As System.Windows.Forms.Label
+    Friend WithEvents CmbBx_Comm_Server2_SendType As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Comm_Server2_SendType As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_Srvr2Port2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_Srvr2Port2 As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_Srvr2Port1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_Srvr2Port1 As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_Srvr2Adr As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_SrvrAdr2 As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Comm_SNTP1 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_Snmp1Port1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Comm_SNTPAdr1Port1 As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_SnmpAdr1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Comm_SNTPAdr1 As System.Windows.Forms.Label
+    Friend WithEvents TbPg_Comm_APN As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Comm_APN1 As System.Windows.Forms.GroupBox
+    Friend WithEvents MskdTxtBx_Cnfg_Apn1Pass1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Comm_APN1_Password1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Comm_APN1_UserName1 As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_Apn1UserName1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_Apn1Adr1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_Apn1Adr1 As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Comm_APN2 As System.Windows.Forms.GroupBox
+    Friend WithEvents MskdTxtBx_Cnfg_Apn2Pass1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Comm_Apn2_Password1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Comm_Apn2_UserName1 As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_Apn2UserName1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_Apn2Adr1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_Apn2Adr1 As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Comm_SNTP2 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_Snmp2Port1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_SnmpAdr2 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GrpBx_Cnfg_Comm_NorbetecServerIPAdr As System.Windows.Forms.GroupBox
+    Friend WithEvents NumUpDwn_Cnfg_NorbetecSrvrPort As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Lbl_Cnfg_NorbetecSrvrPort As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Comm_NorbetecSrvrAdr As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Lbl_Cnfg_NorbetecSrvrAdr As System.Windows.Forms.Label
+    Friend WithEvents TbPg_InpFlag As System.Windows.Forms.TabPage
+    Friend WithEvents TblLayout_InputFlags As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lbl_InputFlag_8 As System.Windows.Forms.Label
+    Friend WithEvents Btn_InputFlag_8 As System.Windows.Forms.Button
+    Friend WithEvents PctBx_InputFlag_8 As System.Windows.Forms.PictureBox
+    Friend WithEvents lbl_InputFlag_1 As System.Windows.Forms.Label
+    Friend WithEvents PctBx_InputFlag_2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Btn_InputFlag_7 As System.Windows.Forms.Button
+    Friend WithEvents Btn_InputFlag_6 As System.Windows.Forms.Button
+End Class
+End Namespace

@@ -1,0 +1,47 @@
+Namespace D9001D
+Partial Class MainFrmm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' TrackBar.Value is an Integer and throws when set outside Minimum..Maximum. A Decimal taken
+    ''' from the paired NumericUpDown must be converted and kept within the slider's range first.
+    ''' </summary>
+    Friend WithEvents TrckBr_Cnfg_GnLVltWrn As System.Windows.Forms.TrackBar
+    Friend WithEvents TbPg_GensCnfgFrq As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Gens_FrqLim As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_GnHFrqShd_Val As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_GnHFrqShd As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnHFrqWrn_Val As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_GnHFrqWrn As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnFrqLim_UntPrc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnFrqLim_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_GnLFrqWrn_Val As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_GnLFrqShd As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_GnLFrqShd_Val As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_GnLFrqWrn As System.Windows.Forms.TrackBar
+    Friend WithEvents TbPg_GensCnfgCur As System.Windows.Forms.TabPage
+    Friend WithEvents TbCntrl_MainsCnfg As System.Windows.Forms.TabControl
+    Friend WithEvents TbPg_MainsCnfgVolt As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Mains_VltLim As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MnLVltLim_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim_ValLL As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnHVltLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_VltLim_UntPrc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_MnLVltLim_ValLN As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MnHVltLim As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Cnfg_MnHVltLim_ValLN As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_MnLVltLim As System.Windows.Forms.TrackBar
+    Friend WithEvents TbPg_MainsCnfgFrq As System.Windows.Forms.TabPage
+    Friend WithEvents GrpBx_Cnfg_Mains_FrqLim As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_FrqLLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FrqHLim As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_FrqLim_UntPrc As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_Cnfg_FrqHLim As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_FrqLLim As System.Windows.Forms.TrackBar
+    Friend WithEvents TbCntrl_EngineCnfg As System.Windows.Forms.TabControl
+    Friend WithEvents TbPg_EngineCnfgOpt As System.Windows.Forms.TabPage
+    Friend WithEvents TbPg_EngineCnfgBat As System.Windows.Forms.TabPage
+
+End Class
+End Namespace

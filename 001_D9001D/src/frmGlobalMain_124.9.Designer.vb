@@ -1,0 +1,74 @@
+Namespace D9001D
+Partial Class frmGlobalMain_124
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Output_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label345 As System.Windows.Forms.Label
+    Friend WithEvents Label346 As System.Windows.Forms.Label
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Input_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Cap_Wrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Val_Wrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Cap_Alarm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Val_Alarm As System.Windows.Forms.Label
+    Friend WithEvents TabCnt_Counters As System.Windows.Forms.TabControl
+    Friend WithEvents TabPg_Cnt As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Mins As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Demand As System.Windows.Forms.TabPage
+    Friend WithEvents Btn_Counters_kWImp1_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kWExp1_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kVArInd1_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kVArCap1_Set As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Btn_Reset_MinCounters As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Btn_Counters_kVArCap2_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kVArInd2_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kWExp2_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kWImp2_Set As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Daily_kVArInd As usrCounter
+    Friend WithEvents UsrCnt_Daily_kWh As usrCounter
+    Friend WithEvents UsrCnt_Daily_kVArCap As usrCounter
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_kWhExp_2 As usrCounter
+    Friend WithEvents UsrCnt_kWhImp_2 As usrCounter
+    Friend WithEvents UsrCnt_kVArhInd_2 As usrCounter
+    Friend WithEvents UsrCnt_kVArhCap_2 As usrCounter
+    Friend WithEvents UsrCnt_kWhExp_1 As usrCounter
+    Friend WithEvents UsrCnt_kWhImp_1 As usrCounter
+    Friend WithEvents UsrCnt_kVArhInd_1 As usrCounter
+    Friend WithEvents UsrCnt_kVArhCap_1 As usrCounter
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Usrcnt_Min_V1 As usrCounter
+    Friend WithEvents Usrcnt_Min_V2 As usrCounter
+    Friend WithEvents Usrcnt_Min_V3 As usrCounter
+    Friend WithEvents Usrcnt_Min_IAvg As usrCounter
+    Friend WithEvents Usrcnt_Min_I3 As usrCounter
+    Friend WithEvents Usrcnt_Min_I2 As usrCounter
+    Friend WithEvents Usrcnt_Min_I1 As usrCounter
+    Friend WithEvents Usrcnt_Min_U12 As usrCounter
+    Friend WithEvents Usrcnt_Min_U23 As usrCounter
+    Friend WithEvents Usrcnt_Min_U31 As usrCounter
+    Friend WithEvents Usrcnt_Min_Freq As usrCounter
+    Friend WithEvents Usrcnt_Min_kWhImp As usrCounter
+    Friend WithEvents Usrcnt_Min_kWhExp As usrCounter
+End Class
+End Namespace

@@ -1,0 +1,70 @@
+Namespace D9001D
+Partial Class frmGlobalMain_410
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Mains_Nm_V_V1N As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_PhtPh As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_V_U31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_U23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_U12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_PhtPh As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_FrqNCur As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Nm_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_Vavg As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_Vavg As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_FrqNCur As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_PhtN As System.Windows.Forms.Label
+    Friend WithEvents Btn_WriteEventsToFile As System.Windows.Forms.Button
+    Friend WithEvents Btn_ReadEventLogFromDevice As System.Windows.Forms.Button
+    Friend WithEvents Dgv_Events As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel_Output_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Output_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Output_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label345 As System.Windows.Forms.Label
+    Friend WithEvents Label346 As System.Windows.Forms.Label
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents Panel_Input_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Cap_Wrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Val_Wrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Cap_Alarm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Val_Alarm As System.Windows.Forms.Label
+    Friend WithEvents TabCnt_Counters As System.Windows.Forms.TabControl
+    Friend WithEvents TabPg_Cnt As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Mins As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Demand As System.Windows.Forms.TabPage
+    Friend WithEvents Btn_Counters_kWImp1_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kWExp1_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kVArInd1_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kVArCap1_Set As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Btn_Reset_MinCounters As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Btn_Counters_kVArCap2_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kVArInd2_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kWExp2_Set As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_kWImp2_Set As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_kWhExp_2 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kWhImp_2 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kVArhInd_2 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kVArhCap_2 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kWhExp_1 As D9001D.usrCounter
+End Class
+End Namespace

@@ -1,0 +1,77 @@
+Namespace D9001D
+Partial Class frmGlobalMain_410
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents UsrCnt_kWhImp_1 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kVArhInd_1 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kVArhCap_1 As D9001D.usrCounter
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Usrcnt_Min_V1 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_V2 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_V3 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_IAvg As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_I3 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_I2 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_I1 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_U12 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_U23 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_U31 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_Freq As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_kWhImp As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_kWhExp As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_kVArInd As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Min_kVArCap As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_V1 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_V2 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_V3 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_U12 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_U23 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_U31 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_I1 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_I2 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_I3 As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_IAvg As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_Freq As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_kWhImp As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_kWhExp As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_kVArInd As D9001D.usrCounter
+    Friend WithEvents Usrcnt_Max_kVArCap As D9001D.usrCounter
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Demand_I2 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Demand_I1 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Demand_I3 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Demand_IAvg As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Demand_kW As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Demand_kVAr As D9001D.usrCounter
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Btn_Reset_MaxCounters As System.Windows.Forms.Button
+    Friend WithEvents TabPg_DataLog As System.Windows.Forms.TabPage
+    Friend WithEvents Btn_WriteDataLogToFile As System.Windows.Forms.Button
+    Friend WithEvents Btn_ReadDataLogFromDevice As System.Windows.Forms.Button
+    Friend WithEvents Dgv_DataLog As System.Windows.Forms.DataGridView
+    Friend WithEvents Lbl_Mains_Nm_V_Uavg As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_Uavg As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_Cur As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_Cur As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_A_I3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_A_I2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_A_I1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_A_I3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_A_I2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_A_I1 As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_P As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kW_V3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kW_V2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kW_V1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kW_V3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kW_V2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kW_V1 As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_Q As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Nm_kVAr_Tot As System.Windows.Forms.Label
+End Class
+End Namespace

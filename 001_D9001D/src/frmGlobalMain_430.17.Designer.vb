@@ -1,0 +1,82 @@
+Namespace D9001D
+Partial Class frmGlobalMain_430
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Chn1_P_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_I_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_V_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_P_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_I_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_V_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Channel_1_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_Q_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_S_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_PF_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_Tn_Cap As System.Windows.Forms.Label
+    Friend WithEvents TblLyoutPnl_Channel1_2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn1_Pi01_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_dP_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_dI_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_Pi01_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_dP_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_dI_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_Qc01_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Channel_1_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_Q_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_S_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_PF_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_Tn_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn1_Qc01_Val As System.Windows.Forms.Label
+    Friend WithEvents TabPg_Channel4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel8 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel9 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel10 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel11 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel12 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel13 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel14 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel15 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel16 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel17 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel18 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel19 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel20 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel21 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel22 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel23 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel24 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel25 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel26 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel27 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel28 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel29 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Channel30 As System.Windows.Forms.TabPage
+    Friend WithEvents TblLyoutPnl_Channel2_2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn2_Pi02_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_dP_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_dI_Val As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_Qc02_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Channel_2_2 As System.Windows.Forms.Label
+    Friend WithEvents TblLyoutPnl_Channel2_1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn2_P_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_I_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_V_Val As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_I_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_V_Cap As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_Q_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn2_S_Val As System.Windows.Forms.Label
+
+End Class
+End Namespace

@@ -1,0 +1,84 @@
+Namespace D9001D
+Partial Class frmGlobalMain_430
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Chn8_Q_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn8_S_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn8_PF_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn8_Tn_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Channel_8_1 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel22 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn9_Pi09_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_dP_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_dI_Val As System.Windows.Forms.Label
+    Friend WithEvents Label181 As System.Windows.Forms.Label
+    Friend WithEvents Label182 As System.Windows.Forms.Label
+    Friend WithEvents Label183 As System.Windows.Forms.Label
+    Friend WithEvents Label184 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_Qc09_Val As System.Windows.Forms.Label
+    Friend WithEvents Label186 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel23 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn9_P_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_I_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_V_Val As System.Windows.Forms.Label
+    Friend WithEvents Label190 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_I_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_V_Cap As System.Windows.Forms.Label
+    Friend WithEvents Label193 As System.Windows.Forms.Label
+    Friend WithEvents Label194 As System.Windows.Forms.Label
+    Friend WithEvents Label195 As System.Windows.Forms.Label
+    Friend WithEvents Label196 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_Q_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_S_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_PF_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn9_Tn_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Channel_9_1 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel24 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn10_Pi10_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_dP_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_dI_Val As System.Windows.Forms.Label
+    Friend WithEvents Label205 As System.Windows.Forms.Label
+    Friend WithEvents Label206 As System.Windows.Forms.Label
+    Friend WithEvents Label207 As System.Windows.Forms.Label
+    Friend WithEvents Label208 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_Qc10_Val As System.Windows.Forms.Label
+    Friend WithEvents Label210 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel25 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn10_P_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_I_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_V_Val As System.Windows.Forms.Label
+    Friend WithEvents Label214 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_I_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_V_Cap As System.Windows.Forms.Label
+    Friend WithEvents Label217 As System.Windows.Forms.Label
+    Friend WithEvents Label218 As System.Windows.Forms.Label
+    Friend WithEvents Label219 As System.Windows.Forms.Label
+    Friend WithEvents Label220 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_Q_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_S_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_PF_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn10_Tn_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Channel_10_1 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel26 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn11_Pi11_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn11_dP_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn11_dI_Val As System.Windows.Forms.Label
+    Friend WithEvents Label229 As System.Windows.Forms.Label
+    Friend WithEvents Label230 As System.Windows.Forms.Label
+    Friend WithEvents Label231 As System.Windows.Forms.Label
+    Friend WithEvents Label232 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn11_Qc11_Val As System.Windows.Forms.Label
+    Friend WithEvents Label234 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel27 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Chn11_P_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn11_I_Val As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn11_V_Val As System.Windows.Forms.Label
+    Friend WithEvents Label238 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn11_I_Cap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Chn11_V_Cap As System.Windows.Forms.Label
+    Friend WithEvents Label241 As System.Windows.Forms.Label
+    Friend WithEvents Label242 As System.Windows.Forms.Label
+    Friend WithEvents Label243 As System.Windows.Forms.Label
+
+End Class
+End Namespace

@@ -1,0 +1,79 @@
+Namespace D9001D
+Partial Class frmGlobalMain_D620
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Rec2_Counter1 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel17 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Rec2_kVArh_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_kWh_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_kVArh_Capc As D9001D.usrCounter
+    Friend WithEvents Lbl_Rec3_Counter2 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel18 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Rec3_Min_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_kWh_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_Min_PowOn As D9001D.usrCounter
+    Friend WithEvents Lbl_Rec3_Counter1 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel19 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Rec3_kVArh_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_kWh_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_kVArh_Capc As D9001D.usrCounter
+    Friend WithEvents Lbl_RecG_Counter2 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel20 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_RecG_Min_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_kWh_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_Min_PowOn As D9001D.usrCounter
+    Friend WithEvents Lbl_RecG_Counter1 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel21 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_RecG_kVArh_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_kWh_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_kVArh_Capc As D9001D.usrCounter
+    Friend WithEvents Lbl_RecG_Nm_Sva As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_CosInd As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_CosInd As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_Pwatt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_Pwatt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_Qcap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_Qcap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_Qind As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_Qind As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_Sva As System.Windows.Forms.Label
+    Friend WithEvents UsrCnt_Rec1_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_Capc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_PowOn As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_PowOn As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_Capc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_PowOn As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_Capc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec3_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_PowOn As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_Capc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_RecG_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_DcLoadKwhCounter As D9001D.usrCounter
+    Friend WithEvents UsrCnt_MnsOff As D9001D.usrCounter
+    Friend WithEvents UsrCnt_MnsOn As D9001D.usrCounter
+    Friend WithEvents UsrCnt_AHload As D9001D.usrCounter
+    Friend WithEvents UsrCnt_AHchg As D9001D.usrCounter
+    Friend WithEvents UsrCnt_AHdch As D9001D.usrCounter
+    Friend WithEvents Lbl_Rec1_State As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec2_State As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec3_State As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec1_Cap_Alarm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec1_Val_Alarm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec2_Cap_Alarm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec2_Val_Alarm As System.Windows.Forms.Label
+
+End Class
+End Namespace

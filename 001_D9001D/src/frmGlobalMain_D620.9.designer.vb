@@ -1,0 +1,75 @@
+Namespace D9001D
+Partial Class frmGlobalMain_D620
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_RecG_Val_CosCap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_CosCap As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_Freq As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_Freq As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_I_Irms As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_I_Irms As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_V_Vrms As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_V_Vrms As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_Perc_Pout As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_Perc_Pout As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_V_Vpfc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_V_Vpfc As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_I_Iout As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_I_Iout As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Val_V_Vout As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_Nm_V_Vout As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel12 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Nm_Rec1_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec1_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec1_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec1_Fan As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec1_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec1_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec1_Fan As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec1_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec1_NTC As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel13 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Nm_Rec2_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec2_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec2_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec2_Fan As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec2_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec2_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec2_Fan As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec2_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec2_NTC As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel14 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Nm_Rec3_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec3_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec3_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_Rec3_Fan As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec3_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec3_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec3_Fan As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_Rec3_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec3_NTC As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel15 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Nm_RecG_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_RecG_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Nm_RecG_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_RecG_Ntc1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_RecG_Ntc2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Val_RecG_Ntc3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecG_NTC As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Rec1_Counter2 As System.Windows.Forms.Label
+    Friend WithEvents Tbl_Rec1_Counter2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Rec1_Min_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_kWh_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_Min_PowOn As D9001D.usrCounter
+    Friend WithEvents Lbl_Rec1_Counter1 As System.Windows.Forms.Label
+    Friend WithEvents Tbl_Rec1_Counter1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Rec1_kVArh_Indc As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_kWh_ACinp As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec1_kVArh_Capc As D9001D.usrCounter
+    Friend WithEvents Lbl_Rec2_Counter2 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel16 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_Rec2_Min_Opert As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_kWh_DCout As D9001D.usrCounter
+    Friend WithEvents UsrCnt_Rec2_Min_PowOn As D9001D.usrCounter
+End Class
+End Namespace

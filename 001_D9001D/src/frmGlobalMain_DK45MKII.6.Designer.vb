@@ -1,0 +1,59 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DK45MKII
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Btn_WriteEventsToFile As System.Windows.Forms.Button
+    Friend WithEvents Btn_ReadEventLogFromDevice As System.Windows.Forms.Button
+    Friend WithEvents Dgv_Events As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel_Input_1 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Input_stt_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_stt_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_fnc_1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Input_No_1 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Cap_Wrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Val_Wrn As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Cap_Alarm As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Alarm_Val_Alarm As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Nm_C_T1_T2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_B_P1_P2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_C_T1_T2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_B_P1_P2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_DiffTP As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Nm_B_P1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_B_P2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_B_P1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_B_P2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_p1p2 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Nm_C_T1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_C_T2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_C_T1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_C_T2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_t1t2 As System.Windows.Forms.Label
+    Friend WithEvents TabPg_Counters As System.Windows.Forms.TabPage
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_ServiceE As DK_MultiControls.usrCounter
+    Friend WithEvents UsrCnt_ServiceA As DK_MultiControls.usrCounter
+    Friend WithEvents Btn_Counters_ServA_Reset As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_ServD_Reset As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_ServC_Reset As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_ServB_Reset As System.Windows.Forms.Button
+    Friend WithEvents UsrCnt_ServiceB As DK_MultiControls.usrCounter
+    Friend WithEvents UsrCnt_ServiceC As DK_MultiControls.usrCounter
+    Friend WithEvents UsrCnt_ServiceD As DK_MultiControls.usrCounter
+    Friend WithEvents Btn_Counters_ServE_Reset As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_RunHour As DK_MultiControls.usrCounter
+    Friend WithEvents Btn_Counters_RunHour_Reset As System.Windows.Forms.Button
+    Friend WithEvents Btn_Counters_MotorStarHour_Reset As System.Windows.Forms.Button
+End Class
+End Namespace

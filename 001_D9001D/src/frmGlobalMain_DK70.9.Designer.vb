@@ -1,0 +1,73 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DK70
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Mains_Nm_kW_L1 As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_Q As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Nm_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kVAr_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kVAr_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kVAr_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kVAr_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kVAr_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kVAr_L1 As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_S As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kVA_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kVA_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kVA_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_kVA_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kVA_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kVA_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_kVA_L1 As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_Pf As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Nm_Pf_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_Pf_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_Pf_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_Pf_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_Pf_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_Pf_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_Pf_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_Pf_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_Pf As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_S As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_Q As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_P As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_Cur As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_Cur As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel8 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L1N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L2N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L3N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L1L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Gnrl_Mains As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L2L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_V_L1N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_V_L2N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_V_L3N As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_V_L1L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_V_L2L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_V_L3L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_V_L3L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_A_L1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_A_L2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_A_L3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_Hz_NA As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_kW_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlInp_Val_kVAr_Tot As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GnrlMains_Nm_kVA_Tot As System.Windows.Forms.Label
+End Class
+End Namespace

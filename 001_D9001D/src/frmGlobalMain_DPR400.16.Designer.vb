@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DPR400
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBox85 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label340 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox86 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label341 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox87 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label342 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox88 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label343 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox89 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label344 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox90 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label345 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox91 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label346 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox92 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox93 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label348 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox94 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label349 As System.Windows.Forms.Label
+    Friend WithEvents TabPage29 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl10 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage30 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox46 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label351 As System.Windows.Forms.Label
+    Friend WithEvents Label352 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown183 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar183 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label353 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox96 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label354 As System.Windows.Forms.Label
+    Friend WithEvents Label355 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown184 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar184 As System.Windows.Forms.TrackBar
+    Friend WithEvents TabPage31 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage32 As System.Windows.Forms.TabPage
+    Friend WithEvents Label356 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown185 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar185 As System.Windows.Forms.TrackBar
+    Friend WithEvents GroupBox47 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label350 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown186 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar186 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label357 As System.Windows.Forms.Label
+    Friend WithEvents Label358 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown187 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar187 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label359 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox95 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label360 As System.Windows.Forms.Label
+    Friend WithEvents Label361 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown188 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar188 As System.Windows.Forms.TrackBar
+    Friend WithEvents GroupBox48 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label362 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown189 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar189 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label363 As System.Windows.Forms.Label
+    Friend WithEvents Label364 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown190 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar190 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label365 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox97 As System.Windows.Forms.ComboBox
+End Class
+End Namespace

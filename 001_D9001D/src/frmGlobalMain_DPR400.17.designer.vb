@@ -1,0 +1,70 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DPR400
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label366 As System.Windows.Forms.Label
+    Friend WithEvents Label367 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown191 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar191 As System.Windows.Forms.TrackBar
+    Friend WithEvents TabPage33 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage34 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox50 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label369 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown193 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar193 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox99 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label371 As System.Windows.Forms.Label
+    Friend WithEvents Label373 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown195 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar195 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label377 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox101 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label379 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox49 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label368 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown192 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar192 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox98 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label370 As System.Windows.Forms.Label
+    Friend WithEvents Label374 As System.Windows.Forms.Label
+    Friend WithEvents Label375 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown197 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar197 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox100 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label378 As System.Windows.Forms.Label
+    Friend WithEvents TabPage35 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage36 As System.Windows.Forms.TabPage
+    Friend WithEvents Label376 As System.Windows.Forms.Label
+    Friend WithEvents Label372 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown196 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar196 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label380 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox51 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label381 As System.Windows.Forms.Label
+    Friend WithEvents Label382 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown194 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar194 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox102 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label383 As System.Windows.Forms.Label
+    Friend WithEvents Label384 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown198 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar198 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label385 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox103 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label386 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox52 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown199 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label387 As System.Windows.Forms.Label
+    Friend WithEvents Label388 As System.Windows.Forms.Label
+    Friend WithEvents Label389 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown200 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar199 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox104 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label390 As System.Windows.Forms.Label
+    Friend WithEvents Label391 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar200 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label392 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown201 As System.Windows.Forms.NumericUpDown
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DPR400
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrackBar201 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox105 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label393 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox53 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label394 As System.Windows.Forms.Label
+    Friend WithEvents Label395 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown202 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar202 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox106 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label396 As System.Windows.Forms.Label
+    Friend WithEvents Label397 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown203 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar203 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label398 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox107 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label399 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox54 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown204 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label400 As System.Windows.Forms.Label
+    Friend WithEvents Label401 As System.Windows.Forms.Label
+    Friend WithEvents Label402 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown205 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar204 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox108 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label403 As System.Windows.Forms.Label
+    Friend WithEvents Label404 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar205 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label405 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown206 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar206 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox109 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label406 As System.Windows.Forms.Label
+    Friend WithEvents TabPage37 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl9 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage39 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage40 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage38 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox55 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label407 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown207 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar207 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label408 As System.Windows.Forms.Label
+    Friend WithEvents Label409 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown208 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar208 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox110 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label411 As System.Windows.Forms.Label
+    Friend WithEvents Label412 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown209 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar209 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label410 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox56 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label413 As System.Windows.Forms.Label
+    Friend WithEvents Label414 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown210 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar210 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label415 As System.Windows.Forms.Label
+    Friend WithEvents Label416 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown211 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar211 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox111 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label417 As System.Windows.Forms.Label
+    Friend WithEvents Label418 As System.Windows.Forms.Label
+End Class
+End Namespace

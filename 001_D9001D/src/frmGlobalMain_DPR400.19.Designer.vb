@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DPR400
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NumericUpDown212 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar212 As System.Windows.Forms.TrackBar
+    Friend WithEvents GroupBox57 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label419 As System.Windows.Forms.Label
+    Friend WithEvents Label420 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown213 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar213 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label421 As System.Windows.Forms.Label
+    Friend WithEvents Label422 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown214 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar214 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox112 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label423 As System.Windows.Forms.Label
+    Friend WithEvents Label424 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown215 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar215 As System.Windows.Forms.TrackBar
+    Friend WithEvents TabPage41 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl11 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage42 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox61 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label445 As System.Windows.Forms.Label
+    Friend WithEvents Label446 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown224 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar224 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label448 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown225 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar225 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label449 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox120 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label450 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox60 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label440 As System.Windows.Forms.Label
+    Friend WithEvents Label442 As System.Windows.Forms.Label
+    Friend WithEvents Label443 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox118 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label444 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox59 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label432 As System.Windows.Forms.Label
+    Friend WithEvents Label433 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown219 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar219 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox115 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label434 As System.Windows.Forms.Label
+    Friend WithEvents Label435 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown220 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar220 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label436 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox116 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label437 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox58 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown216 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label425 As System.Windows.Forms.Label
+    Friend WithEvents Label426 As System.Windows.Forms.Label
+    Friend WithEvents Label427 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown217 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar216 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label429 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar217 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label430 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown218 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar218 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox114 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label431 As System.Windows.Forms.Label
+End Class
+End Namespace

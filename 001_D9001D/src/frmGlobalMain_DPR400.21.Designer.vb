@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DPR400
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NumericUpDown233 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label478 As System.Windows.Forms.Label
+    Friend WithEvents Label479 As System.Windows.Forms.Label
+    Friend WithEvents Label480 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown234 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar233 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox135 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label481 As System.Windows.Forms.Label
+    Friend WithEvents Label482 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar234 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label483 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown235 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar235 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox136 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label484 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox66 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label485 As System.Windows.Forms.Label
+    Friend WithEvents Label486 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown236 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar236 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label488 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown237 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar237 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label489 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox138 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label490 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox67 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown238 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label491 As System.Windows.Forms.Label
+    Friend WithEvents Label492 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown239 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar238 As System.Windows.Forms.TrackBar
+    Friend WithEvents TrackBar239 As System.Windows.Forms.TrackBar
+    Friend WithEvents NumericUpDown240 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar240 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox139 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label493 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox140 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label494 As System.Windows.Forms.Label
+    Friend WithEvents Label495 As System.Windows.Forms.Label
+    Friend WithEvents Label497 As System.Windows.Forms.Label
+    Friend WithEvents Label498 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox142 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label499 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox68 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label500 As System.Windows.Forms.Label
+    Friend WithEvents Label501 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown241 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar241 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox143 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label502 As System.Windows.Forms.Label
+    Friend WithEvents Label503 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown242 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar242 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label504 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox144 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label505 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox69 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox145 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label506 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox146 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label507 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown243 As System.Windows.Forms.NumericUpDown
+End Class
+End Namespace

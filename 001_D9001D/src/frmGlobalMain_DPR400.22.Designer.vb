@@ -1,0 +1,70 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DPR400
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label508 As System.Windows.Forms.Label
+    Friend WithEvents Label509 As System.Windows.Forms.Label
+    Friend WithEvents Label510 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown244 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar243 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox147 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label511 As System.Windows.Forms.Label
+    Friend WithEvents Label512 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar244 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label513 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown245 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar245 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox148 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label514 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox113 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label428 As System.Windows.Forms.Label
+    Friend WithEvents TabPage45 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl12 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage46 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox70 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label441 As System.Windows.Forms.Label
+    Friend WithEvents Label447 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown246 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar246 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label457 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown247 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar247 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label466 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox117 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label487 As System.Windows.Forms.Label
+    Friend WithEvents TabPage47 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage48 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox71 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label496 As System.Windows.Forms.Label
+    Friend WithEvents Label515 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown248 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar248 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label516 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown249 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar249 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label517 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox119 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label518 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox72 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label519 As System.Windows.Forms.Label
+    Friend WithEvents Label520 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown250 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar250 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label521 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown251 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar251 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label522 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox125 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label523 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_PhtPh As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_PhtPh As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_V_U31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_U23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_U12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U12 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox74 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label627 As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class frmGlobalMain_DPR400
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrackBar271 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label675 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown273 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar273 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox154 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label676 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox86 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown274 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label677 As System.Windows.Forms.Label
+    Friend WithEvents Label678 As System.Windows.Forms.Label
+    Friend WithEvents Label679 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown275 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar274 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label680 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar275 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label681 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown276 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar276 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox155 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label682 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox87 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label683 As System.Windows.Forms.Label
+    Friend WithEvents Label684 As System.Windows.Forms.Label
+    Friend WithEvents Label685 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown277 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar277 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label686 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown278 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar278 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox156 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label687 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox88 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown279 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label688 As System.Windows.Forms.Label
+    Friend WithEvents Label689 As System.Windows.Forms.Label
+    Friend WithEvents Label690 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown280 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar279 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label691 As System.Windows.Forms.Label
+    Friend WithEvents TrackBar280 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label692 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown281 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar281 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox157 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label693 As System.Windows.Forms.Label
+    Friend WithEvents TabPg_Counters As System.Windows.Forms.TabPage
+    Friend WithEvents Label696 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents UsrCnt_kWhExp_1 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kWhImp_1 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kVArhInd_1 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_kVArhCap_1 As D9001D.usrCounter
+    Friend WithEvents UsrCnt_InputCounter2 As D9001D.usrCounter
+    Friend WithEvents TabPg_Matrix As System.Windows.Forms.TabPage
+    Friend WithEvents Pnl_Matrix As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox73 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label626 As System.Windows.Forms.Label
+    Friend WithEvents Label625 As System.Windows.Forms.Label
+    Friend WithEvents Label624 As System.Windows.Forms.Label
+    Friend WithEvents Label623 As System.Windows.Forms.Label
+    Friend WithEvents BtnWriteMatrix As System.Windows.Forms.Button
+    Friend WithEvents Label524 As System.Windows.Forms.Label
+    Friend WithEvents Label574 As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class frmGlobalMain_OG0201
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrackBar11 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown12 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar12 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown13 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar13 As System.Windows.Forms.TrackBar
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown16 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar16 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox8 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown17 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar17 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox83 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label338 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox86 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label341 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox89 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label344 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox92 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents TabPage29 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl10 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage30 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox46 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label351 As System.Windows.Forms.Label
+    Friend WithEvents Label352 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown183 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar183 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label353 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox96 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label354 As System.Windows.Forms.Label
+    Friend WithEvents Label355 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown184 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar184 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label356 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown185 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar185 As System.Windows.Forms.TrackBar
+    Friend WithEvents TabPage33 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage37 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl9 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage38 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox55 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label407 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown207 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar207 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label408 As System.Windows.Forms.Label
+    Friend WithEvents Label409 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown208 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar208 As System.Windows.Forms.TrackBar
+    Friend WithEvents ComboBox110 As System.Windows.Forms.ComboBox
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace D9001D
+Partial Class frmGlobalMain_OG0201
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label411 As System.Windows.Forms.Label
+    Friend WithEvents Label412 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown209 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar209 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label410 As System.Windows.Forms.Label
+    Friend WithEvents TabPage41 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl11 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage45 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl12 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage46 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox70 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label441 As System.Windows.Forms.Label
+    Friend WithEvents Label447 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown246 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar246 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label457 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown247 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar247 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label466 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox117 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label487 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Cap_PhtPh As System.Windows.Forms.Label
+    Friend WithEvents TblLytPnl_Main_PhtPh As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_V_U31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_U23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_V_U12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U23 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Nm_V_U12 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox74 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label627 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown252 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar252 As System.Windows.Forms.TrackBar
+    Friend WithEvents GroupBox77 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox129 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label630 As System.Windows.Forms.Label
+    Friend WithEvents Label631 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox137 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label632 As System.Windows.Forms.Label
+    Friend WithEvents Label633 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown256 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar256 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label634 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown255 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar255 As System.Windows.Forms.TrackBar
+    Friend WithEvents NumericUpDown148 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar148 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label285 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox82 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label647 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown262 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar262 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label648 As System.Windows.Forms.Label
+    Friend WithEvents Label645 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown261 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrackBar261 As System.Windows.Forms.TrackBar
+    Friend WithEvents Label646 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Lbl_Mains_Val_ZSQ_VZ As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_PSQ_VP As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_NSQ_VN As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_NSQ_IN As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Mains_Val_PSQ_IP As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,72 @@
+Namespace D9001D
+Partial Class frmGlobalMain_OG0201
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Mains_Val_ZSQ_IZ As System.Windows.Forms.Label
+    Friend WithEvents Label660 As System.Windows.Forms.Label
+    Friend WithEvents Label661 As System.Windows.Forms.Label
+    Friend WithEvents Label662 As System.Windows.Forms.Label
+    Friend WithEvents Label665 As System.Windows.Forms.Label
+    Friend WithEvents TabPg_Eventlog As System.Windows.Forms.TabPage
+    Friend WithEvents Btn_WriteEventsToFile As System.Windows.Forms.Button
+    Friend WithEvents Btn_ReadEventLogFromDevice As System.Windows.Forms.Button
+    Friend WithEvents Dgv_Events As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPg_Counters As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Matrix As System.Windows.Forms.TabPage
+    Friend WithEvents Pnl_Matrix As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox73 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label626 As System.Windows.Forms.Label
+    Friend WithEvents Label625 As System.Windows.Forms.Label
+    Friend WithEvents Label624 As System.Windows.Forms.Label
+    Friend WithEvents Label623 As System.Windows.Forms.Label
+    Friend WithEvents BtnWriteMatrix As System.Windows.Forms.Button
+    Friend WithEvents Label524 As System.Windows.Forms.Label
+    Friend WithEvents Label574 As System.Windows.Forms.Label
+    Friend WithEvents Label575 As System.Windows.Forms.Label
+    Friend WithEvents Label576 As System.Windows.Forms.Label
+    Friend WithEvents Label577 As System.Windows.Forms.Label
+    Friend WithEvents Label578 As System.Windows.Forms.Label
+    Friend WithEvents Label564 As System.Windows.Forms.Label
+    Friend WithEvents Label565 As System.Windows.Forms.Label
+    Friend WithEvents Label566 As System.Windows.Forms.Label
+    Friend WithEvents Label567 As System.Windows.Forms.Label
+    Friend WithEvents Label568 As System.Windows.Forms.Label
+    Friend WithEvents Label569 As System.Windows.Forms.Label
+    Friend WithEvents Label570 As System.Windows.Forms.Label
+    Friend WithEvents Label571 As System.Windows.Forms.Label
+    Friend WithEvents Label572 As System.Windows.Forms.Label
+    Friend WithEvents Label573 As System.Windows.Forms.Label
+    Friend WithEvents Label544 As System.Windows.Forms.Label
+    Friend WithEvents Label545 As System.Windows.Forms.Label
+    Friend WithEvents Label546 As System.Windows.Forms.Label
+    Friend WithEvents Label547 As System.Windows.Forms.Label
+    Friend WithEvents Label548 As System.Windows.Forms.Label
+    Friend WithEvents BtnReadMatrix As System.Windows.Forms.Button
+    Friend WithEvents DataGrid_Matix As System.Windows.Forms.DataGridView
+    Friend WithEvents Pnl_IEC103 As System.Windows.Forms.Panel
+    Friend WithEvents Pnl_IEC104 As System.Windows.Forms.Panel
+    Friend WithEvents Tab_IEC104 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPg_CommonSettings As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Measurement As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Protection As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Extra As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_Command As System.Windows.Forms.TabPage
+    Friend WithEvents TabPg_IEC104 As System.Windows.Forms.TabPage
+    Friend WithEvents TrVw_IEC104 As System.Windows.Forms.TreeView
+    Friend WithEvents GrpBx_CommonSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_IEC104_SboTimeout_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_IEC104_DeadBand_Unt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_IEC104_Period_Unt As System.Windows.Forms.Label
+    Friend WithEvents TrckBr_IEC104_SboTimeout As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_IEC104_SboTimeout As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_IEC104_SboTimeout As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_IEC104_DeadBand As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_IEC104_DeadBand As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_IEC104_DeadBand As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_IEC104_Period As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_IEC104_Period As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_IEC104_Period As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_IEC104_IOA3 As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_IEC104_IOA3 As System.Windows.Forms.Label
+End Class
+End Namespace
