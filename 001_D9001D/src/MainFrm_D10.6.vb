@@ -427,9 +427,9 @@ Partial Public Class MainFrm_D10
         ' With any other connection type, neither connect routine runs, but the ConnectStatus
         ' checks below still run.
         Select Case ConnectionDataPack.ConnectionType
-            Case MBConnect.ModbusUSB
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case MBConnect.Serial
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
         ' After a connection, CancelMonitoring chooses between starting ScadaStart and enabling
