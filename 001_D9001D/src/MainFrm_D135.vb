@@ -10,6 +10,14 @@ Namespace D9001D
 Partial Public Class MainFrm_D135
     Inherits System.Windows.Forms.Form
 
+    Private components As System.ComponentModel.IContainer
+
+    Public Const HarmChnIxMax As Integer = 19    'Maximum # of Harmonic channels
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
