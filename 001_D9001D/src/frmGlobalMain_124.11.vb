@@ -22,6 +22,18 @@ Partial Public Class frmGlobalMain_124
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The list is Nothing until an instance is assigned. The interface type accepts any IList(Of
+    ''' JobToDo) implementation.
+    ''' </summary>
+    Private JobList As IList(Of JobToDo)
+    ''' <summary>
+    ''' Like objSenderChart_Glb, this field and DK411_Measurments are not WithEvents. Their events,
+    ''' if any, need AddHandler.
+    ''' </summary>
+    Private DK411_Counters As Counters
+    Private DK411_Measurments As Calculations
+
+    ''' <summary>
     ''' Structure arrays are Nothing after the default constructor. Only New(Integer) sizes them: 3
     ''' input-state bytes, 3 output-state bytes, 9 THD bytes and 8 reserved bytes. The argument
     ''' itself is not used.

@@ -129,11 +129,6 @@ Partial Public Class frmGlobalMain_124
     Private PollCnt As Integer
     Private PollCancel As Boolean
     Private PollStatus As Boolean
-    ''' <summary>
-    ''' The list is Nothing until an instance is assigned. The interface type accepts any IList(Of
-    ''' JobToDo) implementation.
-    ''' </summary>
-    Private JobList As IList(Of JobToDo)
     Private JobRequest As Integer
     Private ScadaReadActive As Boolean
     Private ParameterRead As Boolean
@@ -167,11 +162,6 @@ Partial Public Class frmGlobalMain_124
 
     Private EventIndexPointer As Integer 'When using the reset list function, the pointer is used to access and display items from the short list untile the moment there is a match.
     ''' <summary>
-    ''' Like objSenderChart_Glb, this field and DK411_Measurments are not WithEvents. Their events,
-    ''' if any, need AddHandler.
-    ''' </summary>
-    Private DK411_Counters As Counters
-    ''' <summary>
     ''' These text arrays are Nothing until filled. A lookup by code needs the array assigned and
     ''' the index within its bounds.
     ''' </summary>
@@ -189,7 +179,6 @@ Partial Public Class frmGlobalMain_124
     Private str124_ModeChange() As String
     Private str124_Alarms() As String  'Not saved.
     Private str124_Alarms_Screen() As String  'Default values of alarms show on screen
-    Private DK411_Measurments As Calculations
     Private EvntSvFileTitle As String
     ''' <summary>
     ''' DateTime is a value type, so this field is never Nothing. It holds the type's default value
