@@ -5,7 +5,6 @@ Partial Public Class MainFrm_D500
   Public CnfgCalibPrm As ConfigStrctr.CalibCoeffsStrctr
   Public CnfgEngPrm As ConfigStrctr.EngPrmStrctr
 
-  Private ChckSumBuf() As UInt16
 
 #Region "Calibration Parameters"
   'Write Calibration Coefficient Buffer to Nio

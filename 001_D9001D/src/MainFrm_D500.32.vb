@@ -2,7 +2,6 @@ Namespace D9001D
 Partial Public Class MainFrm_D500
     Inherits System.Windows.Forms.Form
 
-    Public CnfgInStr1Prm As ConfigStrctr.InStrPrm1Strctr
     Public CnfgInStr2Prm As ConfigStrctr.InStrPrm2Strctr
     Public CnfgInStr3Prm As ConfigStrctr.InStrPrm3Strctr
     ''' <summary>

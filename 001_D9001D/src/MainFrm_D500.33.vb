@@ -3,7 +3,6 @@ Partial Public Class MainFrm_D500
     Inherits System.Windows.Forms.Form
 
     Public DeviceType As Integer
-    Public CnfgInStr3Prm As ConfigStrctr.InStrPrm3Strctr
     Public DigIN_Count_By_Device As Int16
     ''' <summary>
     ''' Fills write registers 1664 to 1791 from CnfgInStr3Prm and returns 1 once packed. It returns
