@@ -1,4 +1,4 @@
-Namespace App.Monitoring.Channels
+Namespace D9001D
 Partial Class frmGlobalMain_D650
     Inherits System.Windows.Forms.Form
 
