@@ -5,13 +5,7 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_440
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lbl_ChooseRecordType As System.Windows.Forms.Label
-    Friend WithEvents cmbBx_ChooseRecordType As System.Windows.Forms.ComboBox
-
     Public Event SelectedIndexChanged As System.Windows.Forms.TabControlEventHandler
-
-    Private WithEvents DelayTimer As System.Windows.Forms.Timer
-    Private WithEvents PollingTimer As System.Windows.Forms.Timer
 
     Private Sub frmGlobalMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The Scada timer is stopped and jobs are cleared before the form is disposed. Then the

@@ -89,13 +89,6 @@ Partial Public Class frmGlobalMain_440
     Private DT_GroupBoxes As DataTable
     Private DT_ParameterControls As DataTable
 #Region "Polling Variables"
-    ''' <summary>
-    ''' Windows Forms timers raise Tick on the UI thread, so a handler can touch controls directly,
-    ''' but a slow handler freezes the whole form. Because the field is WithEvents, assigning a new
-    ''' timer to it moves any Handles bindings to the new instance.
-    ''' </summary>
-    Private WithEvents DelayTimer As System.Windows.Forms.Timer
-    Private WithEvents PollingTimer As System.Windows.Forms.Timer
 #End Region
 
 
