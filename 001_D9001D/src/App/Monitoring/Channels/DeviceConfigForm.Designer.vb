@@ -1,6 +1,6 @@
-Namespace App.Monitoring.Channels
+Namespace D9001D
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class DeviceConfigForm
+Partial Class frmDKM_210
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.

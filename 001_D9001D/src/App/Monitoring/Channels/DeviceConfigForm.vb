@@ -1,8 +1,8 @@
 Imports System.IO
 Imports System.Reflection
 Imports System.Globalization
-Namespace App.Monitoring.Channels
-Partial Public Class DeviceConfigForm
+Namespace D9001D
+Partial Public Class frmDKM_210
 
 
     ''' <summary>
