@@ -8,10 +8,11 @@ Public Class FilePaths
     Public Shared path_ListAllDevices As String = path_Execute_Folder & "\FakeDeviceOps\ListAllDevices.csv"
     Public Shared path_ListUpdatedDevices As String = path_Execute_Folder & "\FakeDeviceOps\ListUpdatedDevices.csv"
     ''' <summary>
-    ''' Server copies are FTP URLs with an explicit port, separate from the local folder.
+    ''' Server copies are FTP URLs with an explicit port, separate from the local folder. The
+    ''' server part (scheme, host and port) is the UpgradeServer setting.
     ''' </summary>
-    Public Shared path_ListAllDevicesServer As String = "ftp://upgrade.example:2123/LogFiles/ListAllDevices.csv"
-    Public Shared path_ListUpdatedDevicesServer As String = "ftp://upgrade.example:2123/LogFiles/ListUpdatedDevices.csv"
+    Public Shared path_ListAllDevicesServer As String = My.Settings.UpgradeServer & "/LogFiles/ListAllDevices.csv"
+    Public Shared path_ListUpdatedDevicesServer As String = My.Settings.UpgradeServer & "/LogFiles/ListUpdatedDevices.csv"
     Public Shared path_ListRawDriveDevicesOnlyLocal As String = path_Execute_Folder & "\FakeDeviceOps\ListRawDriveDevicesOnlyLocal.csv"
     Public Shared path_VideoForManuelBootMode As String = path_Execute_Folder & "\FakeDeviceOps\ManuelBootMode.mp4"
     ''' <summary>

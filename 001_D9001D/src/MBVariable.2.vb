@@ -60,7 +60,7 @@ Partial Module MBVariable
 #End Region
 
     Public workOfflineD500 As Boolean = False
-    Public workOfflineGALDEVIO411 As Boolean = False
+    Public workOfflineDKM411 As Boolean = False
 
     ''' <summary>
     ''' Every wait loop and the serial read loop test this. Setting it to False ends them on their

@@ -1829,6 +1829,50 @@ Partial Module MBVariable
     End Function
 
     ''' <summary>
+    ''' Sends the first TxByteCount bytes of MBTxBuf in one output report and starts the read of the
+    ''' reply input report; GetInputReportData parses the reply when it arrives. Byte 0 of the
+    ''' output report is the report ID (0), byte 1 the frame length and the frame follows from byte
+    ''' 2, as in the input report. UsbBufWrSucces tells whether the write went out; the read is
+    ''' started only then.
+    ''' </summary>
+    Public Sub ExchangeInputAndOutputReports(ByVal TxByteCount As Integer)
+        Dim outputReportBuffer() As Byte
+        Dim inputReportBuffer() As Byte
+        Dim numberOfBytesWritten As Integer = 0
+        Dim success As Boolean = False
+        Dim MyReadInputReportDelegate As ReadInputReportDelegate
+
+        UsbBufWrSucces = False
+        Try
+            If IsNothing(writeHandle) OrElse writeHandle.IsInvalid Then
+                Exit Sub
+            End If
+
+            outputReportBuffer = New Byte(Math.Max(MyHid.Capabilities.OutputReportByteLength, TxByteCount + 2) - 1) {}
+            outputReportBuffer(0) = 0
+            outputReportBuffer(1) = TxByteCount And &HFF
+            Array.Copy(MBTxBuf, 0, outputReportBuffer, 2, TxByteCount)
+            TxBytCntr = TxByteCount
+
+            UsbBufWrSucces = HidUsbClass.WriteFile(writeHandle, outputReportBuffer, outputReportBuffer.Length, numberOfBytesWritten, IntPtr.Zero)
+
+            If UsbBufWrSucces Then
+                inputReportBuffer = New Byte(Math.Max(MyHid.Capabilities.InputReportByteLength, 2) - 1) {}
+                MyReadInputReportDelegate = New ReadInputReportDelegate(AddressOf myInputReport.Read)
+                MyReadInputReportDelegate.BeginInvoke(hidHandle, readHandle, writeHandle, myDeviceDetected, inputReportBuffer, success, New AsyncCallback(AddressOf GetInputReportData), MyReadInputReportDelegate)
+            Else
+                ' A failed write means the device is gone; the next request searches it again.
+                CloseTheHid()
+                myDeviceDetected = False
+            End If
+        Catch ex As Exception
+            UsbBufWrSucces = False
+            CloseTheHid()
+            myDeviceDetected = False
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Completion callback for an asynchronous input-report read. Bytes from index 2 are fed to the
     ''' frame parser one at a time until it reports a complete frame (MBDataStatus 1). All
     ''' exceptions are discarded; a failed read leaves MBDataStatus at 0, and the caller's wait ends

@@ -18,6 +18,13 @@ Module MainControlModule
     Public softwareLanguageStr As String = My.Settings.SoftwareLanguageStr
 #End Region
 
+#Region "Debug Switches"
+    ' Message boxes for caught errors are shown only when the switch read by that code is set.
+    Public debugBl As Boolean = False
+    Public debugEnable As Boolean = False
+    Public DebugMode As Boolean = False
+#End Region
+
 #End Region
 
     Function ReadPrmFromFile(ByVal filename As String, ByRef DataBuf() As UInt16, cnfgBinFileSize As Integer) As Boolean

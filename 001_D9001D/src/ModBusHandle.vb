@@ -175,7 +175,7 @@ Public Class ModBusHandle
     ''' buf(2) and buf(3). For example, a count of 10 gives buf(5) = 8, then eight bytes go into
     ''' buf(6) to buf(13) and the last two into buf(2) and buf(3).
     ''' </summary>
-    Public Function ModBusReceiveDataHandleSerDtkm(ByVal SRKey As Byte, ByRef buf As Byte(), ByVal SlaveID As Byte) As Byte
+    Public Function ModBusReceiveDataHandleSerDaltero(ByVal SRKey As Byte, ByRef buf As Byte(), ByVal SlaveID As Byte) As Byte
         Dim DataHandleStatus As Byte = 0
         Select Case SRStatus
             Case 0          'search for Act Node Address, Slave ID
@@ -290,10 +290,10 @@ Public Class ModBusHandle
     End Function
 
     ''' <summary>
-    ''' Like ModBusReceiveDataHandleSerDtkm, except write echoes pass through states 2 to 5. On a
+    ''' Like ModBusReceiveDataHandleSerDaltero, except write echoes pass through states 2 to 5. On a
     ''' read reply the last two counted bytes are checksummed but not stored.
     ''' </summary>
-    Public Function ModBusReceiveDataHandleDtkm(ByVal SRKey As Byte, ByRef buf As Byte(), ByVal SlaveID As Byte, ByVal StartAdrHigh As Byte, ByVal StartAdrLow As Byte) As Byte
+    Public Function ModBusReceiveDataHandleDaltero(ByVal SRKey As Byte, ByRef buf As Byte(), ByVal SlaveID As Byte, ByVal StartAdrHigh As Byte, ByVal StartAdrLow As Byte) As Byte
         Dim DataHandleStatus As Byte = 0
         Select Case SRStatus
             Case 0          'search for Act Node Address, Slave ID
@@ -464,7 +464,7 @@ Public Class ModBusHandle
 
         Return (8) ' Length of the Modbus legth
     End Function
-    Function MBReadHoldingRegisterDtkm(ByVal SlvAddr As Byte, _
+    Function MBReadHoldingRegisterDaltero(ByVal SlvAddr As Byte, _
                                    ByVal DataAddr As Integer, _
                                    ByVal NumOfReg As Byte, _
                                    ByRef ModBusTxBuf As Byte()) As Byte

@@ -66,10 +66,10 @@ Module Module_DKM_411
                 ' included, leaves the slot with ConnIdx, type and name set and every other field
                 ' "-".
                 Select Case connStructure.ConnectionType
-                    Case MainControlModule.DeviceConnType.Tcpip
+                    Case MainControlModule.ConnectionTypes.TCPIP
                         SaveNodeList_TCPIP(xmlDoc_ChildNodeList, connStructure)
 
-                    Case MainControlModule.DeviceConnType.Scada
+                    Case MainControlModule.ConnectionTypes.SCADA
                         ' For SCADA, the checkbox picks the block. Unchecked writes plain SCADA at
                         ' 27–32 with flag 0; checked writes cloud SCADA at 33–40 with flag 1.
                         ' isSuccesfull is still True here, so the ElseIf is taken exactly when the
@@ -80,10 +80,10 @@ Module Module_DKM_411
                             SaveNodeList_WebScada(xmlDoc_ChildNodeList, connStructure)
                         End If
 
-                    Case MainControlModule.DeviceConnType.Usb
+                    Case MainControlModule.ConnectionTypes.USB
                         SaveNodeList_USB(xmlDoc_ChildNodeList, connStructure)
 
-                    Case MainControlModule.DeviceConnType.Serial
+                    Case MainControlModule.ConnectionTypes.SERIAL
                         SaveNodeList_Serial(xmlDoc_ChildNodeList, connStructure)
                 End Select
             End If
@@ -215,133 +215,133 @@ Module Module_DKM_411
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "ConnType", "")
             ' ScadaOnly is never stored as its own type. It is written as Scada, and the flag in
             ' child 3 (set to 1 below) tells it apart from plain SCADA.
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = DeviceConnType.Scada : Else : newNode.InnerText = connStructure.ConnectionType : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = ConnectionTypes.SCADA : Else : newNode.InnerText = connStructure.ConnectionType : End If
             xmlNode.AppendChild(newNode) '1_2_2 Tag - (Given Connection Type, only Except ScadaOnly Case is SCADA, else Given Case directly Applied)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "Name", "") : newNode.InnerText = connName : xmlNode.AppendChild(newNode) '2_2_C Tag - (Connection Name Given by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "Conn_SCDorWebSCD", "")
             ' 1 marks a cloud SCADA record and 0 every other type. The RBWSCADA_ fields at 33–40
             ' are filled only in the 1 case.
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = 1 : Else : newNode.InnerText = 0 : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = 1 : Else : newNode.InnerText = 0 : End If
             xmlNode.AppendChild(newNode) '2_2_C Tag - (0 for TCPIP-Serial-USB connections : 1 for SCADA Only)
 
             ' Serial Port Tags
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_ComPortName", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.ComPort : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.ComPort : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_3_B Tag - ComPort Name
             ' The baud rate and parity indexes are always "-". Only the values at 6 and 8 are
             ' stored and read back.
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_BaudRateIdx", "") : newNode.InnerText = "-" : xmlNode.AppendChild(newNode) '3_4_1 Tag - (BaudRat Combobox selected Index)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_BaudRateValue", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.BaudRate : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.BaudRate : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_4_1 Tag - (BaudRate Value = ComboboxSelectedItem, like 9600)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_ParityIdx", "") : newNode.InnerText = "-" : xmlNode.AppendChild(newNode) '3_5_1 Tag - (Parity Comboboxed selected Index)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_ParityValue", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.Parity : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.Parity : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_5_2 Tag - (Parity Comboboxed field such as N or O)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_DTR_Check", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.DTR : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.DTR : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_6_C Tag - (DTR Checbox checked or Not!)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_RTS_Check", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.RTS : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.RTS : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_7_C Tag - (RTS Checbox checked or Not!)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_DeviceAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_9_B Tag - (Device Address Value entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_ScanInterval", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_A_B Tag - (Scan Interval Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_Timeout", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_B_B Tag - (TimeOut Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SP_MaxRepeat", "")
-            If (connStructure.ConnectionType = DeviceConnType.Serial) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SERIAL) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '3_C_B Tag - (Max.Repeat Value Entered by User)
 
             ' TCP/IP Tags
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "TCPIP_IPAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.Tcpip) Then : newNode.InnerText = connStructure.TCPIPAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.TCPIP) Then : newNode.InnerText = connStructure.TCPIPAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '4_3_B Tag - (IP Address Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "TCPIP_ModbusPort", "")
-            If (connStructure.ConnectionType = DeviceConnType.Tcpip) Then : newNode.InnerText = connStructure.ModBusPort : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.TCPIP) Then : newNode.InnerText = connStructure.ModBusPort : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '4_4_B Tag - (Modus Port Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "TCPIP_DevAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.Tcpip) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.TCPIP) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '4_5_B Tag - (Device Address Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "TCPIP_ScanInt", "")
-            If (connStructure.ConnectionType = DeviceConnType.Tcpip) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.TCPIP) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '4_6_B Tag - (Scan Interval Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "TCPIP_Timeout", "")
-            If (connStructure.ConnectionType = DeviceConnType.Tcpip) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.TCPIP) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '4_8_B Tag - (Timeout Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "TCPIP_MaxRepeat", "")
-            If (connStructure.ConnectionType = DeviceConnType.Tcpip) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.TCPIP) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '4_9_B Tag - (Max.Repeat Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "TCPIP_NetPacketDly", "")
-            If (connStructure.ConnectionType = DeviceConnType.Tcpip) Then : newNode.InnerText = connStructure.PackageDelay : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.TCPIP) Then : newNode.InnerText = connStructure.PackageDelay : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '4_A_B Tag - (Network/Package Delay Value Entered by User)
 
             ' USB Tags
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "USB_DeviceAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.Usb) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.USB) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '5_2_B Tag - (Device Address Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "USB_ScanInt", "")
-            If (connStructure.ConnectionType = DeviceConnType.Usb) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.USB) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '5_3_B Tag - (Scan Interval Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "USB_Timeout", "")
-            If (connStructure.ConnectionType = DeviceConnType.Usb) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.USB) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '5_5_B Tag - (Timeout Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "USB_MaxRepeat", "")
-            If (connStructure.ConnectionType = DeviceConnType.Usb) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.USB) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '5_6_B Tag - (Max.Repeat Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "USB_PacketDly", "")
-            If (connStructure.ConnectionType = DeviceConnType.Usb) Then : newNode.InnerText = connStructure.PackageDelay : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.USB) Then : newNode.InnerText = connStructure.PackageDelay : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '5_7_B Tag - (Network/Package Delay Value Entered by User)
 
             ' SCADA Tags
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SCADA_IPAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.Scada) Then : newNode.InnerText = connStructure.TCPIPAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SCADA) Then : newNode.InnerText = connStructure.TCPIPAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '6_3_B Tag - (IP Address Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SCADA_ModbusPort", "")
-            If (connStructure.ConnectionType = DeviceConnType.Scada) Then : newNode.InnerText = connStructure.ModBusPort : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SCADA) Then : newNode.InnerText = connStructure.ModBusPort : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '6_4_B Tag - (Modus Port Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SCADA_DevAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.Scada) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SCADA) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '6_5_B Tag - (Device Address Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SCADA_ScanInt", "")
-            If (connStructure.ConnectionType = DeviceConnType.Scada) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SCADA) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '6_6_B Tag - (Scan Interval Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SCADA_Timeout", "")
-            If (connStructure.ConnectionType = DeviceConnType.Scada) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SCADA) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '6_8_B Tag - (Timeout Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "SCADA_MaxRepeat", "")
-            If (connStructure.ConnectionType = DeviceConnType.Scada) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.SCADA) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '6_9_B Tag - (Max.Repeat Value Entered by User)
 
             ' RbwCloud SCADA Tags
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_IPAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.TCPIPAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.TCPIPAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_3_B Tag - (IP Address Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_ModbusPort", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.ModBusPort : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.ModBusPort : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_4_B Tag - (Modus Port Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_DevAddr", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.ModBusAddr : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_5_B Tag - (Device Address Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_ScanInt", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.ScanInterval : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_6_B Tag - (Scan Interval Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_Timeout", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.Timeout : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_8_B Tag - (Timeout Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_MaxRepeat", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.MaxRepeat : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_9_B Tag - (Max.Repeat Value Entered by User)
 
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_UniqID", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.uniqIDText : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.uniqIDText : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_A_B Tag - (Unique ID Text Value Entered by User)
             newNode = xmlDoc.CreateNode(XmlNodeType.Element, "RBWSCADA_URL", "")
-            If (connStructure.ConnectionType = DeviceConnType.ScadaOnly) Then : newNode.InnerText = connStructure.IPAdrrHostName : Else : newNode.InnerText = "-" : End If
+            If (connStructure.ConnectionType = ConnectionTypes.WEBSCADA) Then : newNode.InnerText = connStructure.IPAdrrHostName : Else : newNode.InnerText = "-" : End If
             xmlNode.AppendChild(newNode) '9_B_B Tag - (IP or Host Name Address Value Entered by User)
 
         Catch exc As Exception
@@ -374,19 +374,19 @@ Module Module_DKM_411
                     ' the enum. A type of "-" cannot convert, so it lands in the catch and the
                     ' method returns False.
                     Select Case xmlDoc_ChildNodeList.Item(1).InnerText
-                        Case DeviceConnType.Tcpip
+                        Case ConnectionTypes.TCPIP
                             connConfigStructure = GetConnStructure_TCPIP(xmlDoc_ChildNodeList)
                             isGetStructureSuccesfull = True
 
-                        Case DeviceConnType.Scada ' Applies to RbwCloud connection
+                        Case ConnectionTypes.SCADA ' Applies to RbwCloud connection
                             connConfigStructure = GetConnStructure_WebScada(xmlDoc_ChildNodeList)
                             isGetStructureSuccesfull = True
 
-                        Case DeviceConnType.Usb
+                        Case ConnectionTypes.USB
                             connConfigStructure = GetConnStructure_USB(xmlDoc_ChildNodeList)
                             isGetStructureSuccesfull = True
 
-                        Case DeviceConnType.Serial
+                        Case ConnectionTypes.SERIAL
                             connConfigStructure = GetConnStructure_Serial(xmlDoc_ChildNodeList)
                             isGetStructureSuccesfull = True
 
@@ -490,13 +490,13 @@ Module Module_DKM_411
 
         Try
             Select Case argNodeList.Item(1).InnerText
-                Case DeviceConnType.Tcpip
+                Case ConnectionTypes.TCPIP
                     returnStructure = GetConnStructure_TCPIP(argNodeList)
-                Case DeviceConnType.Scada ' Applies to RbwCloud connection
+                Case ConnectionTypes.SCADA ' Applies to RbwCloud connection
                     returnStructure = GetConnStructure_WebScada(argNodeList)
-                Case DeviceConnType.Usb
+                Case ConnectionTypes.USB
                     returnStructure = GetConnStructure_USB(argNodeList)
-                Case DeviceConnType.Serial
+                Case ConnectionTypes.SERIAL
                     returnStructure = GetConnStructure_Serial(argNodeList)
             End Select
         Catch exc As Exception

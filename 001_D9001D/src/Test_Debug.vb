@@ -5,6 +5,9 @@ Public Enum FieldType
     U64
     F32
     UnixTimeU32
+    Int32
+    ASCII4
+    ASCII8
 End Enum
 
 Public Class Test_Debug

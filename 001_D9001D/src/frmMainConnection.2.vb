@@ -106,31 +106,31 @@ Partial Public Class frmMainConnection
     ''' </summary>
     Sub SetSelectEnable()
         Select Case _ConnectionStructure.ConnectionType
-            Case e_ConnctTyp.Serial
+            Case ConnectionTypes.SERIAL
                 GrpBx_Serail.Visible = True
                 GrpBx_Network.Visible = False
                 GrpBx_Usb.Visible = False
                 GrpBx_Scada.Visible = False
                 GrpBx_ScadaWeb.Visible = False
-            Case e_ConnctTyp.Network
+            Case ConnectionTypes.TCPIP
                 GrpBx_Network.Visible = True
                 GrpBx_Serail.Visible = False
                 GrpBx_Usb.Visible = False
                 GrpBx_Scada.Visible = False
                 GrpBx_ScadaWeb.Visible = False
-            Case e_ConnctTyp.Usb
+            Case ConnectionTypes.USB
                 GrpBx_Usb.Visible = True
                 GrpBx_Serail.Visible = False
                 GrpBx_Network.Visible = False
                 GrpBx_Scada.Visible = False
                 GrpBx_ScadaWeb.Visible = False
-            Case e_ConnctTyp.Scada
+            Case ConnectionTypes.SCADA
                 GrpBx_Usb.Visible = False
                 GrpBx_Serail.Visible = False
                 GrpBx_Network.Visible = False
                 GrpBx_Scada.Visible = True
                 GrpBx_ScadaWeb.Visible = False
-            Case e_ConnctTyp.WebScada
+            Case ConnectionTypes.WEBSCADA
                 GrpBx_Usb.Visible = False
                 GrpBx_Serail.Visible = False
                 GrpBx_Network.Visible = False
@@ -149,23 +149,23 @@ Partial Public Class frmMainConnection
         ' Only the active link type writes the shared address, repeat and poll values. WebScada
         ' has no case here, so it leaves the previous values in place.
         Select Case _ConnectionStructure.ConnectionType
-            Case e_ConnctTyp.Serial
+            Case ConnectionTypes.SERIAL
                 MBSlvAddrVar = NumUpDwn_DevID_Ser.Value
                 MBRqstRptVar = NumUpDwn_Repeat_Ser.Value
                 MBPollTimeVar = NumUpDwn_ScnInterval_Ser.Value
 
-            Case e_ConnctTyp.Network
+            Case ConnectionTypes.TCPIP
                 MBTcpAddrStr = TxtBx_ConMngr_MbIpAdr.Text
                 MBSlvAddrVar = NumUpDwn_DevID_Tcp.Value
                 MBRqstRptVar = NumUpDwn_Repeat_Tcp.Value
                 MBPollTimeVar = NumUpDwn_ScnInterval_Tcp.Value
 
-            Case e_ConnctTyp.Usb
+            Case ConnectionTypes.USB
                 MBSlvAddrVar = NumUpDwn_DevID_Usb.Value
                 MBRqstRptVar = NumUpDwn_Repeat_Usb.Value
                 MBPollTimeVar = NumUpDwn_ScnInterval_Usb.Value
 
-            Case e_ConnctTyp.Scada
+            Case ConnectionTypes.SCADA
                 ' A Scada link always polls the local loopback address, and its repeat count is
                 ' fixed at 5 instead of being read from a control.
                 MBTcpAddrStr = "127.0.0.1"
@@ -236,13 +236,13 @@ Partial Public Class frmMainConnection
 
             If answ Then
                 Select Case _ConnectionStructure.ConnectionType
-                    Case e_ConnctTyp.Serial
+                    Case ConnectionTypes.SERIAL
                         LoadSerialGrpBxWithLastConn(_ConnectionStructure)
-                    Case e_ConnctTyp.Network
+                    Case ConnectionTypes.TCPIP
                         LoadTCPIPGrpBxWithLastConn(_ConnectionStructure)
-                    Case e_ConnctTyp.Usb
+                    Case ConnectionTypes.USB
                         LoadUSBGrpBxWithLastConn(_ConnectionStructure)
-                    Case e_ConnctTyp.Scada
+                    Case ConnectionTypes.SCADA
                         ' Both Scada kinds share the Scada connection type and are told apart by
                         ' SCDorWEBSCD: 0 is Scada, 1 is WebScada. Any other value loads no fields.
                         If _ConnectionStructure.SCDorWEBSCD = 0 Then

@@ -356,7 +356,7 @@ Namespace D9001D
 
             ' The connection type becomes Offline even when the dialog is cancelled or the file is
             ' rejected.
-            ConnectionDataPack.ConnectionType = ConnectType.Offline
+            ConnectionDataPack.ConnectionType = ConnectionTypes.None
 
             ' In VB the bound 3 gives four elements (0 to 3). PrmtrsLoadToPrm fills only 0 to 2.
             Dim byteArrayDevInfo(3) As UInt16

@@ -148,52 +148,52 @@ Partial Public Class frmMainConnection
 
             Case 54289
 
-                If ReadPrmFromFileGALDEVIO411(fileNamePath, DK411_ConfigBufferOffline) Then
-                    workOfflineGALDEVIO411 = True
+                If ReadPrmFromFileDKM411(fileNamePath, DK411_ConfigBufferOffline) Then
+                    workOfflineDKM411 = True
                 Else
-                    workOfflineGALDEVIO411 = False
+                    workOfflineDKM411 = False
                 End If
 
             Case 56390, 56432
 
-                If ReadPrmFromFileGALDEVIO(fileNamePath, DK411_ConfigBufferOffline) Then
-                    workOfflineGALDEVIO411 = True
+                If ReadPrmFromFileDKM(fileNamePath, DK411_ConfigBufferOffline) Then
+                    workOfflineDKM411 = True
                 Else
-                    workOfflineGALDEVIO411 = False
+                    workOfflineDKM411 = False
                 End If
 
             Case 54336
 
-                If ReadPrmFromFileGALDEVIO440(fileNamePath, DK411_ConfigBufferOffline) Then
-                    workOfflineGALDEVIO411 = True
+                If ReadPrmFromFileDKM440(fileNamePath, DK411_ConfigBufferOffline) Then
+                    workOfflineDKM411 = True
                 Else
-                    workOfflineGALDEVIO411 = False
+                    workOfflineDKM411 = False
                 End If
 
             Case 54273
 
                 ' The flag set follows the reader, not the buffer: these types fill MBRdRegBuf but
-                ' set workOfflineGALDEVIO411.
+                ' set workOfflineDKM411.
                 If ReadPrmFromFileDPR400(fileNamePath, MBRdRegBuf) Then
-                    workOfflineGALDEVIO411 = True
+                    workOfflineDKM411 = True
                 Else
-                    workOfflineGALDEVIO411 = False
+                    workOfflineDKM411 = False
                 End If
 
             Case 54272
 
                 If ReadPrmFromFileDPR400(fileNamePath, MBRdRegBuf) Then
-                    workOfflineGALDEVIO411 = True
+                    workOfflineDKM411 = True
                 Else
-                    workOfflineGALDEVIO411 = False
+                    workOfflineDKM411 = False
                 End If
 
             Case 54320
 
-                If ReadPrmFromFileGALDEVIO430(fileNamePath, DK411_ConfigBufferOffline) Then
-                    workOfflineGALDEVIO411 = True
+                If ReadPrmFromFileDKM430(fileNamePath, DK411_ConfigBufferOffline) Then
+                    workOfflineDKM411 = True
                 Else
-                    workOfflineGALDEVIO411 = False
+                    workOfflineDKM411 = False
                 End If
 
             Case 54288
@@ -238,9 +238,9 @@ Partial Public Class frmMainConnection
 
                 ' Only these types use MBRdRegBuffByteD650.
                 If ReadPrmFromFileD650(fileNamePath, MBRdRegBuffByteD650) Then
-                    workOfflineGALDEVIO411 = True
+                    workOfflineDKM411 = True
                 Else
-                    workOfflineGALDEVIO411 = False
+                    workOfflineDKM411 = False
                 End If
 
         End Select

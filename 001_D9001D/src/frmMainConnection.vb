@@ -153,6 +153,9 @@ Partial Public Class frmMainConnection
     ''' </summary>
     Dim uniqueIDBuffer(11) As Byte
 
+    ' Caught errors of the offline file load are shown only when this is set.
+    Private gDebug As Boolean = False
+
     ''' <summary>
     ''' InitializeComponent must run first, because every control field above is Nothing until it
     ''' creates and assigns them.

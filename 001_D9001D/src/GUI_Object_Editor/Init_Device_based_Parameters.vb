@@ -67,19 +67,19 @@ Public Class Init_Device_based_Parameters
                                     NumObject.Minimum = .MinValue
                                     NumObject.Maximum = .MaxValue
                                     NumObject.Value = .DefValue
-                                ' Raw integers are scaled for display, e.g. 1234 with BX2 shows as
+                                ' Raw integers are scaled for display, e.g. 1234 with BX01 shows as
                                 ' 123.4. An unknown ValueType leaves the control's default range.
-                                Case enParameterRangeType.BX2
+                                Case enParameterRangeType.BX01
                                     NumObject.DecimalPlaces = 1
                                     NumObject.Minimum = .MinValue / 10D
                                     NumObject.Maximum = .MaxValue / 10D
                                     NumObject.Value = .DefValue / 10D
-                                Case enParameterRangeType.BX3
+                                Case enParameterRangeType.BX0001
                                     NumObject.DecimalPlaces = 3
                                     NumObject.Minimum = .MinValue / 1000D
                                     NumObject.Maximum = .MaxValue / 1000D
                                     NumObject.Value = .DefValue / 1000D
-                                Case enParameterRangeType.BX4
+                                Case enParameterRangeType.BX00001
                                     NumObject.DecimalPlaces = 4
                                     NumObject.Minimum = .MinValue / 10000D
                                     NumObject.Maximum = .MaxValue / 10000D

@@ -1,6 +1,7 @@
 Imports System.Reflection
 Imports System.IO
 Imports System.Xml
+Imports D9001D
 
 
 Namespace My
