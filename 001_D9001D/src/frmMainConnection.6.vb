@@ -321,7 +321,7 @@ Namespace D9001D
 
                 ' Only a device code present in dictOfAllDevice counts as a valid file. Any other
                 ' value is treated as a wrong or corrupt file.
-                If dictOfAllDevice.ContainsKey(byteArrayDevInfo(0)) Then
+                If ModBusRam.dictOfAllDevice.ContainsKey(byteArrayDevInfo(0)) Then
                     WriteBufferFromFile(byteArrayDevInfo(0), fileName)
                     isSucess = True
                 Else
