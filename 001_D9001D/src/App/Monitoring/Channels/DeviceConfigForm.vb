@@ -155,16 +155,16 @@ Partial Public Class frmDKM_210
             If sts Then
 
                 Select Case MBVariable.ConnectionDataPack.ConnectionType
-                    Case MBVariable.ConnectionTypes.ModBusTCP
+                    Case MainControlModule.ConnectionTypes.TCPIP
                         ' Over TCP, SCADA and serial links the bar counts blocks. Example:
                         ' ReadFromDevice passes 32 blocks, so the maximum is 32 × Cfc. Any other
                         ' connection type leaves the maximum at 0.
                         PrgrsMaxVal = BlckCnt * Cfc
-                    Case MBVariable.ConnectionTypes.SCADA_Remote
+                    Case MainControlModule.ConnectionTypes.SCADA_Remote
                         PrgrsMaxVal = BlckCnt * Cfc
-                    Case MBVariable.ConnectionTypes.Serial_Remote
+                    Case MainControlModule.ConnectionTypes.Serial_Remote
                         PrgrsMaxVal = BlckCnt * Cfc
-                    Case MBVariable.ConnectionTypes.USB_Remote
+                    Case MainControlModule.ConnectionTypes.USB_Remote
 
                         Dim bytreadcount As Integer
                         bytreadcount = RegCnt * BlckCnt
@@ -523,9 +523,9 @@ Partial Public Class frmDKM_210
                 End If
                 ' The Ethernet IP group is enabled for USB and serial remote links. The disable
                 ' branch compares by numeric enum value.
-                If grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType = MBVariable.ConnectionTypes.USB_Remote Or MBVariable.ConnectionDataPack.ConnectionType = MBVariable.ConnectionTypes.Serial_Remote) Then
+                If grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType = MainControlModule.ConnectionTypes.USB_Remote Or MBVariable.ConnectionDataPack.ConnectionType = MainControlModule.ConnectionTypes.Serial_Remote) Then
                     grpBx.Enabled = True
-                ElseIf grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType < MBVariable.ConnectionTypes.USB_Remote Or MBVariable.ConnectionDataPack.ConnectionType > MBVariable.ConnectionTypes.Serial_Remote) Then
+                ElseIf grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType < MainControlModule.ConnectionTypes.USB_Remote Or MBVariable.ConnectionDataPack.ConnectionType > MainControlModule.ConnectionTypes.Serial_Remote) Then
                     grpBx.Enabled = False 'We do not need to access those so block them
                 End If
                 AddExistingParameterControlsToTabControl(grpBx)
@@ -715,13 +715,13 @@ Partial Public Class frmDKM_210
             ' the default.
             If (.Name = "CK_Cntrl_Comm_Ethernet_Ethernet_Enable") Then
                 Select Case MBVariable.ConnectionDataPack.ConnectionType
-                    Case MBVariable.ConnectionTypes.ModBusTCP
+                    Case MainControlModule.ConnectionTypes.TCPIP
                         .Enabled = False
-                    Case MBVariable.ConnectionTypes.SCADA_Remote
+                    Case MainControlModule.ConnectionTypes.SCADA_Remote
                         .Enabled = False
-                    Case MBVariable.ConnectionTypes.Serial_Remote
+                    Case MainControlModule.ConnectionTypes.Serial_Remote
                         .Enabled = True
-                    Case MBVariable.ConnectionTypes.USB_Remote
+                    Case MainControlModule.ConnectionTypes.USB_Remote
                         .Enabled = True
                 End Select
             End If
@@ -877,13 +877,13 @@ Partial Public Class frmDKM_210
     Public Sub Remote_Connect()
 
         Select Case MBVariable.ConnectionDataPack.ConnectionType
-            Case MBVariable.ConnectionTypes.ModBusTCP         ' Modbus Over IP
+            Case MainControlModule.ConnectionTypes.TCPIP         ' Modbus Over IP
                 Remote_TCP_Connect()
-            Case MBVariable.ConnectionTypes.SCADA_Remote
+            Case MainControlModule.ConnectionTypes.SCADA_Remote
                 Remote_SCADA_Connect()
-            Case MBVariable.ConnectionTypes.USB_Remote
+            Case MainControlModule.ConnectionTypes.USB_Remote
                 Remote_USB_Connect()
-            Case MBVariable.ConnectionTypes.Serial_Remote     ' Serial Modbus Over IP
+            Case MainControlModule.ConnectionTypes.Serial_Remote     ' Serial Modbus Over IP
                 Remote_Serial_Connect()
         End Select
 
