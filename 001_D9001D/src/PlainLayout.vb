@@ -1,0 +1,245 @@
+Imports System.Reflection
+Imports System.Runtime.CompilerServices
+
+Namespace D9001D
+''' <summary>
+''' The device windows below declare their controls (Friend WithEvents) but no file holds the
+''' designer code that creates and places them. BuildDeclaredControls gives them their plainest
+''' working view: every declared control is created under its own name, menu items go into the
+''' window's menu strip, other strip items into its tool or status strip, tab pages into the tab
+''' control whose name they carry on, and all other controls flow in one scrolling panel.
+''' </summary>
+Public Module PlainLayout
+
+    Public Sub BuildDeclaredControls(ByVal frm As Form)
+        Dim created As New List(Of Object)
+        For Each fld As FieldInfo In frm.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            Dim withEventsName As AccessedThroughPropertyAttribute = fld.GetCustomAttribute(Of AccessedThroughPropertyAttribute)()
+            If withEventsName Is Nothing OrElse fld.FieldType.IsAbstract OrElse fld.FieldType.GetConstructor(Type.EmptyTypes) Is Nothing Then Continue For
+            ' Windows of their own and drop-down menus are not placed on a window.
+            If GetType(Form).IsAssignableFrom(fld.FieldType) OrElse GetType(ToolStripDropDown).IsAssignableFrom(fld.FieldType) Then Continue For
+            Dim item As Object = Activator.CreateInstance(fld.FieldType)
+            If TypeOf item Is Control Then CType(item, Control).Name = withEventsName.PropertyName
+            If TypeOf item Is ToolStripItem Then CType(item, ToolStripItem).Name = withEventsName.PropertyName
+            ' Setting the property, not the field, hooks up the window's Handles clauses.
+            frm.GetType().GetProperty(withEventsName.PropertyName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, item, Nothing)
+            created.Add(item)
+        Next
+
+        Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+        frm.SuspendLayout()
+        frm.Controls.Add(flow)
+        Dim strips = created.OfType(Of ToolStrip)().ToList()
+        Dim tabControls = created.OfType(Of TabControl)().ToList()
+        Dim grids = created.OfType(Of DataGridView)().ToList()
+        For Each item As Object In created
+            If TypeOf item Is ToolStripItem Then
+                Dim stripItem As ToolStripItem = CType(item, ToolStripItem)
+                If stripItem.Text = "" Then stripItem.Text = stripItem.Name
+                Dim target As ToolStrip = strips.FirstOrDefault(Function(s) (TypeOf s Is MenuStrip) = (TypeOf stripItem Is ToolStripMenuItem) AndAlso (TypeOf s Is StatusStrip) = (TypeOf stripItem Is ToolStripStatusLabel))
+                If target Is Nothing Then target = strips.FirstOrDefault()
+                If target IsNot Nothing Then target.Items.Add(stripItem)
+            ElseIf TypeOf item Is DataGridViewColumn Then
+                If grids.Count > 0 Then grids(0).Columns.Add(CType(item, DataGridViewColumn))
+            ElseIf TypeOf item Is ToolStrip Then
+                CType(item, ToolStrip).Dock = If(TypeOf item Is StatusStrip, DockStyle.Bottom, DockStyle.Top)
+                frm.Controls.Add(CType(item, ToolStrip))
+                If TypeOf item Is MenuStrip AndAlso frm.MainMenuStrip Is Nothing Then frm.MainMenuStrip = CType(item, MenuStrip)
+            ElseIf TypeOf item Is TabPage Then
+                Dim page As TabPage = CType(item, TabPage)
+                If page.Text = "" Then page.Text = page.Name
+                Dim owner As TabControl = tabControls.OrderByDescending(Function(t) SharedNameLength(t.Name, page.Name)).FirstOrDefault()
+                If owner IsNot Nothing Then owner.TabPages.Add(page)
+            ElseIf TypeOf item Is Control Then
+                Dim ctl As Control = CType(item, Control)
+                If (TypeOf ctl Is ButtonBase OrElse TypeOf ctl Is Label OrElse TypeOf ctl Is GroupBox) AndAlso ctl.Text = "" Then ctl.Text = ctl.Name
+                flow.Controls.Add(ctl)
+            End If
+        Next
+        frm.ResumeLayout()
+    End Sub
+
+    ''' <summary>
+    ''' Length of the part two control names share after their type prefixes, e.g. TbCntrl_GensCnfg
+    ''' and TbPg_GensCnfgVolt share "GensCnfg".
+    ''' </summary>
+    Private Function SharedNameLength(ByVal a As String, ByVal b As String) As Integer
+        a = a.Substring(a.IndexOf("_"c) + 1)
+        b = b.Substring(b.IndexOf("_"c) + 1)
+        Dim n As Integer = 0
+        While n < a.Length AndAlso n < b.Length AndAlso Char.ToUpperInvariant(a(n)) = Char.ToUpperInvariant(b(n))
+            n += 1
+        End While
+        Return n
+    End Function
+
+End Module
+
+Partial Class MainFrmm
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D100
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D101
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D102
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D200
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D200MK2
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D300
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D300MK2
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D470
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D500
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D500LiteMK2
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D500MK2
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D501
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D510
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D545
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D700MK2
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_D710
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class MainFrm_GB500
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+
+Partial Class frmGlobalMain_DPR400
+    Private Sub InitializeComponent()
+        BuildDeclaredControls(Me)
+    End Sub
+End Class
+End Namespace
