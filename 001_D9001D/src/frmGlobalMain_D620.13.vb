@@ -13,6 +13,15 @@ Partial Public Class frmGlobalMain_D620
 
 
 #Region "CLASS,STRUCTURE, ENUM AND VARIABLES DEFINITION'S"
+    ''' <summary>
+    ''' JobList starts as Nothing, so calling Add on it before a list is assigned throws
+    ''' NullReferenceException.
+    ''' </summary>
+    Private JobList As IList(Of JobToDo)
+    'Structure used to relect the counters on the relect position
+    Private D650_Counters As Counters
+    'Constructors that will be  used on scada functions 
+    Private DK411_Measurments As Calculations
     Private Structure EventLog
         Dim RecordTime As UInt32  'Time stamp of the event
         Dim Evnt As UInt16        'Event code

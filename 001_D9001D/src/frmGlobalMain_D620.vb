@@ -287,11 +287,6 @@ Partial Public Class frmGlobalMain_D620
     Private PollCnt As Integer
     Private PollCancel As Boolean
     Private PollStatus As Boolean
-    ''' <summary>
-    ''' JobList starts as Nothing, so calling Add on it before a list is assigned throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Private JobList As IList(Of JobToDo)
     'Variable used to identify the job and commands to use 
     Private JobRequest As Integer
     'Variable used to identify if scada read  operation is Active
@@ -325,8 +320,6 @@ Partial Public Class frmGlobalMain_D620
     Private RecordsSorted As IList(Of EventLog)
     Private EventsDataSet As DataSet
     Private EventIndexPointer As Integer
-    'Structure used to relect the counters on the relect position
-    Private D650_Counters As Counters
 
     ''' <summary>
     ''' As a Public field, code outside this class can replace the array reference or change its
@@ -429,8 +422,6 @@ Partial Public Class frmGlobalMain_D620
     Private str411_InputWarnings() As String
     Private str411_OutputAlarms() As String
     Private str411_ProgrammingLevel() As String
-    'Constructors that will be  used on scada functions 
-    Private DK411_Measurments As Calculations
 #End Region
 
 #Region "Basic Parameters used for polling and communication purposes"
