@@ -40,19 +40,19 @@ Partial Class frmGlobalMain_DK45MKII
     Friend WithEvents TabPg_Counters As System.Windows.Forms.TabPage
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents UsrCnt_ServiceE As DK_MultiControls.usrCounter
-    Friend WithEvents UsrCnt_ServiceA As DK_MultiControls.usrCounter
+    Friend WithEvents UsrCnt_ServiceE As D9001D.usrCounter
+    Friend WithEvents UsrCnt_ServiceA As D9001D.usrCounter
     Friend WithEvents Btn_Counters_ServA_Reset As System.Windows.Forms.Button
     Friend WithEvents Btn_Counters_ServD_Reset As System.Windows.Forms.Button
     Friend WithEvents Btn_Counters_ServC_Reset As System.Windows.Forms.Button
     Friend WithEvents Btn_Counters_ServB_Reset As System.Windows.Forms.Button
-    Friend WithEvents UsrCnt_ServiceB As DK_MultiControls.usrCounter
-    Friend WithEvents UsrCnt_ServiceC As DK_MultiControls.usrCounter
-    Friend WithEvents UsrCnt_ServiceD As DK_MultiControls.usrCounter
+    Friend WithEvents UsrCnt_ServiceB As D9001D.usrCounter
+    Friend WithEvents UsrCnt_ServiceC As D9001D.usrCounter
+    Friend WithEvents UsrCnt_ServiceD As D9001D.usrCounter
     Friend WithEvents Btn_Counters_ServE_Reset As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents UsrCnt_RunHour As DK_MultiControls.usrCounter
+    Friend WithEvents UsrCnt_RunHour As D9001D.usrCounter
     Friend WithEvents Btn_Counters_RunHour_Reset As System.Windows.Forms.Button
     Friend WithEvents Btn_Counters_MotorStarHour_Reset As System.Windows.Forms.Button
 End Class
