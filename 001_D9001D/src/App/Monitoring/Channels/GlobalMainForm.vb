@@ -1,5 +1,5 @@
-Namespace App.Monitoring.Channels
-Partial Public Class GlobalMainForm
+Namespace D9001D
+Partial Public Class frmGlobalMain_430
     Inherits System.Windows.Forms.Form
 
 #Region "Windows Form Designer generated code"
