@@ -72,6 +72,17 @@ Partial Public Class MainFrm_DKG255
         {"OVERSPEED_LOW", "Engine over speed low mode"}
     }
 
+    ''' <summary>
+    ''' Serial link settings kept as five single bytes.
+    ''' </summary>
+    Public Class CommSettings
+        Public SlvAdr As Byte
+        Public BaudRate As Byte
+        Public DataBits As Byte
+        Public StopBits As Byte
+        Public Parity As Byte
+    End Class
+
 
 #End Region
 #Region "'Init Proccess'"

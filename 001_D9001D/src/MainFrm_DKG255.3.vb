@@ -5,11 +5,6 @@ Namespace D9001D
 Partial Public Class MainFrm_DKG255
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Also the DelayTimer period, so Delay100ms counts in units of 100 ms.
-    ''' </summary>
-    Public Const MBPollTimeMin As Int32 = 100 ' min poll time for MB
-
     '----------------------------------------------------------------------
     Public Function CalcPollTmrInterval(ByVal tck As Int64) As Int32
         Dim tmrval As Int32 = MBPollTimeMin
@@ -723,6 +718,446 @@ Partial Public Class MainFrm_DKG255
         Catch ex As Exception
             If (0) Then MsgBox("GetAllPageCnfgData() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Copies MBRdRegBuf into the parameter page, page order top to bottom from register 1.
+    ''' GetConfgPrgPrm writes the same indices back. Register 0 is not shown on the page.
+    ''' </summary>
+    Private Function SetConfgPrgPrm() As Byte
+        Try
+            'General Settings
+            SetNumUpDwnValue(NumUpDwn_CrankTeethCount, MBRdRegBuf(1))
+            SetNumUpDwnValue(NumUpDwn_StartingRPMFuel, MBRdRegBuf(2))
+            SetNumUpDwnValue(NumUpDwn_RunningRPMFuel, MBRdRegBuf(3))
+            SetNumUpDwnValue(NumUpDwn_SpeedRampingRPM, MBRdRegBuf(4))
+            SetNumUpDwnValue(NumUpDwn_LowBatteryVoltage, MBRdRegBuf(5))
+            SetNumUpDwnValue(NumUpDwn_ActuatorMaximumValue, MBRdRegBuf(6))
+            SetNumUpDwnValue(NumUpDwn_ActuatorMinimumValue, MBRdRegBuf(7))
+
+            'Speed-RPM
+            SetNumUpDwnValue(NumUpDwn_NominalSpeed, MBRdRegBuf(8))
+            SetNumUpDwnValue(NumUpDwn_IdleSpeed, MBRdRegBuf(9))
+            SetNumUpDwnValue(NumUpDwn_DelayedOverspeedLimit, MBRdRegBuf(10))
+            SetNumUpDwnValue(NumUpDwn_ImmediateOverspeedLimit, MBRdRegBuf(11))
+            SetNumUpDwnValue(NumUpDwn_OverspeedDelayTimer, MBRdRegBuf(12))
+            SetNumUpDwnValue(NumUpDwn_CrankingRPM, MBRdRegBuf(13))
+            SetNumUpDwnValue(NumUpDwn_RunningRPM, MBRdRegBuf(14))
+
+            'PID
+            SetNumUpDwnValue(NumUpDwn_GlobalGain, MBRdRegBuf(15))
+            SetNumUpDwnValue(NumUpDwn_ProportionalGain, MBRdRegBuf(16))
+            SetNumUpDwnValue(NumUpDwn_IntegralGain, MBRdRegBuf(17))
+            SetNumUpDwnValue(NumUpDwn_DifferentialGain, MBRdRegBuf(18))
+            CmbBx_PIDAutoSetup.SelectedIndex = MBRdRegBuf(19)
+
+            'Aux-Droop-Trim
+            SetNumUpDwnValue(NumUpDwn_AuxSpeed, MBRdRegBuf(20))
+            SetNumUpDwnValue(NumUpDwn_DroopGain, MBRdRegBuf(21))
+            SetNumUpDwnValue(NumUpDwn_TrimGain, MBRdRegBuf(22))
+            CmbBx_AuxEnable.SelectedIndex = MBRdRegBuf(23)
+            CmbBx_TrimEnable.SelectedIndex = MBRdRegBuf(24)
+
+            'Commands
+            SetNumUpDwnValue(NumUpDwn_RestoreConfig, MBRdRegBuf(25))
+            SetNumUpDwnValue(NumUpDwn_SaveConfig, MBRdRegBuf(26))
+
+            SetConfgPrgPrm = 1
+        Catch ex As Exception
+            If (0) Then MsgBox("SetConfgPrgPrm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            SetConfgPrgPrm = 0
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Copies the parameter page into MBWrRegBuf at the indices SetConfgPrgPrm reads.
+    ''' </summary>
+    Private Function GetConfgPrgPrm() As Byte
+        Try
+            'General Settings
+            MBWrRegBuf(1) = NumUpDwn_CrankTeethCount.Value
+            MBWrRegBuf(2) = NumUpDwn_StartingRPMFuel.Value
+            MBWrRegBuf(3) = NumUpDwn_RunningRPMFuel.Value
+            MBWrRegBuf(4) = NumUpDwn_SpeedRampingRPM.Value
+            MBWrRegBuf(5) = NumUpDwn_LowBatteryVoltage.Value
+            MBWrRegBuf(6) = NumUpDwn_ActuatorMaximumValue.Value
+            MBWrRegBuf(7) = NumUpDwn_ActuatorMinimumValue.Value
+
+            'Speed-RPM
+            MBWrRegBuf(8) = NumUpDwn_NominalSpeed.Value
+            MBWrRegBuf(9) = NumUpDwn_IdleSpeed.Value
+            MBWrRegBuf(10) = NumUpDwn_DelayedOverspeedLimit.Value
+            MBWrRegBuf(11) = NumUpDwn_ImmediateOverspeedLimit.Value
+            MBWrRegBuf(12) = NumUpDwn_OverspeedDelayTimer.Value
+            MBWrRegBuf(13) = NumUpDwn_CrankingRPM.Value
+            MBWrRegBuf(14) = NumUpDwn_RunningRPM.Value
+
+            'PID
+            MBWrRegBuf(15) = NumUpDwn_GlobalGain.Value
+            MBWrRegBuf(16) = NumUpDwn_ProportionalGain.Value
+            MBWrRegBuf(17) = NumUpDwn_IntegralGain.Value
+            MBWrRegBuf(18) = NumUpDwn_DifferentialGain.Value
+            MBWrRegBuf(19) = CmbBx_PIDAutoSetup.SelectedIndex
+
+            'Aux-Droop-Trim
+            MBWrRegBuf(20) = NumUpDwn_AuxSpeed.Value
+            MBWrRegBuf(21) = NumUpDwn_DroopGain.Value
+            MBWrRegBuf(22) = NumUpDwn_TrimGain.Value
+            MBWrRegBuf(23) = CmbBx_AuxEnable.SelectedIndex
+            MBWrRegBuf(24) = CmbBx_TrimEnable.SelectedIndex
+
+            'Commands
+            MBWrRegBuf(25) = NumUpDwn_RestoreConfig.Value
+            MBWrRegBuf(26) = NumUpDwn_SaveConfig.Value
+
+            GetConfgPrgPrm = 1
+        Catch ex As Exception
+            If (0) Then MsgBox("GetConfgPrgPrm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            GetConfgPrgPrm = 0
+        End Try
+    End Function
+
+    '=====================================================================
+    ' Tools menu commands: each writes 1 to its command register
+    Private Sub ReturnFactorySettings()
+        Try
+            Dim RetVal As Byte = 0
+            Array.Clear(MBWrRegBuf, 0, MBWrRegBuf.Length)
+            MBRegisterDataVar = 1
+            SetMBVars(8193, 1, 1)
+            RetVal = Glb_WriteSingleRegister()
+            If (RetVal = 1) Then
+                MsgBox("Write OK... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End If
+        Catch ex As Exception
+            MsgBox("ReturnFactorySettings()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    Private Sub ResetAlarms()
+        Try
+            Dim RetVal As Byte = 0
+            Array.Clear(MBWrRegBuf, 0, MBWrRegBuf.Length)
+            MBRegisterDataVar = 1
+            SetMBVars(8194, 1, 1)
+            RetVal = Glb_WriteSingleRegister()
+            If (RetVal = 1) Then
+                MsgBox("Write OK... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End If
+        Catch ex As Exception
+            MsgBox("ResetAlarms()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    Private Sub ResetAll()
+        Try
+            Dim RetVal As Byte = 0
+            Array.Clear(MBWrRegBuf, 0, MBWrRegBuf.Length)
+            MBRegisterDataVar = 1
+            SetMBVars(8195, 1, 1)
+            RetVal = Glb_WriteSingleRegister()
+            If (RetVal = 1) Then
+                MsgBox("Write OK... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End If
+        Catch ex As Exception
+            MsgBox("ResetAll()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    '=====================================================================
+    Public Sub Remote_Connect()                               'Remote connection request executes from main form load
+
+        Select Case ConnectionDataPack.ConnectionType
+            Case MainControlModule.ConnectionTypes.TCPIP
+                Remote_TCP_Connect()
+            Case MainControlModule.ConnectionTypes.USB
+                Remote_USB_Connect()
+            Case MainControlModule.ConnectionTypes.SERIAL
+                Remote_Serial_Connect()
+        End Select
+        If (ConnectStatus = True And ConnectionDataPack.CancelMonitoring = True) Then
+            ScadaStart()
+        ElseIf (ConnectStatus = True And ConnectionDataPack.CancelMonitoring = False) Then
+            PollingTimer.Enabled = True
+        End If
+
+    End Sub
+
+    Private Sub Remote_TCP_Connect()                                    'Remote connection within TCP/IP type
+        RequestPending = False
+        ConnectType = 1                                                 'Local state for remote TCP/IP communication type
+        FirstTimeDataReady = True
+        bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
+        If (ConnectStatus) Then
+            FindDevice()
+            TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
+        Else
+            TlStrpLbl_CnctType.BackgroundImage = Nothing
+        End If
+    End Sub
+
+    Private Sub Remote_USB_Connect()                                    'Remote connection within USB type
+        RequestPending = False
+        ConnectType = 2                                                 'Local state for remote USB communication type
+        FirstTimeDataReady = True
+        bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
+        If (ConnectStatus) Then
+            FindDevice()
+            TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(2)
+        Else
+            TlStrpLbl_CnctType.BackgroundImage = Nothing
+        End If
+    End Sub
+
+    Private Sub Remote_Serial_Connect()                                 'Remote connection within serial type
+        PortName = MBSerPort.PortName
+        BaudSet = MBSerPort.BaudRate
+        ParitySet = MBSerPort.Parity
+
+        RequestPending = False
+        ConnectType = 0                                                 'Local state for remote serial communication type
+        FirstTimeDataReady = True
+        bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
+        If (ConnectStatus) Then
+            FindDevice()
+            TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(0)
+        Else
+            TlStrpLbl_CnctType.BackgroundImage = Nothing
+        End If
+    End Sub
+
+    '=====================================================================
+    ' Buttons and menus: the clicks only queue the request, PollingTimer_Tick runs it in HandleRequest
+    Private Sub Btn_RdFrmDev_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RdFrmDev.Click
+        RequestType = &H2              ' Read from device
+        RequestPending = True
+        FastRqstRspns = True
+    End Sub
+
+    Private Sub Btn_WrToDev_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WrToDev.Click
+        RequestType = &H4              ' Write to device
+        RequestPending = True
+        FastRqstRspns = True
+    End Sub
+
+    Private Sub Btn_WrToFile_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WrToFile.Click
+        RequestType = &H5              ' Write to file
+        RequestPending = True
+        FastRqstRspns = True
+    End Sub
+
+    Private Sub Btn_RdFrmFile_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RdFrmFile.Click
+        RequestType = &H3              ' Read from file
+        RequestPending = True
+        FastRqstRspns = True
+    End Sub
+
+    Private Sub ReturnFactorySettingsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ReturnFactorySettingsToolStripMenuItem.Click
+        RequestType = 8
+        RequestPending = True
+        FastRqstRspns = True
+    End Sub
+
+    Private Sub ResetAlarmsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetAlarmsToolStripMenuItem.Click
+        RequestType = 9
+        RequestPending = True
+        FastRqstRspns = True
+    End Sub
+
+    Private Sub ResetAllToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetAllToolStripMenuItem.Click
+        RequestType = 10
+        RequestPending = True
+        FastRqstRspns = True
+    End Sub
+
+    Private Sub TbCntrl_MainsCnfg_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbCntrl_MainsCnfg.SelectedIndexChanged
+        Dim BtnRdFrmFileVal, BtnWrToDevVal, BtnWrToFileVal, BtnRdFrmDevVal As Boolean
+        BtnRdFrmDevVal = Btn_RdFrmDev.Enabled
+        BtnWrToDevVal = Btn_WrToDev.Enabled
+        BtnRdFrmFileVal = Btn_RdFrmFile.Enabled
+        BtnWrToFileVal = Btn_WrToFile.Enabled
+
+        If (TbCntrl_MainsCnfg.SelectedIndex = 0) Then
+            Btn_RdFrmDev.Enabled = BtnRdFrmDevVal
+            Btn_WrToDev.Enabled = BtnWrToDevVal
+            Btn_RdFrmFile.Enabled = BtnRdFrmFileVal
+            Btn_WrToFile.Enabled = BtnWrToFileVal
+        Else
+            Btn_RdFrmDev.Enabled = True
+            Btn_WrToDev.Enabled = BtnWrToDevVal
+            Btn_RdFrmFile.Enabled = True
+            Btn_WrToFile.Enabled = BtnWrToFileVal
+        End If
+    End Sub
+
+    '=====================================================================
+    ' Each parameter's NumericUpDown and TrackBar follow each other
+    Private Sub NumUpDwn_CrankTeethCount_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_CrankTeethCount.ValueChanged
+        If AllEvntEnb Then TrckBr_CrankTeethCount.Value = Convert.ToInt32(NumUpDwn_CrankTeethCount.Value)
+    End Sub
+
+    Private Sub TrckBr_CrankTeethCount_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_CrankTeethCount.Scroll
+        If AllEvntEnb Then NumUpDwn_CrankTeethCount.Value = TrckBr_CrankTeethCount.Value
+    End Sub
+
+    Private Sub NumUpDwn_StartingRPMFuel_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_StartingRPMFuel.ValueChanged
+        If AllEvntEnb Then TrckBr_StartingRPMFuel.Value = Convert.ToInt32(NumUpDwn_StartingRPMFuel.Value)
+    End Sub
+
+    Private Sub TrckBr_StartingRPMFuel_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_StartingRPMFuel.Scroll
+        If AllEvntEnb Then NumUpDwn_StartingRPMFuel.Value = TrckBr_StartingRPMFuel.Value
+    End Sub
+
+    Private Sub NumUpDwn_RunningRPMFuel_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_RunningRPMFuel.ValueChanged
+        If AllEvntEnb Then TrckBr_RunningRPMFuel.Value = Convert.ToInt32(NumUpDwn_RunningRPMFuel.Value)
+    End Sub
+
+    Private Sub TrckBr_RunningRPMFuel_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_RunningRPMFuel.Scroll
+        If AllEvntEnb Then NumUpDwn_RunningRPMFuel.Value = TrckBr_RunningRPMFuel.Value
+    End Sub
+
+    Private Sub NumUpDwn_SpeedRampingRPM_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_SpeedRampingRPM.ValueChanged
+        If AllEvntEnb Then TrckBr_SpeedRampingRPM.Value = Convert.ToInt32(NumUpDwn_SpeedRampingRPM.Value)
+    End Sub
+
+    Private Sub TrckBr_SpeedRampingRPM_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_SpeedRampingRPM.Scroll
+        If AllEvntEnb Then NumUpDwn_SpeedRampingRPM.Value = TrckBr_SpeedRampingRPM.Value
+    End Sub
+
+    Private Sub NumUpDwn_LowBatteryVoltage_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_LowBatteryVoltage.ValueChanged
+        If AllEvntEnb Then TrckBr_LowBatteryVoltage.Value = Convert.ToInt32(NumUpDwn_LowBatteryVoltage.Value)
+    End Sub
+
+    Private Sub TrckBr_LowBatteryVoltage_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_LowBatteryVoltage.Scroll
+        If AllEvntEnb Then NumUpDwn_LowBatteryVoltage.Value = TrckBr_LowBatteryVoltage.Value
+    End Sub
+
+    Private Sub NumUpDwn_ActuatorMaximumValue_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_ActuatorMaximumValue.ValueChanged
+        If AllEvntEnb Then TrckBr_ActuatorMaximumValue.Value = Convert.ToInt32(NumUpDwn_ActuatorMaximumValue.Value)
+    End Sub
+
+    Private Sub TrckBr_ActuatorMaximumValue_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_ActuatorMaximumValue.Scroll
+        If AllEvntEnb Then NumUpDwn_ActuatorMaximumValue.Value = TrckBr_ActuatorMaximumValue.Value
+    End Sub
+
+    Private Sub NumUpDwn_ActuatorMinimumValue_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_ActuatorMinimumValue.ValueChanged
+        If AllEvntEnb Then TrckBr_ActuatorMinimumValue.Value = Convert.ToInt32(NumUpDwn_ActuatorMinimumValue.Value)
+    End Sub
+
+    Private Sub TrckBr_ActuatorMinimumValue_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_ActuatorMinimumValue.Scroll
+        If AllEvntEnb Then NumUpDwn_ActuatorMinimumValue.Value = TrckBr_ActuatorMinimumValue.Value
+    End Sub
+
+    Private Sub NumUpDwn_NominalSpeed_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_NominalSpeed.ValueChanged
+        If AllEvntEnb Then TrckBr_NominalSpeed.Value = Convert.ToInt32(NumUpDwn_NominalSpeed.Value)
+    End Sub
+
+    Private Sub TrckBr_NominalSpeed_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_NominalSpeed.Scroll
+        If AllEvntEnb Then NumUpDwn_NominalSpeed.Value = TrckBr_NominalSpeed.Value
+    End Sub
+
+    Private Sub NumUpDwn_IdleSpeed_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_IdleSpeed.ValueChanged
+        If AllEvntEnb Then TrckBr_IdleSpeed.Value = Convert.ToInt32(NumUpDwn_IdleSpeed.Value)
+    End Sub
+
+    Private Sub TrckBr_IdleSpeed_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_IdleSpeed.Scroll
+        If AllEvntEnb Then NumUpDwn_IdleSpeed.Value = TrckBr_IdleSpeed.Value
+    End Sub
+
+    Private Sub NumUpDwn_DelayedOverspeedLimit_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_DelayedOverspeedLimit.ValueChanged
+        If AllEvntEnb Then TrckBr_DelayedOverspeedLimit.Value = Convert.ToInt32(NumUpDwn_DelayedOverspeedLimit.Value)
+    End Sub
+
+    Private Sub TrckBr_DelayedOverspeedLimit_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_DelayedOverspeedLimit.Scroll
+        If AllEvntEnb Then NumUpDwn_DelayedOverspeedLimit.Value = TrckBr_DelayedOverspeedLimit.Value
+    End Sub
+
+    Private Sub NumUpDwn_ImmediateOverspeedLimit_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_ImmediateOverspeedLimit.ValueChanged
+        If AllEvntEnb Then TrckBr_ImmediateOverspeedLimit.Value = Convert.ToInt32(NumUpDwn_ImmediateOverspeedLimit.Value)
+    End Sub
+
+    Private Sub TrckBr_ImmediateOverspeedLimit_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_ImmediateOverspeedLimit.Scroll
+        If AllEvntEnb Then NumUpDwn_ImmediateOverspeedLimit.Value = TrckBr_ImmediateOverspeedLimit.Value
+    End Sub
+
+    Private Sub NumUpDwn_OverspeedDelayTimer_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_OverspeedDelayTimer.ValueChanged
+        If AllEvntEnb Then TrckBr_OverspeedDelayTimer.Value = Convert.ToInt32(NumUpDwn_OverspeedDelayTimer.Value)
+    End Sub
+
+    Private Sub TrckBr_OverspeedDelayTimer_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_OverspeedDelayTimer.Scroll
+        If AllEvntEnb Then NumUpDwn_OverspeedDelayTimer.Value = TrckBr_OverspeedDelayTimer.Value
+    End Sub
+
+    Private Sub NumUpDwn_CrankingRPM_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_CrankingRPM.ValueChanged
+        If AllEvntEnb Then TrckBr_CrankingRPM.Value = Convert.ToInt32(NumUpDwn_CrankingRPM.Value)
+    End Sub
+
+    Private Sub TrckBr_CrankingRPM_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_CrankingRPM.Scroll
+        If AllEvntEnb Then NumUpDwn_CrankingRPM.Value = TrckBr_CrankingRPM.Value
+    End Sub
+
+    Private Sub NumUpDwn_RunningRPM_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_RunningRPM.ValueChanged
+        If AllEvntEnb Then TrckBr_RunningRPM.Value = Convert.ToInt32(NumUpDwn_RunningRPM.Value)
+    End Sub
+
+    Private Sub TrckBr_RunningRPM_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_RunningRPM.Scroll
+        If AllEvntEnb Then NumUpDwn_RunningRPM.Value = TrckBr_RunningRPM.Value
+    End Sub
+
+    Private Sub NumUpDwn_GlobalGain_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_GlobalGain.ValueChanged
+        If AllEvntEnb Then TrckBr_GlobalGain.Value = Convert.ToInt32(NumUpDwn_GlobalGain.Value)
+    End Sub
+
+    Private Sub TrckBr_GlobalGain_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_GlobalGain.Scroll
+        If AllEvntEnb Then NumUpDwn_GlobalGain.Value = TrckBr_GlobalGain.Value
+    End Sub
+
+    Private Sub NumUpDwn_ProportionalGain_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_ProportionalGain.ValueChanged
+        If AllEvntEnb Then TrckBr_ProportionalGain.Value = Convert.ToInt32(NumUpDwn_ProportionalGain.Value)
+    End Sub
+
+    Private Sub TrckBr_ProportionalGain_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_ProportionalGain.Scroll
+        If AllEvntEnb Then NumUpDwn_ProportionalGain.Value = TrckBr_ProportionalGain.Value
+    End Sub
+
+    Private Sub NumUpDwn_IntegralGain_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_IntegralGain.ValueChanged
+        If AllEvntEnb Then TrckBr_IntegralGain.Value = Convert.ToInt32(NumUpDwn_IntegralGain.Value)
+    End Sub
+
+    Private Sub TrckBr_IntegralGain_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_IntegralGain.Scroll
+        If AllEvntEnb Then NumUpDwn_IntegralGain.Value = TrckBr_IntegralGain.Value
+    End Sub
+
+    Private Sub NumUpDwn_DifferentialGain_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_DifferentialGain.ValueChanged
+        If AllEvntEnb Then TrckBr_DifferentialGain.Value = Convert.ToInt32(NumUpDwn_DifferentialGain.Value)
+    End Sub
+
+    Private Sub TrckBr_DifferentialGain_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_DifferentialGain.Scroll
+        If AllEvntEnb Then NumUpDwn_DifferentialGain.Value = TrckBr_DifferentialGain.Value
+    End Sub
+
+    Private Sub NumUpDwn_AuxSpeed_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_AuxSpeed.ValueChanged
+        If AllEvntEnb Then TrckBr_AuxSpeed.Value = Convert.ToInt32(NumUpDwn_AuxSpeed.Value)
+    End Sub
+
+    Private Sub TrckBr_AuxSpeed_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_AuxSpeed.Scroll
+        If AllEvntEnb Then NumUpDwn_AuxSpeed.Value = TrckBr_AuxSpeed.Value
+    End Sub
+
+    Private Sub NumUpDwn_DroopGain_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_DroopGain.ValueChanged
+        If AllEvntEnb Then TrckBr_DroopGain.Value = Convert.ToInt32(NumUpDwn_DroopGain.Value)
+    End Sub
+
+    Private Sub TrckBr_DroopGain_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_DroopGain.Scroll
+        If AllEvntEnb Then NumUpDwn_DroopGain.Value = TrckBr_DroopGain.Value
+    End Sub
+
+    Private Sub NumUpDwn_TrimGain_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumUpDwn_TrimGain.ValueChanged
+        If AllEvntEnb Then TrckBr_TrimGain.Value = Convert.ToInt32(NumUpDwn_TrimGain.Value)
+    End Sub
+
+    Private Sub TrckBr_TrimGain_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrckBr_TrimGain.Scroll
+        If AllEvntEnb Then NumUpDwn_TrimGain.Value = TrckBr_TrimGain.Value
     End Sub
 End Class
 End Namespace
