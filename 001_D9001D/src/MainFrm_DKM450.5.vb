@@ -48,6 +48,7 @@ Partial Public Class MainFrm_DKM450
 
 #Region "Global Input Flags"
     Public Property GlobalInputFlagState As Integer = 0
+    Public Const CURRENT_FLAG_00 As UInt16 = 160         'register that holds the input flags
     Public Property FirstTimeDataReady As Boolean = False
     Public Property ReadSequenceSuccesfullyDone As Boolean = False
     Public Property bool_ScadaDataCancel As Boolean = False

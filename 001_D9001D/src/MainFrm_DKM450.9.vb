@@ -248,24 +248,6 @@ Partial Public Class MainFrm_DKM450
 
     End Sub
 
-    ' Reads register 160 into GlobalInputFlagState only, without touching the lights
-    Public Function InputFlags_ReadFromDevice_OnlyVariable() As Byte
-        Dim ReadStatus As Short = 0
-        Try
-
-            ReadStatus = 0
-            MBVariable.SetMBVars(160, 1, 1)
-            ReadStatus = MBVariable.Glb_ReadHoldingRegister()
-            If ReadStatus > 0 Then
-                GlobalInputFlagState = MBVariable.MBRdRegBuf(0)
-            End If
-            Return ReadStatus
-        Catch ex As System.Exception
-            If False Then MsgBox("InputFlags_ReadFromDevice_OnlyVariable() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            Return 0
-        End Try
-    End Function
-
     ''' <summary>
     ''' index is 1-based: flag 1 is bit 0 (mask 1) and flag 8 is bit 7 (mask 128). The handled
     ''' buttons supply 1 to 8.

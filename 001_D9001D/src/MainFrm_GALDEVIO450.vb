@@ -2,7 +2,7 @@ Imports System.IO.Ports
 Imports System.Data.OleDb
 
 Namespace D9001D
-Partial Public Class MainFrm_GALDEVIO450
+Partial Public Class MainFrm_DKM450
     Inherits Form
 
 #Region " Device interface "
