@@ -15,6 +15,12 @@ Imports DK_MultiControls
 
 Namespace D9001D
 Partial Public Class frmGlobalMain_D650
+    ' JobList
+    Private JobList As IList(Of JobToDo)
+    ' For DK411 Event log functionality
+    Private D650_Counters As Counters
+    'Measurement Values
+    Private DK411_Measurments As Calculations
     Inherits Form
 
     'DK411 DEVICE STRUCTURE 

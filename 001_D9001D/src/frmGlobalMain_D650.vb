@@ -237,8 +237,6 @@ Partial Public Class frmGlobalMain_D650
     Private PollCancel As Boolean
     Private PollStatus As Boolean
 
-    ' JobList
-    Private JobList As IList(Of JobToDo)
     ''' <summary>
     ''' JobRequest has the same default of 0 as RequestType, with the same limit: an untouched value
     ''' reads as 0.
@@ -283,8 +281,6 @@ Partial Public Class frmGlobalMain_D650
     ''' not show whether any event has been read.
     ''' </summary>
     Private EventIndexPointer As Integer
-    ' For DK411 Event log functionality
-    Private D650_Counters As Counters
 
     ''' <summary>
     ''' The password is held as UShort words, each 0 to 65535. The array is Nothing until it is
@@ -389,8 +385,6 @@ Partial Public Class frmGlobalMain_D650
     Private str411_InputWarnings() As String
     Private str411_OutputAlarms() As String  ''''   Output Alarms for digital outputs
     Private str411_ProgrammingLevel() As String
-    'Measurement Values
-    Private DK411_Measurments As Calculations
 
     'File save .CSV Settings for data log.
     Private EvntSvFileTitle As String

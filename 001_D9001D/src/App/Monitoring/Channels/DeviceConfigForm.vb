@@ -160,11 +160,11 @@ Partial Public Class frmDKM_210
                         ' ReadFromDevice passes 32 blocks, so the maximum is 32 × Cfc. Any other
                         ' connection type leaves the maximum at 0.
                         PrgrsMaxVal = BlckCnt * Cfc
-                    Case MainControlModule.ConnectionTypes.SCADA_Remote
+                    Case MainControlModule.ConnectionTypes.SCADA
                         PrgrsMaxVal = BlckCnt * Cfc
-                    Case MainControlModule.ConnectionTypes.Serial_Remote
+                    Case MainControlModule.ConnectionTypes.SERIAL
                         PrgrsMaxVal = BlckCnt * Cfc
-                    Case MainControlModule.ConnectionTypes.USB_Remote
+                    Case MainControlModule.ConnectionTypes.USB
 
                         Dim bytreadcount As Integer
                         bytreadcount = RegCnt * BlckCnt
@@ -523,9 +523,9 @@ Partial Public Class frmDKM_210
                 End If
                 ' The Ethernet IP group is enabled for USB and serial remote links. The disable
                 ' branch compares by numeric enum value.
-                If grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType = MainControlModule.ConnectionTypes.USB_Remote Or MBVariable.ConnectionDataPack.ConnectionType = MainControlModule.ConnectionTypes.Serial_Remote) Then
+                If grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType = MainControlModule.ConnectionTypes.USB Or MBVariable.ConnectionDataPack.ConnectionType = MainControlModule.ConnectionTypes.SERIAL) Then
                     grpBx.Enabled = True
-                ElseIf grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType < MainControlModule.ConnectionTypes.USB_Remote Or MBVariable.ConnectionDataPack.ConnectionType > MainControlModule.ConnectionTypes.Serial_Remote) Then
+                ElseIf grpBx.Name = "GrpBx_Communication_Ethernet_IPAddress" And (MBVariable.ConnectionDataPack.ConnectionType < MainControlModule.ConnectionTypes.USB Or MBVariable.ConnectionDataPack.ConnectionType > MainControlModule.ConnectionTypes.SERIAL) Then
                     grpBx.Enabled = False 'We do not need to access those so block them
                 End If
                 AddExistingParameterControlsToTabControl(grpBx)
@@ -717,11 +717,11 @@ Partial Public Class frmDKM_210
                 Select Case MBVariable.ConnectionDataPack.ConnectionType
                     Case MainControlModule.ConnectionTypes.TCPIP
                         .Enabled = False
-                    Case MainControlModule.ConnectionTypes.SCADA_Remote
+                    Case MainControlModule.ConnectionTypes.SCADA
                         .Enabled = False
-                    Case MainControlModule.ConnectionTypes.Serial_Remote
+                    Case MainControlModule.ConnectionTypes.SERIAL
                         .Enabled = True
-                    Case MainControlModule.ConnectionTypes.USB_Remote
+                    Case MainControlModule.ConnectionTypes.USB
                         .Enabled = True
                 End Select
             End If
@@ -879,11 +879,11 @@ Partial Public Class frmDKM_210
         Select Case MBVariable.ConnectionDataPack.ConnectionType
             Case MainControlModule.ConnectionTypes.TCPIP         ' Modbus Over IP
                 Remote_TCP_Connect()
-            Case MainControlModule.ConnectionTypes.SCADA_Remote
+            Case MainControlModule.ConnectionTypes.SCADA
                 Remote_SCADA_Connect()
-            Case MainControlModule.ConnectionTypes.USB_Remote
+            Case MainControlModule.ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case MainControlModule.ConnectionTypes.Serial_Remote     ' Serial Modbus Over IP
+            Case MainControlModule.ConnectionTypes.SERIAL     ' Serial Modbus Over IP
                 Remote_Serial_Connect()
         End Select
 
