@@ -6,6 +6,10 @@ Public Class ConFrm
     ''' SetSelectEnable and TcpIpConnect read it.
     ''' </summary>
     Public ConnectionSelection As Integer = 0
+    ''' <summary>
+    ''' Off: FindDeviceType swallows its errors, as the other windows do with If False.
+    ''' </summary>
+    Private m_Visible As Boolean = False
     Public Sub SetSelectEnable()
         ' Cases follow ConnectionSelection: 0 serial, 1 TCP/IP, 2 USB, 3 Scada. All four group
         ' boxes share one location and size, so exactly one must stay visible or they would draw
@@ -34,9 +38,9 @@ Public Class ConFrm
         End Select
     End Sub
     Private Sub ConFrm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Select Case MainFrm.ConnectType
+        Select Case MainFrm_D500.ConnectType
             Case 0
-                ' Values are copied from the group chosen by MainFrm.ConnectType, not by
+                ' Values are copied from the group chosen by MainFrm_D500.ConnectType, not by
                 ' ConnectionSelection. Scada has ConnectType 1, so it reads the TCP/IP controls.
                 MBSlvAddrVar = NumUpDwn_DevID_Ser.Value
                 MBRqstRptVar = NumUpDwn_Repeat_Ser.Value
@@ -59,13 +63,13 @@ Public Class ConFrm
         SaveScadaSettings()
         ' The serial combo selections are written back on every close, even when another transport
         ' is active. An empty port selection stores Nothing.
-        MainFrm.PortName = CmbBx_ComPort.SelectedItem
-        MainFrm.BaudSet = CmbBx_Baud.SelectedItem
-        MainFrm.ParitySet = CmbBx_Parity.SelectedIndex
+        MainFrm_D500.PortName = CmbBx_ComPort.SelectedItem
+        MainFrm_D500.BaudSet = CmbBx_Baud.SelectedItem
+        MainFrm_D500.ParitySet = CmbBx_Parity.SelectedIndex
     End Sub
     Private Sub ConFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' ConnectionDataPack.ConnectionType has its own codes: 4 serial, 1 TCP/IP, 3 USB, 2 Scada.
-        ' These differ from ConnectionSelection and MainFrm.ConnectType. Checking a radio button
+        ' These differ from ConnectionSelection and MainFrm_D500.ConnectType. Checking a radio button
         ' here raises its CheckedChanged handler, which sets ConnectType and ConnectionSelection.
         Select Case MBVariable.ConnectionDataPack.ConnectionType
             Case 4
@@ -78,14 +82,14 @@ Public Class ConFrm
                 RdBtn_Scada.Checked = True
         End Select
         ' This must run after the radio selection above, because InitFrmVars branches on the
-        ' MainFrm.ConnectType that the handler just set.
+        ' MainFrm_D500.ConnectType that the handler just set.
         InitFrmVars()
     End Sub
     Public Sub InitFrmVars()
         InitScadaFromVariables()
         ' Scada has ConnectType 1, so it initializes the TCP/IP controls here. The Scada IP and
         ' timeout come from InitScadaFromVariables above.
-        Select Case MainFrm.ConnectType
+        Select Case MainFrm_D500.ConnectType
             Case 0  'Serial Port Communication Type
                 InitSrlFrmVars()
             Case 1  'Network Connection Type
@@ -115,8 +119,8 @@ Public Class ConFrm
                         ' name that contains it. The empty-name test is needed because InStr
                         ' returns 1 for an empty search string. Index 0 is set on each miss, which
                         ' makes the first port the fallback when nothing matches.
-                        If (InStr(PortStringArr(i), MainFrm.PortName) <> 0) And (MainFrm.PortName <> "") Then
-                            CmbBx_ComPort.SelectedItem = MainFrm.PortName
+                        If (InStr(PortStringArr(i), MainFrm_D500.PortName) <> 0) And (MainFrm_D500.PortName <> "") Then
+                            CmbBx_ComPort.SelectedItem = MainFrm_D500.PortName
                             Exit For
                         Else
                             CmbBx_ComPort.SelectedIndex = 0
@@ -124,9 +128,9 @@ Public Class ConFrm
                     Next
                 End If
                 '--------------------------------------------------
-                CmbBx_Baud.SelectedItem = MainFrm.BaudSet.ToString()
+                CmbBx_Baud.SelectedItem = MainFrm_D500.BaudSet.ToString()
                 '--------------------------------------------------
-                CmbBx_Parity.SelectedIndex = MainFrm.ParitySet
+                CmbBx_Parity.SelectedIndex = MainFrm_D500.ParitySet
             Catch ex As Exception
             End Try
         End If
@@ -210,7 +214,7 @@ Public Class ConFrm
         ' from changing the type, but SetSelectEnable and the Scada box reset still run on both
         ' events.
         If RdBtn_Serial.Checked = True Then
-            MainFrm.ConnectType = 0
+            MainFrm_D500.ConnectType = 0
             My.Settings.ConType_UsrSet = 0
             ConnectionSelection = 0
             InitSrlFrmVars()
@@ -229,7 +233,7 @@ Public Class ConFrm
 
     Private Sub RdBtn_Network_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdBtn_Network.CheckedChanged
         If RdBtn_Network.Checked = True Then
-            MainFrm.ConnectType = 1
+            MainFrm_D500.ConnectType = 1
             My.Settings.ConType_UsrSet = 1
             ConnectionSelection = 1
         End If
@@ -240,7 +244,7 @@ Public Class ConFrm
     End Sub
     Private Sub RdBtn_Usb_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdBtn_Usb.CheckedChanged
         If RdBtn_Usb.Checked = True Then
-            MainFrm.ConnectType = 2
+            MainFrm_D500.ConnectType = 2
             My.Settings.ConType_UsrSet = 2
             ConnectionSelection = 2
         End If
@@ -251,7 +255,7 @@ Public Class ConFrm
     End Sub
     Private Sub Btn_Connect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Connect.Click
         ' Set before any connect path runs, including attempts that fail.
-        MainFrm.FirstTimeDataReady = True
+        MainFrm_D500.FirstTimeDataReady = True
         ' Dispatches on the ConnectionDataPack.ConnectionType codes. Scada (2) goes through
         ' TcpIpConnect, which picks the local endpoint from ConnectionSelection.
         Select Case MBVariable.ConnectionDataPack.ConnectionType
@@ -266,24 +270,24 @@ Public Class ConFrm
         End Select
         '-------------------------------------------------------------------
         If Me.ChckBox_ScadaCancel.Checked = True Then
-            MainFrm.bool_ScadaDataCancel = False
+            MainFrm_D500.bool_ScadaDataCancel = False
         Else
-            MainFrm.bool_ScadaDataCancel = True
+            MainFrm_D500.bool_ScadaDataCancel = True
         End If
         '-------------------------------------------------------------------
-        MainFrm.ScanModeActive = False
+        MainFrm_D500.ScanModeActive = False
         '-------------------------------------------------------------------
     End Sub
     Private Sub Btn_Disconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Disconnect.Click
         ' The polling timer is stopped before the link is closed, so no poll starts on a link
         ' being torn down.
-        If MainFrm.PollingTimer.Enabled = True Then
-            MainFrm.PollingTimer.Stop()
-            MainFrm.PollingTimer.Enabled = False
+        If MainFrm_D500.PollingTimer.Enabled = True Then
+            MainFrm_D500.PollingTimer.Stop()
+            MainFrm_D500.PollingTimer.Enabled = False
         End If
-        ' Dispatches on MainFrm.ConnectType. Scada shares ConnectType 1, so it also closes through
+        ' Dispatches on MainFrm_D500.ConnectType. Scada shares ConnectType 1, so it also closes through
         ' TcpIpClosing.
-        Select Case MainFrm.ConnectType
+        Select Case MainFrm_D500.ConnectType
             Case 0  'Serial Port Communication Type
                 SerPortClosing()
             Case 1  'Network Connection Type
@@ -296,13 +300,13 @@ Public Class ConFrm
         '-------------------------------------------------------------------
     End Sub
     ''' <summary>
-    ''' Shows an OK/Cancel warning when MainFrm.DeviceType is 2 and DevTypInfo(2) is below 22.
+    ''' Shows an OK/Cancel warning when MainFrm_D500.DeviceType is 2 and DevTypInfo(2) is below 22.
     ''' </summary>
     Public Function VersionControl() As Boolean
 
         VersionControl = True
 
-        If MainFrm.DeviceType = 2 Then
+        If MainFrm_D500.DeviceType = 2 Then
             If DevTypInfo(2) < 22 Then
                 MsgBox("Device firmware version is not compatible Rainbow Plus version. If you are continue some parameters won't mismatch !", MsgBoxStyle.OkCancel, MsgBxPrgTitleStr)
                 VersionControl = False
@@ -332,9 +336,9 @@ Public Class ConFrm
                 .Open()
             End With
             '------------------------------------------------
-            MainFrm.PortName = MBSerPort.PortName
-            MainFrm.BaudSet = MBSerPort.BaudRate
-            MainFrm.ParitySet = MBSerPort.Parity
+            MainFrm_D500.PortName = MBSerPort.PortName
+            MainFrm_D500.BaudSet = MBSerPort.BaudRate
+            MainFrm_D500.ParitySet = MBSerPort.Parity
             ' Saved only after Open succeeds. The failure path stores an empty name, 9600 baud and
             ' parity 0 instead.
             SaveSerStringSettings()
@@ -362,9 +366,9 @@ Public Class ConFrm
             ' Because an empty port name is saved, the next InitSrlFrmVars falls back to the first
             ' listed port.
             MBVariable.ConnectStatus = False
-            MainFrm.PortName = ""
-            MainFrm.BaudSet = 9600
-            MainFrm.ParitySet = 0
+            MainFrm_D500.PortName = ""
+            MainFrm_D500.BaudSet = 9600
+            MainFrm_D500.ParitySet = 0
             SaveSerStringSettings()
             GrpBx_Serail.Enabled = True
         End Try
@@ -379,7 +383,7 @@ Public Class ConFrm
         '------------------------------------------------
         If ConnectStatus = True Then
             Dim DeviceSt As String
-            DeviceSt = MainFrm.FindDevice()
+            DeviceSt = MainFrm_D500.FindDevice()
             TlStrpStsLbl_ConStatus.Text = TlStrpStsLbl_ConStatus.Text & Space(5) & DeviceSt
 
             ' InStr returns a position, or 0 when the text is absent. Or-ing the positions gives a
@@ -387,18 +391,18 @@ Public Class ConFrm
             If InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509") Then
                 VersionControl()
                 '--------------------------
-                MainFrm.ChckBx_Cnfg_Rs485Enb.Enabled = False
-                MainFrm.CmbBx_Cnfg_Rs485_Baud.Enabled = False
-                MainFrm.NumUpDwn_Cnfg_ModBusAdr.Enabled = False
-                MainFrm.BtMdTlStrpMnItm.Enabled = False
-                MainFrm.ChckBx_Cnfg_EthrntEnb.Enabled = True
+                MainFrm_D500.ChckBx_Cnfg_Rs485Enb.Enabled = False
+                MainFrm_D500.CmbBx_Cnfg_Rs485_Baud.Enabled = False
+                MainFrm_D500.NumUpDwn_Cnfg_ModBusAdr.Enabled = False
+                MainFrm_D500.BtMdTlStrpMnItm.Enabled = False
+                MainFrm_D500.ChckBx_Cnfg_EthrntEnb.Enabled = True
                 '-------------------------
                 SetMainFrmBtn()
                 '-------------------------
-                MainFrm.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
-                MainFrm.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
+                MainFrm_D500.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
+                MainFrm_D500.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
                 ' CnctTypImg is indexed by connection type minus one: 0 serial, 1 TCP/IP, 2 USB.
-                MainFrm.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(1 - 1)
+                MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(1 - 1)
                 ' Closing raises FormClosing. That handler copies the active type's controls back
                 ' into MBSlvAddrVar, MBRqstRptVar and MBPollTimeVar and saves all settings.
                 Me.Close()
@@ -407,15 +411,15 @@ Public Class ConFrm
                 ' main-form actions cleared.
                 ClrMainFrmBtn()
                 '-------------------------
-                MainFrm.ChckBx_Cnfg_Rs485Enb.Enabled = True
-                MainFrm.CmbBx_Cnfg_Rs485_Baud.Enabled = True
-                MainFrm.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
+                MainFrm_D500.ChckBx_Cnfg_Rs485Enb.Enabled = True
+                MainFrm_D500.CmbBx_Cnfg_Rs485_Baud.Enabled = True
+                MainFrm_D500.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
                 '-------------------------
-                MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+                MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
             End If
         Else
             ClrMainFrmBtn()
-            MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+            MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
         End If
     End Sub
     Public Sub TcpIpConnect()
@@ -429,14 +433,14 @@ Public Class ConFrm
         ' ConnectionSelection 3 (Scada) targets the local host on port 502 with the Scada scan
         ' interval. Otherwise the address, port and interval come from the TCP/IP group.
         If ConnectionSelection = 3 Then
-            MainFrm.isOverScada = True
+            MainFrm_D500.isOverScada = True
             '------------------------------------------------
             MBTcpAddrStr = "127.0.0.1"
             MBPollTimeVar = Nm_ScadaScan.Value
             MBTcpPortNo = 502
             '------------------------------------------------
         Else
-            MainFrm.isOverScada = False
+            MainFrm_D500.isOverScada = False
             '------------------------------------------------
             MBTcpAddrStr = TxtBx_ConMngr_MbIpAdr.Text
             MBPollTimeVar = NumUpDwn_ScnInterval_Tcp.Value
@@ -463,7 +467,7 @@ Public Class ConFrm
                 ' The timing list is cleared before the first request of this connection.
                 MBVariable.TCPPackageTimingList.Clear()
                 Dim DeviceSt As String
-                DeviceSt = MainFrm.FindDevice()
+                DeviceSt = MainFrm_D500.FindDevice()
                 TlStrpStsLbl_ConStatus.Text = TlStrpStsLbl_ConStatus.Text & Space(5) & DeviceSt
 
                 ' Same four device codes as the serial path. Otherwise the link stays up,
@@ -473,24 +477,24 @@ Public Class ConFrm
                     '--------------------------
                     SetMainFrmBtn()
                     '------------------------------------------------
-                    MainFrm.BtMdTlStrpMnItm.Enabled = False
-                    MainFrm.NumUpDwn_Cnfg_ModBusAdr.Enabled = False
-                    MainFrm.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = False
-                    MainFrm.ChckBx_Cnfg_EthrntEnb.Enabled = False
+                    MainFrm_D500.BtMdTlStrpMnItm.Enabled = False
+                    MainFrm_D500.NumUpDwn_Cnfg_ModBusAdr.Enabled = False
+                    MainFrm_D500.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = False
+                    MainFrm_D500.ChckBx_Cnfg_EthrntEnb.Enabled = False
                     '------------------------------------------------
-                    MainFrm.GrpBx_Cnfg_Comm_IPAdr.Enabled = False
-                    MainFrm.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
+                    MainFrm_D500.GrpBx_Cnfg_Comm_IPAdr.Enabled = False
+                    MainFrm_D500.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
                     '------------------------------------------------
-                    MainFrm.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(2 - 1)
+                    MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(2 - 1)
                     '------------------------------------------------
                     Me.Close()
                 Else
                     Me.ClrMainFrmBtn()
-                    MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+                    MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
                 End If
             Else
                 Me.ClrMainFrmBtn()
-                MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+                MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
             End If
         Else
             MsgBox(MsgBxSt, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr & " Tcp Connection")
@@ -502,7 +506,7 @@ Public Class ConFrm
             Btn_Disconnect.Enabled = False
             ClrMainFrmBtn()
             GrpBx_Network.Enabled = True
-            MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+            MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
         End If
 
     End Sub
@@ -527,7 +531,7 @@ Public Class ConFrm
             ChckBox_ScadaCancel.Enabled = False
             If ConnectStatus = True Then
                 Dim DeviceSt As String
-                DeviceSt = MainFrm.FindDevice()
+                DeviceSt = MainFrm_D500.FindDevice()
                 TlStrpStsLbl_ConStatus.Text = TlStrpStsLbl_ConStatus.Text & Space(5) & DeviceSt
 
                 ' USB also accepts D545, which the serial and TCP/IP paths do not.
@@ -537,16 +541,16 @@ Public Class ConFrm
                     '--------------------------
                     SetMainFrmBtn()
                     '-----------------------------
-                    MainFrm.BtMdTlStrpMnItm.Enabled = True
-                    MainFrm.ChckBx_Cnfg_EthrntEnb.Enabled = True
+                    MainFrm_D500.BtMdTlStrpMnItm.Enabled = True
+                    MainFrm_D500.ChckBx_Cnfg_EthrntEnb.Enabled = True
                     '-----------------------------
-                    MainFrm.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
-                    MainFrm.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
-                    MainFrm.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(3 - 1)
+                    MainFrm_D500.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
+                    MainFrm_D500.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
+                    MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(3 - 1)
                 Else
                     Me.ClrMainFrmBtn()
-                    MainFrm.BtMdTlStrpMnItm.Enabled = False
-                    MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+                    MainFrm_D500.BtMdTlStrpMnItm.Enabled = False
+                    MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
                 End If
             End If
             GrpBx_Usb.Enabled = False
@@ -559,20 +563,20 @@ Public Class ConFrm
             Btn_Connect.Enabled = True
             Btn_Disconnect.Enabled = False
             ClrMainFrmBtn()
-            MainFrm.BtMdTlStrpMnItm.Enabled = False
+            MainFrm_D500.BtMdTlStrpMnItm.Enabled = False
             GrpBx_Usb.Enabled = True
-            MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+            MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
         End If
     End Sub
     ''' <summary>
-    ''' Persists what MainFrm holds, so callers must update MainFrm first.
+    ''' Persists what MainFrm_D500 holds, so callers must update MainFrm_D500 first.
     ''' </summary>
     Private Sub SaveSerStringSettings()
-        My.Settings.PortName_UsrSet = MainFrm.PortName
+        My.Settings.PortName_UsrSet = MainFrm_D500.PortName
         '------------------------------------------------------------------
-        My.Settings.BaudRt_UsrSet = MainFrm.BaudSet
+        My.Settings.BaudRt_UsrSet = MainFrm_D500.BaudSet
         '------------------------------------------------------------------
-        My.Settings.Parity_UsrSet = MainFrm.ParitySet
+        My.Settings.Parity_UsrSet = MainFrm_D500.ParitySet
         '------------------------------------------------------------------
     End Sub
     ''' <summary>
@@ -660,16 +664,16 @@ Public Class ConFrm
         Try
             If PortStringArr.Length > 0 Then
                 For i = 0 To PortStringArr.Length - 1
-                    If (InStr(PortStringArr(i), MainFrm.PortName) <> 0) And (MainFrm.PortName <> "") Then
-                        CmbBx_ComPort.SelectedItem = MainFrm.PortName
+                    If (InStr(PortStringArr(i), MainFrm_D500.PortName) <> 0) And (MainFrm_D500.PortName <> "") Then
+                        CmbBx_ComPort.SelectedItem = MainFrm_D500.PortName
                         Exit For
                     Else
                         CmbBx_ComPort.SelectedIndex = 0
                     End If
                 Next
             End If
-            CmbBx_Baud.SelectedItem = MainFrm.BaudSet.ToString()
-            CmbBx_Parity.SelectedIndex = MainFrm.ParitySet
+            CmbBx_Baud.SelectedItem = MainFrm_D500.BaudSet.ToString()
+            CmbBx_Parity.SelectedIndex = MainFrm_D500.ParitySet
         Catch ex As Exception
 
         End Try
@@ -683,13 +687,13 @@ Public Class ConFrm
         MBVariable.ConnectStatus = False
         GrpBx_Serail.Enabled = True
         '------------------------------------------------
-        MainFrm.ChckBx_Cnfg_Rs485Enb.Enabled = True
-        MainFrm.CmbBx_Cnfg_Rs485_Baud.Enabled = True
-        MainFrm.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
+        MainFrm_D500.ChckBx_Cnfg_Rs485Enb.Enabled = True
+        MainFrm_D500.CmbBx_Cnfg_Rs485_Baud.Enabled = True
+        MainFrm_D500.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
         '------------------------------------------------
         ClrMainFrmBtn()
         '------------------------------------------------
-        MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+        MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
     End Sub
     '------------------------------------------------
     Public Sub TcpIpClosing()
@@ -709,13 +713,13 @@ Public Class ConFrm
         '------------------------------------------------
         TlStrpStsLbl_ConStatus.Text = "No Connection !"
         '------------------------------------------------
-        MainFrm.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
-        MainFrm.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = True
-        MainFrm.ChckBx_Cnfg_EthrntEnb.Enabled = True
-        MainFrm.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
-        MainFrm.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
+        MainFrm_D500.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
+        MainFrm_D500.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = True
+        MainFrm_D500.ChckBx_Cnfg_EthrntEnb.Enabled = True
+        MainFrm_D500.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
+        MainFrm_D500.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
         '------------------------------------------------
-        MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+        MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
     End Sub
     '------------------------------------------------
     Public Sub UsbClosing()
@@ -736,10 +740,10 @@ Public Class ConFrm
         '------------------------------------------------
         TlStrpStsLbl_ConStatus.Text = "No Connection !"
         '------------------------------------------------
-        MainFrm.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
-        MainFrm.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
+        MainFrm_D500.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
+        MainFrm_D500.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
         '------------------------------------------------
-        MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+        MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
     End Sub
     '------------------------------------------------
     Private Function ConStr() As String
@@ -767,12 +771,12 @@ Public Class ConFrm
         Return _ComStr
     End Function
     Public Sub SetMainFrmBtn()
-        MainFrm.Btn_RdFrmDev.Enabled = True
-        MainFrm.Btn_Scd_Evnt_Read.Enabled = True
-        ' Write to device stays disabled for devices that MainFrm reports as not writeable.
-        If MainFrm.DeviceIsWriteable Then MainFrm.Btn_WrToDev.Enabled = True
+        MainFrm_D500.Btn_RdFrmDev.Enabled = True
+        MainFrm_D500.Btn_Scd_Evnt_Read.Enabled = True
+        ' Write to device stays disabled for devices that MainFrm_D500 reports as not writeable.
+        If MainFrm_D500.DeviceIsWriteable Then MainFrm_D500.Btn_WrToDev.Enabled = True
         '-------------------------------------------
-        MainFrm.SetClrCntrsRstBtn(True)
+        MainFrm_D500.SetClrCntrsRstBtn(True)
         '-------------------------------------------
 
     End Sub
@@ -781,18 +785,18 @@ Public Class ConFrm
     ''' three status LEDs to PrgStsLedImg(0).
     ''' </summary>
     Public Sub ClrMainFrmBtn()
-        MainFrm.Btn_RdFrmDev.Enabled = False
-        MainFrm.Btn_Scd_Evnt_Read.Enabled = False
-        MainFrm.Btn_WrToDev.Enabled = False
-        MainFrm.BtMdTlStrpMnItm.Enabled = False
+        MainFrm_D500.Btn_RdFrmDev.Enabled = False
+        MainFrm_D500.Btn_Scd_Evnt_Read.Enabled = False
+        MainFrm_D500.Btn_WrToDev.Enabled = False
+        MainFrm_D500.BtMdTlStrpMnItm.Enabled = False
         '-------------------------------------------
-        MainFrm.SetClrCntrsRstBtn(False)
+        MainFrm_D500.SetClrCntrsRstBtn(False)
         '-------------------------------------------
-        MainFrm.GrpBx_Gnrl_KeyBrd.Enabled = False : SimButEnb = False
+        MainFrm_D500.GrpBx_Gnrl_KeyBrd.Enabled = False : SimButEnb = False
         '-------------------------------------------
-        MainFrm.TlStrpLbl2_ConSts.BackgroundImage = PrgStsLedImg(0)
-        MainFrm.TlStrpLbl4_ConSts.BackgroundImage = PrgStsLedImg(0)
-        MainFrm.TlStrpLbl6_ConSts.BackgroundImage = PrgStsLedImg(0)
+        MainFrm_D500.TlStrpLbl2_ConSts.BackgroundImage = PrgStsLedImg(0)
+        MainFrm_D500.TlStrpLbl4_ConSts.BackgroundImage = PrgStsLedImg(0)
+        MainFrm_D500.TlStrpLbl6_ConSts.BackgroundImage = PrgStsLedImg(0)
     End Sub
 
     Private Sub RdBtn_Scada_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdBtn_Scada.CheckedChanged
@@ -800,7 +804,7 @@ Public Class ConFrm
             ' Scada goes over the network path, so ConnectType is 1, the same as TCP/IP. The
             ' stored setting and ConnectionSelection use 3 so that TcpIpConnect can tell the two
             ' apart.
-            MainFrm.ConnectType = 1
+            MainFrm_D500.ConnectType = 1
             My.Settings.ConType_UsrSet = 3
             ConnectionSelection = 3
         End If
@@ -850,7 +854,7 @@ Public Class ConFrm
             NumUpDwn_TimeOut_Scada.Enabled = False
             If ConnectStatus = True Then
                 Dim DeviceSt As String
-                DeviceSt = MainFrm.FindDevice()
+                DeviceSt = MainFrm_D500.FindDevice()
                 TlStrpStsLbl_ConStatus.Text = TlStrpStsLbl_ConStatus.Text & Space(5) & DeviceSt
 
                 If InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509") Then
@@ -858,24 +862,24 @@ Public Class ConFrm
                     '--------------------------
                     SetMainFrmBtn()
                     '------------------------------------------------
-                    MainFrm.BtMdTlStrpMnItm.Enabled = False
-                    MainFrm.NumUpDwn_Cnfg_ModBusAdr.Enabled = False
-                    MainFrm.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = False
-                    MainFrm.ChckBx_Cnfg_EthrntEnb.Enabled = False
+                    MainFrm_D500.BtMdTlStrpMnItm.Enabled = False
+                    MainFrm_D500.NumUpDwn_Cnfg_ModBusAdr.Enabled = False
+                    MainFrm_D500.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = False
+                    MainFrm_D500.ChckBx_Cnfg_EthrntEnb.Enabled = False
                     '------------------------------------------------
-                    MainFrm.GrpBx_Cnfg_Comm_IPAdr.Enabled = False
-                    MainFrm.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
+                    MainFrm_D500.GrpBx_Cnfg_Comm_IPAdr.Enabled = False
+                    MainFrm_D500.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
                     '------------------------------------------------
-                    MainFrm.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(2 - 1)
+                    MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(2 - 1)
                     '------------------------------------------------
                     Me.Close()
                 Else
                     Me.ClrMainFrmBtn()
-                    MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+                    MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
                 End If
             Else
                 Me.ClrMainFrmBtn()
-                MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+                MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
             End If
         Else
             MsgBox(MsgBxSt, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr & " Scada Connection")
@@ -887,7 +891,7 @@ Public Class ConFrm
             Btn_Disconnect.Enabled = False
             ClrMainFrmBtn()
             GrpBx_Scada.Enabled = True
-            MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+            MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
         End If
     End Sub
     Private Sub ScadaConnection_Close()
@@ -911,13 +915,13 @@ Public Class ConFrm
         '------------------------------------------------
         TlStrpStsLbl_ConStatus.Text = "No Connection !"
         '------------------------------------------------
-        MainFrm.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
-        MainFrm.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = True
-        MainFrm.ChckBx_Cnfg_EthrntEnb.Enabled = True
-        MainFrm.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
-        MainFrm.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
+        MainFrm_D500.NumUpDwn_Cnfg_ModBusAdr.Enabled = True
+        MainFrm_D500.NumUpDwn_Cnfg_ModBusTcpPort.Enabled = True
+        MainFrm_D500.ChckBx_Cnfg_EthrntEnb.Enabled = True
+        MainFrm_D500.GrpBx_Cnfg_Comm_IPAdr.Enabled = True
+        MainFrm_D500.GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
         '------------------------------------------------
-        MainFrm.TlStrpLbl_CnctType.BackgroundImage = Nothing
+        MainFrm_D500.TlStrpLbl_CnctType.BackgroundImage = Nothing
     End Sub
 
     Private Sub InitScadaFromVariables()

@@ -660,21 +660,20 @@ Partial Public Class NewForm
 
     Sub Remote_Connect()
         Select Case ConnectionDataPack.ConnectionType
-            Case ConnectionType_XC.TCP_Connection
+            Case ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
 
-            Case ConnectionType_XC.SCADA_Connection
+            Case ConnectionTypes.SCADA
                 Remote_SCADA_Connect()
 
-            Case ConnectionType_XC.USB_Connection
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
 
-            ' A modem connection and unknown types fall through with no connect or button change.
-            Case ConnectionType_XC.Modem_Connection
-
-            Case ConnectionType_XC.Serial_Connection
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
 
+            ' Unknown types (the connection types hold no modem) fall through with no connect or
+            ' button change.
             Case Else
 
         End Select

@@ -47,6 +47,10 @@ Public Class SenderChart_Glb_DK
     Private _senderTable(8, 15, 1) As Int32
     Private Is_CapTblCmb_Val_Change As Boolean = False
     ''' <summary>
+    ''' Off: load and language errors are swallowed, as in the sibling editors.
+    ''' </summary>
+    Private ShowDebugMsgs As Boolean = False
+    ''' <summary>
     ''' Must be set before the form loads, because it picks both the page and the unit scheme.
     ''' </summary>
     Public Property getSenderPgIdx() As Int32

@@ -1,0 +1,111 @@
+Namespace D9001D
+''' <summary>
+''' Upload Logo dialog. The windows create it, show it modally and keep it in MBVariable.FrmLogo.
+''' A picked picture is reduced to the device's 128 x 64 one-bit screen in Logo (DT_Logo), whose
+''' GLCD_MEMORY.MemBuff (8 byte rows x 128 columns) is what goes to the device.
+''' </summary>
+Public Class frmLogo
+
+    ''' <summary>
+    ''' The picked logo. It stays empty until a picture is loaded.
+    ''' </summary>
+    Public Logo As New Global.DT_Logo.DT_Logo
+    Private LogoImage As Bitmap = Nothing
+
+    ''' <summary>
+    ''' Reads a picture file, scales it to 128 x 64 and keeps every pixel darker than the threshold.
+    ''' </summary>
+    Public Sub LoadLogoImage(ByVal FileName As String)
+        Using tmpImg As Image = Image.FromFile(FileName)
+            LogoImage = New Bitmap(tmpImg, 128, 64)
+        End Using
+        ConvertLogoImage()
+    End Sub
+
+    ''' <summary>
+    ''' Builds Logo from LogoImage. DT_Logo counts Y from the bottom of the screen, so picture row 0
+    ''' (the top) is Y = 63.
+    ''' </summary>
+    Private Sub ConvertLogoImage()
+        Dim px As Integer, py As Integer
+        Dim PxClr As Color
+        Dim GryVal As Integer
+
+        Logo.GLCD_MEMORY.ClearAllMemory()
+        Logo.GLCD_MEMORY.RGB_Hysteresis_Value = CInt(NumUpDwn_Logo_Threshold.Value)
+        If LogoImage Is Nothing Then
+            DrawLogo()
+            Exit Sub
+        End If
+        For px = 0 To 127
+            For py = 0 To 63
+                PxClr = LogoImage.GetPixel(px, py)
+                GryVal = (CInt(PxClr.R) + CInt(PxClr.G) + CInt(PxClr.B)) \ 3
+                ' A transparent pixel is background.
+                If PxClr.A < 128 Then GryVal = 255
+                Logo.Set_Pixel(CByte(px), CByte(63 - py), CByte(GryVal))
+            Next
+        Next
+        DrawLogo()
+    End Sub
+
+    ''' <summary>
+    ''' Shows MemBuff itself, so the preview is what would be sent.
+    ''' </summary>
+    Private Sub DrawLogo()
+        Dim Prvw As New Bitmap(128, 64)
+        Dim px As Integer, Y As Integer
+        For px = 0 To 127
+            For Y = 0 To 63
+                If (Logo.GLCD_MEMORY.MemBuff(7 - (Y \ 8), px) And (128 >> (Y Mod 8))) <> 0 Then
+                    Prvw.SetPixel(px, 63 - Y, Color.Black)
+                Else
+                    Prvw.SetPixel(px, 63 - Y, Color.White)
+                End If
+            Next
+        Next
+        If PicBx_Logo.Image IsNot Nothing Then PicBx_Logo.Image.Dispose()
+        PicBx_Logo.Image = Prvw
+    End Sub
+
+    Private Sub frmLogo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ChangeComponentLanguage()
+        DrawLogo()
+    End Sub
+
+    Private Sub Btn_Logo_Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Logo_Open.Click
+        Try
+            If OpnFlDlg_Logo.ShowDialog() = DialogResult.OK Then
+                LoadLogoImage(OpnFlDlg_Logo.FileName)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    Private Sub NumUpDwn_Logo_Threshold_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_Logo_Threshold.ValueChanged
+        ConvertLogoImage()
+    End Sub
+
+    Private Sub Btn_Logo_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Logo_OK.Click
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub Btn_Logo_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Logo_Cancel.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ChangeComponentLanguage()
+        Try
+            Me.Text = MainControlModule.languageDict("UploadLogo")
+            Me.Btn_Logo_OK.Text = MainControlModule.languageDict("OK")
+            Me.Btn_Logo_Cancel.Text = MainControlModule.languageDict("Cancel")
+        Catch ex As Exception
+            If False Then 'setting true will give you an error msg
+                MessageBox.Show("frmLogo/ChangeComponentLanguage() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        End Try
+    End Sub
+End Class
+End Namespace
