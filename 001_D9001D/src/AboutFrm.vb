@@ -11,7 +11,12 @@ Public Class AboutFrm
         Catch ex As Exception
             ' Without a loaded language the designer's caption stays.
         End Try
-        Me.Lbl_About_Product.Text = My.Application.Info.Title
+        ' An assembly without a title attribute shows its name.
+        If My.Application.Info.Title <> "" Then
+            Me.Lbl_About_Product.Text = My.Application.Info.Title
+        Else
+            Me.Lbl_About_Product.Text = My.Application.Info.AssemblyName
+        End If
         Me.Lbl_About_Version.Text = My.Application.Info.Version.ToString()
         Me.Lbl_About_Copyright.Text = My.Application.Info.Copyright
         Me.Lbl_About_Company.Text = My.Application.Info.CompanyName

@@ -7,8 +7,9 @@ Public Class MediaPlayerForm
     End Sub
 
     Private Sub MediaPlayerForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Application.Exit closes every open form, so closing this window ends the whole tool.
-        Application.Exit()
+        ' Application.Exit closes every open form, so closing this window ends the whole tool. The
+        ' closing that Application.Exit itself causes does not call it again (Mono would recurse).
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 End Class
 End Namespace
