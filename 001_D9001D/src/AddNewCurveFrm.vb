@@ -77,8 +77,8 @@ Public Class AddNewCurveFrm
 
     ''' <summary>
     ''' Appends one SensorType to the file. An existing SensorType is copied for the layout, so the
-    ''' new entry has the same elements as the others: its first three values are number, name
-    ''' (Text) and type, and its Values hold 16 points of (number, X, Y).
+    ''' new entry has the same elements as the others: its first three values are number, name and
+    ''' type (the columns the loader reads), and its Values hold 16 points of (number, ohm, value).
     ''' </summary>
     Private Sub SaveCurveToXML(ByVal SndNo As Integer, ByVal CurveName As String)
         Dim locationPath As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
@@ -117,7 +117,7 @@ Public Class AddNewCurveFrm
                 If chld.NodeType = XmlNodeType.Element And chld.Name <> "Values" Then leafs.Add(chld)
             Next
             If leafs.Count > 0 Then leafs(0).InnerText = SndNo.ToString()
-            newNode.SelectSingleNode("Text").InnerText = CurveName
+            If leafs.Count > 1 Then leafs(1).InnerText = CurveName
             If leafs.Count > 2 Then leafs(2).InnerText = _sndTyp.ToString()
             valuesNode = newNode.SelectSingleNode("Values")
             For y = 0 To 15
@@ -127,14 +127,14 @@ Public Class AddNewCurveFrm
         Else
             newNode = xmlDoc.CreateElement("SensorType")
             AddXmlValue(xmlDoc, newNode, "No", SndNo.ToString())
-            AddXmlValue(xmlDoc, newNode, "Text", CurveName)
+            AddXmlValue(xmlDoc, newNode, "Name", CurveName)
             AddXmlValue(xmlDoc, newNode, "Type", _sndTyp.ToString())
             valuesNode = newNode.AppendChild(xmlDoc.CreateElement("Values"))
             For y = 0 To 15
-                Dim pointNode As XmlNode = valuesNode.AppendChild(xmlDoc.CreateElement("Value"))
-                AddXmlValue(xmlDoc, pointNode, "No", (y + 1).ToString())
-                AddXmlValue(xmlDoc, pointNode, "X", CInt(_resVal(y)).ToString())
-                AddXmlValue(xmlDoc, pointNode, "Y", CInt(_phyVal(y)).ToString())
+                Dim pointNode As XmlNode = valuesNode.AppendChild(xmlDoc.CreateElement("Point"))
+                AddXmlValue(xmlDoc, pointNode, "No", y.ToString())
+                AddXmlValue(xmlDoc, pointNode, "Key", CInt(_resVal(y)).ToString())
+                AddXmlValue(xmlDoc, pointNode, "Value", CInt(_phyVal(y)).ToString())
             Next
         End If
         rootNode.AppendChild(newNode)
