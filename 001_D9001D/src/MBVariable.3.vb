@@ -1212,7 +1212,7 @@ Partial Module MBVariable
         ' 3000 ms ping timeout.
         Const timeout As Integer = &HBB8
 
-        Dim MainWebSite As String = "www.milliyet.com.tr"
+        Dim MainWebSite As String = My.Settings.InternetCheckHost
 
         '  this function creates a ping to a well known IP or domain to see if he actually has access to the net  
         Dim MyPing As New Net.NetworkInformation.Ping()

@@ -874,6 +874,18 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("www.milliyet.com.tr")>  _
+        Public Property InternetCheckHost() As String
+            Get
+                Return CType(Me("InternetCheckHost"),String)
+            End Get
+            Set
+                Me("InternetCheckHost") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("ftp://upgrade.example:2123")>  _
         Public Property UpgradeServer() As String
             Get
