@@ -28,6 +28,7 @@ Public Module PlainLayout
 
         Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
         frm.SuspendLayout()
+        frm.ClientSize = New Size(1024, 720)
         frm.Controls.Add(flow)
         Dim strips = created.OfType(Of ToolStrip)().ToList()
         Dim tabControls = created.OfType(Of TabControl)().ToList()

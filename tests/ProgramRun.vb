@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Reflection
+
+' What the tests of the program share: the device stand-in as a process, the program's own
+' start (language and sensor files), and the message boxes the program's code raises, which are
+' answered and recorded so that a test can read what the code said.
+Public Module ProgramRun
+
+    Private ReadOnly Here As String = Path.GetDirectoryName(GetType(ProgramRun).Assembly.Location)
+
+    ''' <summary>Starts the device stand-in serving the type code on a free port of 127.0.0.1.</summary>
+    Public Function StartDevice(ByVal typeCode As Integer, ByRef port As Integer, Optional ByVal valuesFile As String = Nothing) As Process
+        Dim probe As New TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim exe As String = Path.GetFullPath(Path.Combine(Here, "..", "..", "..", "..", "stubs", "DeviceStandIn", "bin", "Debug", "net48", "DeviceStandIn.exe"))
+        Dim args As String = exe & " --port " & port & " --type " & typeCode & If(valuesFile Is Nothing, "", " --values " & valuesFile)
+        Dim device As Process = Process.Start(New ProcessStartInfo("mono", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        device.StandardOutput.ReadLine()   ' the line it prints once it listens
+        Return device
+    End Function
+
+    ''' <summary>Runs the program's own OnInitialize (language dictionary, sensor files, log file) without the splash screen.</summary>
+    Public Function InitializeProgram() As Boolean
+        Dim app As New Global.My.MyApplication
+        Dim init As MethodInfo = GetType(Global.My.MyApplication).GetMethod("OnInitialize", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return CBool(init.Invoke(app, New Object() {New ObjectModel.ReadOnlyCollection(Of String)(New List(Of String) From {"/nosplash"})}))
+    End Function
+
+    ''' <summary>
+    ''' Runs an action of the program's code; every message box it raises meanwhile is answered
+    ''' with its first button, and its text is handed back.
+    ''' </summary>
+    Public Function MessagesDuring(ByVal action As Action) As List(Of String)
+        Dim said As New List(Of String)
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If f.GetType().Name.Contains("MessageBox") Then
+                                            said.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                            f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Stop()
+        End Try
+        Return said
+    End Function
+
+    ''' <summary>Lets the message loop run the windows' timers and events for a while.</summary>
+    Public Sub Pump(ByVal milliseconds As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>The control of that name on a window, wherever it sits.</summary>
+    Public Function Find(Of T As Control)(ByVal frm As Control, ByVal name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+End Module
