@@ -9,10 +9,19 @@ Public Class FilePaths
     Public Shared path_ListUpdatedDevices As String = path_Execute_Folder & "\FakeDeviceOps\ListUpdatedDevices.csv"
     ''' <summary>
     ''' Server copies are FTP URLs with an explicit port, separate from the local folder. The
-    ''' server part (scheme, host and port) is the UpgradeServer setting.
+    ''' server part (scheme, host and port) is the UpgradeServer setting, read at each use, so a
+    ''' changed setting serves the next synchronisation.
     ''' </summary>
-    Public Shared path_ListAllDevicesServer As String = My.Settings.UpgradeServer & "/LogFiles/ListAllDevices.csv"
-    Public Shared path_ListUpdatedDevicesServer As String = My.Settings.UpgradeServer & "/LogFiles/ListUpdatedDevices.csv"
+    Public Shared ReadOnly Property path_ListAllDevicesServer As String
+        Get
+            Return My.Settings.UpgradeServer & "/LogFiles/ListAllDevices.csv"
+        End Get
+    End Property
+    Public Shared ReadOnly Property path_ListUpdatedDevicesServer As String
+        Get
+            Return My.Settings.UpgradeServer & "/LogFiles/ListUpdatedDevices.csv"
+        End Get
+    End Property
     Public Shared path_ListRawDriveDevicesOnlyLocal As String = path_Execute_Folder & "\FakeDeviceOps\ListRawDriveDevicesOnlyLocal.csv"
     Public Shared path_VideoForManuelBootMode As String = path_Execute_Folder & "\FakeDeviceOps\ManuelBootMode.mp4"
     ''' <summary>

@@ -1670,9 +1670,10 @@ Partial Module MBVariable
     ''' <summary>
     ''' Polling stops before the socket is closed so the timer cannot start a new request on it.
     ''' ConnectStatus False makes every Once function return 0 until the link is opened again.
+    ''' The module's timer is Nothing until a window hands over its own.
     ''' </summary>
     Private Sub TCP_Perform_Connection_Close()
-        If MainControlModule.PollingTimer.Enabled Then
+        If MainControlModule.PollingTimer IsNot Nothing AndAlso MainControlModule.PollingTimer.Enabled Then
             MainControlModule.PollingTimer.Stop()
             MainControlModule.PollingTimer.Enabled = False
         End If

@@ -691,8 +691,8 @@ Partial Public Class frmMainConnection
     Private Sub Btn_Disconnect_Click(sender As Object, e As EventArgs) Handles Btn_Disconnect.Click
 
         ' Polling stops before the link is closed, so the timer starts no further read during the
-        ' close.
-        If PollingTimer.Enabled Then
+        ' close. A window that never handed its timer to the module leaves it Nothing.
+        If PollingTimer IsNot Nothing AndAlso PollingTimer.Enabled Then
             PollingTimer.Stop()
             PollingTimer.Enabled = False
         End If
