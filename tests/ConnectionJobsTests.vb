@@ -39,31 +39,6 @@ Public Class ConnectionJobsTests
         Pump(300)
     End Sub
 
-    ''' <summary>
-    ''' Runs an action; the file dialog or input box it shows gets the text typed in and its
-    ''' accept button pressed (Mono's dialogs are forms of their own).
-    ''' </summary>
-    Private Shared Sub Answering(ByVal typed As String, ByVal action As Action)
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        Dim ok As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" Or b.Text = "OK")
-                                        Dim box As Control = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                        If box Is Nothing Then box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-                                        If ok IsNot Nothing And box IsNot Nothing And f.Modal Then
-                                            box.Text = typed
-                                            ok.PerformClick()
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-        End Try
-    End Sub
-
     ''' <summary>A .prm file as ReadPrmFromFileDKM411 reads it: 3 header words, 4096 bytes, the sum of both.</summary>
     Private Shared Function PrmFile(ByVal typeCode As UShort) As String
         Dim name As String = Path.Combine(Path.GetTempPath(), "wtests_" & typeCode & ".prm")
@@ -76,27 +51,6 @@ Public Class ConnectionJobsTests
             w.Write(sum)
         End Using
         Return name
-    End Function
-
-    ''' <summary>The texts of the message boxes an action raises (Mono draws them, so they are read from the box).</summary>
-    Private Shared Function Said(ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim answer As New Timer With {.Interval = 100}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If f.GetType().Name = "MessageBoxForm" Then
-                                            texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
-                                            f.Close()
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-        End Try
-        Return texts
     End Function
 
     <Fact>
@@ -120,6 +74,7 @@ Public Class ConnectionJobsTests
         Dim closedPort As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
         probe.Stop()
         Assert.Empty(Said(Sub() ConnectTcp("127.0.0.1", closedPort)))
+        Assert.Equal(languageDict("NoConnection"), conn.TlStrpStsLbl_ConStatus.Text)
         Assert.False(ConnectStatus)
         Assert.True(conn.Visible)
         Assert.True(conn.Btn_Connect.Enabled)
@@ -263,3 +218,55 @@ Public Class ConnectionJobsTests
     End Sub
 
 End Class
+
+' The dialogs the jobs raise, answered as a user would (Mono's message boxes, file dialogs and
+' input boxes are forms of their own).
+Public Module DialogAnswers
+
+    ''' <summary>
+    ''' Runs an action; the file dialog or input box it shows gets the text typed in and its
+    ''' accept button pressed (Mono's dialogs are forms of their own).
+    ''' </summary>
+    Public Sub Answering(ByVal typed As String, ByVal action As Action)
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        Dim ok As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" Or b.Text = "OK")
+                                        Dim box As Control = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                        If box Is Nothing Then box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                        If ok IsNot Nothing And box IsNot Nothing And f.Modal Then
+                                            box.Text = typed
+                                            ok.PerformClick()
+                                        End If
+                                    Next
+                                End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>The texts of the message boxes an action raises (Mono draws them, so they are read from the box).</summary>
+    Public Function Said(ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If f.GetType().Name = "MessageBoxForm" Then
+                                            texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
+                                            f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Stop()
+        End Try
+        Return texts
+    End Function
+
+End Module
