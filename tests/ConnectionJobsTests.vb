@@ -202,6 +202,7 @@ Public Class ConnectionJobsTests
             Global.My.Settings.UpgradeServer = before
             ftp.Kill()
             Directory.Delete(served, True)
+            Directory.Delete(local, True)
         End Try
     End Sub
 

@@ -874,7 +874,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("www.milliyet.com.tr")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
         Public Property InternetCheckHost() As String
             Get
                 Return CType(Me("InternetCheckHost"),String)
@@ -886,7 +886,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("ftp://upgrade.example:2123")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://127.0.0.1:2123")>  _
         Public Property UpgradeServer() As String
             Get
                 Return CType(Me("UpgradeServer"),String)
