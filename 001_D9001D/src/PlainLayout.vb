@@ -7,7 +7,8 @@ Namespace D9001D
 ''' designer code that creates and places them. BuildDeclaredControls gives them their plainest
 ''' working view: every declared control is created under its own name, menu items go into the
 ''' window's menu strip, other strip items into its tool or status strip, tab pages into the tab
-''' control whose name they carry on, and all other controls flow in one scrolling panel.
+''' control whose name they carry on, and all other controls flow in one scrolling panel. As designer
+''' code, the compiler's constructor of each window calls its InitializeComponent.
 ''' </summary>
 Public Module PlainLayout
 
@@ -76,168 +77,133 @@ Public Module PlainLayout
 
 End Module
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrmm
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D100
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D101
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D102
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D200
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D200MK2
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D300
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D300MK2
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D470
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D500
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D500LiteMK2
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D500MK2
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D501
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D510
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D545
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D700MK2
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_D710
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class MainFrm_GB500
-    Public Sub New()
-        InitializeComponent()
-    End Sub
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
     End Sub
 End Class
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frmGlobalMain_DPR400
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
