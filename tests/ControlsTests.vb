@@ -31,3 +31,34 @@ Public Class ControlsTests
     End Sub
 
 End Class
+
+' Editing a logic gate: a double click on DK_AND opens its dialog, and what is confirmed there becomes
+' the gate's inputs and output.
+Public Class LogicGateTests
+
+    <Fact>
+    Public Sub AndGate_DoubleClickEditsInputsThroughItsDialog()
+        Dim gate As New DK_AND With {.InputNo = 2, .InputIdxName = New Dictionary(Of Integer, String) From {{0, "A"}, {1, "B"}},
+                                     .InputIdxRev = New Dictionary(Of Integer, Boolean) From {{0, False}, {1, False}}}
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    Dim dialog = Application.OpenForms.OfType(Of Frm_AND)().FirstOrDefault()
+                                    If dialog Is Nothing Then Return
+                                    answer.Stop()
+                                    CType(dialog.Controls.Find("nmUpDw_InputNo", True)(0), NumericUpDown).Value = 3
+                                    dialog.Controls.Find("txt_Input3", True)(0).Text = "C"
+                                    CType(dialog.Controls.Find("chk_Not3", True)(0), CheckBox).Checked = True
+                                    dialog.Controls.Find("txt_Output", True)(0).Text = "Q"
+                                    CType(dialog.Controls.Find("btn_OK", True)(0), Button).PerformClick()
+                                End Sub
+        answer.Start()
+        Dim doubleClick = GetType(DK_AND).GetMethod("Button1_MouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        doubleClick.Invoke(gate, New Object() {Nothing, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+
+        Assert.Equal(3, gate.InputNo)
+        Assert.Equal("C", gate.InputIdxName(2))
+        Assert.True(gate.InputIdxRev(2))
+        Assert.Equal("Q", gate.OutputName)
+    End Sub
+
+End Class
