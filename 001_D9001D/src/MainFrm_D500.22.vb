@@ -22,12 +22,12 @@ Partial Public Class MainFrm_D500
             ' Discharging is checked first and overrides the ChargeConn state, using image 4.
             ' Otherwise image 0 means not connected and image 2 means connected.
             If BitBuf2 <> 0 Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(4)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4)
             Else
                 If BitBuf = 0 Then
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg(0)
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0)
                 Else
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg(2)
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2)
                 End If
             End If
         Catch ex As Exception
@@ -55,9 +55,9 @@ Partial Public Class MainFrm_D500
             ' is pressed. Pair 0/1 is used while the indicator is off and pair 2/3 while it is on.
             ' MouseUp picks the released image of the same pair.
             If BitBuf = 0 Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(1)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(1)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(3)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -67,9 +67,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(7)           'GCLock
             If BitBuf = 0 Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(0)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(2)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -88,9 +88,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(8)           'Test mode
             If BitBuf = 0 Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(1)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(1)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(3)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -100,9 +100,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(8)           'Test mode
             If BitBuf = 0 Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(0)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(2)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -121,9 +121,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(10)      'Auto mode
             If BitBuf = 0 Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(1)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(1)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(3)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -133,9 +133,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(10)      'Auto mode
             If BitBuf = 0 Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -154,9 +154,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(11)      'Stop
             If BitBuf = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(1)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(1)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(3)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -166,9 +166,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(11)      'Stop
             If BitBuf = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -187,9 +187,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(9)           'Run
             If BitBuf = 0 Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(1)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(1)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(3)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -199,9 +199,9 @@ Partial Public Class MainFrm_D500
             Dim BitBuf = 0
             BitBuf = DevLedSts(9)           'Run
             If BitBuf = 0 Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(0)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -222,9 +222,9 @@ Partial Public Class MainFrm_D500
         Try
             Dim BitBuf = 0
             If BitBuf = 0 Then
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(1)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(1)
             Else
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(3)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(3)
             End If
         Catch ex As Exception
 
@@ -234,9 +234,9 @@ Partial Public Class MainFrm_D500
         Try
             Dim BitBuf = 0
             If BitBuf = 0 Then
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(0)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(0)
             Else
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(2)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(2)
             End If
         Catch ex As Exception
         End Try

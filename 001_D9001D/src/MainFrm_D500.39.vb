@@ -548,7 +548,7 @@ Partial Public Class MainFrm_D500
         ' 0.0..5.0 at 0.5. With MULTPLY_BY_10 a raw 3 shows as 30 and steps by 10. Any other
         ' display type leaves the box as it was while the slider still changes.
         Select Case DisplayType
-            Case ModBusRam.D700SynchronizationDisplayType.INT
+            Case ModBusRam.D700SynchronizationDisplayType.BX1
                 ' DecimalPlaces is the only record of the scale kept on the box.
                 ' SetNumUpDown_SynchronizationValue and SetTrackBar_SynchronizationValue read it
                 ' back and handle only 0, 1 and 2 places. MULTPLY_BY_10 also sets 0, so those
@@ -558,25 +558,25 @@ Partial Public Class MainFrm_D500
                 nmUpDown.Maximum = maxVal
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
-            Case ModBusRam.D700SynchronizationDisplayType.D_01
+            Case ModBusRam.D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 nmUpDown.Minimum = CDec(minVal) / 10
                 nmUpDown.Maximum = CDec(maxVal) / 10
                 nmUpDown.Value = CDec(defVal) / 10
                 nmUpDown.Increment = 0.1D
-            Case ModBusRam.D700SynchronizationDisplayType.D_02
+            Case ModBusRam.D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = CDec(minVal) / 100
                 nmUpDown.Maximum = CDec(maxVal) / 100
                 nmUpDown.Value = CDec(defVal) / 100
                 nmUpDown.Increment = 0.01D
-            Case ModBusRam.D700SynchronizationDisplayType.D_03
+            Case ModBusRam.D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3
                 nmUpDown.Minimum = CDec(minVal) / 1000
                 nmUpDown.Maximum = CDec(maxVal) / 1000
                 nmUpDown.Value = CDec(defVal) / 1000
                 nmUpDown.Increment = 0.001D
-            Case ModBusRam.D700SynchronizationDisplayType.MULTPLY_BY_10
+            Case ModBusRam.D700SynchronizationDisplayType.BX10
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = CDec(minVal) * 10
                 nmUpDown.Maximum = CDec(maxVal) * 10
@@ -597,11 +597,11 @@ Partial Public Class MainFrm_D500
     Private Sub SetNumUpDown_SynchronizationValue(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
 
         Select Case numUpDown.DecimalPlaces
-            Case 0 'ModBusRam.D700SynchronizationDisplayType.INT
+            Case 0 'ModBusRam.D700SynchronizationDisplayType.BX1
                 numUpDown.Value = val
-            Case 1 'ModBusRam.D700SynchronizationDisplayType.D_01
+            Case 1 'ModBusRam.D700SynchronizationDisplayType.BX01
                 numUpDown.Value = CDec(val) / 10
-            Case 2 'ModBusRam.D700SynchronizationDisplayType.D_02
+            Case 2 'ModBusRam.D700SynchronizationDisplayType.BX001
                 numUpDown.Value = CDec(val) / 100
         End Select
 
@@ -614,13 +614,13 @@ Partial Public Class MainFrm_D500
     Private Sub SetTrackBar_SynchronizationValue(ByRef trcBar As TrackBar, ByVal val As Double, ByVal decimalSpaces As Integer)
 
         Select Case decimalSpaces
-            Case 0 'ModBusRam.D700SynchronizationDisplayType.INT
+            Case 0 'ModBusRam.D700SynchronizationDisplayType.BX1
                 ' CInt rounds to the nearest whole number with halves going to even, so 0.125 with
                 ' 2 places gives 12.5 and lands on 12.
                 trcBar.Value = CInt(val)
-            Case 1 'ModBusRam.D700SynchronizationDisplayType.D_01
+            Case 1 'ModBusRam.D700SynchronizationDisplayType.BX01
                 trcBar.Value = CInt(10 * val)
-            Case 2 'ModBusRam.D700SynchronizationDisplayType.D_02
+            Case 2 'ModBusRam.D700SynchronizationDisplayType.BX001
                 trcBar.Value = CInt(100 * val)
         End Select
 

@@ -54,5 +54,35 @@ Partial Class MainFrm_D500
     Friend WithEvents PctBx_UserOutputs_16 As System.Windows.Forms.PictureBox
     Friend WithEvents lbl_UserOutputs_1 As System.Windows.Forms.Label
     Friend WithEvents lbl_UserOutputs_2 As System.Windows.Forms.Label
+    Friend WithEvents GrBxCnt_NoBrakeTransfer_Frame As System.Windows.Forms.GroupBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label207 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_VoltDiffChck As System.Windows.Forms.Label
+    Friend WithEvents TbPg_NoBrakeTransfer As System.Windows.Forms.TabPage
+    Friend WithEvents chkBx_NoBrakeTransferEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbBx_VoltDiffChck As System.Windows.Forms.ComboBox
+    Friend WithEvents nmUpDown_ContactorTimer As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nmUpDown_MaxAngleDifference As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nmUpDown_MaxFrequencyDifference As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nmUpDown_MaxVoltageDifference As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nmUpDown_PhaseOfset As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nmUpDown_SynchronizationTimer As System.Windows.Forms.NumericUpDown
+    Friend WithEvents trcBr_ContactorTimer As System.Windows.Forms.TrackBar
+    Friend WithEvents trcBr_MaxAngleDifference As System.Windows.Forms.TrackBar
+    Friend WithEvents trcBr_MaxFrequencyDifferenc As System.Windows.Forms.TrackBar
+    Friend WithEvents trcBr_MaxVoltageDifference As System.Windows.Forms.TrackBar
+    Friend WithEvents trcBr_PhaseOfset As System.Windows.Forms.TrackBar
+    Friend WithEvents trcBr_SychronizationTimer As System.Windows.Forms.TrackBar
 End Class
 End Namespace

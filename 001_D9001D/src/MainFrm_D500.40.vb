@@ -394,13 +394,13 @@ Partial Public Class MainFrm_D500
 
             Select Case DisplayType
 
-                Case ModBusRam.D700SynchronizationDisplayType.OneDicimal
+                Case ModBusRam.D700SynchronizationDisplayType.BX10
                     nmUpDown.Value = CDec(Val) * 10
-                Case ModBusRam.D700SynchronizationDisplayType.NoDicimal
+                Case ModBusRam.D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = Val
-                Case ModBusRam.D700SynchronizationDisplayType.TwoDicimal
+                Case ModBusRam.D700SynchronizationDisplayType.BX01
                     nmUpDown.Value = CDec(Val) / 10
-                Case ModBusRam.D700SynchronizationDisplayType.ThreeDicimal
+                Case ModBusRam.D700SynchronizationDisplayType.BX001
                     nmUpDown.Value = CDec(Val) / 100
             End Select
 
@@ -433,11 +433,11 @@ Partial Public Class MainFrm_D500
         Try
             Select Case DisplayType
 
-                Case ModBusRam.D700SynchronizationDisplayType.NoDicimal
+                Case ModBusRam.D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = defVal
-                Case ModBusRam.D700SynchronizationDisplayType.TwoDicimal
+                Case ModBusRam.D700SynchronizationDisplayType.BX01
                     nmUpDown.Value = CDec(defVal) / 10
-                Case ModBusRam.D700SynchronizationDisplayType.ThreeDicimal
+                Case ModBusRam.D700SynchronizationDisplayType.BX001
                     nmUpDown.Value = CDec(defVal) / 100
             End Select
 
@@ -788,13 +788,13 @@ Partial Public Class MainFrm_D500
 #Region " Connect Remote Device Connection "
     Public Sub Remote_Connect()
         Select Case MBVariable.ConnectionDataPack.ConnectionType
-            Case MBVariable.ConnectionType.TCP_IP
+            Case MainControlModule.ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
-            Case MBVariable.ConnectionType.Serial_Port
+            Case MainControlModule.ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case MBVariable.ConnectionType.GPRS_GSM
+            Case MainControlModule.ConnectionTypes.SCADA
                 Remote_Scada_Connect()
-            Case MBVariable.ConnectionType.Ethernet_Port
+            Case MainControlModule.ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
         ' This runs after every connection attempt. If connected with CancelMonitoring set,

@@ -50,5 +50,17 @@ Partial Class MainFrm_D500
     Friend WithEvents Lbl_Cnfg_GnHVltWrn2_ValLL As System.Windows.Forms.Label
     Friend WithEvents Lbl_Cnfg_GnLVltWrn2_ValLL As System.Windows.Forms.Label
 
+    Friend WithEvents GrpBx_Cnfg_Comm_AnnIPAdr As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpBx_Cnfg_RmtBatt1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_MdmBaud As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cntrs_FuelConsumptionEcu_Str As System.Windows.Forms.Label
+    Friend WithEvents NumUpDwn_Cnfg_GnNomVltPhPh3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TbPg_DevCnfgRmtBattery As System.Windows.Forms.TabPage
+    Friend WithEvents TrackBar2 As System.Windows.Forms.TrackBar
+    Friend WithEvents TrackBar4 As System.Windows.Forms.TrackBar
+    Friend WithEvents TrackBar5 As System.Windows.Forms.TrackBar
 End Class
 End Namespace

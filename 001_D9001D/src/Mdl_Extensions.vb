@@ -5,6 +5,7 @@ Namespace D9001D
 ''' </summary>
 Module Mdl_Extensions
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Function IsInteger(value As String) As Boolean
         If String.IsNullOrEmpty(value) Then
             Return False
@@ -13,6 +14,7 @@ Module Mdl_Extensions
         Return Integer.TryParse(value, i)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Function IsUShort(value As String) As Boolean
         If String.IsNullOrEmpty(value) Then
             Return False
@@ -21,6 +23,7 @@ Module Mdl_Extensions
         Return UShort.TryParse(value, i)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Function IsUint32(value As String) As Boolean
         If String.IsNullOrEmpty(value) Then
             Return False

@@ -1,0 +1,1325 @@
+Imports System.IO.Ports
+Imports System.Threading
+Imports DK_MultiControls
+
+Namespace D9001D
+Partial Public Class MainFrm_D500
+    Inherits System.Windows.Forms.Form
+
+    ' Bit numbers 0 to 16, used as in BSET(BIT14) and as list item offsets (BitCnt + BIT16).
+    Private Const BIT0 As Integer = 0
+    Private Const BIT1 As Integer = 1
+    Private Const BIT2 As Integer = 2
+    Private Const BIT3 As Integer = 3
+    Private Const BIT4 As Integer = 4
+    Private Const BIT5 As Integer = 5
+    Private Const BIT6 As Integer = 6
+    Private Const BIT7 As Integer = 7
+    Private Const BIT8 As Integer = 8
+    Private Const BIT9 As Integer = 9
+    Private Const BIT10 As Integer = 10
+    Private Const BIT11 As Integer = 11
+    Private Const BIT12 As Integer = 12
+    Private Const BIT13 As Integer = 13
+    Private Const BIT14 As Integer = 14
+    Private Const BIT15 As Integer = 15
+    Private Const BIT16 As Integer = 16
+
+    ' Debug message switches of this window: off, so the Catch blocks that test them stay silent.
+    Private Const DEBUG_VS2008 As Boolean = False
+    Private Const DEBUGGING_ENABLED As Boolean = False
+    Private Const MsgBoxOnOff As Boolean = False
+    Private Const IsEnDbgLog As Boolean = False
+    Private Const MBComEn As Boolean = False
+
+    Public PollStatus As Boolean
+    Dim THDChrtSclIx As Int32
+    Dim EvntRcrdPathStr As String
+    Dim CnfgPrmPathStr As String
+    Dim LangFilePathStr As String
+    Public UsrPgPrmIxBuf() As Int32
+
+    ''' <summary>
+    ''' Set by FindDevice, for connection type 3 only.
+    ''' </summary>
+    Public isGSMOverScada As Boolean
+    Private MyBtnImg As DevBtnImg
+    Dim MyLcdBitmap As Bitmap
+    Private FileSaveTime As DateTime
+    Public DelayCount As Integer
+    Public WithEvents DelayTimer As System.Windows.Forms.Timer
+    Public PollCancel As Boolean
+    Public ReadSequenceSuccesfullyDone As Boolean
+    Public SndPgIx As Integer = 0
+    Dim objSenderChart_Glb As SenderChart_Glb
+    Private CounterResetIndex As Integer  ' Index for reset conter, start from 1
+    Public UsrPgSdwLblIx() As Integer
+    Private DeviceTypNm() As String
+    Private LngReadBufTmp() As UInt16
+    Private LngWriteBufTmp() As UInt16
+    Public Const MaxEventNum As Integer = 400      'Scheduled Event Row Number
+    Public EvntReadBuf() As UInt16
+    Public LastEventIx As Integer
+    Public RdEvntNum As UInt16
+    Public ScadaInputControlArry As IList(Of Control)
+    Public ScadaInputControlState As IList(Of Control)
+    Public SndTable(,,) As Short
+    Public SndMaxValBuf() As Short
+    Public SynchronizationGlobalArray() As Integer
+    Private Const CoefPhNTPhPh As Double = 1.732
+    Private ModbusMasterActiveIx As Int32
+
+    ' Sender curve kinds, in the row order of the curve editor's caption table.
+    Private Enum SndType
+        Pressure = 0
+        Temperature = 1
+        Percent = 2
+    End Enum
+    ' Word indexes into CnfgEngPrm.SRegParam / BitParam, as GetPageEngineConfig writes them.
+    Private Enum eEngineParameters
+        O2ValuesXt_ = 0
+        PrimarSpeedNominal = 0
+        SecundarSpeedNominal = 1
+        LowFailureSpeedWarningLimit = 2
+        HighFailureSpeedShutOffLimit = 3
+        WPrimarSpeedWrn = 4
+        HighFailureSpeedWarningLimit = 5
+        RpmFailureTmr = 6
+        OvrSpdOvrShtLim = 7
+        SignalLoss = 8
+        SignalLossDelay = 9
+        VoltageFailChgWrnLimit = 10
+        VoltageFailChgShutLimit = 11
+        VoltageFailChgDly = 12
+        HeatTemperature = 13
+        FlashWaitTmr = 14
+        FuelFlowTmr = 14
+        PrehtTmr = 15
+        CrankTmr = 16
+        WaitToSquelchCrankTmr = 17
+        EngHeatTmr = 18
+        ColDwnTmr = 20
+        StopSolendTmr = 21
+        StartNumber = 22
+        CheckTmr = 23
+        IdleSpdTmr = 24
+        IdleHoldOffTmr = 25
+        GasSolendTmr = 26
+        vltCrnkCnt = 27
+        frqCrnkCnt = 28
+        rpmCrnkCnt = 29
+        eonCrnkCnt = 30
+        OilPressCrnkDly = 31
+        TankVol = 32
+        HourlyFlow = 33
+        CoolingTempTOn = 36
+        CoolingTempTOf = 37
+        HeaterTempTOn = 40
+        HeaterTempTOf = 41
+        ColOverRunTmr = 44
+        FanTempOnCnpy = 46
+        FanTempOfCnpy = 47
+        FanTempOnAmb = 50
+        FanTempOfAmb = 51
+        HrTSrvc1 = 54
+        MtTSrvc1 = 55
+        AlrmL_1 = 56
+        HrTSrvc2 = 57
+        MtTSrvc2 = 58
+        AlrmL_2 = 59
+        HrTSrvc3 = 60
+        MtTSrvc3 = 61
+        AlrmL_3 = 62
+        J1939_EngBrand = 63
+        J1939_EcuType = 64
+        J1939_EngineSpdAdjust = 65
+        J1939_HighAirWarning = 66
+        J1939_HighAirShutOff = 67
+        J1939_LowColWarning = 68
+        J1939_LowColShutOff = 69
+        Eng_BatChrgVlt = 70
+        Eng_BatChrgTmr = 71
+        FillOutTmr = 72
+        DepLoadValues = 73
+        IdleSpeedForSTOPCommand = 84
+        StartReqTmOut = 85
+        J1939_DelayTmr = 86
+        J1939_AbsDifferenceSpeed = 87
+        Crnk_OilPumpStopPress = 88
+        J1939_SpecialFilter = 89
+        J1939_SpecialFailFilter = 90
+    End Enum
+
+    ' Word indexes into CnfgElcPrm.SRegParam, as GetPageEngineConfig writes them.
+    Private Enum eElecParameters
+        LowVoltageFailureWarningLimit = 22
+        LowVoltageShutDownLimit = 23
+        HighVoltageFailureWarningLimit = 24
+        HighVoltageFailureShutDownLimit = 25
+        BatteryFailureTmr = 26
+        VoltageFailureTmr = 26
+    End Enum
+
+    ' Word indexes into CnfgPrgPrm.SRegParam, as GetPageEngineConfig writes them.
+    Private Enum eParamPrg_SregValues
+        NumPulsesPerTurn_ = 22
+        CrnkThtCnt_ = 23
+        DEFAULT_PrmThres_Pres_OilPmp = 25
+        PrmThres_Pres_OilPmp_HisThres_OP = 26
+    End Enum
+
+    ' Word indexes into CnfgPrgPrm.BitParam.
+    Private Enum eParamPrg_BitValues
+        NfcTrdCr1Total_ = 0
+        Unload_LedsStr_ = 3
+    End Enum
+
+    ' Bit numbers within the program and engine bit words.
+    Private Enum eParamPrg_BitValuesCmd
+        CanEnable = 2
+        IgnoreState = 3
+        InvertState = 4
+        DisableRxECMSpeed = 10
+        SetFrequncyToRmp = 10
+        ToggleActiveSpeed = 11
+    End Enum
+
+    ' Bit numbers within CnfgPrgPrm.BitParam(3).
+    Private Enum eParamSys_BitValuesCmd
+        MeDone = 12
+    End Enum
+
+    ' Bit numbers within CnfgEngPrm.BitParam(0).
+    Private Enum eEnginParamBitValuesCmd
+        SpeedSensorsandChargeVCriticF = 5
+    End Enum
+    Public InCnfgStrTbl(,) As String 'Digital Input Config String Table 
+    Public OutCnfgStrTbl() As String 'Digital Output Config String Table
+    Public SndCnfgStrTbl(,) As String 'Senders Config String Table 
+    Public SndUntStrTbl() As String ' Senders Unit Table
+    Public SndScndUntStrTbl() As String
+    Public AnINFncShdLbl() As Label
+    Public AnINScndValShdLbl() As Label
+    Public DevicePswrdBuf() As UInt16
+    Public Const MBPollTimeMin As Integer = 100
+
+    ' Names of the device kinds, connection kinds and request codes this window compares with:
+    ' DeviceType as FindDevice sets it, ConnectType as the connection form sets it, and
+    ' RequestType as HandleRequest dispatches it.
+    Private Class [Enum]
+        Public Enum DeviceTypeName
+            D700 = 1
+            D500 = 2
+            D300 = 3
+        End Enum
+        Public Enum ConnectionType
+            SERIAL = 0
+            ETHERNET = 1
+            USB_BULK = 2
+        End Enum
+        Public Enum RequestType
+            BootModeReadHold = 10
+            SimButtonsWrite = 12
+        End Enum
+    End Class
+
+    ' Register values scaled by a divisor arrive as Double; they are shown as Decimal.
+    Private Sub SetNumUpDwnValue(ByRef NumUpDwn As NumericUpDown, ByVal val As Double)
+        SetNumUpDwnValue(NumUpDwn, CDec(val))
+    End Sub
+
+    Public isOverScada As Boolean
+
+    ''' <summary>
+    ''' Hand the timer to the shared module first, so later setup and the connection code use this
+    ''' form's timer.
+    ''' </summary>
+    Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        MainControlModule.PollingTimer = PollingTimer
+        ReadLanguageToolStripMenuItem.Visible = False
+        WriteLngToFileToolStripMenuItem.Visible = False
+        ' Set before the setup calls below, so they already see the offline device type.
+        If MBVariable.workOfflineD500 = True Then DeviceType = deviceTypeWorkOffline
+
+        ChangeComponentLanguage()
+
+        SetFrameSize()
+
+        HideUnUsedObj()
+
+        GetSwVersion()
+
+        SetClrCntrsRstBtn(False)
+
+        PollStatus = False
+
+        CrtAllShdwLbl()
+
+        DigInStrASCII()
+
+        DataBndDigIN()
+
+        DataBndDigOUT()
+
+        DataBndAnIN()
+
+        DataBndMisc()
+
+        DataBndConfig()
+
+        DataBindUsrPg()
+
+        InitScndValLbl()
+
+        InitUsrSettings()
+
+        ' Called again because InitUsrSettings has just filled UsrPgPrmIxBuf; the first call runs
+        ' before those saved indexes are loaded.
+        DataBindUsrPg()
+        InitPnlButton()
+
+
+
+        MBVariable.AllEvntEnb = True
+
+        'Variable flag to control polling request,
+        'new feature of Version 1.1.2
+
+        MBVariable.FastRqstRspns = False
+        UserOutputsLabel_updateNames()
+        ' The status bar items are handed over before Remote_Connect, so connection progress can
+        ' be shown from the start.
+        MBVariable.StateDataReady = TlStrpLbl6_ConSts
+        MBVariable.StateLabel = TlStrpLbl1_DataSts
+        MBVariable.StateLedRx = TlStrpLbl2_ConSts
+        MBVariable.StateLedTx = TlStrpLbl4_ConSts
+        MBVariable.StateProgress = TlStrpPrgrssBr
+
+        If MBVariable.workOfflineD500 Then
+
+            'Get Configuration parameter data from file
+            GetDeviceCnfgAllFrmFile()
+
+
+            InitCnfgDigIO()
+
+            SetPageModuleConfig()
+
+            SetPageGensConfig()
+
+            SetPageMainsConfig()
+
+            SetPageEngConfig()
+
+            SetPageCommConfig()
+
+            If Me.Btn_WrToFile.Enabled = False Then Me.Btn_WrToFile.Enabled = True
+            ' The offline flag is used once: after the file is loaded it is cleared, so the next
+            ' load of this form connects to the device.
+            MBVariable.workOfflineD500 = False
+        Else
+            Remote_Connect()
+        End If
+
+
+    End Sub
+
+    Private Sub SetMainTab()
+        Dim SavdTabIx As Int32
+
+        Try
+
+            SavdTabIx = My.Settings.MainTabPg
+
+            ' Any nonzero saved tab opens tab 10, not the saved tab itself, and only when
+            ' configuration mode is on.
+            If SavdTabIx <> 0 And CnfgModeEnable = True Then
+                SlctMainTab(10)
+            Else
+                SlctMainTab(0)
+            End If
+
+        Catch ex As Exception
+            If DEBUGGING_ENABLED Then MsgBox("SetMainTab() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+
+    End Sub
+
+    Private Sub SetFrameSize()
+        Me.Width = Me.MinimumSize.Width
+        Me.Height = Me.MinimumSize.Height
+    End Sub
+
+    Private Sub HideUnUsedObj()
+    End Sub
+
+    Private Sub InitUsrSettings()
+        ' The Catch below reuses this local, so it needs no declaration of its own.
+        Dim ex As Exception
+
+        ' One Try covers every setting, so the first failure skips all the settings after it and
+        ' they keep their defaults.
+        Try
+
+            'Pass Enable button
+            If My.Settings.UsrSt_PassEnb = True Then
+                EnableTlStrpMnItm.Checked = True
+                DisableTlStrpMnItm.Checked = False
+                CnfgModeEnable = False
+            Else
+                EnableTlStrpMnItm.Checked = False
+                DisableTlStrpMnItm.Checked = True
+                CnfgModeEnable = True
+            End If
+
+            'Connection Type
+            If My.Settings.ConType_UsrSet > 2 Then My.Settings.ConType_UsrSet = 0
+
+            ConnectType = My.Settings.ConType_UsrSet
+
+            'Port Name
+            PortName = My.Settings.PortName_UsrSet
+
+            'Baud rate
+            BaudSet = My.Settings.BaudRt_UsrSet
+
+            ParitySet = My.Settings.Parity_UsrSet
+
+            'Time Scale with Polling Time
+            If My.Settings.THDSclIx_UsrSet < 10 Or My.Settings.THDSclIx_UsrSet > MBPollTimeMin Then
+                My.Settings.THDSclIx_UsrSet = MBPollTimeMin
+            End If
+
+            THDChrtSclIx = My.Settings.THDSclIx_UsrSet
+
+            SetScale_THD_Graph(THDChrtSclIx)
+
+            'Scope Scale
+            If My.Settings.ScopeSclIx_UsrSet < 1 Or My.Settings.ScopeSclIx_UsrSet > 5 Then
+                My.Settings.ScopeSclIx_UsrSet = 5
+            End If
+
+            ScopeChrtSclIx = My.Settings.ScopeSclIx_UsrSet
+
+            SetScale_Scope_Graph(ScopeChrtSclIx)
+
+            'Event Record file path
+            If My.Settings.EvntRcrdPath = "" Then
+                EvntRcrdPathStr = My.Application.Info.DirectoryPath
+                My.Settings.EvntRcrdPath = EvntRcrdPathStr
+            Else
+                EvntRcrdPathStr = My.Settings.EvntRcrdPath
+            End If
+
+            'Configuration Parameters backup file path
+            If My.Settings.CnfgPrmPath = "" Then
+                CnfgPrmPathStr = My.Application.Info.DirectoryPath
+                My.Settings.CnfgPrmPath = CnfgPrmPathStr
+            Else
+                CnfgPrmPathStr = My.Settings.CnfgPrmPath
+            End If
+
+            If My.Settings.LangFilePathStr = "" Then
+                LangFilePathStr = My.Application.Info.DirectoryPath & "\LangFilesForDevice"
+                My.Settings.LangFilePathStr = LangFilePathStr
+            Else
+                LangFilePathStr = My.Settings.LangFilePathStr
+            End If
+
+            'User page settings
+            If My.Settings.UsrPgPrmIx1 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx1 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(0) = My.Settings.UsrPgPrmIx1
+
+            If My.Settings.UsrPgPrmIx2 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx2 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(1) = My.Settings.UsrPgPrmIx2
+
+            If My.Settings.UsrPgPrmIx3 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx3 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(2) = My.Settings.UsrPgPrmIx3
+
+            If My.Settings.UsrPgPrmIx4 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx4 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(3) = My.Settings.UsrPgPrmIx4
+
+            If My.Settings.UsrPgPrmIx5 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx5 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(4) = My.Settings.UsrPgPrmIx5
+
+
+            If My.Settings.UsrPgPrmIx6 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx6 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(5) = My.Settings.UsrPgPrmIx6
+
+            If My.Settings.UsrPgPrmIx7 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx7 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(6) = My.Settings.UsrPgPrmIx7
+
+            If My.Settings.UsrPgPrmIx8 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx8 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(7) = My.Settings.UsrPgPrmIx8
+
+            If My.Settings.UsrPgPrmIx9 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx9 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(8) = My.Settings.UsrPgPrmIx9
+
+            If My.Settings.UsrPgPrmIx10 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx10 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(9) = My.Settings.UsrPgPrmIx10
+
+            If My.Settings.UsrPgPrmIx11 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx11 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(10) = My.Settings.UsrPgPrmIx11
+
+            If My.Settings.UsrPgPrmIx12 > UsrPgPrmStr.Length - 1 Then My.Settings.UsrPgPrmIx12 = UsrPgPrmStr.Length - 1
+            UsrPgPrmIxBuf(11) = My.Settings.UsrPgPrmIx12
+
+        Catch ex
+
+            ' Unlike the other handlers, errors here are always shown, not only when DEBUGGING_ENABLED is
+            ' set.
+            MessageBox.Show(ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+        End Try
+
+    End Sub
+
+    Private Sub GetSwVersion()
+
+        Try
+            ' The version is appended to the current title, so a second call would add it twice.
+            ' If the format or lookup fails, the title stays unchanged.
+            Me.Text = Me.Text + String.Format(languageDict("Version") + " {0}.{1}.{2}", My.Application.Info.Version.Major, _
+                                      My.Application.Info.Version.Minor, My.Application.Info.Version.Build)
+        Catch ex As Exception
+            If DEBUGGING_ENABLED Then MsgBox("GetSwVersion() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+
+
+    End Sub
+    Private Sub TrVw_MainScd_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrVw_MainScd.AfterSelect
+        Dim NdNameStr As String
+
+        NdNameStr = e.Node.Name
+
+        RefreshTrVwScd(NdNameStr)
+
+    End Sub
+
+    Private Sub TrVw_MainConfig_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrVw_MainConfig.AfterSelect
+        Dim NdNameStr As String
+
+        NdNameStr = e.Node.Name
+
+        RefreshTrVwCnfg(NdNameStr)
+    End Sub
+
+    ''' <summary>
+    ''' Root node k opens tab k, for k from 0 to 12. Cases are checked in order, so a name matching
+    ''' no root node, such as a child node, reads all 13 root nodes and needs them all to exist.
+    ''' When names repeat, the first match wins.
+    ''' </summary>
+    Private Sub RefreshTrVwScd(ByVal NdName As String)
+
+        Select Case NdName
+
+            Case TrVw_MainScd.Nodes(0).Name
+                TbCntrl_AllViewScd.SelectTab(0)
+            Case TrVw_MainScd.Nodes(1).Name
+                TbCntrl_AllViewScd.SelectTab(1)
+            Case TrVw_MainScd.Nodes(2).Name
+                TbCntrl_AllViewScd.SelectTab(2)
+            Case TrVw_MainScd.Nodes(3).Name
+                TbCntrl_AllViewScd.SelectTab(3)
+            Case TrVw_MainScd.Nodes(4).Name
+                TbCntrl_AllViewScd.SelectTab(4)
+            Case TrVw_MainScd.Nodes(5).Name
+                TbCntrl_AllViewScd.SelectTab(5)
+            Case TrVw_MainScd.Nodes(6).Name
+                TbCntrl_AllViewScd.SelectTab(6)
+            Case TrVw_MainScd.Nodes(7).Name
+                TbCntrl_AllViewScd.SelectTab(7)
+            Case TrVw_MainScd.Nodes(8).Name
+                TbCntrl_AllViewScd.SelectTab(8)
+            Case TrVw_MainScd.Nodes(9).Name
+                TbCntrl_AllViewScd.SelectTab(9)
+            Case TrVw_MainScd.Nodes(10).Name
+                TbCntrl_AllViewScd.SelectTab(10)
+            Case TrVw_MainScd.Nodes(11).Name
+                TbCntrl_AllViewScd.SelectTab(11)
+            Case TrVw_MainScd.Nodes(12).Name
+                TbCntrl_AllViewScd.SelectTab(12)
+        End Select
+
+        ' LCD data reading is on only while node 0 is selected; any other node, child nodes
+        ' included, turns it off.
+        If NdName = TrVw_MainScd.Nodes(0).Name Then
+            LcdRdDataEnb = True
+        Else
+            LcdRdDataEnb = False
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Opens the configuration page for the tree node whose Name equals NdName. A name that matches
+    ''' no case leaves every tab control as it was.
+    ''' </summary>
+    Private Sub RefreshTrVwCnfg(ByVal NdName As String)
+        Try
+
+            ' Cases are tested top to bottom and the first match wins, so if two nodes share a
+            ' Name, only the earlier case is reached. Each Nodes(...) lookup runs only when its
+            ' case is tested. If the tree lacks that node, the lookup throws and control jumps to
+            ' Catch, ending the lookup.
+            Select Case NdName
+
+                ' A group node opens tab 0, the same page as its first child, so the heading and
+                ' its first entry show the same page.
+                Case TrVw_MainConfig.Nodes(0).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 0
+                    ' The SlctMainTab code is (top node index + 1) * 10. For example, Nodes(0)
+                    ' gives 10 and Nodes(3) gives 40. Adding a group means extending this
+                    ' sequence.
+                    SlctMainTab(10)
+
+                ' Child j selects tab j, so child order in the tree must match tab order in
+                ' TbCntrl_DevCnfg. Its nine children need at least nine tabs.
+                Case TrVw_MainConfig.Nodes(0).Nodes(0).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 0
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(1).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 1
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(2).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 2
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(3).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 3
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(4).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 4
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(5).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 5
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(6).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 6
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(7).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 7
+                    SlctMainTab(10)
+
+                Case TrVw_MainConfig.Nodes(0).Nodes(8).Name
+                    TbCntrl_DevCnfg.SelectedIndex = 8
+                    SlctMainTab(10)
+
+                ' Generator group. Its ten children map to tabs 0 to 9 of TbCntrl_GensCnfg.
+                Case TrVw_MainConfig.Nodes(1).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 0
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(0).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 0
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(1).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 1
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(2).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 2
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(3).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 3
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(4).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 4
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(5).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 5
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(6).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 6
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(7).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 7
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(8).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 8
+                    SlctMainTab(20)
+
+                Case TrVw_MainConfig.Nodes(1).Nodes(9).Name
+                    TbCntrl_GensCnfg.SelectedIndex = 9
+                    SlctMainTab(20)
+
+                ' Mains group. Its five children map to tabs 0 to 4 of TbCntrl_MainsCnfg.
+                Case TrVw_MainConfig.Nodes(2).Name
+                    TbCntrl_MainsCnfg.SelectedIndex = 0
+                    SlctMainTab(30)
+
+                Case TrVw_MainConfig.Nodes(2).Nodes(0).Name
+                    TbCntrl_MainsCnfg.SelectedIndex = 0
+                    SlctMainTab(30)
+
+                Case TrVw_MainConfig.Nodes(2).Nodes(1).Name
+                    TbCntrl_MainsCnfg.SelectedIndex = 1
+                    SlctMainTab(30)
+
+                Case TrVw_MainConfig.Nodes(2).Nodes(2).Name
+                    TbCntrl_MainsCnfg.SelectedIndex = 2
+                    SlctMainTab(30)
+
+                Case TrVw_MainConfig.Nodes(2).Nodes(3).Name
+                    TbCntrl_MainsCnfg.SelectedIndex = 3
+                    SlctMainTab(30)
+
+                Case TrVw_MainConfig.Nodes(2).Nodes(4).Name
+                    TbCntrl_MainsCnfg.SelectedIndex = 4
+                    SlctMainTab(30)
+
+                ' Engine group. Its twelve children map to tabs 0 to 11, so TbCntrl_EngineCnfg
+                ' needs at least twelve tabs.
+                Case TrVw_MainConfig.Nodes(3).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 0
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(0).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 0
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(1).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 1
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(2).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 2
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(3).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 3
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(4).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 4
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(5).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 5
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(6).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 6
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(7).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 7
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(8).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 8
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(9).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 9
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(10).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 10
+                    SlctMainTab(40)
+
+                Case TrVw_MainConfig.Nodes(3).Nodes(11).Name
+                    TbCntrl_EngineCnfg.SelectedIndex = 11
+                    SlctMainTab(40)
+
+                ' Sound group. Its three children map to tabs 0 to 2 of TbCntrl_SndCnfg.
+                Case TrVw_MainConfig.Nodes(4).Name
+                    TbCntrl_SndCnfg.SelectedIndex = 0
+                    SlctMainTab(50)
+
+                Case TrVw_MainConfig.Nodes(4).Nodes(0).Name
+                    TbCntrl_SndCnfg.SelectedIndex = 0
+                    SlctMainTab(50)
+
+                Case TrVw_MainConfig.Nodes(4).Nodes(1).Name
+                    TbCntrl_SndCnfg.SelectedIndex = 1
+                    SlctMainTab(50)
+
+                Case TrVw_MainConfig.Nodes(4).Nodes(2).Name
+                    TbCntrl_SndCnfg.SelectedIndex = 2
+                    SlctMainTab(50)
+
+                ' Digital input group. Its five children map to tabs 0 to 4 of TbCntrl_DigINCnfg.
+                Case TrVw_MainConfig.Nodes(5).Name
+                    TbCntrl_DigINCnfg.SelectedIndex = 0
+                    SlctMainTab(60)
+
+                Case TrVw_MainConfig.Nodes(5).Nodes(0).Name
+                    TbCntrl_DigINCnfg.SelectedIndex = 0
+                    SlctMainTab(60)
+
+                Case TrVw_MainConfig.Nodes(5).Nodes(1).Name
+                    TbCntrl_DigINCnfg.SelectedIndex = 1
+                    SlctMainTab(60)
+
+                Case TrVw_MainConfig.Nodes(5).Nodes(2).Name
+                    TbCntrl_DigINCnfg.SelectedIndex = 2
+                    SlctMainTab(60)
+
+                Case TrVw_MainConfig.Nodes(5).Nodes(3).Name
+                    TbCntrl_DigINCnfg.SelectedIndex = 3
+                    SlctMainTab(60)
+
+                Case TrVw_MainConfig.Nodes(5).Nodes(4).Name
+                    TbCntrl_DigINCnfg.SelectedIndex = 4
+                    SlctMainTab(60)
+
+                ' Digital output group. Its four children map to tabs 0 to 3 of
+                ' TbCntrl_DigOUTCnfg.
+                Case TrVw_MainConfig.Nodes(6).Name
+                    TbCntrl_DigOUTCnfg.SelectedIndex = 0
+                    SlctMainTab(70)
+
+                Case TrVw_MainConfig.Nodes(6).Nodes(0).Name
+                    TbCntrl_DigOUTCnfg.SelectedIndex = 0
+                    SlctMainTab(70)
+
+                Case TrVw_MainConfig.Nodes(6).Nodes(1).Name
+                    TbCntrl_DigOUTCnfg.SelectedIndex = 1
+                    SlctMainTab(70)
+
+                Case TrVw_MainConfig.Nodes(6).Nodes(2).Name
+                    TbCntrl_DigOUTCnfg.SelectedIndex = 2
+                    SlctMainTab(70)
+
+                Case TrVw_MainConfig.Nodes(6).Nodes(3).Name
+                    TbCntrl_DigOUTCnfg.SelectedIndex = 3
+                    SlctMainTab(70)
+
+                ' Communication is the last top node, Nodes(7). Its six children map to tabs 0 to
+                ' 5 of TbCntrl_CommCnfg.
+                Case TrVw_MainConfig.Nodes(7).Name
+                    TbCntrl_CommCnfg.SelectedIndex = 0
+                    SlctMainTab(80)
+
+                Case TrVw_MainConfig.Nodes(7).Nodes(0).Name
+                    TbCntrl_CommCnfg.SelectedIndex = 0
+                    SlctMainTab(80)
+
+                Case TrVw_MainConfig.Nodes(7).Nodes(1).Name
+                    TbCntrl_CommCnfg.SelectedIndex = 1
+                    SlctMainTab(80)
+
+                Case TrVw_MainConfig.Nodes(7).Nodes(2).Name
+                    TbCntrl_CommCnfg.SelectedIndex = 2
+                    SlctMainTab(80)
+
+                Case TrVw_MainConfig.Nodes(7).Nodes(3).Name
+                    TbCntrl_CommCnfg.SelectedIndex = 3
+                    SlctMainTab(80)
+
+                Case TrVw_MainConfig.Nodes(7).Nodes(4).Name
+                    TbCntrl_CommCnfg.SelectedIndex = 4
+                    SlctMainTab(80)
+
+                Case TrVw_MainConfig.Nodes(7).Nodes(5).Name
+                    TbCntrl_CommCnfg.SelectedIndex = 5
+                    SlctMainTab(80)
+
+            End Select
+
+        Catch ex As Exception
+            If False Then
+                MessageBox.Show("MainFrm_D500/RefreshTrVwCnfg()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+
+        End Try
+
+    End Sub
+
+    Public Function Drw_ThdChart() As Boolean
+        Try
+            Dim i As Integer
+            Dim SndVal As Double
+            Dim SrSndVal As System.Windows.Forms.DataVisualization.Charting.Series
+
+            ' The series must already hold at least 32 points (X 0 to 31), because existing points
+            ' are edited and none are added.
+            If THDChart.Series(0) IsNot Nothing Then
+
+                SrSndVal = New System.Windows.Forms.DataVisualization.Charting.Series
+                SrSndVal = THDChart.Series(0)
+                ' The same series object is added back at the end, with ResetAutoValues, so the
+                ' edited points are redrawn and axis auto-scaling is recomputed.
+                THDChart.Series.Clear()
+
+                ' Even harmonic positions are forced to 0, so only odd orders carry values. Point
+                ' 1 comes from buffer 97, and orders 3 to 31 come from buffers 99 to 113.
+                SrSndVal.Points(0).YValues(0) = 0.0
+                SrSndVal.Points(0).XValue = 0.0
+                ' Register values are tenths of a percent, so 123 becomes 12.3. Results are
+                ' clamped to 0–100 before plotting.
+                SndVal = ScdRdBuffer(97) / 10.0
+                If SndVal < 0.0 Then
+                    SndVal = 0.0
+                Else
+                    If SndVal > 100 Then
+                        SndVal = 100
+                    End If
+                End If
+
+                SrSndVal.Points(1).YValues(0) = SndVal
+                SrSndVal.Points(1).XValue = 1.0
+                For i = 1 To 15
+                    SrSndVal.Points(2 * i).YValues(0) = 0.0
+                    SrSndVal.Points(2 * i).XValue = 2 * i
+                    SndVal = ScdRdBuffer(98 + (i)) / 10.0
+                    If SndVal < 0.0 Then
+                        SndVal = 0.0
+                    Else
+                        If SndVal > 100 Then
+                            SndVal = 100
+                        End If
+                    End If
+                    SrSndVal.Points(2 * i + 1).YValues(0) = SndVal
+                    SrSndVal.Points(2 * i + 1).XValue = 2 * i + 1
+                Next
+                THDChart.Titles("Ttl_Harmonic").Text = languageDict.Item("Harmonics") & " : THD = " & _
+                                                        CalcShdLbl(97).Text
+                THDChart.Series.Add(SrSndVal)
+                THDChart.ResetAutoValues()
+            End If
+
+        Catch ex As Exception
+            ' The condition is constant False, so the message box never shows and failures pass
+            ' silently.
+            If False Then MsgBox("MainFrm_D500/DrwThdChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' The caller keeps this as DataIsNotValid: True when the chart could not be drawn.
+            Drw_ThdChart = True
+        End Try
+
+
+    End Function
+
+    Public Function Drw_ScpChart() As Boolean
+        Try
+            Dim i As Integer
+            Dim SndVal As Integer
+            Dim SrSndVal As System.Windows.Forms.DataVisualization.Charting.Series
+
+            ' The series must already hold 100 points, edited in place. Samples are clamped to
+            ' ±5120 and plotted at X = sample index.
+            If ScopeChart.Series(0) IsNot Nothing Then
+
+                SrSndVal = New System.Windows.Forms.DataVisualization.Charting.Series
+                SrSndVal = ScopeChart.Series(0)
+                ScopeChart.Series.Clear()
+                SndVal = 0
+                For i = 0 To 99
+                    SndVal = ScopeData(i)
+                    If SndVal < -5120 Then
+                        SndVal = -5120
+                    Else
+                        If SndVal > 5120 Then
+                            SndVal = 5120
+                        End If
+                    End If
+
+                    SrSndVal.Points(i).YValues(0) = SndVal
+                    SrSndVal.Points(i).XValue = i
+                Next
+                ScopeChart.Titles("Ttl_Scope").Text = languageDict.Item("ScopeMeter") & " : " & _
+                                                        CalcShdLbl(0 + HarmChnIxOnDev).Text
+                ScopeChart.Series.Add(SrSndVal)
+                ScopeChart.ResetAutoValues()
+            End If
+
+        Catch ex As Exception
+            If False Then MsgBox("MainFrm_D500/DrwScpChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            Drw_ScpChart = True
+        End Try
+
+
+    End Function
+
+    Sub GetDigINConfigType()
+        Dim i, j As Byte
+        Dim PtrCnt As UInt16
+
+        Try
+
+            For i = 0 To DigINNo - 1
+
+                '-------------------Unit TYpe------------------------------------------
+                PtrCnt = InCnfgPar(i) And InCnfgMask(0)
+                ' And 15 keeps the shift within a 16-bit word. With mask &H00F0, shift 4 and shift
+                ' mask &HF, a parameter of &H0035 gives 3.
+                PtrCnt = (PtrCnt >> (InCnfgShft(0) And 15)) And InCnfgShftMask(0)
+                ' Codes beyond the table fall back to the last entry of DigINDefStr.
+                If PtrCnt > DigINDefStr.Length Then PtrCnt = DigINDefStr.Length - 1
+                InCnfgStrTbl(i, 0) = DigINDefStr(PtrCnt).Trim
+
+                For j = 1 To 6
+                    PtrCnt = InCnfgPar(i) And InCnfgMask(j)
+                    PtrCnt = (PtrCnt >> (InCnfgShft(j) And 15)) And InCnfgShftMask(j)
+
+                    ' Fields 1 to 6 are not range checked. An index past the end of InCnfgStr(j)
+                    ' ends the whole loop in the Catch, and later inputs keep their previous
+                    ' strings.
+                    InCnfgStrTbl(i, j) = InCnfgStr(j)(PtrCnt)
+                Next
+
+            Next
+
+        Catch ex As Exception
+            If False Then MsgBox("GetDigINConfigType() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+
+    End Sub
+
+    Sub GetSndINConfigType()
+        Dim i, j As Byte
+        Dim PtrCnt As UInt16
+
+        Try
+
+            For i = 0 To SndINNo - 1
+
+                '-------------------Unit TYpe------------------------------------------
+                PtrCnt = SndCnfgPar(i) And SndCnfgMask(0)
+                PtrCnt = (PtrCnt >> (SndCnfgShft(0) And 15)) And SndCnfgShftMask(0)
+                ' Codes beyond the table fall back to the last sender name.
+                If PtrCnt > SenderNameStr.Length Then PtrCnt = SenderNameStr.Length - 1
+                ' Sender type 0 means the channel has no sender. Its labels are hidden and its
+                ' string table entries are left as they were.
+                If PtrCnt > 0 Then
+                    HideShwSnd(i, True) 'Set Sender Visible on Main form
+                    SndCnfgStrTbl(i, 0) = SenderNameStr(PtrCnt).Trim
+                    SndUntStrTbl(i) = SenderUnitStr(PtrCnt).Trim
+                    '------sndscnd 3.40-----
+                    SndScndUntStrTbl(i) = SenderScndUnitStr(PtrCnt).Trim
+                    '-----------------------
+
+                    For j = 1 To 8
+                        PtrCnt = SndCnfgPar(i) And SndCnfgMask(j)
+                        PtrCnt = (PtrCnt >> (SndCnfgShft(j) And 15)) And SndCnfgShftMask(j)
+
+                        SndCnfgStrTbl(i, j) = SndCnfgStr(j)(PtrCnt)
+                    Next
+                Else
+                    HideShwSnd(i, False) 'Set Sender invisible on Main form
+                End If
+
+
+            Next
+
+        Catch ex As Exception
+            If False Then MsgBox("GetSndINConfigType() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+
+    End Sub
+
+    Sub GetOUTConfigType()
+        Dim Ptr As UInt16
+        Dim i As Byte
+
+        Try
+            i = 0
+            ' Covers outputs 0 to 39. A code past the end of DigOUTDefStr shows its last entry.
+            Do Until i > 39
+                Ptr = OutCnfgPar(i)
+                If Ptr >= DigOUTDefStr.Length Then Ptr = DigOUTDefStr.Length - 1
+                OutCnfgStrTbl(i) = DigOUTDefStr(Ptr).Trim
+                i += 1
+            Loop
+        Catch ex As Exception
+            If False Then MsgBox("GetOUTConfigType() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    Sub SetEngnSndLblVisible()
+        Dim Oilp, EngTem, FlLvl, OilTem, CnpTem As Boolean
+        Dim i As Integer
+
+        Oilp = False
+        EngTem = False
+        FlLvl = False
+        OilTem = False
+        CnpTem = False
+
+        For i = 0 To CByte(SndINNo - 1)
+            ' Matching is by substring of the translated sender name. A gauge appears only if
+            ' SenderNameStr and languageDict hold the same wording.
+            If InStr(SndCnfgStrTbl(i, 0), languageDict.Item("OilPressure")) <> 0 Then Oilp = True
+            If InStr(SndCnfgStrTbl(i, 0), languageDict.Item("EngineTemperature")) <> 0 Then EngTem = True
+            If InStr(SndCnfgStrTbl(i, 0), languageDict.Item("FuelLevel")) <> 0 Then FlLvl = True
+            If InStr(SndCnfgStrTbl(i, 0), languageDict.Item("OilTemperature")) <> 0 Then OilTem = True
+            If InStr(SndCnfgStrTbl(i, 0), languageDict.Item("CanopyTemperature")) <> 0 Then CnpTem = True
+        Next
+
+        Lbl_Engine_Cap_OilPrs.Visible = Oilp
+        TblLytPnl_Engine_OilPrs.Visible = Oilp
+
+        Lbl_Engine_Cap_EngTemp.Visible = EngTem
+        TblLytPnl_Engine_EngTemp.Visible = EngTem
+
+        Lbl_Engine_Cap_FlLvl.Visible = FlLvl
+        TblLytPnl_Engine_FLvl.Visible = FlLvl
+
+        Lbl_Engine_Cap_OilTemp.Visible = OilTem
+        TblLytPnl_Engine_OilTemp.Visible = OilTem
+
+        Lbl_Engine_Cap_CnpTemp.Visible = CnpTem
+        TblLytPnl_Engine_CnpTemp.Visible = CnpTem
+    End Sub
+
+    Private Sub HideShwSnd(ByVal ChnIx As Byte, ByVal Sts As Boolean)
+
+        ' Only channels 0–2 have labels, and channel n also toggles calculated label 69 + n. Other
+        ' channels are ignored.
+        Select Case ChnIx
+
+            Case 0
+                Lbl_AnIN_No_IN1.Visible = Sts
+                Lbl_AnIN_Fnc_IN1.Visible = Sts
+                AnINFncShdLbl(0).Visible = Sts
+                AnINScndValShdLbl(0).Visible = Sts
+                CalcShdLbl(69).Visible = Sts
+
+            Case 1
+                Lbl_AnIN_No_IN2.Visible = Sts
+                Lbl_AnIN_Fnc_IN2.Visible = Sts
+
+                AnINFncShdLbl(1).Visible = Sts
+                AnINScndValShdLbl(1).Visible = Sts
+                CalcShdLbl(70).Visible = Sts
+
+            Case 2
+                Lbl_AnIN_No_IN3.Visible = Sts
+                Lbl_AnIN_Fnc_IN3.Visible = Sts
+
+                AnINFncShdLbl(2).Visible = Sts
+                AnINScndValShdLbl(2).Visible = Sts
+                CalcShdLbl(71).Visible = Sts
+
+        End Select
+
+    End Sub
+
+    'find the device ID
+    Public Function FindDevice() As String
+
+        Try
+            If My.Settings.ConType_UsrSet = 3 Then
+                ' This applies only to connection type 3. A non-zero value in register 65535 marks
+                ' a GSM link over SCADA, and the Modbus timeout is raised to 5000 ms for it.
+                SetMBVars(65535, 1, 1)
+                If Glb_ReadHoldingRegister = 1 Then
+                    If MBRdRegBuf(0) > 0 Then
+                        isGSMOverScada = True
+                        MBTimeOutVar = 5000
+                    Else
+                        isGSMOverScada = False
+                    End If
+                End If
+            End If
+
+            '------------------Check for Modem check end-------------------------
+            Dim ReturnStrng As String = ""
+
+            ' Three registers from 10609 hold the device ID, hardware version and software
+            ' version, used in that order below.
+            SetMBVars(10609, 3, 1)
+            If Glb_ReadHoldingRegister = 1 Then
+                '*******************************************************************************
+                If MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD500 Or MBRdRegBuf(0) = &HD300 Or MBRdRegBuf(0) = &HD509 Or _
+                    MBRdRegBuf(0) = &HD545 Or MBRdRegBuf(0) = &HD501 Then
+                    'Device founded
+                    Try
+                        DevTypInfo(0) = MBRdRegBuf(0)
+                        DevTypInfo(1) = MBRdRegBuf(1)
+                        DevTypInfo(2) = MBRdRegBuf(2)
+                        SWVersion = MBRdRegBuf(2)
+                        ReturnStrng = "Device ID: " & MBRdRegBuf(0).ToString("X4")
+                        '-----------------------------------------------
+                        ReturnStrng += " - HW Ver: " & MBRdRegBuf(1).ToString("0.0", Globalization.CultureInfo.InvariantCulture)
+                        ' The raw version is read as hex digits and then scaled: raw &H34 gives
+                        ' "34", which becomes 3.4. A raw value with a digit A–F cannot convert to
+                        ' a number, so the inner Catch reports the device as not found.
+                        ReturnStrng += " - SW Ver: " & ((Hex(MBRdRegBuf(2)) / 10).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
+
+                        ' DeviceType groups the accepted IDs. 0 stands for no usable device, and
+                        ' that is what the page setup below receives on any failure.
+                        If MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD509 Then
+                            DeviceType = 1
+                        ElseIf MBRdRegBuf(0) = &HD500 Or MBRdRegBuf(0) = &HD545 Or MBRdRegBuf(0) = &HD501 Then
+                            DeviceType = 2
+
+                        ElseIf MBRdRegBuf(0) = &HD300 Then
+                            DeviceType = 3
+                        Else
+                            DeviceType = 0
+                        End If
+
+                        ' The test is on the raw value, so 50 is &H32, shown as 3.2. Raw &H33
+                        ' (3.3) and later set the flag.
+                        If MBRdRegBuf(2) > 50 Then
+                            TCP_Version_33 = True 'After v3.3 sw version
+                        Else
+                            TCP_Version_33 = False 'Fore v3.3 sw version
+                        End If
+
+                    Catch ex As Exception
+                        ReturnStrng = languageDict.Item("DeviceNotFound")
+                        DeviceType = 0
+                    End Try
+                Else
+                    'Device type is not founded or undefined
+                    ReturnStrng = languageDict.Item("DeviceNotFound")
+                    DeviceType = 0
+                End If
+
+            Else
+                'No device connected
+                ReturnStrng = languageDict.Item("DeviceNotFound")
+                DeviceType = 0
+            End If
+
+            TlStrpLbl1_DeviceID.Text = ReturnStrng
+
+            '-------------------------------------------------------------------- 
+            'Load device background picture
+            LoadBckgrndPic()
+            SetPageForDevice()
+            SetRelatedDataBind()
+
+            FindDevice = ReturnStrng
+
+        Catch ex As Exception
+            If False Then MsgBox(" FindDevice()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' An exception returns an empty string, unlike a failed detection, which returns the
+            ' translated DeviceNotFound text.
+            FindDevice = ""
+        End Try
+
+
+    End Function
+
+    '---------------------v3.37------------------------
+
+    Function UnLockDevCnfgRdPassWord() As Byte
+        Dim RetVal As Byte
+
+        Try
+            RetVal = 0
+            'Read Selected Password 
+            SetMBVars(10615, 1, 1)
+            ' Any result other than 1 skips the write and is returned as the failure code.
+            RetVal = Glb_ReadHoldingRegister()
+            If RetVal = 1 Then
+
+                ' The currently selected password is read back from the device and written to 8192
+                ' unchanged, as the password to send.
+                MBRegisterDataVar = MBRdRegBuf(0)
+
+                'Send Password
+                SetMBVars(8192, 1, 1)
+                RetVal = Glb_WriteSingleRegister()
+
+                ' Pause before the next request so the device can act on the write.
+                Thread.Sleep(MBPollTimeMin)
+
+            End If
+
+            UnLockDevCnfgRdPassWord = RetVal
+        Catch ex As Exception
+            If False Then MsgBox("UnLockDevCnfgRdPassWord() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            UnLockDevCnfgRdPassWord = 0
+        End Try
+    End Function
+
+    Function UnLockDevCnfgWrPassWord() As Byte
+        Dim RetVal As Byte
+
+        Try
+            RetVal = 0
+            ' Uses slot 1 as filled by GetDevicePassWord, so that call must have succeeded first.
+            MBRegisterDataVar = DevicePswrdBuf(1) 'Set for admin password
+            SetMBVars(8192, 1, 1)
+            RetVal = Glb_WriteSingleRegister()
+            Thread.Sleep(MBPollTimeMin)
+
+            UnLockDevCnfgWrPassWord = RetVal
+        Catch ex As Exception
+            If False Then MsgBox("UnLockDevCnfgWrPassWord() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            UnLockDevCnfgWrPassWord = 0
+        End Try
+    End Function
+
+    Function GetDevicePassWord() As Byte
+        Dim RetVal As Byte
+        Try
+            RetVal = 0
+            RetVal = UnLockDevCnfgRdPassWord()
+            If RetVal = 1 Then
+                'Read All Passwords
+                SetMBVars(530, 3, 1)
+                ' On a failed read, DevicePswrdBuf keeps its earlier contents.
+                RetVal = Glb_ReadHoldingRegister()
+                If RetVal = 1 Then
+                    DevicePswrdBuf(0) = MBRdRegBuf(0)
+                    DevicePswrdBuf(1) = MBRdRegBuf(1)
+                    DevicePswrdBuf(2) = MBRdRegBuf(2)
+                End If
+            End If
+
+            GetDevicePassWord = RetVal
+        Catch ex As Exception
+            If False Then MsgBox(" GetDevicePassWord() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            GetDevicePassWord = 0
+        End Try
+    End Function
+    '--------------------------------------------------
+    'v3.37
+
+    Public Function ResetDevCounters(ByVal CntrsIx As UInt16) As Byte
+        Dim WrResult As Byte
+
+        Try
+            WrResult = 0
+            ' The counter index is sent as the value of register 8196. The function returns 1 only
+            ' when the write reports 1.
+            MBRegisterDataVar = CntrsIx
+            SetMBVars(8196, 1, 1)
+            WrResult = Glb_WriteSingleRegister()
+
+            If WrResult = 1 Then
+                ResetDevCounters = 1
+            Else
+                ResetDevCounters = 0
+            End If
+        Catch ex As Exception
+            If False Then MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ResetDevCounters = 0
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Builds every hidden label set in one call by running the six builders in the order below.
+    ''' </summary>
+    Public Sub CrtAllShdwLbl()
+
+        ' There is no Try here, so an exception in any builder skips the builders after it and
+        ' passes to the caller.
+        Call CrtDigINLbl()
+
+        Call CrtDigOUTLbl()
+
+    End Sub
+
+End Class
+End Namespace
