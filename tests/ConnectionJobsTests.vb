@@ -73,7 +73,7 @@ Public Class ConnectionJobsTests
         probe.Start()
         Dim closedPort As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
         probe.Stop()
-        Assert.Empty(Said(Sub() ConnectTcp("127.0.0.1", closedPort)))
+        Assert.Empty(MessagesDuring(Sub() ConnectTcp("127.0.0.1", closedPort)))
         Assert.Equal(languageDict("NoConnection"), conn.TlStrpStsLbl_ConStatus.Text)
         Assert.False(ConnectStatus)
         Assert.True(conn.Visible)
@@ -133,7 +133,7 @@ Public Class ConnectionJobsTests
     <Fact>
     Public Sub OpenPrmFile_WithAnUnknownTypeCode_IsRefused()
         Dim prm As String = PrmFile(4660)
-        Assert.Equal({languageDict("Fileiswrongorcorrupt!")}, Said(Sub() Answering(prm, Sub() conn.btn_Return.PerformClick())))
+        Assert.Equal({languageDict("Fileiswrongorcorrupt!")}, MessagesDuring(Sub() Answering(prm, Sub() conn.btn_Return.PerformClick())))
         Assert.True(conn.Visible)
         Assert.Equal(1, Application.OpenForms.Count)
     End Sub
@@ -155,7 +155,7 @@ Public Class ConnectionJobsTests
             Dim row As DataGridViewRow = conn.DtGridVw_ConnList.Rows(names.IndexOf("Stand-in"))
             conn.DtGridVw_ConnList.ClearSelection()
             row.Selected = True
-            Assert.Equal({"Conn record is deleted."}, Said(Sub() conn.ToolStripMenuItemDelete.PerformClick()))
+            Assert.Equal({"Conn record is deleted."}, MessagesDuring(Sub() conn.ToolStripMenuItemDelete.PerformClick()))
             Assert.DoesNotContain("Stand-in", conn.DtGridVw_ConnList.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
             Assert.DoesNotContain("Stand-in", File.ReadAllText(configFile))
         Finally
@@ -248,26 +248,5 @@ Public Module DialogAnswers
             answer.Stop()
         End Try
     End Sub
-
-    ''' <summary>The texts of the message boxes an action raises (Mono draws them, so they are read from the box).</summary>
-    Public Function Said(ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim answer As New Timer With {.Interval = 100}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If f.GetType().Name = "MessageBoxForm" Then
-                                            texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
-                                            f.Close()
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-        End Try
-        Return texts
-    End Function
 
 End Module

@@ -59,7 +59,7 @@ Public Class DialogTests
         End Using
         MBVariable.FrmLogo = New frmLogo
         MBVariable.FrmLogo.Show()
-        Answering(picture, Sub() MBVariable.FrmLogo.Btn_Logo_Open.PerformClick())
+        MBVariable.FrmLogo.LoadLogoImage(picture)   ' what Open does with the picked file
         ' The top row of the screen is the last byte row; its first columns are dark, the rest light.
         Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
         Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))

@@ -38,8 +38,9 @@ Public Module ProgramRun
         Dim answer As New Timer With {.Interval = 100}
         AddHandler answer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If f.GetType().Name.Contains("MessageBox") Then
-                                            said.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                        If f.GetType().Name = "MessageBoxForm" Then
+                                            ' Mono draws the message itself, so it is read from the box.
+                                            said.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                                             f.Close()
                                         End If
                                     Next
