@@ -22,7 +22,7 @@ Partial Public Class frmGlobalMain_411
         ' Read_Measurments must have set them first. Otherwise the ranges are chosen from stale or
         ' zero ratios.
         Select Case tmpType
-            Case MB411_CalcTypes.V
+            Case MB411_CalcTypes.VOLTt
                 tmpUn = "V"
                 If VoltTrfRatio < 101 Then
                     tmpDiv = 1
@@ -40,7 +40,7 @@ Partial Public Class frmGlobalMain_411
                         tmpRnd = 3
                     End If
                 End If
-            Case MB411_CalcTypes.A
+            Case MB411_CalcTypes.CURRNTt
                 tmpUn = "A"
                 If CurrTrfRatio < 101 Then
                     tmpDiv = 1
@@ -104,41 +104,41 @@ Partial Public Class frmGlobalMain_411
                     tmpRnd = 5
                 End If
 
-            Case MB411_CalcTypes.PFt
+            Case MB411_CalcTypes.COSt
                 tmpUn = " "
                 tmpDiv = 3
                 tmpRnd = 0
 
-            Case MB411_CalcTypes.Freq
+            Case MB411_CalcTypes.FREQt
                 tmpUn = "Hz"
                 tmpDiv = 2
                 tmpRnd = 0
-            Case MB411_CalcTypes.R_H
+            Case MB411_CalcTypes.HOURt
                 tmpUn = "Hr"
                 tmpDiv = 1
                 tmpRnd = 0
-            Case MB411_CalcTypes.TmpTy
+            Case MB411_CalcTypes.TEMPt
                 tmpUn = "°C"
                 If UseFahrenheit <> 0 Then tmpUn = "°F"
                 tmpDiv = 1
                 tmpRnd = 0
-            Case MB411_CalcTypes.PulseCnt
+            Case MB411_CalcTypes.ONEDOTt
                 tmpUn = " "
                 tmpDiv = 1
                 tmpRnd = 0
-            Case MB411_CalcTypes.Stats
+            Case MB411_CalcTypes.ONEDWt
                 tmpUn = " "
                 tmpDiv = 0
                 tmpRnd = 1
-            Case MB411_CalcTypes.kWtHr_IE
+            Case MB411_CalcTypes.kWht
                 tmpUn = "kWh"
                 tmpDiv = 0
                 tmpRnd = 1
-            Case MB411_CalcTypes.kVArtHr_IE
+            Case MB411_CalcTypes.kVArht
                 tmpUn = "kVArh"
                 tmpDiv = 0
                 tmpRnd = 1
-            Case MB411_CalcTypes.Percent
+            Case MB411_CalcTypes.RATEt
                 tmpUn = "%"
                 tmpDiv = 0
                 tmpRnd = 0

@@ -16,14 +16,14 @@ Partial Public Class frmGlobalMain_411
             ' request in it.
             Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
             'Read Parameters
-            MBVariable.SetMBVars(23502, 4, MBVariable.FuncCode.ReadHoldingRegister)
+            MBVariable.SetMBVars(23502, 4, 1)
             Result = MBVariable.Glb_ReadHoldingRegister()
-            If (Result = MBVariable.ACK) Then
+            If (Result = 1) Then
                 'Network IP Address
-                IP(0) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 1, MBVariable.IsMSB)
-                IP(1) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 1, MBVariable.IsLSB)
-                IP(2) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 0, MBVariable.IsLSB)
-                IP(3) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 0, MBVariable.IsMSB)
+                IP(0) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 1, 1)
+                IP(1) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 1, 0)
+                IP(2) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 0, 0)
+                IP(3) = Convert_MBUshortToUint8(MBVariable.MBRdRegBuf, 0, 1)
                 TextBox1.Text = IP(0)
                 TextBox2.Text = IP(1)
                 TextBox3.Text = IP(2)
@@ -44,11 +44,11 @@ Partial Public Class frmGlobalMain_411
             Dim Result As Integer
             Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
             'Read RTC
-            MBVariable.SetMBVars(&H2000, 7, MBVariable.FuncCode.ReadHoldingRegister)
+            MBVariable.SetMBVars(&H2000, 7, 1)
             Result = MBVariable.Glb_ReadHoldingRegister()
             ' Only registers 4 to 6 of the seven read are shown, as hour, minute and second. On a
             ' failed read the labels keep their old text.
-            If (Result = MBVariable.ACK) Then
+            If (Result = 1) Then
                 Lbl_Time_Val_Hour.Text = MBVariable.MBRdRegBuf(4).ToString
                 Lbl_Time_Val_Min.Text = MBVariable.MBRdRegBuf(5).ToString
                 Lbl_Time_Val_Sec.Text = MBVariable.MBRdRegBuf(6).ToString
@@ -164,11 +164,11 @@ Partial Public Class frmGlobalMain_411
         Dim Result As Integer
 
         Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
-        MBVariable.SetMBVars(&H5040, 8, MBVariable.FuncCode.ReadHoldingRegister)
+        MBVariable.SetMBVars(&H5040, 8, 1)
         'Read Active Inputs and Active Outputs
         Result = MBVariable.Glb_ReadHoldingRegister()
 
-        If (Result = MBVariable.ACK) Then
+        If (Result = 1) Then
 
         End If
     End Sub
@@ -289,6 +289,13 @@ Partial Public Class frmGlobalMain_411
 #End Region
 
 #Region "Convert Functions"
+    'Dot positions of Convert_CalcTypeWithArgs: the power of ten the raw value is divided by
+    Private Const NoDots As Integer = 0
+    Private Const OneDots As Integer = 1
+    Private Const TwoDots As Integer = 2
+    Private Const ThreeDots As Integer = 3
+    Private Const FourDots As Integer = 4
+
     Private Function Convert_CalcTypeWithArgs(ByVal Value As Integer, ByVal unit As String, ByVal Dot_Pos As Integer, ByVal Dont_Wr As Integer, ByVal afterPointNumbers As Integer) As String
 
 

@@ -196,6 +196,28 @@ Partial Public Class frmGlobalMain_411
         AllAvaible
         AllDisable
     End Enum
+    ''' <summary>
+    ''' Byte offsets in DK411_ConfigBuffer (register * 2): the input and output words open the
+    ''' Input (&amp;H180) and Output (&amp;H1C0) parameter blocks, the user names the InputString
+    ''' block (&amp;H200), one 22-byte slot each.
+    ''' </summary>
+    Private Enum BufferIndex
+        IN1_Fnc = &H300
+        IN2_Fnc = &H302
+        Out1_Fnc = &H380
+        Out2_Fnc = &H382
+        IN1_UsrNam = &H400
+        IN2_UsrNam = &H416
+    End Enum
+    Private Enum ConstBufferLenght
+        Usr_Nam = &H16
+    End Enum
+    ''' <summary>
+    ''' Input function codes below General are the eight user functions, named by the user.
+    ''' </summary>
+    Private Enum eDK411_FunctionSettings
+        General = 8
+    End Enum
 #End Region
 #Region "JobTodo Class"
     Private Class JobToDo

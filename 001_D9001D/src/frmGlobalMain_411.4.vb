@@ -91,13 +91,13 @@ Partial Public Class frmGlobalMain_411
         Try
             If sts Then
                 Select Case ConnectionDataPack.ConnectionType
-                    Case ConnectionType._232Type
+                    Case ConnectionTypes.SERIAL
                         max = BlckCnt * Cfc
-                    Case ConnectionType._485Type
+                    Case ConnectionTypes.SCADA
                         max = BlckCnt * Cfc
-                    Case ConnectionType._TCPIPType
+                    Case ConnectionTypes.TCPIP
                         max = BlckCnt * Cfc
-                    Case ConnectionType._USBType
+                    Case ConnectionTypes.USB
                         ' USB example with the defaults: 64 * 32 = 2048. A read gives 2048 \ 28 =
                         ' 73 with remainder 4, so max becomes (32 + 1) * 1 = 33. A write gives
                         ' 2048 \ 26 = 78 with remainder 20, so max is also 33. If TmpInt <=
@@ -158,28 +158,28 @@ Partial Public Class frmGlobalMain_411
     End Sub
 
     ''' <summary>
-    ''' The "...OnlyEnable" states first call back with AllDisable so that only their own pair stays
-    ''' on. ReadEnable and WriteEnable leave the other buttons as they were.
+    ''' The "Just..." states first call back with AllDisable so that only their own pair stays
+    ''' on. ReadAvaible and WriteAvaible leave the other buttons as they were.
     ''' </summary>
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.ReadOnlyEnable
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteOnlyEnable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.ReadEnable
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteEnable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
@@ -297,10 +297,10 @@ Partial Public Class frmGlobalMain_411
         ' the Scada job runs.
         If Tab_Scada.TabPages.Item(Tab_Scada.SelectedIndex).Text = "Harmonics" Or Tab_Scada.TabPages.Item(Tab_Scada.SelectedIndex).Text = "Scope" Then
             'If disturbance recorder tab is selected add job to Scada Job list
-            AddJob(RealTimeDataJobsEnum.Scada, Nothing, True)
+            AddJob(Jobs.ReadScopeAndTHD, Nothing, True)
         Else
             'If disturbance recorder tab isn't selected, remove last job from Scada Job list
-            RemoveJob(RealTimeDataJobsEnum.Scada)
+            RemoveJob(Jobs.ReadScopeAndTHD)
         End If
 
     End Sub

@@ -52,6 +52,11 @@ Partial Public Class frmGlobalMain_411
     Return DK_MaskedBoxControl_tmp
   End Function
 
+  'Buttons made from the device file: the RTC button sets the device clock
+  Private Sub Click_Function(ByVal sender As Object, ByVal e As EventArgs)
+    If CType(sender, Control).Name = "Btn_Cntrl_SET_RTC" Then WriteRTCtoDevice()
+  End Sub
+
   Private Function Create_MaskedControl_FirstTime(ByVal tmpRow As DataRow) As Control
     Dim DK_MaskedBoxControl_tmp = New DK_MaskedBoxControl
 

@@ -442,7 +442,7 @@ Partial Public Class frmGlobalMain_411
             End If
 
         Catch ex As Exception
-            If BoolCFG.ExcptnDisplay Then MessageBox.Show("frmGlobalMain_411/UpdateParametersGUIObjects_2() -->" & ControlChars.CrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_411/UpdateParametersGUIObjects_2() -->" & ControlChars.CrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Function AlignReadChar(ByRef sourceArry() As Byte, ByVal addr As Integer, ByVal length As Integer) As Char()
