@@ -704,6 +704,12 @@ xx:
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         My.Forms.AboutFrm.ShowDialog()
     End Sub
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
+    End Sub
 
 End Class
 End Namespace
