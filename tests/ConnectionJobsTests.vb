@@ -22,10 +22,12 @@ Public Class ConnectionJobsTests
 
     ' Every window the job opened is closed and the link dropped, so the next test starts clean.
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        ' Closing a device window shows the connection window again, so close until none is left.
+        While Application.OpenForms.Count > 0
+            Dim f As Form = Application.OpenForms(0)
             f.Close()
             f.Dispose()
-        Next
+        End While
         MbAsyncTcpDisConnect()
         ConnectStatus = False
     End Sub

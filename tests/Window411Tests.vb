@@ -8,19 +8,6 @@ Imports Xunit
 <Collection("Program")>
 Public Class Window411Tests
 
-    ' The window reads its configuration layout from DeviceFiles\DK411.xml beside the program; that
-    ' device file ships outside the repository, so the tests give it with its four tables and no rows.
-    Private Shared Sub GiveDeviceFile()
-        Dim dir As String = Path.Combine(Path.GetDirectoryName(GetType(frmGlobalMain_411).Assembly.Location), "DeviceFiles")
-        Directory.CreateDirectory(dir)
-        Dim ds As New DataSet("DK411")
-        ds.Tables.Add("TableEditor").Columns.AddRange({New DataColumn("Name"), New DataColumn("Text"), New DataColumn("PageCount", GetType(Integer)), New DataColumn("Pages")})
-        ds.Tables.Add("TableGroupBoxEditor").Columns.Add("Name")
-        ds.Tables.Add("ParameterControlObjects").Columns.Add("Parameter")
-        ds.Tables.Add("ParameterCollection").Columns.Add("Name")
-        ds.WriteXml(Path.Combine(dir, "DK411.xml"), XmlWriteMode.WriteSchema)
-    End Sub
-
     Private Shared Function Values(ParamArray lines() As String) As String
         Dim f As String = Path.GetTempFileName()
         File.WriteAllLines(f, {"23492=54289", "23493=2", "23494=13", "107=5", "108=1"}.Concat(lines))
@@ -30,8 +17,7 @@ Public Class Window411Tests
     ' Connects over TCP/IP as a user does in the connection window; the window for the type code opens.
     Private Shared Function Connect(ByVal port As Integer) As frmGlobalMain_411
         Assert.True(InitializeProgram())
-        GiveDeviceFile()
-        Dim conn As New frmMainConnection
+                Dim conn As New frmMainConnection
         conn.Show()
         Pump(200)
         Find(Of RadioButton)(conn, "RdBtn_Network").Checked = True
