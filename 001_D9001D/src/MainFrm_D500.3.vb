@@ -57,7 +57,7 @@ Partial Public Class MainFrm_D500
 
     Public DigOut_ScadaData_Initialized_state As Boolean
 
-    Public WithEvents PollingTimer As System.Windows.Forms.Timer
+    Public WithEvents PollingTimer As New System.Windows.Forms.Timer
 
 
 #Region " GetDeviceCnfg "

@@ -251,7 +251,7 @@ Partial Public Class MainFrm_D500
         Loop
         DelayTimer.Enabled = False
     End Sub
-    Private Sub DelayTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DelayTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DelayTimer.Tick
         DelayCount -= 1
         ' The timer turns itself off once the count passes zero. Delay100ms also disables it when
         ' its loop exits.
@@ -260,7 +260,7 @@ Partial Public Class MainFrm_D500
         End If
     End Sub
 
-    Private Sub PollingTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PollingTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
         Dim ADResultByt As Byte
         If bool_ScadaDataCancel Then
             ADResultByt = GetScadaData()

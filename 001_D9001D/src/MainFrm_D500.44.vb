@@ -47,7 +47,7 @@ Partial Public Class MainFrm_D500
     Dim MyLcdBitmap As Bitmap
     Private FileSaveTime As DateTime
     Public DelayCount As Integer
-    Public WithEvents DelayTimer As System.Windows.Forms.Timer
+    Public WithEvents DelayTimer As New System.Windows.Forms.Timer
     Public PollCancel As Boolean
     Public ReadSequenceSuccesfullyDone As Boolean
     Public SndPgIx As Integer = 0
@@ -235,6 +235,18 @@ Partial Public Class MainFrm_D500
     ''' form's timer.
     ''' </summary>
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Buffers, sized from the loops and register counts that index them.
+        ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
+        ReDim InCnfgPar(44), OutCnfgPar(44), SndCnfgPar(7), DigINSts(43), DigOUTSts(39), ScopeData(99), CounterData(19), CntrsEngSrvVisual(2), AlarmIxTbl(2, 255)
+        ReDim InCnfgStrTbl(43, 6), OutCnfgStrTbl(39), SndCnfgStrTbl(7, 8), SndUntStrTbl(7), SndScndUntStrTbl(7), SndTable(3, 15, 1), SndMaxValBuf(3), SndMinValBuf(3)
+        ReDim EvntReadBuf(MaxEventNum * 32 - 1), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), SynchronizationGlobalArray(97), BSET(15), BCLR(15)
+        For n As Integer = 0 To 15
+            BSET(n) = CUShort(1 << n)
+            BCLR(n) = CUShort(&HFFFF Xor (1 << n))
+        Next
+        DeviceTypNm = {"", "D700", "D500", "D300"}
+        ScadaInputControlArry = New List(Of Control)
+        ScadaInputControlState = New List(Of Control)
         MainControlModule.PollingTimer = PollingTimer
         ReadLanguageToolStripMenuItem.Visible = False
         WriteLngToFileToolStripMenuItem.Visible = False
@@ -1309,16 +1321,255 @@ Partial Public Class MainFrm_D500
     End Function
 
     ''' <summary>
-    ''' Builds every hidden label set in one call by running the six builders in the order below.
+    ''' Builds every hidden label set in one call by running the five builders in the order below.
     ''' </summary>
     Public Sub CrtAllShdwLbl()
 
         ' There is no Try here, so an exception in any builder skips the builders after it and
         ' passes to the caller.
+        Call CrtCalcLbl()
+
         Call CrtDigINLbl()
 
         Call CrtDigOUTLbl()
 
+        Call CrtAnINLbl()
+
+        Call CrtCntrLbl()
+
+    End Sub
+
+    ''' <summary>
+    ''' Fills CalcShdLbl so that every index from 0 to 164 holds a Label, and those with an
+    ''' on-screen reading hold the form's own label.
+    ''' </summary>
+    Public Sub CrtCalcLbl()
+
+        Try
+            Dim i As Integer = 0
+            Dim MaxIx As Integer = 164
+
+            'Calculated Values
+            For i = 0 To MaxIx Step 1
+                CalcShdLbl(i) = New Label
+            Next
+
+            'AC Bus 
+            CalcShdLbl(0) = Lbl_Mains_Val_V_L1N              'Main ADC Volt Harm 1 L1
+            CalcShdLbl(1) = Lbl_Mains_Val_V_L2N              'Main ADC Volt Harm 2 L1
+            CalcShdLbl(2) = Lbl_Mains_Val_V_L3N              'Main ADC Volt Harm 3 L1
+            CalcShdLbl(3) = Lbl_Gen_Val_V_L1N                'Gen ADC Volt Harm 1 L1
+            CalcShdLbl(4) = Lbl_Gen_Val_V_L2N                'Gen ADC Volt Harm 2 L1
+            CalcShdLbl(5) = Lbl_Gen_Val_V_L3N                'Gen ADC Volt Harm 3 L1
+            CalcShdLbl(6) = Lbl_Mains_Val_V_L12              'Main ADC Volt Harm 1 L2
+            CalcShdLbl(7) = Lbl_Mains_Val_V_L21              'Main ADC Volt Harm 2 L2
+            CalcShdLbl(8) = Lbl_Mains_Val_V_L31              'Main ADC Volt Harm 3 L2
+            CalcShdLbl(9) = Lbl_Gen_Val_V_L12                'Gen ADC Volt Harm 1 L2
+            CalcShdLbl(10) = Lbl_Gen_Val_V_L21               'Gen ADC Volt Harm 2 L2
+            CalcShdLbl(11) = Lbl_Gen_Val_V_L31               'Gen ADC Volt Harm 3 L2
+
+            CalcShdLbl(12) = Lbl_Mains_Val_A_L1              'Main ADC Current Harm 1 L1
+            CalcShdLbl(13) = Lbl_Mains_Val_A_L2              'Main ADC Current Harm 2 L1
+            CalcShdLbl(14) = Lbl_Mains_Val_A_L3              'Main ADC Current Harm 3 L1
+            CalcShdLbl(15) = Lbl_Gen_Val_A_L1                'Gen ADC Current Harm 1 L1
+            CalcShdLbl(16) = Lbl_Gen_Val_A_L2                'Gen ADC Current Harm 2 L1
+            CalcShdLbl(17) = Lbl_Gen_Val_A_L3                'Gen ADC Current Harm 3 L1
+            CalcShdLbl(18) = Lbl_Mains_Val_A_NCur            'Main ADC Current Harm 1 N
+            CalcShdLbl(HarmChnIxMax) = Lbl_Gen_Val_A_NCur    'Gen ADC Current Harm 1 N
+
+            CalcShdLbl(20) = Lbl_Mains_Val_kW_L1             'Mains kW L1
+            CalcShdLbl(21) = Lbl_Mains_Val_kW_L2             'Mains kW L2
+            CalcShdLbl(22) = Lbl_Mains_Val_kW_L3             'Mains kW L3
+            CalcShdLbl(23) = Lbl_Gen_Val_kW_L1               'Gen kW L1
+            CalcShdLbl(24) = Lbl_Gen_Val_kW_L2               'Gen kW L2
+            CalcShdLbl(25) = Lbl_Gen_Val_kW_L3               'Gen kW L3
+            CalcShdLbl(26) = Lbl_Mains_Val_kW_Tot            'Mains kW Tot
+            CalcShdLbl(27) = Lbl_Gen_Val_kW_Tot              'Gen kW Tot
+
+            CalcShdLbl(28) = Lbl_Mains_Val_kVAr_L1           'Mains kVAr L1
+            CalcShdLbl(29) = Lbl_Mains_Val_kVAr_L2           'Mains kVAr L2
+            CalcShdLbl(30) = Lbl_Mains_Val_kVAr_L3           'Mains kVAr L3
+            CalcShdLbl(31) = Lbl_Gen_Val_kVAr_L1             'Gen kVAr L1
+            CalcShdLbl(32) = Lbl_Gen_Val_kVAr_L2             'Gen kVAr L2
+            CalcShdLbl(33) = Lbl_Gen_Val_kVAr_L3             'Gen kVAr L3
+            CalcShdLbl(34) = Lbl_Mains_Val_kVAr_Tot          'Mains kVAr Tot
+            CalcShdLbl(35) = Lbl_Gen_Val_kVAr_Tot            'Gen kVAr Tot
+
+            CalcShdLbl(36) = Lbl_Mains_Val_kVA_L1            'Mains kVA L1
+            CalcShdLbl(37) = Lbl_Mains_Val_kVA_L2            'Mains kVA L2
+            CalcShdLbl(38) = Lbl_Mains_Val_kVA_L3            'Mains kVA L3
+            CalcShdLbl(39) = Lbl_Gen_Val_kVA_L1              'Gen kVA L1
+            CalcShdLbl(40) = Lbl_Gen_Val_kVA_L2              'Gen kVA L2
+            CalcShdLbl(41) = Lbl_Gen_Val_kVA_L3              'Gen kVA L3
+            CalcShdLbl(42) = Lbl_Mains_Val_kVA_Tot           'Mains kVA Tot
+            CalcShdLbl(43) = Lbl_Gen_Val_kVA_Tot             'Gen kVA Tot
+
+            CalcShdLbl(44) = Lbl_Mains_Val_Pf_L1             'Mains Power Factor L1
+            CalcShdLbl(45) = Lbl_Mains_Val_Pf_L2             'Mains Power Factor L2
+            CalcShdLbl(46) = Lbl_Mains_Val_Pf_L3             'Mains Power Factor L3
+            CalcShdLbl(47) = Lbl_Gen_Val_Pf_L1               'Gen Power Factor L1
+            CalcShdLbl(48) = Lbl_Gen_Val_Pf_L2               'Gen Power Factor L2
+            CalcShdLbl(49) = Lbl_Gen_Val_Pf_L3               'Gen Power Factor L3
+            CalcShdLbl(50) = Lbl_Mains_Val_Pf_Tot            'Main Power Factor Ttl 
+            CalcShdLbl(51) = Lbl_Gen_Val_Pf_Tot              'Gen Power Factor Ttl 
+
+            CalcShdLbl(54) = Lbl_Mains_Val_Hz_NA             'Mains Freq
+            CalcShdLbl(55) = Lbl_Gen_Val_Hz_NA               'Gen Freq
+
+            CalcShdLbl(56) = Lbl_Engine_Val_V_ChrgV          'ENGINE CHARG V
+            CalcShdLbl(57) = Lbl_Engine_Val_V_BatV           'ENGINE BAT V
+
+            CalcShdLbl(69) = Lbl_AnIN_Val_IN1                'AnIN IN1 
+            CalcShdLbl(70) = Lbl_AnIN_Val_IN2                'AnIN IN2 
+            CalcShdLbl(71) = Lbl_AnIN_Val_IN3                'AnIN IN3 
+            CalcShdLbl(72) = Lbl_AnIN_Val_IN4                'AnIN IN4 
+
+            CalcShdLbl(77) = Lbl_Engine_Val_Bar_OilPrs       'OIL PRESSURE
+            CalcShdLbl(78) = Lbl_Engine_Val_C_EngTemp        'ENG TEMP
+            CalcShdLbl(79) = Lbl_Engine_Val_Prc_FlLvl        'FUEL LEVEL
+            CalcShdLbl(80) = Lbl_Engine_Val_C_OilTemp        'OIL TEMP
+            CalcShdLbl(81) = Lbl_Engine_Val_C_CnpTemp        'CNP TEMP
+
+            CalcShdLbl(91) = Lbl_Engine_Val_Rpm_EngSpd       'ENG SPEED
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' The four senders' function and second-unit labels on the analog input page.
+    ''' </summary>
+    Public Sub CrtAnINLbl()
+        AnINFncShdLbl = {Lbl_AnIN_Fnc_IN1, Lbl_AnIN_Fnc_IN2, Lbl_AnIN_Fnc_IN3, Lbl_AnIN_Fnc_IN4}
+        AnINScndValShdLbl = {Lbl_AnIN_Val2_IN1, Lbl_AnIN_Val2_IN2, Lbl_AnIN_Val2_IN3, Lbl_AnIN_Val2_IN4}
+    End Sub
+
+    ''' <summary>
+    ''' Fills CounterShdLbl from 0 to 21. The counters follow the reset numbering (1 run, 2 crank,
+    ''' 4 to 6 energy, 7 to 12 service hours and days); 15 to 19 and 21 are the counters set at
+    ''' &amp;H2013 to &amp;H2017 and &amp;H2019. Indexes with no label on the page keep a placeholder.
+    ''' </summary>
+    Public Sub CrtCntrLbl()
+        For i As Integer = 0 To 21
+            CounterShdLbl(i) = New Label
+        Next
+        CounterShdLbl(0) = Lbl_Cntrs_EngRunHr_Val
+        CounterShdLbl(1) = Lbl_Cntrs_GensRun_Val
+        CounterShdLbl(2) = Lbl_Cntrs_GensCrnk_Val
+        CounterShdLbl(3) = Lbl_Cntrs_Genset_On_Load_Val
+        CounterShdLbl(4) = Lbl_Cntrs_GenTotkW_Val
+        CounterShdLbl(5) = Lbl_Cntrs_GenTotkVarI_Val
+        CounterShdLbl(6) = Lbl_Cntrs_GenTotkVarC_Val
+        CounterShdLbl(7) = Lbl_Cntrs_EngSrvToHr1_Val
+        CounterShdLbl(8) = Lbl_Cntrs_EngSrvToDay1_Val
+        CounterShdLbl(9) = Lbl_Cntrs_EngSrvToHr2_Val
+        CounterShdLbl(10) = Lbl_Cntrs_EngSrvToDay2_Val
+        CounterShdLbl(11) = Lbl_Cntrs_EngSrvToHr3_Val
+        CounterShdLbl(12) = Lbl_Cntrs_EngSrvToDay3_Val
+        CounterShdLbl(15) = Lbl_Cntrs_MainsTotalKWh_Val
+        CounterShdLbl(16) = Lbl_Cntrs_MainsTotalKVArh_Ind_Val
+        CounterShdLbl(17) = Lbl_Cntrs_MainsTotalKVArh_Cap_Val
+        CounterShdLbl(18) = Lbl_Cntrs_ExportedTotalKWh_Val
+        CounterShdLbl(19) = Lbl_Cntrs_FuelCounter_Val
+        CounterShdLbl(21) = Lbl_Cntrs_FuelConsumption_Val
+    End Sub
+
+    ''' <summary>
+    ''' Shows each sender's function, as GetSndINConfigType found it, on the analog input page.
+    ''' </summary>
+    Public Sub SetAnINLbl()
+        Try
+            For i As Integer = 0 To SndINNo - 1
+                AnINFncShdLbl(i).Text = SndCnfgStrTbl(i, 0)
+            Next
+        Catch ex As Exception
+            If DEBUGGING_ENABLED Then MsgBox("SetAnINLbl() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds each sender's unit to its reading; a reading out of range keeps its text alone.
+    ''' </summary>
+    Public Sub SetCalcAnLbl()
+        Try
+            For i As Integer = 0 To SndINNo - 1
+                If IsNumeric(CalcShdLbl(&H45 + i).Text) Then CalcShdLbl(&H45 + i).Text &= " " & SndUntStrTbl(i)
+            Next
+        Catch ex As Exception
+            If DEBUGGING_ENABLED Then MsgBox("SetCalcAnLbl() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows each sender's reading in its second unit: pressure bar to psi, temperature Celsius to
+    ''' Fahrenheit, any other kind unchanged. A reading out of range is copied as it is.
+    ''' </summary>
+    Public Sub SetCalcOtherUnit()
+        Dim ValDbl As Double
+        Try
+            For i As Integer = 0 To SndINNo - 1
+                ValDbl = Val(CalcShdLbl(&H45 + i).Text)
+                If Not IsNumeric(Split(CalcShdLbl(&H45 + i).Text, " ")(0)) Then
+                    AnINScndValShdLbl(i).Text = CalcShdLbl(&H45 + i).Text
+                Else
+                    If InStr(SndCnfgStrTbl(i, 0), languageDict("Pressure")) <> 0 Then
+                        ValDbl = ValDbl * BarToPsiConst
+                    ElseIf InStr(SndCnfgStrTbl(i, 0), languageDict("Temperature")) <> 0 Then
+                        ValDbl = ValDbl * CntToFhrMulConst + CntToFhrAddConst
+                    End If
+                    AnINScndValShdLbl(i).Text = String.Format("{0:0.0} ", ValDbl) & SndScndUntStrTbl(i)
+                End If
+            Next
+        Catch ex As Exception
+            If DEBUGGING_ENABLED Then MsgBox("SetCalcOtherUnit() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Copies the reading chosen in each of the twelve user page combo boxes (through
+    ''' UsrPgSdwLblIx) to its value label; an index of -1 shows nothing.
+    ''' </summary>
+    Public Sub SetUsrPgLbl()
+        Dim UsrPgLbl() As Label = {Lbl_UsrPg_Prm_Val1, Lbl_UsrPg_Prm_Val2, Lbl_UsrPg_Prm_Val3, Lbl_UsrPg_Prm_Val4, Lbl_UsrPg_Prm_Val5, Lbl_UsrPg_Prm_Val6,
+                                   Lbl_UsrPg_Prm_Val7, Lbl_UsrPg_Prm_Val8, Lbl_UsrPg_Prm_Val9, Lbl_UsrPg_Prm_Val10, Lbl_UsrPg_Prm_Val11, Lbl_UsrPg_Prm_Val12}
+        Try
+            For i As Integer = 0 To 11
+                If UsrPgSdwLblIx(i) >= 0 Then UsrPgLbl(i).Text = CalcShdLbl(UsrPgSdwLblIx(i)).Text Else UsrPgLbl(i).Text = ""
+            Next
+        Catch ex As Exception
+            If DEBUGGING_ENABLED Then MsgBox("SetUsrPgLbl() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Copies the mains, genset, engine, counter and alarm readings of their own pages to the
+    ''' general page.
+    ''' </summary>
+    Public Sub SetGnrlPgLbl()
+        Dim SrcLbl() As Label = {Lbl_Mains_Val_V_L1N, Lbl_Mains_Val_V_L2N, Lbl_Mains_Val_V_L3N, Lbl_Mains_Val_V_L12, Lbl_Mains_Val_V_L21, Lbl_Mains_Val_V_L31,
+                                 Lbl_Mains_Val_A_L1, Lbl_Mains_Val_A_L2, Lbl_Mains_Val_A_L3, Lbl_Mains_Val_Hz_NA, Lbl_Mains_Val_kW_Tot, Lbl_Mains_Val_kVAr_Tot, Lbl_Mains_Val_kVA_Tot, Lbl_Mains_Val_Pf_Tot,
+                                 Lbl_Gen_Val_V_L1N, Lbl_Gen_Val_V_L2N, Lbl_Gen_Val_V_L3N, Lbl_Gen_Val_V_L12, Lbl_Gen_Val_V_L21, Lbl_Gen_Val_V_L31,
+                                 Lbl_Gen_Val_A_L1, Lbl_Gen_Val_A_L2, Lbl_Gen_Val_A_L3, Lbl_Gen_Val_Hz_NA, Lbl_Gen_Val_kW_Tot, Lbl_Gen_Val_kVAr_Tot, Lbl_Gen_Val_kVA_Tot, Lbl_Gen_Val_Pf_Tot,
+                                 Lbl_Engine_Val_V_BatV, Lbl_Engine_Val_Rpm_EngSpd, Lbl_Engine_Val_Bar_OilPrs, Lbl_Engine_Val_C_EngTemp, Lbl_Engine_Val_C_OilTemp, Lbl_Engine_Val_Prc_FlLvl,
+                                 Lbl_Cntrs_EngRunHr_Val, Lbl_Cntrs_GenTotkW_Val, Lbl_Cntrs_EngSrvToHr1_Val, Lbl_Cntrs_EngSrvToDay1_Val, Lbl_Cntrs_EngSrvToHr2_Val, Lbl_Cntrs_EngSrvToDay2_Val,
+                                 Lbl_Cntrs_EngSrvToHr3_Val, Lbl_Cntrs_EngSrvToDay3_Val}
+        Dim DstLbl() As Label = {Lbl_GnrlMains_Val_V_L1N, Lbl_GnrlMains_Val_V_L2N, Lbl_GnrlMains_Val_V_L3N, Lbl_GnrlMains_Val_V_L1L2, Lbl_GnrlMains_Val_V_L2L3, Lbl_GnrlMains_Val_V_L3L1,
+                                 Lbl_GnrlMains_Val_A_L1, Lbl_GnrlMains_Val_A_L2, Lbl_GnrlMains_Val_A_L3, Lbl_GnrlMains_Val_Hz_NA, Lbl_GnrlMains_Val_kW_Tot, Lbl_GnrlMains_Val_kVAr_Tot, Lbl_GnrlMains_Val_kVA_Tot, Lbl_GnrlMains_Val_Pf_Tot,
+                                 Lbl_GnrlGens_Val_V_L1N, Lbl_GnrlGens_Val_V_L2N, Lbl_GnrlGens_Val_V_L3N, Lbl_GnrlGens_Val_V_L1L2, Lbl_GnrlGens_Val_V_L2L3, Lbl_GnrlGens_Val_V_L3L1,
+                                 Lbl_GnrlGens_Val_A_L1, Lbl_GnrlGens_Val_A_L2, Lbl_GnrlGens_Val_A_L3, Lbl_GnrlGens_Val_Hz_NA, Lbl_GnrlGens_Val_kW_Tot, Lbl_GnrlGens_Val_kVAr_Tot, Lbl_GnrlGens_Val_kVA_Tot, Lbl_GnrlGens_Val_Pf_Tot,
+                                 Lbl_GnrlEng_Val_V_BatV, Lbl_GnrlEng_Val_Rpm_EngSpd, Lbl_GnrlEng_Val_Bar_OilPrs, Lbl_GnrlEng_Val_C_EngTemp, Lbl_GnrlEng_Val_C_OilTemp, Lbl_GnrlEng_Val_Prc_FlLvl,
+                                 Lbl_GnrlEng_Val_RunHrs, Lbl_GnrlGens_Val_TotkWh, Lbl_GnrlEng_Val_HrsSrv1, Lbl_GnrlEng_Val_DaySrv1, Lbl_GnrlEng_Val_HrsSrv2, Lbl_GnrlEng_Val_DaySrv2,
+                                 Lbl_GnrlEng_Val_HrsSrv3, Lbl_GnrlEng_Val_DaySrv3}
+        Try
+            For i As Integer = 0 To DstLbl.Length - 1
+                DstLbl(i).Text = SrcLbl(i).Text
+            Next
+            Lbl_Gnrl_Alarm_Val.Text = Lbl_Alarm_Val_ShtDwn.Text & Lbl_Alarm_Val_LdDmp.Text & Lbl_Alarm_Val_Wrn.Text
+        Catch ex As Exception
+            If DEBUGGING_ENABLED Then MsgBox("SetGnrlPgLbl() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        End Try
     End Sub
 
 End Class
