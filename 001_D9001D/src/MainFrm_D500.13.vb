@@ -7,7 +7,7 @@ Namespace D9001D
 Partial Public Class MainFrm_D500
     Inherits System.Windows.Forms.Form
 
-    Private ComFunc As CommonFunctions
+    Private ComFunc As New CommonFunctions
     ''' <summary>
     ''' Holds each input's label as a byte array. The current length of each array sets how many
     ''' bytes a new label may occupy.
