@@ -55,6 +55,9 @@ Public Module PlainLayout
             ElseIf TypeOf item Is Control Then
                 Dim ctl As Control = CType(item, Control)
                 If (TypeOf ctl Is ButtonBase OrElse TypeOf ctl Is Label OrElse TypeOf ctl Is GroupBox) AndAlso ctl.Text = "" Then ctl.Text = ctl.Name
+                ' With no designer ranges, number boxes and sliders take any register value.
+                If TypeOf ctl Is NumericUpDown Then CType(ctl, NumericUpDown).Minimum = Integer.MinValue : CType(ctl, NumericUpDown).Maximum = Integer.MaxValue
+                If TypeOf ctl Is TrackBar Then CType(ctl, TrackBar).TickStyle = TickStyle.None : CType(ctl, TrackBar).Minimum = Short.MinValue : CType(ctl, TrackBar).Maximum = UShort.MaxValue
                 flow.Controls.Add(ctl)
             End If
         Next
