@@ -91,6 +91,7 @@ Partial Public Class MainFrm_DKG255
     'Name: Public Sub New
     '*******************************************************************************
     Public Sub New()
+        AllEvntEnb = False              'the designer sets values before their slider ranges; Main_Load enables the events
         ' This call is required by the designer.
         InitializeComponent()
 
@@ -149,6 +150,8 @@ Partial Public Class MainFrm_DKG255
         MBVariable.StateLedTx = TlStrpLbl4_ConSts
         MBVariable.StateProgress = TlStrpPrgrssBr
 
+        WorkOffLineBuffOp()
+
         ' The remote connection starts only after the timer, images and status controls above are
         ' in place.
         Remote_Connect()
@@ -166,6 +169,9 @@ Partial Public Class MainFrm_DKG255
 
             'Like this we make sure that all opened system running
             SetConfgPrgPrm()
+            Btn_WrToFile.Enabled = True
+            PollingTimer.Enabled = True                 'the requests of the buttons run on its tick
+            MBVariable.workOfflineD500 = False
         End If
 
     End Sub

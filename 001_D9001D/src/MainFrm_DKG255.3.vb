@@ -722,7 +722,8 @@ Partial Public Class MainFrm_DKG255
 
     ''' <summary>
     ''' Copies MBRdRegBuf into the parameter page, page order top to bottom from register 1.
-    ''' GetConfgPrgPrm writes the same indices back. Register 0 is not shown on the page.
+    ''' GetConfgPrgPrm writes the same indices back. Register 0 is not shown on the page. The CanBus
+    ''' check box comes last, at 27, as D10 keeps its CanBus switch after the commands.
     ''' </summary>
     Private Function SetConfgPrgPrm() As Byte
         Try
@@ -761,6 +762,7 @@ Partial Public Class MainFrm_DKG255
             'Commands
             SetNumUpDwnValue(NumUpDwn_RestoreConfig, MBRdRegBuf(25))
             SetNumUpDwnValue(NumUpDwn_SaveConfig, MBRdRegBuf(26))
+            ChckBx_RpmReadFromCanBus.Checked = CType(MBRdRegBuf(27), Boolean)
 
             SetConfgPrgPrm = 1
         Catch ex As Exception
@@ -809,6 +811,7 @@ Partial Public Class MainFrm_DKG255
             'Commands
             MBWrRegBuf(25) = NumUpDwn_RestoreConfig.Value
             MBWrRegBuf(26) = NumUpDwn_SaveConfig.Value
+            MBWrRegBuf(27) = ChckBx_RpmReadFromCanBus.Checked
 
             GetConfgPrgPrm = 1
         Catch ex As Exception

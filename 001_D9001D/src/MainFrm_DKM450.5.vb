@@ -254,6 +254,7 @@ Partial Public Class MainFrm_DKM450
 #End Region
 
     Public Sub New()
+        AllEvntEnb = False              'the designer sets values before their slider ranges; Main_Load enables the events
         InitializeComponent()
     End Sub
 
@@ -291,6 +292,7 @@ Partial Public Class MainFrm_DKM450
             Btn_RdFrmDev.Enabled = False
             Btn_WrToDev.Enabled = False
             Btn_WrToFile.Enabled = True
+            PollingTimer.Enabled = True             'the requests of the buttons run on its tick
         End If
 
         ' The module now holds a reference to this form's timer. Starting or stopping it through
@@ -322,6 +324,7 @@ Partial Public Class MainFrm_DKM450
             Remote_Connect()
             GetTestStatus()
         End If
+        MBVariable.workOfflineD500 = False         'the file is on the pages; a later window connects again
 
     End Sub
 

@@ -327,7 +327,7 @@ Partial Public Class MainFrm_DKM450
     ''' Same pairing as the time zone controls, and the ranges must match in the same way.
     ''' </summary>
     Private Sub NumUpDwn_Time_RTC_Calib_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_Time_RTC_Calib.ValueChanged
-        TrckBr_Time_RTC_Calib.Value = Convert.ToInt32(NumUpDwn_Time_RTC_Calib.Value)
+        If AllEvntEnb Then TrckBr_Time_RTC_Calib.Value = Convert.ToInt32(NumUpDwn_Time_RTC_Calib.Value)
     End Sub
 
     Private Sub TrckBr_Time_RTC_Calib_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrckBr_Time_RTC_Calib.Scroll
@@ -367,7 +367,7 @@ Partial Public Class MainFrm_DKM450
     End Sub
 
     Private Sub NumUpDwn_Time_ReadyStateSendingPeriod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_Time_ReadyStateSendingPeriod.ValueChanged
-        TrckBr_Time_ReadyStateSendingPeriod.Value = Convert.ToInt32(NumUpDwn_Time_ReadyStateSendingPeriod.Value)
+        If AllEvntEnb Then TrckBr_Time_ReadyStateSendingPeriod.Value = Convert.ToInt32(NumUpDwn_Time_ReadyStateSendingPeriod.Value)
     End Sub
 
 #End Region
@@ -379,7 +379,7 @@ Partial Public Class MainFrm_DKM450
     End Sub
 
     Private Sub NumUpDwn_Time_UnsuccessSendingNumber_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_Time_UnsuccessSendingNumber.ValueChanged
-        TrckBr_Time_UnsuccessSendingNumber.Value = Convert.ToInt32(NumUpDwn_Time_UnsuccessSendingNumber.Value)
+        If AllEvntEnb Then TrckBr_Time_UnsuccessSendingNumber.Value = Convert.ToInt32(NumUpDwn_Time_UnsuccessSendingNumber.Value)
     End Sub
 
 #End Region
@@ -391,7 +391,7 @@ Partial Public Class MainFrm_DKM450
     End Sub
 
     Private Sub NumUpDwn_Time_UnsuccessSendingTryPeriod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_Time_UnsuccessSendingTryPeriod.ValueChanged
-        TrckBr_Time_UnsuccessSendingTryPeriod.Value = Convert.ToInt32(NumUpDwn_Time_UnsuccessSendingTryPeriod.Value)
+        If AllEvntEnb Then TrckBr_Time_UnsuccessSendingTryPeriod.Value = Convert.ToInt32(NumUpDwn_Time_UnsuccessSendingTryPeriod.Value)
     End Sub
 
 #End Region

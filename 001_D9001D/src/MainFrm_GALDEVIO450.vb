@@ -274,15 +274,29 @@ Partial Public Class MainFrm_DKM450
     End Sub
 
     Public Sub Remote_Connect()
-        ' The USB connect runs before ConnectStatus is tested. When connected, CancelMonitoring
+        ' The USB or TCP/IP connect runs before ConnectStatus is tested. When connected, CancelMonitoring
         ' picks between ScadaStart and the polling timer, and nothing starts otherwise.
         If ConnectionDataPack.ConnectionType = 3 Then
             Remote_USB_Connect()
+        ElseIf ConnectionDataPack.ConnectionType = 1 Then
+            Remote_TCP_Connect()
         End If
         If ConnectStatus And ConnectionDataPack.CancelMonitoring Then
             ScadaStart()
         ElseIf ConnectStatus And (Not ConnectionDataPack.CancelMonitoring) Then
             PollingTimer.Enabled = True
+        End If
+    End Sub
+    Private Sub Remote_TCP_Connect()
+        RequestPending = False
+        ConnectType = 1
+        FirstTimeDataReady = True
+        bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
+        If ConnectStatus Then
+            FindDevice()
+            Me.TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
+        Else
+            Me.TlStrpLbl_CnctType.BackgroundImage = Nothing
         End If
     End Sub
     Private Sub Remote_USB_Connect()

@@ -1,0 +1,223 @@
+Imports System.IO
+Imports D9001D
+Imports Xunit
+
+' What the tests of the two device windows share: the connection window's Connect, Disconnect and
+' Work Offline as the user presses them, the file dialogs answered with a path, and a register of
+' the stand-in read back through the program's own Modbus read.
+Public Module WindowJobs
+
+    Public Function Connect(Of T As Form)(ByVal port As Integer, ByRef conn As frmMainConnection) As T
+        InitializeProgram()
+        conn = New frmMainConnection
+        conn.Show()
+        Pump(200)
+        conn.RdBtn_Network.Checked = True
+        conn.ChckBox_ScadaCancel.Checked = False
+        conn.TxtBx_ConMngr_MbIpAdr.Text = "127.0.0.1"
+        conn.NumUpDwn_MBPort.Value = port
+        conn.Btn_Connect.PerformClick()
+        Pump(1500)
+        Return Application.OpenForms.OfType(Of T)().First()
+    End Function
+
+    Public Sub Disconnect(ByVal frm As Form, ByVal conn As frmMainConnection)
+        frm.Dispose()
+        If conn.IsDisposed Then Return
+        conn.Visible = True
+        conn.Btn_Disconnect.PerformClick()
+        Pump(200)
+    End Sub
+
+    Public Function OpenOffline(Of T As Form)(ByVal conn As frmMainConnection, ByVal file As String) As T
+        WithFile(file, Sub() conn.btn_Return.PerformClick())
+        Pump(1000)
+        Return Application.OpenForms.OfType(Of T)().First()
+    End Function
+
+    ''' <summary>Runs an action; the file dialog it opens is answered with the path, its message boxes as MessagesDuring does.</summary>
+    Public Function WithFile(ByVal file As String, ByVal action As Action) As List(Of String)
+        Dim answered As New List(Of Form)
+        Dim answer As New Timer With {.Interval = 300}
+        AddHandler answer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible AndAlso Not answered.Contains(x)).ToList()
+                                        answered.Add(f)
+                                        Dim all As List(Of Control) = AllControls(f)
+                                        all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                        all.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        Try
+            Return MessagesDuring(action)
+        Finally
+            answer.Stop()
+        End Try
+    End Function
+
+    Private Function AllControls(ByVal c As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        For Each child As Control In c.Controls
+            all.Add(child)
+            all.AddRange(AllControls(child))
+        Next
+        Return all
+    End Function
+
+    ''' <summary>Clicks a button or menu item of a device window, lets its timer run the request, and hands back what its message boxes said.</summary>
+    Public Function Press(ByVal item As Object, Optional ByVal file As String = Nothing) As String
+        Return String.Join("|", WithFile(file, Sub()
+                                                   item.PerformClick()
+                                                   Pump(2500)
+                                               End Sub))
+    End Function
+
+    Public Function Register(ByVal address As Integer) As UInt16
+        SetMBVars(CUShort(address), 1, 1)
+        Glb_ReadHoldingRegister()
+        Return MBRdRegBuf(0)
+    End Function
+
+    Public Function ValuesFile(ByVal ParamArray lines() As String) As String
+        Dim file As String = Path.GetTempFileName()
+        IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+
+End Module
+
+' MainFrm_DKG255's jobs (issue 8), run against the device stand-in (type code 53845).
+<Collection("Program")>
+Public Class WindowDKG255Tests
+
+    Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_DKG255))
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(53845, port, ValuesFile(values))
+        Try
+            Dim frm As MainFrm_DKG255 = Connect(Of MainFrm_DKG255)(port, conn)
+            job(frm)
+            Disconnect(frm, conn)
+            conn.Dispose()
+        Finally
+            device.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Monitoring_ShowsTheMeasurementsAndTheState()
+        Run({"10242=2305", "10244=15000", "10246=500", "10248=4"},
+            Sub(frm)
+                frm.TbCntrl_MainsCnfg.SelectedIndex = 0
+                Pump(3000)
+                Assert.Equal("230.5 V", frm.Lbl_Gen_Val_AvgVolt.Text)
+                Assert.Equal("1500 Rpm", frm.Lbl_Gen_Val_Rpm.Text)
+                Assert.Equal("50 Hz", frm.Lbl_Gen_Val_Freq.Text)
+                Assert.Equal(" ● Engine nominal speed mode running", frm.Lbl_State_Val.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadFromDeviceAndWriteBack()
+        Run({"9=1000", "27=1"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(1000D, frm.NumUpDwn_IdleSpeed.Value)
+                Assert.True(frm.ChckBx_RpmReadFromCanBus.Checked)
+                frm.NumUpDwn_IdleSpeed.Value = 1200
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(1200US, Register(9))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "dkg255_test.prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(53845, port)
+        Try
+            Dim frm As MainFrm_DKG255 = Connect(Of MainFrm_DKG255)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_NominalSpeed.Value = 1800
+            Assert.Equal("OK", Press(frm.Btn_WrToFile, file))
+            Assert.Equal(70, New FileInfo(file).Length)
+            frm.NumUpDwn_NominalSpeed.Value = 1500
+            Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(1800D, frm.NumUpDwn_NominalSpeed.Value)
+            Disconnect(frm, conn)
+
+            frm = OpenOffline(Of MainFrm_DKG255)(conn, file)
+            Assert.Equal(1800D, frm.NumUpDwn_NominalSpeed.Value)
+            Assert.False(workOfflineD500)
+            frm.NumUpDwn_NominalSpeed.Value = 1600
+            Assert.Equal("OK", Press(frm.Btn_WrToFile, file))
+            Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(1600D, frm.NumUpDwn_NominalSpeed.Value)
+            frm.Dispose()
+            conn.Close()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResetAlarmsAndResetAll_WriteTheirCommandRegisters()
+        Run({},
+            Sub(frm)
+                Assert.Equal("OK", Press(frm.ResetAlarmsToolStripMenuItem))
+                Assert.Equal("OK", Press(frm.ResetAllToolStripMenuItem))
+                frm.PollingTimer.Stop()
+                Assert.Equal(1US, Register(8194))
+                Assert.Equal(1US, Register(8195))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReturnFactorySettings_WritesItsCommandRegister()
+        Run({},
+            Sub(frm)
+                Assert.Equal("OK", Press(frm.ReturnFactorySettingsToolStripMenuItem))
+                frm.PollingTimer.Stop()
+                Assert.Equal(1US, Register(8193))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheAboutBox_ExitClosesTheWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim close As New Timer With {.Interval = 200}
+                AddHandler close.Tick, Sub()
+                                           For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().ToList()
+                                               shown = True
+                                               about.Btn_About_OK.PerformClick()
+                                           Next
+                                       End Sub
+                close.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                close.Stop()
+                Assert.True(shown)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Assert.True(frm.IsDisposed)
+                AllLoopEnable = True
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadFromFile_RefusesAFileOfAnotherLength()
+        Dim file As String = Path.GetTempFileName()
+        IO.File.WriteAllBytes(file, New Byte(71) {})
+        Run({},
+            Sub(frm)
+                frm.NumUpDwn_NominalSpeed.Value = 1700
+                Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
+                Assert.Equal(1700D, frm.NumUpDwn_NominalSpeed.Value)
+            End Sub)
+        IO.File.Delete(file)
+    End Sub
+
+End Class
