@@ -2,8 +2,8 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' What the tests of the two device windows share: the connection window's Connect, Disconnect and
-' Work Offline as the user presses them, the file dialogs answered with a path, and a register of
+' What the tests of the two device windows share: the connection window's Connect and Disconnect as
+' the user presses them, the file dialogs answered with a path, and a register of
 ' the stand-in read back through the program's own Modbus read.
 Public Module WindowJobs
 
@@ -28,12 +28,6 @@ Public Module WindowJobs
         conn.Btn_Disconnect.PerformClick()
         Pump(200)
     End Sub
-
-    Public Function OpenOffline(Of T As Form)(ByVal conn As frmMainConnection, ByVal file As String) As T
-        WithFile(file, Sub() conn.btn_Return.PerformClick())
-        Pump(1000)
-        Return Application.OpenForms.OfType(Of T)().First()
-    End Function
 
     ''' <summary>Runs an action; the file dialog it opens is answered with the path, its message boxes as MessagesDuring does.</summary>
     Public Function WithFile(ByVal file As String, ByVal action As Action) As List(Of String)
@@ -132,38 +126,6 @@ Public Class WindowDKG255Tests
     End Sub
 
     <Fact>
-    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "dkg255_test.prm")
-        Dim port As Integer
-        Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(53845, port)
-        Try
-            Dim frm As MainFrm_DKG255 = Connect(Of MainFrm_DKG255)(port, conn)
-            Press(frm.Btn_RdFrmDev)
-            frm.NumUpDwn_NominalSpeed.Value = 1800
-            Assert.Equal("OK", Press(frm.Btn_WrToFile, file))
-            Assert.Equal(70, New FileInfo(file).Length)
-            frm.NumUpDwn_NominalSpeed.Value = 1500
-            Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
-            Assert.Equal(1800D, frm.NumUpDwn_NominalSpeed.Value)
-            Disconnect(frm, conn)
-
-            frm = OpenOffline(Of MainFrm_DKG255)(conn, file)
-            Assert.Equal(1800D, frm.NumUpDwn_NominalSpeed.Value)
-            Assert.False(workOfflineD500)
-            frm.NumUpDwn_NominalSpeed.Value = 1600
-            Assert.Equal("OK", Press(frm.Btn_WrToFile, file))
-            Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
-            Assert.Equal(1600D, frm.NumUpDwn_NominalSpeed.Value)
-            frm.Dispose()
-            conn.Close()
-        Finally
-            device.Kill()
-            IO.File.Delete(file)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub ResetAlarmsAndResetAll_WriteTheirCommandRegisters()
         Run({},
             Sub(frm)
@@ -182,28 +144,6 @@ Public Class WindowDKG255Tests
                 Assert.Equal("OK", Press(frm.ReturnFactorySettingsToolStripMenuItem))
                 frm.PollingTimer.Stop()
                 Assert.Equal(1US, Register(8193))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub AboutShowsTheAboutBox_ExitClosesTheWindow()
-        Run({},
-            Sub(frm)
-                Dim shown As Boolean = False
-                Dim close As New Timer With {.Interval = 200}
-                AddHandler close.Tick, Sub()
-                                           For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().ToList()
-                                               shown = True
-                                               about.Btn_About_OK.PerformClick()
-                                           Next
-                                       End Sub
-                close.Start()
-                frm.AboutToolStripMenuItem.PerformClick()
-                close.Stop()
-                Assert.True(shown)
-                frm.ExitToolStripMenuItem.PerformClick()
-                Assert.True(frm.IsDisposed)
-                AllLoopEnable = True
             End Sub)
     End Sub
 

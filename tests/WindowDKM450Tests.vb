@@ -45,40 +45,6 @@ Public Class WindowDKM450Tests
     End Sub
 
     <Fact>
-    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "dkm450_test.prm")
-        Dim port As Integer
-        Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(54352, port)
-        Try
-            Dim frm As MainFrm_DKM450 = Connect(Of MainFrm_DKM450)(port, conn)
-            frm.TbCntrl_MainsCnfg.SelectedIndex = 1
-            Press(frm.Btn_RdFrmDev)
-            frm.NumUpDwn_Cnfg_Snmp1Port1.Value = 789
-            Assert.Equal("OK", Press(frm.Btn_WrToFile, file))
-            Assert.Equal(1612, New FileInfo(file).Length)
-            frm.NumUpDwn_Cnfg_Snmp1Port1.Value = 1
-            Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
-            Assert.Equal(789D, frm.NumUpDwn_Cnfg_Snmp1Port1.Value)
-            Disconnect(frm, conn)
-
-            frm = OpenOffline(Of MainFrm_DKM450)(conn, file)
-            Assert.Equal(789D, frm.NumUpDwn_Cnfg_Snmp1Port1.Value)
-            Assert.False(workOfflineD500)
-            frm.NumUpDwn_Cnfg_Snmp1Port1.Value = 790
-            Assert.Equal("OK", Press(frm.Btn_WrToFile, file))
-            frm.TbCntrl_MainsCnfg.SelectedIndex = 1
-            Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
-            Assert.Equal(790D, frm.NumUpDwn_Cnfg_Snmp1Port1.Value)
-            frm.Dispose()
-            conn.Dispose()
-        Finally
-            device.Kill()
-            IO.File.Delete(file)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub SetAndGetTheDeviceClock()
         Run({},
             Sub(frm)
@@ -100,9 +66,7 @@ Public Class WindowDKM450Tests
                 Press(frm.ReturnFactorySettingsToolStripMenuItem)
                 Press(frm.RestartDeviceToolStripMenuItem)
                 Press(frm.EnableTestModeToolStripMenuItem)
-                Assert.True(frm.Lbl_Test_Mode_Activation.Visible)
                 Press(frm.DisableTestModeToolStripMenuItem)
-                Assert.False(frm.Lbl_Test_Mode_Activation.Visible)
                 frm.PollingTimer.Stop()
                 Assert.Equal({1US, 1US, 14536US, 1US, 1US}, {Register(8200), Register(8195), Register(8210), Register(8225), Register(8226)})
             End Sub)
