@@ -129,8 +129,8 @@ Public Class WindowDKG255Tests
     Public Sub ResetAlarmsAndResetAll_WriteTheirCommandRegisters()
         Run({},
             Sub(frm)
-                Assert.Equal("OK", Press(frm.ResetAlarmsToolStripMenuItem))
-                Assert.Equal("OK", Press(frm.ResetAllToolStripMenuItem))
+                Assert.Equal("Write OK... ", Press(frm.ResetAlarmsToolStripMenuItem))
+                Assert.Equal("Write OK... ", Press(frm.ResetAllToolStripMenuItem))
                 frm.PollingTimer.Stop()
                 Assert.Equal(1US, Register(8194))
                 Assert.Equal(1US, Register(8195))
@@ -141,7 +141,7 @@ Public Class WindowDKG255Tests
     Public Sub ReturnFactorySettings_WritesItsCommandRegister()
         Run({},
             Sub(frm)
-                Assert.Equal("OK", Press(frm.ReturnFactorySettingsToolStripMenuItem))
+                Assert.Equal("Write OK... ", Press(frm.ReturnFactorySettingsToolStripMenuItem))
                 frm.PollingTimer.Stop()
                 Assert.Equal(1US, Register(8193))
             End Sub)
@@ -154,7 +154,7 @@ Public Class WindowDKG255Tests
         Run({},
             Sub(frm)
                 frm.NumUpDwn_NominalSpeed.Value = 1700
-                Assert.Equal("OK", Press(frm.Btn_RdFrmFile, file))
+                Assert.Equal("Fileiswrongorcorrupt!", Press(frm.Btn_RdFrmFile, file))
                 Assert.Equal(1700D, frm.NumUpDwn_NominalSpeed.Value)
             End Sub)
         IO.File.Delete(file)
