@@ -140,13 +140,20 @@ Public Class WindowD500Tests
             Press(frm.Btn_RdFrmDev)
             WithFileDialog(prm, Sub()
                                     Click(frm.Btn_WrToFile)
-                                    Pump(3000)
+                                    Dim until As Date = Date.Now.AddSeconds(15)
+                                    While Not File.Exists(prm) AndAlso Date.Now < until
+                                        Pump(200)
+                                    End While
+                                    Pump(500)
                                 End Sub)
             Assert.True(File.Exists(prm))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
             WithFileDialog(prm, Sub()
                                     Click(frm.Btn_RdFrmFile)
-                                    Pump(3000)
+                                    Dim until As Date = Date.Now.AddSeconds(15)
+                                    While frm.NumUpDwn_Cnfg_LcdCntrst.Value <> 7D AndAlso Date.Now < until
+                                        Pump(200)
+                                    End While
                                 End Sub)
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             CloseAll()
