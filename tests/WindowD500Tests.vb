@@ -204,4 +204,35 @@ Public Class WindowD500Tests
                  End Sub)
     End Sub
 
+    ''' <summary>Waits, letting the window's timers run, until a condition holds or a generous deadline passes.</summary>
+    Private Shared Sub PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Date.Now.AddSeconds(seconds)
+        While Not done() AndAlso Date.Now < until
+            Pump(200)
+        End While
+    End Sub
+
+    ' Genset L1-N voltage 230.5 V (&H2806, two words), genset frequency 50.0 Hz (&H2863), the second
+    ' digital output on (&H2B9C), 1234 genset runs (&H2978).
+    Private Const ScadaValues As String = "10246=2305" & vbLf & "10339=500" & vbLf & "11164=2" & vbLf & "10616=1234" & vbLf
+
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
+        Dim port As Integer
+        Dim device As Process = StartDevice(54528, port, ValuesFile(ScadaValues))
+        Try
+            Dim frm As MainFrm_D500 = OpenOnline(port)
+            PumpUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
+            Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+            Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+            Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+            Assert.Equal(1US, frm.DigOUTSts(1))
+            frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+            Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+        Finally
+            CloseAll()
+            device.Kill()
+        End Try
+    End Sub
+
 End Class

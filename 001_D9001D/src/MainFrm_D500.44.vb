@@ -301,6 +301,7 @@ Partial Public Class MainFrm_D500
         ' before those saved indexes are loaded.
         DataBindUsrPg()
         InitPnlButton()
+        CrtTrVwNodes()
 
 
 
@@ -526,6 +527,30 @@ Partial Public Class MainFrm_D500
         NdNameStr = e.Node.Name
 
         RefreshTrVwCnfg(NdNameStr)
+    End Sub
+
+    ''' <summary>
+    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index, when the layout gave none:
+    ''' 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
+    ''' number of children their cases name, one a page of the group's tab control.
+    ''' </summary>
+    Private Sub CrtTrVwNodes()
+        Dim k, j As Integer
+        If TrVw_MainScd.Nodes.Count = 0 Then
+            For k = 0 To 12
+                TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
+            Next
+        End If
+        If TrVw_MainConfig.Nodes.Count = 0 Then
+            Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
+            Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 4, 6}
+            For k = 0 To GrpTbCntrl.Length - 1
+                Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
+                For j = 0 To GrpNdNum(k) - 1
+                    GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
+                Next
+            Next
+        End If
     End Sub
 
     ''' <summary>
@@ -1459,27 +1484,28 @@ Partial Public Class MainFrm_D500
     End Sub
 
     ''' <summary>
-    ''' Fills CounterShdLbl from 0 to 21. The counters follow the reset numbering (1 run, 2 crank,
-    ''' 4 to 6 energy, 7 to 12 service hours and days); 15 to 19 and 21 are the counters set at
+    ''' Fills CounterShdLbl from 0 to 21. Counters 0 to 14 stand in register order from
+    ''' MBRegAddr.GenRuns (runs, cranks, on load, run hours, hours and days to service, the three
+    ''' energies, then hours and days of services 1 to 3); 15 to 19 and 21 are the counters set at
     ''' &amp;H2013 to &amp;H2017 and &amp;H2019. Indexes with no label on the page keep a placeholder.
     ''' </summary>
     Public Sub CrtCntrLbl()
         For i As Integer = 0 To 21
             CounterShdLbl(i) = New Label
         Next
-        CounterShdLbl(0) = Lbl_Cntrs_EngRunHr_Val
-        CounterShdLbl(1) = Lbl_Cntrs_GensRun_Val
-        CounterShdLbl(2) = Lbl_Cntrs_GensCrnk_Val
-        CounterShdLbl(3) = Lbl_Cntrs_Genset_On_Load_Val
-        CounterShdLbl(4) = Lbl_Cntrs_GenTotkW_Val
-        CounterShdLbl(5) = Lbl_Cntrs_GenTotkVarI_Val
-        CounterShdLbl(6) = Lbl_Cntrs_GenTotkVarC_Val
-        CounterShdLbl(7) = Lbl_Cntrs_EngSrvToHr1_Val
-        CounterShdLbl(8) = Lbl_Cntrs_EngSrvToDay1_Val
-        CounterShdLbl(9) = Lbl_Cntrs_EngSrvToHr2_Val
-        CounterShdLbl(10) = Lbl_Cntrs_EngSrvToDay2_Val
-        CounterShdLbl(11) = Lbl_Cntrs_EngSrvToHr3_Val
-        CounterShdLbl(12) = Lbl_Cntrs_EngSrvToDay3_Val
+        CounterShdLbl(0) = Lbl_Cntrs_GensRun_Val
+        CounterShdLbl(1) = Lbl_Cntrs_GensCrnk_Val
+        CounterShdLbl(2) = Lbl_Cntrs_Genset_On_Load_Val
+        CounterShdLbl(3) = Lbl_Cntrs_EngRunHr_Val
+        CounterShdLbl(6) = Lbl_Cntrs_GenTotkW_Val
+        CounterShdLbl(7) = Lbl_Cntrs_GenTotkVarI_Val
+        CounterShdLbl(8) = Lbl_Cntrs_GenTotkVarC_Val
+        CounterShdLbl(9) = Lbl_Cntrs_EngSrvToHr1_Val
+        CounterShdLbl(10) = Lbl_Cntrs_EngSrvToDay1_Val
+        CounterShdLbl(11) = Lbl_Cntrs_EngSrvToHr2_Val
+        CounterShdLbl(12) = Lbl_Cntrs_EngSrvToDay2_Val
+        CounterShdLbl(13) = Lbl_Cntrs_EngSrvToHr3_Val
+        CounterShdLbl(14) = Lbl_Cntrs_EngSrvToDay3_Val
         CounterShdLbl(15) = Lbl_Cntrs_MainsTotalKWh_Val
         CounterShdLbl(16) = Lbl_Cntrs_MainsTotalKVArh_Ind_Val
         CounterShdLbl(17) = Lbl_Cntrs_MainsTotalKVArh_Cap_Val

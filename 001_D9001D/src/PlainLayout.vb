@@ -147,6 +147,10 @@ End Class
 Partial Class MainFrm_D500
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
+        ' (its code reads the LCD while page 0 is shown).
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
     End Sub
 End Class
 
