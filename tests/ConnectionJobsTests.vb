@@ -43,7 +43,7 @@ Public Class ConnectionJobsTests
 
     ''' <summary>A .prm file as ReadPrmFromFileDKM411 reads it: 3 header words, 4096 bytes, the sum of both.</summary>
     Private Shared Function PrmFile(ByVal typeCode As UShort) As String
-        Dim name As String = Path.Combine(Path.GetTempPath(), "wtests_" & typeCode & ".prm")
+        Dim name As String = DialogFile("wtests_" & typeCode & ".prm")
         Using w As New BinaryWriter(File.Create(name))
             Dim sum As UInteger = typeCode + 1UI
             w.Write(typeCode) : w.Write(CUShort(1)) : w.Write(CUShort(0))
@@ -135,7 +135,7 @@ Public Class ConnectionJobsTests
     <Fact>
     Public Sub OpenPrmFile_WithAnUnknownTypeCode_IsRefused()
         Dim prm As String = PrmFile(4660)
-        Assert.Equal({languageDict("Fileiswrongorcorrupt!")}, MessagesDuring(Sub() Answering(prm, Sub() conn.btn_Return.PerformClick())))
+        Assert.Equal({languageDict("Fileiswrongorcorrupt!")}, Answering(prm, Sub() conn.btn_Return.PerformClick()))
         Assert.True(conn.Visible)
         Assert.Equal(1, Application.OpenForms.Count)
     End Sub
@@ -221,34 +221,3 @@ Public Class ConnectionJobsTests
     End Sub
 
 End Class
-
-' The dialogs the jobs raise, answered as a user would (Mono's message boxes, file dialogs and
-' input boxes are forms of their own).
-Public Module DialogAnswers
-
-    ''' <summary>
-    ''' Runs an action; the file dialog or input box it shows gets the text typed in and its
-    ''' accept button pressed (Mono's dialogs are forms of their own).
-    ''' </summary>
-    Public Sub Answering(ByVal typed As String, ByVal action As Action)
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        Dim ok As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" Or b.Text = "OK")
-                                        Dim box As Control = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                        If box Is Nothing Then box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-                                        If ok IsNot Nothing And box IsNot Nothing And f.Modal Then
-                                            box.Text = typed
-                                            ok.PerformClick()
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-        End Try
-    End Sub
-
-End Module

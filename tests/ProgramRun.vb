@@ -22,6 +22,11 @@ Public Module ProgramRun
         Return device
     End Function
 
+    ''' <summary>A path for a file that the program's file dialogs are answered with, in a folder of its own (Mono's dialog lists the whole folder it opens in).</summary>
+    Public Function DialogFile(ByVal name As String) As String
+        Return Path.Combine(Directory.CreateDirectory(Path.Combine(Here, "DialogFiles")).FullName, name)
+    End Function
+
     ''' <summary>Runs the program's own OnInitialize (language dictionary, sensor files, log file) without the splash screen.</summary>
     Public Function InitializeProgram() As Boolean
         Dim app As New Global.My.MyApplication
@@ -52,6 +57,48 @@ Public Module ProgramRun
             answer.Stop()
         End Try
         Return said
+    End Function
+
+    ''' <summary>
+    ''' Runs a job of the program's code and answers what it asks: a file dialog gets the reply as its
+    ''' file name and Save/Open, an input box the reply and OK, a message box Yes or OK, while it shows
+    ''' (Mono keeps hidden file dialogs among the open forms). Hands back the message boxes' texts.
+    ''' </summary>
+    Public Function Answering(ByVal reply As String, ByVal action As Action) As List(Of String)
+        Dim said As New List(Of String)
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+                                        Dim all As List(Of Control) = AllControls(f)
+                                        Dim ok As Button = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Yes", "OK", "Open", "Save"}.Contains(b.Text.Replace("&", "")))
+                                        Dim box As Control = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                        If box Is Nothing Then box = all.OfType(Of TextBox)().FirstOrDefault()
+                                        If f.GetType().Name = "MessageBoxForm" Then
+                                            said.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                                            box = Nothing
+                                        ElseIf box Is Nothing OrElse Not f.Modal Then
+                                            Continue For
+                                        End If
+                                        If box IsNot Nothing Then box.Text = reply
+                                        If ok IsNot Nothing Then ok.PerformClick() Else f.Close()
+                                    Next
+                                End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Stop()
+        End Try
+        Return said
+    End Function
+
+    Private Function AllControls(ByVal c As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        For Each child As Control In c.Controls
+            all.Add(child)
+            all.AddRange(AllControls(child))
+        Next
+        Return all
     End Function
 
     ''' <summary>Lets the message loop run the windows' timers and events for a while.</summary>

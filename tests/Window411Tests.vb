@@ -40,35 +40,6 @@ Public Class Window411Tests
         Pump(200)
     End Sub
 
-    ' Runs a job of the window and answers what it asks: file dialogs get the file name, the input
-    ' box gets the text, message boxes get Yes/OK. Returns the message boxes' texts.
-    Private Shared Function Answering(ByVal reply As String, ByVal action As Action) As List(Of String)
-        Dim said As New List(Of String)
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        Dim buttons = f.Controls.OfType(Of Button)().ToList()
-                                        If f.GetType().Name.Contains("MessageBox") Then
-                                            said.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                                            buttons.First(Function(b) {"Yes", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
-                                        ElseIf f.GetType().Name = "DialogForm" Then
-                                            f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = reply
-                                            buttons.First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
-                                        ElseIf f.Controls.OfType(Of TextBox)().Any() And buttons.Any(Function(b) b.Text = "OK") Then
-                                            f.Controls.OfType(Of TextBox)().First().Text = reply
-                                            buttons.First(Function(b) b.Text = "OK").PerformClick()
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-        End Try
-        Return said
-    End Function
-
     ' Clicks a button as a user does: first the tab pages it sits on are opened.
     Private Shared Sub Press(ByVal b As Button)
         Dim c As Control = b
@@ -132,7 +103,7 @@ Public Class Window411Tests
     Public Sub ParameterFile_SavedByTheWindowOpensAgainAndOffline()
         Dim port As Integer
         Dim dev As Process = StartDevice(54289, port, Values("300=4660"))
-        Dim prm As String = Path.Combine(Path.GetTempPath(), "w411_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim prm As String = DialogFile("w411_" & Guid.NewGuid().ToString("N") & ".prm")
         Try
             Dim w As frmGlobalMain_411 = Connect(port)
             w.Main_TabLeft.SelectedIndex = 1
@@ -180,7 +151,7 @@ Public Class Window411Tests
         Dim port As Integer
         ' Newest record 1; every slot holds a record of event type 5 (Power On) with V1 = 231.0 V.
         Dim dev As Process = StartDevice(54289, port, Values("23458=1", "4098=5", "4104=2310"))
-        Dim csv As String = Path.Combine(Path.GetTempPath(), "w411_" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim csv As String = DialogFile("w411_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
             Dim w As frmGlobalMain_411 = Connect(port)
             Press(w.Btn_ReadEventLogFromDevice)

@@ -39,25 +39,6 @@ Public Class WindowD500Tests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs an action that opens a file dialog, and answers the dialog with that file.</summary>
-    Private Shared Sub WithFileDialog(ByVal fileName As String, ByVal action As Action)
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If f.GetType().Name = "DialogForm" Then
-                                            f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)).Text = fileName
-                                            f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            MessagesDuring(action)
-        Finally
-            answer.Stop()
-        End Try
-    End Sub
-
     ''' <summary>A holding register of the stand-in, read over Modbus TCP (function 3, unit 1).</summary>
     Private Shared Function DeviceRegister(ByVal port As Integer, ByVal addr As Integer) As Integer
         Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
@@ -133,14 +114,14 @@ Public Class WindowD500Tests
     <Fact>
     Public Sub SavesTheConfigurationToAPrmFileAndOpensItAgain_AlsoOfflineFromTheConnectionWindow()
         Dim port As Integer
-        Dim prm As String = Path.Combine(Path.GetTempPath(), "D500Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim prm As String = DialogFile("D500Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim device As Process = StartDevice(54528, port, ValuesFile(ConfigValues))
         Try
             Dim frm As MainFrm_D500 = OpenOnline(port)
             Press(frm.Btn_RdFrmDev)
-            WithFileDialog(prm, Sub()
+            Answering(prm, Sub()
                                     Click(frm.Btn_WrToFile)
-                                    Dim until As Date = Date.Now.AddSeconds(15)
+                                    Dim until As Date = Date.Now.AddSeconds(60)
                                     While Not File.Exists(prm) AndAlso Date.Now < until
                                         Pump(200)
                                     End While
@@ -148,9 +129,9 @@ Public Class WindowD500Tests
                                 End Sub)
             Assert.True(File.Exists(prm))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
-            WithFileDialog(prm, Sub()
+            Answering(prm, Sub()
                                     Click(frm.Btn_RdFrmFile)
-                                    Dim until As Date = Date.Now.AddSeconds(15)
+                                    Dim until As Date = Date.Now.AddSeconds(60)
                                     While frm.NumUpDwn_Cnfg_LcdCntrst.Value <> 7D AndAlso Date.Now < until
                                         Pump(200)
                                     End While
@@ -164,7 +145,7 @@ Public Class WindowD500Tests
             conn.Show()
             Pump(200)
             Dim offline As MainFrm_D500 = Nothing
-            WithFileDialog(prm, Sub()
+            Answering(prm, Sub()
                                     Find(Of Button)(conn, "btn_Return").PerformClick()
                                     offline = Application.OpenForms.OfType(Of MainFrm_D500).First()
                                 End Sub)

@@ -30,6 +30,8 @@ Public Module PlainLayout
         Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
         frm.SuspendLayout()
         frm.ClientSize = New Size(1024, 720)
+        ' The windows' code sizes them to their minimum size (SetFrameSize).
+        frm.MinimumSize = frm.Size
         frm.Controls.Add(flow)
         Dim strips = created.OfType(Of ToolStrip)().ToList()
         Dim tabControls = created.OfType(Of TabControl)().ToList()
