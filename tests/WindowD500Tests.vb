@@ -97,14 +97,16 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
-    Public Sub ReadsTheConfigurationFromTheDevice()
+    Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
         Dim port As Integer
         Dim device As Process = StartDevice(54528, port, ValuesFile(ConfigValues))
         Try
             Dim frm As MainFrm_D500 = OpenOnline(port)
             Press(frm.Btn_RdFrmDev)
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
-            Assert.True(frm.Btn_WrToDev.Enabled)
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+            Assert.Empty(Press(frm.Btn_WrToDev))
+            Assert.Equal(4, DeviceRegister(port, 146))
         Finally
             CloseAll()
             device.Kill()
