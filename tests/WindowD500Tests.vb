@@ -178,6 +178,14 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
+    Public Sub PanelKey_IsSentToTheDevice()
+        OnDevice(Sub(frm, port)
+                     Press(frm.Btn_Pnl_Down)
+                     Assert.Equal(&H400, DeviceRegister(port, 8193))
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Clock_IsSetFromThePcTime()
         OnDevice(Sub(frm, port)
                      frm.RdBtn_Cnfg_MdPcTm.Checked = True
