@@ -186,6 +186,23 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        OnDevice(Sub(frm, port)
+                     Answering("", Sub()
+                                       Click(frm.Btn_Rst_GenkW)
+                                       PumpUntil(Function() DeviceRegister(port, &H2004) = 64)
+                                   End Sub)
+                     Assert.Equal(64, DeviceRegister(port, &H2004))
+                     Answering("1234", Sub()
+                                           Click(frm.Btn_SetMainsTotalKWh)
+                                           PumpUntil(Function() DeviceRegister(port, &H2013) = &HAAAA)
+                                       End Sub)
+                     Assert.Equal(&HAAAA, DeviceRegister(port, &H2013))
+                     Assert.Equal(1234, DeviceRegister(port, &HC00))
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Clock_IsSetFromThePcTime()
         OnDevice(Sub(frm, port)
                      frm.RdBtn_Cnfg_MdPcTm.Checked = True
