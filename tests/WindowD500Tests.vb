@@ -203,6 +203,16 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
+    Public Sub WeeklyScheduler_DayAllOnAndAllOffSwitchTheDaysHours()
+        OnDevice(Sub(frm, port)
+                     Click(frm.Btn_Schdl_MonAllOn)
+                     Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                     Click(frm.Btn_Schdl_MonAllOff)
+                     Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Clock_IsSetFromThePcTime()
         OnDevice(Sub(frm, port)
                      frm.RdBtn_Cnfg_MdPcTm.Checked = True

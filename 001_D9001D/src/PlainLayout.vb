@@ -154,6 +154,13 @@ Partial Class MainFrm_D500
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
         CrtTrVwNodes()
+        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
+        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
+                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
+            For Hr As Integer = 0 To 23
+                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
+            Next
+        Next
     End Sub
 
     ''' <summary>
