@@ -33,8 +33,8 @@ Public Class WindowD500Tests
                               End Sub)
     End Function
 
-    ''' <summary>Clicks an enabled button wherever it sits, also on a tab page not shown (PerformClick needs it on screen).</summary>
-    Private Shared Sub Click(ByVal btn As Button)
+    ''' <summary>Clicks an enabled button or check box wherever it sits, also on a tab page not shown (PerformClick needs it on screen).</summary>
+    Private Shared Sub Click(ByVal btn As Control)
         Assert.True(btn.Enabled)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
     End Sub
@@ -209,6 +209,46 @@ Public Class WindowD500Tests
                      Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
                      Click(frm.Btn_Schdl_MonAllOff)
                      Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        OnDevice(Sub(frm, port)
+                     For k As Integer = 1 To 10
+                         Click(frm.Btn_Scope_Graph_Scl_Dwn)
+                         Click(frm.Btn_THD_Graph_Scl_Dwn)
+                     Next
+                     Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                     Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                     Click(frm.Btn_Scope_Graph_Scl_Up)
+                     Click(frm.Btn_THD_Graph_Scl_Up)
+                     Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                     Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BootMode_IsOfferedOnlyOverUsb_NotOverTcp()
+        OnDevice(Sub(frm, port)
+                     Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                     Assert.Empty(Answering("", Sub()
+                                                    frm.BtMdTlStrpMnItm.PerformClick()
+                                                    Pump(2000)
+                                                End Sub))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SecondUnit_RefreshesTheLimitLabels()
+        OnDevice(Sub(frm, port)
+                     MBVariable.AllEvntEnb = False
+                     frm.NumUpDwn_Cnfg_GnVltTrns.Value = 1
+                     frm.NumUpDwn_Cnfg_GnNomVlt1.Value = 230
+                     frm.NumUpDwn_Cnfg_GnLVltShd.Value = -10
+                     MBVariable.AllEvntEnb = True
+                     Click(frm.ChckBx_Cnfg_ScndUnt)
+                     Assert.Equal(String.Format("{0:0.0}", 207D), frm.Lbl_Cnfg_GnLVltShd_ValLN.Text)
                  End Sub)
     End Sub
 
