@@ -58,12 +58,28 @@ Public Module WindowJobs
         Return all
     End Function
 
-    ''' <summary>Clicks a button or menu item of a device window, lets its timer run the request, and hands back what its message boxes said.</summary>
+    ''' <summary>
+    ''' Clicks a button or menu item of a device window, waits until its timer has run the request
+    ''' (a file dialog may take long to list a folder), and hands back what its message boxes said.
+    ''' </summary>
     Public Function Press(ByVal item As Object, Optional ByVal file As String = Nothing) As String
+        Dim window As Object = WindowOf(item)
         Return String.Join("|", WithFile(file, Sub()
                                                    item.PerformClick()
-                                                   Pump(2500)
+                                                   Dim until As Date = Date.Now.AddSeconds(If(file Is Nothing, 2.5, 60))
+                                                   Do
+                                                       Pump(100)
+                                                   Loop While window.RequestPending AndAlso Date.Now < until
                                                End Sub))
+    End Function
+
+    Private Function WindowOf(ByVal item As Object) As Form
+        If TypeOf item Is Control Then Return CType(item, Control).FindForm()
+        Dim top As ToolStripItem = CType(item, ToolStripItem)
+        While top.OwnerItem IsNot Nothing
+            top = top.OwnerItem
+        End While
+        Return top.Owner.FindForm()
     End Function
 
     Public Function Register(ByVal address As Integer) As UInt16
@@ -125,6 +141,42 @@ Public Class WindowDKG255Tests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The .prm files sit in a folder of their own: Mono's file dialog lists the folder it opens in,
+    ''' and painting a list of thousands of names (a shared /tmp) now and then fails in GDI+.
+    ''' </summary>
+    Private Shared Function PrmFile(ByVal name As String) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "dkg255_tests")
+        Directory.CreateDirectory(folder)
+        Return Path.Combine(folder, name)
+    End Function
+
+    <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = PrmFile("saved.prm")
+        IO.File.Delete(file)
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NumUpDwn_NominalSpeed.Value = 1800
+                Assert.Equal("WriteOK", Press(frm.Btn_WrToFile, file))
+                Assert.Equal(70, New FileInfo(file).Length)
+                frm.NumUpDwn_NominalSpeed.Value = 1500
+                Assert.Equal("ReadOK!", Press(frm.Btn_RdFrmFile, file))
+                Assert.Equal(1800D, frm.NumUpDwn_NominalSpeed.Value)
+            End Sub)
+        Dim conn As New frmMainConnection
+        conn.Show()
+        Pump(200)
+        WithFile(file, Sub() conn.btn_Return.PerformClick())
+        Dim offline As MainFrm_DKG255 = Application.OpenForms.OfType(Of MainFrm_DKG255)().Single()
+        Assert.Equal(1800D, offline.NumUpDwn_NominalSpeed.Value)
+        Assert.True(offline.Btn_WrToFile.Enabled)
+        offline.Dispose()
+        conn.Dispose()
+        IO.File.Delete(file)
+    End Sub
+
     <Fact>
     Public Sub ResetAlarmsAndResetAll_WriteTheirCommandRegisters()
         Run({},
@@ -147,9 +199,36 @@ Public Class WindowDKG255Tests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Exit ends the program with Application.Exit, which closes every form and posts a quit to the
+    ''' thread's queue: the window runs on a thread of its own, so the quit goes with that thread,
+    ''' and no form of the tests' thread is left for it to close.
+    ''' </summary>
+    <Fact>
+    Public Sub Exit_ClosesTheWindowAndStopsTheModbusLoops()
+        InitializeProgram()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Dim frm As MainFrm_DKG255 = Nothing
+        Dim own As New Threading.Thread(Sub()
+                                            frm = New MainFrm_DKG255
+                                            frm.Show()
+                                            Pump(200)
+                                            frm.ExitToolStripMenuItem.PerformClick()
+                                            Pump(200)
+                                        End Sub)
+        own.SetApartmentState(Threading.ApartmentState.STA)
+        own.Start()
+        own.Join()
+        Assert.True(frm.IsDisposed)
+        Assert.False(AllLoopEnable)
+        AllLoopEnable = True
+    End Sub
+
     <Fact>
     Public Sub ReadFromFile_RefusesAFileOfAnotherLength()
-        Dim file As String = Path.GetTempFileName()
+        Dim file As String = PrmFile("long.prm")
         IO.File.WriteAllBytes(file, New Byte(71) {})
         Run({},
             Sub(frm)
