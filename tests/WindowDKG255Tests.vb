@@ -66,7 +66,7 @@ Public Module WindowJobs
         Dim window As Object = WindowOf(item)
         Return String.Join("|", WithFile(file, Sub()
                                                    item.PerformClick()
-                                                   Dim until As Date = Date.Now.AddSeconds(If(file Is Nothing, 2.5, 60))
+                                                   Dim until As Date = Date.Now.AddSeconds(60)
                                                    Do
                                                        Pump(100)
                                                    Loop While window.RequestPending AndAlso Date.Now < until
