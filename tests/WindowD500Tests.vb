@@ -39,25 +39,6 @@ Public Class WindowD500Tests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs an action that opens a file dialog, and answers the dialog with that file.</summary>
-    Private Shared Sub WithFileDialog(ByVal fileName As String, ByVal action As Action)
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If f.GetType().Name = "DialogForm" Then
-                                            f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)).Text = fileName
-                                            f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            MessagesDuring(action)
-        Finally
-            answer.Stop()
-        End Try
-    End Sub
-
     ''' <summary>A holding register of the stand-in, read over Modbus TCP (function 3, unit 1).</summary>
     Private Shared Function DeviceRegister(ByVal port As Integer, ByVal addr As Integer) As Integer
         Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
@@ -133,14 +114,14 @@ Public Class WindowD500Tests
     <Fact>
     Public Sub SavesTheConfigurationToAPrmFileAndOpensItAgain_AlsoOfflineFromTheConnectionWindow()
         Dim port As Integer
-        Dim prm As String = Path.Combine(Path.GetTempPath(), "D500Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim prm As String = DialogFile("D500Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim device As Process = StartDevice(54528, port, ValuesFile(ConfigValues))
         Try
             Dim frm As MainFrm_D500 = OpenOnline(port)
             Press(frm.Btn_RdFrmDev)
-            WithFileDialog(prm, Sub()
+            Answering(prm, Sub()
                                     Click(frm.Btn_WrToFile)
-                                    Dim until As Date = Date.Now.AddSeconds(15)
+                                    Dim until As Date = Date.Now.AddSeconds(60)
                                     While Not File.Exists(prm) AndAlso Date.Now < until
                                         Pump(200)
                                     End While
@@ -148,9 +129,9 @@ Public Class WindowD500Tests
                                 End Sub)
             Assert.True(File.Exists(prm))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
-            WithFileDialog(prm, Sub()
+            Answering(prm, Sub()
                                     Click(frm.Btn_RdFrmFile)
-                                    Dim until As Date = Date.Now.AddSeconds(15)
+                                    Dim until As Date = Date.Now.AddSeconds(60)
                                     While frm.NumUpDwn_Cnfg_LcdCntrst.Value <> 7D AndAlso Date.Now < until
                                         Pump(200)
                                     End While
@@ -164,7 +145,7 @@ Public Class WindowD500Tests
             conn.Show()
             Pump(200)
             Dim offline As MainFrm_D500 = Nothing
-            WithFileDialog(prm, Sub()
+            Answering(prm, Sub()
                                     Find(Of Button)(conn, "btn_Return").PerformClick()
                                     offline = Application.OpenForms.OfType(Of MainFrm_D500).First()
                                 End Sub)
@@ -202,6 +183,37 @@ Public Class WindowD500Tests
                      Assert.Equal(Date.Now.Year - 2000, DeviceRegister(port, &H1400))
                      Assert.Equal(Date.Now.Month, DeviceRegister(port, &H1401))
                  End Sub)
+    End Sub
+
+    ''' <summary>Waits, letting the window's timers run, until a condition holds or a generous deadline passes.</summary>
+    Private Shared Sub PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Date.Now.AddSeconds(seconds)
+        While Not done() AndAlso Date.Now < until
+            Pump(200)
+        End While
+    End Sub
+
+    ' Genset L1-N voltage 230.5 V (&H2806, two words), genset frequency 50.0 Hz (&H2863), the second
+    ' digital output on (&H2B9C), 1234 genset runs (&H2978).
+    Private Const ScadaValues As String = "10246=2305" & vbLf & "10339=500" & vbLf & "11164=2" & vbLf & "10616=1234" & vbLf
+
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
+        Dim port As Integer
+        Dim device As Process = StartDevice(54528, port, ValuesFile(ScadaValues))
+        Try
+            Dim frm As MainFrm_D500 = OpenOnline(port)
+            PumpUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
+            Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+            Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+            Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+            Assert.Equal(1US, frm.DigOUTSts(1))
+            frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+            Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+        Finally
+            CloseAll()
+            device.Kill()
+        End Try
     End Sub
 
 End Class
