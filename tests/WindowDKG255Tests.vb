@@ -3,7 +3,7 @@ Imports D9001D
 Imports Xunit
 
 ' What the tests of the two device windows share: the connection window's Connect and Disconnect as
-' the user presses them, the file dialogs answered with a path, and a register of
+' the user presses them, a button or menu item pressed with its dialogs answered, and a register of
 ' the stand-in read back through the program's own Modbus read.
 Public Module WindowJobs
 
@@ -29,42 +29,13 @@ Public Module WindowJobs
         Pump(200)
     End Sub
 
-    ''' <summary>Runs an action; the file dialog it opens is answered with the path, its message boxes as MessagesDuring does.</summary>
-    Public Function WithFile(ByVal file As String, ByVal action As Action) As List(Of String)
-        Dim answered As New List(Of Form)
-        Dim answer As New Timer With {.Interval = 300}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible AndAlso Not answered.Contains(x)).ToList()
-                                        answered.Add(f)
-                                        Dim all As List(Of Control) = AllControls(f)
-                                        all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                        all.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            Return MessagesDuring(action)
-        Finally
-            answer.Stop()
-        End Try
-    End Function
-
-    Private Function AllControls(ByVal c As Control) As List(Of Control)
-        Dim all As New List(Of Control)
-        For Each child As Control In c.Controls
-            all.Add(child)
-            all.AddRange(AllControls(child))
-        Next
-        Return all
-    End Function
-
     ''' <summary>
     ''' Clicks a button or menu item of a device window, waits until its timer has run the request
     ''' (a file dialog may take long to list a folder), and hands back what its message boxes said.
     ''' </summary>
     Public Function Press(ByVal item As Object, Optional ByVal file As String = Nothing) As String
         Dim window As Object = WindowOf(item)
-        Return String.Join("|", WithFile(file, Sub()
+        Return String.Join("|", Answering(file, Sub()
                                                    item.PerformClick()
                                                    Dim until As Date = Date.Now.AddSeconds(60)
                                                    Do
@@ -141,19 +112,9 @@ Public Class WindowDKG255Tests
             End Sub)
     End Sub
 
-    ''' <summary>
-    ''' The .prm files sit in a folder of their own: Mono's file dialog lists the folder it opens in,
-    ''' and painting a list of thousands of names (a shared /tmp) now and then fails in GDI+.
-    ''' </summary>
-    Private Shared Function PrmFile(ByVal name As String) As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "dkg255_tests")
-        Directory.CreateDirectory(folder)
-        Return Path.Combine(folder, name)
-    End Function
-
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
-        Dim file As String = PrmFile("saved.prm")
+        Dim file As String = DialogFile("dkg255_saved.prm")
         IO.File.Delete(file)
         Run({},
             Sub(frm)
@@ -168,7 +129,7 @@ Public Class WindowDKG255Tests
         Dim conn As New frmMainConnection
         conn.Show()
         Pump(200)
-        WithFile(file, Sub() conn.btn_Return.PerformClick())
+        Answering(file, Sub() conn.btn_Return.PerformClick())
         Dim offline As MainFrm_DKG255 = Application.OpenForms.OfType(Of MainFrm_DKG255)().Single()
         Assert.Equal(1800D, offline.NumUpDwn_NominalSpeed.Value)
         Assert.True(offline.Btn_WrToFile.Enabled)
@@ -228,7 +189,7 @@ Public Class WindowDKG255Tests
 
     <Fact>
     Public Sub ReadFromFile_RefusesAFileOfAnotherLength()
-        Dim file As String = PrmFile("long.prm")
+        Dim file As String = DialogFile("dkg255_long.prm")
         IO.File.WriteAllBytes(file, New Byte(71) {})
         Run({},
             Sub(frm)
