@@ -51,7 +51,7 @@ Partial Public Class MainFrm_D500
     Public PollCancel As Boolean
     Public ReadSequenceSuccesfullyDone As Boolean
     Public SndPgIx As Integer = 0
-    Dim objSenderChart_Glb As SenderChart_Glb
+    Dim objSenderChart_Glb As New SenderChart_Glb
     Private CounterResetIndex As Integer  ' Index for reset conter, start from 1
     Public UsrPgSdwLblIx() As Integer
     Private DeviceTypNm() As String

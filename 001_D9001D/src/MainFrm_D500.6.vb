@@ -11,7 +11,7 @@ Partial Public Class MainFrm_D500
 
     Friend WithEvents TbCntrl_Synchronization As System.Windows.Forms.TabControl
 
-    Dim passForm As PassFrm
+    Dim passForm As New PassFrm
 
     Dim ScopeChrtSclIx As Integer
     Public RequestPending As Boolean    ' Indicates a Request is pending
