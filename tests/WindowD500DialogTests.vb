@@ -22,6 +22,9 @@ Public Class WindowD500DialogTests
                                Find(Of Button)(conn, "Btn_Connect").PerformClick()
                                WaitUntil(Function() Application.OpenForms.OfType(Of MainFrm_D500).Any())
                            End Sub)
+            ' The window opens as a sliver 65531 pixels high (SetFrameSize takes the MinimumSize that no
+            ' designer sets), which Mono fails to paint in a dialog's message loop; the user widens it.
+            Application.OpenForms.OfType(Of MainFrm_D500).First().Size = New Size(1200, 800)
             job(Application.OpenForms.OfType(Of MainFrm_D500).First())
         Finally
             For Each w As MainFrm_D500 In Application.OpenForms.OfType(Of MainFrm_D500)()
@@ -79,6 +82,81 @@ Public Class WindowD500DialogTests
         Finally
             Global.My.Settings.UsrSt_PassEnb = setting
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurve_SavedAsANewCurveInTheEditorShowsInTheSendersInputTypes()
+        Dim sensorFile As String = Path.Combine(Path.GetDirectoryName(GetType(AddNewCurveFrm).Assembly.Location), "Sensor", "Sensor_D500.xml")
+        Dim before As String = File.ReadAllText(sensorFile)
+        Dim senders As Integer = MainControlModule.allSenderDict.Count
+        ' The sender type names: no code of the program fills this table yet (see the report).
+        ModBusRam.SenderNameStr = {"---", "Pt1000"}
+        Try
+            OnWindow(Sub(frm)
+                         frm.CmbBx_SndTyp_Snd1.SelectedIndex = 1   ' a resistance sender, listed with the pressure curves
+                         WhenShown(Of SenderChart_Glb)(Sub() frm.Btn_GrphEdit_Snd1.PerformClick(),
+                             Sub(editor)
+                                 WhenShown(Of AddNewCurveFrm)(Sub() editor.Btn_SndChrt_SaveAs.PerformClick(),
+                                                              Sub(saveAs)
+                                                                  saveAs.TxtBx_CurveName.Text = "Stand-in curve"
+                                                                  saveAs.Btn_Curve_OK.PerformClick()
+                                                              End Sub)
+                                 editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                             End Sub)
+                         Assert.Contains("Stand-in curve", frm.CmbBx_InpTyp_Snd1.Items.Cast(Of String)())
+                         Assert.Contains("Stand-in curve", File.ReadAllText(sensorFile))
+                     End Sub)
+        Finally
+            ModBusRam.SenderNameStr = Nothing
+            File.WriteAllText(sensorFile, before)
+            If MainControlModule.allSenderDict.Count > senders Then
+                MainControlModule.allSenderDict.Remove(senders)
+                MainControlModule.allSenderTypeDict.Remove(senders)
+                MainControlModule.SndPresTypeStrXML.Remove("Stand-in curve")
+                MainControlModule.listOfSenderValuesDict.RemoveAt(MainControlModule.listOfSenderValuesDict.Count - 1)
+            End If
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = Path.Combine(Path.GetTempPath(), "d500_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        OnWindow(Sub(frm)
+                     WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                           Sub(logo)
+                                               logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                               logo.Btn_Logo_OK.PerformClick()
+                                           End Sub)
+                     ' The top row of the screen is the last byte row; its first columns are dark, the rest light.
+                     Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
+                     Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                     Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
+                     Assert.Equal(CByte(0), memory.MemBuff(0, 100))
+                     Assert.Equal(CByte(0), memory.MemBuff(7, 0))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
+        OnWindow(Sub(frm)
+                     Dim shownVersion As String = Nothing
+                     WhenShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
+                                            Sub(about)
+                                                shownVersion = about.Lbl_About_Version.Text
+                                                about.Btn_About_OK.PerformClick()
+                                            End Sub)
+                     Assert.Equal(GetType(AboutFrm).Assembly.GetName().Version.ToString(), shownVersion)
+                     frm.ExitToolStripMenuItem.PerformClick()
+                     Assert.True(frm.IsDisposed)
+                     Assert.False(MBVariable.AllLoopEnable)
+                 End Sub)
     End Sub
 
 End Class
