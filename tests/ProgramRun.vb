@@ -66,9 +66,10 @@ Public Module ProgramRun
     ''' </summary>
     Public Function Answering(ByVal reply As String, ByVal action As Action) As List(Of String)
         Dim said As New List(Of String)
+        Dim pressing As New List(Of Form)
         Dim answer As New Timer With {.Interval = 200}
         AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not pressing.Contains(x)).ToList()
                                         Dim all As List(Of Control) = AllControls(f)
                                         Dim ok As Button = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Yes", "OK", "Open", "Save"}.Contains(b.Text.Replace("&", "")))
                                         Dim box As Control = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
@@ -80,7 +81,12 @@ Public Module ProgramRun
                                             Continue For
                                         End If
                                         If box IsNot Nothing Then box.Text = reply
-                                        If ok IsNot Nothing Then ok.PerformClick() Else f.Close()
+                                        ' Pressed once this tick has returned, so that a box the dialog raises in turn is answered too.
+                                        pressing.Add(f)
+                                        f.BeginInvoke(Sub()
+                                                          If ok IsNot Nothing Then ok.PerformClick() Else f.Close()
+                                                          pressing.Remove(f)
+                                                      End Sub)
                                     Next
                                 End Sub
         answer.Start()
