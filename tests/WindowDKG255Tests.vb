@@ -3,7 +3,7 @@ Imports D9001D
 Imports Xunit
 
 ' What the tests of the two device windows share: the connection window's Connect and Disconnect as
-' the user presses them, the file dialogs answered with a path, and a register of
+' the user presses them, a button or menu item pressed with its dialogs answered, and a register of
 ' the stand-in read back through the program's own Modbus read.
 Public Module WindowJobs
 
@@ -29,41 +29,28 @@ Public Module WindowJobs
         Pump(200)
     End Sub
 
-    ''' <summary>Runs an action; the file dialog it opens is answered with the path, its message boxes as MessagesDuring does.</summary>
-    Public Function WithFile(ByVal file As String, ByVal action As Action) As List(Of String)
-        Dim answered As New List(Of Form)
-        Dim answer As New Timer With {.Interval = 300}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible AndAlso Not answered.Contains(x)).ToList()
-                                        answered.Add(f)
-                                        Dim all As List(Of Control) = AllControls(f)
-                                        all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                        all.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                                    Next
-                                End Sub
-        answer.Start()
-        Try
-            Return MessagesDuring(action)
-        Finally
-            answer.Stop()
-        End Try
-    End Function
-
-    Private Function AllControls(ByVal c As Control) As List(Of Control)
-        Dim all As New List(Of Control)
-        For Each child As Control In c.Controls
-            all.Add(child)
-            all.AddRange(AllControls(child))
-        Next
-        Return all
-    End Function
-
-    ''' <summary>Clicks a button or menu item of a device window, lets its timer run the request, and hands back what its message boxes said.</summary>
+    ''' <summary>
+    ''' Clicks a button or menu item of a device window, waits until its timer has run the request
+    ''' (a file dialog may take long to list a folder), and hands back what its message boxes said.
+    ''' </summary>
     Public Function Press(ByVal item As Object, Optional ByVal file As String = Nothing) As String
-        Return String.Join("|", WithFile(file, Sub()
+        Dim window As Object = WindowOf(item)
+        Return String.Join("|", Answering(file, Sub()
                                                    item.PerformClick()
-                                                   Pump(2500)
+                                                   Dim until As Date = Date.Now.AddSeconds(60)
+                                                   Do
+                                                       Pump(100)
+                                                   Loop While window.RequestPending AndAlso Date.Now < until
                                                End Sub))
+    End Function
+
+    Private Function WindowOf(ByVal item As Object) As Form
+        If TypeOf item Is Control Then Return CType(item, Control).FindForm()
+        Dim top As ToolStripItem = CType(item, ToolStripItem)
+        While top.OwnerItem IsNot Nothing
+            top = top.OwnerItem
+        End While
+        Return top.Owner.FindForm()
     End Function
 
     Public Function Register(ByVal address As Integer) As UInt16
@@ -126,6 +113,32 @@ Public Class WindowDKG255Tests
     End Sub
 
     <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = DialogFile("dkg255_saved.prm")
+        IO.File.Delete(file)
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NumUpDwn_NominalSpeed.Value = 1800
+                Assert.Equal("WriteOK", Press(frm.Btn_WrToFile, file))
+                Assert.Equal(70, New FileInfo(file).Length)
+                frm.NumUpDwn_NominalSpeed.Value = 1500
+                Assert.Equal("ReadOK!", Press(frm.Btn_RdFrmFile, file))
+                Assert.Equal(1800D, frm.NumUpDwn_NominalSpeed.Value)
+            End Sub)
+        Dim conn As New frmMainConnection
+        conn.Show()
+        Pump(200)
+        Answering(file, Sub() conn.btn_Return.PerformClick())
+        Dim offline As MainFrm_DKG255 = Application.OpenForms.OfType(Of MainFrm_DKG255)().Single()
+        Assert.Equal(1800D, offline.NumUpDwn_NominalSpeed.Value)
+        Assert.True(offline.Btn_WrToFile.Enabled)
+        offline.Dispose()
+        conn.Dispose()
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
     Public Sub ResetAlarmsAndResetAll_WriteTheirCommandRegisters()
         Run({},
             Sub(frm)
@@ -147,9 +160,36 @@ Public Class WindowDKG255Tests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Exit ends the program with Application.Exit, which closes every form and posts a quit to the
+    ''' thread's queue: the window runs on a thread of its own, so the quit goes with that thread,
+    ''' and no form of the tests' thread is left for it to close.
+    ''' </summary>
+    <Fact>
+    Public Sub Exit_ClosesTheWindowAndStopsTheModbusLoops()
+        InitializeProgram()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Dim frm As MainFrm_DKG255 = Nothing
+        Dim own As New Threading.Thread(Sub()
+                                            frm = New MainFrm_DKG255
+                                            frm.Show()
+                                            Pump(200)
+                                            frm.ExitToolStripMenuItem.PerformClick()
+                                            Pump(200)
+                                        End Sub)
+        own.SetApartmentState(Threading.ApartmentState.STA)
+        own.Start()
+        own.Join()
+        Assert.True(frm.IsDisposed)
+        Assert.False(AllLoopEnable)
+        AllLoopEnable = True
+    End Sub
+
     <Fact>
     Public Sub ReadFromFile_RefusesAFileOfAnotherLength()
-        Dim file As String = Path.GetTempFileName()
+        Dim file As String = DialogFile("dkg255_long.prm")
         IO.File.WriteAllBytes(file, New Byte(71) {})
         Run({},
             Sub(frm)

@@ -1,0 +1,192 @@
+Imports System.IO
+Imports D9001D
+Imports Xunit
+
+' The dialogs of the device window MainFrm_D500 (issues 5 and 6), each opened from the window's
+' own menu or button against the device stand-in, answered as a user would, and checked by what
+' the window reads back from it.
+<Collection("Program")>
+Public Class WindowD500DialogTests
+
+    ''' <summary>Runs a job on the window that the connection window opens for a fresh stand-in.</summary>
+    Private Shared Sub OnWindow(ByVal job As Action(Of MainFrm_D500))
+        Assert.True(InitializeProgram())
+        Dim port As Integer
+        Dim device As Process = StartDevice(54528, port)
+        Try
+            Dim conn As New frmMainConnection
+            conn.Show()
+            Find(Of RadioButton)(conn, "RdBtn_Network").Checked = True
+            Find(Of NumericUpDown)(conn, "NumUpDwn_MBPort").Value = port
+            MessagesDuring(Sub()
+                               Find(Of Button)(conn, "Btn_Connect").PerformClick()
+                               WaitUntil(Function() Application.OpenForms.OfType(Of MainFrm_D500).Any())
+                           End Sub)
+            job(Application.OpenForms.OfType(Of MainFrm_D500).First())
+        Finally
+            For Each w As MainFrm_D500 In Application.OpenForms.OfType(Of MainFrm_D500)()
+                w.PollingTimer.Stop()
+            Next
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                f.Close()
+            Next
+            device.Kill()
+        End Try
+    End Sub
+
+    ''' <summary>Lets the program run until the condition holds, a minute at the most.</summary>
+    Private Shared Sub WaitUntil(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Date.Now.AddSeconds(60)
+        While Not condition() AndAlso Date.Now < until
+            Pump(100)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Runs a job that shows a dialog of type T modally; once the dialog is on the screen, the
+    ''' user's part is played on it (once).
+    ''' </summary>
+    Private Shared Sub WhenShown(Of T As Form)(ByVal job As Action, ByVal user As Action(Of T))
+        Dim look As New Timer With {.Interval = 200}
+        AddHandler look.Tick, Sub()
+                                  Dim dlg As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                  If dlg IsNot Nothing Then
+                                      look.Stop()
+                                      user(dlg)
+                                  End If
+                              End Sub
+        look.Start()
+        Try
+            job()
+        Finally
+            look.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Password_AWrongOneIsRefusedByTheModeMenuAndTheConfigurationTab()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True   ' protection on, as the user left it
+        Try
+            OnWindow(Sub(frm)
+                         Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                         Assert.False(frm.DisableTlStrpMnItm.Checked)
+                         Assert.True(Global.My.Settings.UsrSt_PassEnb)
+                         Answering("not-the-password", Sub() frm.TbCntrl1_Main.SelectedTab = frm.TbPg_ConfigMain)
+                         Assert.NotSame(frm.TbPg_ConfigMain, frm.TbCntrl1_Main.SelectedTab)
+                         Assert.False(frm.CnfgModeEnable)
+                     End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurve_SavedAsANewCurveInTheEditorShowsInTheSendersInputTypes()
+        Dim sensorFile As String = Path.Combine(Path.GetDirectoryName(GetType(AddNewCurveFrm).Assembly.Location), "Sensor", "Sensor_D500.xml")
+        Dim before As String = File.ReadAllText(sensorFile)
+        Dim senders As Integer = MainControlModule.allSenderDict.Count
+        ' The sender type names: no code of the program fills this table yet (see the report).
+        ModBusRam.SenderNameStr = {"---", "Pt1000"}
+        Try
+            OnWindow(Sub(frm)
+                         frm.CmbBx_SndTyp_Snd1.SelectedIndex = 1   ' a resistance sender, listed with the pressure curves
+                         WhenShown(Of SenderChart_Glb)(Sub() frm.Btn_GrphEdit_Snd1.PerformClick(),
+                             Sub(editor)
+                                 WhenShown(Of AddNewCurveFrm)(Sub() editor.Btn_SndChrt_SaveAs.PerformClick(),
+                                                              Sub(saveAs)
+                                                                  saveAs.TxtBx_CurveName.Text = "Stand-in curve"
+                                                                  saveAs.Btn_Curve_OK.PerformClick()
+                                                              End Sub)
+                                 editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                             End Sub)
+                         Assert.Contains("Stand-in curve", frm.CmbBx_InpTyp_Snd1.Items.Cast(Of String)())
+                         Assert.Contains("Stand-in curve", File.ReadAllText(sensorFile))
+                     End Sub)
+        Finally
+            ModBusRam.SenderNameStr = Nothing
+            File.WriteAllText(sensorFile, before)
+            If MainControlModule.allSenderDict.Count > senders Then
+                MainControlModule.allSenderDict.Remove(senders)
+                MainControlModule.allSenderTypeDict.Remove(senders)
+                MainControlModule.SndPresTypeStrXML.Remove("Stand-in curve")
+                MainControlModule.listOfSenderValuesDict.RemoveAt(MainControlModule.listOfSenderValuesDict.Count - 1)
+            End If
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = Path.Combine(Path.GetTempPath(), "d500_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        OnWindow(Sub(frm)
+                     WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                           Sub(logo)
+                                               logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                               logo.Btn_Logo_OK.PerformClick()
+                                           End Sub)
+                     ' The top row of the screen is the last byte row; its first columns are dark, the rest light.
+                     Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
+                     Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                     Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
+                     Assert.Equal(CByte(0), memory.MemBuff(0, 100))
+                     Assert.Equal(CByte(0), memory.MemBuff(7, 0))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
+        OnWindow(Sub(frm)
+                     Dim shownVersion As String = Nothing
+                     WhenShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
+                                            Sub(about)
+                                                shownVersion = about.Lbl_About_Version.Text
+                                                about.Btn_About_OK.PerformClick()
+                                            End Sub)
+                     Assert.Equal(GetType(AboutFrm).Assembly.GetName().Version.ToString(), shownVersion)
+                     frm.ExitToolStripMenuItem.PerformClick()
+                     Assert.True(frm.IsDisposed)
+                     Assert.False(MBVariable.AllLoopEnable)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
+        Dim upload As String = Path.Combine(Path.GetTempPath(), "d500_upload.lang")
+        Dim saved As String = Path.Combine(Path.GetTempPath(), "d500_saved.lang")
+        File.Delete(saved)
+        OnWindow(Sub(frm)
+                     ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                     Using w As New BinaryWriter(File.Create(upload))
+                         Dim sum As UInteger = 0
+                         For i = 0 To 16386
+                             Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                             w.Write(word)
+                             sum += word
+                         Next
+                         w.Write(sum)
+                     End Using
+                     Answering(upload, Sub()
+                                           frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                           WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                       End Sub)
+                     frm.ReadLanguageToolStripMenuItem.PerformClick()
+                     WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                     Answering(saved, Sub()
+                                          frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                          WaitUntil(Function() File.Exists(saved))
+                                      End Sub)
+                 End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+End Class
