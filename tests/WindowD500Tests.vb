@@ -25,11 +25,12 @@ Public Class WindowD500Tests
         Return Application.OpenForms.OfType(Of MainFrm_D500).First()
     End Function
 
-    ''' <summary>Presses a button of the window and lets its polling timer serve the request it queues.</summary>
-    Private Shared Function Press(ByVal btn As Button, Optional ByVal ms As Integer = 3000) As List(Of String)
+    ''' <summary>Presses a button of the window and waits until its polling timer has served the request it queued.</summary>
+    Private Shared Function Press(ByVal btn As Button) As List(Of String)
+        Dim frm As MainFrm_D500 = CType(btn.FindForm(), MainFrm_D500)
         Return MessagesDuring(Sub()
                                   Click(btn)
-                                  Pump(ms)
+                                  PumpUntil(Function() Not frm.RequestPending, 60)
                               End Sub)
     End Function
 
@@ -163,7 +164,7 @@ Public Class WindowD500Tests
     <Fact>
     Public Sub Events_AreReadFromTheDevice()
         OnDevice(Sub(frm, port)
-                     Press(frm.Btn_Scd_Evnt_Read, 8000)
+                     Press(frm.Btn_Scd_Evnt_Read)
                      Assert.Equal(400, frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                      Assert.True(frm.Btn_Scd_Evnt_Write.Enabled)
                  End Sub)
