@@ -24,7 +24,10 @@ Public Class WindowDKM450Tests
     Public Sub Monitoring_ShowsTheTestPageValues()
         Run({"10291=1", "10294=7"},
             Sub(frm)
-                Pump(3500)
+                Dim until As Date = Date.Now.AddSeconds(60)
+                While frm.Lbl_Val_RS485TestCntr1.Text <> "7" AndAlso Date.Now < until
+                    Pump(100)
+                End While
                 Assert.True(frm.Lbl_Test_Mode_Activation.Visible)
                 Assert.Equal("7", frm.Lbl_Val_RS485TestCntr1.Text)
             End Sub)
@@ -35,24 +38,80 @@ Public Class WindowDKM450Tests
         Run({"346=123"},
             Sub(frm)
                 frm.TbCntrl_MainsCnfg.SelectedIndex = 1
-                Press(frm.Btn_RdFrmDev)
+                Request(frm, frm.Btn_RdFrmDev)
                 Assert.Equal(123D, frm.NumUpDwn_Cnfg_Snmp1Port1.Value)
                 frm.NumUpDwn_Cnfg_Snmp1Port1.Value = 456
-                Press(frm.Btn_WrToDev)
+                Request(frm, frm.Btn_WrToDev)
                 frm.PollingTimer.Stop()
                 Assert.Equal(456US, Register(346))
             End Sub)
+    End Sub
+
+    ' Clicks a button or menu item and waits until the window's timer has run its request; a file
+    ' dialog gets the file, the message boxes' texts come back.
+    Private Shared Function Request(ByVal frm As MainFrm_DKM450, ByVal item As Object, Optional ByVal file As String = Nothing) As String
+        Return String.Join("|", WithFile(file, Sub()
+                                                   item.PerformClick()
+                                                   Dim until As Date = Date.Now.AddSeconds(60)
+                                                   While frm.RequestPending AndAlso Date.Now < until
+                                                       Pump(100)
+                                                   End While
+                                               End Sub))
+    End Function
+
+    <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "dkm450_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54352, port)
+        Try
+            Dim frm As MainFrm_DKM450 = Connect(Of MainFrm_DKM450)(port, conn)
+            frm.TbCntrl_MainsCnfg.SelectedIndex = 1
+            Request(frm, frm.Btn_RdFrmDev)
+            frm.MskdTxtBx_Cnfg_Srvr1Adr.Text = "srv.example"
+            frm.NumUpDwn_Cnfg_Srvr1Port1.Value = 789
+            Assert.Equal("WriteOK", Request(frm, frm.Btn_WrToFile, file))
+            Assert.Equal(1612, New FileInfo(file).Length)
+            frm.MskdTxtBx_Cnfg_Srvr1Adr.Text = ""
+            frm.NumUpDwn_Cnfg_Srvr1Port1.Value = 1
+            Assert.Equal("ReadOK!", Request(frm, frm.Btn_RdFrmFile, file))
+            Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
+            Assert.StartsWith("srv.example", frm.MskdTxtBx_Cnfg_Srvr1Adr.Text)
+            Disconnect(frm, conn)
+
+            WithFile(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_DKM450)().First()
+            Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
+            Assert.StartsWith("srv.example", frm.MskdTxtBx_Cnfg_Srvr1Adr.Text)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            ' Mono keeps each file dialog's form, hidden, among the open forms; they go with the test.
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                f.Dispose()
+            Next
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
     End Sub
 
     <Fact>
     Public Sub SetAndGetTheDeviceClock()
         Run({},
             Sub(frm)
+                frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                Assert.False(frm.DtTmPckr_Cnfg_MdDate.Enabled)
+                Request(frm, frm.Btn_Cnfg_Mdl_TimeAdj)
+                Request(frm, frm.Btn_Cnfg_Mdl_TimeGet)
+                Assert.Equal(Date.Today, frm.DtTmPckr_Cnfg_DvDate.Value.Date)
                 frm.RdBtn_Cnfg_MdUsrTm.Checked = True
+                Assert.True(frm.DtTmPckr_Cnfg_MdDate.Enabled)
                 frm.DtTmPckr_Cnfg_MdDate.Value = New Date(2024, 5, 6)
                 frm.DtTmPckr_Cnfg_MdTime.Value = New Date(2024, 5, 6, 7, 8, 9)
-                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
-                Press(frm.Btn_Cnfg_Mdl_TimeGet)
+                Request(frm, frm.Btn_Cnfg_Mdl_TimeAdj)
+                Request(frm, frm.Btn_Cnfg_Mdl_TimeGet)
                 Assert.Equal(New Date(2024, 5, 6), frm.DtTmPckr_Cnfg_DvDate.Value.Date)
                 Assert.Equal(New TimeSpan(7, 8, 9), frm.DtTmPckr_Cnfg_DvTime.Value.TimeOfDay)
             End Sub)
@@ -62,13 +121,37 @@ Public Class WindowDKM450Tests
     Public Sub ToolsMenu_WritesTheCommandRegisters()
         Run({},
             Sub(frm)
-                Press(frm.ToolStripMenuItemBootMode)
-                Press(frm.ReturnFactorySettingsToolStripMenuItem)
-                Press(frm.RestartDeviceToolStripMenuItem)
-                Press(frm.EnableTestModeToolStripMenuItem)
-                Press(frm.DisableTestModeToolStripMenuItem)
+                Request(frm, frm.ToolStripMenuItemBootMode)
+                Request(frm, frm.ReturnFactorySettingsToolStripMenuItem)
+                Request(frm, frm.RestartDeviceToolStripMenuItem)
+                Request(frm, frm.EnableTestModeToolStripMenuItem)
+                Request(frm, frm.DisableTestModeToolStripMenuItem)
                 frm.PollingTimer.Stop()
                 Assert.Equal({1US, 1US, 14536US, 1US, 1US}, {Register(8200), Register(8195), Register(8210), Register(8225), Register(8226)})
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheAboutBox_ExitClosesTheWindows()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim close As New Timer With {.Interval = 200}
+                AddHandler close.Tick, Sub()
+                                           For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().Where(Function(f) f.Visible).ToList()
+                                               shown = True
+                                               about.Btn_About_OK.PerformClick()
+                                           Next
+                                       End Sub
+                close.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                close.Stop()
+                Assert.True(shown)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.Empty(Application.OpenForms)
+                AllLoopEnable = True
             End Sub)
     End Sub
 
@@ -77,7 +160,7 @@ Public Class WindowDKM450Tests
         Run({"160=1"},
             Sub(frm)
                 frm.TbCntrl_MainsCnfg.SelectedIndex = 2
-                Press(frm.Btn_InputFlag_3)
+                Request(frm, frm.Btn_InputFlag_3)
                 frm.PollingTimer.Stop()
                 Assert.Equal(5US, Register(160))
             End Sub)

@@ -17,9 +17,9 @@ Partial Public Class MainFrm_DKM450
             'Sync & Async Server 1 & 2
             For I = 0 To 10 Step 1
                 MBWrRegBuf(176 + I) = sntpIpAddr1(2 * I)
-                MBWrRegBuf(176 + I) += sntpIpAddr1(2 * I + 1) << 8
+                MBWrRegBuf(176 + I) += CUShort(sntpIpAddr1(2 * I + 1)) << 8
                 MBWrRegBuf(187 + I) = sntpIpAddr2(2 * I)
-                MBWrRegBuf(187 + I) += sntpIpAddr2(2 * I + 1) << 8
+                MBWrRegBuf(187 + I) += CUShort(sntpIpAddr2(2 * I + 1)) << 8
             Next
             ' Both SNTP address blocks are 11 registers (176-186 and 187-197), so the two ports
             ' follow directly at 198 and 199.
@@ -29,11 +29,11 @@ Partial Public Class MainFrm_DKM450
             MBWrRegBuf(255) = server1SendType
             For I = 0 To 10 Step 1
                 MBWrRegBuf(256 + I) = server1IpAddr(2 * I)
-                MBWrRegBuf(256 + I) += server1IpAddr(2 * I + 1) << 8
+                MBWrRegBuf(256 + I) += CUShort(server1IpAddr(2 * I + 1)) << 8
                 MBWrRegBuf(270 + I) = server1UserName(2 * I)
-                MBWrRegBuf(270 + I) += server1UserName(2 * I + 1) << 8
+                MBWrRegBuf(270 + I) += CUShort(server1UserName(2 * I + 1)) << 8
                 MBWrRegBuf(281 + I) = server1Password(2 * I)
-                MBWrRegBuf(281 + I) += server1Password(2 * I + 1) << 8
+                MBWrRegBuf(281 + I) += CUShort(server1Password(2 * I + 1)) << 8
             Next
             ' Server 1 fields are not in register order. IP is 256-266, then direction, ports,
             ' user name 270-280, password 281-291 and file type 292.
@@ -45,11 +45,11 @@ Partial Public Class MainFrm_DKM450
             MBWrRegBuf(293) = server2SendType
             For I = 0 To 10 Step 1
                 MBWrRegBuf(294 + I) = server2IpAddr(2 * I)
-                MBWrRegBuf(294 + I) += server2IpAddr(2 * I + 1) << 8
+                MBWrRegBuf(294 + I) += CUShort(server2IpAddr(2 * I + 1)) << 8
                 MBWrRegBuf(308 + I) = server2UserName(2 * I)
-                MBWrRegBuf(308 + I) += server2UserName(2 * I + 1) << 8
+                MBWrRegBuf(308 + I) += CUShort(server2UserName(2 * I + 1)) << 8
                 MBWrRegBuf(319 + I) = server2Password(2 * I)
-                MBWrRegBuf(319 + I) += server2Password(2 * I + 1) << 8
+                MBWrRegBuf(319 + I) += CUShort(server2Password(2 * I + 1)) << 8
             Next
             MBWrRegBuf(305) = server2SendDirection
             MBWrRegBuf(306) = server2PortNum1
@@ -58,31 +58,31 @@ Partial Public Class MainFrm_DKM450
             MBWrRegBuf(330) = server2FileType
             For I = 0 To 10 Step 1
                 MBWrRegBuf(334 + I) = norbetecIpAddr(2 * I)
-                MBWrRegBuf(334 + I) += norbetecIpAddr(2 * I + 1) << 8
+                MBWrRegBuf(334 + I) += CUShort(norbetecIpAddr(2 * I + 1)) << 8
             Next
             MBWrRegBuf(345) = norbetecPortNum
             'Communication Parameters 
             'GPRS 1 
             For I = 0 To 21 Step 1
                 MBWrRegBuf(487 + I) = apnIpAddr1(2 * I)
-                MBWrRegBuf(487 + I) += apnIpAddr1(2 * I + 1) << 8
+                MBWrRegBuf(487 + I) += CUShort(apnIpAddr1(2 * I + 1)) << 8
             Next
             For I = 0 To 10 Step 1
                 MBWrRegBuf(509 + I) = apnUserName1(2 * I)
-                MBWrRegBuf(509 + I) += apnUserName1(2 * I + 1) << 8
+                MBWrRegBuf(509 + I) += CUShort(apnUserName1(2 * I + 1)) << 8
                 MBWrRegBuf(520 + I) = apnPassword1(2 * I)
-                MBWrRegBuf(520 + I) += apnPassword1(2 * I + 1) << 8
+                MBWrRegBuf(520 + I) += CUShort(apnPassword1(2 * I + 1)) << 8
             Next
             'GPRS 2 
             For I = 0 To 21 Step 1
                 MBWrRegBuf(531 + I) = apnIpAddr2(2 * I)
-                MBWrRegBuf(531 + I) += apnIpAddr2(2 * I + 1) << 8
+                MBWrRegBuf(531 + I) += CUShort(apnIpAddr2(2 * I + 1)) << 8
             Next
             For I = 0 To 10 Step 1
                 MBWrRegBuf(553 + I) = apnUserName2(2 * I)
-                MBWrRegBuf(553 + I) += apnUserName2(2 * I + 1) << 8
+                MBWrRegBuf(553 + I) += CUShort(apnUserName2(2 * I + 1)) << 8
                 MBWrRegBuf(564 + I) = apnPassword2(2 * I)
-                MBWrRegBuf(564 + I) += apnPassword2(2 * I + 1) << 8
+                MBWrRegBuf(564 + I) += CUShort(apnPassword2(2 * I + 1)) << 8
             Next
             ' A short source array raises inside a loop, which leaves earlier registers already
             ' written and returns 0. The message box never shows, so a failure is visible only
@@ -121,33 +121,33 @@ Partial Public Class MainFrm_DKM450
             'Relay 1
             For I = 0 To 3 Step 1
                 MBWrRegBuf(431 + I) = relay1IdentityCode(2 * I)
-                MBWrRegBuf(431 + I) += relay1IdentityCode(2 * I + 1) << 8
+                MBWrRegBuf(431 + I) += CUShort(relay1IdentityCode(2 * I + 1)) << 8
                 MBWrRegBuf(436 + I) = relay1Addr(2 * I)
-                MBWrRegBuf(436 + I) += relay1Addr(2 * I + 1) << 8
+                MBWrRegBuf(436 + I) += CUShort(relay1Addr(2 * I + 1)) << 8
             Next
             MBWrRegBuf(435) = relay1Op
             'Relay 2
             For I = 0 To 3 Step 1
                 MBWrRegBuf(440 + I) = relay2IdentityCode(2 * I)
-                MBWrRegBuf(440 + I) += relay2IdentityCode(2 * I + 1) << 8
+                MBWrRegBuf(440 + I) += CUShort(relay2IdentityCode(2 * I + 1)) << 8
                 MBWrRegBuf(445 + I) = relay2Addr(2 * I)
-                MBWrRegBuf(445 + I) += relay2Addr(2 * I + 1) << 8
+                MBWrRegBuf(445 + I) += CUShort(relay2Addr(2 * I + 1)) << 8
             Next
             MBWrRegBuf(444) = relay2Op
             'Relay 3
             For I = 0 To 3 Step 1
                 MBWrRegBuf(449 + I) = relay3IdentityCode(2 * I)
-                MBWrRegBuf(449 + I) += relay3IdentityCode(2 * I + 1) << 8
+                MBWrRegBuf(449 + I) += CUShort(relay3IdentityCode(2 * I + 1)) << 8
                 MBWrRegBuf(454 + I) = relay3Addr(2 * I)
-                MBWrRegBuf(454 + I) += relay3Addr(2 * I + 1) << 8
+                MBWrRegBuf(454 + I) += CUShort(relay3Addr(2 * I + 1)) << 8
             Next
             MBWrRegBuf(453) = relay3Op
             'Relay 4
             For I = 0 To 3 Step 1
                 MBWrRegBuf(458 + I) = relay4IdentityCode(2 * I)
-                MBWrRegBuf(458 + I) += relay4IdentityCode(2 * I + 1) << 8
+                MBWrRegBuf(458 + I) += CUShort(relay4IdentityCode(2 * I + 1)) << 8
                 MBWrRegBuf(463 + I) = relay4Addr(2 * I)
-                MBWrRegBuf(463 + I) += relay4Addr(2 * I + 1) << 8
+                MBWrRegBuf(463 + I) += CUShort(relay4Addr(2 * I + 1)) << 8
             Next
             MBWrRegBuf(462) = relay4Op
 
@@ -167,9 +167,9 @@ Partial Public Class MainFrm_DKM450
             MBWrRegBuf(664) = cityPlateCode
             For I = 0 To 1 Step 1
                 MBWrRegBuf(665 + I) = conventionalSymbol(2 * I)
-                MBWrRegBuf(665 + I) += conventionalSymbol(2 * I + 1) << 8
+                MBWrRegBuf(665 + I) += CUShort(conventionalSymbol(2 * I + 1)) << 8
                 MBWrRegBuf(667 + I) = locationCode(2 * I)
-                MBWrRegBuf(667 + I) += locationCode(2 * I + 1) << 8
+                MBWrRegBuf(667 + I) += CUShort(locationCode(2 * I + 1)) << 8
             Next
             MBWrRegBuf(669) = restartPeriod
             MBWrRegBuf(670) = defaultCounterReadOutReadPeriod
@@ -177,7 +177,7 @@ Partial Public Class MainFrm_DKM450
             'Serial Number
             For I = 0 To 8 Step 1
                 MBWrRegBuf(111 + I) = serialNumber(2 * I)
-                MBWrRegBuf(111 + I) += serialNumber(2 * I + 1) << 8
+                MBWrRegBuf(111 + I) += CUShort(serialNumber(2 * I + 1)) << 8
             Next
             InitGetCnfgGBOXPrm = 1
         Catch ex As System.Exception
