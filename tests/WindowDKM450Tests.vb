@@ -50,18 +50,18 @@ Public Class WindowDKM450Tests
     ' Clicks a button or menu item and waits until the window's timer has run its request; a file
     ' dialog gets the file, the message boxes' texts come back.
     Private Shared Function Request(ByVal frm As MainFrm_DKM450, ByVal item As Object, Optional ByVal file As String = Nothing) As String
-        Return String.Join("|", WithFile(file, Sub()
-                                                   item.PerformClick()
-                                                   Dim until As Date = Date.Now.AddSeconds(60)
-                                                   While frm.RequestPending AndAlso Date.Now < until
-                                                       Pump(100)
-                                                   End While
-                                               End Sub))
+        Return String.Join("|", Answering(file, Sub()
+                                                    item.PerformClick()
+                                                    Dim until As Date = Date.Now.AddSeconds(60)
+                                                    While frm.RequestPending AndAlso Date.Now < until
+                                                        Pump(100)
+                                                    End While
+                                                End Sub))
     End Function
 
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "dkm450_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim file As String = DialogFile("DKM450Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim port As Integer
         Dim conn As frmMainConnection = Nothing
         Dim device As Process = StartDevice(54352, port)
@@ -80,7 +80,7 @@ Public Class WindowDKM450Tests
             Assert.StartsWith("srv.example", frm.MskdTxtBx_Cnfg_Srvr1Adr.Text)
             Disconnect(frm, conn)
 
-            WithFile(file, Sub() conn.btn_Return.PerformClick())
+            Answering(file, Sub() conn.btn_Return.PerformClick())
             frm = Application.OpenForms.OfType(Of MainFrm_DKM450)().First()
             Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
             Assert.StartsWith("srv.example", frm.MskdTxtBx_Cnfg_Srvr1Adr.Text)
@@ -88,10 +88,6 @@ Public Class WindowDKM450Tests
             frm.Dispose()
             conn.Dispose()
         Finally
-            ' Mono keeps each file dialog's form, hidden, among the open forms; they go with the test.
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
-                f.Dispose()
-            Next
             device.Kill()
             IO.File.Delete(file)
         End Try
