@@ -94,6 +94,20 @@ Public Class WindowDKM450Tests
     End Sub
 
     <Fact>
+    Public Sub ReadFromFile_RefusesAFileOfAnotherLength()
+        Dim file As String = DialogFile("DKM450Short_" & Guid.NewGuid().ToString("N") & ".prm")
+        IO.File.WriteAllBytes(file, New Byte(1609) {})
+        Run({},
+            Sub(frm)
+                frm.TbCntrl_MainsCnfg.SelectedIndex = 1
+                frm.NumUpDwn_Cnfg_Srvr1Port1.Value = 789
+                Assert.Equal("Fileiswrongorcorrupt!", Request(frm, frm.Btn_RdFrmFile, file))
+                Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
+            End Sub)
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
     Public Sub SetAndGetTheDeviceClock()
         Run({},
             Sub(frm)
