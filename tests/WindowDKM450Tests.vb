@@ -38,26 +38,14 @@ Public Class WindowDKM450Tests
         Run({"346=123"},
             Sub(frm)
                 frm.TbCntrl_MainsCnfg.SelectedIndex = 1
-                Request(frm, frm.Btn_RdFrmDev)
+                Press(frm.Btn_RdFrmDev)
                 Assert.Equal(123D, frm.NumUpDwn_Cnfg_Snmp1Port1.Value)
                 frm.NumUpDwn_Cnfg_Snmp1Port1.Value = 456
-                Request(frm, frm.Btn_WrToDev)
+                Press(frm.Btn_WrToDev)
                 frm.PollingTimer.Stop()
                 Assert.Equal(456US, Register(346))
             End Sub)
     End Sub
-
-    ' Clicks a button or menu item and waits until the window's timer has run its request; a file
-    ' dialog gets the file, the message boxes' texts come back.
-    Private Shared Function Request(ByVal frm As MainFrm_DKM450, ByVal item As Object, Optional ByVal file As String = Nothing) As String
-        Return String.Join("|", Answering(file, Sub()
-                                                    item.PerformClick()
-                                                    Dim until As Date = Date.Now.AddSeconds(60)
-                                                    While frm.RequestPending AndAlso Date.Now < until
-                                                        Pump(100)
-                                                    End While
-                                                End Sub))
-    End Function
 
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
@@ -68,14 +56,14 @@ Public Class WindowDKM450Tests
         Try
             Dim frm As MainFrm_DKM450 = Connect(Of MainFrm_DKM450)(port, conn)
             frm.TbCntrl_MainsCnfg.SelectedIndex = 1
-            Request(frm, frm.Btn_RdFrmDev)
+            Press(frm.Btn_RdFrmDev)
             frm.MskdTxtBx_Cnfg_Srvr1Adr.Text = "srv.example"
             frm.NumUpDwn_Cnfg_Srvr1Port1.Value = 789
-            Assert.Equal("WriteOK", Request(frm, frm.Btn_WrToFile, file))
+            Assert.Equal("WriteOK", Press(frm.Btn_WrToFile, file))
             Assert.Equal(1612, New FileInfo(file).Length)
             frm.MskdTxtBx_Cnfg_Srvr1Adr.Text = ""
             frm.NumUpDwn_Cnfg_Srvr1Port1.Value = 1
-            Assert.Equal("ReadOK!", Request(frm, frm.Btn_RdFrmFile, file))
+            Assert.Equal("ReadOK!", Press(frm.Btn_RdFrmFile, file))
             Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
             Assert.StartsWith("srv.example", frm.MskdTxtBx_Cnfg_Srvr1Adr.Text)
             Disconnect(frm, conn)
@@ -101,7 +89,7 @@ Public Class WindowDKM450Tests
             Sub(frm)
                 frm.TbCntrl_MainsCnfg.SelectedIndex = 1
                 frm.NumUpDwn_Cnfg_Srvr1Port1.Value = 789
-                Assert.Equal("Fileiswrongorcorrupt!", Request(frm, frm.Btn_RdFrmFile, file))
+                Assert.Equal("Fileiswrongorcorrupt!", Press(frm.Btn_RdFrmFile, file))
                 Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
             End Sub)
         IO.File.Delete(file)
@@ -113,15 +101,15 @@ Public Class WindowDKM450Tests
             Sub(frm)
                 frm.RdBtn_Cnfg_MdPcTm.Checked = True
                 Assert.False(frm.DtTmPckr_Cnfg_MdDate.Enabled)
-                Request(frm, frm.Btn_Cnfg_Mdl_TimeAdj)
-                Request(frm, frm.Btn_Cnfg_Mdl_TimeGet)
+                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                Press(frm.Btn_Cnfg_Mdl_TimeGet)
                 Assert.Equal(Date.Today, frm.DtTmPckr_Cnfg_DvDate.Value.Date)
                 frm.RdBtn_Cnfg_MdUsrTm.Checked = True
                 Assert.True(frm.DtTmPckr_Cnfg_MdDate.Enabled)
                 frm.DtTmPckr_Cnfg_MdDate.Value = New Date(2024, 5, 6)
                 frm.DtTmPckr_Cnfg_MdTime.Value = New Date(2024, 5, 6, 7, 8, 9)
-                Request(frm, frm.Btn_Cnfg_Mdl_TimeAdj)
-                Request(frm, frm.Btn_Cnfg_Mdl_TimeGet)
+                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                Press(frm.Btn_Cnfg_Mdl_TimeGet)
                 Assert.Equal(New Date(2024, 5, 6), frm.DtTmPckr_Cnfg_DvDate.Value.Date)
                 Assert.Equal(New TimeSpan(7, 8, 9), frm.DtTmPckr_Cnfg_DvTime.Value.TimeOfDay)
             End Sub)
@@ -131,12 +119,12 @@ Public Class WindowDKM450Tests
     Public Sub ToolsMenu_WritesTheCommandRegisters()
         Run({},
             Sub(frm)
-                Request(frm, frm.ToolStripMenuItemBootMode)
-                Request(frm, frm.ReturnFactorySettingsToolStripMenuItem)
-                Request(frm, frm.RestartDeviceToolStripMenuItem)
-                Request(frm, frm.EnableTestModeToolStripMenuItem)
+                Press(frm.ToolStripMenuItemBootMode)
+                Press(frm.ReturnFactorySettingsToolStripMenuItem)
+                Press(frm.RestartDeviceToolStripMenuItem)
+                Press(frm.EnableTestModeToolStripMenuItem)
                 Assert.True(frm.Lbl_Test_Mode_Activation.Visible)
-                Request(frm, frm.DisableTestModeToolStripMenuItem)
+                Press(frm.DisableTestModeToolStripMenuItem)
                 Assert.False(frm.Lbl_Test_Mode_Activation.Visible)
                 frm.PollingTimer.Stop()
                 Assert.Equal({1US, 1US, 14536US, 1US, 1US}, {Register(8200), Register(8195), Register(8210), Register(8225), Register(8226)})
@@ -163,6 +151,7 @@ Public Class WindowDKM450Tests
                 Pump(200)
                 Assert.True(frm.IsDisposed)
                 Assert.Empty(Application.OpenForms)
+                Assert.False(AllLoopEnable)
                 AllLoopEnable = True
             End Sub)
     End Sub
@@ -172,7 +161,7 @@ Public Class WindowDKM450Tests
         Run({"160=1"},
             Sub(frm)
                 frm.TbCntrl_MainsCnfg.SelectedIndex = 2
-                Request(frm, frm.Btn_InputFlag_3)
+                Press(frm.Btn_InputFlag_3)
                 frm.PollingTimer.Stop()
                 Assert.Equal(5US, Register(160))
             End Sub)
