@@ -73,26 +73,16 @@ Public Class WindowDKM450Tests
             Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
             Assert.StartsWith("srv.example", frm.MskdTxtBx_Cnfg_Srvr1Adr.Text)
             Assert.True(frm.Btn_WrToFile.Enabled)
+            frm.TbCntrl_MainsCnfg.SelectedIndex = 1
+            IO.File.WriteAllBytes(file, New Byte(1609) {})      ' a file of another length is refused
+            Assert.Equal("Fileiswrongorcorrupt!", Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
             frm.Dispose()
             conn.Dispose()
         Finally
             device.Kill()
             IO.File.Delete(file)
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub ReadFromFile_RefusesAFileOfAnotherLength()
-        Dim file As String = DialogFile("DKM450Short_" & Guid.NewGuid().ToString("N") & ".prm")
-        IO.File.WriteAllBytes(file, New Byte(1609) {})
-        Run({},
-            Sub(frm)
-                frm.TbCntrl_MainsCnfg.SelectedIndex = 1
-                frm.NumUpDwn_Cnfg_Srvr1Port1.Value = 789
-                Assert.Equal("Fileiswrongorcorrupt!", Press(frm.Btn_RdFrmFile, file))
-                Assert.Equal(789D, frm.NumUpDwn_Cnfg_Srvr1Port1.Value)
-            End Sub)
-        IO.File.Delete(file)
     End Sub
 
     <Fact>
