@@ -91,4 +91,26 @@ Public Class WindowD500PagesTests
                  End Sub)
     End Sub
 
+    ''' <summary>Reads the device (its zero limits load as -100.0, the lowest their registers hold), picks another value at the end of the genset page and one on the output page, writes, and reads back.</summary>
+    <Fact>
+    Public Sub WriteToDevice_SendsTheGensetPageToItsEnd_AndTheOutputs()
+        OnWindow(Sub(frm, said)
+                     said.AddRange(Answering("", Sub()
+                                                     Click(frm.Btn_RdFrmDev)
+                                                     WaitUntil(Function() frm.CmbBx_Cnfg_Gens_ConTyp.SelectedIndex = 3)
+                                                     frm.CmbBx_Cnfg_Gens_ConTyp.SelectedIndex = 5
+                                                     frm.CmbBx_Cnfg_Fnc_DigOUT01.SelectedIndex = 300
+                                                     Click(frm.Btn_WrToDev)
+                                                     Pump(3000)
+                                                     frm.CmbBx_Cnfg_Gens_ConTyp.SelectedIndex = 0
+                                                     frm.CmbBx_Cnfg_Fnc_DigOUT01.SelectedIndex = 0
+                                                     Click(frm.Btn_RdFrmDev)
+                                                     WaitUntil(Function() frm.CmbBx_Cnfg_Gens_ConTyp.SelectedIndex = 5)
+                                                 End Sub))
+                     Assert.Equal(5, frm.CmbBx_Cnfg_Gens_ConTyp.SelectedIndex)
+                     Assert.Equal(300, frm.CmbBx_Cnfg_Fnc_DigOUT01.SelectedIndex)
+                     Assert.Empty(said)
+                 End Sub)
+    End Sub
+
 End Class

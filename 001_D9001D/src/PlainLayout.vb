@@ -150,6 +150,7 @@ Partial Class MainFrm_D500
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
         AddComboItems()
+        SetLimitRanges()
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
@@ -210,6 +211,31 @@ Partial Class MainFrm_D500
                     box.Items.Add(CStr(n))
                 Next
             Next
+            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
+            ' for them in the pages' first containers, which this view does not have).
+            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
+                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
+                    box.Items.AddRange(list)
+                Next
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
+    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
+    ''' their ValueChanged handlers never push a limit below what its register holds.
+    ''' </summary>
+    Private Sub SetLimitRanges()
+        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
+                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
+                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
+                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
+                                          NumUpDwn_Cnfg_SpdAdj_J1939}
+            box.DecimalPlaces = 1
+            box.Increment = 0.1D
+            box.Minimum = -100D
+            box.Maximum = 99.9D
         Next
     End Sub
 End Class
