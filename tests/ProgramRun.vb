@@ -107,6 +107,14 @@ Public Module ProgramRun
         Return all
     End Function
 
+    ''' <summary>Lets the program run until the condition holds, a minute at the most.</summary>
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Date.Now.AddSeconds(60)
+        While Not condition() AndAlso Date.Now < until
+            Pump(100)
+        End While
+    End Sub
+
     ''' <summary>Lets the message loop run the windows' timers and events for a while.</summary>
     Public Sub Pump(ByVal milliseconds As Integer)
         Dim until As Date = Date.Now.AddMilliseconds(milliseconds)

@@ -17,7 +17,7 @@ Public Class Window411Tests
     ' Connects over TCP/IP as a user does in the connection window; the window for the type code opens.
     Private Shared Function Connect(ByVal port As Integer) As frmGlobalMain_411
         Assert.True(InitializeProgram())
-                Dim conn As New frmMainConnection
+        Dim conn As New frmMainConnection
         conn.Show()
         Pump(200)
         Find(Of RadioButton)(conn, "RdBtn_Network").Checked = True

@@ -8,40 +8,6 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowD500DialogTests
 
-    ''' <summary>Runs a job on the window that the connection window opens for a fresh stand-in.</summary>
-    Private Shared Sub OnWindow(ByVal job As Action(Of MainFrm_D500))
-        Assert.True(InitializeProgram())
-        Dim port As Integer
-        Dim device As Process = StartDevice(54528, port)
-        Try
-            Dim conn As New frmMainConnection
-            conn.Show()
-            Find(Of RadioButton)(conn, "RdBtn_Network").Checked = True
-            Find(Of NumericUpDown)(conn, "NumUpDwn_MBPort").Value = port
-            MessagesDuring(Sub()
-                               Find(Of Button)(conn, "Btn_Connect").PerformClick()
-                               WaitUntil(Function() Application.OpenForms.OfType(Of MainFrm_D500).Any())
-                           End Sub)
-            job(Application.OpenForms.OfType(Of MainFrm_D500).First())
-        Finally
-            For Each w As MainFrm_D500 In Application.OpenForms.OfType(Of MainFrm_D500)()
-                w.PollingTimer.Stop()
-            Next
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                f.Close()
-            Next
-            device.Kill()
-        End Try
-    End Sub
-
-    ''' <summary>Lets the program run until the condition holds, a minute at the most.</summary>
-    Private Shared Sub WaitUntil(ByVal condition As Func(Of Boolean))
-        Dim until As Date = Date.Now.AddSeconds(60)
-        While Not condition() AndAlso Date.Now < until
-            Pump(100)
-        End While
-    End Sub
-
     ''' <summary>
     ''' Runs a job that shows a dialog of type T modally; once the dialog is on the screen, the
     ''' user's part is played on it (once).
@@ -68,7 +34,7 @@ Public Class WindowD500DialogTests
         Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
         Global.My.Settings.UsrSt_PassEnb = True   ' protection on, as the user left it
         Try
-            OnWindow(Sub(frm)
+            OnDevice(Sub(frm, port)
                          Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
                          Assert.False(frm.DisableTlStrpMnItm.Checked)
                          Assert.True(Global.My.Settings.UsrSt_PassEnb)
@@ -89,7 +55,7 @@ Public Class WindowD500DialogTests
         ' The sender type names: no code of the program fills this table yet (see the report).
         ModBusRam.SenderNameStr = {"---", "Pt1000"}
         Try
-            OnWindow(Sub(frm)
+            OnDevice(Sub(frm, port)
                          frm.CmbBx_SndTyp_Snd1.SelectedIndex = 1   ' a resistance sender, listed with the pressure curves
                          WhenShown(Of SenderChart_Glb)(Sub() frm.Btn_GrphEdit_Snd1.PerformClick(),
                              Sub(editor)
@@ -117,7 +83,7 @@ Public Class WindowD500DialogTests
 
     <Fact>
     Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
-        Dim picture As String = Path.Combine(Path.GetTempPath(), "d500_logo.png")
+        Dim picture As String = DialogFile("d500_logo.png")
         Using bmp As New Bitmap(128, 64)
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.Clear(Color.White)
@@ -125,7 +91,7 @@ Public Class WindowD500DialogTests
             End Using
             bmp.Save(picture, Imaging.ImageFormat.Png)
         End Using
-        OnWindow(Sub(frm)
+        OnDevice(Sub(frm, port)
                      WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
                                            Sub(logo)
                                                logo.LoadLogoImage(picture)   ' what Open does with the picked file
@@ -142,7 +108,7 @@ Public Class WindowD500DialogTests
 
     <Fact>
     Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
-        OnWindow(Sub(frm)
+        OnDevice(Sub(frm, port)
                      Dim shownVersion As String = Nothing
                      WhenShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
                                             Sub(about)
@@ -153,15 +119,17 @@ Public Class WindowD500DialogTests
                      frm.ExitToolStripMenuItem.PerformClick()
                      Assert.True(frm.IsDisposed)
                      Assert.False(MBVariable.AllLoopEnable)
+                     frm.PollingTimer.Stop()
+                     MBVariable.AllLoopEnable = True
                  End Sub)
     End Sub
 
     <Fact>
     Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
-        Dim upload As String = Path.Combine(Path.GetTempPath(), "d500_upload.lang")
-        Dim saved As String = Path.Combine(Path.GetTempPath(), "d500_saved.lang")
+        Dim upload As String = DialogFile("d500_upload.lang")
+        Dim saved As String = DialogFile("d500_saved.lang")
         File.Delete(saved)
-        OnWindow(Sub(frm)
+        OnDevice(Sub(frm, port)
                      ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
                      Using w As New BinaryWriter(File.Create(upload))
                          Dim sum As UInteger = 0

@@ -2,16 +2,12 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' The jobs of the device window MainFrm_D500 (issue 6), run through the window's own code against
-' the device stand-in (type code 54528) and offline from a .prm file the window saved itself.
-<Collection("Program")>
-Public Class WindowD500Tests
-
-    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
-    Private Const ConfigValues As String = "128=43690" & vbLf & "146=7" & vbLf
+' What the tests of MainFrm_D500 share: the window opened from the connection window for a stand-in,
+' its buttons pressed as its timer serves them, and the stand-in's registers read back.
+Public Module D500Window
 
     ''' <summary>Connects from the connection window over TCP/IP, as a user does; the window it opens is handed back.</summary>
-    Private Shared Function OpenOnline(ByVal port As Integer) As MainFrm_D500
+    Public Function OpenOnline(ByVal port As Integer) As MainFrm_D500
         Assert.True(InitializeProgram())
         Dim conn As New frmMainConnection
         conn.Show()
@@ -20,28 +16,13 @@ Public Class WindowD500Tests
         Find(Of NumericUpDown)(conn, "NumUpDwn_MBPort").Value = port
         MessagesDuring(Sub()
                            Find(Of Button)(conn, "Btn_Connect").PerformClick()
-                           Pump(1500)
+                           WaitUntil(Function() Application.OpenForms.OfType(Of MainFrm_D500).Any())
                        End Sub)
         Return Application.OpenForms.OfType(Of MainFrm_D500).First()
     End Function
 
-    ''' <summary>Presses a button of the window and waits until its polling timer has served the request it queued.</summary>
-    Private Shared Function Press(ByVal btn As Button) As List(Of String)
-        Dim frm As MainFrm_D500 = CType(btn.FindForm(), MainFrm_D500)
-        Return MessagesDuring(Sub()
-                                  Click(btn)
-                                  PumpUntil(Function() Not frm.RequestPending, 60)
-                              End Sub)
-    End Function
-
-    ''' <summary>Clicks an enabled button or check box wherever it sits, also on a tab page not shown (PerformClick needs it on screen).</summary>
-    Private Shared Sub Click(ByVal btn As Control)
-        Assert.True(btn.Enabled)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>A holding register of the stand-in, read over Modbus TCP (function 3, unit 1).</summary>
-    Private Shared Function DeviceRegister(ByVal port As Integer, ByVal addr As Integer) As Integer
+    Public Function DeviceRegister(ByVal port As Integer, ByVal addr As Integer) As Integer
         Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
             Dim stream As Net.Sockets.NetworkStream = client.GetStream()
             Dim request() As Byte = {0, 1, 0, 0, 0, 6, 1, 3, CByte(addr >> 8), CByte(addr And &HFF), 0, 1}
@@ -55,10 +36,10 @@ Public Class WindowD500Tests
         End Using
     End Function
 
-    ''' <summary>Runs a job on the window connected to a fresh stand-in.</summary>
-    Private Shared Sub OnDevice(ByVal job As Action(Of MainFrm_D500, Integer))
+    ''' <summary>Runs a job on the window connected to a fresh stand-in, which holds the register values given.</summary>
+    Public Sub OnDevice(ByVal job As Action(Of MainFrm_D500, Integer), ByVal ParamArray values() As String)
         Dim port As Integer
-        Dim device As Process = StartDevice(54528, port)
+        Dim device As Process = StartDevice(54528, port, ValuesFile(values))
         Try
             job(OpenOnline(port), port)
         Finally
@@ -67,14 +48,8 @@ Public Class WindowD500Tests
         End Try
     End Sub
 
-    Private Shared Function ValuesFile(ByVal text As String) As String
-        Dim name As String = Path.GetTempFileName()
-        File.WriteAllText(name, text)
-        Return name
-    End Function
-
     ''' <summary>Closes the windows; the device window's polling timer, which no closing code stops, is stopped first.</summary>
-    Private Shared Sub CloseAll()
+    Public Sub CloseAll()
         For Each w As MainFrm_D500 In Application.OpenForms.OfType(Of MainFrm_D500)()
             w.PollingTimer.Stop()
         Next
@@ -83,35 +58,48 @@ Public Class WindowD500Tests
         Next
     End Sub
 
+End Module
+
+' The jobs of the device window MainFrm_D500 (issue 6), run through the window's own code against
+' the device stand-in (type code 54528) and offline from a .prm file the window saved itself.
+<Collection("Program")>
+Public Class WindowD500Tests
+
+    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+
+    ''' <summary>Presses a button of the window and waits until its polling timer has served the request it queued.</summary>
+    Private Shared Function Press(ByVal btn As Button) As List(Of String)
+        Dim frm As MainFrm_D500 = CType(btn.FindForm(), MainFrm_D500)
+        Return MessagesDuring(Sub()
+                                  Click(btn)
+                                  WaitUntil(Function() Not frm.RequestPending)
+                              End Sub)
+    End Function
+
+    ''' <summary>Clicks an enabled button or check box wherever it sits, also on a tab page not shown (PerformClick needs it on screen).</summary>
+    Private Shared Sub Click(ByVal btn As Control)
+        Assert.True(btn.Enabled)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub Opens_FromTheConnectionWindowForItsTypeCode()
-        Dim port As Integer
-        Dim device As Process = StartDevice(54528, port)
-        Try
-            Dim frm As MainFrm_D500 = OpenOnline(port)
-            Assert.Contains("D500", frm.TlStrpLbl1_DeviceID.Text)
-            Assert.True(frm.PollingTimer.Enabled)
-        Finally
-            CloseAll()
-            device.Kill()
-        End Try
+        OnDevice(Sub(frm, port)
+                     Assert.Contains("D500", frm.TlStrpLbl1_DeviceID.Text)
+                     Assert.True(frm.PollingTimer.Enabled)
+                 End Sub)
     End Sub
 
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
-        Dim port As Integer
-        Dim device As Process = StartDevice(54528, port, ValuesFile(ConfigValues))
-        Try
-            Dim frm As MainFrm_D500 = OpenOnline(port)
-            Press(frm.Btn_RdFrmDev)
-            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
-            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
-            Assert.Empty(Press(frm.Btn_WrToDev))
-            Assert.Equal(4, DeviceRegister(port, 146))
-        Finally
-            CloseAll()
-            device.Kill()
-        End Try
+        OnDevice(Sub(frm, port)
+                     Press(frm.Btn_RdFrmDev)
+                     Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                     frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                     Assert.Empty(Press(frm.Btn_WrToDev))
+                     Assert.Equal(4, DeviceRegister(port, 146))
+                 End Sub, ConfigValues)
     End Sub
 
     <Fact>
@@ -124,20 +112,14 @@ Public Class WindowD500Tests
             Press(frm.Btn_RdFrmDev)
             Answering(prm, Sub()
                                     Click(frm.Btn_WrToFile)
-                                    Dim until As Date = Date.Now.AddSeconds(60)
-                                    While Not File.Exists(prm) AndAlso Date.Now < until
-                                        Pump(200)
-                                    End While
+                                    WaitUntil(Function() File.Exists(prm))
                                     Pump(500)
                                 End Sub)
             Assert.True(File.Exists(prm))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
             Answering(prm, Sub()
                                     Click(frm.Btn_RdFrmFile)
-                                    Dim until As Date = Date.Now.AddSeconds(60)
-                                    While frm.NumUpDwn_Cnfg_LcdCntrst.Value <> 7D AndAlso Date.Now < until
-                                        Pump(200)
-                                    End While
+                                    WaitUntil(Function() frm.NumUpDwn_Cnfg_LcdCntrst.Value = 7D)
                                 End Sub)
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             CloseAll()
@@ -191,12 +173,12 @@ Public Class WindowD500Tests
         OnDevice(Sub(frm, port)
                      Answering("", Sub()
                                        Click(frm.Btn_Rst_GenkW)
-                                       PumpUntil(Function() DeviceRegister(port, &H2004) = 64)
+                                       WaitUntil(Function() DeviceRegister(port, &H2004) = 64)
                                    End Sub)
                      Assert.Equal(64, DeviceRegister(port, &H2004))
                      Answering("1234", Sub()
                                            Click(frm.Btn_SetMainsTotalKWh)
-                                           PumpUntil(Function() DeviceRegister(port, &H2013) = &HAAAA)
+                                           WaitUntil(Function() DeviceRegister(port, &H2013) = &HAAAA)
                                        End Sub)
                      Assert.Equal(&HAAAA, DeviceRegister(port, &H2013))
                      Assert.Equal(1234, DeviceRegister(port, &HC00))
@@ -263,35 +245,21 @@ Public Class WindowD500Tests
                  End Sub)
     End Sub
 
-    ''' <summary>Waits, letting the window's timers run, until a condition holds or a generous deadline passes.</summary>
-    Private Shared Sub PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
-        Dim until As Date = Date.Now.AddSeconds(seconds)
-        While Not done() AndAlso Date.Now < until
-            Pump(200)
-        End While
-    End Sub
-
     ' Genset L1-N voltage 230.5 V (&H2806, two words), genset frequency 50.0 Hz (&H2863), the second
     ' digital output on (&H2B9C), 1234 genset runs (&H2978).
-    Private Const ScadaValues As String = "10246=2305" & vbLf & "10339=500" & vbLf & "11164=2" & vbLf & "10616=1234" & vbLf
+    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "11164=2", "10616=1234"}
 
     <Fact>
     Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
-        Dim port As Integer
-        Dim device As Process = StartDevice(54528, port, ValuesFile(ScadaValues))
-        Try
-            Dim frm As MainFrm_D500 = OpenOnline(port)
-            PumpUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
-            Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
-            Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
-            Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
-            Assert.Equal(1US, frm.DigOUTSts(1))
-            frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
-            Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
-        Finally
-            CloseAll()
-            device.Kill()
-        End Try
+        OnDevice(Sub(frm, port)
+                     WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
+                     Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+                     Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+                     Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                     Assert.Equal(1US, frm.DigOUTSts(1))
+                     frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+                     Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                 End Sub, ScadaValues)
     End Sub
 
 End Class

@@ -59,6 +59,21 @@ Public Module WindowJobs
         Return MBRdRegBuf(0)
     End Function
 
+    ''' <summary>Runs a job on the device window T that the connection window opens for a fresh stand-in of the type code, holding the values given.</summary>
+    Public Sub RunOn(Of T As Form)(ByVal typeCode As Integer, ByVal values As String(), ByVal job As Action(Of T))
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(typeCode, port, ValuesFile(values))
+        Try
+            Dim frm As T = Connect(Of T)(port, conn)
+            job(frm)
+            Disconnect(frm, conn)
+            conn.Dispose()
+        Finally
+            device.Kill()
+        End Try
+    End Sub
+
     Public Function ValuesFile(ByVal ParamArray lines() As String) As String
         Dim file As String = Path.GetTempFileName()
         IO.File.WriteAllLines(file, lines)
@@ -72,17 +87,7 @@ End Module
 Public Class WindowDKG255Tests
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_DKG255))
-        Dim port As Integer
-        Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(53845, port, ValuesFile(values))
-        Try
-            Dim frm As MainFrm_DKG255 = Connect(Of MainFrm_DKG255)(port, conn)
-            job(frm)
-            Disconnect(frm, conn)
-            conn.Dispose()
-        Finally
-            device.Kill()
-        End Try
+        RunOn(53845, values, job)
     End Sub
 
     <Fact>
@@ -160,31 +165,16 @@ Public Class WindowDKG255Tests
             End Sub)
     End Sub
 
-    ''' <summary>
-    ''' Exit ends the program with Application.Exit, which closes every form and posts a quit to the
-    ''' thread's queue: the window runs on a thread of its own, so the quit goes with that thread,
-    ''' and no form of the tests' thread is left for it to close.
-    ''' </summary>
     <Fact>
     Public Sub Exit_ClosesTheWindowAndStopsTheModbusLoops()
-        InitializeProgram()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Dispose()
-        Next
-        Dim frm As MainFrm_DKG255 = Nothing
-        Dim own As New Threading.Thread(Sub()
-                                            frm = New MainFrm_DKG255
-                                            frm.Show()
-                                            Pump(200)
-                                            frm.ExitToolStripMenuItem.PerformClick()
-                                            Pump(200)
-                                        End Sub)
-        own.SetApartmentState(Threading.ApartmentState.STA)
-        own.Start()
-        own.Join()
-        Assert.True(frm.IsDisposed)
-        Assert.False(AllLoopEnable)
-        AllLoopEnable = True
+        Run({},
+            Sub(frm)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.False(AllLoopEnable)
+                AllLoopEnable = True
+            End Sub)
     End Sub
 
     <Fact>

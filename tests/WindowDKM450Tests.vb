@@ -7,17 +7,7 @@ Imports Xunit
 Public Class WindowDKM450Tests
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_DKM450))
-        Dim port As Integer
-        Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(54352, port, ValuesFile(values))
-        Try
-            Dim frm As MainFrm_DKM450 = Connect(Of MainFrm_DKM450)(port, conn)
-            job(frm)
-            Disconnect(frm, conn)
-            conn.Dispose()
-        Finally
-            device.Kill()
-        End Try
+        RunOn(54352, values, job)
     End Sub
 
     <Fact>
