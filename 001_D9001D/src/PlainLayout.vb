@@ -166,27 +166,22 @@ Partial Class MainFrm_D500
     End Sub
 
     ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index, when the layout gave none:
-    ''' 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
+    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
     ''' number of children their cases name, one a page of the group's tab control.
     ''' </summary>
     Private Sub CrtTrVwNodes()
         Dim k, j As Integer
-        If TrVw_MainScd.Nodes.Count = 0 Then
-            For k = 0 To 12
-                TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
+        For k = 0 To 12
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
+        Next
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
+        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 4, 6}
+        For k = 0 To GrpTbCntrl.Length - 1
+            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
+            For j = 0 To GrpNdNum(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
             Next
-        End If
-        If TrVw_MainConfig.Nodes.Count = 0 Then
-            Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-            Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 4, 6}
-            For k = 0 To GrpTbCntrl.Length - 1
-                Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-                For j = 0 To GrpNdNum(k) - 1
-                    GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-                Next
-            Next
-        End If
+        Next
     End Sub
 
     ''' <summary>
