@@ -1,4 +1,3 @@
-Imports System.IO
 Imports D9001D
 Imports Xunit
 
@@ -11,51 +10,11 @@ Public Class WindowD500PagesTests
     ' The electronic block (CnfgElcPrm) from register 256: its mark, SRegParam(2) the genset nominal
     ' voltage in tenths at 276, SRegParam(47) the genset connection type at 321, BitParam(0) at 376
     ' with bit 2 the genset breaker aux alarm level; the program block's mark at 128.
-    Private Const ConfigValues As String = "128=43690" & vbLf & "256=43690" & vbLf & "276=2305" & vbLf & "321=3" & vbLf & "376=4" & vbLf
+    Private ReadOnly ConfigValues() As String = {"128=43690", "256=43690", "276=2305", "321=3", "376=4"}
 
-    ''' <summary>Connects to a stand-in holding the values as a user does, and runs the job on the window with every message box it raises meanwhile.</summary>
-    Private Shared Sub OnWindow(ByVal job As Action(Of MainFrm_D500, List(Of String)))
-        Assert.True(InitializeProgram())
-        Dim values As String = Path.GetTempFileName()
-        File.WriteAllText(values, ConfigValues)
-        Dim port As Integer
-        Dim device As Process = StartDevice(54528, port, values)
-        Try
-            Dim conn As New frmMainConnection
-            conn.Show()
-            Find(Of RadioButton)(conn, "RdBtn_Network").Checked = True
-            Find(Of NumericUpDown)(conn, "NumUpDwn_MBPort").Value = port
-            Dim said As List(Of String) = MessagesDuring(Sub()
-                                                            Find(Of Button)(conn, "Btn_Connect").PerformClick()
-                                                            WaitUntil(Function() Application.OpenForms.OfType(Of MainFrm_D500).Any())
-                                                            Pump(1000)
-                                                        End Sub)
-            job(Application.OpenForms.OfType(Of MainFrm_D500).First(), said)
-            ' The polling timer finishes the request it is serving before the window closes.
-            Pump(2000)
-        Finally
-            For Each w As MainFrm_D500 In Application.OpenForms.OfType(Of MainFrm_D500)()
-                w.PollingTimer.Stop()
-            Next
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                f.Close()
-            Next
-            device.Kill()
-            File.Delete(values)
-        End Try
-    End Sub
-
-    Private Shared Sub WaitUntil(ByVal condition As Func(Of Boolean))
-        Dim until As Date = Date.Now.AddSeconds(60)
-        While Not condition() AndAlso Date.Now < until
-            Pump(100)
-        End While
-    End Sub
-
-    ''' <summary>Clicks a button also where its page is not shown (PerformClick needs it on the screen).</summary>
-    Private Shared Sub Click(ByVal btn As Button)
-        Assert.True(btn.Enabled)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
+    ''' <summary>Runs the job on the window connected to a stand-in holding the values, with a list for the message boxes it raises.</summary>
+    Private Sub OnWindow(ByVal job As Action(Of MainFrm_D500, List(Of String)))
+        OnDevice(Sub(frm, port) job(frm, New List(Of String)), ConfigValues)
     End Sub
 
     <Fact>
@@ -109,6 +68,34 @@ Public Class WindowD500PagesTests
                                                  End Sub))
                      Assert.Equal(5, frm.CmbBx_Cnfg_Gens_ConTyp.SelectedIndex)
                      Assert.Equal(300, frm.CmbBx_Cnfg_Fnc_DigOUT01.SelectedIndex)
+                     Assert.Empty(said)
+                 End Sub)
+    End Sub
+
+    ''' <summary>The unit function and the J1939 engine brand stand in the middle of the module and engine pages; values at the pages' ends reach the device with them.</summary>
+    <Fact>
+    Public Sub WriteToDevice_SendsTheModuleAndEnginePagesToTheirEnds()
+        OnWindow(Sub(frm, said)
+                     said.AddRange(Answering("", Sub()
+                                                     Click(frm.Btn_RdFrmDev)
+                                                     WaitUntil(Function() frm.CmbBx_Cnfg_Gens_ConTyp.SelectedIndex = 3)
+                                                     frm.CmbBx_Cnfg_UntFnctntly.SelectedIndex = 2
+                                                     frm.NumUpDwn_Cnfg_DtLogPeriod.Value = 7
+                                                     frm.CmbBx_EngBrnd_J1939.SelectedIndex = 5
+                                                     frm.ChckBx_Cnfg_Srvc3_Rst.Checked = True
+                                                     Click(frm.Btn_WrToDev)
+                                                     Pump(3000)
+                                                     frm.CmbBx_Cnfg_UntFnctntly.SelectedIndex = 0
+                                                     frm.NumUpDwn_Cnfg_DtLogPeriod.Value = 0
+                                                     frm.CmbBx_EngBrnd_J1939.SelectedIndex = 0
+                                                     frm.ChckBx_Cnfg_Srvc3_Rst.Checked = False
+                                                     Click(frm.Btn_RdFrmDev)
+                                                     WaitUntil(Function() frm.ChckBx_Cnfg_Srvc3_Rst.Checked)
+                                                 End Sub))
+                     Assert.Equal("Remote Start", frm.CmbBx_Cnfg_UntFnctntly.Text)
+                     Assert.Equal(7D, frm.NumUpDwn_Cnfg_DtLogPeriod.Value)
+                     Assert.Equal("PERKINS", frm.CmbBx_EngBrnd_J1939.Text)
+                     Assert.True(frm.ChckBx_Cnfg_Srvc3_Rst.Checked)
                      Assert.Empty(said)
                  End Sub)
     End Sub

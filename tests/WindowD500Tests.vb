@@ -48,14 +48,21 @@ Public Module D500Window
         End Try
     End Sub
 
-    ''' <summary>Closes the windows; the device window's polling timer, which no closing code stops, is stopped first.</summary>
+    ''' <summary>Closes the windows; the device window's polling timer, which no closing code stops, is stopped first, once it has served its last request.</summary>
     Public Sub CloseAll()
         For Each w As MainFrm_D500 In Application.OpenForms.OfType(Of MainFrm_D500)()
+            WaitUntil(Function() Not (w.RequestPending AndAlso w.PollingTimer.Enabled))
             w.PollingTimer.Stop()
         Next
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next
+    End Sub
+
+    ''' <summary>Clicks an enabled button or check box wherever it sits, also on a tab page not shown (PerformClick needs it on screen).</summary>
+    Public Sub Click(ByVal btn As Control)
+        Assert.True(btn.Enabled)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
     End Sub
 
 End Module
@@ -76,12 +83,6 @@ Public Class WindowD500Tests
                                   WaitUntil(Function() Not frm.RequestPending)
                               End Sub)
     End Function
-
-    ''' <summary>Clicks an enabled button or check box wherever it sits, also on a tab page not shown (PerformClick needs it on screen).</summary>
-    Private Shared Sub Click(ByVal btn As Control)
-        Assert.True(btn.Enabled)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
-    End Sub
 
     <Fact>
     Public Sub Opens_FromTheConnectionWindowForItsTypeCode()

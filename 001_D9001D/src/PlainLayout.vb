@@ -151,6 +151,10 @@ Partial Class MainFrm_D500
         BuildDeclaredControls(Me)
         AddComboItems()
         SetLimitRanges()
+        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
+        For Each box As NumericUpDown In Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of NumericUpDown)()
+            box.DecimalPlaces = 1
+        Next
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
