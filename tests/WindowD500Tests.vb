@@ -145,12 +145,20 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
-    Public Sub Events_AreReadFromTheDevice()
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        ' The first record of each 64-record page the window reads from &HC00: code &H800, mode flag 4.
         OnDevice(Sub(frm, port)
                      Press(frm.Btn_Scd_Evnt_Read)
-                     Assert.Equal(400, frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
-                     Assert.True(frm.Btn_Scd_Evnt_Write.Enabled)
-                 End Sub)
+                     Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                     Assert.Equal(400, rows.Count)
+                     Dim powerOn As DataGridViewRow = rows.First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                     Assert.Equal("OFF", powerOn.Cells("DtGrd_Col_Mode").Value)
+                     Dim csv As String = DialogFile("d500_" & Guid.NewGuid().ToString("N") & ".csv")
+                     Assert.Single(Answering(csv, Sub() Press(frm.Btn_Scd_Evnt_Write)))
+                     Dim text As String = File.ReadAllText(csv)
+                     File.Delete(csv)
+                     Assert.Contains("""" & CStr(powerOn.Cells("DtGrd_Col_EventNo").Value) & """;""POWER_ON"";", text)
+                 End Sub, "3072=2048", "3075=4")
     End Sub
 
     <Fact>

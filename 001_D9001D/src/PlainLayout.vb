@@ -22,6 +22,7 @@ Public Module PlainLayout
             Dim item As Object = Activator.CreateInstance(fld.FieldType)
             If TypeOf item Is Control Then CType(item, Control).Name = withEventsName.PropertyName
             If TypeOf item Is ToolStripItem Then CType(item, ToolStripItem).Name = withEventsName.PropertyName
+            If TypeOf item Is DataGridViewColumn Then CType(item, DataGridViewColumn).Name = withEventsName.PropertyName
             ' Setting the property, not the field, hooks up the window's Handles clauses.
             frm.GetType().GetProperty(withEventsName.PropertyName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, item, Nothing)
             created.Add(item)
