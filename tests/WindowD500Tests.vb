@@ -256,7 +256,8 @@ Public Class WindowD500Tests
 
     ' Genset L1-N voltage 230.5 V (&H2806, two words), genset frequency 50.0 Hz (&H2863), the second
     ' digital output on (&H2B9C), 1234 genset runs (&H2978).
-    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "11164=2", "10616=1234"}
+    ' Also: the first alarm word after the input alarms (shutdown bit 48), the extension inputs' first word (input 9).
+    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "11164=2", "10616=1234", "10507=1", "11167=1"}
 
     <Fact>
     Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
@@ -266,6 +267,9 @@ Public Class WindowD500Tests
                      Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
                      Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
                      Assert.Equal(1US, frm.DigOUTSts(1))
+                     Assert.Equal("1", frm.Lbl_Output_stt_2.Text)
+                     Assert.Equal("1", frm.Lbl_Input_stt_13.Text)
+                     Assert.Equal("Genset Low Speed", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
                      frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                      Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
                  End Sub, ScadaValues)

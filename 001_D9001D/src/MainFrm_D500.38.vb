@@ -44,7 +44,7 @@ Partial Public Class MainFrm_D500
 
     Public ScadaOutputControlArry As IList(Of Control)
     Public ScadaOutputControlState As IList(Of Control)
-    Public AlarmsStringForOutPuts As List(Of String)
+    Public AlarmsStringForOutPuts As New List(Of String)
 
     Sub SelectUserOutputsControls(type As String, index As Integer, state As Integer)
         ' Only direct children of the table layout are searched; if no control has the name,

@@ -254,6 +254,8 @@ Partial Public Class MainFrm_D500
         CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True)
         ScadaInputControlArry = New List(Of Control)
         ScadaInputControlState = New List(Of Control)
+        ScadaOutputControlArry = New List(Of Control)
+        ScadaOutputControlState = New List(Of Control)
         ' Each chart draws one series in one area, under the title its drawing code names.
         THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
         THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})

@@ -161,6 +161,16 @@ Partial Class MainFrm_D500
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
         CrtTrVwNodes()
+        ' The scada input and output labels sit in the panels their code searches, a row a number.
+        For Each Lbl As Label In Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Label)().ToList()
+            Dim Parts() As String = Lbl.Name.Split("_"c)
+            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
+                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
+                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
+            End If
+        Next
+        Panel_Input_1.AutoSize = True
+        Panel_Output_1.AutoSize = True
         ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
         For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
                                               ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
