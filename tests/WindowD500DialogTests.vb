@@ -52,7 +52,8 @@ Public Class WindowD500DialogTests
         Dim sensorFile As String = Path.Combine(Path.GetDirectoryName(GetType(AddNewCurveFrm).Assembly.Location), "Sensor", "Sensor_D500.xml")
         Dim before As String = File.ReadAllText(sensorFile)
         Dim senders As Integer = MainControlModule.allSenderDict.Count
-        ' The sender type names: no code of the program fills this table yet (see the report).
+        ' Sender type 1 named as a resistance sender, whose curves the pressure list holds.
+        Dim typeNames() As String = ModBusRam.SenderNameStr
         ModBusRam.SenderNameStr = {"---", "Pt1000"}
         Try
             OnDevice(Sub(frm, port)
@@ -70,7 +71,7 @@ Public Class WindowD500DialogTests
                          Assert.Contains("Stand-in curve", File.ReadAllText(sensorFile))
                      End Sub)
         Finally
-            ModBusRam.SenderNameStr = Nothing
+            ModBusRam.SenderNameStr = typeNames
             File.WriteAllText(sensorFile, before)
             If MainControlModule.allSenderDict.Count > senders Then
                 MainControlModule.allSenderDict.Remove(senders)
