@@ -27,11 +27,15 @@ Public Module ProgramRun
         Return Path.Combine(Directory.CreateDirectory(Path.Combine(Here, "DialogFiles")).FullName, name)
     End Function
 
-    ''' <summary>Runs the program's own OnInitialize (language dictionary, sensor files, log file) without the splash screen.</summary>
+    Private Initialized As Boolean
+
+    ''' <summary>Runs the program's own OnInitialize (language dictionary, sensor files, log file) without the splash screen, once a process as the program does (its sensor lists take their ids only once).</summary>
     Public Function InitializeProgram() As Boolean
+        If Initialized Then Return True
         Dim app As New Global.My.MyApplication
         Dim init As MethodInfo = GetType(Global.My.MyApplication).GetMethod("OnInitialize", BindingFlags.Instance Or BindingFlags.NonPublic)
-        Return CBool(init.Invoke(app, New Object() {New ObjectModel.ReadOnlyCollection(Of String)(New List(Of String) From {"/nosplash"})}))
+        Initialized = CBool(init.Invoke(app, New Object() {New ObjectModel.ReadOnlyCollection(Of String)(New List(Of String) From {"/nosplash"})}))
+        Return Initialized
     End Function
 
     ''' <summary>

@@ -111,6 +111,9 @@ Public Class WindowD500Tests
         Try
             Dim frm As MainFrm_D500 = OpenOnline(port)
             Press(frm.Btn_RdFrmDev)
+            ' Sender 1's curve is the one of the input type picked; read back, the type is found from it and the page loads to its name.
+            frm.CmbBx_InpTyp_Snd1.SelectedItem = "Pressure 0-10 bar"
+            frm.MskdTxtBx_SndName_Snd1.Text = "OILP"
             Answering(prm, Sub()
                                     Click(frm.Btn_WrToFile)
                                     WaitUntil(Function() File.Exists(prm))
@@ -118,11 +121,15 @@ Public Class WindowD500Tests
                                 End Sub)
             Assert.True(File.Exists(prm))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            frm.CmbBx_SndTyp_Snd1.SelectedIndex = 2
+            frm.MskdTxtBx_SndName_Snd1.Text = ""
             Answering(prm, Sub()
                                     Click(frm.Btn_RdFrmFile)
                                     WaitUntil(Function() frm.NumUpDwn_Cnfg_LcdCntrst.Value = 7D)
                                 End Sub)
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.Equal("Pressure 0-10 bar", frm.CmbBx_InpTyp_Snd1.Text)
+            Assert.Equal("OILP", frm.MskdTxtBx_SndName_Snd1.Text.Trim())
             CloseAll()
             device.Kill()
             device = Nothing
