@@ -111,6 +111,8 @@ Public Class WindowD500Tests
         Try
             Dim frm As MainFrm_D500 = OpenOnline(port)
             Press(frm.Btn_RdFrmDev)
+            ' The stand-in's curves are no sender's of the sensor file: "---".
+            Assert.Equal("---", frm.CmbBx_InpTyp_Snd1.Text)
             ' Sender 1's curve is the one of the input type picked; read back, the type is found from it and the page loads to its name.
             frm.CmbBx_InpTyp_Snd1.SelectedItem = "Pressure 0-10 bar"
             frm.MskdTxtBx_SndName_Snd1.Text = "OILP"
