@@ -9,9 +9,7 @@ Imports Xunit
 Public Class Window411Tests
 
     Private Shared Function Values(ParamArray lines() As String) As String
-        Dim f As String = Path.GetTempFileName()
-        File.WriteAllLines(f, {"23492=54289", "23493=2", "23494=13", "107=5", "108=1"}.Concat(lines))
-        Return f
+        Return ValuesFile({"23492=54289", "23493=2", "23494=13", "107=5", "108=1"}.Concat(lines).ToArray())
     End Function
 
     ' Connects over TCP/IP as a user does in the connection window; the window for the type code opens.
