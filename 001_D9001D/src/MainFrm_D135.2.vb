@@ -142,7 +142,7 @@ Partial Public Class MainFrm_D135
 
         Try
             Select Case DeviceType
-                Case DeviceType.AM100
+                Case 1
                     isPhoenix = True
 
                 Case Else
@@ -213,7 +213,7 @@ Partial Public Class MainFrm_D135
         ' request handler.
         If (AllEvntEnb) Then
 
-            RequestType = SCADA_REQUEST_TYPE.BootMode
+            RequestType = 10
             RequestPending = True
             FastRqstRspns = True
 
@@ -370,7 +370,7 @@ Partial Public Class MainFrm_D135
         ' dialog here.
         If (ScanModeActive And ConnectStatus) Then
 
-            RequestType = SCADA_REQUEST_TYPE.ParamLoadFromFile
+            RequestType = 3
             RequestPending = True
             FastRqstRspns = True
 
@@ -757,11 +757,13 @@ Partial Public Class MainFrm_D135
 
         Select Case ConnectionDataPack.ConnectionType
 
-            Case CNCTTYPENUM.Serial
+            Case MainControlModule.ConnectionTypes.TCPIP
+                Remote_TCP_Connect()
+            Case MainControlModule.ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
 
         End Select
-        ' Only serial connections are opened. With CancelMonitoring set, SCADA scanning starts.
+        ' Only TCP/IP and serial connections are opened. With CancelMonitoring set, SCADA scanning starts.
         ' Otherwise the polling timer runs.
         If (ConnectStatus And ConnectionDataPack.CancelMonitoring) Then
             If (FirstTimeDataReady) Then
@@ -772,6 +774,18 @@ Partial Public Class MainFrm_D135
 
         ElseIf (ConnectStatus And Not (ConnectionDataPack.CancelMonitoring)) Then
             PollingTimer.Enabled = True
+        End If
+    End Sub
+    Private Sub Remote_TCP_Connect()                                    'Remote connection within TCP/IP type
+        RequestPending = False
+        ConnectType = 1                                                 'Local state for remote TCP/IP communication type
+        FirstTimeDataReady = True
+        bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
+        If (ConnectStatus) Then
+            FindDevice()
+            TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
+        Else
+            TlStrpLbl_CnctType.BackgroundImage = Nothing
         End If
     End Sub
     Private Sub Remote_Serial_Connect()

@@ -15,6 +15,7 @@ Partial Public Class MainFrm_D135
     Public Const HarmChnIxMax As Integer = 19    'Maximum # of Harmonic channels
 
     Public Sub New()
+        AllEvntEnb = False              'the designer sets values before their slider ranges; Main_Load enables the events
         InitializeComponent()
     End Sub
 
