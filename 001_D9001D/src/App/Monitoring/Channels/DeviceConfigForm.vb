@@ -2220,7 +2220,7 @@ Partial Public Class frmDKM_210
 #Region "SCADA FORM TIMERS"
 
 
-    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs)
+    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs) Handles PollingTimer.Tick
 
         ApplicationJobList()
 
@@ -2238,6 +2238,11 @@ Partial Public Class frmDKM_210
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
+    End Sub
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
     End Sub
 
     Private Sub Btn_WrToFile_Click(sender As System.Object, e As System.EventArgs) Handles Btn_WrToFile.Click
