@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports D9001D
 Imports Xunit
 
@@ -56,10 +55,6 @@ Public Class Window411Tests
         Return MBVariable.MBRdRegBuf(0)
     End Function
 
-    Private Shared Function Member(ByVal w As frmGlobalMain_411, ByVal name As String) As Object
-        Return GetType(frmGlobalMain_411).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(w)
-    End Function
-
     <Fact>
     Public Sub Monitoring_TheTimerShowsTheDevicesMeasurementsAndTheTreeSwitchesPages()
         Dim port As Integer
@@ -78,19 +73,28 @@ Public Class Window411Tests
         End Try
     End Sub
 
+    ' A box of a parameter control built from DeviceFiles/DK411.xml, by the control's name and the box's.
+    Private Shared Function Part(Of T As Control)(ByVal w As frmGlobalMain_411, ByVal parameter As String, ByVal box As String) As T
+        Return Find(Of T)(Find(Of Control)(w, parameter), box)
+    End Function
+
     <Fact>
-    Public Sub Configuration_ReadFromTheDeviceAndWrittenBack()
+    Public Sub Configuration_ReadFromTheDeviceShowsInItsControls_AndAnEditIsWrittenBack()
         Dim port As Integer
-        Dim dev As Process = StartDevice(54289, port, Values("300=4660"))
+        ' The device holds the current transformer ratio five times over (x5 multiplier, word 0 = 0).
+        Dim dev As Process = StartDevice(54289, port, Values("107=100", "1=1"))
         Try
             Dim w As frmGlobalMain_411 = Connect(port)
-            w.Main_TabLeft.SelectedIndex = 1
-            w.Btn_RdFrmDev.PerformClick()
-            Dim buffer() As Byte = CType(Member(w, "DK411_ConfigBuffer"), Byte())
-            Assert.Equal(New Byte() {&H34, &H12}, buffer.Skip(600).Take(2).ToArray())
-            buffer(600) = &H78
-            w.Btn_WrToDev.PerformClick()
-            Assert.Equal(&H1278, Register(300))
+            Press(w.Btn_RdFrmDev)
+            Dim ratio As NumericUpDown = Part(Of NumericUpDown)(w, "CBK_Cntrl_CurrentTrf.Ratio", "nmUpDw_Prm")
+            Dim modem As ComboBox = Part(Of ComboBox)(w, "CB_Cntrl_ModemSelection", "cmBx_Parameters")
+            Assert.Equal(20D, ratio.Value)
+            Assert.Equal(1, modem.SelectedIndex)
+            ratio.Value = 30
+            modem.SelectedIndex = 0
+            Press(w.Btn_WrToDev)
+            Assert.Equal(150, Register(107))
+            Assert.Equal(0, Register(1))
         Finally
             CloseAll()
             dev.Kill()
@@ -100,24 +104,24 @@ Public Class Window411Tests
     <Fact>
     Public Sub ParameterFile_SavedByTheWindowOpensAgainAndOffline()
         Dim port As Integer
-        Dim dev As Process = StartDevice(54289, port, Values("300=4660"))
+        Dim dev As Process = StartDevice(54289, port, Values("107=100"))
         Dim prm As String = DialogFile("w411_" & Guid.NewGuid().ToString("N") & ".prm")
         Try
             Dim w As frmGlobalMain_411 = Connect(port)
-            w.Main_TabLeft.SelectedIndex = 1
-            w.Btn_RdFrmDev.PerformClick()
-            Answering(prm, Sub() w.Btn_WrToFile.PerformClick())
-            Dim buffer() As Byte = CType(Member(w, "DK411_ConfigBuffer"), Byte())
-            Array.Clear(buffer, 0, buffer.Length)
-            Answering(prm, Sub() w.Btn_RdFrmFile.PerformClick())
-            Assert.Equal(New Byte() {&H34, &H12}, buffer.Skip(600).Take(2).ToArray())
+            Press(w.Btn_RdFrmDev)
+            Dim ratio As NumericUpDown = Part(Of NumericUpDown)(w, "CBK_Cntrl_CurrentTrf.Ratio", "nmUpDw_Prm")
+            ratio.Value = 30
+            Answering(prm, Sub() Press(w.Btn_WrToFile))
+            ratio.Value = 40
+            Answering(prm, Sub() Press(w.Btn_RdFrmFile))
+            Assert.Equal(30D, ratio.Value)
             CloseAll()
             Dim conn As New frmMainConnection
             conn.Show()
             Answering(prm, Sub() Find(Of Button)(conn, "btn_Return").PerformClick())
             Pump(500)
             Dim offline As frmGlobalMain_411 = Application.OpenForms.OfType(Of frmGlobalMain_411).Single()
-            Assert.Equal(New Byte() {&H34, &H12}, CType(Member(offline, "DK411_ConfigBuffer"), Byte()).Skip(600).Take(2).ToArray())
+            Assert.Equal(30D, Part(Of NumericUpDown)(offline, "CBK_Cntrl_CurrentTrf.Ratio", "nmUpDw_Prm").Value)
         Finally
             CloseAll()
             dev.Kill()
