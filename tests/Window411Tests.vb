@@ -102,6 +102,19 @@ Public Class Window411Tests
     End Sub
 
     <Fact>
+    Public Sub Configuration_TheModemSelectionShowsAnyValueAboveOneAsOne()
+        Dim port As Integer
+        Dim dev As Process = StartDevice(54289, port, Values("1=65535"))
+        Try
+            Dim w As frmGlobalMain_411 = Connect(port)
+            Assert.Equal(1, Part(Of ComboBox)(w, "CB_Cntrl_ModemSelection", "cmBx_Parameters").SelectedIndex)
+        Finally
+            CloseAll()
+            dev.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ParameterFile_SavedByTheWindowOpensAgainAndOffline()
         Dim port As Integer
         Dim dev As Process = StartDevice(54289, port, Values("107=100"))
