@@ -23,6 +23,7 @@ Module MainControlModule
     Public debugBl As Boolean = False
     Public debugEnable As Boolean = False
     Public DebugMode As Boolean = False
+    Public ErrRprtWithMsgBox As Boolean = False
 #End Region
 
 #End Region

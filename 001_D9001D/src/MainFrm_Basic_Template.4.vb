@@ -577,9 +577,9 @@ Partial Public Class MainFrm_Basic_Template
     '''''''''''' Connection ''''''''''''''''''''''
     Public Sub Remote_Connect()
         Select Case MBVariable.ConnectionDataPack.ConnectionType
-            Case commType.USB
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case commType.RS232
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
 
