@@ -41,6 +41,7 @@ Partial Public Class MainFrm_D10
     Dim strD10_Alarm As String() = {"High alternator voltage", "High excitation current", "Input Voltage", "Low Frequency", "High alternator current", "Cihaz temperature sensor error", "Device high temperature", "Alternator temperature sensor error", "Alternator high temperature"}
 
     Public Sub New()
+        AllEvntEnb = False              'the designer sets values before their slider ranges; Main_Load enables the events
         InitializeComponent()
     End Sub
 

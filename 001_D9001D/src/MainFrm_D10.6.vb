@@ -424,9 +424,11 @@ Partial Public Class MainFrm_D10
 
     Sub Remote_Connect()                               'Remote connection request executes from main maenu click
 
-        ' With any other connection type, neither connect routine runs, but the ConnectStatus
+        ' With any other connection type, no connect routine runs, but the ConnectStatus
         ' checks below still run.
         Select Case ConnectionDataPack.ConnectionType
+            Case ConnectionTypes.TCPIP
+                Remote_TCP_Connect()
             Case ConnectionTypes.USB
                 Remote_USB_Connect()
             Case ConnectionTypes.SERIAL
@@ -440,6 +442,17 @@ Partial Public Class MainFrm_D10
             PollingTimer.Enabled = True
         End If
 
+    End Sub
+
+    Private Sub Remote_TCP_Connect()                                    'Remote connection within TCP/IP type
+        RequestPending = False
+        ConnectType = 1                                                 'Local state for remote TCP/IP communication type
+        FirstTimeDataReady = True
+        bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
+        If (ConnectStatus) Then
+            FindDevice()
+        End If
+        TlStrpLbl_CnctType.BackgroundImage = Nothing
     End Sub
 
     Private Sub Remote_USB_Connect()                                    'Remote connection within USB type
