@@ -19,6 +19,7 @@ Public Module ProgramRun
         Dim args As String = exe & " --port " & port & " --type " & typeCode & If(valuesFile Is Nothing, "", " --values " & valuesFile)
         Dim device As Process = Process.Start(New ProcessStartInfo("mono", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         device.StandardOutput.ReadLine()   ' the line it prints once it listens
+        device.StandardOutput.ReadToEndAsync()   ' the lines it prints a request are read away, or a full pipe stops it
         Return device
     End Function
 

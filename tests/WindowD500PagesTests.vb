@@ -100,4 +100,22 @@ Public Class WindowD500PagesTests
                  End Sub)
     End Sub
 
+    ''' <summary>The synchronization block from register 1408 (issue 14): its mark, SRegParam(17) the synchronization timer at 1443, SRegParam(81) the phase offset, shown 60 below its register, at 1507.</summary>
+    <Fact>
+    Public Sub Synchronization_ReadFromDeviceAndWrittenBack()
+        OnDevice(Sub(frm, port)
+                     Dim said As List(Of String) = Answering("", Sub()
+                                                                     Click(frm.Btn_RdFrmDev)
+                                                                     WaitUntil(Function() frm.nmUpDown_SynchronizationTimer.Value = 45D)
+                                                                     frm.nmUpDown_SynchronizationTimer.Value = 50D
+                                                                     Click(frm.Btn_WrToDev)
+                                                                     WaitUntil(Function() DeviceRegister(port, 1443) = 50)
+                                                                 End Sub)
+                     Assert.Equal(-15D, frm.nmUpDown_PhaseOfset.Value)
+                     Assert.Equal(50, DeviceRegister(port, 1443))
+                     Assert.Equal(45, DeviceRegister(port, 1507))
+                     Assert.Empty(said)
+                 End Sub, "128=43690", "1408=43690", "1443=45", "1507=45")
+    End Sub
+
 End Class

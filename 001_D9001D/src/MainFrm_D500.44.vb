@@ -303,6 +303,7 @@ Partial Public Class MainFrm_D500
         ' before those saved indexes are loaded.
         DataBindUsrPg()
         InitPnlButton()
+        LoadValuesToGUI_GensetSynchronizationParameters()
 
 
 
