@@ -377,7 +377,7 @@ Partial Public Class frmGlobalMain_409Pro
         Dim unitstr As String = ""
         Dim rtntValue As String
         Select Case tmpType
-            Case MB411_CalcTypes.Vt1
+            Case MB411_CalcTypes.VOLTt
                 '''scale Value with PT ratio
                 unitstr = "V"
                 ' The ratio bands are up to 100, 101 to 1000, and above 1000. With VoltTrfRatio
@@ -397,7 +397,7 @@ Partial Public Class frmGlobalMain_409Pro
                     End If
                 End If
 
-            Case MB411_CalcTypes.It1
+            Case MB411_CalcTypes.CURRNTt
                 '''scale Value with CT ratio
                 unitstr = "A"
                 ' The bands match the voltage case, but every CT ratio above 1000 uses the same
@@ -537,35 +537,35 @@ Partial Public Class frmGlobalMain_409Pro
                     iUnitType = 0 : iRounded = 5
                 End If
 
-            Case MB411_CalcTypes.YpideVoltajOrani
+            Case MB411_CalcTypes.COSt
                 unitstr = " " : iUnitType = 3 : iRounded = 0
 
-            Case MB411_CalcTypes.FrekansHz
+            Case MB411_CalcTypes.FREQt
                 unitstr = "Hz" : iUnitType = 2 : iRounded = 0
 
-            Case MB411_CalcTypes.CalismaSaatsn
+            Case MB411_CalcTypes.HOURt
                 unitstr = "Hr" : iUnitType = 1 : iRounded = 0
 
-            Case MB411_CalcTypes.Derece
+            Case MB411_CalcTypes.TEMPt
                 unitstr = "°C" '''Grad C
                 ' Any nonzero UseFahrenheit selects the °F label. Value is not converted here.
                 If UseFahrenheit Then '''Else Use Default Grad C
                     unitstr = "°F" '''Grad F
                 End If : iUnitType = 1 : iRounded = 0
 
-            Case MB411_CalcTypes.befStr
+            Case MB411_CalcTypes.ONEDOTt
                 unitstr = " " : iUnitType = 1 : iRounded = 0
 
-            Case MB411_CalcTypes.befStrS
+            Case MB411_CalcTypes.ONEDWt
                 unitstr = " " : iUnitType = 0 : iRounded = 1
 
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.kWht
                 unitstr = "kWh" : iUnitType = 1 : iRounded = 0
 
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 unitstr = "kVArh" : iUnitType = 1 : iRounded = 0
 
-            Case MB411_CalcTypes.Yuzdelik_ThdPrmg
+            Case MB411_CalcTypes.RATEt
                 unitstr = "%" : iUnitType = 1 : iRounded = 0
 
             ' Types not listed above are returned as the raw integer with no scaling.

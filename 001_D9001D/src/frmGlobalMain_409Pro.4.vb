@@ -237,13 +237,13 @@ Partial Public Class frmGlobalMain_409Pro
 
             If sts Then
                 Select Case MBVariable.ConnectionDataPack.ConnectionType
-                    Case ConnectionTypes.Usb
+                    Case ConnectionTypes.SERIAL
                         TmpMaxValu = BlckCnt * Cfc
-                    Case ConnectionTypes.Ethernet
+                    Case ConnectionTypes.TCPIP
                         TmpMaxValu = BlckCnt * Cfc
-                    Case ConnectionTypes.WiFi
+                    Case ConnectionTypes.SCADA
                         TmpMaxValu = BlckCnt * Cfc
-                    Case ConnectionTypes.Hid
+                    Case ConnectionTypes.USB
 
                         NOB = RegCnt * BlckCnt
 
@@ -305,38 +305,38 @@ Partial Public Class frmGlobalMain_409Pro
         WriteToDevice()
     End Sub
     ''' <summary>
-    ''' ReadDisable and WriteDisable first call AllDisable and then re-enable only their own side.
+    ''' JustRead and JustWrite first call AllDisable and then re-enable only their own side.
     ''' AllDisable never touches Btn_ReadDataLogFromDevice or Btn_ReadEventLogFromDevice, so those
     ''' two keep their state.
     ''' </summary>
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
 
-            Case ReadWriteButtonsState.ReadDisable
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
                 Btn_ReadEventLogFromDevice.Enabled = True
 
-            Case ReadWriteButtonsState.WriteDisable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 Btn_WriteEventsToFile.Enabled = True
                 Btn_WriteDataLogToFile.Enabled = True
 
-            Case ReadWriteButtonsState.ReadEnable
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
                 Btn_ReadEventLogFromDevice.Enabled = True
 
-            Case ReadWriteButtonsState.WriteEnable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
 
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True

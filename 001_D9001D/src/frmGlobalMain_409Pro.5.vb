@@ -377,7 +377,7 @@ Partial Public Class frmGlobalMain_409Pro
             End If
 
         Catch ex As Exception
-            If bool_ShowErrMessage Then MsgBox("UnLockDevCnfgRdPassWord() : ---> " & ex.Message, _
+            If EXCEPTION_MSG_PERMISSION Then MsgBox("UnLockDevCnfgRdPassWord() : ---> " & ex.Message, _
                                                MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Return 0
         End Try
@@ -424,7 +424,7 @@ Partial Public Class frmGlobalMain_409Pro
             TlStrpLbl1_DeviceID.Text = DevTypeString
             FindDevice = DevTypeString
         Catch ex As Exception
-            If bool_ShowErrMessage Then MsgBox(" FindDevice()  : ---> " & ex.Message, _
+            If EXCEPTION_MSG_PERMISSION Then MsgBox(" FindDevice()  : ---> " & ex.Message, _
                                                MsgBoxStyle.Information, MsgBxPrgTitleStr)
             ' On an outer failure the tool strip label keeps its previous text and callers get an
             ' empty string.
@@ -435,16 +435,16 @@ Partial Public Class frmGlobalMain_409Pro
     Public Sub Remote_Connect()
 
         Select Case ConnectionDataPack.ConnectionType
-            Case ConnType.TCP
+            Case ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
 
-            Case ConnType.USB
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
 
-            Case ConnType.SCADA
+            Case ConnectionTypes.SCADA
                 Remote_SCADA_Connect()
 
-            Case ConnType.Com
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
 

@@ -275,9 +275,9 @@ Partial Public Class frmGlobalMain_409Pro
 
             Next
         Catch ex As Exception
-            ' Errors are shown only when SuppMsgBox is True. Otherwise the remaining rows for this
+            ' Errors are shown only when EXCEPTION_MSG_PERMISSION is True. Otherwise the remaining rows for this
             ' control are silently skipped.
-            If SuppMsgBox = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_409Pro/LoadParameterFromBuffer_IC()-->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
@@ -429,7 +429,7 @@ Partial Public Class frmGlobalMain_409Pro
             Next
 
         Catch ex As Exception
-            If SuppMsgBox = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_409Pro/LoadParameterFromBuffer_NC() -->" + vbNewLine + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
@@ -489,7 +489,7 @@ Partial Public Class frmGlobalMain_409Pro
                 Try
                     cb.ReadValue = ValueInt
                 Catch ex As Exception
-                    If SuppMsgBox = True Then
+                    If EXCEPTION_MSG_PERMISSION = True Then
                         MessageBox.Show("frmGlobalMain_409Pro/LoadParameterFromBuffer_CB()-->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
 

@@ -148,11 +148,11 @@ Partial Public Class frmGlobalMain_409Pro
 #Region "Data Log"
 
     Private Sub Btn_WriteEventsToFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WriteEventsToFile.Click
-        AddJob(eDvc_Jobs.WriteEvents2File, 1, False)
+        AddJob(Jobs.WriteEvent, 1, False)
     End Sub
 
     Private Sub Btn_ReadEventLogFromDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ReadEventLogFromDevice.Click
-        AddJob(eDvc_Jobs.ReadEventsFrmDevice, 1, False)
+        AddJob(Jobs.ReadEvents, 1, False)
     End Sub
 
 
