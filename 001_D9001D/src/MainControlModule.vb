@@ -215,7 +215,7 @@ Module MainControlModule
                     checkSum += word
                     DataBuf(i) = word
                 Next
-                If br.ReadUInt32 = Convert.ToUInt32(checkSum And &HFFFFFFFF) And (MBVariable.DevTypInfo(0) = &HD411 Or MBVariable.DevTypInfo(0) = &HDC46 Or MBVariable.DevTypInfo(0) = &HD650 Or MBVariable.DevTypInfo(0) = &HD620 Or MBVariable.DevTypInfo(0) = &HDC70) Then
+                If br.ReadUInt32 = Convert.ToUInt32(checkSum And &HFFFFFFFF) And (MBVariable.DevTypInfo(0) = &HD411 Or MBVariable.DevTypInfo(0) = &HDC46 Or MBVariable.DevTypInfo(0) = &HD650 Or MBVariable.DevTypInfo(0) = &HD620 Or MBVariable.DevTypInfo(0) = &HDC70 Or MBVariable.DevTypInfo(0) = &HD409) Then
                     RetVal = True
                 Else
                     RetVal = False

@@ -73,11 +73,24 @@ Partial Public Class frmGlobalMain_409Pro
 
             Init_EventsTable()
 
+            WorkOffLineBuffOp()
 
         Catch ex As Exception
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Offline only: the configuration bytes the connection window read from the .prm file become
+    ''' the config buffer, the parameter controls are filled from them, and edits are then allowed.
+    ''' </summary>
+    Private Sub WorkOffLineBuffOp()
+        If workOfflineDKM411 Then
+            DK124_ConfigBuffer = MBRdRegBuffByte
+            UpdateParametersGUIObjects(ParameterReadWriteOperation.Read)
+            DeviceIsWriteable = True
+        End If
     End Sub
 
     ''' <summary>

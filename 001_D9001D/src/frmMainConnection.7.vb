@@ -144,6 +144,12 @@ Partial Public Class frmMainConnection
 
             Case 54281
 
+                If ReadPrmFromFileDKM411(fileNamePath, DK411_ConfigBufferOffline) Then
+                    workOfflineDKM411 = True
+                Else
+                    workOfflineDKM411 = False
+                End If
+
             Case 53776
 
             Case 54289
