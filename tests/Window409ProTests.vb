@@ -168,6 +168,26 @@ Public Class Window409ProTests
     End Sub
 
     <Fact>
+    Public Sub DataLog_ReadFromTheDevice()
+        ' The read walks all 16385 records (minutes against the stand-in); once 250 are in, the
+        ' program's loop switch ends the remaining requests, and the window shows the 250 newest.
+        Run({"70=1", "4100=2310"},
+            Sub(frm)
+                Open(frm, 7)
+                Dim records As IList = CType(GetType(frmGlobalMain_409Pro).GetField("Records", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), IList)
+                Dim enough As New Timer With {.Interval = 200}
+                AddHandler enough.Tick, Sub() If records.Count >= 250 Then AllLoopEnable = False
+                enough.Start()
+                frm.Btn_ReadDataLogFromDevice.PerformClick()
+                WaitUntil(Function() frm.Dgv_DataLog.Rows.Count > 0)
+                enough.Stop()
+                AllLoopEnable = True
+                Assert.Equal(250, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                Assert.StartsWith("V1 :231", CStr(frm.Dgv_DataLog.Rows(0).Cells(4).Value))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BootMode_IsNotOfferedOverTcpIp()
         Run({}, Sub(frm) Assert.False(frm.BtMdTlStrpMnItm.Enabled))
     End Sub
