@@ -237,9 +237,9 @@ Partial Public Class frmGlobalMain_409Pro
     End Function
 
     ''' <summary>
-    ''' For Hid links the maximum counts USB packets: reads carry 28 bytes each and writes 26. With
+    ''' For USB links the maximum counts USB packets: reads carry 28 bytes each and writes 26. With
     ''' RegCnt 14, BlckCnt 4 and a read, NOB is 56, which gives 2 packets and a maximum of 2 * Cfc.
-    ''' USB, Ethernet and WiFi use BlckCnt * Cfc, so the defaults give 32.
+    ''' Serial, TCP/IP and SCADA use BlckCnt * Cfc, so the defaults give 32.
     ''' </summary>
     Public Sub SetPrgrssBrVal(ByVal sts As Boolean, Optional ByVal RegCnt As Integer = 64, Optional ByVal BlckCnt As Integer = 32, Optional ByVal Cfc As Integer = 1, Optional ByVal RdWr As Integer = 0)
 
