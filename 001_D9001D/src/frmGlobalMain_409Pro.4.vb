@@ -73,11 +73,24 @@ Partial Public Class frmGlobalMain_409Pro
 
             Init_EventsTable()
 
+            WorkOffLineBuffOp()
 
         Catch ex As Exception
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Offline only: the configuration bytes the connection window read from the .prm file become
+    ''' the config buffer, the parameter controls are filled from them, and edits are then allowed.
+    ''' </summary>
+    Private Sub WorkOffLineBuffOp()
+        If workOfflineDKM411 Then
+            DK124_ConfigBuffer = MBRdRegBuffByte
+            UpdateParametersGUIObjects(ParameterReadWriteOperation.Read)
+            DeviceIsWriteable = True
+        End If
     End Sub
 
     ''' <summary>
@@ -224,9 +237,9 @@ Partial Public Class frmGlobalMain_409Pro
     End Function
 
     ''' <summary>
-    ''' For Hid links the maximum counts USB packets: reads carry 28 bytes each and writes 26. With
+    ''' For USB links the maximum counts USB packets: reads carry 28 bytes each and writes 26. With
     ''' RegCnt 14, BlckCnt 4 and a read, NOB is 56, which gives 2 packets and a maximum of 2 * Cfc.
-    ''' USB, Ethernet and WiFi use BlckCnt * Cfc, so the defaults give 32.
+    ''' Serial, TCP/IP and SCADA use BlckCnt * Cfc, so the defaults give 32.
     ''' </summary>
     Public Sub SetPrgrssBrVal(ByVal sts As Boolean, Optional ByVal RegCnt As Integer = 64, Optional ByVal BlckCnt As Integer = 32, Optional ByVal Cfc As Integer = 1, Optional ByVal RdWr As Integer = 0)
 
@@ -237,13 +250,13 @@ Partial Public Class frmGlobalMain_409Pro
 
             If sts Then
                 Select Case MBVariable.ConnectionDataPack.ConnectionType
-                    Case ConnectionTypes.Usb
+                    Case ConnectionTypes.SERIAL
                         TmpMaxValu = BlckCnt * Cfc
-                    Case ConnectionTypes.Ethernet
+                    Case ConnectionTypes.TCPIP
                         TmpMaxValu = BlckCnt * Cfc
-                    Case ConnectionTypes.WiFi
+                    Case ConnectionTypes.SCADA
                         TmpMaxValu = BlckCnt * Cfc
-                    Case ConnectionTypes.Hid
+                    Case ConnectionTypes.USB
 
                         NOB = RegCnt * BlckCnt
 
@@ -305,38 +318,38 @@ Partial Public Class frmGlobalMain_409Pro
         WriteToDevice()
     End Sub
     ''' <summary>
-    ''' ReadDisable and WriteDisable first call AllDisable and then re-enable only their own side.
+    ''' JustRead and JustWrite first call AllDisable and then re-enable only their own side.
     ''' AllDisable never touches Btn_ReadDataLogFromDevice or Btn_ReadEventLogFromDevice, so those
     ''' two keep their state.
     ''' </summary>
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
 
-            Case ReadWriteButtonsState.ReadDisable
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
                 Btn_ReadEventLogFromDevice.Enabled = True
 
-            Case ReadWriteButtonsState.WriteDisable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 Btn_WriteEventsToFile.Enabled = True
                 Btn_WriteDataLogToFile.Enabled = True
 
-            Case ReadWriteButtonsState.ReadEnable
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
                 Btn_ReadEventLogFromDevice.Enabled = True
 
-            Case ReadWriteButtonsState.WriteEnable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
 
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
