@@ -17,7 +17,7 @@ Partial Public Class frmGlobalMain_D620
     ''' JobList starts as Nothing, so calling Add on it before a list is assigned throws
     ''' NullReferenceException.
     ''' </summary>
-    Private JobList As IList(Of JobToDo)
+    Private JobList As IList(Of JobToDo) = New List(Of JobToDo)
     'Structure used to relect the counters on the relect position
     Private D650_Counters As Counters
     'Constructors that will be  used on scada functions 

@@ -8,8 +8,8 @@ Partial Public Class frmGlobalMain_D620
 
 #Region "Var defines"
 
-    Private WithEvents DelayTimer As System.Windows.Forms.Timer
-    Private WithEvents PollingTimer As System.Windows.Forms.Timer
+    Private WithEvents DelayTimer As System.Windows.Forms.Timer = New System.Windows.Forms.Timer
+    Private WithEvents PollingTimer As System.Windows.Forms.Timer = New System.Windows.Forms.Timer
 #End Region
 
 
@@ -17,13 +17,13 @@ Partial Public Class frmGlobalMain_D620
     ''' After disposing, control goes back to the connection window, and its _FormShowEnable is
     ''' cleared.
     ''' </summary>
-    Private Sub frmGlobalMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub frmGlobalMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         frmMainConnection.Visible = True
         frmMainConnection._FormShowEnable = False
     End Sub
 
-    Private Sub frmGlobalMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmGlobalMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' The shared module drives polling through this form's timer, so it must be handed
             ' over before Remote_Connect.
@@ -51,7 +51,7 @@ Partial Public Class frmGlobalMain_D620
             WorkOffLineBuffOp()
 
         Catch ex As Exception
-            If (MsgBxShowErrors) Then
+            If (EXCEPTION_MSG_PERMISSION) Then
                 MessageBox.Show("frmGlobalMain_411/frmGlobalMain_411_Load()" + ControlChars.NewLine + ex.Message, _
                                 MsgBxPrgTitleStr, _
                                 MessageBoxButtons.OK, _
@@ -71,7 +71,7 @@ Partial Public Class frmGlobalMain_D620
             SetPnlButtonPro(Btn_Pnl_Up, MyBtnImg.UpBtnImg)
 
         Catch ex As Exception
-            If MsgBxShowErrors Then MsgBox("InitPnlButton() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION Then MsgBox("InitPnlButton() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -85,7 +85,7 @@ Partial Public Class frmGlobalMain_D620
             PnlBtn.BackgroundImage = PnlBtnImg(0)
             PnlBtn.BackgroundImageLayout = Windows.Forms.ImageLayout.Zoom
         Catch ex As Exception
-            If MsgBxShowErrors Then MsgBox("SetPnlButtonPro() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION Then MsgBox("SetPnlButtonPro() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -227,13 +227,13 @@ Partial Public Class frmGlobalMain_D620
         Try
             If sts = True Then
                 Select Case ConnectionDataPack.ConnectionType
-                    Case DeviceConnectionType.ComPort
+                    Case ConnectionTypes.SERIAL
                         VarCnt = BlckCnt * Cfc
-                    Case DeviceConnectionType.MultiDrop
+                    Case ConnectionTypes.SCADA
                         VarCnt = BlckCnt * Cfc
-                    Case DeviceConnectionType.Modem
+                    Case ConnectionTypes.TCPIP
                         VarCnt = BlckCnt * Cfc
-                    Case DeviceConnectionType.USB
+                    Case ConnectionTypes.USB
                         RegCntPerUsbPckt = RegCnt * BlckCnt
                         If RdWr = 0 Then
                             UsbMaxDataSize = 28
@@ -261,7 +261,7 @@ Partial Public Class frmGlobalMain_D620
                 TlStrpPrgrssBr.Value = 0
             End If
         Catch ex As Exception
-            If MsgBxShowErrors Then MessageBox.Show("frmGlobalMain_411/SetPrgrssBrVal() ->" + ControlChars.NewLine + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_411/SetPrgrssBrVal() ->" + ControlChars.NewLine + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -274,7 +274,7 @@ Partial Public Class frmGlobalMain_D620
     End Sub
 
 
-    Private Sub Btn_RdFrmDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_RdFrmDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RdFrmDev.Click
         Dim tmrstate As Boolean
 
         ' The periodic SCADA timer is paused during the read and restored to its previous state
@@ -287,7 +287,7 @@ Partial Public Class frmGlobalMain_D620
         Thread.Sleep(100)
     End Sub
 
-    Private Sub Btn_WrToDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_WrToDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WrToDev.Click
         Dim tmrstate As Boolean
 
         tmrstate = Tmr_Scada.Enabled
@@ -300,31 +300,31 @@ Partial Public Class frmGlobalMain_D620
 
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.ReadEnable
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteEnable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 ' The RTC set button follows the write buttons.
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            ' Unlike ReadEnable and WriteEnable, these cases leave the other buttons as they are.
-            Case ReadWriteButtonsState.ReadFileEnable
+            ' Unlike JustRead and JustWrite, these cases leave the other buttons as they are.
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteFileEnable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.RD_WriteDisable
+            Case ReadWriteButtonsState.AllDisable
                 Btn_RdFrmDev.Enabled = False
                 Btn_RdFrmFile.Enabled = False
                 Btn_WrToDev.Enabled = False
@@ -336,7 +336,7 @@ Partial Public Class frmGlobalMain_D620
 #End Region
 
 #Region "TrView_Menu"
-    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Configuration.AfterSelect
         ' A root node is a group: its tab control is shown on the first page. A child node selects
         ' the page with its text inside the parent's group.
         If (TrVw_Configuration.SelectedNode.Parent Is Nothing) Then
@@ -400,7 +400,7 @@ Partial Public Class frmGlobalMain_D620
         Return Nothing
     End Function
 #End Region
-    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Scada.AfterSelect
         ' Only child nodes pick a page; a root node changes nothing.
         If TrVw_Scada.SelectedNode.Parent Is Nothing = False Then
             For Each tabPge As TabPage In Tab_Scada.TabPages
@@ -411,7 +411,7 @@ Partial Public Class frmGlobalMain_D620
         End If
     End Sub
 
-    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tab_Scada.SelectedIndexChanged
         ' Job 2 is active only while the Harmonics or Scope page is shown and is removed for every
         ' other page.
         If Tab_Scada.TabPages.Item(Tab_Scada.SelectedIndex).Text = "Harmonics" Or _
@@ -457,6 +457,108 @@ Partial Public Class frmGlobalMain_D620
         End Try
     End Sub
 
+
+    ''' <summary>
+    ''' One TabControl for each TableEditor row (column 2 pages named in column 3), with its group
+    ''' boxes and parameter controls; only the first one is shown.
+    ''' </summary>
+    Private Sub AddTabControls()
+        Dim tmpStr() As String
+        Dim tabCntrl As TabControl
+        Dim tbPg As TabPage
+
+        Pnl_Main.Controls.Clear()
+        ParameterControlsList.Clear()
+
+        For Each rw As DataRow In DT_Tables.Rows
+            tabCntrl = New TabControl
+            tabCntrl.Name = CStr(rw(0))
+            tabCntrl.Dock = DockStyle.Fill
+            tabCntrl.Visible = False
+            tmpStr = rw(3).ToString.Split(",")
+            For j = 0 To CInt(rw(2) - 1)
+                tbPg = New TabPage
+                tbPg.BackColor = Color.White
+                tbPg.AutoScroll = True
+                tbPg.Text = tmpStr(j)
+                tabCntrl.TabPages.Add(tbPg)
+            Next
+            If rw(2) > 0 Then
+                AddExistingGroupBoxesToTabControl(tabCntrl)
+                Pnl_Main.Controls.Add(tabCntrl)
+                MainForm_ConfigurationTabs.Add(tabCntrl)
+            End If
+        Next
+
+        For Each tbCntrlPge As TabControl In Pnl_Main.Controls
+            tbCntrlPge.Visible = True
+            Exit For
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' TableGroupBoxEditor columns: 0 name, 1 owning TabControl, 2 page index, 3/4 left/top, 5/6
+    ''' width/height, 7 caption.
+    ''' </summary>
+    Private Sub AddExistingGroupBoxesToTabControl(ByVal tbPage As TabControl)
+        For Each tmpRowGrpBx As DataRow In DT_GroupBoxes.Rows
+            If tmpRowGrpBx(1) = tbPage.Name.ToString Then
+                Dim tmpGrpBx As GroupBox = New GroupBox
+                tmpGrpBx.Name = CStr(tmpRowGrpBx(0))
+                tmpGrpBx.Text = CStr(tmpRowGrpBx(7))
+                tmpGrpBx.Width = CInt(tmpRowGrpBx(5))
+                tmpGrpBx.Height = CInt(tmpRowGrpBx(6))
+                tmpGrpBx.Left = CInt(tmpRowGrpBx(3))
+                tmpGrpBx.Top = CInt(tmpRowGrpBx(4))
+                tmpGrpBx.BackColor = Color.White
+                AddExistingParameterControlsToTabControl(tmpGrpBx)
+                tbPage.TabPages.Item(CInt(tmpRowGrpBx(2))).Controls.Add(tmpGrpBx)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The ParameterControlObjects rows of this group box (column 13); column 6 names the control
+    ''' type.
+    ''' </summary>
+    Private Sub AddExistingParameterControlsToTabControl(ByVal grpBx As GroupBox)
+        For Each tmpRow As DataRow In DT_ParameterControls.Rows
+            If tmpRow(13) = grpBx.Name.ToString Then
+                Select Case tmpRow(6)
+                    Case "NumericUpDown"
+                        Dim cntrl As Control = Create_NumericControl_FirstTime(tmpRow)
+                        grpBx.Controls.Add(cntrl)
+                        ParameterControlsList.Add(cntrl)
+                End Select
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Columns: 3 sign, 4 name, 5 unit, 7 control name, 8/9 low/high limit, 10 default, 11 divide
+    ''' ratio, 12 increment, 14/15 left/top.
+    ''' </summary>
+    Private Function Create_NumericControl_FirstTime(ByVal tmpRow As DataRow) As Control
+        Create_NumericControl_FirstTime = New DK_MultiControls.DK_NumericUpDown
+        With CType(Create_NumericControl_FirstTime, DK_MultiControls.DK_NumericUpDown)
+            .Name = CStr(tmpRow(7))
+            .ParameterUnit = CStr(tmpRow(5))
+            .ParameterName = CStr(tmpRow(4))
+            If tmpRow(3) = "UNSIGNED" Then
+                .LowLimit = CInt(tmpRow(8))
+            Else
+                .LowLimit = CInt(CUInt(tmpRow(8)) - &HFFFFUL)
+            End If
+            .HighLimit = CInt(tmpRow(9))
+            .DefaultValue = CInt(tmpRow(10))
+            .DivideRatio = CDbl(tmpRow(11))
+            .IncrementValue = CInt(tmpRow(12))
+            .Left = CInt(tmpRow(14))
+            .Top = CInt(tmpRow(15))
+            .BackColor = Color.White
+            .UpdateControl()
+        End With
+    End Function
 #End Region
 
     Private Sub LoadTreeviews()

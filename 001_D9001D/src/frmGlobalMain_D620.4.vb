@@ -51,7 +51,7 @@ Partial Public Class frmGlobalMain_D620
 
             Return return_str
         Catch ex As Exception
-            If Debug_Mode Then
+            If DebugMode Then
                 MsgBox(" FindDevice()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
 
@@ -214,6 +214,22 @@ Partial Public Class frmGlobalMain_D620
         End If
     End Sub
 
+    ' Writes 3282 to the single register at 0x4000 to unlock configuration access; 1 when the write
+    ' reports 1, else 0.
+    Private Function UnLockDevCnfgRdPassWord() As Byte
+        Try
+            Dim RdValue As Byte
+            RdValue = 0
+            MBRegisterDataVar = 3282
+            SetMBVars(&H4000, 1I, 1I)
+            RdValue = Glb_WriteSingleRegister()
+            System.Threading.Thread.Sleep(100)
+            If RdValue = 1I Then Return 1I Else Return 0I
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
+
     Private Sub ReadFromDevice()
         Dim rtn As Integer
         Main_TabLeft.Enabled = False
@@ -317,7 +333,7 @@ Partial Public Class frmGlobalMain_D620
                 End If
             End If
         Catch ex As Exception
-            If Debug_Mode Then
+            If DebugMode Then
                 MessageBox.Show("frmGlobalMain_411/WriteRTCtoDevice() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -356,7 +372,7 @@ Partial Public Class frmGlobalMain_D620
             Main_TabLeft.Enabled = True
             Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
         Catch ex As Exception
-            If Debug_Mode Then
+            If DebugMode Then
                 MessageBox.Show("frmGlobalMain_411/ReadUniqIDFromDevice() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

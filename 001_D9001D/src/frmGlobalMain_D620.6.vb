@@ -457,7 +457,7 @@ Partial Public Class frmGlobalMain_D620
 
 #Region "New Scada Page"
 
-    Private Sub Main_TabLeft_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Main_TabLeft_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Main_TabLeft.SelectedIndexChanged
         CheckIfScadaPanelSelected()
     End Sub
 
@@ -477,8 +477,8 @@ Partial Public Class frmGlobalMain_D620
             ' And does not short-circuit, so DevTypInfo(0) is evaluated even when not connected.
             ' The job is added only when connected, the device is not RainbowPlus3425 and
             ' CancelMonitoring is set.
-            If ConnectStatus And (DevTypInfo(0) <> DevCode.RainbowPlus3425) And ConnectionDataPack.CancelMonitoring Then
-                AddJob(CnnctID.LiveScadaPannel, 0, True)
+            If ConnectStatus And (DevTypInfo(0) <> &HDC70) And ConnectionDataPack.CancelMonitoring Then
+                AddJob(Jobs.ReadScadaValues, 0, True)
             End If
         Else
 
@@ -488,7 +488,7 @@ Partial Public Class frmGlobalMain_D620
             Tmr_Scada.Enabled = False
 
             ' Removed on every switch away from tab 0, whether or not it was added.
-            RemoveJob(CnnctID.LiveScadaPannel)
+            RemoveJob(Jobs.ReadScadaValues)
         End If
 
     End Sub

@@ -460,6 +460,44 @@ Partial Public Class frmGlobalMain_D620
 
     End Function
 
+    ''' <summary>
+    ''' Bit b of byte k is alarm k * 8 + b, named by strD650_Alarms; each name ends with CR LF.
+    ''' </summary>
+    Private Function Resolve_EventAlarm(ByVal AlarmBytes() As Byte) As String
+        Dim AlarmStr As String = ""
+
+        For ByteLoop As Integer = 0 To (AlarmBytes.Length - 1)
+            For bitIx As Integer = 0 To 7
+                If (AlarmBytes(ByteLoop) And (CUInt(1) << bitIx)) > 0 Then
+                    AlarmStr += strD650_Alarms(ByteLoop * 8 + bitIx).Trim() + vbCrLf
+                End If
+            Next
+        Next
+
+        Return AlarmStr
+    End Function
+
+    ''' <summary>
+    ''' The general page's readings: engine speed.
+    ''' </summary>
+    Private Sub Read_MeasurmentsAndCounters()
+        Read_RPM()
+    End Sub
+
+    ''' <summary>
+    ''' The rectifier pages: measurements of rectifiers 1 to 4 and their average, and the counters of
+    ''' rectifier 4 and the average.
+    ''' </summary>
+    Private Sub Read_MeasurmentAndCounterFromRectifiers()
+        Read_MeasurmentsFromRectifier1()
+        Read_MeasurmentsFromRectifier2()
+        Read_MeasurmentsFromRectifier3()
+        Read_MeasurmentsFromRectifier4()
+        Read_MeasurmentsFromRectifierAvg()
+        Read_CounterValuesFromRectifier4()
+        Read_CounterValuesFromRectifierAvg()
+    End Sub
+
     Private Sub Read_Alarms()
 
         Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)

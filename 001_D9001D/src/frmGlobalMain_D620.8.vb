@@ -120,7 +120,7 @@ Partial Public Class frmGlobalMain_D620
 #End Region
 
 #Region "Scada Timer"
-    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs)
+    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs) Handles Tmr_Scada.Tick
         Dim TmpTimerEnabletate As Boolean
 
         TmpTimerEnabletate = Tmr_Scada.Enabled
@@ -149,20 +149,20 @@ Partial Public Class frmGlobalMain_D620
             For i As Integer = 0 To JobList.Count - 1
                 If JobList(i).RemoveFlag = False Then
                     Select Case JobList(i).ID
-                        Case ScadaJobID.JobReadMeasurementAndCounters
+                        Case Jobs.ReadScadaValues
                             Read_MeasurmentsAndCounters()
                             Read_IOStates()
                             Read_Alarms()
                             Read_RTC()
                             Read_MeasurmentAndCounterFromRectifiers()
 
-                        Case ScadaJobID.JobRefreshPage
+                        Case Jobs.ReadScopeAndTHD
                             Exit Select
 
-                        Case ScadaJobID.JobStartEventLogRead
+                        Case Jobs.ReadEvents
                             Exit Select
 
-                        Case ScadaJobID.JobEventLogRead
+                        Case Jobs.WriteEvent
                             Exit Select
 
 
@@ -278,7 +278,7 @@ Partial Public Class frmGlobalMain_D620
                 tmpDouble = CDbl(Val / 10000)
         End Select
         Dim calTyp1 As String = ""
-        Select Case CALC_TYP
+        Select Case afterPointNumbers
             Case 0
                 calTyp1 = tmpDouble.ToString & unit
             Case 1
@@ -619,7 +619,7 @@ Partial Public Class frmGlobalMain_D620
 #End Region
 
 #Region "File Operations comments"
-    Private Sub Btn_WrToFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_WrToFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WrToFile.Click
 
 
         ' The current values in the controls are copied into the buffers before the dialog opens,
@@ -695,7 +695,7 @@ Partial Public Class frmGlobalMain_D620
         PrmtrsSaveToPrm = reslt
     End Function
 
-    Private Sub Btn_RdFrmFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_RdFrmFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RdFrmFile.Click
         Dim btDevRdSts, btDevWrSts, btFileWrSts, btRdEvLgFrmDevSts, btWrtEvntLgFlSts As Boolean
 
         Btn_RdFrmFile.Enabled = False

@@ -327,7 +327,7 @@ Partial Public Class frmGlobalMain_D620
         Try
             ' Image index 1 is the pressed look and index 0 the released look. MouseDown and
             ' MouseUp must use the same image list for each button.
-            Me.Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg.Item(1)
+            Me.Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(1)
         Catch ex As Exception
 
         End Try
@@ -335,7 +335,7 @@ Partial Public Class frmGlobalMain_D620
 
     Private Sub Btn_Pnl_Up_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            Me.Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg.Item(0)
+            Me.Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -348,14 +348,14 @@ Partial Public Class frmGlobalMain_D620
 
     Private Sub Btn_Pnl_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg.Item(1)
+            Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(1)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Btn_Pnl_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg.Item(0)
+            Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(0)
         Catch ex As Exception
         End Try
     End Sub
@@ -367,7 +367,7 @@ Partial Public Class frmGlobalMain_D620
 
     Private Sub Btn_Pnl_Down_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg.Item(1)
+            Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(1)
         Catch ex As Exception
 
         End Try
@@ -375,7 +375,7 @@ Partial Public Class frmGlobalMain_D620
 
     Private Sub Btn_Pnl_Down_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg.Item(0)
+            Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -388,7 +388,7 @@ Partial Public Class frmGlobalMain_D620
 
     Private Sub Btn_Pnl_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg.Item(1)
+            Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(1)
         Catch ex As Exception
 
         End Try
@@ -396,7 +396,7 @@ Partial Public Class frmGlobalMain_D620
 
     Private Sub Btn_Pnl_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Try
-            Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg.Item(0)
+            Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(0)
         Catch ex As Exception
 
         End Try

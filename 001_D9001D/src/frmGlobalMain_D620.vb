@@ -245,14 +245,14 @@ Partial Public Class frmGlobalMain_D620
     ''' Array fields in this class are Nothing until they are assigned or sized with ReDim. Reading
     ''' Length or an element before that throws NullReferenceException.
     ''' </summary>
-    Private DK411_ConfigBuffer() As Byte  'Usefull when need to save  byte buffer from
+    Private DK411_ConfigBuffer(0 To (&H1000 - 1)) As Byte  'Usefull when need to save  byte buffer from
     Private DK411_ConfigBufferNoneConverted() As Byte   'device to PC in  D411 non convertred
     'format
     Private DK411_ConfigBuffer2() As Byte
     'Aux months buffer
     Private Days() As String
 
-    Private ParameterControlsList As IList(Of Control)
+    Private ParameterControlsList As IList(Of Control) = New List(Of Control)
     'Variable used to detec pending request to avoid polling interfernprd
     Private RequestPending As Boolean
     ''' <summary>
@@ -266,7 +266,7 @@ Partial Public Class frmGlobalMain_D620
     Private ReadSequenceSuccesfullyDone As Boolean
     'variable used to idetify the policy arrangement
     Private RequestType As Integer
-    Private DT_Config As DataSet
+    Private DT_Config As DataSet = New DataSet
     'Data table that holdds all tables of configuration
     Private DT_Tables As DataTable
     'Data table that holdas all groupboxes controls
@@ -274,7 +274,7 @@ Partial Public Class frmGlobalMain_D620
     'Data table thaat holds every single parameter control
     Private DT_ParameterControls As DataTable
     'Holds all tabs from main form
-    Private MainForm_ConfigurationTabs As List(Of TabControl)
+    Private MainForm_ConfigurationTabs As List(Of TabControl) = New List(Of TabControl)
     ''' <summary>
     ''' This event belongs to the form, not to any TabControl, so handlers must subscribe on the
     ''' form instance. It fires only where this class calls RaiseEvent SelectedIndexChanged;
@@ -413,8 +413,8 @@ Partial Public Class frmGlobalMain_D620
     Private Str411_EventCode() As String
     Private str411_Alarms() As String
     Private str411_Warnings() As String
-    Private strD650_Alarms() As String
-    Private strD650_RectifierAlarms() As String
+    Private strD650_Alarms() As String = Enumerable.Range(0, 256).Select(Function(n) CStr(n)).ToArray()
+    Private strD650_RectifierAlarms() As String = Enumerable.Range(0, 16).Select(Function(n) CStr(n)).ToArray()
     Private strD650_InputAlarms() As String
     'Holds enrtries for every single digital imput
     Private str411_InputAlarms() As String
@@ -449,7 +449,7 @@ Partial Public Class frmGlobalMain_D620
     ''' Holds the indices of each of the  memory blocks that wil be readr
     ''' </summary>
     ''' <remarks></remarks>
-    Dim blockIndices() As Integer
+    Dim blockIndices() As Integer = {}
 
 End Class
 End Namespace
