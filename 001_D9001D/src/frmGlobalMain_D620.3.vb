@@ -118,7 +118,7 @@ Partial Public Class frmGlobalMain_D620
         'Convert the buffer to parameters.
         If workOfflineDKM411 Then
             ' New buffer
-            DK411_ConfigBuffer = MBRdRegBuffByte
+            DK411_ConfigBuffer = MBRdRegBuffByteD650
             ConvertParametersToIntMBRdRegBuf()
             'Put buffer to Param from file
             UpdateParametersGUIObjects(Module_DKM_411.ParameterReadWriteOperation.Read)
