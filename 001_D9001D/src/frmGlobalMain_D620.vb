@@ -10,6 +10,20 @@ Partial Public Class frmGlobalMain_D620
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
+    ''' Releases the designer's components (its timers among them) with the form.
+    ''' </summary>
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The DesignerGenerated attribute marks this class for the Windows Forms designer, which keeps
     ''' these control fields in step with InitializeComponent. Friend WithEvents lets Handles
     ''' clauses bind to them. Assigning another control to one of these fields moves its Handles
