@@ -558,6 +558,95 @@ Partial Public Class frmGlobalMain_440
         F8DkMaxAvgVal440.Top = 375
         TabPg_MaxAvgVal.Controls.Add(F8DkMaxAvgVal440)
     End Sub
+
+    Private Sub Create_F9_F10_F11_F12_MaxAvgValElements()
+        F9DkMaxAvgVal440 = New DK_MultiControls.DK_MaximumAverageValues_440
+        F9DkMaxAvgVal440.getName = "F09"
+        F9DkMaxAvgVal440.Left = 20
+        F9DkMaxAvgVal440.Top = 555
+        TabPg_MaxAvgVal.Controls.Add(F9DkMaxAvgVal440)
+
+        F10DkMaxAvgVal440 = New DK_MultiControls.DK_MaximumAverageValues_440
+        F10DkMaxAvgVal440.getName = "F10"
+        F10DkMaxAvgVal440.Left = 270
+        F10DkMaxAvgVal440.Top = 555
+        TabPg_MaxAvgVal.Controls.Add(F10DkMaxAvgVal440)
+
+        F11DkMaxAvgVal440 = New DK_MultiControls.DK_MaximumAverageValues_440
+        F11DkMaxAvgVal440.getName = "F11"
+        F11DkMaxAvgVal440.Left = 520
+        F11DkMaxAvgVal440.Top = 555
+        TabPg_MaxAvgVal.Controls.Add(F11DkMaxAvgVal440)
+
+        F12DkMaxAvgVal440 = New DK_MultiControls.DK_MaximumAverageValues_440
+        F12DkMaxAvgVal440.getName = "F12"
+        F12DkMaxAvgVal440.Left = 770
+        F12DkMaxAvgVal440.Top = 555
+        TabPg_MaxAvgVal.Controls.Add(F12DkMaxAvgVal440)
+    End Sub
+#End Region
+
+#Region "Create Energy Elements"
+    ''' <summary>
+    ''' Depends on activeFiderCount, like the other per-feeder creators. One row for Main and each
+    ''' feeder, 100 apart from 15: the import counters at Left 20, the export counters at Left 340.
+    ''' </summary>
+    Private Sub createEnergyElements()
+        Select Case activeFiderCount
+            Case 4
+                Create_Main_F1_F2_F3_F4_EnergyElements()
+            Case 8
+                Create_Main_F1_F2_F3_F4_EnergyElements()
+                Create_F5_F6_F7_F8_EnergyElements()
+            Case 12
+                Create_Main_F1_F2_F3_F4_EnergyElements()
+                Create_F5_F6_F7_F8_EnergyElements()
+                Create_F9_F10_F11_F12_EnergyElements()
+        End Select
+    End Sub
+
+    Private Function Create_EnergyElement(ByVal left As Integer, ByVal top As Integer) As DK_MultiControls.DK_Energy_440
+        Dim tmpEnergy As New DK_MultiControls.DK_Energy_440
+        tmpEnergy.Left = left
+        tmpEnergy.Top = top
+        TabPg_Energy.Controls.Add(tmpEnergy)
+        Return tmpEnergy
+    End Function
+
+    Private Sub Create_Main_F1_F2_F3_F4_EnergyElements()
+        MainDkEnergyImport440 = Create_EnergyElement(20, 15)
+        MainDkEnergyExport440 = Create_EnergyElement(340, 15)
+        F1DkEnergyImport440 = Create_EnergyElement(20, 115)
+        F1DkEnergyExport440 = Create_EnergyElement(340, 115)
+        F2DkEnergyImport440 = Create_EnergyElement(20, 215)
+        F2DkEnergyExport440 = Create_EnergyElement(340, 215)
+        F3DkEnergyImport440 = Create_EnergyElement(20, 315)
+        F3DkEnergyExport440 = Create_EnergyElement(340, 315)
+        F4DkEnergyImport440 = Create_EnergyElement(20, 415)
+        F4DkEnergyExport440 = Create_EnergyElement(340, 415)
+    End Sub
+
+    Private Sub Create_F5_F6_F7_F8_EnergyElements()
+        F5DkEnergyImport440 = Create_EnergyElement(20, 515)
+        F5DkEnergyExport440 = Create_EnergyElement(340, 515)
+        F6DkEnergyImport440 = Create_EnergyElement(20, 615)
+        F6DkEnergyExport440 = Create_EnergyElement(340, 615)
+        F7DkEnergyImport440 = Create_EnergyElement(20, 715)
+        F7DkEnergyExport440 = Create_EnergyElement(340, 715)
+        F8DkEnergyImport440 = Create_EnergyElement(20, 815)
+        F8DkEnergyExport440 = Create_EnergyElement(340, 815)
+    End Sub
+
+    Private Sub Create_F9_F10_F11_F12_EnergyElements()
+        F9DkEnergyImport440 = Create_EnergyElement(20, 915)
+        F9DkEnergyExport440 = Create_EnergyElement(340, 915)
+        F10DkEnergyImport440 = Create_EnergyElement(20, 1015)
+        F10DkEnergyExport440 = Create_EnergyElement(340, 1015)
+        F11DkEnergyImport440 = Create_EnergyElement(20, 1115)
+        F11DkEnergyExport440 = Create_EnergyElement(340, 1115)
+        F12DkEnergyImport440 = Create_EnergyElement(20, 1215)
+        F12DkEnergyExport440 = Create_EnergyElement(340, 1215)
+    End Sub
 #End Region
 
 End Class

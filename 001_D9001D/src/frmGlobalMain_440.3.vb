@@ -70,7 +70,7 @@ Partial Public Class frmGlobalMain_440
     End Sub
 
     Private Sub changeModbusSlaveAddressIfUSB()
-        If ConnectionDataPack.ConnectionType = ConnectMode.USB Then
+        If ConnectionDataPack.ConnectionType = ConnectionTypes.USB Then
             ' Over USB the slave address is always 1; other connection types keep the configured
             ' address.
             MBSlvAddrVar = 1
@@ -127,7 +127,7 @@ Partial Public Class frmGlobalMain_440
 
     End Sub
 
-    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtMdTlStrpMnItm.Click
         SetDeviceBootMode()
     End Sub
 
@@ -221,13 +221,13 @@ Partial Public Class frmGlobalMain_440
                 ' ConnectionType is compared against the enum values cast to Int32. A type with no
                 ' Case leaves the maximum at 0.
                 Select Case ConnectionDataPack.ConnectionType
-                    Case CType(ConnectMode.RS485, Int32)
+                    Case CType(ConnectionTypes.SERIAL, Int32)
                         Prgrssbarvar = BlckCnt * Cfc
-                    Case CType(ConnectMode.TCPIP_USR_PC, Int32)
+                    Case CType(ConnectionTypes.TCPIP, Int32)
                         Prgrssbarvar = BlckCnt * Cfc
-                    Case CType(ConnectMode.TCPIP_USR_MODEM, Int32)
+                    Case CType(ConnectionTypes.SCADA, Int32)
                         Prgrssbarvar = BlckCnt * Cfc
-                    Case CType(ConnectMode.USB, Int32)
+                    Case CType(ConnectionTypes.USB, Int32)
                         bytCalc = RegCnt * BlckCnt
                         If RdWr = 0 Then UsbMaxDataSize = 28 Else UsbMaxDataSize = 26
                         If bytCalc > UsbMaxDataSize Then
@@ -266,14 +266,14 @@ Partial Public Class frmGlobalMain_440
 
     End Sub
 
-    Private Sub Btn_RdFrmDev_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Btn_RdFrmDev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_RdFrmDev.Click
 
         ReadFromDevice()
         Threading.Thread.Sleep(100)
 
     End Sub
 
-    Private Sub Btn_WrToDev_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Btn_WrToDev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_WrToDev.Click
 
         WriteToDevice()
 
@@ -282,7 +282,7 @@ Partial Public Class frmGlobalMain_440
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
 
         Select Case state
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.JustRead
                 ' Only ReadWriteDisable switches buttons off. The other states only switch buttons
                 ' on, so buttons enabled by an earlier state stay enabled.
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
@@ -290,30 +290,30 @@ Partial Public Class frmGlobalMain_440
                 Btn_RdFrmFile.Enabled = True
 
 
-            Case ReadWriteButtonsState.RTCEnable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
 
-            Case ReadWriteButtonsState.AllEnableExceptWriteToDevice
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
 
 
-            Case ReadWriteButtonsState.AllEnableExceptReadFromDevice
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
 
-            Case ReadWriteButtonsState.RTCAndReadEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
 
-            Case ReadWriteButtonsState.ReadWriteDisable
+            Case ReadWriteButtonsState.AllDisable
                 Btn_RdFrmDev.Enabled = False
                 Btn_RdFrmFile.Enabled = False
                 Btn_WrToDev.Enabled = False
@@ -324,7 +324,7 @@ Partial Public Class frmGlobalMain_440
 
     End Sub
 
-    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Configuration.AfterSelect
 
         'This event occurs when select a node in the TreeView_Configuration and shows the related tab control
 
@@ -407,7 +407,7 @@ Partial Public Class frmGlobalMain_440
 
     End Function
 
-    Private Sub TrVw_Scada_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Scada_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Scada.AfterSelect
 
         Dim trp As TabPage
 
@@ -426,7 +426,7 @@ Partial Public Class frmGlobalMain_440
         End If
     End Sub
 
-    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_Scada.SelectedIndexChanged
 
 
         ' SelectedIndex is -1 when the control has no pages, and Item(-1) throws. Job 2 runs only
@@ -667,6 +667,37 @@ Partial Public Class frmGlobalMain_440
             Next
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' When the current-transformer multiplier changes between 5 and 1, the ratio control beside it
+    ''' in the same group box takes the matching step and its value is scaled by five.
+    ''' </summary>
+    Private Sub CurrTrfRatioMulEventHandler(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ctrl As DK_MultiControls.DK_ComboControl3 = CType((CType(sender, Control)).Parent, DK_MultiControls.DK_ComboControl3)
+        Dim CtrlGrpBx As GroupBox = CType((CType(sender, Control)).Parent.Parent, GroupBox)
+        For Each ctl As Control In CtrlGrpBx.Controls
+            If (ctl.Name = "CBK_Cntrl_CurrentTrf.Ratio") And (TypeOf ctl Is DK_MultiControls.DK_ComboControl3) Then
+                Dim ctlReduce As DK_MultiControls.DK_ComboControl3 = CType(ctl, DK_MultiControls.DK_ComboControl3)
+                If CurrenTrfRaioMulLast <> ctrl.ReadValue Then
+                    CurrenTrfRaioMulLast = ctrl.ReadValue
+                    Dim TempCurrValue As Integer = ctlReduce.ReadValue
+                    If ctrl.ReadValue = 5 Then
+                        ctlReduce.IncrementValue = 5
+                        ctlReduce.TrcBarTick = 5
+                        ctlReduce.UpdateAll()
+                        If TempCurrValue <= 13106 Then ctlReduce.ReadValue = (TempCurrValue * 5)
+                        CurrentTrfRatioMul = &H0
+                    ElseIf ctrl.ReadValue = 1 Then
+                        ctlReduce.IncrementValue = 1
+                        ctlReduce.TrcBarTick = 1
+                        ctlReduce.UpdateAll()
+                        ctlReduce.ReadValue = CInt(TempCurrValue / 5)
+                        CurrentTrfRatioMul = &H1
+                    End If
+                End If
+            End If
+        Next
     End Sub
 
 

@@ -223,6 +223,11 @@ Partial Public Class frmGlobalMain_440
         Return tmpControl
     End Function
 
+    'Buttons made from the device file: the RTC button sets the device clock
+    Private Sub MK_OK_Event(ByVal sender As Object, ByVal e As EventArgs)
+        If CType(sender, Control).Name = "Btn_Cntrl_SET_RTC" Then WriteRTCtoDevice()
+    End Sub
+
     Private Function Create_MaskedControl_FirstTime(ByVal tmpRow As DataRow) As Control
         Dim tmpControl As New DK_MultiControls.DK_MaskedBoxControl
 
@@ -294,7 +299,7 @@ Partial Public Class frmGlobalMain_440
             End If
 
         Catch ex As Exception
-            If (bool_EnableCatch) Then MsgBox("UnLockDevCnfgRdPassWord() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If (EXCEPTION_MSG_PERMISSION) Then MsgBox("UnLockDevCnfgRdPassWord() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             ReadResault = 0
         End Try
 
@@ -338,7 +343,7 @@ Partial Public Class frmGlobalMain_440
                 Return TmpStr
             End If
         Catch ex As Exception
-            If (bool_EnableCatch) Then MsgBox(" FindDevice()  : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If (EXCEPTION_MSG_PERMISSION) Then MsgBox(" FindDevice()  : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Return ""
         End Try
     End Function
@@ -348,7 +353,7 @@ Partial Public Class frmGlobalMain_440
     ''' </summary>
     Public Sub Remote_Connect()
         Select Case ConnectionDataPack.ConnectionType
-            Case ConnectionTypes.TCP
+            Case ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
             Case ConnectionTypes.SCADA
                 Remote_SCADA_Connect()
@@ -644,7 +649,7 @@ Partial Public Class frmGlobalMain_440
             End If
 
         Catch ex As Exception
-            If (bool_EnableCatch) Then MessageBox.Show("frmGlobalMain_440/WriteRTCtoDevice() -->" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If (EXCEPTION_MSG_PERMISSION) Then MessageBox.Show("frmGlobalMain_440/WriteRTCtoDevice() -->" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         ' Placed after the Try, so the controls are unlocked even when an exception was caught.
@@ -716,7 +721,7 @@ Partial Public Class frmGlobalMain_440
             End Select
             Return CntrlVal
         Catch ex As Exception
-            If (bool_EnableCatch) Then MessageBox.Show("frmGlobalMain_440/FixInconsistentCC3Params() -->" + vbCrLf + ex.Message + vbCrLf + ctrl.Name + vbCrLf + val.ToString, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If (EXCEPTION_MSG_PERMISSION) Then MessageBox.Show("frmGlobalMain_440/FixInconsistentCC3Params() -->" + vbCrLf + ex.Message + vbCrLf + ctrl.Name + vbCrLf + val.ToString, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return 0
         End Try
     End Function

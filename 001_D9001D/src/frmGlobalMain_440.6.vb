@@ -311,7 +311,7 @@ Partial Public Class frmGlobalMain_440
 
 #Region "ScadaPanel"
 
-    Private Sub Main_TabLeft_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Main_TabLeft_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Main_TabLeft.SelectedIndexChanged
         CheckIfScadaPanelSelected()
     End Sub
 

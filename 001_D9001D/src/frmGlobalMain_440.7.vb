@@ -367,19 +367,19 @@ Partial Public Class frmGlobalMain_440
                 If UseFahrenheit <> 0 Then tmpValueStr = "°F"
                 power10 = 1
                 DecCnt = 0
-            Case MB411_CalcTypes.TIMEt
+            Case MB411_CalcTypes.ONEDOTt
                 tmpValueStr = " "
                 power10 = 1
                 DecCnt = 0
-            Case MB411_CalcTypes.INTEGERt
+            Case MB411_CalcTypes.ONEDWt
                 tmpValueStr = " "
                 power10 = 0
                 DecCnt = 1
-            Case MB411_CalcTypes.E_PWRt
+            Case MB411_CalcTypes.kWht
                 tmpValueStr = "kWh"
                 power10 = 0
                 DecCnt = 1
-            Case MB411_CalcTypes.EQ_PWRt
+            Case MB411_CalcTypes.kVArht
                 tmpValueStr = "kVArh"
                 power10 = 0
                 DecCnt = 1

@@ -405,5 +405,225 @@ Partial Public Class frmGlobalMain_440
 
     End Sub
 
+    Private Sub Read_F8_DkMeasurement440(ByVal measurementsArray() As UInt16, ByVal measurementsPowerArr() As UInt16)
+
+        Dim lineVoltCurrndx As Integer = 42 'previousIndex + No of Param (6)
+        Dim phasePowrndx As Integer = 56
+
+        'Fider8 Measurements
+        F8DkMeasurement440.VL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(8 + lineVoltCurrndx), measurementsArray(9 + lineVoltCurrndx))
+        F8DkMeasurement440.VL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(10 + lineVoltCurrndx), measurementsArray(11 + lineVoltCurrndx))
+        F8DkMeasurement440.VL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(12 + lineVoltCurrndx), measurementsArray(13 + lineVoltCurrndx))
+        F8DkMeasurement440.IL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 8 + lineVoltCurrndx), measurementsArray(80 + 9 + lineVoltCurrndx))
+        F8DkMeasurement440.IL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 10 + lineVoltCurrndx), measurementsArray(80 + 11 + lineVoltCurrndx))
+        F8DkMeasurement440.IL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 12 + lineVoltCurrndx), measurementsArray(80 + 13 + lineVoltCurrndx))
+        F8DkMeasurement440.CL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(256 + lineVoltCurrndx), measurementsArray(257 + lineVoltCurrndx))
+        F8DkMeasurement440.CL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(258 + lineVoltCurrndx), measurementsArray(259 + lineVoltCurrndx))
+        F8DkMeasurement440.CL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(260 + lineVoltCurrndx), measurementsArray(261 + lineVoltCurrndx))
+
+        '=============================Power Start ====================================================
+        F8DkMeasurement440.PA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(8 + phasePowrndx), measurementsPowerArr(9 + phasePowrndx))
+        F8DkMeasurement440.PL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(10 + phasePowrndx), measurementsPowerArr(11 + phasePowrndx))
+        F8DkMeasurement440.PL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(12 + phasePowrndx), measurementsPowerArr(13 + phasePowrndx))
+        F8DkMeasurement440.PL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(14 + phasePowrndx), measurementsPowerArr(15 + phasePowrndx))
+        F8DkMeasurement440.QA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(112 + phasePowrndx), measurementsPowerArr(113 + phasePowrndx))
+        F8DkMeasurement440.QL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(114 + phasePowrndx), measurementsPowerArr(115 + phasePowrndx))
+        F8DkMeasurement440.QL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(116 + phasePowrndx), measurementsPowerArr(117 + phasePowrndx))
+        F8DkMeasurement440.QL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(118 + phasePowrndx), measurementsPowerArr(119 + phasePowrndx))
+        F8DkMeasurement440.SA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(216 + phasePowrndx), measurementsPowerArr(217 + phasePowrndx))
+        F8DkMeasurement440.SL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(218 + phasePowrndx), measurementsPowerArr(219 + phasePowrndx))
+        F8DkMeasurement440.SL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(220 + phasePowrndx), measurementsPowerArr(221 + phasePowrndx))
+        F8DkMeasurement440.SL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(222 + phasePowrndx), measurementsPowerArr(223 + phasePowrndx))
+
+        F8DkMeasurement440.UpdateValues()
+
+        'Update Fider All according to Fider8
+        With F8DkFiderState440
+            .L1_State = F8DkMeasurement440.VL_1
+            .L2_State = F8DkMeasurement440.VL_2
+            .L3_State = F8DkMeasurement440.VL_3
+            .I1_State = F8DkMeasurement440.IL_1
+            .I2_State = F8DkMeasurement440.IL_2
+            .I3_State = F8DkMeasurement440.IL_3
+        End With
+
+    End Sub
+
+    Private Sub Read_F9_DkMeasurement440(ByVal measurementsArray() As UInt16, ByVal measurementsPowerArr() As UInt16)
+
+        Dim lineVoltCurrndx As Integer = 48 'previousIndex + No of Param (6)
+        Dim phasePowrndx As Integer = 64
+
+        'Fider9 Measurements
+        F9DkMeasurement440.VL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(8 + lineVoltCurrndx), measurementsArray(9 + lineVoltCurrndx))
+        F9DkMeasurement440.VL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(10 + lineVoltCurrndx), measurementsArray(11 + lineVoltCurrndx))
+        F9DkMeasurement440.VL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(12 + lineVoltCurrndx), measurementsArray(13 + lineVoltCurrndx))
+        F9DkMeasurement440.IL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 8 + lineVoltCurrndx), measurementsArray(80 + 9 + lineVoltCurrndx))
+        F9DkMeasurement440.IL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 10 + lineVoltCurrndx), measurementsArray(80 + 11 + lineVoltCurrndx))
+        F9DkMeasurement440.IL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 12 + lineVoltCurrndx), measurementsArray(80 + 13 + lineVoltCurrndx))
+        F9DkMeasurement440.CL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(256 + lineVoltCurrndx), measurementsArray(257 + lineVoltCurrndx))
+        F9DkMeasurement440.CL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(258 + lineVoltCurrndx), measurementsArray(259 + lineVoltCurrndx))
+        F9DkMeasurement440.CL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(260 + lineVoltCurrndx), measurementsArray(261 + lineVoltCurrndx))
+
+        '=============================Power Start ====================================================
+        F9DkMeasurement440.PA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(8 + phasePowrndx), measurementsPowerArr(9 + phasePowrndx))
+        F9DkMeasurement440.PL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(10 + phasePowrndx), measurementsPowerArr(11 + phasePowrndx))
+        F9DkMeasurement440.PL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(12 + phasePowrndx), measurementsPowerArr(13 + phasePowrndx))
+        F9DkMeasurement440.PL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(14 + phasePowrndx), measurementsPowerArr(15 + phasePowrndx))
+        F9DkMeasurement440.QA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(112 + phasePowrndx), measurementsPowerArr(113 + phasePowrndx))
+        F9DkMeasurement440.QL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(114 + phasePowrndx), measurementsPowerArr(115 + phasePowrndx))
+        F9DkMeasurement440.QL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(116 + phasePowrndx), measurementsPowerArr(117 + phasePowrndx))
+        F9DkMeasurement440.QL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(118 + phasePowrndx), measurementsPowerArr(119 + phasePowrndx))
+        F9DkMeasurement440.SA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(216 + phasePowrndx), measurementsPowerArr(217 + phasePowrndx))
+        F9DkMeasurement440.SL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(218 + phasePowrndx), measurementsPowerArr(219 + phasePowrndx))
+        F9DkMeasurement440.SL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(220 + phasePowrndx), measurementsPowerArr(221 + phasePowrndx))
+        F9DkMeasurement440.SL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(222 + phasePowrndx), measurementsPowerArr(223 + phasePowrndx))
+
+        F9DkMeasurement440.UpdateValues()
+
+        'Update Fider All according to Fider9
+        With F9DkFiderState440
+            .L1_State = F9DkMeasurement440.VL_1
+            .L2_State = F9DkMeasurement440.VL_2
+            .L3_State = F9DkMeasurement440.VL_3
+            .I1_State = F9DkMeasurement440.IL_1
+            .I2_State = F9DkMeasurement440.IL_2
+            .I3_State = F9DkMeasurement440.IL_3
+        End With
+
+    End Sub
+
+    Private Sub Read_F10_DkMeasurement440(ByVal measurementsArray() As UInt16, ByVal measurementsPowerArr() As UInt16)
+
+        Dim lineVoltCurrndx As Integer = 54 'previousIndex + No of Param (6)
+        Dim phasePowrndx As Integer = 72
+
+        'Fider10 Measurements
+        F10DkMeasurement440.VL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(8 + lineVoltCurrndx), measurementsArray(9 + lineVoltCurrndx))
+        F10DkMeasurement440.VL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(10 + lineVoltCurrndx), measurementsArray(11 + lineVoltCurrndx))
+        F10DkMeasurement440.VL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(12 + lineVoltCurrndx), measurementsArray(13 + lineVoltCurrndx))
+        F10DkMeasurement440.IL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 8 + lineVoltCurrndx), measurementsArray(80 + 9 + lineVoltCurrndx))
+        F10DkMeasurement440.IL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 10 + lineVoltCurrndx), measurementsArray(80 + 11 + lineVoltCurrndx))
+        F10DkMeasurement440.IL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 12 + lineVoltCurrndx), measurementsArray(80 + 13 + lineVoltCurrndx))
+        F10DkMeasurement440.CL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(256 + lineVoltCurrndx), measurementsArray(257 + lineVoltCurrndx))
+        F10DkMeasurement440.CL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(258 + lineVoltCurrndx), measurementsArray(259 + lineVoltCurrndx))
+        F10DkMeasurement440.CL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(260 + lineVoltCurrndx), measurementsArray(261 + lineVoltCurrndx))
+
+        '=============================Power Start ====================================================
+        F10DkMeasurement440.PA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(8 + phasePowrndx), measurementsPowerArr(9 + phasePowrndx))
+        F10DkMeasurement440.PL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(10 + phasePowrndx), measurementsPowerArr(11 + phasePowrndx))
+        F10DkMeasurement440.PL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(12 + phasePowrndx), measurementsPowerArr(13 + phasePowrndx))
+        F10DkMeasurement440.PL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(14 + phasePowrndx), measurementsPowerArr(15 + phasePowrndx))
+        F10DkMeasurement440.QA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(112 + phasePowrndx), measurementsPowerArr(113 + phasePowrndx))
+        F10DkMeasurement440.QL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(114 + phasePowrndx), measurementsPowerArr(115 + phasePowrndx))
+        F10DkMeasurement440.QL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(116 + phasePowrndx), measurementsPowerArr(117 + phasePowrndx))
+        F10DkMeasurement440.QL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(118 + phasePowrndx), measurementsPowerArr(119 + phasePowrndx))
+        F10DkMeasurement440.SA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(216 + phasePowrndx), measurementsPowerArr(217 + phasePowrndx))
+        F10DkMeasurement440.SL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(218 + phasePowrndx), measurementsPowerArr(219 + phasePowrndx))
+        F10DkMeasurement440.SL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(220 + phasePowrndx), measurementsPowerArr(221 + phasePowrndx))
+        F10DkMeasurement440.SL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(222 + phasePowrndx), measurementsPowerArr(223 + phasePowrndx))
+
+        F10DkMeasurement440.UpdateValues()
+
+        'Update Fider All according to Fider10
+        With F10DkFiderState440
+            .L1_State = F10DkMeasurement440.VL_1
+            .L2_State = F10DkMeasurement440.VL_2
+            .L3_State = F10DkMeasurement440.VL_3
+            .I1_State = F10DkMeasurement440.IL_1
+            .I2_State = F10DkMeasurement440.IL_2
+            .I3_State = F10DkMeasurement440.IL_3
+        End With
+
+    End Sub
+
+    Private Sub Read_F11_DkMeasurement440(ByVal measurementsArray() As UInt16, ByVal measurementsPowerArr() As UInt16)
+
+        Dim lineVoltCurrndx As Integer = 60 'previousIndex + No of Param (6)
+        Dim phasePowrndx As Integer = 80
+
+        'Fider11 Measurements
+        F11DkMeasurement440.VL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(8 + lineVoltCurrndx), measurementsArray(9 + lineVoltCurrndx))
+        F11DkMeasurement440.VL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(10 + lineVoltCurrndx), measurementsArray(11 + lineVoltCurrndx))
+        F11DkMeasurement440.VL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(12 + lineVoltCurrndx), measurementsArray(13 + lineVoltCurrndx))
+        F11DkMeasurement440.IL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 8 + lineVoltCurrndx), measurementsArray(80 + 9 + lineVoltCurrndx))
+        F11DkMeasurement440.IL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 10 + lineVoltCurrndx), measurementsArray(80 + 11 + lineVoltCurrndx))
+        F11DkMeasurement440.IL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 12 + lineVoltCurrndx), measurementsArray(80 + 13 + lineVoltCurrndx))
+        F11DkMeasurement440.CL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(256 + lineVoltCurrndx), measurementsArray(257 + lineVoltCurrndx))
+        F11DkMeasurement440.CL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(258 + lineVoltCurrndx), measurementsArray(259 + lineVoltCurrndx))
+        F11DkMeasurement440.CL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(260 + lineVoltCurrndx), measurementsArray(261 + lineVoltCurrndx))
+
+        '=============================Power Start ====================================================
+        F11DkMeasurement440.PA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(8 + phasePowrndx), measurementsPowerArr(9 + phasePowrndx))
+        F11DkMeasurement440.PL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(10 + phasePowrndx), measurementsPowerArr(11 + phasePowrndx))
+        F11DkMeasurement440.PL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(12 + phasePowrndx), measurementsPowerArr(13 + phasePowrndx))
+        F11DkMeasurement440.PL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(14 + phasePowrndx), measurementsPowerArr(15 + phasePowrndx))
+        F11DkMeasurement440.QA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(112 + phasePowrndx), measurementsPowerArr(113 + phasePowrndx))
+        F11DkMeasurement440.QL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(114 + phasePowrndx), measurementsPowerArr(115 + phasePowrndx))
+        F11DkMeasurement440.QL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(116 + phasePowrndx), measurementsPowerArr(117 + phasePowrndx))
+        F11DkMeasurement440.QL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(118 + phasePowrndx), measurementsPowerArr(119 + phasePowrndx))
+        F11DkMeasurement440.SA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(216 + phasePowrndx), measurementsPowerArr(217 + phasePowrndx))
+        F11DkMeasurement440.SL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(218 + phasePowrndx), measurementsPowerArr(219 + phasePowrndx))
+        F11DkMeasurement440.SL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(220 + phasePowrndx), measurementsPowerArr(221 + phasePowrndx))
+        F11DkMeasurement440.SL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(222 + phasePowrndx), measurementsPowerArr(223 + phasePowrndx))
+
+        F11DkMeasurement440.UpdateValues()
+
+        'Update Fider All according to Fider11
+        With F11DkFiderState440
+            .L1_State = F11DkMeasurement440.VL_1
+            .L2_State = F11DkMeasurement440.VL_2
+            .L3_State = F11DkMeasurement440.VL_3
+            .I1_State = F11DkMeasurement440.IL_1
+            .I2_State = F11DkMeasurement440.IL_2
+            .I3_State = F11DkMeasurement440.IL_3
+        End With
+
+    End Sub
+
+    Private Sub Read_F12_DkMeasurement440(ByVal measurementsArray() As UInt16, ByVal measurementsPowerArr() As UInt16)
+
+        Dim lineVoltCurrndx As Integer = 66 'previousIndex + No of Param (6)
+        Dim phasePowrndx As Integer = 88
+
+        'Fider12 Measurements
+        F12DkMeasurement440.VL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(8 + lineVoltCurrndx), measurementsArray(9 + lineVoltCurrndx))
+        F12DkMeasurement440.VL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(10 + lineVoltCurrndx), measurementsArray(11 + lineVoltCurrndx))
+        F12DkMeasurement440.VL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(12 + lineVoltCurrndx), measurementsArray(13 + lineVoltCurrndx))
+        F12DkMeasurement440.IL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 8 + lineVoltCurrndx), measurementsArray(80 + 9 + lineVoltCurrndx))
+        F12DkMeasurement440.IL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 10 + lineVoltCurrndx), measurementsArray(80 + 11 + lineVoltCurrndx))
+        F12DkMeasurement440.IL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(80 + 12 + lineVoltCurrndx), measurementsArray(80 + 13 + lineVoltCurrndx))
+        F12DkMeasurement440.CL_1 = Convert_MBUint32FloatBigEndian(measurementsArray(256 + lineVoltCurrndx), measurementsArray(257 + lineVoltCurrndx))
+        F12DkMeasurement440.CL_2 = Convert_MBUint32FloatBigEndian(measurementsArray(258 + lineVoltCurrndx), measurementsArray(259 + lineVoltCurrndx))
+        F12DkMeasurement440.CL_3 = Convert_MBUint32FloatBigEndian(measurementsArray(260 + lineVoltCurrndx), measurementsArray(261 + lineVoltCurrndx))
+
+        '=============================Power Start ====================================================
+        F12DkMeasurement440.PA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(8 + phasePowrndx), measurementsPowerArr(9 + phasePowrndx))
+        F12DkMeasurement440.PL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(10 + phasePowrndx), measurementsPowerArr(11 + phasePowrndx))
+        F12DkMeasurement440.PL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(12 + phasePowrndx), measurementsPowerArr(13 + phasePowrndx))
+        F12DkMeasurement440.PL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(14 + phasePowrndx), measurementsPowerArr(15 + phasePowrndx))
+        F12DkMeasurement440.QA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(112 + phasePowrndx), measurementsPowerArr(113 + phasePowrndx))
+        F12DkMeasurement440.QL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(114 + phasePowrndx), measurementsPowerArr(115 + phasePowrndx))
+        F12DkMeasurement440.QL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(116 + phasePowrndx), measurementsPowerArr(117 + phasePowrndx))
+        F12DkMeasurement440.QL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(118 + phasePowrndx), measurementsPowerArr(119 + phasePowrndx))
+        F12DkMeasurement440.SA_T = Convert_MBUint32FloatBigEndian(measurementsPowerArr(216 + phasePowrndx), measurementsPowerArr(217 + phasePowrndx))
+        F12DkMeasurement440.SL_1 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(218 + phasePowrndx), measurementsPowerArr(219 + phasePowrndx))
+        F12DkMeasurement440.SL_2 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(220 + phasePowrndx), measurementsPowerArr(221 + phasePowrndx))
+        F12DkMeasurement440.SL_3 = Convert_MBUint32FloatBigEndian(measurementsPowerArr(222 + phasePowrndx), measurementsPowerArr(223 + phasePowrndx))
+
+        F12DkMeasurement440.UpdateValues()
+
+        'Update Fider All according to Fider12
+        With F12DkFiderState440
+            .L1_State = F12DkMeasurement440.VL_1
+            .L2_State = F12DkMeasurement440.VL_2
+            .L3_State = F12DkMeasurement440.VL_3
+            .I1_State = F12DkMeasurement440.IL_1
+            .I2_State = F12DkMeasurement440.IL_2
+            .I3_State = F12DkMeasurement440.IL_3
+        End With
+
+    End Sub
+
 End Class
 End Namespace

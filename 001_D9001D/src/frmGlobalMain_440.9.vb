@@ -32,23 +32,23 @@ Partial Public Class frmGlobalMain_440
         F9DkEnergyImport440.Qc_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H23C)
 
 
-        F9DkEnergyImport440.P_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H94 + offsetFromF9_to_F10)
-        F9DkEnergyImport440.P_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H98 + offsetFromF9_to_F10)
-        F9DkEnergyImport440.P_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H9C + offsetFromF9_to_F10)
-        F9DkEnergyImport440.Qi_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H164 + offsetFromF9_to_F10)
-        F9DkEnergyImport440.Qi_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H168 + offsetFromF9_to_F10)
-        F9DkEnergyImport440.Qi_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H16C + offsetFromF9_to_F10)
-        F9DkEnergyImport440.Qc_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H234 + offsetFromF9_to_F10)
-        F9DkEnergyImport440.Qc_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H238 + offsetFromF9_to_F10)
-        F9DkEnergyImport440.Qc_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H23C + offsetFromF9_to_F10)
+        F9DkEnergyExport440.P_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H94 + offsetFromF9_to_F10)
+        F9DkEnergyExport440.P_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H98 + offsetFromF9_to_F10)
+        F9DkEnergyExport440.P_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H9C + offsetFromF9_to_F10)
+        F9DkEnergyExport440.Qi_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H164 + offsetFromF9_to_F10)
+        F9DkEnergyExport440.Qi_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H168 + offsetFromF9_to_F10)
+        F9DkEnergyExport440.Qi_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H16C + offsetFromF9_to_F10)
+        F9DkEnergyExport440.Qc_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H234 + offsetFromF9_to_F10)
+        F9DkEnergyExport440.Qc_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H238 + offsetFromF9_to_F10)
+        F9DkEnergyExport440.Qc_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H23C + offsetFromF9_to_F10)
 
 
         F10DkEnergyImport440.P_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &HA4)
         F10DkEnergyImport440.P_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &HA8)
         F10DkEnergyImport440.P_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &HAC)
         F10DkEnergyImport440.Qi_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H174)
-        F10DkEnergyImport440.Qi_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H176)
-        F10DkEnergyImport440.Qi_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H17A)
+        F10DkEnergyImport440.Qi_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H178)
+        F10DkEnergyImport440.Qi_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H17C)
         F10DkEnergyImport440.Qc_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H244)
         F10DkEnergyImport440.Qc_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H248)
         F10DkEnergyImport440.Qc_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H24C)
@@ -57,8 +57,8 @@ Partial Public Class frmGlobalMain_440
         F10DkEnergyExport440.P_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &HA8 + offsetFromF9_to_F10)
         F10DkEnergyExport440.P_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &HAC + offsetFromF9_to_F10)
         F10DkEnergyExport440.Qi_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H174 + offsetFromF9_to_F10)
-        F10DkEnergyExport440.Qi_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H176 + offsetFromF9_to_F10)
-        F10DkEnergyExport440.Qi_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H17A + offsetFromF9_to_F10)
+        F10DkEnergyExport440.Qi_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H178 + offsetFromF9_to_F10)
+        F10DkEnergyExport440.Qi_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H17C + offsetFromF9_to_F10)
         F10DkEnergyExport440.Qc_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H244 + offsetFromF9_to_F10)
         F10DkEnergyExport440.Qc_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H248 + offsetFromF9_to_F10)
         F10DkEnergyExport440.Qc_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, &H24C + offsetFromF9_to_F10)
@@ -133,7 +133,142 @@ Partial Public Class frmGlobalMain_440
             Next
         End If
     End Sub
-    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Reads the energy block from MBRegAddr_DKM440.Energy: 21 blocks of 64 registers, enough for
+    ''' the last export counter Read_F9F10F11F12_EnergyVal reads (&amp;H52B). Each counter spans four
+    ''' registers; a panel's P counters start at &amp;H4 + &amp;H10 per feeder (Main first), its Qi
+    ''' counters &amp;HD0 and its Qc counters &amp;H1A0 after them, the export counters &amp;H2BC after
+    ''' the import ones.
+    ''' </summary>
+    Private Sub Read_Energy1Values()
+        Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
+        MBVariable.SetMBVars(MBRegAddr_DKM440.Energy, &H40, 21)
+        If MBVariable.Glb_ReadHoldingRegister() = 1 Then
+            Select Case activeFiderCount
+                Case 4
+                    Read_MainF1F2F3F4_EnergyVal()
+                Case 8
+                    Read_MainF1F2F3F4_EnergyVal()
+                    Read_F5F6F7F8_EnergyVal()
+                Case 12
+                    Read_MainF1F2F3F4_EnergyVal()
+                    Read_F5F6F7F8_EnergyVal()
+                    Read_F9F10F11F12_EnergyVal()
+            End Select
+        End If
+    End Sub
+
+    Private Sub Read_MainF1F2F3F4_EnergyVal()
+        Read_EnergyVal(MainDkEnergyImport440, MainDkEnergyExport440, &H4)
+        Read_EnergyVal(F1DkEnergyImport440, F1DkEnergyExport440, &H14)
+        Read_EnergyVal(F2DkEnergyImport440, F2DkEnergyExport440, &H24)
+        Read_EnergyVal(F3DkEnergyImport440, F3DkEnergyExport440, &H34)
+        Read_EnergyVal(F4DkEnergyImport440, F4DkEnergyExport440, &H44)
+    End Sub
+
+    Private Sub Read_F5F6F7F8_EnergyVal()
+        Read_EnergyVal(F5DkEnergyImport440, F5DkEnergyExport440, &H54)
+        Read_EnergyVal(F6DkEnergyImport440, F6DkEnergyExport440, &H64)
+        Read_EnergyVal(F7DkEnergyImport440, F7DkEnergyExport440, &H74)
+        Read_EnergyVal(F8DkEnergyImport440, F8DkEnergyExport440, &H84)
+    End Sub
+
+    Private Sub Read_EnergyVal(ByVal import As DK_Energy_440, ByVal export As DK_Energy_440, ByVal indx As Integer)
+        For Each tmpEnergy As DK_Energy_440 In {import, export}
+            tmpEnergy.P_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx)
+            tmpEnergy.P_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + 4)
+            tmpEnergy.P_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + 8)
+            tmpEnergy.Qi_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + &HD0)
+            tmpEnergy.Qi_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + &HD4)
+            tmpEnergy.Qi_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + &HD8)
+            tmpEnergy.Qc_L1 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + &H1A0)
+            tmpEnergy.Qc_L2 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + &H1A4)
+            tmpEnergy.Qc_L3 = Convert_MBUint32toUint64(MBVariable.MBRdRegBuf, indx + &H1A8)
+            indx += &H2BC
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Three floats (L1 to L3, two registers each, as the measurements) for each panel in turn: the
+    ''' Main voltage THD, the Main current THD, then the current THD of feeders 1 to 12. Panels the
+    ''' feeder count did not create are skipped.
+    ''' </summary>
+    Private Sub Read_THD()
+        Dim thdPanels() As DK_THD_440 = {MainDkFiderTHDV440, MainDkFiderTHDI440, F1DkFiderTHDI440, F2DkFiderTHDI440, F3DkFiderTHDI440, F4DkFiderTHDI440,
+                                         F5DkFiderTHDI440, F6DkFiderTHDI440, F7DkFiderTHDI440, F8DkFiderTHDI440, F9DkFiderTHDI440, F10DkFiderTHDI440, F11DkFiderTHDI440, F12DkFiderTHDI440}
+        Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
+        MBVariable.SetMBVars(MBRegAddr_DKM440.THDAddr, 6 * thdPanels.Length, 1)
+        If MBVariable.Glb_ReadHoldingRegister() = 1 Then
+            For p As Integer = 0 To thdPanels.Length - 1
+                If thdPanels(p) IsNot Nothing Then
+                    thdPanels(p).getvalL1 = Convert_MBUint32FloatBigEndian(MBVariable.MBRdRegBuf(6 * p), MBVariable.MBRdRegBuf(6 * p + 1))
+                    thdPanels(p).getvalL2 = Convert_MBUint32FloatBigEndian(MBVariable.MBRdRegBuf(6 * p + 2), MBVariable.MBRdRegBuf(6 * p + 3))
+                    thdPanels(p).getvalL3 = Convert_MBUint32FloatBigEndian(MBVariable.MBRdRegBuf(6 * p + 4), MBVariable.MBRdRegBuf(6 * p + 5))
+                End If
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' One register for each harmonic order 2 to 41 (lstHarmonics) and line: L1 at 0 to 39, L2 at 40
+    ''' to 79, L3 at 80 to 119, in tenths.
+    ''' </summary>
+    Private Sub Read_CurrentHarmonics()
+        Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
+        MBVariable.SetMBVars(MBRegAddr_DKM440.CurrentHarmonics, 3 * lstHarmonics.Count, 1)
+        If MBVariable.Glb_ReadHoldingRegister() = 1 Then
+            For k As Integer = 0 To lstHarmonics.Count - 1
+                lstHarmonics(k).getVal_I1 = MBVariable.MBRdRegBuf(k)
+                lstHarmonics(k).getVal_I2 = MBVariable.MBRdRegBuf(lstHarmonics.Count + k)
+                lstHarmonics(k).getVal_I3 = MBVariable.MBRdRegBuf(2 * lstHarmonics.Count + k)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The same layout as the current harmonics, from MBRegAddr_DKM440.VoltageHarmonics.
+    ''' </summary>
+    Private Sub Read_VoltageHarmonics()
+        Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
+        MBVariable.SetMBVars(MBRegAddr_DKM440.VoltageHarmonics, 3 * lstHarmonics.Count, 1)
+        If MBVariable.Glb_ReadHoldingRegister() = 1 Then
+            For k As Integer = 0 To lstHarmonics.Count - 1
+                lstHarmonics(k).getVal_V1 = MBVariable.MBRdRegBuf(k)
+                lstHarmonics(k).getVal_V2 = MBVariable.MBRdRegBuf(lstHarmonics.Count + k)
+                lstHarmonics(k).getVal_V3 = MBVariable.MBRdRegBuf(2 * lstHarmonics.Count + k)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Eleven floats (two registers each, as the measurements) for each panel, Main then feeders 1
+    ''' to 12, 22 registers apart: voltage L1 to L3, current L1 to L3, power factor L1 to L3, P, Q.
+    ''' </summary>
+    Private Sub Read_MaxAvgValues()
+        Dim maxAvgPanels() As DK_MaximumAverageValues_440 = {MainDkMaxAvgVal440, F1DkMaxAvgVal440, F2DkMaxAvgVal440, F3DkMaxAvgVal440, F4DkMaxAvgVal440, F5DkMaxAvgVal440, F6DkMaxAvgVal440,
+                                                              F7DkMaxAvgVal440, F8DkMaxAvgVal440, F9DkMaxAvgVal440, F10DkMaxAvgVal440, F11DkMaxAvgVal440, F12DkMaxAvgVal440}
+        Array.Clear(MBVariable.MBRdRegBuf, 0, MBVariable.MBRdRegBuf.Length)
+        MBVariable.SetMBVars(MBRegAddr_DKM440.MaxAvgVal, &H40, 5)
+        If MBVariable.Glb_ReadHoldingRegister() = 1 Then
+            For p As Integer = 0 To maxAvgPanels.Length - 1
+                If maxAvgPanels(p) IsNot Nothing Then
+                    Dim vals(10) As Single
+                    For v As Integer = 0 To 10
+                        vals(v) = Convert_MBUint32FloatBigEndian(MBVariable.MBRdRegBuf(22 * p + 2 * v), MBVariable.MBRdRegBuf(22 * p + 2 * v + 1))
+                    Next
+                    With maxAvgPanels(p)
+                        .getVaL1 = vals(0) : .getVaL2 = vals(1) : .getVaL3 = vals(2)
+                        .getIaL1 = vals(3) : .getIaL2 = vals(4) : .getIaL3 = vals(5)
+                        .getPfL1 = vals(6) : .getPfL2 = vals(7) : .getPfL3 = vals(8)
+                        .getPa = vals(9)
+                        .getQa = vals(10)
+                    End With
+                End If
+            Next
+        End If
+    End Sub
+
+    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs) Handles Tmr_Scada.Tick
         ' The timer is stopped while the jobs run so ticks do not pile up behind slow register
         ' reads. It is then put back to the state it had on entry, so disabling it from inside a
         ' job does not last past this tick.
@@ -499,7 +634,7 @@ Partial Public Class frmGlobalMain_440
         Return u_64
     End Function
 
-    Private Sub Btn_WrToFile_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_WrToFile_Click(sender As Object, e As EventArgs) Handles Btn_WrToFile.Click
 
         UpdateParametersGUIObjects(ParameterReadWriteOperation.Write)
         ConvertParametersToInt()
@@ -562,7 +697,7 @@ Partial Public Class frmGlobalMain_440
 
     End Function
 
-    Private Sub Btn_RdFrmFile_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_RdFrmFile_Click(sender As Object, e As EventArgs) Handles Btn_RdFrmFile.Click
         Btn_RdFrmFile.Enabled = False
         ' The enabled states are saved before everything is disabled, so the dialog cannot be
         ' stacked with another read or write. They are put back afterwards.
@@ -670,7 +805,7 @@ Partial Public Class frmGlobalMain_440
         End If
     End Sub
 
-    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
     End Sub
 
