@@ -594,6 +594,18 @@ Partial Public Class frmGlobalMain_440
         InitializeComponent()
     End Sub
 
+    'Form overrides dispose to clean up the component list (the Scada timer among them).
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
 End Class
 
 End Namespace

@@ -283,7 +283,7 @@ Partial Public Class frmGlobalMain_440
 
         Select Case state
             Case ReadWriteButtonsState.JustRead
-                ' Only ReadWriteDisable switches buttons off. The other states only switch buttons
+                ' Only AllDisable switches buttons off. The other states only switch buttons
                 ' on, so buttons enabled by an earlier state stay enabled.
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
