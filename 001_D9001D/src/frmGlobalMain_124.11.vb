@@ -635,6 +635,29 @@ Partial Public Class frmGlobalMain_124
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
     End Sub
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
+    End Sub
+
+    ' Buttons made from the device file (Create_Button): each runs the routine its name tells of.
+    Private Sub Btn_Cntrl_ReadEvents_Click(ByVal sender As Object, ByVal e As EventArgs)
+        AddJob(Jobs.ReadEvents, 1, False)
+    End Sub
+    Private Sub Btn_Cntrl_TempSenderParametersEnableTempSensor_Click(ByVal sender As Object, ByVal e As EventArgs)
+        sndGraphEdit()
+    End Sub
+    Private Sub Btn_Cntrl_TestScreenAllOpen_Click(ByVal sender As Object, ByVal e As EventArgs)
+        testSVCAllOpen()
+    End Sub
+    Private Sub Btn_Cntrl_TestScreenAllClose_Click(ByVal sender As Object, ByVal e As EventArgs)
+        testSVCAllClose()
+    End Sub
+    Private Sub Btn_Cntrl_TestScreenSendComm_Click(ByVal sender As Object, ByVal e As EventArgs)
+        sendCommandData()
+    End Sub
 
     ''' <summary>
     ''' The unlock must return 1 before the write is attempted. Returns True only when the

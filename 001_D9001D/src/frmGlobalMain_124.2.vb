@@ -6,12 +6,12 @@ Partial Public Class frmGlobalMain_124
     ''' <summary>
     ''' Disposes this form and then shows the connection form again, with its show flag cleared.
     ''' </summary>
-    Private Sub frmGlobalMain_124_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmGlobalMain_124_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         frmMainConnection.Visible = True                                    'Show Main Form
         frmMainConnection._FormShowEnable = False                           'Disable Main Show Form
     End Sub
-    Private Sub frmGlobalMain_124_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmGlobalMain_124_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' An exception in any step stops every step after it without a message, so the order of
         ' these calls matters.
         Try
@@ -36,8 +36,51 @@ Partial Public Class frmGlobalMain_124
             Init_HarmonicChart()
             CheckIfScadaPanelSelected()
             Init_EventsTable()
+            WorkOffLineBuffOp()
         Catch ex As Exception
         End Try
+    End Sub
+    ''' <summary>
+    ''' The buffers, lists, timers and text tables the window's code works on, as its sibling windows
+    ''' create them.
+    ''' </summary>
+    Public Sub New()
+        DK124_ConfigBuffer = New Byte(4095) {}
+        DK124_ConfigBufferNoneConverted = New Byte(4095) {}
+        ParameterControlsList = New List(Of Control)
+        DT_Config = New DataSet
+        MainForm_ConfigurationTabs = New List(Of TabControl)
+        DelayTimer = New System.Windows.Forms.Timer
+        PollingTimer = New System.Windows.Forms.Timer
+        JobList = New List(Of JobToDo)
+        HarmonicScopeChannles = New Boolean(10) {}
+        HarmonicTHDChannels = New Boolean(10) {}
+        THDScaleValue = 1
+        ScopeScaleValue = 1
+        Records = New List(Of EventLog)
+        RecordsSorted = New List(Of EventLog)
+        EventsDataSet = New DataSet
+        DK411_Counters = New Counters
+        str411_ProgrammingLevel = {"Level 0 Password", "Level 1 Password", "Level 2 Password", "Level 3 Password"}
+        str124_GensetInput_FanStatusChange = {"Deactive", "Active"}
+        str124_ModeChange = {"Manuel Mode", "Auto Mode"}
+        str124_Alarms = {"", "Line Not 3 Phase", "1. Not 3 Phase", "L123 --> L231", "High Voltage", "Low Voltage", "High Frequency", "Low Frequency", "High Active Power", "Low Active Power",
+                         "Over Compensation", "Insufficient Compensation", "Cos Over Comp.", "Cos Insufficient Comp.", "High Current", "High THDV", "High THDI", "Deflect Ratio Relay", "Voltage Unbalance", "Current Unbalance", "Deflect Ratio TR.", "Deflect Ratio SVC", "Phase Sequence",
+                         "Capacitor Error", "High Temp.", "Temperature Rs.", "Low Temp.", "Temp. Sensor F.", "L123 --> L312", "Reserved Alarm 01", "Reserved Alarm 02", "Reserved Alarm 03", "Reserved Alarm 04"}
+        str124_Alarms_Screen = str124_Alarms.Skip(1).ToArray()
+        EvntSvFileTitle = "Events Save To File"
+        InitializeComponent()
+    End Sub
+    ''' <summary>
+    ''' Offline only: the configuration bytes the connection window loaded from the .prm file become
+    ''' the configuration buffer, the parameter controls are filled from them, and edits are allowed.
+    ''' </summary>
+    Private Sub WorkOffLineBuffOp()
+        If workOfflineDKM411 Then
+            DK124_ConfigBuffer = MBRdRegBuffByte
+            UpdateParametersGUIObjects(ParameterReadWriteOperation.Read)
+            DeviceIsWriteable = True
+        End If
     End Sub
     ''' <summary>
     ''' Searches only top-level controls. It does not stop at the first match, so the last control
@@ -187,23 +230,23 @@ Partial Public Class frmGlobalMain_124
     End Sub
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case (state)
-            ' ReadFalse leaves only the read buttons enabled, and WriteFalse leaves only the write
-            ' buttons enabled. ReadTrue and WriteTrue change only their own pair.
-            Case ReadWriteButtonsState.ReadFalse
+            ' JustRead leaves only the read buttons enabled, and JustWrite leaves only the write
+            ' buttons enabled. ReadAvaible and WriteAvaible change only their own pair.
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteFalse
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
-            Case ReadWriteButtonsState.ReadTrue
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteTrue
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
@@ -290,11 +333,11 @@ Partial Public Class frmGlobalMain_124
 
     Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_Scada.SelectedIndexChanged
         ' Matched by position, so reordering the SCADA pages changes which pages start and stop
-        ' the CheckAlphaConnection job.
+        ' the ReadScopeAndTHD job.
         If ((Tab_Scada.SelectedIndex = 2) Or (Tab_Scada.SelectedIndex = 3)) Then
-            AddJob(Jobs.CheckAlphaConnection, 0, True)
+            AddJob(Jobs.ReadScopeAndTHD, 0, True)
         Else
-            RemoveJob(Jobs.CheckAlphaConnection)
+            RemoveJob(Jobs.ReadScopeAndTHD)
         End If
     End Sub
 

@@ -154,7 +154,7 @@ Partial Public Class frmGlobalMain_124
 				Exit Function
 			End If
 		Catch ex As Exception
-			If MsgBoxSuppress_411 = False Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MsgBox("UnLockDevCnfgRdPassWord() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 			End If
 			Return 0
@@ -195,7 +195,7 @@ Partial Public Class frmGlobalMain_124
 			TlStrpLbl1_DeviceID.Text = DevType
 			Return DevType
 		Catch ex As Exception
-			If MsgBoxSuppress_411 = False Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MsgBox(" FindDevice()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 			End If
 			Return ""
@@ -204,13 +204,13 @@ Partial Public Class frmGlobalMain_124
 	' Subroetin For Control Each Connection State to Response and Set Necessary Variables and Routins
 	Public Sub Remote_Connect()
 		Select Case ConnectionDataPack.ConnectionType
-			Case connectionType_411.TCP
+			Case ConnectionTypes.TCPIP
 				Remote_TCP_Connect()
-			Case connectionType_411.USB
+			Case ConnectionTypes.USB
 				Remote_USB_Connect()
-			Case connectionType_411.SCADA
+			Case ConnectionTypes.SCADA
 				Remote_SCADA_Connect()
-			Case connectionType_411.Serial
+			Case ConnectionTypes.SERIAL
 				Remote_Serial_Connect()
 		End Select
 		' Set Buttons Of App to Working

@@ -224,7 +224,7 @@ NextDT_Row:
                 numCH += 1
             Next
         Catch ex As Exception
-            If InDebugMode = True Then MessageBox.Show("frmGlobalMain_124/LoadPrmFromBuffer_TempResistor()" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_124/LoadPrmFromBuffer_TempResistor()" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

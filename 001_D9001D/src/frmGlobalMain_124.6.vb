@@ -111,7 +111,7 @@ Partial Public Class frmGlobalMain_124
                 i += 1
             Next
         Catch ex As Exception
-            If SHOW_ERRORS = True Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_124/SavePrmFromBuffer_TempResistor()" & vbCrLf _
                                 & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 

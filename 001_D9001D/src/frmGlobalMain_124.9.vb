@@ -414,7 +414,7 @@ Partial Public Class frmGlobalMain_124
 
         Select Case tmpType
 
-            Case MB411_CalcTypes.Volt
+            Case MB411_CalcTypes.VOLTt
                 retval = "V"
 
                 ' Ratio bands: up to 100 gives one decimal place, up to 1000 none, and above that
@@ -437,7 +437,7 @@ Partial Public Class frmGlobalMain_124
 
                 End If
 
-            Case MB411_CalcTypes.Amper
+            Case MB411_CalcTypes.CURRNTt
                 retval = "A"
 
                 If (CurrTrfRatio <= 100) Then
@@ -517,22 +517,22 @@ Partial Public Class frmGlobalMain_124
 
                 End If
 
-            Case MB411_CalcTypes.powfact
+            Case MB411_CalcTypes.COSt
                 retval = " "
                 dotplcindx = 3
                 indx = 0
 
-            Case MB411_CalcTypes.Frq
+            Case MB411_CalcTypes.FREQt
                 retval = "Hz"
                 dotplcindx = 2
                 indx = 0
 
-            Case MB411_CalcTypes.Hours
+            Case MB411_CalcTypes.HOURt
                 retval = "Hr"
                 dotplcindx = 1
                 indx = 0
 
-            Case MB411_CalcTypes.Temp
+            Case MB411_CalcTypes.TEMPt
                 retval = "°C"
                 ' Only the unit label switches to °F; the value is scaled the same way and not
                 ' converted.
@@ -542,27 +542,27 @@ Partial Public Class frmGlobalMain_124
                 dotplcindx = 1
                 indx = 0
 
-            Case MB411_CalcTypes.Pcnt
+            Case MB411_CalcTypes.ONEDOTt
                 retval = " "
                 dotplcindx = 1
                 indx = 0
 
-            Case MB411_CalcTypes.Number
+            Case MB411_CalcTypes.ONEDWt
                 retval = " "
                 dotplcindx = 0
                 indx = 1
 
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.kWht
                 retval = "kWh"
                 dotplcindx = 1
                 indx = 0
 
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 retval = "kVArh"
                 dotplcindx = 1
                 indx = 0
 
-            Case MB411_CalcTypes.pcnt2
+            Case MB411_CalcTypes.RATEt
                 retval = "%"
                 dotplcindx = 1
                 indx = 0
