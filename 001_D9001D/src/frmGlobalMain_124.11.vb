@@ -537,7 +537,7 @@ Partial Public Class frmGlobalMain_124
     ''' filled before the checksum is compared. A rejected file still leaves its bytes in DataBuf,
     ''' while DevTypInfo is cleared on every failure path.
     ''' </summary>
-    Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
+    Public Shared Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim br As BinaryReader
         Dim FileCkSum32 As UInt32
         Dim fIsCorrect As Boolean = False

@@ -525,7 +525,7 @@ Partial Public Class frmGlobalMain_124
             If tmpRow.Item(3) = "UNSIGNED" Then
                 .LowLimit = tmpRow.Item(8)
             Else
-                .LowLimit = CUInt(tmpRow.Item(8)) - 65535UL
+                .LowLimit = CUInt(tmpRow.Item(8)) - 65535
             End If
             .HighLimit = tmpRow.Item(9)
             .DefaultValue = tmpRow.Item(10)

@@ -142,6 +142,12 @@ Partial Public Class frmMainConnection
 
             Case 53540
 
+                If frmGlobalMain_124.PrmtrsLoadToPrm(fileNamePath, MBRdRegBuffByte) Then
+                    workOfflineDKM411 = True
+                Else
+                    workOfflineDKM411 = False
+                End If
+
             Case 54281
 
             Case 53776
