@@ -72,6 +72,20 @@ Partial Public Class frmGlobalMain_124
         InitializeComponent()
     End Sub
     ''' <summary>
+    ''' Releases the designer's components with the form (its Tmr_Scada among them, which would
+    ''' otherwise go on polling for a window that is gone).
+    ''' </summary>
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+    ''' <summary>
     ''' Offline only: the configuration bytes the connection window loaded from the .prm file become
     ''' the configuration buffer, the parameter controls are filled from them, and edits are allowed.
     ''' </summary>
