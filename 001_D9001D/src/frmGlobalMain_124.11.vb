@@ -537,7 +537,7 @@ Partial Public Class frmGlobalMain_124
     ''' filled before the checksum is compared. A rejected file still leaves its bytes in DataBuf,
     ''' while DevTypInfo is cleared on every failure path.
     ''' </summary>
-    Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
+    Public Shared Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim br As BinaryReader
         Dim FileCkSum32 As UInt32
         Dim fIsCorrect As Boolean = False
@@ -634,6 +634,29 @@ Partial Public Class frmGlobalMain_124
     '                                                           ABOUT MENU                                                
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
+    End Sub
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
+    End Sub
+
+    ' Buttons made from the device file (Create_Button): each runs the routine its name tells of.
+    Private Sub Btn_Cntrl_ReadEvents_Click(ByVal sender As Object, ByVal e As EventArgs)
+        AddJob(Jobs.ReadEvents, 1, False)
+    End Sub
+    Private Sub Btn_Cntrl_TempSenderParametersEnableTempSensor_Click(ByVal sender As Object, ByVal e As EventArgs)
+        sndGraphEdit()
+    End Sub
+    Private Sub Btn_Cntrl_TestScreenAllOpen_Click(ByVal sender As Object, ByVal e As EventArgs)
+        testSVCAllOpen()
+    End Sub
+    Private Sub Btn_Cntrl_TestScreenAllClose_Click(ByVal sender As Object, ByVal e As EventArgs)
+        testSVCAllClose()
+    End Sub
+    Private Sub Btn_Cntrl_TestScreenSendComm_Click(ByVal sender As Object, ByVal e As EventArgs)
+        sendCommandData()
     End Sub
 
     ''' <summary>
