@@ -163,7 +163,10 @@ Public Class WindowD500Tests
                      Dim powerOn As DataGridViewRow = rows.First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
                      Assert.Equal("OFF", powerOn.Cells("DtGrd_Col_Mode").Value)
                      Dim csv As String = DialogFile("d500_" & Guid.NewGuid().ToString("N") & ".csv")
-                     Assert.Single(Answering(csv, Sub() Press(frm.Btn_Scd_Evnt_Write)))
+                     ' The box that tells the file is written, as either of the two answering it saw it.
+                     Dim said As New List(Of String)
+                     said.AddRange(Answering(csv, Sub() said.AddRange(Press(frm.Btn_Scd_Evnt_Write))))
+                     Assert.Single(said.Distinct())
                      Dim text As String = File.ReadAllText(csv)
                      File.Delete(csv)
                      Assert.Contains("""" & CStr(powerOn.Cells("DtGrd_Col_EventNo").Value) & """;""POWER_ON"";", text)

@@ -7,10 +7,17 @@ Namespace D9001D
 ''' designer code that creates and places them. BuildDeclaredControls gives them their plainest
 ''' working view: every declared control is created under its own name, menu items go into the
 ''' window's menu strip, other strip items into its tool or status strip, tab pages into the tab
-''' control whose name they carry on, and all other controls flow in one scrolling panel. As designer
-''' code, the compiler's constructor of each window calls its InitializeComponent.
+''' control whose name they carry on, controls into the tab page or group box whose whole name part
+''' theirs begins with, and all other controls flow in scrolling panels, one a page of a tab control
+''' filling the window. As designer code, the compiler's constructor of each window calls its
+''' InitializeComponent.
 ''' </summary>
 Public Module PlainLayout
+
+    ' X11 places no window further than 32767 pixels into its parent: a scrolling panel is filled
+    ' up to a third of that, the controls after it go on the next page.
+    Private Const PageHeight As Integer = 10000
+    Private Const PageWidth As Integer = 960
 
     Public Sub BuildDeclaredControls(ByVal frm As Form)
         Dim created As New List(Of Object)
@@ -28,15 +35,20 @@ Public Module PlainLayout
             created.Add(item)
         Next
 
-        Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+        Dim pages As New TabControl With {.Dock = DockStyle.Fill}
         frm.SuspendLayout()
         frm.ClientSize = New Size(1024, 720)
         ' The windows' code sizes them to their minimum size (SetFrameSize).
         frm.MinimumSize = frm.Size
-        frm.Controls.Add(flow)
+        frm.Controls.Add(pages)
         Dim strips = created.OfType(Of ToolStrip)().ToList()
         Dim tabControls = created.OfType(Of TabControl)().ToList()
         Dim grids = created.OfType(Of DataGridView)().ToList()
+        Dim boxes As New Dictionary(Of Control, List(Of Control))
+        For Each box As Control In created.OfType(Of Control)().Where(Function(c) TypeOf c Is TabPage OrElse TypeOf c Is GroupBox)
+            boxes(box) = New List(Of Control)
+        Next
+        Dim rest As New List(Of Control)
         For Each item As Object In created
             If TypeOf item Is ToolStripItem Then
                 Dim stripItem As ToolStripItem = CType(item, ToolStripItem)
@@ -61,11 +73,71 @@ Public Module PlainLayout
                 ' With no designer ranges, number boxes and sliders take any register value.
                 If TypeOf ctl Is NumericUpDown Then CType(ctl, NumericUpDown).Minimum = Integer.MinValue : CType(ctl, NumericUpDown).Maximum = Integer.MaxValue
                 If TypeOf ctl Is TrackBar Then CType(ctl, TrackBar).TickStyle = TickStyle.None : CType(ctl, TrackBar).Minimum = Short.MinValue : CType(ctl, TrackBar).Maximum = UShort.MaxValue
-                flow.Controls.Add(ctl)
+                If TypeOf ctl Is TabControl Then ctl.Size = New Size(PageWidth - 20, 480)
+                ' A box goes only into a box of a shorter name part; a tab control into none (its pages could hold it).
+                Dim owner As Control = boxes.Keys.Where(Function(b) b IsNot ctl AndAlso Not TypeOf ctl Is TabControl AndAlso SharedNameLength(b.Name, ctl.Name) = PartLength(b.Name) AndAlso
+                                                            (PartLength(b.Name) < PartLength(ctl.Name) OrElse Not boxes.ContainsKey(ctl))).OrderByDescending(Function(b) PartLength(b.Name)).FirstOrDefault()
+                If owner Is Nothing Then rest.Add(ctl) Else boxes(owner).Add(ctl)
             End If
+        Next
+        ' The boxes are filled from the longest name part out, so that a group box is sized around the boxes it holds.
+        For Each box As Control In boxes.Keys.Where(Function(b) boxes(b).Count > 0).OrderByDescending(Function(b) PartLength(b.Name))
+            Dim inner As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+            inner.Controls.AddRange(boxes(box).ToArray())
+            box.Controls.Add(inner)
+            If TypeOf box Is GroupBox Then box.Size = New Size(PageWidth \ 2, FlowRuns(boxes(box), PageWidth \ 2 - 12).Last().Key + 25)
+        Next
+        ' The tree views and tab controls the windows switch their pages with come first, on the page shown.
+        rest = rest.OrderBy(Function(c) Not (TypeOf c Is TreeView OrElse TypeOf c Is TabControl)).ToList()
+        For Each run As KeyValuePair(Of Integer, List(Of Control)) In FlowRuns(rest, PageWidth)
+            Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+            flow.Controls.AddRange(run.Value.ToArray())
+            Dim page As New TabPage(run.Value(0).Name)
+            page.Controls.Add(flow)
+            pages.TabPages.Add(page)
         Next
         frm.ResumeLayout()
     End Sub
+
+    ''' <summary>
+    ''' Splits controls, in their order, into the runs a flow panel of the width given lays out within
+    ''' PageHeight (as FlowLayoutPanel does: left to right, a new row where one is full); each run
+    ''' with the height it takes.
+    ''' </summary>
+    Private Function FlowRuns(ByVal ctls As List(Of Control), ByVal width As Integer) As List(Of KeyValuePair(Of Integer, List(Of Control)))
+        Dim runs As New List(Of KeyValuePair(Of Integer, List(Of Control)))
+        Dim run As New List(Of Control)
+        Dim x, y, rowHeight As Integer
+        For Each ctl As Control In ctls
+            Dim w As Integer = ctl.Width + ctl.Margin.Horizontal
+            Dim h As Integer = ctl.Height + ctl.Margin.Vertical
+            If x > 0 AndAlso x + w > width Then x = 0 : y += rowHeight : rowHeight = 0
+            If run.Count > 0 AndAlso y + h > PageHeight Then
+                runs.Add(New KeyValuePair(Of Integer, List(Of Control))(y, run))
+                run = New List(Of Control)
+                x = 0 : y = 0 : rowHeight = 0
+            End If
+            run.Add(ctl)
+            x += w
+            rowHeight = Math.Max(rowHeight, h)
+        Next
+        If run.Count > 0 Then runs.Add(New KeyValuePair(Of Integer, List(Of Control))(y + rowHeight, run))
+        Return runs
+    End Function
+
+    ''' <summary>All controls a parent holds, at any depth.</summary>
+    Public Function NestedControls(ByVal parent As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        For Each ctl As Control In parent.Controls
+            all.Add(ctl)
+            all.AddRange(NestedControls(ctl))
+        Next
+        Return all
+    End Function
+
+    Private Function PartLength(ByVal name As String) As Integer
+        Return name.Length - name.IndexOf("_"c) - 1
+    End Function
 
     ''' <summary>
     ''' Length of the part two control names share after their type prefixes, e.g. TbCntrl_GensCnfg
@@ -153,7 +225,7 @@ Partial Class MainFrm_D500
         AddComboItems()
         SetLimitRanges()
         ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of NumericUpDown)()
+        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
             box.DecimalPlaces = 1
         Next
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
@@ -162,11 +234,12 @@ Partial Class MainFrm_D500
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
         CrtTrVwNodes()
         ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Label)().ToList()
+        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
             Dim Parts() As String = Lbl.Name.Split("_"c)
             If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
                 If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
+                ' Placed once in the panel: the flow panel it came from placed it anew.
+                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
             End If
         Next
         Panel_Input_1.AutoSize = True
@@ -215,7 +288,7 @@ Partial Class MainFrm_D500
             {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
             {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
             {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of ComboBox)()
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
             For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
                 For n As Integer = 0 To count.Value - 1
                     box.Items.Add(CStr(n))
