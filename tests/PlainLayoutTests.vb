@@ -13,7 +13,6 @@ Public Class PlainLayoutTests
                                     "MainFrm_D300MK2", "MainFrm_D470", "MainFrm_D500", "MainFrm_D500LiteMK2", "MainFrm_D500MK2", "MainFrm_D501",
                                     "MainFrm_D510", "MainFrm_D545", "MainFrm_D700MK2", "MainFrm_D710", "MainFrm_GB500", "frmGlobalMain_DPR400"}
             Using frm As Form = CType(Activator.CreateInstance(GetType(MainFrm_D500).Assembly.GetType("D9001D." & name)), Form)
-                frm.Show()
                 For Each ctl As Control In NestedControls(frm)
                     ' Its place within the content of the nearest panel that scrolls, whatever the panel shows now.
                     Dim place As New Rectangle(ctl.Location, ctl.Size)
