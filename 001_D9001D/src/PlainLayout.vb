@@ -8,16 +8,15 @@ Namespace D9001D
 ''' working view: every declared control is created under its own name, menu items go into the
 ''' window's menu strip, other strip items into its tool or status strip, tab pages into the tab
 ''' control whose name they carry on, controls into the tab page or group box whose whole name part
-''' theirs begins with, and all other controls flow in scrolling panels, one a page of a tab control
-''' filling the window. As designer code, the compiler's constructor of each window calls its
-''' InitializeComponent.
+''' theirs begins with, and all other controls flow in panels side by side in one scrolling panel.
+''' As designer code, the compiler's constructor of each window calls its InitializeComponent.
 ''' </summary>
 Public Module PlainLayout
 
-    ' X11 places no window further than 32767 pixels into its parent: a scrolling panel is filled
-    ' up to a third of that, the controls after it go on the next page.
+    ' X11 places no window further than 32767 pixels into its parent: a flow panel is filled up to
+    ' a third of that, the controls after it go into the next one, to its right.
     Private Const PageHeight As Integer = 10000
-    Private Const PageWidth As Integer = 960
+    Private Const PageWidth As Integer = 1000
 
     Public Sub BuildDeclaredControls(ByVal frm As Form)
         Dim created As New List(Of Object)
@@ -35,12 +34,12 @@ Public Module PlainLayout
             created.Add(item)
         Next
 
-        Dim pages As New TabControl With {.Dock = DockStyle.Fill}
+        Dim view As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
         frm.SuspendLayout()
         frm.ClientSize = New Size(1024, 720)
         ' The windows' code sizes them to their minimum size (SetFrameSize).
         frm.MinimumSize = frm.Size
-        frm.Controls.Add(pages)
+        frm.Controls.Add(view)
         Dim strips = created.OfType(Of ToolStrip)().ToList()
         Dim tabControls = created.OfType(Of TabControl)().ToList()
         Dim grids = created.OfType(Of DataGridView)().ToList()
@@ -87,14 +86,17 @@ Public Module PlainLayout
             box.Controls.Add(inner)
             If TypeOf box Is GroupBox Then box.Size = New Size(PageWidth \ 2, FlowRuns(boxes(box), PageWidth \ 2 - 12).Last().Key + 25)
         Next
-        ' The tree views and tab controls the windows switch their pages with come first, on the page shown.
+        ' The tree views and tab controls the windows switch their pages with come first, where the view opens.
         rest = rest.OrderBy(Function(c) Not (TypeOf c Is TreeView OrElse TypeOf c Is TabControl)).ToList()
         For Each run As KeyValuePair(Of Integer, List(Of Control)) In FlowRuns(rest, PageWidth)
-            Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+            ' With room below for what the windows' code puts into their panels afterwards; on loading, each ends below its last control.
+            Dim flow As New FlowLayoutPanel With {.Location = New Point(view.Controls.Count * PageWidth, 0), .Size = New Size(PageWidth, run.Key + PageHeight \ 4)}
             flow.Controls.AddRange(run.Value.ToArray())
-            Dim page As New TabPage(run.Value(0).Name)
-            page.Controls.Add(flow)
-            pages.TabPages.Add(page)
+            view.Controls.Add(flow)
+            AddHandler frm.Load, Sub()
+                                     flow.PerformLayout()
+                                     flow.Height = flow.Controls.Cast(Of Control)().Max(Function(c) c.Bottom + c.Margin.Bottom)
+                                 End Sub
         Next
         frm.ResumeLayout()
     End Sub
