@@ -95,7 +95,7 @@ Public Module PlainLayout
             view.Controls.Add(flow)
             AddHandler frm.Load, Sub()
                                      flow.PerformLayout()
-                                     flow.Height = flow.Controls.Cast(Of Control)().Max(Function(c) c.Bottom + c.Margin.Bottom)
+                                     flow.Height = flow.Controls.Cast(Of Control)().Select(Function(c) c.Bottom + c.Margin.Bottom).DefaultIfEmpty(0).Max()
                                  End Sub
         Next
         frm.ResumeLayout()
