@@ -1065,6 +1065,16 @@ Module Module_DKM_411
         VOLTt1 = 16
         VOLTt2 = 17
         Pf = 18
+        MVolt = 19
+        RMSVolt = 20
+        kWin = 21
+        kVAin = 22
+        kVArin = 23
+        kWA = 24
+        kVAA = 25
+        kVArA = 26
+        kWhSgn = 27
+        kVArSgn = 28
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes

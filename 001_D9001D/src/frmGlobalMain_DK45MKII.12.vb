@@ -24,6 +24,18 @@ Partial Public Class frmGlobalMain_DK45MKII
         SetRTC = 7
     End Enum
 
+    ''' <summary>
+    ''' Event log values: the index into Calc_DisplayTypes that Convert_CalcType formats them by,
+    ''' the same indexes the measurement page reads them with.
+    ''' </summary>
+    Private Enum EnumCalcType As Integer
+        Voltage = 0
+        AvgVoltage = 0
+        Frequency = 26
+        Temperature = 27
+        Pressure = 96
+    End Enum
+
 #End Region
 
 #Region "Private Structures"

@@ -80,7 +80,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         Try
             If sts Then
                 Select Case ConnectionDataPack.ConnectionType
-                    Case E_COMMUNICATION_TYPE.USB
+                    Case ConnectionTypes.USB
                         TmpVar = RegCnt * BlckCnt
                         If RdWr = 0 Then
                             ' USB payload per packet is 0x1C (28) values for reads and 0x1A (26)
@@ -102,11 +102,11 @@ Partial Public Class frmGlobalMain_DK45MKII
                                 PrgrssBrSzVar = CByte(BlckCnt + 1) * Cfc
                             End If
                         End If
-                    Case E_COMMUNICATION_TYPE.TCP
+                    Case ConnectionTypes.TCPIP
                         PrgrssBrSzVar = (BlckCnt * Cfc)
-                    Case E_COMMUNICATION_TYPE.RTU
+                    Case ConnectionTypes.SERIAL
                         PrgrssBrSzVar = (BlckCnt * Cfc)
-                    Case E_COMMUNICATION_TYPE.ASCII
+                    Case ConnectionTypes.SCADA
                         PrgrssBrSzVar = (BlckCnt * Cfc)
                 End Select
 
@@ -154,15 +154,15 @@ Partial Public Class frmGlobalMain_DK45MKII
 
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.ReadEnable
-                ' ReadEnable and WriteEnable first disable everything, so only their own pair ends
-                ' up enabled. The Only* states add to the current state without disabling
+            Case ReadWriteButtonsState.JustRead
+                ' JustRead and JustWrite first disable everything, so only their own pair ends
+                ' up enabled. The ...Avaible states add to the current state without disabling
                 ' anything.
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
 
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteEnable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
 
                 Btn_WrToDev.Enabled = True
@@ -171,15 +171,15 @@ Partial Public Class frmGlobalMain_DK45MKII
                 ' The RTC set button follows the write buttons: enabled with them, disabled by
                 ' AllDisable.
                 Call FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.OnlyReadEnable
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.OnlyWriteEnable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
 
                 Call FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.BothEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True

@@ -306,7 +306,7 @@ Partial Public Class frmGlobalMain_DK45MKII
 
         Select Case tmpType
 
-            Case MB411_CalcTypes.Volt
+            Case MB411_CalcTypes.VOLTt
                 AsVal = "V"
                 ' When VoltTrfRatio is 100 or less, the value is in tenths of a volt: 2305 gives
                 ' "230.5V". When it is above 100, the value is shown in kV with 2 or 3 low bits
@@ -325,7 +325,7 @@ Partial Public Class frmGlobalMain_DK45MKII
                     End If
                 End If
 
-            Case MB411_CalcTypes.Curr
+            Case MB411_CalcTypes.CURRNTt
                 AsVal = "A"
                 If CurrTrfRatio < 101 Then
                     AsMltp = 1 : AsDp = 0
@@ -485,15 +485,15 @@ Partial Public Class frmGlobalMain_DK45MKII
                 AsVal = " "
                 AsMltp = 3 : AsDp = 0
 
-            Case MB411_CalcTypes.FqHz
+            Case MB411_CalcTypes.FREQt
                 AsVal = "Hz"
                 AsMltp = 2 : AsDp = 0
 
-            Case MB411_CalcTypes.OpHr
+            Case MB411_CalcTypes.HOURt
                 AsVal = "Hr"
                 AsMltp = 1 : AsDp = 0
 
-            Case MB411_CalcTypes.Temper
+            Case MB411_CalcTypes.TEMPt
                 AsVal = "°C"
                 ' The flag only changes the unit label. No °C to °F conversion is done here.
                 If UseFahrenheit <> 0 Then
@@ -505,19 +505,19 @@ Partial Public Class frmGlobalMain_DK45MKII
                 ' temperature unscaled.
                 AsMltp = 1 : AsDp = 0
 
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.ONEDOTt
                 AsVal = " "
                 AsMltp = 1 : AsDp = 0
 
-            Case MB411_CalcTypes.kVAh
+            Case MB411_CalcTypes.ONEDWt
                 AsVal = " "
                 AsMltp = 0 : AsDp = 1
 
-            Case MB411_CalcTypes.kWhr
+            Case MB411_CalcTypes.kWht
                 AsVal = "kWh"
                 AsMltp = 0 : AsDp = 1
 
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 AsVal = "kVArh"
                 AsMltp = 0 : AsDp = 1
 
@@ -589,7 +589,7 @@ Partial Public Class frmGlobalMain_DK45MKII
 
         Select Case Calc_DisplayTypes(indx)
 
-            Case MB411_CalcTypes.Volt, MB411_CalcTypes.MVolt
+            Case MB411_CalcTypes.VOLTt, MB411_CalcTypes.MVolt
                 AsVal = "V"
                 AsMltp = 1 : AsDp = 0
 
@@ -602,7 +602,7 @@ Partial Public Class frmGlobalMain_DK45MKII
 
             '#Change 03 - End of new code content
 
-            Case MB411_CalcTypes.Curr
+            Case MB411_CalcTypes.CURRNTt
                 AsVal = "A"
                 If CurrTrfRatio < 101 Then
                     AsMltp = 1 : AsDp = 0
@@ -753,15 +753,15 @@ Partial Public Class frmGlobalMain_DK45MKII
                 AsVal = " "
                 AsMltp = 3 : AsDp = 0
 
-            Case MB411_CalcTypes.FqHz
+            Case MB411_CalcTypes.FREQt
                 AsVal = "Hz"
                 AsMltp = 2 : AsDp = 0
 
-            Case MB411_CalcTypes.OpHr
+            Case MB411_CalcTypes.HOURt
                 AsVal = "Hr"
                 AsMltp = 1 : AsDp = 0
 
-            Case MB411_CalcTypes.Temper
+            Case MB411_CalcTypes.TEMPt
                 AsVal = "°C"
                 If UseFahrenheit <> 0 Then
                     AsVal = "°F"
@@ -771,28 +771,28 @@ Partial Public Class frmGlobalMain_DK45MKII
                 ' set.
                 AsMltp = 0 : AsDp = 0
 
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.ONEDOTt
                 AsVal = " "
                 AsMltp = 1 : AsDp = 0
 
-            Case MB411_CalcTypes.kVAh
+            Case MB411_CalcTypes.ONEDWt
                 AsVal = " "
                 AsMltp = 0 : AsDp = 1
 
-            Case MB411_CalcTypes.kWhr
+            Case MB411_CalcTypes.kWht
                 AsVal = "kWh"
                 AsMltp = 0 : AsDp = 1
 
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 AsVal = "kVArh"
                 AsMltp = 0 : AsDp = 1
 
-            Case MB411_CalcTypes.Percent
+            Case MB411_CalcTypes.RATEt
                 AsVal = "%"
                 ' Percent and Bar are in tenths: 125 gives "12.5%".
                 AsMltp = 1 : AsDp = 0
 
-            Case MB411_CalcTypes.Bar
+            Case MB411_CalcTypes.Press
                 AsVal = "Bar"
                 AsMltp = 1 : AsDp = 0
 
