@@ -273,9 +273,8 @@ Partial Public Class frmGlobalMain_DK45MKII
             FirstTimeDataReady = True
             bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
             Dim DeviceFound As String = FindDevice()
-            ' Only a device whose ID formats as "D411" passes. TCP, SCADA and serial therefore
-            ' accept only ID &HD411, while USB accepts only &HDC46.
-            If InStr(DeviceFound, "D411") <> 0 Then
+            ' Only the label FindDevice gives for ID &HDC46 passes, on every route.
+            If InStr(DeviceFound, "DK45MKII") <> 0 Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
                 ' Icon index 1 marks TCP and SCADA, 2 marks USB and 0 marks serial.
@@ -296,7 +295,7 @@ Partial Public Class frmGlobalMain_DK45MKII
             bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
             Dim DeviceFound As String = FindDevice()
 
-            If InStr(DeviceFound, "D411") <> 0 Then
+            If InStr(DeviceFound, "DK45MKII") <> 0 Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
                 TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
@@ -340,7 +339,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
         If ConnectStatus = True Then
             Dim DeviceFound As String = FindDevice()
-            If InStr(DeviceFound, "D411") <> 0 Then
+            If InStr(DeviceFound, "DK45MKII") <> 0 Then
                 SetMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(0)
             Else
