@@ -146,7 +146,7 @@ Partial Public Class frmMainConnection
 
             Case 53776
 
-            Case 54289
+            Case 54289, 56390
 
                 If ReadPrmFromFileDKM411(fileNamePath, DK411_ConfigBufferOffline) Then
                     workOfflineDKM411 = True
@@ -154,7 +154,7 @@ Partial Public Class frmMainConnection
                     workOfflineDKM411 = False
                 End If
 
-            Case 56390, 56432
+            Case 56432
 
                 If ReadPrmFromFileDKM(fileNamePath, DK411_ConfigBufferOffline) Then
                     workOfflineDKM411 = True
