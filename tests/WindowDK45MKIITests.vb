@@ -32,11 +32,6 @@ Public Class WindowDK45MKIITests
         Return String.Join("|", Answering(file, AddressOf b.PerformClick))
     End Function
 
-    ' A parameter control built from DeviceFiles/DK45MKII.xml.
-    Private Shared Function Part(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return Find(Of T)(frm, name)
-    End Function
-
     <Fact>
     Public Sub Monitoring_ShowsTheMeasurementsCountersAndAlarms_AndTheTreeSwitchesPages()
         Run({"10240=2301", "10252=5000", "10289=1234", "10261=1"},
@@ -57,8 +52,8 @@ Public Class WindowDK45MKIITests
         Run({"3=123", "2=1"},
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
-                Dim word As DK_MultiControls.DK_NumericUpDown = Part(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word6")
-                Dim modem As ComboBox = Find(Of ComboBox)(Part(Of Control)(frm, "CB_Cntrl_ModemSelection"), "cmBx_Parameters")
+                Dim word As DK_MultiControls.DK_NumericUpDown = Find(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word6")
+                Dim modem As ComboBox = Find(Of ComboBox)(Find(Of Control)(frm, "CB_Cntrl_ModemSelection"), "cmBx_Parameters")
                 Assert.Equal(123, word.ReadValue)
                 Assert.Equal(1, modem.SelectedIndex)
                 word.ReadValue = 456
@@ -75,7 +70,7 @@ Public Class WindowDK45MKIITests
         Try
             Run({"3=123"},
                 Sub(frm)
-                    Dim word As DK_MultiControls.DK_NumericUpDown = Part(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word6")
+                    Dim word As DK_MultiControls.DK_NumericUpDown = Find(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word6")
                     word.ReadValue = 789
                     Assert.Equal("Write OK!", Press(frm.Btn_WrToFile, prm))
                     word.ReadValue = 1
@@ -87,7 +82,7 @@ Public Class WindowDK45MKIITests
             Answering(prm, Sub() conn.btn_Return.PerformClick())
             Pump(500)
             Dim offline As frmGlobalMain_DK45MKII = Application.OpenForms.OfType(Of frmGlobalMain_DK45MKII)().Single()
-            Assert.Equal(789, Part(Of DK_MultiControls.DK_NumericUpDown)(offline, "NUD_Cntrl_Word6").ReadValue)
+            Assert.Equal(789, Find(Of DK_MultiControls.DK_NumericUpDown)(offline, "NUD_Cntrl_Word6").ReadValue)
             offline.Dispose()
             conn.Dispose()
         Finally
