@@ -115,6 +115,23 @@ Public Class Window411Tests
     End Sub
 
     <Fact>
+    Public Sub Configuration_TheUserScreenShowsTheDevicesTileAndWritesItBack()
+        Dim port As Integer
+        ' Bytes 21.. of the buffer (after word 20, low byte first) hold the tiles: size 0, item 2, then the end (255).
+        Dim dev As Process = StartDevice(54289, port, Values("11=2", "12=255"))
+        Try
+            Dim w As frmGlobalMain_411 = Connect(port)
+            Press(w.Btn_RdFrmDev)
+            Assert.Equal("2", Part(Of Label)(w, "USS_Cntrl_UserScreen", "Lbl_2").Text)
+            Press(w.Btn_WrToDev)
+            Assert.Equal(&HFF02, Register(11))
+        Finally
+            CloseAll()
+            dev.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ParameterFile_SavedByTheWindowOpensAgainAndOffline()
         Dim port As Integer
         Dim dev As Process = StartDevice(54289, port, Values("107=100"))

@@ -2,21 +2,21 @@ Public Class DK_ScreenSelection_124
 
 #Region "private vriables"
 
-    Private _Item1SizeW As Integer
-    Private _Item1SizeH As Integer
-    Private _Item2SizeW As Integer
-    Private _Item2SizeH As Integer
+    Private _Item1SizeW As Integer = 180
+    Private _Item1SizeH As Integer = 45
+    Private _Item2SizeW As Integer = 360
+    Private _Item2SizeH As Integer = 90
 
-    Private _ListItemsArry As IList(Of String)
+    Private _ListItemsArry As IList(Of String) = New List(Of String)
     Private _OutputFunctionsCount As Integer
     Private _ComboBoxItemsArry() As String
-    Private _ScreenSizes As Integer
+    Private _ScreenSizes As Integer = 15
     Private _ScreenSizeObjLength As Integer
 
     Private _ItemSizeLimits(15) As Boolean
     Private _ItemList(,) As Integer
 
-    Private _ItemBuffer() As Byte
+    Private _ItemBuffer(47) As Byte
     Private _tmpItemBuffer() As Byte
     Private _ItemBufferPointer As Integer
     Private _ItemSizeLimitsPointer As Integer
@@ -26,7 +26,7 @@ Public Class DK_ScreenSelection_124
     Private _ItemPointer As Point
     Private _ScreenSize As Point
     Private _Size2ItemOldColor As Color
-    Private _ItemMasks() As UInt32
+    Private _ItemMasks(5) As UInt32
 #End Region
 
     Public Property ReadParameterValue() As [Byte]()
