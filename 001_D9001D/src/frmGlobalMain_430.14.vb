@@ -537,8 +537,8 @@ Partial Public Class frmGlobalMain_430
             Dgv_DataLog.DataSource = EventsDataSet.Tables(0)
 
         Catch ex As Exception
-            ' Errors are dropped without a message unless MsgShowMode is set.
-            If MsgShowMode Then
+            ' Errors are dropped without a message unless EXCEPTION_MSG_PERMISSION is set.
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_430/LoadEvents()-->" _
                                 & vbNewLine & ex.Message,
                                 MBVariable.MsgBxPrgTitleStr,

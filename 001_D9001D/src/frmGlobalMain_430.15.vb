@@ -71,7 +71,7 @@ Partial Public Class frmGlobalMain_430
                 End If
             Next
         Catch ex As Exception
-            If (bDebugMode) Then MessageBox.Show("frmGlobalMain_430/Resolve_EventAlarm()-->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_430/Resolve_EventAlarm()-->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Return retStr
     End Function
@@ -365,7 +365,7 @@ Partial Public Class frmGlobalMain_430
             SubLine = tmpSumStrBldr.Insert(0, "=", frmtCnt).ToString
 
         Catch ex As Exception
-            If (bDebugMode) Then MsgBox("EvntWrFormatter() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION Then MsgBox("EvntWrFormatter() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
     ''' <summary>
@@ -381,7 +381,7 @@ Partial Public Class frmGlobalMain_430
         Dim unitStr As String = ""
 
         Select Case tmpType
-            Case MB411_CalcTypes.kV
+            Case MB411_CalcTypes.VOLTt
                 unitStr = "V"
                 ' Voltage bands are VoltTrfRatio up to 100, 101 to 1000, 1001 to 10000, and above.
                 ' Example: Value 2305 with ratio 50 gives 230.5.
@@ -404,7 +404,7 @@ Partial Public Class frmGlobalMain_430
 
                     End If
                 End If
-            Case MB411_CalcTypes.kA
+            Case MB411_CalcTypes.CURRNTt
                 unitStr = "A"
                 If (CurrTrfRatio < 501) Then
                     DeciPnt = 2
@@ -472,53 +472,53 @@ Partial Public Class frmGlobalMain_430
                     multNo = 5
 
                 End If
-            Case MB411_CalcTypes.PtrRatio
+            Case MB411_CalcTypes.COSt
                 unitStr = " "
                 DeciPnt = 3
                 multNo = 0
 
-            Case MB411_CalcTypes.Freq
+            Case MB411_CalcTypes.FREQt
                 unitStr = "Hz"
                 DeciPnt = 2
                 multNo = 0
 
-            Case MB411_CalcTypes.H_Met
+            Case MB411_CalcTypes.HOURt
                 unitStr = "Hr"
 
                 DeciPnt = 1
                 multNo = 0
-            Case MB411_CalcTypes.DegreeC
+            Case MB411_CalcTypes.TEMPt
                 unitStr = "°C"
                 ' Any nonzero value counts as true.
                 If (UseFahrenheit) Then unitStr = "°F"
                 DeciPnt = 1
                 multNo = 0
                 'Static Decimal Point Values
-            Case MB411_CalcTypes.uint8_percent
+            Case MB411_CalcTypes.ONEDOTt
                 unitStr = " "
                 DeciPnt = 1
                 multNo = 0
-            Case MB411_CalcTypes.uint16_raw
+            Case MB411_CalcTypes.ONEDWt
                 unitStr = " "
                 DeciPnt = 0
                 multNo = 1
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.kWht
                 unitStr = "kWh"
                 DeciPnt = 1
                 multNo = 0
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 unitStr = "kVArh"
                 DeciPnt = 1
                 multNo = 0
-            Case MB411_CalcTypes.percFP
+            Case MB411_CalcTypes.RATEt
                 unitStr = "%"
                 DeciPnt = 1
                 multNo = 0
-            Case MB411_CalcTypes.ConTkWh
+            Case MB411_CalcTypes.ChnkWht
                 unitStr = "kWh"
                 DeciPnt = 1
                 multNo = 0
-            Case MB411_CalcTypes.ConTkVArh
+            Case MB411_CalcTypes.ChnkVArht
                 unitStr = "kVArh"
                 DeciPnt = 1
                 multNo = 0

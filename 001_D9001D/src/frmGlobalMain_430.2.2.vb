@@ -27,13 +27,13 @@ Partial Public Class frmGlobalMain_430
       ' Monitoring is queued again only while connected and with CancelMonitoring set. Otherwise
       ' only the timer restarts.
       If ConnectStatus And ConnectionDataPack.CancelMonitoring Then
-        AddJob(Jobs.MainMonitoring, 0, True)
+        AddJob(Jobs.ReadScadaValues, 0, True)
       End If
     Else
       Pnl_Scada.Visible = False
       Pnl_Main.Visible = True ' setup main page so the user size get set correctly
       Tmr_Scada.Enabled = False
-      RemoveJob(Jobs.MainMonitoring)
+      RemoveJob(Jobs.ReadScadaValues)
     End If
   End Sub
 

@@ -79,6 +79,15 @@ Partial Public Class frmGlobalMain_430
         WriteEvent
         WriteFlashDataLog
     End Enum
+    ''' <summary>
+    ''' Positions in Calc_DisplayTypes_430 that Convert_CalcType takes for the channel values.
+    ''' </summary>
+    Private Enum VARRANGE As Integer
+        PRESSURE = 28
+        RAWDATA = 84
+        W_FSK4_CGPC = 96
+        W_FSK4_QC = 97
+    End Enum
 
     ''' <summary>
     ''' Starts at 0, unlike Jobs.

@@ -170,13 +170,13 @@ Partial Public Class frmGlobalMain_430
             Dim maxVal As Integer
             If sts Then
                 Select Case ConnectionDataPack.ConnectionType
-                    Case ConnectionType.Ethernet
+                    Case ConnectionTypes.TCPIP
                         maxVal = BlckCnt * Cfc
-                    Case ConnectionType.ModBus
+                    Case ConnectionTypes.SCADA
                         maxVal = BlckCnt * Cfc
-                    Case ConnectionType.RS232
+                    Case ConnectionTypes.SERIAL
                         maxVal = BlckCnt * Cfc
-                    Case ConnectionType.USB
+                    Case ConnectionTypes.USB
                         Dim RegNum As Integer = RegCnt * BlckCnt
                         ' RdWr = 0 means a read, which carries 28 data units per USB packet; any
                         ' other value means a write, which carries 26.
@@ -226,25 +226,25 @@ Partial Public Class frmGlobalMain_430
 
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            ' The Only* states clear all four buttons first, while ReadAvailable and
-            ' WriteAvailable leave the other pair as it is.
-            Case ReadWriteButtonsState.OnlyReadAvailable
+            ' JustRead and JustWrite clear all four buttons first, while ReadAvaible and
+            ' WriteAvaible leave the other pair as it is.
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.OnlyWriteAvailable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
-            Case ReadWriteButtonsState.ReadAvailable
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteAvailable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
-            ' AllEnable also enables Btn_WriteDataLogToFile, but AllDisable leaves that button
+            ' AllAvaible also enables Btn_WriteDataLogToFile, but AllDisable leaves that button
             ' unchanged.
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True

@@ -108,13 +108,13 @@ Partial Public Class frmGlobalMain_430
     End Function
     Public Sub Remote_Connect()
         Select Case ConnectionDataPack.ConnectionType
-            Case CommunicationType.RemoteTCP
+            Case ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
-            Case CommunicationType.RemoteSCADA
+            Case ConnectionTypes.SCADA
                 Remote_SCADA_Connect()
-            Case CommunicationType.RemoteUSB
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case CommunicationType.RemoteSerial
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
         ' The read buttons are enabled here only once per connect, and only when monitoring is
