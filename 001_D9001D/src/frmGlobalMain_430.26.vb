@@ -886,12 +886,11 @@ Partial Public Class frmGlobalMain_430
             Next
 
             ' With a pointer below 250 the read wraps to the end of the 2000-slot log. For a
-            ' pointer of 100 the first loop reads 1 to 100, then tmp_io is 1900 and this loop
-            ' reads 1901 to 2000, 200 records in all. A pointer of 0 makes both loops empty, so
-            ' the list stays empty.
+            ' pointer of 100 the first loop reads 1 to 100, then tmp_io is 1850 and this loop
+            ' reads 1851 to 2000, 250 records in all, the ring LoadEvents lists.
             If EventIndexPointer < 250 Then
 
-                tmp_io = 2000 - EventIndexPointer
+                tmp_io = 2000 - (250 - EventIndexPointer)
                 For i = tmp_io + 1 To 2000
                     MBRegisterDataVar = i
                     SetMBVars(&H4012, &H1, &H1)
@@ -900,7 +899,7 @@ Partial Public Class frmGlobalMain_430
                     If result = &H1 Then
 
                         ' Continues the part count from the first loop. With a pointer of 100 this
-                        ' shows 101 to 200.
+                        ' shows 101 to 250.
                         TlStrp_ReadState.Text = "Part No: " & (i - tmp_io + EventIndexPointer)
 
                         Array.Clear(MBRdRegBuf, 0, MBRdRegBuf.Length)
@@ -1054,6 +1053,12 @@ Partial Public Class frmGlobalMain_430
 
         AboutFrm.ShowDialog()
 
+    End Sub
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
     End Sub
 
 End Class
