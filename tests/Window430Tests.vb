@@ -35,7 +35,9 @@ Public Class Window430Tests
         ' V1 230.1 V, channel 1 current 1.23 A, channel 1 Pi 123.4 kWh, event alarm bit 0.
         Run({"20480=2301", "20492=123", "12288=1234", "22351=1"},
             Sub(frm)
-                WaitUntil(Function() frm.Lbl_Mains_Val_V_V1N.Text = "230.1 V" AndAlso frm.Lbl_Chn1_Pi01_Val.Text <> "")
+                ' The measurements, channel values and alarms are read in the same tick of the timer.
+                WaitUntil(Function() frm.Lbl_Mains_Val_V_V1N.Text = (230.1).ToString("0.0") & " V")
+                Assert.Equal((230.1).ToString("0.0") & " V", frm.Lbl_Mains_Val_V_V1N.Text)
                 Assert.Equal((1.23).ToString("0.00") & " A", frm.Lbl_Chn1_I_Val.Text)
                 Assert.Equal((123.4).ToString("0.0") & " kWh", frm.Lbl_Chn1_Pi01_Val.Text)
                 Assert.StartsWith("High Voltage", frm.Lbl_Alarm_Val_Alarm.Text)
@@ -196,7 +198,7 @@ Public Class Window430Tests
                                                                     Click(frm.Btn_WriteDataLogToFile)
                                                                     WaitUntil(Function() File.Exists(csv))
                                                                 End Sub))
-                    Assert.Contains("""Alarm"";""Line Not 3 Phase"";""V1 :230.1", File.ReadAllText(csv))
+                    Assert.Contains("""Alarm"";""Line Not 3 Phase"";""V1 :" & (230.1).ToString(), File.ReadAllText(csv))
                 End Sub)
         Finally
             File.Delete(csv)
