@@ -1065,16 +1065,18 @@ Module Module_DKM_411
         VOLTt1 = 16
         VOLTt2 = 17
         Pf = 18
-        MVolt = 19
-        RMSVolt = 20
-        kWin = 21
-        kVAin = 22
-        kVArin = 23
-        kWA = 24
-        kVAA = 25
-        kVArA = 26
-        kWhSgn = 27
-        kVArSgn = 28
+        ChnkWht = 19
+        ChnkVArht = 20
+        MVolt = 29
+        RMSVolt = 30
+        kWin = 31
+        kVAin = 32
+        kVArin = 33
+        kWA = 34
+        kVAA = 35
+        kVArA = 36
+        kWhSgn = 37
+        kVArSgn = 38
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes
