@@ -5,6 +5,9 @@ Partial Public Class frmGlobalMain_410
     Inherits System.Windows.Forms.Form
 
 #Region "Module Veraible Definitions"
+    'Results of Glb_ReadHoldingRegister / Glb_WriteSingleRegister: none yet, and done
+    Private Const Glb_ReturnNULL_Const As Byte = 0
+    Private Const Read_Completed As Byte = 1
 
 #End Region
 
@@ -98,7 +101,7 @@ Partial Public Class frmGlobalMain_410
             Dgv_DataLog.DataSource = EventsDataSet.Tables(0)
 
         Catch ex As Exception
-            If __Debug_Mode Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/LoadDataLog() -->" & vbNewLine & ex.Message, _
                             MsgBxPrgTitleStr, _
                             MessageBoxButtons.OK, _
@@ -190,7 +193,7 @@ Partial Public Class frmGlobalMain_410
             tmpTable.Rows.Add(tmpRow)
 
         Catch ex As Exception
-            If __Debug_Mode Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/Resolve_EventLogData() -->" & vbNewLine & ex.Message, _
                                 MsgBxPrgTitleStr, _
                                 MessageBoxButtons.OK, _
@@ -296,7 +299,7 @@ Partial Public Class frmGlobalMain_410
             End If
 
         Catch ex As Exception
-            If __Debug_Mode Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/Resolve_EvenAlarmsAndArguments() -->" & vbNewLine & _
                                 "Event Code: " & CStr(eventcode) & vbNewLine & _
                                 ex.Message, _
@@ -422,7 +425,7 @@ Partial Public Class frmGlobalMain_410
                 .Dispose()
             End With
         Catch ex As Exception
-            If __Debug_Mode Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("Write_EventToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -504,7 +507,7 @@ Partial Public Class frmGlobalMain_410
                 .Dispose()
             End With
         Catch ex As Exception
-            If __Debug_Mode Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("Write_FlashToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try

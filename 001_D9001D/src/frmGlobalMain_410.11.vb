@@ -291,7 +291,7 @@ Partial Public Class frmGlobalMain_410
     ''' Same scaling as Convert_CalcType, but the type is passed in directly and the returned text
     ''' never carries strUnitString.
     ''' </summary>
-    Private Function Convert_CalcTypeWithType(ByVal Value As Int32, ByVal tmpType As Module_GALDEVIO_411.MB411_CalcTypes) As String
+    Private Function Convert_CalcTypeWithType(ByVal Value As Int32, ByVal tmpType As Module_DKM_411.MB411_CalcTypes) As String
         Dim DispNum As Integer = 0
         Dim DispPoint As Integer = 0
         Dim tmpString As String = "0"
@@ -303,7 +303,7 @@ Partial Public Class frmGlobalMain_410
 
         Select Case tmpType
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.Vol
+            Case Module_DKM_411.MB411_CalcTypes.VOLTt
 
                 strUnitString = "V"
 
@@ -329,7 +329,7 @@ Partial Public Class frmGlobalMain_410
 
                 End If
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.Curr
+            Case Module_DKM_411.MB411_CalcTypes.CURRNTt
 
                 strUnitString = "A"
                 If CurrTrfRatio < 11 Then
@@ -352,13 +352,13 @@ Partial Public Class frmGlobalMain_410
                     DispPoint = 4
                 End If
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.kWt, Module_GALDEVIO_411.MB411_CalcTypes.kVArt, Module_GALDEVIO_411.MB411_CalcTypes.kVAt
+            Case Module_DKM_411.MB411_CalcTypes.kWt, Module_DKM_411.MB411_CalcTypes.kVArt, Module_DKM_411.MB411_CalcTypes.kVAt
 
-                If tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kWt Then
+                If tmpType = Module_DKM_411.MB411_CalcTypes.kWt Then
                     strUnitString = "kW"
-                ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVArt Then
+                ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVArt Then
                     strUnitString = "kVAr"
-                ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVAt Then
+                ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVAt Then
                     strUnitString = "kVA"
                 End If
                 If ActRatio < 101 Then
@@ -370,56 +370,56 @@ Partial Public Class frmGlobalMain_410
                     DispNum = 0
                     DispPoint = 2
                 ElseIf ActRatio < 10001 Then
-                    If tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kWt Then
+                    If tmpType = Module_DKM_411.MB411_CalcTypes.kWt Then
                         strUnitString = "MW"
-                    ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVArt Then
+                    ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVArt Then
                         strUnitString = "MVAr"
-                    ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVAt Then
+                    ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVAt Then
                         strUnitString = "MVA"
                     End If
                     DispNum = 5
                     DispPoint = 3
                 ElseIf ActRatio < 100001 Then
-                    If tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kWt Then
+                    If tmpType = Module_DKM_411.MB411_CalcTypes.kWt Then
                         strUnitString = "MW"
-                    ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVArt Then
+                    ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVArt Then
                         strUnitString = "MVAr"
-                    ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVAt Then
+                    ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVAt Then
                         strUnitString = "MVA"
                     End If
                     DispNum = 5
                     DispPoint = 4
                 Else
-                    If tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kWt Then
+                    If tmpType = Module_DKM_411.MB411_CalcTypes.kWt Then
                         strUnitString = "MW"
-                    ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVArt Then
+                    ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVArt Then
                         strUnitString = "MVAr"
-                    ElseIf tmpType = Module_GALDEVIO_411.MB411_CalcTypes.kVAt Then
+                    ElseIf tmpType = Module_DKM_411.MB411_CalcTypes.kVAt Then
                         strUnitString = "MVA"
                     End If
                     DispNum = 0
                     DispPoint = 5
                 End If
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.None
+            Case Module_DKM_411.MB411_CalcTypes.NONEt
 
                 strUnitString = " "
                 DispNum = 3
                 DispPoint = 0
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.Freq
+            Case Module_DKM_411.MB411_CalcTypes.FREQt
 
                 strUnitString = "Hz"
                 DispNum = 2
                 DispPoint = 0
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.Hours
+            Case Module_DKM_411.MB411_CalcTypes.HOURt
 
                 strUnitString = "Hr"
                 DispNum = 1
                 DispPoint = 0
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.Temp
+            Case Module_DKM_411.MB411_CalcTypes.TEMPt
 
                 strUnitString = "°C"
                 ' Only the unit label changes here; the number itself is never converted.
@@ -427,32 +427,32 @@ Partial Public Class frmGlobalMain_410
                 DispNum = 1
                 DispPoint = 0
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.NoUnitTwoNumber
+            Case Module_DKM_411.MB411_CalcTypes.ONEDOTt
 
                 strUnitString = " "
                 DispNum = 1
                 DispPoint = 0
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.NoUnitNoNumber
+            Case Module_DKM_411.MB411_CalcTypes.ONEDWt
 
                 strUnitString = " "
                 DispNum = 0
                 DispPoint = 1
 
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.kWh
+            Case Module_DKM_411.MB411_CalcTypes.kWht
 
                 strUnitString = "kWh"
                 DispNum = 1
                 DispPoint = 0
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.kVArh
+            Case Module_DKM_411.MB411_CalcTypes.kVArht
 
                 strUnitString = "kVArh"
                 DispNum = 1
                 DispPoint = 0
 
-            Case Module_GALDEVIO_411.MB411_CalcTypes.PrcntTwoNumber
+            Case Module_DKM_411.MB411_CalcTypes.RATEt
 
                 strUnitString = "%"
                 DispNum = 0
@@ -560,7 +560,7 @@ Partial Public Class frmGlobalMain_410
 
         Select Case tmpType
 
-            Case CalcTypes.Vol
+            Case MB411_CalcTypes.VOLTt
 
                 strUnitString = "V"
 
@@ -582,7 +582,7 @@ Partial Public Class frmGlobalMain_410
 
                 End If
 
-            Case CalcTypes.Curr
+            Case MB411_CalcTypes.CURRNTt
 
                 strUnitString = "A"
                 If CurrTrfRatio < 11 Then
@@ -603,13 +603,13 @@ Partial Public Class frmGlobalMain_410
                     DispPoint = 4
                 End If
 
-            Case CalcTypes.kWt, CalcTypes.kVArt, CalcTypes.kVAt
+            Case MB411_CalcTypes.kWt, MB411_CalcTypes.kVArt, MB411_CalcTypes.kVAt
 
-                If tmpType = CalcTypes.kWt Then
+                If tmpType = MB411_CalcTypes.kWt Then
                     strUnitString = "kW"
-                ElseIf tmpType = CalcTypes.kVArt Then
+                ElseIf tmpType = MB411_CalcTypes.kVArt Then
                     strUnitString = "kVAr"
-                ElseIf tmpType = CalcTypes.kVAt Then
+                ElseIf tmpType = MB411_CalcTypes.kVAt Then
                     strUnitString = "kVA"
                 End If
                 If ActRatio < 101 Then
@@ -619,88 +619,88 @@ Partial Public Class frmGlobalMain_410
                     DispNum = 0
                     DispPoint = 2
                 ElseIf ActRatio < 10001 Then
-                    If tmpType = CalcTypes.kWt Then
+                    If tmpType = MB411_CalcTypes.kWt Then
                         strUnitString = "MW"
-                    ElseIf tmpType = CalcTypes.kVArt Then
+                    ElseIf tmpType = MB411_CalcTypes.kVArt Then
                         strUnitString = "MVAr"
-                    ElseIf tmpType = CalcTypes.kVAt Then
+                    ElseIf tmpType = MB411_CalcTypes.kVAt Then
                         strUnitString = "MVA"
                     End If
                     DispNum = 5
                     DispPoint = 3
                 ElseIf ActRatio < 100001 Then
-                    If tmpType = CalcTypes.kWt Then
+                    If tmpType = MB411_CalcTypes.kWt Then
                         strUnitString = "MW"
-                    ElseIf tmpType = CalcTypes.kVArt Then
+                    ElseIf tmpType = MB411_CalcTypes.kVArt Then
                         strUnitString = "MVAr"
-                    ElseIf tmpType = CalcTypes.kVAt Then
+                    ElseIf tmpType = MB411_CalcTypes.kVAt Then
                         strUnitString = "MVA"
                     End If
                     DispNum = 5
                     DispPoint = 4
                 Else
-                    If tmpType = CalcTypes.kWt Then
+                    If tmpType = MB411_CalcTypes.kWt Then
                         strUnitString = "MW"
-                    ElseIf tmpType = CalcTypes.kVArt Then
+                    ElseIf tmpType = MB411_CalcTypes.kVArt Then
                         strUnitString = "MVAr"
-                    ElseIf tmpType = CalcTypes.kVAt Then
+                    ElseIf tmpType = MB411_CalcTypes.kVAt Then
                         strUnitString = "MVA"
                     End If
                     DispNum = 0
                     DispPoint = 5
                 End If
 
-            Case CalcTypes.None
+            Case MB411_CalcTypes.NONEt
 
                 strUnitString = " "
                 DispNum = 3
                 DispPoint = 0
 
-            Case CalcTypes.Frequency
+            Case MB411_CalcTypes.FREQt
 
                 strUnitString = "Hz"
                 DispNum = 2
                 DispPoint = 0
 
-            Case CalcTypes.Hours
+            Case MB411_CalcTypes.HOURt
 
                 strUnitString = "h"
                 DispNum = 1
                 DispPoint = 0
 
-            Case CalcTypes.Temp
+            Case MB411_CalcTypes.TEMPt
 
                 strUnitString = "°C"
                 If UseFahrenheit <> 0 Then strUnitString = "°F"
                 DispNum = 1
                 DispPoint = 0
 
-            Case CalcTypes.NoUnitTwoNumber
+            Case MB411_CalcTypes.ONEDOTt
 
                 strUnitString = " "
                 DispNum = 1
                 DispPoint = 0
 
-            Case CalcTypes.NoUnitNoNumber
+            Case MB411_CalcTypes.ONEDWt
 
                 strUnitString = " "
                 DispNum = 0
                 DispPoint = 1
 
 
-            Case CalcTypes.kWh
+            Case MB411_CalcTypes.kWht
 
                 strUnitString = "kWh"
                 DispNum = 1
                 DispPoint = 0
 
-            Case CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
 
                 strUnitString = "kVArh"
                 DispNum = 1
                 DispPoint = 0
 
-            Case CalcTypes.PrcntTwoNumber
+            Case MB411_CalcTypes.RATEt
 
                 strUnitString = "%"
                 ' In this function a percentage is divided by 10, whereas Convert_CalcTypeWithType

@@ -13,8 +13,8 @@ Partial Public Class frmGlobalMain_410
             ' Parameter read from flash
             ReadFromDevice()
             ' Check if basic configuration read
-            CurrTrfRatio = bytesToInt(DK124_ConfigBuffer.Item(138), DK124_ConfigBuffer.Item(139))
-            VoltTrfRatio = bytesToInt(DK124_ConfigBuffer.Item(140), DK124_ConfigBuffer.Item(141))
+            CurrTrfRatio = bytesToInt(DK124_ConfigBuffer(138), DK124_ConfigBuffer(139))
+            VoltTrfRatio = bytesToInt(DK124_ConfigBuffer(140), DK124_ConfigBuffer(141))
             ' CInt rounds half to even, so ratios 5 and 5 give 25 / 10 = 2.5 and ActRatio 2,
             ' ratios 3 and 5 give 1.5 and also 2, and ratios 10 and 20 give 20.
             ActRatio = CInt(VoltTrfRatio * CurrTrfRatio / 10)
@@ -316,23 +316,23 @@ Partial Public Class frmGlobalMain_410
                     ' Sequence how to process
                     Select Case JobList(Idx).ID
                         ' Demo does nothing.
-                        Case MB411_ApplicationJobs.Demo
-                        Case MB411_ApplicationJobs.ReadMeasurments            ' Measurement values
+                        Case 0
+                        Case Jobs.ReadScadaValues            ' Measurement values
                             ' These three reads run in this order within one tick.
                             Read_Measurments()
                             Read_Alarms()
                             Read_Counters()
-                        Case MB411_ApplicationJobs.ReadCalculations
+                        Case Jobs.ReadScopeAndTHD
                             Read_Calculations()
-                        Case MB411_ApplicationJobs.ReadEvents
+                        Case Jobs.ReadEvents
                             Read_EventsFromDevice()
-                        Case MB411_ApplicationJobs.UpdateIOList
+                        Case Jobs.ReadIONamesUpdate
                             UpdateIOList()
-                        Case MB411_ApplicationJobs.ReadFlashDataLog
+                        Case Jobs.ReadFlashDataLog
                             Read_FlashDataLogFromDevice()
-                        Case MB411_ApplicationJobs.WriteEventsToFile
+                        Case Jobs.WriteEvent
                             Write_EventToFile()
-                        Case MB411_ApplicationJobs.WriteFlashDataLogToFile
+                        Case Jobs.WriteFlashDataLog
                             Write_FlashDataLogToFile()
                     End Select
                 End If

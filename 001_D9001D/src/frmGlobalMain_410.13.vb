@@ -39,7 +39,7 @@ Partial Public Class frmGlobalMain_410
             Bytearray(0) = Convert.ToByte(val And &HFF)
             Bytearray(1) = Convert.ToByte((val >> 8) And &HFF)
         Catch ex As Exception
-            If MBVariable.bolMBGME_ENBL_DSPLY_MSG_BX Then
+            If MBVariable.EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/UShortToByte() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -60,7 +60,7 @@ Partial Public Class frmGlobalMain_410
             Bytearray(2) = Convert.ToByte((Convert.ToInt64(val) >> 16) And &HFF)
             Bytearray(3) = Convert.ToByte((Convert.ToInt64(val) >> 24) And &HFF)
         Catch ex As Exception
-            If MBVariable.bolMBGME_ENBL_DSPLY_MSG_BX Then
+            If MBVariable.EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/DecimalToByte() --->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -142,7 +142,7 @@ Partial Public Class frmGlobalMain_410
             'Conver from string(HEX) value to INT32 value
             retval32 = Convert.ToInt32(strtmp, 16)
         Catch ex As Exception
-            If MBVariable.bolMBGME_ENBL_DSPLY_MSG_BX Then
+            If MBVariable.EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/BytesToSignedInt32() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

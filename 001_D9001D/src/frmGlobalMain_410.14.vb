@@ -267,7 +267,7 @@ Partial Public Class frmGlobalMain_410
             End If
 
         Catch ex As Exception
-            If EnableDisplayError Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/Read_FlashDataLogFromDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             SetPrgrssBrVal(False, 64, 32, 1, 0)
@@ -309,7 +309,7 @@ Partial Public Class frmGlobalMain_410
                 End If
             End If
         Catch ex As Exception
-            If EnableDisplayError Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/WriteRTCtoDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End If
         End Try
@@ -344,7 +344,7 @@ Partial Public Class frmGlobalMain_410
             Next
 
         Catch ex As Exception
-            If EnableDisplayError Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/SetRTCtoDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -370,7 +370,7 @@ Partial Public Class frmGlobalMain_410
             TmpArray(4) = Btn_ReadDataLogFromDevice.Enabled
             TmpArray(5) = Btn_WriteDataLogToFile.Enabled
         Catch ex As Exception
-            If EnableDisplayError Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/GetAllButtonsCurrentsState() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -425,7 +425,7 @@ Partial Public Class frmGlobalMain_410
 
 
         Catch ex As Exception
-            If EnableDisplayError Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/GetkWAlarmLimitsAndValue()-->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -450,7 +450,7 @@ Partial Public Class frmGlobalMain_410
             End If
 
         Catch ex As Exception
-            If EnableDisplayError Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/GetAlarmsCompRegValue() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -474,7 +474,7 @@ Partial Public Class frmGlobalMain_410
             End If
 
         Catch ex As Exception
-            If EnableDisplayError Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/GetkWAlarmsCompRegValue() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

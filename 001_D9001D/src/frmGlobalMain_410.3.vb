@@ -196,18 +196,18 @@ Partial Public Class frmGlobalMain_410
                 '1) set the maximum value of the progress bar
                 '-------------------------------------------------------------------------------------------------------
                 Select Case MBVariable.ConnectionDataPack.ConnectionType
-                    Case FormConnectionState.Opening_SerialUSB
+                    Case ConnectionTypes.SERIAL
                         ' Serial, TCP/IP and LAN take one step per block per pass: 32 * 1 = 32
                         ' with the defaults. Any other connection type leaves the maximum at 0.
                         PrgrssBarMaxValue = BlckCnt * Cfc
 
-                    Case FormConnectionState.Opning_tcpip
+                    Case ConnectionTypes.TCPIP
                         PrgrssBarMaxValue = BlckCnt * Cfc
 
-                    Case FormConnectionState.Opening_lan
+                    Case ConnectionTypes.SCADA
                         PrgrssBarMaxValue = BlckCnt * Cfc
 
-                    Case FormConnectionState.Opening_HidUSB
+                    Case ConnectionTypes.USB
                         ' For HID the steps come from the total register count, not the block
                         ' count. If the total fits in one packet, the maximum stays 0.
                         tmpInt = RegCnt * BlckCnt
@@ -242,7 +242,7 @@ Partial Public Class frmGlobalMain_410
             End If
 
         Catch ex As Exception
-            If MBVariable.AppDebugMode = True Then MessageBox.Show("frmGlobalMain_410/SetPrgrssBrVal() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If MBVariable.EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_410/SetPrgrssBrVal() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -265,7 +265,7 @@ Partial Public Class frmGlobalMain_410
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
 
-            Case ReadWriteButtonsState.EnableReadOnly
+            Case ReadWriteButtonsState.JustRead
                 ' Read-only first disables every read/write button, so only the read buttons end
                 ' up enabled.
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
@@ -274,7 +274,7 @@ Partial Public Class frmGlobalMain_410
                 Btn_ReadEventLogFromDevice.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
 
-            Case ReadWriteButtonsState.EnableWriteOnly
+            Case ReadWriteButtonsState.JustWrite
                 ' Write-only first disables every read/write button, so only the write buttons and
                 ' the RTC set button end up enabled.
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
@@ -282,20 +282,20 @@ Partial Public Class frmGlobalMain_410
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_CihazParametreleri", 1, "GrpBx_Controller_RTC")
 
-            Case ReadWriteButtonsState.EnableBoth
-                ' EnableBoth and EnableWrite only switch buttons on. Buttons that are already
+            Case ReadWriteButtonsState.ReadAvaible
+                ' ReadAvaible and WriteAvaible only switch buttons on. Buttons that are already
                 ' enabled stay enabled.
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_ReadEventLogFromDevice.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
 
-            Case ReadWriteButtonsState.EnableWrite
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_CihazParametreleri", 1, "GrpBx_Controller_RTC")
 
-            Case ReadWriteButtonsState.EnableReadWhenReadOk
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
@@ -343,7 +343,7 @@ Partial Public Class frmGlobalMain_410
             Next
 
         Catch ex As Exception
-            If MBVariable.AppDebugMode = True Then MessageBox.Show("frmGlobalMain_OG0201/FindCompSetEnable() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If MBVariable.EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_OG0201/FindCompSetEnable() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub

@@ -155,7 +155,7 @@ Partial Public Class frmGlobalMain_410
             DT_GroupBoxes = DT_Config.Tables("TableGroupBoxEditor")
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
         Catch ex As Exception
-            If MsgBxForErrorEnabled = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410_LoadDeviceFilesForForms() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -167,7 +167,7 @@ Partial Public Class frmGlobalMain_410
                 TreeviewLoadDataFromTable(DT_Config.Tables("TableEditor"))
             End If
         Catch ex As Exception
-            If MsgBxForErrorEnabled = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/LoadTreeviews() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

@@ -201,7 +201,7 @@ Partial Public Class frmGlobalMain_410
             End With
 
         Catch ex As Exception
-            If (GlobalDebugShow = True) Then
+            If (EXCEPTION_MSG_PERMISSION = True) Then
                 MessageBox.Show("frmGlobalMain_410/Create_OutputControl_FirstTime() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
@@ -233,6 +233,11 @@ Partial Public Class frmGlobalMain_410
         Return CTRL
     End Function
 
+    'Buttons made from the device file: the RTC button sets the device clock
+    Private Sub btnclkadd(ByVal sender As Object, ByVal e As EventArgs)
+        If CType(sender, Control).Name = "Btn_Cntrl_SET_RTC" Then WriteRTCtoDevice()
+    End Sub
+
 
 #End Region
 
@@ -262,7 +267,7 @@ Partial Public Class frmGlobalMain_410
                 Return 0
             End If
         Catch ex As Exception
-            If GlobalDebugShow = True Then MsgBox("UnLockDevCnfgRdPassWord() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("UnLockDevCnfgRdPassWord() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Return 0
         End Try
 
@@ -305,7 +310,7 @@ Partial Public Class frmGlobalMain_410
 
             Return ActionResult
         Catch ex As Exception
-            If GlobalDebugShow = True Then MsgBox(" FindDevice()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox(" FindDevice()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Return ""
         End Try
 
@@ -332,7 +337,7 @@ Partial Public Class frmGlobalMain_410
                 Return ActionResult
             End If
         Catch ex As Exception
-            If GlobalDebugShow = True Then MsgBox(" getSwVersion()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox(" getSwVersion()  : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Return 0.0
         End Try
 
@@ -343,13 +348,13 @@ Partial Public Class frmGlobalMain_410
 #Region "SETS UP CONNECTION WITH DIFFERENT SOURCE"
     Public Sub Remote_Connect()
         Select Case ConnectionDataPack.ConnectionType
-            Case ConnectionTypes.SCADA_TCP
+            Case ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
-            Case ConnectionTypes.USB_USB2PC_WINAPI
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case ConnectionTypes.SCADA_SCADA_MODBUS
+            Case ConnectionTypes.SCADA
                 Remote_SCADA_Connect()
-            Case ConnectionTypes.SERIAL_RS232_MODBUS
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
         ' The read buttons are enabled only once per connection. The connect routines set
@@ -550,7 +555,7 @@ Partial Public Class frmGlobalMain_410
             Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
         Catch ex As Exception
-            If GlobalDebugShow = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/ReadFromDevice() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
@@ -640,7 +645,7 @@ Partial Public Class frmGlobalMain_410
                 End If
             Next
         Catch ex As Exception
-            If GlobalDebugShow = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/LoadParameterFromBuffer_OC() -->" & vbNewLine & control.Name & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
@@ -696,7 +701,7 @@ Partial Public Class frmGlobalMain_410
                 End If
             Next
         Catch ex As Exception
-            If GlobalDebugShow = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/LoadParameterFromBuffer_IC()-->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
@@ -726,7 +731,7 @@ Partial Public Class frmGlobalMain_410
                 End If
             Next
         Catch ex As Exception
-            If GlobalDebugShow = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/LoadParameterFromBuffer_USS() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
