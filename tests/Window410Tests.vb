@@ -17,6 +17,16 @@ Public Class Window410Tests
         Return Find(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_CurrentTrf.Ratio")
     End Function
 
+    ' A button is pressed as a user does: the tab pages it sits on are opened first.
+    Private Shared Sub Click(ByVal b As Button)
+        Dim c As Control = b
+        While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        End While
+        b.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Monitoring_TheTimerShowsTheDevicesMeasurementsAndTheTreeSwitchesPages()
         Run({"20480=2301", "20492=123"},
@@ -44,10 +54,132 @@ Public Class Window410Tests
     End Sub
 
     <Fact>
+    Public Sub ParameterFile_SavedByTheWindowOpensAgainAndOffline()
+        Dim prm As String = DialogFile("w410_" & Guid.NewGuid().ToString("N") & ".prm")
+        Try
+            Run({"69=50"},
+                Sub(frm)
+                    frm.Main_TabLeft.SelectedIndex = 1
+                    frm.Btn_RdFrmDev.PerformClick()
+                    Assert.Equal("Write OK!", String.Join("|", Answering(prm, Sub() frm.Btn_WrToFile.PerformClick())))
+                    Ratio(frm).ReadValue = 1
+                    Assert.Equal("Read OK!", String.Join("|", Answering(prm, Sub() frm.Btn_RdFrmFile.PerformClick())))
+                    Assert.Equal(50, Ratio(frm).ReadValue)
+                End Sub)
+            Dim conn As New frmMainConnection
+            conn.Show()
+            Answering(prm, Sub() conn.btn_Return.PerformClick())
+            Pump(500)
+            Dim offline As frmGlobalMain_410 = Application.OpenForms.OfType(Of frmGlobalMain_410)().Single()
+            offline.Main_TabLeft.SelectedIndex = 1
+            Answering(prm, Sub() offline.Btn_RdFrmFile.PerformClick())
+            Assert.Equal(50, Ratio(offline).ReadValue)
+            offline.Dispose()
+            conn.Dispose()
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParameterFile_OfAnotherDeviceIsRefused()
+        Dim prm As String = Path.GetTempFileName()
+        Try
+            Dim frm As New frmGlobalMain_410
+            MBVariable.DevTypInfo(0) = &HD411
+            Assert.True(frm.PrmtrsSaveToPrm(prm, MBVariable.MBWrRegBuf))
+            Dim loaded As Boolean = True
+            Assert.Equal("File is wrong or corrupt!", MessagesDuring(Sub() loaded = frm.PrmtrsLoadToPrm(prm, New Byte(4095) {})).Single())
+            Assert.False(loaded)
+            frm.Dispose()
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EventLog_ReadFromTheDeviceAndSavedToAFile()
+        Dim csv As String = DialogFile("w410_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            Run({"21159=1", "4098=36"},
+                Sub(frm)
+                    frm.Main_TabLeft.SelectedIndex = 0
+                    Click(frm.Btn_ReadEventLogFromDevice)
+                    Assert.Equal(35, frm.Dgv_Events.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                    Answering(csv, Sub()
+                                       Click(frm.Btn_WriteEventsToFile)
+                                       WaitUntil(Function() File.Exists(csv) AndAlso File.ReadAllText(csv).Contains("Periodic"))
+                                   End Sub)
+                    Assert.Contains("Periodic", File.ReadAllText(csv))
+                End Sub)
+        Finally
+            File.Delete(csv)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Counters_SetAValueAndResetTheMinimumsAndMaximums()
+        Run({},
+            Sub(frm)
+                Assert.Equal("Counter Value Succesfully Updated", String.Join("|", Answering("1234", Sub() Click(frm.Btn_Counters_kWImp1_Set))))
+                Assert.Equal({12340US, 43690US}, {Register(4096), Register(16392)})
+                Assert.Equal("All Counters Succesfully Reset", Answering("", Sub() Click(frm.Btn_Reset_MaxCounters)).Last())
+                Assert.Equal(121US, Register(16387))
+                Answering("", Sub() Click(frm.Btn_Reset_MinCounters))
+                Assert.Equal(106US, Register(16387))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UploadLogo_IsNotOffered()
         Run({},
             Sub(frm)
                 Assert.False(frm.UploadLogoToolStripMenuItem.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonics_ScaledColouredAndTheCheckedChannelDrawnFromTheDevice()
+        Run({"20581=500"},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 0
+                For i As Integer = 1 To 7
+                    Click(frm.Btn_Scope_Scl_Down)
+                Next
+                Click(frm.Btn_Scope_Scl_Up)
+                Assert.Equal(2048.0, frm.Chart1.ChartAreas(0).AxisY.Maximum)
+                Click(frm.Btn_THD_Scl_Up)
+                frm.Tab_Scada.SelectedIndex = frm.Tab_Scada.TabPages.IndexOfKey("TabPg_Scope")
+                frm.Chk_Harmonics_L1.Checked = True
+                WaitUntil(Function() frm.Chart1.Series("V1").Points.Count > 0)
+                Assert.NotEqual(0, frm.Chart1.Series("V1").Points.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BootMode_IsOfferedOverUsbOnlyNotOverTcpIp()
+        Run({},
+            Sub(frm)
+                Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheAboutWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim close As New Timer With {.Interval = 200}
+                AddHandler close.Tick, Sub()
+                                           For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().Where(Function(f) f.Visible).ToList()
+                                               shown = True
+                                               about.Btn_About_OK.PerformClick()
+                                           Next
+                                       End Sub
+                close.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                close.Stop()
+                Assert.True(shown)
             End Sub)
     End Sub
 
