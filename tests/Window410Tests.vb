@@ -29,12 +29,12 @@ Public Class Window410Tests
 
     <Fact>
     Public Sub Monitoring_TheTimerShowsTheDevicesMeasurementsAndTheTreeSwitchesPages()
-        Run({"20480=2301", "20492=123"},
+        Run({"20480=2301", "20492=123", "69=200"},
             Sub(frm)
                 frm.Main_TabLeft.SelectedIndex = 0      ' the window opens on the page last chosen
                 WaitUntil(Function() frm.Lbl_Mains_Val_V_V1N.Text = "230.1V")
                 Assert.Equal("230.1V", frm.Lbl_Mains_Val_V_V1N.Text)
-                Assert.Equal("0.123A", frm.Lbl_Mains_Val_A_I1.Text)
+                Assert.Equal("0.1A", frm.Lbl_Mains_Val_A_I1.Text)       ' the current ratio 200 (bytes 74-75) read first
                 frm.TrVw_Scada.SelectedNode = frm.TrVw_Scada.Nodes(0).Nodes(5)
                 Assert.Equal("Counters", frm.Tab_Scada.SelectedTab.Text)
             End Sub)

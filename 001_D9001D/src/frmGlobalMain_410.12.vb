@@ -13,8 +13,8 @@ Partial Public Class frmGlobalMain_410
             ' Parameter read from flash
             ReadFromDevice()
             ' Check if basic configuration read
-            CurrTrfRatio = bytesToInt(DK124_ConfigBuffer(138), DK124_ConfigBuffer(139))
-            VoltTrfRatio = bytesToInt(DK124_ConfigBuffer(140), DK124_ConfigBuffer(141))
+            CurrTrfRatio = bytesToInt(DK124_ConfigBuffer(74), DK124_ConfigBuffer(75))
+            VoltTrfRatio = bytesToInt(DK124_ConfigBuffer(76), DK124_ConfigBuffer(77))
             ' CInt rounds half to even, so ratios 5 and 5 give 25 / 10 = 2.5 and ActRatio 2,
             ' ratios 3 and 5 give 1.5 and also 2, and ratios 10 and 20 give 20.
             ActRatio = CInt(VoltTrfRatio * CurrTrfRatio / 10)
