@@ -54,6 +54,19 @@ Public Class Window410Tests
     End Sub
 
     <Fact>
+    Public Sub Configuration_ItsRtcButtonSetsTheDeviceClock()
+        Run({},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 1
+                Dim rtc As Button = Find(Of Button)(frm, "Btn_Cntrl_SET_RTC")
+                frm.Btn_RdFrmDev.PerformClick()
+                Assert.True(rtc.Enabled)
+                Click(rtc)
+                Assert.Equal(CUShort(Date.Now.Year), Register(&H2000))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ParameterFile_SavedByTheWindowOpensAgainAndOffline()
         Dim prm As String = DialogFile("w410_" & Guid.NewGuid().ToString("N") & ".prm")
         Try
