@@ -161,11 +161,12 @@ Public Class Window410Tests
                 Next
                 Click(frm.Btn_Scope_Scl_Up)
                 Assert.Equal(2048.0, frm.Chart1.ChartAreas(0).AxisY.Maximum)
-                Click(frm.Btn_THD_Scl_Up)
                 frm.Tab_Scada.SelectedIndex = frm.Tab_Scada.TabPages.IndexOfKey("TabPg_Scope")
                 frm.Chk_Harmonics_L1.Checked = True
                 WaitUntil(Function() frm.Chart1.Series("V1").Points.Count > 0)
                 Assert.NotEqual(0, frm.Chart1.Series("V1").Points.Count)
+                Answering("", Sub() Click(frm.Btn_SelectColor))     ' the colour dialog's OK with its colour, black
+                Assert.Equal({Color.Black, Color.Black}, {frm.Chart1.Series("V1").Color, frm.Btn_SelectColor.BackColor})
             End Sub)
     End Sub
 
