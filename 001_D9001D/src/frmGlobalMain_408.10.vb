@@ -152,7 +152,7 @@ Partial Public Class frmGlobalMain_408
             ser.Points.Clear()
 
         Catch ex As Exception
-            If gblDebugMode = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/Clear_HarmonicTHDValues() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

@@ -593,7 +593,7 @@ Partial Public Class frmGlobalMain_408
 
             End If
         Catch ex As Exception
-            If WrtLogPrms Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("frmGlobalMain_410/Read_EventsFromDevice() : ---> " & vbCrLf &
                            "Register: " & CStr(MBRegisterDataVar) & vbCrLf &
                            ex.Message, MsgBoxStyle.Critical, MsgBxPrgTitleStr)
@@ -681,7 +681,7 @@ Partial Public Class frmGlobalMain_408
             End If
 
         Catch ex As Exception
-            If WrtLogPrms Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/Resolve_EventLogRawData() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End If
         End Try

@@ -202,7 +202,7 @@ Partial Public Class frmGlobalMain_408
         Dim tmpVal As Double
 
         Select Case tmpType
-            Case MB411_CalcTypes.Volt
+            Case MB411_CalcTypes.VOLTt
 
                 UnitString = "V"
                 ' Each "< n + 1" test includes n itself. A ratio of 500 takes the second branch:
@@ -220,7 +220,7 @@ Partial Public Class frmGlobalMain_408
                     End If
                 End If
 
-            Case MB411_CalcTypes.Amp
+            Case MB411_CalcTypes.CURRNTt
 
                 UnitString = "A"
                 ' Example for a ratio of 50: 12345 / 1000 = "12.345", then one digit is dropped,
@@ -285,16 +285,16 @@ Partial Public Class frmGlobalMain_408
                     NumDec = 0 : NumDigits = 5
                 End If
 
-            Case MB411_CalcTypes.AmbntFr
+            Case MB411_CalcTypes.COSt
                 UnitString = " "
                 NumDec = 3 : NumDigits = 0
-            Case MB411_CalcTypes.Freq
+            Case MB411_CalcTypes.FREQt
                 UnitString = "Hz"
                 NumDec = 2 : NumDigits = 0
-            Case MB411_CalcTypes.RunHoursCoal
+            Case MB411_CalcTypes.HOURt
                 UnitString = "Hr"
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.Temp
+            Case MB411_CalcTypes.TEMPt
                 UnitString = "°C"
                 ' A nonzero UseFahrenheit changes only the unit text; the value itself is not
                 ' converted.
@@ -302,19 +302,19 @@ Partial Public Class frmGlobalMain_408
                     UnitString = "°F"
                 End If
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.kV_HVSw
+            Case MB411_CalcTypes.ONEDOTt
                 UnitString = " "
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.kV_LVSw
+            Case MB411_CalcTypes.ONEDWt
                 UnitString = " "
                 NumDec = 0 : NumDigits = 1
-            Case MB411_CalcTypes.kWHr
+            Case MB411_CalcTypes.kWht
                 UnitString = "kWh"
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.kVArHr
+            Case MB411_CalcTypes.kVArht
                 UnitString = "kVArh"
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.Percent
+            Case MB411_CalcTypes.RATEt
                 UnitString = "%"
                 NumDec = 1 : NumDigits = 0
             ' Types not listed are returned as the raw integer.
@@ -389,7 +389,7 @@ Partial Public Class frmGlobalMain_408
         Dim tmpVal As Double
 
         Select Case Calc_DisplayTypes(indx)
-            Case MB411_CalcTypes.Volt
+            Case MB411_CalcTypes.VOLTt
 
                 UnitString = "V"
                 If (VoltTrfRatio < 101) Then
@@ -405,7 +405,7 @@ Partial Public Class frmGlobalMain_408
                     End If
                 End If
 
-            Case MB411_CalcTypes.Amp
+            Case MB411_CalcTypes.CURRNTt
 
                 UnitString = "A"
                 If (CurrTrfRatio < 11) Then
@@ -465,35 +465,35 @@ Partial Public Class frmGlobalMain_408
                     NumDec = 0 : NumDigits = 5
                 End If
 
-            Case MB411_CalcTypes.AmbntFr
+            Case MB411_CalcTypes.COSt
                 UnitString = " "
                 NumDec = 3 : NumDigits = 0
-            Case MB411_CalcTypes.Freq
+            Case MB411_CalcTypes.FREQt
                 UnitString = "Hz"
                 NumDec = 2 : NumDigits = 0
-            Case MB411_CalcTypes.RunHoursCoal
+            Case MB411_CalcTypes.HOURt
                 ' This variant writes "h" where Convert_CalcTypeWithType writes "Hr".
                 UnitString = "h"
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.Temp
+            Case MB411_CalcTypes.TEMPt
                 UnitString = "°C"
                 If UseFahrenheit Then
                     UnitString = "°F"
                 End If
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.kV_HVSw
+            Case MB411_CalcTypes.ONEDOTt
                 UnitString = " "
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.kV_LVSw
+            Case MB411_CalcTypes.ONEDWt
                 UnitString = " "
                 NumDec = 0 : NumDigits = 1
-            Case MB411_CalcTypes.kWHr
+            Case MB411_CalcTypes.kWht
                 UnitString = "kWh"
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.kVArHr
+            Case MB411_CalcTypes.kVArht
                 UnitString = "kVArh"
                 NumDec = 1 : NumDigits = 0
-            Case MB411_CalcTypes.Percent
+            Case MB411_CalcTypes.RATEt
                 UnitString = "%"
                 NumDec = 1 : NumDigits = 0
             Case Else

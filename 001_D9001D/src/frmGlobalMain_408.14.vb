@@ -310,21 +310,21 @@ Partial Public Class frmGlobalMain_408
             For n As Integer = 0 To JobList.Count - 1
                 If JobList(n).RemoveFlag = False Then
                     Select Case JobList(n).ID
-                        Case JobIDList.Read_Calculations
+                        Case Jobs.ReadScopeAndTHD
                             Read_Calculations()
-                        Case JobIDList.Read_InputReg
+                        Case Jobs.ReadScadaValues
                             Read_Measurments()
                             Read_Alarms()
                             Read_Counters()
-                        Case JobIDList.Read_Alarm_events
+                        Case Jobs.ReadEvents
                             Read_EventsFromDevice()
-                        Case JobIDList.UpdateIOSystem
+                        Case Jobs.ReadIONamesUpdate
                             UpdateIOList()
-                        Case JobIDList.Read_Datalog
+                        Case Jobs.ReadFlashDataLog
                             Read_FlashDataLogFromDevice()
-                        Case JobIDList.Write_EventLog
+                        Case Jobs.WriteEvent
                             Write_EventToFile()
-                        Case JobIDList.Write_DatalogFile
+                        Case Jobs.WriteFlashDataLog
                             Write_FlashDataLogToFile()
                     End Select
                 End If

@@ -241,31 +241,31 @@ Partial Public Class frmGlobalMain_408
     End Sub
 
     ''' <summary>
-    ''' Read and Write first disable every button and then enable their own group. ReadEnable and
-    ''' WriteEnable only enable their group and leave the other buttons unchanged.
+    ''' JustRead and JustWrite first disable every button and then enable their own group. ReadAvaible and
+    ''' WriteAvaible only enable their group and leave the other buttons unchanged.
     ''' </summary>
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.Read
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_ReadEventLogFromDevice.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
-            Case ReadWriteButtonsState.Write
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
 
-            Case ReadWriteButtonsState.ReadEnable
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_ReadEventLogFromDevice.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
-            Case ReadWriteButtonsState.WriteEnable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
@@ -289,7 +289,7 @@ Partial Public Class frmGlobalMain_408
     Private Sub TrVw_Configuration_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrVw_Configuration.AfterSelect
 
         Dim tabCntrl As TabControl
-        Dim tbPg As TabPage
+        Dim tbPg As Integer
 
         ' For a child node, the parent's text names the tab control and the node's text names the
         ' page. For a root node, the first page of its tab control is selected.

@@ -121,7 +121,7 @@ Partial Public Class frmGlobalMain_408
             ' The device file is looked up in DeviceFiles beside the running assembly, not in the
             ' working directory.
             Dim strAppLocation As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location) & "\DeviceFiles\DK408.xml"
-            ' If reading fails, the error is shown only when MBVisible is set, and the three
+            ' If reading fails, the error is shown only when EXCEPTION_MSG_PERMISSION is set, and the three
             ' tables below are not assigned.
             DT_Config.ReadXml(strAppLocation)
             DT_Tables = DT_Config.Tables("TableEditor")
@@ -129,7 +129,7 @@ Partial Public Class frmGlobalMain_408
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
 
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410_LoadDeviceFilesForForms() -->" & vbNewLine _
                     & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -142,7 +142,7 @@ Partial Public Class frmGlobalMain_408
                 TreeviewLoadDataFromTable(DT_Config.Tables("TableEditor"))
             End If
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_410/LoadTreeviews() -->" & vbNewLine _
                     & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -244,7 +244,7 @@ Partial Public Class frmGlobalMain_408
 
             Next
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/AddExistingGroupBoxesToTabControl()" & vbNewLine _
                     & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -298,7 +298,7 @@ Partial Public Class frmGlobalMain_408
             Next
 
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/AddExistingParameterControlsToTabControl()" & vbNewLine _
                     & ex.Message _
                      , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -335,7 +335,7 @@ Partial Public Class frmGlobalMain_408
                 .BackColor = Color.White
             End With
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/Create_ICSelectControl_FirstTime()" & vbNewLine _
                    & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -363,7 +363,7 @@ Partial Public Class frmGlobalMain_408
                 .SetStringsMask = tmpMask
             End With
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/Create_USSSelectControl_FirstTime()" & vbNewLine _
                    & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -387,7 +387,7 @@ Partial Public Class frmGlobalMain_408
                 .BackColor = Color.White
             End With
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/Create_USSSelectControl124_FirstTime()" & vbNewLine _
                    & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -412,7 +412,7 @@ Partial Public Class frmGlobalMain_408
 
             End With
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/Create_Label()" & vbNewLine _
                     & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -459,7 +459,7 @@ Partial Public Class frmGlobalMain_408
                 .UpdateAll()
             End With
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/Create_ComboControl_FirstTime_Temp()" & vbNewLine _
                      & ex.Message _
                      , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -482,7 +482,7 @@ Partial Public Class frmGlobalMain_408
                 .Height = CInt(tmpRow(17))
             End With
         Catch ex As Exception
-            If MBVisible Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_408/Create_DGVControl_FirstTime()" & vbNewLine _
                     & ex.Message _
                     , MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)

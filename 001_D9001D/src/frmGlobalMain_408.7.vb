@@ -325,13 +325,13 @@ Namespace D9001D
 #Region "Remote Connection Modules"
         Public Sub Remote_Connect()
             Select Case ConnectionDataPack.ConnectionType
-                Case ConnectionTypeEnum.TCPMode
+                Case ConnectionTypes.TCPIP
                     Remote_TCP_Connect()
-                Case ConnectionTypeEnum.USBMode
+                Case ConnectionTypes.USB
                     Remote_USB_Connect()
-                Case ConnectionTypeEnum.ScadaMode
+                Case ConnectionTypes.SCADA
                     Remote_SCADA_Connect()
-                Case ConnectionTypeEnum.SerialMode
+                Case ConnectionTypes.SERIAL
                     Remote_Serial_Connect()
             End Select
             ' This runs after the connect routine. When monitoring is cancelled it re-enables
