@@ -263,6 +263,12 @@ Partial Public Class frmGlobalMain_408
     Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
     End Sub
+    Private Sub ExitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
+    End Sub
 
     Private Function GetAllButtonsCurrentsState() As Boolean()
 

@@ -352,6 +352,8 @@ Partial Public Class frmGlobalMain_408
                         LoadParameterFromBuffer_OC(control)
                     ElseIf (TypeOf (control) Is DK_CmbControlD410Alarms) Then
                         LoadParameterFromBuffer_CCD410Alarms(control)
+                    ElseIf (TypeOf (control) Is DK_MaskedBoxControl) Then
+                        LoadParameterFromBuffer_MK(control)
 
                     End If
                 Next control
@@ -381,6 +383,8 @@ Partial Public Class frmGlobalMain_408
                         SaveParameterToBuffer_OC(control)
                     ElseIf (TypeOf (control) Is DK_CmbControlD410Alarms) Then
                         SaveParameterToBuffer_CCD410Alarms(control)
+                    ElseIf (TypeOf (control) Is DK_MaskedBoxControl) Then
+                        SaveParameterFromBuffer_MK(control)
                     End If
                 Next control
 
