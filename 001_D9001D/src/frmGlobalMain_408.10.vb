@@ -119,7 +119,7 @@ Partial Public Class frmGlobalMain_408
 
     End Sub
     ''' <summary>
-    ''' Works like the scope version, but errors are shown in a message box when gblDebugMode is on.
+    ''' Works like the scope version, but errors are shown in a message box when EXCEPTION_MSG_PERMISSION is on.
     ''' </summary>
     Private Sub Clear_HarmonicTHDValues(ByVal channel As Integer)
         Dim ser As System.Windows.Forms.DataVisualization.Charting.Series

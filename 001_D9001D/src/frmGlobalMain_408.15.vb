@@ -132,9 +132,9 @@ Partial Class frmGlobalMain_408
                 .RestoreDirectory = True
                 .InitialDirectory = My.Settings.CnfgPrmPath
                 timevar = Now
-                ' For DevTypInfo(0) = &HD410 and slave address 7 this gives
-                ' Parameters_D410_ID007_, followed by the time as ddMMyy_HHmmss. The address is
-                ' padded to three digits. Only files whose type word is &HD410 load back.
+                ' For DevTypInfo(0) = &HD408 and slave address 7 this gives
+                ' Parameters_D408_ID007_, followed by the time as ddMMyy_HHmmss. The address is
+                ' padded to three digits. Only files whose type word is &HD408 or &HD350 load back.
                 .FileName = "Parameters_" & MBVariable.DevTypInfo(0).ToString("X4") & "_ID" & String.Format("{0:000}", MBVariable.MBSlvAddrVar) & "_" & String.Format("{0:ddMMyy}_{1:HHmmss}", timevar, timevar)
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     ' PrmtrsSaveToPrm shows its own message box on failure, so only success is
@@ -263,7 +263,7 @@ Partial Class frmGlobalMain_408
     ''' <summary>
     ''' Loads a file written by PrmtrsSaveToPrm into DataBuf, which must hold at least 4096 bytes,
     ''' and into MBVariable.DevTypInfo. Returns True only when the stored checksum matches and
-    ''' DevTypInfo(0) is &amp;HD410. Every failure shows a message box, and an exception also clears
+    ''' DevTypInfo(0) is &amp;HD408 or &amp;HD350. Every failure shows a message box, and an exception also clears
     ''' DevTypInfo.
     ''' </summary>
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
@@ -297,7 +297,7 @@ Partial Class frmGlobalMain_408
                 Dim CalChkSum As UInt32 = Convert.ToUInt32(checkSum And &HFFFFFFFF)
                 ' Both the checksum and the device type word must match. A file saved while
                 ' DevTypInfo(0) held any other type is rejected here even with a correct checksum.
-                If (FlChkSum = CalChkSum And MBVariable.DevTypInfo(0) = &HD410) Then
+                If (FlChkSum = CalChkSum And (MBVariable.DevTypInfo(0) = &HD408 Or MBVariable.DevTypInfo(0) = &HD350)) Then
                     ret = True
                 Else
                     ret = False

@@ -353,9 +353,9 @@ Namespace D9001D
                 FirstTimeDataReady = True
                 bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
                 DevStr = FindDevice()
-                ' InStr returns 0 when "D410" is absent. Both "Device Not Found" and "" fail this
+                ' InStr returns 0 when "D408" or "D350" is absent. Both "Device Not Found" and "" fail this
                 ' test, so only a successful identification enables the buttons.
-                If (InStr(DevStr, "D410") <> 0) Then
+                If (InStr(DevStr, "D408") <> 0) Or (InStr(DevStr, "D350") <> 0) Then
                     SetMainFrmBtn()
                     BtMdTlStrpMnItm.Enabled = False
                     ' Image index 1 is shared by TCP and SCADA; USB uses 2 and serial uses 0.
@@ -377,7 +377,7 @@ Namespace D9001D
                 FirstTimeDataReady = True
                 bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
                 DevStr = FindDevice()
-                If (InStr(DevStr, "D410") <> 0) Then
+                If (InStr(DevStr, "D408") <> 0) Or (InStr(DevStr, "D350") <> 0) Then
                     SetMainFrmBtn()
                     BtMdTlStrpMnItm.Enabled = False
                     TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
@@ -399,7 +399,7 @@ Namespace D9001D
                 FirstTimeDataReady = True
                 bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
                 DevStr = FindDevice()
-                If (InStr(DevStr, "D410") <> 0) Then
+                If (InStr(DevStr, "D408") <> 0) Or (InStr(DevStr, "D350") <> 0) Then
                     SetMainFrmBtn()
                     BtMdTlStrpMnItm.Enabled = False
                     TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(2)
@@ -425,7 +425,7 @@ Namespace D9001D
             bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
             If (ConnectStatus = True) Then
                 DevStr = FindDevice()
-                If (InStr(DevStr, "D410") <> 0) Then
+                If (InStr(DevStr, "D408") <> 0) Or (InStr(DevStr, "D350") <> 0) Then
                     SetMainFrmBtn()
                     TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(0)
                 Else
