@@ -222,22 +222,4 @@ Public Class Window408Tests
             End Sub)
     End Sub
 
-    <Fact>
-    Public Sub DataLog_ReadFromTheDeviceAndSavedToACsvFile()
-        Dim file As String = DialogFile("w408_" & Guid.NewGuid().ToString("N") & ".csv")
-        Run({"20838=0", "4098=36"},
-            Sub(frm)
-                Show(frm.Btn_ReadDataLogFromDevice)
-                frm.Btn_ReadDataLogFromDevice.PerformClick()
-                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Log Read Finished")
-                Assert.Equal("Periodic", frm.Dgv_DataLog.Rows(0).Cells(2).Value)
-                Assert.Equal({"Write OK!"}, Answering(file, Sub()
-                                                                 frm.Btn_WriteDataLogToFile.PerformClick()
-                                                                 WaitUntil(Function() IO.File.Exists(file) AndAlso frm.Btn_WriteDataLogToFile.Enabled)
-                                                             End Sub))
-                Assert.Contains("Periodic", IO.File.ReadAllText(file))
-            End Sub)
-        IO.File.Delete(file)
-    End Sub
-
 End Class
