@@ -119,7 +119,7 @@ Partial Public Class frmGlobalMain_408
 
     End Sub
     ''' <summary>
-    ''' Works like the scope version, but errors are shown in a message box when gblDebugMode is on.
+    ''' Works like the scope version, but errors are shown in a message box when EXCEPTION_MSG_PERMISSION is on.
     ''' </summary>
     Private Sub Clear_HarmonicTHDValues(ByVal channel As Integer)
         Dim ser As System.Windows.Forms.DataVisualization.Charting.Series
@@ -152,7 +152,7 @@ Partial Public Class frmGlobalMain_408
             ser.Points.Clear()
 
         Catch ex As Exception
-            If gblDebugMode = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/Clear_HarmonicTHDValues() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
