@@ -621,7 +621,7 @@ Partial Public Class frmGlobalMain_D650
         Catch ex As Exception
             ' Errors are shown only while ErDbgMsgShw_Flg is set. Otherwise they are dropped and
             ' the clock labels keep their previous text.
-            If MBVariable.ErDbgMsgShw_Flg = True Then
+            If MBVariable.EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show(ex.Message & vbNewLine & "frmGlobalMain_411\Read_RTC()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -643,10 +643,33 @@ Partial Public Class frmGlobalMain_D650
         Catch ex As Exception
             ' As in Read_RTC, errors are dropped unless ErDbgMsgShw_Flg is set, leaving the RPM
             ' label unchanged.
-            If MBVariable.ErDbgMsgShw_Flg = True Then
+            If MBVariable.EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show(ex.Message & vbNewLine & "frmGlobalMain_411\Read_RPM()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The general page's readings: fan speed.
+    ''' </summary>
+    Private Sub Read_MeasurmentsAndCounters()
+        Read_RPM()
+    End Sub
+
+    ''' <summary>
+    ''' The rectifier pages: measurements of rectifiers 1 to 4 and their average.
+    ''' </summary>
+    Private Sub Read_MeasurmentAndCounterFromRectifiers()
+        Read_MeasurmentsFromRectifier1()
+        Read_MeasurmentsFromRectifier2()
+        Read_MeasurmentsFromRectifier3()
+        Read_MeasurmentsFromRectifier4()
+        Read_MeasurmentsFromRectifierAvg()
+    End Sub
+
+    'Buttons made from the device file: the RTC button sets the device clock
+    Private Sub BtnGenFunctionality(ByVal sender As Object, ByVal e As EventArgs)
+        If CType(sender, Control).Name = "Btn_Cntrl_SET_RTC" Then WriteRTCtoDevice()
     End Sub
 
 #End Region

@@ -45,7 +45,7 @@ Partial Public Class frmGlobalMain_D650
                 End If
             Next
         Catch ex As Exception
-            If (MBVariable.frmErrSndMsgBoxBool) Then
+            If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                 MessageBox.Show("frmGlobalMain_411/FindCompSetEnable() -->" & vbCrLf & ex.Message,
                             MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -76,7 +76,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2004S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
                 End If
             End Try
@@ -100,7 +100,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2004S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -125,7 +125,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2004S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -151,7 +151,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2005S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -176,7 +176,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2005S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -203,7 +203,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2005S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -228,7 +228,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2004S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -254,7 +254,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2004S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -280,7 +280,7 @@ Partial Public Class frmGlobalMain_D650
                 MBVariable.SetMBVars(&H2004S, 1, 1)
                 RetMBData = MBVariable.Glb_WriteSingleRegister()
             Catch ex As Exception
-                If (MBVariable.frmErrSndMsgBoxBool) Then
+                If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                     MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information,
                            MBVariable.MsgBxPrgTitleStr)
                 End If
@@ -463,7 +463,7 @@ Partial Public Class frmGlobalMain_D650
 
 
         Catch ex As Exception
-            If (MBVariable.frmErrSndMsgBoxBool) Then
+            If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                 MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -543,7 +543,7 @@ Partial Public Class frmGlobalMain_D650
                 End If
             End With
         Catch ex As Exception
-            If (MBVariable.frmErrSndMsgBoxBool) Then
+            If (MBVariable.EXCEPTION_MSG_PERMISSION) Then
                 MessageBox.Show("ReadLngFromFile() --> " & vbCrLf & ex.Message, "Rainbow Plus",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If

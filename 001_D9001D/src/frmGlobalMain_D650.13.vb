@@ -111,7 +111,7 @@ Partial Public Class frmGlobalMain_D650
                 TlStrpLbl1_DataSts.Text = languageDict("Pleasechecktheconnection!")
             End If
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("WriteLngToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             SetPrgrssBrVal(False, 64, 32, 1, 0)
@@ -181,7 +181,7 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
 
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("DataBndAnIN() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
 
@@ -263,7 +263,7 @@ Partial Public Class frmGlobalMain_D650
             End Select
             Return tmp
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox(" SetUnitLblStr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             Return New String() {"???", "???"}
@@ -287,7 +287,7 @@ Partial Public Class frmGlobalMain_D650
             End Select
             Return TmpStr
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox(" CnvrtUnitToUnitStr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             Return "???"
@@ -299,7 +299,7 @@ Partial Public Class frmGlobalMain_D650
             Dim Psi As Double = Val * 14.503795
             Return Psi
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("CnvrtBarToPsi() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             Return 0.0
@@ -311,7 +311,7 @@ Partial Public Class frmGlobalMain_D650
             Dim Fhr As Double = (Val * 1.8) + 32.0
             Return Fhr
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("CnvrtCntToFhr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             Return 0.0
@@ -330,7 +330,7 @@ Partial Public Class frmGlobalMain_D650
             If Not Low Then FindIndexSetSenderTable(tmpDK_SndD650.CmbBx_InpTyp_Snd.SelectedItem.ToString, SndPgIxTmp)
             SetMaxValSndCntrl(SndPgIxTmp, tmpDK_SndD650)
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("DK_SenderD650_CmbBx_Snd_InpTyp_SelectedIndexChanged() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -371,7 +371,7 @@ Partial Public Class frmGlobalMain_D650
             cntrl.TrckBr_LowWarn_Snd.Minimum = TrckBr_Min + 1
             cntrl.TrckBr_LowAlrm_Snd.Minimum = TrckBr_Min
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("SetMaxValSndCntrl() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
 
@@ -401,7 +401,7 @@ Partial Public Class frmGlobalMain_D650
             Return TmpMinVal
 
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox(" MinValFnc() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             Return 0
@@ -435,7 +435,7 @@ Partial Public Class frmGlobalMain_D650
             TmpMaxVal = 110 * TmpMaxVal / 100
             Return TmpMaxVal
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox(" MaxValFnc() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             Return 3
@@ -462,7 +462,7 @@ Partial Public Class frmGlobalMain_D650
                 Next
             End If
         Catch ex As Exception
-            If ShowExceptionMsgBoxVar_GLB Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("MainFrmm/FindIndexSetSenderTable()-->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

@@ -88,9 +88,9 @@ Partial Public Class frmGlobalMain_D650
                     Index_out = 1 ' Temperature Series
             End Select
         Catch ex As Exception
-            ' The error box appears only when e_nLicenseFile is "0". Otherwise the error is
+            ' The error box appears only when EXCEPTION_MSG_PERMISSION is set. Otherwise the error is
             ' dropped and the value set so far is returned.
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("MainFrmm/FindSelectAnalogInputType() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -159,8 +159,8 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
             ' A failure partway leaves the earlier fields already overwritten and the later ones
-            ' unchanged. The message shows only when e_nLicenseFile is "0".
-            If e_nLicenseFile = "0" Then
+            ' unchanged. The message shows only when EXCEPTION_MSG_PERMISSION is set.
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd0Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -215,7 +215,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd1Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -270,7 +270,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd2Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -325,7 +325,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd3Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -379,7 +379,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd4Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -433,7 +433,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd5Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -486,7 +486,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd6Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -540,7 +540,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If e_nLicenseFile = "0" Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitSetCnfgSnd7Prm() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try

@@ -17,7 +17,7 @@ Partial Public Class frmGlobalMain_D650
     'This procedure converts a byte buffer to the equivalent string
     Private Function ChrToStr(ByVal ChrBuf() As Byte) As String
         ' Any failure returns an empty string, including a Nothing buffer. The message is shown
-        ' only when OptnTrace is set.
+        ' only when EXCEPTION_MSG_PERMISSION is set.
         Try
             Dim StrVal As String
             Dim I As Int32
@@ -30,7 +30,7 @@ Partial Public Class frmGlobalMain_D650
             Next I
             Return StrVal
         Catch ex As Exception
-            If OptnTrace = True Then MsgBox("ChrToStr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("ChrToStr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Return ""
         End Try
     End Function
@@ -125,7 +125,7 @@ Partial Public Class frmGlobalMain_D650
         Catch ex As Exception
             ' Errors are swallowed. The record may be left partly updated, with the fields
             ' assigned before the failure already changed, and the caller is not told.
-            If OptnTrace = True Then MsgBox("GetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("GetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -205,7 +205,7 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
             ' Errors are swallowed. Fields written before the failure keep their new values.
-            If OptnTrace = True Then MsgBox("GetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("GetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
             ' Errors are swallowed. The record may be partly updated.
-            If OptnTrace = True Then MsgBox("GetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("GetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -361,7 +361,7 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
             ' Errors are swallowed. The record may be partly updated.
-            If OptnTrace = True Then MsgBox("GetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("GetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -439,7 +439,7 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
             ' Errors are swallowed. The record may be partly updated.
-            If OptnTrace = True Then MsgBox("GetPageSnd5Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("GetPageSnd5Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -517,7 +517,7 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
             ' Errors are swallowed. The record may be partly updated.
-            If OptnTrace = True Then MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION = True Then MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 #End Region

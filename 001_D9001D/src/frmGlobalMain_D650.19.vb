@@ -15,13 +15,13 @@ Imports DK_MultiControls
 
 Namespace D9001D
 Partial Public Class frmGlobalMain_D650
+    Inherits Form
     ' JobList
-    Private JobList As IList(Of JobToDo)
+    Private JobList As IList(Of JobToDo) = New List(Of JobToDo)
     ' For DK411 Event log functionality
     Private D650_Counters As Counters
     'Measurement Values
     Private DK411_Measurments As Calculations
-    Inherits Form
 
     'DK411 DEVICE STRUCTURE 
 
@@ -77,7 +77,7 @@ Partial Public Class frmGlobalMain_D650
             Next i
 
             ' A short source array throws before this loop runs, so nothing is written to the
-            ' buffer. The error is shown only when DebugON is set.
+            ' buffer. The error is shown only when EXCEPTION_MSG_PERMISSION is set.
             For i = 0 To 63
                 TmpReg = IntToByte(ConfigParTable(i))
                 DK411_ConfigBuffer((WriteTableAddr) + 2 * i) = TmpReg(0)
@@ -86,7 +86,7 @@ Partial Public Class frmGlobalMain_D650
 
 
         Catch ex As Exception
-            If DebugON Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("InitGetCnfgSnd7Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -139,7 +139,7 @@ Partial Public Class frmGlobalMain_D650
 
 
         Catch ex As Exception
-            If DebugON Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("RevParseSndData() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             TmpUI16 = 0
@@ -163,7 +163,7 @@ Partial Public Class frmGlobalMain_D650
             Next
 
         Catch ex As Exception
-            If DebugON Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("FlushToChr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -189,7 +189,7 @@ Partial Public Class frmGlobalMain_D650
             Return tmpChrAr
 
         Catch ex As Exception
-            If DebugON Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MsgBox("StrToChr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             ' If any character's code does not fit in a byte, the result is an all-zero array of

@@ -54,8 +54,8 @@ Partial Public Class frmGlobalMain_D650
 
         Catch ex As Exception
             ' Any exception skips every remaining init step. The message is shown only when
-            ' EnablePrinting is set, otherwise the form opens partly initialised with no notice.
-            If EnablePrinting Then MessageBox.Show("frmGlobalMain_411/frmGlobalMain_411_Load()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' EXCEPTION_MSG_PERMISSION is set, otherwise the form opens partly initialised with no notice.
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_411/frmGlobalMain_411_Load()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -90,7 +90,7 @@ Partial Public Class frmGlobalMain_D650
             SetPnlButtonPro(Btn_Pnl_Up, MyBtnImg.UpBtnImg)
 
         Catch ex As Exception
-            If EnablePrinting Then MsgBox("InitPnlButton() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION Then MsgBox("InitPnlButton() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -104,12 +104,12 @@ Partial Public Class frmGlobalMain_D650
             PnlBtn.FlatAppearance.MouseDownBackColor = Color.Transparent
             PnlBtn.FlatAppearance.MouseOverBackColor = Color.Transparent
             ' Only the first image of the array is used; an empty array throws here and is
-            ' reported only when EnablePrinting is set.
+            ' reported only when EXCEPTION_MSG_PERMISSION is set.
             PnlBtn.BackgroundImage = PnlBtnImg(0)
             PnlBtn.BackgroundImageLayout = ImageLayout.Zoom
 
         Catch ex As Exception
-            If EnablePrinting Then MsgBox("SetPnlButtonPro() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            If EXCEPTION_MSG_PERMISSION Then MsgBox("SetPnlButtonPro() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -184,13 +184,13 @@ Partial Public Class frmGlobalMain_D650
         Try
             If sts Then
                 Select Case ConnectionDataPack.ConnectionType
-                    Case CommunicationProtocol.RS485
+                    Case ConnectionTypes.SCADA
                         PrgrsBrMaxVal = BlckCnt * Cfc
-                    Case CommunicationProtocol.RS232
+                    Case ConnectionTypes.SERIAL
                         PrgrsBrMaxVal = BlckCnt * Cfc
-                    Case CommunicationProtocol.GSM
+                    Case ConnectionTypes.TCPIP
                         PrgrsBrMaxVal = BlckCnt * Cfc
-                    Case CommunicationProtocol.USB
+                    Case ConnectionTypes.USB
                         TtByts = RegCnt * BlckCnt
                         If RdWr = 0 Then
                             MBVariable.UsbMaxDataSize = 28
@@ -245,23 +245,23 @@ Partial Public Class frmGlobalMain_D650
 
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.ReadOnly_EnableAll
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteOnly_EnableAll
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.ReadOnly_EnableOnlyReadFromDevice
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteOnly_EnableOnlyWriteToDevice
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.ReadWrite_EnableAll
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
@@ -359,9 +359,9 @@ Partial Public Class frmGlobalMain_D650
 
     Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Me.Tab_Scada.TabPages.Item(Me.Tab_Scada.SelectedIndex).Text = "Harmonics" Or Me.Tab_Scada.TabPages.Item(Me.Tab_Scada.SelectedIndex).Text = "Scope" Then
-            AddJob(CommandIDRequest.RequestTraces, 0, True)
+            AddJob(Jobs.ReadScopeAndTHD, 0, True)
         Else
-            RemoveJob(CommandIDRequest.RequestTraces)
+            RemoveJob(Jobs.ReadScopeAndTHD)
         End If
 
         Btn_ReadEventLogFromDevice.Location = New Point(Btn_ReadEventLogFromDevice.Location.X, (DtGrdVw_Event.Location.Y + DtGrdVw_Event.Height + RqstEvntScd))

@@ -283,13 +283,13 @@ Partial Public Class frmGlobalMain_D650
 
     Public Sub Remote_Connect()
         Select Case ConnectionDataPack.ConnectionType
-            Case Is = ConnectionType.Remote_TCP
+            Case Is = ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
-            Case Is = ConnectionType.Remote_USB
+            Case Is = ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case Is = ConnectionType.Remote_ScadaPack
+            Case Is = ConnectionTypes.SCADA
                 Remote_SCADA_Connect()
-            Case Is = ConnectionType.Remote_Serial
+            Case Is = ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
         If ConnectStatus And ConnectionDataPack.CancelMonitoring Then

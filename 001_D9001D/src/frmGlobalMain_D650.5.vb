@@ -13,11 +13,6 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_D650
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Besides scaling the "aMAXPWRCFGrct" time value, this constant is used as byte offset 10
-    ''' inside each 12-byte scheduler record, so changing it moves that read as well.
-    ''' </summary>
-    Public Const RqstEvntScd As Int32 = 10
 
     Private Sub WriteRTCtoDevice()
         Try

@@ -124,7 +124,7 @@ Partial Public Class frmGlobalMain_D650
 
     ''' <summary>
     ''' Refreshes only the unique ID and network IP controls from the buffer. Errors are shown only
-    ''' when GlobalDebugFlag is set and are otherwise ignored.
+    ''' when EXCEPTION_MSG_PERMISSION is set and are otherwise ignored.
     ''' </summary>
     Private Sub UpdateParametersGUIObjects_2(ByVal operation As Module_DKM_411.ParameterReadWriteOperation)
         Try
@@ -142,7 +142,7 @@ Partial Public Class frmGlobalMain_D650
                 Next
             End If
         Catch ex As Exception
-            If GlobalDebugFlag Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_411/UpdateParametersGUIObjects_2() -->" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

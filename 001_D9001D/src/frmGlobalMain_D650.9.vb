@@ -49,7 +49,7 @@ Partial Public Class frmGlobalMain_D650
         Dim tmpunit As String = ""
 
         Select Case tmpType
-            Case Module_DKM_411.MB411_CalcTypes.Volt
+            Case Module_DKM_411.MB411_CalcTypes.VOLTt
                 tmpunit = "V"
                 ' A ratio up to 100 shows volts in tenths, e.g. 2305 -> "230.5V". Anything larger
                 ' is shown in kV, with two low bits cleared up to ratio 10000 and three above it.
@@ -69,7 +69,7 @@ Partial Public Class frmGlobalMain_D650
                         TmpRound = 3
                     End If
                 End If
-            Case Module_DKM_411.MB411_CalcTypes.Current
+            Case Module_DKM_411.MB411_CalcTypes.CURRNTt
                 tmpunit = "A"
                 ' A ratio up to 100 shows tenths of amps. Up to 1000 the value is shown unscaled
                 ' with bit 0 cleared. Above that it is in kA, e.g. 1237 -> 1236 / 10000 ->
@@ -230,22 +230,22 @@ Partial Public Class frmGlobalMain_D650
                     TmpDevider = 0
                     TmpRound = 5
                 End If
-            Case Module_DKM_411.MB411_CalcTypes.Angel
+            Case Module_DKM_411.MB411_CalcTypes.COSt
                 ' Divided by 1000 and shown with a blank unit, e.g. 1500 -> "1.5 ".
                 tmpunit = " "
                 TmpDevider = 3
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.Frequency
+            Case Module_DKM_411.MB411_CalcTypes.FREQt
                 tmpunit = "Hz"
                 ' 5000 -> "50Hz". Double.ToString drops trailing zeros, so the number of decimals
                 ' shown varies with the value.
                 TmpDevider = 2
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.kWhours
+            Case Module_DKM_411.MB411_CalcTypes.HOURt
                 tmpunit = "Hr"
                 TmpDevider = 1
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.Temp
+            Case Module_DKM_411.MB411_CalcTypes.TEMPt
                 tmpunit = "°C"
                 If UseFahrenheit <> 0 Then
                     tmpunit = "°F"
@@ -254,23 +254,23 @@ Partial Public Class frmGlobalMain_D650
                 ' unscaled.
                 TmpDevider = 1
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.MBits
+            Case Module_DKM_411.MB411_CalcTypes.ONEDOTt
                 tmpunit = " "
                 TmpDevider = 1
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.DBits
+            Case Module_DKM_411.MB411_CalcTypes.ONEDWt
                 tmpunit = " "
                 TmpDevider = 0
                 TmpRound = 1
-            Case Module_DKM_411.MB411_CalcTypes.EnergywattHour
+            Case Module_DKM_411.MB411_CalcTypes.kWht
                 tmpunit = "kWh"
                 TmpDevider = 0
                 TmpRound = 1
-            Case Module_DKM_411.MB411_CalcTypes.EnergyvarHour
+            Case Module_DKM_411.MB411_CalcTypes.kVArht
                 tmpunit = "kVArh"
                 TmpDevider = 0
                 TmpRound = 1
-            Case Module_DKM_411.MB411_CalcTypes.PowerFactor
+            Case Module_DKM_411.MB411_CalcTypes.RATEt
                 ' Chr(37) is "%". Here the value is shown unscaled, whereas Convert_CalcType
                 ' divides it by 10.
                 tmpunit = Chr(37)
@@ -341,22 +341,22 @@ Partial Public Class frmGlobalMain_D650
         tmpType = Module_DKM_411.Calc_DisplayTypes(indx)
 
         Select Case tmpType
-            Case Module_DKM_411.MB411_CalcTypes.Volt
+            Case Module_DKM_411.MB411_CalcTypes.VOLTt
                 tmpunit = "V"
                 ' Always tenths of volts, whatever the voltage ratio, e.g. 2305 -> "230.5V".
                 TmpDevider = 1
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.VoltL1L2
+            Case Module_DKM_411.MB411_CalcTypes.VOLTt1
                 tmpunit = "V"
                 ' Shown as received, in whole volts.
                 TmpDevider = 0
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.VoltL1L2Sum
+            Case Module_DKM_411.MB411_CalcTypes.VOLTt2
                 tmpunit = "V"
                 ' Divided by 10000 but still labelled "V".
                 TmpDevider = 4
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.Current
+            Case Module_DKM_411.MB411_CalcTypes.CURRNTt
                 tmpunit = "A"
                 ' Same current ranges as Convert_CalcTypeWithType.
                 If CurrTrfRatio < 101 Then
@@ -509,19 +509,19 @@ Partial Public Class frmGlobalMain_D650
                     TmpDevider = 0
                     TmpRound = 5
                 End If
-            Case Module_DKM_411.MB411_CalcTypes.Angel
+            Case Module_DKM_411.MB411_CalcTypes.COSt
                 tmpunit = " "
                 TmpDevider = 3
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.Frequency
+            Case Module_DKM_411.MB411_CalcTypes.FREQt
                 tmpunit = "Hz"
                 TmpDevider = 2
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.kWhours
+            Case Module_DKM_411.MB411_CalcTypes.HOURt
                 tmpunit = "Hr"
                 TmpDevider = 1
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.Temp
+            Case Module_DKM_411.MB411_CalcTypes.TEMPt
                 tmpunit = "°C"
                 If UseFahrenheit <> 0 Then
                     tmpunit = "°F"
@@ -529,28 +529,28 @@ Partial Public Class frmGlobalMain_D650
                 ' Unscaled here, unlike the tenths used in Convert_CalcTypeWithType.
                 TmpDevider = 0
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.MBits
+            Case Module_DKM_411.MB411_CalcTypes.ONEDOTt
                 tmpunit = " "
                 TmpDevider = 1
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.DBits
+            Case Module_DKM_411.MB411_CalcTypes.ONEDWt
                 tmpunit = " "
                 TmpDevider = 0
                 TmpRound = 1
-            Case Module_DKM_411.MB411_CalcTypes.EnergywattHour
+            Case Module_DKM_411.MB411_CalcTypes.kWht
                 tmpunit = "kWh"
                 TmpDevider = 0
                 TmpRound = 1
-            Case Module_DKM_411.MB411_CalcTypes.EnergyvarHour
+            Case Module_DKM_411.MB411_CalcTypes.kVArht
                 tmpunit = "kVArh"
                 TmpDevider = 0
                 TmpRound = 1
-            Case Module_DKM_411.MB411_CalcTypes.PowerFactor
+            Case Module_DKM_411.MB411_CalcTypes.RATEt
                 tmpunit = Chr(37)
                 ' Tenths of a percent, e.g. 985 -> "98.5%".
                 TmpDevider = 1
                 TmpRound = 0
-            Case Module_DKM_411.MB411_CalcTypes.Bar
+            Case Module_DKM_411.MB411_CalcTypes.Press
                 tmpunit = "Bar"
                 ' Tenths of a bar, e.g. 25 -> "2.5Bar".
                 TmpDevider = 1
