@@ -127,7 +127,7 @@ Partial Public Class frmGlobalMain_D650
     
 #Region "***** Job Handy Code *****"
 
-    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs)
+    Private Sub Tmr_Scada_Tick(sender As Object, e As EventArgs) Handles Tmr_Scada.Tick
         Dim CurrentTmrState As Boolean
         ' Save timer state and disable timer
         CurrentTmrState = Tmr_Scada.Enabled
@@ -571,7 +571,7 @@ Partial Public Class frmGlobalMain_D650
 
 #Region "***** Save and Load Data Functions *****"
 
-    Private Sub Btn_WrToFile_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_WrToFile_Click(sender As Object, e As EventArgs) Handles Btn_WrToFile.Click
         Dim minDate As DateTime
         Dim file As System.IO.FileInfo
         'Take Parameters From Form
@@ -646,7 +646,7 @@ Partial Public Class frmGlobalMain_D650
         Return True
     End Function
 
-    Private Sub Btn_RdFrmFile_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_RdFrmFile_Click(sender As Object, e As EventArgs) Handles Btn_RdFrmFile.Click
 
         ' Each button's enabled state is saved, and every button is disabled while the dialog is
         ' open. The saved states are restored at the end and are changed only by a successful

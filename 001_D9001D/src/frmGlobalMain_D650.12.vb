@@ -428,7 +428,7 @@ Partial Public Class frmGlobalMain_D650
 
             If RdBtn_Cnfg_MdPcTm.Checked = True Then
                 ' A year before 2000 gives a negative value, and CType to UShort then throws an
-                ' OverflowException. The error is shown only when frmErrSndMsgBoxBool is set, and
+                ' OverflowException. The error is shown only when EXCEPTION_MSG_PERMISSION is set, and
                 ' nothing is written.
                 UShrtDtTmBuf(0) = CType(Now.Year - 2000, UShort)
                 UShrtDtTmBuf(1) = CType(Now.Month, UShort)

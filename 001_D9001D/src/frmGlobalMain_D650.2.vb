@@ -10,10 +10,10 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_D650
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents DelayTimer As System.Windows.Forms.Timer
-    Private WithEvents PollingTimer As System.Windows.Forms.Timer
+    Private WithEvents DelayTimer As System.Windows.Forms.Timer = New System.Windows.Forms.Timer
+    Private WithEvents PollingTimer As System.Windows.Forms.Timer = New System.Windows.Forms.Timer
 
-    Private Sub frmGlobalMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmGlobalMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Me.Dispose()
 
@@ -23,7 +23,7 @@ Partial Public Class frmGlobalMain_D650
     End Sub
 
 
-    Private Sub frmGlobalMain_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmGlobalMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
 

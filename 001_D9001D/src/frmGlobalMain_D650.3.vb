@@ -227,7 +227,7 @@ Partial Public Class frmGlobalMain_D650
         Next
     End Sub
 
-    Private Sub Btn_RdFrmDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_RdFrmDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RdFrmDev.Click
         Dim TmrEnabledLocal As Boolean = Tmr_Scada.Enabled
         Tmr_Scada.Enabled = False
         ReadFromDevice()
@@ -236,7 +236,7 @@ Partial Public Class frmGlobalMain_D650
 
     End Sub
 
-    Private Sub Btn_WrToDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_WrToDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WrToDev.Click
         Dim TmrEnabledLocal As Boolean = Tmr_Scada.Enabled
         Tmr_Scada.Enabled = False
         WriteToDevice()
@@ -277,7 +277,7 @@ Partial Public Class frmGlobalMain_D650
 
     End Sub
 
-    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Configuration.AfterSelect
         'Check for Childs of ROOT (Parent=null)
         Dim ChildTabCntrl As TabControl
         Dim ParentTabCntrl As TabControl
@@ -342,7 +342,7 @@ Partial Public Class frmGlobalMain_D650
         Return Nothing
     End Function
 
-    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Scada.AfterSelect
         Dim TB_Page As TabPage
         'Check for Childs of ROOT (Parent=null)
         If Me.TrVw_Scada.SelectedNode.Parent IsNot Nothing Then
@@ -357,7 +357,7 @@ Partial Public Class frmGlobalMain_D650
 
     End Sub
 
-    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_Scada.SelectedIndexChanged
         If Me.Tab_Scada.TabPages.Item(Me.Tab_Scada.SelectedIndex).Text = "Harmonics" Or Me.Tab_Scada.TabPages.Item(Me.Tab_Scada.SelectedIndex).Text = "Scope" Then
             AddJob(Jobs.ReadScopeAndTHD, 0, True)
         Else

@@ -337,7 +337,7 @@ Partial Public Class frmGlobalMain_D650
 #End Region
 
 #Region "SCADA METHODS"
-    Private Sub Main_TabLeft_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Main_TabLeft_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Main_TabLeft.SelectedIndexChanged
         CheckIfScadaPanelSelected()
     End Sub
 

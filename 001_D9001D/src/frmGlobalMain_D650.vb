@@ -15,6 +15,20 @@ Partial Public Class frmGlobalMain_D650
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
+    ''' Releases the designer's components (its timers among them) with the form.
+    ''' </summary>
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Friend WithEvents lets Handles clauses in other parts of this partial class bind to these
     ''' controls. Assigning a new instance to a field moves those handlers to the new control. The
     ''' Windows Forms designer manages these declarations and can rewrite them when the form is
@@ -173,7 +187,7 @@ Partial Public Class frmGlobalMain_D650
     Friend WithEvents Lbl_Temp_SensorTemp5678 As System.Windows.Forms.Label
 
     'Used when writing Config R/W Parameters File
-    Dim DK411_ConfigBuffer() As Byte
+    Dim DK411_ConfigBuffer(4354) As Byte
     ''' <summary>
     ''' At class level Dim is the same as Private. Each array stays Nothing until assigned or sized,
     ''' and reading Length before that throws NullReferenceException.
@@ -188,7 +202,7 @@ Partial Public Class frmGlobalMain_D650
     ' Arrays to keep the day names.
     Private Days() As String
     'Variables
-    Private ParameterControlsList As IList(Of Control)
+    Private ParameterControlsList As IList(Of Control) = New List(Of Control)
     ''' <summary>
     ''' These flags all start False, so any state they describe reads as "not yet" until code sets
     ''' it.
@@ -210,12 +224,12 @@ Partial Public Class frmGlobalMain_D650
     ''' A DataTable can belong to only one DataSet at a time. Adding a table that is already in
     ''' another DataSet's Tables collection throws ArgumentException.
     ''' </summary>
-    Private DT_Config As DataSet
+    Private DT_Config As DataSet = New DataSet
     Private DT_Tables As DataTable
     Private DT_GroupBoxes As DataTable
     Private DT_ParameterControls As DataTable
 
-    Private MainForm_ConfigurationTabs As List(Of TabControl)
+    Private MainForm_ConfigurationTabs As List(Of TabControl) = New List(Of TabControl)
 
     ''' <summary>
     ''' Declared on the form itself with the TabControl handler signature, this is not any tab
@@ -349,7 +363,7 @@ Partial Public Class frmGlobalMain_D650
     ''' <summary>
     ''' Like LngReadBufTmp, this buffer is a UShort array and stays Nothing until sized.
     ''' </summary>
-    Private LngWriteBufTmp() As UShort
+    Private LngWriteBufTmp(16383) As UShort
     '-------------------
     'Parameter Send Struct Definitions below
     Public CnfgSnd01Prm As ConfigStrctr.Snd01PrmStrctr  'Holds Datas of the send channel 0 and 1
@@ -376,9 +390,9 @@ Partial Public Class frmGlobalMain_D650
     Private Str411_EventCode() As String
     Private str411_Alarms() As String
     Private str411_Warnings() As String
-    Private strD650_Alarms() As String
-    Private strD651_Alarms() As String
-    Private strD650_RectifierAlarms() As String
+    Private strD650_Alarms() As String = Enumerable.Range(0, 256).Select(Function(n) CStr(n)).ToArray()
+    Private strD651_Alarms() As String = Enumerable.Range(0, 256).Select(Function(n) CStr(n)).ToArray()
+    Private strD650_RectifierAlarms() As String = Enumerable.Range(0, 16).Select(Function(n) CStr(n)).ToArray()
     Private strD650_InputAlarms() As String
     Private str411_InputAlarms() As String   ''''   DI functions
     Private str411_InputAlarmsEvent() As String   ''''   DI functions in eventlog
@@ -399,6 +413,6 @@ Partial Public Class frmGlobalMain_D650
     ''' <summary>
     ''' This is Private through Dim and stays Nothing until assigned.
     ''' </summary>
-    Dim blockIndices() As Integer
+    Dim blockIndices() As Integer = {}
 End Class
 End Namespace
