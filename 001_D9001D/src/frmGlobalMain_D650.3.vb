@@ -184,13 +184,13 @@ Partial Public Class frmGlobalMain_D650
         Try
             If sts Then
                 Select Case ConnectionDataPack.ConnectionType
-                    Case CommunicationProtocol.RS485
+                    Case ConnectionTypes.SCADA
                         PrgrsBrMaxVal = BlckCnt * Cfc
-                    Case CommunicationProtocol.RS232
+                    Case ConnectionTypes.SERIAL
                         PrgrsBrMaxVal = BlckCnt * Cfc
-                    Case CommunicationProtocol.GSM
+                    Case ConnectionTypes.TCPIP
                         PrgrsBrMaxVal = BlckCnt * Cfc
-                    Case CommunicationProtocol.USB
+                    Case ConnectionTypes.USB
                         TtByts = RegCnt * BlckCnt
                         If RdWr = 0 Then
                             MBVariable.UsbMaxDataSize = 28
@@ -227,7 +227,7 @@ Partial Public Class frmGlobalMain_D650
         Next
     End Sub
 
-    Private Sub Btn_RdFrmDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_RdFrmDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RdFrmDev.Click
         Dim TmrEnabledLocal As Boolean = Tmr_Scada.Enabled
         Tmr_Scada.Enabled = False
         ReadFromDevice()
@@ -236,7 +236,7 @@ Partial Public Class frmGlobalMain_D650
 
     End Sub
 
-    Private Sub Btn_WrToDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_WrToDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WrToDev.Click
         Dim TmrEnabledLocal As Boolean = Tmr_Scada.Enabled
         Tmr_Scada.Enabled = False
         WriteToDevice()
@@ -245,23 +245,23 @@ Partial Public Class frmGlobalMain_D650
 
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.ReadOnly_EnableAll
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteOnly_EnableAll
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.ReadOnly_EnableOnlyReadFromDevice
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WriteOnly_EnableOnlyWriteToDevice
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.ReadWrite_EnableAll
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True
@@ -277,7 +277,7 @@ Partial Public Class frmGlobalMain_D650
 
     End Sub
 
-    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Configuration.AfterSelect
         'Check for Childs of ROOT (Parent=null)
         Dim ChildTabCntrl As TabControl
         Dim ParentTabCntrl As TabControl
@@ -342,7 +342,7 @@ Partial Public Class frmGlobalMain_D650
         Return Nothing
     End Function
 
-    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Scada.AfterSelect
         Dim TB_Page As TabPage
         'Check for Childs of ROOT (Parent=null)
         If Me.TrVw_Scada.SelectedNode.Parent IsNot Nothing Then
@@ -357,11 +357,11 @@ Partial Public Class frmGlobalMain_D650
 
     End Sub
 
-    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_Scada.SelectedIndexChanged
         If Me.Tab_Scada.TabPages.Item(Me.Tab_Scada.SelectedIndex).Text = "Harmonics" Or Me.Tab_Scada.TabPages.Item(Me.Tab_Scada.SelectedIndex).Text = "Scope" Then
-            AddJob(CommandIDRequest.RequestTraces, 0, True)
+            AddJob(Jobs.ReadScopeAndTHD, 0, True)
         Else
-            RemoveJob(CommandIDRequest.RequestTraces)
+            RemoveJob(Jobs.ReadScopeAndTHD)
         End If
 
         Btn_ReadEventLogFromDevice.Location = New Point(Btn_ReadEventLogFromDevice.Location.X, (DtGrdVw_Event.Location.Y + DtGrdVw_Event.Height + RqstEvntScd))
