@@ -1065,6 +1065,7 @@ Module Module_DKM_411
         VOLTt1 = 16
         VOLTt2 = 17
         Pf = 18
+        LLVlt = 19
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes

@@ -11,9 +11,6 @@ Partial Public Class frmGlobalMain_DK70
     Public Event SelectedIndexChanged As TabControlEventHandler
 #End Region
 
-    Private WithEvents DelayTimer As System.Windows.Forms.Timer
-    Private WithEvents PollingTimer As System.Windows.Forms.Timer
-
     Private Sub frmGlobalMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing this form brings the connection form back into view.
         Me.Dispose()
@@ -233,14 +230,14 @@ Partial Public Class frmGlobalMain_DK70
                 Select Case ConnectionDataPack.ConnectionType
                     ' Ethernet sets no count, so the bar gets a Maximum of 0. For USB_RF_ASSCC, a
                     ' total of UsbMaxDataSize bytes or fewer also leaves it at 0.
-                    Case ConnectionTypeEnum.Ethernet
-                    Case ConnectionTypeEnum.RF
+                    Case ConnectionTypes.TCPIP
+                    Case ConnectionTypes.SERIAL
                         _ProgRssBrVal = BlckCnt * Cfc
-                    Case ConnectionTypeEnum.USB
+                    Case ConnectionTypes.SCADA
                         _ProgRssBrVal = BlckCnt * Cfc
-                    Case ConnectionTypeEnum.USB_RF
+                    Case ConnectionTypes.WEBSCADA
                         _ProgRssBrVal = BlckCnt * Cfc
-                    Case ConnectionTypeEnum.USB_RF_ASSCC
+                    Case ConnectionTypes.USB
                         _TotalByteCnt = RegCnt * BlckCnt
                         ' Each packet carries 28 data bytes when reading (RdWr = 0) and 26 when
                         ' writing. UsbMaxDataSize keeps the value set here after this call

@@ -335,7 +335,7 @@ Partial Public Class frmGlobalMain_DK70
 
         Select Case tmpType
             '
-            Case Module_DKM_411.MB411_CalcTypes.Volt
+            Case Module_DKM_411.MB411_CalcTypes.VOLTt
                 UnitStr = "V"
                 ' Up to ratio 100, the value is tenths of a volt. Above that it is shown in kV as
                 ' value / 10000, with the low 2 bits cleared up to ratio 10000 and 3 bits above.
@@ -355,7 +355,7 @@ Partial Public Class frmGlobalMain_DK70
                         DcplSt = 3
                     End If
                 End If
-            Case Module_DKM_411.MB411_CalcTypes.Curr
+            Case Module_DKM_411.MB411_CalcTypes.CURRNTt
                 UnitStr = "A"
                 ' Ratio up to 100 gives tenths of an amp. 101 to 1000 gives whole amps with bit 0
                 ' cleared. Above 1000 gives kA as value / 10000 with the low 2 bits cleared.
@@ -421,19 +421,19 @@ Partial Public Class frmGlobalMain_DK70
                     MeasureSt = 0
                     DcplSt = 5
                 End If
-            Case Module_DKM_411.MB411_CalcTypes.Null
+            Case Module_DKM_411.MB411_CalcTypes.COSt
                 UnitStr = " "
                 MeasureSt = 3
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Frq
+            Case Module_DKM_411.MB411_CalcTypes.FREQt
                 UnitStr = "Hz"
                 MeasureSt = 2
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Hr
+            Case Module_DKM_411.MB411_CalcTypes.HOURt
                 UnitStr = "Hr"
                 MeasureSt = 1
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Temp
+            Case Module_DKM_411.MB411_CalcTypes.TEMPt
                 UnitStr = "°C"
 
                 ' UseFahrenheit counts as True when non-zero. Only the unit text changes; the
@@ -442,11 +442,11 @@ Partial Public Class frmGlobalMain_DK70
 
                 MeasureSt = 1
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Rpm
+            Case Module_DKM_411.MB411_CalcTypes.ONEDOTt
                 UnitStr = " "
                 MeasureSt = 1
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Pcrc
+            Case Module_DKM_411.MB411_CalcTypes.ONEDWt
                 UnitStr = " "
                 MeasureSt = 0
                 DcplSt = 1
@@ -458,7 +458,7 @@ Partial Public Class frmGlobalMain_DK70
                 UnitStr = "kVArh"
                 MeasureSt = 0
                 DcplSt = 1
-            Case Module_DKM_411.MB411_CalcTypes.Perc
+            Case Module_DKM_411.MB411_CalcTypes.RATEt
                 UnitStr = "%"
                 MeasureSt = 0
                 DcplSt = 0
@@ -526,7 +526,7 @@ Partial Public Class frmGlobalMain_DK70
         tmpType = Module_DKM_411.Calc_DisplayTypes(indx)
         Select Case tmpType
             '
-            Case Module_DKM_411.MB411_CalcTypes.Volt
+            Case Module_DKM_411.MB411_CalcTypes.VOLTt
                 UnitStr = "V"
                 MeasureSt = 1
                 DcplSt = 0
@@ -534,7 +534,7 @@ Partial Public Class frmGlobalMain_DK70
                 UnitStr = "V"
                 MeasureSt = 0
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Curr
+            Case Module_DKM_411.MB411_CalcTypes.CURRNTt
                 UnitStr = "A"
                 If CurrTrfRatio < 101 Then
                     MeasureSt = 1
@@ -594,30 +594,30 @@ Partial Public Class frmGlobalMain_DK70
                     MeasureSt = 0
                     DcplSt = 5
                 End If
-            Case Module_DKM_411.MB411_CalcTypes.Null
+            Case Module_DKM_411.MB411_CalcTypes.COSt
                 UnitStr = " "
                 MeasureSt = 3
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Frq
+            Case Module_DKM_411.MB411_CalcTypes.FREQt
                 UnitStr = "Hz"
                 MeasureSt = 2
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Hr
+            Case Module_DKM_411.MB411_CalcTypes.HOURt
                 UnitStr = "Hr"
                 MeasureSt = 1
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Temp
+            Case Module_DKM_411.MB411_CalcTypes.TEMPt
                 UnitStr = "°C"
 
                 If UseFahrenheit Then UnitStr = "°F"
 
                 MeasureSt = 0
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Rpm
+            Case Module_DKM_411.MB411_CalcTypes.ONEDOTt
                 UnitStr = " "
                 MeasureSt = 1
                 DcplSt = 0
-            Case Module_DKM_411.MB411_CalcTypes.Pcrc
+            Case Module_DKM_411.MB411_CalcTypes.ONEDWt
                 UnitStr = " "
                 MeasureSt = 0
                 DcplSt = 1
@@ -629,7 +629,7 @@ Partial Public Class frmGlobalMain_DK70
                 UnitStr = "kVArh"
                 MeasureSt = 0
                 DcplSt = 1
-            Case Module_DKM_411.MB411_CalcTypes.Perc
+            Case Module_DKM_411.MB411_CalcTypes.RATEt
                 UnitStr = "%"
                 MeasureSt = 1
                 DcplSt = 0

@@ -330,9 +330,9 @@ Partial Public Class frmGlobalMain_DK70
                 Lbl_Time_Val_Sec.Text = MBRdRegBuf(6).ToString
             End If
         Catch ex As Exception
-            ' Errors are reported only when MBDebug is set. Otherwise they are swallowed and the
+            ' Errors are reported only when EXCEPTION_MSG_PERMISSION is set. Otherwise they are swallowed and the
             ' time labels keep their last values.
-            If MBDebug Then MessageBox.Show(ex.Message + vbNewLine + "frmGlobalMain_411\Read_RTC()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show(ex.Message + vbNewLine + "frmGlobalMain_411\Read_RTC()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>

@@ -104,17 +104,17 @@ Partial Public Class frmGlobalMain_DK70
                 ' pass.
                 If JobList(i).RemoveFlag = False Then
                     Select Case JobList(i).ID
-                        Case FrmDK70_Jobs.DKM_470_JOBS.POLLING
+                        Case Jobs.ReadScadaValues
                             Read_LcdPic()
                             Read_MeasurmentsAndCounters()
                             Read_IOStates()
                             Read_Alarms()
                             Read_RTC()
-                        Case FrmDK70_Jobs.DKM_470_JOBS.READ_EVENTS
+                        Case Jobs.ReadEvents
                             Read_EventsFromDevice()
-                        Case FrmDK70_Jobs.DKM_470_JOBS.READ_EVENTS
+                        Case Jobs.ReadEvents
 
-                        Case FrmDK70_Jobs.DKM_470_JOBS.SET_PARAMETERS
+                        Case Jobs.SetRTC
 
 
                     End Select
@@ -797,7 +797,7 @@ Partial Public Class frmGlobalMain_DK70
         Catch ex As Exception
 
 
-            If DEBUG_LOG = True Then MessageBox.Show("frmGlobalMain_411/SetRTCtoDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_411/SetRTCtoDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -825,7 +825,7 @@ Partial Public Class frmGlobalMain_DK70
 
         Catch ex As Exception
 
-            If DEBUG_LOG = True Then MessageBox.Show("frmGlobalMain_411/ConvBytesToInt() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_411/ConvBytesToInt() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -864,7 +864,7 @@ Partial Public Class frmGlobalMain_DK70
                 End If
             Next
         Catch ex As Exception
-            If DEBUG_LOG = True Then MessageBox.Show("frmGlobalMain_411/FindCompSetEnable() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_411/FindCompSetEnable() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

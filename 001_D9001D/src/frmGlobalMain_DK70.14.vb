@@ -434,6 +434,40 @@ GoSkp:
         SetRTC = 7
     End Enum
 
+    'Positions in Module_DKM_411.Calc_DisplayTypes that Convert_CalcType reads the display type from
+    Private Enum ConvUintType As Integer
+        Volt = 0
+        Volt_L2N = 1
+        Volt_L3N = 2
+        Volt_L1L2 = 3
+        Volt_L2L3 = 4
+        Volt_L3L1 = 5
+        Current = 6
+        Current_L2 = 7
+        Current_L3 = 8
+        kAmpere = 9
+        kWatt = 10
+        kWatt_L2 = 11
+        kWatt_L3 = 12
+        kWatt_Tot = 13
+        kVAr = 14
+        kVAr_L2 = 15
+        kVAr_L3 = 16
+        kVAr_Tot = 17
+        kVA = 18
+        kVA_L2 = 19
+        kVA_L3 = 20
+        kVA_Tot = 21
+        Cos = 22
+        Cos_L2 = 23
+        Cos_L3 = 24
+        Cos_Tot = 25
+        Hertz = 26
+        Temperatur = 27
+        Value_dig1 = 28
+        Bar = 96
+    End Enum
+
     Private Enum ReadWriteButtonsState As Integer
         ReadAvaible = 0
         WriteAvaible = 1

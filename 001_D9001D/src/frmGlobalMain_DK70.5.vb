@@ -10,8 +10,8 @@ Partial Public Class frmGlobalMain_DK70
 
 
     Private Sub EngageAllConfigutaionTabs(ByVal state As Boolean)
-        For Each tab In MainForm_ConfigurationTabs
-            tab.Enabled = state
+        For Each tb As TabControl In MainForm_ConfigurationTabs
+            tb.Enabled = state
         Next
     End Sub
     Private Sub Btn_RdFrmDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RdFrmDev.Click
@@ -26,12 +26,12 @@ Partial Public Class frmGlobalMain_DK70
 
     End Sub
     ''' <summary>
-    ''' Only DeviceWrongType sets buttons to False; every other state only sets them to True, so a
+    ''' Only AllDisable sets buttons to False; every other state only sets them to True, so a
     ''' button enabled by an earlier call stays enabled.
     ''' </summary>
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.DeviceConnected
+            Case ReadWriteButtonsState.JustRead
 
                 ' AllDisable never recurses, so this call always returns; the buttons set after it
                 ' override whatever AllDisable set.
@@ -39,33 +39,33 @@ Partial Public Class frmGlobalMain_DK70
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
 
-            Case ReadWriteButtonsState.DeviceDisconnected
+            Case ReadWriteButtonsState.JustWrite
 
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
 
+            Case ReadWriteButtonsState.ReadAvaible
+
+                Btn_RdFrmDev.Enabled = True
+                Btn_RdFrmFile.Enabled = True
+
+            Case ReadWriteButtonsState.WriteAvaible
+
+                Btn_WrToDev.Enabled = True
+                Btn_WrToFile.Enabled = True
+                FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
+
+            Case ReadWriteButtonsState.AllAvaible
+
+                Btn_RdFrmDev.Enabled = True
+                Btn_RdFrmFile.Enabled = True
+                Btn_WrToDev.Enabled = True
+                Btn_WrToFile.Enabled = True
+                FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
+
             Case ReadWriteButtonsState.AllDisable
-
-                Btn_RdFrmDev.Enabled = True
-                Btn_RdFrmFile.Enabled = True
-
-            Case ReadWriteButtonsState.AllEnable
-
-                Btn_WrToDev.Enabled = True
-                Btn_WrToFile.Enabled = True
-                FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-
-            Case ReadWriteButtonsState.NoDevcieConnection_NoFileLoaded
-
-                Btn_RdFrmDev.Enabled = True
-                Btn_RdFrmFile.Enabled = True
-                Btn_WrToDev.Enabled = True
-                Btn_WrToFile.Enabled = True
-                FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-
-            Case ReadWriteButtonsState.DeviceWrongType
 
                 Btn_RdFrmDev.Enabled = False
                 Btn_RdFrmFile.Enabled = False

@@ -63,6 +63,11 @@ Partial Public Class frmGlobalMain_DK70
         Return DKButton
     End Function
 
+    'Buttons made from the device file: the RTC button sets the device clock
+    Private Sub BtnFncClick(ByVal sender As Object, ByVal e As EventArgs)
+        If CType(sender, Control).Name = "Btn_Cntrl_SET_RTC" Then WriteRTCtoDevice()
+    End Sub
+
     '=============================================================================
     ' DK_MaskedBoxControl
     '=============================================================================
@@ -291,10 +296,10 @@ Partial Public Class frmGlobalMain_DK70
 
     Public Sub Remote_Connect()
         Select Case MBVariable.ConnectionDataPack.ConnectionType
-            Case typConnectionType.TCP_DIRECT : Remote_TCP_Connect()
-            Case typConnectionType.USB_DIRECT : Remote_USB_Connect()
-            Case typConnectionType.SERIAL_SCADA : Remote_SCADA_Connect()
-            Case typConnectionType.SERIAL : Remote_Serial_Connect()
+            Case ConnectionTypes.TCPIP : Remote_TCP_Connect()
+            Case ConnectionTypes.USB : Remote_USB_Connect()
+            Case ConnectionTypes.SCADA : Remote_SCADA_Connect()
+            Case ConnectionTypes.SERIAL : Remote_Serial_Connect()
         End Select
 
         ' The read and file buttons are enabled here only once per connect, because
