@@ -157,7 +157,7 @@ Partial Public Class frmGlobalMain_DK70
         msg = msg + languageDict("Msg4") + vbCrLf
         msg = msg + languageDict("Msg5") + vbCrLf
         If MessageBox.Show(msg, languageDict("Warning") + "!", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-            SendBootCommandDK45MK2()
+            SendBootCommandDK70()
             ' Success is read from UsbBufWrSucces rather than a return value. Scanning is turned
             ' off only when the command went out.
             If UsbBufWrSucces Then

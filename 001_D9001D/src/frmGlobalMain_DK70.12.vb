@@ -280,7 +280,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim Mask As UInteger = CType(1, UInteger)
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (Value And Mask) > 0 Then
                 Result(CNTR) = i
                 CNTR += 1
@@ -289,7 +289,7 @@ Partial Public Class frmGlobalMain_DK70
         Next
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (Value2 And Mask) > 0 Then
                 Result(CNTR) = i + 32
                 CNTR += 1
@@ -312,7 +312,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim Mask As UInteger = CType(1, UInteger)
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (val And Mask) > 0 Then
                 Result(CNTR) = i
                 CNTR += 1
@@ -352,7 +352,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim Mask As UInteger = CType(1, UInteger)
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (val And Mask) > 0 Then
                 Return i
             End If
@@ -693,7 +693,7 @@ Partial Public Class frmGlobalMain_DK70
     ''' checksum equals the recomputed sum and the first header word is &amp;HDC70. Bytes after the
     ''' checksum are ignored.
     ''' </summary>
-    Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf As Byte()) As Boolean
+    Public Shared Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf As Byte()) As Boolean
         PrmtrsLoadToPrm = False
         Dim binreader As BinaryReader
         Dim fstrm As FileStream
@@ -766,6 +766,13 @@ Partial Public Class frmGlobalMain_DK70
 
     Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
     End Sub
 
 

@@ -166,9 +166,17 @@ Partial Public Class frmMainConnection
                     workOfflineDKM411 = False
                 End If
 
-            Case 56390, 56432
+            Case 56390
 
                 If ReadPrmFromFileDKM(fileNamePath, DK411_ConfigBufferOffline) Then
+                    workOfflineDKM411 = True
+                Else
+                    workOfflineDKM411 = False
+                End If
+
+            Case 56432
+
+                If frmGlobalMain_DK70.PrmtrsLoadToPrm(fileNamePath, MBRdRegBuffByte) Then
                     workOfflineDKM411 = True
                 Else
                     workOfflineDKM411 = False
