@@ -1065,7 +1065,19 @@ Module Module_DKM_411
         VOLTt1 = 16
         VOLTt2 = 17
         Pf = 18
-        LLVlt = 19
+        ChnkWht = 19
+        ChnkVArht = 20
+        MVolt = 29
+        RMSVolt = 30
+        kWin = 31
+        kVAin = 32
+        kVArin = 33
+        kWA = 34
+        kVAA = 35
+        kVArA = 36
+        kWhSgn = 37
+        kVArSgn = 38
+        LLVlt = 39
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes

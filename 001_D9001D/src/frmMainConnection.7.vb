@@ -158,17 +158,9 @@ Partial Public Class frmMainConnection
 
             Case 53776
 
-            Case 54289
+            Case 54289, 56390
 
                 If ReadPrmFromFileDKM411(fileNamePath, DK411_ConfigBufferOffline) Then
-                    workOfflineDKM411 = True
-                Else
-                    workOfflineDKM411 = False
-                End If
-
-            Case 56390
-
-                If ReadPrmFromFileDKM(fileNamePath, DK411_ConfigBufferOffline) Then
                     workOfflineDKM411 = True
                 Else
                     workOfflineDKM411 = False
