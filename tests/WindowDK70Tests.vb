@@ -147,6 +147,7 @@ Public Class WindowDK70Tests
     Public Sub Counters_EachResetWritesItsBitOnceConfirmed()
         Run({},
             Sub(frm)
+                frm.Tmr_Scada.Stop()   ' its polls would otherwise run inside the confirmations' message loops
                 Dim services As New List(Of UShort)
                 For Each b As Button In {frm.Btn_Counters_ServA_Reset, frm.Btn_Counters_ServB_Reset, frm.Btn_Counters_ServC_Reset, frm.Btn_Counters_ServD_Reset, frm.Btn_Counters_ServE_Reset, frm.Btn_Counters_ServicesAll_Reset}
                     Assert.Single(Answering("", Sub() Click(b)))
@@ -166,6 +167,7 @@ Public Class WindowDK70Tests
     Public Sub Counters_ACancelledResetWritesNothing()
         Run({},
             Sub(frm)
+                frm.Tmr_Scada.Stop()
                 Dim said As List(Of String) = MessagesDuring(Sub() Click(frm.Btn_Counters_ServicesAll_Reset))
                 Assert.Equal({"All Services Counter Reset"}, said)
                 Assert.Equal(0US, Register(8197))
