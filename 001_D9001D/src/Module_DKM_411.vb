@@ -1077,6 +1077,7 @@ Module Module_DKM_411
         kVArA = 36
         kWhSgn = 37
         kVArSgn = 38
+        LLVlt = 39
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes

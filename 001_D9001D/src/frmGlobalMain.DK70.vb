@@ -11,9 +11,6 @@ Partial Public Class frmGlobalMain_DK70
     Public Event SelectedIndexChanged As TabControlEventHandler
 #End Region
 
-    Private WithEvents DelayTimer As System.Windows.Forms.Timer
-    Private WithEvents PollingTimer As System.Windows.Forms.Timer
-
     Private Sub frmGlobalMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing this form brings the connection form back into view.
         Me.Dispose()
@@ -160,7 +157,7 @@ Partial Public Class frmGlobalMain_DK70
         msg = msg + languageDict("Msg4") + vbCrLf
         msg = msg + languageDict("Msg5") + vbCrLf
         If MessageBox.Show(msg, languageDict("Warning") + "!", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-            SendBootCommandDK45MK2()
+            SendBootCommandDK70()
             ' Success is read from UsbBufWrSucces rather than a return value. Scanning is turned
             ' off only when the command went out.
             If UsbBufWrSucces Then
@@ -233,14 +230,14 @@ Partial Public Class frmGlobalMain_DK70
                 Select Case ConnectionDataPack.ConnectionType
                     ' Ethernet sets no count, so the bar gets a Maximum of 0. For USB_RF_ASSCC, a
                     ' total of UsbMaxDataSize bytes or fewer also leaves it at 0.
-                    Case ConnectionTypeEnum.Ethernet
-                    Case ConnectionTypeEnum.RF
+                    Case ConnectionTypes.TCPIP
+                    Case ConnectionTypes.SERIAL
                         _ProgRssBrVal = BlckCnt * Cfc
-                    Case ConnectionTypeEnum.USB
+                    Case ConnectionTypes.SCADA
                         _ProgRssBrVal = BlckCnt * Cfc
-                    Case ConnectionTypeEnum.USB_RF
+                    Case ConnectionTypes.WEBSCADA
                         _ProgRssBrVal = BlckCnt * Cfc
-                    Case ConnectionTypeEnum.USB_RF_ASSCC
+                    Case ConnectionTypes.USB
                         _TotalByteCnt = RegCnt * BlckCnt
                         ' Each packet carries 28 data bytes when reading (RdWr = 0) and 26 when
                         ' writing. UsbMaxDataSize keeps the value set here after this call

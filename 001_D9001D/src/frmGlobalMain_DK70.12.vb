@@ -104,17 +104,17 @@ Partial Public Class frmGlobalMain_DK70
                 ' pass.
                 If JobList(i).RemoveFlag = False Then
                     Select Case JobList(i).ID
-                        Case FrmDK70_Jobs.DKM_470_JOBS.POLLING
+                        Case Jobs.ReadScadaValues
                             Read_LcdPic()
                             Read_MeasurmentsAndCounters()
                             Read_IOStates()
                             Read_Alarms()
                             Read_RTC()
-                        Case FrmDK70_Jobs.DKM_470_JOBS.READ_EVENTS
+                        Case Jobs.ReadEvents
                             Read_EventsFromDevice()
-                        Case FrmDK70_Jobs.DKM_470_JOBS.READ_EVENTS
+                        Case Jobs.ReadEvents
 
-                        Case FrmDK70_Jobs.DKM_470_JOBS.SET_PARAMETERS
+                        Case Jobs.SetRTC
 
 
                     End Select
@@ -280,7 +280,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim Mask As UInteger = CType(1, UInteger)
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (Value And Mask) > 0 Then
                 Result(CNTR) = i
                 CNTR += 1
@@ -289,7 +289,7 @@ Partial Public Class frmGlobalMain_DK70
         Next
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (Value2 And Mask) > 0 Then
                 Result(CNTR) = i + 32
                 CNTR += 1
@@ -312,7 +312,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim Mask As UInteger = CType(1, UInteger)
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (val And Mask) > 0 Then
                 Result(CNTR) = i
                 CNTR += 1
@@ -352,7 +352,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim Mask As UInteger = CType(1, UInteger)
 
         For i As Integer = 0 To 31
-            Mask = CType(1 << i, UInteger)
+            Mask = 1UI << i
             If (val And Mask) > 0 Then
                 Return i
             End If
@@ -693,7 +693,7 @@ Partial Public Class frmGlobalMain_DK70
     ''' checksum equals the recomputed sum and the first header word is &amp;HDC70. Bytes after the
     ''' checksum are ignored.
     ''' </summary>
-    Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf As Byte()) As Boolean
+    Public Shared Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf As Byte()) As Boolean
         PrmtrsLoadToPrm = False
         Dim binreader As BinaryReader
         Dim fstrm As FileStream
@@ -768,6 +768,13 @@ Partial Public Class frmGlobalMain_DK70
         AboutFrm.ShowDialog()
     End Sub
 
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
+    End Sub
+
 
 
     '#########################################################
@@ -797,7 +804,7 @@ Partial Public Class frmGlobalMain_DK70
         Catch ex As Exception
 
 
-            If DEBUG_LOG = True Then MessageBox.Show("frmGlobalMain_411/SetRTCtoDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_411/SetRTCtoDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -825,7 +832,7 @@ Partial Public Class frmGlobalMain_DK70
 
         Catch ex As Exception
 
-            If DEBUG_LOG = True Then MessageBox.Show("frmGlobalMain_411/ConvBytesToInt() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_411/ConvBytesToInt() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -864,7 +871,7 @@ Partial Public Class frmGlobalMain_DK70
                 End If
             Next
         Catch ex As Exception
-            If DEBUG_LOG = True Then MessageBox.Show("frmGlobalMain_411/FindCompSetEnable() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION = True Then MessageBox.Show("frmGlobalMain_411/FindCompSetEnable() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -168,7 +168,7 @@ Partial Public Class frmMainConnection
 
             Case 56432
 
-                If ReadPrmFromFileDKM(fileNamePath, DK411_ConfigBufferOffline) Then
+                If frmGlobalMain_DK70.PrmtrsLoadToPrm(fileNamePath, MBRdRegBuffByte) Then
                     workOfflineDKM411 = True
                 Else
                     workOfflineDKM411 = False
