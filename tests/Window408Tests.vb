@@ -142,6 +142,7 @@ Public Class Window408Tests
     Public Sub Counters_SetAValue_ResetTheMinimumAndMaximum()
         Run({},
             Sub(frm)
+                frm.Tmr_Scada.Stop()   ' its polls would otherwise run inside the confirmations' message loops
                 Show(frm.Btn_Counters_kWImp1_Set)
                 Assert.Equal({"Counter Value Succesfully Updated"}, Answering("1234", Sub() frm.Btn_Counters_kWImp1_Set.PerformClick()))
                 Assert.Equal({12340US, 0US, 43690US}, {Register(4096), Register(4097), Register(&H4008)})
@@ -150,7 +151,8 @@ Public Class Window408Tests
                              Answering(Nothing, Sub() frm.Btn_Reset_MinCounters.PerformClick()))
                 Assert.Equal(106US, Register(&H4003))
                 Show(frm.Btn_Reset_MaxCounters)
-                Answering(Nothing, Sub() frm.Btn_Reset_MaxCounters.PerformClick())
+                Assert.Equal({"This Action will reset Maximum values, Are you sure?", "All Counters Succesfully Reset"},
+                             Answering(Nothing, Sub() frm.Btn_Reset_MaxCounters.PerformClick()))
                 Assert.Equal(121US, Register(&H4003))
             End Sub)
     End Sub
