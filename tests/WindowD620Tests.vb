@@ -20,6 +20,7 @@ Public Class WindowD620Tests
     Public Sub Monitoring_TheTimerShowsTheDevicesReadingsAndTheTreeSwitchesPages()
         Run({"10927=1500", "11204=53512", "10373=1", "10504=5", "5124=12"},
             Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 0   ' the window opens on the left page used last (D411_Selected_Page)
                 WaitUntil(Function() frm.Lbl_Gnrl_Rpm_Val.Text = "1500")
                 Assert.Equal("1500", frm.Lbl_Gnrl_Rpm_Val.Text)
                 Assert.Equal("53.51V", frm.Lbl_Rec1_Val_V_Vout.Text)
