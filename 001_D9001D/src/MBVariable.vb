@@ -22,6 +22,8 @@ Partial Module MBVariable
 
     Public FrmLogo As New frmLogo
     Public Const EXCEPTION_MSG_PERMISSION As Boolean = False
+    ''' <summary>The index a search gives back when it finds nothing.</summary>
+    Public Const CNST_MinusOne As Integer = -1
     Public TCP_Version_33 As Boolean = False
 
     ''' <summary>

@@ -130,7 +130,7 @@ Partial Public Class MainFrm_D470
         Try
             ' Any exception from the lookup or the cast is swallowed, and the button keeps its
             ' previous image.
-            Btn_Pnl_Down.BackgroundImage = CType(DownBtnImg.Item(1), System.Drawing.Image)
+            Btn_Pnl_Down.BackgroundImage = CType(MyBtnImg.DownBtnImg(1), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -141,7 +141,7 @@ Partial Public Class MainFrm_D470
 
     Private Sub Btn_Pnl_Down_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Down.MouseUp
         Try
-            Btn_Pnl_Down.BackgroundImage = CType(DownBtnImg.Item(0), System.Drawing.Image)
+            Btn_Pnl_Down.BackgroundImage = CType(MyBtnImg.DownBtnImg(0), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -161,7 +161,7 @@ Partial Public Class MainFrm_D470
     Private Sub Btn_Pnl_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseDown
 
         Try
-            Btn_Pnl_Left.BackgroundImage = CType(MenuMnsBtnImg.Item(1), System.Drawing.Image)
+            Btn_Pnl_Left.BackgroundImage = CType(MyBtnImg.MenuMnsBtnImg(1), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -173,7 +173,7 @@ Partial Public Class MainFrm_D470
     Private Sub Btn_Pnl_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseUp
 
         Try
-            Btn_Pnl_Left.BackgroundImage = CType(MenuMnsBtnImg.Item(0), System.Drawing.Image)
+            Btn_Pnl_Left.BackgroundImage = CType(MyBtnImg.MenuMnsBtnImg(0), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -191,7 +191,7 @@ Partial Public Class MainFrm_D470
     Private Sub Btn_Pnl_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseDown
 
         Try
-            Btn_Pnl_Right.BackgroundImage = CType(MenuPlsBtnImg.Item(1), System.Drawing.Image)
+            Btn_Pnl_Right.BackgroundImage = CType(MyBtnImg.MenuPlsBtnImg(1), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -202,7 +202,7 @@ Partial Public Class MainFrm_D470
 
     Private Sub Btn_Pnl_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseUp
         Try
-            Btn_Pnl_Right.BackgroundImage = CType(MenuPlsBtnImg.Item(0), System.Drawing.Image)
+            Btn_Pnl_Right.BackgroundImage = CType(MyBtnImg.MenuPlsBtnImg(0), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -219,7 +219,7 @@ Partial Public Class MainFrm_D470
     Private Sub Btn_Pnl_Up_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseDown
         Try
 
-            Btn_Pnl_Up.BackgroundImage = CType(UpBtnImg.Item(1), System.Drawing.Image)
+            Btn_Pnl_Up.BackgroundImage = CType(MyBtnImg.UpBtnImg(1), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -230,7 +230,7 @@ Partial Public Class MainFrm_D470
     Private Sub Btn_Pnl_Up_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseUp
         Try
 
-            Btn_Pnl_Up.BackgroundImage = CType(UpBtnImg.Item(0), System.Drawing.Image)
+            Btn_Pnl_Up.BackgroundImage = CType(MyBtnImg.UpBtnImg(0), System.Drawing.Image)
 
         Catch ex As Exception
 
@@ -294,9 +294,9 @@ Partial Public Class MainFrm_D470
             int_OnOff = DevLedSts(11)
 
             If int_OnOff = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg.Item(1), System.Drawing.Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(1), System.Drawing.Image)
             Else
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg.Item(3), System.Drawing.Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(3), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -314,9 +314,9 @@ Partial Public Class MainFrm_D470
             int_OnOff = DevLedSts(11)
 
             If int_OnOff = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg.Item(0), System.Drawing.Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(0), System.Drawing.Image)
             Else
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg.Item(2), System.Drawing.Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(2), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -341,9 +341,9 @@ Partial Public Class MainFrm_D470
             int_OnOff = DevLedSts(9)
 
             If int_OnOff = 0 Then
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg.Item(1), System.Drawing.Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(1), System.Drawing.Image)
             Else
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg.Item(3), System.Drawing.Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(3), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -360,9 +360,9 @@ Partial Public Class MainFrm_D470
 
 
             If int_OnOff = 0 Then
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg.Item(0), System.Drawing.Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(0), System.Drawing.Image)
             Else
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg.Item(2), System.Drawing.Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(2), System.Drawing.Image)
             End If
 
 

@@ -222,7 +222,7 @@ Partial Public Class MainFrm_D470
         DelayTimer.Enabled = False
 
     End Sub
-    Private Sub DelayTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DelayTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DelayTimer.Tick
         ' The wait loop ends when the count reaches 0. This handler also disables the timer once
         ' the count drops below 0.
         DelayCount -= 1
@@ -232,7 +232,7 @@ Partial Public Class MainFrm_D470
         End If
     End Sub
 
-    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
         Dim DevStatus As Byte
         ' When bool_ScadaDataCancel is False, DevStatus keeps its default of 0 and takes the 1200
         ' ms branch below.

@@ -23,7 +23,6 @@ Partial Public Class MainFrm_D470
     Public RequestPending As Boolean
     Public RequestType As Integer
 
-    Private Const GnrlSer2TimeCntrRst As Int32 = 32
     Private CounterSetAddr As UInt16
     Private CounterSetVal   As UInt32
 

@@ -71,8 +71,8 @@ Partial Public Class MainFrm_D470
                 ' Device type 1 shows the first 12 inputs with the on-board state texts and
                 ' colours, and inputs 12 to 43 with the extended ones.
                 If irow < 12 Then
-                    ScadaInputControlState(irow + 1).Text = ModBusRam.DigInStsStrGALDEVIO470(DigINSts(irow))
-                    ScadaInputControlState(irow + 1).BackColor = ModBusRam.DigInStsColorGALDEVIO470(DigINSts(irow))
+                    ScadaInputControlState(irow + 1).Text = ModBusRam.DigINStsStr(DigINSts(irow))
+                    ScadaInputControlState(irow + 1).BackColor = ModBusRam.DigINStsColor(DigINSts(irow))
                 Else
                     ScadaInputControlState(irow + 1).Text = ModBusRam.ExtDigIn_State_String(DigINSts(irow))
                     ScadaInputControlState(irow + 1).BackColor = ModBusRam.ExtDigIn_State_Color(DigINSts(irow))
@@ -83,8 +83,8 @@ Partial Public Class MainFrm_D470
                 ' 44. State labels 9 to 12 are not updated here, and inputs 40 to 43 get no state
                 ' shown.
                 If irow < 8 Then
-                    ScadaInputControlState(irow + 1).Text = ModBusRam.DigInStsStrGALDEVIO470(DigINSts(irow))
-                    ScadaInputControlState(irow + 1).BackColor = ModBusRam.DigInStsColorGALDEVIO470(DigINSts(irow))
+                    ScadaInputControlState(irow + 1).Text = ModBusRam.DigINStsStr(DigINSts(irow))
+                    ScadaInputControlState(irow + 1).BackColor = ModBusRam.DigINStsColor(DigINSts(irow))
                 ElseIf irow < 40 Then
                     ScadaInputControlState(irow + 1 + 4).Text = ModBusRam.ExtDigIn_State_String(DigINSts(irow))
                     ScadaInputControlState(irow + 1 + 4).BackColor = ModBusRam.ExtDigIn_State_Color(DigINSts(irow))
@@ -117,7 +117,7 @@ Partial Public Class MainFrm_D470
             End Select
             '--------------------------------------------------------------------------------------------------------------
         Else
-            SCADAINSTR &= ModBusRam.DigINDefStrGALDEVIO470(InPrm.InpFunc).ToString.Trim
+            SCADAINSTR &= ModBusRam.DigINDefStr(InPrm.InpFunc).ToString.Trim
         End If
 
         Return SCADAINSTR
@@ -201,7 +201,7 @@ Partial Public Class MainFrm_D470
             If (InPrm.InpFunc = 0) Then
                 ALMSTR &= DigitalInputNames(tmpInputNo)
             Else
-                ALMSTR &= ModBusRam.DigINDefStrGALDEVIO470(InPrm.InpFunc).ToString.Trim
+                ALMSTR &= ModBusRam.DigINDefStr(InPrm.InpFunc).ToString.Trim
             End If
             Return ALMSTR
         Catch ex As Exception
@@ -324,35 +324,35 @@ Partial Public Class MainFrm_D470
         trcBar.Value = defVal
         ' An unlisted display type updates the TrackBar but leaves the up-down box unchanged.
         Select Case DisplayType
-            Case ModBusRam.D700SynchronizationDisplayType.SyncTimeDisplay
+            Case ModBusRam.D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
 
-            Case ModBusRam.D700SynchronizationDisplayType.SyncVoltageDisplay
+            Case ModBusRam.D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 nmUpDown.Minimum = minVal / 10D
                 nmUpDown.Maximum = maxVal / 10D
                 nmUpDown.Value = defVal / 10D
                 nmUpDown.Increment = 0.1D
 
-            Case ModBusRam.D700SynchronizationDisplayType.SyncRadianDisplay
+            Case ModBusRam.D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = minVal / 100D
                 nmUpDown.Maximum = maxVal / 100D
                 nmUpDown.Value = defVal / 100D
                 nmUpDown.Increment = 0.01D
 
-            Case ModBusRam.D700SynchronizationDisplayType.SyncHertzDisplay
+            Case ModBusRam.D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3
                 nmUpDown.Minimum = minVal / 1000D
                 nmUpDown.Maximum = maxVal / 1000D
                 nmUpDown.Value = defVal / 1000D
                 nmUpDown.Increment = 0.001D
 
-            Case ModBusRam.D700SynchronizationDisplayType.SyncSecDelayDisplay
+            Case ModBusRam.D700SynchronizationDisplayType.BX10
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal * 10D
                 nmUpDown.Maximum = maxVal * 10D
@@ -398,13 +398,13 @@ Partial Public Class MainFrm_D470
 #Region "DEVICE CONNECTED SCADA ROUTINE"
     Public Sub Remote_Connect()
         Select Case MBVariable.ConnectionDataPack.ConnectionType
-            Case MBVariable.Connection_Type.Connection_TCP
+            Case MainControlModule.ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
-            Case MBVariable.Connection_Type.Connection_USB
+            Case MainControlModule.ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case MBVariable.Connection_Type.Connection_SCADA
+            Case MainControlModule.ConnectionTypes.SCADA
                 Remote_Scada_Connect()
-            Case MBVariable.Connection_Type.Connection_Serial
+            Case MainControlModule.ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
 

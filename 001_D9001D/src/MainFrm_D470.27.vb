@@ -14,7 +14,6 @@ Partial Public Class MainFrm_D470
     ''' service counter under 18.
     ''' </summary>
     Private CounterResetIndex As Integer  ' Index for reset conter, start from 1
-    Const GnrlSer2TimeCntrRst As Integer = &H20
 
     ''' <summary>
     ''' Both buffers hold 8 language pages of 2048 words (16384 entries), page i starting at i*2048.

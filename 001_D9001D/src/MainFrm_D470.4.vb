@@ -19,7 +19,6 @@ Partial Public Class MainFrm_D470
     ''' <summary>
     ''' Used as a register index into CnfgExtrPrm.SRegParam, not as a bit mask.
     ''' </summary>
-    Const GnrlSer2TimeCntrRst = &H20
 
     Friend WithEvents ChckBx_Cnfg_RemConEn As System.Windows.Forms.CheckBox
     Friend WithEvents ChckBx_Cnfg_CTSec As System.Windows.Forms.CheckBox

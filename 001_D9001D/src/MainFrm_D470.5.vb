@@ -7,7 +7,6 @@ Partial Public Class MainFrm_D470
     ''' Used only as an SRegParam index for the current alarm delay. Changing it moves that control
     ''' to a different register.
     ''' </summary>
-    Private Const GnrlSer2TimeCntrRst As Integer = 32
 
 #Region "Set Parameters"
     '******************************  SET PARAMETERS  ***************************** 
