@@ -25,4 +25,91 @@ Public Class WindowD470Tests
             End Sub)
     End Sub
 
+    ' Input L1-N 230.5 V (&H2800, two words), the frequency 50.0 Hz (value 52, &H2868), the second
+    ' input on (&H28D0), shutdown alarm bit 3 (&H28D4), 1234 work hours (&H2EFE).
+    <Fact>
+    Public Sub Monitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
+        Run({"10240=2305", "10344=500", "10448=2", "10452=8", "12030=1234"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Mains_Val_V_L1N.Text = "230.5")
+                Assert.Equal("230.5", frm.Lbl_Mains_Val_V_L1N.Text)
+                Assert.Equal("50.0", frm.Lbl_Mains_Val_Hz_NA.Text)
+                Assert.Equal(1US, frm.DigINSts(1))
+                Assert.Equal("3", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+                Assert.Equal("1234", frm.Lbl_Cntrs_EngRunHr_Val.Text)
+                frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+                Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(2).Nodes(1)
+                Assert.Equal(frm.TbPg_EngineCnfgMotor, frm.TbCntrl_EngineCnfg.SelectedTab)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadFromDeviceAndWriteBack()
+        Run({"128=43690", "146=7"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                Assert.Equal("", Press(frm.Btn_WrToDev))
+                Assert.Equal(4US, Register(146))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PanelKeys_AreSentToTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Pnl_Up)
+                Assert.Equal(4608US, Register(8193))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetOnTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Rst_DigInImpact2)
+                Assert.Equal(32US, Register(8196))
+                Press(frm.Btn_Rst_GnrlSrvToHr1)
+                Assert.Equal(16US, Register(8197))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({"12660=4"},
+            Sub(frm)
+                Press(frm.Btn_UserOutputs_3)
+                Assert.Equal(3US Or 32768US, Register(8226))    ' relay 3 with the state it was read in
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({},
+            Sub(frm)
+                For k As Integer = 1 To 10
+                    Click(frm.Btn_Scope_Graph_Scl_Dwn)
+                    Click(frm.Btn_THD_Graph_Scl_Dwn)
+                Next
+                Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                Click(frm.Btn_Scope_Graph_Scl_Up)
+                Click(frm.Btn_THD_Graph_Scl_Up)
+                Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({},
+            Sub(frm)
+                frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+            End Sub)
+    End Sub
+
 End Class

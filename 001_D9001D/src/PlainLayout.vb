@@ -217,6 +217,71 @@ End Class
 Partial Class MainFrm_D470
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The monitoring pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
+        ' (taken from the main tab control without its handler, which reads the page it shows).
+        RemoveHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_HarmScd,
+                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgOutputs})
+        AddHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
+        ' The configuration pages in the order the tab handlers tie them to their tree nodes, the pages
+        ' they do not name after them (the handlers are off meanwhile, as on loading).
+        MBVariable.AllEvntEnb = False
+        Dim CnfgPages As New Dictionary(Of TabControl, TabPage()) From {
+            {TbCntrl_DevCnfg, {TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog}},
+            {TbCntrl_GensCnfg, {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_ElcCnfgTHD}},
+            {TbCntrl_EngineCnfg, {TbPg_EngineCnfgOpt, TbPg_EngineCnfgMotor, TbPg_EngineCnfgService, TbPg_EngineCnfgL0, TbPg_EngineCnfgL1, TbPg_EngineCnfgL2,
+                                  TbPg_EngineCnfgL3, TbPg_EngineCnfgTemp1, TbPg_EngineCnfgTemp2, TbPg_EngineCnfgTemp3}},
+            {TbCntrl_DigOUTCnfg, {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg}},
+            {TbCntrl_CommCnfg, {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi}}}
+        For Each Pgs As KeyValuePair(Of TabControl, TabPage()) In CnfgPages
+            Dim Others As List(Of TabPage) = Pgs.Key.TabPages.Cast(Of TabPage)().Except(Pgs.Value).ToList()
+            Pgs.Key.TabPages.Clear()
+            Pgs.Key.TabPages.AddRange(Pgs.Value)
+            Pgs.Key.TabPages.AddRange(Others.ToArray())
+        Next
+        ' The tree nodes the code indexes: 13 monitoring roots (ChangeComponentLanguage names them), root k
+        ' for page k; 9 configuration groups with as many children as the language code and the tab
+        ' handlers name.
+        For k As Integer = 0 To 12
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
+        Next
+        Dim GrpNdNum() As Integer = {9, 10, 10, 12, 4, 5, 7, 7, 1}
+        For k As Integer = 0 To GrpNdNum.Length - 1
+            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, "TrVwNd_Cnfg" & k)
+            For j As Integer = 0 To GrpNdNum(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, GrpNd.Name & "_" & j)
+            Next
+        Next
+        ' The scada input and output labels sit in the panels their code searches, a row a number.
+        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
+            Dim Parts() As String = Lbl.Name.Split("_"c)
+            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
+                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
+                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
+            End If
+        Next
+        Panel_Input_1.AutoSize = True
+        Panel_Output_1.AutoSize = True
+        ' The combo items the code indexes, numbered from 0; the input and output boxes hold the lists
+        ' DataBndDigIN and DataBndDigOUT give them (that code looks for them in the pages' first
+        ' containers, which this view does not have).
+        Dim counts As New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 3}, {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2},
+            {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6}, {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2}}
+        Dim lists As New Dictionary(Of String, String()) From {
+            {"CmbBx_Cnfg_Fnc_DigIN", ModBusRam.DigINDefStrDKM470}, {"CmbBx_Cnfg_Ltch_DigIN", ModBusRam.InCnfgStr_DKM470(1)}, {"CmbBx_Cnfg_Alrm_DigIN", ModBusRam.InCnfgStr_DKM470(2)},
+            {"CmbBx_Cnfg_Smpl_DigIN", ModBusRam.InCnfgStr_DKM470(3)}, {"CmbBx_Cnfg_Cntc_DigIN", ModBusRam.InCnfgStr_DKM470(4)}, {"CmbBx_Cnfg_Swtc_DigIN", ModBusRam.InCnfgStr_DKM470(5)},
+            {"CmbBx_Cnfg_IDly_DigIN", ModBusRam.InCnfgStr_DKM470(6)}, {"CmbBx_Cnfg_Fnc_DigOUT", ModBusRam.DigOUTDefStrDKM470}}
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+            For Each list As KeyValuePair(Of String, String()) In lists.Where(Function(c) box.Name.StartsWith(c.Key))
+                box.Items.AddRange(list.Value)
+            Next
+        Next
     End Sub
 End Class
 
