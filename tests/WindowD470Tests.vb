@@ -57,6 +57,38 @@ Public Class WindowD470Tests
     End Sub
 
     <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = DialogFile("D470Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54384, port, ValuesFile("128=43690", "146=7"))
+        Try
+            Dim frm As MainFrm_D470 = Connect(Of MainFrm_D470)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            Assert.Equal("Write OK", Press(frm.Btn_WrToFile, file))
+            Assert.True(IO.File.Exists(file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Assert.Equal("Read OK!", Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            ' Offline: the device gone and the window's polling stopped, the file opens in the window.
+            WaitUntil(Function() Not frm.RequestPending)
+            frm.PollingTimer.Stop()
+            frm.ScadaStop()
+            device.Kill()
+            MBVariable.ConnectStatus = False
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Assert.Equal("Read OK!", Answering(file, Sub() frm.Btn_RdFrmFile.PerformClick()).Single())
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            Disconnect(frm, conn)
+            conn.Dispose()
+        Finally
+            If Not device.HasExited Then device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PanelKeys_AreSentToTheDevice()
         Run({},
             Sub(frm)
