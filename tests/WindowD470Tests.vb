@@ -144,4 +144,132 @@ Public Class WindowD470Tests
             End Sub)
     End Sub
 
+    ''' <summary>Plays the user's part on the first visible window of type T that a job shows modally.</summary>
+    Private Shared Sub OnShown(Of T As Form)(ByVal job As Action, ByVal user As Action(Of T))
+        Dim look As New Timer With {.Interval = 200}
+        AddHandler look.Tick, Sub()
+                                  Dim dlg As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                  If dlg IsNot Nothing Then look.Stop() : user(dlg)
+                              End Sub
+        look.Start()
+        Try
+            job()
+        Finally
+            look.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenu_RefusesAWrongPassword_AndBootModeIsNotSentOverTcp()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True
+        Try
+            Run({},
+                Sub(frm)
+                    Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                    Assert.False(frm.DisableTlStrpMnItm.Checked)
+                    Assert.False(frm.CnfgModeEnable)
+                    ' Boot mode goes over USB only: over TCP/IP the menu item is off and a click sends nothing.
+                    Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                    Assert.Empty(Answering("", Sub()
+                                                   frm.BtMdTlStrpMnItm.PerformClick()
+                                                   Pump(1000)
+                                               End Sub))
+                End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurveEditor_OpensOnTheSendersOwnCurve()
+        Run({},
+            Sub(frm)
+                Dim page As Integer = -1
+                OnShown(Of SenderChart_Glb)(Sub() frm.Btn_GrphEdit_Snd3.PerformClick(),
+                                            Sub(editor)
+                                                page = editor.getSenderPgIdx
+                                                Assert.Same(frm.SndTable, editor.getSetSenderTable)
+                                                editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                                            End Sub)
+                Assert.Equal(2, page)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d470_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                OnShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                    Sub(logo)
+                                        logo.LoadLogoImage(picture)
+                                        logo.Btn_Logo_OK.PerformClick()
+                                    End Sub)
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
+        Dim upload As String = DialogFile("d470_upload.lang")
+        Dim saved As String = DialogFile("d470_saved.lang")
+        File.Delete(saved)
+        Run({},
+            Sub(frm)
+                ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                Using w As New BinaryWriter(File.Create(upload))
+                    Dim sum As UInteger = 0
+                    For i = 0 To 16386
+                        Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                        w.Write(word)
+                        sum += word
+                    Next
+                    w.Write(sum)
+                End Using
+                Answering(upload, Sub()
+                                      frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                      WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                  End Sub)
+                Assert.Equal(MainControlModule.languageDict("LngWrToDevOK"), frm.TlStrp_ReadState.Text)
+                frm.ReadLanguageToolStripMenuItem.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                Answering(saved, Sub()
+                                     frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                     WaitUntil(Function() File.Exists(saved))
+                                 End Sub)
+            End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheAboutBox_ExitClosesTheWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                OnShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
+                                     Sub(about)
+                                         shown = True
+                                         about.Btn_About_OK.PerformClick()
+                                     End Sub)
+                Assert.True(shown)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Assert.True(frm.IsDisposed)
+                Assert.False(MBVariable.AllLoopEnable)
+                MBVariable.AllLoopEnable = True
+            End Sub)
+    End Sub
+
 End Class

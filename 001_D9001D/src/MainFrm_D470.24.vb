@@ -545,8 +545,8 @@ Partial Public Class MainFrm_D470
 
 
     Private Sub UploadLogoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UploadLogoToolStripMenuItem.Click
-        FrmLogo = New frmLogo
-        FrmLogo.ShowDialog()
+        MBVariable.FrmLogo = New frmLogo
+        MBVariable.FrmLogo.ShowDialog()
 
     End Sub
     ''' <summary>
