@@ -118,6 +118,20 @@ Public Class WindowD470Tests
     End Sub
 
     <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.NotEmpty(rows)
+                Dim csv As String = DialogFile("d470_" & Guid.NewGuid().ToString("N") & ".csv")
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                Assert.True(File.Exists(csv))
+                File.Delete(csv)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
         Run({},
             Sub(frm)
