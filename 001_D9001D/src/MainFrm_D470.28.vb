@@ -394,7 +394,7 @@ Partial Public Class MainFrm_D470
     ''' <summary>
     ''' The labels of the values GetScadaData shows by index: 0 to 51 the input (mains) and output
     ''' (genset) voltages, currents, powers and power factors in the order of the measurement
-    ''' block, 52 and 53 the two frequencies, 54 to 56 the three temperatures, 57 the work hours,
+    ''' block, 52 the frequency, 53 the harmonic channel the device shows (no label), 54 to 56 the three temperatures, 57 the work hours,
     ''' 58 to 60 the motor service times (minutes), 61 and 62 the service times (hours). Indexes
     ''' without a label on the page keep a placeholder.
     ''' </summary>
@@ -409,7 +409,7 @@ Partial Public Class MainFrm_D470
                               Lbl_Mains_Val_kVAr_L1, Lbl_Mains_Val_kVAr_L2, Lbl_Mains_Val_kVAr_L3, Lbl_Gen_Val_kVAr_L1, Lbl_Gen_Val_kVAr_L2, Lbl_Gen_Val_kVAr_L3, Lbl_Mains_Val_kVAr_Tot, Lbl_Gen_Val_kVAr_Tot,
                               Lbl_Mains_Val_kVA_L1, Lbl_Mains_Val_kVA_L2, Lbl_Mains_Val_kVA_L3, Lbl_Gen_Val_kVA_L1, Lbl_Gen_Val_kVA_L2, Lbl_Gen_Val_kVA_L3, Lbl_Mains_Val_kVA_Tot, Lbl_Gen_Val_kVA_Tot,
                               Lbl_Mains_Val_Pf_L1, Lbl_Mains_Val_Pf_L2, Lbl_Mains_Val_Pf_L3, Lbl_Gen_Val_Pf_L1, Lbl_Gen_Val_Pf_L2, Lbl_Gen_Val_Pf_L3, Lbl_Mains_Val_Pf_Tot, Lbl_Gen_Val_Pf_Tot,
-                              Lbl_Mains_Val_Hz_NA, Lbl_Gen_Val_Hz_NA,
+                              Lbl_Mains_Val_Hz_NA, New Label,
                               Lbl_Gnrl_Sens1Temp_Val, Lbl_Gnrl_Sens2Temp_Val, Lbl_Gnrl_Sens3Temp_Val, Lbl_Gnrl_WorkHours_Val,
                               Lbl_Gnrl_Mt1ServTime_Val, Lbl_Gnrl_Mt2ServTime_Val, Lbl_Gnrl_Mt3ServTime_Val, Lbl_Gnrl_Serv1Time_Val, Lbl_Gnrl_Serv2Time_Val}
         For i As Integer = 0 To Lbl.Length - 1
