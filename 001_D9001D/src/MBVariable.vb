@@ -298,6 +298,18 @@ Partial Module MBVariable
     Public Const MBDtAddrDef As UInt16 = &H2800
     Public MBDtAddrVar As UInt16 = MBDtAddrDef
 
+    ' The device language, read and written a page at a time: 32 blocks of 64 words from
+    ' BaseAddrLng after the page number is written to PageSelect; a written page is programmed to
+    ' the flash page written to IP_FLASH_Out_ADDR, and IAPSectorConfirm holds a bit a programmed sector.
+    Public Const BaseAddrLng As UInt16 = 3072
+    Public Const TtlRegPerPage As Byte = 64
+    Public Const TtlPageNum As Byte = 32
+    Public Const PageSelect As UInt16 = 8218
+    Public Const IP_FLASH_Out_ADDR As UInt16 = 8198
+    Public Const IAPSectorConfirm As UInt16 = 10613
+    ' Debug message switch of the configuration pages: off.
+    Public Const OptnDeBug As Boolean = False
+
     ''' <summary>
     ''' 123 is the most registers one Modbus write-multiple request may carry (reads allow 125), so
     ''' any block size in this range is valid for both reads and writes.

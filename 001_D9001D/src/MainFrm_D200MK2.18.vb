@@ -11,7 +11,7 @@ Partial Public Class MainFrm_D200MK2
             AutoLedSts = DevLedSts(10)
             ' Any exception from the status or image arrays is swallowed here, so the button keeps
             ' whatever image it last had.
-            If AutoLedSts = 0 Then Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0) Else Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+            If AutoLedSts = 0 Then Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0) Else Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
         Catch ex As Exception
 
         End Try
@@ -30,7 +30,7 @@ Partial Public Class MainFrm_D200MK2
         Try
             Dim StopLedSts As Integer = 0
             StopLedSts = DevLedSts(11)
-            If StopLedSts = 0 Then Btn_Pnl_Stop.BackgroundImage = StopBtnImg(1) Else Btn_Pnl_Stop.BackgroundImage = StopBtnImg(3)
+            If StopLedSts = 0 Then Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(1) Else Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(3)
         Catch ex As Exception
 
         End Try
@@ -42,7 +42,7 @@ Partial Public Class MainFrm_D200MK2
         Try
             Dim StopLedSts As Integer = 0
             StopLedSts = DevLedSts(11)
-            If StopLedSts = 0 Then Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0) Else Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+            If StopLedSts = 0 Then Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0) Else Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
         Catch ex As Exception
 
         End Try
@@ -57,7 +57,7 @@ Partial Public Class MainFrm_D200MK2
         Try
             Dim RunLedSts As Integer = 0
             RunLedSts = DevLedSts(9)
-            If RunLedSts = 0 Then Btn_Pnl_Run.BackgroundImage = RunBtnImg(1) Else Btn_Pnl_Run.BackgroundImage = RunBtnImg(3)
+            If RunLedSts = 0 Then Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(1) Else Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(3)
         Catch ex As Exception
 
         End Try
@@ -67,7 +67,7 @@ Partial Public Class MainFrm_D200MK2
         Try
             Dim RunLedSts As Integer = 0
             RunLedSts = DevLedSts(9)
-            If RunLedSts = 0 Then Btn_Pnl_Run.BackgroundImage = RunBtnImg(0) Else Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+            If RunLedSts = 0 Then Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0) Else Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
         Catch ex As Exception
 
         End Try

@@ -431,8 +431,8 @@ Partial Public Class MainFrm_D200MK2
 
     ''' <summary>
     ''' The track bar always holds the raw integer, and the number box shows it scaled by
-    ''' DisplayType. Raw 505 appears as 50.5 with Display_0_1, and raw 12 appears as 120 with
-    ''' Display_100_1. defVal must lie in minVal..maxVal or setting Value throws. An unlisted
+    ''' DisplayType. Raw 505 appears as 50.5 with BX01, and raw 12 appears as 120 with
+    ''' BX10. defVal must lie in minVal..maxVal or setting Value throws. An unlisted
     ''' DisplayType changes the bar but leaves the number box untouched.
     ''' </summary>
     Private Sub Set_SynchronizationParamatersGUI_Object(ByRef trcBar As TrackBar, ByRef nmUpDown As NumericUpDown, ByVal minVal As Integer, ByVal maxVal As Integer, ByVal defVal As Integer, ByVal DisplayType As D700SynchronizationDisplayType)
@@ -442,35 +442,35 @@ Partial Public Class MainFrm_D200MK2
         ' DecimalPlaces and the range are set before Value, so the scaled default falls inside the
         ' new limits.
         Select Case DisplayType
-            Case D700SynchronizationDisplayType.Display_1_0
+            Case D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
 
-            Case D700SynchronizationDisplayType.Display_0_1
+            Case D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 nmUpDown.Minimum = CDec(minVal) / 10
                 nmUpDown.Maximum = CDec(maxVal) / 10
                 nmUpDown.Value = CDec(defVal) / 10
                 nmUpDown.Increment = 0.1D
 
-            Case D700SynchronizationDisplayType.Display_0_01
+            Case D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = CDec(minVal) / 100
                 nmUpDown.Maximum = CDec(maxVal) / 100
                 nmUpDown.Value = CDec(defVal) / 100
                 nmUpDown.Increment = 0.01D
 
-            Case D700SynchronizationDisplayType.Display_0_001
+            Case D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3
                 nmUpDown.Minimum = CDec(minVal) / 1000
                 nmUpDown.Maximum = CDec(maxVal) / 1000
                 nmUpDown.Value = CDec(defVal) / 1000
                 nmUpDown.Increment = 0.001D
 
-            Case D700SynchronizationDisplayType.Display_100_1
+            Case D700SynchronizationDisplayType.BX10
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = CDec(minVal) * 10
                 nmUpDown.Maximum = CDec(maxVal) * 10

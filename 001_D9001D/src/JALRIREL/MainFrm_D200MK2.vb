@@ -1,15 +1,10 @@
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Environment
 
-Namespace JALRIREL
+Namespace D9001D
 Partial Public Class MainFrm_D200MK2
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TblLayout_UserOutputs As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents lbl_UserOutputs_1 As System.Windows.Forms.Label
-    Friend WithEvents lbl_UserOutputs_2 As System.Windows.Forms.Label
-    Friend WithEvents lbl_UserOutputs_3 As System.Windows.Forms.Label
-    Friend WithEvents lbl_UserOutputs_4 As System.Windows.Forms.Label
 
     ''' <summary>
     ''' The 1-based output number taken from the last clicked button name, or 0 when parsing failed.
@@ -25,7 +20,6 @@ Partial Public Class MainFrm_D200MK2
     ''' Number of events in EvntReadBuf after the last successful read, at most ten.
     ''' </summary>
     Public RdEvntNum As UShort
-    Public RequestPending As Boolean
     Public RequestType As Integer
 
     ''' <summary>
