@@ -36,7 +36,7 @@ Partial Public Class MainFrm_D200MK2
     ''' The timer switches itself off once the count goes below zero, so it stops even when no
     ''' waiting loop is left.
     ''' </summary>
-    Private Sub DelayTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub DelayTimer_Tick(sender As Object, e As EventArgs) Handles DelayTimer.Tick
         DelayCount -= 1
         If DelayCount < 0 Then DelayTimer.Enabled = False
     End Sub
@@ -44,7 +44,7 @@ Partial Public Class MainFrm_D200MK2
     ''' Runs on every tick. The re-arm comes first so that a pending cancel, checked next, still
     ''' wins and leaves the timer off in the same tick.
     ''' </summary>
-    Private Sub PollingTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub PollingTimer_Tick(sender As Object, e As EventArgs) Handles PollingTimer.Tick
         Dim DatStatus As Byte
         ' When this flag is False, GetScadaData is skipped and DatStatus keeps its default of 0,
         ' so the timer is still re-armed at 1200 ms.
