@@ -28,4 +28,167 @@ Public Class WindowD200MK2Tests
             End Sub)
     End Sub
 
+    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+
+    <Fact>
+    Public Sub ReadFromDevice_AndWriteAChangeBack()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(4US, Register(146))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = DialogFile("D200MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(53762, port, ValuesFile(ConfigValues))
+        Try
+            Dim frm As MainFrm_D200MK2 = Connect(Of MainFrm_D200MK2)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            Press(frm.Btn_WrToFile, file)
+            Assert.True(IO.File.Exists(file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            frm.PollingTimer.Stop()
+            Disconnect(frm, conn)
+
+            Answering(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D200MK2)().First()
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PanelKeys_AreSentToTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Pnl_Down)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H400US, Register(&H2001))
+            End Sub)
+    End Sub
+
+    ' The first record of each page the window reads from &HC00: code &H800 (power on), mode flag 4.
+    <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                Dim powerOn As DataGridViewRow = rows.First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                Dim csv As String = DialogFile("d200mk2_" & Guid.NewGuid().ToString("N") & ".csv")
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                frm.PollingTimer.Stop()
+                Dim text As String = IO.File.ReadAllText(csv)
+                IO.File.Delete(csv)
+                Assert.Contains("""" & CStr(powerOn.Cells("DtGrd_Col_EventNo").Value) & """;""POWER_ON"";", text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSet()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Rst_GenkW)
+                WaitUntil(Function() Not frm.RequestPending)
+                Press(frm.Btn_SetMainsTotalKWh, "1234")
+                frm.PollingTimer.Stop()
+                Assert.Equal(64US, Register(&H2004))
+                Assert.Equal(&HAAAAUS, Register(&H2013))
+                Assert.Equal(1234US, Register(&HC00))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOnAndAllOff()
+        Run({},
+            Sub(frm)
+                frm.Btn_Schdl_MonAllOn.PerformClick()
+                Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                frm.Btn_Schdl_MonAllOff.PerformClick()
+                Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                frm.PollingTimer.Stop()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_UserOutputs_3)
+                frm.PollingTimer.Stop()
+                Assert.Equal(3US, Register(&H2009))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({},
+            Sub(frm)
+                frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                frm.PollingTimer.Stop()
+                Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({},
+            Sub(frm)
+                For k As Integer = 1 To 10
+                    frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                Next
+                Dim scope As Double = frm.ScopeChart.ChartAreas(0).AxisY.Maximum
+                Dim thd As Double = frm.THDChart.ChartAreas(0).AxisY.Maximum
+                frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                frm.PollingTimer.Stop()
+                Assert.True(frm.ScopeChart.ChartAreas(0).AxisY.Maximum > scope)
+                Assert.True(frm.THDChart.ChartAreas(0).AxisY.Maximum > thd)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheAboutBox_ExitClosesTheWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim close As New Timer With {.Interval = 200}
+                AddHandler close.Tick, Sub()
+                                           For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().Where(Function(f) f.Visible).ToList()
+                                               shown = True
+                                               about.Btn_About_OK.PerformClick()
+                                           Next
+                                       End Sub
+                close.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                close.Stop()
+                Assert.True(shown)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.False(AllLoopEnable)
+                frm.PollingTimer.Stop()
+                AllLoopEnable = True
+            End Sub)
+    End Sub
+
 End Class
