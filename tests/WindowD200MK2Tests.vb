@@ -191,4 +191,110 @@ Public Class WindowD200MK2Tests
             End Sub)
     End Sub
 
+
+    <Fact>
+    Public Sub ModeMenuAndConfigurationTab_RefuseAWrongPassword_BootModeOnlyOverUsb()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True
+        Try
+            Run({},
+                Sub(frm)
+                    Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                    Assert.False(frm.DisableTlStrpMnItm.Checked)
+                    Answering("not-the-password", Sub() frm.TbCntrl1_Main.SelectedTab = frm.TbPg_ConfigMain)
+                    Assert.NotSame(frm.TbPg_ConfigMain, frm.TbCntrl1_Main.SelectedTab)
+                    Assert.False(frm.CnfgModeEnable)
+                    Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                    frm.PollingTimer.Stop()
+                End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurveEditor_OpensOnTheSendersPage()
+        Run({},
+            Sub(frm)
+                Dim page As Integer = -1
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each editor As SenderChart_Glb In Application.OpenForms.OfType(Of SenderChart_Glb)().Where(Function(f) f.Visible).ToList()
+                                              page = editor.getSenderPgIdx
+                                              editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.Btn_GrphEdit_Snd2.PerformClick()
+                look.Stop()
+                frm.PollingTimer.Stop()
+                Assert.Equal(1, page)
+                Assert.NotEmpty(frm.CmbBx_InpTyp_Snd2.Items)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d200mk2_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each logo As frmLogo In Application.OpenForms.OfType(Of frmLogo)().Where(Function(f) f.Visible).ToList()
+                                              logo.LoadLogoImage(picture)
+                                              logo.Btn_Logo_OK.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                look.Stop()
+                frm.PollingTimer.Stop()
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
+        Dim upload As String = DialogFile("d200mk2_upload.lang")
+        Dim saved As String = DialogFile("d200mk2_saved.lang")
+        IO.File.Delete(saved)
+        Run({},
+            Sub(frm)
+                ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                Using w As New BinaryWriter(IO.File.Create(upload))
+                    Dim sum As UInteger = 0
+                    For i = 0 To 16386
+                        Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                        w.Write(word)
+                        sum += word
+                    Next
+                    w.Write(sum)
+                End Using
+                Answering(upload, Sub()
+                                      frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                      WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                  End Sub)
+                frm.ReadLanguageToolStripMenuItem.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                Answering(saved, Sub()
+                                     frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                     WaitUntil(Function() IO.File.Exists(saved))
+                                 End Sub)
+                frm.PollingTimer.Stop()
+            End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = IO.File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
 End Class

@@ -1246,5 +1246,6 @@ Partial Public Class MainFrm_D200MK2
     ''' <summary>
     ''' Shows each sender's function, as GetSndINConfigType found it, on the analog input page.
     ''' </summary>
+
 End Class
 End Namespace
