@@ -65,6 +65,9 @@ Public Class WindowD200MK2Tests
             frm = Application.OpenForms.OfType(Of MainFrm_D200MK2)().First()
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             Assert.True(frm.Btn_WrToFile.Enabled)
+            IO.File.WriteAllBytes(file, New Byte(99) {})      ' a file of another length is refused
+            Assert.NotEqual("ReadOK!", Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             frm.Dispose()
             conn.Dispose()
         Finally
@@ -111,6 +114,17 @@ Public Class WindowD200MK2Tests
                 Assert.Equal(64US, Register(&H2004))
                 Assert.Equal(&HAAAAUS, Register(&H2013))
                 Assert.Equal(1234US, Register(&HC00))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CounterSet_RefusesAnEntryThatIsNoNumberOrTooLarge()
+        Run({},
+            Sub(frm)
+                Assert.Equal(MainControlModule.languageDict("CntrsSetClearMsg4"), Press(frm.Btn_SetMainsTotalKWh, "abc"))
+                Assert.Equal(MainControlModule.languageDict("CntrsSetClearMsg3"), Press(frm.Btn_SetMainsTotalKWh, "70000"))
+                frm.PollingTimer.Stop()
+                Assert.Equal(0US, Register(&H2013))
             End Sub)
     End Sub
 
