@@ -5,7 +5,6 @@ Namespace D9001D
 Partial Public Class MainFrm_D200MK2
     Inherits System.Windows.Forms.Form
 
-
     ''' <summary>
     ''' The 1-based output number taken from the last clicked button name, or 0 when parsing failed.
     ''' </summary>
