@@ -53,11 +53,14 @@ Public Class WindowD200MK2Tests
         Try
             Dim frm As MainFrm_D200MK2 = Connect(Of MainFrm_D200MK2)(port, conn)
             Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_Cnfg_NtwIpOct1.Value = 192
             Press(frm.Btn_WrToFile, file)
             Assert.True(IO.File.Exists(file))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            frm.NumUpDwn_Cnfg_NtwIpOct1.Value = 10
             Press(frm.Btn_RdFrmFile, file)
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.Equal(192D, frm.NumUpDwn_Cnfg_NtwIpOct1.Value)
             frm.PollingTimer.Stop()
             Disconnect(frm, conn)
 

@@ -415,6 +415,27 @@ Partial Public Class MainFrm_D200MK2
             ChckBx_Cnfg_GprsEnb.Checked = ChckBitOnValue(BitPrm, 6) ' GPRS enabled
             ChckBx_Cnfg_SmsEnb.Checked = ChckBitOnValue(BitPrm, 5) ' SMS Enabled
             ChckBx_Cnfg_SmsOnMnChng.Checked = ChckBitOnValue(BitPrm, 14) ' Alert on Login, Password & Maintenance mode changes
+            ' What this window's GetPageCommConfig stores beside them: the Ethernet, RS485 and annunciator
+            ' bits (8, 7, 1), the RS485 rate, the modem connection type, the Wifi name and password, the IP addresses.
+            ChckBx_Cnfg_EthrntEnb.Checked = ChckBitOnValue(BitPrm, 8)
+            ChckBx_Cnfg_Rs485Enb.Checked = ChckBitOnValue(BitPrm, 7)
+            ChckBx_Cnfg_AnctrMd.Checked = ChckBitOnValue(BitPrm, 1)
+            Call SetCmbBxIndex(CmbBx_Cnfg_Rs485_Baud, CnfgPrgPrm.SRegParam(14))
+            Call SetCmbBxIndex(CmbBx_Cnfg_MdmConnectionType, CnfgElcPrm.DRegParam(11))
+            MskdTxtBx_Cnfg_SSID.Text = ChrToStr(CnfgExtrPrm.WifiSSID)
+            MskdTxtBx_Cnfg_WifiPass.Text = ChrToStr(CnfgExtrPrm.WifiPassword)
+            NumUpDwn_Cnfg_NtwIpOct1.Value = CType(CnfgCommPrm.NetworkIP(0), Decimal)
+            NumUpDwn_Cnfg_NtwIpOct2.Value = CType(CnfgCommPrm.NetworkIP(1), Decimal)
+            NumUpDwn_Cnfg_NtwIpOct3.Value = CType(CnfgCommPrm.NetworkIP(2), Decimal)
+            NumUpDwn_Cnfg_NtwIpOct4.Value = CType(CnfgCommPrm.NetworkIP(3), Decimal)
+            NumUpDwn_Cnfg_GwyIpOct1.Value = CType(CnfgCommPrm.GatewayIP(0), Decimal)
+            NumUpDwn_Cnfg_GwyIpOct2.Value = CType(CnfgCommPrm.GatewayIP(1), Decimal)
+            NumUpDwn_Cnfg_GwyIpOct3.Value = CType(CnfgCommPrm.GatewayIP(2), Decimal)
+            NumUpDwn_Cnfg_GwyIpOct4.Value = CType(CnfgCommPrm.GatewayIP(3), Decimal)
+            NumUpDwn_Cnfg_SubMskOct1.Value = CType(CnfgCommPrm.SubnetMask(0), Decimal)
+            NumUpDwn_Cnfg_SubMskOct2.Value = CType(CnfgCommPrm.SubnetMask(1), Decimal)
+            NumUpDwn_Cnfg_SubMskOct3.Value = CType(CnfgCommPrm.SubnetMask(2), Decimal)
+            NumUpDwn_Cnfg_SubMskOct4.Value = CType(CnfgCommPrm.SubnetMask(3), Decimal)
 
             MskdTxtBx_Cnfg_MsgNum1.Text = ChrToStr(CnfgCommPrm.PhoneNumber1) ' Phone Number 1
             MskdTxtBx_Cnfg_MsgNum2.Text = ChrToStr(CnfgCommPrm.PhoneNumber2) ' Phone Number 2

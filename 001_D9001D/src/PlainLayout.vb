@@ -247,7 +247,8 @@ Partial Class MainFrm_D200MK2
 
     ''' <summary>
     ''' The items of the combo boxes that no code of the window fills, as MainFrm_D500's: as many as
-    ''' the window's code indexes, numbered from 0 (the index the device stores).
+    ''' the window's code indexes, numbered from 0 (the index the device stores); the modem connection
+    ''' type, which GetPageCommConfig stores as its index, two.
     ''' </summary>
     Private Sub AddComboItems()
         Dim counts As New Dictionary(Of String, Integer) From {
@@ -255,7 +256,8 @@ Partial Class MainFrm_D200MK2
             {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
             {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
             {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1}}
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_MdmConnectionType", 2}}
         For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
             For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
                 For n As Integer = 0 To count.Value - 1
