@@ -38,7 +38,7 @@ Public Class WindowD200MK2Tests
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
                 frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
-                Press(frm.Btn_WrToDev)
+                Assert.Empty(Press(frm.Btn_WrToDev))
                 frm.PollingTimer.Stop()
                 Assert.Equal(4US, Register(146))
             End Sub)
@@ -54,7 +54,7 @@ Public Class WindowD200MK2Tests
             Dim frm As MainFrm_D200MK2 = Connect(Of MainFrm_D200MK2)(port, conn)
             Press(frm.Btn_RdFrmDev)
             frm.NumUpDwn_Cnfg_NtwIpOct1.Value = 192
-            Press(frm.Btn_WrToFile, file)
+            Assert.Equal(MainControlModule.languageDict("WriteOK"), Press(frm.Btn_WrToFile, file))
             Assert.True(IO.File.Exists(file))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
             frm.NumUpDwn_Cnfg_NtwIpOct1.Value = 10

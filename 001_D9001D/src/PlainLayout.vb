@@ -248,7 +248,9 @@ Partial Class MainFrm_D200MK2
     ''' <summary>
     ''' The items of the combo boxes that no code of the window fills, as MainFrm_D500's: as many as
     ''' the window's code indexes, numbered from 0 (the index the device stores); the modem connection
-    ''' type, which GetPageCommConfig stores as its index, two.
+    ''' type, which GetPageCommConfig stores as its index, two; the digital input boxes as many as
+    ''' the bit fields of ParseInputData hold (function 7 bits, latch 1, alarm 2, sampling 2, contact 1,
+    ''' switch 1, delay 2).
     ''' </summary>
     Private Sub AddComboItems()
         Dim counts As New Dictionary(Of String, Integer) From {
@@ -257,13 +259,22 @@ Partial Class MainFrm_D200MK2
             {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
             {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
             {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_MdmConnectionType", 2}}
+            {"CmbBx_Cnfg_MdmConnectionType", 2},
+            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
         For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
             For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
                 For n As Integer = 0 To count.Value - 1
                     box.Items.Add(CStr(n))
                 Next
             Next
+            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
+            ' for them in the pages' first containers, which this view does not have).
+            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
+                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
+                    box.Items.AddRange(list)
+                Next
+            End If
         Next
     End Sub
 End Class
