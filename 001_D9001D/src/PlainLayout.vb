@@ -197,6 +197,10 @@ Partial Class MainFrm_D200MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
         AddComboItems()
+        ' Many number boxes hold tenths (the window stores them times 10), as in MainFrm_D500's view.
+        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
+            box.DecimalPlaces = 1
+        Next
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the scada tree's nodes.
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
                                              TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
