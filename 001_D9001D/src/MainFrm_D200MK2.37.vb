@@ -327,7 +327,7 @@ Partial Public Class MainFrm_D200MK2
             End If
 
         Catch ex As Exception
-            If False Then MsgBox("MainFrm_D500/DrwScpChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If False Then MsgBox("MainFrm_D200MK2/DrwScpChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
 
@@ -388,7 +388,7 @@ Partial Public Class MainFrm_D200MK2
         Catch ex As Exception
             ' The condition is constant False, so the message box never shows and failures pass
             ' silently.
-            If False Then MsgBox("MainFrm_D501/DrwThdChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If False Then MsgBox("MainFrm_D200MK2/DrwThdChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
 
