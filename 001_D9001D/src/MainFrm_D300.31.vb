@@ -390,13 +390,13 @@ Partial Public Class MainFrm_D300
         trcBar.Maximum = maxVal
         trcBar.Value = defVal
         Select Case DisplayType
-            Case ModBusRam.D700SynchronizationDisplayType.IntegerNumber
+            Case ModBusRam.D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
-            Case ModBusRam.D700SynchronizationDisplayType.decimalNumber1
+            Case ModBusRam.D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 ' For example, a raw range of 0 to 500 with default 230 shows as 0.0 to 50.0 with
                 ' 23.0.
@@ -404,19 +404,19 @@ Partial Public Class MainFrm_D300
                 nmUpDown.Maximum = CDec(maxVal) / 10
                 nmUpDown.Value = CDec(defVal) / 10
                 nmUpDown.Increment = 0.1D
-            Case ModBusRam.D700SynchronizationDisplayType.decimalNumber2
+            Case ModBusRam.D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = CDec(minVal) / 100
                 nmUpDown.Maximum = CDec(maxVal) / 100
                 nmUpDown.Value = CDec(defVal) / 100
                 nmUpDown.Increment = 0.01D
-            Case ModBusRam.D700SynchronizationDisplayType.decimalNumber3
+            Case ModBusRam.D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3
                 nmUpDown.Minimum = CDec(minVal) / 1000
                 nmUpDown.Maximum = CDec(maxVal) / 1000
                 nmUpDown.Value = CDec(defVal) / 1000
                 nmUpDown.Increment = 0.001D
-            Case ModBusRam.D700SynchronizationDisplayType.Sqncd_Ms ' Sequenced Mili Second
+            Case ModBusRam.D700SynchronizationDisplayType.BX10 ' Sequenced Mili Second
                 nmUpDown.DecimalPlaces = 0
                 ' Here the box shows ten times the raw value in steps of 10, e.g. raw 5 shows as
                 ' 50.
