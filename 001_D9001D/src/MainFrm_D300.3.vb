@@ -9,7 +9,7 @@ Partial Public Class MainFrm_D300
     Inherits System.Windows.Forms.Form
 
     '*****************************************************************************************************************
-    Private passForm As PassFrm
+    Private passForm As New PassFrm
 
 #Region "Form Class Variable Decleration"
     '==================================================================================================================
