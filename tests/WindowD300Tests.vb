@@ -69,6 +69,9 @@ Public Class WindowD300Tests
             frm = Application.OpenForms.OfType(Of MainFrm_D300)().First()
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             Assert.True(frm.Btn_WrToFile.Enabled)
+            File.WriteAllBytes(prm, New Byte(999) {})      ' a file shorter than a parameter file is refused
+            Assert.Contains(languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, prm))
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             frm.Dispose()
             conn.Dispose()
         Finally
@@ -189,6 +192,36 @@ Public Class WindowD300Tests
                 Global.My.Settings.UserRelay3 = "Pump"
                 Click(frm.lbl_UserOutputs_3)
                 Assert.Equal("Pump", frm.lbl_UserOutputs_3.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d300_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          Dim logo As frmLogo = Application.OpenForms.OfType(Of frmLogo)().FirstOrDefault(Function(f) f.Visible)
+                                          If logo IsNot Nothing Then
+                                              look.Stop()
+                                              logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                              logo.Btn_Logo_OK.PerformClick()
+                                          End If
+                                      End Sub
+                look.Start()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                look.Stop()
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
             End Sub)
     End Sub
 
