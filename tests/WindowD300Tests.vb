@@ -120,9 +120,13 @@ Public Class WindowD300Tests
             Sub(frm)
                 Press(frm.Btn_Rst_GenkW, "")
                 Press(frm.Btn_SetMainsTotalKWh, "1234")
+                ' Run hours that are no number are refused; a number is written at once.
+                Assert.Contains(languageDict("CntrsSetClearMsg4"), Press(frm.btn_EngineRunHours_write, "abc"))
                 frm.PollingTimer.Stop()
                 Assert.Equal(64US, Register(&H2004))
                 Assert.Equal(1234US, Register(&HC00))
+                Assert.Contains(languageDict("CntrsSetClearMsg1"), Press(frm.btn_EngineRunHours_write, "77"))
+                Assert.Equal(77US, Register(&HC00))
             End Sub)
     End Sub
 

@@ -905,7 +905,7 @@ Partial Public Class MainFrm_D300
         Catch ex As Exception
             boo_Dbg = False '1
             If (boo_Dbg) Then
-                MsgBox("MainFrm_D500/ScadaStart() : ---> " & vbNewLine & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+                MsgBox("MainFrm_D300/ScadaStart() : ---> " & vbNewLine & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
 
@@ -1751,7 +1751,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
         Catch ex As Exception
             ' The condition is constant False, so the message box never shows and failures pass
             ' silently.
-            If False Then MsgBox("MainFrm_D500/DrwThdChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If False Then MsgBox("MainFrm_D300/DrwThdChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             ' The caller keeps this as DataIsNotValid: True when the chart could not be drawn.
             Drw_ThdChart = True
         End Try
@@ -1793,7 +1793,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
             End If
 
         Catch ex As Exception
-            If False Then MsgBox("MainFrm_D500/DrwScpChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If False Then MsgBox("MainFrm_D300/DrwScpChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Drw_ScpChart = True
         End Try
 
