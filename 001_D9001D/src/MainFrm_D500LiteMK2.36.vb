@@ -657,7 +657,7 @@ Partial Public Class MainFrm_D500LiteMK2
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             TlStrp_ReadState.Text = languageDict("EventReadFinished")
             System.Threading.Thread.Sleep(20)
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
 
             MRdRgbufIx = 0
             Ix = 0
@@ -685,7 +685,7 @@ Partial Public Class MainFrm_D500LiteMK2
                 SetDataGridRow(1, Ix)
                 SetAllEvntDataGrid(Ix)
                 ' DoEvents lets the form repaint while the 400 rows are added.
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
 
 
                 Ix += 1

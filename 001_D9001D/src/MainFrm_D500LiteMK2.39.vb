@@ -379,31 +379,31 @@ Partial Public Class MainFrm_D500LiteMK2
 
         'Set Associated NumericUpDown Values
         Select Case DisplayType
-            Case ModBusRam.D700SynchronizationDisplayType.No_Decimal_Points
+            Case ModBusRam.D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
-            Case ModBusRam.D700SynchronizationDisplayType.One_Decimal_Points
+            Case ModBusRam.D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 nmUpDown.Minimum = CDec(minVal) / 10
                 nmUpDown.Maximum = CDec(maxVal) / 10
                 nmUpDown.Value = CDec(defVal) / 10
                 nmUpDown.Increment = 0.1D
-            Case ModBusRam.D700SynchronizationDisplayType.Two_Decimal_Points
+            Case ModBusRam.D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = CDec(minVal) / 100
                 nmUpDown.Maximum = CDec(maxVal) / 100
                 nmUpDown.Value = CDec(defVal) / 100
                 nmUpDown.Increment = 0.01D
-            Case ModBusRam.D700SynchronizationDisplayType.Three_Decimal_Points
+            Case ModBusRam.D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3
                 nmUpDown.Minimum = CDec(minVal) / 1000
                 nmUpDown.Maximum = CDec(maxVal) / 1000
                 nmUpDown.Value = CDec(defVal) / 1000
                 nmUpDown.Increment = 0.001D
-            Case ModBusRam.D700SynchronizationDisplayType.Ten_Times
+            Case ModBusRam.D700SynchronizationDisplayType.BX10
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = CDec(minVal) * 10
                 nmUpDown.Maximum = CDec(maxVal) * 10
@@ -617,7 +617,7 @@ Partial Public Class MainFrm_D500LiteMK2
         Catch ex As Exception
 
             If DebugMode Then
-                MessageBox.Show("MainFrm_D500/ChckBx_Cnfg_CTSec_CheckedChanged()-->" & ControlChars.NewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.StopSign)
+                MessageBox.Show("MainFrm_D500/ChckBx_Cnfg_CTSec_CheckedChanged()-->" & ControlChars.NewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End If
 
         End Try

@@ -77,5 +77,39 @@ Partial Class MainFrm_D500LiteMK2
     Friend WithEvents TlStrpSprtr4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents TlStrpPrgrssBr As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents TlStrpLbl2_ConSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ChckBx_Cnfg_EthrntGtwyEnb As System.Windows.Forms.CheckBox
+    Friend WithEvents ChckBx_Cnfg_MdbMstrAct As System.Windows.Forms.CheckBox
+    Friend WithEvents GrpBx_Cnfg_Comm_Eth_SNTP As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpBx_Cnfg_Comm_Ethr As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpBx_Cnfg_Comm_IPAdr As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpBx_Cnfg_Comm_RS485 As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpBx_Cnfg_Comm_WIFI As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Cnfg_GwyIpAdr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_IpSubMsk As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_NtwIpAdr As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_Rs485_Baud As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_SNTPAdr1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_SNTPAdr2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_SNTPPort1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_SNTPPort2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_SNTP_RfrshRt As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_SSID As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Cnfg_WifiPass As System.Windows.Forms.Label
+    Friend WithEvents MskdTxtBx_Cnfg_SNTPAdr1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskdTxtBx_Cnfg_SNTPAdr2 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents NumUpDwn_Cnfg_GnOvrLdCapacitiveLimit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_GnOvrLdInductiveLimit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_GnOvrLdReactiveTmr As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_SNTPPort1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_SNTPPort2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDwn_Cnfg_SNTP_RfrshRt As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TbPg_ComCnfgEthr As System.Windows.Forms.TabPage
+    Friend WithEvents TbPg_ComCnfgWifi As System.Windows.Forms.TabPage
+    Friend WithEvents TlStrpLbl1_DataSts As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TlStrp_ReadState As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TrckBr_Cnfg_GnOvrLdCapacitiveLimit As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_GnOvrLdInductiveLimit As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_GnOvrLdReactiveTmr As System.Windows.Forms.TrackBar
+    Friend WithEvents TrckBr_Cnfg_SNTP_RfrshRt As System.Windows.Forms.TrackBar
 End Class
 End Namespace
