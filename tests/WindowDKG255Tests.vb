@@ -18,6 +18,7 @@ Public Module WindowJobs
         conn.NumUpDwn_MBPort.Value = port
         conn.Btn_Connect.PerformClick()
         Pump(1500)
+        WaitUntil(Function() Application.OpenForms.OfType(Of T)().Any())
         Return Application.OpenForms.OfType(Of T)().First()
     End Function
 
