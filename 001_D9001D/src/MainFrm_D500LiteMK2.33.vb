@@ -5,7 +5,7 @@ Namespace D9001D
 Partial Public Class MainFrm_D500LiteMK2
     Inherits System.Windows.Forms.Form
 
-    Dim ComFunc As CommonFunctions
+    Dim ComFunc As New CommonFunctions
 
 #Region "Unhandled Functions"
     ''' <summary>

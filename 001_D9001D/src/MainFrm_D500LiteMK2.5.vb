@@ -93,7 +93,7 @@ Partial Public Class MainFrm_D500LiteMK2
         DelayTimer.Enabled = False
     End Sub
 
-    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelayTimer.Tick
         DelayCount -= 1
         ' Guards against counting further below zero if the timer is still enabled once the wait
         ' has ended.
@@ -107,7 +107,7 @@ Partial Public Class MainFrm_D500LiteMK2
     ''' Runs on the UI thread. It can also fire during Delay100ms, because that loop pumps messages
     ''' with DoEvents.
     ''' </summary>
-    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
         Dim ReturnVal As Byte
         ' ReturnVal is only assigned when GetScadaData runs. Otherwise it stays 0, so the 1200 ms
         ' interval below still applies.
