@@ -90,4 +90,76 @@ Public Class WindowD500LiteMK2Tests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SavesTheConfigurationToAPrmFileAndOpensItAgain_AlsoOfflineFromTheConnectionWindow()
+        Dim file As String = DialogFile("D500LiteMK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54531, port, ValuesFile("128=43690", "146=7"))
+        Try
+            Dim frm As MainFrm_D500LiteMK2 = Connect(Of MainFrm_D500LiteMK2)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 5
+            Press(frm.Btn_WrToFile, file)
+            Assert.True(IO.File.Exists(file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Disconnect(frm, conn)
+            ' Offline, the connection window opens the window from the file for the type code it holds.
+            Answering(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D500LiteMK2)().First()
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        ' The first record of each 64-record page the window reads from &HC00: code &H800, mode flag 4.
+        Run({"3072=2048", "3075=4"}, Sub(frm)
+                                         Press(frm.Btn_Scd_Evnt_Read)
+                                         Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                                         Assert.NotEmpty(rows)
+                                         Dim csv As String = DialogFile("d500lite_" & Guid.NewGuid().ToString("N") & ".csv")
+                                         Press(frm.Btn_Scd_Evnt_Write, csv)
+                                         Dim text As String = IO.File.ReadAllText(csv)
+                                         IO.File.Delete(csv)
+                                         Assert.Contains("POWER_ON", text)
+                                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_Rst_GenkW, "")
+                    Press(frm.Btn_SetMainsTotalKWh, "1234")
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(64US, Register(&H2004))
+                    Assert.Equal(&HAAAAUS, Register(&H2013))
+                    Assert.Equal(1234US, Register(&HC00))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({}, Sub(frm)
+                    For k As Integer = 1 To 10
+                        frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                        frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                    Next
+                    Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                    Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                    frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                    Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                    Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                End Sub)
+    End Sub
+
 End Class
