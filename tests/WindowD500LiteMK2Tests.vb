@@ -162,4 +162,110 @@ Public Class WindowD500LiteMK2Tests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ModeMenu_AWrongPasswordIsRefused_AndBootModeIsOfferedOnlyOverUsb()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True   ' protection on, as the user left it
+        Try
+            Run({}, Sub(frm)
+                        Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                        Assert.False(frm.DisableTlStrpMnItm.Checked)
+                        Assert.False(frm.CnfgModeEnable)
+                        Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                    End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
+        Run({}, Sub(frm)
+                    Dim shownVersion As String = Nothing
+                    WindowD500DialogTests.WhenShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
+                                                                 Sub(about)
+                                                                     shownVersion = about.Lbl_About_Version.Text
+                                                                     about.Btn_About_OK.PerformClick()
+                                                                 End Sub)
+                    Assert.Equal(GetType(AboutFrm).Assembly.GetName().Version.ToString(), shownVersion)
+                    frm.ExitToolStripMenuItem.PerformClick()
+                    Assert.True(frm.IsDisposed)
+                    frm.PollingTimer.Stop()
+                    MBVariable.AllLoopEnable = True
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d500lite_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({}, Sub(frm)
+                    WindowD500DialogTests.WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                                                Sub(logo)
+                                                                    logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                                                    logo.Btn_Logo_OK.PerformClick()
+                                                                End Sub)
+                    Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
+                    Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                    Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
+                    Assert.Equal(CByte(0), memory.MemBuff(0, 100))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile_AndTheProgramLanguageDialogOpens()
+        Dim upload As String = DialogFile("d500lite_upload.lang")
+        Dim saved As String = DialogFile("d500lite_saved.lang")
+        IO.File.Delete(saved)
+        Run({}, Sub(frm)
+                    ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                    Using w As New BinaryWriter(IO.File.Create(upload))
+                        Dim sum As UInteger = 0
+                        For i = 0 To 16386
+                            Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                            w.Write(word)
+                            sum += word
+                        Next
+                        w.Write(sum)
+                    End Using
+                    Answering(upload, Sub()
+                                          frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                          WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                      End Sub)
+                    frm.ReadLanguageToolStripMenuItem.PerformClick()
+                    WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                    Answering(saved, Sub()
+                                         frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                         WaitUntil(Function() IO.File.Exists(saved))
+                                     End Sub)
+                    Dim shown As Boolean = False
+                    WindowD500DialogTests.WhenShown(Of LanguageForm)(Sub() frm.LanguageToolStripMenuItem.PerformClick(),
+                                                                     Sub(lng)
+                                                                         shown = True
+                                                                         lng.Close()
+                                                                     End Sub)
+                    Assert.True(shown)
+                End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = IO.File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+    <Fact>
+    Public Sub PairedSlidersAndNumberBoxes_FollowEachOtherInTheirSteps()
+        Run({}, Sub(frm)
+                    frm.NumericUpDown2.Value = 1.2D
+                    Assert.Equal(12, frm.TrackBar2.Value)
+                    frm.NumericUpDown5.Value = 3.5D
+                    Assert.Equal(7, frm.TrackBar5.Value)
+                End Sub)
+    End Sub
+
 End Class
