@@ -105,6 +105,11 @@ Public Class WindowD500LiteMK2Tests
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
             Press(frm.Btn_RdFrmFile, file)
             Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Dim good() As Byte = IO.File.ReadAllBytes(file)
+            IO.File.WriteAllBytes(file, New Byte(99) {})      ' a file too short for a configuration is refused
+            Assert.Equal(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            IO.File.WriteAllBytes(file, good)
             Disconnect(frm, conn)
             ' Offline, the connection window opens the window from the file for the type code it holds.
             Answering(file, Sub() conn.btn_Return.PerformClick())
