@@ -661,7 +661,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
         Catch ex As Exception
             If (MBComEn = True) Then
-                MessageBox.Show("MainFrm_D500/FindSelectAnalogInputType() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("MainFrm_D500LiteMK2/FindSelectAnalogInputType() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
 
@@ -673,7 +673,7 @@ Partial Public Class MainFrm_D500LiteMK2
             Call ChangeUnitFunctPicture(DeviceType, Me.CmbBx_Cnfg_UntFnctntly.SelectedIndex)
         Catch ex As Exception
             If (MBComEn = True) Then
-                MessageBox.Show(ex.Message & vbCrLf & "MainFrm_D500/CmbBx_Cnfg_UntFnctntly_SelectedIndexChanged()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message & vbCrLf & "MainFrm_D500LiteMK2/CmbBx_Cnfg_UntFnctntly_SelectedIndexChanged()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
     End Sub
@@ -713,7 +713,7 @@ Partial Public Class MainFrm_D500LiteMK2
             End If
         Catch ex As Exception
             If (MBComEn = True) Then
-                MessageBox.Show(ex.Message & vbCrLf & "MainFrm_D500/ChangeUnitFunctPicture()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message & vbCrLf & "MainFrm_D500LiteMK2/ChangeUnitFunctPicture()", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
     End Sub
@@ -775,7 +775,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
         Catch ex As Exception
             If (MBComEn = True) Then
-                MessageBox.Show(ex.Message & vbCrLf & "MainFrm_D500/CompareSender()-->", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message & vbCrLf & "MainFrm_D500LiteMK2/CompareSender()-->", MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             ParamByte0Str = "---"
         End Try
