@@ -117,6 +117,16 @@ Public Class WindowD500LiteMK2Tests
             Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             Assert.True(frm.Btn_WrToFile.Enabled)
             frm.Dispose()
+            conn.Visible = True
+            ' The same file as one of the other type code, 54533 (its first word, and the sum at its end).
+            Dim other() As Byte = IO.File.ReadAllBytes(file)
+            BitConverter.GetBytes(54533US).CopyTo(other, 0)
+            BitConverter.GetBytes(BitConverter.ToUInt32(other, other.Length - 4) + 2UI).CopyTo(other, other.Length - 4)
+            IO.File.WriteAllBytes(file, other)
+            Assert.Empty(Answering(file, Sub() conn.btn_Return.PerformClick()))
+            frm = Application.OpenForms.OfType(Of MainFrm_D500LiteMK2)().First()
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            frm.Dispose()
             conn.Dispose()
         Finally
             device.Kill()
