@@ -178,6 +178,15 @@ Public Class WindowD500LiteMK2Tests
     End Sub
 
     <Fact>
+    Public Sub HarmonicsGraph_DrawsTheHarmonicsReadFromTheDevice()
+        ' The second harmonic of the channel (&H2894) at 25.0 %.
+        Run({"10388=250"}, Sub(frm)
+                               WaitUntil(Function() frm.THDChart.Series(0).Points(3).YValues(0) = 25.0)
+                               Assert.Equal(25.0, frm.THDChart.Series(0).Points(3).YValues(0))
+                           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ModeMenu_AWrongPasswordIsRefused_AndBootModeIsOfferedOnlyOverUsb()
         Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
         Global.My.Settings.UsrSt_PassEnb = True   ' protection on, as the user left it

@@ -196,6 +196,13 @@ Partial Public Class MainFrm_D500LiteMK2
         THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
         ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
         ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
+        ' The drawing code rewrites the points the series hold: 32 harmonic steps, 100 scope samples.
+        For n As Integer = 0 To 31
+            THDChart.Series(0).Points.AddXY(n, 0)
+        Next
+        For n As Integer = 0 To 99
+            ScopeChart.Series(0).Points.AddXY(n, 0)
+        Next
         MainControlModule.PollingTimer = PollingTimer
         ReadLanguageToolStripMenuItem.Visible = False
         WriteLngToFileToolStripMenuItem.Visible = False
