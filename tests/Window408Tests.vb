@@ -139,6 +139,26 @@ Public Class Window408Tests
     End Sub
 
     <Fact>
+    Public Sub DataLog_ReadFromTheDeviceAndSavedToACsvFile()
+        Dim file As String = DialogFile("w408log_" & Guid.NewGuid().ToString("N") & ".csv")
+        ' Every block the stand-in serves holds a Reset record (event code 34); it reads all 16385 blocks.
+        Run({"20838=3", "4098=34"},
+            Sub(frm)
+                Show(frm.Btn_ReadDataLogFromDevice)
+                frm.Btn_ReadDataLogFromDevice.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Log Read Finished")
+                Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                Dim said As List(Of String) = Answering(file, Sub()
+                                                                   frm.Btn_WriteDataLogToFile.PerformClick()
+                                                                   WaitUntil(Function() IO.File.Exists(file) AndAlso frm.Btn_WriteDataLogToFile.Enabled)
+                                                               End Sub)
+                Assert.Equal({"Write OK!"}, said)
+                Assert.Contains("Reset", IO.File.ReadAllText(file))
+            End Sub)
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
     Public Sub Counters_SetAValue_ResetTheMinimumAndMaximum()
         Run({},
             Sub(frm)
