@@ -358,14 +358,14 @@ Partial Public Class MainFrm_D101
         ' This only swaps the picture and runs even when SimButEnb is False. Any exception is
         ' swallowed, so the previous image stays.
         Try
-            Btn_Pnl_Down.BackgroundImage = DownBtnImg(1)
+            Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(1)
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub Btn_Pnl_Down_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Down.MouseUp
         Try
-            Btn_Pnl_Down.BackgroundImage = DownBtnImg(0)
+            Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -389,14 +389,14 @@ Partial Public Class MainFrm_D101
     End Sub
     Private Sub Btn_Pnl_Up_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseDown
         Try
-            Btn_Pnl_Up.BackgroundImage = UpBtnImg(1)
+            Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(1)
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub Btn_Pnl_Up_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseUp
         Try
-            Btn_Pnl_Up.BackgroundImage = UpBtnImg(0)
+            Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -419,12 +419,12 @@ Partial Public Class MainFrm_D101
             ' Lock status (DevLedSts(14)) takes priority over the LED status, so a locked switch
             ' always shows slot 5 whatever the LED says. MouseDown uses the odd slots 1, 3 and 5.
             If (intMainSwLockSts <> &H0) Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(5) '*))) lock button
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(5) '*))) lock button
             Else
                 If (intMainSwLedSts = &H0) Then
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg(1) '*))) low button
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(1) '*))) low button
                 Else
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg(3) '*))) high button
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(3) '*))) high button
                 End If
             End If
         Catch ex As Exception
@@ -444,12 +444,12 @@ Partial Public Class MainFrm_D101
             ' On release the even slots 4, 0 and 2 are used for the same three states as
             ' MouseDown.
             If (intMainSwLockSts <> &H0) Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(4) '*))) lock button
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4) '*))) lock button
             Else
                 If (intMainSwLedSts = &H0) Then
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg(0) '*))) low button
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0) '*))) low button
                 Else
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg(2) '*))) high button
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2) '*))) high button
                 End If
             End If
         Catch ex As Exception
@@ -469,9 +469,9 @@ Partial Public Class MainFrm_D101
             ' LED off selects slot 1 and LED on slot 3. MouseUp uses 0 and 2 for the same two
             ' states, so the picture shows both the press and the LED state.
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(1) '*))) low button
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(1) '*))) low button
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(3) '*))) high button
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(3) '*))) high button
             End If
 
         Catch ex As Exception
@@ -485,9 +485,9 @@ Partial Public Class MainFrm_D101
             intBtnLedSts = DevLedSts(7)
             ' Released images use the even slots, 0 for LED off and 2 for LED on.
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(0) '*))) low button
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0) '*))) low button
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(2) '*))) high button
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2) '*))) high button
             End If
 
         Catch ex As Exception
@@ -506,9 +506,9 @@ Partial Public Class MainFrm_D101
             intBtnLedSts = DevLedSts(8)
             ' DevLedSts(8) selects slot 1 or 3 while pressed and slot 0 or 2 when released.
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(1)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(1)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(3)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(3)
             End If
         Catch ex As Exception
 
@@ -520,9 +520,9 @@ Partial Public Class MainFrm_D101
             '*))) get button led sts
             intBtnLedSts = DevLedSts(8)
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(0)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(2)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
             End If
         Catch ex As Exception
 
@@ -540,9 +540,9 @@ Partial Public Class MainFrm_D101
             intBtnLedSts = DevLedSts(10)
             ' DevLedSts(10) selects slot 1 or 3 while pressed and slot 0 or 2 when released.
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(1)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(1)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(3)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(3)
             End If
         Catch ex As Exception
 
@@ -554,9 +554,9 @@ Partial Public Class MainFrm_D101
             '*))) get button led sts
             intBtnLedSts = DevLedSts(10)
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
             End If
         Catch ex As Exception
 
@@ -574,9 +574,9 @@ Partial Public Class MainFrm_D101
             intBtnLedSts = DevLedSts(11)
             ' DevLedSts(11) selects slot 1 or 3 while pressed and slot 0 or 2 when released.
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(1)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(1)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(3)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(3)
             End If
         Catch ex As Exception
 
@@ -588,9 +588,9 @@ Partial Public Class MainFrm_D101
             '*))) get button led sts
             intBtnLedSts = DevLedSts(11)
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
             End If
         Catch ex As Exception
 
@@ -608,9 +608,9 @@ Partial Public Class MainFrm_D101
             intBtnLedSts = DevLedSts(9)
             ' DevLedSts(9) selects slot 1 or 3 while pressed and slot 0 or 2 when released.
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(1)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(1)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(3)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(3)
             End If
         Catch ex As Exception
 
@@ -622,9 +622,9 @@ Partial Public Class MainFrm_D101
             '*))) get button led sts
             intBtnLedSts = DevLedSts(9)
             If (intBtnLedSts = &H0) Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(0)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
             End If
         Catch ex As Exception
 

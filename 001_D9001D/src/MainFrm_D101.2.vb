@@ -13,7 +13,7 @@ Partial Public Class MainFrm_D101
 #Region " POLLING TIMER OPERATIONS "
 
 
-    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
 
         ' Byte starts at 0, so when GetScadaData is skipped the check below still sees 0 and
         ' re-arms the timer.

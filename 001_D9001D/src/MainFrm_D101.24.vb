@@ -10,8 +10,8 @@ Namespace D9001D
 Partial Public Class MainFrm_D101
     Inherits System.Windows.Forms.Form
 
-    Public CnfgSynPrm As SynPrmStrctr   'D9001D Configuration Synchronization-Parameters Structure
-    Public CnfgInStr1Prm As InStrPrm1Strctr   'D9001D Configuration Input Source-1 Parameters Structure
+    Public CnfgSynPrm As ConfigStrctr.SynPrmStrctr   'D9001D Configuration Synchronization-Parameters Structure
+    Public CnfgInStr1Prm As ConfigStrctr.InStrPrm1Strctr   'D9001D Configuration Input Source-1 Parameters Structure
 
     '------------------------------------------------------------------------------
     'CnfgComm Data Block Related Code

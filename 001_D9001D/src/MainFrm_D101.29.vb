@@ -2,7 +2,7 @@ Namespace D9001D
 Partial Public Class MainFrm_D101
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents PollingTimer As System.Windows.Forms.Timer
+    Public WithEvents PollingTimer As New System.Windows.Forms.Timer
 
 #Region "Exam-COM-variable"
     Public ConnectType As Integer                              ' this is used to hold if connection type is serial,usb or TCP/IP

@@ -291,7 +291,7 @@ Partial Public Class MainFrm_D101
 
     End Sub
 
-    Private Structure INDataPars
+    Friend Structure INDataPars
         Public InpFunc As Integer
         Public LatchTyp As Integer
         Public AlarmTyp As Integer

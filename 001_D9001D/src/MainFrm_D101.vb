@@ -834,7 +834,7 @@ Partial Public Class MainFrm_D101
 
     '=================================================================================================================
 
-    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelayTimer.Tick
         ' The wait loop ends when the count reaches 0. The timer is then disabled by the loop, or
         ' here once the count drops below 0.
         DelayCount = DelayCount - 1
