@@ -141,7 +141,7 @@ Partial Public Class MainFrm_D101
             ' InStr gives 0 when the model is absent, so the test passes if any listed model
             ' appears in the FindDevice reply. Each connection path keeps its own model list, so a
             ' list must be edited in every path that uses it.
-            If InStr(W_dStr, "D300") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D100") Or InStr(W_dStr, "FG100") Then
+            If InStr(W_dStr, "D300") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D100") Or InStr(W_dStr, "D101") Or InStr(W_dStr, "FG100") Then
                 SetMainFrmBtn()
                 ' Over a network link, the boot menu, Modbus address and Ethernet settings stay
                 ' locked.
@@ -169,7 +169,7 @@ Partial Public Class MainFrm_D101
             FirstTimeDataReady = True
             bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
             W_dStr = FindDevice()
-            If InStr(W_dStr, "D100") Or InStr(W_dStr, "FG100") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D509") Then
+            If InStr(W_dStr, "D100") Or InStr(W_dStr, "D101") Or InStr(W_dStr, "FG100") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D509") Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
                 NumUpDwn_Cnfg_ModBusAdr.Enabled = False
@@ -195,7 +195,7 @@ Partial Public Class MainFrm_D101
             bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
             W_dStr = FindDevice()
 
-            If InStr(W_dStr, "D102") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D509") Or InStr(W_dStr, "FG100") Then
+            If InStr(W_dStr, "D102") Or InStr(W_dStr, "D101") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D509") Or InStr(W_dStr, "FG100") Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
                 NumUpDwn_Cnfg_ModBusAdr.Enabled = False
@@ -220,7 +220,7 @@ Partial Public Class MainFrm_D101
             FirstTimeDataReady = True
             bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
             W_dStr = FindDevice()
-            If InStr(W_dStr, "D102") Or InStr(W_dStr, "FG100") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D509") Then
+            If InStr(W_dStr, "D102") Or InStr(W_dStr, "D101") Or InStr(W_dStr, "FG100") Or InStr(W_dStr, "D500") Or InStr(W_dStr, "D700") Or InStr(W_dStr, "D509") Then
                 SetMainFrmBtn()
                 ' Only the USB path opens the boot menu and keeps the TCP port box editable.
                 BtMdTlStrpMnItm.Enabled = True
@@ -248,7 +248,7 @@ Partial Public Class MainFrm_D101
         bool_ScadaDataCancel = ConnectionDataPack.CancelMonitoring
         If ConnectStatus Then
             Dim W_Str As String = FindDevice()
-            If InStr(W_Str, "D100") Or InStr(W_Str, "FG100") Or InStr(W_Str, "D500") Or InStr(W_Str, "D700") Or InStr(W_Str, "D509") Then
+            If InStr(W_Str, "D100") Or InStr(W_Str, "D101") Or InStr(W_Str, "FG100") Or InStr(W_Str, "D500") Or InStr(W_Str, "D700") Or InStr(W_Str, "D509") Then
                 NumUpDwn_Cnfg_ModBusAdr.Enabled = False
                 BtMdTlStrpMnItm.Enabled = False
                 ChckBx_Cnfg_EthrntEnb.Enabled = True ' in serial connecting type enabled modbus 

@@ -1776,7 +1776,7 @@ Partial Public Class MainFrm_D101
             If Glb_ReadHoldingRegister = 1 Then
                 '*******************************************************************************
                 If MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD500 Or MBRdRegBuf(0) = &HD300 Or MBRdRegBuf(0) = &HD509 Or _
-                    MBRdRegBuf(0) = &HD545 Or MBRdRegBuf(0) = &HD501 Then
+                    MBRdRegBuf(0) = &HD545 Or MBRdRegBuf(0) = &HD501 Or MBRdRegBuf(0) = &HD101 Then
                     'Device founded
                     Try
                         DevTypInfo(0) = MBRdRegBuf(0)
@@ -1800,6 +1800,8 @@ Partial Public Class MainFrm_D101
 
                         ElseIf MBRdRegBuf(0) = &HD300 Then
                             DeviceType = 3
+                        ElseIf MBRdRegBuf(0) = &HD101 Then
+                            DeviceType = 4
                         Else
                             DeviceType = 0
                         End If
@@ -2081,6 +2083,27 @@ Partial Public Class MainFrm_D101
     Public DevicePswrdBuf() As UInt16
     Private btnClckUserOutputsIdx As Integer
     Public GlobalUserOutputState As UInt16
+
+    Public Sub New()
+        MBVariable.AllEvntEnb = False   ' the layout sets values before their slider ranges; MainFrm_D101_Load enables the events
+        InitializeComponent()
+    End Sub
+
+    Private Sub TrVw_MainScd_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrVw_MainScd.AfterSelect
+        ' Node k shows scada page k; the LCD is read while the general page is shown.
+        TbCntrl_AllViewScd.SelectTab(e.Node.Index)
+        LcdRdDataEnb = (e.Node.Index = 0)
+    End Sub
+
+    Private Sub TrVw_MainConfig_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrVw_MainConfig.AfterSelect
+        ' A group node opens its first page, child k its page k, as the tab controls' code selects them.
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
+        Dim GrpTabIx() As Integer = {10, 20, 40, 50, 60, 70, 80}
+        Dim GrpNd As TreeNode = If(e.Node.Parent, e.Node)
+        Dim PgIx As Integer = If(e.Node.Parent Is Nothing, 0, e.Node.Index)
+        If PgIx < GrpTbCntrl(GrpNd.Index).TabPages.Count Then GrpTbCntrl(GrpNd.Index).SelectedIndex = PgIx
+        SlctMainTab(GrpTabIx(GrpNd.Index))
+    End Sub
 
     Private Sub MainFrm_D101_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Buffers, sized from the loops and register counts that index them.

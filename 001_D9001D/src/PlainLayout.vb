@@ -175,6 +175,52 @@ End Class
 Partial Class MainFrm_D101
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The scada pages in the order of TrVw_MainScd's nodes, the general page with the LCD first
+        ' (its code reads the LCD while page 0 is shown).
+        ' The layout may have put some of them there already, in another order; the page handler
+        ' selects the tree node of each page, and the nodes come after the pages.
+        RemoveHandler TbCntrl_AllViewScd.SelectedIndexChanged, AddressOf TbCntrl_AllViewScd_SelectedIndexChanged
+        TbCntrl_AllViewScd.TabPages.Clear()
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd, TbPg_AlarmScd,
+                                             TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgOutputs})
+        For k As Integer = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
+        Next
+        AddHandler TbCntrl_AllViewScd.SelectedIndexChanged, AddressOf TbCntrl_AllViewScd_SelectedIndexChanged
+        ' The configuration groups in the order the tab controls' code selects their nodes, with as
+        ' many children as that code names.
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
+        Dim GrpNdNum() As Integer = {7, 10, 10, 3, 1, 1, 7}
+        For k As Integer = 0 To GrpTbCntrl.Length - 1
+            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
+            For j As Integer = 0 To GrpNdNum(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
+            Next
+        Next
+        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
+        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
+                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
+            For Hr As Integer = 0 To 23
+                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
+            Next
+        Next
+        ' The combo boxes no code of the window fills hold as many items as the index the device
+        ' stores reaches (the bit fields ParseInputData splits for the inputs), numbered from 0.
+        Dim counts As New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
+            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
+            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
+            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+        Next
     End Sub
 End Class
 
