@@ -27,7 +27,7 @@ Partial Public Class MainFrm_D101
     Friend WithEvents RdBtn_Cnfg_MdPcTm As System.Windows.Forms.RadioButton
     Friend WithEvents TrVw_MainScd As System.Windows.Forms.TreeView
 
-    Dim passForm As PassFrm
+    Dim passForm As New PassFrm
     Dim ScopeChrtSclIx As Int32
 
     'CE Form

@@ -175,6 +175,10 @@ End Class
 Partial Class MainFrm_D101
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The main tab control holds the scada and the configuration page (SlctMainTab selects 0 and 1).
+        RemoveHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
+        TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
+        AddHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
         ' The scada pages in the order of TrVw_MainScd's nodes, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         ' The layout may have put some of them there already, in another order; the page handler
