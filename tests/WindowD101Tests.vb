@@ -99,6 +99,18 @@ Public Class WindowD101Tests
     End Sub
 
     <Fact>
+    Public Sub Events_AreReadFromTheDevice()
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.Equal(400, rows.Count)
+                Assert.Contains(rows, Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                Assert.True(frm.Btn_Scd_Evnt_Write.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Counters_AreResetAndSetOnTheDevice()
         Run({},
             Sub(frm)
