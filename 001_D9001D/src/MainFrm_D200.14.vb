@@ -92,7 +92,7 @@ Partial Public Class MainFrm_D200
 
 
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("GetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -169,7 +169,7 @@ Partial Public Class MainFrm_D200
 
             Return datapars
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("ParseInputData() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             ' On any error every field is returned as 0.
@@ -203,7 +203,7 @@ Partial Public Class MainFrm_D200
 
             RevParseInputData = WrkBuff
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("RevParseInputData() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             RevParseInputData = 0
@@ -245,7 +245,7 @@ Partial Public Class MainFrm_D200
 
             Return datapars
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("ParseSndData() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             datapars.SndTyp = 0
@@ -289,7 +289,7 @@ Partial Public Class MainFrm_D200
 
             RevParseSndData = WrkBuff
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("RevParseSndData() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             RevParseSndData = 0
@@ -311,7 +311,7 @@ Partial Public Class MainFrm_D200
             Next xWrDig
             ChrToStr = WrkStr
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("ChrToStr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             ChrToStr = ""
@@ -337,7 +337,7 @@ Partial Public Class MainFrm_D200
             Next
             StrToChr = WrkBuff
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("StrToChr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             ' Precondition: LcdStr is not Nothing. This handler reads its Length again, so that
@@ -358,7 +358,7 @@ Partial Public Class MainFrm_D200
                 ChrBuf(xLopIx) = Asc(FlsChr)
             Next
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("FlushToChr() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -455,7 +455,7 @@ Partial Public Class MainFrm_D200
 
             End Select
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("SetMaxValSndCntrl() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -506,7 +506,7 @@ Partial Public Class MainFrm_D200
 
 
         Catch ex As Exception
-            FlagSts = MainControlModule.DEVMode
+            FlagSts = MainControlModule.DebugMode
             If FlagSts Then
                 MsgBox("MainFrm_D500/SetValLblUnitSndCntrl() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
@@ -560,7 +560,7 @@ Partial Public Class MainFrm_D200
 
             End Select
         Catch ex As Exception
-            If MainControlModule.DEVMode Then
+            If MainControlModule.DebugMode Then
                 MsgBox("SetWrRegBufChckSum() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try

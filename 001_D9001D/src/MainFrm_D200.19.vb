@@ -366,14 +366,14 @@ Partial Public Class MainFrm_D200
         ' Up and Down use only images 0 and 1. Any exception, such as an image array not yet
         ' filled, is swallowed and the button keeps its current image.
         Try
-            Btn_Pnl_Down.BackgroundImage = CType(DownBtnImg(1), Image)
+            Btn_Pnl_Down.BackgroundImage = CType(MyBtnImg.DownBtnImg(1), Image)
         Catch ex As Exception
             'Do Nothing
         End Try
     End Sub
     Private Sub Btn_Pnl_Down_MouseUp(sender As Object, e As MouseEventArgs) Handles Btn_Pnl_Down.MouseUp
         Try
-            Btn_Pnl_Down.BackgroundImage = CType(DownBtnImg(0), Image)
+            Btn_Pnl_Down.BackgroundImage = CType(MyBtnImg.DownBtnImg(0), Image)
         Catch ex As Exception
             'Do Nothing
         End Try
@@ -401,14 +401,14 @@ Partial Public Class MainFrm_D200
     End Sub
     Private Sub Btn_Pnl_Up_MouseDown(sender As Object, e As MouseEventArgs) Handles Btn_Pnl_Up.MouseDown
         Try
-            Btn_Pnl_Up.BackgroundImage = CType(UpBtnImg(1), Image)
+            Btn_Pnl_Up.BackgroundImage = CType(MyBtnImg.UpBtnImg(1), Image)
         Catch ex As Exception
             'Do Nothing
         End Try
     End Sub
     Private Sub Btn_Pnl_Up_MouseUp(sender As Object, e As MouseEventArgs) Handles Btn_Pnl_Up.MouseUp
         Try
-            Btn_Pnl_Up.BackgroundImage = CType(UpBtnImg(0), Image)
+            Btn_Pnl_Up.BackgroundImage = CType(MyBtnImg.UpBtnImg(0), Image)
         Catch ex As Exception
             'Do Nothing
         End Try
@@ -433,11 +433,11 @@ Partial Public Class MainFrm_D200
             FLASH = DevLedSts(12)
             SIZER = DevLedSts(14)
             If SIZER <> 0 Then
-                Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(5), Image)
+                Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(5), Image)
             ElseIf FLASH = 0 Then
-                Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(1), Image)
+                Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(1), Image)
             Else
-                Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(3), Image)
+                Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(3), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -452,11 +452,11 @@ Partial Public Class MainFrm_D200
             FLASH = DevLedSts(12)
             SIZER = DevLedSts(14)
             If SIZER <> 0 Then
-                Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(4), Image)
+                Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(4), Image)
             ElseIf FLASH = 0 Then
-                Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(0), Image)
+                Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(0), Image)
             Else
-                Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(2), Image)
+                Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(2), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -478,9 +478,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(7)
             If FLASH = 0 Then
-                Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(1), Image)
+                Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(1), Image)
             Else
-                Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(3), Image)
+                Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(3), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -491,9 +491,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(7)
             If FLASH = 0 Then
-                Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(0), Image)
+                Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(0), Image)
             Else
-                Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(2), Image)
+                Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(2), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -510,9 +510,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(8)
             If FLASH = 0 Then
-                Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(1), Image)
+                Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(1), Image)
             Else
-                Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(3), Image)
+                Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(3), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -523,9 +523,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(8)
             If FLASH = 0 Then
-                Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(0), Image)
+                Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(0), Image)
             Else
-                Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(2), Image)
+                Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(2), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -542,9 +542,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(10)
             If FLASH = 0 Then
-                Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(1), Image)
+                Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(1), Image)
             Else
-                Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(3), Image)
+                Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(3), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -555,9 +555,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(10)
             If FLASH = 0 Then
-                Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(0), Image)
+                Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(0), Image)
             Else
-                Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(2), Image)
+                Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(2), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -575,9 +575,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(11)
             If FLASH = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(1), Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(1), Image)
             Else
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(3), Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(3), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -588,9 +588,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(11)
             If FLASH = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(0), Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(0), Image)
             Else
-                Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(2), Image)
+                Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(2), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -607,9 +607,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(9)
             If FLASH = 0 Then
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(1), Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(1), Image)
             Else
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(3), Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(3), Image)
             End If
         Catch ex As Exception
             'Do Nothing
@@ -620,9 +620,9 @@ Partial Public Class MainFrm_D200
             Dim FLASH As Integer = 0
             FLASH = DevLedSts(9)
             If FLASH = 0 Then
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(0), Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(0), Image)
             Else
-                Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(2), Image)
+                Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(2), Image)
             End If
         Catch ex As Exception
             'Do Nothing

@@ -20,8 +20,8 @@ Partial Public Class MainFrm_D200
 
 #Region "InitRTVariables(Decl)"
 
-    Public CnfgSynPrm As SynPrmStrctr
-    Public CnfgInStr1Prm As InStrPrm1Strctr
+    Public CnfgSynPrm As ConfigStrctr.SynPrmStrctr
+    Public CnfgInStr1Prm As ConfigStrctr.InStrPrm1Strctr
 
 #End Region
 

@@ -356,13 +356,13 @@ Partial Public Class MainFrm_D200
     ''' </summary>
     Public Sub Remote_Connect()
         Select Case MBVariable.ConnectionDataPack.ConnectionType
-            Case ConnectionType.TCP
+            Case ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
-            Case ConnectionType.USB
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case ConnectionType.Scada
+            Case ConnectionTypes.SCADA
                 Remote_Scada_Connect()
-            Case ConnectionType.Serial
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
         ' The connect routine has to run first. On success it calls SetMainFrmBtn, which enables
