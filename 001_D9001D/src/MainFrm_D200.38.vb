@@ -571,8 +571,8 @@ Partial Public Class MainFrm_D200
     End Sub
 
     ''' <summary>
-    ''' Root node k opens tab k, for k from 0 to 12. Cases are checked in order, so a name matching
-    ''' no root node, such as a child node, reads all 13 root nodes and needs them all to exist.
+    ''' Root node k opens tab k, for k from 0 to 11. Cases are checked in order, so a name matching
+    ''' no root node, such as a child node, reads all 12 root nodes and needs them all to exist.
     ''' When names repeat, the first match wins.
     ''' </summary>
     Private Sub RefreshTrVwScd(ByVal NdName As String)
@@ -603,8 +603,6 @@ Partial Public Class MainFrm_D200
                 TbCntrl_AllViewScd.SelectTab(10)
             Case TrVw_MainScd.Nodes(11).Name
                 TbCntrl_AllViewScd.SelectTab(11)
-            Case TrVw_MainScd.Nodes(12).Name
-                TbCntrl_AllViewScd.SelectTab(12)
         End Select
 
         ' LCD data reading is on only while node 0 is selected; any other node, child nodes

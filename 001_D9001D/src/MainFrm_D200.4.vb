@@ -806,7 +806,7 @@ Partial Public Class MainFrm_D200
         DelayTimer.Enabled = False
     End Sub
 
-    Private Sub DelayTimer_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub DelayTimer_Tick(sender As System.Object, e As System.EventArgs) Handles DelayTimer.Tick
         DelayCount = DelayCount - 1
         ' The counter goes to -1 before the timer stops itself. The wait loop above already leaves
         ' at 0.
@@ -818,7 +818,7 @@ Partial Public Class MainFrm_D200
     ''' The order matters. A failed or skipped poll re-arms at 1200 ms. PollCancel then wins over
     ''' that re-arm. A pending request stops the timer last.
     ''' </summary>
-    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
         Dim PollResult As Byte
 
         'Read all the scada data from device
