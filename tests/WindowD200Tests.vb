@@ -27,6 +27,134 @@ Public Class WindowD200Tests
                 Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                 Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2)
+                Assert.Equal(2, frm.TbCntrl_GensCnfg.SelectedIndex)
+            End Sub)
+    End Sub
+
+    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
+    <Fact>
+    Public Sub ReadFromDeviceAndWriteBack()
+        Run({"128=43690", "146=7"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                Press(frm.Btn_WrToDev)
+                Assert.Equal(4US, Register(146))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = DialogFile("D200Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(53760, port, ValuesFile("128=43690", "146=7"))
+        Try
+            Dim frm As MainFrm_D200 = Connect(Of MainFrm_D200)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 5
+            Assert.Contains(MainControlModule.languageDict("WriteOK"), Press(frm.Btn_WrToFile, file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 2
+            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            WaitUntil(Function() Not frm.RequestPending)
+            frm.PollingTimer.Stop()
+            Disconnect(frm, conn)
+
+            Answering(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D200)().First()
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PanelKeys_AreSentToTheDevice()
+        Run({},
+            Sub(frm)
+                For Each key As KeyValuePair(Of Button, Integer) In {New KeyValuePair(Of Button, Integer)(frm.Btn_Pnl_Down, &H400),
+                                                                     New KeyValuePair(Of Button, Integer)(frm.Btn_Pnl_Up, &H200),
+                                                                     New KeyValuePair(Of Button, Integer)(frm.Btn_Pnl_MC, &H40)}
+                    Press(key.Key)
+                    Assert.Equal(CUShort(key.Value), Register(8193))
+                Next
+            End Sub)
+    End Sub
+
+    ' The first record of each 64-record page the window reads from &HC00: code &H800 (power on).
+    <Fact>
+    Public Sub EventLog_IsReadFromTheDevice_AndSavedToAFile()
+        Dim csv As String = DialogFile("d200_" & Guid.NewGuid().ToString("N") & ".csv")
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.NotEmpty(rows)
+                Dim powerOn As DataGridViewRow = rows.First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                Assert.Contains("""" & CStr(powerOn.Cells("DtGrd_Col_EventNo").Value) & """;""POWER_ON"";", File.ReadAllText(csv))
+            End Sub)
+        File.Delete(csv)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Rst_GenkW)
+                Assert.Equal(64US, Register(8196))
+                Press(frm.Btn_Rst_AllCntrs)
+                Assert.Equal(511US, Register(8196))
+                Press(frm.Btn_SetMainsTotalKWh, "1234")
+                Assert.Equal(&HAAAAUS, Register(8211))
+                Assert.Equal(1234US, Register(3072))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOffClearsTheDaysHours()
+        Run({},
+            Sub(frm)
+                For Hr As Integer = 0 To 23
+                    frm.ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(Hr, True)
+                    frm.ChckdLBx_Cnfg_WklySch_Sun.SetItemChecked(Hr, True)
+                Next
+                frm.Btn_Schdl_TueAllOff.PerformClick()
+                Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Tue.CheckedItems.Count)
+                Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Sun.CheckedItems.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({},
+            Sub(frm)
+                For k As Integer = 1 To 10
+                    frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                Next
+                Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_UserOutputs_3)
+                Assert.Equal(3US, Register(&H2009))
             End Sub)
     End Sub
 

@@ -10,7 +10,7 @@ Namespace D9001D
 Partial Public Class MainFrm_D200
     Inherits System.Windows.Forms.Form
 
-    Dim ComFunc As CommonFunctions
+    Dim ComFunc As New CommonFunctions
     ''' <summary>
     ''' Set from the clicked control's name in btnUserOutputClick and read later by
     ''' UploadUserOutputs. A click on a control whose name is 16 characters or shorter leaves the

@@ -270,6 +270,12 @@ Partial Public Class MainFrm_D200
 
     Public isOverScada As Boolean
 
+    Public Sub New()
+        AllEvntEnb = False              'the designer sets values before their slider ranges; Main_Load enables the events
+        ' This call is required by the designer.
+        InitializeComponent()
+    End Sub
+
     ''' <summary>
     ''' Hand the timer to the shared module first, so later setup and the connection code use this
     ''' form's timer.
@@ -295,6 +301,7 @@ Partial Public Class MainFrm_D200
         ScadaInputControlArry = New List(Of Control)
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
+        AlarmsStringForOutPuts = New List(Of String)
         ScadaOutputControlState = New List(Of Control)
         ' Each chart draws one series in one area, under the title its drawing code names.
         THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
@@ -302,8 +309,6 @@ Partial Public Class MainFrm_D200
         ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
         ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         MainControlModule.PollingTimer = PollingTimer
-        ReadLanguageToolStripMenuItem.Visible = False
-        WriteLngToFileToolStripMenuItem.Visible = False
         ' Set before the setup calls below, so they already see the offline device type.
         If MBVariable.workOfflineD500 = True Then DeviceType = deviceTypeWorkOffline
 

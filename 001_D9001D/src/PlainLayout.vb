@@ -192,6 +192,26 @@ Partial Class MainFrm_D200
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        ' The main tab control holds the scada and configuration pages (SlctMainTab selects 0 and 1);
+        ' each configuration tab control holds its pages in the order of the tree's child nodes, as
+        ' its SelectedIndexChanged handler pairs them (page k selects child k, which selects page k).
+        Dim CnfgPages As New Dictionary(Of TabControl, TabPage()) From {
+            {TbCntrl1_Main, {TbPg_ScadaMain, TbPg_ConfigMain}},
+            {TbCntrl_DevCnfg, {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog}},
+            {TbCntrl_GensCnfg, {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad,
+                                TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker}},
+            {TbCntrl_MainsCnfg, {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock}},
+            {TbCntrl_EngineCnfg, {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk,
+                                  TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan}},
+            {TbCntrl_SndCnfg, {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg}},
+            {TbCntrl_DigINCnfg, {TbPg_DigINStd1Cnfg}}, {TbCntrl_DigOUTCnfg, {TbPg_DigOUTStdCnfg}},
+            {TbCntrl_CommCnfg, {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm}}}
+        For Each Grp As KeyValuePair(Of TabControl, TabPage()) In CnfgPages
+            For k As Integer = 0 To Grp.Value.Length - 1
+                If Grp.Value(k).Parent IsNot Nothing Then CType(Grp.Value(k).Parent, TabControl).TabPages.Remove(Grp.Value(k))
+                Grp.Key.TabPages.Insert(k, Grp.Value(k))
+            Next
+        Next
         ' The tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: a scada root a page, and eight
         ' configuration groups with the number of children their cases name.
         For k As Integer = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
@@ -211,6 +231,39 @@ Partial Class MainFrm_D200
             For Hr As Integer = 0 To 23
                 DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
             Next
+        Next
+        AddComboItems()
+    End Sub
+
+    ''' <summary>
+    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
+    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
+    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
+    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
+    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
+    ''' </summary>
+    Private Sub AddComboItems()
+        Dim counts As New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
+            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
+            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 2},
+            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
+            ' for them in the page's first container, which this view does not have).
+            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
+                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
+                    box.Items.AddRange(list)
+                Next
+            End If
         Next
     End Sub
 End Class
