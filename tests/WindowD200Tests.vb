@@ -158,4 +158,145 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SenderCurveEditors_OpenOnTheirSendersTable()
+        Run({},
+            Sub(frm)
+                Dim shown As New List(Of Integer)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each editor As SenderChart_Glb In Application.OpenForms.OfType(Of SenderChart_Glb)().Where(Function(f) f.Visible).ToList()
+                                              shown.Add(editor.getSenderPgIdx)
+                                              Assert.Same(frm.SndTable, editor.getSetSenderTable)
+                                              editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.Btn_GrphEdit_Snd1.PerformClick()
+                frm.Btn_GrphEdit_Snd2.PerformClick()
+                frm.Btn_GrphEdit_Snd3.PerformClick()
+                look.Stop()
+                Assert.Equal({0, 1, 2}, shown)
+            End Sub)
+    End Sub
+
+    ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
+        Dim upload As String = DialogFile("d200_upload.lang")
+        Dim saved As String = DialogFile("d200_saved.lang")
+        File.Delete(saved)
+        Run({},
+            Sub(frm)
+                Using w As New BinaryWriter(File.Create(upload))
+                    Dim sum As UInteger = 0
+                    For i = 0 To 16386
+                        Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                        w.Write(word)
+                        sum += word
+                    Next
+                    w.Write(sum)
+                End Using
+                Press(frm.UploadLanguageToolStripMenuItem, upload)
+                Assert.Equal(MainControlModule.languageDict("LngWrToDevOK"), frm.TlStrp_ReadState.Text)
+                Press(frm.ReadLanguageToolStripMenuItem)
+                Press(frm.WriteLngToFileToolStripMenuItem, saved)
+            End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+    <Fact>
+    Public Sub LanguageMenu_ListsTheLanguages()
+        Run({},
+            Sub(frm)
+                Dim languages As String() = Nothing
+                Dim look As New Timer With {.Interval = 300}
+                AddHandler look.Tick, Sub()
+                                          For Each f As LanguageForm In Application.OpenForms.OfType(Of LanguageForm)().Where(Function(x) x.Visible).ToList()
+                                              look.Stop()
+                                              languages = f.cmbBx_LngSelect.Items.Cast(Of String)().ToArray()
+                                              f.Close()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.LanguageToolStripMenuItem.PerformClick()
+                Assert.Contains("ENGLISH", languages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d200_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each logo As frmLogo In Application.OpenForms.OfType(Of frmLogo)().Where(Function(x) x.Visible).ToList()
+                                              look.Stop()
+                                              logo.LoadLogoImage(picture)
+                                              logo.Btn_Logo_OK.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenu_AWrongPasswordIsRefused_AndBootModeIsNotSentOverTcp()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Run({},
+            Sub(frm)
+                frm.EnableTlStrpMnItm.Checked = True
+                frm.DisableTlStrpMnItm.Checked = False
+                Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                Assert.False(frm.DisableTlStrpMnItm.Checked)
+                frm.EnableTlStrpMnItm.Checked = False
+                Answering("not-the-password", Sub() frm.EnableTlStrpMnItm.PerformClick())
+                Assert.False(frm.EnableTlStrpMnItm.Checked)
+                frm.BtMdTlStrpMnItm.Enabled = True
+                Assert.NotEmpty(Press(frm.BtMdTlStrpMnItm))
+                Assert.Equal(MainControlModule.languageDict("NotSentBootCmd"), frm.TlStrpLbl1_DataSts.Text)
+            End Sub)
+        Global.My.Settings.UsrSt_PassEnb = setting
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheAboutBox_ExitClosesTheWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().Where(Function(f) f.Visible).ToList()
+                                              shown = True
+                                              about.Btn_About_OK.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                look.Stop()
+                Assert.True(shown)
+                frm.PollingTimer.Stop()
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.False(MBVariable.AllLoopEnable)
+                MBVariable.AllLoopEnable = True
+            End Sub)
+    End Sub
+
 End Class

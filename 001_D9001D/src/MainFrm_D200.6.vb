@@ -13,7 +13,7 @@ Partial Public Class MainFrm_D200
     ''' The same dialog instance serves both menu items, and its GetSetPassMatch is read after
     ''' ShowDialog returns.
     ''' </summary>
-    Private passForm As PassFrm                                                 'D200FI063
+    Private passForm As New PassFrm                                              'D200FI063
     ''' <summary>
     ''' The scale buttons keep this from 1 to 5 and save it as ScopeSclIx_UsrSet.
     ''' </summary>
