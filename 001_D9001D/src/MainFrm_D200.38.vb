@@ -6,31 +6,8 @@ Namespace D9001D
 Partial Public Class MainFrm_D200
     Inherits System.Windows.Forms.Form
 
-    ' Bit numbers 0 to 16, used as in BSET(BIT14) and as list item offsets (BitCnt + BIT16).
-    Private Const BIT0 As Integer = 0
-    Private Const BIT1 As Integer = 1
-    Private Const BIT2 As Integer = 2
-    Private Const BIT3 As Integer = 3
-    Private Const BIT4 As Integer = 4
-    Private Const BIT5 As Integer = 5
-    Private Const BIT6 As Integer = 6
-    Private Const BIT7 As Integer = 7
-    Private Const BIT8 As Integer = 8
-    Private Const BIT9 As Integer = 9
-    Private Const BIT10 As Integer = 10
-    Private Const BIT11 As Integer = 11
-    Private Const BIT12 As Integer = 12
-    Private Const BIT13 As Integer = 13
-    Private Const BIT14 As Integer = 14
-    Private Const BIT15 As Integer = 15
-    Private Const BIT16 As Integer = 16
-
     ' Debug message switches of this window: off, so the Catch blocks that test them stay silent.
-    Private Const DEBUG_VS2008 As Boolean = False
     Private Const DEBUGGING_ENABLED As Boolean = False
-    Private Const MsgBoxOnOff As Boolean = False
-    Private Const IsEnDbgLog As Boolean = False
-    Private Const MBComEn As Boolean = False
 
     Private Const DbgMsgOnOff As Boolean = False
     Private Const ManuelDebug As Boolean = False
@@ -106,133 +83,7 @@ Partial Public Class MainFrm_D200
     Public RdEvntNum As UInt16
     Public SndTable(,,) As Short
     Public SndMaxValBuf() As Short
-    Public SynchronizationGlobalArray() As Integer
-    Private ModbusMasterActiveIx As Int32
 
-    ' Sender curve kinds, in the row order of the curve editor's caption table.
-    Private Enum SndType
-        Pressure = 0
-        Temperature = 1
-        Percent = 2
-    End Enum
-    ' Word indexes into CnfgEngPrm.SRegParam / BitParam, as GetPageEngineConfig writes them.
-    Private Enum eEngineParameters
-        O2ValuesXt_ = 0
-        PrimarSpeedNominal = 0
-        SecundarSpeedNominal = 1
-        LowFailureSpeedWarningLimit = 2
-        HighFailureSpeedShutOffLimit = 3
-        WPrimarSpeedWrn = 4
-        HighFailureSpeedWarningLimit = 5
-        RpmFailureTmr = 6
-        OvrSpdOvrShtLim = 7
-        SignalLoss = 8
-        SignalLossDelay = 9
-        VoltageFailChgWrnLimit = 10
-        VoltageFailChgShutLimit = 11
-        VoltageFailChgDly = 12
-        HeatTemperature = 13
-        FlashWaitTmr = 14
-        FuelFlowTmr = 14
-        PrehtTmr = 15
-        CrankTmr = 16
-        WaitToSquelchCrankTmr = 17
-        EngHeatTmr = 18
-        ColDwnTmr = 20
-        StopSolendTmr = 21
-        StartNumber = 22
-        CheckTmr = 23
-        IdleSpdTmr = 24
-        IdleHoldOffTmr = 25
-        GasSolendTmr = 26
-        vltCrnkCnt = 27
-        frqCrnkCnt = 28
-        rpmCrnkCnt = 29
-        eonCrnkCnt = 30
-        OilPressCrnkDly = 31
-        TankVol = 32
-        HourlyFlow = 33
-        CoolingTempTOn = 36
-        CoolingTempTOf = 37
-        HeaterTempTOn = 40
-        HeaterTempTOf = 41
-        ColOverRunTmr = 44
-        FanTempOnCnpy = 46
-        FanTempOfCnpy = 47
-        FanTempOnAmb = 50
-        FanTempOfAmb = 51
-        HrTSrvc1 = 54
-        MtTSrvc1 = 55
-        AlrmL_1 = 56
-        HrTSrvc2 = 57
-        MtTSrvc2 = 58
-        AlrmL_2 = 59
-        HrTSrvc3 = 60
-        MtTSrvc3 = 61
-        AlrmL_3 = 62
-        J1939_EngBrand = 63
-        J1939_EcuType = 64
-        J1939_EngineSpdAdjust = 65
-        J1939_HighAirWarning = 66
-        J1939_HighAirShutOff = 67
-        J1939_LowColWarning = 68
-        J1939_LowColShutOff = 69
-        Eng_BatChrgVlt = 70
-        Eng_BatChrgTmr = 71
-        FillOutTmr = 72
-        DepLoadValues = 73
-        IdleSpeedForSTOPCommand = 84
-        StartReqTmOut = 85
-        J1939_DelayTmr = 86
-        J1939_AbsDifferenceSpeed = 87
-        Crnk_OilPumpStopPress = 88
-        J1939_SpecialFilter = 89
-        J1939_SpecialFailFilter = 90
-    End Enum
-
-    ' Word indexes into CnfgElcPrm.SRegParam, as GetPageEngineConfig writes them.
-    Private Enum eElecParameters
-        LowVoltageFailureWarningLimit = 22
-        LowVoltageShutDownLimit = 23
-        HighVoltageFailureWarningLimit = 24
-        HighVoltageFailureShutDownLimit = 25
-        BatteryFailureTmr = 26
-        VoltageFailureTmr = 26
-    End Enum
-
-    ' Word indexes into CnfgPrgPrm.SRegParam, as GetPageEngineConfig writes them.
-    Private Enum eParamPrg_SregValues
-        NumPulsesPerTurn_ = 22
-        CrnkThtCnt_ = 23
-        DEFAULT_PrmThres_Pres_OilPmp = 25
-        PrmThres_Pres_OilPmp_HisThres_OP = 26
-    End Enum
-
-    ' Word indexes into CnfgPrgPrm.BitParam.
-    Private Enum eParamPrg_BitValues
-        NfcTrdCr1Total_ = 0
-        Unload_LedsStr_ = 3
-    End Enum
-
-    ' Bit numbers within the program and engine bit words.
-    Private Enum eParamPrg_BitValuesCmd
-        CanEnable = 2
-        IgnoreState = 3
-        InvertState = 4
-        DisableRxECMSpeed = 10
-        SetFrequncyToRmp = 10
-        ToggleActiveSpeed = 11
-    End Enum
-
-    ' Bit numbers within CnfgPrgPrm.BitParam(3).
-    Private Enum eParamSys_BitValuesCmd
-        MeDone = 12
-    End Enum
-
-    ' Bit numbers within CnfgEngPrm.BitParam(0).
-    Private Enum eEnginParamBitValuesCmd
-        SpeedSensorsandChargeVCriticF = 5
-    End Enum
     Public InCnfgStrTbl(,) As String 'Digital Input Config String Table 
     Public OutCnfgStrTbl() As String 'Digital Output Config String Table
     Public SndCnfgStrTbl(,) As String 'Senders Config String Table 
@@ -243,32 +94,12 @@ Partial Public Class MainFrm_D200
     Public DevicePswrdBuf() As UInt16
     Public Const MBPollTimeMin As Integer = 100
 
-    ' Names of the device kinds, connection kinds and request codes this window compares with:
-    ' DeviceType as FindDevice sets it, ConnectType as the connection form sets it, and
-    ' RequestType as HandleRequest dispatches it.
-    Private Class [Enum]
-        Public Enum DeviceTypeName
-            D700 = 1
-            D500 = 2
-            D300 = 3
-        End Enum
-        Public Enum ConnectionType
-            SERIAL = 0
-            ETHERNET = 1
-            USB_BULK = 2
-        End Enum
-        Public Enum RequestType
-            BootModeReadHold = 10
-            SimButtonsWrite = 12
-        End Enum
-    End Class
 
     ' Register values scaled by a divisor arrive as Double; they are shown as Decimal.
     Private Sub SetNumUpDwnValue(ByRef NumUpDwn As NumericUpDown, ByVal val As Double)
         SetNumUpDwnValue(NumUpDwn, CDec(val))
     End Sub
 
-    Public isOverScada As Boolean
 
     Public Sub New()
         AllEvntEnb = False              'the designer sets values before their slider ranges; Main_Load enables the events
@@ -285,7 +116,7 @@ Partial Public Class MainFrm_D200
         ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
         ReDim InCnfgPar(44), OutCnfgPar(44), SndCnfgPar(7), DigINSts(43), DigOUTSts(39), ScopeData(99), CounterData(19), CntrsEngSrvVisual(2), AlarmIxTbl(2, 255)
         ReDim InCnfgStrTbl(43, 6), OutCnfgStrTbl(39), SndCnfgStrTbl(7, 8), SndUntStrTbl(7), SndScndUntStrTbl(7), SndTable(3, 15, 1), SndMaxValBuf(3), SndMinValBuf(3)
-        ReDim EvntReadBuf(MaxEventNum * 32 - 1), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), SynchronizationGlobalArray(97), BSET(15), BCLR(15)
+        ReDim EvntReadBuf(MaxEventNum * 32 - 1), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), BSET(15), BCLR(15)
         For n As Integer = 0 To 15
             BSET(n) = CUShort(1 << n)
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
@@ -392,27 +223,6 @@ Partial Public Class MainFrm_D200
             Remote_Connect()
         End If
 
-
-    End Sub
-
-    Private Sub SetMainTab()
-        Dim SavdTabIx As Int32
-
-        Try
-
-            SavdTabIx = My.Settings.MainTabPg
-
-            ' Any nonzero saved tab opens tab 10, not the saved tab itself, and only when
-            ' configuration mode is on.
-            If SavdTabIx <> 0 And CnfgModeEnable = True Then
-                SlctMainTab(10)
-            Else
-                SlctMainTab(0)
-            End If
-
-        Catch ex As Exception
-            If DEBUGGING_ENABLED Then MsgBox("SetMainTab() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-        End Try
 
     End Sub
 
