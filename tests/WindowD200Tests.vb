@@ -67,6 +67,11 @@ Public Class WindowD200Tests
             frm = Application.OpenForms.OfType(Of MainFrm_D200)().First()
             Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             Assert.True(frm.Btn_WrToFile.Enabled)
+            Dim bytes() As Byte = IO.File.ReadAllBytes(file)
+            bytes(36) = CByte(bytes(36) Xor 1)                   ' a file whose sum does not match is refused
+            IO.File.WriteAllBytes(file, bytes)
+            Assert.Contains(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             frm.Dispose()
             conn.Dispose()
         Finally
