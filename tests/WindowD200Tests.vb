@@ -1,0 +1,307 @@
+Imports System.IO
+Imports D9001D
+Imports Xunit
+
+' MainFrm_D200's jobs (issue 22), run through the window's own code against the device stand-in
+' (type code 53760) and offline from a .prm file the window saved itself.
+<Collection("Program")>
+Public Class WindowD200Tests
+
+    Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_D200))
+        RunOn(53760, values, Sub(frm As MainFrm_D200)
+                                 job(frm)
+                                 WaitUntil(Function() Not frm.RequestPending)
+                                 frm.PollingTimer.Stop()
+                             End Sub)
+    End Sub
+
+    ' Genset voltage L1 230.5 V (&H2806), frequency 50.0 Hz (&H2863), 1234 genset runs (&H2978).
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheRegisters_AndTheTreeSwitchesThePages()
+        Run({"10246=2305", "10339=500", "10616=1234"},
+            Sub(frm)
+                Assert.Contains("D200", frm.TlStrpLbl1_DeviceID.Text)
+                WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
+                Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+                Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+                Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+                Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2)
+                Assert.Equal(2, frm.TbCntrl_GensCnfg.SelectedIndex)
+            End Sub)
+    End Sub
+
+    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
+    <Fact>
+    Public Sub ReadFromDeviceAndWriteBack()
+        Run({"128=43690", "146=7"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                Press(frm.Btn_WrToDev)
+                Assert.Equal(4US, Register(146))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = DialogFile("D200Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(53760, port, ValuesFile("128=43690", "146=7"))
+        Try
+            Dim frm As MainFrm_D200 = Connect(Of MainFrm_D200)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 5
+            Assert.Contains(MainControlModule.languageDict("WriteOK"), Press(frm.Btn_WrToFile, file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 2
+            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            WaitUntil(Function() Not frm.RequestPending)
+            frm.PollingTimer.Stop()
+            Disconnect(frm, conn)
+
+            Answering(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D200)().First()
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            Dim bytes() As Byte = IO.File.ReadAllBytes(file)
+            bytes(36) = CByte(bytes(36) Xor 1)                   ' a file whose sum does not match is refused
+            IO.File.WriteAllBytes(file, bytes)
+            Assert.Contains(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PanelKeys_AreSentToTheDevice()
+        Run({},
+            Sub(frm)
+                For Each key As KeyValuePair(Of Button, Integer) In {New KeyValuePair(Of Button, Integer)(frm.Btn_Pnl_Down, &H400),
+                                                                     New KeyValuePair(Of Button, Integer)(frm.Btn_Pnl_Up, &H200),
+                                                                     New KeyValuePair(Of Button, Integer)(frm.Btn_Pnl_MC, &H40)}
+                    Press(key.Key)
+                    Assert.Equal(CUShort(key.Value), Register(8193))
+                Next
+            End Sub)
+    End Sub
+
+    ' The first record of each 64-record page the window reads from &HC00: code &H800 (power on).
+    <Fact>
+    Public Sub EventLog_IsReadFromTheDevice_AndSavedToAFile()
+        Dim csv As String = DialogFile("d200_" & Guid.NewGuid().ToString("N") & ".csv")
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.NotEmpty(rows)
+                Dim powerOn As DataGridViewRow = rows.First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                Assert.Contains("""" & CStr(powerOn.Cells("DtGrd_Col_EventNo").Value) & """;""POWER_ON"";", File.ReadAllText(csv))
+            End Sub)
+        File.Delete(csv)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Rst_GenkW)
+                Assert.Equal(64US, Register(8196))
+                Press(frm.Btn_Rst_AllCntrs)
+                Assert.Equal(511US, Register(8196))
+                Press(frm.Btn_SetMainsTotalKWh, "1234")
+                Assert.Equal(&HAAAAUS, Register(8211))
+                Assert.Equal(1234US, Register(3072))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOffClearsTheDaysHours()
+        Run({},
+            Sub(frm)
+                For Hr As Integer = 0 To 23
+                    frm.ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(Hr, True)
+                    frm.ChckdLBx_Cnfg_WklySch_Sun.SetItemChecked(Hr, True)
+                Next
+                frm.Btn_Schdl_TueAllOff.PerformClick()
+                Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Tue.CheckedItems.Count)
+                Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Sun.CheckedItems.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({},
+            Sub(frm)
+                For k As Integer = 1 To 10
+                    frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                Next
+                Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_UserOutputs_3)
+                Assert.Equal(3US, Register(&H2009))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurveEditors_OpenOnTheirSendersTable()
+        Run({},
+            Sub(frm)
+                Dim shown As New List(Of Integer)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each editor As SenderChart_Glb In Application.OpenForms.OfType(Of SenderChart_Glb)().Where(Function(f) f.Visible).ToList()
+                                              shown.Add(editor.getSenderPgIdx)
+                                              Assert.Same(frm.SndTable, editor.getSetSenderTable)
+                                              editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.Btn_GrphEdit_Snd1.PerformClick()
+                frm.Btn_GrphEdit_Snd2.PerformClick()
+                frm.Btn_GrphEdit_Snd3.PerformClick()
+                look.Stop()
+                Assert.Equal({0, 1, 2}, shown)
+            End Sub)
+    End Sub
+
+    ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
+        Dim upload As String = DialogFile("d200_upload.lang")
+        Dim saved As String = DialogFile("d200_saved.lang")
+        File.Delete(saved)
+        Run({},
+            Sub(frm)
+                Using w As New BinaryWriter(File.Create(upload))
+                    Dim sum As UInteger = 0
+                    For i = 0 To 16386
+                        Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                        w.Write(word)
+                        sum += word
+                    Next
+                    w.Write(sum)
+                End Using
+                Press(frm.UploadLanguageToolStripMenuItem, upload)
+                Assert.Equal(MainControlModule.languageDict("LngWrToDevOK"), frm.TlStrp_ReadState.Text)
+                Press(frm.ReadLanguageToolStripMenuItem)
+                Press(frm.WriteLngToFileToolStripMenuItem, saved)
+            End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+    <Fact>
+    Public Sub LanguageMenu_ListsTheLanguages()
+        Run({},
+            Sub(frm)
+                Dim languages As String() = Nothing
+                Dim look As New Timer With {.Interval = 300}
+                AddHandler look.Tick, Sub()
+                                          For Each f As LanguageForm In Application.OpenForms.OfType(Of LanguageForm)().Where(Function(x) x.Visible).ToList()
+                                              look.Stop()
+                                              languages = f.cmbBx_LngSelect.Items.Cast(Of String)().ToArray()
+                                              f.Close()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.LanguageToolStripMenuItem.PerformClick()
+                Assert.Contains("ENGLISH", languages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d200_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each logo As frmLogo In Application.OpenForms.OfType(Of frmLogo)().Where(Function(x) x.Visible).ToList()
+                                              look.Stop()
+                                              logo.LoadLogoImage(picture)
+                                              logo.Btn_Logo_OK.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenu_AWrongPasswordIsRefused_AndBootModeIsNotSentOverTcp()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Run({},
+            Sub(frm)
+                frm.EnableTlStrpMnItm.Checked = True
+                frm.DisableTlStrpMnItm.Checked = False
+                Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                Assert.False(frm.DisableTlStrpMnItm.Checked)
+                frm.EnableTlStrpMnItm.Checked = False
+                Answering("not-the-password", Sub() frm.EnableTlStrpMnItm.PerformClick())
+                Assert.False(frm.EnableTlStrpMnItm.Checked)
+                frm.BtMdTlStrpMnItm.Enabled = True
+                Assert.NotEmpty(Press(frm.BtMdTlStrpMnItm))
+                Assert.Equal(MainControlModule.languageDict("NotSentBootCmd"), frm.TlStrpLbl1_DataSts.Text)
+            End Sub)
+        Global.My.Settings.UsrSt_PassEnb = setting
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheAboutBox_ExitClosesTheWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().Where(Function(f) f.Visible).ToList()
+                                              shown = True
+                                              about.Btn_About_OK.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                look.Stop()
+                Assert.True(shown)
+                frm.PollingTimer.Stop()
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.False(MBVariable.AllLoopEnable)
+                MBVariable.AllLoopEnable = True
+            End Sub)
+    End Sub
+
+End Class
