@@ -22,6 +22,7 @@ Partial Module MBVariable
 
     Public FrmLogo As New frmLogo
     Public Const EXCEPTION_MSG_PERMISSION As Boolean = False
+    Public DebugOn As Boolean = False
     Public TCP_Version_33 As Boolean = False
 
     ''' <summary>

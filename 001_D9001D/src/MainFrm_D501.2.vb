@@ -46,8 +46,8 @@ Partial Public Class MainFrm_D501
     Friend WithEvents Lbl_Cntrs_Cnt_No20 As System.Windows.Forms.Label
     Friend WithEvents Lbl_Cntrs_FuelConsumptionEcu_Str As System.Windows.Forms.Label
     Friend WithEvents Lbl_Cntrs_FuelConsumptionEcu_Val As System.Windows.Forms.Label
-    Public WithEvents DelayTimer As System.Windows.Forms.Timer
-    Public WithEvents PollingTimer As System.Windows.Forms.Timer
+    Public WithEvents DelayTimer As New System.Windows.Forms.Timer
+    Public WithEvents PollingTimer As New System.Windows.Forms.Timer
 
     Private Sub MainFrmm_Disposed(sender As Object, e As EventArgs)
         Try

@@ -30,7 +30,8 @@ Partial Public Class MainFrm_D501
     ''' Hand the timer to the shared module first, so later setup and the connection code use this
     ''' form's timer.
     ''' </summary>
-    Private Sub Main_Load(sender As Object, e As EventArgs)
+    Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        InitBuffers()
         MainControlModule.PollingTimer = PollingTimer
         ReadLanguageToolStripMenuItem.Visible = False
         WriteLngToFileToolStripMenuItem.Visible = False

@@ -58,10 +58,6 @@ Partial Public Class MainFrm_D501
     Public DevicePswrdBuf() As UInt16
 
     ''' <summary>
-    ''' Pause in milliseconds after each password write.
-    ''' </summary>
-    Public Const MBPollTimeMin As Integer = 100
-    ''' <summary>
     ''' Set by FindDevice, for connection type 3 only.
     ''' </summary>
     Public isGSMOverScada As Boolean

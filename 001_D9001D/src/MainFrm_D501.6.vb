@@ -38,9 +38,6 @@ Partial Public Class MainFrm_D501
     Public HarmChnChck As Boolean
     Public ScanModeActive As Boolean
 
-    '------------------------------------------------
-    Public Const MBPollTimeMin As Integer = 100
-    '------------------------------------------------
 
     Public FirstTimeDataReady As Boolean
     Public bool_ScadaDataCancel As Boolean
