@@ -49,7 +49,7 @@ Partial Public Class MainFrm_D501
     Public WithEvents DelayTimer As New System.Windows.Forms.Timer
     Public WithEvents PollingTimer As New System.Windows.Forms.Timer
 
-    Private Sub MainFrmm_Disposed(sender As Object, e As EventArgs)
+    Private Sub MainFrmm_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         Try
 
             ' Each shutdown step has its own Try, so a failure in ScadaStop still lets both timers
@@ -86,7 +86,7 @@ Partial Public Class MainFrm_D501
         End Get
     End Property
 
-    Private Sub MainFrm_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub MainFrm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The close is never cancelled here. The connection screen is made visible again before
         ' this form goes away.
         My.Forms.frmMainConnection.Visible = True
