@@ -58,8 +58,17 @@ Public Class WindowD501Tests
             Press(frm.Btn_WrToFile, file)
             Assert.True(IO.File.Exists(file))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
-            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(MainControlModule.languageDict("ReadOK!"), Press(frm.Btn_RdFrmFile, file))
             Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            ' A file whose checksum does not fit its words is refused and the page keeps its values.
+            Dim bad As String = DialogFile("D501Bad_" & Guid.NewGuid().ToString("N") & ".prm")
+            Dim bytes() As Byte = IO.File.ReadAllBytes(file)
+            bytes(40) = bytes(40) Xor CByte(1)
+            IO.File.WriteAllBytes(bad, bytes)
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Assert.Equal(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, bad))
+            IO.File.Delete(bad)
+            Assert.Equal(3D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
             Disconnect(frm, conn)
 
             Answering(file, Sub() conn.btn_Return.PerformClick())
