@@ -21,13 +21,16 @@ Public Class WindowD501Tests
 
     <Fact>
     Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
-        ' Genset L1-N voltage 230.5 V (&H2806), genset frequency 50.0 Hz (&H2863), 1234 genset runs (&H2978).
-        Run({"10246=2305", "10339=500", "10616=1234"},
+        ' Genset L1-N voltage 230.5 V (&H2806), genset frequency 50.0 Hz (&H2863), 1234 genset runs (&H2978),
+        ' the third digital output on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48).
+        Run({"10246=2305", "10339=500", "10616=1234", "11164=4", "10507=1"},
             Sub(frm)
                 WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
                 Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
                 Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
                 Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                Assert.Equal("1", frm.Lbl_Output_stt_3.Text)
+                Assert.Equal("Genset Low Speed", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                 Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
             End Sub)

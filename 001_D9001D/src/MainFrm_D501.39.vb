@@ -32,7 +32,7 @@ Partial Public Class MainFrm_D501
     Public ScadaOutputControlArry As IList(Of Control)
     Public ScadaInputControlState As IList(Of Control)
     Public ScadaOutputControlState As IList(Of Control)
-    Public AlarmsStringForOutPuts As List(Of String)
+    Public AlarmsStringForOutPuts As New List(Of String)
 #End Region
 
 #Region "User Outputs Update Names"
