@@ -224,6 +224,12 @@ Public Class WindowD501Tests
                 Press(frm.Btn_UserOutputs_1)
                 frm.PollingTimer.Stop()
                 Assert.Equal(1US, Register(8201))
+                ' Its label shows the name the user gave the output.
+                Dim name As String = Global.My.Settings.UserRelay1
+                Global.My.Settings.UserRelay1 = "Pump"
+                Click(frm.lbl_UserOutputs_1)
+                Global.My.Settings.UserRelay1 = name
+                Assert.Equal("Pump", frm.lbl_UserOutputs_1.Text)
             End Sub)
     End Sub
 
