@@ -22,7 +22,6 @@ Partial Module MBVariable
 
     Public FrmLogo As New frmLogo
     Public Const EXCEPTION_MSG_PERMISSION As Boolean = False
-    Public DebugOn As Boolean = False
     Public TCP_Version_33 As Boolean = False
 
     ''' <summary>
@@ -2012,6 +2011,7 @@ Partial Module MBVariable
     Public BtMdTlStrpMnItmSts As Boolean
 
     Public AllEvntEnb As Boolean = False
+    Public DebugOn As Boolean = False
     Public Const ExcpMsgEnb As Boolean = False
     ''' <summary>
     ''' When True, every wait loop and block loop returns at once. The read functions return
