@@ -22,6 +22,8 @@ Partial Module MBVariable
 
     Public FrmLogo As New frmLogo
     Public Const EXCEPTION_MSG_PERMISSION As Boolean = False
+    ''' <summary>The index a search gives back when it finds nothing.</summary>
+    Public Const CNST_MinusOne As Integer = -1
     Public TCP_Version_33 As Boolean = False
 
     ''' <summary>
@@ -297,6 +299,18 @@ Partial Module MBVariable
     Public Const MBDtAddrMin As UInt16 = 0
     Public Const MBDtAddrDef As UInt16 = &H2800
     Public MBDtAddrVar As UInt16 = MBDtAddrDef
+
+    ' The device language, read and written a page at a time: 32 blocks of 64 words from
+    ' BaseAddrLng after the page number is written to PageSelect; a written page is programmed to
+    ' the flash page written to IP_FLASH_Out_ADDR, and IAPSectorConfirm holds a bit a programmed sector.
+    Public Const BaseAddrLng As UInt16 = 3072
+    Public Const TtlRegPerPage As Byte = 64
+    Public Const TtlPageNum As Byte = 32
+    Public Const PageSelect As UInt16 = 8218
+    Public Const IP_FLASH_Out_ADDR As UInt16 = 8198
+    Public Const IAPSectorConfirm As UInt16 = 10613
+    ' Debug message switch of the configuration pages: off.
+    Public Const OptnDeBug As Boolean = False
 
     ''' <summary>
     ''' 123 is the most registers one Modbus write-multiple request may carry (reads allow 125), so
