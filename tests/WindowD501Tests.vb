@@ -31,6 +31,12 @@ Public Class WindowD501Tests
                 Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
                 Assert.Equal("1", frm.Lbl_Output_stt_3.Text)
                 Assert.Equal("Genset Low Speed", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+                ' The user page shows the reading picked in a row's box (item 3: genset L1-N voltage).
+                Dim saved As Integer = Global.My.Settings.UsrPgPrmIx1
+                frm.CmbBx_Scd_UsrPg_Prm1.SelectedIndex = 3
+                Global.My.Settings.UsrPgPrmIx1 = saved
+                WaitUntil(Function() Find(Of Label)(frm, "Lbl_UsrPg_Prm_Val1").Text = "230.5")
+                Assert.Equal("230.5", Find(Of Label)(frm, "Lbl_UsrPg_Prm_Val1").Text)
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                 Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
             End Sub)
