@@ -184,6 +184,19 @@ Public Class WindowD501Tests
                     Next
                     w.Write(sum)
                 End Using
+                ' The language menu lists the program's languages to choose from.
+                Dim languages As String() = Nothing
+                Dim look As New Timer With {.Interval = 300}
+                AddHandler look.Tick, Sub()
+                                          For Each f As LanguageForm In Application.OpenForms.OfType(Of LanguageForm)().Where(Function(x) x.Visible).ToList()
+                                              languages = f.cmbBx_LngSelect.Items.Cast(Of String)().ToArray()
+                                              f.Close()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.LanguageToolStripMenuItem.PerformClick()
+                look.Stop()
+                Assert.Contains("ENGLISH", languages)
                 Press(frm.UploadLanguageToolStripMenuItem, upload)
                 Press(frm.ReadLanguageToolStripMenuItem)
                 Press(frm.WriteLngToFileToolStripMenuItem, saved)
