@@ -2025,6 +2025,7 @@ Partial Module MBVariable
     Public BtMdTlStrpMnItmSts As Boolean
 
     Public AllEvntEnb As Boolean = False
+    Public DebugOn As Boolean = False
     Public Const ExcpMsgEnb As Boolean = False
     ''' <summary>
     ''' When True, every wait loop and block loop returns at once. The read functions return
