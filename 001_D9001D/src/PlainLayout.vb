@@ -182,6 +182,28 @@ End Class
 Partial Class MainFrm_D102
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        For k As Integer = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
+        Next
+        ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
+        Dim GrpNdNum() As Integer = {8, 10, 5, 12, 3, 1, 1, 7}
+        For k As Integer = 0 To GrpTbCntrl.Length - 1
+            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
+            For j As Integer = 0 To GrpNdNum(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
+            Next
+        Next
+        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
+        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
+                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
+            For Hr As Integer = 0 To 23
+                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
+            Next
+        Next
     End Sub
 End Class
 
