@@ -354,7 +354,7 @@ Partial Public Class MainFrm_D102
                         DevTypInfo(1) = MBRdRegBuf(1)
                         DevTypInfo(2) = MBRdRegBuf(2)
                         SWVersion = MBRdRegBuf(2)   'NOTE!!
-                        tmpStr = "Device ID: " & MBRdRegBuf(0).ToString("X4")
+                        tmpStr = "Device ID: " & If(MBRdRegBuf(0) = &HD100, "D100MKII", MBRdRegBuf(0).ToString("X4"))   ' the connect code looks for this window's device by that name
                         tmpStr = tmpStr & " - HW Ver: " & MBRdRegBuf(1).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture)
                         ' The firmware register is shown by reading its hex digits as a decimal
                         ' number and dividing by ten, e.g. 0x33 gives "33" and then "3.3". A hex
