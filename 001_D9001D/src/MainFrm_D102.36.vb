@@ -50,7 +50,7 @@ Partial Public Class MainFrm_D102
     Public InCnfgStrTbl(,) As String 'Digital Input Config String Table 
     Public SndUntStrTbl() As String ' Senders Unit Table
     Public SndScndUntStrTbl() As String
-    Private passForm As PassFrm
+    Private passForm As New PassFrm
     Dim ScopeChrtSclIx As Integer 'User Set Scale index
     Dim THDChrtSclIx As Int32
     Public PassPrtctEnbl As Boolean 'Password Protection Enable/ Disable Flag

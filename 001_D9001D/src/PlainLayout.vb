@@ -198,11 +198,29 @@ Partial Class MainFrm_D102
         Next
         Panel_Input_1.AutoSize = True
         Panel_Output_1.AutoSize = True
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
-        For k As Integer = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the tree nodes its language code names.
+        Dim ScdPages() As TabPage = {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                                     TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs}
+        ' The nodes first: moving a page raises the tab control's event that selects node k for page k.
+        For k As Integer = 0 To ScdPages.Length - 1
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, ScdPages(k).Text)
+        Next
+        ' Pages are taken out of the tab control only while it holds others, so that its selected page always has a node.
+        For Each Pg As TabPage In ScdPages.Where(Function(p) p.Parent IsNot TbCntrl_AllViewScd)
+            If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
+            TbCntrl_AllViewScd.TabPages.Add(Pg)
+        Next
+        For Each Pg As TabPage In TbCntrl_AllViewScd.TabPages.Cast(Of TabPage)().Except(ScdPages).ToList()
+            TbCntrl_AllViewScd.TabPages.Remove(Pg)
+        Next
+        For Each Pg As TabPage In ScdPages
+            TbCntrl_AllViewScd.TabPages.Remove(Pg)
+            TbCntrl_AllViewScd.TabPages.Add(Pg)
+        Next
+        ' The main tab control holds the scada page and the configuration page, which SlctMainTab selects as 0 and 1.
+        For Each Pg As TabPage In {TbPg_ScadaMain, TbPg_ConfigMain}.Where(Function(p) p.Parent IsNot TbCntrl1_Main)
+            If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
+            TbCntrl1_Main.TabPages.Add(Pg)
         Next
         ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
         Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
