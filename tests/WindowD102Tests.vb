@@ -215,4 +215,25 @@ Public Class WindowD102Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SenderCurve_LogoAndLanguageDialogs_OpenFromTheWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As New List(Of String)
+                Dim close As New Timer With {.Interval = 300}
+                AddHandler close.Tick, Sub()
+                                           For Each dlg As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToList()
+                                               shown.Add(dlg.GetType().Name)
+                                               dlg.Close()
+                                           Next
+                                       End Sub
+                close.Start()
+                frm.Btn_GrphEdit_Snd1.PerformClick()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                frm.LanguageToolStripMenuItem.PerformClick()
+                close.Stop()
+                Assert.Equal({"SenderChart_Glb", "frmLogo", "LanguageForm"}, shown.Distinct())
+            End Sub)
+    End Sub
+
 End Class
