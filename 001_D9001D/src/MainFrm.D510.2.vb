@@ -66,33 +66,33 @@ Partial Public Class MainFrm_D510
         trcBar.Maximum = maxVal                                                     ' Set the maximum value of the scroll bar. 
         trcBar.Value = defVal                                                     ' Set the value of the scroll bar.
         Select Case DisplayType
-            Case ModBusRam.D700SynchronizationDisplayType.Display_Int_Var
+            Case ModBusRam.D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
-            Case ModBusRam.D700SynchronizationDisplayType.Display_0_0 ' word + "." + word;
+            Case ModBusRam.D700SynchronizationDisplayType.BX01 ' word + "." + word;
                 nmUpDown.DecimalPlaces = 1
                 nmUpDown.Minimum = CDec(minVal) / 10
                 nmUpDown.Maximum = CDec(maxVal) / 10
                 nmUpDown.Value = CDec(defVal) / 10
                 nmUpDown.Increment = 0.1D
-            Case ModBusRam.D700SynchronizationDisplayType.Display_0_00
+            Case ModBusRam.D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = CDec(minVal) / 100
                 nmUpDown.Maximum = CDec(maxVal) / 100
                 nmUpDown.Value = CDec(defVal) / 100
                 nmUpDown.Increment = 0.01D
-            Case ModBusRam.D700SynchronizationDisplayType.Display_0_000
+            Case ModBusRam.D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3                                          ' cnf_k_factor = D730_factor / 1000
                 nmUpDown.Minimum = CDec(minVal) / 1000
                 nmUpDown.Maximum = CDec(maxVal) / 1000
                 nmUpDown.Value = CDec(defVal) / 1000
                 nmUpDown.Increment = 0.001D
-            ' Display_00_0 keeps no decimal places but multiplies by 10, so raw 35 shows as 350
+            ' BX10 keeps no decimal places but multiplies by 10, so raw 35 shows as 350
             ' and each box step of 10 matches one slider step.
-            Case ModBusRam.D700SynchronizationDisplayType.Display_00_0
+            Case ModBusRam.D700SynchronizationDisplayType.BX10
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = CDec(minVal) * 10
                 nmUpDown.Maximum = CDec(maxVal) * 10
@@ -343,13 +343,13 @@ Partial Public Class MainFrm_D510
             trcBar.Value = msgBoxInt                                                     ' Set the value of the scroll bar.
 
             Select Case DisplayType
-                Case ModBusRam.D700SynchronizationDisplayType.Display_00_0
+                Case ModBusRam.D700SynchronizationDisplayType.BX10
                     nmUpDown.Value = CDec(msgBoxInt) * 10
-                Case ModBusRam.D700SynchronizationDisplayType.Display_Int_Var
+                Case ModBusRam.D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = msgBoxInt
-                Case ModBusRam.D700SynchronizationDisplayType.Display_0_0
+                Case ModBusRam.D700SynchronizationDisplayType.BX01
                     nmUpDown.Value = CDec(msgBoxInt) / 10     ' cnf_k_factor = D730_factor / 10; 
-                Case ModBusRam.D700SynchronizationDisplayType.Display_0_00
+                Case ModBusRam.D700SynchronizationDisplayType.BX001
                     nmUpDown.Value = CDec(msgBoxInt) / 100     ' cnf_k_factor = D730_factor / 100; 
             End Select
             ' The warning is shown after both controls are set, so it reports the clamped value as
@@ -377,11 +377,11 @@ Partial Public Class MainFrm_D510
 
         Try
             Select Case DisplayType
-                Case ModBusRam.D700SynchronizationDisplayType.Display_Int_Var
+                Case ModBusRam.D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = defVal
-                Case ModBusRam.D700SynchronizationDisplayType.Display_0_0
+                Case ModBusRam.D700SynchronizationDisplayType.BX01
                     nmUpDown.Value = CDec(defVal) / 10     ' cnf_k_factor = D730_factor / 10; 
-                Case ModBusRam.D700SynchronizationDisplayType.Display_0_00
+                Case ModBusRam.D700SynchronizationDisplayType.BX001
                     nmUpDown.Value = CDec(defVal) / 100     ' cnf_k_factor = D730_factor / 100; 
             End Select
         Catch ex As Exception

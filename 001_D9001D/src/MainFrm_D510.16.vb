@@ -483,22 +483,22 @@ Partial Public Class MainFrm_D510
 
             ' New String(1) has two elements, so callers can always index 0 and 1. The "???"
             ' fallback has two elements as well.
-            SetUnitLblStr = New String(1) {}
+            Dim LblStr As String() = New String(1) {}
             Select Case TypIx
                 Case 0
-                    SetUnitLblStr(0) = "Bar"
-                    SetUnitLblStr(1) = "Psi"
+                    LblStr(0) = "Bar"
+                    LblStr(1) = "Psi"
                 Case 1
-                    SetUnitLblStr(0) = "°C"
-                    SetUnitLblStr(1) = "°F"
+                    LblStr(0) = "°C"
+                    LblStr(1) = "°F"
                 Case 2
-                    SetUnitLblStr(0) = "%"
-                    SetUnitLblStr(1) = " "
+                    LblStr(0) = "%"
+                    LblStr(1) = " "
                 Case Else
-                    SetUnitLblStr(0) = "---"
-                    SetUnitLblStr(1) = "---"
+                    LblStr(0) = "---"
+                    LblStr(1) = "---"
             End Select
-            Return SetUnitLblStr
+            Return LblStr
 
         Catch ex As Exception
 

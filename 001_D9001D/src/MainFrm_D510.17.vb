@@ -139,28 +139,29 @@ Partial Public Class MainFrm_D510
     ''' the controls ending in 1, 2 and 3. The three LimLblSet methods depend on this index layout.
     ''' </summary>
     Private Function NomValSet(ByVal Slct As Integer) As Decimal()
-        ' The function name serves as the return variable. ReDim with upper bound 2 gives it three
+        ' NomVal is the return value. Dim with upper bound 2 gives it three
         ' zeroed elements. Without this line the function would return Nothing, and the callers'
         ' indexing would throw.
-        ReDim NomValSet(2)
+        Dim NomVal(2) As Decimal
 
         ' A Slct outside 0 to 2 matches no case, so the result is {0, 0, 0}. Every limit built
         ' from it then shows 0.
         Select Case Slct
             Case 0
-                NomValSet(0) = NumUpDwn_Cnfg_GnNomVlt1.Value
-                NomValSet(1) = NumUpDwn_Cnfg_GnNomFrq1.Value
-                NomValSet(2) = NumUpDwn_Cnfg_Rpm1.Value
+                NomVal(0) = NumUpDwn_Cnfg_GnNomVlt1.Value
+                NomVal(1) = NumUpDwn_Cnfg_GnNomFrq1.Value
+                NomVal(2) = NumUpDwn_Cnfg_Rpm1.Value
             Case 1
-                NomValSet(0) = NumUpDwn_Cnfg_GnNomVlt2.Value
-                NomValSet(1) = NumUpDwn_Cnfg_GnNomFrq2.Value
-                NomValSet(2) = NumUpDwn_Cnfg_Rpm2.Value
+                NomVal(0) = NumUpDwn_Cnfg_GnNomVlt2.Value
+                NomVal(1) = NumUpDwn_Cnfg_GnNomFrq2.Value
+                NomVal(2) = NumUpDwn_Cnfg_Rpm2.Value
             Case 2
-                NomValSet(0) = NumUpDwn_Cnfg_GnNomVlt3.Value
-                NomValSet(1) = NumUpDwn_Cnfg_GnNomFrq3.Value
-                NomValSet(2) = NumUpDwn_Cnfg_Rpm3.Value
+                NomVal(0) = NumUpDwn_Cnfg_GnNomVlt3.Value
+                NomVal(1) = NumUpDwn_Cnfg_GnNomFrq3.Value
+                NomVal(2) = NumUpDwn_Cnfg_Rpm3.Value
 
         End Select
+        Return NomVal
     End Function
 
     ''' <summary>

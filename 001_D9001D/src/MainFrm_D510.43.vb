@@ -152,16 +152,16 @@ Partial Public Class MainFrm_D510
         ' A ConnectionType matching no case runs no connect routine. ConnectStatus is still
         ' checked below, so any earlier state decides whether polling or monitoring starts.
         Select Case ConnectionDataPack.ConnectionType
-            Case ConnectTypeSet.String.Tcp
+            Case MainControlModule.ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
 
-            Case ConnectTypeSet.String.Scada
+            Case MainControlModule.ConnectionTypes.SCADA
                 Remote_Scada_Connect()
 
-            Case ConnectTypeSet.String.USB
+            Case MainControlModule.ConnectionTypes.USB
                 Remote_USB_Connect()
 
-            Case ConnectTypeSet.String.Serial
+            Case MainControlModule.ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
 
         End Select
