@@ -233,6 +233,11 @@ Partial Public Class MainFrm_D510
         End Enum
     End Class
 
+    Public Sub New()
+        AllEvntEnb = False              'the plain layout sets values before their ranges; Main_Load enables the events
+        InitializeComponent()
+    End Sub
+
     ' Register values scaled by a divisor arrive as Double; they are shown as Decimal.
     Private Sub SetNumUpDwnValue(ByRef NumUpDwn As NumericUpDown, ByVal val As Double)
         SetNumUpDwnValue(NumUpDwn, CDec(val))
