@@ -255,13 +255,13 @@ Partial Public Class MainFrm_D510
         ' Buffers, sized from the loops and register counts that index them.
         ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
         ReDim InCnfgPar(44), OutCnfgPar(44), SndCnfgPar(7), DigINSts(43), DigOUTSts(39), ScopeData(99), CounterData(19), CntrsEngSrvVisual(2), AlarmIxTbl(2, 255)
-        ReDim InCnfgStrTbl(43, 6), OutCnfgStrTbl(39), SndCnfgStrTbl(7, 8), SndUntStrTbl(7), SndScndUntStrTbl(7), SndTable(3, 15, 1), SndMaxValBuf(3), SndMinValBuf(3)
+        ReDim InCnfgStrTbl(43, 6), OutCnfgStrTbl(39), SndCnfgStrTbl(7, 8), SndUntStrTbl(7), SndScndUntStrTbl(7), SndTable(6, 15, 1), SndMaxValBuf(6), SndMinValBuf(6)
         ReDim EvntReadBuf(MaxEventNum * 32 - 1), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), SynchronizationGlobalArray(97), BSET(15), BCLR(15)
         For n As Integer = 0 To 15
             BSET(n) = CUShort(1 << n)
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
         Next
-        DeviceTypNm = {"", "D700", "D500", "D300"}
+        DeviceTypNm = {"", "D510", "D500", "D300"}
         ' Configuration records, holding their default parameters until a device or a file fills them.
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
@@ -872,7 +872,7 @@ Partial Public Class MainFrm_D510
             If Glb_ReadHoldingRegister = 1 Then
                 '*******************************************************************************
                 If MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD500 Or MBRdRegBuf(0) = &HD300 Or MBRdRegBuf(0) = &HD509 Or _
-                    MBRdRegBuf(0) = &HD545 Or MBRdRegBuf(0) = &HD501 Then
+                    MBRdRegBuf(0) = &HD545 Or MBRdRegBuf(0) = &HD501 Or MBRdRegBuf(0) = &HD510 Or MBRdRegBuf(0) = &HD50A Or MBRdRegBuf(0) = &H84A Then
                     'Device founded
                     Try
                         DevTypInfo(0) = MBRdRegBuf(0)
@@ -889,7 +889,7 @@ Partial Public Class MainFrm_D510
 
                         ' DeviceType groups the accepted IDs. 0 stands for no usable device, and
                         ' that is what the page setup below receives on any failure.
-                        If MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD509 Then
+                        If MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD509 Or MBRdRegBuf(0) = &HD510 Or MBRdRegBuf(0) = &HD50A Or MBRdRegBuf(0) = &H84A Then
                             DeviceType = 1
                         ElseIf MBRdRegBuf(0) = &HD500 Or MBRdRegBuf(0) = &HD545 Or MBRdRegBuf(0) = &HD501 Then
                             DeviceType = 2
