@@ -262,4 +262,39 @@ Public Class WindowD510Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
+        Dim upload As String = DialogFile("d510_upload.lang")
+        Dim saved As String = DialogFile("d510_saved.lang")
+        File.Delete(saved)
+        Run({},
+            Sub(frm)
+                ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                Using w As New BinaryWriter(File.Create(upload))
+                    Dim sum As UInteger = 0
+                    For i = 0 To 16386
+                        Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                        w.Write(word)
+                        sum += word
+                    Next
+                    w.Write(sum)
+                End Using
+                Answering(upload, Sub()
+                                      frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                      WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                  End Sub)
+                Assert.Equal(MainControlModule.languageDict("LngWrToDevOK"), frm.TlStrp_ReadState.Text)
+                frm.ReadLanguageToolStripMenuItem.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                Answering(saved, Sub()
+                                     frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                     WaitUntil(Function() File.Exists(saved))
+                                 End Sub)
+            End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
 End Class

@@ -279,8 +279,6 @@ Partial Public Class MainFrm_D510
         ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
         ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         MainControlModule.PollingTimer = PollingTimer
-        ReadLanguageToolStripMenuItem.Visible = False
-        WriteLngToFileToolStripMenuItem.Visible = False
         ' Set before the setup calls below, so they already see the offline device type.
         If MBVariable.workOfflineD500 = True Then DeviceType = deviceTypeWorkOffline
 
