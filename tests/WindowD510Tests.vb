@@ -42,10 +42,10 @@ Public Class WindowD510Tests
                 Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
                 frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
                 ' An input's name field is open only for its first function.
-                frm.CmbBx_Cnfg_Fnc_DigIN03.SelectedIndex = 1
-                Assert.False(frm.Mskd_TxtBx_Cnfg_DigIN03.Enabled)
-                frm.CmbBx_Cnfg_Fnc_DigIN03.SelectedIndex = 0
-                Assert.True(frm.Mskd_TxtBx_Cnfg_DigIN03.Enabled)
+                frm.CmbBx_Cnfg_Fnc_DigIN10.SelectedIndex = 1
+                Assert.False(frm.Mskd_TxtBx_Cnfg_DigIN10.Enabled)
+                frm.CmbBx_Cnfg_Fnc_DigIN10.SelectedIndex = 0
+                Assert.True(frm.Mskd_TxtBx_Cnfg_DigIN10.Enabled)
                 Press(frm.Btn_WrToDev)
                 frm.PollingTimer.Stop()
                 Assert.Equal(4US, Register(146))

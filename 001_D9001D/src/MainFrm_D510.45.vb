@@ -1559,7 +1559,8 @@ Partial Public Class MainFrm_D510
     'Enable Digital Inputs 
     Private Sub CmbBx_Cnfg_DigIN_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
 CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN03.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN04.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN05.SelectedIndexChanged _
-, CmbBx_Cnfg_Fnc_DigIN06.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN07.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN08.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN13.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN14.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN06.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN07.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN08.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN09.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN10.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN11.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN12.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN13.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN14.SelectedIndexChanged _
 , CmbBx_Cnfg_Fnc_DigIN15.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN16.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN17.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN18.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN19.SelectedIndexChanged _
 , CmbBx_Cnfg_Fnc_DigIN20.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN28.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN21.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN22.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN23.SelectedIndexChanged _
 , CmbBx_Cnfg_Fnc_DigIN24.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN25.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN26.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN27.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN29.SelectedIndexChanged _
@@ -1589,6 +1590,14 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                 ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN07
             Case CmbBx_Cnfg_Fnc_DigIN08.Name
                 ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN08
+            Case CmbBx_Cnfg_Fnc_DigIN09.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN09
+            Case CmbBx_Cnfg_Fnc_DigIN10.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN10
+            Case CmbBx_Cnfg_Fnc_DigIN11.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN11
+            Case CmbBx_Cnfg_Fnc_DigIN12.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN12
             Case CmbBx_Cnfg_Fnc_DigIN13.Name
                 ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN13
             Case CmbBx_Cnfg_Fnc_DigIN14.Name
