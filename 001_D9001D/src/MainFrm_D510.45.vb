@@ -11,33 +11,15 @@ Namespace D9001D
 Partial Public Class MainFrm_D510
     Inherits System.Windows.Forms.Form
 
-    ' Bit numbers 0 to 16, used as in BSET(BIT14) and as list item offsets (BitCnt + BIT16).
-    Private Const BIT0 As Integer = 0
-    Private Const BIT1 As Integer = 1
-    Private Const BIT2 As Integer = 2
-    Private Const BIT3 As Integer = 3
-    Private Const BIT4 As Integer = 4
-    Private Const BIT5 As Integer = 5
-    Private Const BIT6 As Integer = 6
-    Private Const BIT7 As Integer = 7
-    Private Const BIT8 As Integer = 8
-    Private Const BIT9 As Integer = 9
-    Private Const BIT10 As Integer = 10
-    Private Const BIT11 As Integer = 11
-    Private Const BIT12 As Integer = 12
-    Private Const BIT13 As Integer = 13
+    ' Bit numbers, used as in BSET(BIT14) and as list item offsets (BitCnt + BIT16).
     Private Const BIT14 As Integer = 14
-    Private Const BIT15 As Integer = 15
     Private Const BIT16 As Integer = 16
 
     ' Debug message switches of this window: off, so the Catch blocks that test them stay silent.
-    Private Const DEBUG_VS2008 As Boolean = False
     Private Const DEBUGGING_ENABLED As Boolean = False
     Private Const DEBUG_ERR_MSG As Boolean = False
     Private Const EnDbgMsgBx As Boolean = False
     Private Const DbgFlg As Boolean = False
-    Private Const MsgBoxOnOff As Boolean = False
-    Private Const IsEnDbgLog As Boolean = False
     Private Const MBComEn As Boolean = False
 
     Public PollStatus As Boolean
@@ -245,7 +227,6 @@ Partial Public Class MainFrm_D510
 
 
 
-    Public isOverScada As Boolean
 
     ''' <summary>
     ''' Hand the timer to the shared module first, so later setup and the connection code use this
