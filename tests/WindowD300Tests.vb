@@ -156,6 +156,7 @@ Public Class WindowD300Tests
                                           End If
                                       End Sub
                 look.Start()
+                WaitUntil(Function() MBVariable.AllEvntEnb)   ' the window takes no clicks while it fills its pages
                 Click(frm.Btn_GrphEdit_Snd1)
                 look.Stop()
                 Assert.True(shown)
