@@ -65,12 +65,14 @@ Public Module WindowJobs
         Dim port As Integer
         Dim conn As frmMainConnection = Nothing
         Dim device As Process = StartDevice(typeCode, port, ValuesFile(values))
+        Dim frm As T = Nothing
         Try
-            Dim frm As T = Connect(Of T)(port, conn)
+            frm = Connect(Of T)(port, conn)
             job(frm)
-            Disconnect(frm, conn)
-            conn.Dispose()
         Finally
+            ' Also after a failed job: a window left polling a stopped device would stop the next tests with its error box.
+            If frm IsNot Nothing Then Disconnect(frm, conn)
+            If conn IsNot Nothing Then conn.Dispose()
             device.Kill()
         End Try
     End Sub
