@@ -70,6 +70,7 @@ Partial Module MBVariable
 
 #Region "Project Kit types"
     Public MsgBxPrgTitleStr As String = "Rainbow Plus"
+    Public GlblMsgBoxEnbl As Boolean
     Public PrgrsBarCnt As Integer = 0
 
     ''' <summary>

@@ -11,12 +11,7 @@ Partial Public Class MainFrm_D100
     ''' <summary>
     ''' Mirrors the register block at 1408. CnfgInStr4Prm mirrors the block at 1536.
     ''' </summary>
-    Public CnfgInStr3Prm As ConfigStrctr.InStrPrm3Strctr
     Public CnfgInStr4Prm As ConfigStrctr.InStrPrm4Strctr
-    ''' <summary>
-    ''' Holds one checksum per block. Slots 14 and 15 are filled in this file.
-    ''' </summary>
-    Private ChckSumBuf() As UInt16
     ''' <summary>
     ''' Packs the labels into MBWrRegBuf and returns 1. It returns 0 on a wrong mark or an
     ''' exception. Each label array is read up to index 20. An index exception leaves the block
