@@ -2304,5 +2304,327 @@ Partial Public Class MainFrm_D100
 
     End Sub
 
+    Private Sub Btn_UserOutputs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_UserOutputs_1.Click, Btn_UserOutputs_2.Click, Btn_UserOutputs_3.Click
+
+        Try
+
+            btnUserOutputClick(CType(sender, Button))
+
+        Catch ex As Exception
+            If False Then
+                MessageBox.Show("Btn_UserOutputs_Click() --> " & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            End If
+            ' Clearing the flags keeps a failed click from leaving a request queued.
+            RequestPending = False
+            FastRqstRspns = False
+        End Try
+
+    End Sub
+
+    Private Sub btnUserOutputClick(ByVal btnClickedUserOutput As Button)
+        Dim index As Integer
+        Dim strinfindx As String
+
+        Try
+
+            ' The digits after the 16-character name prefix become btnClckUserOutputsIdx. A suffix
+            ' that does not parse gives 0, and a shorter name keeps the previous index.
+            If btnClickedUserOutput.Name.ToString.Length > 16 Then
+                strinfindx = btnClickedUserOutput.Name.ToString.Substring(16, btnClickedUserOutput.Name.ToString.Length - 16)
+                index = 0
+                Integer.TryParse(strinfindx, index)
+                btnClckUserOutputsIdx = index
+            End If
+
+            ' Nothing is written here. RequestType 17 with RequestPending queues the write, which
+            ' UploadUserOutputs later sends using btnClckUserOutputsIdx.
+            RequestType = 17
+            RequestPending = True
+            FastRqstRspns = True
+
+        Catch ex As Exception
+            If False Then
+                MessageBox.Show("btnUserOutputClick() --> " & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            End If
+            RequestPending = False
+            FastRqstRspns = False
+        End Try
+
+    End Sub
+
+    Public Sub Update_UserOutputsNames(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_UserOutputs_1.Click, lbl_UserOutputs_2.Click, lbl_UserOutputs_3.Click
+        Try
+
+            UserOutputsLabel_updateNames()
+
+        Catch ex As Exception
+            If False Then
+                MsgBox("Update_UserOutputsNames() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End If
+        End Try
+
+    End Sub
+
+    Private Sub UserOutputs_SetLabelNames(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl_UserOutputs_1.MouseDoubleClick, lbl_UserOutputs_2.MouseDoubleClick, lbl_UserOutputs_3.MouseDoubleClick
+        Dim ctrl As Control
+        Dim index As Integer
+        Dim strinfindx As String
+        Dim strng As String
+
+
+        Try
+
+            ctrl = CType(sender, Control)
+            ' The control names share a 16-character prefix, so the rest is the output number. A
+            ' suffix that does not parse gives 0, and then no setting changes.
+            If ctrl.Name.Length > 16 Then
+                strinfindx = ctrl.Name.ToString.Substring(16, ctrl.Name.ToString.Length - 16)
+                index = 0
+                Integer.TryParse(strinfindx, index)
+
+                ' InputBox returns an empty string on Cancel, so Cancel clears the stored name.
+                strng = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+
+                Select Case index
+                    Case 1
+                        My.Settings.UserRelay1 = strng
+
+                    Case 2
+                        My.Settings.UserRelay2 = strng
+
+                    Case 3
+                        My.Settings.UserRelay3 = strng
+
+                    Case 4
+                        My.Settings.UserRelay4 = strng
+
+                    Case 5
+                        My.Settings.UserRelay5 = strng
+
+                    Case 6
+                        My.Settings.UserRelay6 = strng
+
+                    Case 7
+                        My.Settings.UserRelay7 = strng
+
+                    Case 8
+                        My.Settings.UserRelay8 = strng
+
+                    Case 9
+                        My.Settings.UserRelay9 = strng
+
+                    Case 10
+                        My.Settings.UserRelay10 = strng
+
+                    Case 11
+                        My.Settings.UserRelay11 = strng
+
+                    Case 12
+                        My.Settings.UserRelay12 = strng
+
+                    Case 13
+                        My.Settings.UserRelay13 = strng
+
+                    Case 14
+                        My.Settings.UserRelay14 = strng
+
+                    Case 15
+                        My.Settings.UserRelay15 = strng
+
+                    Case 16
+                        My.Settings.UserRelay16 = strng
+
+                End Select
+            End If
+            UserOutputsLabel_updateNames()
+        Catch ex As Exception
+            If False Then
+                MsgBox("UserOutputs_SetLabelNames() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End If
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Only the first three names are shown, though the settings hold sixteen.
+    ''' </summary>
+    Public Sub UserOutputsLabel_updateNames()
+        lbl_UserOutputs_1.Text = My.Settings.UserRelay1
+        lbl_UserOutputs_2.Text = My.Settings.UserRelay2
+        lbl_UserOutputs_3.Text = My.Settings.UserRelay3
+    End Sub
+
+    Private Sub UploadLogoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLogoToolStripMenuItem.Click
+        MBVariable.FrmLogo = New frmLogo()
+        MBVariable.FrmLogo.ShowDialog()
+    End Sub
+
+    Private Sub btn_EngineRunHours_write_Click(sender As System.Object, e As System.EventArgs) Handles btn_EngineRunHours_write.Click
+        Dim EgnRnhours As UInt32
+        Dim strng As String
+
+        Try
+            EgnRnhours = 0
+
+            strng = InputBox(languageDict("SetEngineRunHours") & " :", "Rainbow Plus")
+
+            ' Non-numeric input gets message 4, and numbers outside the UInt32 range get message
+            ' 3.
+            If IsNumeric(strng) Then
+                If IsUint32(strng) Then
+                    UInt32.TryParse(strng, EgnRnhours)
+
+                    If WriteEngineRunHoursUint32(EgnRnhours) Then
+                        MsgBox(languageDict("CntrsSetClearMsg1"))
+                    Else
+                        MsgBox(languageDict("CntrsSetClearMsg2"))
+                    End If
+                Else
+                    MsgBox(languageDict("CntrsSetClearMsg3"))
+                End If
+            Else
+                MsgBox(languageDict("CntrsSetClearMsg4"))
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub TrckBr_Cnfg_Eng_FuelVolumePerInputPulses_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Cnfg_Eng_FuelVolumePerInputPulses.Scroll
+        ' TrackBar.Scroll is raised only by user input, not by setting Value in code, so these two
+        ' handlers do not call each other endlessly.
+        If AllEvntEnb Then nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value = TrckBr_Cnfg_Eng_FuelVolumePerInputPulses.Value
+    End Sub
+
+    Private Sub nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.ValueChanged
+        If AllEvntEnb Then TrckBr_Cnfg_Eng_FuelVolumePerInputPulses.Value = nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value
+    End Sub
+
+    Private Sub TrVw_MainScd_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrVw_MainScd.AfterSelect
+        ' Root node k stands for scada page k, as TbCntrl_AllViewScd_SelectedIndexChanged selects node k for page k.
+        If e.Node.Parent Is Nothing AndAlso e.Node.Index < TbCntrl_AllViewScd.TabPages.Count Then TbCntrl_AllViewScd.SelectTab(e.Node.Index)
+    End Sub
+
+    Private Sub TrVw_MainConfig_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrVw_MainConfig.AfterSelect
+        RefreshTrVwCnfg(e.Node.Name)
+    End Sub
+
+    ''' <summary>
+    ''' Same unlock, value and &amp;HAAAA sequence as WriteMainsCounters, with register 8216 as the
+    ''' target. Every failure, including an exception, returns False.
+    ''' </summary>
+    Private Function WriteEngineRunHoursUint32(ByVal Hours As UInt32) As Boolean
+        Try
+            Dim retVal As Integer = UnLockDevCnfgWrPassWord()
+            If retVal = 1 Then
+                MBWrRegBuf(1) = CUShort((Hours >> 16) And &HFFFFL)
+                MBWrRegBuf(0) = CUShort(Hours And &HFFFFL)
+                SetMBVars(3072, 2, 1)
+                retVal = Glb_WriteMultiRegister()
+                If retVal = 1 Then
+                    MBRegisterDataVar = &HAAAA
+                    SetMBVars(8216, 1, 1)
+                    If Glb_WriteSingleRegister() > 0 Then
+                        Return True
+                    Else
+                        Return False
+                    End If
+                Else
+                    Return False
+                End If
+            Else
+                Return False
+            End If
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Public Sub New()
+        AllEvntEnb = False              'the designer sets values before their slider ranges; Main_Load enables the events
+        ' This call is required by the designer.
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Sizes the window's buffers, creates its records and timers, builds its shadow labels and
+    ''' either loads the file chosen offline or connects, as the sibling windows' Load does.
+    ''' </summary>
+    Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Buffers, sized from the loops and register counts that index them.
+        ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
+        ReDim InCnfgPar(44), OutCnfgPar(44), SndCnfgPar(7), DigINSts(43), DigOUTSts(39), ScopeData(99), CounterData(21), CntrsEngSrvVisual(2), AlarmIxTbl(2, 255)
+        ReDim InCnfgStrTbl(43, 6), OutCnfgStrTbl(39), SndCnfgStrTbl(7, 8), SndUntStrTbl(7), SndScndUntStrTbl(7), SndTable(3, 15, 1), SndMaxValBuf(3), SndMinValBuf(3)
+        ReDim EvntReadBuf(MaxEventNum * 32 - 1), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), BSET(15), BCLR(15)
+        For n As Integer = 0 To 15
+            BSET(n) = CUShort(1 << n)
+            BCLR(n) = CUShort(&HFFFF Xor (1 << n))
+        Next
+        ' Named by the DeviceType numbers FindDevice gives.
+        DeviceTypNm = {"", "D700", "D500", "D300", "D100"}
+        CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
+        CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
+        CnfgSnd01Prm = New ConfigStrctr.Snd01PrmStrctr(True) : CnfgSnd23Prm = New ConfigStrctr.Snd23PrmStrctr(True) : CnfgSnd45Prm = New ConfigStrctr.Snd45PrmStrctr(True)
+        CnfgSnd67Prm = New ConfigStrctr.Snd67PrmStrctr(True) : CnfgSynPrm = New ConfigStrctr.SynPrmStrctr(True) : CnfgCalibPrm = New ConfigStrctr.CalibCoeffsStrctr(True)
+        CnfgInStr1Prm = New ConfigStrctr.InStrPrm1Strctr(True) : CnfgInStr2Prm = New ConfigStrctr.InStrPrm2Strctr(True) : CnfgInStr3Prm = New ConfigStrctr.InStrPrm3Strctr(True)
+        CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True)
+        ScadaInputControlArry = New List(Of Control)
+        ScadaInputControlState = New List(Of Control)
+        ScadaOutputControlArry = New List(Of Control)
+        ScadaOutputControlState = New List(Of Control)
+        AlarmsStringForOutPuts = New List(Of String)
+        ' Each chart draws one series in one area, under the title its drawing code names.
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
+        ' The poll and the wait of Delay100ms run on these timers; their handlers are in the window.
+        PollingTimer = New System.Windows.Forms.Timer With {.Interval = MBPollTimeMin}
+        DelayTimer = New System.Windows.Forms.Timer With {.Interval = MBPollTimeMin}
+        AddHandler PollingTimer.Tick, AddressOf PollingTimer_Tick
+        AddHandler DelayTimer.Tick, AddressOf DelayTimer_Tick
+        MainControlModule.PollingTimer = PollingTimer
+        If MBVariable.workOfflineD500 = True Then DeviceType = deviceTypeWorkOffline
+
+        ChangeComponentLanguage()
+        SetClrCntrsRstBtn(False)
+        PollStatus = False
+        CrtAllShdwLbl()
+        DigInStrASCII()
+        DataBndDigIN()
+        DataBndDigOUT()
+        DataBndAnIN()
+        DataBndMisc()
+        DataBndConfig()
+        DataBindUsrPg()
+        InitScndValLbl()
+        InitPnlButton()
+        MBVariable.AllEvntEnb = True
+        MBVariable.FastRqstRspns = False
+        UserOutputsLabel_updateNames()
+        MBVariable.StateDataReady = TlStrpLbl6_ConSts
+        MBVariable.StateLabel = TlStrpLbl1_DataSts
+        MBVariable.StateLedRx = TlStrpLbl2_ConSts
+        MBVariable.StateLedTx = TlStrpLbl4_ConSts
+        MBVariable.StateProgress = TlStrpPrgrssBr
+
+        If MBVariable.workOfflineD500 Then
+            'Get Configuration parameter data from file
+            GetDeviceCnfgAllFrmFile()
+            InitCnfgDigIO()
+            SetPageModuleConfig()
+            SetPageGensConfig()
+            SetPageMainsConfig()
+            SetPageEngConfig()
+            SetPageCommConfig()
+            If Me.Btn_WrToFile.Enabled = False Then Me.Btn_WrToFile.Enabled = True
+            MBVariable.workOfflineD500 = False
+        Else
+            Remote_Connect()
+        End If
+    End Sub
+
+
 End Class
 End Namespace
