@@ -340,7 +340,7 @@ Partial Public Class MainFrm_D100
 
     End Sub
 
-    Private Sub NumUpDwn_Cnfg_GnNomVltPhPh1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumUpDwn_Cnfg_GnNomVltPhPh1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumUpDwn_Cnfg_GnNomVltPhPh1.ValueChanged
 
         If AllEvntEnb Then
             ' Tenths scaling, e.g. 400.0 becomes 4000. This runs before the phase-to-neutral field
@@ -365,7 +365,7 @@ Partial Public Class MainFrm_D100
 
     End Sub
 
-    Private Sub TrckBr_Cnfg_GnNomVltPhPh1_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrckBr_Cnfg_GnNomVltPhPh1_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrckBr_Cnfg_GnNomVltPhPh1.Scroll
 
         If AllEvntEnb Then
             NumUpDwn_Cnfg_GnNomVltPhPh1.Value = CType(TrckBr_Cnfg_GnNomVltPhPh1.Value, Decimal) / 10
@@ -422,7 +422,7 @@ Partial Public Class MainFrm_D100
 
     End Sub
 
-    Private Sub NumUpDwn_Cnfg_GnNomVltPhPh2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumUpDwn_Cnfg_GnNomVltPhPh2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumUpDwn_Cnfg_GnNomVltPhPh2.ValueChanged
 
         If AllEvntEnb Then
             TrckBr_Cnfg_GnNomVltPhPh2.Value = Convert.ToInt32(NumUpDwn_Cnfg_GnNomVltPhPh2.Value * 10)
@@ -440,7 +440,7 @@ Partial Public Class MainFrm_D100
 
     End Sub
 
-    Private Sub TrckBr_Cnfg_GnNomVltPhPh2_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrckBr_Cnfg_GnNomVltPhPh2_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrckBr_Cnfg_GnNomVltPhPh2.Scroll
 
         If AllEvntEnb Then
             NumUpDwn_Cnfg_GnNomVltPhPh2.Value = CType(TrckBr_Cnfg_GnNomVltPhPh2.Value, Decimal) / 10

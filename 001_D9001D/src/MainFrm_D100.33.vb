@@ -30,7 +30,7 @@ Partial Public Class MainFrm_D100
     '
     '
     '******************************************************************************
-    Private Sub NumUpDwn_Cnfg_GnNomVltPhPh3_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumUpDwn_Cnfg_GnNomVltPhPh3_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Cnfg_GnNomVltPhPh3.ValueChanged
 
         Dim tmpDecimal As Decimal
 
@@ -62,7 +62,7 @@ Partial Public Class MainFrm_D100
     'Routine:       TrckBr_Cnfg_GnNomVltPhPh3_Scroll
     '
     '******************************************************************************
-    Private Sub TrckBr_Cnfg_GnNomVltPhPh3_Scroll(sender As System.Object, e As System.EventArgs)
+    Private Sub TrckBr_Cnfg_GnNomVltPhPh3_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Cnfg_GnNomVltPhPh3.Scroll
 
         If AllEvntEnb Then
             ' Divides by 10D to undo the tenths scale and keep a Decimal result, e.g. 4150 ->
@@ -77,7 +77,7 @@ Partial Public Class MainFrm_D100
     'Routine:       TrckBr_Cnfg_GnNomFrq3_Scroll
     '
     '******************************************************************************
-    Private Sub TrckBr_Cnfg_GnNomFrq3_Scroll(sender As System.Object, e As System.EventArgs)
+    Private Sub TrckBr_Cnfg_GnNomFrq3_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Cnfg_GnNomFrq3.Scroll
 
         If AllEvntEnb Then
             ' The trackbar holds tenths of a hertz, e.g. 500 -> 50.0 Hz.
@@ -93,7 +93,7 @@ Partial Public Class MainFrm_D100
     'Routine:       NumUpDwn_Cnfg_GnNomFrq3_ValueChanged
     '
     '******************************************************************************
-    Private Sub NumUpDwn_Cnfg_GnNomFrq3_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumUpDwn_Cnfg_GnNomFrq3_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Cnfg_GnNomFrq3.ValueChanged
 
         If AllEvntEnb Then
             TrckBr_Cnfg_GnNomFrq3.Value = NumUpDwn_Cnfg_GnNomFrq3.Value * 10
@@ -137,7 +137,7 @@ Partial Public Class MainFrm_D100
     '
     '
     '******************************************************************************
-    Private Sub ChckBx_Cnfg_CTSec_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ChckBx_Cnfg_CTSec_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ChckBx_Cnfg_CTSec.CheckedChanged
 
         ' Any exception from setting the value is caught here, and no message is shown.
         Try
@@ -160,7 +160,7 @@ Partial Public Class MainFrm_D100
     'Routine:       NumUpDwn_Cnfg_IdlSpdStop_Tmr_ValueChanged
     '
     '******************************************************************************
-    Private Sub NumUpDwn_Cnfg_IdlSpdStop_Tmr_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumUpDwn_Cnfg_IdlSpdStop_Tmr_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Cnfg_IdlSpdStop_Tmr.ValueChanged
 
         If AllEvntEnb Then
             ' Both controls share a 1:1 scale. A value outside the trackbar range throws.
@@ -176,7 +176,7 @@ Partial Public Class MainFrm_D100
     'Routine:       TrckBr_Cnfg_IdlSpdStop_Tmr_Scroll
     '
     '******************************************************************************
-    Private Sub TrckBr_Cnfg_IdlSpdStop_Tmr_Scroll(sender As System.Object, e As System.EventArgs)
+    Private Sub TrckBr_Cnfg_IdlSpdStop_Tmr_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Cnfg_IdlSpdStop_Tmr.Scroll
 
         ' Unlike the other handlers, this one does not check AllEvntEnb, so it updates the number
         ' field even while events are disabled.

@@ -10,12 +10,12 @@ Namespace D9001D
 Partial Public Class MainFrm_D100
     Inherits Form
 
-    Private Sub LanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LanguageToolStripMenuItem.Click
         Dim languageFrm As LanguageForm = New LanguageForm()
         languageFrm.ShowDialog()
     End Sub
 
-    Private Sub WriteLngToFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteLngToFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteLngToFileToolStripMenuItem.Click
         If ScanModeActive And MBVariable.ConnectStatus Then
             RequestType = RqstType.WriteLang
             RequestPending = True
@@ -25,7 +25,7 @@ Partial Public Class MainFrm_D100
         End If
     End Sub
 
-    Private Sub ReadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadLanguageToolStripMenuItem.Click
 
         If MBVariable.AllEvntEnb Then
             RequestType = RqstType.ReadLang
@@ -207,7 +207,7 @@ Partial Public Class MainFrm_D100
 
     End Function
 
-    Private Sub UploadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UploadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLanguageToolStripMenuItem.Click
         If ScanModeActive And MBVariable.ConnectStatus Then
             RequestType = RqstType.UploadLang
             RequestPending = True

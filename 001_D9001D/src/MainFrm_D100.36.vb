@@ -142,7 +142,7 @@ Partial Public Class MainFrm_D100
         Next
     End Sub
 
-    Private Sub RdBtn_Cnfg_MdPcTm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RdBtn_Cnfg_MdPcTm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdBtn_Cnfg_MdPcTm.CheckedChanged
         ' Only the newly checked button acts. The handler for the button being cleared finds
         ' Checked False and does nothing.
         If RdBtn_Cnfg_MdPcTm.Checked = True Then
@@ -151,7 +151,7 @@ Partial Public Class MainFrm_D100
         End If
     End Sub
 
-    Private Sub RdBtn_Cnfg_MdUsrTm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RdBtn_Cnfg_MdUsrTm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdBtn_Cnfg_MdUsrTm.CheckedChanged
         ' Unlike the other handlers, these two ignore AllEvntEnb, so the pickers' enabled state
         ' always follows the radio buttons.
         If RdBtn_Cnfg_MdUsrTm.Checked = True Then
@@ -160,7 +160,7 @@ Partial Public Class MainFrm_D100
         End If
     End Sub
 
-    Private Sub Btn__Cnfg_Mdl_TimeAdj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn__Cnfg_Mdl_TimeAdj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Cnfg_Mdl_TimeAdj.Click
         If MBVariable.AllEvntEnb = False Then
             Exit Sub
         End If
@@ -173,7 +173,7 @@ Partial Public Class MainFrm_D100
         MBVariable.FastRqstRspns = True
     End Sub
 
-    Private Sub NumUpDwn_Cnfg_LclTmZn_ValueChanged(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub NumUpDwn_Cnfg_LclTmZn_ValueChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles NumUpDwn_Cnfg_LclTmZn.ValueChanged
         If MBVariable.AllEvntEnb = False Then
             Exit Sub
         End If
@@ -184,7 +184,7 @@ Partial Public Class MainFrm_D100
         ' ArgumentOutOfRangeException.
         TrckBr_Cnfg_LclTmZn.Value = CInt(NumUpDwn_Cnfg_LclTmZn.Value + 12)
     End Sub
-    Private Sub TrckBr_Cnfg_LclTmZn_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrckBr_Cnfg_LclTmZn_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrckBr_Cnfg_LclTmZn.Scroll
         If MBVariable.AllEvntEnb = False Then
             Exit Sub
         End If
@@ -194,7 +194,7 @@ Partial Public Class MainFrm_D100
         ' looping.
         NumUpDwn_Cnfg_LclTmZn.Value = TrckBr_Cnfg_LclTmZn.Value - 12
     End Sub
-    Private Sub NumUpDwn_Cnfg_DtLogPeriod_ValueChanged(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub NumUpDwn_Cnfg_DtLogPeriod_ValueChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles NumUpDwn_Cnfg_DtLogPeriod.ValueChanged
         If MBVariable.AllEvntEnb = False Then
             Exit Sub
         End If
@@ -203,7 +203,7 @@ Partial Public Class MainFrm_D100
         ' and Maximum.
         TrckBr_Cnfg_DtLogPeriod.Value = CInt(NumUpDwn_Cnfg_DtLogPeriod.Value)
     End Sub
-    Private Sub TrckBr_Cnfg_DtLogPeriod_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrckBr_Cnfg_DtLogPeriod_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrckBr_Cnfg_DtLogPeriod.Scroll
         If MBVariable.AllEvntEnb = False Then
             Exit Sub
         End If
