@@ -17,7 +17,7 @@ Public Class WindowD100Tests
                                                                  frm.Show()
                                                                  WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.1")
                                                              End Sub)
-                Console.WriteLine("D100 said: " & String.Join("|", said))
+                Assert.Empty(said)   ' its pages find the items and ranges they index
                 Assert.Equal("230.1", frm.Lbl_Gen_Val_V_L1N.Text)
                 frm.PollingTimer.Stop()
                 frm.Dispose()
