@@ -485,52 +485,52 @@ Partial Public Class MainFrm_D710
       ' Manual is not selectable from the panel on this layout. RefreshD700KBLeds enables it
       ' again.
       Btn_Pnl_Man.Enabled = False
-      Btn_Pnl_Man.BackgroundImage = CType(ManBtnImg(0), Image) ' Grey
+      Btn_Pnl_Man.BackgroundImage = CType(MyBtnImg.ManBtnImg(0), Image) ' Grey
     End If
     If DevLedSts(15) = 0 Then
-      Btn_Pnl_Man.BackgroundImage = CType(ManBtnImg(0), Image) ' Grey
+      Btn_Pnl_Man.BackgroundImage = CType(MyBtnImg.ManBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Man.BackgroundImage = CType(ManBtnImg(2), Image) ' Green
+      Btn_Pnl_Man.BackgroundImage = CType(MyBtnImg.ManBtnImg(2), Image) ' Green
     End If
     ' Test mode button image
     If DevLedSts(8) = 0 Then
-      Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(0), Image) ' Grey
+      Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(2), Image) ' Green
+      Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(2), Image) ' Green
     End If
     ' Running mode button image
     If DevLedSts(9) = 0 Then
-      Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(0), Image) ' Grey
+      Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(2), Image) ' Green
+      Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(2), Image) ' Green
     End If
     ' Auto mode button image
     If DevLedSts(10) = 0 Then
-      Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(0), Image) ' Grey
+      Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(2), Image) ' Green
+      Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(2), Image) ' Green
     End If
     ' Stop mode button image
     If DevLedSts(11) = 0 Then
-      Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(0), Image) ' Grey
+      Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(2), Image) ' Red
+      Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(2), Image) ' Red
     End If
     'Mains Circuit Breaker closed button image
     If DevLedSts(14) <> 0 Then
-      Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(4), Image) ' Gray
+      Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(4), Image) ' Gray
     Else
       If DevLedSts(12) = 0 Then
-        Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(0), Image) ' Black
+        Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(0), Image) ' Black
       Else
-        Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(2), Image) ' Red
+        Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(2), Image) ' Red
       End If
     End If
     'Generator Circuit Breaker closed button image
     If DevLedSts(7) = 0 Then
-      Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(0), Image) ' Black
+      Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(0), Image) ' Black
     Else
-      Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(2), Image) ' Green
+      Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(2), Image) ' Green
     End If
     SetCntctrD500()
 
@@ -541,19 +541,19 @@ Partial Public Class MainFrm_D710
   Private Sub SetCntctrD500()
     ' Change Status of imagecontrol PctrBx_SnglLine accordingly to the MC and GC status
     If DevLedSts(1) = 0 And DevLedSts(0) = 0 Then ' GC Open, MC Open
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(0), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(0), Image)
     End If
 
     If Not (DevLedSts(1) = 0) And DevLedSts(0) = 0 Then ' GC Close, MC Open
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(1), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(1), Image)
     End If
 
     If DevLedSts(1) = 0 And Not (DevLedSts(0) = 0) Then ' GC Open, MC Close
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(2), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(2), Image)
     End If
 
     If Not (DevLedSts(1) = 0) And Not (DevLedSts(0) = 0) Then ' GC Close, MC Close
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(3), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(3), Image)
     End If
 
   End Sub
@@ -567,49 +567,49 @@ Partial Public Class MainFrm_D710
       Btn_Pnl_Man.Enabled = True
     End If
     If DevLedSts(10) = 0 Then
-      Btn_Pnl_Man.BackgroundImage = CType(ManBtnImg(0), Image) ' Grey
+      Btn_Pnl_Man.BackgroundImage = CType(MyBtnImg.ManBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Man.BackgroundImage = CType(ManBtnImg(2), Image) ' Green
+      Btn_Pnl_Man.BackgroundImage = CType(MyBtnImg.ManBtnImg(2), Image) ' Green
     End If
     ' Test mode button image
     If DevLedSts(8) = 0 Then
-      Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(0), Image) ' Grey
+      Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Test.BackgroundImage = CType(TestBtnImg(2), Image) ' Green
+      Btn_Pnl_Test.BackgroundImage = CType(MyBtnImg.TestBtnImg(2), Image) ' Green
     End If
     ' Running mode button image
     If DevLedSts(12) = 0 Then
-      Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(0), Image) ' Grey
+      Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Run.BackgroundImage = CType(RunBtnImg(2), Image) ' Green
+      Btn_Pnl_Run.BackgroundImage = CType(MyBtnImg.RunBtnImg(2), Image) ' Green
     End If
     ' Auto mode button image
     If DevLedSts(9) = 0 Then
-      Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(0), Image) ' Grey
+      Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Auto.BackgroundImage = CType(AutoBtnImg(2), Image) ' Green
+      Btn_Pnl_Auto.BackgroundImage = CType(MyBtnImg.AutoBtnImg(2), Image) ' Green
     End If
     ' Stop mode button image
     If DevLedSts(11) = 0 Then
-      Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(0), Image) ' Grey
+      Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(0), Image) ' Grey
     Else
-      Btn_Pnl_Stop.BackgroundImage = CType(StopBtnImg(2), Image) ' Red
+      Btn_Pnl_Stop.BackgroundImage = CType(MyBtnImg.StopBtnImg(2), Image) ' Red
     End If
     'Mains Circuit Breaker closed button image
     If DevLedSts(20) <> 0 Then
-      Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(4), Image) ' Gray
+      Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(4), Image) ' Gray
     Else
       If DevLedSts(21) = 0 Then
-        Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(0), Image) ' Black
+        Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(0), Image) ' Black
       Else
-        Btn_Pnl_MC.BackgroundImage = CType(MCBBtnImg(2), Image) ' Red
+        Btn_Pnl_MC.BackgroundImage = CType(MyBtnImg.MCBBtnImg(2), Image) ' Red
       End If
     End If
     'Generator Circuit Breaker closed button image
     If DevLedSts(13) = 0 Then
-      Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(0), Image) ' Black
+      Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(0), Image) ' Black
     Else
-      Btn_Pnl_GC.BackgroundImage = CType(GCBBtnImg(2), Image) ' Green
+      Btn_Pnl_GC.BackgroundImage = CType(MyBtnImg.GCBBtnImg(2), Image) ' Green
     End If
     SetCntctrD700()
 
@@ -620,19 +620,19 @@ Partial Public Class MainFrm_D710
   Private Sub SetCntctrD700()
     ' Change Status of imagecontrol PctrBx_SnglLine accordingly to the MC and GC status
     If DevLedSts(23) = 0 And DevLedSts(14) = 0 Then ' GC Open, MC Open
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(0), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(0), Image)
     End If
 
     If Not (DevLedSts(23) = 0) And DevLedSts(14) = 0 Then ' GC Close, MC Open
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(1), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(1), Image)
     End If
 
     If DevLedSts(23) = 0 And Not (DevLedSts(14) = 0) Then ' GC Open, MC Close
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(2), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(2), Image)
     End If
 
     If Not (DevLedSts(23) = 0) And Not (DevLedSts(14) = 0) Then ' GC Close, MC Close
-      PctrBx_SnglLine.BackgroundImage = CType(MnsGnsCntImg(3), Image)
+      PctrBx_SnglLine.BackgroundImage = CType(MyBtnImg.MnsGnsCntImg(3), Image)
     End If
 
   End Sub

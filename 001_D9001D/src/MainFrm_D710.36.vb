@@ -16,7 +16,6 @@ Partial Public Class MainFrm_D710
     '===========================================================================================================================================================
     Private ChckSumBuf() As UShort                                          ' Tepki blogu sayisi kadar elde toplam degeri tutmak icin buffer tanimla
 
-    Public Const MBPollTimeMin As Integer = &H64                            ' 100mS olarak belirle (okumalar yapilisken yapilacak yeni okuma zaman araligi minumum zaman araligi oarak 100mS belirlendi)
     Public ReadSequenceSuccesfullyDone As Boolean
     Public isGSMOverScada As Boolean
 

@@ -217,13 +217,13 @@ Partial Class MainFrm_D710
         ' For any other ConnectionType none of these routines runs, and the existing ConnectStatus
         ' decides what starts below.
         Select Case (ConnectionDataPack.ConnectionType)
-            Case CnctType.dc_Scada_TCP
+            Case ConnectionTypes.TCPIP
                 Remote_TCP_Connect()
-            Case CnctType.dc_Scada_USB
+            Case ConnectionTypes.USB
                 Remote_USB_Connect()
-            Case CnctType.dc_Scada
+            Case ConnectionTypes.SCADA
                 Remote_Scada_Connect()
-            Case CnctType.dc_Comm_Port_Serial
+            Case ConnectionTypes.SERIAL
                 Remote_Serial_Connect()
         End Select
 
