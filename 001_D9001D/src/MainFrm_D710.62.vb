@@ -292,6 +292,7 @@ Partial Public Class MainFrm_D710
     Dim MyLcdBitmap As Bitmap
     Public DelayCount As Integer
     Public WithEvents DelayTimer As New System.Windows.Forms.Timer
+    Public WithEvents PollingTimer As New System.Windows.Forms.Timer
     Public PollCancel As Boolean
     Public SndPgIx As Integer = 0
     Dim objSenderChart_Glb As New SenderChart_Glb

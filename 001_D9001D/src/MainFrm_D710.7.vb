@@ -232,7 +232,7 @@ Partial Public Class MainFrm_D710
     End Sub
 
     Private Sub DelayTimer_Tick(ByVal sender As System.Object, _
-                                ByVal e As System.EventArgs)
+                                ByVal e As System.EventArgs) Handles DelayTimer.Tick
 
         DelayCount = DelayCount - 1
         If DelayCount < 0 Then
@@ -246,7 +246,7 @@ Partial Public Class MainFrm_D710
     ''' as busy, so the timer restarts at 1200 ms.
     ''' </summary>
     Private Sub PollingTimer_Tick(ByVal sender As System.Object, _
-                                  ByVal e As System.EventArgs)
+                                  ByVal e As System.EventArgs) Handles PollingTimer.Tick
         Dim SctCan As Byte
         Dim BusyFlg As Boolean = bool_ScadaDataCancel
         If BusyFlg = True Then

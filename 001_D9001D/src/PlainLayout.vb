@@ -1025,7 +1025,8 @@ Partial Class MainFrm_D710
             {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
             {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
             {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4},
+            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_GnEarthCurChn", 1}, {"cmbBx_PeakLoppingPriority", 2}}
         For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
             For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
                 For n As Integer = 0 To count.Value - 1
