@@ -284,4 +284,58 @@ Public Class WindowD710Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d710_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          Dim logo As frmLogo = Application.OpenForms.OfType(Of frmLogo)().FirstOrDefault(Function(f) f.Visible)
+                                          If logo IsNot Nothing Then
+                                              look.Stop()
+                                              logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                              logo.Btn_Logo_OK.PerformClick()
+                                          End If
+                                      End Sub
+                look.Start()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                look.Stop()
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EngineRunHours_ANumberIsWritten_OtherTextRefused()
+        Run({},
+            Sub(frm)
+                Assert.Contains(languageDict("CntrsSetClearMsg4"), Press(frm.btn_EngineRunHours_write, "abc"))
+                Assert.Contains(languageDict("CntrsSetClearMsg1"), Press(frm.btn_EngineRunHours_write, "77"))
+                frm.PollingTimer.Stop()
+                Assert.Equal(77US, Register(&HC00))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportPowerFactor_UpAndDownStepTheSlider()
+        Run({},
+            Sub(frm)
+                Dim start As Integer = frm.TrckBr_ExpPowFactor.Value
+                Click(frm.Btn_ExpPowFactor_Up)
+                Assert.Equal(start + 1, frm.TrckBr_ExpPowFactor.Value)
+                Click(frm.Btn_ExpPowFactor_Down)
+                Click(frm.Btn_ExpPowFactor_Down)
+                Assert.Equal(start - 1, frm.TrckBr_ExpPowFactor.Value)
+            End Sub)
+    End Sub
+
 End Class
