@@ -2026,6 +2026,8 @@ Partial Module MBVariable
 
     Public AllEvntEnb As Boolean = False
     Public DebugOn As Boolean = False
+    Public DebugMsgViewEnbVar As Boolean = False
+    Public ConsoleOutputEnable As Boolean = False
     Public Const ExcpMsgEnb As Boolean = False
     ''' <summary>
     ''' When True, every wait loop and block loop returns at once. The read functions return

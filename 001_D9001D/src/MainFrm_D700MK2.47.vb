@@ -38,10 +38,10 @@ Partial Public Class MainFrm_D700MK2
 
         Select Case DisplayType
 
-            Case D700SynchronizationDisplayType.NO_DP
-            Case D700SynchronizationDisplayType.ONE_DP
-            Case D700SynchronizationDisplayType.TWO_DP
-            Case D700SynchronizationDisplayType.THREE_DP
+            Case D700SynchronizationDisplayType.BX1
+            Case D700SynchronizationDisplayType.BX01
+            Case D700SynchronizationDisplayType.BX001
+            Case D700SynchronizationDisplayType.BX0001
                 ' Only the three-decimal display writes the value label. The other display types
                 ' leave its text unchanged. For example, defVal 950 is shown as "0.950".
                 Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.000}", (defVal / 1000D))
@@ -83,7 +83,7 @@ Partial Public Class MainFrm_D700MK2
         ' A display type not listed here leaves the numeric box exactly as it was.
         Select Case DisplayType
 
-            Case D700SynchronizationDisplayType.NO_DP
+            Case D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 ' Minimum and Maximum come before Value here too, because NumericUpDown rejects a
                 ' Value outside its range.
@@ -92,7 +92,7 @@ Partial Public Class MainFrm_D700MK2
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
 
-            Case D700SynchronizationDisplayType.ONE_DP
+            Case D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 ' Dividing by the Decimal literal keeps the result exact, so 255 becomes 25.5 and
                 ' is not truncated to 25.
@@ -102,7 +102,7 @@ Partial Public Class MainFrm_D700MK2
                 nmUpDown.Increment = 0.1
 
 
-            Case D700SynchronizationDisplayType.TWO_DP
+            Case D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = minVal / 100D
                 nmUpDown.Maximum = maxVal / 100D
@@ -110,7 +110,7 @@ Partial Public Class MainFrm_D700MK2
                 nmUpDown.Increment = 0.01
 
 
-            Case D700SynchronizationDisplayType.THREE_DP
+            Case D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3
                 nmUpDown.Minimum = minVal / 1000D
                 nmUpDown.Maximum = maxVal / 1000D
@@ -119,7 +119,7 @@ Partial Public Class MainFrm_D700MK2
 
             ' This type multiplies instead of dividing. defVal 25 appears as 250 and each step
             ' moves by 10, so the box can only hold multiples of 10 of the raw value.
-            Case D700SynchronizationDisplayType.NO_DP_x10
+            Case D700SynchronizationDisplayType.BX10
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal * 10D
                 nmUpDown.Maximum = maxVal * 10D
@@ -147,21 +147,21 @@ Partial Public Class MainFrm_D700MK2
         ' TWO_DP are handled, and any other display type leaves the box unchanged.
         Select Case DisplayType
 
-            Case D700SynchronizationDisplayType.NO_DP
+            Case D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
 
-            Case D700SynchronizationDisplayType.ONE_DP
+            Case D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 nmUpDown.Minimum = minVal / 10D
                 nmUpDown.Maximum = maxVal / 10D
                 nmUpDown.Value = defVal / 10D
                 nmUpDown.Increment = 0.1
 
-            Case D700SynchronizationDisplayType.TWO_DP
+            Case D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = minVal / 100D
                 nmUpDown.Maximum = maxVal / 100D

@@ -313,16 +313,16 @@ Partial Public Class MainFrm_D700MK2
 
             ' A display type with no case here leaves the numeric box unchanged.
             Select Case DisplayType
-                Case D700SynchronizationDisplayType.IntegerDisp
+                Case D700SynchronizationDisplayType.BX10
                     ' The raw value is multiplied, not divided. Raw 5 shows as 50.
                     nmUpDown.Value = defValReplacment * 10D
-                Case D700SynchronizationDisplayType.IntegerZeroDecimalDisp
+                Case D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = defValReplacment
-                Case D700SynchronizationDisplayType.IntegerOneDecimalDisp
+                Case D700SynchronizationDisplayType.BX01
                     ' Raw 123 shows as 12.3. The D suffix keeps the division in Decimal so the
                     ' tenths are exact.
                     nmUpDown.Value = defValReplacment / 10D
-                Case D700SynchronizationDisplayType.IntegerTwoDecimalDisp
+                Case D700SynchronizationDisplayType.BX001
                     ' Raw 123 shows as 1.23.
                     nmUpDown.Value = defValReplacment / 100D
             End Select
@@ -366,11 +366,11 @@ Partial Public Class MainFrm_D700MK2
         Try
 
             Select Case DisplayType
-                Case D700SynchronizationDisplayType.IntegerZeroDecimalDisp
+                Case D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = defVal
-                Case D700SynchronizationDisplayType.IntegerOneDecimalDisp
+                Case D700SynchronizationDisplayType.BX01
                     nmUpDown.Value = defVal / 10D
-                Case D700SynchronizationDisplayType.IntegerTwoDecimalDisp
+                Case D700SynchronizationDisplayType.BX001
                     nmUpDown.Value = defVal / 100D
             End Select
 
@@ -435,13 +435,13 @@ Partial Public Class MainFrm_D700MK2
 
             ' A display type with no case here leaves the value label's old text in place.
             Select Case DisplayType
-                Case D700SynchronizationDisplayType.IntegerZeroDecimalDisp
+                Case D700SynchronizationDisplayType.BX1
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0}", lblValue_GUI)
-                Case D700SynchronizationDisplayType.IntegerOneDecimalDisp
+                Case D700SynchronizationDisplayType.BX01
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.0}", lblValue_GUI / 10D)
-                Case D700SynchronizationDisplayType.IntegerTwoDecimalDisp
+                Case D700SynchronizationDisplayType.BX001
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.00}", lblValue_GUI / 100D)
-                Case D700SynchronizationDisplayType.IntegerThreeDecimalDisp
+                Case D700SynchronizationDisplayType.BX0001
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.000}", lblValue_GUI / 1000D)
             End Select
 
