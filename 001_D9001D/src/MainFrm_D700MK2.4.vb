@@ -201,7 +201,7 @@ Partial Public Class MainFrm_D700MK2
         Loop
         DelayTimer.Enabled = False
     End Sub
-    Private Sub DelayTimer_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub DelayTimer_Tick(sender As System.Object, e As System.EventArgs) Handles DelayTimer.Tick
         DelayCount -= 1
         ' The count can go below zero when the waiting loop has already left. The timer then
         ' switches itself off.
@@ -210,7 +210,7 @@ Partial Public Class MainFrm_D700MK2
         End If
 
     End Sub
-    Private Sub PollingTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub PollingTimer_Tick(sender As Object, e As EventArgs) Handles PollingTimer.Tick
         Dim ds As Byte
         If bool_ScadaDataCancel Then
             ds = GetScadaData()
