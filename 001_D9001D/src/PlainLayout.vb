@@ -953,6 +953,36 @@ End Class
 Partial Class MainFrm_D700MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        AddComboItems()
+    End Sub
+
+    ''' <summary>
+    ''' The items of the combo boxes that no code of the window fills, numbered from 0 (the index the
+    ''' device stores), as many as MainFrm_D500's same boxes hold (the same bit fields), and the earth
+    ''' current alarm level's two values.
+    ''' </summary>
+    Private Sub AddComboItems()
+        Dim counts As New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
+            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
+            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
+            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2},
+            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
+                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
+                    box.Items.AddRange(list)
+                Next
+            End If
+        Next
     End Sub
 End Class
 
