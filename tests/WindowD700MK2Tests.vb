@@ -17,6 +17,8 @@ Public Class WindowD700MK2Tests
             Sub(frm)
                 WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
                 Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+                frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+                Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
             End Sub)
     End Sub
 

@@ -954,6 +954,29 @@ Partial Class MainFrm_D700MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
         AddComboItems()
+        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        CrtTrVwNodes()
+    End Sub
+
+    ''' <summary>
+    ''' Builds the tree nodes: a scada root a page of TbCntrl_AllViewScd, and the nine configuration
+    ''' groups with the number of children RefreshTrVwCnfg's cases name, one a page of the group's tab control.
+    ''' </summary>
+    Private Sub CrtTrVwNodes()
+        Dim k, j As Integer
+        For k = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
+        Next
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}
+        Dim GrpNdNum() As Integer = {8, 10, 6, 12, 8, 6, 4, 8, 10}
+        For k = 0 To GrpTbCntrl.Length - 1
+            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
+            For j = 0 To GrpNdNum(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
+            Next
+        Next
     End Sub
 
     ''' <summary>
