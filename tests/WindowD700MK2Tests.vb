@@ -22,4 +22,29 @@ Public Class WindowD700MK2Tests
             End Sub)
     End Sub
 
+    ' The program block's mark at register 128 and its web refresh period (SRegParam 12) at 158.
+    Private ReadOnly ConfigValues() As String = {"128=43690", "158=7"}
+
+    <Fact>
+    Public Sub ReadsTheConfigurationFromTheDevice()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(7D, frm.NumUpDwn_Cnfg_WebRfrsh.Value)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavesToAPrmFile_AndReadsItBack()
+        Dim file As String = DialogFile("D700MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Press(frm.Btn_WrToFile, file)
+                Assert.True(IO.File.Exists(file))
+                Assert.Equal(MainControlModule.languageDict("ReadOK!"), Press(frm.Btn_RdFrmFile, file))
+            End Sub)
+        IO.File.Delete(file)
+    End Sub
+
 End Class

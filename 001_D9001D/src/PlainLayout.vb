@@ -981,8 +981,8 @@ Partial Class MainFrm_D700MK2
 
     ''' <summary>
     ''' The items of the combo boxes that no code of the window fills, numbered from 0 (the index the
-    ''' device stores), as many as MainFrm_D500's same boxes hold (the same bit fields), and the earth
-    ''' current alarm level's two values.
+    ''' device stores), as many as MainFrm_D500's same boxes hold (the same bit fields), and the two values
+    ''' of the earth current alarm level and of the modem connection type.
     ''' </summary>
     Private Sub AddComboItems()
         Dim counts As New Dictionary(Of String, Integer) From {
@@ -991,7 +991,7 @@ Partial Class MainFrm_D700MK2
             {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
             {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
             {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2},
+            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_MdmConnectionType", 2},
             {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
             {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
         For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
