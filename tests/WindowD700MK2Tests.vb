@@ -47,4 +47,14 @@ Public Class WindowD700MK2Tests
         IO.File.Delete(file)
     End Sub
 
+    <Fact>
+    Public Sub PanelKey_IsSentToTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Pnl_Down)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H400US, Register(8193))
+            End Sub)
+    End Sub
+
 End Class
