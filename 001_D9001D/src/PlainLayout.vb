@@ -1267,6 +1267,59 @@ End Class
 Partial Class MainFrm_D700MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        AddComboItems()
+        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        CrtTrVwNodes()
+    End Sub
+
+    ''' <summary>
+    ''' Builds the tree nodes: a scada root a page of TbCntrl_AllViewScd, and the nine configuration
+    ''' groups with the number of children RefreshTrVwCnfg's cases name, one a page of the group's tab control.
+    ''' </summary>
+    Private Sub CrtTrVwNodes()
+        Dim k, j As Integer
+        For k = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
+        Next
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}
+        Dim GrpNdNum() As Integer = {8, 10, 6, 12, 8, 6, 4, 8, 10}
+        For k = 0 To GrpTbCntrl.Length - 1
+            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
+            For j = 0 To GrpNdNum(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The items of the combo boxes that no code of the window fills, numbered from 0 (the index the
+    ''' device stores), as many as MainFrm_D500's same boxes hold (the same bit fields), and the two values
+    ''' of the earth current alarm level and of the modem connection type.
+    ''' </summary>
+    Private Sub AddComboItems()
+        Dim counts As New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
+            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
+            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
+            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_MdmConnectionType", 2},
+            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
+                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
+                    box.Items.AddRange(list)
+                Next
+            End If
+        Next
     End Sub
 End Class
 
