@@ -203,6 +203,7 @@ Public Class Window411Tests
         Dim dev As Process = StartDevice(54289, port, Values())
         Try
             Dim w As frmGlobalMain_411 = Connect(port)
+            w.Tmr_Scada.Stop()   ' its polls would otherwise run inside the entry's and confirmation's message loops
             Answering("1234", Sub() Press(w.Btn_Counters_kWImp1_Set))
             Assert.Equal(12340, Register(&H1000))
             Assert.Equal(&HAAAA, Register(16392))
