@@ -388,7 +388,7 @@ Partial Public Class MainFrm_D300MK2
             ' Exceptions stop here, and the message box appears only when DbgBoxEnbl is set.
             ' Registers assigned before the failing line keep their new values and later ones keep
             ' their old values, so the parameter sets can be left partly updated.
-            If MBVariable.DbgBoxEnbl Then : MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr) : End If
+            If MBVariable.EXCEPTION_MSG_PERMISSION Then : MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr) : End If
         End Try
     End Sub
 End Class

@@ -104,7 +104,7 @@ Partial Public Class MainFrm_D300MK2
         Catch ex As Exception
             ' An exception stops the method partway. This can leave some limit controls of this
             ' sensor with new bounds and others with old ones.
-            If (MBVariable.ShowErrMsg) Then MsgBox("SetMaxValSndCntrl() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            If (MBVariable.EXCEPTION_MSG_PERMISSION) Then MsgBox("SetMaxValSndCntrl() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -329,7 +329,7 @@ Partial Public Class MainFrm_D300MK2
 
     Public Sub GetDevConStatus()
         Try
-            With DevConStatus
+            With New DevConStatus
                 ' CType from Decimal to Byte rounds and throws outside 0 to 255. The silent catch
                 ' then leaves the later fields of DevConStatus unchanged.
                 .SlvAddrs = CType(NumUpDwn_Cnfg_ModBusAdr.Value, Byte)
