@@ -5,7 +5,7 @@ Partial Public Class MainFrm_D300MK2
     ''' <summary>
     ''' Every label line in SetPageStdInConfig calls through this field.
     ''' </summary>
-    Private ComFunc As CommonFunctions
+    Private ComFunc As New CommonFunctions
 
 #Region "Function Setup/Config Page"
 

@@ -284,6 +284,7 @@ Partial Public Class MainFrm_D300MK2
                             (MBVariable.MBRdRegBuf(0) = &HD500US) Or
                             (MBVariable.MBRdRegBuf(0) = &HD300US) Or
                             (MBVariable.MBRdRegBuf(0) = &HD302US) Or
+                            (MBVariable.MBRdRegBuf(0) = &HD304US) Or
                             (MBVariable.MBRdRegBuf(0) = &HD202US) Or
                             ((MBVariable.MBRdRegBuf(0) = &HD503US) Or (MBVariable.MBRdRegBuf(0) = &HD504US)) Or
                             (MBVariable.MBRdRegBuf(0) = &HD509US) Or
@@ -327,7 +328,7 @@ Partial Public Class MainFrm_D300MK2
                             DeviceType = 1
                         ElseIf (MBVariable.MBRdRegBuf(0) = &HD500US Or MBVariable.MBRdRegBuf(0) = &HD545US) Then
                             DeviceType = 2
-                        ElseIf (MBVariable.MBRdRegBuf(0) = &HD300US Or MBVariable.MBRdRegBuf(0) = &HD302US Or MBVariable.MBRdRegBuf(0) = &HD202US Or MBVariable.MBRdRegBuf(0) = &HD503US Or MBVariable.MBRdRegBuf(0) = &HD504US) Then
+                        ElseIf (MBVariable.MBRdRegBuf(0) = &HD300US Or MBVariable.MBRdRegBuf(0) = &HD302US Or MBVariable.MBRdRegBuf(0) = &HD304US Or MBVariable.MBRdRegBuf(0) = &HD202US Or MBVariable.MBRdRegBuf(0) = &HD503US Or MBVariable.MBRdRegBuf(0) = &HD504US) Then
                             DeviceType = 3
                         Else
                             DeviceType = 0

@@ -2,6 +2,11 @@ Namespace D9001D
 Partial Public Class MainFrm_D300MK2
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        AllEvntEnb = False              'the layout sets values before their slider ranges; Main_Load enables the events
+        InitializeComponent()
+    End Sub
+
     ' Debug message switches of this window's pieces: off, so the Catch blocks that test them stay silent.
     Private Const DebugON As Boolean = False
     Private Const DebugB As Boolean = False

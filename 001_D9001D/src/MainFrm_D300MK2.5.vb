@@ -42,7 +42,7 @@ Partial Public Class MainFrm_D300MK2
     ''' The timer stops itself one tick after DelayCount reaches zero, and Delay100ms also disables
     ''' it once the wait ends.
     ''' </summary>
-    Private Sub DelayTimer_Tick(sender As Object, e As System.EventArgs)
+    Private Sub DelayTimer_Tick(sender As Object, e As System.EventArgs) Handles DelayTimer.Tick
         DelayCount = DelayCount - 1
         If DelayCount < 0 Then
             DelayTimer.Enabled = False
@@ -53,7 +53,7 @@ Partial Public Class MainFrm_D300MK2
     ''' RetFlag stays 0 when bool_ScadaDataCancel is False, so the timer is still re-armed at 1200
     ''' ms even though nothing was read.
     ''' </summary>
-    Private Sub PollingTimer_Tick(sender As Object, e As System.EventArgs)
+    Private Sub PollingTimer_Tick(sender As Object, e As System.EventArgs) Handles PollingTimer.Tick
         Dim RetFlag As Byte
         If bool_ScadaDataCancel = True Then
             RetFlag = GetScadaData()
