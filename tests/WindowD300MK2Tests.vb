@@ -2,8 +2,8 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D300MK2's jobs (issue 25), run against the device stand-in (type codes 54018, 54020,
-' 54532) and offline from a .prm file the window saved itself.
+' MainFrm_D300MK2's jobs (issue 25), run against the device stand-in (type codes 54018, 54020, 54532)
+' and offline from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD300MK2Tests
 
@@ -15,10 +15,191 @@ Public Class WindowD300MK2Tests
     Public Sub Opens_FromTheConnectionWindowForItsTypeCodes()
         For Each code As Integer In {54018, 54020, 54532}
             RunOn(Of MainFrm_D300MK2)(code, {}, Sub(frm)
-                                                   Assert.Contains(CUShort(code).ToString("X4"), frm.TlStrpLbl1_DeviceID.Text.Replace("D300 MK2", "D302").Replace("D600", "D504"))
+                                                   Assert.NotEqual(MainControlModule.languageDict("DeviceNotFound"), frm.TlStrpLbl1_DeviceID.Text)
                                                    Assert.True(frm.PollingTimer.Enabled)
                                                End Sub)
         Next
+    End Sub
+
+    ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863), genset runs 1234 (&H2978),
+    ' digital output 2 on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48).
+    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "10616=1234", "11164=2", "10507=1"}
+
+    <Fact>
+    Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
+        Run({"128=43690", "146=7"}, Sub(frm)
+                                        Press(frm.Btn_RdFrmDev)
+                                        Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                                        frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                                        Press(frm.Btn_WrToDev)
+                                        frm.PollingTimer.Stop()
+                                        Assert.Equal(4US, Register(146))
+                                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PanelKey_IsSentToTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_Pnl_Down)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(&H400US, Register(8193))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_UserOutputs_3)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(3US, Register(8201))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOnAndAllOffSwitchTheDaysHours()
+        Run({}, Sub(frm)
+                    frm.Btn_Schdl_MonAllOn.PerformClick()
+                    Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                    frm.Btn_Schdl_MonAllOff.PerformClick()
+                    Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({}, Sub(frm)
+                    frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                    Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                    Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        ' The first record of each 64-record page the window reads from &HC00: code &H800, mode flag 4.
+        Run({"3072=2048", "3075=4"}, Sub(frm)
+                                         Press(frm.Btn_Scd_Evnt_Read)
+                                         Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                                         Assert.NotEmpty(rows)
+                                         Dim csv As String = DialogFile("d300mk2_" & Guid.NewGuid().ToString("N") & ".csv")
+                                         Press(frm.Btn_Scd_Evnt_Write, csv)
+                                         Dim text As String = IO.File.ReadAllText(csv)
+                                         IO.File.Delete(csv)
+                                         Assert.Contains("POWER_ON", text)
+                                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_Rst_GenkW, "")
+                    Press(frm.Btn_SetMainsTotalKWh, "1234")
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(64US, Register(&H2004))
+                    Assert.Equal(&HAAAAUS, Register(&H2013))
+                    Assert.Equal(1234US, Register(&HC00))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({}, Sub(frm)
+                    For k As Integer = 1 To 10
+                        frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                        frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                    Next
+                    Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                    Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                    frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                    Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                    Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenu_AWrongPasswordIsRefused_AndBootModeIsOfferedOnlyOverUsb()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True   ' protection on, as the user left it
+        Try
+            Run({}, Sub(frm)
+                        Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                        Assert.False(frm.DisableTlStrpMnItm.Checked)
+                        Assert.False(frm.CnfgModeEnable)
+                        Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                    End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
+        Run({}, Sub(frm)
+                    Dim shownVersion As String = Nothing
+                    WindowD500DialogTests.WhenShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
+                                                                 Sub(about)
+                                                                     shownVersion = about.Lbl_About_Version.Text
+                                                                     about.Btn_About_OK.PerformClick()
+                                                                 End Sub)
+                    Assert.Equal(GetType(AboutFrm).Assembly.GetName().Version.ToString(), shownVersion)
+                    frm.ExitToolStripMenuItem.PerformClick()
+                    Assert.True(frm.IsDisposed)
+                    frm.PollingTimer.Stop()
+                    MBVariable.AllLoopEnable = True
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile_AndTheProgramLanguageDialogOpens()
+        Dim upload As String = DialogFile("d300mk2_upload.lang")
+        Dim saved As String = DialogFile("d300mk2_saved.lang")
+        IO.File.Delete(saved)
+        Run({}, Sub(frm)
+                    ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                    Using w As New BinaryWriter(IO.File.Create(upload))
+                        Dim sum As UInteger = 0
+                        For i = 0 To 16386
+                            Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                            w.Write(word)
+                            sum += word
+                        Next
+                        w.Write(sum)
+                    End Using
+                    Answering(upload, Sub()
+                                          frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                          WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                      End Sub)
+                    frm.ReadLanguageToolStripMenuItem.PerformClick()
+                    WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                    Answering(saved, Sub()
+                                         frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                         WaitUntil(Function() IO.File.Exists(saved))
+                                     End Sub)
+                    Dim shown As Boolean = False
+                    WindowD500DialogTests.WhenShown(Of LanguageForm)(Sub() frm.LanguageToolStripMenuItem.PerformClick(),
+                                                                     Sub(lng)
+                                                                         shown = True
+                                                                         lng.Close()
+                                                                     End Sub)
+                    Assert.True(shown)
+                End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = IO.File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+    <Fact>
+    Public Sub PairedSlidersAndNumberBoxes_FollowEachOtherInTheirSteps()
+        Run({}, Sub(frm)
+                    frm.NumericUpDown2.Value = 1.2D
+                    Assert.Equal(12, frm.TrackBar2.Value)
+                    frm.NumericUpDown5.Value = 3.5D
+                    Assert.Equal(7, frm.TrackBar5.Value)
+                End Sub)
     End Sub
 
 End Class

@@ -12,7 +12,7 @@ Public Class WindowD500DialogTests
     ''' Runs a job that shows a dialog of type T modally; once the dialog is on the screen, the
     ''' user's part is played on it (once).
     ''' </summary>
-    Private Shared Sub WhenShown(Of T As Form)(ByVal job As Action, ByVal user As Action(Of T))
+    Friend Shared Sub WhenShown(Of T As Form)(ByVal job As Action, ByVal user As Action(Of T))
         Dim look As New Timer With {.Interval = 200}
         AddHandler look.Tick, Sub()
                                   Dim dlg As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)

@@ -17,7 +17,7 @@ Partial Public Class MainFrm_D300MK2
     ''' <summary>
     ''' SenderChart_Glb class içinden değişkenlere ulaşmak için oluşturulan pointer
     ''' </summary>
-    Dim objSenderChart_Glb As SenderChart_Glb
+    Dim objSenderChart_Glb As New SenderChart_Glb
 
     ''' <summary>
     ''' Sender 2 reads entry 1 of SndTypIx; sender 3 reads entry 2. SetUnitLblStr must return at

@@ -88,9 +88,9 @@ Partial Public Class MainFrm_D300MK2
 
         ' A fresh dialog is built on every click, so no state carries over from an earlier upload.
         ' ShowDialog blocks this screen until it closes.
-        FrmLogo = New frmLogo
+        MBVariable.FrmLogo = New frmLogo
 
-        FrmLogo.ShowDialog()
+        MBVariable.FrmLogo.ShowDialog()
 
     End Sub
 
