@@ -21,9 +21,8 @@ Public Class WindowD300MK2Tests
         Next
     End Sub
 
-    ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863), genset runs 1234 (&H2978),
-    ' digital output 2 on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48).
-    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "10616=1234", "11164=2", "10507=1"}
+    ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863).
+    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500"}
 
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
@@ -200,6 +199,76 @@ Public Class WindowD300MK2Tests
                     frm.NumericUpDown5.Value = 3.5D
                     Assert.Equal(7, frm.TrackBar5.Value)
                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
+        Run(ScadaValues, Sub(frm)
+                             WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
+                             Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+                             Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+                             frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+                             Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                             frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2)
+                             Assert.Equal(2, frm.TbCntrl_GensCnfg.SelectedIndex)
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d300mk2_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({}, Sub(frm)
+                    WindowD500DialogTests.WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                                                Sub(logo)
+                                                                    logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                                                    logo.Btn_Logo_OK.PerformClick()
+                                                                End Sub)
+                    Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
+                    Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                    Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
+                    Assert.Equal(CByte(0), memory.MemBuff(0, 100))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurve_SavedAsANewCurveInTheEditorShowsInTheSendersInputTypes()
+        Dim sensorFile As String = Path.Combine(Path.GetDirectoryName(GetType(AddNewCurveFrm).Assembly.Location), "Sensor", "Sensor_D500.xml")
+        Dim before As String = IO.File.ReadAllText(sensorFile)
+        Dim senders As Integer = MainControlModule.allSenderDict.Count
+        ' Sender type 1 named as a resistance sender, whose curves the pressure list holds.
+        Dim typeNames() As String = ModBusRam.SenderNameStr
+        ModBusRam.SenderNameStr = {"---", "Pt1000"}
+        Try
+            Run({}, Sub(frm)
+                        frm.CmbBx_SndTyp_Snd1.SelectedIndex = 1
+                        WindowD500DialogTests.WhenShown(Of SenderChart_Glb)(Sub() frm.Btn_GrphEdit_Snd1.PerformClick(),
+                            Sub(editor)
+                                WindowD500DialogTests.WhenShown(Of AddNewCurveFrm)(Sub() editor.Btn_SndChrt_SaveAs.PerformClick(),
+                                                                                   Sub(saveAs)
+                                                                                       saveAs.TxtBx_CurveName.Text = "Stand-in curve"
+                                                                                       saveAs.Btn_Curve_OK.PerformClick()
+                                                                                   End Sub)
+                                editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                            End Sub)
+                        Assert.Contains("Stand-in curve", frm.CmbBx_InpTyp_Snd1.Items.Cast(Of String)())
+                    End Sub)
+        Finally
+            ModBusRam.SenderNameStr = typeNames
+            IO.File.WriteAllText(sensorFile, before)
+            If MainControlModule.allSenderDict.Count > senders Then
+                MainControlModule.allSenderDict.Remove(senders)
+                MainControlModule.allSenderTypeDict.Remove(senders)
+                MainControlModule.SndPresTypeStrXML.Remove("Stand-in curve")
+                MainControlModule.listOfSenderValuesDict.RemoveAt(MainControlModule.listOfSenderValuesDict.Count - 1)
+            End If
+        End Try
     End Sub
 
 End Class
