@@ -271,4 +271,30 @@ Public Class WindowD300MK2Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SavesTheConfigurationToAPrmFileAndOpensItAgain()
+        Dim file As String = DialogFile("D300MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54018, port, ValuesFile("128=43690", "146=7"))
+        Try
+            Dim frm As MainFrm_D300MK2 = Connect(Of MainFrm_D300MK2)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 5
+            Press(frm.Btn_WrToFile, file)
+            Assert.True(IO.File.Exists(file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            IO.File.WriteAllBytes(file, New Byte(99) {})      ' a file too short for a configuration is refused
+            Assert.Equal(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Disconnect(frm, conn)
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
 End Class

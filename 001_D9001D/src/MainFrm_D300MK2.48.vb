@@ -28,7 +28,7 @@ Partial Public Class MainFrm_D300MK2
     Private Enum RequestTypeEnum
         Request_ReadSettings = 2
         Request_CountersReset = 6
-        Request_WriteToSdCard = 8
+        Request_WriteToSdCard = 5
     End Enum
 
     ''' <summary>Analog input kinds, as FindSelectAnalogInputType gives them.</summary>
