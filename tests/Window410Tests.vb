@@ -138,6 +138,8 @@ Public Class Window410Tests
             Run({"21158=1", "4098=36"},
                 Sub(frm)
                     frm.Main_TabLeft.SelectedIndex = 0
+                    frm.Tmr_Scada.Stop()   ' a poll still waiting for its answer would take the read's first request
+                    Pump(1000)
                     Click(frm.Btn_ReadDataLogFromDevice)
                     Assert.Equal("Log Read Finished", frm.TlStrp_ReadState.Text)
                     Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
