@@ -311,6 +311,10 @@ Partial Module MBVariable
     Public Const IAPSectorConfirm As UInt16 = 10613
     ' Debug message switch of the configuration pages: off.
     Public Const OptnDeBug As Boolean = False
+    ' Trace switch of the windows' configuration code: off.
+    Public Const TraceOnFlag As Boolean = False
+    ' The configuration pages' Catch blocks show their message only while this is False: True keeps them silent, as the other debug switches.
+    Public Const ShowErrMsg As Boolean = True
 
     ''' <summary>
     ''' 123 is the most registers one Modbus write-multiple request may carry (reads allow 125), so

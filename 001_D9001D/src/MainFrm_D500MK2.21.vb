@@ -513,71 +513,71 @@ Partial Public Class MainFrm_D500MK2
         ' enables it again.
         If Btn_Pnl_Man.Enabled = True Then
             Btn_Pnl_Man.Enabled = False
-            Btn_Pnl_Man.BackgroundImage = ManBtnImg(0)
+            Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(0)
         End If
 
 
 
         '-------------------------------> MAN_LED-----------------------------
         If DevLedSts(15) = 0 Then
-            Btn_Pnl_Man.BackgroundImage = ManBtnImg(0)
+            Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(0)
 
         Else
-            Btn_Pnl_Man.BackgroundImage = ManBtnImg(2)
+            Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(2)
 
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> TEST_LED-----------------------------
         If DevLedSts(8) = 0 Then
-            Btn_Pnl_Test.BackgroundImage = TestBtnImg(0)
+            Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
         Else
-            Btn_Pnl_Test.BackgroundImage = TestBtnImg(2)
+            Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> RUN_LED-----------------------------
         If DevLedSts(9) = 0 Then
-            Btn_Pnl_Run.BackgroundImage = RunBtnImg(0)
+            Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
         Else
-            Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+            Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> AUTO_LED-----------------------------
         If DevLedSts(10) = 0 Then
-            Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0)
+            Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
         Else
-            Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+            Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
         End If
         ' ---------------------------------------------------------------------------------
 
         '-------------------------------> STOP_LED-----------------------------
         If DevLedSts(11) = 0 Then
-            Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0)
+            Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
         Else
-            Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+            Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> CB_SET_LED-----------------------------
         If DevLedSts(14) <> 0 Then
             ' Index 14 has priority: any non-zero state shows image 4 whatever index 12 holds.
-            Btn_Pnl_MC.BackgroundImage = MCBBtnImg(4)
+            Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4)
         Else
             If DevLedSts(12) = 0 Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(0)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0)
             Else
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(2)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2)
             End If
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> GS_LED-----------------------------
         If DevLedSts(7) = 0 Then
-            Btn_Pnl_GC.BackgroundImage = GCBBtnImg(0)
+            Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0)
         Else
-            Btn_Pnl_GC.BackgroundImage = GCBBtnImg(2)
+            Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2)
         End If
         '--------------------------------------------------------------------------
         SetCntctrD500()
@@ -593,13 +593,13 @@ Partial Public Class MainFrm_D500MK2
         If (DevLedSts(1) = 0) And (DevLedSts(0) = 0) Then
             ' Index 1 is the first column of the table above and index 0 the second. The four
             ' branches cover every combination.
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(0)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(0)
         ElseIf (DevLedSts(1) <> 0) And (DevLedSts(0) = 0) Then
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(1)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(1)
         ElseIf (DevLedSts(1) = 0) And (DevLedSts(0) <> 0) Then
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(2)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(2)
         ElseIf (DevLedSts(1) <> 0) And (DevLedSts(0) <> 0) Then
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(3)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(3)
 
         End If
 
@@ -612,61 +612,61 @@ Partial Public Class MainFrm_D500MK2
 
         '-------------------------------> MAN_LED-----------------------------
         If DevLedSts(10) = 0 Then
-            Btn_Pnl_Man.BackgroundImage = ManBtnImg(0)
+            Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(0)
         Else
-            Btn_Pnl_Man.BackgroundImage = ManBtnImg(2)
+            Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(2)
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> TEST_LED-----------------------------
         If DevLedSts(8) = 0 Then
-            Btn_Pnl_Test.BackgroundImage = TestBtnImg(0)
+            Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
         Else
-            Btn_Pnl_Test.BackgroundImage = TestBtnImg(2)
+            Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> RUN_LED-----------------------------
         If DevLedSts(12) = 0 Then
-            Btn_Pnl_Run.BackgroundImage = RunBtnImg(0)
+            Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
         Else
-            Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+            Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> AUTO_LED-----------------------------
         If DevLedSts(9) = 0 Then
-            Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0)
+            Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
         Else
-            Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+            Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
         End If
         ' ---------------------------------------------------------------------------------
 
         '-------------------------------> STOP_LED-----------------------------
         If DevLedSts(11) = 0 Then
-            Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0)
+            Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
         Else
-            Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+            Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> CB_SET_LED-----------------------------
         If DevLedSts(20) <> 0 Then
-            Btn_Pnl_MC.BackgroundImage = MCBBtnImg(4)
+            Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4)
         Else
             If DevLedSts(21) = 0 Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(0)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0)
             Else
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(2)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2)
             End If
         End If
         '--------------------------------------------------------------------------
 
         '-------------------------------> GS_LED-----------------------------
         If DevLedSts(13) = 0 Then
-            Btn_Pnl_GC.BackgroundImage = GCBBtnImg(0)
+            Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0)
         Else
-            Btn_Pnl_GC.BackgroundImage = GCBBtnImg(2)
+            Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2)
         End If
         '--------------------------------------------------------------------------
         SetCntctrD700()
@@ -680,13 +680,13 @@ Partial Public Class MainFrm_D500MK2
         '   1                           1                       M(On)G(On)
 
         If (DevLedSts(23) = 0) And (DevLedSts(14) = 0) Then
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(0)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(0)
         ElseIf (DevLedSts(23) <> 0) And (DevLedSts(14) = 0) Then
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(1)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(1)
         ElseIf (DevLedSts(23) = 0) And (DevLedSts(14) <> 0) Then
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(2)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(2)
         ElseIf (DevLedSts(23) <> 0) And (DevLedSts(14) <> 0) Then
-            PctrBx_SnglLine.BackgroundImage = MnsGnsCntImg(3)
+            PctrBx_SnglLine.BackgroundImage = MyBtnImg.MnsGnsCntImg(3)
 
         End If
 

@@ -347,7 +347,7 @@ Partial Public Class MainFrm_D500MK2
         Try
             ' In these image lists, index 0 is the released image and index 1 is the pressed
             ' image.
-            Btn_Pnl_Down.BackgroundImage = DownBtnImg.Item(1)
+            Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(1)
         Catch ex As Exception
 
         End Try
@@ -355,7 +355,7 @@ Partial Public Class MainFrm_D500MK2
 
     Private Sub Btn_Pnl_Down_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Down.MouseUp
         Try
-            Btn_Pnl_Down.BackgroundImage = DownBtnImg.Item(0)
+            Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -369,7 +369,7 @@ Partial Public Class MainFrm_D500MK2
 
     Private Sub Btn_Pnl_Left_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseDown
         Try
-            Btn_Pnl_Left.BackgroundImage = MenuMnsBtnImg.Item(1)
+            Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(1)
         Catch ex As Exception
 
         End Try
@@ -377,7 +377,7 @@ Partial Public Class MainFrm_D500MK2
 
     Private Sub Btn_Pnl_Left_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseUp
         Try
-            Btn_Pnl_Left.BackgroundImage = MenuMnsBtnImg.Item(0)
+            Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -392,7 +392,7 @@ Partial Public Class MainFrm_D500MK2
 
     Private Sub Btn_Pnl_Right_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseDown
         Try
-            Btn_Pnl_Right.BackgroundImage = MenuPlsBtnImg.Item(1)
+            Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(1)
         Catch ex As Exception
 
         End Try
@@ -400,7 +400,7 @@ Partial Public Class MainFrm_D500MK2
 
     Private Sub Btn_Pnl_Right_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseUp
         Try
-            Btn_Pnl_Right.BackgroundImage = MenuPlsBtnImg.Item(0)
+            Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -414,7 +414,7 @@ Partial Public Class MainFrm_D500MK2
 
     Private Sub Btn_Pnl_Up_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseDown
         Try
-            Btn_Pnl_Up.BackgroundImage = UpBtnImg.Item(1)
+            Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(1)
         Catch ex As Exception
 
         End Try
@@ -422,7 +422,7 @@ Partial Public Class MainFrm_D500MK2
 
     Private Sub Btn_Pnl_Up_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseUp
         Try
-            Btn_Pnl_Up.BackgroundImage = UpBtnImg.Item(0)
+            Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(0)
         Catch ex As Exception
 
         End Try
@@ -448,12 +448,12 @@ Partial Public Class MainFrm_D500MK2
             ' A nonzero lamp 14 overrides lamp 12 and selects images 4 and 5. Otherwise the button
             ' uses 0 and 1 when lamp 12 is off, or 2 and 3 when it is on.
             If (LckVal <> 0) Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg.Item(5)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(5)
             Else
                 If (tmpval = 0) Then
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg.Item(1)
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(1)
                 Else
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg.Item(3)
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(3)
                 End If
             End If
 
@@ -474,12 +474,12 @@ Partial Public Class MainFrm_D500MK2
             If (LckVal <> 0) Then
                 ' This is the released image for the lamp 14 state. Its pressed counterpart is
                 ' image 5, set on MouseDown.
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg.Item(4)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4)
             Else
                 If (tmpval = 0) Then
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg.Item(0)
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0)
                 Else
-                    Btn_Pnl_MC.BackgroundImage = MCBBtnImg.Item(2)
+                    Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2)
                 End If
             End If
         Catch ex As Exception
@@ -505,9 +505,9 @@ Partial Public Class MainFrm_D500MK2
 
 
             If (tmpval = 0) Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg.Item(1)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(1)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg.Item(3)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(3)
             End If
         Catch ex As Exception
 
@@ -523,9 +523,9 @@ Partial Public Class MainFrm_D500MK2
 
 
             If (tmpval = 0) Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg.Item(0)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg.Item(2)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2)
             End If
         Catch ex As Exception
 
@@ -549,9 +549,9 @@ Partial Public Class MainFrm_D500MK2
 
 
             If (tmpval = 0) Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg.Item(1)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(1)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg.Item(3)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(3)
 
             End If
         Catch ex As Exception
@@ -568,9 +568,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = DevLedSts(8)
 
             If (tmpval = 0) Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg.Item(0)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg.Item(2)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
 
             End If
         Catch ex As Exception
@@ -593,9 +593,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = DevLedSts(10)
 
             If (tmpval = 0) Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg.Item(1)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(1)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg.Item(3)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(3)
 
             End If
         Catch ex As Exception
@@ -610,9 +610,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = DevLedSts(10)
 
             If (tmpval = 0) Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg.Item(0)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg.Item(2)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
 
             End If
         Catch ex As Exception
@@ -634,9 +634,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = DevLedSts(11)
 
             If (tmpval = 0) Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg.Item(1)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(1)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg.Item(3)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(3)
 
             End If
         Catch ex As Exception
@@ -651,9 +651,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = DevLedSts(11)
 
             If (tmpval = 0) Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg.Item(0)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg.Item(2)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
 
 
             End If
@@ -678,9 +678,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = DevLedSts(9)
 
             If (tmpval = 0) Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg.Item(1)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(1)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg.Item(3)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(3)
 
             End If
         Catch ex As Exception
@@ -695,9 +695,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = DevLedSts(9)
 
             If (tmpval = 0) Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg.Item(0)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg.Item(2)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
 
             End If
         Catch ex As Exception
@@ -722,9 +722,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = 0
 
             If (tmpval = 0) Then
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg.Item(1)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(1)
             Else
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg.Item(3)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(3)
 
             End If
         Catch ex As Exception
@@ -738,9 +738,9 @@ Partial Public Class MainFrm_D500MK2
             tmpval = 0
 
             If (tmpval = 0) Then
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg.Item(0)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(0)
             Else
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg.Item(2)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(2)
 
             End If
         Catch ex As Exception

@@ -39,15 +39,15 @@ Partial Public Class MainFrm_D500MK2
 
         Select Case DisplayType
 
-            Case D700SynchronizationDisplayType.ValueX1
+            Case D700SynchronizationDisplayType.BX1
 
-            Case D700SynchronizationDisplayType.ValueX10
+            Case D700SynchronizationDisplayType.BX01
 
-            Case D700SynchronizationDisplayType.ValueX100
+            Case D700SynchronizationDisplayType.BX001
 
-            ' Only ValueX1000 writes the value label. The other display types leave its previous
+            ' Only BX0001 writes the value label. The other display types leave its previous
             ' text. Example: 950 shows "0.950".
-            Case D700SynchronizationDisplayType.ValueX1000
+            Case D700SynchronizationDisplayType.BX0001
                 Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.000}", defVal / 1000D)
 
         End Select
@@ -77,7 +77,7 @@ Partial Public Class MainFrm_D500MK2
                                                         DisplayType As D700SynchronizationDisplayType)
 
         ' The track bar holds the raw integer and the number box shows it scaled by DisplayType.
-        ' For example, ValueX10 with 0, 500 and 125 gives a box range of 0.0 to 50.0 with 12.5
+        ' For example, BX01 with 0, 500 and 125 gives a box range of 0.0 to 50.0 with 12.5
         ' shown.
         trcBar.Minimum = minVal
         trcBar.Maximum = maxVal
@@ -87,7 +87,7 @@ Partial Public Class MainFrm_D500MK2
 
         Select Case DisplayType
 
-            Case D700SynchronizationDisplayType.ValueX1
+            Case D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 ' The same range rule applies to NumericUpDown.Value, so the limits are set before
                 ' the value in every case.
@@ -96,7 +96,7 @@ Partial Public Class MainFrm_D500MK2
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
 
-            Case D700SynchronizationDisplayType.ValueX10
+            Case D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 ' Dividing by a Decimal keeps the result exact, so 125 / 10D is 12.5 with no
                 ' binary rounding.
@@ -105,14 +105,14 @@ Partial Public Class MainFrm_D500MK2
                 nmUpDown.Value = defVal / 10D
                 nmUpDown.Increment = 0.1
 
-            Case D700SynchronizationDisplayType.ValueX100
+            Case D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = minVal / 100D
                 nmUpDown.Maximum = maxVal / 100D
                 nmUpDown.Value = defVal / 100D
                 nmUpDown.Increment = 0.01
 
-            Case D700SynchronizationDisplayType.ValueX1000
+            Case D700SynchronizationDisplayType.BX0001
                 nmUpDown.DecimalPlaces = 3
                 nmUpDown.Minimum = minVal / 1000D
                 nmUpDown.Maximum = maxVal / 1000D
@@ -120,7 +120,7 @@ Partial Public Class MainFrm_D500MK2
                 nmUpDown.Increment = 0.001
 
             ' Here the box scales up rather than down. A default of 5 shows as 50 and steps by 10.
-            Case D700SynchronizationDisplayType.PrcentageValue
+            Case D700SynchronizationDisplayType.BX10
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal * 10D
                 nmUpDown.Maximum = maxVal * 10D
@@ -136,11 +136,11 @@ Partial Public Class MainFrm_D500MK2
                                                     defVal As Integer, DisplayType As D700SynchronizationDisplayType)
 
         ' Same scaling as Set_SynchronizationParamatersGUI_Object but without a track bar.
-        ' ValueX1000 and PrcentageValue have no case here, so a box given either type keeps its
+        ' BX0001 and BX10 have no case here, so a box given either type keeps its
         ' previous settings.
         Select Case DisplayType
 
-            Case D700SynchronizationDisplayType.ValueX1
+            Case D700SynchronizationDisplayType.BX1
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
@@ -149,14 +149,14 @@ Partial Public Class MainFrm_D500MK2
                 nmUpDown.Value = defVal
                 nmUpDown.Increment = 1
 
-            Case D700SynchronizationDisplayType.ValueX10
+            Case D700SynchronizationDisplayType.BX01
                 nmUpDown.DecimalPlaces = 1
                 nmUpDown.Minimum = minVal / 10D
                 nmUpDown.Maximum = maxVal / 10D
                 nmUpDown.Value = defVal / 10D
                 nmUpDown.Increment = 0.1
 
-            Case D700SynchronizationDisplayType.ValueX100
+            Case D700SynchronizationDisplayType.BX001
                 nmUpDown.DecimalPlaces = 2
                 nmUpDown.Minimum = minVal / 100D
                 nmUpDown.Maximum = maxVal / 100D

@@ -247,7 +247,7 @@ Partial Public Class MainFrm_D500MK2
     ''' <summary>
     ''' Loads one raw device value into a slider and its numeric field. The slider always holds the
     ''' raw value, clamped to its own range. The field holds the value scaled by DisplayType. For
-    ''' example, raw 253 with displayType_Div10 shows 25.3, and raw 25 with displayType0 shows 250.
+    ''' example, raw 253 with BX01 shows 25.3, and raw 25 with BX10 shows 250.
     ''' </summary>
     Private Sub Set_SynchPrmGUI_Obj_Val(ByRef trcBar As System.Windows.Forms.TrackBar, ByRef nmUpDown As System.Windows.Forms.NumericUpDown, _
                                          ByVal defVal As Integer, ByVal DisplayType As D700SynchronizationDisplayType, _
@@ -271,15 +271,15 @@ Partial Public Class MainFrm_D500MK2
             'Set horizontal scroll bar
             trcBar.Value = newDefValue
 
-            ' An unlisted DisplayType, such as displayType_Div1000, leaves the field unchanged.
+            ' An unlisted DisplayType, such as BX0001, leaves the field unchanged.
             Select Case DisplayType
-                Case D700SynchronizationDisplayType.displayType0
+                Case D700SynchronizationDisplayType.BX10
                     nmUpDown.Value = CDec(newDefValue) * 10
-                Case D700SynchronizationDisplayType.displayType1
+                Case D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = newDefValue
-                Case D700SynchronizationDisplayType.displayType_Div10
+                Case D700SynchronizationDisplayType.BX01
                     nmUpDown.Value = CDec(newDefValue) / 10
-                Case D700SynchronizationDisplayType.displayType_Div100
+                Case D700SynchronizationDisplayType.BX001
                     nmUpDown.Value = CDec(newDefValue) / 100
             End Select
 
@@ -304,7 +304,7 @@ Partial Public Class MainFrm_D500MK2
 
 
     ''' <summary>
-    ''' Sets only the numeric field, with no clamping and no slider. displayType0 is not handled
+    ''' Sets only the numeric field, with no clamping and no slider. BX10 is not handled
     ''' here, so with it the field stays unchanged. A value outside the field's range throws, and
     ''' the exception is swallowed.
     ''' </summary>
@@ -315,11 +315,11 @@ Partial Public Class MainFrm_D500MK2
         Dim DebugVar As Boolean = False
         Try
             Select Case DisplayType
-                Case D700SynchronizationDisplayType.displayType1
+                Case D700SynchronizationDisplayType.BX1
                     nmUpDown.Value = defVal
-                Case D700SynchronizationDisplayType.displayType_Div10
+                Case D700SynchronizationDisplayType.BX01
                     nmUpDown.Value = CDec(defVal) / 10
-                Case D700SynchronizationDisplayType.displayType_Div100
+                Case D700SynchronizationDisplayType.BX001
                     nmUpDown.Value = CDec(defVal) / 100
             End Select
 
@@ -335,7 +335,7 @@ Partial Public Class MainFrm_D500MK2
     ''' <summary>
     ''' Shows an export power factor held as an integer where 1000 is the centre point. Values below
     ''' 1000 are labelled Ind and shown as they are. Values above 1000 are labelled Cap and mirrored
-    ''' back below 1000. With displayType_Div1000, 1050 shows as 0.950 Cap and 980 shows as 0.980
+    ''' back below 1000. With BX0001, 1050 shows as 0.950 Cap and 980 shows as 0.980
     ''' Ind.
     ''' </summary>
     Private Sub Set_SynchParameters_ExpPowFactor(ByRef trcBar As System.Windows.Forms.TrackBar, ByRef lblValue As System.Windows.Forms.Label, ByRef lblCapInd As System.Windows.Forms.Label, _
@@ -380,13 +380,13 @@ Partial Public Class MainFrm_D500MK2
             ' Formats only the four listed scales. With any other DisplayType the value label
             ' keeps its old text, although the Ind or Cap label has already changed.
             Select Case DisplayType
-                Case D700SynchronizationDisplayType.displayType1
+                Case D700SynchronizationDisplayType.BX1
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0}", dispVal)
-                Case D700SynchronizationDisplayType.displayType_Div10
+                Case D700SynchronizationDisplayType.BX01
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.0}", CDec(dispVal) / 10)
-                Case D700SynchronizationDisplayType.displayType_Div100
+                Case D700SynchronizationDisplayType.BX001
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.00}", CDec(dispVal) / 100)
-                Case D700SynchronizationDisplayType.displayType_Div1000
+                Case D700SynchronizationDisplayType.BX0001
                     Lbl_ExpPowFactor_Value.Text = String.Format("{0:0.000}", CDec(dispVal) / 1000)
             End Select
 

@@ -280,14 +280,14 @@ Partial Public Class MainFrm_D500MK2
                 ' register therefore leaves the picker unchanged instead of aborting the rest of
                 ' the page. Only the hour of this value matters.
                 If CnfgSynPrm.DRegParam(8) >= 0 And CnfgSynPrm.DRegParam(8) < 24 Then
-                    Dim m_tHour As DateTime = New DateTime(2000, 1, 1, CnfgSynPrm.DRegParam(8), 0, 0, 0)
+                    Dim m_tHour As DateTime = New DateTime(2000, 1, 1, CInt(CnfgSynPrm.DRegParam(8)), 0, 0, 0)
                     DateTimePicker_PreLubricationHour.Value = m_tHour
                 End If
                 SetNumUpDwnValue(NumUpDwn_Cnfg_LubricatingDuration, CnfgSynPrm.DRegParam(10))
                 SetNumUpDwnValue(NumUpDwn_Cnfg_LubricatingLowOilPress, CnfgSynPrm.DRegParam(11) / 10)
                 SetNumUpDwnValue(NumUpDwn_Cnfg_LubricatingLowOilTime, CnfgSynPrm.DRegParam(12))
-                SetCmbBxIndex(CmbBx_Cnfg_PreLubricatingDays, CnfgSynPrm.DRegParam(9))
-                SetCmbBxIndex(CmbBx_Cnfg_LubricatingFailAlarmType, CnfgSynPrm.DRegParam(13))
+                SetCmbBxIndex(CmbBx_Cnfg_PreLubricatingDays, CInt(CnfgSynPrm.DRegParam(9)))
+                SetCmbBxIndex(CmbBx_Cnfg_LubricatingFailAlarmType, CInt(CnfgSynPrm.DRegParam(13)))
 
             End If
         Catch c_ex As Exception
