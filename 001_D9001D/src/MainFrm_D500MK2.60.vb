@@ -520,6 +520,11 @@ Partial Public Class MainFrm_D500MK2
     ''' Hand the timer to the shared module first, so later setup and the connection code use this
     ''' form's timer.
     ''' </summary>
+    Public Sub New()
+        MBVariable.AllEvntEnb = False   ' Main_Load enables the events once the pages are set up
+        InitializeComponent()
+    End Sub
+
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Buffers, sized from the loops and register counts that index them.
         ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
@@ -537,7 +542,7 @@ Partial Public Class MainFrm_D500MK2
         CnfgSnd01Prm = New ConfigStrctr.Snd01PrmStrctr(True) : CnfgSnd23Prm = New ConfigStrctr.Snd23PrmStrctr(True) : CnfgSnd45Prm = New ConfigStrctr.Snd45PrmStrctr(True)
         CnfgSnd67Prm = New ConfigStrctr.Snd67PrmStrctr(True) : CnfgSynPrm = New ConfigStrctr.SynPrmStrctr(True) : CnfgCalibPrm = New ConfigStrctr.CalibCoeffsStrctr(True)
         CnfgInStr1Prm = New ConfigStrctr.InStrPrm1Strctr(True) : CnfgInStr2Prm = New ConfigStrctr.InStrPrm2Strctr(True) : CnfgInStr3Prm = New ConfigStrctr.InStrPrm3Strctr(True)
-        CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True)
+        CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True) : CnfgSnmpPrm = New ConfigStrctr.SnmpPrmStrctr(True)
         ScadaInputControlArry = New List(Of Control)
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
@@ -1947,6 +1952,169 @@ Partial Public Class MainFrm_D500MK2
             If False Then MsgBox("MainFrm_D500MK2/DrwThdChart() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
+
+    End Sub
+
+    Public WithEvents PollingTimer As New System.Windows.Forms.Timer
+
+    Private Sub SetStopParam()
+        PollingTimer.Enabled = False
+        PollStatus = False
+        ScanModeActive = False
+    End Sub
+
+    Private Sub DelayTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DelayTimer.Tick
+        DelayCount -= 1
+        ' The timer turns itself off once the count passes zero. Delay100ms also disables it when
+        ' its loop exits.
+        If DelayCount < 0 Then
+            DelayTimer.Enabled = False
+        End If
+    End Sub
+
+    Private Sub PollingTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
+        Dim ADResultByt As Byte
+        If bool_ScadaDataCancel Then
+            ADResultByt = GetScadaData()
+        End If
+        ' ADResultByt stays 0 when bool_ScadaDataCancel is False, so that case also takes this
+        ' 1200 ms branch. Results 0, 3 and 0xFF are the ones that slow polling to 1200 ms.
+        If (ADResultByt = 0) Or (ADResultByt = 3) Or (ADResultByt = &HFF) Then
+            PollingTimer.Interval = 1200
+            PollingTimer.Enabled = True
+        End If
+        ' This is checked after the retry re-enable above, so a pending cancel always wins and the
+        ' timer ends up disabled.
+        If PollCancel Then
+            PollingTimer.Enabled = False
+            SetStopParam()
+        End If
+
+        If RequestPending Then  'in zaman handle request e gire biliyorsun. 
+            ' The timer is stopped before handing off, so no further poll tick fires from it while
+            ' HandleRequest runs.
+            PollingTimer.Stop()
+            HandleRequest()
+        End If
+    End Sub
+
+
+    'First Page (1)
+    'Enable Digital Inputs 
+    Private Sub CmbBx_Cnfg_DigIN_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN03.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN04.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN05.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN06.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN07.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN08.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN09.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN10.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN11.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN12.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN13.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN14.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN15.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN16.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN17.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN18.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN19.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN20.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN21.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN22.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN23.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN24.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN25.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN26.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN27.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN28.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN29.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN30.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN31.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN32.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN33.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN34.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN35.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN36.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN37.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN38.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN39.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN40.SelectedIndexChanged _
+, CmbBx_Cnfg_Fnc_DigIN41.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN42.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN43.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN44.SelectedIndexChanged
+        Dim objcmbbxsend As ComboBox
+        Dim ADMaskedTxtBx As System.Windows.Forms.MaskedTextBox = Nothing
+
+        objcmbbxsend = CType(sender, ComboBox)
+        ' Every combo in the Handles list has a case here. A sender without a case would leave
+        ' ADMaskedTxtBx as Nothing and throw below.
+        Select Case objcmbbxsend.Name
+            Case CmbBx_Cnfg_Fnc_DigIN01.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN01
+            Case CmbBx_Cnfg_Fnc_DigIN02.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN02
+            Case CmbBx_Cnfg_Fnc_DigIN03.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN03
+            Case CmbBx_Cnfg_Fnc_DigIN04.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN04
+            Case CmbBx_Cnfg_Fnc_DigIN05.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN05
+            Case CmbBx_Cnfg_Fnc_DigIN06.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN06
+            Case CmbBx_Cnfg_Fnc_DigIN07.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN07
+            Case CmbBx_Cnfg_Fnc_DigIN08.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN08
+            Case CmbBx_Cnfg_Fnc_DigIN09.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN09
+            Case CmbBx_Cnfg_Fnc_DigIN10.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN10
+            Case CmbBx_Cnfg_Fnc_DigIN11.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN11
+            Case CmbBx_Cnfg_Fnc_DigIN12.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN12
+            Case CmbBx_Cnfg_Fnc_DigIN13.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN13
+            Case CmbBx_Cnfg_Fnc_DigIN14.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN14
+            Case CmbBx_Cnfg_Fnc_DigIN15.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN15
+            Case CmbBx_Cnfg_Fnc_DigIN16.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN16
+            Case CmbBx_Cnfg_Fnc_DigIN17.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN17
+            Case CmbBx_Cnfg_Fnc_DigIN18.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN18
+            Case CmbBx_Cnfg_Fnc_DigIN19.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN19
+            Case CmbBx_Cnfg_Fnc_DigIN20.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN20
+            Case CmbBx_Cnfg_Fnc_DigIN21.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN21
+            Case CmbBx_Cnfg_Fnc_DigIN22.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN22
+            Case CmbBx_Cnfg_Fnc_DigIN23.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN23
+            Case CmbBx_Cnfg_Fnc_DigIN24.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN24
+            Case CmbBx_Cnfg_Fnc_DigIN25.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN25
+            Case CmbBx_Cnfg_Fnc_DigIN26.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN26
+            Case CmbBx_Cnfg_Fnc_DigIN27.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN27
+            Case CmbBx_Cnfg_Fnc_DigIN28.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN28
+            Case CmbBx_Cnfg_Fnc_DigIN29.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN29
+            Case CmbBx_Cnfg_Fnc_DigIN30.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN30
+            Case CmbBx_Cnfg_Fnc_DigIN31.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN31
+            Case CmbBx_Cnfg_Fnc_DigIN32.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN32
+            Case CmbBx_Cnfg_Fnc_DigIN33.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN33
+            Case CmbBx_Cnfg_Fnc_DigIN34.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN34
+            Case CmbBx_Cnfg_Fnc_DigIN35.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN35
+            Case CmbBx_Cnfg_Fnc_DigIN36.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN36
+            Case CmbBx_Cnfg_Fnc_DigIN37.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN37
+            Case CmbBx_Cnfg_Fnc_DigIN38.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN38
+            Case CmbBx_Cnfg_Fnc_DigIN39.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN39
+            Case CmbBx_Cnfg_Fnc_DigIN40.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN40
+            Case CmbBx_Cnfg_Fnc_DigIN41.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN41
+            Case CmbBx_Cnfg_Fnc_DigIN42.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN42
+            Case CmbBx_Cnfg_Fnc_DigIN43.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN43
+            Case CmbBx_Cnfg_Fnc_DigIN44.Name
+                ADMaskedTxtBx = Mskd_TxtBx_Cnfg_DigIN44
+        End Select
+
+        ' Only the first function choice enables the value field. No selection (index -1) disables
+        ' it, like any other choice.
+        If (objcmbbxsend.SelectedIndex = 0) Then
+            ADMaskedTxtBx.Enabled = True
+        Else
+            ADMaskedTxtBx.Enabled = False
+        End If
 
     End Sub
 

@@ -485,6 +485,93 @@ End Class
 Partial Class MainFrm_D500MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        AddComboItems()
+        ' Many number boxes hold tenths (the window stores them times 10), as in MainFrm_D500's view.
+        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
+            box.DecimalPlaces = 1
+        Next
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the scada tree's nodes.
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                                             TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
+        CrtTrVwNodes()
+        ' The scada input and output labels sit in the panels their code searches, a row a number.
+        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
+            Dim Parts() As String = Lbl.Name.Split("_"c)
+            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
+                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
+                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
+            End If
+        Next
+        Panel_Input_1.AutoSize = True
+        Panel_Output_1.AutoSize = True
+        ' The user output buttons and their names are the direct children of the table their code searches.
+        TblLayout_UserOutputs.ColumnCount = 2
+        TblLayout_UserOutputs.AutoSize = True
+        For k As Integer = 1 To 16
+            TblLayout_UserOutputs.Controls.Add(CType(Me.GetType().GetProperty("Btn_UserOutputs_" & k, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Me, Nothing), Control))
+            TblLayout_UserOutputs.Controls.Add(CType(Me.GetType().GetProperty("lbl_UserOutputs_" & k, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Me, Nothing), Control))
+        Next
+        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
+        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
+                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
+            For Hr As Integer = 0 To 23
+                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Builds the tree nodes ChangeComponentLanguage names and RefreshTrVwScd/RefreshTrVwCnfg index:
+    ''' 13 scada roots, one a page of TbCntrl_AllViewScd, and eleven configuration groups with the
+    ''' number of children RefreshTrVwCnfg names, one a page of the group's tab control.
+    ''' </summary>
+    Private Sub CrtTrVwNodes()
+        Dim k, j As Integer
+        For k = 0 To 12
+            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
+        Next
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_AnOutputs,
+                                          TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization, TbCntrl_DcGenParams}
+        Dim GrpNdNum() As Integer = {9, 10, 6, 13, 8, 1, 6, 4, 9, 10, 4}
+        For k = 0 To GrpTbCntrl.Length - 1
+            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
+            For j = 0 To GrpNdNum(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The items of the combo boxes that no code of the window fills, as MainFrm_D500's: as many as
+    ''' the window's code indexes, numbered from 0 (the index the device stores); the modem connection
+    ''' type, which GetPageCommConfig stores as its index, two; the digital input boxes as many as
+    ''' the bit fields of ParseInputData hold (function 7 bits, latch 1, alarm 2, sampling 2, contact 1,
+    ''' switch 1, delay 2).
+    ''' </summary>
+    Private Sub AddComboItems()
+        Dim counts As New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
+            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
+            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
+            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_MdmConnectionType", 2}, {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_GnEarthCurChn", 4}, {"cmbBx_PeakLoppingPriority", 2},
+            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
+            ' for them in the pages' first containers, which this view does not have).
+            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
+                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
+                    box.Items.AddRange(list)
+                Next
+            End If
+        Next
     End Sub
 End Class
 
