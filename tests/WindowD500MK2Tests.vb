@@ -26,4 +26,237 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+
+    <Fact>
+    Public Sub ReadFromDevice_AndWriteAChangeBack()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                Assert.Empty(Press(frm.Btn_WrToDev))
+                frm.PollingTimer.Stop()
+                Assert.Equal(4US, Register(146))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveToFile_OpensAgainOnlineAndOffline()
+        Dim file As String = DialogFile("D500MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54530, port, ValuesFile(ConfigValues))
+        Try
+            Dim frm As MainFrm_D500MK2 = Connect(Of MainFrm_D500MK2)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_Cnfg_NtwIpOct1.Value = 192
+            Assert.Equal(MainControlModule.languageDict("WriteOK"), Press(frm.Btn_WrToFile, file))
+            Assert.True(IO.File.Exists(file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            frm.NumUpDwn_Cnfg_NtwIpOct1.Value = 10
+            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.Equal(192D, frm.NumUpDwn_Cnfg_NtwIpOct1.Value)
+            frm.PollingTimer.Stop()
+            Disconnect(frm, conn)
+
+            Answering(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D500MK2)().First()
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            IO.File.WriteAllBytes(file, New Byte(99) {})      ' a file of another length is refused
+            Assert.NotEqual("ReadOK!", Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PanelKeys_AreSentToTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Pnl_Down)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H400US, Register(&H2001))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CounterSet_RefusesAnEntryThatIsNoNumberOrTooLarge()
+        Run({},
+            Sub(frm)
+                Assert.Equal(MainControlModule.languageDict("CntrsSetClearMsg4"), Press(frm.Btn_SetMainsTotalKWh, "abc"))
+                Assert.Equal(MainControlModule.languageDict("CntrsSetClearMsg3"), Press(frm.Btn_SetMainsTotalKWh, "70000"))
+                frm.PollingTimer.Stop()
+                Assert.Equal(0US, Register(&H2013))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOnAndAllOff()
+        Run({},
+            Sub(frm)
+                frm.Btn_Schdl_MonAllOn.PerformClick()
+                Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                frm.Btn_Schdl_MonAllOff.PerformClick()
+                Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                frm.PollingTimer.Stop()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_UserOutputs_3)
+                frm.PollingTimer.Stop()
+                Assert.Equal(3US, Register(&H2009))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({},
+            Sub(frm)
+                frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                frm.PollingTimer.Stop()
+                Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({},
+            Sub(frm)
+                For k As Integer = 1 To 10
+                    frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                Next
+                Dim scope As Double = frm.ScopeChart.ChartAreas(0).AxisY.Maximum
+                Dim thd As Double = frm.THDChart.ChartAreas(0).AxisY.Maximum
+                frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                frm.PollingTimer.Stop()
+                Assert.True(frm.ScopeChart.ChartAreas(0).AxisY.Maximum > scope)
+                Assert.True(frm.THDChart.ChartAreas(0).AxisY.Maximum > thd)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheAboutBox_ExitClosesTheWindow()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim close As New Timer With {.Interval = 200}
+                AddHandler close.Tick, Sub()
+                                           For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().Where(Function(f) f.Visible).ToList()
+                                               shown = True
+                                               about.Btn_About_OK.PerformClick()
+                                           Next
+                                       End Sub
+                close.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                close.Stop()
+                Assert.True(shown)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.False(AllLoopEnable)
+                frm.PollingTimer.Stop()
+                AllLoopEnable = True
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenuAndConfigurationTab_RefuseAWrongPassword_BootModeOnlyOverUsb()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True
+        Try
+            Run({},
+                Sub(frm)
+                    Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                    Assert.False(frm.DisableTlStrpMnItm.Checked)
+                    Answering("not-the-password", Sub() frm.TbCntrl1_Main.SelectedTab = frm.TbPg_ConfigMain)
+                    Assert.NotSame(frm.TbPg_ConfigMain, frm.TbCntrl1_Main.SelectedTab)
+                    Assert.False(frm.CnfgModeEnable)
+                    Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                    frm.PollingTimer.Stop()
+                End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurveEditor_OpensOnTheSendersPage()
+        Run({},
+            Sub(frm)
+                Dim page As Integer = -1
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each editor As SenderChart_Glb In Application.OpenForms.OfType(Of SenderChart_Glb)().Where(Function(f) f.Visible).ToList()
+                                              page = editor.getSenderPgIdx
+                                              editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.Btn_GrphEdit_Snd2.PerformClick()
+                look.Stop()
+                frm.PollingTimer.Stop()
+                Assert.Equal(1, page)
+                Assert.NotEmpty(frm.CmbBx_InpTyp_Snd2.Items)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d500mk2_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each logo As frmLogo In Application.OpenForms.OfType(Of frmLogo)().Where(Function(f) f.Visible).ToList()
+                                              logo.LoadLogoImage(picture)
+                                              logo.Btn_Logo_OK.PerformClick()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                look.Stop()
+                frm.PollingTimer.Stop()
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportedPowerFactor_StepsUpAndDown()
+        Run({},
+            Sub(frm)
+                Dim start As Integer = frm.TrckBr_ExpPowFactor.Value
+                frm.Btn_ExpPowFactor_Up.PerformClick()
+                Assert.Equal(start + 1, frm.TrckBr_ExpPowFactor.Value)
+                frm.Btn_ExpPowFactor_Down.PerformClick()
+                frm.Btn_ExpPowFactor_Down.PerformClick()
+                Assert.Equal(start - 1, frm.TrckBr_ExpPowFactor.Value)
+                frm.PollingTimer.Stop()
+            End Sub)
+    End Sub
+
 End Class
