@@ -87,6 +87,37 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' The window reads 400 event records from &HC00 a page at a time.
+    <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.Equal(400, rows.Count)
+                Dim csv As String = DialogFile("d500mk2_" & Guid.NewGuid().ToString("N") & ".csv")
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                frm.PollingTimer.Stop()
+                Dim text As String = IO.File.ReadAllText(csv)
+                IO.File.Delete(csv)
+                Assert.Contains("""" & CStr(rows(0).Cells("DtGrd_Col_EventNo").Value) & """;", text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSet()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Rst_GenkW)
+                WaitUntil(Function() Not frm.RequestPending)
+                Press(frm.Btn_SetMainsTotalKWh, "1234")
+                frm.PollingTimer.Stop()
+                Assert.Equal(64US, Register(&H2004))
+                Assert.Equal(&HAAAAUS, Register(&H2013))
+                Assert.Equal(1234US, Register(&HC00))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub CounterSet_RefusesAnEntryThatIsNoNumberOrTooLarge()
         Run({},

@@ -1090,6 +1090,8 @@ Partial Public Class MainFrm_D500MK2
                         Else
                             DeviceType = 0
                         End If
+                        ' The connect steps look for the device's name in this text.
+                        If MBRdRegBuf(0) = &HD502 Or MBRdRegBuf(0) = &HD512 Then ReturnStrng += " - D500 MK2"
 
                         ' The test is on the raw value, so 50 is &H32, shown as 3.2. Raw &H33
                         ' (3.3) and later set the flag.
