@@ -290,4 +290,17 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' The DC genset pages' number boxes and sliders follow each other; values stored in tenths have their slider in tenths.
+    <Fact>
+    Public Sub DcGensetBoxesAndSlidersFollowEachOther()
+        Run({},
+            Sub(frm)
+                frm.PollingTimer.Stop()
+                frm.NumUpDwn_Opt_NomChargeVoltage.Value = 27.5D
+                Assert.Equal(275, frm.TrckBr_Dc_Opt_NomChargeVoltage.Value)
+                frm.NumUpDw_PID_PGain.Value = 12
+                Assert.Equal(12, frm.TrckBr_Dc_PID_PGain.Value)
+            End Sub)
+    End Sub
+
 End Class

@@ -2120,6 +2120,240 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
 
     End Sub
 
+    ' The DC genset pages' number boxes and their sliders follow each other, as the page's other pairs do:
+    ' the values the window stores in tenths have their slider in tenths.
+    Private Sub NumUpDw_Alarm_HighVoltShut_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_Alarm_HighVoltShut.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Alarm_HighVoltShut.Value = NumUpDw_Alarm_HighVoltShut.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Alarm_HighVoltShut_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Alarm_HighVoltShut.Scroll
+        If AllEvntEnb Then NumUpDw_Alarm_HighVoltShut.Value = TrckBr_Dc_Alarm_HighVoltShut.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Opt_NomBoostVolt_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_NomBoostVolt.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_NomBoostVolt.Value = NumUpDwn_Opt_NomBoostVolt.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_NomBoostVolt_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_NomBoostVolt.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_NomBoostVolt.Value = TrckBr_Dc_Opt_NomBoostVolt.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Opt_NomChargeVoltage_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_NomChargeVoltage.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_NomChargeVoltage.Value = NumUpDwn_Opt_NomChargeVoltage.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_NomChargeVoltage_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_NomChargeVoltage.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_NomChargeVoltage.Value = TrckBr_Dc_Opt_NomChargeVoltage.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecKwDot1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecKwDot1.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecKwDot1.Value = NumUpDwn_Rec_RecKwDot1.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecKwDot1_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecKwDot1.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecKwDot1.Value = TrckBr_Dc_Rec_RecKwDot1.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecKwDot2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecKwDot2.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecKwDot2.Value = NumUpDwn_Rec_RecKwDot2.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecKwDot2_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecKwDot2.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecKwDot2.Value = TrckBr_Dc_Rec_RecKwDot2.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecKwDot3_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecKwDot3.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecKwDot3.Value = NumUpDwn_Rec_RecKwDot3.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecKwDot3_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecKwDot3.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecKwDot3.Value = TrckBr_Dc_Rec_RecKwDot3.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecKwDot4_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecKwDot4.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecKwDot4.Value = NumUpDwn_Rec_RecKwDot4.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecKwDot4_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecKwDot4.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecKwDot4.Value = TrckBr_Dc_Rec_RecKwDot4.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecKwDot5_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecKwDot5.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecKwDot5.Value = NumUpDwn_Rec_RecKwDot5.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecKwDot5_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecKwDot5.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecKwDot5.Value = TrckBr_Dc_Rec_RecKwDot5.Value / 10D
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecKwDot6_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecKwDot6.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecKwDot6.Value = NumUpDwn_Rec_RecKwDot6.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecKwDot6_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecKwDot6.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecKwDot6.Value = TrckBr_Dc_Rec_RecKwDot6.Value / 10D
+    End Sub
+
+    Private Sub NumUpDw_PID_CurrGGain_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_PID_CurrGGain.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_PID_CurrGGain.Value = NumUpDw_PID_CurrGGain.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_PID_CurrGGain_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_PID_CurrGGain.Scroll
+        If AllEvntEnb Then NumUpDw_PID_CurrGGain.Value = TrckBr_Dc_PID_CurrGGain.Value
+    End Sub
+
+    Private Sub NumUpDw_PID_DGain_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_PID_DGain.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_PID_DGain.Value = NumUpDw_PID_DGain.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_PID_DGain_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_PID_DGain.Scroll
+        If AllEvntEnb Then NumUpDw_PID_DGain.Value = TrckBr_Dc_PID_DGain.Value
+    End Sub
+
+    Private Sub NumUpDw_PID_IGain_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_PID_IGain.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_PID_IGain.Value = NumUpDw_PID_IGain.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_PID_IGain_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_PID_IGain.Scroll
+        If AllEvntEnb Then NumUpDw_PID_IGain.Value = TrckBr_Dc_PID_IGain.Value
+    End Sub
+
+    Private Sub NumUpDw_PID_PGain_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_PID_PGain.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_PID_PGain.Value = NumUpDw_PID_PGain.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_PID_PGain_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_PID_PGain.Scroll
+        If AllEvntEnb Then NumUpDw_PID_PGain.Value = TrckBr_Dc_PID_PGain.Value
+    End Sub
+
+    Private Sub NumUpDw_PID_RpmGGain_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_PID_RpmGGain.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_PID_RpmGGain.Value = NumUpDw_PID_RpmGGain.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_PID_RpmGGain_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_PID_RpmGGain.Scroll
+        If AllEvntEnb Then NumUpDw_PID_RpmGGain.Value = TrckBr_Dc_PID_RpmGGain.Value
+    End Sub
+
+    Private Sub NumUpDw_PID_VoltGGain_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_PID_VoltGGain.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_PID_VoltGGain.Value = NumUpDw_PID_VoltGGain.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_PID_VoltGGain_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_PID_VoltGGain.Scroll
+        If AllEvntEnb Then NumUpDw_PID_VoltGGain.Value = TrckBr_Dc_PID_VoltGGain.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_BoostExecTime_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_BoostExecTime.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_BoostExecTime.Value = NumUpDwn_Opt_BoostExecTime.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_BoostExecTime_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_BoostExecTime.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_BoostExecTime.Value = TrckBr_Dc_Opt_BoostExecTime.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_BoostStartCurrent_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_BoostStartCurrent.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_BoostStartCurrent.Value = NumUpDwn_Opt_BoostStartCurrent.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_BoostStartCurrent_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_BoostStartCurrent.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_BoostStartCurrent.Value = TrckBr_Dc_Opt_BoostStartCurrent.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_IdleSpeedRpm_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_IdleSpeedRpm.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_IdleSpeedRpm.Value = NumUpDwn_Opt_IdleSpeedRpm.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_IdleSpeedRpm_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_IdleSpeedRpm.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_IdleSpeedRpm.Value = TrckBr_Dc_Opt_IdleSpeedRpm.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_MaxBatTemp_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_MaxBatTemp.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_MaxBatTemp.Value = NumUpDwn_Opt_MaxBatTemp.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_MaxBatTemp_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_MaxBatTemp.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_MaxBatTemp.Value = TrckBr_Dc_Opt_MaxBatTemp.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_MaxChargeCurrent_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_MaxChargeCurrent.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_MaxChargeCurrent.Value = NumUpDwn_Opt_MaxChargeCurrent.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_MaxChargeCurrent_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_MaxChargeCurrent.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_MaxChargeCurrent.Value = TrckBr_Dc_Opt_MaxChargeCurrent.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_MaxChargeTime_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_MaxChargeTime.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_MaxChargeTime.Value = NumUpDwn_Opt_MaxChargeTime.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_MaxChargeTime_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_MaxChargeTime.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_MaxChargeTime.Value = TrckBr_Dc_Opt_MaxChargeTime.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_RpmHighLim_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_RpmHighLim.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_RpmHighLim.Value = NumUpDwn_Opt_RpmHighLim.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_RpmHighLim_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_RpmHighLim.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_RpmHighLim.Value = TrckBr_Dc_Opt_RpmHighLim.Value
+    End Sub
+
+    Private Sub NumUpDwn_Opt_StopCurrPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_StopCurrPer.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Opt_StopCurrPer.Value = NumUpDwn_Opt_StopCurrPer.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Opt_StopCurrPer_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Opt_StopCurrPer.Scroll
+        If AllEvntEnb Then NumUpDwn_Opt_StopCurrPer.Value = TrckBr_Dc_Opt_StopCurrPer.Value
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecRpmDot1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecRpmDot1.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecRpmDot1.Value = NumUpDwn_Rec_RecRpmDot1.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecRpmDot1_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecRpmDot1.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecRpmDot1.Value = TrckBr_Dc_Rec_RecRpmDot1.Value
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecRpmDot2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecRpmDot2.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecRpmDot2.Value = NumUpDwn_Rec_RecRpmDot2.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecRpmDot2_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecRpmDot2.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecRpmDot2.Value = TrckBr_Dc_Rec_RecRpmDot2.Value
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecRpmDot3_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecRpmDot3.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecRpmDot3.Value = NumUpDwn_Rec_RecRpmDot3.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecRpmDot3_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecRpmDot3.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecRpmDot3.Value = TrckBr_Dc_Rec_RecRpmDot3.Value
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecRpmDot4_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecRpmDot4.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecRpmDot4.Value = NumUpDwn_Rec_RecRpmDot4.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecRpmDot4_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecRpmDot4.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecRpmDot4.Value = TrckBr_Dc_Rec_RecRpmDot4.Value
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecRpmDot5_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecRpmDot5.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecRpmDot5.Value = NumUpDwn_Rec_RecRpmDot5.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecRpmDot5_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecRpmDot5.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecRpmDot5.Value = TrckBr_Dc_Rec_RecRpmDot5.Value
+    End Sub
+
+    Private Sub NumUpDwn_Rec_RecRpmDot6_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Rec_RecRpmDot6.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Rec_RecRpmDot6.Value = NumUpDwn_Rec_RecRpmDot6.Value
+    End Sub
+
+    Private Sub TrckBr_Dc_Rec_RecRpmDot6_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Rec_RecRpmDot6.Scroll
+        If AllEvntEnb Then NumUpDwn_Rec_RecRpmDot6.Value = TrckBr_Dc_Rec_RecRpmDot6.Value
+    End Sub
+
     Private Structure INDataPars
         Public InpFunc As Integer
         Public LatchTyp As Integer
