@@ -111,6 +111,22 @@ Partial Module MBVariable
         SimplifiedChinesse
         TraditionalChinesse
     End Enum
+    ''' <summary>
+    ''' DeviceType as FindDevice sets it: 0 no usable device, 1 the D7 group, 2 the D5 group.
+    ''' </summary>
+    Public Enum DeviceEnum
+        D9000T1_B = 0
+        D9001D7 = 1
+        D9001D5 = 2
+    End Enum
+    ''' <summary>
+    ''' A window's ConnectType, in the numbers ConnectionDataPack.ConnectionType uses.
+    ''' </summary>
+    Public Enum ConnectionType
+        ETH = 1
+        USB = 3
+        Serial = 4
+    End Enum
 
     ''' <summary>
     ''' Argument of Glb_SetTxRxLed. A value outside this set turns both LEDs off.

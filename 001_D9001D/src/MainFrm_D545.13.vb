@@ -12,7 +12,6 @@ Namespace D9001D
 Partial Public Class MainFrm_D545
     Inherits System.Windows.Forms.Form
 
-    Public Const HarmChnIxMax As Int32 = 19
 
     ''' <summary>
     ''' Copies the engine page into the three parameter structures as raw 16-bit register values.

@@ -297,7 +297,7 @@ Partial Public Class MainFrm_D545
                 GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
                 ' The CnctTypImg index shows the link type: 0 for serial, 1 for network or SCADA,
                 ' 2 for USB.
-                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg.Item(1)
+                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing
@@ -326,7 +326,7 @@ Partial Public Class MainFrm_D545
                 ChckBx_Cnfg_EthrntEnb.Enabled = False
                 GrpBx_Cnfg_Comm_IPAdr.Enabled = False
                 GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
-                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg.Item(1)
+                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing
@@ -353,7 +353,7 @@ Partial Public Class MainFrm_D545
                 ChckBx_Cnfg_EthrntEnb.Enabled = False
                 GrpBx_Cnfg_Comm_IPAdr.Enabled = False
                 GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
-                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg.Item(1)
+                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(1)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing
@@ -383,7 +383,7 @@ Partial Public Class MainFrm_D545
                 ChckBx_Cnfg_EthrntEnb.Enabled = True
                 GrpBx_Cnfg_Comm_IPAdr.Enabled = True
                 GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
-                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg.Item(2)
+                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(2)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing
@@ -418,7 +418,7 @@ Partial Public Class MainFrm_D545
                 SetMainFrmBtn()
                 GrpBx_Cnfg_Comm_IPAdr.Enabled = True
                 GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = True
-                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg.Item(0)
+                TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(0)
             Else
                 ClrMainFrmBtn()
 
@@ -456,9 +456,9 @@ Partial Public Class MainFrm_D545
         SetClrCntrsRstBtn(False)
         GrpBx_Gnrl_KeyBrd.Enabled = False
         SimButEnb = False
-        TlStrpLbl2_ConSts.BackgroundImage = PrgStsLedImg.Item(0)
-        TlStrpLbl4_ConSts.BackgroundImage = PrgStsLedImg.Item(0)
-        TlStrpLbl6_ConSts.BackgroundImage = PrgStsLedImg.Item(0)
+        TlStrpLbl2_ConSts.BackgroundImage = PrgStsLedImg(0)
+        TlStrpLbl4_ConSts.BackgroundImage = PrgStsLedImg(0)
+        TlStrpLbl6_ConSts.BackgroundImage = PrgStsLedImg(0)
     End Sub
     ''' <summary>
     ''' Does nothing if the polling timer is already off.
