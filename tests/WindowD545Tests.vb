@@ -19,4 +19,105 @@ Public Class WindowD545Tests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PanelKey_IsSentToTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_Pnl_Down)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(&H400US, Register(8193))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOnAndAllOffSwitchTheDaysHours()
+        Run({}, Sub(frm)
+                    frm.Btn_Schdl_MonAllOn.PerformClick()
+                    Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                    frm.Btn_Schdl_MonAllOff.PerformClick()
+                    Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({}, Sub(frm)
+                    frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                    Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                    Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_Rst_GenkW, "")
+                    Press(frm.Btn_SetMainsTotalKWh, "1234")
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(64US, Register(&H2004))
+                    Assert.Equal(&HAAAAUS, Register(&H2013))
+                    Assert.Equal(1234US, Register(&HC00))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        Run({"3072=2048", "3075=4"}, Sub(frm)
+                                         Press(frm.Btn_Scd_Evnt_Read)
+                                         Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                                         Assert.NotEmpty(rows)
+                                         Dim csv As String = DialogFile("d545_" & Guid.NewGuid().ToString("N") & ".csv")
+                                         Press(frm.Btn_Scd_Evnt_Write, csv)
+                                         Dim text As String = IO.File.ReadAllText(csv)
+                                         IO.File.Delete(csv)
+                                         Assert.Contains("POWER_ON", text)
+                                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({}, Sub(frm)
+                    For k As Integer = 1 To 10
+                        frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                        frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                    Next
+                    Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                    Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                    frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                    Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                    Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportPowerFactor_StepsUpAndDown()
+        Run({}, Sub(frm)
+                    Dim before As Integer = frm.TrckBr_ExpPowFactor.Value
+                    frm.Btn_ExpPowFactor_Up.PerformClick()
+                    Assert.Equal(Math.Min(before + 1, frm.TrckBr_ExpPowFactor.Maximum), frm.TrckBr_ExpPowFactor.Value)
+                    frm.Btn_ExpPowFactor_Down.PerformClick()
+                    frm.Btn_ExpPowFactor_Down.PerformClick()
+                    Assert.Equal(Math.Max(Math.Min(before + 1, frm.TrckBr_ExpPowFactor.Maximum) - 2, frm.TrckBr_ExpPowFactor.Minimum), frm.TrckBr_ExpPowFactor.Value)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
+        Run({}, Sub(frm)
+                    Dim shownVersion As String = Nothing
+                    WindowD500DialogTests.WhenShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
+                                                                 Sub(about)
+                                                                     shownVersion = about.Lbl_About_Version.Text
+                                                                     about.Btn_About_OK.PerformClick()
+                                                                 End Sub)
+                    Assert.Equal(GetType(AboutFrm).Assembly.GetName().Version.ToString(), shownVersion)
+                    frm.ExitToolStripMenuItem.PerformClick()
+                    Assert.True(frm.IsDisposed)
+                    frm.PollingTimer.Stop()
+                    MBVariable.AllLoopEnable = True
+                End Sub)
+    End Sub
+
 End Class

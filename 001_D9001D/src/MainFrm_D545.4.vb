@@ -218,7 +218,7 @@ Partial Public Class MainFrm_D545
         DelayTimer.Enabled = False
     End Sub
 
-    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelayTimer.Tick
 
         DelayCount = DelayCount - 1
         ' The wait loop exits at zero. The timer is switched off here only if it ticks again
@@ -229,7 +229,7 @@ Partial Public Class MainFrm_D545
 
     End Sub
 
-    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
         ' Status stays 0 when GetScadaData is not called, so that tick also falls into the 1200 ms
         ' back-off.
         Dim Status As Byte
