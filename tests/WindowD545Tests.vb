@@ -120,4 +120,20 @@ Public Class WindowD545Tests
                 End Sub)
     End Sub
 
+    ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863), genset runs 1234 (&H2978).
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
+        Run({"10246=2305", "10339=500", "10616=1234"}, Sub(frm)
+                                                           WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5" AndAlso frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                                                           Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+                                                           Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+                                                           Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                                                           frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+                                                           Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                                                           frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2)
+                                                           Assert.Equal(1, frm.TbCntrl1_Main.SelectedIndex)
+                                                           Assert.True(frm.TbCntrl_GensCnfg.Visible)
+                                                       End Sub)
+    End Sub
+
 End Class

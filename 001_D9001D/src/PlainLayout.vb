@@ -956,6 +956,8 @@ Partial Class MainFrm_D545
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
         CrtTrVwNodes()
         ' The scada input and output labels sit in the panels their code searches, a row a number.
         For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
