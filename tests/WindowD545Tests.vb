@@ -136,4 +136,27 @@ Public Class WindowD545Tests
                                                        End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d545_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({}, Sub(frm)
+                    WindowD500DialogTests.WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                                                Sub(logo)
+                                                                    logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                                                    logo.Btn_Logo_OK.PerformClick()
+                                                                End Sub)
+                    Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
+                    Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                    Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
+                    Assert.Equal(CByte(0), memory.MemBuff(0, 100))
+                End Sub)
+    End Sub
+
 End Class
