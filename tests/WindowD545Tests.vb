@@ -159,4 +159,44 @@ Public Class WindowD545Tests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile_AndTheProgramLanguageDialogOpens()
+        Dim upload As String = DialogFile("d545_upload.lang")
+        Dim saved As String = DialogFile("d545_saved.lang")
+        IO.File.Delete(saved)
+        Run({}, Sub(frm)
+                    ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                    Using w As New BinaryWriter(IO.File.Create(upload))
+                        Dim sum As UInteger = 0
+                        For i = 0 To 16386
+                            Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                            w.Write(word)
+                            sum += word
+                        Next
+                        w.Write(sum)
+                    End Using
+                    Answering(upload, Sub()
+                                          frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                          WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                      End Sub)
+                    frm.ReadLanguageToolStripMenuItem.PerformClick()
+                    WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                    Answering(saved, Sub()
+                                         frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                         WaitUntil(Function() IO.File.Exists(saved))
+                                     End Sub)
+                    Dim shown As Boolean = False
+                    WindowD500DialogTests.WhenShown(Of LanguageForm)(Sub() frm.LanguageToolStripMenuItem.PerformClick(),
+                                                                     Sub(lng)
+                                                                         shown = True
+                                                                         lng.Close()
+                                                                     End Sub)
+                    Assert.True(shown)
+                End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = IO.File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
 End Class
