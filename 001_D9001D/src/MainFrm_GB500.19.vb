@@ -529,37 +529,37 @@ Partial Public Class MainFrm_GB500
     Private Sub RefreshD500KBLeds()
         ' Any nonzero 2-bit state (1, 2 or 3) shows the same image 2; only 0 shows image 0.
         If DevLedSts(8) = 0 Then
-            Btn_Pnl_Test.BackgroundImage = TestBtnImg(0)
-        Else : Btn_Pnl_Test.BackgroundImage = TestBtnImg(2)
+            Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
+        Else : Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
         End If
 
         If DevLedSts(9) = 0 Then
-            Btn_Pnl_Run.BackgroundImage = RunBtnImg(0)
-        Else : Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+            Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
+        Else : Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
         End If
 
         If DevLedSts(10) = 0 Then
-            Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0)
-        Else : Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+            Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
+        Else : Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
         End If
 
         If DevLedSts(11) = 0 Then
-            Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0)
-        Else : Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+            Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
+        Else : Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
         End If
 
         ' LED 14 being nonzero takes priority over LED 12 and selects image 4 whatever LED 12
         ' holds.
         If (DevLedSts(14)) <> 0 Then
-            Btn_Pnl_MC.BackgroundImage = MCBBtnImg(4)
+            Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4)
         ElseIf (DevLedSts(12)) = 0 Then
-            Btn_Pnl_MC.BackgroundImage = MCBBtnImg(0)
-        Else : Btn_Pnl_MC.BackgroundImage = MCBBtnImg(2)
+            Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0)
+        Else : Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2)
         End If
 
         If DevLedSts(7) = 0 Then
-            Btn_Pnl_GC.BackgroundImage = GCBBtnImg(0)
-        Else : Btn_Pnl_GC.BackgroundImage = GCBBtnImg(2)
+            Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0)
+        Else : Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2)
         End If
 
         SetCntctrD500()

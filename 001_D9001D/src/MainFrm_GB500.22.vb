@@ -67,7 +67,7 @@ Partial Public Class MainFrm_GB500
         ' loaded or is too short, the exception is swallowed and the button keeps whatever image
         ' it had.
         Try
-            Btn_Pnl_Down.BackgroundImage = DownBtnImg(1)
+            Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(1)
         Catch e1 As Exception
 
         End Try
@@ -75,7 +75,7 @@ Partial Public Class MainFrm_GB500
 
     Private Sub Btn_Pnl_Down_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Down.MouseUp
         Try
-            Btn_Pnl_Down.BackgroundImage = DownBtnImg(0)
+            Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(0)
         Catch e1 As Exception
 
         End Try
@@ -89,7 +89,7 @@ Partial Public Class MainFrm_GB500
     End Sub
     Private Sub Btn_Pnl_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseDown
         Try
-            Btn_Pnl_Left.BackgroundImage = MenuMnsBtnImg(1)
+            Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(1)
         Catch e1 As Exception
 
         End Try
@@ -97,7 +97,7 @@ Partial Public Class MainFrm_GB500
 
     Private Sub Btn_Pnl_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseUp
         Try
-            Btn_Pnl_Left.BackgroundImage = MenuMnsBtnImg(0)
+            Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(0)
         Catch e1 As Exception
 
         End Try
@@ -111,7 +111,7 @@ Partial Public Class MainFrm_GB500
     End Sub
     Private Sub Btn_Pnl_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseDown
         Try
-            Btn_Pnl_Right.BackgroundImage = MenuPlsBtnImg(1)
+            Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(1)
         Catch e1 As Exception
 
         End Try
@@ -119,7 +119,7 @@ Partial Public Class MainFrm_GB500
 
     Private Sub Btn_Pnl_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseUp
         Try
-            Btn_Pnl_Right.BackgroundImage = MenuPlsBtnImg(0)
+            Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(0)
         Catch e1 As Exception
 
         End Try
@@ -133,7 +133,7 @@ Partial Public Class MainFrm_GB500
     End Sub
     Private Sub Btn_Pnl_Up_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseDown
         Try
-            Btn_Pnl_Up.BackgroundImage = UpBtnImg(1)
+            Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(1)
         Catch e1 As Exception
 
         End Try
@@ -141,7 +141,7 @@ Partial Public Class MainFrm_GB500
 
     Private Sub Btn_Pnl_Up_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseUp
         Try
-            Btn_Pnl_Up.BackgroundImage = UpBtnImg(0)
+            Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(0)
         Catch e1 As Exception
 
         End Try
@@ -169,11 +169,11 @@ Partial Public Class MainFrm_GB500
             Mot_LED_Sts = DevLedSts(14)
 
             If (Mot_LED_Sts <> 0) Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(5)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(5)
             ElseIf (Crct_LED_Sts = 0) Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(1)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(1)
             Else
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(3)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(3)
             End If
 
         Catch e1 As Exception
@@ -193,11 +193,11 @@ Partial Public Class MainFrm_GB500
             Mot_LED_Sts = DevLedSts(14)
 
             If (Mot_LED_Sts <> 0) Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(4)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4)
             ElseIf (Crct_LED_Sts = 0) Then
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(0)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0)
             Else
-                Btn_Pnl_MC.BackgroundImage = MCBBtnImg(2)
+                Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2)
             End If
 
         Catch e1 As Exception
@@ -224,9 +224,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(7)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(1)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(1)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(3)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(3)
             End If
 
 
@@ -242,9 +242,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(7)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(0)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(2)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2)
             End If
 
 
@@ -267,9 +267,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(8)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(1)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(1)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(3)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(3)
             End If
 
 
@@ -285,9 +285,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(8)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(0)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(2)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
             End If
 
 
@@ -310,9 +310,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(10)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(1)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(1)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(3)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(3)
             End If
 
 
@@ -328,9 +328,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(10)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
             End If
 
         Catch e1 As Exception
@@ -352,9 +352,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(11)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(1)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(1)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(3)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(3)
             End If
 
 
@@ -370,9 +370,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(11)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
             End If
 
         Catch e1 As Exception
@@ -396,9 +396,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(9)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(1)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(1)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(3)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(3)
             End If
 
 
@@ -414,9 +414,9 @@ Partial Public Class MainFrm_GB500
             LED_Sts = DevLedSts(9)
 
             If (LED_Sts = 0) Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(0)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
             End If
 
         Catch e1 As Exception

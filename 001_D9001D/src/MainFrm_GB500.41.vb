@@ -270,31 +270,31 @@ Namespace D9001D
             trcBar.Value = defVal
 
             Select Case DisplayType
-                Case ModBusRam.D700SynchronizationDisplayType.D700DecimalFor0
+                Case ModBusRam.D700SynchronizationDisplayType.BX1
                     nmUpDown.DecimalPlaces = 0
                     nmUpDown.Minimum = minVal
                     nmUpDown.Maximum = maxVal
                     nmUpDown.Value = defVal
                     nmUpDown.Increment = 1
-                Case ModBusRam.D700SynchronizationDisplayType.D700DecimalFor1
+                Case ModBusRam.D700SynchronizationDisplayType.BX01
                     nmUpDown.DecimalPlaces = 1
                     nmUpDown.Minimum = minVal / 10D
                     nmUpDown.Maximum = maxVal / 10D
                     nmUpDown.Value = defVal / 10D
                     nmUpDown.Increment = 0.1D
-                Case ModBusRam.D700SynchronizationDisplayType.D700DecimalFor2
+                Case ModBusRam.D700SynchronizationDisplayType.BX001
                     nmUpDown.DecimalPlaces = 2
                     nmUpDown.Minimum = minVal / 100D
                     nmUpDown.Maximum = maxVal / 100D
                     nmUpDown.Value = defVal / 100D
                     nmUpDown.Increment = 0.01D
-                Case ModBusRam.D700SynchronizationDisplayType.D700DecimalFor3
+                Case ModBusRam.D700SynchronizationDisplayType.BX0001
                     nmUpDown.DecimalPlaces = 3
                     nmUpDown.Minimum = minVal / 1000D
                     nmUpDown.Maximum = maxVal / 1000D
                     nmUpDown.Value = defVal / 1000D
                     nmUpDown.Increment = 0.001D
-                Case ModBusRam.D700SynchronizationDisplayType.D700DecimalTimes10
+                Case ModBusRam.D700SynchronizationDisplayType.BX10
                     nmUpDown.DecimalPlaces = 0
                     nmUpDown.Minimum = minVal * 10D
                     nmUpDown.Maximum = maxVal * 10D

@@ -15,7 +15,7 @@ Partial Public Class MainFrm_GB500
 #Region "Properties Define"
     ''''''''''''''''''''''''''''''''''''''''''''''''''''
     ' Define Structure of INDataParsStruct
-    Private Structure INDataPars
+    Friend Structure INDataPars
         Dim InpFunc As Integer
         Dim LatchTyp As Integer
         Dim AlarmTyp As Integer
