@@ -255,6 +255,35 @@ Partial Public Class MainFrm_GB500
         Cnfg_Eng_Srv_Opt_MntDone = 12
     End Enum
 
+
+    Public Sub New()
+        MBVariable.AllEvntEnb = False   ' Main_Load enables the events once the pages are set up
+        InitializeComponent()
+        ' Buffers, sized from the loops and register counts that index them, as the sibling windows.
+        ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
+        ReDim InCnfgPar(44), OutCnfgPar(44), SndCnfgPar(7), DigINSts(43), DigOUTSts(39), ScopeData(99), CounterData(19), CntrsEngSrvVisual(2), AlarmIxTbl(2, 255)
+        ReDim InCnfgStrTbl(43, 6), OutCnfgStrTbl(39), SndCnfgStrTbl(7, 8), SndUntStrTbl(7), SndScndUntStrTbl(7), SndTable(3, 15, 1), SndMaxValBuf(3), SndMinValBuf(3)
+        ReDim EvntReadBuf(MaxEventNum * 32 - 1), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), BSET(15), BCLR(15)
+        For n As Integer = 0 To 15
+            BSET(n) = CUShort(1 << n)
+            BCLR(n) = CUShort(&HFFFF Xor (1 << n))
+        Next
+        ' The inputs, senders and outputs this window's pages hold.
+        DigINNo = 8 : SndINNo = 3 : DigOUTNo = 8
+        ' Configuration records, holding their default parameters until a device or a file fills them.
+        CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
+        CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
+        CnfgSnd01Prm = New ConfigStrctr.Snd01PrmStrctr(True) : CnfgSnd23Prm = New ConfigStrctr.Snd23PrmStrctr(True) : CnfgSnd45Prm = New ConfigStrctr.Snd45PrmStrctr(True)
+        CnfgSnd67Prm = New ConfigStrctr.Snd67PrmStrctr(True) : CnfgSynPrm = New ConfigStrctr.SynPrmStrctr(True) : CnfgCalibPrm = New ConfigStrctr.CalibCoeffsStrctr(True)
+        CnfgInStr1Prm = New ConfigStrctr.InStrPrm1Strctr(True) : CnfgInStr2Prm = New ConfigStrctr.InStrPrm2Strctr(True) : CnfgInStr3Prm = New ConfigStrctr.InStrPrm3Strctr(True)
+        CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True)
+        ' Each chart draws one series in one area, under the title its drawing code names.
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
+    End Sub
+
     ' Register values scaled by a divisor arrive as Double; they are shown as Decimal.
     Private Sub SetNumUpDwnValue(ByRef NumUpDwn As NumericUpDown, ByVal val As Double)
         SetNumUpDwnValue(NumUpDwn, CDec(val))

@@ -27,7 +27,7 @@ Partial Public Class MainFrm_GB500
     ''' <summary>
     ''' Each stop has its own Try, so a failure in one still lets the others run.
     ''' </summary>
-    Private Sub MainFrmm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MainFrmm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             ScadaStop()
         Catch ex As Exception
@@ -64,13 +64,13 @@ Partial Public Class MainFrm_GB500
     ''' <summary>
     ''' Closing this window brings the connection window back into view.
     ''' </summary>
-    Private Sub MainFrm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub MainFrm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         My.Forms.frmMainConnection.Visible = True
         My.Forms.frmMainConnection._FormShowEnable = False
     End Sub
 
-    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         MainControlModule.PollingTimer = PollingTimer
 
