@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_GB500's jobs (issue 34), run against the device stand-in (type code 54533, &HD505)
+' MainFrm_GB500's jobs (issue 34), run against the device stand-in (type codes 54533, 54533)
 ' and offline from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowGB500Tests
@@ -14,8 +14,210 @@ Public Class WindowGB500Tests
     <Fact>
     Public Sub Opens_FromTheConnectionWindowForItsTypeCode()
         Run({}, Sub(frm)
-                    Assert.True(frm.Visible)
+                    Assert.Contains("GB500", frm.TlStrpLbl1_DeviceID.Text)
                     Assert.True(frm.PollingTimer.Enabled)
+                End Sub)
+    End Sub
+
+    ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863), genset runs 1234 (&H2978),
+    ' digital output 2 on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48).
+    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "10616=1234", "11164=2", "10507=1"}
+
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
+        Run(ScadaValues, Sub(frm)
+                             WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5" AndAlso frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                             Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+                             Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+                             Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                             Assert.Equal(1US, frm.DigOUTSts(1))
+                             Assert.NotEqual("", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+                             frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
+                             Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                             frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2)
+                             Assert.Equal(2, frm.TbCntrl_GensCnfg.SelectedIndex)
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PanelKey_IsSentToTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_Pnl_Down)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(&H400US, Register(8193))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_UserOutputs_3)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(3US, Register(8201))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOnAndAllOffSwitchTheDaysHours()
+        Run({}, Sub(frm)
+                    frm.Btn_Schdl_MonAllOn.PerformClick()
+                    Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                    frm.Btn_Schdl_MonAllOff.PerformClick()
+                    Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({}, Sub(frm)
+                    frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                    Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                    Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        Run({}, Sub(frm)
+                    Press(frm.Btn_Rst_GenkW, "")
+                    Press(frm.Btn_SetMainsTotalKWh, "1234")
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(64US, Register(&H2004))
+                    Assert.Equal(&HAAAAUS, Register(&H2013))
+                    Assert.Equal(1234US, Register(&HC00))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        Run({}, Sub(frm)
+                    For k As Integer = 1 To 10
+                        frm.Btn_Scope_Graph_Scl_Dwn.PerformClick()
+                        frm.Btn_THD_Graph_Scl_Dwn.PerformClick()
+                    Next
+                    Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                    Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                    frm.Btn_Scope_Graph_Scl_Up.PerformClick()
+                    frm.Btn_THD_Graph_Scl_Up.PerformClick()
+                    Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                    Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HarmonicsGraph_DrawsTheHarmonicsReadFromTheDevice()
+        ' The second harmonic of the channel (&H2894) at 25.0 %.
+        Run({"10388=250"}, Sub(frm)
+                               WaitUntil(Function() frm.THDChart.Series(0).Points(3).YValues(0) = 25.0)
+                               Assert.Equal(25.0, frm.THDChart.Series(0).Points(3).YValues(0))
+                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenu_AWrongPasswordIsRefused_AndBootModeIsOfferedOnlyOverUsb()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True   ' protection on, as the user left it
+        Try
+            Run({}, Sub(frm)
+                        Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                        Assert.False(frm.DisableTlStrpMnItm.Checked)
+                        Assert.False(frm.CnfgModeEnable)
+                        Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                    End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
+        Run({}, Sub(frm)
+                    Dim shownVersion As String = Nothing
+                    WindowD500DialogTests.WhenShown(Of AboutFrm)(Sub() frm.AboutToolStripMenuItem.PerformClick(),
+                                                                 Sub(about)
+                                                                     shownVersion = about.Lbl_About_Version.Text
+                                                                     about.Btn_About_OK.PerformClick()
+                                                                 End Sub)
+                    Assert.Equal(GetType(AboutFrm).Assembly.GetName().Version.ToString(), shownVersion)
+                    frm.ExitToolStripMenuItem.PerformClick()
+                    Assert.True(frm.IsDisposed)
+                    frm.PollingTimer.Stop()
+                    MBVariable.AllLoopEnable = True
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("gb500_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({}, Sub(frm)
+                    WindowD500DialogTests.WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                                                Sub(logo)
+                                                                    logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                                                    logo.Btn_Logo_OK.PerformClick()
+                                                                End Sub)
+                    Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
+                    Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                    Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
+                    Assert.Equal(CByte(0), memory.MemBuff(0, 100))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile_AndTheProgramLanguageDialogOpens()
+        Dim upload As String = DialogFile("gb500_upload.lang")
+        Dim saved As String = DialogFile("gb500_saved.lang")
+        IO.File.Delete(saved)
+        Run({}, Sub(frm)
+                    ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                    Using w As New BinaryWriter(IO.File.Create(upload))
+                        Dim sum As UInteger = 0
+                        For i = 0 To 16386
+                            Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                            w.Write(word)
+                            sum += word
+                        Next
+                        w.Write(sum)
+                    End Using
+                    Answering(upload, Sub()
+                                          frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                          WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                      End Sub)
+                    frm.ReadLanguageToolStripMenuItem.PerformClick()
+                    WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                    Answering(saved, Sub()
+                                         frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                         WaitUntil(Function() IO.File.Exists(saved))
+                                     End Sub)
+                    Dim shown As Boolean = False
+                    WindowD500DialogTests.WhenShown(Of LanguageForm)(Sub() frm.LanguageToolStripMenuItem.PerformClick(),
+                                                                     Sub(lng)
+                                                                         shown = True
+                                                                         lng.Close()
+                                                                     End Sub)
+                    Assert.True(shown)
+                End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = IO.File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+    <Fact>
+    Public Sub PairedSlidersAndNumberBoxes_FollowEachOtherInTheirSteps()
+        Run({}, Sub(frm)
+                    frm.NumericUpDown2.Value = 1.2D
+                    Assert.Equal(12, frm.TrackBar2.Value)
+                    frm.NumericUpDown5.Value = 3.5D
+                    Assert.Equal(7, frm.TrackBar5.Value)
                 End Sub)
     End Sub
 

@@ -282,6 +282,13 @@ Partial Public Class MainFrm_GB500
         THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
         ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
         ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
+        ' The drawing code rewrites the points the series hold: 32 harmonic steps, 100 scope samples.
+        For n As Integer = 0 To 31
+            THDChart.Series(0).Points.AddXY(n, 0)
+        Next
+        For n As Integer = 0 To 99
+            ScopeChart.Series(0).Points.AddXY(n, 0)
+        Next
     End Sub
 
     ' Register values scaled by a divisor arrive as Double; they are shown as Decimal.
