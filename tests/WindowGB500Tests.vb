@@ -40,6 +40,18 @@ Public Class WindowGB500Tests
     End Sub
 
     <Fact>
+    Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
+        Run({"128=43690", "146=7"}, Sub(frm)
+                                        Press(frm.Btn_RdFrmDev)
+                                        Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                                        frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                                        Press(frm.Btn_WrToDev)
+                                        frm.PollingTimer.Stop()
+                                        Assert.Equal(4US, Register(146))
+                                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PanelKey_IsSentToTheDevice()
         Run({}, Sub(frm)
                     Press(frm.Btn_Pnl_Down)

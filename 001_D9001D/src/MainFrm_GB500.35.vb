@@ -12,7 +12,7 @@ Namespace D9001D
 Partial Public Class MainFrm_GB500
     Inherits System.Windows.Forms.Form
 
-    Dim ComFunc As CommonFunctions
+    Dim ComFunc As New CommonFunctions
 
 #Region "   SetPageStdInConfig   "
     ''' <summary>
