@@ -91,6 +91,47 @@ Public Class WindowGB500Tests
     End Sub
 
     <Fact>
+    Public Sub SavesTheConfigurationToAPrmFileAndOpensItAgain_AndRefusesAFileTooShort()
+        Dim file As String = DialogFile("GB500Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54533, port, ValuesFile("128=43690", "146=7"))
+        Try
+            Dim frm As MainFrm_GB500 = Connect(Of MainFrm_GB500)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 5
+            Press(frm.Btn_WrToFile, file)
+            Assert.True(IO.File.Exists(file))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Press(frm.Btn_RdFrmFile, file)
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            IO.File.WriteAllBytes(file, New Byte(99) {})      ' a file too short for a configuration is refused
+            Assert.Equal(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Disconnect(frm, conn)
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        ' The first record of each 64-record page the window reads from &HC00: code &H800, mode flag 4.
+        Run({"3072=2048", "3075=4"}, Sub(frm)
+                                         Press(frm.Btn_Scd_Evnt_Read)
+                                         Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                                         Assert.NotEmpty(rows)
+                                         Dim csv As String = DialogFile("gb500_" & Guid.NewGuid().ToString("N") & ".csv")
+                                         Press(frm.Btn_Scd_Evnt_Write, csv)
+                                         Dim text As String = IO.File.ReadAllText(csv)
+                                         IO.File.Delete(csv)
+                                         Assert.Contains("POWER_ON", text)
+                                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Counters_AreResetAndSetOnTheDevice()
         Run({}, Sub(frm)
                     Press(frm.Btn_Rst_GenkW, "")

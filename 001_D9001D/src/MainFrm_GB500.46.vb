@@ -68,9 +68,10 @@ Partial Public Class MainFrm_GB500
     Private Const Project_Debug_Status_Flg As Boolean = False
     Private Const diagMainMsg As Integer = 0
 
-    ' Request codes of HandleRequest, by the names the callers use.
+    ' Request codes of HandleRequest, by the names the callers use (the file button's read is the
+    ' read from a file, 3, as its write is the write to a file, 5).
     Private Enum enuRequesttoCom
-        ReadAllConfig = 2
+        ReadAllConfig = 3
         WriteConfig = 4
         WrSimulationButton = 12
     End Enum
@@ -268,6 +269,7 @@ Partial Public Class MainFrm_GB500
             BSET(n) = CUShort(1 << n)
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
         Next
+        DeviceTypNm = {"", "D700", "D500", "D300"}
         ' The inputs, senders and outputs this window's pages hold.
         DigINNo = 8 : SndINNo = 3 : DigOUTNo = 8
         ' Configuration records, holding their default parameters until a device or a file fills them.
