@@ -274,4 +274,38 @@ Public Class WindowGB500Tests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SenderCurve_SavedAsANewCurveInTheEditorShowsInTheSendersInputTypes()
+        Dim sensorFile As String = Path.Combine(Path.GetDirectoryName(GetType(AddNewCurveFrm).Assembly.Location), "Sensor", "Sensor_D500.xml")
+        Dim before As String = IO.File.ReadAllText(sensorFile)
+        Dim senders As Integer = MainControlModule.allSenderDict.Count
+        ' Sender type 1 named as a resistance sender, whose curves the pressure list holds.
+        Dim typeNames() As String = ModBusRam.SenderNameStr
+        ModBusRam.SenderNameStr = {"---", "Pt1000"}
+        Try
+            Run({}, Sub(frm)
+                        frm.CmbBx_SndTyp_Snd1.SelectedIndex = 1
+                        WindowD500DialogTests.WhenShown(Of SenderChart_Glb)(Sub() frm.Btn_GrphEdit_Snd1.PerformClick(),
+                            Sub(editor)
+                                WindowD500DialogTests.WhenShown(Of AddNewCurveFrm)(Sub() editor.Btn_SndChrt_SaveAs.PerformClick(),
+                                                                                   Sub(saveAs)
+                                                                                       saveAs.TxtBx_CurveName.Text = "Stand-in curve"
+                                                                                       saveAs.Btn_Curve_OK.PerformClick()
+                                                                                   End Sub)
+                                editor.Btn_Snd1Chrt_Cancel.PerformClick()
+                            End Sub)
+                        Assert.Contains("Stand-in curve", frm.CmbBx_InpTyp_Snd1.Items.Cast(Of String)())
+                    End Sub)
+        Finally
+            ModBusRam.SenderNameStr = typeNames
+            IO.File.WriteAllText(sensorFile, before)
+            If MainControlModule.allSenderDict.Count > senders Then
+                MainControlModule.allSenderDict.Remove(senders)
+                MainControlModule.allSenderTypeDict.Remove(senders)
+                MainControlModule.SndPresTypeStrXML.Remove("Stand-in curve")
+                MainControlModule.listOfSenderValuesDict.RemoveAt(MainControlModule.listOfSenderValuesDict.Count - 1)
+            End If
+        End Try
+    End Sub
+
 End Class

@@ -6,7 +6,7 @@ Namespace D9001D
 Partial Public Class MainFrm_GB500
     Inherits System.Windows.Forms.Form
 
-    Private objSenderChart_Glb As SenderChart_Glb
+    Private objSenderChart_Glb As New SenderChart_Glb
 
     Public LastEventIx As Integer
     Public EvntReadBuf() As UInt16
