@@ -145,6 +145,7 @@ Public Class Window408Tests
         Run({"20838=3", "4098=34"},
             Sub(frm)
                 Show(frm.Btn_ReadDataLogFromDevice)
+                WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)   ' off while the connect reads run
                 frm.Btn_ReadDataLogFromDevice.PerformClick()
                 WaitUntil(Function() frm.TlStrp_ReadState.Text = "Log Read Finished")
                 Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))

@@ -140,6 +140,7 @@ Public Class Window410Tests
                     frm.Main_TabLeft.SelectedIndex = 0
                     frm.Tmr_Scada.Stop()   ' a poll still waiting for its answer would take the read's first request
                     Pump(1000)
+                    WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)   ' off while the connect reads run
                     Click(frm.Btn_ReadDataLogFromDevice)
                     Assert.Equal("Log Read Finished", frm.TlStrp_ReadState.Text)
                     Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
