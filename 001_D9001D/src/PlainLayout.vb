@@ -137,6 +137,143 @@ Public Module PlainLayout
         Return all
     End Function
 
+    ''' <summary>
+    ''' The D500 family's combo boxes that no code of their windows fills: as many items as the windows'
+    ''' code indexes, numbered from 0 (the index the device stores); where ChangeComponentLanguage sets
+    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
+    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
+    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2). A window
+    ''' changes the counts its own code gives otherwise.
+    ''' </summary>
+    Public Function D500ComboCounts() As Dictionary(Of String, Integer)
+        Return New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
+            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
+            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
+            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
+            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
+    End Function
+
+    ''' <summary>
+    ''' Gives each combo box whose name begins with a key of counts that many items numbered from 0,
+    ''' and of lists those texts. Unless a window names its own lists, the D500 family's output boxes
+    ''' hold the four output lists in DataBndDigOUT's order (that code looks for them in the pages'
+    ''' first containers, which this view does not have).
+    ''' </summary>
+    Public Sub AddNumberedItems(ByVal frm As Form, ByVal counts As Dictionary(Of String, Integer), Optional ByVal lists As Dictionary(Of String, String()) = Nothing)
+        If lists Is Nothing Then lists = New Dictionary(Of String, String()) From {
+            {"CmbBx_Cnfg_Fnc_DigOUT", ModBusRam.DigOUTDefStr.Concat(ModBusRam.DigOUTShtDwnDefStr).Concat(ModBusRam.DigOUTLdDmpDefStr).Concat(ModBusRam.DigOUTWarnDefStr).ToArray()}}
+        For Each box As ComboBox In NestedControls(frm).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+            For Each list As KeyValuePair(Of String, String()) In lists.Where(Function(c) box.Name.StartsWith(c.Key))
+                box.Items.AddRange(list.Value)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The number boxes of the D500 family hold tenths (their windows store them times 10, none in
+    ''' hundredths). The limit boxes stored in tenths plus 1000 (GetPageGensConfig,
+    ''' GetPageMainsConfig, GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the
+    ''' ordering rules of their ValueChanged handlers never push a limit below what its register holds.
+    ''' </summary>
+    Public Sub SetTenths(ByVal frm As Form, Optional ByVal limitRanges As Boolean = True)
+        Dim limits() As String = {"GnLVltShd", "GnLVltWrn", "GnHVltWrn", "GnHVltShd", "GnLFrqShd", "GnLFrqWrn", "GnHFrqWrn", "GnHFrqShd",
+                                  "MnLVltLim", "MnHVltLim", "FrqLLim", "FrqHLim", "WrnLLim_Rpm", "ShtDwnLLim_Rpm", "WrnHLim_Rpm", "ShtDwnHLim_Rpm", "SpdAdj_J1939"}
+        For Each box As NumericUpDown In NestedControls(frm).OfType(Of NumericUpDown)()
+            box.DecimalPlaces = 1
+            If limitRanges AndAlso limits.Contains(box.Name.Replace("NumUpDwn_Cnfg_", "")) Then
+                box.Increment = 0.1D
+                box.Minimum = -100D
+                box.Maximum = 99.9D
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: scada roots, root k for page k of the
+    ''' scada tab control, and configuration groups with the number of children their cases name,
+    ''' child j for page j of the group's tab control (where a window names one).
+    ''' </summary>
+    Public Sub AddTreeNodes(ByVal scdTree As TreeView, ByVal scdPages As TabControl, ByVal scdCount As Integer, ByVal cnfgTree As TreeView, ByVal groups() As TabControl, ByVal childCounts() As Integer)
+        For k As Integer = 0 To scdCount - 1
+            scdTree.Nodes.Add("TrVwNd_Scd" & k, If(k < scdPages.TabPages.Count, scdPages.TabPages(k).Text, "TrVwNd_Scd" & k))
+        Next
+        For k As Integer = 0 To childCounts.Length - 1
+            Dim GrpNd As TreeNode = cnfgTree.Nodes.Add("TrVwNd_Cnfg" & k, If(k < groups.Length, groups(k).Name, "TrVwNd_Cnfg" & k))
+            For j As Integer = 0 To childCounts(k) - 1
+                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(k < groups.Length AndAlso j < groups(k).TabPages.Count, groups(k).TabPages(j).Text, GrpNd.Name & "_" & j))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Puts the pages first into their tab control, in the order given.</summary>
+    Public Sub PutPagesFirst(ByVal owner As TabControl, ByVal ParamArray pages() As TabPage)
+        For k As Integer = 0 To pages.Length - 1
+            If owner.TabPages.IndexOf(pages(k)) = k Then Continue For
+            If pages(k).Parent IsNot Nothing Then CType(pages(k).Parent, TabControl).TabPages.Remove(pages(k))
+            owner.TabPages.Insert(k, pages(k))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The scada input and output labels (Lbl_Input_fnc_3, ...) sit in the panels their code searches,
+    ''' a row a number.
+    ''' </summary>
+    Public Sub PlaceIOLabels(ByVal frm As Form)
+        Dim Panels As New Dictionary(Of String, Control) From {{"Input", frm.Controls.Find("Panel_Input_1", True)(0)}, {"Output", frm.Controls.Find("Panel_Output_1", True)(0)}}
+        For Each Lbl As Label In NestedControls(frm).OfType(Of Label)().ToList()
+            Dim Parts() As String = Lbl.Name.Split("_"c)
+            If Parts.Length = 4 AndAlso Panels.ContainsKey(Parts(1)) AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
+                Panels(Parts(1)).Controls.Add(Lbl)
+                ' Placed once in the panel: the flow panel it came from placed it anew.
+                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
+            End If
+        Next
+        For Each Pnl As Control In Panels.Values
+            Pnl.AutoSize = True
+        Next
+    End Sub
+
+    ''' <summary>The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).</summary>
+    Public Sub AddHourItems(ByVal frm As Form)
+        For Each Day As String In {"Mon", "Tue", "Wed", "Thu", "Fri", "Sat", "Sun"}
+            Dim DayLBx As CheckedListBox = CType(frm.Controls.Find("ChckdLBx_Cnfg_WklySch_" & Day, True)(0), CheckedListBox)
+            For Hr As Integer = 0 To 23
+                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Makes pages the scada tab control's pages, in their order, with a tree root each. The roots
+    ''' come first: moving a page raises the tab control's event that selects root k for page k; pages
+    ''' are taken out of the tab control only while it holds others, so that its selected page always
+    ''' has a root.
+    ''' </summary>
+    Public Sub SetScadaPages(ByVal tree As TreeView, ByVal tab As TabControl, ByVal pages() As TabPage)
+        For k As Integer = 0 To pages.Length - 1
+            tree.Nodes.Add("TrVwNd_Scd" & k, pages(k).Text)
+        Next
+        For Each Pg As TabPage In pages.Where(Function(p) p.Parent IsNot tab)
+            If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
+            tab.TabPages.Add(Pg)
+        Next
+        For Each Pg As TabPage In tab.TabPages.Cast(Of TabPage)().Except(pages).ToList()
+            tab.TabPages.Remove(Pg)
+        Next
+        For Each Pg As TabPage In pages
+            tab.TabPages.Remove(Pg)
+            tab.TabPages.Add(Pg)
+        Next
+    End Sub
+
     Private Function PartLength(ByVal name As String) As Integer
         Return name.Length - name.IndexOf("_"c) - 1
     End Function
@@ -168,105 +305,21 @@ End Class
 Partial Class MainFrm_D100
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
+        AddNumberedItems(Me, D500ComboCounts())
+        SetTenths(Me)
+        PlaceIOLabels(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the tree nodes its language code names.
-        Dim ScdPages() As TabPage = {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
-                                     TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs}
-        ' The nodes first: moving a page raises the tab control's event that selects node k for page k.
-        For k As Integer = 0 To ScdPages.Length - 1
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, ScdPages(k).Text)
-        Next
-        ' Pages are taken out of the tab control only while it holds others, so that its selected page always has a node.
-        For Each Pg As TabPage In ScdPages.Where(Function(p) p.Parent IsNot TbCntrl_AllViewScd)
-            If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
-            TbCntrl_AllViewScd.TabPages.Add(Pg)
-        Next
-        For Each Pg As TabPage In TbCntrl_AllViewScd.TabPages.Cast(Of TabPage)().Except(ScdPages).ToList()
-            TbCntrl_AllViewScd.TabPages.Remove(Pg)
-        Next
-        For Each Pg As TabPage In ScdPages
-            TbCntrl_AllViewScd.TabPages.Remove(Pg)
-            TbCntrl_AllViewScd.TabPages.Add(Pg)
-        Next
+        SetScadaPages(TrVw_MainScd, TbCntrl_AllViewScd, {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                                                         TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
         ' The main tab control holds the scada page and the configuration page, which SlctMainTab selects as 0 and 1.
         For Each Pg As TabPage In {TbPg_ScadaMain, TbPg_ConfigMain}.Where(Function(p) p.Parent IsNot TbCntrl1_Main)
             If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
             TbCntrl1_Main.TabPages.Add(Pg)
         Next
         ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {8, 10, 5, 12, 3, 1, 1, 7}
-        For k As Integer = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j As Integer = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 0, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 7})
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -286,44 +339,16 @@ Partial Class MainFrm_D101
         TbCntrl_AllViewScd.TabPages.Clear()
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd, TbPg_AlarmScd,
                                              TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgOutputs})
-        For k As Integer = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
-        Next
-        AddHandler TbCntrl_AllViewScd.SelectedIndexChanged, AddressOf TbCntrl_AllViewScd_SelectedIndexChanged
         ' The configuration groups in the order the tab controls' code selects their nodes, with as
         ' many children as that code names.
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {7, 10, 10, 3, 1, 1, 7}
-        For k As Integer = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j As Integer = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_EngineCnfg,
+                     TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {7, 10, 10, 3, 1, 1, 7})
+        AddHandler TbCntrl_AllViewScd.SelectedIndexChanged, AddressOf TbCntrl_AllViewScd_SelectedIndexChanged
+        AddHourItems(Me)
         ' The combo boxes no code of the window fills hold as many items as the index the device
-        ' stores reaches (the bit fields ParseInputData splits for the inputs), numbered from 0.
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-        Next
+        ' stores reaches (the bit fields ParseInputData splits for the inputs), numbered from 0; its
+        ' output boxes are filled by its own code.
+        AddNumberedItems(Me, D500ComboCounts(), New Dictionary(Of String, String()))
     End Sub
 End Class
 
@@ -331,105 +356,21 @@ End Class
 Partial Class MainFrm_D102
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
+        AddNumberedItems(Me, D500ComboCounts())
+        SetTenths(Me)
+        PlaceIOLabels(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the tree nodes its language code names.
-        Dim ScdPages() As TabPage = {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
-                                     TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs}
-        ' The nodes first: moving a page raises the tab control's event that selects node k for page k.
-        For k As Integer = 0 To ScdPages.Length - 1
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, ScdPages(k).Text)
-        Next
-        ' Pages are taken out of the tab control only while it holds others, so that its selected page always has a node.
-        For Each Pg As TabPage In ScdPages.Where(Function(p) p.Parent IsNot TbCntrl_AllViewScd)
-            If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
-            TbCntrl_AllViewScd.TabPages.Add(Pg)
-        Next
-        For Each Pg As TabPage In TbCntrl_AllViewScd.TabPages.Cast(Of TabPage)().Except(ScdPages).ToList()
-            TbCntrl_AllViewScd.TabPages.Remove(Pg)
-        Next
-        For Each Pg As TabPage In ScdPages
-            TbCntrl_AllViewScd.TabPages.Remove(Pg)
-            TbCntrl_AllViewScd.TabPages.Add(Pg)
-        Next
+        SetScadaPages(TrVw_MainScd, TbCntrl_AllViewScd, {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                                                         TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
         ' The main tab control holds the scada page and the configuration page, which SlctMainTab selects as 0 and 1.
         For Each Pg As TabPage In {TbPg_ScadaMain, TbPg_ConfigMain}.Where(Function(p) p.Parent IsNot TbCntrl1_Main)
             If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
             TbCntrl1_Main.TabPages.Add(Pg)
         Next
         ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {8, 10, 5, 12, 3, 1, 1, 7}
-        For k As Integer = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j As Integer = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 0, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 7})
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -443,76 +384,26 @@ Partial Class MainFrm_D200
         ' The main tab control holds the scada and configuration pages (SlctMainTab selects 0 and 1);
         ' each configuration tab control holds its pages in the order of the tree's child nodes, as
         ' its SelectedIndexChanged handler pairs them (page k selects child k, which selects page k).
-        Dim CnfgPages As New Dictionary(Of TabControl, TabPage()) From {
-            {TbCntrl1_Main, {TbPg_ScadaMain, TbPg_ConfigMain}},
-            {TbCntrl_DevCnfg, {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog}},
-            {TbCntrl_GensCnfg, {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad,
-                                TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker}},
-            {TbCntrl_MainsCnfg, {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock}},
-            {TbCntrl_EngineCnfg, {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk,
-                                  TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan}},
-            {TbCntrl_SndCnfg, {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg}},
-            {TbCntrl_DigINCnfg, {TbPg_DigINStd1Cnfg}}, {TbCntrl_DigOUTCnfg, {TbPg_DigOUTStdCnfg}},
-            {TbCntrl_CommCnfg, {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm}}}
-        For Each Grp As KeyValuePair(Of TabControl, TabPage()) In CnfgPages
-            For k As Integer = 0 To Grp.Value.Length - 1
-                If Grp.Value(k).Parent IsNot Nothing Then CType(Grp.Value(k).Parent, TabControl).TabPages.Remove(Grp.Value(k))
-                Grp.Key.TabPages.Insert(k, Grp.Value(k))
-            Next
-        Next
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad,
+                      TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk,
+                      TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm)
         ' The tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: a scada root a page, and eight
         ' configuration groups with the number of children their cases name.
-        For k As Integer = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {8, 10, 5, 12, 3, 1, 1, 4}
-        For k As Integer = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j As Integer = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-        AddComboItems()
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 2},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the page's first container, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg,
+                     TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 4})
+        AddHourItems(Me)
+        ' Its modem selection holds two items (the Items(k) its language code sets).
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts("CmbBx_Cnfg_MdmSlct") = 2
+        AddNumberedItems(Me, Counts)
     End Sub
 End Class
 
@@ -520,90 +411,25 @@ End Class
 Partial Class MainFrm_D200MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        ' Many number boxes hold tenths (the window stores them times 10), as in MainFrm_D500's view.
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        ' Its modem connection type, which GetPageCommConfig stores as its index, holds two items.
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
+        AddNumberedItems(Me, Counts)
+        SetTenths(Me, False)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the scada tree's nodes.
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
                                              TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
+        ' The tree nodes ChangeComponentLanguage names: 12 scada roots and eight configuration groups
+        ' with the number of children the language code names.
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 12, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 7})
+        PlaceIOLabels(Me)
         ' The user output buttons and their names are the direct children of the table their code searches.
         TblLayout_UserOutputs.ColumnCount = 2
         TblLayout_UserOutputs.AutoSize = True
         TblLayout_UserOutputs.Controls.AddRange({Btn_UserOutputs_1, lbl_UserOutputs_1, Btn_UserOutputs_2, lbl_UserOutputs_2,
                                                 Btn_UserOutputs_3, lbl_UserOutputs_3, Btn_UserOutputs_4, lbl_UserOutputs_4})
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes ChangeComponentLanguage names and RefreshTrVwScd/RefreshTrVwCnfg index:
-    ''' 12 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children the language code names, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 11
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 1, 1, 7}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills, as MainFrm_D500's: as many as
-    ''' the window's code indexes, numbered from 0 (the index the device stores); the modem connection
-    ''' type, which GetPageCommConfig stores as its index, two; the digital input boxes as many as
-    ''' the bit fields of ParseInputData hold (function 7 bits, latch 1, alarm 2, sampling 2, contact 1,
-    ''' switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_MdmConnectionType", 2},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -611,106 +437,18 @@ End Class
 Partial Class MainFrm_D300
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        AddNumberedItems(Me, D500ComboCounts())
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 1, 1, 5}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 5})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -850,42 +588,17 @@ Partial Class MainFrm_D470
         ' The configuration pages in the order the tab handlers tie them to their tree nodes, the pages
         ' they do not name after them (the handlers are off meanwhile, as on loading).
         MBVariable.AllEvntEnb = False
-        Dim CnfgPages As New Dictionary(Of TabControl, TabPage()) From {
-            {TbCntrl_DevCnfg, {TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog}},
-            {TbCntrl_GensCnfg, {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_ElcCnfgTHD}},
-            {TbCntrl_EngineCnfg, {TbPg_EngineCnfgOpt, TbPg_EngineCnfgMotor, TbPg_EngineCnfgService, TbPg_EngineCnfgL0, TbPg_EngineCnfgL1, TbPg_EngineCnfgL2,
-                                  TbPg_EngineCnfgL3, TbPg_EngineCnfgTemp1, TbPg_EngineCnfgTemp2, TbPg_EngineCnfgTemp3}},
-            {TbCntrl_DigOUTCnfg, {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg}},
-            {TbCntrl_CommCnfg, {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi}}}
-        For Each Pgs As KeyValuePair(Of TabControl, TabPage()) In CnfgPages
-            Dim Others As List(Of TabPage) = Pgs.Key.TabPages.Cast(Of TabPage)().Except(Pgs.Value).ToList()
-            Pgs.Key.TabPages.Clear()
-            Pgs.Key.TabPages.AddRange(Pgs.Value)
-            Pgs.Key.TabPages.AddRange(Others.ToArray())
-        Next
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_ElcCnfgTHD)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgMotor, TbPg_EngineCnfgService, TbPg_EngineCnfgL0, TbPg_EngineCnfgL1, TbPg_EngineCnfgL2,
+                      TbPg_EngineCnfgL3, TbPg_EngineCnfgTemp1, TbPg_EngineCnfgTemp2, TbPg_EngineCnfgTemp3)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi)
         ' The tree nodes the code indexes: 13 monitoring roots (ChangeComponentLanguage names them), root k
         ' for page k; 9 configuration groups with as many children as the language code and the tab
         ' handlers name.
-        For k As Integer = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpNdNum() As Integer = {9, 10, 10, 12, 4, 5, 7, 7, 1}
-        For k As Integer = 0 To GrpNdNum.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, "TrVwNd_Cnfg" & k)
-            For j As Integer = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, GrpNd.Name & "_" & j)
-            Next
-        Next
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {}, {9, 10, 10, 12, 4, 5, 7, 7, 1})
+        PlaceIOLabels(Me)
         ' The combo items the code indexes, numbered from 0; the input and output boxes hold the lists
         ' DataBndDigIN and DataBndDigOUT give them (that code looks for them in the pages' first
         ' containers, which this view does not have).
@@ -896,16 +609,7 @@ Partial Class MainFrm_D470
             {"CmbBx_Cnfg_Fnc_DigIN", ModBusRam.DigINDefStrDKM470}, {"CmbBx_Cnfg_Ltch_DigIN", ModBusRam.InCnfgStr_DKM470(1)}, {"CmbBx_Cnfg_Alrm_DigIN", ModBusRam.InCnfgStr_DKM470(2)},
             {"CmbBx_Cnfg_Smpl_DigIN", ModBusRam.InCnfgStr_DKM470(3)}, {"CmbBx_Cnfg_Cntc_DigIN", ModBusRam.InCnfgStr_DKM470(4)}, {"CmbBx_Cnfg_Swtc_DigIN", ModBusRam.InCnfgStr_DKM470(5)},
             {"CmbBx_Cnfg_IDly_DigIN", ModBusRam.InCnfgStr_DKM470(6)}, {"CmbBx_Cnfg_Fnc_DigOUT", ModBusRam.DigOUTDefStrDKM470}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            For Each list As KeyValuePair(Of String, String()) In lists.Where(Function(c) box.Name.StartsWith(c.Key))
-                box.Items.AddRange(list.Value)
-            Next
-        Next
+        AddNumberedItems(Me, counts, lists)
     End Sub
 End Class
 
@@ -913,104 +617,16 @@ End Class
 Partial Class MainFrm_D500
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        AddNumberedItems(Me, D500ComboCounts())
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 4, 6}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -1018,122 +634,28 @@ End Class
 Partial Class MainFrm_D500LiteMK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Remove("CmbBx_Cnfg_Rs485_Baud")
+        AddNumberedItems(Me, Counts)
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
-        Dim CnfgTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim CnfgTbPg()() As TabPage = {
-            New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
-            New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
-            New TabPage() {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock},
-            New TabPage() {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan},
-            New TabPage() {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg},
-            New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
-            New TabPage() {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg},
-            New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr}}
-        For k As Integer = 0 To CnfgTbCntrl.Length - 1
-            For j As Integer = CnfgTbPg(k).Length - 1 To 0 Step -1
-                If CnfgTbPg(k)(j).Parent IsNot Nothing Then CnfgTbPg(k)(j).Parent.Controls.Remove(CnfgTbPg(k)(j))
-                CnfgTbCntrl(k).TabPages.Insert(0, CnfgTbPg(k)(j))
-            Next
-        Next
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 3, 7}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr)
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 3, 7})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -1235,104 +757,16 @@ End Class
 Partial Class MainFrm_D501
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        AddNumberedItems(Me, D500ComboCounts())
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 4, 6}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -1340,12 +774,8 @@ End Class
 Partial Class MainFrm_D510
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        AddNumberedItems(Me, D500ComboCounts())
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
@@ -1353,109 +783,18 @@ Partial Class MainFrm_D510
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
         ' Each configuration tab control holds its pages in the order its tree group's nodes name them.
-        For Each Pages As TabPage() In New TabPage()() {
-                New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
-                New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
-                New TabPage() {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock},
-                New TabPage() {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan},
-                New TabPage() {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg, TbPg_Snd4Cnfg, TbPg_Snd5Cnfg, TbPg_Snd6Cnfg, TbPg_Snd7Cnfg},
-                New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
-                New TabPage() {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg},
-                New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485}}
-            Dim Owner As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}.First(Function(t) t.TabPages.Contains(Pages(0)))
-            For k As Integer = 0 To Pages.Length - 1
-                If Pages(k).Parent IsNot Nothing Then Pages(k).Parent.Controls.Remove(Pages(k))
-                Owner.TabPages.Insert(k, Pages(k))
-            Next
-        Next
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 7, 6, 4, 7}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg, TbPg_Snd4Cnfg, TbPg_Snd5Cnfg, TbPg_Snd6Cnfg, TbPg_Snd7Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485)
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 7, 6, 4, 7})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -1630,105 +969,18 @@ End Class
 Partial Class MainFrm_D710
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 1) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
+        AddNumberedItems(Me, Counts)
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 4, 6}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4},
-            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_GnEarthCurChn", 1}, {"cmbBx_PeakLoppingPriority", 2}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -1736,122 +988,28 @@ End Class
 Partial Class MainFrm_GB500
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Remove("CmbBx_Cnfg_Rs485_Baud")
+        AddNumberedItems(Me, Counts)
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
-        Dim CnfgTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim CnfgTbPg()() As TabPage = {
-            New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
-            New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
-            New TabPage() {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock},
-            New TabPage() {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan},
-            New TabPage() {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg},
-            New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
-            New TabPage() {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg},
-            New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr}}
-        For k As Integer = 0 To CnfgTbCntrl.Length - 1
-            For j As Integer = CnfgTbPg(k).Length - 1 To 0 Step -1
-                If CnfgTbPg(k)(j).Parent IsNot Nothing Then CnfgTbPg(k)(j).Parent.Controls.Remove(CnfgTbPg(k)(j))
-                CnfgTbCntrl(k).TabPages.Insert(0, CnfgTbPg(k)(j))
-            Next
-        Next
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 3, 7}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr)
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 3, 7})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
