@@ -21,7 +21,16 @@ Public Class WindowD500MK2Tests
                 Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
                 Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
-                Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                Assert.Same(frm.TbPg_GenScd, frm.TbCntrl_AllViewScd.SelectedTab)
+                ' A configuration node settles on its page (the tree and the tab control select each other while they disagree),
+                ' also in the synchronization group, whose handler runs with the events off too and names the analog outputs page.
+                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(0).Nodes(6)
+                Assert.Same(frm.TbPg_DevCnfgRmtBattery, frm.TbCntrl_DevCnfg.SelectedTab)
+                Assert.Same(frm.TrVw_MainConfig.Nodes(0).Nodes(6), frm.TrVw_MainConfig.SelectedNode)
+                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(9).Nodes(3)
+                Assert.Same(frm.TbPg_AnalogOutputs, frm.TbCntrl_Synchronization.SelectedTab)
+                Assert.Same(frm.TrVw_MainConfig.Nodes(9).Nodes(3), frm.TrVw_MainConfig.SelectedNode)
+                frm.TbCntrl1_Main.SelectedTab = frm.TbPg_ScadaMain   ' back to the display, the page the next window opens on
                 frm.PollingTimer.Stop()
             End Sub)
     End Sub
@@ -301,6 +310,48 @@ Public Class WindowD500MK2Tests
                 frm.NumUpDw_PID_PGain.Value = 12
                 Assert.Equal(12, frm.TrckBr_Dc_PID_PGain.Value)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile_AndTheProgramLanguageDialogOpens()
+        Dim upload As String = DialogFile("d500mk2_upload.lang")
+        Dim saved As String = DialogFile("d500mk2_saved.lang")
+        IO.File.Delete(saved)
+        Run({},
+            Sub(frm)
+                ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                Using w As New BinaryWriter(IO.File.Create(upload))
+                    Dim sum As UInteger = 0
+                    For i = 0 To 16386
+                        Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                        w.Write(word)
+                        sum += word
+                    Next
+                    w.Write(sum)
+                End Using
+                Answering(upload, Sub()
+                                      frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                      WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                  End Sub)
+                frm.ReadLanguageToolStripMenuItem.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Language Read Finished")
+                Answering(saved, Sub()
+                                     frm.WriteLngToFileToolStripMenuItem.PerformClick()
+                                     WaitUntil(Function() IO.File.Exists(saved))
+                                 End Sub)
+                Dim shown As Boolean = False
+                WindowD500DialogTests.WhenShown(Of LanguageForm)(Sub() frm.LanguageToolStripMenuItem.PerformClick(),
+                                                                 Sub(lng)
+                                                                     shown = True
+                                                                     lng.Close()
+                                                                 End Sub)
+                frm.PollingTimer.Stop()
+                Assert.True(shown)
+            End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = IO.File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
     End Sub
 
 End Class

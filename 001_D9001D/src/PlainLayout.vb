@@ -1146,9 +1146,30 @@ Partial Class MainFrm_D500MK2
         For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
             box.DecimalPlaces = 1
         Next
-        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the scada tree's nodes.
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
-                                             TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
+        ' Each tab control holds its pages first, in the order its code names them: the scada pages in the order ChangeComponentLanguage
+        ' names the scada tree's nodes, the main tab control's two pages that SlctMainTab selects by index, and the configuration pages
+        ' in the order their tab control's SelectedIndexChanged handler maps them to the tree's nodes (page k is child k; any other order
+        ' makes the tree and the tab control select each other without end). A page is taken out of the control its name placed it in
+        ' first: Mono adds no page that a control already holds.
+        Dim Owners() As TabControl = {TbCntrl_AllViewScd, TbCntrl1_Main, TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_DigINCnfg,
+                                      TbCntrl_CommCnfg, TbCntrl_Synchronization, TbCntrl_DcGenParams}
+        Dim OwnPages()() As TabPage = {
+            New TabPage() {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd, TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs},
+            New TabPage() {TbPg_ScadaMain, TbPg_ConfigMain},
+            New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
+            New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
+            New TabPage() {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsCnfgCurr, TbPg_MainsContactorBlock},
+            New TabPage() {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan, TbPg_EngineCnfgLubricating},
+            New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
+            New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgSnmp},
+            New TabPage() {TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput},
+            New TabPage() {TbPg_DcGensCnfgOpt, TbPg_DcGensCnfgRectifier, TbPg_DcGensCnfgPID, TbPg_DcGensCnfgAlrm}}
+        For k As Integer = 0 To Owners.Length - 1
+            For j As Integer = 0 To OwnPages(k).Length - 1
+                If OwnPages(k)(j).Parent IsNot Nothing Then OwnPages(k)(j).Parent.Controls.Remove(OwnPages(k)(j))
+                Owners(k).TabPages.Insert(j, OwnPages(k)(j))
+            Next
+        Next
         CrtTrVwNodes()
         ' The scada input and output labels sit in the panels their code searches, a row a number.
         For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
