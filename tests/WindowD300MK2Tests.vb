@@ -21,8 +21,9 @@ Public Class WindowD300MK2Tests
         Next
     End Sub
 
-    ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863).
-    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500"}
+    ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863), genset runs 1234 (&H2978),
+    ' digital output 2 on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48).
+    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "10616=1234", "11164=2", "10507=1"}
 
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
@@ -204,9 +205,12 @@ Public Class WindowD300MK2Tests
     <Fact>
     Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
         Run(ScadaValues, Sub(frm)
-                             WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
+                             WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5" AndAlso frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
                              Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
                              Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+                             Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                             Assert.Equal(1US, frm.DigOUTSts(1))
+                             Assert.NotEqual("", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
                              frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                              Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
                              frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2)
@@ -281,15 +285,25 @@ Public Class WindowD300MK2Tests
             Dim frm As MainFrm_D300MK2 = Connect(Of MainFrm_D300MK2)(port, conn)
             Press(frm.Btn_RdFrmDev)
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 5
+            frm.NumUpDwn_Cnfg_ModBusAdr.Value = 7     ' a communication page value
             Press(frm.Btn_WrToFile, file)
             Assert.True(IO.File.Exists(file))
             frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
             Press(frm.Btn_RdFrmFile, file)
             Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Dim good() As Byte = IO.File.ReadAllBytes(file)
             IO.File.WriteAllBytes(file, New Byte(99) {})      ' a file too short for a configuration is refused
             Assert.Equal(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, file))
             Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            IO.File.WriteAllBytes(file, good)
             Disconnect(frm, conn)
+            ' Offline, the connection window opens the window from the file for the type code it holds.
+            Answering(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D300MK2)().First()
+            Assert.Equal(5D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_ModBusAdr.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            frm.Dispose()
             conn.Dispose()
         Finally
             device.Kill()
