@@ -19,6 +19,69 @@ Public Class WindowD545Tests
                 End Sub)
     End Sub
 
+    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+
+    <Fact>
+    Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
+        Run(ConfigValues, Sub(frm)
+                              Press(frm.Btn_RdFrmDev)
+                              Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+                              frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
+                              Press(frm.Btn_WrToDev)
+                              frm.PollingTimer.Stop()
+                              Assert.Equal(4US, Register(146))
+                          End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavesTheConfigurationToAPrmFile_AndOpensItAgainOnlineAndOffline()
+        Dim prm As String = DialogFile("D545Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54597, port, ValuesFile(ConfigValues))
+        Try
+            Dim frm As MainFrm_D545 = Connect(Of MainFrm_D545)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            Press(frm.Btn_WrToFile, prm)
+            Assert.True(File.Exists(prm))
+            frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+            Press(frm.Btn_RdFrmFile, prm)
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            frm.PollingTimer.Stop()
+            Disconnect(frm, conn)
+
+            Answering(prm, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D545)().First()
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            File.WriteAllBytes(prm, New Byte(999) {})      ' a file shorter than a parameter file is refused
+            Assert.Contains(languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, prm))
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            device.Kill()
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenu_AWrongPasswordIsRefused_BootModeOnlyOverUsb()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True
+        Try
+            Run({}, Sub(frm)
+                        Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                        Assert.False(frm.DisableTlStrpMnItm.Checked)
+                        Assert.True(frm.EnableTlStrpMnItm.Checked)
+                        Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                    End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PanelKey_IsSentToTheDevice()
         Run({}, Sub(frm)

@@ -2,7 +2,7 @@ Namespace D9001D
 Partial Public Class MainFrm_D545
     Inherits System.Windows.Forms.Form
 
-    Dim ComFunc As CommonFunctions
+    Dim ComFunc As New CommonFunctions
 
     Friend WithEvents CmbBx_Cnfg_Alrm_DigIN01 As System.Windows.Forms.ComboBox
     Friend WithEvents CmbBx_Cnfg_Smpl_DigIN01 As System.Windows.Forms.ComboBox

@@ -2,7 +2,7 @@ Namespace D9001D
 Partial Public Class MainFrm_D545
     Inherits System.Windows.Forms.Form
 
-    Private passForm As PassFrm
+    Private passForm As New PassFrm
     Private ScopeChrtSclIx As Integer
     ' ############################### >>> Main Form global varibles ############################### 
     Public RequestPending As Boolean
