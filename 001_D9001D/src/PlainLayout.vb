@@ -379,8 +379,8 @@ Partial Class MainFrm_D200
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         ' The main tab control holds the scada and configuration pages (SlctMainTab selects 0 and 1);
         ' each configuration tab control holds its pages in the order of the tree's child nodes, as
         ' its SelectedIndexChanged handler pairs them (page k selects child k, which selects page k).
@@ -417,8 +417,8 @@ Partial Class MainFrm_D200MK2
         AddNumberedItems(Me, Counts)
         SetTenths(Me, False)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the scada tree's nodes.
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
-                                             TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         ' The tree nodes ChangeComponentLanguage names: 12 scada roots and eight configuration groups
         ' with the number of children the language code names.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 12, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
@@ -441,10 +441,10 @@ Partial Class MainFrm_D300
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
-        TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 5})
         PlaceIOLabels(Me)
@@ -456,122 +456,29 @@ End Class
 Partial Class MainFrm_D300MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        ' Its modem connection type, which its communication page stores as its index, holds two items.
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
+        AddNumberedItems(Me, Counts)
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
-        Dim CnfgTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim CnfgTbPg()() As TabPage = {
-            New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
-            New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
-            New TabPage() {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock},
-            New TabPage() {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan},
-            New TabPage() {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg},
-            New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
-            New TabPage() {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg},
-            New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr}}
-        For k As Integer = 0 To CnfgTbCntrl.Length - 1
-            For j As Integer = CnfgTbPg(k).Length - 1 To 0 Step -1
-                If CnfgTbPg(k)(j).Parent IsNot Nothing Then CnfgTbPg(k)(j).Parent.Controls.Remove(CnfgTbPg(k)(j))
-                CnfgTbCntrl(k).TabPages.Insert(0, CnfgTbPg(k)(j))
-            Next
-        Next
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and eight configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
-        Dim GrpNdNum() As Integer = {9, 10, 5, 12, 3, 5, 3, 7}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_MdmConnectionType", 2}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr)
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 3, 7})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -582,8 +489,8 @@ Partial Class MainFrm_D470
         ' The monitoring pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (taken from the main tab control without its handler, which reads the page it shows).
         RemoveHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_HarmScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgOutputs})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_HarmScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgOutputs)
         AddHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
         ' The configuration pages in the order the tab handlers tie them to their tree nodes, the pages
         ' they do not name after them (the handlers are off meanwhile, as on loading).
@@ -621,8 +528,8 @@ Partial Class MainFrm_D500
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
         PlaceIOLabels(Me)
@@ -640,8 +547,8 @@ Partial Class MainFrm_D500LiteMK2
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
         PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
@@ -663,46 +570,31 @@ End Class
 Partial Class MainFrm_D500MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        ' Many number boxes hold tenths (the window stores them times 10), as in MainFrm_D500's view.
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        ' Its modem connection type, which GetPageCommConfig stores as its index, and the earth current
+        ' and peak lopping boxes hold the items its code names.
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
+        AddNumberedItems(Me, Counts)
+        SetTenths(Me, False)
         ' Each tab control holds its pages first, in the order its code names them: the scada pages in the order ChangeComponentLanguage
         ' names the scada tree's nodes, the main tab control's two pages that SlctMainTab selects by index, and the configuration pages
         ' in the order their tab control's SelectedIndexChanged handler maps them to the tree's nodes (page k is child k; any other order
-        ' makes the tree and the tab control select each other without end). A page is taken out of the control its name placed it in
-        ' first: Mono adds no page that a control already holds.
-        Dim Owners() As TabControl = {TbCntrl_AllViewScd, TbCntrl1_Main, TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_DigINCnfg,
-                                      TbCntrl_CommCnfg, TbCntrl_Synchronization, TbCntrl_DcGenParams}
-        Dim OwnPages()() As TabPage = {
-            New TabPage() {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd, TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs},
-            New TabPage() {TbPg_ScadaMain, TbPg_ConfigMain},
-            New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
-            New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
-            New TabPage() {TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsCnfgCurr, TbPg_MainsContactorBlock},
-            New TabPage() {TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan, TbPg_EngineCnfgLubricating},
-            New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
-            New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgSnmp},
-            New TabPage() {TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput},
-            New TabPage() {TbPg_DcGensCnfgOpt, TbPg_DcGensCnfgRectifier, TbPg_DcGensCnfgPID, TbPg_DcGensCnfgAlrm}}
-        For k As Integer = 0 To Owners.Length - 1
-            For j As Integer = 0 To OwnPages(k).Length - 1
-                If OwnPages(k)(j).Parent IsNot Nothing Then OwnPages(k)(j).Parent.Controls.Remove(OwnPages(k)(j))
-                Owners(k).TabPages.Insert(j, OwnPages(k)(j))
-            Next
-        Next
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
+        ' makes the tree and the tab control select each other without end).
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd, TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsCnfgCurr, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan, TbPg_EngineCnfgLubricating)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgSnmp)
+        PutPagesFirst(TbCntrl_Synchronization, TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput)
+        PutPagesFirst(TbCntrl_DcGenParams, TbPg_DcGensCnfgOpt, TbPg_DcGensCnfgRectifier, TbPg_DcGensCnfgPID, TbPg_DcGensCnfgAlrm)
+        ' The tree nodes ChangeComponentLanguage names: 13 scada roots and eleven configuration groups
+        ' with the number of children RefreshTrVwCnfg names.
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_AnOutputs,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization, TbCntrl_DcGenParams}, {9, 10, 6, 13, 8, 1, 6, 4, 9, 10, 4})
+        PlaceIOLabels(Me)
         ' The user output buttons and their names are the direct children of the table their code searches.
         TblLayout_UserOutputs.ColumnCount = 2
         TblLayout_UserOutputs.AutoSize = True
@@ -710,67 +602,7 @@ Partial Class MainFrm_D500MK2
             TblLayout_UserOutputs.Controls.Add(CType(Me.GetType().GetProperty("Btn_UserOutputs_" & k, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Me, Nothing), Control))
             TblLayout_UserOutputs.Controls.Add(CType(Me.GetType().GetProperty("lbl_UserOutputs_" & k, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Me, Nothing), Control))
         Next
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes ChangeComponentLanguage names and RefreshTrVwScd/RefreshTrVwCnfg index:
-    ''' 13 scada roots, one a page of TbCntrl_AllViewScd, and eleven configuration groups with the
-    ''' number of children RefreshTrVwCnfg names, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_AnOutputs,
-                                          TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization, TbCntrl_DcGenParams}
-        Dim GrpNdNum() As Integer = {9, 10, 6, 13, 8, 1, 6, 4, 9, 10, 4}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills, as MainFrm_D500's: as many as
-    ''' the window's code indexes, numbered from 0 (the index the device stores); the modem connection
-    ''' type, which GetPageCommConfig stores as its index, two; the digital input boxes as many as
-    ''' the bit fields of ParseInputData hold (function 7 bits, latch 1, alarm 2, sampling 2, contact 1,
-    ''' switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_MdmConnectionType", 2}, {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_GnEarthCurChn", 4}, {"cmbBx_PeakLoppingPriority", 2},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -782,8 +614,8 @@ Partial Class MainFrm_D501
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
         PlaceIOLabels(Me)
@@ -799,10 +631,10 @@ Partial Class MainFrm_D510
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
-        TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' Each configuration tab control holds its pages in the order its tree group's nodes name them.
         PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
         PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
@@ -823,106 +655,21 @@ End Class
 Partial Class MainFrm_D545
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
-        SetLimitRanges()
-        ' Many number boxes hold tenths (the window stores them times 10, none in hundredths).
-        For Each box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)()
-            box.DecimalPlaces = 1
-        Next
+        ' Its earth current alarm level and channel hold the items its language code names.
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
+        AddNumberedItems(Me, Counts)
+        SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
-        TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
-        CrtTrVwNodes()
-        ' The scada input and output labels sit in the panels their code searches, a row a number.
-        For Each Lbl As Label In NestedControls(Me).OfType(Of Label)().ToList()
-            Dim Parts() As String = Lbl.Name.Split("_"c)
-            If Parts.Length = 4 AndAlso (Parts(1) = "Input" OrElse Parts(1) = "Output") AndAlso (Parts(2) = "fnc" OrElse Parts(2) = "stt") Then
-                If Parts(1) = "Input" Then Panel_Input_1.Controls.Add(Lbl) Else Panel_Output_1.Controls.Add(Lbl)
-                ' Placed once in the panel: the flow panel it came from placed it anew.
-                Lbl.Location = New Point(If(Parts(2) = "fnc", 0, 110), CInt(Parts(3)) * 23)
-            End If
-        Next
-        Panel_Input_1.AutoSize = True
-        Panel_Output_1.AutoSize = True
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes RefreshTrVwScd and RefreshTrVwCnfg index: 13 scada roots, one a page of TbCntrl_AllViewScd, and nine configuration groups with the
-    ''' number of children their cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To 12
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, If(k < TbCntrl_AllViewScd.TabPages.Count, TbCntrl_AllViewScd.TabPages(k).Text, "TrVwNd_Scd" & k))
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}
-        Dim GrpNdNum() As Integer = {8, 10, 6, 12, 8, 5, 4, 8, 9}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills: as many as the window's code
-    ''' indexes, numbered from 0 (the index the device stores). Where ChangeComponentLanguage sets
-    ''' Items(k), it puts its texts over these. Counts: the Items(k) of the language code, the
-    ''' SelectedIndex values set (modem baud 5), the bit fields of ParseInputData for the digital
-    ''' inputs (function 7 bits, latch 1, alarm 2, sampling 2, contact 1, switch 1, delay 2).
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_GnEarthCurChn", 4}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            ' The output boxes hold the four output lists in DataBndDigOUT's order (that code looks
-            ' for them in the pages' first containers, which this view does not have).
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The limit boxes stored in tenths plus 1000 (GetPageGensConfig, GetPageMainsConfig,
-    ''' GetPageEngineConfig) take -100.0 to 99.9 in steps of 0.1, so that the ordering rules of
-    ''' their ValueChanged handlers never push a limit below what its register holds.
-    ''' </summary>
-    Private Sub SetLimitRanges()
-        For Each box As NumericUpDown In {NumUpDwn_Cnfg_GnLVltShd, NumUpDwn_Cnfg_GnLVltWrn, NumUpDwn_Cnfg_GnHVltWrn, NumUpDwn_Cnfg_GnHVltShd,
-                                          NumUpDwn_Cnfg_GnLFrqShd, NumUpDwn_Cnfg_GnLFrqWrn, NumUpDwn_Cnfg_GnHFrqWrn, NumUpDwn_Cnfg_GnHFrqShd,
-                                          NumUpDwn_Cnfg_MnLVltLim, NumUpDwn_Cnfg_MnHVltLim, NumUpDwn_Cnfg_FrqLLim, NumUpDwn_Cnfg_FrqHLim,
-                                          NumUpDwn_Cnfg_WrnLLim_Rpm, NumUpDwn_Cnfg_ShtDwnLLim_Rpm, NumUpDwn_Cnfg_WrnHLim_Rpm, NumUpDwn_Cnfg_ShtDwnHLim_Rpm,
-                                          NumUpDwn_Cnfg_SpdAdj_J1939}
-            box.DecimalPlaces = 1
-            box.Increment = 0.1D
-            box.Minimum = -100D
-            box.Maximum = 99.9D
-        Next
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 5, 4, 8, 9})
+        PlaceIOLabels(Me)
+        AddHourItems(Me)
     End Sub
 End Class
 
@@ -996,8 +743,8 @@ Partial Class MainFrm_D710
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
         PlaceIOLabels(Me)
@@ -1015,8 +762,8 @@ Partial Class MainFrm_GB500
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
         PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
