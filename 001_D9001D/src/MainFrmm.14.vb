@@ -11,7 +11,6 @@ Partial Public Class MainFrmm
     'Global Definitions
 #Region "Original code"
     ' For Module Interface Functions.
-    Public Const HarmChnIxMax As Integer = 19    'Maximum # of Harmonic channels
 #End Region
 
 

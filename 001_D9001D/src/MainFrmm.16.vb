@@ -412,7 +412,7 @@ Partial Public Class MainFrmm
             ReDim StrToChr((LcdStr.Length - 1))
             For Index = 1 To LcdStr.Length
                 TmpChr = Asc(Mid(LcdStr, Index, 1))
-                StrToChr(Index - 1) = TmpChr
+                StrToChr.SetValue(TmpChr, Index - 1)
             Next
             Return StrToChr
         Catch ex As Exception

@@ -231,14 +231,14 @@ Partial Public Class MainFrmm
         Try
             ' Index 1 is the pressed image and index 0 the released one. Any exception is
             ' swallowed and the button keeps its current image.
-            Me.Btn_Pnl_Down.BackgroundImage = DownBtnImg(1)
+            Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(1)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Btn_Pnl_Down_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Down.MouseUp
         Try
-            Me.Btn_Pnl_Down.BackgroundImage = DownBtnImg(0)
+            Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(0)
         Catch ex As Exception
         End Try
     End Sub
@@ -249,14 +249,14 @@ Partial Public Class MainFrmm
 
     Private Sub Btn_Pnl_Left_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseDown
         Try
-            Me.Btn_Pnl_Left.BackgroundImage = MenuMnsBtnImg(1)
+            Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(1)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Btn_Pnl_Left_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseUp
         Try
-            Me.Btn_Pnl_Left.BackgroundImage = MenuMnsBtnImg(0)
+            Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(0)
         Catch ex As Exception
         End Try
     End Sub
@@ -267,14 +267,14 @@ Partial Public Class MainFrmm
 
     Private Sub Btn_Pnl_Right_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseDown
         Try
-            Me.Btn_Pnl_Right.BackgroundImage = MenuPlsBtnImg(1)
+            Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(1)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Btn_Pnl_Right_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseUp
         Try
-            Me.Btn_Pnl_Right.BackgroundImage = MenuPlsBtnImg(0)
+            Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(0)
         Catch ex As Exception
         End Try
     End Sub
@@ -285,14 +285,14 @@ Partial Public Class MainFrmm
 
     Private Sub Btn_Pnl_Up_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseDown
         Try
-            Me.Btn_Pnl_Up.BackgroundImage = UpBtnImg(1)
+            Me.Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(1)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Btn_Pnl_Up_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseUp
         Try
-            Me.Btn_Pnl_Up.BackgroundImage = UpBtnImg(0)
+            Me.Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(0)
         Catch ex As Exception
         End Try
     End Sub
@@ -313,14 +313,14 @@ Partial Public Class MainFrmm
             ' DevLedSts(14) takes precedence over DevLedSts(12). Images 5 (pressed) and 4
             ' (released) are used whenever it is nonzero, whatever the other LED shows.
             If BtnLedONIx_Asy <> 0 Then
-                Me.Btn_Pnl_MC.BackgroundImage = MCBBtnImg(5)
+                Me.Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(5)
             Else
                 ' With DevLedSts(14) at zero, this falls back to the same off/on pattern as the
                 ' other LED buttons: 1 pressed unlit, 3 pressed lit.
                 If BtnLedONIx = 0 Then
-                    Me.Btn_Pnl_MC.BackgroundImage = MCBBtnImg(1)
+                    Me.Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(1)
                 Else
-                    Me.Btn_Pnl_MC.BackgroundImage = MCBBtnImg(3)
+                    Me.Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(3)
                 End If
 
             End If
@@ -341,12 +341,12 @@ Partial Public Class MainFrmm
             BtnLedONIx_Asy = DevLedSts(14)
 
             If BtnLedONIx_Asy <> 0 Then
-                Me.Btn_Pnl_MC.BackgroundImage = MCBBtnImg(4)
+                Me.Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(4)
             Else
                 If BtnLedONIx = 0 Then
-                    Me.Btn_Pnl_MC.BackgroundImage = MCBBtnImg(0)
+                    Me.Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(0)
                 Else
-                    Me.Btn_Pnl_MC.BackgroundImage = MCBBtnImg(2)
+                    Me.Btn_Pnl_MC.BackgroundImage = MyBtnImg.MCBBtnImg(2)
                 End If
 
             End If
@@ -368,9 +368,9 @@ Partial Public Class MainFrmm
             ' The pressed image is 1 with the LED off and 3 with it on; MouseUp uses 0 and 2 for
             ' the same states. The LED is read at the moment of the mouse event.
             If BtnLedONIx = 0 Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(1)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(1)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(3)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -384,9 +384,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(7)
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(0)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(0)
             Else
-                Btn_Pnl_GC.BackgroundImage = GCBBtnImg(2)
+                Btn_Pnl_GC.BackgroundImage = MyBtnImg.GCBBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -404,9 +404,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(8)
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(1)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(1)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(3)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -420,9 +420,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(8)
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(0)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(0)
             Else
-                Btn_Pnl_Test.BackgroundImage = TestBtnImg(2)
+                Btn_Pnl_Test.BackgroundImage = MyBtnImg.TestBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -440,9 +440,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(10)
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(1)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(1)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(3)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -456,9 +456,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(10)
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(0)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(0)
             Else
-                Btn_Pnl_Auto.BackgroundImage = AutoBtnImg(2)
+                Btn_Pnl_Auto.BackgroundImage = MyBtnImg.AutoBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -477,9 +477,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(11)
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(1)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(1)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(3)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -494,9 +494,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(11)
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(0)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(0)
             Else
-                Btn_Pnl_Stop.BackgroundImage = StopBtnImg(2)
+                Btn_Pnl_Stop.BackgroundImage = MyBtnImg.StopBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -514,9 +514,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(9) ' The index 9 is index of LED in tasks.vb
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(1)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(1)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(3)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -530,9 +530,9 @@ Partial Public Class MainFrmm
             BtnLedONIx = DevLedSts(9) ' The index 9 is index of LED in tasks.vb
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(0)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(0)
             Else
-                Btn_Pnl_Run.BackgroundImage = RunBtnImg(2)
+                Btn_Pnl_Run.BackgroundImage = MyBtnImg.RunBtnImg(2)
             End If
         Catch ex As Exception
         End Try
@@ -551,9 +551,9 @@ Partial Public Class MainFrmm
             'May be two LEDs i.e Blink for alarms and Blink for ChrgFill
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(1)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(1)
             Else
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(3)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(3)
             End If
         Catch ex As Exception
         End Try
@@ -567,9 +567,9 @@ Partial Public Class MainFrmm
             'May be two LEDs i.e Blink for alarms and Blink for ChrgFill
 
             If BtnLedONIx = 0 Then
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(0)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(0)
             Else
-                Btn_Pnl_Man.BackgroundImage = ManBtnImg(2)
+                Btn_Pnl_Man.BackgroundImage = MyBtnImg.ManBtnImg(2)
             End If
 
         Catch ex As Exception

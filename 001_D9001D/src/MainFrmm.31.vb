@@ -980,13 +980,6 @@ Partial Public Class MainFrmm
 
     End Sub
 
-    Private Sub TrckBr_Cnfg_IdlSpd_Tmr_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Cnfg_IdlSpd_Tmr.Scroll
-
-        If AllEvntEnb = True Then
-            NumUpDwn_Cnfg_IdlSpd_Tmr.Value = TrckBr_Cnfg_IdlSpd_Tmr.Value
-        End If
-
-    End Sub
 #End Region 'Idle Speed Timer
 
 

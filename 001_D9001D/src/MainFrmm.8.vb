@@ -20,52 +20,40 @@ Partial Public Class MainFrmm
             ' control is changed.
             rtn = UnLockDevCnfgRdPassWord()
             If rtn = 1 Then
-                With MBVariable
                     ' The bus address at offset 0 is read for both ConTyp 0 and 1.
-                    .SetMBVars(ADRS, 0)
-                    rtn = .Glb_ReadHoldingRegister()
-                End With
+                    MBVariable.SetMBVars(ADRS, 0)
+                    rtn = MBVariable.Glb_ReadHoldingRegister()
                 If rtn = 1 Then
                     NumUpDwn_Cnfg_ModBusAdr.Value = MBVariable.MBRdRegBuf(0)
                 End If
                 ' ConTyp 0 reads the serial settings, ConTyp 1 the Ethernet ones; any other value
                 ' reads only the bus address.
                 If ConTyp = 0 Then
-                    With MBVariable
-                        .SetMBVars(ADRS, 1)
-                        rtn = .Glb_ReadHoldingRegister()
-                    End With
+                        MBVariable.SetMBVars(ADRS, 1)
+                        rtn = MBVariable.Glb_ReadHoldingRegister()
                     If rtn = 1 Then
                         SetCmbBxIndex(CmbBx_Cnfg_Rs485_Baud, MBVariable.MBRdRegBuf(0))
                     End If
-                    With MBVariable
                         ' Offset 3 holds both enable flags: 7 is tested here and 8 for Ethernet.
-                        .SetMBVars(ADRS, 3)
-                        rtn = .Glb_ReadHoldingRegister()
-                    End With
+                        MBVariable.SetMBVars(ADRS, 3)
+                        rtn = MBVariable.Glb_ReadHoldingRegister()
                     If rtn = 1 Then
                         ChckBx_Cnfg_Rs485Enb.Checked = ChckBitOnValue(MBVariable.MBRdRegBuf(0), 7)
                     End If
                 Else
                     If ConTyp = 1 Then
-                        With MBVariable
-                            .SetMBVars(ADRS, 2)
-                            rtn = .Glb_ReadHoldingRegister()
-                        End With
+                            MBVariable.SetMBVars(ADRS, 2)
+                            rtn = MBVariable.Glb_ReadHoldingRegister()
                         If rtn = 1 Then
                             SetNumUpDwnValue(NumUpDwn_Cnfg_ModBusTcpPort, MBVariable.MBRdRegBuf(0))
                         End If
-                        With MBVariable
-                            .SetMBVars(ADRS, 3)
-                            rtn = .Glb_ReadHoldingRegister()
-                        End With
+                            MBVariable.SetMBVars(ADRS, 3)
+                            rtn = MBVariable.Glb_ReadHoldingRegister()
                         If rtn = 1 Then
                             ChckBx_Cnfg_EthrntEnb.Checked = ChckBitOnValue(MBVariable.MBRdRegBuf(0), 8)
                         End If
-                        With MBVariable
-                            .SetMBVars(ADRS, 4)
-                            rtn = .Glb_ReadHoldingRegister()
-                        End With
+                            MBVariable.SetMBVars(ADRS, 4)
+                            rtn = MBVariable.Glb_ReadHoldingRegister()
                         ' Each register carries two octets, low byte first. Example: &H0AC0 gives
                         ' octet 1 = &HC0 (192) and octet 2 = &H0A (10). Twelve registers cover the
                         ' IP address, gateway, mask and three user addresses, two registers each.
@@ -227,7 +215,7 @@ Partial Public Class MainFrmm
         End While
         DelayTimer.Enabled = False
     End Sub
-    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DelayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelayTimer.Tick
         DelayCount -= 1
         ' The loop above exits at 0, so the timer is also turned off here once the count goes
         ' below 0.
@@ -236,7 +224,7 @@ Partial Public Class MainFrmm
         End If
 
     End Sub
-    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PollingTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollingTimer.Tick
         Dim REadDataRet As Byte
 
         If bool_ScadaDataCancel Then

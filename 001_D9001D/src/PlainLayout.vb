@@ -137,6 +137,37 @@ Public Module PlainLayout
         Return all
     End Function
 
+    ''' <summary>
+    ''' The tree nodes a window's RefreshTrVwScd and RefreshTrVwCnfg index: a scada root a page of the
+    ''' scada tab control, and a configuration group a tab control with the number of children its cases
+    ''' name, a child a page of the group's tab control.
+    ''' </summary>
+    Public Sub AddTreeNodes(ByVal scdTree As TreeView, ByVal scdPages As TabControl, ByVal cnfgTree As TreeView, ByVal groups() As TabControl, ByVal childCounts() As Integer)
+        For k As Integer = 0 To scdPages.TabPages.Count - 1
+            scdTree.Nodes.Add("TrVwNd_Scd" & k, scdPages.TabPages(k).Text)
+        Next
+        For k As Integer = 0 To groups.Length - 1
+            Dim group As TreeNode = cnfgTree.Nodes.Add("TrVwNd_Cnfg" & k, groups(k).Name)
+            For j As Integer = 0 To childCounts(k) - 1
+                group.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < groups(k).TabPages.Count, groups(k).TabPages(j).Text, group.Name & "_" & j))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Gives each combo box whose name begins with a key as many items as the key's count, numbered
+    ''' from 0 (the index the device stores).
+    ''' </summary>
+    Public Sub AddNumberedItems(ByVal frm As Form, ByVal counts As Dictionary(Of String, Integer))
+        For Each box As ComboBox In NestedControls(frm).OfType(Of ComboBox)()
+            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
+                For n As Integer = 0 To count.Value - 1
+                    box.Items.Add(CStr(n))
+                Next
+            Next
+        Next
+    End Sub
+
     Private Function PartLength(ByVal name As String) As Integer
         Return name.Length - name.IndexOf("_"c) - 1
     End Function
@@ -161,6 +192,25 @@ End Module
 Partial Class MainFrmm
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The combo boxes its code indexes and nothing fills, as MainFrm_D700MK2's same boxes.
+        AddNumberedItems(Me, New Dictionary(Of String, Integer) From {
+            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
+            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
+            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
+            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
+            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
+            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4},
+            {"CmbBx_Cnfg_Smpl_DigIN", 4}, {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}})
+        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)().Where(Function(b) b.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT"))
+            For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
+                box.Items.AddRange(list)
+            Next
+        Next
+        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
+        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 8, 10})
     End Sub
 End Class
 
