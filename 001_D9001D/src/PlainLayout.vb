@@ -211,6 +211,10 @@ Partial Class MainFrmm
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 8, 10})
+        ' The weekly scheduler's lists hold the 24 hours of the day (its code indexes items 0 to 23).
+        For Each DayLBx As CheckedListBox In NestedControls(Me).OfType(Of CheckedListBox)().Where(Function(b) b.Name.StartsWith("ChckdLBx_Cnfg_WklySch_"))
+            DayLBx.Items.AddRange(Enumerable.Range(0, 24).Select(Function(Hr) String.Format("{0:00}:00", Hr)).ToArray())
+        Next
     End Sub
 End Class
 
