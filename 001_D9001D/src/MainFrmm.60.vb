@@ -7,13 +7,6 @@ Partial Public Class MainFrmm
     Inherits System.Windows.Forms.Form
 
     ' Debug message switches of this window: off, so the Catch blocks that test them stay silent.
-    Private Const gblDebug As Boolean = False
-    Private Const SilentExcpFlg As Boolean = False
-    Private Const MsgEnable As Boolean = False
-    Private Const LogFileStatus As Boolean = False
-    Private Const _DBG_SHOW_EXCEPTION As Boolean = False
-    Private Const MBExcptnActive As Boolean = False
-    Private Const debugBln As Boolean = False
     Private Const SysErrPopup As Boolean = False
     Private Const PrgDebug As Boolean = False
     Private Const dbgMsgEnb As Boolean = False
@@ -49,8 +42,6 @@ Partial Public Class MainFrmm
         D5 = 2
     End Enum
 
-    ' Rows of a sender's curve (SndUsr_Define's first bound).
-    Private Const cParmVal As Integer = 16
 
 
     ' Event log read: pages of records, registers a record.
@@ -58,32 +49,6 @@ Partial Public Class MainFrmm
         EvntPgNo = 7
         EvntBlcng = 32
     End Enum
-
-    ' Register addresses of the language pages and the flash status, under the names this window uses.
-    Private Enum MBStartAddress
-        LngRead = MBVariable.BaseAddrLng
-        LngWrite = MBVariable.BaseAddrLng
-        LanguageSlavePageSelect = MBVariable.PageSelect
-        ResetRegister = MBVariable.IP_FLASH_Out_ADDR
-        SingleBitIAP_Reg = MBVariable.IAPSectorConfirm
-    End Enum
-
-    Private Enum MBCoilQntty
-        SingleCoil = 1
-    End Enum
-
-    Private Enum MBRegQntty
-        SingleReg = 1
-    End Enum
-
-    ' The language menu's requests, at HandleRequest's case numbers.
-    Private Class ModbusTCP
-        Public Enum ModbusTCPRequestType
-            LngReadFromDevice = 14
-            WriteLngToFile = 15
-            UploadLng = 16
-        End Enum
-    End Class
 
     ' DeviceType values: 1 the twelve-input model, 2 the eight-input model.
     Private Class ConfigEnumrtr
@@ -195,10 +160,6 @@ Partial Public Class MainFrmm
         VoltPulseMin = 95
         VoltPulseMax = 96
         VoltPulseDelay = 97
-    End Enum
-    Private Enum CDeviceType
-        DEV_D700MK2LTCI_XXX = 1
-        DEV_D700MK2GTCI_XXX = 2
     End Enum
 
     Dim passForm As New PassFrm
