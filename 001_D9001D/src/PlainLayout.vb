@@ -298,6 +298,16 @@ End Module
 Partial Class MainFrmm
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The combo boxes its code indexes and nothing fills, as MainFrm_D700MK2's same boxes.
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2)
+        AddNumberedItems(Me, Counts)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg,
+                     TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 8, 10})
+        AddHourItems(Me)
     End Sub
 End Class
 
