@@ -6,45 +6,84 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowD700MK2Tests
 
+    ' The program block's mark at register 128 and its web refresh period (SRegParam 12) at 158.
+    Private ReadOnly ConfigValues() As String = {"128=43690", "158=7"}
+
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_D700MK2))
         RunOn(55042, values, job)
     End Sub
 
+    ''' <summary>Clicks a button of a page not shown (PerformClick needs it on screen).</summary>
+    Private Shared Sub Click(ByVal btn As Control)
+        Assert.True(btn.Enabled)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btn, {EventArgs.Empty})
+    End Sub
+
     <Fact>
-    Public Sub OpensFromTheConnectionWindow_AndShowsTheRegistersOnItsOwnTimer()
-        ' Genset L1-N voltage 230.5 V (&H2806).
-        Run({"10246=2305"},
+    Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
+        ' Genset L1-N voltage 230.5 V (&H2806), genset frequency 50.0 Hz (&H2863), 1234 genset runs (&H2978).
+        Run({"10246=2305", "10339=500", "10616=1234"},
             Sub(frm)
                 WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.5")
                 Assert.Equal("230.5", frm.Lbl_Gen_Val_V_L1N.Text)
+                Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
+                Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                 Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
+                ' The configuration tree's generator voltage node shows its page (the password asked is refused).
+                Answering("", Sub() frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(4))
+                Assert.Equal(4, frm.TbCntrl_GensCnfg.SelectedIndex)
             End Sub)
     End Sub
 
-    ' The program block's mark at register 128 and its web refresh period (SRegParam 12) at 158.
-    Private ReadOnly ConfigValues() As String = {"128=43690", "158=7"}
-
     <Fact>
-    Public Sub ReadsTheConfigurationFromTheDevice()
+    Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
         Run(ConfigValues,
             Sub(frm)
-                Press(frm.Btn_RdFrmDev)
+                Assert.Equal("", Press(frm.Btn_RdFrmDev))
                 Assert.Equal(7D, frm.NumUpDwn_Cnfg_WebRfrsh.Value)
+                frm.NumUpDwn_Cnfg_WebRfrsh.Value = 4
+                Assert.Equal("", Press(frm.Btn_WrToDev))
+                frm.PollingTimer.Stop()
+                Assert.Equal(4US, Register(158))
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub SavesToAPrmFile_AndReadsItBack()
+    Public Sub SavesToAPrmFile_OpensItAgainOnlineAndOffline()
         Dim file As String = DialogFile("D700MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
-        Run(ConfigValues,
-            Sub(frm)
-                Press(frm.Btn_RdFrmDev)
-                Press(frm.Btn_WrToFile, file)
-                Assert.True(IO.File.Exists(file))
-                Assert.Equal(MainControlModule.languageDict("ReadOK!"), Press(frm.Btn_RdFrmFile, file))
-            End Sub)
-        IO.File.Delete(file)
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(55042, port, ValuesFile(ConfigValues))
+        Try
+            Dim frm As MainFrm_D700MK2 = Connect(Of MainFrm_D700MK2)(port, conn)
+            Press(frm.Btn_RdFrmDev)
+            Press(frm.Btn_WrToFile, file)
+            Assert.True(IO.File.Exists(file))
+            frm.NumUpDwn_Cnfg_WebRfrsh.Value = 3
+            Assert.Equal(MainControlModule.languageDict("ReadOK!"), Press(frm.Btn_RdFrmFile, file))
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_WebRfrsh.Value)
+            ' A file whose checksum does not fit its words is refused and the page keeps its values.
+            Dim bad As String = DialogFile("D700MK2Bad_" & Guid.NewGuid().ToString("N") & ".prm")
+            Dim bytes() As Byte = IO.File.ReadAllBytes(file)
+            bytes(40) = bytes(40) Xor CByte(1)
+            IO.File.WriteAllBytes(bad, bytes)
+            frm.NumUpDwn_Cnfg_WebRfrsh.Value = 3
+            Assert.Equal(MainControlModule.languageDict("Fileiswrongorcorrupt!"), Press(frm.Btn_RdFrmFile, bad))
+            IO.File.Delete(bad)
+            Assert.Equal(3D, frm.NumUpDwn_Cnfg_WebRfrsh.Value)
+            Disconnect(frm, conn)
+
+            Answering(file, Sub() conn.btn_Return.PerformClick())
+            frm = Application.OpenForms.OfType(Of MainFrm_D700MK2)().First()
+            Assert.Equal(7D, frm.NumUpDwn_Cnfg_WebRfrsh.Value)
+            Assert.True(frm.Btn_WrToFile.Enabled)
+            frm.Dispose()
+            conn.Dispose()
+        Finally
+            device.Kill()
+            IO.File.Delete(file)
+        End Try
     End Sub
 
     <Fact>
@@ -54,6 +93,256 @@ Public Class WindowD700MK2Tests
                 Press(frm.Btn_Pnl_Down)
                 frm.PollingTimer.Stop()
                 Assert.Equal(&H400US, Register(8193))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
+        ' The first record of each 64-record page the window reads from &HC00: code &H800.
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                Dim powerOn As DataGridViewRow = rows.First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                Dim csv As String = DialogFile("d700mk2_" & Guid.NewGuid().ToString("N") & ".csv")
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                Dim text As String = File.ReadAllText(csv)
+                File.Delete(csv)
+                Assert.Contains("""" & CStr(powerOn.Cells("DtGrd_Col_EventNo").Value) & """;""POWER_ON"";", text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AreResetAndSetOnTheDevice()
+        Run({},
+            Sub(frm)
+                Answering("", Sub()
+                                  Click(frm.Btn_Rst_GenkW)
+                                  WaitUntil(Function() Not frm.RequestPending)
+                              End Sub)
+                Answering("1234", Sub()
+                                      Click(frm.Btn_SetMainsTotalKWh)
+                                      WaitUntil(Function() Not frm.RequestPending)
+                                  End Sub)
+                frm.PollingTimer.Stop()
+                Assert.Equal(64US, Register(&H2004))
+                Assert.Equal(&HAAAAUS, Register(&H2013))
+                Assert.Equal(1234US, Register(&HC00))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyScheduler_DayAllOnAndAllOffSwitchTheDaysHours()
+        Run({},
+            Sub(frm)
+                Click(frm.Btn_Schdl_MonAllOn)
+                Assert.Equal(24, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+                Click(frm.Btn_Schdl_MonAllOff)
+                Assert.Equal(0, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedItems.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SenderCurve_TheEditorOpensOnThePressedSendersPage()
+        Run({},
+            Sub(frm)
+                Dim page As Integer = -1
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          For Each editor As SenderChart_Glb In Application.OpenForms.OfType(Of SenderChart_Glb)().Where(Function(f) f.Visible).ToList()
+                                              page = editor.getSenderPgIdx
+                                              editor.Close()
+                                          Next
+                                      End Sub
+                look.Start()
+                Click(frm.Btn_GrphEdit_Snd2)
+                look.Stop()
+                Assert.Equal(1, page)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
+        Dim upload As String = DialogFile("d700mk2_upload.lang")
+        Dim saved As String = DialogFile("d700mk2_saved.lang")
+        File.Delete(saved)
+        Run({},
+            Sub(frm)
+                ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum.
+                Using w As New BinaryWriter(File.Create(upload))
+                    Dim sum As UInteger = 0
+                    For i = 0 To 16386
+                        Dim word As UShort = If(i < 3, MBVariable.PrmTypInfo(i), CUShort(((i - 3) \ 2048) * 4096 + (i - 3) Mod 2048))
+                        w.Write(word)
+                        sum += word
+                    Next
+                    w.Write(sum)
+                End Using
+                ' The language menu lists the program's languages to choose from.
+                Dim languages As String() = Nothing
+                Dim look As New Timer With {.Interval = 300}
+                AddHandler look.Tick, Sub()
+                                          For Each f As LanguageForm In Application.OpenForms.OfType(Of LanguageForm)().Where(Function(x) x.Visible).ToList()
+                                              languages = f.cmbBx_LngSelect.Items.Cast(Of String)().ToArray()
+                                              f.Close()
+                                          Next
+                                      End Sub
+                look.Start()
+                frm.LanguageToolStripMenuItem.PerformClick()
+                look.Stop()
+                Assert.Contains("ENGLISH", languages)
+                Press(frm.UploadLanguageToolStripMenuItem, upload)
+                Press(frm.ReadLanguageToolStripMenuItem)
+                Press(frm.WriteLngToFileToolStripMenuItem, saved)
+            End Sub)
+        ' The stand-in keeps the last page written in its language window, so every page read back is page 7.
+        Dim back() As Byte = File.ReadAllBytes(saved)
+        Assert.Equal(32778, back.Length)
+        Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
+    End Sub
+
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({},
+            Sub(frm)
+                frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                frm.PollingTimer.Stop()
+                Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
+        ' The window opens with no scale chosen (index 0): the first Up sets the lowest one.
+        Run({},
+            Sub(frm)
+                Click(frm.Btn_Scope_Graph_Scl_Up)
+                Click(frm.Btn_THD_Graph_Scl_Up)
+                Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                Click(frm.Btn_Scope_Graph_Scl_Up)
+                Click(frm.Btn_THD_Graph_Scl_Up)
+                Assert.Equal(-2048.0, frm.ScopeChart.ChartAreas(0).AxisY.Minimum)
+                Assert.Equal(20.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+                For k As Integer = 1 To 10
+                    Click(frm.Btn_Scope_Graph_Scl_Dwn)
+                    Click(frm.Btn_THD_Graph_Scl_Dwn)
+                Next
+                Assert.Equal(1024.0, frm.ScopeChart.ChartAreas(0).AxisY.Maximum)
+                Assert.Equal(10.0, frm.THDChart.ChartAreas(0).AxisY.Maximum)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserOutput_SwitchesThroughTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_UserOutputs_1)
+                frm.PollingTimer.Stop()
+                Assert.Equal(1US, Register(8201))
+                ' Its label shows the name the user gave the output.
+                Dim name As String = Global.My.Settings.UserRelay1
+                Global.My.Settings.UserRelay1 = "Pump"
+                Click(frm.lbl_UserOutputs_1)
+                Global.My.Settings.UserRelay1 = name
+                Assert.Equal("Pump", frm.lbl_UserOutputs_1.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModeMenu_AWrongPasswordIsRefused_BootModeOnlyOverUsb()
+        Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
+        Global.My.Settings.UsrSt_PassEnb = True
+        Try
+            Run({},
+                Sub(frm)
+                    Answering("not-the-password", Sub() frm.DisableTlStrpMnItm.PerformClick())
+                    Assert.False(frm.DisableTlStrpMnItm.Checked)
+                    Assert.True(Global.My.Settings.UsrSt_PassEnb)
+                    Assert.False(frm.BtMdTlStrpMnItm.Enabled)
+                End Sub)
+        Finally
+            Global.My.Settings.UsrSt_PassEnb = setting
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheAboutBox_ExitClosesTheWindows()
+        Run({},
+            Sub(frm)
+                Dim shown As Boolean = False
+                Dim close As New Timer With {.Interval = 200}
+                AddHandler close.Tick, Sub()
+                                           For Each about As AboutFrm In Application.OpenForms.OfType(Of AboutFrm)().Where(Function(f) f.Visible).ToList()
+                                               shown = True
+                                               about.Btn_About_OK.PerformClick()
+                                           Next
+                                       End Sub
+                close.Start()
+                frm.AboutToolStripMenuItem.PerformClick()
+                close.Stop()
+                Assert.True(shown)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Assert.True(frm.IsDisposed)
+                Assert.False(AllLoopEnable)
+                frm.PollingTimer.Stop()
+                AllLoopEnable = True
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
+        Dim picture As String = DialogFile("d700mk2_logo.png")
+        Using bmp As New Bitmap(128, 64)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
+            End Using
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Run({},
+            Sub(frm)
+                Dim look As New Timer With {.Interval = 200}
+                AddHandler look.Tick, Sub()
+                                          Dim logo As frmLogo = Application.OpenForms.OfType(Of frmLogo)().FirstOrDefault(Function(f) f.Visible)
+                                          If logo IsNot Nothing Then
+                                              look.Stop()
+                                              logo.LoadLogoImage(picture)   ' what Open does with the picked file
+                                              logo.Btn_Logo_OK.PerformClick()
+                                          End If
+                                      End Sub
+                look.Start()
+                frm.UploadLogoToolStripMenuItem.PerformClick()
+                look.Stop()
+                Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EngineRunHours_ANumberIsWritten_OtherTextRefused()
+        Run({},
+            Sub(frm)
+                Assert.Contains(languageDict("CntrsSetClearMsg4"), Press(frm.btn_EngineRunHours_write, "abc"))
+                Assert.Contains(languageDict("CntrsSetClearMsg1"), Press(frm.btn_EngineRunHours_write, "77"))
+                frm.PollingTimer.Stop()
+                Assert.Equal(77US, Register(&HC00))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportPowerFactor_UpAndDownStepTheSlider()
+        Run({},
+            Sub(frm)
+                Dim start As Integer = frm.TrckBr_ExpPowFactor.Value
+                Click(frm.Btn_ExpPowFactor_Up)
+                Assert.Equal(start + 1, frm.TrckBr_ExpPowFactor.Value)
+                Click(frm.Btn_ExpPowFactor_Down)
+                Click(frm.Btn_ExpPowFactor_Down)
+                Assert.Equal(start - 1, frm.TrckBr_ExpPowFactor.Value)
             End Sub)
     End Sub
 

@@ -529,8 +529,8 @@ Partial Public Class MainFrm_D700MK2
 
 #Region "Logo..."
     Private Sub UploadLogoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLogoToolStripMenuItem.Click
-        FrmLogo = New frmLogo()
-        FrmLogo.ShowDialog()
+        MBVariable.FrmLogo = New frmLogo()
+        MBVariable.FrmLogo.ShowDialog()
     End Sub
 #End Region
 

@@ -1574,7 +1574,32 @@ Partial Class MainFrm_D700MK2
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
         TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                                              TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
+        ' The configuration tab controls whose handlers select tree nodes by page hold their pages in the order the nodes name them.
+        Dim Owners() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}
+        Dim Orders()() As TabPage = {
+            New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
+            New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
+            New TabPage() {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg, TbPg_Snd4Cnfg, TbPg_Snd5Cnfg, TbPg_Snd6Cnfg, TbPg_Snd7Cnfg, TbPg_Snd8Cnfg},
+            New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
+            New TabPage() {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg},
+            New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi},
+            New TabPage() {TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput}}
+        For g As Integer = 0 To Owners.Length - 1
+            For k As Integer = 0 To Orders(g).Length - 1
+                If Orders(g)(k).Parent IsNot Nothing Then Orders(g)(k).Parent.Controls.Remove(Orders(g)(k))
+                Owners(g).TabPages.Insert(k, Orders(g)(k))
+            Next
+        Next
         CrtTrVwNodes()
+        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
+        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
+                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
+            For Hr As Integer = 0 To 23
+                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
+            Next
+        Next
     End Sub
 
     ''' <summary>
