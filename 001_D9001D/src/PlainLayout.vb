@@ -687,84 +687,27 @@ End Class
 Partial Class MainFrm_D700MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        AddComboItems()
+        ' Its earth current alarm level and modem connection type hold two items each.
+        Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
+        AddNumberedItems(Me, Counts)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
-        TbCntrl_AllViewScd.TabPages.AddRange({TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                                             TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd})
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
-        TbCntrl1_Main.TabPages.AddRange({TbPg_ScadaMain, TbPg_ConfigMain})
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' The configuration tab controls whose handlers select tree nodes by page hold their pages in the order the nodes name them.
-        Dim Owners() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}
-        Dim Orders()() As TabPage = {
-            New TabPage() {TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog},
-            New TabPage() {TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker},
-            New TabPage() {TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg, TbPg_Snd4Cnfg, TbPg_Snd5Cnfg, TbPg_Snd6Cnfg, TbPg_Snd7Cnfg, TbPg_Snd8Cnfg},
-            New TabPage() {TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg},
-            New TabPage() {TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg},
-            New TabPage() {TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi},
-            New TabPage() {TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput}}
-        For g As Integer = 0 To Owners.Length - 1
-            For k As Integer = 0 To Orders(g).Length - 1
-                If Orders(g)(k).Parent IsNot Nothing Then Orders(g)(k).Parent.Controls.Remove(Orders(g)(k))
-                Owners(g).TabPages.Insert(k, Orders(g)(k))
-            Next
-        Next
-        CrtTrVwNodes()
-        ' The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).
-        For Each DayLBx As CheckedListBox In {ChckdLBx_Cnfg_WklySch_Mon, ChckdLBx_Cnfg_WklySch_Tue, ChckdLBx_Cnfg_WklySch_Wed, ChckdLBx_Cnfg_WklySch_Thu,
-                                              ChckdLBx_Cnfg_WklySch_Fri, ChckdLBx_Cnfg_WklySch_Sat, ChckdLBx_Cnfg_WklySch_Sun}
-            For Hr As Integer = 0 To 23
-                DayLBx.Items.Add(String.Format("{0:00}:00", Hr))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Builds the tree nodes: a scada root a page of TbCntrl_AllViewScd, and the nine configuration
-    ''' groups with the number of children RefreshTrVwCnfg's cases name, one a page of the group's tab control.
-    ''' </summary>
-    Private Sub CrtTrVwNodes()
-        Dim k, j As Integer
-        For k = 0 To TbCntrl_AllViewScd.TabPages.Count - 1
-            TrVw_MainScd.Nodes.Add("TrVwNd_Scd" & k, TbCntrl_AllViewScd.TabPages(k).Text)
-        Next
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}
-        Dim GrpNdNum() As Integer = {8, 10, 6, 12, 8, 6, 4, 8, 10}
-        For k = 0 To GrpTbCntrl.Length - 1
-            Dim GrpNd As TreeNode = TrVw_MainConfig.Nodes.Add("TrVwNd_Cnfg" & k, GrpTbCntrl(k).Name)
-            For j = 0 To GrpNdNum(k) - 1
-                GrpNd.Nodes.Add("TrVwNd_Cnfg" & k & "_" & j, If(j < GrpTbCntrl(k).TabPages.Count, GrpTbCntrl(k).TabPages(j).Text, GrpNd.Name & "_" & j))
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The items of the combo boxes that no code of the window fills, numbered from 0 (the index the
-    ''' device stores), as many as MainFrm_D500's same boxes hold (the same bit fields), and the two values
-    ''' of the earth current alarm level and of the modem connection type.
-    ''' </summary>
-    Private Sub AddComboItems()
-        Dim counts As New Dictionary(Of String, Integer) From {
-            {"CmbBx_Cnfg_GDefDsply", 5}, {"CmbBx_Cnfg_Gens_ConTyp", 8}, {"CmbBx_Cnfg_Mains_ConTyp", 8}, {"CmbBx_Cnfg_GnOvrCurAct", 2},
-            {"CmbBx_Cnfg_GnUnBlAct", 4}, {"CmbBx_Cnfg_GnUnBlCurAct", 4}, {"CmbBx_Cnfg_HAir_J1939_AlrmL", 2}, {"CmbBx_Cnfg_LCol_J1939_AlrmL", 2},
-            {"CmbBx_Cnfg_Lng", 2}, {"CmbBx_Cnfg_MdExrDay", 7}, {"CmbBx_Cnfg_MdExrPrd", 2}, {"CmbBx_Cnfg_MdExrWk", 4}, {"CmbBx_Cnfg_MdmSlct", 6},
-            {"CmbBx_Cnfg_MdmBaud", 6}, {"CmbBx_Cnfg_Rs485_Baud", 1}, {"CmbBx_Cnfg_Srvc", 4}, {"CmbBx_FuelCntType", 2}, {"CmbBx_FuelVolumeUnit", 2},
-            {"CmbBx_GensetCBAuxAlarmLevel", 2}, {"CmbBx_MainsCBAuxAlarmLevel", 2}, {"CmbBx_LosSgnl_AlrmLvl", 1}, {"CmbBx_PolNum_Rpm", 1},
-            {"CmbBx_Cnfg_GnEarthCurAlmLvl", 2}, {"CmbBx_Cnfg_MdmConnectionType", 2},
-            {"CmbBx_Cnfg_Fnc_DigIN", 128}, {"CmbBx_Cnfg_Ltch_DigIN", 2}, {"CmbBx_Cnfg_Alrm_DigIN", 4}, {"CmbBx_Cnfg_Smpl_DigIN", 4},
-            {"CmbBx_Cnfg_Cntc_DigIN", 2}, {"CmbBx_Cnfg_Swtc_DigIN", 2}, {"CmbBx_Cnfg_IDly_DigIN", 4}}
-        For Each box As ComboBox In NestedControls(Me).OfType(Of ComboBox)()
-            For Each count As KeyValuePair(Of String, Integer) In counts.Where(Function(c) box.Name.StartsWith(c.Key))
-                For n As Integer = 0 To count.Value - 1
-                    box.Items.Add(CStr(n))
-                Next
-            Next
-            If box.Name.StartsWith("CmbBx_Cnfg_Fnc_DigOUT") Then
-                For Each list As String() In {ModBusRam.DigOUTDefStr, ModBusRam.DigOUTShtDwnDefStr, ModBusRam.DigOUTLdDmpDefStr, ModBusRam.DigOUTWarnDefStr}
-                    box.Items.AddRange(list)
-                Next
-            End If
-        Next
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg, TbPg_Snd4Cnfg, TbPg_Snd5Cnfg, TbPg_Snd6Cnfg, TbPg_Snd7Cnfg, TbPg_Snd8Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi)
+        PutPagesFirst(TbCntrl_Synchronization, TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput)
+        ' A scada root a page of TbCntrl_AllViewScd, and the nine configuration groups with the number of children RefreshTrVwCnfg's cases name.
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg,
+                     TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 8, 10})
+        AddHourItems(Me)
     End Sub
 End Class
 
