@@ -1078,6 +1078,8 @@ Module Module_DKM_411
         kWhSgn = 37
         kVArSgn = 38
         LLVlt = 39
+        Freq = 40
+        Energy_Consumed_8Digit = 41
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes

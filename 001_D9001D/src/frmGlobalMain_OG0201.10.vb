@@ -88,9 +88,9 @@ Partial Public Class frmGlobalMain_OG0201
 
         Catch ex As Exception
             ' Any exception ends the whole method. Controls after the failing field keep whatever
-            ' they showed before, and nothing is reported unless bolDebug is set. A bad value can
+            ' they showed before, and nothing is reported unless EXCEPTION_MSG_PERMISSION is set. A bad value can
             ' therefore leave a page partly from this group and partly from the last one.
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_NegSeqOverCurr()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_NegSeqOverCurr()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -121,7 +121,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown78.Value = intValue
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_BrokenCond()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_BrokenCond()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -199,7 +199,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown93.Value = intValue / 100D
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_EarthFault()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_EarthFault()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -233,7 +233,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown117.Value = intValue / 100D
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_CircuitBrFail()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_CircuitBrFail()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -278,7 +278,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown126.Value = intValue
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_AutoReclose()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_AutoReclose()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -419,7 +419,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown262.Value = intValue / 100
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_ColdLoadPickup()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_ColdLoadPickup()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -454,7 +454,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown183.Value = intValue / 10D
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_CircuitBrFail()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_CircuitBrFail()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -541,7 +541,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown272.Value = intValue / 100D
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_UnderFrequency()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_UnderFrequency()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -576,7 +576,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown208.Value = intValue
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/ThermalOverload()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/ThermalOverload()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -682,7 +682,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumericUpDown225.Value = intValue / 100D
 
         Catch ex As Exception
-            If bolDebug Then MessageBox.Show("frmGlobalMain_OG0201/VoltageProtection()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/VoltageProtection()" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

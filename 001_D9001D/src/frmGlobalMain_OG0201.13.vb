@@ -15,7 +15,7 @@ Partial Public Class frmGlobalMain_OG0201
         ' Errors are not rethrown. An exception stops the copy at that setting and leaves the
         ' settings already written in place. One example is an index past the end of
         ' DK411_ConfigBuffer when paramGroupOffset is too large. The exception is reported only
-        ' when MsgDebug is set, so with MsgDebug off the caller carries on with a partly written
+        ' when EXCEPTION_MSG_PERMISSION is set, so with EXCEPTION_MSG_PERMISSION off the caller carries on with a partly written
         ' group.
         Try
             '/*----- Group1_X_Earth_fault_I0 -----*/
@@ -128,13 +128,13 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_Earth_fault_I0 -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_EarthFault()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_EarthFault()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
     ''' Copies this group's breaker failure settings into slots 2466 to 2472 plus paramGroupOffset.
     ''' Each slot is the table offset plus 2000. Errors are handled as in GetProcGUIComp_EarthFault:
-    ''' the copy stops at the failing setting, and the message appears only with MsgDebug set.
+    ''' the copy stops at the failing setting, and the message appears only with EXCEPTION_MSG_PERMISSION set.
     ''' </summary>
     Private Sub GetProcGUIComp_CircuitBrFail(ByVal paramGroupOffset As Int32)
         Try
@@ -174,7 +174,7 @@ Partial Public Class frmGlobalMain_OG0201
 
             '/*----- Group1_X_Circuit_Brk_Failure -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_CircuitBrFail()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_CircuitBrFail()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -232,7 +232,7 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_Auto_Reclose -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_AutoReclose()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_AutoReclose()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -411,7 +411,7 @@ Partial Public Class frmGlobalMain_OG0201
 
             '/*----- Group1_X_Cold_Load_Pickup -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_ColdLoadPickup()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_ColdLoadPickup()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -452,7 +452,7 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_Current_Trafo_Supervision -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_CurrentTrafoSuperVision()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_CurrentTrafoSuperVision()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -569,7 +569,7 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_Under_Frequency -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_UnderFrequency()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_UnderFrequency()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -609,7 +609,7 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_Thermal_Overload -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_ThermalOverload()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_ThermalOverload()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -644,7 +644,7 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_Neg_Seq_Over-Volt -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_NegSeqOverVolt()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_NegSeqOverVolt()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -788,7 +788,7 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_Voltage_Protection -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_VoltageProtection()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_VoltageProtection()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -820,7 +820,7 @@ Partial Public Class frmGlobalMain_OG0201
             DK411_ConfigBuffer(Task1_electronic + 1) = myDataColloction(1)
             '/*----- Group1_X_60FL_VT_Supervision -----*/
         Catch ex As Exception
-            If MsgDebug Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_60FL_VT_Supervision()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If EXCEPTION_MSG_PERMISSION Then MessageBox.Show("frmGlobalMain_OG0201/GetProcGUIComp_60FL_VT_Supervision()" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

@@ -74,8 +74,8 @@ Partial Public Class frmGlobalMain_OG0201
             Dgv_Events.DataSource = EventsDataSet.Tables(0)
 
         Catch ex As Exception
-            ' With LogError off, any failure ends the load with no message.
-            If LogError = True Then
+            ' With EXCEPTION_MSG_PERMISSION off, any failure ends the load with no message.
+            If EXCEPTION_MSG_PERMISSION = True Then
 
                 MessageBox.Show("frmGlobalMain_OG0201/LoadEvents()" & vbCrLf & ex.Message, _
                                 MsgBxPrgTitleStr, _
@@ -453,7 +453,7 @@ Partial Public Class frmGlobalMain_OG0201
 
         Catch ex As Exception
 
-            If LogError = True Then
+            If EXCEPTION_MSG_PERMISSION = True Then
 
                 MsgBox("Write_EventToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 

@@ -115,7 +115,7 @@ Partial Public Class frmGlobalMain_OG0201
         Dim retString As String = ""
 
         Select Case tmpType
-            Case MB411_CalcTypes.Volt
+            Case MB411_CalcTypes.VOLTt
                 tmpStr = "V" : prec = 0 : decimals = 0
                 ' Ratios up to 100 show tenths, e.g. 2305 becomes 230.5; up to 1000 the last digit
                 ' is dropped instead.
@@ -131,7 +131,7 @@ Partial Public Class frmGlobalMain_OG0201
                         decimals = 4 : prec = 3
                     End If
                 End If
-            Case MB411_CalcTypes.Ampere
+            Case MB411_CalcTypes.CURRNTt
                 tmpStr = "A" : prec = 0 : decimals = 0
                 If CurrTrfRatio < 101 Then
                     decimals = 1 : prec = 0
@@ -192,23 +192,23 @@ Partial Public Class frmGlobalMain_OG0201
                 tmpStr = " " : prec = 0 : decimals = 3
             Case MB411_CalcTypes.Energy_Consumed_8Digit
                 tmpStr = " " : prec = 0 : decimals = 6
-            Case MB411_CalcTypes.Hz
+            Case MB411_CalcTypes.FREQt
                 tmpStr = "Hz" : prec = 0 : decimals = 2
-            Case MB411_CalcTypes.Hr
+            Case MB411_CalcTypes.HOURt
                 tmpStr = "Hr" : prec = 0 : decimals = 1
-            Case MB411_CalcTypes.Temp
+            Case MB411_CalcTypes.TEMPt
                 tmpStr = "°C"
                 If UseFahrenheit <> 0 Then tmpStr = "°F"
                 prec = 0 : decimals = 1
-            Case MB411_CalcTypes.NoPowerMultip
+            Case MB411_CalcTypes.ONEDOTt
                 tmpStr = " " : prec = 0 : decimals = 1
-            Case MB411_CalcTypes.NoDecimal
+            Case MB411_CalcTypes.ONEDWt
                 tmpStr = " " : prec = 1 : decimals = 0
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.kWht
                 tmpStr = "kWh" : prec = 0 : decimals = 1
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 tmpStr = "kVArh" : prec = 0 : decimals = 1
-            Case MB411_CalcTypes.dbr
+            Case MB411_CalcTypes.RATEt
                 tmpStr = "%" : prec = 0 : decimals = 1
             Case Else
                 tmpStr = " " : prec = 0 : decimals = 0
@@ -299,7 +299,7 @@ Partial Public Class frmGlobalMain_OG0201
         Dim retString As String = ""
 
         Select Case Calc_DisplayTypes(indx)
-            Case MB411_CalcTypes.Volt
+            Case MB411_CalcTypes.VOLTt
                 tmpstr = "V"
                 prec = 0
                 decimals = 0
@@ -324,7 +324,7 @@ Partial Public Class frmGlobalMain_OG0201
                     End If
                 End If
 
-            Case MB411_CalcTypes.Ampere
+            Case MB411_CalcTypes.CURRNTt
                 tmpstr = "A"
                 prec = 0
                 decimals = 0
@@ -408,45 +408,45 @@ Partial Public Class frmGlobalMain_OG0201
                 prec = 1
                 decimals = 3
 
-            Case MB411_CalcTypes.Hz
+            Case MB411_CalcTypes.FREQt
                 tmpstr = "Hz"
                 prec = 0
                 decimals = 2
 
-            Case MB411_CalcTypes.Hr
+            Case MB411_CalcTypes.HOURt
                 tmpstr = "Hr"
                 prec = 0
                 decimals = 1
 
-            Case MB411_CalcTypes.Temp
+            Case MB411_CalcTypes.TEMPt
                 tmpstr = "°C"
                 If UseFahrenheit <> 0 Then tmpstr = "°F"
 
                 prec = 0
                 decimals = 1
 
-            Case MB411_CalcTypes.NoPowerMultip
+            Case MB411_CalcTypes.ONEDOTt
                 tmpstr = " "
                 prec = 0
                 decimals = 1
 
-            Case MB411_CalcTypes.NoDecimal
+            Case MB411_CalcTypes.ONEDWt
                 tmpstr = " "
                 prec = 1
                 decimals = 0
 
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.kWht
                 tmpstr = "kWh"
                 ' An integer with its last digit cut. Example: 12345 gives 1234kWh.
                 prec = 1
                 decimals = 0
 
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 tmpstr = "kVArh"
                 prec = 1
                 decimals = 0
 
-            Case MB411_CalcTypes.dbr
+            Case MB411_CalcTypes.RATEt
                 tmpstr = "%"
                 prec = 0
                 decimals = 1

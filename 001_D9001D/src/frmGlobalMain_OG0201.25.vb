@@ -522,10 +522,10 @@ Partial Public Class frmGlobalMain_OG0201
                 SetGrpBxLength(GroupBox34, 100)
             End If
         Catch ex As Exception
-            ' The exception is swallowed unless MBVariable.ShwMsgBxErr is set. In that case the
+            ' The exception is swallowed unless EXCEPTION_MSG_PERMISSION is set. In that case the
             ' form and method name are shown above ex.Message. Controls changed before the
             ' exception keep their new state, so a failure midway can leave a partial layout.
-            If MBVariable.ShwMsgBxErr Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompColdLoadA_GrpBx1_Fnc()" & ControlChars.NewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -555,7 +555,7 @@ Partial Public Class frmGlobalMain_OG0201
                 ComboBox86.Visible() = False
             End If
         Catch ex As Exception
-            If MBVariable.ShwMsgBxErr Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompColdLoadA_GrpBx2_Sta()" & ControlChars.NewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -787,9 +787,9 @@ Partial Public Class frmGlobalMain_OG0201
                 SetGrpBxLength(GroupBox35, 100)
             End If
         Catch ex As Exception
-            ' The exception is swallowed unless MBVariable.ShwMsgBxErr is set. Changes made before
+            ' The exception is swallowed unless EXCEPTION_MSG_PERMISSION is set. Changes made before
             ' the failure stay in place.
-            If MBVariable.ShwMsgBxErr Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompColdLoadA_GrpBx2_Fnc()" & ControlChars.NewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -819,9 +819,9 @@ Partial Public Class frmGlobalMain_OG0201
                 ComboBox89.Visible() = False
             End If
         Catch ex As Exception
-            ' Errors are reported only when MBVariable.ShwMsgBxErr is set; otherwise they pass
+            ' Errors are reported only when EXCEPTION_MSG_PERMISSION is set; otherwise they pass
             ' silently.
-            If MBVariable.ShwMsgBxErr Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompColdLoadA_GrpBx3_Sta()" & ControlChars.NewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -869,8 +869,8 @@ Partial Public Class frmGlobalMain_OG0201
                 SetGrpBxLength(GroupBox36, 100)
             End If
         Catch ex As Exception
-            ' The exception is swallowed unless MBVariable.ShwMsgBxErr is set.
-            If MBVariable.ShwMsgBxErr Then
+            ' The exception is swallowed unless EXCEPTION_MSG_PERMISSION is set.
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompColdLoadA_GrpBx3_Fnc()" & ControlChars.NewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -900,9 +900,9 @@ Partial Public Class frmGlobalMain_OG0201
                 ComboBox92.Visible() = False
             End If
         Catch ex As Exception
-            ' Errors are reported only when MBVariable.ShwMsgBxErr is set; otherwise they pass
+            ' Errors are reported only when EXCEPTION_MSG_PERMISSION is set; otherwise they pass
             ' silently.
-            If MBVariable.ShwMsgBxErr Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompColdLoadA_GrpBx4_Sta()" & ControlChars.NewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

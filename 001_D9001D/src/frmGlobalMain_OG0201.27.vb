@@ -97,7 +97,7 @@ Partial Public Class frmGlobalMain_OG0201
 				End Select
 			End If
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompUnderFeq_GrpBx3()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -133,7 +133,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 			ComboBox123.Visible = False
 		Catch ex As Exception
-			If MsgBoxShowCls.DbgMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/AllCompVoltProtec_GrpBx3_Unvisible()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -168,7 +168,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 			ComboBox123.Top = topValue + 175
 		Catch ex As Exception
-			If MsgBoxShowCls.DbgMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/SetAllCompVoltProtec_GrpBx3_Height()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -209,7 +209,7 @@ Partial Public Class frmGlobalMain_OG0201
 				End Select
 			End If
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompUnderFeq_GrpBx4()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -229,7 +229,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 			Label445.Visible = False
 		Catch ex As Exception
-			If MsgBoxShowCls.DbgMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/AllCompVoltProtec_GrpBx4_Unvisible()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -249,7 +249,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 			Label445.Top = topValue + 35
 		Catch ex As Exception
-			If MsgBoxShowCls.DbgMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/SetAllCompVoltProtec_GrpBx4_Height()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -288,7 +288,7 @@ Partial Public Class frmGlobalMain_OG0201
 				End Select
 			End If
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ChngEnableCompNegativeSeqOverVoltage_GrpBx1()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -308,7 +308,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 			Label441.Visible = False
 		Catch ex As Exception
-			If MsgBoxShowCls.DbgMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/AllCompNegSeqVoltage_GrpBx1_Unvisible()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -328,7 +328,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 			Label441.Top = topValue + 35
 		Catch ex As Exception
-			If MsgBoxShowCls.DbgMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/SetAllCompNegSeqVoltage_GrpBx1_Height()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -346,7 +346,7 @@ Partial Public Class frmGlobalMain_OG0201
 				End Select
 			End If
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ChngEnableIEF_GrpBx1()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -363,7 +363,7 @@ Partial Public Class frmGlobalMain_OG0201
 				End Select
 			End If
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ChngEnableIEF_GrpBx2()" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -489,7 +489,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/BtnReadMatrix_Click" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -526,7 +526,7 @@ Partial Public Class frmGlobalMain_OG0201
 			Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ReadFromDeviceMatrix() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -630,7 +630,7 @@ Partial Public Class frmGlobalMain_OG0201
 			Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
 		Catch ex As Exception
-			If MsgBoxShowCls.EvrMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ReadFromDeviceMatrix() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try
@@ -654,7 +654,7 @@ Partial Public Class frmGlobalMain_OG0201
 			Next
 			indxCntr1 = 0
 		Catch ex As Exception
-			If MsgBoxShowCls.DbgMsg Then
+			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ConvertParametersToByteLatchMatrix() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
 		End Try

@@ -157,19 +157,19 @@ Partial Public Class frmGlobalMain_OG0201
     End Sub
 
     ''' <summary>
-    ''' RdAllEnable and WrAllEnable first disable every button, so only their own pair stays
-    ''' enabled; Reset, AllEnable and RdWrAllEnable only switch buttons on and leave the others as
+    ''' JustRead and JustWrite first disable every button, so only their own pair stays
+    ''' enabled; ReadAvaible, WriteAvaible and AllAvaible only switch buttons on and leave the others as
     ''' they were.
     ''' </summary>
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
 
         Select Case state
-            Case ReadWriteButtonsState.RdAllEnable
+            Case ReadWriteButtonsState.JustRead
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
             ' The module RTC set button is enabled or disabled together with the write buttons.
-            Case ReadWriteButtonsState.WrAllEnable
+            Case ReadWriteButtonsState.JustWrite
                 Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
@@ -178,10 +178,10 @@ Partial Public Class frmGlobalMain_OG0201
                     "Btn_Cntrl_SET_RTC", True, _
                     "Tbp_Controls_Module", 2, _
                     "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.Reset
+            Case ReadWriteButtonsState.ReadAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.WriteAvaible
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 'find controls
@@ -189,7 +189,7 @@ Partial Public Class frmGlobalMain_OG0201
                     "Btn_Cntrl_SET_RTC", True, _
                     "Tbp_Controls_Module", 2, _
                     "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.RdWrAllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Btn_RdFrmDev.Enabled = True
                 Btn_RdFrmFile.Enabled = True
                 Btn_WrToDev.Enabled = True

@@ -325,7 +325,7 @@ Partial Public Class frmGlobalMain_OG0201
             If InStr(DeviceTyp, "0201") Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
-                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg.Item(1)
+                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(1)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing
@@ -345,7 +345,7 @@ Partial Public Class frmGlobalMain_OG0201
             If InStr(DeviceTyp, "0201") Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
-                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg.Item(1)
+                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(1)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing
@@ -365,7 +365,7 @@ Partial Public Class frmGlobalMain_OG0201
             If InStr(DeviceTyp, "0201") Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
-                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg.Item(2)
+                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(2)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing
@@ -390,7 +390,7 @@ Partial Public Class frmGlobalMain_OG0201
             If InStr(DeviceTyp, "0201") Then
                 SetMainFrmBtn()
                 ' Connection image index: 0 serial, 1 TCP and SCADA, 2 USB.
-                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg.Item(0)
+                TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(0)
             Else
                 ClrMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = Nothing

@@ -296,7 +296,7 @@ Partial Public Class frmGlobalMain_OG0201
             SetIEC103CommonControls()
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -311,7 +311,7 @@ Partial Public Class frmGlobalMain_OG0201
             SetIEC103ProtectionControlsConfig4()
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103ProtectionControls" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -369,7 +369,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103ProtectionControlsConfig1" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -418,7 +418,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103ProtectionControlsConfig2" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -473,7 +473,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103ProtectionControlsConfig3" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -522,7 +522,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103ProtectionControlsConfig4" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -560,7 +560,7 @@ Partial Public Class frmGlobalMain_OG0201
                                             DK411_ConfigBuffer(startRegister + (numberOfRows * 4) + 2 + 1))
             Next
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103CommandControls" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -591,7 +591,7 @@ Partial Public Class frmGlobalMain_OG0201
             NumUpDwn_IEC103_INF.Value = wordData
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/SetIEC103CommonControls" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
@@ -609,7 +609,7 @@ Partial Public Class frmGlobalMain_OG0201
             SetIEC104CommandControls()
 
         Catch ex As Exception
-            If showInfoMsgErrInCatch Then
+            If EXCEPTION_MSG_PERMISSION Then
                 MessageBox.Show("frmGlobalMain_OG0201/ReadIEC104" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

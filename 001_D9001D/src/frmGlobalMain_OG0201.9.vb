@@ -2,70 +2,10 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_OG0201
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Whole configuration image, indexed by absolute byte offset. If it is Nothing or too short,
-    ''' each reader throws, catches, and leaves its remaining controls unchanged.
-    ''' </summary>
-    Private DK411_ConfigBuffer() As Byte
-    ''' <summary>
-    ''' Added to every fixed offset in SetProcGUIComp_PhsOverCurr. With 0, those fields are read
-    ''' from 2104 to 2161.
-    ''' </summary>
-    Private protectionFunctionParamGroup As ParamGroup
 
     '===============================================================================
     ' Variables for controlling IEC104 parameters
     '===============================================================================
-    Private arrIEC104MeasurementRows() As String
-    ''' <summary>
-    ''' These lengths, together with the measurement array, set how many rows are read. They must
-    ''' not exceed the group boxes on the tab page. A Nothing array makes .Length throw, which is
-    ''' caught.
-    ''' </summary>
-    Private arrIEC104ExtraRows() As String
-    Private arrIEC104CommandRows() As String
-
-    Friend WithEvents CmbBx_PF_PhsOvCurr_Fnc_A As System.Windows.Forms.ComboBox
-    Friend WithEvents NumUpDwn_PhO_CurrIN As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown6 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDown5 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown4 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown3 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents CmbBx_PF_PhsOvCurr_Drct_A As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDown14 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBox6 As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBox7 As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDown15 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown7 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDown8 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown9 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown10 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown11 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown12 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDown13 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown16 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBox8 As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDown17 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDown252 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TabPg_Measurement As System.Windows.Forms.TabPage
-    Friend WithEvents TabPg_Protection As System.Windows.Forms.TabPage
-    Friend WithEvents TabPg_Extra As System.Windows.Forms.TabPage
-    Friend WithEvents TabPg_Command As System.Windows.Forms.TabPage
-    Friend WithEvents NumUpDwn_IEC104_SboTimeout As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumUpDwn_IEC104_DeadBand As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumUpDwn_IEC104_Period As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumUpDwn_IEC104_IOA3 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumUpDwn_IEC104_CA1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumUpDwn_IEC104_CA2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents CmbBx_IEC104_TimeType As System.Windows.Forms.ComboBox
-    Friend WithEvents CmbBx_IEC104_TimeTag As System.Windows.Forms.ComboBox
 
     '===============================================================================
     Private Sub SetIEC104CommonControls()
