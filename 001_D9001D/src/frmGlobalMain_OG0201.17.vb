@@ -221,7 +221,7 @@ Partial Public Class frmGlobalMain_OG0201
    ''' third decimal is lost: 1.005 becomes 100.
    ''' </summary>
    Private Sub NumUpDwn_PhO_CurrIN_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_PhO_CurrIN.ValueChanged
-      TrckBr_PhO_CurrIN.Value = Convert.ToInt32(NumUpDwn_PhO_CurrIN.Value * 100)
+      If AllEvntEnb Then TrckBr_PhO_CurrIN.Value = Convert.ToInt32(NumUpDwn_PhO_CurrIN.Value * 100)
    End Sub
 
    ''' <summary>
@@ -234,7 +234,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
-      TrackBar1.Value = Convert.ToInt32(NumericUpDown1.Value * 100)
+      If AllEvntEnb Then TrackBar1.Value = Convert.ToInt32(NumericUpDown1.Value * 100)
    End Sub
 
    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
@@ -246,7 +246,7 @@ Partial Public Class frmGlobalMain_OG0201
    ''' NumericUpDown range ×1000. The same applies to pairs 11, 58 and 88.
    ''' </summary>
    Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown2.ValueChanged
-      TrackBar2.Value = Convert.ToInt32(NumericUpDown2.Value * 1000)
+      If AllEvntEnb Then TrackBar2.Value = Convert.ToInt32(NumericUpDown2.Value * 1000)
    End Sub
 
    Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll
@@ -254,7 +254,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown3.ValueChanged
-      TrackBar3.Value = Convert.ToInt32(NumericUpDown3.Value * 100)
+      If AllEvntEnb Then TrackBar3.Value = Convert.ToInt32(NumericUpDown3.Value * 100)
    End Sub
 
    Private Sub TrackBar3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar3.Scroll
@@ -262,7 +262,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown4.ValueChanged
-      TrackBar4.Value = Convert.ToInt32(NumericUpDown4.Value * 100)
+      If AllEvntEnb Then TrackBar4.Value = Convert.ToInt32(NumericUpDown4.Value * 100)
    End Sub
 
    Private Sub TrackBar4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar4.Scroll
@@ -270,7 +270,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown5.ValueChanged
-      TrackBar5.Value = Convert.ToInt32(NumericUpDown5.Value * 100)
+      If AllEvntEnb Then TrackBar5.Value = Convert.ToInt32(NumericUpDown5.Value * 100)
    End Sub
 
    Private Sub TrackBar5_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar5.Scroll
@@ -278,7 +278,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown6.ValueChanged
-      TrackBar6.Value = Convert.ToInt32(NumericUpDown6.Value * 100)
+      If AllEvntEnb Then TrackBar6.Value = Convert.ToInt32(NumericUpDown6.Value * 100)
    End Sub
 
    Private Sub TrackBar6_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar6.Scroll
@@ -286,7 +286,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown13_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown13.ValueChanged
-      TrackBar13.Value = Convert.ToInt32(NumericUpDown13.Value * 100)
+      If AllEvntEnb Then TrackBar13.Value = Convert.ToInt32(NumericUpDown13.Value * 100)
    End Sub
 
    Private Sub TrackBar13_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar13.Scroll
@@ -294,7 +294,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown12_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown12.ValueChanged
-      TrackBar12.Value = Convert.ToInt32(NumericUpDown12.Value * 100)
+      If AllEvntEnb Then TrackBar12.Value = Convert.ToInt32(NumericUpDown12.Value * 100)
    End Sub
 
    Private Sub TrackBar12_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar12.Scroll
@@ -302,7 +302,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown11_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown11.ValueChanged
-      TrackBar11.Value = Convert.ToInt32(NumericUpDown11.Value * 1000)
+      If AllEvntEnb Then TrackBar11.Value = Convert.ToInt32(NumericUpDown11.Value * 1000)
    End Sub
 
    Private Sub TrackBar11_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar11.Scroll
@@ -310,7 +310,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown10_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown10.ValueChanged
-      TrackBar10.Value = Convert.ToInt32(NumericUpDown10.Value * 100)
+      If AllEvntEnb Then TrackBar10.Value = Convert.ToInt32(NumericUpDown10.Value * 100)
    End Sub
 
    Private Sub TrackBar10_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar10.Scroll
@@ -318,7 +318,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown9_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown9.ValueChanged
-      TrackBar9.Value = Convert.ToInt32(NumericUpDown9.Value * 100)
+      If AllEvntEnb Then TrackBar9.Value = Convert.ToInt32(NumericUpDown9.Value * 100)
    End Sub
 
    Private Sub TrackBar9_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar9.Scroll
@@ -326,7 +326,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown8.ValueChanged
-      TrackBar8.Value = Convert.ToInt32(NumericUpDown8.Value * 100)
+      If AllEvntEnb Then TrackBar8.Value = Convert.ToInt32(NumericUpDown8.Value * 100)
    End Sub
 
    Private Sub TrackBar8_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar8.Scroll
@@ -334,7 +334,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown7.ValueChanged
-      TrackBar7.Value = Convert.ToInt32(NumericUpDown7.Value * 100)
+      If AllEvntEnb Then TrackBar7.Value = Convert.ToInt32(NumericUpDown7.Value * 100)
    End Sub
 
    Private Sub TrackBar7_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar7.Scroll
@@ -342,7 +342,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown15_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown15.ValueChanged
-      TrackBar15.Value = Convert.ToInt32(NumericUpDown15.Value * 100)
+      If AllEvntEnb Then TrackBar15.Value = Convert.ToInt32(NumericUpDown15.Value * 100)
    End Sub
 
    Private Sub TrackBar15_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar15.Scroll
@@ -350,7 +350,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown14_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown14.ValueChanged
-      TrackBar14.Value = Convert.ToInt32(NumericUpDown14.Value * 100)
+      If AllEvntEnb Then TrackBar14.Value = Convert.ToInt32(NumericUpDown14.Value * 100)
    End Sub
 
    Private Sub TrackBar14_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar14.Scroll
@@ -358,7 +358,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown17_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown17.ValueChanged
-      TrackBar17.Value = Convert.ToInt32(NumericUpDown17.Value * 100)
+      If AllEvntEnb Then TrackBar17.Value = Convert.ToInt32(NumericUpDown17.Value * 100)
    End Sub
 
    Private Sub TrackBar17_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar17.Scroll
@@ -366,7 +366,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown16_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown16.ValueChanged
-      TrackBar16.Value = Convert.ToInt32(NumericUpDown16.Value * 100)
+      If AllEvntEnb Then TrackBar16.Value = Convert.ToInt32(NumericUpDown16.Value * 100)
    End Sub
 
    Private Sub TrackBar16_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar16.Scroll
@@ -385,12 +385,12 @@ Partial Public Class frmGlobalMain_OG0201
    ''' allowed decimals, the value would be rounded half to even, so 2.5 becomes 2.
    ''' </summary>
    Private Sub NumericUpDown252_ValueChanged(ByVal sende As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown252.ValueChanged
-      TrackBar252.Value = Convert.ToInt32(NumericUpDown252.Value)
+      If AllEvntEnb Then TrackBar252.Value = Convert.ToInt32(NumericUpDown252.Value)
    End Sub
 
 #Region "EARTH FAULT OVERCURRENT PROTECTION 1"
    Private Sub NumericUpDown60_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown60.ValueChanged
-      TrackBar60.Value = Convert.ToInt32(NumericUpDown60.Value * 100)
+      If AllEvntEnb Then TrackBar60.Value = Convert.ToInt32(NumericUpDown60.Value * 100)
    End Sub
 
    Private Sub TrackBar60_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar60.Scroll
@@ -398,7 +398,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown59_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown59.ValueChanged
-      TrackBar59.Value = Convert.ToInt32(NumericUpDown59.Value * 100)
+      If AllEvntEnb Then TrackBar59.Value = Convert.ToInt32(NumericUpDown59.Value * 100)
    End Sub
 
    Private Sub TrackBar59_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar59.Scroll
@@ -406,14 +406,14 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown58_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown58.ValueChanged
-      TrackBar58.Value = Convert.ToInt32(NumericUpDown58.Value * 1000)
+      If AllEvntEnb Then TrackBar58.Value = Convert.ToInt32(NumericUpDown58.Value * 1000)
    End Sub
    Private Sub TrackBar58_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar58.Scroll
       NumericUpDown58.Value = CDec(TrackBar58.Value) / 1000
    End Sub
 
    Private Sub NumericUpDown57_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown57.ValueChanged
-      TrackBar57.Value = Convert.ToInt32(NumericUpDown57.Value * 100)
+      If AllEvntEnb Then TrackBar57.Value = Convert.ToInt32(NumericUpDown57.Value * 100)
    End Sub
 
    Private Sub TrackBar57_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar57.Scroll
@@ -421,7 +421,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown55_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown55.ValueChanged
-      TrackBar55.Value = Convert.ToInt32(NumericUpDown55.Value * 100)
+      If AllEvntEnb Then TrackBar55.Value = Convert.ToInt32(NumericUpDown55.Value * 100)
    End Sub
 
    Private Sub TrackBar55_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar55.Scroll
@@ -429,7 +429,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown54_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown54.ValueChanged
-      TrackBar54.Value = Convert.ToInt32(NumericUpDown54.Value * 100)
+      If AllEvntEnb Then TrackBar54.Value = Convert.ToInt32(NumericUpDown54.Value * 100)
    End Sub
 
    Private Sub TrackBar54_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar54.Scroll
@@ -437,7 +437,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown61_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown61.ValueChanged
-      TrackBar61.Value = Convert.ToInt32(NumericUpDown61.Value * 100)
+      If AllEvntEnb Then TrackBar61.Value = Convert.ToInt32(NumericUpDown61.Value * 100)
    End Sub
 
    Private Sub TrackBar61_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar61.Scroll
@@ -445,7 +445,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown56_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown56.ValueChanged
-      TrackBar56.Value = Convert.ToInt32(NumericUpDown56.Value * 100)
+      If AllEvntEnb Then TrackBar56.Value = Convert.ToInt32(NumericUpDown56.Value * 100)
    End Sub
 
    Private Sub TrackBar56_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar56.Scroll
@@ -458,7 +458,7 @@ Partial Public Class frmGlobalMain_OG0201
 #Region "NEGATIVE SEQUENCE OVERCURRENT PROTECTION"
 
    Private Sub NumericUpDown79_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown79.ValueChanged
-      TrackBar79.Value = Convert.ToInt32(NumericUpDown79.Value * 100)
+      If AllEvntEnb Then TrackBar79.Value = Convert.ToInt32(NumericUpDown79.Value * 100)
    End Sub
 
    Private Sub TrackBar79_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar79.Scroll
@@ -468,7 +468,7 @@ Partial Public Class frmGlobalMain_OG0201
    Private Sub NumericUpDown78_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown78.ValueChanged
       ' Unscaled like NumericUpDown252. The same holds for pairs 130, 128, 127 and 124, so their
       ' NumericUpDown range must equal the TrackBar range directly.
-      TrackBar78.Value = Convert.ToInt32(NumericUpDown78.Value)
+      If AllEvntEnb Then TrackBar78.Value = Convert.ToInt32(NumericUpDown78.Value)
    End Sub
 
    Private Sub TrackBar78_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar78.Scroll
@@ -476,7 +476,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown90_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown90.ValueChanged
-      TrackBar90.Value = Convert.ToInt32(NumericUpDown90.Value * 100)
+      If AllEvntEnb Then TrackBar90.Value = Convert.ToInt32(NumericUpDown90.Value * 100)
    End Sub
 
    Private Sub TrackBar90_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar90.Scroll
@@ -486,7 +486,7 @@ Partial Public Class frmGlobalMain_OG0201
    Private Sub NumericUpDown92_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown92.ValueChanged
       ' Scale 10 for one decimal: 2.5 maps to 25, and the TrackBar range must be the NumericUpDown
       ' range ×10.
-      TrackBar92.Value = Convert.ToInt32(NumericUpDown92.Value * 10)
+      If AllEvntEnb Then TrackBar92.Value = Convert.ToInt32(NumericUpDown92.Value * 10)
    End Sub
 
    Private Sub TrackBar92_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar92.Scroll
@@ -494,7 +494,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown89_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown89.ValueChanged
-      TrackBar89.Value = Convert.ToInt32(NumericUpDown89.Value * 100)
+      If AllEvntEnb Then TrackBar89.Value = Convert.ToInt32(NumericUpDown89.Value * 100)
    End Sub
 
    Private Sub TrackBar89_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar89.Scroll
@@ -502,7 +502,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown88_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown88.ValueChanged
-      TrackBar88.Value = Convert.ToInt32(NumericUpDown88.Value * 1000)
+      If AllEvntEnb Then TrackBar88.Value = Convert.ToInt32(NumericUpDown88.Value * 1000)
    End Sub
 
    Private Sub TrackBar88_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar88.Scroll
@@ -510,7 +510,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown87_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown87.ValueChanged
-      TrackBar87.Value = Convert.ToInt32(NumericUpDown87.Value * 100)
+      If AllEvntEnb Then TrackBar87.Value = Convert.ToInt32(NumericUpDown87.Value * 100)
    End Sub
 
    Private Sub TrackBar87_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar87.Scroll
@@ -518,7 +518,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown86_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown86.ValueChanged
-      TrackBar86.Value = Convert.ToInt32(NumericUpDown86.Value * 100)
+      If AllEvntEnb Then TrackBar86.Value = Convert.ToInt32(NumericUpDown86.Value * 100)
    End Sub
 
    Private Sub TrackBar86_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar86.Scroll
@@ -526,7 +526,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown91_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown91.ValueChanged
-      TrackBar91.Value = Convert.ToInt32(NumericUpDown91.Value * 100)
+      If AllEvntEnb Then TrackBar91.Value = Convert.ToInt32(NumericUpDown91.Value * 100)
    End Sub
 
    Private Sub TrackBar91_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar91.Scroll
@@ -534,7 +534,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown85_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown85.ValueChanged
-      TrackBar85.Value = Convert.ToInt32(NumericUpDown85.Value * 100)
+      If AllEvntEnb Then TrackBar85.Value = Convert.ToInt32(NumericUpDown85.Value * 100)
    End Sub
 
    Private Sub TrackBar85_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar85.Scroll
@@ -542,7 +542,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown84_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown84.ValueChanged
-      TrackBar84.Value = Convert.ToInt32(NumericUpDown84.Value * 100)
+      If AllEvntEnb Then TrackBar84.Value = Convert.ToInt32(NumericUpDown84.Value * 100)
    End Sub
 
    Private Sub TrackBar84_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar84.Scroll
@@ -554,7 +554,7 @@ Partial Public Class frmGlobalMain_OG0201
 
 #Region "UNDERVOLTAGE PROTECTION 1"
    Private Sub NumericUpDown94_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown94.ValueChanged
-      TrackBar94.Value = Convert.ToInt32(NumericUpDown94.Value * 100)
+      If AllEvntEnb Then TrackBar94.Value = Convert.ToInt32(NumericUpDown94.Value * 100)
    End Sub
 
    Private Sub TrackBar94_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar94.Scroll
@@ -562,7 +562,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown93_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown93.ValueChanged
-      TrackBar93.Value = Convert.ToInt32(NumericUpDown93.Value * 100)
+      If AllEvntEnb Then TrackBar93.Value = Convert.ToInt32(NumericUpDown93.Value * 100)
    End Sub
 
    Private Sub TrackBar93_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar93.Scroll
@@ -574,7 +574,7 @@ Partial Public Class frmGlobalMain_OG0201
 #Region "Max/Min Overcurrent Protection"
 
    Private Sub NumericUpDown118_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown118.ValueChanged
-      TrackBar118.Value = Convert.ToInt32(NumericUpDown118.Value * 100)
+      If AllEvntEnb Then TrackBar118.Value = Convert.ToInt32(NumericUpDown118.Value * 100)
    End Sub
 
    Private Sub TrackBar118_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar118.Scroll
@@ -582,14 +582,14 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown117_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown117.ValueChanged
-      TrackBar117.Value = Convert.ToInt32(NumericUpDown117.Value * 100)
+      If AllEvntEnb Then TrackBar117.Value = Convert.ToInt32(NumericUpDown117.Value * 100)
    End Sub
 
    Private Sub TrackBar117_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar117.Scroll
       NumericUpDown117.Value = CDec(TrackBar117.Value) / 100
    End Sub
    Private Sub NumericUpDown130_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown130.ValueChanged
-      TrackBar130.Value = Convert.ToInt32(NumericUpDown130.Value)
+      If AllEvntEnb Then TrackBar130.Value = Convert.ToInt32(NumericUpDown130.Value)
    End Sub
 
    Private Sub TrackBar130_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar130.Scroll
@@ -597,7 +597,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown129_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown129.ValueChanged
-      TrackBar129.Value = Convert.ToInt32(NumericUpDown129.Value * 100)
+      If AllEvntEnb Then TrackBar129.Value = Convert.ToInt32(NumericUpDown129.Value * 100)
    End Sub
 
    Private Sub TrackBar129_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar129.Scroll
@@ -605,7 +605,7 @@ Partial Public Class frmGlobalMain_OG0201
    End Sub
 
    Private Sub NumericUpDown128_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown128.ValueChanged
-      TrackBar128.Value = Convert.ToInt32(NumericUpDown128.Value)
+      If AllEvntEnb Then TrackBar128.Value = Convert.ToInt32(NumericUpDown128.Value)
    End Sub
 
    Private Sub TrackBar128_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar128.Scroll
@@ -616,7 +616,7 @@ Partial Public Class frmGlobalMain_OG0201
 
    '*********************************************************************************************
    Private Sub NumericUpDown127_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown127.ValueChanged
-      TrackBar127.Value = Convert.ToInt32(NumericUpDown127.Value)
+      If AllEvntEnb Then TrackBar127.Value = Convert.ToInt32(NumericUpDown127.Value)
    End Sub
 
    Private Sub TrackBar127_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar127.Scroll
@@ -625,7 +625,7 @@ Partial Public Class frmGlobalMain_OG0201
 
    '*********************************************************************************************
    Private Sub NumericUpDown124_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown124.ValueChanged
-      TrackBar124.Value = Convert.ToInt32(NumericUpDown124.Value)
+      If AllEvntEnb Then TrackBar124.Value = Convert.ToInt32(NumericUpDown124.Value)
    End Sub
 
    Private Sub TrackBar124_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar124.Scroll

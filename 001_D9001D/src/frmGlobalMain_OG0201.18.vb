@@ -22,7 +22,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown126
     Private Sub NumericUpDown126_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown126.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar126.Value = CInt(NumericUpDown126.Value)
+        If AllEvntEnb Then TrackBar126.Value = CInt(NumericUpDown126.Value)
     End Sub
     ' TrackBar126
     Private Sub TrackBar126_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar126.Scroll
@@ -33,7 +33,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown149
     Private Sub NumericUpDown149_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown149.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar149.Value = CInt(NumericUpDown149.Value)
+        If AllEvntEnb Then TrackBar149.Value = CInt(NumericUpDown149.Value)
     End Sub
     ' TrackBar149
     Private Sub TrackBar149_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar149.Scroll
@@ -44,7 +44,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown141
     Private Sub NumericUpDown141_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown141.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar141.Value = CInt(NumericUpDown141.Value)
+        If AllEvntEnb Then TrackBar141.Value = CInt(NumericUpDown141.Value)
     End Sub
     ' TrackBar141
     Private Sub TrackBar141_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar141.Scroll
@@ -55,7 +55,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown145
     Private Sub NumericUpDown145_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown145.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar145.Value = CInt(NumericUpDown145.Value * 100)
+        If AllEvntEnb Then TrackBar145.Value = CInt(NumericUpDown145.Value * 100)
     End Sub
     ' TrackBar145
     Private Sub TrackBar145_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar145.Scroll
@@ -66,7 +66,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown148
     Private Sub NumericUpDown148_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown148.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar148.Value = CInt(NumericUpDown148.Value * 100)
+        If AllEvntEnb Then TrackBar148.Value = CInt(NumericUpDown148.Value * 100)
     End Sub
     ' TrackBar148
     Private Sub TrackBar148_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar148.Scroll
@@ -77,7 +77,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown147
     Private Sub NumericUpDown147_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown147.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar147.Value = CInt(NumericUpDown147.Value * 1000)
+        If AllEvntEnb Then TrackBar147.Value = CInt(NumericUpDown147.Value * 1000)
     End Sub
     ' TrackBar147
     Private Sub TrackBar147_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar147.Scroll
@@ -88,7 +88,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown146
     Private Sub NumericUpDown146_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown146.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar146.Value = CInt((NumericUpDown146.Value * 10))
+        If AllEvntEnb Then TrackBar146.Value = CInt((NumericUpDown146.Value * 10))
     End Sub
     ' TrackBar146
     Private Sub TrackBar146_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar146.Scroll
@@ -99,7 +99,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown143
     Private Sub NumericUpDown143_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown143.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar143.Value = CInt(NumericUpDown143.Value * 100)
+        If AllEvntEnb Then TrackBar143.Value = CInt(NumericUpDown143.Value * 100)
     End Sub
     ' TrackBar143
     Private Sub TrackBar143_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar143.Scroll
@@ -110,7 +110,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown151
     Private Sub NumericUpDown151_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown151.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar151.Value = CInt(NumericUpDown151.Value * 100)
+        If AllEvntEnb Then TrackBar151.Value = CInt(NumericUpDown151.Value * 100)
     End Sub
     ' TrackBar151
     Private Sub TrackBar151_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar151.Scroll
@@ -121,7 +121,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown150
     Private Sub NumericUpDown150_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown150.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar150.Value = CInt(NumericUpDown150.Value * 100)
+        If AllEvntEnb Then TrackBar150.Value = CInt(NumericUpDown150.Value * 100)
     End Sub
     ' TrackBar150
     Private Sub TrackBar150_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar150.Scroll
@@ -132,7 +132,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown144
     Private Sub NumericUpDown144_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown144.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar144.Value = CInt(NumericUpDown144.Value * 100)
+        If AllEvntEnb Then TrackBar144.Value = CInt(NumericUpDown144.Value * 100)
     End Sub
     ' TrackBar144
     Private Sub TrackBar144_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar144.Scroll
@@ -143,7 +143,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown142
     Private Sub NumericUpDown142_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown142.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar142.Value = CInt(NumericUpDown142.Value * 100)
+        If AllEvntEnb Then TrackBar142.Value = CInt(NumericUpDown142.Value * 100)
     End Sub
     ' TrackBar142
     Private Sub TrackBar142_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar142.Scroll
@@ -154,7 +154,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown154
     Private Sub NumericUpDown154_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown154.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar154.Value = CInt(NumericUpDown154.Value * 100)
+        If AllEvntEnb Then TrackBar154.Value = CInt(NumericUpDown154.Value * 100)
     End Sub
     ' TrackBar154
     Private Sub TrackBar154_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar154.Scroll
@@ -165,7 +165,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown152
     Private Sub NumericUpDown152_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown152.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar152.Value = CInt(NumericUpDown152.Value * 100)
+        If AllEvntEnb Then TrackBar152.Value = CInt(NumericUpDown152.Value * 100)
     End Sub
     ' TrackBar152
     Private Sub TrackBar152_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar152.Scroll
@@ -176,7 +176,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown153
     Private Sub NumericUpDown153_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown153.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar153.Value = CInt(NumericUpDown153.Value * 100)
+        If AllEvntEnb Then TrackBar153.Value = CInt(NumericUpDown153.Value * 100)
     End Sub
     ' TrackBar153
     Private Sub TrackBar153_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar153.Scroll
@@ -187,7 +187,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown255
     Private Sub NumericUpDown255_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown255.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar255.Value = CInt(NumericUpDown255.Value * 100)
+        If AllEvntEnb Then TrackBar255.Value = CInt(NumericUpDown255.Value * 100)
     End Sub
     'TrackBar255
     Private Sub TrackBar255_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar255.Scroll
@@ -198,7 +198,7 @@ Partial Public Class frmGlobalMain_OG0201
     'NumericUpDown256
     Private Sub NumericUpDown256_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown256.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar256.Value = CInt(NumericUpDown256.Value * 100)
+        If AllEvntEnb Then TrackBar256.Value = CInt(NumericUpDown256.Value * 100)
     End Sub
     'TrackBar256
     Private Sub TrackBar256_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar256.Scroll
@@ -209,7 +209,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown261
     Private Sub NumericUpDown261_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown261.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar261.Value = CInt(NumericUpDown261.Value * 100)
+        If AllEvntEnb Then TrackBar261.Value = CInt(NumericUpDown261.Value * 100)
     End Sub
     ' TrackBar261
     Private Sub TrackBar261_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar261.Scroll
@@ -220,7 +220,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown262
     Private Sub NumericUpDown262_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown262.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar262.Value = CInt(NumericUpDown262.Value * 100)
+        If AllEvntEnb Then TrackBar262.Value = CInt(NumericUpDown262.Value * 100)
     End Sub
     ' TrackBar262
     Private Sub TrackBar262_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar262.Scroll
@@ -231,7 +231,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown285
     Private Sub NumericUpDown285_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown285.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar285.Value = CInt(NumericUpDown285.Value * 10)
+        If AllEvntEnb Then TrackBar285.Value = CInt(NumericUpDown285.Value * 10)
     End Sub
     ' TrackBar285
     Private Sub TrackBar285_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar285.Scroll
@@ -242,7 +242,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown286
     Private Sub NumericUpDown286_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown286.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar286.Value = CInt(NumericUpDown286.Value * 100)
+        If AllEvntEnb Then TrackBar286.Value = CInt(NumericUpDown286.Value * 100)
     End Sub
     ' TrackBar286
     Private Sub TrackBar286_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar286.Scroll
@@ -253,7 +253,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown287
     Private Sub NumericUpDown287_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown287.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar287.Value = CInt(NumericUpDown287.Value * 10)
+        If AllEvntEnb Then TrackBar287.Value = CInt(NumericUpDown287.Value * 10)
     End Sub
     ' TrackBar287
     Private Sub TrackBar287_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar287.Scroll
@@ -269,7 +269,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown183
     Private Sub NumericUpDown183_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown183.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar183.Value = CInt(NumericUpDown183.Value * 10)
+        If AllEvntEnb Then TrackBar183.Value = CInt(NumericUpDown183.Value * 10)
     End Sub
 
     ' TrackBar184
@@ -280,7 +280,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown184
     Private Sub NumericUpDown184_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown184.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar184.Value = CInt(NumericUpDown184.Value * 100)
+        If AllEvntEnb Then TrackBar184.Value = CInt(NumericUpDown184.Value * 100)
     End Sub
 
     ' TrackBar185
@@ -291,7 +291,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown185
     Private Sub NumericUpDown185_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown185.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar185.Value = CInt(NumericUpDown185.Value * 10)
+        If AllEvntEnb Then TrackBar185.Value = CInt(NumericUpDown185.Value * 10)
     End Sub
 
     ' TrackBar192
@@ -302,7 +302,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown192
     Private Sub NumericUpDown192_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown192.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar192.Value = Convert.ToInt32(NumericUpDown192.Value)
+        If AllEvntEnb Then TrackBar192.Value = Convert.ToInt32(NumericUpDown192.Value)
     End Sub
 
     ' TrackBar197
@@ -313,7 +313,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown197
     Private Sub NumericUpDown197_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown197.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar197.Value = CInt(NumericUpDown197.Value * 100)
+        If AllEvntEnb Then TrackBar197.Value = CInt(NumericUpDown197.Value * 100)
     End Sub
 
     ' TrackBar196
@@ -324,7 +324,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown196
     Private Sub NumericUpDown196_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown196.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar196.Value = CInt(NumericUpDown196.Value * 100)
+        If AllEvntEnb Then TrackBar196.Value = CInt(NumericUpDown196.Value * 100)
     End Sub
 
     ' TrackBar193
@@ -335,7 +335,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown193
     Private Sub NumericUpDown193_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown193.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar193.Value = CInt(NumericUpDown193.Value)
+        If AllEvntEnb Then TrackBar193.Value = CInt(NumericUpDown193.Value)
     End Sub
 
     ' TrackBar195
@@ -346,7 +346,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown195
     Private Sub NumericUpDown195_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown195.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar195.Value = CInt(NumericUpDown195.Value * 100)
+        If AllEvntEnb Then TrackBar195.Value = CInt(NumericUpDown195.Value * 100)
     End Sub
     ' TrackBar267
     Private Sub TrackBar267_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar267.Scroll
@@ -356,7 +356,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown268
     Private Sub NumericUpDown268_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown268.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar267.Value = Convert.ToInt32(NumericUpDown268.Value)
+        If AllEvntEnb Then TrackBar267.Value = Convert.ToInt32(NumericUpDown268.Value)
     End Sub
 
     ' TrackBar269
@@ -367,7 +367,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown269
     Private Sub NumericUpDown269_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown269.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar269.Value = CInt(NumericUpDown269.Value * 100)
+        If AllEvntEnb Then TrackBar269.Value = CInt(NumericUpDown269.Value * 100)
     End Sub
     
     ' TrackBar268
@@ -378,7 +378,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown267
     Private Sub NumericUpDown267_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown267.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar268.Value = CInt(NumericUpDown267.Value * 100)
+        If AllEvntEnb Then TrackBar268.Value = CInt(NumericUpDown267.Value * 100)
     End Sub
 
     ' TrackBar270
@@ -389,7 +389,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown271
     Private Sub NumericUpDown271_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown271.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar270.Value = CInt(NumericUpDown271.Value)
+        If AllEvntEnb Then TrackBar270.Value = CInt(NumericUpDown271.Value)
     End Sub
 
     ' TrackBar272
@@ -400,7 +400,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown272
     Private Sub NumericUpDown272_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown272.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar272.Value = CInt(NumericUpDown272.Value * 100)
+        If AllEvntEnb Then TrackBar272.Value = CInt(NumericUpDown272.Value * 100)
     End Sub
 
     ' TrackBar207
@@ -411,7 +411,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown207
     Private Sub NumericUpDown207_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown207.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar207.Value = Convert.ToInt32(NumericUpDown207.Value)
+        If AllEvntEnb Then TrackBar207.Value = Convert.ToInt32(NumericUpDown207.Value)
     End Sub
     ' TrackBar208
     Private Sub TrackBar208_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar208.Scroll
@@ -421,7 +421,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown208
     Private Sub NumericUpDown208_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown208.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar208.Value = Convert.ToInt32(NumericUpDown208.Value)
+        If AllEvntEnb Then TrackBar208.Value = Convert.ToInt32(NumericUpDown208.Value)
     End Sub
     ' TrackBar209
     Private Sub TrackBar209_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar209.Scroll
@@ -431,7 +431,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown209
     Private Sub NumericUpDown209_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown209.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar209.Value = CInt(NumericUpDown209.Value * 100)
+        If AllEvntEnb Then TrackBar209.Value = CInt(NumericUpDown209.Value * 100)
     End Sub
 
     ' TrackBar216
@@ -442,7 +442,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown216
     Private Sub NumericUpDown216_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown216.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar216.Value = Convert.ToInt32(NumericUpDown216.Value)
+        If AllEvntEnb Then TrackBar216.Value = Convert.ToInt32(NumericUpDown216.Value)
     End Sub
 
     ' TrackBar217
@@ -453,7 +453,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown217
     Private Sub NumericUpDown217_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown217.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar217.Value = CInt(NumericUpDown217.Value * 10)
+        If AllEvntEnb Then TrackBar217.Value = CInt(NumericUpDown217.Value * 10)
     End Sub
 
     ' TrackBar218
@@ -464,7 +464,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown218
     Private Sub NumericUpDown218_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown218.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar218.Value = CInt(NumericUpDown218.Value * 100)
+        If AllEvntEnb Then TrackBar218.Value = CInt(NumericUpDown218.Value * 100)
     End Sub
 
     ' TrackBar219
@@ -475,7 +475,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown219
     Private Sub NumericUpDown219_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown219.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar219.Value = CInt(NumericUpDown219.Value)
+        If AllEvntEnb Then TrackBar219.Value = CInt(NumericUpDown219.Value)
     End Sub
 
     ' TrackBar220
@@ -486,7 +486,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown220
     Private Sub NumericUpDown220_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown220.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar220.Value = CInt(NumericUpDown220.Value * 100)
+        If AllEvntEnb Then TrackBar220.Value = CInt(NumericUpDown220.Value * 100)
     End Sub
 
     ' TrackBar221
@@ -497,7 +497,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown221
     Private Sub NumericUpDown221_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown221.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar221.Value = CInt(NumericUpDown221.Value)
+        If AllEvntEnb Then TrackBar221.Value = CInt(NumericUpDown221.Value)
     End Sub
 
     ' TrackBar222
@@ -508,7 +508,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown222
     Private Sub NumericUpDown222_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown222.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar222.Value = CInt(NumericUpDown222.Value * 10)
+        If AllEvntEnb Then TrackBar222.Value = CInt(NumericUpDown222.Value * 10)
     End Sub
 
     ' TrackBar223
@@ -519,7 +519,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown223
     Private Sub NumericUpDown223_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown223.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar223.Value = CInt(NumericUpDown223.Value * 100)
+        If AllEvntEnb Then TrackBar223.Value = CInt(NumericUpDown223.Value * 100)
     End Sub
 
     ' TrackBar224
@@ -530,7 +530,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown224
     Private Sub NumericUpDown224_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown224.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar224.Value = CInt(NumericUpDown224.Value)
+        If AllEvntEnb Then TrackBar224.Value = CInt(NumericUpDown224.Value)
     End Sub
 
     ' TrackBar225
@@ -541,7 +541,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown225
     Private Sub NumericUpDown225_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown225.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar225.Value = CInt(NumericUpDown225.Value * 100)
+        If AllEvntEnb Then TrackBar225.Value = CInt(NumericUpDown225.Value * 100)
     End Sub
 
     ' TrackBar246
@@ -552,7 +552,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown246
     Private Sub NumericUpDown246_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown246.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar246.Value = Convert.ToInt32(NumericUpDown246.Value)
+        If AllEvntEnb Then TrackBar246.Value = Convert.ToInt32(NumericUpDown246.Value)
     End Sub
 
     ' TrackBar247
@@ -563,14 +563,14 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown247
     Private Sub NumericUpDown247_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown247.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar247.Value = CInt(NumericUpDown247.Value * 100)
+        If AllEvntEnb Then TrackBar247.Value = CInt(NumericUpDown247.Value * 100)
     End Sub
 
 
     ' NumericUpDown20
     Private Sub NumericUpDown20_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown20.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar20.Value = CInt(NumericUpDown20.Value * 100)
+        If AllEvntEnb Then TrackBar20.Value = CInt(NumericUpDown20.Value * 100)
     End Sub
     ' TrackBar20
     Private Sub TrackBar20_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar20.Scroll
@@ -582,7 +582,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown18
     Private Sub NumericUpDown18_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown18.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar18.Value = CInt(NumericUpDown18.Value * 100)
+        If AllEvntEnb Then TrackBar18.Value = CInt(NumericUpDown18.Value * 100)
     End Sub
     ' TrackBar18
     Private Sub TrackBar18_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar18.Scroll
@@ -593,7 +593,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown21
     Private Sub NumericUpDown21_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown21.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar21.Value = CInt(NumericUpDown21.Value)
+        If AllEvntEnb Then TrackBar21.Value = CInt(NumericUpDown21.Value)
     End Sub
     ' TrackBar21
     Private Sub TrackBar21_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar21.Scroll
@@ -604,7 +604,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown19
     Private Sub NumericUpDown19_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown19.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar19.Value = CInt(NumericUpDown19.Value * 100)
+        If AllEvntEnb Then TrackBar19.Value = CInt(NumericUpDown19.Value * 100)
     End Sub
     ' TrackBar19
     Private Sub TrackBar19_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar19.Scroll
@@ -615,7 +615,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown25
     Private Sub NumericUpDown25_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown25.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar25.Value = CInt(NumericUpDown25.Value * 100)
+        If AllEvntEnb Then TrackBar25.Value = CInt(NumericUpDown25.Value * 100)
     End Sub
     ' TrackBar25
     Private Sub TrackBar25_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar25.Scroll
@@ -626,7 +626,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown23
     Private Sub NumericUpDown23_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown23.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar23.Value = CInt(NumericUpDown23.Value * 100)
+        If AllEvntEnb Then TrackBar23.Value = CInt(NumericUpDown23.Value * 100)
     End Sub
     ' TrackBar23
     Private Sub TrackBar23_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar23.Scroll
@@ -637,7 +637,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown22
     Private Sub NumericUpDown22_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown22.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar22.Value = CInt(NumericUpDown22.Value)
+        If AllEvntEnb Then TrackBar22.Value = CInt(NumericUpDown22.Value)
     End Sub
     ' TrackBar22
     Private Sub TrackBar22_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar22.Scroll
@@ -648,7 +648,7 @@ Partial Public Class frmGlobalMain_OG0201
     ' NumericUpDown24
     Private Sub NumericUpDown24_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown24.ValueChanged
         '*** Set value for Trackbar on the same tabpage, synch trackbar with numericupdown ***
-        TrackBar24.Value = CInt(NumericUpDown24.Value * 100)
+        If AllEvntEnb Then TrackBar24.Value = CInt(NumericUpDown24.Value * 100)
     End Sub
     ' TrackBar24
     Private Sub TrackBar24_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar24.Scroll

@@ -267,7 +267,7 @@ Partial Class frmGlobalMain_OG0201
     Private Sub NumUpDwn_IEC104_CA2_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_IEC104_CA2.ValueChanged
         ' CInt rounds half to even. With decimal places on the number box, 2.5 moves the slider to
         ' 2 and 3.5 moves it to 4, while the number box keeps its fractional value.
-        TrckBr_IEC104_CA2.Value = CInt(NumUpDwn_IEC104_CA2.Value)
+        If AllEvntEnb Then TrckBr_IEC104_CA2.Value = CInt(NumUpDwn_IEC104_CA2.Value)
     End Sub
 
     ''' <summary>
@@ -283,7 +283,7 @@ Partial Class frmGlobalMain_OG0201
     End Sub
 
     Private Sub NumUpDwn_IEC104_CA1_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_IEC104_CA1.ValueChanged
-        TrckBr_IEC104_CA1.Value = CInt(NumUpDwn_IEC104_CA1.Value)
+        If AllEvntEnb Then TrckBr_IEC104_CA1.Value = CInt(NumUpDwn_IEC104_CA1.Value)
     End Sub
 
     Private Sub TrckBr_IEC104_CA1_Scroll(sender As Object, e As EventArgs) Handles TrckBr_IEC104_CA1.Scroll
@@ -291,7 +291,7 @@ Partial Class frmGlobalMain_OG0201
     End Sub
 
     Private Sub NumUpDwn_IEC104_IOA3_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_IEC104_IOA3.ValueChanged
-        TrckBr_IEC104_IOA3.Value = CInt(NumUpDwn_IEC104_IOA3.Value)
+        If AllEvntEnb Then TrckBr_IEC104_IOA3.Value = CInt(NumUpDwn_IEC104_IOA3.Value)
     End Sub
 
     Private Sub TrckBr_IEC104_IOA3_Scroll(sender As Object, e As EventArgs) Handles TrckBr_IEC104_IOA3.Scroll
@@ -299,7 +299,7 @@ Partial Class frmGlobalMain_OG0201
     End Sub
 
     Private Sub NumUpDwn_IEC104_Period_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_IEC104_Period.ValueChanged
-        TrckBr_IEC104_Period.Value = CInt(NumUpDwn_IEC104_Period.Value)
+        If AllEvntEnb Then TrckBr_IEC104_Period.Value = CInt(NumUpDwn_IEC104_Period.Value)
     End Sub
 
     Private Sub TrckBr_IEC104_Period_Scroll(sender As Object, e As EventArgs) Handles TrckBr_IEC104_Period.Scroll
@@ -307,7 +307,7 @@ Partial Class frmGlobalMain_OG0201
     End Sub
 
     Private Sub NumUpDwn_IEC104_DeadBand_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_IEC104_DeadBand.ValueChanged
-        TrckBr_IEC104_DeadBand.Value = CInt(NumUpDwn_IEC104_DeadBand.Value)
+        If AllEvntEnb Then TrckBr_IEC104_DeadBand.Value = CInt(NumUpDwn_IEC104_DeadBand.Value)
     End Sub
 
     Private Sub TrckBr_IEC104_DeadBand_Scroll(sender As Object, e As EventArgs) Handles TrckBr_IEC104_DeadBand.Scroll
@@ -315,7 +315,7 @@ Partial Class frmGlobalMain_OG0201
     End Sub
 
     Private Sub NumUpDwn_IEC104_SboTimeout_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_IEC104_SboTimeout.ValueChanged
-        TrckBr_IEC104_SboTimeout.Value = CInt(NumUpDwn_IEC104_SboTimeout.Value)
+        If AllEvntEnb Then TrckBr_IEC104_SboTimeout.Value = CInt(NumUpDwn_IEC104_SboTimeout.Value)
     End Sub
 
     Private Sub TrckBr_IEC104_SboTimeout_Scroll(sender As Object, e As EventArgs) Handles TrckBr_IEC104_SboTimeout.Scroll

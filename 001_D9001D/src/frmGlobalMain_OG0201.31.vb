@@ -313,7 +313,7 @@ Partial Public Class frmGlobalMain_OG0201
     ''' is outside the slider's Minimum to Maximum, so both controls need matching ranges.
     ''' </summary>
     Private Sub NumUpDwn_IEC103_CA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_IEC103_CA.ValueChanged
-        TrckBr_IEC103_CA.Value = NumUpDwn_IEC103_CA.Value
+        If AllEvntEnb Then TrckBr_IEC103_CA.Value = NumUpDwn_IEC103_CA.Value
     End Sub
     ''' <summary>
     ''' Scroll is raised only by user interaction, not by setting Value in code. This pair therefore
@@ -324,19 +324,19 @@ Partial Public Class frmGlobalMain_OG0201
         NumUpDwn_IEC103_CA.Value = TrckBr_IEC103_CA.Value
     End Sub
     Private Sub NumUpDwn_IEC103_PER_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_IEC103_PER.ValueChanged
-        TrckBr_IEC103_PER.Value = NumUpDwn_IEC103_PER.Value
+        If AllEvntEnb Then TrckBr_IEC103_PER.Value = NumUpDwn_IEC103_PER.Value
     End Sub
     Private Sub TrckBr_IEC103_PER_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrckBr_IEC103_PER.Scroll
         NumUpDwn_IEC103_PER.Value = TrckBr_IEC103_PER.Value
     End Sub
     Private Sub NumUpDwn_IEC103_FUN_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_IEC103_FUN.ValueChanged
-        TrckBr_IEC103_FUN.Value = NumUpDwn_IEC103_FUN.Value
+        If AllEvntEnb Then TrckBr_IEC103_FUN.Value = NumUpDwn_IEC103_FUN.Value
     End Sub
     Private Sub TrckBr_IEC103_FUN_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrckBr_IEC103_FUN.Scroll
         NumUpDwn_IEC103_FUN.Value = TrckBr_IEC103_FUN.Value
     End Sub
     Private Sub NumUpDwn_IEC103_INF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpDwn_IEC103_INF.ValueChanged
-        TrckBr_IEC103_INF.Value = NumUpDwn_IEC103_INF.Value
+        If AllEvntEnb Then TrckBr_IEC103_INF.Value = NumUpDwn_IEC103_INF.Value
     End Sub
     Private Sub TrckBr_IEC103_INF_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrckBr_IEC103_INF.Scroll
         NumUpDwn_IEC103_INF.Value = TrckBr_IEC103_INF.Value

@@ -8,9 +8,11 @@ Partial Public Class frmGlobalMain_OG0201
 
     ''' <summary>
     ''' The timer is stopped while the jobs run, so a slow Modbus poll cannot overlap the next tick,
-    ''' and goes back to the state it had on entry.
+    ''' and goes back to the state it had on entry. Until Load has run (events off) it does nothing:
+    ''' a tick inside one of Load's reads would overwrite the read buffer that read fills.
     ''' </summary>
     Private Sub Tmr_Scada_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tmr_Scada.Tick
+        If Not AllEvntEnb Then Exit Sub
         Dim state As Boolean = Tmr_Scada.Enabled
         Tmr_Scada.Enabled = False
         ApplicationJobList()

@@ -240,6 +240,7 @@ Partial Public Class frmGlobalMain_OG0201
     ''' runs. Online, the device is queried here, before Load runs.
     ''' </summary>
     Public Sub New()
+        AllEvntEnb = False              'the designer sets values before their slider ranges; Load enables the events
         ' This call is required by the designer.
         InitializeComponent()
         WorkOffLineBuffOp()
@@ -293,14 +294,15 @@ Partial Public Class frmGlobalMain_OG0201
 
         'Active Buttons
         DataGrid_Matix.DefaultCellStyle.ForeColor = Color.Red
-        ' The form opens with read actions enabled and with writing to the device, writing to file
-        ' and saving events disabled.
+        ' The form opens with read actions enabled and with writing to the device and saving events
+        ' disabled; writing to file stays enabled offline, where WorkOffLineSetValuesOp enabled it.
         Btn_RdFrmDev.Enabled = True
         Btn_RdFrmFile.Enabled = True
         Btn_WrToDev.Enabled = False
-        Btn_WrToFile.Enabled = False
+        Btn_WrToFile.Enabled = MBVariable.workOfflineDKM411
         Btn_ReadEventLogFromDevice.Enabled = True
         Btn_WriteEventsToFile.Enabled = False
+        MBVariable.AllEvntEnb = True
     End Sub
 
     ''' <summary>
