@@ -4,6 +4,21 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_OG0201
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Releases the components (its timers among them) on an explicit Dispose, so a closed window
+    ''' stops polling.
+    ''' </summary>
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
 #Region "Job List"
 
     ''' <summary>
