@@ -140,7 +140,7 @@ Public Class WindowOG0201Tests
     End Sub
 
     <Fact>
-    Public Sub ModeMenu_AWrongPasswordIsRefused_RestartWritesItsCommand()
+    Public Sub ModeMenu_AWrongPasswordIsRefused_BootModeIsNotOfferedOverTcp_RestartWritesItsCommand()
         Dim setting As Boolean = Global.My.Settings.UsrSt_PassEnb
         Run({},
             Sub(frm)
@@ -152,6 +152,7 @@ Public Class WindowOG0201Tests
                 frm.EnableTlStrpMnItm.Checked = False
                 Answering("not-the-password", Sub() frm.EnableTlStrpMnItm.PerformClick())
                 Assert.False(frm.EnableTlStrpMnItm.Checked)
+                Assert.False(frm.BtMdTlStrpMnItm.Enabled)
                 Assert.Single(Answering("", Sub() frm.RestartDeviceToolStripMenuItem.PerformClick()))
                 ' The window closes and the program counts the link as lost; the stand-in holds the command.
                 Assert.True(frm.IsDisposed)
