@@ -50,8 +50,8 @@ Public Class WindowOG0201Tests
 
     <Fact>
     Public Sub Configuration_ReadFromTheDeviceEditedAndWrittenBack()
-        ' Word 65 (byte 130) of the device file's first row, parameter group B (register 75), and
-        ' group A's phase overcurrent function (byte 2104).
+        ' Registers 65 and 67 (bytes 130 and 134 of the device file's rows) and parameter group B
+        ' (register 75).
         Run({"65=42", "67=7", "75=1"},
             Sub(frm)
                 frm.Main_TabLeft.SelectedIndex = 1
