@@ -2049,6 +2049,9 @@ Partial Module MBVariable
     Public DebugMsgViewEnbVar As Boolean = False
     Public ConsoleOutputEnable As Boolean = False
     Public Const ExcpMsgEnb As Boolean = False
+    ' Exception message switches of frmGlobalMain_DPR400's Catch blocks: off.
+    Public Const FlagMsgBox_Exception As Boolean = False
+    Public Const Debugging As Boolean = False
     ''' <summary>
     ''' When True, every wait loop and block loop returns at once. The read functions return
     ''' FastRqstRspnsRtnVal and Glb_SendRequet returns True. TCP_Perform_Connection_Close clears it.

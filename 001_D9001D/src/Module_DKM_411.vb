@@ -1078,6 +1078,11 @@ Module Module_DKM_411
         kWhSgn = 37
         kVArSgn = 38
         LLVlt = 39
+        ' frmGlobalMain_DPR400's display types that no other name serves.
+        CnpyToffVolt = 40
+        L1PE = 41
+        L1GL = 42
+        ufloat = 43
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes

@@ -134,7 +134,7 @@ Partial Public Class frmGlobalMain_DPR400
         Dim tmpConvertStr As String = ""
 
         Select Case tmpType
-            Case MB411_CalcTypes.KV
+            Case MB411_CalcTypes.VOLTt
                 tmpTypeStr = "V"
                 If VoltTrfRatio < 101 Then
                     Maxint = 1
@@ -157,7 +157,7 @@ Partial Public Class frmGlobalMain_DPR400
                     End If
                 End If
 
-            Case MB411_CalcTypes.AMP
+            Case MB411_CalcTypes.CURRNTt
                 tmpTypeStr = "A"
                 If CurrTrfRatio < 101 Then
                     Maxint = 1
@@ -226,7 +226,7 @@ Partial Public Class frmGlobalMain_DPR400
                     Exit Select
                 End If
 
-            Case MB411_CalcTypes.CosR
+            Case MB411_CalcTypes.COSt
                 tmpTypeStr = " "
                 Maxint = 3
                 accep = 0
@@ -236,18 +236,18 @@ Partial Public Class frmGlobalMain_DPR400
                 Maxint = 6
                 accep = 0
 
-            Case MB411_CalcTypes.hz
+            Case MB411_CalcTypes.FREQt
                 tmpTypeStr = "Hz"
                 Maxint = 2
                 accep = 0
 
-            Case MB411_CalcTypes.hr
+            Case MB411_CalcTypes.HOURt
                 tmpTypeStr = "Hr"
                 Maxint = 1
                 accep = 0
 
             ' Only the label changes with UseFahrenheit; the value itself is not converted here.
-            Case MB411_CalcTypes.degC
+            Case MB411_CalcTypes.TEMPt
                 tmpTypeStr = "°C"
                 If UseFahrenheit <> 0 Then
                     tmpTypeStr = "°F"
@@ -265,12 +265,12 @@ Partial Public Class frmGlobalMain_DPR400
                 Maxint = 0
                 accep = 1
 
-            Case MB411_CalcTypes.kWh
+            Case MB411_CalcTypes.kWht
                 tmpTypeStr = "kWh"
                 Maxint = 1
                 accep = 0
 
-            Case MB411_CalcTypes.kVArh
+            Case MB411_CalcTypes.kVArht
                 tmpTypeStr = "kVArh"
                 Maxint = 1
                 accep = 0

@@ -56,7 +56,6 @@ Partial Public Class frmGlobalMain_DPR400
     ''' A Windows Forms timer ticks on the UI thread, so a tick never runs at the same moment as
     ''' another UI handler, and a long tick stalls the form.
     ''' </summary>
-    Dim PollingTimer As New System.Windows.Forms.Timer
 
 
     '    'TEMP DEFINITIONS
@@ -82,52 +81,7 @@ Partial Public Class frmGlobalMain_DPR400
     Private Event CustomError_OG0201(ByVal ErrorReturned As Integer) 'AS_MultiControls.CustomError
 
 
-    ''' <summary>
-    ''' Counters is a Structure, so assigning it or passing it ByVal copies every field, and an
-    ''' update made to such a copy never reaches DK411_Counters.
-    ''' </summary>
-    Public Structure Counters
-        Public Event_Recrd_Upld_Crcl As Integer
-        Public Measurement_Upld_Crcl As Long
-        Public LCD_Cnt As Integer
-    End Structure
 
-    ''' <summary>
-    ''' Calculations is a value type like Counters, so changes must be written back to
-    ''' DK411_Measurments itself and not to a copy of it.
-    ''' </summary>
-    Public Structure Calculations
-        Public Tavr_RMS As Single
-        Public Fmin_RMS As Single
-        Public Fmax_RMS As Single
-        Public Tmin_RMS As Single
-        Public Tmax_RMS As Single
-
-        Public V_R_Mean As Single
-        Public V_S_Mean As Single
-        Public V_T_Mean As Single
-
-        Public I_R_Mean As Single
-        Public I_S_Mean As Single
-        Public I_T_Mean As Single
-
-        Public P_R_Mean As Single
-        Public P_S_Mean As Single
-        Public P_T_Mean As Single
-        Public P_Mean As Single
-
-        Public Q_R_Mean As Single
-        Public Q_S_Mean As Single
-        Public Q_T_Mean As Single
-        Public Q_Mean As Single
-
-        Public S_R_Mean As Single
-        Public S_S_Mean As Single
-        Public S_T_Mean As Single
-        Public S_Mean As Single
-
-
-    End Structure
 
 
     Dim EventIndexPointer As Integer = 0

@@ -58,7 +58,7 @@ Partial Class frmGlobalMain_DPR400
     Friend WithEvents Lbl_IEC104_TimeType As System.Windows.Forms.Label
     Friend WithEvents CmbBx_IEC104_TimeTag As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_IEC104_TimeTag As System.Windows.Forms.Label
-    Friend WithEvents Pnl_MainConfig As System.Windows.Forms.Panel
+    Friend WithEvents Pnl_Main As System.Windows.Forms.Panel
     Friend WithEvents Btn_WrToDev As System.Windows.Forms.Button
     Friend WithEvents Btn_RdFrmDev As System.Windows.Forms.Button
 

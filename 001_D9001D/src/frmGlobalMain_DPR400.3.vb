@@ -13,7 +13,7 @@ Partial Public Class frmGlobalMain_DPR400
 
 #Region "Constractors"
     'Status Bar Control
-    Private WithEvents PollingTimer As System.Windows.Forms.Timer
+    Private WithEvents PollingTimer As New System.Windows.Forms.Timer
 
 #End Region
 
@@ -417,24 +417,24 @@ Partial Public Class frmGlobalMain_DPR400
     ''' </summary>
     Private Sub Set_ReadWriteButtons(ByVal state As ReadWriteButtonsState)
         Select Case state
-            Case ReadWriteButtonsState.RdFromDev
+            Case ReadWriteButtonsState.JustRead
                 Me.Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Me.Btn_RdFrmDev.Enabled = True
                 Me.Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WrToDev
+            Case ReadWriteButtonsState.JustWrite
                 Me.Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
                 Me.Btn_WrToDev.Enabled = True
                 Me.Btn_WrToFile.Enabled = True
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.RdFromDev_And_RdFromFile
+            Case ReadWriteButtonsState.ReadAvaible
                 Me.Btn_RdFrmDev.Enabled = True
                 Me.Btn_RdFrmFile.Enabled = True
-            Case ReadWriteButtonsState.WrToDev_And_WrToFile
+            Case ReadWriteButtonsState.WriteAvaible
                 Me.Btn_WrToDev.Enabled = True
                 Me.Btn_WrToFile.Enabled = True
 
                 FindCompSetEnable("Btn_Cntrl_SET_RTC", True, "Tbp_Controls_Module", 2, "GrpBx_Module_Time_RTC")
-            Case ReadWriteButtonsState.AllEnable
+            Case ReadWriteButtonsState.AllAvaible
                 Me.Btn_RdFrmDev.Enabled = True
                 Me.Btn_RdFrmFile.Enabled = True
                 Me.Btn_WrToDev.Enabled = True

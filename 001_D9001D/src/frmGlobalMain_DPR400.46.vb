@@ -57,7 +57,30 @@ Partial Public Class frmGlobalMain_DPR400
     End Enum
 
 #Region "PME_Calculations Class"
-    Private Structure Calculations
+    Public Structure Calculations
+        Public Tavr_RMS As Single
+        Public Fmin_RMS As Single
+        Public Fmax_RMS As Single
+        Public Tmin_RMS As Single
+        Public Tmax_RMS As Single
+        Public V_R_Mean As Single
+        Public V_S_Mean As Single
+        Public V_T_Mean As Single
+        Public I_R_Mean As Single
+        Public I_S_Mean As Single
+        Public I_T_Mean As Single
+        Public P_R_Mean As Single
+        Public P_S_Mean As Single
+        Public P_T_Mean As Single
+        Public P_Mean As Single
+        Public Q_R_Mean As Single
+        Public Q_S_Mean As Single
+        Public Q_T_Mean As Single
+        Public Q_Mean As Single
+        Public S_R_Mean As Single
+        Public S_S_Mean As Single
+        Public S_T_Mean As Single
+        Public S_Mean As Single
         'ADC RMS values
         Public V_R_rms As UInteger
         Public V_S_rms As UInteger
@@ -203,6 +226,9 @@ Partial Public Class frmGlobalMain_DPR400
 
 #Region "Counters Class"
     Private Class Counters
+        Public Event_Recrd_Upld_Crcl As Integer
+        Public Measurement_Upld_Crcl As Long
+        Public LCD_Cnt As Integer
         ''' <summary>
         ''' INT 1 Energy Cnt kWH Import in kWAtoring
         ''' </summary>
