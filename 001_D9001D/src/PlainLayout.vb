@@ -1859,6 +1859,15 @@ End Class
 Partial Class frmGlobalMain_DPR400
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' The left tabs the window's code switches on: the monitoring page (0, polled) and the configuration page.
+        Main_TabLeft.TabPages.Add("Scada")
+        Main_TabLeft.TabPages.Add("Configuration")
+        ' The monitoring pages, and the tree node of each that TrVw_Scada_AfterSelect selects them by.
+        Tab_Scada.TabPages.AddRange({TabPg_Alarms, TabPg_Counters, TabPg_Eventlog, TabPg_Matrix})
+        Dim ScdNd As TreeNode = TrVw_Scada.Nodes.Add("Scada")
+        For Each Pg As TabPage In Tab_Scada.TabPages
+            ScdNd.Nodes.Add(Pg.Text)
+        Next
     End Sub
 End Class
 End Namespace

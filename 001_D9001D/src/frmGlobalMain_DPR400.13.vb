@@ -307,7 +307,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' The timer is stopped while jobs run so that a long Modbus exchange cannot overlap the next
     ''' tick. Afterwards it goes back to the state it had on entry.
     ''' </summary>
-    Private Sub Tmr_Scada_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tmr_Scada_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tmr_Scada.Tick
         Dim state As Boolean = Tmr_Scada.Enabled
         Tmr_Scada.Enabled = False
         ApplicationJobList()

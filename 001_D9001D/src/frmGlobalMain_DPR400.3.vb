@@ -457,7 +457,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' A child node selects its parent's TabControl, then the page with the child's text. A root
     ''' node shows the first page.
     ''' </summary>
-    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Configuration_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Configuration.AfterSelect
         If TrVw_Configuration.SelectedNode.Parent IsNot Nothing Then
             Dim tbCntrl As TabControl = CheckIfTabIsVisible(TrVw_Configuration.SelectedNode.Parent.Text)
             If tbCntrl IsNot Nothing Then
@@ -524,7 +524,7 @@ Partial Public Class frmGlobalMain_DPR400
 
 #Region "Scada Interface Events"
 
-    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TrVw_Scada_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TrVw_Scada.AfterSelect
         If Me.TrVw_Scada.SelectedNode.Parent IsNot Nothing Then
 
             For Each TabPg As TabPage In Me.Tab_Scada.TabPages
@@ -537,7 +537,7 @@ Partial Public Class frmGlobalMain_DPR400
             Next
         End If
     End Sub
-    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tab_Scada_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_Scada.SelectedIndexChanged
 
         If Me.Tab_Scada.TabPages(Me.Tab_Scada.SelectedIndex).Text = "Harmonics" Or Me.Tab_Scada.TabPages(Me.Tab_Scada.SelectedIndex).Text = "Scope" Then
             ' Job 2 runs only while the Harmonics or Scope page is selected.

@@ -84,9 +84,11 @@ Partial Public Class frmGlobalMain_DPR400
     End Sub
 
     ''' <summary>
-    ''' The table buttons of the configuration pages: none of this device's tables names a job.
+    ''' The buttons the device file adds to the configuration pages: the clock button sets the
+    ''' device's clock.
     ''' </summary>
     Private Sub Form_Button_Handler(ByVal sender As Object, ByVal e As EventArgs)
+        If CType(sender, Control).Name = "Btn_Cntrl_SET_RTC" Then WriteRTCtoDevice()
     End Sub
 
     Private Sub GetProcGUIComp()
