@@ -10,6 +10,8 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_DPR400
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents MnStrp_Main As System.Windows.Forms.MenuStrip
+    Friend WithEvents TlStrp_MainBot As System.Windows.Forms.ToolStrip
     Friend WithEvents TrVw_Configuration As System.Windows.Forms.TreeView
     Friend WithEvents TrVw_Scada As System.Windows.Forms.TreeView
     Friend WithEvents Tab_Scada As System.Windows.Forms.TabControl

@@ -1,0 +1,135 @@
+Imports System.IO
+Imports D9001D
+Imports Xunit
+
+' frmGlobalMain_DPR400's jobs (issue 46), run against the device stand-in (type code 54272) and
+' offline from a .prm file it saved itself.
+<Collection("Program")>
+Public Class WindowDPR400Tests
+
+    ' The device's transformers (VT 100/100, CT 5/5 A): the window divides by the VT secondary on opening.
+    Private Shared ReadOnly Transformers() As String = {"1035=100", "1036=100", "1037=5"}
+
+    Private Sub Run(ByVal values As String(), ByVal job As Action(Of frmGlobalMain_DPR400))
+        RunOn(Of frmGlobalMain_DPR400)(54272, Transformers.Concat(values).ToArray(), job)
+    End Sub
+
+    ' A parameter control built from DeviceFiles/DK0201.xml.
+    Private Shared Function Parameter(Of T As Control)(ByVal frm As frmGlobalMain_DPR400, ByVal name As String) As T
+        Return Find(Of T)(frm.Pnl_Main, name)
+    End Function
+
+    <Fact>
+    Public Sub Monitoring_ShowsTheDevicesMeasurementsAndTheTreeSwitchesPages()
+        ' L1 voltage 230.1 V, L1 current 12.3 A.
+        Run({"20480=2301", "20486=123"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Mains_Val_V_V1N.Text = "230.1V")
+                Assert.Equal("230.1V", frm.Lbl_Mains_Val_V_V1N.Text)
+                Assert.Equal("12.3A", frm.Lbl_Mains_Val_A_I1.Text)
+                frm.TrVw_Scada.SelectedNode = frm.TrVw_Scada.Nodes(0).Nodes(1)
+                Assert.Same(frm.TabPg_Counters, frm.Tab_Scada.SelectedTab)
+                frm.TrVw_Configuration.SelectedNode = frm.TrVw_Configuration.Nodes(0).Nodes(0)
+                Assert.Equal("Parameters", Find(Of TabControl)(frm.Pnl_Main, "TabCntrl_Configuration").SelectedTab.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Configuration_ReadFromTheDeviceEditedAndWrittenBack()
+        ' Word 67 (byte 134) holds the page's number box; word 1245 (byte 2490) the auto reclose
+        ' 1P wait time of protection group A, in hundredths.
+        Run({"67=77", "1245=150"},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 1
+                frm.Btn_RdFrmDev.PerformClick()
+                Assert.Equal("Read Successfull", frm.TlStrp_ReadState.Text)
+                Dim nud As DK_MultiControls.DK_NumericUpDown = Parameter(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word134")
+                Assert.Equal(77, nud.ReadValue)
+                Assert.Equal(1.5D, frm.NumericUpDown129.Value)
+                nud.ReadValue = 78
+                frm.NumericUpDown129.Value = 2.5D
+                frm.Btn_WrToDev.PerformClick()
+                Assert.Equal("Write Successfull", frm.TlStrp_ReadState.Text)
+                Assert.Equal({78US, 250US}, {Register(67), Register(1245)})
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ParameterFile_SavedByTheWindowOpensAgainOnlineAndOffline()
+        Dim prm As String = DialogFile("wdpr400_" & Guid.NewGuid().ToString("N") & ".prm")
+        Try
+            Run({"67=5"},
+                Sub(frm)
+                    frm.Main_TabLeft.SelectedIndex = 1
+                    frm.Btn_RdFrmDev.PerformClick()
+                    Dim nud As DK_MultiControls.DK_NumericUpDown = Parameter(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word134")
+                    nud.ReadValue = 9
+                    Assert.Equal({"Write OK!"}, Answering(prm, Sub() frm.Btn_WrToFile.PerformClick()))
+                    nud.ReadValue = 1
+                    Answering(prm, Sub() frm.Btn_RdFrmFile.PerformClick())
+                    Assert.Equal(9, nud.ReadValue)
+                End Sub)
+            Dim conn As New frmMainConnection
+            conn.Show()
+            Pump(200)
+            Answering(prm, Sub() conn.btn_Return.PerformClick())
+            Dim offline As frmGlobalMain_DPR400 = Application.OpenForms.OfType(Of frmGlobalMain_DPR400)().Single()
+            Assert.Equal(9, Parameter(Of DK_MultiControls.DK_NumericUpDown)(offline, "NUD_Cntrl_Word134").ReadValue)
+            offline.Dispose()
+            conn.Dispose()
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EventLog_ReadFromTheDeviceAndSavedToACsvFile()
+        Dim csv As String = DialogFile("wdpr400_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            ' Every record the stand-in serves holds event 5 and a V1 of 231.0 V.
+            Run({"5123=5", "5130=2310"},
+                Sub(frm)
+                    frm.Btn_ReadEventLogFromDevice.PerformClick()
+                    Assert.Equal("Event Read Finished", frm.TlStrp_ReadState.Text)
+                    Assert.Equal(32, frm.Dgv_Events.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                    Answering(csv, Sub() frm.Btn_WriteEventsToFile.PerformClick())
+                    Assert.Contains("231", File.ReadAllText(csv))
+                End Sub)
+        Finally
+            File.Delete(csv)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RestartDevice_ConfirmedSendsTheCommandAndClosesTheWindow_RefusedSendsNothing()
+        Run({},
+            Sub(frm)
+                frm.Tmr_Scada.Stop()
+                Assert.Single(MessagesDuring(Sub() frm.RestartDeviceToolStripMenuItem.PerformClick()))
+                Assert.Equal(0US, Register(16398))
+                Assert.False(frm.IsDisposed)
+                Dim said = Answering("", Sub() frm.RestartDeviceToolStripMenuItem.PerformClick())
+                SetMBVars(16398, 1, 1)
+                Dim rr = Glb_ReadHoldingRegister()
+                File.WriteAllText("/tmp/dpr/restart.txt", String.Join("|", said) & " rr=" & rr & " v=" & MBRdRegBuf(0) & " cs=" & ConnectStatus & " disp=" & frm.IsDisposed)
+                Assert.Equal(9876US, Register(16398))
+                Assert.True(frm.IsDisposed)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Matrix_ReadFromTheDeviceClearedAndWrittenBack()
+        ' Two inputs and one output, input 1's row enabled; output 1 driven by input 1.
+        Run({"20588=2", "20589=1", "5056=1", "4416=1"},
+            Sub(frm)
+                frm.BtnReadMatrix.PerformClick()
+                File.WriteAllText("/tmp/dpr/matrix.txt", frm.DataGrid_Matix.Rows.Count & "x" & frm.DataGrid_Matix.Columns.Count & " in=" & MBVariable.inputCount & " out=" & MBVariable.outputCount & " tbl=" & MBVariable.IEC104ProtectionRowsEnableDisableTable & " cells=" & String.Join(",", frm.DataGrid_Matix.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))))
+                Assert.Equal("▪", frm.DataGrid_Matix.Rows(0).Cells(0).Value)
+                frm.BtnClearScreen.PerformClick()
+                Assert.Equal("", frm.DataGrid_Matix.Rows(0).Cells(0).Value)
+                frm.BtnWriteMatrix.PerformClick()
+                Assert.Equal(0US, Register(4416))
+            End Sub)
+    End Sub
+
+End Class
