@@ -7,11 +7,12 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowDPR400Tests
 
-    ' The device's transformers (VT 100/100, CT 5/5 A): the window divides by the VT secondary on opening.
-    Private Shared ReadOnly Transformers() As String = {"1035=100", "1036=100", "1037=5"}
+    ' The device's type word (20603, which the window saves in its .prm files) and transformers
+    ' (VT 100/100, CT 5/5 A): the window divides by the VT secondary on opening.
+    Private Shared ReadOnly Device() As String = {"20603=54272", "1035=100", "1036=100", "1037=5"}
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of frmGlobalMain_DPR400))
-        RunOn(Of frmGlobalMain_DPR400)(54272, Transformers.Concat(values).ToArray(), job)
+        RunOn(Of frmGlobalMain_DPR400)(54272, Device.Concat(values).ToArray(), job)
     End Sub
 
     ' A parameter control built from DeviceFiles/DK0201.xml.
