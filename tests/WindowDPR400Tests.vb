@@ -87,14 +87,15 @@ Public Class WindowDPR400Tests
     Public Sub EventLog_ReadFromTheDeviceAndSavedToACsvFile()
         Dim csv As String = DialogFile("wdpr400_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
-            ' Every record the stand-in serves holds event 5 and a V1 of 231.0 V.
-            Run({"5123=5", "5130=2310"},
+            ' Every record the stand-in serves holds event 5 (Power On) and a V1 of 231.0 V (word 26).
+            Run({"5123=5", "5146=2310"},
                 Sub(frm)
                     frm.Btn_ReadEventLogFromDevice.PerformClick()
                     Assert.Equal("Event Read Finished", frm.TlStrp_ReadState.Text)
                     Assert.Equal(32, frm.Dgv_Events.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                     Answering(csv, Sub() frm.Btn_WriteEventsToFile.PerformClick())
-                    Assert.Contains("231", File.ReadAllText(csv))
+                    Assert.Contains("""Power On""", File.ReadAllText(csv))
+                    Assert.Contains("V1 :231", File.ReadAllText(csv))
                 End Sub)
         Finally
             File.Delete(csv)
@@ -109,12 +110,11 @@ Public Class WindowDPR400Tests
                 Assert.Single(MessagesDuring(Sub() frm.RestartDeviceToolStripMenuItem.PerformClick()))
                 Assert.Equal(0US, Register(16398))
                 Assert.False(frm.IsDisposed)
-                Dim said = Answering("", Sub() frm.RestartDeviceToolStripMenuItem.PerformClick())
-                SetMBVars(16398, 1, 1)
-                Dim rr = Glb_ReadHoldingRegister()
-                File.WriteAllText("/tmp/dpr/restart.txt", String.Join("|", said) & " rr=" & rr & " v=" & MBRdRegBuf(0) & " cs=" & ConnectStatus & " disp=" & frm.IsDisposed)
-                Assert.Equal(9876US, Register(16398))
+                Answering("", Sub() frm.RestartDeviceToolStripMenuItem.PerformClick())
                 Assert.True(frm.IsDisposed)
+                Assert.False(ConnectStatus)
+                ConnectStatus = True   ' the window marks the link closed after the command; the stand-in is read once more
+                Assert.Equal(9876US, Register(16398))
             End Sub)
     End Sub
 
@@ -124,7 +124,6 @@ Public Class WindowDPR400Tests
         Run({"20588=2", "20589=1", "5056=1", "4416=1"},
             Sub(frm)
                 frm.BtnReadMatrix.PerformClick()
-                File.WriteAllText("/tmp/dpr/matrix.txt", frm.DataGrid_Matix.Rows.Count & "x" & frm.DataGrid_Matix.Columns.Count & " in=" & MBVariable.inputCount & " out=" & MBVariable.outputCount & " tbl=" & MBVariable.IEC104ProtectionRowsEnableDisableTable & " cells=" & String.Join(",", frm.DataGrid_Matix.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))))
                 Assert.Equal("▪", frm.DataGrid_Matix.Rows(0).Cells(0).Value)
                 frm.BtnClearScreen.PerformClick()
                 Assert.Equal("", frm.DataGrid_Matix.Rows(0).Cells(0).Value)
