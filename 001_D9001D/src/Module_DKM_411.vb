@@ -1080,6 +1080,11 @@ Module Module_DKM_411
         LLVlt = 39
         Freq = 40
         Energy_Consumed_8Digit = 41
+        ' frmGlobalMain_DPR400's display types that no other name serves.
+        CnpyToffVolt = 42
+        L1PE = 43
+        L1GL = 44
+        ufloat = 45
     End Enum
     ''' <summary>
     ''' Offsets step by two, leaving two registers for each counter. For example, Hours_Genset takes
