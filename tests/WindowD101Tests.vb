@@ -99,15 +99,22 @@ Public Class WindowD101Tests
     End Sub
 
     <Fact>
-    Public Sub Events_AreReadFromTheDevice()
-        Run({"3072=2048", "3075=4"},
-            Sub(frm)
-                Press(frm.Btn_Scd_Evnt_Read)
-                Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
-                Assert.Equal(400, rows.Count)
-                Assert.Contains(rows, Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
-                Assert.True(frm.Btn_Scd_Evnt_Write.Enabled)
-            End Sub)
+    Public Sub Events_AreReadFromTheDeviceAndSavedToAFile()
+        Dim csv As String = DialogFile("D101Events_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            Run({"3072=2048", "3075=4"},
+                Sub(frm)
+                    Press(frm.Btn_Scd_Evnt_Read)
+                    Dim rows = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                    Assert.Equal(400, rows.Count)
+                    Assert.Contains(rows, Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                    Assert.True(frm.Btn_Scd_Evnt_Write.Enabled)
+                    Assert.Equal("Write OK", Press(frm.Btn_Scd_Evnt_Write, csv))     ' one box: every cell of the grid was filled
+                    Assert.Contains("POWER_ON", File.ReadAllText(csv))
+                End Sub)
+        Finally
+            File.Delete(csv)
+        End Try
     End Sub
 
     <Fact>

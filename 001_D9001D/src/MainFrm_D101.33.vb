@@ -1289,29 +1289,7 @@ Partial Public Class MainFrm_D101
 
                     '-------------------------------------------------------------------------
 
-                    ' -----> MainsVolt
-
-                    DqYr = EvntReadBuf(WrkIdx + 20)                                                      'MVolL1L2
-                    ' Words 18, 19 and 24 are not decoded. The mains line voltages are words 20 to
-                    ' 22.
-                    strng = String.Format("L1 : {0:000} V", DqYr) & vbCrLf
-
-                    DqYr = EvntReadBuf(WrkIdx + 21)                                                      'MVolL2L3
-                    strng &= String.Format("L2 : {0:000} V", DqYr) & vbCrLf
-
-                    DqYr = EvntReadBuf(WrkIdx + 22)                                                      'MVolL3L1
-                    strng &= String.Format("L3 : {0:000} V", DqYr)
-
-                    ' Output strng for Event #cnt2
-                    DtGrdVw_Event.Rows(EvntNumOffs + cnt2).Cells("DtGrd_Col_MVolt").Value = strng
-                    ' -------------------------------------------------------------------------- 
-
-                    DqYr = EvntReadBuf(WrkIdx + 23)
-                    ' Mains frequency uses the whole of word 23 in hundredths of a hertz,
-                    ' truncated to tenths like the generator frequency.
-                    strng = String.Format("{0:00.0} Hz", (DqYr \ 10) / 10)    'Mains Frequency
-                    ' Output Mains Frequency for Event #cnt2
-                    DtGrdVw_Event.Rows(EvntNumOffs + cnt2).Cells("DtGrd_Col_MFrq").Value = strng
+                    ' Words 18 to 24 are not decoded: this window's grid has no mains columns.
 
                     ' SPN
                     DqYr = ((EvntReadBuf(WrkIdx + 26) And &HFF) << 8) + ((EvntReadBuf(WrkIdx + 25) >> 8) And &HFF)
