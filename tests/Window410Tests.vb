@@ -131,6 +131,33 @@ Public Class Window410Tests
     End Sub
 
     <Fact>
+    Public Sub DataLog_ReadFromTheDeviceAndSavedToAFile()
+        Dim csv As String = DialogFile("w410log_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            ' Software 2.3 reads 16386 records, each a Periodic record (event code 36) here; 16385 are listed.
+            Run({"21158=1", "4098=36"},
+                Sub(frm)
+                    ' The window may open on the configuration page (the page last chosen): back on the
+                    ' scada page its first poll reads the configuration, which enables the button.
+                    frm.Main_TabLeft.SelectedIndex = 0
+                    WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)
+                    frm.Tmr_Scada.Stop()   ' a poll still waiting for its answer would take the read's first request
+                    Pump(1000)
+                    Click(frm.Btn_ReadDataLogFromDevice)
+                    Assert.Equal("Log Read Finished", frm.TlStrp_ReadState.Text)
+                    Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                    Answering(csv, Sub()
+                                       Click(frm.Btn_WriteDataLogToFile)
+                                       WaitUntil(Function() File.Exists(csv) AndAlso File.ReadAllText(csv).Contains("Periodic"))
+                                   End Sub)
+                    Assert.Contains("Periodic", File.ReadAllText(csv))
+                End Sub)
+        Finally
+            File.Delete(csv)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Counters_SetAValueAndResetTheMinimumsAndMaximums()
         Run({},
             Sub(frm)
