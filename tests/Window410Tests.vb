@@ -161,6 +161,8 @@ Public Class Window410Tests
     Public Sub Counters_SetAValueAndResetTheMinimumsAndMaximums()
         Run({},
             Sub(frm)
+                frm.Tmr_Scada.Stop()   ' its polls would otherwise run inside the entry's and confirmation's message loops
+                Pump(1000)
                 Assert.Equal("Counter Value Succesfully Updated", String.Join("|", Answering("1234", Sub() Click(frm.Btn_Counters_kWImp1_Set))))
                 Assert.Equal({12340US, 43690US}, {Register(4096), Register(16392)})
                 Assert.Equal("All Counters Succesfully Reset", Answering("", Sub() Click(frm.Btn_Reset_MaxCounters)).Last())
