@@ -34,7 +34,7 @@ Public Class WindowDPR400Tests
                 frm.TrVw_Scada.SelectedNode = frm.TrVw_Scada.Nodes(0).Nodes(1)
                 Assert.Same(frm.TabPg_Counters, frm.Tab_Scada.SelectedTab)
                 frm.TrVw_Configuration.SelectedNode = frm.TrVw_Configuration.Nodes(0).Nodes(0)
-                Assert.Equal("Parameters", Find(Of TabControl)(frm.Pnl_Main, "TabCntrl_Configuration").SelectedTab.Text)
+                Assert.Equal("Parameters", Find(Of TabControl)(frm.Pnl_Main, "Tbp_Controls_Module").SelectedTab.Text)
             End Sub)
     End Sub
 
