@@ -18,6 +18,12 @@ Public Class WindowDPR400Tests
         RunOn(Of frmGlobalMain_DPR400)(54272, Device.Concat(values).ToArray(), job)
     End Sub
 
+    ' Reading values into the parameter group box (a ComboBoxSTD of DeviceFiles/DK0201.xml) raises
+    ' the window's UpdateCntrlEnableOrNot, whose message boxes name the controls of its group box.
+    Private Shared Sub ReadFromDevice(ByVal frm As frmGlobalMain_DPR400)
+        MessagesDuring(Sub() frm.Btn_RdFrmDev.PerformClick())
+    End Sub
+
     ' A parameter control built from DeviceFiles/DK0201.xml.
     Private Shared Function Parameter(Of T As Control)(ByVal frm As frmGlobalMain_DPR400, ByVal name As String) As T
         Return Find(Of T)(frm.Pnl_Main, name)
@@ -45,7 +51,7 @@ Public Class WindowDPR400Tests
         Run({"67=77", "1245=150"},
             Sub(frm)
                 frm.Main_TabLeft.SelectedIndex = 1
-                frm.Btn_RdFrmDev.PerformClick()
+                ReadFromDevice(frm)
                 Assert.Equal("Read Successfull", frm.TlStrp_ReadState.Text)
                 Dim nud As DK_MultiControls.DK_NumericUpDown = Parameter(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word134")
                 Assert.Equal(77, nud.ReadValue)
@@ -65,7 +71,7 @@ Public Class WindowDPR400Tests
             Run({"67=5"},
                 Sub(frm)
                     frm.Main_TabLeft.SelectedIndex = 1
-                    frm.Btn_RdFrmDev.PerformClick()
+                    ReadFromDevice(frm)
                     Dim nud As DK_MultiControls.DK_NumericUpDown = Parameter(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word134")
                     nud.ReadValue = 9
                     Assert.Equal({"Write OK!"}, Answering(prm, Sub() frm.Btn_WrToFile.PerformClick()))
