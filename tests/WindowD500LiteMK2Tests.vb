@@ -20,8 +20,9 @@ Public Class WindowD500LiteMK2Tests
     End Sub
 
     ' Genset L1-N volts 230.5 (&H2806), genset frequency 50.0 (&H2863), genset runs 1234 (&H2978),
-    ' digital output 2 on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48).
-    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "10616=1234", "11164=2", "10507=1"}
+    ' digital output 2 on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48),
+    ' digital input 1 in state 2 (two bits an input, &H2885).
+    Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "10616=1234", "11164=2", "10507=1", "10373=2"}
 
     <Fact>
     Public Sub LiveMonitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
@@ -31,6 +32,7 @@ Public Class WindowD500LiteMK2Tests
                              Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
                              Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
                              Assert.Equal(1US, frm.DigOUTSts(1))
+                             Assert.Equal("2", frm.Lbl_Input_stt_1.Text)
                              Assert.NotEqual("", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
                              frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                              Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
