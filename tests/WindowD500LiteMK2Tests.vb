@@ -32,6 +32,7 @@ Public Class WindowD500LiteMK2Tests
                              Assert.Equal("50.0", frm.Lbl_Gen_Val_Hz_NA.Text)
                              Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
                              Assert.Equal(1US, frm.DigOUTSts(1))
+                             Assert.Equal("1", frm.Lbl_Output_stt_2.Text)
                              Assert.Equal("2", frm.Lbl_Input_stt_1.Text)
                              Assert.NotEqual("", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
                              frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)

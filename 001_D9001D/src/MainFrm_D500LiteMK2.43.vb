@@ -192,6 +192,7 @@ Partial Public Class MainFrm_D500LiteMK2
         ScadaInputControlArry = New List(Of Control)
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
+        AlarmsStringForOutPuts = New List(Of String)
         ScadaOutputControlState = New List(Of Control)
         ' Each chart draws one series in one area, under the title its drawing code names.
         THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")

@@ -274,6 +274,7 @@ Partial Public Class MainFrm_GB500
         DigINNo = 8 : SndINNo = 3 : DigOUTNo = 8
         ScadaInputControlArry = New List(Of Control) : ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control) : ScadaOutputControlState = New List(Of Control)
+        AlarmsStringForOutPuts = New List(Of String)
         ' Configuration records, holding their default parameters until a device or a file fills them.
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
