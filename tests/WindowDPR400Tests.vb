@@ -15,7 +15,13 @@ Public Class WindowDPR400Tests
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of frmGlobalMain_DPR400))
         ' As a freshly started program has it: opening a .prm file leaves the offline flag set.
         MBVariable.workOfflineDKM411 = False
-        RunOn(Of frmGlobalMain_DPR400)(54272, Device.Concat(values).ToArray(), job)
+        ' Its scada timer is stopped, and a poll under way let end, before the window is closed, as the
+        ' other windows' tests do: a window closed while it polls leaves the next one's matrix reads empty.
+        RunOn(Of frmGlobalMain_DPR400)(54272, Device.Concat(values).ToArray(), Sub(frm)
+                                                                               job(frm)
+                                                                               frm.Tmr_Scada.Stop()
+                                                                               Pump(1000)
+                                                                           End Sub)
     End Sub
 
     ' Reading values into the parameter group box (a ComboBoxSTD of DeviceFiles/DK0201.xml) raises
@@ -127,8 +133,7 @@ Public Class WindowDPR400Tests
             End Sub)
     End Sub
 
-    ' Passes alone and after the restart test; after the other tests of the class the matrix shows no mark (cause not found).
-    <Fact(Skip:="matrix stays unmarked after other tests of the class; passes alone")>
+    <Fact>
     Public Sub Matrix_ReadFromTheDeviceClearedAndWrittenBack()
         ' Two inputs and one output; output 1 driven by input 1.
         Run({"20588=2", "20589=1", "4416=1"},
