@@ -88,8 +88,14 @@ Public Module ProgramRun
                                         If box IsNot Nothing Then box.Text = reply
                                         ' Pressed once this tick has returned, so that a box the dialog raises in turn is answered too.
                                         pressing.Add(f)
+                                        ' A press that throws (Mono's file dialog reads ~/.recently-used) closes the dialog, and the job then fails on what it said.
                                         f.BeginInvoke(Sub()
-                                                          If ok IsNot Nothing Then ok.PerformClick() Else f.Close()
+                                                          Try
+                                                              If ok IsNot Nothing Then ok.PerformClick() Else f.Close()
+                                                          Catch ex As Exception
+                                                              said.Add(ex.Message)
+                                                              f.Close()
+                                                          End Try
                                                           pressing.Remove(f)
                                                       End Sub)
                                     Next
