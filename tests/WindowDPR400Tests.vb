@@ -15,12 +15,10 @@ Public Class WindowDPR400Tests
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of frmGlobalMain_DPR400))
         ' As a freshly started program has it: opening a .prm file leaves the offline flag set.
         MBVariable.workOfflineDKM411 = False
-        ' Its scada timer is stopped, and a poll under way let end, before the window is closed, as the
-        ' other windows' tests do: a window closed while it polls leaves the next one's matrix reads empty.
+        ' The window is closed as its user closes it, while its scada timer polls.
         RunOn(Of frmGlobalMain_DPR400)(54272, Device.Concat(values).ToArray(), Sub(frm)
                                                                                job(frm)
-                                                                               frm.Tmr_Scada.Stop()
-                                                                               Pump(1000)
+                                                                               frm.Close()
                                                                            End Sub)
     End Sub
 

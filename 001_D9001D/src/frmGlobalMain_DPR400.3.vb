@@ -20,6 +20,8 @@ Partial Public Class frmGlobalMain_DPR400
 #Region "Main form Events"
 
     Private Sub frmGlobalMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Tmr_Scada.Enabled = False
+        JobList.Clear()
         Me.Dispose()
         frmMainConnection.Visible = True
         frmMainConnection._FormShowEnable = False
