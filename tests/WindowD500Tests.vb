@@ -287,4 +287,12 @@ Public Class WindowD500Tests
                  End Sub, ScadaValues)
     End Sub
 
+    <Fact>
+    Public Sub CounterReset_AsksAboutTheCounterItsButtonResets()
+        ' The question names the counter of the label beside the button (key "GeneratorRuns").
+        OnDevice(Sub(frm, port)
+                     Assert.Equal({"Reset " & languageDict("GeneratorRuns") & " Counter?"}, Press(frm.Btn_Rst_GenRun))
+                 End Sub)
+    End Sub
+
 End Class
