@@ -287,4 +287,36 @@ Public Class WindowD500Tests
                  End Sub, ScadaValues)
     End Sub
 
+    ' Columns 11 to 60 dark: byte 11 dark and byte 10 light tell the byte order of word 5 of a row.
+    Friend Shared Function LogoPicture(ByVal name As String) As String
+        Dim picture As String = DialogFile(name)
+        Using bmp As New Bitmap(128, 64), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Black, 11, 10, 50, 31)
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Return picture
+    End Function
+
+    ''' <summary>The 512 words the device's display buffer should hold: the dialog's 1024 packed bytes, byte 2i the low one.</summary>
+    Friend Shared Function PackedWords() As Integer()
+        Dim raw As Byte() = MBVariable.FrmLogo.Logo.GLCD_MEMORY.GetMemoryBufferAsSingleArray()
+        Return Enumerable.Range(0, 512).Select(Function(i) raw(2 * i) + 256 * raw(2 * i + 1)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub UploadLogo_OK_WritesThePackedPictureToTheDisplayBuffer()
+        Dim picture As String = LogoPicture("d500_upload_logo.png")
+        OnDevice(Sub(frm, port)
+                     WindowD500DialogTests.WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                                                 Sub(logo)
+                                                                     logo.LoadLogoImage(picture)
+                                                                     logo.Btn_Logo_OK.PerformClick()
+                                                                 End Sub)
+                     Dim words As Integer() = Enumerable.Range(0, 512).Select(Function(i) DeviceRegister(port, &H2998 + i)).ToArray()
+                     Assert.Equal(PackedWords(), words)
+                     Assert.Equal(&HFC00, words(64 + 5))   ' byte row 1 (picture rows 8-15, 10-15 dark): column 11 dark, 10 light
+                 End Sub)
+    End Sub
+
 End Class

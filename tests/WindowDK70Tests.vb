@@ -263,4 +263,19 @@ Public Class WindowDK70Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UploadLogo_OK_WritesThePackedPictureToItsDisplayBuffer()
+        Dim picture As String = WindowD500Tests.LogoPicture("dk70_upload_logo.png")
+        Run({},
+            Sub(frm)
+                WindowD500DialogTests.WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                                            Sub(logo)
+                                                                logo.LoadLogoImage(picture)
+                                                                logo.Btn_Logo_OK.PerformClick()
+                                                            End Sub)
+                frm.Tmr_Scada.Stop()
+                Assert.Equal(WindowD500Tests.PackedWords(), Enumerable.Range(0, 512).Select(Function(i) CInt(Register(&H29D0 + i))).ToArray())
+            End Sub)
+    End Sub
+
 End Class

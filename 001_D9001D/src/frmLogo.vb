@@ -2,7 +2,7 @@ Namespace D9001D
 ''' <summary>
 ''' Upload Logo dialog. The windows create it, show it modally and keep it in MBVariable.FrmLogo.
 ''' A picked picture is reduced to the device's 128 x 64 one-bit screen in Logo (DT_Logo), whose
-''' GLCD_MEMORY.MemBuff (8 byte rows x 128 columns) is what goes to the device.
+''' GLCD_MEMORY.MemBuff (8 byte rows x 128 columns) is what OK sends to the device.
 ''' </summary>
 Public Class frmLogo
 
@@ -87,7 +87,33 @@ Public Class frmLogo
         ConvertLogoImage()
     End Sub
 
+    ''' <summary>
+    ''' Sends the packed picture to the display buffer of the open device family: 1024 bytes, byte
+    ''' 2i the low and 2i+1 the high byte of register i (as the windows pack their byte buffers), in
+    ''' 8 blocks of 64 registers. The result shows on the window's status label: Glb_WriteMultiRegister
+    ''' puts a failure there (and a box repeats it); a success shows WriteDone.
+    ''' </summary>
     Private Sub Btn_Logo_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Logo_OK.Click
+        If MBVariable.ConnectStatus Then
+            ' The write pumps messages; a second click must not start a second write.
+            Btn_Logo_OK.Enabled = False
+            Dim Raw As Byte() = Logo.GLCD_MEMORY.GetMemoryBufferAsSingleArray()
+            Dim Addr As UInt16 = ModBusRam.MBRegAddr.GLCDBuffer
+            If Application.OpenForms.OfType(Of frmGlobalMain_DK70)().Any() Then Addr = ModBusRam.MBRegAddr.GLCDBufferDK70
+            If Application.OpenForms.OfType(Of frmGlobalMain_DK45MKII)().Any() Then Addr = ModBusRam.MBRegAddr.GLCDBufferDK45MKII
+            If Application.OpenForms.OfType(Of MainFrm_D470)().Any() Then Addr = ModBusRam.MBRegAddr.GLCDBufferDKM470
+            For i As Integer = 0 To 511
+                MBVariable.MBWrRegBuf(i) = CUShort(Raw(2 * i)) Or (CUShort(Raw(2 * i + 1)) << 8)
+            Next
+            MBVariable.SetMBVars(Addr, 64, 8)
+            If MBVariable.Glb_WriteMultiRegister() = 1 Then
+                MBVariable.StateLabel.Text = MainControlModule.languageDict("WriteDone")
+            Else
+                MsgBox(MainControlModule.languageDict("WriteToDeviceMsg1") & " " & MBVariable.StateLabel.Text, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
+            End If
+        Else
+            MBVariable.StateLabel.Text = MainControlModule.languageDict("Pleasechecktheconnection!")
+        End If
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
