@@ -83,31 +83,6 @@ Public Class WindowD500DialogTests
     End Sub
 
     <Fact>
-    Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
-        Dim picture As String = DialogFile("d500_logo.png")
-        Using bmp As New Bitmap(128, 64)
-            Using g As Graphics = Graphics.FromImage(bmp)
-                g.Clear(Color.White)
-                g.FillRectangle(Brushes.Black, 0, 0, 8, 8)   ' the top left corner is dark
-            End Using
-            bmp.Save(picture, Imaging.ImageFormat.Png)
-        End Using
-        OnDevice(Sub(frm, port)
-                     WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
-                                           Sub(logo)
-                                               logo.LoadLogoImage(picture)   ' what Open does with the picked file
-                                               logo.Btn_Logo_OK.PerformClick()
-                                           End Sub)
-                     ' The top row of the screen is the last byte row; its first columns are dark, the rest light.
-                     Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
-                     Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
-                     Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
-                     Assert.Equal(CByte(0), memory.MemBuff(0, 100))
-                     Assert.Equal(CByte(0), memory.MemBuff(7, 0))
-                 End Sub)
-    End Sub
-
-    <Fact>
     Public Sub About_ShowsTheVersionAndExit_ClosesTheWindow()
         OnDevice(Sub(frm, port)
                      Dim shownVersion As String = Nothing

@@ -198,18 +198,6 @@ Public Class WindowDK70Tests
             End Sub)
     End Sub
 
-    <Fact>
-    Public Sub UploadLogo_OpensTheLogoWindow()
-        Run({},
-            Sub(frm)
-                Dim shown As Boolean = False
-                Dim close As New Timer With {.Interval = 200}
-                AddHandler close.Tick, Sub()
-                                           For Each logo As frmLogo In Application.OpenForms.OfType(Of frmLogo)().Where(Function(f) f.Visible).ToList()
-                                               shown = True
-                                               logo.Close()
-                                           Next
-                                       End Sub
                 close.Start()
                 frm.UploadLogoToolStripMenuItem.PerformClick()
                 close.Stop()
@@ -260,6 +248,21 @@ Public Class WindowDK70Tests
                 Assert.True(frm.IsDisposed)
                 Assert.False(AllLoopEnable)
                 AllLoopEnable = True
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UploadLogo_OK_WritesThePackedPictureToItsDisplayBuffer()
+        Dim picture As String = WindowD500Tests.LogoPicture("dk70_upload_logo.png")
+        Run({},
+            Sub(frm)
+                WindowD500DialogTests.WhenShown(Of frmLogo)(Sub() frm.UploadLogoToolStripMenuItem.PerformClick(),
+                                                            Sub(logo)
+                                                                logo.LoadLogoImage(picture)
+                                                                logo.Btn_Logo_OK.PerformClick()
+                                                            End Sub)
+                frm.Tmr_Scada.Stop()
+                Assert.Equal(WindowD500Tests.PackedWords(), Enumerable.Range(0, 512).Select(Function(i) CInt(Register(&H29D0 + i))).ToArray())
             End Sub)
     End Sub
 
