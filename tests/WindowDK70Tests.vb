@@ -198,13 +198,6 @@ Public Class WindowDK70Tests
             End Sub)
     End Sub
 
-                close.Start()
-                frm.UploadLogoToolStripMenuItem.PerformClick()
-                close.Stop()
-                Assert.True(shown)
-            End Sub)
-    End Sub
-
     <Fact>
     Public Sub Clock_ReadOnTheTimerAndSetFromTheChosenTime()
         Run({"5125=42"},
