@@ -173,15 +173,7 @@ Public Class Window409ProTests
         ' program's loop switch ends the remaining requests, and the window shows the 250 newest.
         Run({"70=1", "4100=2310"},
             Sub(frm)
-                Open(frm, 7)
-                Dim records As IList = CType(GetType(frmGlobalMain_409Pro).GetField("Records", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), IList)
-                Dim enough As New Timer With {.Interval = 200}
-                AddHandler enough.Tick, Sub() If records.Count >= 250 Then AllLoopEnable = False
-                enough.Start()
-                frm.Btn_ReadDataLogFromDevice.PerformClick()
-                WaitUntil(Function() frm.Dgv_DataLog.Rows.Count > 0)
-                enough.Stop()
-                AllLoopEnable = True
+                ReadDataLog(frm)
                 Assert.Equal(250, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                 Assert.StartsWith("V1 :231", CStr(frm.Dgv_DataLog.Rows(0).Cells(4).Value))
             End Sub)
@@ -214,6 +206,41 @@ Public Class Window409ProTests
                 Assert.False(AllLoopEnable)
                 AllLoopEnable = True
             End Sub)
+    End Sub
+
+    ' Reads the data log from the Data Log page; once 250 records are in, the program's loop switch
+    ' ends the remaining requests.
+    Private Shared Sub ReadDataLog(ByVal frm As frmGlobalMain_409Pro)
+        Open(frm, 7)
+        Dim records As IList = CType(GetType(frmGlobalMain_409Pro).GetField("Records", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), IList)
+        Dim enough As New Timer With {.Interval = 200}
+        AddHandler enough.Tick, Sub() If records.Count >= 250 Then AllLoopEnable = False
+        enough.Start()
+        frm.Btn_ReadDataLogFromDevice.PerformClick()
+        WaitUntil(Function() frm.Dgv_DataLog.Rows.Count > 0)
+        enough.Stop()
+        AllLoopEnable = True
+    End Sub
+
+    <Fact>
+    Public Sub DataLog_SavedToACsvFile_TheReadAndWriteButtonsWorkAgain()
+        Dim csv As String = DialogFile("w409_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            Run({"70=1", "4098=36", "4100=2310"},
+                Sub(frm)
+                    ReadDataLog(frm)
+                    Assert.Equal({True, True, True, True}, {frm.Btn_RdFrmDev.Enabled, frm.Btn_WrToDev.Enabled, frm.Btn_RdFrmFile.Enabled, frm.Btn_WrToFile.Enabled})
+                    Assert.Equal({"Write OK!"}, Answering(csv, Sub()
+                                                                   frm.Btn_WriteDataLogToFile.PerformClick()
+                                                                   WaitUntil(Function() File.Exists(csv) AndAlso File.ReadAllText(csv).Contains("Periodic"))
+                                                               End Sub))
+                    Assert.Equal(250, File.ReadAllText(csv).Split({"Periodic"}, StringSplitOptions.None).Length - 1)
+                    Assert.Contains("V1 :231", File.ReadAllText(csv))
+                    Assert.True(frm.Btn_WriteDataLogToFile.Enabled)
+                End Sub)
+        Finally
+            File.Delete(csv)
+        End Try
     End Sub
 
 End Class

@@ -8,18 +8,27 @@ Partial Public Class frmGlobalMain_409Pro
 #Region "=== EVENTS ======================================================================================="
 
     Private Sub Write_EventToFile()
+        Write_ListToFile(EvntSvFileTitle, "EventRecord_", Me.Dgv_Events)
+    End Sub
+
+    Private Sub Write_FlashDataLogToFile()
+        Write_ListToFile(DtLgSvFileTitle, "DataLogRecord_", Me.Dgv_DataLog)
+    End Sub
+
+    ' Saves the rows of Dgv (the event log or the data log) to the file the user picks.
+    Private Sub Write_ListToFile(ByVal title As String, ByVal namePrefix As String, ByVal Dgv As DataGridView)
         ' These states must be read before Set_ReadWriteButtons disables everything, so each
         ' button can be put back as it was.
         Dim tmpRdFrmFileBtnSts As Boolean = Btn_RdFrmFile.Enabled
         Dim tmpRdFrmDevBtnSts As Boolean = Btn_RdFrmDev.Enabled
         Dim tmpWrToDevBtnSts As Boolean = Btn_WrToDev.Enabled
         Dim tmpWrToFileBtnSts As Boolean = Btn_WrToFile.Enabled
+        Dim tmpWrVLDBtnSts As Boolean = Btn_WriteDataLogToFile.Enabled
 
         Call Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
 
         Dim tmpRdVLDBtnSts As Boolean = Btn_ReadDataLogFromDevice.Enabled
         Btn_ReadDataLogFromDevice.Enabled = False
-        Dim tmpWrVLDBtnSts As Boolean = Btn_WriteDataLogToFile.Enabled
         Btn_WriteDataLogToFile.Enabled = False
 
         BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled
@@ -32,7 +41,7 @@ Partial Public Class frmGlobalMain_409Pro
             Dim FiInfo As FileInfo
 
             With saveFileDialog1
-                .Title = EvntSvFileTitle
+                .Title = title
                 .AddExtension = True
                 .Filter = _
                     "Csv File (*.csv)|*.csv|" & _
@@ -46,7 +55,7 @@ Partial Public Class frmGlobalMain_409Pro
                 FileSaveTime = Now()
                 ' With address 7, a save at 14:05:09 gives a name ending in "_ID007_" followed by
                 ' ddMMyy, then "_140509". The device type is always 4 hex digits.
-                .FileName = "EventRecord_" & DevTypInfo(0).ToString("X4") & "_ID" & _
+                .FileName = namePrefix & DevTypInfo(0).ToString("X4") & "_ID" & _
                     String.Format("{0:000}", MBSlvAddrVar) & _
                     "_" & _
                     String.Format("{0:ddMMyy}_{1:HHmmss}", FileSaveTime, FileSaveTime)
@@ -55,16 +64,16 @@ Partial Public Class frmGlobalMain_409Pro
                     ' FilterIndex 1 is the first filter entry, CSV. Any other index writes the
                     ' fixed-width text format.
                     If .FilterIndex = 1 Then
-                        If EventListSaveToCSV(.FileName, Me.Dgv_Events) Then
-                            MsgBox("Write OK!", MsgBoxStyle.Information, EvntSvFileTitle)
+                        If EventListSaveToCSV(.FileName, Dgv) Then
+                            MsgBox("Write OK!", MsgBoxStyle.Information, title)
                             FiInfo = New FileInfo(.FileName)
                             ' The folder is remembered only after a write that returned True. A
                             ' failed write keeps the previous folder.
                             My.Settings.CnfgPrmPath = FiInfo.DirectoryName
                         End If
                     Else
-                        If EventListSaveToText(.FileName, Me.Dgv_Events) Then
-                            MsgBox("Write OK!", MsgBoxStyle.Information, EvntSvFileTitle)
+                        If EventListSaveToText(.FileName, Dgv) Then
+                            MsgBox("Write OK!", MsgBoxStyle.Information, title)
                             FiInfo = New FileInfo(.FileName)
                             My.Settings.CnfgPrmPath = FiInfo.DirectoryName
                         End If
@@ -88,7 +97,7 @@ Partial Public Class frmGlobalMain_409Pro
         Btn_ReadDataLogFromDevice.Enabled = tmpRdVLDBtnSts
         Btn_WriteDataLogToFile.Enabled = tmpWrVLDBtnSts
         BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
-    End Sub '''/*Write_EventToFile*/
+    End Sub '''/*Write_ListToFile*/
 
     ''' <summary>
     ''' Datagridview -> CSV file

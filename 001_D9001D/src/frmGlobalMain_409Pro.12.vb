@@ -120,6 +120,8 @@ Partial Public Class frmGlobalMain_409Pro
                             Read_FlashDataLogFromDevice()
                         Case 6
                             Write_EventToFile()
+                        Case 7
+                            Write_FlashDataLogToFile()
                         ' Unknown IDs do nothing here but are still counted down and removed like
                         ' any other job.
                         Case Else

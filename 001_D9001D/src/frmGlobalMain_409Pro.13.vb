@@ -422,6 +422,13 @@ Partial Public Class frmGlobalMain_409Pro
         Dim TempEventLog As EventLog
         Dim Reg_Adr As UInt16 = 20838
         Dim EventsListCount As Integer
+        ' The buttons AllDisable turns off are put back as they were when the read ends.
+        Dim tmpRdFrmFileBtnSts As Boolean = Btn_RdFrmFile.Enabled
+        Dim tmpRdFrmDevBtnSts As Boolean = Btn_RdFrmDev.Enabled
+        Dim tmpWrToDevBtnSts As Boolean = Btn_WrToDev.Enabled
+        Dim tmpWrToFileBtnSts As Boolean = Btn_WrToFile.Enabled
+        Dim tmpWrEvntBtnSts As Boolean = Btn_WriteEventsToFile.Enabled
+        Dim tmpWrVLDBtnSts As Boolean = Btn_WriteDataLogToFile.Enabled
 
         Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
 
@@ -431,8 +438,7 @@ Partial Public Class frmGlobalMain_409Pro
         SetPrgrssBrVal(True, 1048640, 250, 419, 0)
         TlStrpPrgrssBr.Size = New Size(300, 20)
 
-        ' When the pointer read fails, the method ends here, and Records keeps whatever it held
-        ' before.
+        ' When the pointer read fails, Records keeps whatever it held before.
         If ReadStatus = 1 Then
             ' Register 20838 holds the events bank pointer. Its value is kept in EventIndexPointer
             ' but does not limit the loop below.
@@ -474,6 +480,16 @@ Partial Public Class frmGlobalMain_409Pro
                 LoadFlashData()
             End If
         End If
+        Btn_RdFrmFile.Enabled = tmpRdFrmFileBtnSts
+        Btn_RdFrmDev.Enabled = tmpRdFrmDevBtnSts
+        Btn_WrToDev.Enabled = tmpWrToDevBtnSts
+        Btn_WrToFile.Enabled = tmpWrToFileBtnSts
+        Btn_WriteEventsToFile.Enabled = tmpWrEvntBtnSts
+        Btn_WriteDataLogToFile.Enabled = tmpWrVLDBtnSts
+    End Sub
+
+    Private Sub Btn_WriteDataLogToFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WriteDataLogToFile.Click
+        AddJob(Jobs.WriteFlashDataLog, 1, False)
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click

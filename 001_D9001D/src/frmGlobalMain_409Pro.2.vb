@@ -342,6 +342,7 @@ Partial Public Class frmGlobalMain_409Pro
     Private ScopeChannel As Integer = 0
 
     Private EvntSvFileTitle As String = "Events Save To File"
+    Private DtLgSvFileTitle As String = "Data Log Save To File"
 
     ''' <summary>
     ''' InitializeComponent has to run before any code that touches the designer controls, because
