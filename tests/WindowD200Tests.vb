@@ -304,4 +304,16 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Clock_IsSetFromThePcTime()
+        Run({},
+            Sub(frm)
+                frm.RdBtn_Cnfg_MdPcTm.Checked = True
+                Press(frm.Btn_Cnfg_Mdl_TimeAdj)
+                frm.PollingTimer.Stop()
+                Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
+                Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+            End Sub)
+    End Sub
+
 End Class

@@ -277,4 +277,15 @@ Public Class WindowD300Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FuelConsumption_IsSetOnTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_SetFuelConsumption, "555")
+                frm.PollingTimer.Stop()
+                Assert.Equal(555US, Register(&HC00))
+                Assert.Equal(&HAAAAUS, Register(&H2019))
+            End Sub)
+    End Sub
+
 End Class

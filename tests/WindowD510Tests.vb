@@ -297,4 +297,14 @@ Public Class WindowD510Tests
         Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
     End Sub
 
+    <Fact>
+    Public Sub UserOutputs_SwitchThroughTheDevice()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_UserOutputs_3)
+                frm.PollingTimer.Stop()
+                Assert.Equal(3US, Register(8201))
+            End Sub)
+    End Sub
+
 End Class

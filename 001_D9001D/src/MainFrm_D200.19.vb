@@ -380,8 +380,8 @@ Partial Public Class MainFrm_D200
     End Sub
 
     ''' <summary>
-    ''' This handler and the right-button handler have no Handles clause, so they run only if
-    ''' attached elsewhere with AddHandler.
+    ''' This handler and the right-button handler are joined to no key: the window declares no
+    ''' Left/Right keys (its keyboard set-up names none), as MainFrm_D100, D101 and D102.
     ''' </summary>
     Private Sub Btn_Pnl_Left_Click(sender As Object, e As EventArgs)
         If SimButEnb Then

@@ -787,7 +787,7 @@ Partial Public Class MainFrm_D200
     ''' <summary>
     ''' The list must hold at least 24 items, or SetItemChecked throws.
     ''' </summary>
-    Private Sub Btn_Schdl_MonAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_MonAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_MonAllOn.Click
 
         If AllEvntEnb = True Then
             For i As Integer = 0 To 23
@@ -796,7 +796,7 @@ Partial Public Class MainFrm_D200
         End If
     End Sub
 
-    Private Sub Btn_Schdl_MonAllOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_MonAllOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_MonAllOff.Click
 
         If AllEvntEnb = True Then
             For i As Integer = 0 To 23
@@ -806,7 +806,7 @@ Partial Public Class MainFrm_D200
 
     End Sub
 
-    Private Sub Btn_Schdl_TueAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_TueAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_TueAllOn.Click
         If AllEvntEnb = True Then
             For i As Integer = 0 To 23
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(i, True)

@@ -62,7 +62,7 @@ Partial Public Class MainFrm_D200
 
     End Sub
 
-    Private Sub Btn_Schdl_WedAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_WedAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_WedAllOn.Click
         'wednesday events set to true (checked)
         If AllEvntEnb = True Then
 
@@ -88,7 +88,7 @@ Partial Public Class MainFrm_D200
 
     End Sub
 
-    Private Sub Btn_Schdl_ThuAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_ThuAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_ThuAllOn.Click
         'thursday events set to true (checked)
         If AllEvntEnb = True Then
 
@@ -114,7 +114,7 @@ Partial Public Class MainFrm_D200
 
     End Sub
 
-    Private Sub Btn_Schdl_FriAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_FriAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_FriAllOn.Click
         'friday events set to true (checked)
         If AllEvntEnb = True Then
 
@@ -140,7 +140,7 @@ Partial Public Class MainFrm_D200
 
     End Sub
 
-    Private Sub Btn_Schdl_SatAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_SatAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_SatAllOn.Click
         'saturday events set to true (checked)
         If AllEvntEnb = True Then
 
@@ -166,7 +166,7 @@ Partial Public Class MainFrm_D200
 
     End Sub
 
-    Private Sub Btn_Schdl_SunAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Schdl_SunAllOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Schdl_SunAllOn.Click
         'sunday events set to true (checked)
         If AllEvntEnb = True Then
 
@@ -218,7 +218,7 @@ Partial Public Class MainFrm_D200
 
     End Sub
 
-    Private Sub Btn__Cnfg_Mdl_TimeAdj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn__Cnfg_Mdl_TimeAdj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Cnfg_Mdl_TimeAdj.Click
 
         ''Sends Time Adjust Packet to Modem
         If AllEvntEnb = True Then

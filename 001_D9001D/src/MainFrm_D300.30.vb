@@ -643,7 +643,7 @@ Partial Public Class MainFrm_D300
         End Try
     End Sub
 
-    Private Sub Btn_SetFuelConsumption_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btn_SetFuelConsumption_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_SetFuelConsumption.Click
         Try
             Dim input As String
             Dim num As UInt32 = 0

@@ -9,13 +9,13 @@ Partial Public Class MainFrm_D300
     Inherits System.Windows.Forms.Form
 
 #Region "Language"
-    Private Sub LanguageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LanguageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LanguageToolStripMenuItem.Click
         Dim f As New LanguageForm
         f.ShowDialog()
     End Sub
 
 #Region "Language File"
-    Private Sub WriteLngToFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteLngToFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteLngToFileToolStripMenuItem.Click
         ' While scanning over an open connection, the save is queued as request type 15 instead of
         ' running here.
         If ScanModeActive And ConnectStatus Then
@@ -27,7 +27,7 @@ Partial Public Class MainFrm_D300
         End If
     End Sub
 
-    Private Sub ReadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadLanguageToolStripMenuItem.Click
         ' The read is never run directly from here; it is only queued as request type 14, and only
         ' while AllEvntEnb is set.
         If AllEvntEnb Then
@@ -187,7 +187,7 @@ Partial Public Class MainFrm_D300
         End Try
     End Function
 
-    Private Sub UploadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UploadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLanguageToolStripMenuItem.Click
 
         ' While scanning over an open connection, the upload is queued as request type 16 instead
         ' of running here.

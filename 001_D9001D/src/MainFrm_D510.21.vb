@@ -77,7 +77,7 @@ Partial Public Class MainFrm_D510
         End If
     End Sub
 
-    Private Sub Btn_Snd7_GrphEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_Snd7_GrphEdit_Click(sender As Object, e As EventArgs) Handles Btn_GrphEdit_Snd7.Click
         If AllEvntEnb = True Then
             Dim itmstr, indx, snd_typ As Integer
 

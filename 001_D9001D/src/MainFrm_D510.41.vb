@@ -257,10 +257,9 @@ Partial Public Class MainFrm_D510
         End Try
     End Function
 
-    ''' <summary>
-    ''' Has no Handles clause, so it only runs on buttons wired to it at run time.
-    ''' </summary>
-    Private Sub Btn_UserOutputs_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btn_UserOutputs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_UserOutputs_1.Click, Btn_UserOutputs_2.Click, Btn_UserOutputs_3.Click,
+        Btn_UserOutputs_4.Click, Btn_UserOutputs_5.Click, Btn_UserOutputs_6.Click, Btn_UserOutputs_7.Click, Btn_UserOutputs_8.Click, Btn_UserOutputs_9.Click, Btn_UserOutputs_10.Click,
+        Btn_UserOutputs_11.Click, Btn_UserOutputs_12.Click, Btn_UserOutputs_13.Click, Btn_UserOutputs_14.Click, Btn_UserOutputs_15.Click, Btn_UserOutputs_16.Click
         Try
             btnUserOutputClick(CType(sender, Button))
         Catch ex As Exception
