@@ -145,4 +145,40 @@ Public Class WindowDPR400Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ParameterFile_OpenedOfflineIsSavedAgainToANewFileThatOpensWithTheSameValues()
+        Dim prm As String = DialogFile("wdpr400_" & Guid.NewGuid().ToString("N") & ".prm")
+        Dim again As String = DialogFile("wdpr400_" & Guid.NewGuid().ToString("N") & ".prm")
+        Try
+            ' Word 1245: the auto reclose 1P wait time of protection group A, in hundredths.
+            Run({"1245=150"},
+                Sub(frm)
+                    frm.Main_TabLeft.SelectedIndex = 1
+                    ReadFromDevice(frm)
+                    Answering(prm, Sub() frm.Btn_WrToFile.PerformClick())
+                End Sub)
+            ' As a freshly started program has it: no device's type words read.
+            Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            Dim conn As New frmMainConnection
+            conn.Show()
+            Pump(200)
+            Answering(prm, Sub() conn.btn_Return.PerformClick())
+            Dim offline As frmGlobalMain_DPR400 = Application.OpenForms.OfType(Of frmGlobalMain_DPR400)().Single()
+            Assert.Equal(1.5D, offline.NumericUpDown129.Value)
+            offline.NumericUpDown129.Value = 2.5D
+            Assert.Equal({"Write OK!"}, Answering(again, Sub() offline.Btn_WrToFile.PerformClick()))
+            offline.Dispose()
+            conn.Show()
+            Pump(200)
+            Answering(again, Sub() conn.btn_Return.PerformClick())
+            offline = Application.OpenForms.OfType(Of frmGlobalMain_DPR400)().Single()
+            Assert.Equal(2.5D, offline.NumericUpDown129.Value)
+            offline.Dispose()
+            conn.Dispose()
+        Finally
+            File.Delete(prm)
+            File.Delete(again)
+        End Try
+    End Sub
+
 End Class

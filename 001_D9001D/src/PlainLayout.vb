@@ -763,6 +763,8 @@ End Class
 Partial Class frmGlobalMain_DPR400
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Help > About, as its siblings hold it.
+        HelpToolStripMenuItem.DropDownItems.Add(AboutToolStripMenuItem)
         ' The left tabs the window's code switches on: the monitoring page (0, polled) and the configuration page.
         Main_TabLeft.TabPages.Add("Scada")
         Main_TabLeft.TabPages.Add("Configuration")

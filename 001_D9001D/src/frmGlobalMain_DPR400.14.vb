@@ -106,7 +106,7 @@ Partial Public Class frmGlobalMain_DPR400
         End Try
     End Function
 
-    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         Call AboutFrm.ShowDialog()
     End Sub
 

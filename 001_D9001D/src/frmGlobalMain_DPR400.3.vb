@@ -69,10 +69,11 @@ Partial Public Class frmGlobalMain_DPR400
         DataGrid_Matix.DefaultCellStyle.ForeColor = Color.Red
 
         'Control In Read Wrıte To/From Device for offline Mode.
+        ' Writing to file stays enabled offline, where WorkOffLineSetValuesOp enabled it.
         Me.Btn_RdFrmDev.Enabled = True
         Me.Btn_RdFrmFile.Enabled = True
         Me.Btn_WrToDev.Enabled = False
-        Me.Btn_WrToFile.Enabled = False
+        Me.Btn_WrToFile.Enabled = MBVariable.workOfflineDKM411
 
         'Event Menu Enable Disable Settings
         Me.Btn_ReadEventLogFromDevice.Enabled = True
@@ -159,6 +160,9 @@ Partial Public Class frmGlobalMain_DPR400
         If MBVariable.workOfflineDKM411 Then
 
             Me.getDeviceTypeWhenOffline()
+            ' The offline open read the file's type words into PrmTypInfo; Save To File writes
+            ' DevTypInfo, as Read From File fills it.
+            Array.Copy(MBVariable.PrmTypInfo, MBVariable.DevTypInfo, 3)
             ' Read all parameters
             Me.UpdateParametersGUIObjects(Module_DKM_411.ParameterReadWriteOperation.Read)
             Me.SetProcGUIComp()

@@ -19,6 +19,8 @@ Partial Public Class frmGlobalMain_DPR400
     Friend WithEvents TlStrpPrgrssBr As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents UploadLogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LanguageMangmentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     Private DT_Tables As DataTable
     Private DT_GroupBoxes As DataTable
