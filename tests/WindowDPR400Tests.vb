@@ -181,4 +181,15 @@ Public Class WindowDPR400Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PasswordProtectionEnable_AsksForThePasswordAndARefusedOneLeavesItOff()
+        Run({},
+            Sub(frm)
+                Assert.True(frm.PassPrtctEnbl)
+                Answering("not-the-password", Sub() frm.EnableTlStrpMnItm.PerformClick())
+                Assert.False(frm.PassPrtctEnbl)
+                Assert.False(frm.EnableTlStrpMnItm.Checked)
+            End Sub)
+    End Sub
+
 End Class

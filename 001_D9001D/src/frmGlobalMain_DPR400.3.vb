@@ -239,7 +239,7 @@ Partial Public Class frmGlobalMain_DPR400
 
     End Sub
 
-    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtMdTlStrpMnItm.Click
         SetDeviceBootMode()
     End Sub
 

@@ -225,7 +225,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' as a pair, configuration mode is turned off and the choice is stored in My.Settings. On a
     ''' mismatch, only PassPrtctEnbl is set to False.
     ''' </summary>
-    Private Sub EnableTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EnableTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableTlStrpMnItm.Click
         If Not (EnableTlStrpMnItm.Checked) Then
             ' passForm is reused. A form closed after ShowDialog is hidden, not disposed, so it
             ' can be shown again.
@@ -246,7 +246,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' Mirrors EnableTlStrpMnItm_Click. A wrong password forces PassPrtctEnbl on and configuration
     ''' mode off, whatever they were before.
     ''' </summary>
-    Private Sub DisableTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DisableTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisableTlStrpMnItm.Click
         If Not (DisableTlStrpMnItm.Checked) Then
             passForm.ShowDialog()
             If passForm.GetSetPassMatch Then
