@@ -86,6 +86,8 @@ Public Class WindowOG0201Tests
                     Assert.Equal({"Read OK!"}, Answering(prm, Sub() Click(frm.Btn_RdFrmFile)))
                     Assert.Equal(9, cc.ReadValue)
                 End Sub)
+            ' As a freshly started program has it: no device's type words read.
+            Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
             Dim conn As New frmMainConnection
             conn.Show()
             Pump(200)
@@ -94,6 +96,10 @@ Public Class WindowOG0201Tests
             offline.Main_TabLeft.SelectedIndex = 1
             Assert.Equal(9, Parameter(Of DK_MultiControls.DK_ComboControl)(offline, "CC_Cntrl_Word130").ReadValue)
             Assert.True(offline.Btn_WrToFile.Enabled)
+            ' Saved again, the file keeps the type word that the connection window opens it by.
+            File.Delete(prm)
+            Assert.Equal({"Write OK!"}, Answering(prm, Sub() Click(offline.Btn_WrToFile)))
+            Assert.Equal(54273US, BitConverter.ToUInt16(File.ReadAllBytes(prm), 0))
             offline.Dispose()
             conn.Dispose()
         Finally

@@ -398,6 +398,9 @@ Partial Public Class frmGlobalMain_OG0201
         If MBVariable.workOfflineDKM411 Then
             'Get Device Type
             getDeviceTypeWhenOffline()
+            ' The offline open read the file's type words into PrmTypInfo; Save To File writes
+            ' DevTypInfo, as Read From File fills it.
+            Array.Copy(MBVariable.PrmTypInfo, MBVariable.DevTypInfo, 3)
             'Set Parameters 
             UpdateParametersGUIObjects(Module_DKM_411.ParameterReadWriteOperation.Read)
             'Set Process output
