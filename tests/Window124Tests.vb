@@ -245,4 +245,29 @@ Public Class Window124Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EventLog_WriteEventsToFile_ClickedWhileThePollWaitsForTheDevice_SavesTheFile()
+        ' A user's click is often taken inside the scada timer's pass, while the poll waits for the device (issue 58).
+        Dim csv As String = DialogFile("w124_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            Run({"4098=1"},
+                Sub(frm)
+                    Click(frm.Btn_ReadEventLogFromDevice)
+                    WaitUntil(Function() frm.TlStrp_ReadState.Text = "Event Read Finished")
+                    ' The poll writes the voltage back inside the timer's pass: the click comes then.
+                    Dim clicked As Boolean = False
+                    frm.Lbl_Mains_Val_V_V1N.Text = ""
+                    AddHandler frm.Lbl_Mains_Val_V_V1N.TextChanged, Sub()
+                                                                        If clicked Then Return
+                                                                        clicked = True
+                                                                        Click(frm.Btn_WriteEventsToFile)
+                                                                    End Sub
+                    Assert.Equal({"Write OK!"}, Answering(csv, Sub() WaitUntil(Function() File.Exists(csv))))
+                    Assert.Contains("""Alarm"";""Line Not 3 Phase""", File.ReadAllText(csv))
+                End Sub)
+        Finally
+            File.Delete(csv)
+        End Try
+    End Sub
+
 End Class

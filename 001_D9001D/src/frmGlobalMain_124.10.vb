@@ -387,8 +387,10 @@ Partial Public Class frmGlobalMain_124
         ' An empty job list does nothing on this tick.
         Select Case JobList.Count
             Case Is > 0
-                ' The bound is fixed when the loop starts. A job added by a job during this pass
-                ' does not run now, but the pass below still counts it down.
+                Dim Ran As Integer = JobList.Count
+                ' The bound is fixed when the loop starts. A job added during this pass (also by a
+                ' click taken while a job waits for the device) does not run now, and the pass below
+                ' leaves it for the next tick.
                 For i = 0 To JobList.Count - 1
                     ' A flagged job is skipped at once and removed in the pass below, even if its
                     ' count has runs left.
@@ -418,7 +420,7 @@ Partial Public Class frmGlobalMain_124
                     End If
                 Next
 
-                For i = 0 To JobList.Count - 1
+                For i = 0 To Ran - 1
                     ' A job that is not RunAlways leaves after the tick on which its RunCount
                     ' reaches 1, so AddJob(1, 3, False) runs on three ticks: 3 to 2, 2 to 1, then
                     ' it is removed. A starting RunCount of zero or less never meets this test,
