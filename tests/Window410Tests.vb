@@ -226,4 +226,16 @@ Public Class Window410Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Exit_ClosesTheWindow()
+        Run({},
+            Sub(frm)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.False(AllLoopEnable)
+                AllLoopEnable = True
+            End Sub)
+    End Sub
+
 End Class

@@ -95,4 +95,16 @@ Public Class Window440Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Exit_ClosesTheWindow()
+        RunOn(Of frmGlobalMain_440)(54336, Device,
+            Sub(frm)
+                frm.ExitToolStripMenuItem.PerformClick()
+                Pump(200)
+                Assert.True(frm.IsDisposed)
+                Assert.False(AllLoopEnable)
+                AllLoopEnable = True
+            End Sub)
+    End Sub
+
 End Class

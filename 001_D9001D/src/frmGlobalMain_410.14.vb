@@ -357,6 +357,12 @@ Partial Public Class frmGlobalMain_410
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
     End Sub
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
+    End Sub
 
     Private Function GetAllButtonsCurrentsState() As Boolean()
         ' Upper bound 7 gives eight entries but only six are set; entries 6 and 7 are always

@@ -808,6 +808,12 @@ Partial Public Class frmGlobalMain_440
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.ShowDialog()
     End Sub
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Cleared before the form is disposed and the application exits.
+        MBVariable.AllLoopEnable = False
+        Me.Dispose()
+        Application.Exit()
+    End Sub
 
 End Class
 End Namespace

@@ -140,7 +140,7 @@ Partial Public Class frmGlobalMain_D620
         Return FoundCtrl
     End Function
 
-    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtMdTlStrpMnItm.Click
         SetDeviceBootMode()
     End Sub
 

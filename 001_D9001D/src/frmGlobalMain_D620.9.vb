@@ -319,11 +319,11 @@ Partial Public Class frmGlobalMain_D620
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Up_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Pnl_Up_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Pnl_Up.Click
         Call PrepareSimButton(512)
     End Sub
 
-    Private Sub Btn_Pnl_Up_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Up_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseDown
         Try
             ' Image index 1 is the pressed look and index 0 the released look. MouseDown and
             ' MouseUp must use the same image list for each button.
@@ -333,7 +333,7 @@ Partial Public Class frmGlobalMain_D620
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Up_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Up_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Up.MouseUp
         Try
             Me.Btn_Pnl_Up.BackgroundImage = MyBtnImg.UpBtnImg(0)
         Catch ex As Exception
@@ -341,31 +341,31 @@ Partial Public Class frmGlobalMain_D620
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Left_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Pnl_Left_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Pnl_Left.Click
         Call PrepareSimButton(256)
     End Sub
 
 
-    Private Sub Btn_Pnl_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseDown
         Try
             Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(1)
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Left.MouseUp
         Try
             Me.Btn_Pnl_Left.BackgroundImage = MyBtnImg.MenuMnsBtnImg(0)
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Down_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Pnl_Down_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Pnl_Down.Click
         Call PrepareSimButton(1024)
     End Sub
 
 
-    Private Sub Btn_Pnl_Down_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Down_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Down.MouseDown
         Try
             Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(1)
         Catch ex As Exception
@@ -373,7 +373,7 @@ Partial Public Class frmGlobalMain_D620
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Down_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Down_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Down.MouseUp
         Try
             Me.Btn_Pnl_Down.BackgroundImage = MyBtnImg.DownBtnImg(0)
         Catch ex As Exception
@@ -381,12 +381,12 @@ Partial Public Class frmGlobalMain_D620
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Right_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Pnl_Right_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Pnl_Right.Click
         Call PrepareSimButton(128)
     End Sub
 
 
-    Private Sub Btn_Pnl_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseDown
         Try
             Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(1)
         Catch ex As Exception
@@ -394,7 +394,7 @@ Partial Public Class frmGlobalMain_D620
         End Try
     End Sub
 
-    Private Sub Btn_Pnl_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Btn_Pnl_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Btn_Pnl_Right.MouseUp
         Try
             Me.Btn_Pnl_Right.BackgroundImage = MyBtnImg.MenuPlsBtnImg(0)
         Catch ex As Exception
@@ -408,7 +408,7 @@ Partial Public Class frmGlobalMain_D620
         Call PrepareSimButton(4112)
     End Sub
 
-    Private Sub Btn_Cnfg_Mdl_TimeAdj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Cnfg_Mdl_TimeAdj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Cnfg_Mdl_TimeAdj.Click
         Call SetDeviceTime()
     End Sub
 
@@ -462,7 +462,7 @@ Partial Public Class frmGlobalMain_D620
     End Sub
 
 
-    Private Sub UploadLogoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UploadLogoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLogoToolStripMenuItem.Click
 
         ' A new frmLogo is created for each open and kept in MBVariable.FrmLogo. ShowDialog blocks
         ' this form until the logo dialog closes.
@@ -471,7 +471,7 @@ Partial Public Class frmGlobalMain_D620
     End Sub
 
 
-    Private Sub UploadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UploadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLanguageToolStripMenuItem.Click
 
         Call UploadLanguage()
 

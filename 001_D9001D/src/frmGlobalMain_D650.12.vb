@@ -470,7 +470,7 @@ Partial Public Class frmGlobalMain_D650
     End Sub
 
 
-    Private Sub UploadLogoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UploadLogoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLogoToolStripMenuItem.Click
 
         ' A new dialog instance is created on every click and kept in MBVariable.FrmLogo. It is
         ' shown modally.

@@ -195,7 +195,7 @@ Partial Public Class frmGlobalMain_D650
 
     End Function
 
-    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtMdTlStrpMnItm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtMdTlStrpMnItm.Click
 
         SetDeviceBootMode()
 

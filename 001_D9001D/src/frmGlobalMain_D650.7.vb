@@ -557,7 +557,7 @@ Partial Public Class frmGlobalMain_D650
         Return False
     End Function
 
-    Private Sub Btn_WriteEventsToFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_WriteEventsToFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WriteEventsToFile.Click
         ' Restores whatever timer state it found, so a timer that was already stopped stays
         ' stopped after the file is written.
         Dim tmpAutRepFlag As Boolean = Tmr_Scada.Enabled
@@ -566,7 +566,7 @@ Partial Public Class frmGlobalMain_D650
         Tmr_Scada.Enabled = tmpAutRepFlag
     End Sub
 
-    Private Sub Btn_ReadEventLogFromDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_ReadEventLogFromDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ReadEventLogFromDevice.Click
         Dim tmpAutRepFlag As Boolean = Tmr_Scada.Enabled
         Tmr_Scada.Enabled = False
         Read_EventsFromDevice()
