@@ -88,4 +88,19 @@ Public Class WindowD620Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DeviceLanguage_UploadedFromAFile()
+        Dim upload As String = WindowD650Tests.LanguageFile("d620_upload.lang")
+        Run({},
+            Sub(frm)
+                Answering(upload, Sub()
+                                      frm.UploadLanguageToolStripMenuItem.PerformClick()
+                                      WaitUntil(Function() frm.TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK"))
+                                  End Sub)
+                Assert.Equal(MainControlModule.languageDict("LngWrToDevOK"), frm.TlStrp_ReadState.Text)
+                ' The stand-in keeps the last page written in its language window.
+                Assert.Equal(CUShort(7 * 4096 + 5), Register(3072 + 5))
+            End Sub)
+    End Sub
+
 End Class

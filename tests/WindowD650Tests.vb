@@ -18,7 +18,7 @@ Public Class WindowD650Tests
 
     ' Three header words, eight pages of 2048 words (page p, word k holds p * 4096 + k), the sum;
     ' a file of another length when short.
-    Private Shared Function LanguageFile(ByVal name As String, Optional ByVal words As Integer = 16387) As String
+    Friend Shared Function LanguageFile(ByVal name As String, Optional ByVal words As Integer = 16387) As String
         Dim file As String = DialogFile(name)
         Using w As New BinaryWriter(IO.File.Create(file))
             Dim sum As UInteger = 0
@@ -179,6 +179,28 @@ Public Class WindowD650Tests
             End Using
         Finally
             File.Delete(prm)
+        End Try
+    End Sub
+
+    ' The newest record is index 3, so slot 0 (the stand-in answers every page from the same
+    ' registers) is row 3: input 36 at 17.19.30 on 15.03.2024, 27 % depth of discharge, charge stage 3,
+    ' bus bar 53.5 V.
+    <Fact>
+    Public Sub EventLog_ReadFromTheDeviceAndSavedToACsvFile()
+        Dim csv As String = DialogFile("d650_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            Run({"11169=3", "3072=36", "3073=35439", "3074=12399", "3075=795", "3076=535"},
+                Sub(frm)
+                    frm.Main_TabLeft.SelectedIndex = 0   ' the window opens on the left page used last (D411_Selected_Page)
+                    frm.Tab_Scada.SelectedTab = frm.TabPg_Eventlog
+                    frm.Btn_ReadEventLogFromDevice.PerformClick()
+                    Assert.Equal(400, frm.DtGrdVw_Event.Rows.Count)
+                    Assert.Equal("53.5Vdc", frm.DtGrdVw_Event.Rows(2).Cells("DtGrd_Col_DCBusBarVolt").Value)
+                    Assert.Contains("Write OK!", Answering(csv, Sub() frm.Btn_WriteEventsToFile.PerformClick()))
+                    Assert.Contains("""003"";""NO_ALR "";""15.03.2024 17.19.30"";""27%"";""3"";""53.5Vdc"";", File.ReadAllText(csv))
+                End Sub)
+        Finally
+            File.Delete(csv)
         End Try
     End Sub
 

@@ -404,7 +404,7 @@ Partial Public Class frmGlobalMain_D620
     Private LangFilePathStr As String
     'Holds datatype components of languages file 
     Private LngReadBufTmp() As UInt16
-    Private LngWriteBufTmp() As UInt16
+    Private LngWriteBufTmp(16383) As UInt16
 
     'Arrays used to store the information obatained when read and write to files
     ' and devices

@@ -322,7 +322,7 @@ Partial Public Class frmGlobalMain_D650
     ''' LastEventIx starts at 0, so an unread state and a real index of 0 look the same.
     ''' </summary>
     Public LastEventIx As Integer
-    Public EvntReadBuf() As UShort
+    Public EvntReadBuf(31) As UShort
     ''' <summary>
     ''' UShort holds 0 to 65535. With VB's default overflow checking, stepping this below 0 or above
     ''' 65535 throws OverflowException rather than wrapping.
@@ -340,7 +340,7 @@ Partial Public Class frmGlobalMain_D650
     Public Const MaxEventNum As Integer = 400
 
     'Functions of the digital inputs.
-    Public listOfDigitalInputFunctions As List(Of String)
+    Public listOfDigitalInputFunctions As New List(Of String)
 
     ''LCD Update
     Private MyBtnImg As DevBtnImg
@@ -372,11 +372,10 @@ Partial Public Class frmGlobalMain_D650
     Public CnfgSnd67Prm As ConfigStrctr.Snd67PrmStrctr  'Holds Datas of the send channel 6 and 7
 
     ''' <summary>
-    ''' This text lookup table is Nothing until filled. Indexing past its upper bound throws
-    ''' IndexOutOfRangeException, so a device value used as an index needs to be within the array's
-    ''' bounds.
+    ''' The charge stage texts, indexed by the high byte of an event's word 3: no text names them,
+    ''' so each entry is its plain number.
     ''' </summary>
-    Private strBatteryChargeStageD650() As String
+    Private strBatteryChargeStageD650() As String = Enumerable.Range(0, 256).Select(Function(n) CStr(n)).ToArray()
     'Measurement String arrays
     Private strDK45MKII_MtrStts() As String
 
