@@ -354,4 +354,31 @@ Public Class WindowD500MK2Tests
         Assert.Equal(7 * 4096 + 5, BitConverter.ToUInt16(back, 6 + 2 * (2 * 2048 + 5)))
     End Sub
 
+    ' Input 1 (643 at register 642: function 3, latched, alarm type 2) set to the text function and named PUMP is
+    ' written (its word and its name from 1538); the input 1 event record put at &HC00 (code 0, 17.35.46 on 15.12.2026)
+    ' then reads as that name, and the list is saved to a .csv.
+    <Fact>
+    Public Sub InputOneNamedAndWritten_ItsEventRecordShowsTheName_AndIsSavedToACsv()
+        Run({"128=43690", "640=43690", "642=643", "1536=43690", "11169=1", "3072=0", "3073=35959", "3074=13711"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(3, frm.CmbBx_Cnfg_Fnc_DigIN01.SelectedIndex)
+                frm.CmbBx_Cnfg_Fnc_DigIN01.SelectedIndex = 0
+                frm.Mskd_TxtBx_Cnfg_DigIN01.Text = "PUMP"
+                Assert.Equal("", Press(frm.Btn_WrToDev))
+                Press(frm.Btn_Scd_Evnt_Read)
+                Assert.Equal("15.12.2026" & vbCrLf & "17.35.46", frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_Date").Value)
+                Assert.Equal("NO_ALR" & vbCrLf & "PUMP", frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_Event").Value)
+                Dim csv As String = DialogFile("d500mk2_" & Guid.NewGuid().ToString("N") & ".csv")
+                Assert.Equal(languageDict("WriteOK"), Press(frm.Btn_Scd_Evnt_Write, csv))
+                frm.PollingTimer.Stop()
+                Dim text As String = IO.File.ReadAllText(csv)
+                IO.File.Delete(csv)
+                Assert.Contains("""001"";""NO_ALR PUMP"";""15.12.2026 17.35.46"";", text)
+                Assert.Equal(640US, Register(642))
+                Assert.Equal(CUShort(AscW("U") * 256 + AscW("P")), Register(1538))
+                Assert.Equal(CUShort(AscW("P") * 256 + AscW("M")), Register(1539))
+            End Sub)
+    End Sub
+
 End Class

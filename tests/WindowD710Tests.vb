@@ -338,4 +338,22 @@ Public Class WindowD710Tests
             End Sub)
     End Sub
 
+    ' Input 1 named PUMP in the device (function 0 at register 642, its name from 1538); the input 1 event record put at
+    ' &HC00 (code 0, 17.35.46 on 15.12.2026) reads as that name, and the list is saved to a .csv.
+    <Fact>
+    Public Sub InputEventRecord_ShowsTheInputsName_AndIsSavedToACsv()
+        Run({"128=43690", "640=43690", "1536=43690", "1538=21840", "1539=20557", "11169=1", "3072=0", "3073=35959", "3074=13711"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Assert.Equal("15.12.2026" & vbCrLf & "17.35.46", frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_Date").Value)
+                Assert.Equal("NO_ALR" & vbCrLf & "PUMP", frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_Event").Value)
+                Dim csv As String = DialogFile("d710_" & Guid.NewGuid().ToString("N") & ".csv")
+                Assert.Equal(languageDict("WriteOK"), Press(frm.Btn_Scd_Evnt_Write, csv))
+                Dim text As String = File.ReadAllText(csv)
+                File.Delete(csv)
+                Assert.Contains("""001"";""NO_ALR PUMP"";""15.12.2026 17.35.46"";", text)
+            End Sub)
+    End Sub
+
 End Class

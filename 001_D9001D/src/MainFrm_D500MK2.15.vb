@@ -14,7 +14,7 @@ Partial Public Class MainFrm_D500MK2
 
     ' Root Of A Defined Communication Protocol, This Strcuture Contains All The Information And Functions
     ' Required For Device Handling And Managemnt
-    Dim ComFunc As CommonFunctions
+    Dim ComFunc As New CommonFunctions
 
 #Region "Config [Class Objects(Variables\Arrays)]"
 

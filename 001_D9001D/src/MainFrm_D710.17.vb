@@ -2,7 +2,7 @@ Namespace D9001D
 Partial Public Class MainFrm_D710
     Inherits System.Windows.Forms.Form
 
-    Private ComFunc As CommonFunctions
+    Private ComFunc As New CommonFunctions
     Public CnfgInStr1Prm As ConfigStrctr.InStrPrm1Strctr
 
 
