@@ -6,7 +6,7 @@ Partial Public Class MainFrm_D100
     Friend WithEvents DtTmPckr_Cnfg_MdTime As System.Windows.Forms.DateTimePicker
     Friend WithEvents RdBtn_Cnfg_MdPcTm As System.Windows.Forms.RadioButton
 
-    Private passForm As PassFrm
+    Private passForm As New PassFrm
     ''' <summary>
     ''' The scale buttons keep this between 1 and 5.
     ''' </summary>

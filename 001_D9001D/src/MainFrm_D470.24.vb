@@ -736,7 +736,7 @@ Partial Public Class MainFrm_D470
 
     Public ScadaOutputControlArry As IList(Of Control)
     Public ScadaOutputControlState   As IList(Of Control)
-    Public AlarmsStringForOutPuts As List(Of String)
+    Public AlarmsStringForOutPuts As New List(Of String)
 
     Private Sub InitDigitalOutputScadaNames()
         Dim indx As Integer = 0

@@ -25,7 +25,7 @@ Partial Public Class MainFrm_D510
     ''' StrToChr is called through this field whenever an input's function is at index 0, so it must
     ''' be set before GetPageStdInConfig runs.
     ''' </summary>
-    Private ComFunc As CommonFunctions
+    Private ComFunc As New CommonFunctions
     ''' <summary>
     ''' Holds the label byte arrays DigIN01Str to DigIN12Str. Their current lengths set how many
     ''' bytes a label may take when it is stored.

@@ -11,7 +11,7 @@ Partial Public Class MainFrm_D510
     Public ScadaOutputControlArry As IList(Of Control)
     Public ScadaInputControlState As IList(Of Control)
     Public ScadaOutputControlState As IList(Of Control)
-    Public AlarmsStringForOutPuts As List(Of String)
+    Public AlarmsStringForOutPuts As New List(Of String)
 
     Private Function WriteEngineRunHours(ByVal Hours As UShort) As Boolean
         Try

@@ -34,7 +34,7 @@ Partial Public Class MainFrmm
 
     Public ScadaInputControlState As IList(Of Control)
     Public ScadaOutputControlState As IList(Of Control)
-    Public AlarmsStringForOutPuts As List(Of String)
+    Public AlarmsStringForOutPuts As New List(Of String)
 
     '------------------------------------------------------------------
     ' Digitall INPUTS

@@ -57,7 +57,7 @@ Partial Public Class frmGlobalMain_124
     ''' <summary>
     ''' Not declared WithEvents, so any events of this object must be hooked with AddHandler.
     ''' </summary>
-    Private objSenderChart_Glb As SenderChart_Glb
+    Private objSenderChart_Glb As New SenderChart_Glb
 
     ''' <summary>
     ''' Declared without bounds, the array is Nothing until ReDim sizes it. All three dimensions are

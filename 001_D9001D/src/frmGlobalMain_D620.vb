@@ -357,7 +357,7 @@ Partial Public Class frmGlobalMain_D620
     Public Const SndMaxValPrcntg As Short = 10
     'Defines the min valueche event
     Public Const SndMinValPrcntg As Short = -10
-    Private objSenderChart_Glb As SenderChart_D650
+    Private objSenderChart_Glb As New SenderChart_D650
 #End Region
 
 #Region "Event log variables"
@@ -388,7 +388,7 @@ Partial Public Class frmGlobalMain_D620
 #Region "Dki control panel vars"
 
     'Holds the input/output functions define on list 
-    Public listOfDigitalInputFunctions As List(Of String)
+    Public listOfDigitalInputFunctions As New List(Of String)
 
     'Declare general objects
     Private MyBtnImg As DevBtnImg

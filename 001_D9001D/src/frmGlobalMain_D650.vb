@@ -316,7 +316,7 @@ Partial Public Class frmGlobalMain_D650
     Public Const SndMinValPrcntg As Short = -10
 
     'objSenderChart is the same object used during polling.
-    Private objSenderChart_Glb As SenderChart_D650
+    Private objSenderChart_Glb As New SenderChart_D650
 
     ''' <summary>
     ''' LastEventIx starts at 0, so an unread state and a real index of 0 look the same.
@@ -340,7 +340,7 @@ Partial Public Class frmGlobalMain_D650
     Public Const MaxEventNum As Integer = 400
 
     'Functions of the digital inputs.
-    Public listOfDigitalInputFunctions As List(Of String)
+    Public listOfDigitalInputFunctions As New List(Of String)
 
     ''LCD Update
     Private MyBtnImg As DevBtnImg
