@@ -316,7 +316,7 @@ Partial Public Class frmGlobalMain_D650
     Public Const SndMinValPrcntg As Short = -10
 
     'objSenderChart is the same object used during polling.
-    Private objSenderChart_Glb As SenderChart_D650
+    Private objSenderChart_Glb As New SenderChart_D650
 
     ''' <summary>
     ''' LastEventIx starts at 0, so an unread state and a real index of 0 look the same.
