@@ -29,10 +29,8 @@ Partial Public Class MainFrm_D300MK2
         SetCmbBxIndex(CmbBx_Cnfg_Cntc_DigIN01, InParam.ContcTyp)
         SetCmbBxIndex(CmbBx_Cnfg_Swtc_DigIN01, InParam.SwtchTyp)
         SetCmbBxIndex(CmbBx_Cnfg_IDly_DigIN01, InParam.InpDly)
-        ' ComFunc is declared without New, so it must be assigned before this method runs.
-        ' Otherwise each label line fails with a NullReferenceException. Text set on a
-        ' MaskedTextBox goes through its Mask, so characters of a stored label that do not fit the
-        ' mask are not shown.
+        ' Text set on a MaskedTextBox goes through its Mask, so characters of a stored label that
+        ' do not fit the mask are not shown.
         Mskd_TxtBx_Cnfg_DigIN01.Text = ComFunc.ChrToStr(CnfgInStr1Prm.DigIN01Str)
 
         ' Every block assigns TmpINParam and InParam again before using them, so no value from the
