@@ -103,6 +103,9 @@ Partial Public Class frmGlobalMain_409Pro
         Dim rem_List As IList(Of Integer) = New List(Of Integer)
         Dim i, j As Integer
         If (JobList.Count > 0) Then ' reads only they have been added (stored in the Joblist)
+            ' A job added during this pass (a click taken while a job waits for the device) is left
+            ' for the next tick, as frmGlobalMain_124 does.
+            Dim Ran As Integer = JobList.Count
             For i = 0 To JobList.Count - 1
                 If Not JobList.Item(i).RemoveFlag Then
                     Select Case JobList.Item(i).ID
@@ -128,7 +131,7 @@ Partial Public Class frmGlobalMain_409Pro
                     End Select
                 End If
             Next
-            For j = 0 To JobList.Count - 1
+            For j = 0 To Ran - 1
                 ' A job that is not RunAlways runs RunCount ticks. With RunCount 3 it runs, is
                 ' counted down to 2 and then 1, and is removed after its third run. RunAlways jobs
                 ' are still counted down but never removed this way.
