@@ -364,10 +364,9 @@ Partial Public Class frmGlobalMain_D620
 
     Public LastEventIx As Integer
     ''' <summary>
-    ''' EvntReadBuf holds 16-bit unsigned words and is Nothing until sized. A ReDim without Preserve
-    ''' refills it with zeros, so its earlier contents are lost.
+    ''' EvntReadBuf holds the 32 words of the event record being decoded.
     ''' </summary>
-    Public EvntReadBuf() As UInt16
+    Public EvntReadBuf(31) As UInt16
     ''' <summary>
     ''' UInt16 holds 0 to 65535, which covers MaxEventNum of 400. With VB's default overflow
     ''' checking, assigning a negative or larger value throws OverflowException instead of wrapping.
@@ -414,8 +413,8 @@ Partial Public Class frmGlobalMain_D620
 #End Region
 
 #Region "AlarmString Values"
-    'Array that holdas every single battery charge state
-    Private strBatteryChargeStageD650() As String
+    'Array that holdas every single battery charge state (no text names them: plain numbers)
+    Private strBatteryChargeStageD650() As String = Enumerable.Range(0, 256).Select(Function(n) CStr(n)).ToArray()
 
     Private strDK45MKII_MtrStts() As String
     Private strDK45MKII_InputFunctions() As String
