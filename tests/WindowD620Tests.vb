@@ -103,4 +103,26 @@ Public Class WindowD620Tests
             End Sub)
     End Sub
 
+    ' The event log as frmGlobalMain_D650's (issue 64): the newest record is index 2, so slot 1 (the
+    ' stand-in answers every page from the same registers) is row 1, power on at 08.30.00 on
+    ' 16.03.2024, and slot 0 row 2, input 36 at 17.19.30 on 15.03.2024 with the bus bar at 53.5 V.
+    <Fact>
+    Public Sub EventLog_ReadFromTheDeviceAndSavedToACsvFile()
+        Dim csv As String = DialogFile("d620_" & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            Run({"11169=2", "3072=36", "3073=35439", "3074=12399", "3075=795", "3076=535", "3104=2048", "3105=17344", "3106=12400"},
+                Sub(frm)
+                    frm.Main_TabLeft.SelectedIndex = 0
+                    frm.Tab_Scada.SelectedTab = frm.TabPg_Eventlog
+                    frm.Btn_ReadEventLogFromDevice.PerformClick()
+                    Assert.Equal(400, frm.DtGrdVw_Event.Rows.Count)
+                    Assert.Equal("POWER_ON", frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_Event").Value)
+                    Assert.Contains("Write OK!", Answering(csv, Sub() frm.Btn_WriteEventsToFile.PerformClick()))
+                    Assert.Contains("""002"";""NO_ALR "";""15.03.2024 17.19.30"";""27%"";""3"";""53.5Vdc"";", File.ReadAllText(csv))
+                End Sub)
+        Finally
+            File.Delete(csv)
+        End Try
+    End Sub
+
 End Class
