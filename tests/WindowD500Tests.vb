@@ -323,7 +323,8 @@ Public Class WindowD500Tests
                                                                  End Sub)
                      Dim words As Integer() = Enumerable.Range(0, 512).Select(Function(i) DeviceRegister(port, &H2998 + i)).ToArray()
                      Assert.Equal(PackedWords(), words)
-                     Assert.Equal(&HFC00, words(64 + 5))   ' byte row 1 (picture rows 8-15, 10-15 dark): column 11 dark, 10 light
+                     ' Band 6 bit b is view row 15 - b: picture rows 10-15 dark give bits 0-5 of column 11, column 10 light.
+                     Assert.Equal(&H3F00, words(6 * 64 + 5))
                  End Sub)
     End Sub
 

@@ -23,8 +23,8 @@ Public Class frmLogo
     End Sub
 
     ''' <summary>
-    ''' Builds Logo from LogoImage. DT_Logo counts Y from the bottom of the screen, so picture row 0
-    ''' (the top) is Y = 63.
+    ''' Builds Logo from LogoImage. DT_Logo's Y counts from the top of the screen as the windows'
+    ''' views draw the buffer, so picture row py is Y = py.
     ''' </summary>
     Private Sub ConvertLogoImage()
         Dim px As Integer, py As Integer
@@ -43,14 +43,15 @@ Public Class frmLogo
                 GryVal = (CInt(PxClr.R) + CInt(PxClr.G) + CInt(PxClr.B)) \ 3
                 ' A transparent pixel is background.
                 If PxClr.A < 128 Then GryVal = 255
-                Logo.Set_Pixel(CByte(px), CByte(63 - py), CByte(GryVal))
+                Logo.Set_Pixel(CByte(px), CByte(py), CByte(GryVal))
             Next
         Next
         DrawLogo()
     End Sub
 
     ''' <summary>
-    ''' Shows MemBuff itself, so the preview is what would be sent.
+    ''' Shows MemBuff itself, so the preview is what would be sent, as the windows' views draw it:
+    ''' band p, bit b at row 63 - 8p - b, so band 7 - Y \ 8, bit 7 - Y Mod 8 is row Y.
     ''' </summary>
     Private Sub DrawLogo()
         Dim Prvw As New Bitmap(128, 64)
@@ -58,9 +59,9 @@ Public Class frmLogo
         For px = 0 To 127
             For Y = 0 To 63
                 If (Logo.GLCD_MEMORY.MemBuff(7 - (Y \ 8), px) And (128 >> (Y Mod 8))) <> 0 Then
-                    Prvw.SetPixel(px, 63 - Y, Color.Black)
+                    Prvw.SetPixel(px, Y, Color.Black)
                 Else
-                    Prvw.SetPixel(px, 63 - Y, Color.White)
+                    Prvw.SetPixel(px, Y, Color.White)
                 End If
             Next
         Next
