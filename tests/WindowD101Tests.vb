@@ -207,7 +207,7 @@ Public Class WindowD101Tests
                                           logo.Btn_Logo_OK.PerformClick()
                                       End Sub)
                 Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
-                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(7, 0))
             End Sub)
     End Sub
 

@@ -280,8 +280,8 @@ Public Class WindowD500MK2Tests
                 look.Stop()
                 frm.PollingTimer.Stop()
                 Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
-                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
-                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(7, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(7, 100))
             End Sub)
     End Sub
 

@@ -217,8 +217,8 @@ Public Class WindowD545Tests
                                                                 End Sub)
                     Dim memory = MBVariable.FrmLogo.Logo.GLCD_MEMORY
                     Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
-                    Assert.Equal(CByte(&HFF), memory.MemBuff(0, 0))
-                    Assert.Equal(CByte(0), memory.MemBuff(0, 100))
+                    Assert.Equal(CByte(&HFF), memory.MemBuff(7, 0))
+                    Assert.Equal(CByte(0), memory.MemBuff(7, 100))
                 End Sub)
     End Sub
 

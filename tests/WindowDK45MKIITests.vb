@@ -215,7 +215,7 @@ Public Class WindowDK45MKIITests
                 frm.UploadLogoToolStripMenuItem.PerformClick()
                 look.Stop()
                 Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
-                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(7, 0))
             End Sub)
     End Sub
 

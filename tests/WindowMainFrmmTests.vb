@@ -309,8 +309,8 @@ Public Class WindowMainFrmmTests
                 frm.UploadLogoToolStripMenuItem.PerformClick()
                 look.Stop()
                 Assert.Equal(DialogResult.OK, MBVariable.FrmLogo.DialogResult)
-                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 0))
-                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(0, 100))
+                Assert.Equal(CByte(&HFF), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(7, 0))
+                Assert.Equal(CByte(0), MBVariable.FrmLogo.Logo.GLCD_MEMORY.MemBuff(7, 100))
             End Sub)
     End Sub
 
