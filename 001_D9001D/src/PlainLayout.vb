@@ -536,12 +536,27 @@ Partial Class MainFrm_D500
         BuildDeclaredControls(Me)
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
-        ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the
+        ' scada tree's nodes, the general page with the LCD first (its code reads the LCD while page 0 is shown).
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
+        ' handler maps them to the tree's nodes (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg, TbPg_Snd4Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485)
+        PutPagesFirst(TbCntrl_Synchronization, TbPg_NoBrakeTransfer)
+        ' The tree nodes ChangeComponentLanguage names: 13 scada roots and nine configuration groups
+        ' with the number of children it names.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
-                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {9, 10, 5, 12, 4, 5, 4, 7, 1})
         PlaceIOLabels(Me)
         AddHourItems(Me)
     End Sub
@@ -555,10 +570,12 @@ Partial Class MainFrm_D500LiteMK2
         Counts.Remove("CmbBx_Cnfg_Rs485_Baud")
         AddNumberedItems(Me, Counts)
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
-        ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the
+        ' scada tree's nodes, the general page with the LCD first (its code reads the LCD while page 0 is shown).
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
         PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
@@ -600,6 +617,11 @@ Partial Class MainFrm_D500MK2
         PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgSnmp)
         PutPagesFirst(TbCntrl_Synchronization, TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput)
         PutPagesFirst(TbCntrl_DcGenParams, TbPg_DcGensCnfgOpt, TbPg_DcGensCnfgRectifier, TbPg_DcGensCnfgPID, TbPg_DcGensCnfgAlrm)
+        ' The analog outputs group's page, page 0 of TbCntrl_AnOutputs that RefreshTrVwCnfg selects, holds the two outputs' boxes.
+        TbCntrl_AnOutputs.TabPages.Add("TbPg_AnOutputs", "TbPg_AnOutputs")
+        TbCntrl_AnOutputs.TabPages(0).Controls.Add(New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True})
+        TbCntrl_AnOutputs.TabPages(0).Controls(0).Controls.AddRange({CmbBx_AnOutput1Source, NumUpDwn_AnOutput1_min, NumUpDwn_AnOutput1_max,
+                                                                     CmbBx_AnOutput2Source, NumUpDwn_AnOutput2_min, NumUpDwn_AnOutput2_max})
         ' The tree nodes ChangeComponentLanguage names: 13 scada roots and eleven configuration groups
         ' with the number of children RefreshTrVwCnfg names.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_AnOutputs,
@@ -622,10 +644,22 @@ Partial Class MainFrm_D501
         BuildDeclaredControls(Me)
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
-        ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the
+        ' scada tree's nodes, the general page with the LCD first (its code reads the LCD while page 0 is shown).
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
+        ' handler maps them to the tree's nodes (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
         PlaceIOLabels(Me)
@@ -639,10 +673,10 @@ Partial Class MainFrm_D510
         BuildDeclaredControls(Me)
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
-        ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the
+        ' scada tree's nodes, the general page with the LCD first (its code reads the LCD while page 0 is shown).
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' Each configuration tab control holds its pages in the order its tree group's nodes name them.
@@ -654,8 +688,9 @@ Partial Class MainFrm_D510
         PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
         PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg, TbPg_DigOUTExt1Cnfg, TbPg_DigOUTExt2Cnfg, TbPg_DigOUTLedCnfg)
         PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485)
+        PutPagesFirst(TbCntrl_Synchronization, TbPg_NoBrakeTransfer)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
-                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 7, 6, 4, 7})
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {9, 10, 5, 12, 7, 6, 4, 7, 1})
         PlaceIOLabels(Me)
         AddHourItems(Me)
     End Sub
@@ -738,10 +773,12 @@ Partial Class MainFrm_GB500
         Counts.Remove("CmbBx_Cnfg_Rs485_Baud")
         AddNumberedItems(Me, Counts)
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
-        ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the
+        ' scada tree's nodes, the general page with the LCD first (its code reads the LCD while page 0 is shown).
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
         PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
