@@ -288,6 +288,21 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
+    Public Sub ConfigurationTree_OpensThePageOfEachNode()
+        OnDevice(Sub(frm, port)
+                     For Each Nd As TreeNode In frm.TrVw_MainConfig.Nodes.Cast(Of TreeNode)().SelectMany(Function(g) g.Nodes.Cast(Of TreeNode)())
+                         frm.TrVw_MainConfig.SelectedNode = Nd
+                         ' The page shown selects its own node through its tab control's handler: this one.
+                         Assert.Same(Nd, frm.TrVw_MainConfig.SelectedNode)
+                     Next
+                     frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(0).Nodes(6)
+                     Assert.Same(frm.TbPg_DevCnfgRmtBattery, frm.TbCntrl_DevCnfg.SelectedTab)
+                     Assert.True(frm.TbCntrl_DevCnfg.Visible)
+                     Assert.Same(frm.TbPg_ConfigMain, frm.TbCntrl1_Main.SelectedTab)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CounterReset_AsksAboutTheCounterItsButtonResets()
         ' The question names the counter of the label beside the button (key "GeneratorRuns").
         OnDevice(Sub(frm, port)
