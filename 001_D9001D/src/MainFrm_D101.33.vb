@@ -2101,10 +2101,6 @@ Partial Public Class MainFrm_D101
         CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True)
         ScadaInputControlArry = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         MainControlModule.PollingTimer = PollingTimer
         MyBtnImg = New DevBtnImg
         CrtAllShdwLbl()

@@ -122,10 +122,6 @@ Partial Public Class MainFrm_D501
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
         ScadaOutputControlState = New List(Of Control)
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
     End Sub
 
     Private Sub InitConImage()

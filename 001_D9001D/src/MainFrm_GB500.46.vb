@@ -282,11 +282,6 @@ Partial Public Class MainFrm_GB500
         CnfgSnd67Prm = New ConfigStrctr.Snd67PrmStrctr(True) : CnfgSynPrm = New ConfigStrctr.SynPrmStrctr(True) : CnfgCalibPrm = New ConfigStrctr.CalibCoeffsStrctr(True)
         CnfgInStr1Prm = New ConfigStrctr.InStrPrm1Strctr(True) : CnfgInStr2Prm = New ConfigStrctr.InStrPrm2Strctr(True) : CnfgInStr3Prm = New ConfigStrctr.InStrPrm3Strctr(True)
         CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True)
-        ' Each chart draws one series in one area, under the title its drawing code names.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The drawing code rewrites the points the series hold: 32 harmonic steps, 100 scope samples.
         For n As Integer = 0 To 31
             THDChart.Series(0).Points.AddXY(n, 0)

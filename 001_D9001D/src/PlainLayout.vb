@@ -17,6 +17,8 @@ Public Module PlainLayout
     ' a third of that, the controls after it go into the next one, to its right.
     Private Const PageHeight As Integer = 10000
     Private Const PageWidth As Integer = 1000
+    ' The charts' one series, in one area, under the title their drawing code names ("Ttl_" and the series).
+    Private ReadOnly ChartSeries As New Dictionary(Of String, String) From {{"THDChart", "Harmonic"}, {"ScopeChart", "Scope"}}
 
     Public Sub BuildDeclaredControls(ByVal frm As Form)
         Dim created As New List(Of Object)
@@ -29,6 +31,11 @@ Public Module PlainLayout
             If TypeOf item Is Control Then CType(item, Control).Name = withEventsName.PropertyName
             If TypeOf item Is ToolStripItem Then CType(item, ToolStripItem).Name = withEventsName.PropertyName
             If TypeOf item Is DataGridViewColumn Then CType(item, DataGridViewColumn).Name = withEventsName.PropertyName
+            If ChartSeries.ContainsKey(withEventsName.PropertyName) Then
+                Dim chrt As DataVisualization.Charting.Chart = CType(item, DataVisualization.Charting.Chart)
+                chrt.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : chrt.Series.Add(ChartSeries(chrt.Name))
+                chrt.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_" & ChartSeries(chrt.Name)})
+            End If
             ' Setting the property, not the field, hooks up the window's Handles clauses.
             frm.GetType().GetProperty(withEventsName.PropertyName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, item, Nothing)
             created.Add(item)
