@@ -2574,11 +2574,6 @@ Partial Public Class MainFrm_D100
         ScadaOutputControlArry = New List(Of Control)
         ScadaOutputControlState = New List(Of Control)
         AlarmsStringForOutPuts = New List(Of String)
-        ' Each chart draws one series in one area, under the title its drawing code names.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The poll and the wait of Delay100ms run on these timers; their handlers are in the window.
         PollingTimer = New System.Windows.Forms.Timer With {.Interval = MBPollTimeMin}
         DelayTimer = New System.Windows.Forms.Timer With {.Interval = MBPollTimeMin}

@@ -134,11 +134,6 @@ Partial Public Class MainFrm_D200
         ScadaOutputControlArry = New List(Of Control)
         AlarmsStringForOutPuts = New List(Of String)
         ScadaOutputControlState = New List(Of Control)
-        ' Each chart draws one series in one area, under the title its drawing code names.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         MainControlModule.PollingTimer = PollingTimer
         ' Set before the setup calls below, so they already see the offline device type.
         If MBVariable.workOfflineD500 = True Then DeviceType = deviceTypeWorkOffline

@@ -315,6 +315,11 @@ End Class
 Partial Class MainFrm_D100
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         PlaceIOLabels(Me)
@@ -366,6 +371,11 @@ End Class
 Partial Class MainFrm_D102
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         PlaceIOLabels(Me)
@@ -388,9 +398,14 @@ End Class
 Partial Class MainFrm_D200
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control holds the scada and configuration pages (SlctMainTab selects 0 and 1);
         ' each configuration tab control holds its pages in the order of the tree's child nodes, as
         ' its SelectedIndexChanged handler pairs them (page k selects child k, which selects page k).
@@ -421,6 +436,11 @@ End Class
 Partial Class MainFrm_D200MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its modem connection type, which GetPageCommConfig stores as its index, holds two items.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
@@ -428,10 +448,12 @@ Partial Class MainFrm_D200MK2
         SetTenths(Me, False)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the scada tree's nodes.
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
-                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
-        ' The tree nodes ChangeComponentLanguage names: 12 scada roots and eight configuration groups
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' The tree nodes ChangeComponentLanguage names: 13 scada roots and eight configuration groups
         ' with the number of children the language code names.
-        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 12, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 7})
         PlaceIOLabels(Me)
         ' The user output buttons and their names are the direct children of the table their code searches.
@@ -447,6 +469,11 @@ End Class
 Partial Class MainFrm_D300
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
@@ -466,6 +493,11 @@ End Class
 Partial Class MainFrm_D300MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its modem connection type, which its communication page stores as its index, holds two items.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
@@ -474,7 +506,9 @@ Partial Class MainFrm_D300MK2
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
         PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
