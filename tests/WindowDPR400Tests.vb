@@ -60,6 +60,7 @@ Public Class WindowDPR400Tests
                 Dim nud As DK_MultiControls.DK_NumericUpDown = Parameter(Of DK_MultiControls.DK_NumericUpDown)(frm, "NUD_Cntrl_Word134")
                 Assert.Equal(77, nud.ReadValue)
                 Assert.Equal(1.5D, frm.NumericUpDown129.Value)
+                Assert.Equal("1.50", frm.NumericUpDown129.Text)
                 nud.ReadValue = 78
                 frm.NumericUpDown129.Value = 2.5D
                 frm.Btn_WrToDev.PerformClick()

@@ -808,6 +808,18 @@ Partial Class frmGlobalMain_DPR400
         For Each Pg As TabPage In Tab_Scada.TabPages
             ScdNd.Nodes.Add(Pg.Text)
         Next
+        ' Each number box shows the decimal places its code reads it with (the code that sets its Value divides
+        ' by 10, 100 or 1000, a slider's value or the device's): hundredths, but for the boxes below by number,
+        ' and whole numbers for the IEC 104 boxes.
+        Dim Places As New Dictionary(Of Integer, Integer()) From {
+            {0, {78, 80, 82, 123, 124, 125, 126, 127, 128, 130, 131, 132, 134, 135, 136, 137, 138, 140, 141, 149, 163, 168, 177, 182, 192, 193, 194, 199, 202,
+                 204, 207, 208, 211, 214, 216, 219, 221, 224, 226, 228, 231, 233, 236, 238, 241, 243, 246, 248, 250, 252, 253, 254, 268, 270, 271, 275, 277, 280}},
+            {1, {92, 97, 108, 146, 165, 179, 183, 185, 217, 222, 229, 234, 239, 244}},
+            {3, {2, 11, 24, 33, 42, 51, 58, 67, 75, 88, 103, 114, 147, 166, 180}}}
+        For Each Box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)().Where(Function(b) Not b.Name.StartsWith("NumUpDwn_IEC104"))
+            Dim Num As Integer = If(Box.Name.StartsWith("NumericUpDown"), CInt(Box.Name.Substring(13)), 0)
+            Box.DecimalPlaces = Places.Where(Function(p) p.Value.Contains(Num)).Select(Function(p) p.Key).DefaultIfEmpty(2).First()
+        Next
     End Sub
 End Class
 End Namespace
