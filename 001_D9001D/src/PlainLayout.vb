@@ -331,6 +331,15 @@ Partial Class MainFrm_D100
             If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
             TbCntrl1_Main.TabPages.Add(Pg)
         Next
+        ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler maps them to the tree's children (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm)
         ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 0, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 7})
@@ -387,6 +396,15 @@ Partial Class MainFrm_D102
             If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
             TbCntrl1_Main.TabPages.Add(Pg)
         Next
+        ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler maps them to the tree's children (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgWifi, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgEthr)
         ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 0, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 7})
@@ -451,6 +469,15 @@ Partial Class MainFrm_D200MK2
                       TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' Each configuration tab control holds its pages in the order the language code names the tree's children (RefreshTrVwCnfg opens child k as page k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr)
         ' The tree nodes ChangeComponentLanguage names: 13 scada roots and eight configuration groups
         ' with the number of children the language code names.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
@@ -482,6 +509,15 @@ Partial Class MainFrm_D300
                       TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler maps them to the tree's children (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 5})
         PlaceIOLabels(Me)
