@@ -241,6 +241,8 @@ Public Class WindowD200MK2Tests
                                               editor.Btn_Snd1Chrt_Cancel.PerformClick()
                                           Next
                                       End Sub
+                ' Sender 2 as the start's read of the stand-in sets it (a window opened on a configuration page last time does not read at start).
+                frm.CmbBx_SndTyp_Snd2.SelectedIndex = 3
                 look.Start()
                 frm.Btn_GrphEdit_Snd2.PerformClick()
                 look.Stop()
