@@ -322,6 +322,11 @@ End Class
 Partial Class MainFrm_D100
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         PlaceIOLabels(Me)
@@ -333,6 +338,15 @@ Partial Class MainFrm_D100
             If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
             TbCntrl1_Main.TabPages.Add(Pg)
         Next
+        ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler maps them to the tree's children (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm)
         ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 0, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 7})
@@ -373,6 +387,11 @@ End Class
 Partial Class MainFrm_D102
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         PlaceIOLabels(Me)
@@ -384,6 +403,15 @@ Partial Class MainFrm_D102
             If TypeOf Pg.Parent Is TabControl Then CType(Pg.Parent, TabControl).TabPages.Remove(Pg)
             TbCntrl1_Main.TabPages.Add(Pg)
         Next
+        ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler maps them to the tree's children (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgWifi, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgEthr)
         ' The configuration groups RefreshTrVwCnfg indexes, with the number of children its cases name.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 0, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 7})
@@ -395,9 +423,14 @@ End Class
 Partial Class MainFrm_D200
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control holds the scada and configuration pages (SlctMainTab selects 0 and 1);
         ' each configuration tab control holds its pages in the order of the tree's child nodes, as
         ' its SelectedIndexChanged handler pairs them (page k selects child k, which selects page k).
@@ -428,6 +461,11 @@ End Class
 Partial Class MainFrm_D200MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its modem connection type, which GetPageCommConfig stores as its index, holds two items.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
@@ -435,10 +473,21 @@ Partial Class MainFrm_D200MK2
         SetTenths(Me, False)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the scada tree's nodes.
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
-                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
-        ' The tree nodes ChangeComponentLanguage names: 12 scada roots and eight configuration groups
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' Each configuration tab control holds its pages in the order the language code names the tree's children (RefreshTrVwCnfg opens child k as page k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485, TbPg_ComCnfgWifi, TbPg_ComCnfgEthr)
+        ' The tree nodes ChangeComponentLanguage names: 13 scada roots and eight configuration groups
         ' with the number of children the language code names.
-        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 12, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
+        AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 7})
         PlaceIOLabels(Me)
         ' The user output buttons and their names are the direct children of the table their code searches.
@@ -454,6 +503,11 @@ End Class
 Partial Class MainFrm_D300
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
@@ -462,6 +516,15 @@ Partial Class MainFrm_D300
                       TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler maps them to the tree's children (page k is child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_SndCnfg, TbPg_Snd1Cnfg, TbPg_Snd2Cnfg, TbPg_Snd3Cnfg)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg)
+        PutPagesFirst(TbCntrl_DigOUTCnfg, TbPg_DigOUTStdCnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgGsm, TbPg_ComCnfgRS485)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 5})
         PlaceIOLabels(Me)
@@ -473,6 +536,11 @@ End Class
 Partial Class MainFrm_D300MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
+        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
+        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
+        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
+        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
+        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its modem connection type, which its communication page stores as its index, holds two items.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
@@ -481,7 +549,9 @@ Partial Class MainFrm_D300MK2
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
         ' handler maps them to the tree's nodes (page k is child k).
         PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgRmtBattery, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
@@ -817,6 +887,18 @@ Partial Class frmGlobalMain_DPR400
         Dim ScdNd As TreeNode = TrVw_Scada.Nodes.Add("Scada")
         For Each Pg As TabPage In Tab_Scada.TabPages
             ScdNd.Nodes.Add(Pg.Text)
+        Next
+        ' Each number box shows the decimal places its code reads it with (the code that sets its Value divides
+        ' by 10, 100 or 1000, a slider's value or the device's): hundredths, but for the boxes below by number,
+        ' and whole numbers for the IEC 104 boxes.
+        Dim Places As New Dictionary(Of Integer, Integer()) From {
+            {0, {78, 80, 82, 123, 124, 125, 126, 127, 128, 130, 131, 132, 134, 135, 136, 137, 138, 140, 141, 149, 163, 168, 177, 182, 192, 193, 194, 199, 202,
+                 204, 207, 208, 211, 214, 216, 219, 221, 224, 226, 228, 231, 233, 236, 238, 241, 243, 246, 248, 250, 252, 253, 254, 268, 270, 271, 275, 277, 280}},
+            {1, {92, 97, 108, 146, 165, 179, 183, 185, 217, 222, 229, 234, 239, 244}},
+            {3, {2, 11, 24, 33, 42, 51, 58, 67, 75, 88, 103, 114, 147, 166, 180}}}
+        For Each Box As NumericUpDown In NestedControls(Me).OfType(Of NumericUpDown)().Where(Function(b) Not b.Name.StartsWith("NumUpDwn_IEC104"))
+            Dim Num As Integer = If(Box.Name.StartsWith("NumericUpDown"), CInt(Box.Name.Substring(13)), 0)
+            Box.DecimalPlaces = Places.Where(Function(p) p.Value.Contains(Num)).Select(Function(p) p.Key).DefaultIfEmpty(2).First()
         Next
     End Sub
 End Class
