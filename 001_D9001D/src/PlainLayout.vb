@@ -322,11 +322,6 @@ End Class
 Partial Class MainFrm_D100
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         PlaceIOLabels(Me)
@@ -387,11 +382,6 @@ End Class
 Partial Class MainFrm_D102
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         PlaceIOLabels(Me)
@@ -423,11 +413,6 @@ End Class
 Partial Class MainFrm_D200
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                       TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
@@ -461,11 +446,6 @@ End Class
 Partial Class MainFrm_D200MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its modem connection type, which GetPageCommConfig stores as its index, holds two items.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
@@ -503,11 +483,6 @@ End Class
 Partial Class MainFrm_D300
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
@@ -536,11 +511,6 @@ End Class
 Partial Class MainFrm_D300MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' Each chart draws one series in one area, under the title its drawing code names (the language code sets Titles(0) and ChartAreas(0)).
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its modem connection type, which its communication page stores as its index, holds two items.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
