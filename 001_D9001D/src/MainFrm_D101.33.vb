@@ -2242,6 +2242,7 @@ Partial Public Class MainFrm_D101
                     SrvLbl(i, 0).Enabled = CntrsEngSrvVisual(i)
                     SrvLbl(i, 1).Enabled = CntrsEngSrvVisual(i)
                 Next
+                SetClrCntrsRstBtn(True)
             End If
         End If
         Return tmpByte

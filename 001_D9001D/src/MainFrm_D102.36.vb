@@ -656,6 +656,7 @@ LabelA:
                         Lbl_Cntrs_EngSrvToHr3_Val.Enabled = True
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
                     End If
+                    SetClrCntrsRstBtn(True)
                 End If
                 SetMBVars(RDExternalIO, 0)
                 ' The return value is the result of this last read only. Earlier failures after

@@ -196,6 +196,8 @@ Partial Public Class MainFrm_D300
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
         Next
         DeviceTypNm = {"", "D700", "D500", "D300"}
+        ' The senders this window's analog input page holds, that the configuration read loops over.
+        SndINNo = 3
         ' Configuration records, holding their default parameters until a device or a file fills them.
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
@@ -1110,6 +1112,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                         Lbl_Cntrs_EngSrvToHr3_Val.Enabled = True
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
                     End If
+                    SetClrCntrsRstBtn(True)
                 End If
 
                 ' The function returns the status of this last read. A failure here reports

@@ -151,6 +151,7 @@ Partial Public Class MainFrm_D500
                         Lbl_Cntrs_EngSrvToHr3_Val.Enabled = True
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
                     End If
+                    SetClrCntrsRstBtn(True)
                 End If
 
                 ' The function returns the status of this last read. A failure here reports

@@ -587,6 +587,7 @@ Partial Public Class MainFrm_D500LiteMK2
                         Lbl_Cntrs_EngSrvToHr3_Val.Enabled = True
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
                     End If
+                    SetClrCntrsRstBtn(True)
                 End If
                 ' The return value reflects only this last read. Earlier failures after the unlock
                 ' do not show in it.

@@ -133,6 +133,7 @@ Partial Public Class MainFrm_D500MK2
                         Lbl_Cntrs_EngSrvToHr3_Val.Enabled = True
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
                     End If
+                    SetClrCntrsRstBtn(True)
 
                 End If
 

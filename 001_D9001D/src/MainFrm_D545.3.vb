@@ -115,6 +115,7 @@ Partial Public Class MainFrm_D545
                         Lbl_Cntrs_EngSrvToHr3_Val.Enabled = True
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
                     End If
+                    SetClrCntrsRstBtn(True)
                 End If
 
                 ' This read's status is the value returned, so earlier failures after the unlock

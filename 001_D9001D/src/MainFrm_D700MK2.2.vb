@@ -157,6 +157,7 @@ Partial Public Class MainFrm_D700MK2
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
 
                     End If
+                    SetClrCntrsRstBtn(True)
                 End If
 
                 ' The return value is the result of this last read, so earlier failed reads are

@@ -915,6 +915,7 @@ Partial Public Class MainFrm_GB500
                         Lbl_Cntrs_EngSrvToHr3_Val.Enabled = True
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
                     End If
+                    SetClrCntrsRstBtn(True)
                 End If
 
                 ' =============================================================================================

@@ -122,6 +122,7 @@ Partial Public Class MainFrmm
                         Lbl_Cntrs_EngSrvToDay3_Val.Enabled = True
 
                     End If
+                    SetClrCntrsRstBtn(True)
 
 
                 End If
