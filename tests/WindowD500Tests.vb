@@ -295,6 +295,19 @@ Public Class WindowD500Tests
                  End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EngineServiceReset_IsOnWhereTheDeviceHoldsAnInterval_AndWritesItsBit()
+        ' Service 1's interval (registers 456/457) 100 hours, service 2's (459/460) none.
+        OnDevice(Sub(frm, port)
+                     Assert.False(frm.Btn_Rst_EngSrv2.Enabled)
+                     Assert.Equal({"Reset Engine Service 1 Counters?"}, Answering("", Sub()
+                                                                                       Click(frm.Btn_Rst_EngSrv1)
+                                                                                       WaitUntil(Function() DeviceRegister(port, &H2004) = 8)
+                                                                                   End Sub))
+                     Assert.Equal(8, DeviceRegister(port, &H2004))
+                 End Sub, "456=100")
+    End Sub
+
     ' Columns 11 to 60 dark: byte 11 dark and byte 10 light tell the byte order of word 5 of a row.
     Friend Shared Function LogoPicture(ByVal name As String) As String
         Dim picture As String = DialogFile(name)
