@@ -263,20 +263,21 @@ Partial Public Class MainFrm_D470
     End Sub
 
     ''' <summary>
-    ''' Root node k stands for the configuration tab control that the window's tab handlers tie to
-    ''' it (module, genset, engine, senders, inputs, outputs, communication), child j for its page j.
-    ''' A group node opens its first page.
+    ''' Root node k stands for the configuration group ChangeComponentLanguage names it (module,
+    ''' generator, mains, engine, analog inputs, digital inputs, digital outputs, communication,
+    ''' synchronization), child j for page j of the group's tab control. A group node opens its first
+    ''' page; mains and synchronization have no page in this window and open nothing.
     ''' </summary>
     Private Sub RefreshTrVwCnfg(ByVal NdName As String)
-        Dim GrpTab() As Integer = {CnfgTabModeEnm.Cnfg, CnfgTabModeEnm.GensCnfg, CnfgTabModeEnm.EngineCnfg, CnfgTabModeEnm.SndCnfg,
+        Dim GrpTab() As Integer = {CnfgTabModeEnm.Cnfg, CnfgTabModeEnm.GensCnfg, 0, CnfgTabModeEnm.EngineCnfg, CnfgTabModeEnm.SndCnfg,
                                    CnfgTabModeEnm.DigINCnfg, CnfgTabModeEnm.DigOUTCnfg, CnfgTabModeEnm.CommCnfg}
-        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
+        Dim GrpTbCntrl() As TabControl = {TbCntrl_DevCnfg, TbCntrl_GensCnfg, Nothing, TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}
         Try
             Dim Nd() As TreeNode = TrVw_MainConfig.Nodes.Find(NdName, True)
             If Nd.Length = 0 Then Exit Sub
             Dim GrpNd As TreeNode = If(Nd(0).Parent Is Nothing, Nd(0), Nd(0).Parent)
             Dim GrpIx As Integer = GrpNd.Index
-            If GrpIx >= GrpTab.Length Then Exit Sub
+            If GrpIx >= GrpTab.Length OrElse GrpTbCntrl(GrpIx) Is Nothing Then Exit Sub
             Dim PgIx As Integer = If(Nd(0).Parent Is Nothing, 0, Nd(0).Index)
             If PgIx < GrpTbCntrl(GrpIx).TabPages.Count Then GrpTbCntrl(GrpIx).SelectedIndex = PgIx
             MainTabIx = GrpTab(GrpIx)

@@ -305,6 +305,8 @@ Partial Class MainFrmm
         ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                       TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg,
                      TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 8, 10})
         AddHourItems(Me)
@@ -501,6 +503,8 @@ Partial Class MainFrm_D470
         RemoveHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_HarmScd,
                       TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgOutputs)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         AddHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
         ' The configuration pages in the order the tab handlers tie them to their tree nodes, the pages
         ' they do not name after them (the handlers are off meanwhile, as on loading).
@@ -723,6 +727,8 @@ Partial Class MainFrm_D710
         ' (its code reads the LCD while page 0 is shown).
         PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
                       TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
+        PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
         PlaceIOLabels(Me)
