@@ -747,14 +747,24 @@ Partial Class MainFrm_D710
         Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 1) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
         AddNumberedItems(Me, Counts)
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
-        ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd)
+        ' The scada pages are the pages of TbCntrl_AllViewScd in the order ChangeComponentLanguage names the scada tree's nodes
+        ' (RefreshTrVwScd opens page k for node k), the general page with the LCD first (its code reads the LCD while page 0 is shown).
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
+        ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler ties them to
+        ' the tree's children (RefreshTrVwCnfg opens page k for child k).
+        PutPagesFirst(TbCntrl_DevCnfg, TbPg_DevCnfgFnct, TbPg_DevCnfgScr, TbPg_DevCnfgOpt, TbPg_DevCnfgTmr, TbPg_DevCnfgExc, TbPg_DevCnfgSchdl, TbPg_DevCnfgTime, TbPg_DevCnfgDataLog)
+        PutPagesFirst(TbCntrl_GensCnfg, TbPg_GensCnfgCnt, TbPg_GensCnfgOpt, TbPg_GensCnfgDsp, TbPg_GensCnfgTmr, TbPg_GensCnfgVolt, TbPg_GensCnfgFrq, TbPg_GensCnfgCur, TbPg_GensCnfgLoad, TbPg_GensCnfgMulLoad, TbPg_GensetCnfgCircuitBraker)
+        PutPagesFirst(TbCntrl_MainsCnfg, TbPg_MainsCnfgCnt, TbPg_MainsCnfgTmr, TbPg_MainsCnfgVolt, TbPg_MainsCnfgFrq, TbPg_MainsCnfgCurr, TbPg_MainsContactorBlock)
+        PutPagesFirst(TbCntrl_EngineCnfg, TbPg_EngineCnfgOpt, TbPg_EngineCnfgTmr, TbPg_EngineCnfgSpd, TbPg_EngineCnfgMpu, TbPg_EngineCnfgBat, TbPg_EngineCnfgChrg, TbPg_EngineCnfgCrnk, TbPg_EngineCnfgFuel, TbPg_EngineCnfgCool, TbPg_EngineCnfgFan, TbPg_EngineCnfgSrvc, TbPg_EngineCnfgCan)
+        PutPagesFirst(TbCntrl_DigINCnfg, TbPg_DigINStd1Cnfg, TbPg_DigINStd2Cnfg, TbPg_DigINExt1Cnfg, TbPg_DigINExt2Cnfg, TbPg_DigINExt3Cnfg, TbPg_DigINExt4Cnfg)
+        PutPagesFirst(TbCntrl_CommCnfg, TbPg_ComCnfgOpt1, TbPg_ComCnfgOpt2, TbPg_ComCnfgEmail, TbPg_ComCnfgDns, TbPg_ComCnfgGsm, TbPg_ComCnfgEthr, TbPg_ComCnfgRS485)
+        PutPagesFirst(TbCntrl_Synchronization, TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput)
+        ' The nine configuration groups with the number of children ChangeComponentLanguage and RefreshTrVwCnfg name.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
-                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 5, 4, 6})
+                     TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 7, 10})
         PlaceIOLabels(Me)
         AddHourItems(Me)
     End Sub
