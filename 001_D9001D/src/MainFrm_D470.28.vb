@@ -119,8 +119,8 @@ Partial Public Class MainFrm_D470
     End Sub
 
     ''' <summary>
-    ''' Sizes the buffers the window's code indexes, creates its configuration records, timers and
-    ''' charts, and then either connects to the device or shows the connection state.
+    ''' Sizes the buffers the window's code indexes, creates its configuration records, timers and the
+    ''' charts' points, and then either connects to the device or shows the connection state.
     ''' </summary>
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Buffers, sized from the loops and register counts that index them.
@@ -143,11 +143,6 @@ Partial Public Class MainFrm_D470
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
         ScadaOutputControlState = New List(Of Control)
-        ' Each chart draws one series in one area, under the title its drawing code names.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         For i As Integer = 0 To 31
             THDChart.Series(0).Points.AddXY(i, 0)
         Next

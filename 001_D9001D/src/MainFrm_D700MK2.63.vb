@@ -207,7 +207,7 @@ Partial Public Class MainFrm_D700MK2
 
     ''' <summary>
     ''' Buffers, sized from the loops and register counts that index them, configuration records with
-    ''' their defaults until a device or a file fills them, and the charts' area, series and title.
+    ''' their defaults until a device or a file fills them.
     ''' </summary>
     Private Sub InitBuffers()
         ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
@@ -230,10 +230,6 @@ Partial Public Class MainFrm_D700MK2
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
         ScadaOutputControlState = New List(Of Control)
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
     End Sub
 
     ''' <summary>

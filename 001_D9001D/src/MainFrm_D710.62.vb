@@ -494,11 +494,6 @@ Partial Public Class MainFrm_D710
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
         ScadaOutputControlState = New List(Of Control)
-        ' Each chart draws one series in one area, under the title its drawing code names.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The drawing code rewrites 32 harmonic and 100 scope points in place.
         For n As Integer = 0 To 31
             THDChart.Series(0).Points.AddXY(n, 0)
