@@ -305,7 +305,7 @@ Partial Class MainFrmm
         ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The combo boxes its code indexes and nothing fills, as MainFrm_D700MK2's same boxes.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
-        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2)
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
         AddNumberedItems(Me, Counts)
         ' The scada pages are the pages of TbCntrl_AllViewScd in the order ChangeComponentLanguage names the scada tree's nodes
         ' (RefreshTrVwScd opens page k for node k), the general page with the LCD first.
@@ -552,6 +552,10 @@ Partial Class MainFrm_D470
             {"CmbBx_Cnfg_Smpl_DigIN", ModBusRam.InCnfgStr_DKM470(3)}, {"CmbBx_Cnfg_Cntc_DigIN", ModBusRam.InCnfgStr_DKM470(4)}, {"CmbBx_Cnfg_Swtc_DigIN", ModBusRam.InCnfgStr_DKM470(5)},
             {"CmbBx_Cnfg_IDly_DigIN", ModBusRam.InCnfgStr_DKM470(6)}, {"CmbBx_Cnfg_Fnc_DigOUT", ModBusRam.DigOUTDefStrDKM470}}
         AddNumberedItems(Me, counts, lists)
+        ' The event list's columns after the twelve it declares, up to the last its language code names (26).
+        For k As Integer = DtGrdVw_Event.ColumnCount To 26
+            DtGrdVw_Event.Columns.Add("DtGrd_Col_" & k, CStr(k))
+        Next
     End Sub
 End Class
 
@@ -731,9 +735,9 @@ Partial Class MainFrm_D700MK2
         THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
         ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
         ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
-        ' Its earth current alarm level and modem connection type hold two items each.
+        ' Its earth current alarm level and modem connection type hold two items each, its earth current channel the four its language code names.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
-        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
         AddNumberedItems(Me, Counts)
         ' The scada pages are the pages of TbCntrl_AllViewScd in the order ChangeComponentLanguage names the scada tree's nodes
         ' (node k selects page k), the general page with the LCD first.
@@ -769,7 +773,7 @@ Partial Class MainFrm_D710
         ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
         ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
-        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 1) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
         AddNumberedItems(Me, Counts)
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd in the order ChangeComponentLanguage names the scada tree's nodes
