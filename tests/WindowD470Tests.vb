@@ -39,8 +39,9 @@ Public Class WindowD470Tests
                 Assert.Equal("1234", frm.Lbl_Cntrs_EngRunHr_Val.Text)
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                 Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
-                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(2).Nodes(1)
-                Assert.Equal(frm.TbPg_EngineCnfgMotor, frm.TbCntrl_EngineCnfg.SelectedTab)
+                ' Configuration group 6, "Digital Outputs" as the language code names it, opens the outputs page.
+                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(6)
+                Assert.True(frm.TbCntrl_DigOUTCnfg.Visible)
             End Sub)
     End Sub
 

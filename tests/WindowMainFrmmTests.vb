@@ -34,6 +34,15 @@ Public Class WindowMainFrmmTests
     End Sub
 
     <Fact>
+    Public Sub ConfigurationTree_ANodeOpensItsPage()
+        Run({},
+            Sub(frm)
+                frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(8).Nodes(3)
+                Assert.Same(frm.TbPg_AnalogOutputs, frm.TbCntrl_Synchronization.SelectedTab)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
         Run(ConfigValues,
             Sub(frm)
