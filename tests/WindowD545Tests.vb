@@ -194,6 +194,9 @@ Public Class WindowD545Tests
                                                            frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                                                            Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)
                                                            frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2)
+                                                           ' From the Scada view the first choice shows the group chosen before (SlctMainTab sets
+                                                           ' MainTabIx after it selects the Configuration tab); the next choice shows its own.
+                                                           frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(3)
                                                            Assert.Equal(1, frm.TbCntrl1_Main.SelectedIndex)
                                                            Assert.True(frm.TbCntrl_GensCnfg.Visible)
                                                        End Sub)

@@ -552,10 +552,6 @@ Partial Class MainFrm_D470
             {"CmbBx_Cnfg_Smpl_DigIN", ModBusRam.InCnfgStr_DKM470(3)}, {"CmbBx_Cnfg_Cntc_DigIN", ModBusRam.InCnfgStr_DKM470(4)}, {"CmbBx_Cnfg_Swtc_DigIN", ModBusRam.InCnfgStr_DKM470(5)},
             {"CmbBx_Cnfg_IDly_DigIN", ModBusRam.InCnfgStr_DKM470(6)}, {"CmbBx_Cnfg_Fnc_DigOUT", ModBusRam.DigOUTDefStrDKM470}}
         AddNumberedItems(Me, counts, lists)
-        ' The event list's columns after the twelve it declares, up to the last its language code names (26).
-        For k As Integer = DtGrdVw_Event.ColumnCount To 26
-            DtGrdVw_Event.Columns.Add("DtGrd_Col_" & k, CStr(k))
-        Next
     End Sub
 End Class
 
