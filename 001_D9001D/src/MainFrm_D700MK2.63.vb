@@ -207,7 +207,7 @@ Partial Public Class MainFrm_D700MK2
 
     ''' <summary>
     ''' Buffers, sized from the loops and register counts that index them, configuration records with
-    ''' their defaults until a device or a file fills them, and the charts' area, series and title.
+    ''' their defaults until a device or a file fills them.
     ''' </summary>
     Private Sub InitBuffers()
         ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
