@@ -305,11 +305,6 @@ End Module
 Partial Class MainFrmm
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' The charts' area, series and title, which the language code (Titles(0), ChartAreas(0)) and the drawing code index.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The combo boxes its code indexes and nothing fills, as MainFrm_D700MK2's same boxes.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
@@ -561,11 +556,6 @@ End Class
 Partial Class MainFrm_D470
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' The charts' area, series and title, which the language code (Titles(0), ChartAreas(0)) and the drawing code index.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' The monitoring pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
         ' (taken from the main tab control without its handler, which reads the page it shows).
         RemoveHandler TbCntrl1_Main.SelectedIndexChanged, AddressOf TbCntrl1_Main_SelectedIndexChanged
@@ -772,11 +762,6 @@ End Class
 Partial Class MainFrm_D545
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' The charts' area, series and title, which the language code (Titles(0), ChartAreas(0)) and the drawing code index.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its earth current alarm level and channel hold the items its language code names.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
@@ -808,11 +793,6 @@ End Class
 Partial Class MainFrm_D700MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' The charts' area, series and title, which the language code (Titles(0), ChartAreas(0)) and the drawing code index.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         ' Its earth current alarm level and modem connection type hold two items each, its earth current channel the four its language code names.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
@@ -845,11 +825,6 @@ End Class
 Partial Class MainFrm_D710
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' The charts' area, series and title, which the language code (Titles(0), ChartAreas(0)) and the drawing code index.
-        THDChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : THDChart.Series.Add("Harmonic")
-        THDChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Harmonic"})
-        ScopeChart.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : ScopeChart.Series.Add("Scope")
-        ScopeChart.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_Scope"})
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
         AddNumberedItems(Me, Counts)
