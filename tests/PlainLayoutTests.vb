@@ -28,4 +28,30 @@ Public Class PlainLayoutTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The last control each window's ChangeComponentLanguage names, and the key of its text. MainFrm_D470's
+    ''' names 27 event list columns, and its list holds the 12 that its reader and file writers fill: its
+    ''' routine stops at the 13th, after its event log buttons (its own code).
+    ''' </summary>
+    Private ReadOnly LastTexts As New Dictionary(Of String, String()) From {
+        {"MainFrmm", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}}, {"MainFrm_D100", {"Lbl_Cnfg_MsgNum4", "No#4"}}, {"MainFrm_D101", {"Lbl_Cnfg_WifiPass", "Wifi Password"}},
+        {"MainFrm_D102", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}, {"MainFrm_D200", {"Lbl_Cnfg_MsgNum4", "No#4"}}, {"MainFrm_D200MK2", {"Lbl_Cnfg_WifiPass", "Wifi Password"}},
+        {"MainFrm_D300", {"GrpBx_Cnfg_Comm_RS232", "RS232"}}, {"MainFrm_D300MK2", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}, {"MainFrm_D470", {"Btn_Scd_Evnt_Write", "WriteToFile"}},
+        {"MainFrm_D500", {"Label14", "Degree"}}, {"MainFrm_D500LiteMK2", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}, {"MainFrm_D500MK2", {"TbPg_DcGensCnfgAlrm", "Alarms"}},
+        {"MainFrm_D501", {"ChckBx_Cnfg_MdbMstrAct", "ModbusMasterActive"}}, {"MainFrm_D510", {"Label14", "Degree"}}, {"MainFrm_D545", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}},
+        {"MainFrm_D700MK2", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}}, {"MainFrm_D710", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}}, {"MainFrm_GB500", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}}
+
+    <Fact>
+    Public Sub EveryWindowsLanguageRoutine_RunsToItsEnd()
+        Assert.True(InitializeProgram())
+        For Each last As KeyValuePair(Of String, String()) In LastTexts
+            Using frm As Form = CType(Activator.CreateInstance(GetType(MainFrm_D500).Assembly.GetType("D9001D." & last.Key)), Form)
+                ' Its catch shows what stopped it in a message box.
+                Dim said As List(Of String) = MessagesDuring(Sub() frm.GetType().GetMethod("ChangeComponentLanguage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing))
+                Assert.True(said.Count = 0, last.Key & ": " & String.Join(" ", said))
+                Assert.Equal(MainControlModule.languageDict(last.Value(1)), Find(Of Control)(frm, last.Value(0)).Text)
+            End Using
+        Next
+    End Sub
+
 End Class
