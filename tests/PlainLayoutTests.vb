@@ -29,14 +29,12 @@ Public Class PlainLayoutTests
     End Sub
 
     ''' <summary>
-    ''' The last control each window's ChangeComponentLanguage names, and the key of its text. MainFrm_D470's
-    ''' names 27 event list columns, and its list holds the 12 that its reader and file writers fill: its
-    ''' routine stops at the 13th, after its event log buttons (its own code).
+    ''' The last control each window's ChangeComponentLanguage names, and the key of its text.
     ''' </summary>
     Private ReadOnly LastTexts As New Dictionary(Of String, String()) From {
         {"MainFrmm", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}}, {"MainFrm_D100", {"Lbl_Cnfg_MsgNum4", "No#4"}}, {"MainFrm_D101", {"Lbl_Cnfg_WifiPass", "Wifi Password"}},
         {"MainFrm_D102", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}, {"MainFrm_D200", {"Lbl_Cnfg_MsgNum4", "No#4"}}, {"MainFrm_D200MK2", {"Lbl_Cnfg_WifiPass", "Wifi Password"}},
-        {"MainFrm_D300", {"GrpBx_Cnfg_Comm_RS232", "RS232"}}, {"MainFrm_D300MK2", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}, {"MainFrm_D470", {"Btn_Scd_Evnt_Write", "WriteToFile"}},
+        {"MainFrm_D300", {"GrpBx_Cnfg_Comm_RS232", "RS232"}}, {"MainFrm_D300MK2", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}, {"MainFrm_D470", {"ChckBx_Cnfg_MdbMstrAct", "ModbusMasterActive"}},
         {"MainFrm_D500", {"Label14", "Degree"}}, {"MainFrm_D500LiteMK2", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}, {"MainFrm_D500MK2", {"TbPg_DcGensCnfgAlrm", "Alarms"}},
         {"MainFrm_D501", {"ChckBx_Cnfg_MdbMstrAct", "ModbusMasterActive"}}, {"MainFrm_D510", {"Label14", "Degree"}}, {"MainFrm_D545", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}},
         {"MainFrm_D700MK2", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}}, {"MainFrm_D710", {"Lbl_VoltPulseDelay", "VoltPlsDelay"}}, {"MainFrm_GB500", {"Lbl_Cnfg_WifiPass", "Wifi Password"}}}

@@ -339,7 +339,7 @@ Partial Public Class MainFrm_D470
             ' them.
             Btn_Scd_Evnt_Read.Text = languageDict("ReadFromDevice")
             Btn_Scd_Evnt_Write.Text = languageDict("WriteToFile")
-            ' Headers are set by column index 0 to 26, so the grid needs at least 27 columns in
+            ' Headers are set by column index 0 to 11, the 12 columns the list holds, in
             ' this order. Reordering columns in the designer swaps header texts without any error.
             ' Only HeaderText changes; row data is not touched.
             DtGrdVw_Event.Columns(0).HeaderText = languageDict("EventNo")
@@ -354,21 +354,6 @@ Partial Public Class MainFrm_D470
             DtGrdVw_Event.Columns(9).HeaderText = languageDict("GensetFreq.")
             DtGrdVw_Event.Columns(10).HeaderText = languageDict("GensetTot.Act.Pow.")
             DtGrdVw_Event.Columns(11).HeaderText = languageDict("GensetTot.Pf")
-            DtGrdVw_Event.Columns(12).HeaderText = languageDict("OilPressure")
-            DtGrdVw_Event.Columns(13).HeaderText = languageDict("EngineTemperature")
-            DtGrdVw_Event.Columns(14).HeaderText = languageDict("FuelLevel")
-            DtGrdVw_Event.Columns(15).HeaderText = languageDict("OilTemperature")
-            DtGrdVw_Event.Columns(16).HeaderText = languageDict("CanopyTemperature")
-            DtGrdVw_Event.Columns(17).HeaderText = languageDict("AmbientTemperature")
-            DtGrdVw_Event.Columns(18).HeaderText = languageDict("EngineSpeed")
-            DtGrdVw_Event.Columns(19).HeaderText = languageDict("BatteryVoltage")
-            DtGrdVw_Event.Columns(20).HeaderText = languageDict("ChargeVoltage")
-            DtGrdVw_Event.Columns(21).HeaderText = languageDict("EngineHours")
-            DtGrdVw_Event.Columns(22).HeaderText = languageDict("AirFilterDiff.Pressure")
-            DtGrdVw_Event.Columns(23).HeaderText = languageDict("AmbientAirTemperature")
-            DtGrdVw_Event.Columns(24).HeaderText = languageDict("ExhaustGasTemperature")
-            DtGrdVw_Event.Columns(25).HeaderText = languageDict("Spn")
-            DtGrdVw_Event.Columns(26).HeaderText = languageDict("Fmi")
             ' *********************** D500_MAINSCREEN_EVENTLOG ************
 
             ' *********************** D500_MAINSCREEN_USERPAGE ************
