@@ -43,6 +43,15 @@ Public Class WindowGB500Tests
                          End Sub)
     End Sub
 
+    ' InitDigitalOutputScadaNames fills the output slots up to 40, whose state is output entry 41.
+    <Fact>
+    Public Sub OutputStateLabels_AreFilledUpToTheLastSlot()
+        Run({"11164=1"}, Sub(frm)
+                             WaitUntil(Function() frm.Lbl_Output_stt_1.Text = "1")
+                             Assert.Equal("0", frm.Lbl_Output_stt_40.Text)
+                         End Sub)
+    End Sub
+
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
         Run({"128=43690", "146=7"}, Sub(frm)
