@@ -202,6 +202,15 @@ Public Class WindowD545Tests
                                                        End Sub)
     End Sub
 
+    ' The digital inputs word (&H2885), two bits an input: 21845 puts every on-board input in state 1.
+    <Fact>
+    Public Sub InputStateLabels_ShowTheOnBoardInputsOfTheScadaWord()
+        Run({"10373=21845"}, Sub(frm)
+                                 WaitUntil(Function() frm.Lbl_Input_stt_1.Text <> "Lbl_Input_stt_1")
+                                 Assert.Equal("1", frm.Lbl_Input_stt_1.Text)
+                             End Sub)
+    End Sub
+
     <Fact>
     Public Sub UploadLogo_APickedPictureIsWhatTheWindowKeepsForTheDevice()
         Dim picture As String = DialogFile("d545_logo.png")

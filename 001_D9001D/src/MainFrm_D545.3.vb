@@ -288,7 +288,7 @@ Partial Public Class MainFrm_D545
             Lbl_Harm_Cap_Chn.Text = languageDict.Item("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
             THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
             '------------------------------------------------------------------
-            For Lp = 0 To (DigINNoScd - 1) Step 1
+            For Lp = 0 To (DigINNo - 1) Step 1
                 If FastRqstRspns Then
                     PollingTimer.Interval = CalcPollTmrInterval(NowLong)
                     PollingTimer.Enabled = True
