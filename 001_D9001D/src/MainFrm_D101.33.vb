@@ -2087,11 +2087,14 @@ Partial Public Class MainFrm_D101
         ' Buffers, sized from the loops and register counts that index them.
         ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ScopeData(99)
         ReDim OutCnfgPar(44), DigINSts(43), DigOUTSts(39), CounterData(20), CntrsEngSrvVisual(2), AlarmIxTbl(2, 255)
-        ReDim SndTable(2, 15, 1), SndMaxValBuf(2), SndMinValBuf(2), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), BCLR(15), EvntReadBuf(MaxEventNum * 32 - 1)
+        ReDim SndTable(2, 15, 1), SndMaxValBuf(2), SndMinValBuf(2), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), BSET(15), BCLR(15), EvntReadBuf(MaxEventNum * 32 - 1)
         For n As Integer = 0 To 15
+            BSET(n) = CUShort(1 << n)
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
         Next
         DeviceTypNm = {"", "D700", "D500", "D300", "D101"}
+        ' The inputs and outputs this window's pages and scada labels hold.
+        DigINNo = 6 : DigOUTNo = 5
         ' Configuration records, holding their default parameters until a device or a file fills them.
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)

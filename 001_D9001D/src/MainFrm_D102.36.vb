@@ -125,6 +125,8 @@ Partial Public Class MainFrm_D102
         Next
         ' Named by the DeviceType numbers FindDevice gives.
         DeviceTypNm = {"", "D700", "D500", "D300", "D100"}
+        ' The inputs, senders and outputs this window's pages and scada labels hold.
+        DigINNo = 4 : SndINNo = 3 : DigOUTNo = 5
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
         CnfgSnd01Prm = New ConfigStrctr.Snd01PrmStrctr(True) : CnfgSnd23Prm = New ConfigStrctr.Snd23PrmStrctr(True) : CnfgSnd45Prm = New ConfigStrctr.Snd45PrmStrctr(True)

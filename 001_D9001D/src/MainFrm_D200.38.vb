@@ -122,6 +122,8 @@ Partial Public Class MainFrm_D200
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
         Next
         DeviceTypNm = {"", "D700", "D500", "D300", "D200"}
+        ' The inputs, senders and outputs this window's pages and scada labels hold.
+        DigINNo = 6 : SndINNo = 3 : DigOUTNo = 3
         ' Configuration records, holding their default parameters until a device or a file fills them.
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)

@@ -196,8 +196,8 @@ Partial Public Class MainFrm_D300
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
         Next
         DeviceTypNm = {"", "D700", "D500", "D300"}
-        ' The senders this window's analog input page holds, that the configuration read loops over.
-        SndINNo = 3
+        ' The inputs, senders and outputs this window's pages and scada labels hold.
+        DigINNo = 8 : SndINNo = 3 : DigOUTNo = 4
         ' Configuration records, holding their default parameters until a device or a file fills them.
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
