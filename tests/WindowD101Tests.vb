@@ -57,6 +57,16 @@ Public Class WindowD101Tests
     End Sub
 
     <Fact>
+    Public Sub ReadFromDevice_TheWeeklySchedulerShowsTheHoursSet()
+        ' The extra block's mark at 512; Monday's hours 0 to 15 at 546 (hours 0 and 15) and 16 to 23 at 547 (hours 16 and 18).
+        Run({"512=43690", "546=32769", "547=5"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal({0, 15, 16, 18}, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedIndices.Cast(Of Integer)())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D101Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim port As Integer

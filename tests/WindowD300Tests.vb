@@ -36,6 +36,17 @@ Public Class WindowD300Tests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_ShowsTheLocalInputAndOutputStates()
+        ' The scada word of the inputs (&H2885, two bits an input, every input in state 1) and the outputs' word (&H2B9C, outputs 1 and 3 on).
+        Run({"10373=21845", "11164=5"},
+            Sub(frm)
+                WaitUntil(Function() Find(Of Label)(frm, "Lbl_Input_stt_8").Text = "1")
+                Assert.Equal({"1", "1", "1", "1", "1", "1", "1", "1"}, Enumerable.Range(1, 8).Select(Function(k) Find(Of Label)(frm, "Lbl_Input_stt_" & k).Text))
+                Assert.Equal({"1", "0", "1", "0"}, Enumerable.Range(1, 4).Select(Function(k) Find(Of Label)(frm, "Lbl_Output_stt_" & k).Text))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
         Run(ConfigValues,
             Sub(frm)
