@@ -381,4 +381,14 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ReadFromDevice_SenderSevensPageTakesItsLimitsFromTheSenderTableRead()
+        ' Senders 7 and 8's block: its mark at 1152, sender 7's first curve point 100.0 at 1160 (the range is 10% above the curve).
+        Run({"1152=43690", "1160=1000"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(110D, frm.NumUpDwn_HighAlrm_Snd7.Maximum)
+            End Sub)
+    End Sub
+
 End Class

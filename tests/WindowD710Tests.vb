@@ -355,4 +355,14 @@ Public Class WindowD710Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ReadFromDevice_SenderFivesPageTakesItsLimitsFromTheSenderTableRead()
+        ' Senders 5 and 6's block: its mark at 1024, sender 5's first curve point 100.0 at 1032 (the range is 10% above the curve).
+        Run({"1024=43690", "1032=1000"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(110D, frm.NumUpDwn_HighAlrm_Snd5.Maximum)
+            End Sub)
+    End Sub
+
 End Class
