@@ -346,4 +346,17 @@ Public Class WindowD700MK2Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ReadFromDevice_ShowsTheSynchronizationChoicesAndSwitches()
+        ' The synchronization block's mark at 1408, its multi genset start-up option (parameter 5) at 1431, and its
+        ' switch word at 1528: no brake transfer (bit 6) and peak lopping priority (bit 15).
+        Run({"1408=43690", "1431=1", "1528=32832"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(1, frm.cmbBx_MultiGensetStartUpOption.SelectedIndex)
+                Assert.True(frm.chkBx_NoBrakeTransferEnable.Checked)
+                Assert.Equal(1, frm.cmbBx_PeakLoppingPriority.SelectedIndex)
+            End Sub)
+    End Sub
+
 End Class

@@ -347,4 +347,17 @@ Public Class WindowMainFrmmTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ReadFromDevice_ShowsTheSynchronizationValuesAndSwitches()
+        ' The synchronization block's mark at 1408, its datalink baud rate word (parameter 78) at 1504, and its
+        ' switch word at 1528: no brake transfer (bit 6) and peak lopping priority (bit 15).
+        Run({"1408=43690", "1504=3", "1528=32832"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(3, frm.cmbBx_DatalinkBaudRate.SelectedIndex)
+                Assert.True(frm.chkBx_NoBrakeTransferEnable.Checked)
+                Assert.Equal(1, frm.cmbBx_PeakLoppingPriority.SelectedIndex)
+            End Sub)
+    End Sub
+
 End Class

@@ -270,6 +270,7 @@ Partial Public Class MainFrm_D700MK2
         DataBindUsrPg()
         InitScndValLbl()
         InitPnlButton()
+        LoadValuesToGUI_GensetSynchronizationParameters()
         InitConImage()
         InitProgStsLed()
         MBVariable.AllEvntEnb = True

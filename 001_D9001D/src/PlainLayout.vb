@@ -307,7 +307,7 @@ Partial Class MainFrmm
         BuildDeclaredControls(Me)
         ' The combo boxes its code indexes and nothing fills, as MainFrm_D700MK2's same boxes.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
-        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
         AddNumberedItems(Me, Counts)
         ' The scada pages are the pages of TbCntrl_AllViewScd in the order ChangeComponentLanguage names the scada tree's nodes
         ' (RefreshTrVwScd opens page k for node k), the general page with the LCD first.
@@ -793,9 +793,9 @@ End Class
 Partial Class MainFrm_D700MK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' Its earth current alarm level and modem connection type hold two items each, its earth current channel the four its language code names.
+        ' Its earth current alarm level, modem connection type and peak lopping priority (bit 15) hold two items each, its earth current channel the four its language code names.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
-        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4)
+        Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
         AddNumberedItems(Me, Counts)
         ' The scada pages are the pages of TbCntrl_AllViewScd in the order ChangeComponentLanguage names the scada tree's nodes
         ' (node k selects page k), the general page with the LCD first.
