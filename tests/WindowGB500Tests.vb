@@ -312,4 +312,14 @@ Public Class WindowGB500Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ReadFromDevice_ShowsTheJ1939EngineBrand()
+        ' The engine block's mark at 384 and its J1939 engine brand word (parameter 63) at 465.
+        Run({"384=43690", "465=2"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(ModBusRam.J1939EngineBrandStr(2), frm.CmbBx_EngBrnd_J1939.SelectedItem)
+            End Sub)
+    End Sub
+
 End Class

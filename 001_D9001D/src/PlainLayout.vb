@@ -629,7 +629,6 @@ Partial Class MainFrm_D500LiteMK2
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
-        Counts.Remove("CmbBx_Cnfg_Rs485_Baud")
         AddNumberedItems(Me, Counts)
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the
@@ -857,7 +856,6 @@ Partial Class MainFrm_GB500
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
-        Counts.Remove("CmbBx_Cnfg_Rs485_Baud")
         AddNumberedItems(Me, Counts)
         SetTenths(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order ChangeComponentLanguage names the
