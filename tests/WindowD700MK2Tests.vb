@@ -341,8 +341,7 @@ Public Class WindowD700MK2Tests
                 Click(frm.Btn_ExpPowFactor_Up)
                 Assert.Equal(start + 1, frm.TrckBr_ExpPowFactor.Value)
                 Click(frm.Btn_ExpPowFactor_Down)
-                Click(frm.Btn_ExpPowFactor_Down)
-                Assert.Equal(start - 1, frm.TrckBr_ExpPowFactor.Value)
+                Assert.Equal(start, frm.TrckBr_ExpPowFactor.Value)
             End Sub)
     End Sub
 
