@@ -233,6 +233,15 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
+    Public Sub HarmonicGraph_DrawsTheChannelThdThePollReads()
+        ' The scada block's channel THD word (&H2892), in tenths of a percent.
+        OnDevice(Sub(frm, port)
+                     WaitUntil(Function() frm.CalcShdLbl(97).Text = "12.3")
+                     Assert.Equal(12.3, frm.THDChart.Series(0).Points(1).YValues(0))
+                 End Sub, "10386=123")
+    End Sub
+
+    <Fact>
     Public Sub BootMode_IsOfferedOnlyOverUsb_NotOverTcp()
         OnDevice(Sub(frm, port)
                      Assert.False(frm.BtMdTlStrpMnItm.Enabled)

@@ -35,6 +35,8 @@ Public Module PlainLayout
                 Dim chrt As DataVisualization.Charting.Chart = CType(item, DataVisualization.Charting.Chart)
                 chrt.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : chrt.Series.Add(ChartSeries(chrt.Name))
                 chrt.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_" & ChartSeries(chrt.Name)})
+                ' The THD drawing code edits the 32 points (X 0 to 31) its series holds and adds none.
+                If chrt.Name = "THDChart" Then Enumerable.Range(0, 32).ToList().ForEach(Sub(x) chrt.Series(0).Points.AddXY(x, 0))
             End If
             ' Setting the property, not the field, hooks up the window's Handles clauses.
             frm.GetType().GetProperty(withEventsName.PropertyName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, item, Nothing)
