@@ -17,7 +17,7 @@ Public Module PlainLayout
     ' a third of that, the controls after it go into the next one, to its right.
     Private Const PageHeight As Integer = 10000
     Private Const PageWidth As Integer = 1000
-    ' The charts' one series, in one area, under the title their drawing code names ("Ttl_" and the series).
+    ' The charts' one series, in one area, under the title their drawing code names ("Ttl_" and the series), at the size MainFrm_Basic_Template's designer gives them.
     Private ReadOnly ChartSeries As New Dictionary(Of String, String) From {{"THDChart", "Harmonic"}, {"ScopeChart", "Scope"}}
 
     Public Sub BuildDeclaredControls(ByVal frm As Form)
@@ -34,7 +34,7 @@ Public Module PlainLayout
             If ChartSeries.ContainsKey(withEventsName.PropertyName) Then
                 Dim chrt As DataVisualization.Charting.Chart = CType(item, DataVisualization.Charting.Chart)
                 chrt.ChartAreas.Add(New DataVisualization.Charting.ChartArea) : chrt.Series.Add(ChartSeries(chrt.Name))
-                chrt.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_" & ChartSeries(chrt.Name)})
+                chrt.Titles.Add(New DataVisualization.Charting.Title With {.Name = "Ttl_" & ChartSeries(chrt.Name)}) : chrt.Size = New Size(375, 275)
                 ' The THD drawing code edits the 32 points (X 0 to 31) its series holds and adds none.
                 If chrt.Name = "THDChart" Then Enumerable.Range(0, 32).ToList().ForEach(Sub(x) chrt.Series(0).Points.AddXY(x, 0))
             End If
