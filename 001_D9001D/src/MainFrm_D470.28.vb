@@ -143,9 +143,6 @@ Partial Public Class MainFrm_D470
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
         ScadaOutputControlState = New List(Of Control)
-        For i As Integer = 0 To 31
-            THDChart.Series(0).Points.AddXY(i, 0)
-        Next
         For i As Integer = 0 To 99
             ScopeChart.Series(0).Points.AddXY(i, 0)
         Next

@@ -194,10 +194,7 @@ Partial Public Class MainFrm_D500LiteMK2
         ScadaOutputControlArry = New List(Of Control)
         AlarmsStringForOutPuts = New List(Of String)
         ScadaOutputControlState = New List(Of Control)
-        ' The drawing code rewrites the points the series hold: 32 harmonic steps, 100 scope samples.
-        For n As Integer = 0 To 31
-            THDChart.Series(0).Points.AddXY(n, 0)
-        Next
+        ' The scope drawing code rewrites the 100 samples the series holds (the plain layout gives the harmonic series its 32).
         For n As Integer = 0 To 99
             ScopeChart.Series(0).Points.AddXY(n, 0)
         Next

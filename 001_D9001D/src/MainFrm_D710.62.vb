@@ -494,10 +494,7 @@ Partial Public Class MainFrm_D710
         ScadaInputControlState = New List(Of Control)
         ScadaOutputControlArry = New List(Of Control)
         ScadaOutputControlState = New List(Of Control)
-        ' The drawing code rewrites 32 harmonic and 100 scope points in place.
-        For n As Integer = 0 To 31
-            THDChart.Series(0).Points.AddXY(n, 0)
-        Next
+        ' The scope drawing code rewrites 100 points in place (the plain layout gives the harmonic series its 32).
         For n As Integer = 0 To 99
             ScopeChart.Series(0).Points.AddXY(n, 0)
         Next

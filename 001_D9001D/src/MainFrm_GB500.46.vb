@@ -282,10 +282,7 @@ Partial Public Class MainFrm_GB500
         CnfgSnd67Prm = New ConfigStrctr.Snd67PrmStrctr(True) : CnfgSynPrm = New ConfigStrctr.SynPrmStrctr(True) : CnfgCalibPrm = New ConfigStrctr.CalibCoeffsStrctr(True)
         CnfgInStr1Prm = New ConfigStrctr.InStrPrm1Strctr(True) : CnfgInStr2Prm = New ConfigStrctr.InStrPrm2Strctr(True) : CnfgInStr3Prm = New ConfigStrctr.InStrPrm3Strctr(True)
         CnfgInStr4Prm = New ConfigStrctr.InStrPrm4Strctr(True)
-        ' The drawing code rewrites the points the series hold: 32 harmonic steps, 100 scope samples.
-        For n As Integer = 0 To 31
-            THDChart.Series(0).Points.AddXY(n, 0)
-        Next
+        ' The scope drawing code rewrites the 100 samples the series holds (the plain layout gives the harmonic series its 32).
         For n As Integer = 0 To 99
             ScopeChart.Series(0).Points.AddXY(n, 0)
         Next
