@@ -99,6 +99,16 @@ Public Class WindowD300Tests
     End Sub
 
     <Fact>
+    Public Sub AnalogInputPage_ShowsASendersReading()
+        ' Sender 1 reads 12.3 (&H2871); the analog input page shows it in its second unit too.
+        Run({"10353=123"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_AnIN_Val2_IN1.Text.StartsWith("12.3"))
+                Assert.StartsWith("12.3", frm.Lbl_AnIN_Val2_IN1.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
         ' The newest record (the last index 1 at &H2BA1 points past slot 0): code &H800 at &HC00.
         Run({"11169=1", "3072=2048", "3075=4"},

@@ -103,6 +103,18 @@ Public Class WindowMainFrmmTests
     End Sub
 
     <Fact>
+    Public Sub ScadaInputsAndOutputs_ShowTheDevicesStates()
+        ' Every digital input in state 1 (two bits an input, &H2885), digital output 2 on (&H2B9C).
+        Run({"10373=21845", "11164=2"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Output_stt_2.Text = "1")
+                Assert.Equal("1", frm.Lbl_Output_stt_2.Text)
+                Assert.Equal("0", frm.Lbl_Output_stt_1.Text)
+                Assert.Equal("1", frm.Lbl_Input_stt_1.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
         ' The first record of each 64-record page the window reads from &HC00: code &H800.
         Run({"3072=2048", "3075=4"},

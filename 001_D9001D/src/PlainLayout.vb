@@ -248,6 +248,29 @@ Public Module PlainLayout
         Next
     End Sub
 
+    ''' <summary>
+    ''' A page's first child holds the controls given, in their order: the windows' code searches them
+    ''' as page.Controls(0).Controls. Where the page holds none, its first child is the holder given
+    ''' (the panel or table its designer had), or else a flow panel.
+    ''' </summary>
+    Public Sub FillPageFirstChild(ByVal page As Control, ByVal ctls As IEnumerable(Of Control), Optional ByVal holder As Control = Nothing)
+        If page.Controls.Count = 0 Then page.Controls.Add(If(holder, New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}))
+        page.Controls(0).Controls.AddRange(ctls.ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' The analog input labels (Lbl_AnIN_Fnc_IN3, Lbl_AnIN_Cap_Val, ...) sit in the table that is the
+    ''' analog input page's first child, which CrtAnINLbl searches: the captions' row, then a row an
+    ''' input, in columns of number, function, value and second value.
+    ''' </summary>
+    Public Sub PlaceAnINLabels(ByVal frm As Form)
+        Dim Tbl As TableLayoutPanel = CType(frm.Controls.Find("TblLytPnl_AnIN_Tbl", True)(0), TableLayoutPanel)
+        Tbl.ColumnCount = 4
+        Tbl.AutoSize = True
+        Dim Cell As Func(Of String(), Integer) = Function(p) If(p(2) = "Cap", 0, CInt(p(3).Substring(2))) * 4 + Array.IndexOf({"No", "Fnc", "Val", "Val2"}, p(If(p(2) = "Cap", 3, 2)))
+        FillPageFirstChild(frm.Controls.Find("TbPg_AnINScd", True)(0), NestedControls(frm).OfType(Of Label)().Where(Function(l) l.Name.StartsWith("Lbl_AnIN_")).OrderBy(Function(l) Cell(l.Name.Split("_"c))), Tbl)
+    End Sub
+
     ''' <summary>The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).</summary>
     Public Sub AddHourItems(ByVal frm As Form)
         For Each Day As String In {"Mon", "Tue", "Wed", "Thu", "Fri", "Sat", "Sun"}
@@ -327,6 +350,7 @@ Partial Class MainFrmm
         PutPagesFirst(TbCntrl_Synchronization, TbPg_NoBrakeTransfer, TbPg_SynchronizationOptions, TbPg_GainOptions, TbPg_AnalogOutputs, TbPg_SoftTransfer, TbPg_LoadSharing, TbPg_PeakLopping, TbPg_PowerExport, TbPg_G59Protections, TbPg_UpDownPlsOutput)
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg,
                      TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 8, 10})
+        PlaceIOLabels(Me)
         AddHourItems(Me)
     End Sub
 End Class
@@ -383,6 +407,7 @@ Partial Class MainFrm_D101
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_EngineCnfg,
                      TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {7, 10, 10, 3, 1, 1, 7})
         AddHandler TbCntrl_AllViewScd.SelectedIndexChanged, AddressOf TbCntrl_AllViewScd_SelectedIndexChanged
+        PlaceIOLabels(Me)
         AddHourItems(Me)
         ' The combo boxes no code of the window fills hold as many items as the index the device
         ' stores reaches (the bit fields ParseInputData splits for the inputs), numbered from 0; its
@@ -398,6 +423,7 @@ Partial Class MainFrm_D102
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
         PlaceIOLabels(Me)
+        PlaceAnINLabels(Me)
         ' The scada pages are the pages of TbCntrl_AllViewScd, in the order of the tree nodes its language code names.
         SetScadaPages(TrVw_MainScd, TbCntrl_AllViewScd, {TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
                                                          TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs})
@@ -447,6 +473,8 @@ Partial Class MainFrm_D200
         ' configuration groups with the number of children their cases name.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg,
                      TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {8, 10, 5, 12, 3, 1, 1, 4})
+        PlaceIOLabels(Me)
+        PlaceAnINLabels(Me)
         AddHourItems(Me)
         ' Its modem selection holds two items (the Items(k) its language code sets).
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
@@ -516,6 +544,7 @@ Partial Class MainFrm_D300
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, 13, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg, TbCntrl_EngineCnfg, TbCntrl_SndCnfg,
                      TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg}, {9, 10, 5, 12, 3, 1, 1, 5})
         PlaceIOLabels(Me)
+        PlaceAnINLabels(Me)
         AddHourItems(Me)
     End Sub
 End Class
@@ -817,6 +846,7 @@ Partial Class MainFrm_D700MK2
         ' A scada root a page of TbCntrl_AllViewScd, and the nine configuration groups with the number of children RefreshTrVwCnfg's cases name.
         AddTreeNodes(TrVw_MainScd, TbCntrl_AllViewScd, TbCntrl_AllViewScd.TabPages.Count, TrVw_MainConfig, {TbCntrl_DevCnfg, TbCntrl_GensCnfg, TbCntrl_MainsCnfg,
                      TbCntrl_EngineCnfg, TbCntrl_SndCnfg, TbCntrl_DigINCnfg, TbCntrl_DigOUTCnfg, TbCntrl_CommCnfg, TbCntrl_Synchronization}, {8, 10, 6, 12, 8, 6, 4, 8, 10})
+        PlaceIOLabels(Me)
         AddHourItems(Me)
     End Sub
 End Class
