@@ -98,6 +98,16 @@ Public Class WindowD510Tests
     End Sub
 
     <Fact>
+    Public Sub AnalogInputPage_ShowsTheFifthSendersReading()
+        ' Sender 5 of the eight reads 55.5 (&H2875); the analog input page shows it in its second unit too.
+        Run({"10357=555"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_AnIN_Val2_IN5.Text.StartsWith("55.5"))
+                Assert.StartsWith("55.5", frm.Lbl_AnIN_Val2_IN5.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Events_AreReadFromTheDevice_AndSavedToAFile()
         ' The newest record (the last index 1 at &H2BA1 points past slot 0): code &H800 at &HC00.
         Run({"11169=1", "3072=2048", "3075=4"},

@@ -1351,11 +1351,11 @@ Partial Public Class MainFrm_D500MK2
     End Sub
 
     ''' <summary>
-    ''' The four senders' function and second-unit labels on the analog input page.
+    ''' The eight senders' function and second-unit labels on the analog input page.
     ''' </summary>
     Public Sub CrtAnINLbl()
-        AnINFncShdLbl = {Lbl_AnIN_Fnc_IN1, Lbl_AnIN_Fnc_IN2, Lbl_AnIN_Fnc_IN3, Lbl_AnIN_Fnc_IN4}
-        AnINScndValShdLbl = {Lbl_AnIN_Val2_IN1, Lbl_AnIN_Val2_IN2, Lbl_AnIN_Val2_IN3, Lbl_AnIN_Val2_IN4}
+        AnINFncShdLbl = {Lbl_AnIN_Fnc_IN1, Lbl_AnIN_Fnc_IN2, Lbl_AnIN_Fnc_IN3, Lbl_AnIN_Fnc_IN4, Lbl_AnIN_Fnc_IN5, Lbl_AnIN_Fnc_IN6, Lbl_AnIN_Fnc_IN7, Lbl_AnIN_Fnc_IN8}
+        AnINScndValShdLbl = {Lbl_AnIN_Val2_IN1, Lbl_AnIN_Val2_IN2, Lbl_AnIN_Val2_IN3, Lbl_AnIN_Val2_IN4, Lbl_AnIN_Val2_IN5, Lbl_AnIN_Val2_IN6, Lbl_AnIN_Val2_IN7, Lbl_AnIN_Val2_IN8}
     End Sub
 
     ''' <summary>
