@@ -32,6 +32,16 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    ' Sender 1 reads 12.3 (&H2871); the analog input page shows it in its second unit too.
+    <Fact>
+    Public Sub AnalogInputPage_ShowsASendersReading()
+        Run({"10353=123"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_AnIN_Val2_IN1.Text.StartsWith("12.3"))
+                Assert.StartsWith("12.3", frm.Lbl_AnIN_Val2_IN1.Text)
+            End Sub)
+    End Sub
+
     ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
     <Fact>
     Public Sub ReadFromDeviceAndWriteBack()

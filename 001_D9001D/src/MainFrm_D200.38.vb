@@ -113,7 +113,7 @@ Partial Public Class MainFrm_D200
     ''' </summary>
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Buffers, sized from the loops and register counts that index them.
-        ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15)
+        ReDim CalcShdLbl(164), CounterShdLbl(21), ScdRdBuffer(&HDC), UsrPgPrmIxBuf(11), UsrPgSdwLblIx(11), DevicePswrdBuf(2), ChckSumBuf(15), AnINFncShdLbl(2), AnINScndValShdLbl(2)
         ReDim InCnfgPar(44), OutCnfgPar(44), SndCnfgPar(7), DigINSts(43), DigOUTSts(39), ScopeData(99), CounterData(19), CntrsEngSrvVisual(2), AlarmIxTbl(2, 255)
         ReDim InCnfgStrTbl(43, 6), OutCnfgStrTbl(39), SndCnfgStrTbl(7, 8), SndUntStrTbl(7), SndScndUntStrTbl(7), SndTable(3, 15, 1), SndMaxValBuf(3), SndMinValBuf(3)
         ReDim EvntReadBuf(MaxEventNum * 32 - 1), LngReadBufTmp(8 * 2048 - 1), LngWriteBufTmp(8 * 2048 - 1), BSET(15), BCLR(15)
@@ -122,6 +122,8 @@ Partial Public Class MainFrm_D200
             BCLR(n) = CUShort(&HFFFF Xor (1 << n))
         Next
         DeviceTypNm = {"", "D700", "D500", "D300", "D200"}
+        ' The senders this window's analog input page holds, that the configuration read loops over.
+        SndINNo = 3
         ' Configuration records, holding their default parameters until a device or a file fills them.
         CnfgPrgPrm = New ConfigStrctr.CnfPrmStrctr(True) : CnfgElcPrm = New ConfigStrctr.ElcPrmStrctr(True) : CnfgEngPrm = New ConfigStrctr.EngPrmStrctr(True)
         CnfgExtrPrm = New ConfigStrctr.ExtraPrmStrctr(True) : CnfgIOPrm = New ConfigStrctr.DIOPrmStrctr(True) : CnfgCommPrm = New ConfigStrctr.CommPrmStrctr(True)
