@@ -251,16 +251,6 @@ Public Module PlainLayout
     End Sub
 
     ''' <summary>
-    ''' A page's first child holds the controls given, in their order: the windows' code searches them
-    ''' as page.Controls(0).Controls. Where the page holds none, its first child is the holder given
-    ''' (the panel or table its designer had), or else a flow panel.
-    ''' </summary>
-    Public Sub FillPageFirstChild(ByVal page As Control, ByVal ctls As IEnumerable(Of Control), Optional ByVal holder As Control = Nothing)
-        If page.Controls.Count = 0 Then page.Controls.Add(If(holder, New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}))
-        page.Controls(0).Controls.AddRange(ctls.ToArray())
-    End Sub
-
-    ''' <summary>
     ''' The analog input labels (Lbl_AnIN_Fnc_IN3, Lbl_AnIN_Cap_Val, ...) sit in the table that is the
     ''' analog input page's first child, which CrtAnINLbl searches: the captions' row, then a row an
     ''' input, in columns of number, function, value and second value.
@@ -270,7 +260,8 @@ Public Module PlainLayout
         Tbl.ColumnCount = 4
         Tbl.AutoSize = True
         Dim Cell As Func(Of String(), Integer) = Function(p) If(p(2) = "Cap", 0, CInt(p(3).Substring(2))) * 4 + Array.IndexOf({"No", "Fnc", "Val", "Val2"}, p(If(p(2) = "Cap", 3, 2)))
-        FillPageFirstChild(frm.Controls.Find("TbPg_AnINScd", True)(0), NestedControls(frm).OfType(Of Label)().Where(Function(l) l.Name.StartsWith("Lbl_AnIN_")).OrderBy(Function(l) Cell(l.Name.Split("_"c))), Tbl)
+        Tbl.Controls.AddRange(NestedControls(frm).OfType(Of Label)().Where(Function(l) l.Name.StartsWith("Lbl_AnIN_")).OrderBy(Function(l) Cell(l.Name.Split("_"c))).ToArray())
+        frm.Controls.Find("TbPg_AnINScd", True)(0).Controls.Add(Tbl)
     End Sub
 
     ''' <summary>The weekly scheduler's lists hold the 24 hours of the day (the code indexes items 0 to 23).</summary>
