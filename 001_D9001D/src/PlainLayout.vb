@@ -445,9 +445,10 @@ End Class
 Partial Class MainFrm_D200
     Private Sub InitializeComponent()
         BuildDeclaredControls(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first.
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order its language code names the scada tree's nodes (node k
+        ' opens page k), the general page with the LCD first.
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control holds the scada and configuration pages (SlctMainTab selects 0 and 1);
         ' each configuration tab control holds its pages in the order of the tree's child nodes, as
         ' its SelectedIndexChanged handler pairs them (page k selects child k, which selects page k).
@@ -519,10 +520,11 @@ Partial Class MainFrm_D300
         BuildDeclaredControls(Me)
         AddNumberedItems(Me, D500ComboCounts())
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order its language code names the scada tree's nodes (node k
+        ' opens page k), the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' Each configuration tab control holds its pages in the order its SelectedIndexChanged handler maps them to the tree's children (page k is child k).
@@ -551,10 +553,11 @@ Partial Class MainFrm_D300MK2
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2)
         AddNumberedItems(Me, Counts)
         SetTenths(Me)
-        ' The scada pages are the pages of TbCntrl_AllViewScd, the general page with the LCD first
+        ' The scada pages are the pages of TbCntrl_AllViewScd, in the order its language code names the scada tree's nodes (node k
+        ' opens page k), the general page with the LCD first
         ' (its code reads the LCD while page 0 is shown).
-        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_AnINScd, TbPg_DigINScd, TbPg_DigOUTScd,
-                      TbPg_AlarmScd, TbPg_CntrsScd, TbPg_HarmScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
+        PutPagesFirst(TbCntrl_AllViewScd, TbPg_General, TbPg_MainsScd, TbPg_GenScd, TbPg_EngineScd, TbPg_DigINScd, TbPg_DigOUTScd, TbPg_AnINScd,
+                      TbPg_HarmScd, TbPg_AlarmScd, TbPg_CntrsScd, TbPg_EvntLogScd, TbPg_UsrPgScd, TbPg_UsrPgOutputs)
         ' The main tab control's two pages, which SlctMainTab selects by index: 0 the display, 1 the configuration.
         PutPagesFirst(TbCntrl1_Main, TbPg_ScadaMain, TbPg_ConfigMain)
         ' The configuration pages stand in each tab control in the order its SelectedIndexChanged
