@@ -309,6 +309,8 @@ Public Class WindowD500MK2Tests
                 Assert.Equal(275, frm.TrckBr_Dc_Opt_NomChargeVoltage.Value)
                 frm.NumUpDw_PID_PGain.Value = 12
                 Assert.Equal(12, frm.TrckBr_Dc_PID_PGain.Value)
+                frm.NumUpDw_Alarm_HighVoltWarn.Value = 26.5D
+                Assert.Equal(265, frm.TrckBr_Dc_Alarm_HighVoltWarn.Value)
             End Sub)
     End Sub
 

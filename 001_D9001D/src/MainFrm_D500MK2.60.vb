@@ -2125,6 +2125,14 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
         If AllEvntEnb Then NumUpDw_Alarm_HighVoltShut.Value = TrckBr_Dc_Alarm_HighVoltShut.Value / 10D
     End Sub
 
+    Private Sub NumUpDw_Alarm_HighVoltWarn_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDw_Alarm_HighVoltWarn.ValueChanged
+        If AllEvntEnb Then TrckBr_Dc_Alarm_HighVoltWarn.Value = NumUpDw_Alarm_HighVoltWarn.Value * 10
+    End Sub
+
+    Private Sub TrckBr_Dc_Alarm_HighVoltWarn_Scroll(sender As System.Object, e As System.EventArgs) Handles TrckBr_Dc_Alarm_HighVoltWarn.Scroll
+        If AllEvntEnb Then NumUpDw_Alarm_HighVoltWarn.Value = TrckBr_Dc_Alarm_HighVoltWarn.Value / 10D
+    End Sub
+
     Private Sub NumUpDwn_Opt_NomBoostVolt_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumUpDwn_Opt_NomBoostVolt.ValueChanged
         If AllEvntEnb Then TrckBr_Dc_Opt_NomBoostVolt.Value = NumUpDwn_Opt_NomBoostVolt.Value * 10
     End Sub

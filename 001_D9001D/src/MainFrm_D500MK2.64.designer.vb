@@ -47,5 +47,7 @@ Partial Class MainFrm_D500MK2
     Friend WithEvents Lbl_Dc_Alarm_HighVoltShut As System.Windows.Forms.Label
     Friend WithEvents Lbl_Dc_Alarm_HighVoltWarn_Unit As System.Windows.Forms.Label
     Friend WithEvents NumUpDw_Alarm_HighVoltWarn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrckBr_Dc_Alarm_HighVoltWarn As System.Windows.Forms.TrackBar
+    Friend WithEvents Lbl_Dc_Alarm_HighVoltWarn As System.Windows.Forms.Label
 End Class
 End Namespace
