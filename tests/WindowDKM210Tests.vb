@@ -82,6 +82,23 @@ Public Class WindowDKM210Tests
     End Sub
 
     <Fact>
+    Public Sub ParameterFile_WriteToFileSavesTheValuesOnScreen()
+        Dim prm As String = DialogFile("DKM210Edit_" & Guid.NewGuid().ToString("N") & ".prm")
+        Try
+            RunOn(Of frmDKM_210)(53776, Device,
+                Sub(w)
+                    w.Btn_RdFrmDev.PerformClick()
+                    Parameter0(w).ReadValue = 4321
+                    Assert.Contains("Write OK!", Answering(prm, Sub() w.Btn_WrToFile.PerformClick()))
+                    Assert.Contains("Read OK!", Answering(prm, Sub() w.Btn_RdFrmFile.PerformClick()))
+                    Assert.Equal(4321, Parameter0(w).ReadValue)
+                End Sub)
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ParameterFile_WithAWrongChecksumIsRefused()
         Dim prm As String = Path.GetTempFileName()
         Try
@@ -94,6 +111,25 @@ Public Class WindowDKM210Tests
             Dim loaded As Boolean = True
             Assert.Equal({"File is wrong or corrupt!"}, MessagesDuring(Sub() loaded = w.PrmtrsLoadToPrm(prm, New Byte(4095) {}, New Byte(4095) {}, New Byte(30) {})))
             Assert.False(loaded)
+            w.Dispose()
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParameterFile_ARefusedFileLeavesTheBuffersAsTheyWere()
+        Dim prm As String = Path.GetTempFileName()
+        Try
+            Dim w As New frmDKM_210
+            MBVariable.DevTypInfo(0) = &HD210
+            Assert.True(w.PrmtrsSaveToPrm(prm, MBVariable.MBWrRegBuf))
+            Dim bytes() As Byte = File.ReadAllBytes(prm)
+            bytes(100) = 1                                  ' byte 94 of the first buffer, checksum left as it was
+            File.WriteAllBytes(prm, bytes)
+            Dim buf(4095) As Byte
+            MessagesDuring(Sub() w.PrmtrsLoadToPrm(prm, buf, New Byte(4095) {}, New Byte(30) {}))
+            Assert.Equal(CByte(0), buf(94))
             w.Dispose()
         Finally
             File.Delete(prm)

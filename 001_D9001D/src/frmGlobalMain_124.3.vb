@@ -320,10 +320,10 @@ Partial Public Class frmGlobalMain_124
                     Case "DK_AdjustRTC"
                         AddParameterControlToSelectedTab(grpBx, Create_DK_AdjustRTC_FirstTime(dRowPCntrl))
 
-                    ' An unknown control type in column 6 ends the whole loop. Later rows for this
-                    ' group box are then not created, even if their type is known.
+                    ' An unknown class name is skipped, and later rows for this group box
+                    ' are still created.
                     Case Else
-                        Exit Sub
+                        Continue For
                 End Select
             End If
         Next

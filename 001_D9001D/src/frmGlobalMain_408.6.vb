@@ -289,9 +289,9 @@ Partial Public Class frmGlobalMain_408
                         Case "CmbControlD410Alarms"
                             Call AddParameterControlToSelectedTab(grpBx, Create_CmbControlD410Alarms_FirstTime(row))
                         Case Else
-                            ' An unknown control type ends the whole loop for this group box, so
-                            ' the rows after it are not built either.
-                            Exit Sub
+                            ' An unknown class name is skipped, and later rows for this group box
+                            ' are still created.
+                            Continue For
                     End Select
 
                 End If

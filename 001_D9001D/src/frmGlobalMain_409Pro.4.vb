@@ -513,7 +513,7 @@ Partial Public Class frmGlobalMain_409Pro
             ' load datasets from xml file to edit the treeviews
             Dim DevicePath As String = Path.GetDirectoryName([Assembly].GetExecutingAssembly().Location)
             ' The layout file is looked up in DeviceFiles beside the executable. A read failure is
-            ' swallowed, so the DT_ tables keep their earlier contents.
+            ' shown, and the DT_ tables keep their earlier contents.
             Dim xmlFile As String = DevicePath & "\DeviceFiles\DK409Pro.xml"
             DT_Config.ReadXml(xmlFile)
 
@@ -522,6 +522,7 @@ Partial Public Class frmGlobalMain_409Pro
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
 
         Catch ex As System.Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
     Private Sub LoadTreeviews()

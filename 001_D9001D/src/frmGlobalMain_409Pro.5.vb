@@ -125,9 +125,9 @@ Partial Public Class frmGlobalMain_409Pro
                     Case "DataGridView"
                         AddParameterControlToSelectedTab(grpBx, Create_DGVControl_FirstTime(dr_param))
                     Case Else
-                        ' An unrecognised type in column 6 ends the whole scan, so no later rows
-                        ' for this group box are added, even ones with known types.
-                        Exit Sub
+                        ' An unknown class name is skipped, and later rows for this group box
+                        ' are still created.
+                        Continue For
                 End Select
             End If
         Next

@@ -278,8 +278,7 @@ Partial Public Class frmGlobalMain_410
 
     ''' <summary>
     ''' Rows of ParameterControlObjects are matched to the box by column 13, and column 6 picks the
-    ''' control type. An unknown type exits the whole scan, so later rows for this box are never
-    ''' added.
+    ''' control type. An unknown type is skipped, and later rows for this box are still added.
     ''' </summary>
     Private Sub AddExistingParameterControlsToTabControl(ByVal grpBx As GroupBox)
         For Each dtRow As DataRow In DT_ParameterControls.Rows
@@ -324,7 +323,7 @@ Partial Public Class frmGlobalMain_410
                     Case "Button"
                         AddParameterControlToSelectedTab(grpBx, Create_ButtonControl_FirstTime(dtRow))
                     Case Else
-                        Exit Sub
+                        Continue For
 
                 End Select
             End If

@@ -327,7 +327,7 @@ Partial Public Class frmGlobalMain_411
 
     ''' <summary>
     ''' Reads DeviceFiles\DK411.xml next to the executing assembly into DT_Config, which must
-    ''' already exist. Any read error is swallowed, and the three tables are then left unassigned.
+    ''' already exist. A read error is shown, and the three tables are then left unassigned.
     ''' </summary>
     Private Sub LoadDeviceFilesForForms()
 
@@ -344,7 +344,7 @@ Partial Public Class frmGlobalMain_411
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
 
         Catch exc As Exception
-
+            MsgBox(exc.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -478,8 +478,7 @@ Partial Public Class frmGlobalMain_411
 
     ''' <summary>
     ''' Rows are matched to the group box by column 13, and column 6 selects the control type. An
-    ''' unknown type ends the whole loop, so any later rows for this group box are not created
-    ''' either.
+    ''' unknown type is skipped, and later rows for this group box are still created.
     ''' </summary>
     Private Sub AddExistingParameterControlsToTabControl(ByVal grpBx As GroupBox)
 
@@ -508,7 +507,7 @@ Partial Public Class frmGlobalMain_411
                     Case "Button"
                         AddParameterControlToSelectedTab(grpBx, Create_ButtonControl_FirstTime(tmpRowGrpBx))
                     Case Else
-                        Exit Sub
+                        Continue For
                 End Select
 
             End If

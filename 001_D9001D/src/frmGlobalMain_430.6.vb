@@ -200,9 +200,9 @@ Partial Public Class frmGlobalMain_430
                             AddParameterControlToSelectedTab(grpBx, Create_ChnConfig_FirstTime(tmpRow))
 
                         Case Else
-                            ' An unrecognised control type ends the scan for this group box, so
-                            ' any later rows that belong to it are not created.
-                            Exit Sub
+                            ' An unknown class name is skipped, and later rows for this group box
+                            ' are still created.
+                            Continue For
                     End Select
                 End If
 

@@ -465,7 +465,7 @@ Partial Public Class frmGlobalMain_440
         Try
             Dim xmlPath As String = IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location) + "\DeviceFiles\DKM440.xml"
 
-            ' Any failure to read the file is swallowed. LoadTreeviews then checks for the
+            ' A failure to read the file is shown. LoadTreeviews then checks for the
             ' TableEditor table itself.
             DT_Config.ReadXml(xmlPath)
             DT_Tables = DT_Config.Tables("TableEditor")
@@ -473,6 +473,7 @@ Partial Public Class frmGlobalMain_440
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
 
 
@@ -634,9 +635,9 @@ Partial Public Class frmGlobalMain_440
                 ElseIf cntrltype = "Button" Then
                     AddParameterControlToSelectedTab(grpBx, Create_ButtonControl_FirstTime(dr))
                 Else
-                    ' An unknown control type leaves the whole method. Every later row gets no
-                    ' control, including rows for this group box.
-                    Exit Sub
+                    ' An unknown class name is skipped, and later rows for this group box
+                    ' are still created.
+                    Continue For
                 End If
             End If
         Next

@@ -454,6 +454,7 @@ Partial Public Class frmGlobalMain_D620
             DT_GroupBoxes = DT_Config.Tables("TableGroupBoxEditor")
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 

@@ -400,6 +400,7 @@ Partial Public Class frmGlobalMain_D650
             DT_GroupBoxes = DT_Config.Tables("TableGroupBoxEditor")
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -523,7 +524,7 @@ Partial Public Class frmGlobalMain_D650
                     Case "PressureScheduler"
                         AddParameterControlToSelectedTab(grpBx, Create_PressureSchedulerControl_FirstTime(iParameterControl))
                     Case Else
-                        Exit Sub
+                        Continue For
                 End Select
             End If
         Next

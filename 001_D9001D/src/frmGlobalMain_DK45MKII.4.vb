@@ -319,6 +319,7 @@ Partial Public Class frmGlobalMain_DK45MKII
             DT_GroupBoxes = DT_Config.Tables("TableGroupBoxEditor")
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -458,10 +459,10 @@ Partial Public Class frmGlobalMain_DK45MKII
                         Call AddParameterControlToSelectedTab(grpBx, Create_ButtonSenderControl_FirstTime(tmpRow))
                     Case "PressureScheduler"
                         Call AddParameterControlToSelectedTab(grpBx, Create_PressureSchedulerControl_FirstTime(tmpRow))
-                    ' An unrecognised control type ends the whole method, so later rows are not
-                    ' processed.
+                    ' An unknown class name is skipped, and later rows for this group box
+                    ' are still created.
                     Case Else
-                        Return
+                        Continue For
                 End Select
             End If
         Next

@@ -178,7 +178,7 @@ Partial Public Class frmGlobalMain_DK70
             DT_GroupBoxes = DT_Config.Tables("TableGroupBoxEditor")
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
     Private Sub LoadTreeviews()
@@ -315,10 +315,9 @@ Partial Public Class frmGlobalMain_DK70
                     Case "PressureSchedulerDK70"
                         AddParameterControlToSelectedTab(grpBx, Create_PressureSchedulerDK70Control_FirstTime(r))
                     Case Else
-                        ' An unknown type name ends the whole loop, so every later row for this
-                        ' group box and for later group boxes in the table is skipped, not just
-                        ' this one.
-                        Exit For
+                        ' An unknown class name is skipped, and later rows for this group box
+                        ' are still created.
+                        Continue For
                 End Select
 
             End If

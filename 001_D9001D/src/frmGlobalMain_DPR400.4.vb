@@ -67,10 +67,10 @@ Partial Public Class frmGlobalMain_DPR400
                     Case "Button"
                         AddParameterControlToSelectedTab(grpBx, Create_ButtonControl_FirstTime(tmpRow))
 
-                    ' Exit Sub stops the whole loop, so rows for this group after an unknown
-                    ' control kind are never built.
+                    ' An unknown class name is skipped, and later rows for this group box
+                    ' are still created.
                     Case Else
-                        Exit Sub
+                        Continue For
 
                 End Select
             End If

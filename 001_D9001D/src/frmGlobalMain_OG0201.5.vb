@@ -635,9 +635,9 @@ Partial Public Class frmGlobalMain_OG0201
                     Case "Button"
                         AddParameterControlToSelectedTab(grpBx, Create_ButtonControl_FirstTime(tmp_Row))
                     Case Else
-                        ' An unknown type stops the whole loop, so no later rows are processed for
-                        ' this group box.
-                        Exit Sub
+                        ' An unknown class name is skipped, and later rows for this group box
+                        ' are still created.
+                        Continue For
                 End Select
             End If
         Next

@@ -177,14 +177,14 @@ Partial Public Class frmDKM_210
 
                         ' For USB the bar counts transfer chunks, of 28 units when reading and 26
                         ' when writing. Example: 64 × 32 = 2048 gives 2048 \ 28 = 73 with
-                        ' remainder 4, so the maximum becomes BlckCnt + 1 = 33. For 14 × 1 = 14,
+                        ' remainder 4, so the maximum becomes 73 + 1 = 74. For 14 × 1 = 14,
                         ' which does not exceed 28, the maximum stays 0.
                         If bytreadcount > MBVariable.UsbMaxDataSize Then
                             ' A quotient above 255 makes CByte throw. The empty handler then
                             ' leaves the bar as it was. This happens for products over 255 × 28 =
                             ' 7140 when reading.
                             PrgrsMaxVal = CByte(bytreadcount \ MBVariable.UsbMaxDataSize) * Cfc
-                            If (bytreadcount Mod MBVariable.UsbMaxDataSize) > 0 Then PrgrsMaxVal = CByte(BlckCnt + 1) * Cfc
+                            If (bytreadcount Mod MBVariable.UsbMaxDataSize) > 0 Then PrgrsMaxVal = CByte(bytreadcount \ MBVariable.UsbMaxDataSize + 1) * Cfc
                         End If
                 End Select
 
@@ -226,12 +226,15 @@ Partial Public Class frmDKM_210
     Private Sub Btn_RdFrmDev_Click(sender As Object, e As EventArgs) Handles Btn_RdFrmDev.Click
 
         ReadFromDevice()
+        Dim ReadDone As Boolean = Btn_WrToDev.Enabled
         ' The three reads run in sequence on this thread, each doing its own unlock. The 100 ms
         ' pauses separate the sequences.
         System.Threading.Thread.Sleep(100)
         ReadAllNodesFromDevice()
+        ReadDone = ReadDone And Btn_WrToDev.Enabled
         System.Threading.Thread.Sleep(100)
         ReadUniqIDIMEIFromDevice()
+        If Not ReadDone Then Set_ReadWriteButtons(ReadWriteButtonsState.JustRead)
 
     End Sub
 
@@ -376,8 +379,8 @@ Partial Public Class frmDKM_210
             Dim uploadtabxml As String
             uploadtabxml = Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location) + "\DeviceFiles\DK210_en.xml"
 
-            ' The path is relative to the executable. If the file is missing, the exception is
-            ' swallowed and the three tables stay Nothing.
+            ' The path is relative to the executable. If the file is missing, the error is
+            ' shown and the three tables stay Nothing.
             DT_Config.ReadXml(uploadtabxml)                                     'Reads tabeditor xml fiole and assigns it to DataSet object
 
             DT_Tables = DT_Config.Tables("TableEditor")                         'In dataset object there is already a fuction to extract table names and their members
@@ -385,6 +388,7 @@ Partial Public Class frmDKM_210
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -564,9 +568,9 @@ Partial Public Class frmDKM_210
                     Case "Label"
                         AddParameterControlToSelectedTab(grpBx, Create_Label_FirstTime(rw))
                     Case Else
-                        ' An unknown class name ends the scan, so any later rows for this group
-                        ' box are not created.
-                        Exit Sub
+                        ' An unknown class name is skipped, and later rows for this group box
+                        ' are still created.
+                        Continue For
                 End Select
             End If
         Next
@@ -1105,7 +1109,11 @@ Partial Public Class frmDKM_210
                 SetPrgrssBrVal(False, 64, 32)
             End If
         End If
-        Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
+        If ReadCode = 1 Then
+            Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
+        Else
+            Set_ReadWriteButtons(ReadWriteButtonsState.JustRead)
+        End If
     End Sub
 
 
@@ -1139,7 +1147,11 @@ Partial Public Class frmDKM_210
                 SetPrgrssBrVal(False, 64, 32)
             End If
         End If
-        Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
+        If ReadCode = 1 Then
+            Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
+        Else
+            Set_ReadWriteButtons(ReadWriteButtonsState.JustRead)
+        End If
 
     End Sub
 
@@ -1188,8 +1200,8 @@ Partial Public Class frmDKM_210
         Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
 
         WriteCode = UnLockDevCnfgRdPassWord()
-        ' This step is also the only path that copies GUI edits into DK411_ConfigBuffer. Write To
-        ' File saves that buffer, not the controls.
+        ' This step copies GUI edits into DK411_ConfigBuffer. Write To File does the same before
+        ' saving that buffer.
         UpdateParametersGUIObjects(ParameterReadWriteOperation.Write)
         ConvertParametersToInt()                       'We read as integer then convert to byte stream
 
@@ -2261,6 +2273,8 @@ Partial Public Class frmDKM_210
             ' Parameters_D210_ID001_ddMMyy_HHmmss.
             .FileName = "Parameters_" & MBVariable.DevTypInfo(0).ToString("X4") & "_ID" & String.Format("{0:000}", MBVariable.MBSlvAddrVar) & "_" & String.Format("{0:ddMMyy}_{1:HHmmss}", id, id)
             If .ShowDialog = DialogResult.OK Then
+                UpdateParametersGUIObjects(ParameterReadWriteOperation.Write)
+                UpdateParametersGUIObjects_2(ParameterReadWriteOperation.Write)
                 If PrmtrsSaveToPrm(.FileName, MBVariable.MBWrRegBuf) Then
                     MsgBox("Write OK!", MsgBoxStyle.Information, "Parameters Save To File")
                 End If
@@ -2382,7 +2396,7 @@ Partial Public Class frmDKM_210
         Dim bRead As UInt16
 
         Try
-            Dim Fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using Fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim Fsreader As New BinaryReader(Fs)
             chkSum = 0
             bRead = 0
@@ -2398,25 +2412,27 @@ Partial Public Class frmDKM_210
                     MBVariable.DevTypInfo(y) = bRead
                 Next y
 
-                ' The buffers are filled from the file before the checksum and device type are
-                ' compared. A rejected file has still replaced DK411_ConfigBuffer,
-                ' D210_ConfigBuffer2 and D210_ConfigBuffer3; only the GUI refresh in the caller is
-                ' skipped.
+                ' The file bytes are held in temporary buffers and copied to DK411_ConfigBuffer,
+                ' D210_ConfigBuffer2 and D210_ConfigBuffer3 only after the checksum and device
+                ' type are accepted.
+                Dim TmpBuf(4095) As Byte
+                Dim TmpBuf2(4095) As Byte
+                Dim TmpBuf3(DataBuf3.Length - 1) As Byte
                 For x = 0 To 4095
                     bRead = Fsreader.ReadByte
                     chkSum += bRead
-                    DataBuf(x) = CType(bRead, Byte)
+                    TmpBuf(x) = CType(bRead, Byte)
                 Next x
                 For x = 0 To 4095
                     bRead = Fsreader.ReadByte
                     chkSum += bRead
-                    DataBuf2(x) = CType(bRead, Byte)
+                    TmpBuf2(x) = CType(bRead, Byte)
                 Next x
 
                 For x = 0 To DataBuf3.Length - 1
                     bRead = Fsreader.ReadByte
                     chkSum += bRead
-                    DataBuf3(x) = CType(bRead, Byte)
+                    TmpBuf3(x) = CType(bRead, Byte)
                 Next x
 
                 chksumRd = Fsreader.ReadUInt32
@@ -2426,6 +2442,9 @@ Partial Public Class frmDKM_210
                 ' &HD210. That is the same value FindDevice shows as "D210", which the connect
                 ' routines require.
                 If ((chksumRd = chksumBts) = True And (MBVariable.DevTypInfo(0) = &HD210)) Then
+                    Array.Copy(TmpBuf, DataBuf, TmpBuf.Length)
+                    Array.Copy(TmpBuf2, DataBuf2, TmpBuf2.Length)
+                    Array.Copy(TmpBuf3, DataBuf3, TmpBuf3.Length)
                     Ret = True
                 Else
                     Ret = False
@@ -2441,6 +2460,7 @@ Partial Public Class frmDKM_210
 
             Fsreader.Close()
             Fs.Close()
+            End Using
 
         Catch ex As Exception
 
