@@ -301,6 +301,7 @@ Public Class ConFrm
     End Sub
     ''' <summary>
     ''' Shows an OK/Cancel warning when MainFrm_D500.DeviceType is 2 and DevTypInfo(2) is below 22.
+    ''' Cancel returns False, and the connect then goes on as for a device it does not know.
     ''' </summary>
     Public Function VersionControl() As Boolean
 
@@ -308,10 +309,10 @@ Public Class ConFrm
 
         If MainFrm_D500.DeviceType = 2 Then
             If DevTypInfo(2) < 22 Then
-                MsgBox("Device firmware version is not compatible Rainbow Plus version. If you are continue some parameters won't mismatch !", MsgBoxStyle.OkCancel, MsgBxPrgTitleStr)
-                VersionControl = False
+                If MsgBox("Device firmware version is not compatible Rainbow Plus version. If you are continue some parameters won't mismatch !", MsgBoxStyle.OkCancel, MsgBxPrgTitleStr) = MsgBoxResult.Cancel Then
+                    VersionControl = False
+                End If
             End If
-            VersionControl = True
         End If
 
     End Function
@@ -388,8 +389,7 @@ Public Class ConFrm
 
             ' InStr returns a position, or 0 when the text is absent. Or-ing the positions gives a
             ' nonzero value exactly when one of the four codes appears in DeviceSt.
-            If InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509") Then
-                VersionControl()
+            If (InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509")) AndAlso VersionControl() Then
                 '--------------------------
                 MainFrm_D500.ChckBx_Cnfg_Rs485Enb.Enabled = False
                 MainFrm_D500.CmbBx_Cnfg_Rs485_Baud.Enabled = False
@@ -448,7 +448,6 @@ Public Class ConFrm
         End If
 
         '------------------------------------------------
-        MBTcpPortNo = NumUpDwn_MBPort.Value
         ' MbAsyncTcpConnect returns Nothing on success and error text otherwise. The branch below
         ' depends on that.
         MsgBxSt = MbAsyncTcpConnect(MBTcpAddrStr, MBTcpPortNo)
@@ -472,8 +471,7 @@ Public Class ConFrm
 
                 ' Same four device codes as the serial path. Otherwise the link stays up,
                 ' main-form actions are cleared and the form remains open.
-                If InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509") Then
-                    VersionControl()
+                If (InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509")) AndAlso VersionControl() Then
                     '--------------------------
                     SetMainFrmBtn()
                     '------------------------------------------------
@@ -535,8 +533,7 @@ Public Class ConFrm
                 TlStrpStsLbl_ConStatus.Text = TlStrpStsLbl_ConStatus.Text & Space(5) & DeviceSt
 
                 ' USB also accepts D545, which the serial and TCP/IP paths do not.
-                If InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509") Or InStr(DeviceSt, "D545") Then
-                    VersionControl()
+                If (InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509") Or InStr(DeviceSt, "D545")) AndAlso VersionControl() Then
                     IsItSetFirmVer = True
                     '--------------------------
                     SetMainFrmBtn()
@@ -857,8 +854,7 @@ Public Class ConFrm
                 DeviceSt = MainFrm_D500.FindDevice()
                 TlStrpStsLbl_ConStatus.Text = TlStrpStsLbl_ConStatus.Text & Space(5) & DeviceSt
 
-                If InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509") Then
-                    VersionControl()
+                If (InStr(DeviceSt, "D300") Or InStr(DeviceSt, "D500") Or InStr(DeviceSt, "D700") Or InStr(DeviceSt, "D509")) AndAlso VersionControl() Then
                     '--------------------------
                     SetMainFrmBtn()
                     '------------------------------------------------
@@ -978,6 +974,7 @@ Public Class ConFrm
                             tmpStr = MBRdRegBuf(0).ToString("X4")
                         End If
 
+                        MBRqstRptVar = OldRprtNo
                         Return tmpStr
                     Catch ex As Exception
                         tmpStr = "Error"
