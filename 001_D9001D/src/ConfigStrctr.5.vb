@@ -96,7 +96,7 @@ Partial Public Class ConfigStrctr
                 Me.Snd3LowAlrmLim = 0
                 Me.Snd3LowWarnLim = 0
                 Me.Snd3HighAlrmLim = 1000
-                Me.Snd3HighWarnLim = 1200
+                Me.Snd3HighWarnLim = 900
                 ' Unlike Snd2, the second entry falls as the first rises, from 1000 at 38 down to
                 ' 20 at 1684. Do not assume the second column increases.
                 Me.Snd3Table(0) = 38 : Me.Snd3Table(1) = 1000
