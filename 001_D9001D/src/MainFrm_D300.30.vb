@@ -373,8 +373,9 @@ Partial Public Class MainFrm_D300
                 Dim Name As String = ctrl.Name.ToString.Substring(16, ctrl.Name.ToString.Length - 16)
                 Dim index As Integer = 0
                 Int32.TryParse(Name, index)
-                ' Cancelling the box returns an empty string, and that is stored as the name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 Dim nameStr As String = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(nameStr) Then Exit Try
                 Select Case (index)
                     Case 1 : My.Settings.UserRelay1 = nameStr
                     Case 2 : My.Settings.UserRelay2 = nameStr

@@ -782,9 +782,9 @@ Partial Public Class MainFrm_D300MK2
                 Dim num As Integer = 0
                 Integer.TryParse(numText, num)
 
-                ' InputBox returns an empty string on Cancel, and that empty string is stored as
-                ' the new name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 Dim newName = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(newName) Then Exit Try
 
                 Select Case num
                     Case 1

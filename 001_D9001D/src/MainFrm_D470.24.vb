@@ -453,8 +453,9 @@ Partial Public Class MainFrm_D470
                 newId = lCntrl.Name.ToString.Substring(16, lCntrl.Name.ToString.Length - 16)
                 Indx = 0
                 Integer.TryParse(newId, Indx)
-                ' A cancelled InputBox returns an empty string, and that becomes the relay's name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 labelVlue = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(labelVlue) Then Exit Try
                 Select Case Indx - 1
                     Case 0
                         My.Settings.UserRelay1 = labelVlue

@@ -93,9 +93,9 @@ Partial Public Class MainFrm_D500
                 ' changes.
                 Integer.TryParse(str, idx)
 
-                ' Cancel in InputBox returns an empty string, which is stored as the relay name
-                ' like any other text.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 Dim txt = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(txt) Then Exit Try
 
                 Select Case idx
                     Case 1

@@ -740,8 +740,9 @@ Partial Public Class MainFrm_D500LiteMK2
                 strNum = ctrl.Name.ToString.Substring(16, ctrl.Name.ToString.Length - 16)
                 num = 0
                 Int32.TryParse(strNum, num)
-                ' InputBox returns an empty string on Cancel, so cancelling stores an empty name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 nameText = InputBox(MainControlModule.languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(nameText) Then Exit Try
 
                 Select Case num
                     Case 1

@@ -435,9 +435,9 @@ Partial Public Class MainFrm_D500MK2
                 UserOutputChn = 0
                 Integer.TryParse(SelUserOutputNum, UserOutputChn)
 
-                ' InputBox returns an empty string on Cancel, and that empty string is stored as
-                ' the name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 InBoxTxtStr = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(InBoxTxtStr) Then Exit Try
                 Select Case UserOutputChn - 1
                     Case 0
                         My.Settings.UserRelay1 = InBoxTxtStr

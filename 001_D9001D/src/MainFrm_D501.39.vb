@@ -52,9 +52,9 @@ lbl_UserOutputs_10.MouseDoubleClick, lbl_UserOutputs_11.MouseDoubleClick, lbl_Us
 
                 ' If parsing fails, temp2 stays 0, no Case matches, and no setting changes.
                 Int32.TryParse(temp1, temp2)
-                ' A cancelled InputBox returns an empty string, which is stored like any other
-                ' name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 strConstruct = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(strConstruct) Then Exit Try
                 Select Case temp2
                     Case 1 : My.Settings.UserRelay1 = strConstruct
                     Case 2 : My.Settings.UserRelay2 = strConstruct

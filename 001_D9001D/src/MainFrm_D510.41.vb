@@ -415,9 +415,9 @@ Partial Public Class MainFrm_D510
                 ' A name that does not parse leaves uoIdx at 0, which no Case matches, so nothing
                 ' is saved but the labels still refresh.
                 Integer.TryParse(valInString, uoIdx)
-                ' InputBox returns an empty string on Cancel, and that empty string is then saved
-                ' as the name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 Dim inputName As String = InputBox(MainControlModule.languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(inputName) Then Exit Try
                 Select Case uoIdx
                     Case CInt(1)
                         My.Settings.UserRelay1 = inputName

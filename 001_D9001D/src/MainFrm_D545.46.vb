@@ -447,9 +447,9 @@ Partial Public Class MainFrm_D545
                 indexvar = cntrlSrc.Name.ToString().Substring(16, cntrlSrc.Name.ToString().Length - 16)
                 index = 0
                 Int32.TryParse(indexvar, index)
-                ' InputBox returns an empty string on Cancel, and that empty string is stored as
-                ' the name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 Lbl_Names = InputBox(languageDict.Item("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(Lbl_Names) Then Exit Try
                 Select Case index
                     Case 1
                         My.Settings.UserRelay1 = Lbl_Names

@@ -392,9 +392,9 @@ Partial Public Class MainFrm_D700MK2
                 ' A suffix that does not parse leaves index at 0, which matches no case, so no
                 ' setting changes.
                 Integer.TryParse(str2, index)
-                ' InputBox returns an empty string on Cancel, and that empty string is stored as
-                ' the name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 newName = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(newName) Then Exit Try
                 Select Case (index)
                     Case 1
                         My.Settings.UserRelay1 = newName

@@ -426,9 +426,9 @@ Partial Public Class MainFrm_D710
                 intVal = 0
                 Integer.TryParse(strValue, intVal)
 
-                ' InputBox returns an empty string on Cancel, so cancelling stores an empty name
-                ' for that output.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 newName = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(newName) Then Exit Try
 
                 Select Case intVal
                     Case 1 : My.Settings.UserRelay1 = newName

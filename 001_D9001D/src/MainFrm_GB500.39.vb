@@ -836,8 +836,9 @@ Partial Class MainFrm_GB500
                 test3 = s.Name.ToString.Substring(16, s.Name.ToString.Length - 16)
                 TempIx = 0
                 Integer.TryParse(test3, TempIx)
-                ' Cancel returns an empty string, which is then stored as the name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 username = InputBox(languageDict("UserOutputName").ToString, "Rainbow Plus")
+                If String.IsNullOrEmpty(username) Then Exit Try
                 Select Case TempIx
                     Case 1
                         My.Settings.UserRelay1 = username

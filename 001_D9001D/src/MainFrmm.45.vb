@@ -342,9 +342,9 @@ Partial Public Class MainFrmm
                 Dim tmpStr As String = tmpCntrl.Name.ToString.Substring(16, tmpCntrl.Name.ToString.Length - 16)
                 Dim tmpInt As Integer = 0
                 Integer.TryParse(tmpStr, tmpInt)
-                ' Cancelling the InputBox returns an empty string, which then replaces the stored
-                ' name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 Dim relayNameString As String = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(relayNameString) Then Exit Try
                 Select Case tmpInt
                     Case 1
                         My.Settings.UserRelay1 = relayNameString

@@ -441,8 +441,9 @@ Partial Public Class MainFrm_D200MK2
 
                 ' --- INPUTBOX START
                 LabelName = InputBox(languageDict("UserOutputName"), "Rainbow Plus", "")
+                If String.IsNullOrEmpty(LabelName) Then Exit Try
 
-                ' Cancelling InputBox returns an empty string, which is stored as the name. Names
+                ' Cancelling InputBox returns an empty string, and then nothing is stored. Names
                 ' 5 to 16 are stored, but UserOutputsLabel_updateNames shows only 1 to 4.
                 Select Case LabelIx
                     Case 1
