@@ -1272,7 +1272,7 @@ Partial Module MBVariable
                         Dim fileWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FilePaths.path_TmpGeneralFile, True)
                         For Each localLine As String In localAllDevicesList
                             combinedLocalDeviceName = localLine.Split(";")(0)
-                            If localLine IsNot Nothing Or localLine <> "" Then '  if the line is not empty then proceed
+                            If localLine IsNot Nothing AndAlso localLine <> "" Then '  if the line is not empty then proceed
                                 ' An empty server list takes every local line.
                                 If serverAllDevicesList.Count = 0 Then
                                     fileWriter.WriteLine(localLine) ' there is no new devices will mess up 
@@ -1350,7 +1350,7 @@ Partial Module MBVariable
                         Dim fileWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FilePaths.path_TmpGeneralFile, True)
                         For Each localLine As String In localUpdatedDevicesList
                             combinedLocalDeviceName = localLine.Split(";")(0)
-                            If localLine IsNot Nothing Or localLine <> "" Then '  if the line is not empty then proceed
+                            If localLine IsNot Nothing AndAlso localLine <> "" Then '  if the line is not empty then proceed
                                 If serverUpdatedDevicesList.Count = 0 Then
                                     fileWriter.WriteLine(localLine) ' there is no new devices will mess up 
                                 Else
