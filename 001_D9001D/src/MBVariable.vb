@@ -890,6 +890,9 @@ Partial Module MBVariable
 
         Catch SystemExceptValue As SystemException
             retVal = SystemExceptValue.Message
+            If MBTcpSyc IsNot Nothing AndAlso Not MBTcpSyc.Connected Then
+                MBTcpSyc.Close()
+            End If
             Return retVal
         End Try
         Return retVal
@@ -912,12 +915,13 @@ Partial Module MBVariable
                 Catch ex As Exception
                 End Try
 
-                ' close connection.
-                MBTcpSyc.Close()
                 ' True means an open connection was closed. A socket that was already disconnected
-                ' only has its reference dropped, and the result stays False.
+                ' is closed as well, but the result stays False.
                 ConStatus = True
             End If
+
+            ' close connection.
+            MBTcpSyc.Close()
 
             ' acknowledge connection closed.
             MBTcpSyc = Nothing
@@ -969,6 +973,9 @@ Partial Module MBVariable
 
         Catch SystemExceptValue As SystemException
             retVal = SystemExceptValue.Message
+            If MBTcpAsyc IsNot Nothing AndAlso Not MBTcpAsyc.Connected Then
+                MBTcpAsyc.Close()
+            End If
             Return retVal
         End Try
         Return retVal
@@ -991,16 +998,17 @@ Partial Module MBVariable
                 Catch ex As Exception
                 End Try
 
-                ' close connection.
-                MBTcpAsyc.Close()
                 ConStatus = True
             End If
+
+            ' close connection.
+            MBTcpAsyc.Close()
 
             ' acknowledge connection closed.
             MBTcpAsyc = Nothing
         End If
-        ' True only when an open connection was closed. A disconnected socket just has its
-        ' reference dropped.
+        ' True only when an open connection was closed. A disconnected socket is closed as
+        ' well.
         Return ConStatus
     End Function
 
@@ -1043,7 +1051,7 @@ Partial Module MBVariable
             End If
 
 
-            If MBTcpSyc.Connected Then
+            If MBTcpSyc IsNot Nothing AndAlso MBTcpSyc.Connected Then
 
                 Try
                     ' write data to fpc
@@ -1187,7 +1195,7 @@ Partial Module MBVariable
             End If
 
             ' connected?
-            If MBTcpAsyc.Connected Then
+            If MBTcpAsyc IsNot Nothing AndAlso MBTcpAsyc.Connected Then
                 Try
                     ' send.  no need to assign output byte, it's already !sent!.
 
@@ -1285,7 +1293,7 @@ Partial Module MBVariable
             End If
 
             ' connected?
-            If MBTcpAsyc.Connected Then
+            If MBTcpAsyc IsNot Nothing AndAlso MBTcpAsyc.Connected Then
                 Try
                     ' send.  no need to assign output byte arr, it's already !sent!.
                     MBTcpAsyc.Send(write_data, 0, write_data.Length, SocketFlags.None)
@@ -1396,7 +1404,7 @@ Partial Module MBVariable
         Dim CheckCode() As Byte = {0, 0}
         Dim TmpCheckCode As UInt32 = 0
         For lp = 0 To 127
-            TmpCheckCode += (TmpCheckCode + CType(arr(lp), UInt32))
+            TmpCheckCode += CType(arr(lp), UInt32)
         Next
         CheckCode(0) = TmpCheckCode >> 24
         CheckCode(1) = TmpCheckCode >> 16
@@ -1607,6 +1615,15 @@ Partial Module MBVariable
     ''' MBDataStatus or on their own timer.
     ''' </summary>
     Public Sub AsyncReceive(ByVal result As System.IAsyncResult)
+        Dim read_bytecount As Integer
+        Try
+            read_bytecount = CType(result.AsyncState, Socket).EndReceive(result)
+        Catch ex As Exception
+            Return
+        End Try
+        If read_bytecount = 0 Then
+            Return
+        End If
         If result.IsCompleted = True Then
             Dim tcp_response_id As Integer = ((CType(MBTcpAsycBuffer(0), UInt16) * &H100) And &HFF00) + CType(MBTcpAsycBuffer(1), UInt16)
             ' find slave address
