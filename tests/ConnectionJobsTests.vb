@@ -141,6 +141,15 @@ Public Class ConnectionJobsTests
     End Sub
 
     <Fact>
+    Public Sub OpenPrmFile_ThatEndsEarly_IsRefusedAndLeftFreeToWrite()
+        Dim prm As String = PrmFile(54289)
+        Using s As New FileStream(prm, FileMode.Open) : s.SetLength(4101) : End Using
+        Answering(prm, Sub() conn.btn_Return.PerformClick())
+        File.WriteAllBytes(prm, {})
+        Assert.False(workOfflineDKM411)
+    End Sub
+
+    <Fact>
     Public Sub SaveConnection_ThenDeleteIt_FromTheConnectionList()
         Dim configFile As String = Path.Combine(Path.GetDirectoryName(GetType(frmMainConnection).Assembly.Location), "ConnConfig", "ConnConfig.xml")
         Dim before As String = File.ReadAllText(configFile)

@@ -30,8 +30,8 @@ Module MainControlModule
 
     Function ReadPrmFromFile(ByVal filename As String, ByRef DataBuf() As UInt16, cnfgBinFileSize As Integer) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -75,14 +75,15 @@ Module MainControlModule
         Catch ex As Exception
             MessageBox.Show("MainControlModule/ReadPrmFromFile()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal
     End Function
     Function ReadPrmFromFileWithoutDseries(ByVal filename As String, ByRef DataBuf() As UInt16, cnfgBinFileSize As UInt16) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -118,6 +119,7 @@ Module MainControlModule
         Catch ex As Exception
             MessageBox.Show("MainControlModule/ReadPrmFromFile()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal
@@ -132,8 +134,8 @@ Module MainControlModule
 
     Function ReadPrmFromFileDKM(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -188,14 +190,15 @@ Module MainControlModule
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal
     End Function
     Function ReadPrmFromFileDKM411(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -236,6 +239,7 @@ Module MainControlModule
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal
@@ -243,8 +247,8 @@ Module MainControlModule
 
     Function ReadPrmFromFileD650(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -292,14 +296,15 @@ Module MainControlModule
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal
     End Function
     Function ReadPrmFromFileDKM440(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -340,14 +345,15 @@ Module MainControlModule
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal
     End Function
     Function ReadPrmFromFileDKM430(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -388,6 +394,7 @@ Module MainControlModule
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal
@@ -395,8 +402,8 @@ Module MainControlModule
 
     Function ReadPrmFromFileDPR400(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim RetVal As Boolean = False
+        Dim myStream As System.IO.FileStream = Nothing
         Try
-            Dim myStream As System.IO.FileStream
             myStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As System.IO.BinaryReader
             br = New System.IO.BinaryReader(myStream)
@@ -466,6 +473,7 @@ Module MainControlModule
         Catch ex As Exception
             MessageBox.Show("MainControlModule/ReadPrmFromFileDPR400()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
+            If myStream IsNot Nothing Then myStream.Close()
             Return False
         End Try
         Return RetVal

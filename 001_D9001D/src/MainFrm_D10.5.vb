@@ -758,6 +758,7 @@ Partial Public Class MainFrm_D10
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
+            If FStream IsNot Nothing Then FStream.Close()
             Return False
         End Try
 

@@ -203,8 +203,9 @@ Partial Public Class MainFrm_D300MK2
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Dim RetSts As Boolean = False
         Dim LdFileLnth As Integer = 0
+        Dim readstream As FileStream = Nothing
         Try
-            Dim readstream As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            readstream = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim readBinStream As New BinaryReader(readstream)
             Dim ChckSumVal As Integer = 0
             Dim RdShVal As UInt16 = 0
@@ -250,6 +251,7 @@ Partial Public Class MainFrm_D300MK2
             MsgBox(languageDict.Item("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             '------ Clear All Values + Type Info ----
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If readstream IsNot Nothing Then readstream.Close()
             Return False
         End Try
         Return RetSts

@@ -473,6 +473,7 @@ Partial Public Class MainFrm_D470
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") + vbNewLine + ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If PrmFileStrem IsNot Nothing Then PrmFileStrem.Close()
             PrmtrsLoadToPrm = False
             Exit Function
         End Try

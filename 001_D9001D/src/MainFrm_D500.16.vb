@@ -301,8 +301,9 @@ Partial Public Class MainFrm_D500
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim ReadStat As Boolean = False
 
+        Dim BinDport As System.IO.FileStream = Nothing
         Try
-            Dim BinDport As New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            BinDport = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim DataFromFile As New System.IO.BinaryReader(BinDport)
             Dim DataChkSum As Integer
             Dim InBuf16 As UInt16
@@ -353,6 +354,7 @@ Partial Public Class MainFrm_D500
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If BinDport IsNot Nothing Then BinDport.Close()
             Return False
         End Try
         Return ReadStat

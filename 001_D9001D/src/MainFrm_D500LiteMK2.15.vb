@@ -216,8 +216,9 @@ Partial Public Class MainFrm_D500LiteMK2
     ''' </summary>
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim SetPrmRslt As Boolean = False
+        Dim LdPrmFl As FileStream = Nothing
         Try
-            Dim LdPrmFl As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            LdPrmFl = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim LdPrmFlRd As New BinaryReader(LdPrmFl)
             Dim ChckSum As Int32 = 0
             Dim PrmTypLd As UInt16 = 0
@@ -267,6 +268,7 @@ Partial Public Class MainFrm_D500LiteMK2
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If LdPrmFl IsNot Nothing Then LdPrmFl.Close()
             Return False
         Finally
         End Try

@@ -330,9 +330,10 @@ Partial Public Class MainFrm_D500MK2
     ''' </summary>
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Dim SuccessResult As Boolean = False
+        Dim PrmFileStrm As FileStream = Nothing
         Try
 
-            Dim PrmFileStrm As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
+            PrmFileStrm = New FileStream(filename, FileMode.Open, FileAccess.Read)
 
             ' Create a BinaryReader on the file stream.
             Dim PrmBinReader As BinaryReader = New BinaryReader(PrmFileStrm)
@@ -402,6 +403,7 @@ Partial Public Class MainFrm_D500MK2
 
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
 
+            If PrmFileStrm IsNot Nothing Then PrmFileStrm.Close()
             Return False
 
 

@@ -215,8 +215,9 @@ Partial Public Class MainFrm_D501
     ''' </summary>
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         PrmtrsLoadToPrm = False
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim r As New BinaryReader(fs)
             Dim CheckSum32 As Integer
             Dim ReadUInt16 As UShort
@@ -274,6 +275,7 @@ Partial Public Class MainFrm_D501
             ' The result is False, PrmTypInfo is cleared, and DataBuf may already be partly
             ' filled.
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
             '------------------------>
         End Try

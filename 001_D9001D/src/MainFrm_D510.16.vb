@@ -120,9 +120,10 @@ Partial Public Class MainFrm_D510
         ' little-endian as BinaryReader reads them.
         PrmtrsLoadToPrm = False
 
+        Dim SourceFile_Stream As FileStream = Nothing
         Try
 
-            Dim SourceFile_Stream As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            SourceFile_Stream = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim SourceFile_Reader As New BinaryReader(SourceFile_Stream)
             Dim ixChkSum As Integer = 0               'generated check sum
             Dim TempByte As UShort = 0
@@ -192,6 +193,7 @@ Partial Public Class MainFrm_D510
 
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If SourceFile_Stream IsNot Nothing Then SourceFile_Stream.Close()
             Return False
 
         End Try

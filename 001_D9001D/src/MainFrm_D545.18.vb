@@ -419,9 +419,10 @@ Partial Public Class MainFrm_D545
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
         Dim mySts As Boolean = False
+        Dim myFsR As FileStream = Nothing
         Try
             ' A missing or locked file throws here and ends in the Catch, which returns False.
-            Dim myFsR As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            myFsR = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim myBR As New BinaryReader(myFsR)
             Dim Sum As Integer = 0
             Dim tmpDataBuf As UInt16 = 0
@@ -483,6 +484,7 @@ Partial Public Class MainFrm_D545
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             'EMPTY PID ARRAY
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If myFsR IsNot Nothing Then myFsR.Close()
             Return False
         End Try
         'GET FILE STATUS

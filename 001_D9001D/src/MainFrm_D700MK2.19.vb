@@ -364,9 +364,10 @@ Partial Public Class MainFrm_D700MK2
         Dim PrmFileLenByt As Integer
         Dim IX2 As Integer
         Dim IX3 As Integer
+        Dim MdBusPrmFileStr As System.IO.FileStream = Nothing
         Try
             ' An exception here returns False after the message, and PrmTypInfo is cleared.
-            Dim MdBusPrmFileStr As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+            MdBusPrmFileStr = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
             Dim FileReader As New System.IO.BinaryReader(MdBusPrmFileStr)
             TtlByt = 0
             RsvDtUint16 = 0
@@ -421,6 +422,7 @@ Partial Public Class MainFrm_D700MK2
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If MdBusPrmFileStr IsNot Nothing Then MdBusPrmFileStr.Close()
             Return False
         End Try
         PrmtrsLoadToPrm = DataAccsFlg

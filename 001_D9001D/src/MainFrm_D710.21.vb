@@ -404,9 +404,10 @@ Partial Public Class MainFrm_D710
         ' This function loads parameter settings from a file
         Dim result As Boolean = False
 
+        Dim fileStrm As System.IO.FileStream = Nothing
         Try
 
-            Dim fileStrm As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+            fileStrm = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
             Dim reader As New BinaryReader(fileStrm)
             Dim Checksum As Integer = 0
             Dim dataword As UInt16 = 0
@@ -468,6 +469,7 @@ Partial Public Class MainFrm_D710
         Catch ex As Exception
             MsgBox(MainControlModule.languageDict("ParametersLoadFromFile") & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
+            If fileStrm IsNot Nothing Then fileStrm.Close()
             Return False
         End Try
 

@@ -285,9 +285,10 @@ Partial Public Class MainFrm_DKG255
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim RsltFlg As Boolean = False
 
+        Dim fs As System.IO.FileStream = Nothing
         Try
 
-            Dim fs As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            fs = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim binRd As System.IO.BinaryReader = New System.IO.BinaryReader(fs)
             Dim Cs, RS, ID As Int32
             Cs = 0
@@ -343,6 +344,7 @@ Partial Public Class MainFrm_DKG255
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
 

@@ -695,9 +695,10 @@ Partial Public Class MainFrm_DKM450
         Dim rtrn As Boolean = False
         Dim iChkSum As Integer
         Dim binReader As BinaryReader
+        Dim fls As FileStream = Nothing
         Try
 
-            Dim fls As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fls = New FileStream(filename, FileMode.Open, FileAccess.Read)
             binReader = New BinaryReader(fls)
 
             Dim chkSum As Integer = 0
@@ -744,6 +745,7 @@ Partial Public Class MainFrm_DKM450
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
+            If fls IsNot Nothing Then fls.Close()
             Return False
         End Try
         Return rtrn

@@ -188,8 +188,9 @@ Partial Public Class MainFrm_GB500
 
         Dim IsOk As Boolean = False
 
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim br As New BinaryReader(fs)
 
             Dim prmChckSum As Int32 = 0
@@ -234,6 +235,7 @@ Partial Public Class MainFrm_GB500
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
 

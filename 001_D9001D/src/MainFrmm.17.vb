@@ -361,8 +361,9 @@ Partial Public Class MainFrmm
         PrmtrsLoadToPrm = False
 
 
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim reader As BinaryReader = New BinaryReader(fs)
             Dim KeyChcksm As Integer = 0
             Dim DataFromFile As UShort = 0
@@ -409,6 +410,7 @@ Partial Public Class MainFrmm
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
         Return PrmtrsLoadToPrm

@@ -594,6 +594,7 @@ Partial Public Class frmGlobalMain_124
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(DevTypInfo, 0, DevTypInfo.Length)
+            If fsIn IsNot Nothing Then fsIn.Close()
             Return False
         End Try
 

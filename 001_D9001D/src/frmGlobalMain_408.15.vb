@@ -268,8 +268,9 @@ Partial Class frmGlobalMain_408
     ''' </summary>
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim ret As Boolean = False
+        Dim pFile As System.IO.FileStream = Nothing
         Try
-            Dim pFile As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+            pFile = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
             Dim pd As New BinaryReader(pFile)
             Dim checkSum As Integer = 0
             Dim FlChkSum As UInt32
@@ -315,6 +316,7 @@ Partial Class frmGlobalMain_408
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If pFile IsNot Nothing Then pFile.Close()
             Return False
         End Try
         Return ret

@@ -554,8 +554,9 @@ Partial Public Class frmGlobalMain_409Pro
         Dim i, j, Checksum, sum As Integer
         Dim UintReadVal As UInt16
 
+        Dim fs As System.IO.FileStream = Nothing
         Try
-            Dim fs As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+            fs = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
             Dim binReader As New System.IO.BinaryReader(fs)
             sum = 0
             UintReadVal = 0
@@ -599,6 +600,7 @@ Partial Public Class frmGlobalMain_409Pro
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
         Return returnval

@@ -271,8 +271,9 @@ Partial Public Class frmGlobalMain_410
 
     Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim retval As Boolean = False
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim rdData As New BinaryReader(fs)
             Dim i, j As Integer
             Dim sum32 As Int32 = 0
@@ -319,6 +320,7 @@ Partial Public Class frmGlobalMain_410
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
         Return retval

@@ -686,6 +686,7 @@ xx:
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If FlStrm IsNot Nothing Then FlStrm.Close()
             Return False
         End Try
         Return LoadOK

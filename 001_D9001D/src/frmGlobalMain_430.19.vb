@@ -408,8 +408,9 @@ Partial Public Class frmGlobalMain_430
         Dim RdData As UInt16
 
         bChksumOk = False
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim br As New BinaryReader(fs)
             sumCalc = 0 : RdData = 0 : ChksumCalc = 0
 
@@ -463,6 +464,7 @@ Partial Public Class frmGlobalMain_430
             ' Any I/O failure, including a file that ends early, lands here and also clears
             ' DevTypInfo.
             Array.Clear(DevTypInfo, 0, DevTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
         Return bChksumOk

@@ -747,8 +747,9 @@ Partial Public Class frmGlobalMain_440
         Dim chk32 As UInt32
         Dim s As UInt16 = 0
 
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim file As New BinaryReader(fs)
             ' Shorter files are rejected before any read, so ReadUInt16 and ReadByte do not run
             ' past the end of the stream.
@@ -789,6 +790,7 @@ Partial Public Class frmGlobalMain_440
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(DevTypInfo, 0, DevTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
         Return LoadStatus

@@ -832,6 +832,7 @@ Partial Public Class frmGlobalMain_D620
         Catch EX As Exception
             MsgBox(EX.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(DevTypInfo, 0, DevTypInfo.Length)
+            If frs IsNot Nothing Then frs.Close()
             PrmtrsLoadToPrm = False
             Exit Function
         End Try

@@ -719,8 +719,9 @@ Partial Public Class frmGlobalMain_D650
     Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
 
         Dim retVal As Boolean = False
+        Dim fileStrHandle As System.IO.FileStream = Nothing
         Try
-            Dim fileStrHandle As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            fileStrHandle = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
             'create a BinaryReader for reading the file
             Dim binreader As System.IO.BinaryReader = New System.IO.BinaryReader(fileStrHandle)
@@ -770,6 +771,7 @@ Partial Public Class frmGlobalMain_D650
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(DevTypInfo, 0, DevTypInfo.Length)
+            If fileStrHandle IsNot Nothing Then fileStrHandle.Close()
             Return False
         End Try
         Return retVal

@@ -81,9 +81,10 @@ Partial Public Class frmGlobalMain_DK45MKII
 
     Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf As Byte()) As Boolean
         Dim Retflg As Boolean = False
+        Dim fs As IO.FileStream = Nothing
         Try
 
-            Dim fs As New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+            fs = New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
             Dim bnr As New IO.BinaryReader(fs)
             Dim i As Integer
             Dim checksum As Integer = 0
@@ -141,6 +142,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation, MsgBxPrgTitleStr)
             Array.Clear(DevTypInfo, 0, DevTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
 

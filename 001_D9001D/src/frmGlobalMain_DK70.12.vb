@@ -748,6 +748,7 @@ Partial Public Class frmGlobalMain_DK70
 
             MsgBox(e.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(DevTypInfo, 0, DevTypInfo.Length)
+            If fstrm IsNot Nothing Then fstrm.Close()
             Return False
         End Try
         Return PrmtrsLoadToPrm

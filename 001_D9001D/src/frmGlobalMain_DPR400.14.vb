@@ -15,9 +15,10 @@ Partial Public Class frmGlobalMain_DPR400
         ' before the check, so callers test the result before using them.
         PrmtrsLoadToPrm = False
 
+        Dim fs As FileStream = Nothing
         Try
 
-            Dim fs As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
 
             Dim sr As BinaryReader = New BinaryReader(fs)
 
@@ -102,6 +103,7 @@ Partial Public Class frmGlobalMain_DPR400
             ' Any open or read failure, including a short file, ends here. DevTypInfo is cleared
             ' in this path.
             Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+            If fs IsNot Nothing Then fs.Close()
             Return False
         End Try
     End Function

@@ -14,8 +14,8 @@ Partial Public Class frmGlobalMain_OG0201
    ''' </summary>
    Public Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
       Dim PrmtrsLoadToPrmRet As Boolean = False
+      Dim ostrm As FileStream = Nothing
       Try
-         Dim ostrm As FileStream
          Dim reader As BinaryReader
          ostrm = New FileStream(filename, FileMode.Open, FileAccess.Read)
          reader = New BinaryReader(ostrm)
@@ -93,6 +93,7 @@ Partial Public Class frmGlobalMain_OG0201
          ' DevTypInfo is cleared here. Values read before the exception stay in the counts, the
          ' matrix words and DataBuf.
          Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+         If ostrm IsNot Nothing Then ostrm.Close()
          Return False
       End Try
       Return PrmtrsLoadToPrmRet

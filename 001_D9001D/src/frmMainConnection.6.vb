@@ -298,8 +298,9 @@ Namespace D9001D
             Dim isSucess As Boolean = False
 
 
+            Dim fs As IO.FileStream = Nothing
             Try
-                Dim fs As IO.FileStream = New IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read)
+                fs = New IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read)
                 Dim br As IO.BinaryReader = New IO.BinaryReader(fs)
 
 
@@ -339,6 +340,7 @@ Namespace D9001D
                 ' The array is zeroed on every failure path, so word 0 is 0 whenever this returns
                 ' False.
                 Array.Clear(byteArrayDevInfo, 0, byteArrayDevInfo.Length)
+                If fs IsNot Nothing Then fs.Close()
                 Return False
             End Try
 
