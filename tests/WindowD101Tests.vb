@@ -26,8 +26,10 @@ Public Class WindowD101Tests
         End Try
     End Sub
 
-    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
-    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly Marks() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").ToArray()
+    Private ReadOnly ConfigValues() As String = Marks.Concat({"146=7"}).ToArray()
 
     <Fact>
     Public Sub Monitoring_ShowsTheGensetVoltage_AndTheTreeSwitchesPages()
@@ -57,9 +59,23 @@ Public Class WindowD101Tests
     End Sub
 
     <Fact>
+    Public Sub WriteToDevice_AShortApnKeepsTheSettingsAfterIt()
+        ' The comm block's mark at 1024 (among the marks); the APN user name's first two bytes at 1107.
+        Run(Marks,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.MskdTxtBx_Cnfg_ApnNm.Text = "internet"
+                frm.MskdTxtBx_Cnfg_ApnUsrNm.Text = "us"
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H7375US, Register(1107))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReadFromDevice_TheWeeklySchedulerShowsTheHoursSet()
-        ' The extra block's mark at 512; Monday's hours 0 to 15 at 546 (hours 0 and 15) and 16 to 23 at 547 (hours 16 and 18).
-        Run({"512=43690", "546=32769", "547=5"},
+        ' The extra block's mark at 512 (among the marks); Monday's hours 0 to 15 at 546 (hours 0 and 15) and 16 to 23 at 547 (hours 16 and 18).
+        Run(Marks.Concat({"546=32769", "547=5"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal({0, 15, 16, 18}, frm.ChckdLBx_Cnfg_WklySch_Mon.CheckedIndices.Cast(Of Integer)())

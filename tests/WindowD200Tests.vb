@@ -42,10 +42,13 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
-    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()
+
     <Fact>
     Public Sub ReadFromDeviceAndWriteBack()
-        Run({"128=43690", "146=7"},
+        Run(ConfigValues,
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
@@ -55,12 +58,23 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    ' A read in which a block lacks its mark fails: nothing read is offered for writing back.
+    <Fact>
+    Public Sub ReadFromDevice_ABlockWithoutItsMarkFailsTheRead()
+        Run({"128=43690", "146=7"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.False(frm.Btn_WrToDev.Enabled)
+                Assert.Equal(MainControlModule.languageDict("ReadPackageFail"), frm.TlStrp_ReadState.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D200Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim port As Integer
         Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(53760, port, ValuesFile("128=43690", "146=7"))
+        Dim device As Process = StartDevice(53760, port, ValuesFile(ConfigValues))
         Try
             Dim frm As MainFrm_D200 = Connect(Of MainFrm_D200)(port, conn)
             Press(frm.Btn_RdFrmDev)

@@ -25,9 +25,13 @@ Public Class WindowD300MK2Tests
     ' digital output 2 on (&H2B9C), the first alarm word after the input alarms (shutdown bit 48).
     Private ReadOnly ScadaValues() As String = {"10246=2305", "10339=500", "10616=1234", "11164=2", "10507=1"}
 
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()
+
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
-        Run({"128=43690", "146=7"}, Sub(frm)
+        Run(ConfigValues, Sub(frm)
                                         Press(frm.Btn_RdFrmDev)
                                         Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
                                         frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
@@ -290,7 +294,7 @@ Public Class WindowD300MK2Tests
         Dim file As String = DialogFile("D300MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim port As Integer
         Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(54018, port, ValuesFile("128=43690", "146=7"))
+        Dim device As Process = StartDevice(54018, port, ValuesFile(ConfigValues))
         Try
             Dim frm As MainFrm_D300MK2 = Connect(Of MainFrm_D300MK2)(port, conn)
             Press(frm.Btn_RdFrmDev)

@@ -7,8 +7,9 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowD300Tests
 
-    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
-    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_D300))
         RunOn(Of MainFrm_D300)(54016, values, Sub(frm)

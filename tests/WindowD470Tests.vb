@@ -45,9 +45,13 @@ Public Class WindowD470Tests
             End Sub)
     End Sub
 
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()
+
     <Fact>
     Public Sub ReadFromDeviceAndWriteBack()
-        Run({"128=43690", "146=7"},
+        Run(ConfigValues,
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
@@ -62,7 +66,7 @@ Public Class WindowD470Tests
         Dim file As String = DialogFile("D470Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim port As Integer
         Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(54384, port, ValuesFile("128=43690", "146=7"))
+        Dim device As Process = StartDevice(54384, port, ValuesFile(ConfigValues))
         Try
             Dim frm As MainFrm_D470 = Connect(Of MainFrm_D470)(port, conn)
             Press(frm.Btn_RdFrmDev)

@@ -51,9 +51,13 @@ Public Class WindowD500LiteMK2Tests
                          End Sub)
     End Sub
 
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()
+
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
-        Run({"128=43690", "146=7"}, Sub(frm)
+        Run(ConfigValues, Sub(frm)
                                         Press(frm.Btn_RdFrmDev)
                                         Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
                                         frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
@@ -107,7 +111,7 @@ Public Class WindowD500LiteMK2Tests
         Dim file As String = DialogFile("D500LiteMK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim port As Integer
         Dim conn As frmMainConnection = Nothing
-        Dim device As Process = StartDevice(54531, port, ValuesFile("128=43690", "146=7"))
+        Dim device As Process = StartDevice(54531, port, ValuesFile(ConfigValues))
         Try
             Dim frm As MainFrm_D500LiteMK2 = Connect(Of MainFrm_D500LiteMK2)(port, conn)
             Press(frm.Btn_RdFrmDev)
@@ -340,8 +344,8 @@ Public Class WindowD500LiteMK2Tests
 
     <Fact>
     Public Sub ReadFromDevice_ShowsTheJ1939EngineBrand()
-        ' The engine block's mark at 384 and its J1939 engine brand word (parameter 63) at 465.
-        Run({"384=43690", "465=2"},
+        ' The fifteen block marks (the engine block's at 384) and its J1939 engine brand word (parameter 63) at 465.
+        Run(Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"465=2"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(ModBusRam.J1939EngineBrandStr(2), frm.CmbBx_EngBrnd_J1939.SelectedItem)

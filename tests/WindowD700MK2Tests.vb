@@ -6,8 +6,9 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowD700MK2Tests
 
-    ' The program block's mark at register 128 and its web refresh period (SRegParam 12) at 158.
-    Private ReadOnly ConfigValues() As String = {"128=43690", "158=7"}
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's web refresh period (SRegParam 12) at 158.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"158=7"}).ToArray()
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_D700MK2))
         RunOn(55042, values, job)
@@ -347,9 +348,9 @@ Public Class WindowD700MK2Tests
 
     <Fact>
     Public Sub ReadFromDevice_ShowsTheSynchronizationChoicesAndSwitches()
-        ' The synchronization block's mark at 1408, its multi genset start-up option (parameter 5) at 1431, and its
+        ' The fifteen block marks (the synchronization block's at 1408), its multi genset start-up option (parameter 5) at 1431, and its
         ' switch word at 1528: no brake transfer (bit 6) and peak lopping priority (bit 15).
-        Run({"1408=43690", "1431=1", "1528=32832"},
+        Run(Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"1431=1", "1528=32832"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(1, frm.cmbBx_MultiGensetStartUpOption.SelectedIndex)

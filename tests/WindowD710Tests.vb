@@ -6,8 +6,9 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowD710Tests
 
-    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
-    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_D710))
         RunOn(55056, values, job)
@@ -357,8 +358,8 @@ Public Class WindowD710Tests
 
     <Fact>
     Public Sub ReadFromDevice_SenderFivesPageTakesItsLimitsFromTheSenderTableRead()
-        ' Senders 5 and 6's block: its mark at 1024, sender 5's first curve point 100.0 at 1032 (the range is 10% above the curve).
-        Run({"1024=43690", "1032=1000"},
+        ' The fifteen block marks (senders 5 and 6's block at 1024), sender 5's first curve point 100.0 at 1032 (the range is 10% above the curve).
+        Run(Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"1032=1000"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(110D, frm.NumUpDwn_HighAlrm_Snd5.Maximum)

@@ -6,8 +6,9 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowMainFrmmTests
 
-    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
-    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
+    ' block's LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrmm))
         RunOn(55040, values, job)
@@ -348,7 +349,8 @@ Public Class WindowMainFrmmTests
 
     <Fact>
     Public Sub ExportPowerFactor_UpAndDownStepTheSlider()
-        Run({},
+        ' The fifteen block marks, and the export power factor (synchronization parameter 49) at 1475.
+        Run(ConfigValues.Concat({"1475=5"}).ToArray(),
             Sub(frm)
                 Dim start As Integer = frm.TrckBr_ExpPowFactor.Value
                 Click(frm.Btn_ExpPowFactor_Up)
@@ -361,9 +363,9 @@ Public Class WindowMainFrmmTests
 
     <Fact>
     Public Sub ReadFromDevice_ShowsTheSynchronizationValuesAndSwitches()
-        ' The synchronization block's mark at 1408, its datalink baud rate word (parameter 78) at 1504, and its
+        ' The fifteen block marks (the synchronization block's at 1408), its datalink baud rate word (parameter 78) at 1504, and its
         ' switch word at 1528: no brake transfer (bit 6) and peak lopping priority (bit 15).
-        Run({"1408=43690", "1504=3", "1528=32832"},
+        Run(Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"1504=3", "1528=32832"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(3, frm.cmbBx_DatalinkBaudRate.SelectedIndex)

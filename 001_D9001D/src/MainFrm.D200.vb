@@ -807,14 +807,27 @@ Partial Public Class MainFrm_D200
                     ErrCntr += InitSetCnfgInStr4Prm()
                     ErrCntr += InitGSMPinNumber()
 
-                    ' Writing to the device or to a file is enabled only after a successful read;
-                    ' the failure branch disables both again.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
+                    If ErrCntr = 16 Then
 
-                    TlStrp_ReadState.Text = MainControlModule.languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                        ' Writing to the device or to a file is enabled only after a successful read;
+                        ' the failure branch disables both again.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+
+                        TlStrp_ReadState.Text = MainControlModule.languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+
+                    Else
+
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = MainControlModule.languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        RetVal = 0
+
+                    End If
 
                 Else
 

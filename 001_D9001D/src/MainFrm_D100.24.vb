@@ -521,13 +521,26 @@ Partial Public Class MainFrm_D100
 
                     RetVal += InitGSMPinNumber()
 
-                    ' The write buttons are enabled only after a successful read and disabled when
-                    ' the read fails. A failed password leaves them as they were.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                    If RetVal = 16 Then
+
+                        ' The write buttons are enabled only after a successful read and disabled when
+                        ' the read fails. A failed password leaves them as they were.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+
+                    Else
+
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        ReadCmdRetVal = 0
+
+                    End If
 
                 Else
 

@@ -259,7 +259,7 @@ Partial Public Class MainFrm_D101
                 End If
 
                 ' Each block parser returns 1 or 0. A block without its marker is skipped and does
-                ' not stop the other blocks.
+                ' not stop the other blocks, but the read then counts as failed.
                 If (GetAllRetVal = 1) Then
                     ByteVal += Me.InitSetCnfgPrgPrm()
                     ByteVal += Me.InitSetCnfgElcPrm()
@@ -278,14 +278,23 @@ Partial Public Class MainFrm_D101
                     ByteVal += Me.InitSetCnfgInStr4Prm()
                     ByteVal += Me.InitGSMPinNumber()
 
-                    ' The write buttons are enabled only on this path, after a successful read.
-                    Me.Btn_WrToDev.Enabled = True
-                    Me.Btn_WrToFile.Enabled = True
+                    If (ByteVal = 16) Then
+                        ' The write buttons are enabled only on this path, after a successful read.
+                        Me.Btn_WrToDev.Enabled = True
+                        Me.Btn_WrToFile.Enabled = True
 
 
-                    Me.TlStrp_ReadState.Text = languageDict("ReadDone")
-                    Me.SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                        Me.TlStrp_ReadState.Text = languageDict("ReadDone")
+                        Me.SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Me.Btn_WrToDev.Enabled = False
+                        Me.Btn_WrToFile.Enabled = False
+                        Me.TlStrp_ReadState.Text = languageDict("ReadFail")
+                        Me.SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        GetAllRetVal = 0
+                    End If
                 Else
                     Me.Btn_WrToDev.Enabled = False
                     Me.Btn_WrToFile.Enabled = False

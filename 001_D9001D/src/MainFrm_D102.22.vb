@@ -584,14 +584,23 @@ Partial Public Class MainFrm_D102
                     MBRdStIx += InitSetCnfgInStr4Prm()
                     MBRdStIx += InitGSMPinNumber()
 
-                    ' Writing to the device or to a file is enabled only after a complete
-                    ' successful read.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
+                    If MBRdStIx = 16 Then
+                        ' Writing to the device or to a file is enabled only after a complete
+                        ' successful read.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
 
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        RdRtn = 0
+                    End If
                 Else
                     Btn_WrToDev.Enabled = False
                     Btn_WrToFile.Enabled = False

@@ -277,15 +277,22 @@ Partial Public Class MainFrm_D300
                     ' // Gsm pin number
                     AllPrmBufIx = AllPrmBufIx + InitGSMPinNumber()
                     '===================================================================================================================
-                    Me.Btn_WrToDev.Enabled = True
-                    ' The parser results above do not gate this step. A block whose mark check
-                    ' fails still lets the buttons enable and 1 be returned.
-                    Me.Btn_WrToFile.Enabled = True
-                    Me.TlStrp_ReadState.Text = languageDict("ReadDone")
-                    ' Closing progress calls pass 64 and 32 on every path, the GSM one included.
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ' Set True only here, after every parser has run.
-                    ReadSequenceSuccesfullyDone = True
+                    If AllPrmBufIx = 16 Then
+                        Me.Btn_WrToDev.Enabled = True
+                        Me.Btn_WrToFile.Enabled = True
+                        Me.TlStrp_ReadState.Text = languageDict("ReadDone")
+                        ' Closing progress calls pass 64 and 32 on every path, the GSM one included.
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ' Set True only here, after every parser has found its block.
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Me.Btn_WrToDev.Enabled = False
+                        Me.Btn_WrToFile.Enabled = False
+                        Me.TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        RetErrVal = 0
+                    End If
 
                 Else
 

@@ -490,7 +490,7 @@ Partial Public Class MainFrm_D300MK2
 
                 If RetVal = 1 Then
                     ' Each of these calls parses its own block of MBRdRegBuf. The write buttons
-                    ' are enabled only after all of them have run.
+                    ' are enabled only when all of them have found their blocks.
                     ItmIx += InitSetCnfgPrgPrm()
                     ItmIx += InitSetCnfgElcPrm()
                     ItmIx += InitSetCnfgEngPrm()
@@ -507,11 +507,20 @@ Partial Public Class MainFrm_D300MK2
                     ItmIx += InitSetCnfgInStr3Prm()
                     ItmIx += InitSetCnfgInStr4Prm()
                     ItmIx += InitGSMPinNumber()
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                    If ItmIx = 16 Then
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        RetVal = 0
+                    End If
                 Else
                     ' Both write buttons are disabled after a failed read, so only data from a
                     ' complete read can be written to the device or to a file.

@@ -85,14 +85,25 @@ Partial Public Class MainFrm_D470
 
                     LenCntr += InitGSMPinNumber()
 
-                    ' Writing to the device or to a file is enabled only here, after a full read
-                    ' and parse. A failed read turns both buttons off again.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
+                    If LenCntr = 15 Then
 
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, GnrlSer2TimeCntrRst, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                        ' Writing to the device or to a file is enabled only here, after a full read
+                        ' and parse. A failed read turns both buttons off again.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, GnrlSer2TimeCntrRst, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, GnrlSer2TimeCntrRst, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        Retflg = 0
+                    End If
 
                 Else
                     Btn_WrToDev.Enabled = False
@@ -106,8 +117,8 @@ Partial Public Class MainFrm_D470
                 End If
 
             Else
-                ' Both write buttons keep their current state here. Only a failed register read
-                ' disables them.
+                ' Both write buttons keep their current state here. Only a failed read disables
+                ' them.
                 SetPrgrssBrVal(False, 64, GnrlSer2TimeCntrRst, 1, 0)
                 TlStrp_ReadState.Text = languageDict("PasswordFail")
                 ReadSequenceSuccesfullyDone = False

@@ -331,7 +331,7 @@ Partial Public Class MainFrm_D500LiteMK2
                 If IsMBSucss = 1 Then
                     ' Every block decoder runs in this order once the Modbus read succeeds. A
                     ' decoder returning 0, for example because its block has no init mark, does
-                    ' not stop the sequence or the enabling of the write buttons.
+                    ' not stop the sequence, but it fails the read.
                     i = i + InitSetCnfgPrgPrm()
                     i = i + InitSetCnfgElcPrm()
                     i = i + InitSetCnfgEngPrm()
@@ -349,13 +349,22 @@ Partial Public Class MainFrm_D500LiteMK2
                     i = i + InitSetCnfgInStr4Prm()
                     i = i + InitGSMPinNumber()
 
-                    ' Writing to the device or to a file is possible only after a complete read.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict.Item("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ' The flag is set True only after every decoder has run.
-                    ReadSequenceSuccesfullyDone = True
+                    If i = 16 Then
+                        ' Writing to the device or to a file is possible only after a complete read.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict.Item("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ' The flag is set True only after every decoder has run.
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict.Item("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        IsMBSucss = 0
+                    End If
                 Else
                     Btn_WrToDev.Enabled = False
                     Btn_WrToFile.Enabled = False

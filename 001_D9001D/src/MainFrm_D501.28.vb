@@ -405,14 +405,23 @@ Partial Public Class MainFrm_D501
                     NoOfRdErr += InitSetCnfgInStr4Prm()
                     ' ********************************************************* GSM PIN number 
                     NoOfRdErr += InitGSMPinNumber()
-                    ' Enable Write button
-                    Btn_WrToDev.Enabled = True
-                    ' The write-to-device and write-to-file buttons are enabled only on this path,
-                    ' after a successful read.
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, &H40, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                    If NoOfRdErr = 16 Then
+                        ' Enable Write button
+                        Btn_WrToDev.Enabled = True
+                        ' The write-to-device and write-to-file buttons are enabled only on this path,
+                        ' after a successful read.
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, &H40, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, &H40, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        RdSucssflg = 0
+                    End If
                 Else
                     Btn_WrToDev.Enabled = False
                     Btn_WrToFile.Enabled = False

@@ -424,13 +424,22 @@ Partial Public Class MainFrm_D510
                     ix += InitSetCnfgInStr4Prm()
                     ix += InitGSMPinNumber()
 
-                    ' Writing to the device or to a file is enabled only after a full successful
-                    ' read, so nothing half-loaded can be written out.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                    If (ix = 16) Then
+                        ' Writing to the device or to a file is enabled only after a full successful
+                        ' read, so nothing half-loaded can be written out.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        StatReadReg = 0
+                    End If
                 Else
                     Btn_WrToDev.Enabled = False
                     Btn_WrToFile.Enabled = False

@@ -212,13 +212,22 @@ Partial Public Class MainFrm_D545
                     clcltırrslt = clcltırrslt + InitGSMPinNumber()
 
 
-                    ' The write buttons are enabled only here, after a decoded read; a failed read
-                    ' disables both.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict("ReadDone") '"Okundu"
-                    SetPrgrssBrVal(False, 64, 32, 1, 0) '  64, 32 : İş miktarını ifade eder
-                    ReadSequenceSuccesfullyDone = True
+                    If (clcltırrslt = 16) Then
+                        ' The write buttons are enabled only here, after a decoded read; a failed read
+                        ' disables both.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone") '"Okundu"
+                        SetPrgrssBrVal(False, 64, 32, 1, 0) '  64, 32 : İş miktarını ifade eder
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail") '"Okuma Hatalı"
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        glblrsltcd = 0
+                    End If
 
 
 

@@ -239,14 +239,23 @@ Partial Public Class MainFrm_D700MK2
                     MBRetVal = MBRetVal + InitSetCnfgInStr4Prm()
                     MBRetVal = MBRetVal + InitGSMPinNumber()
 
-                    ' Writing to the device or to a file is offered only after a successful read,
-                    ' so the data from a failed read cannot be written back.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
+                    If MBRetVal = 16 Then
+                        ' Writing to the device or to a file is offered only after a successful read,
+                        ' so the data from a failed read cannot be written back.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
 
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        MBStatus = 0
+                    End If
 
                 Else
                     Btn_WrToDev.Enabled = False

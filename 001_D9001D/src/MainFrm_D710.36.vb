@@ -24,8 +24,8 @@ Partial Public Class MainFrm_D710
     '-----------------------------------------------------------------------------------------------------------------------------------------------------------
     Public Function GetDeviceCnfgAll() As Byte
         ' Unlocks the device, reads the configuration registers and loads them into the setting
-        ' structures. Returns 1 only when both the unlock and the read returned 1. Otherwise it
-        ' returns the failing call's value, or 0 after an exception.
+        ' structures. Returns 1 only when both the unlock and the read returned 1 and every block
+        ' loaded. Otherwise it returns the failing call's value, or 0 after an exception.
         Try
             Dim RetVal As Byte                                              ' Fonksiyon donus degeri
             Dim ExecRes As Integer                                          ' Prosedur cagri donusleri
@@ -100,14 +100,23 @@ Partial Public Class MainFrm_D710
                     ExecRes = ExecRes + InitGSMPinNumber()
 
 
-                    Btn_WrToDev.Enabled = True                                  ' Cihaza yaz butonunu yazilabilir yap
-                    Btn_WrToFile.Enabled = True                                 ' Dosyaya yaz butonunu yazilabilir yap
+                    If ExecRes = 16 Then
+                        Btn_WrToDev.Enabled = True                              ' Cihaza yaz butonunu yazilabilir yap
+                        Btn_WrToFile.Enabled = True                             ' Dosyaya yaz butonunu yazilabilir yap
 
 
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, &H40, &H20, 1, 0)                     ' Okuma tamamlandi, okuma sonuc gostergesini guncelle
-                    ' This is the only place the flag becomes True.
-                    ReadSequenceSuccesfullyDone = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, &H40, &H20, 1, 0)                 ' Okuma tamamlandi, okuma sonuc gostergesini guncelle
+                        ' This is the only place the flag becomes True.
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False                             ' Cihaza yaz butonunu yazilamaz yap
+                        Btn_WrToFile.Enabled = False                            ' Dosyaya yaz butonunu yazilamaz yap
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, &H40, &H20, 1, 0)                 ' Okuma tamamlandi, okuma sonuc gostergesini guncelle
+                        ReadSequenceSuccesfullyDone = False
+                        RetVal = 0
+                    End If
 
 
                 Else

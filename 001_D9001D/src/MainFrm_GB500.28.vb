@@ -390,12 +390,21 @@ Partial Public Class MainFrm_GB500
                     CnfgAllAddr = CnfgAllAddr + InitSetCnfgInStr3Prm()                             '###>>                ---->> InSttrPrm_03
                     CnfgAllAddr = CnfgAllAddr + InitSetCnfgInStr4Prm()                             '###>>                ---->> InSttrPrm_04
                     CnfgAllAddr = CnfgAllAddr + InitGSMPinNumber()                                 '###>> SON           ---->> PinNumara
-                    ' Both write buttons are enabled only here, after every block parser has run.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, &H40, &H20, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                    If CnfgAllAddr = 16 Then
+                        ' Both write buttons are enabled only here, after every block parser has run.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, &H40, &H20, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, &H40, &H20, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        CmndStat = 0
+                    End If
                 Else
                     ' A failed read disables both write buttons and wipes PrmTypInfo.
                     Btn_WrToDev.Enabled = False

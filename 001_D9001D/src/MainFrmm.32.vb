@@ -287,13 +287,22 @@ Partial Public Class MainFrmm
                     RdCntr += InitSetCnfgInStr3Prm()
                     RdCntr += InitSetCnfgInStr4Prm()
                     RdCntr += InitGSMPinNumber()
-                    ' Writing to the device or to a file is enabled only after a successful read.
-                    ' A failed read disables both.
-                    Btn_WrToDev.Enabled = True
-                    Btn_WrToFile.Enabled = True
-                    TlStrp_ReadState.Text = languageDict("ReadDone")
-                    SetPrgrssBrVal(False, 64, 32, 1, 0)
-                    ReadSequenceSuccesfullyDone = True
+                    If RdCntr = 16 Then
+                        ' Writing to the device or to a file is enabled only after a successful read.
+                        ' A failed read disables both.
+                        Btn_WrToDev.Enabled = True
+                        Btn_WrToFile.Enabled = True
+                        TlStrp_ReadState.Text = languageDict("ReadDone")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = True
+                    Else
+                        Btn_WrToDev.Enabled = False
+                        Btn_WrToFile.Enabled = False
+                        TlStrp_ReadState.Text = languageDict("ReadFail")
+                        SetPrgrssBrVal(False, 64, 32, 1, 0)
+                        ReadSequenceSuccesfullyDone = False
+                        RdResult = 0
+                    End If
                 Else
                     Btn_WrToDev.Enabled = False
                     Btn_WrToFile.Enabled = False
