@@ -155,7 +155,7 @@ Partial Public Class MainFrm_D510
             End If
 
             DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")
 
@@ -463,7 +463,7 @@ Partial Public Class MainFrm_D510
                     ' Temperatures are a signed byte in steps of 2 °C, and 127 means no reading.
                     ' For example, 45 gives 90 °C and 194 °F, and -10 gives -20 °C and -4 °F. The
                     ' Fahrenheit value uses integer arithmetic, so it is truncated.
-                    TempValSbyte = TempVal16 And &HFFS
+                    TempValSbyte = ((TempVal16 And &HFFS) Xor &H80S) - &H80S
                     If (TempValSbyte = 127) Then
                         LineData = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -486,7 +486,7 @@ Partial Public Class MainFrm_D510
 
 
                     TempVal16 = EvntReadBuf(RcrdIx + 13)
-                    TempValSbyte = TempVal16 And &HFFS
+                    TempValSbyte = ((TempVal16 And &HFFS) Xor &H80S) - &H80S
                     If (TempValSbyte = 127) Then
                         LineData = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -528,7 +528,7 @@ Partial Public Class MainFrm_D510
 
 
                     TempVal16 = EvntReadBuf(RcrdIx + 16)
-                    TempValSbyte = TempVal16 And &HFFS
+                    TempValSbyte = ((TempVal16 And &HFFS) Xor &H80S) - &H80S
                     If (TempValSbyte = 127) Then
                         LineData = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -542,7 +542,7 @@ Partial Public Class MainFrm_D510
 
                     ' Canopy temperature is the low byte of word 16 and ambient temperature is the
                     ' high byte. Both use the same signed 2 °C coding.
-                    TempValSbyte = (TempVal16 >> 8) And &HFFS
+                    TempValSbyte = (((TempVal16 >> 8) And &HFFS) Xor &H80S) - &H80S
                     If (TempValSbyte = 127) Then
                         LineData = ".... °C" + vbCrLf + ".... °F"
                     Else

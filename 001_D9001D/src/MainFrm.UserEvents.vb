@@ -234,7 +234,7 @@ Partial Public Class MainFrm_D500MK2
             DtGrdVw_Event.Rows.Clear()
 
             ' okunacak event adedi
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, 32, 7, CInt(0))
             TlStrp_ReadState.Text = languageDict("EventReadStarted")
 
