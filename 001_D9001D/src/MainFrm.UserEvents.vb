@@ -20,6 +20,7 @@ Partial Public Class MainFrm_D500MK2
         Dim HeaderStr As String
         Dim RowLine As String
 
+        Dim wr As StreamWriter = Nothing
         Try
             sdirline = ""
             CellStr = ""
@@ -29,7 +30,7 @@ Partial Public Class MainFrm_D500MK2
 
             ' The file is opened in append mode, so saving to an existing file adds another header
             ' and list after the old content instead of replacing it.
-            Dim wr As StreamWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            wr = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
 
             sdirline = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
             wr.WriteLine(sdirline)
@@ -104,6 +105,7 @@ Partial Public Class MainFrm_D500MK2
             Next
             wr.Close()
         Catch ex As Exception
+            If wr IsNot Nothing Then wr.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
@@ -311,6 +313,7 @@ Partial Public Class MainFrm_D500MK2
             Return 1
 
         Catch ex As Exception
+            Btn_Scd_Evnt_Read.Enabled = True : Btn_Scd_Evnt_Write.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, CInt(0))
             Return 0
         End Try
@@ -554,7 +557,7 @@ Partial Public Class MainFrm_D500MK2
                     ' Temperatures taken from a byte use 2 °C steps, with 0x7F meaning no reading.
                     ' Example: 45 shows 090 °C and 194 °F. The °F value uses integer math and
                     ' truncates.
-                    TempSbyteVar = CSByte(EvntDate And &HFF)
+                    TempSbyteVar = CSByte(((EvntDate And &HFF) Xor &H80) - &H80)
                     If (TempSbyteVar = &H7F) Then
                         Evntdirtext = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -578,7 +581,7 @@ Partial Public Class MainFrm_D500MK2
                     '---------------------------------------------------------------------
                     ' bit7-0 mid_oiltemp
                     EvntDate = EvntReadBuf(EvntBufInxBytNum + 13)
-                    TempSbyteVar = CSByte(EvntDate And &HFF)
+                    TempSbyteVar = CSByte(((EvntDate And &HFF) Xor &H80) - &H80)
                     If (TempSbyteVar = &H7F) Then
                         Evntdirtext = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -614,7 +617,7 @@ Partial Public Class MainFrm_D500MK2
                     ' Mid Canopy temp
                     '--------------------------------------------------------------------------------------------------------------------
                     EvntDate = EvntReadBuf(EvntBufInxBytNum + 16)
-                    TempSbyteVar = CSByte(EvntDate And &HFF)
+                    TempSbyteVar = CSByte(((EvntDate And &HFF) Xor &H80) - &H80)
                     If (TempSbyteVar = &H7F) Then
                         Evntdirtext = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -626,7 +629,7 @@ Partial Public Class MainFrm_D500MK2
 
                     ' Mid Ambient temp
                     '----------------------------------------------------------------------------------
-                    TempSbyteVar = CSByte(EvntDate >> 8 And &HFF)
+                    TempSbyteVar = CSByte((((EvntDate >> 8) And &HFF) Xor &H80) - &H80)
                     If (TempSbyteVar = &H7F) Then
                         Evntdirtext = ".... °C" & vbCrLf & ".... °F"
                     Else
