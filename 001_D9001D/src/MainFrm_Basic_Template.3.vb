@@ -462,10 +462,10 @@ Partial Public Class MainFrm_Basic_Template
         Dim errMsg As Exception
 
         Try
-            If val > numUpDown.Maximum Then
-                valD = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
-                valD = numUpDown.Minimum
+            If val / (10 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf val / (10 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 valD = val
 
@@ -687,6 +687,8 @@ Partial Public Class MainFrm_Basic_Template
             ReadFileSt.Close()
         Catch ExcptnMsg
             MsgBox(languageDict.Item("ParametersLoadFromFile") & vbCrLf & ExcptnMsg.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            If FileDataReader IsNot Nothing Then FileDataReader.Close()
+            If ReadFileSt IsNot Nothing Then ReadFileSt.Close()
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             Return False
         End Try
@@ -727,6 +729,14 @@ Partial Public Class MainFrm_Basic_Template
 
         Catch ExcptnMsg
             MsgBox(ExcptnMsg.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            Try
+                If FileDataWriter IsNot Nothing Then FileDataWriter.Close()
+            Catch
+            End Try
+            Try
+                If WriteFileSt IsNot Nothing Then WriteFileSt.Close()
+            Catch
+            End Try
             Return False
         End Try
         Return True
