@@ -295,6 +295,12 @@ Partial Public Class MainFrm_Basic_Template
             If ErrRprtWithMsgBox Then
                 MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
+
+            Btn_WrToDev.Enabled = DevSts
+            Btn_RdFrmDev.Enabled = PortSts
+            Btn_RdFrmFile.Enabled = FlSts
+            Btn_WrToFile.Enabled = ClrSts
+            BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
         End Try
     End Sub
 
@@ -337,14 +343,22 @@ Partial Public Class MainFrm_Basic_Template
                         TlStrp_ReadState.Text = MainControlModule.languageDict.Item("WriteStarted")
                         sts = Glb_WriteMultiRegister()
                         SetPrgrssBrVal(False, 64, 32, 1, 0)
-                        TlStrp_ReadState.Text = MainControlModule.languageDict.Item("WriteDone")
+                        If sts = 1 Then
+                            TlStrp_ReadState.Text = MainControlModule.languageDict.Item("WriteDone")
+                        Else
+                            TlStrp_ReadState.Text = MainControlModule.languageDict.Item("Pleasechecktheconnection!")
+                        End If
                     Else
                         SetMBVars(128, 64, 30)
                         SetPrgrssBrVal(True, 64, 30, 1, 1)
                         TlStrp_ReadState.Text = MainControlModule.languageDict.Item("WriteStarted")
                         sts = Glb_WriteMultiRegister()
                         SetPrgrssBrVal(False, 64, 32, 1, 0)
-                        TlStrp_ReadState.Text = MainControlModule.languageDict.Item("WriteDone")
+                        If sts = 1 Then
+                            TlStrp_ReadState.Text = MainControlModule.languageDict.Item("WriteDone")
+                        Else
+                            TlStrp_ReadState.Text = MainControlModule.languageDict.Item("Pleasechecktheconnection!")
+                        End If
                     End If
 
 
@@ -404,10 +418,12 @@ Partial Public Class MainFrm_Basic_Template
             ReadSequenceSuccesfullyDone = False
             GtCnfgSts = Glb_ReadHoldingRegister()
 
-            ' Only a return of 1 counts as success. The result of InitSetCnfgPrgPrm does not
-            ' affect ReadSequenceSuccesfullyDone.
+            ' Only a return of 1 counts as success. InitSetCnfgPrgPrm must also return 1 for
+            ' ReadSequenceSuccesfullyDone to be set.
             If GtCnfgSts = 1 Then
                 CfgSts = InitSetCnfgPrgPrm()
+            End If
+            If GtCnfgSts = 1 And CfgSts = 1 Then
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True
                 TlStrp_ReadState.Text = languageDict.Item("ReadDone")

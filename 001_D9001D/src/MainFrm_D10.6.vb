@@ -207,7 +207,7 @@ Partial Public Class MainFrm_D10
                 TlStrp_ReadState.Text = languageDict("WriteStarted")
                 SetPrgrssBrVal(False, 64, 32, 1, &H0)
                 WriteMultiRegisterState = Glb_WriteMultiRegister()
-                TlStrp_ReadState.Text = "WriteDone"
+                TlStrp_ReadState.Text = If(WriteMultiRegisterState = 1, "WriteDone", "WriteFail")
                 Btn_RdFrmDev.Enabled = True
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True

@@ -221,7 +221,6 @@ Partial Public Class MainFrm_D300
 #Region "WriteToFile"
 
     Private Sub WriteToFile()
-        Try
             BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled
             BtMdTlStrpMnItm.Enabled = False
             Dim SvBtn_WrToDevEbl As Boolean = Btn_WrToDev.Enabled
@@ -236,6 +235,7 @@ Partial Public Class MainFrm_D300
             Btn_Scd_Evnt_Read.Enabled = False
             Dim SvBtn_Scd_Evnt_WriteEbl As Boolean = Btn_Scd_Evnt_Write.Enabled
             Btn_Scd_Evnt_Write.Enabled = False
+        Try
             ' Page data is gathered into the write buffer first, so the checksum step that follows
             ' covers the final values.
             GetAllPageCnfgData()
@@ -282,7 +282,15 @@ Partial Public Class MainFrm_D300
             BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
 
         Catch ex As Exception
-
+            SetWrRegBufChckSum(False)
+            Btn_WrToDev.Enabled = SvBtn_WrToDevEbl
+            Btn_RdFrmDev.Enabled = SvBtn_RdFrmDevEbl
+            Btn_RdFrmFile.Enabled = SvBtn_RdFrmFileEbl
+            Btn_WrToFile.Enabled = SvBtn_WrToFileEbl
+            Btn_Scd_Evnt_Read.Enabled = SvBtn_Scd_Evnt_ReadEbl
+            Btn_Scd_Evnt_Write.Enabled = SvBtn_Scd_Evnt_WriteEbl
+            BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
+            MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -338,7 +346,7 @@ Partial Public Class MainFrm_D300
                                     RetValue = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
 
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(RetValue = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     SetMBVars(128, 64, 30)
                                     SetPrgrssBrVal(True, 64, 30, 1, 1)
@@ -346,7 +354,7 @@ Partial Public Class MainFrm_D300
                                     RetValue = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
 
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(RetValue = 1, "WriteDone", "Pleasechecktheconnection!"))
 
                                 End If
                             Else
@@ -371,6 +379,8 @@ Partial Public Class MainFrm_D300
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            TlStrp_ReadState.Text = String.Empty
+            MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
         AllConfgTbPgEnbDis(True)
         Btn_WrToDev.Enabled = SvBtn_WrToDevEbl

@@ -616,14 +616,14 @@ Partial Public Class MainFrm_D300MK2
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ResFlg = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ResFlg = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     SetMBVars(128, 64, 30)
                                     SetPrgrssBrVal(True, 64, 30, 1, 1)
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ResFlg = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ResFlg = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
 
                             Else

@@ -328,14 +328,14 @@ Partial Public Class MainFrm_D470
                                     ' which overwrites the earlier config check value.
                                     ConnectionConfig = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, GnrlSer2TimeCntrRst, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ConnectionConfig = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     MBVariable.SetMBVars(128, 64, 30)
                                     SetPrgrssBrVal(True, 64, 30, 1, 1)
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ConnectionConfig = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, GnrlSer2TimeCntrRst, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ConnectionConfig = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 MsgBox(languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MBVariable.MsgBxPrgTitleStr)

@@ -487,7 +487,7 @@ Partial Public Class MainFrm_D500
                                     TmpValU08 = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
 
-                                    TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = MainControlModule.languageDict(If(TmpValU08 = 1, "WriteDone", "Pleasechecktheconnection!"))
 
                                 Else
 
@@ -498,7 +498,7 @@ Partial Public Class MainFrm_D500
                                     TmpValU08 = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
 
-                                    TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = MainControlModule.languageDict(If(TmpValU08 = 1, "WriteDone", "Pleasechecktheconnection!"))
 
 
                                 End If

@@ -466,14 +466,14 @@ Partial Public Class MainFrm_D500LiteMK2
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     sts = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(sts = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     SetMBVars(128, 64, 30)
                                     SetPrgrssBrVal(True, 64, 30, 1, 1)
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     sts = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(sts = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 ' Shown when the configuration write could not be unlocked.

@@ -370,7 +370,7 @@ Partial Public Class MainFrm_D500MK2
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     RetVal = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(RetVal = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     ' This must stay directly before Glb_WriteMultiRegister. The
                                     ' password and version reads before it change the Modbus
@@ -379,7 +379,7 @@ Partial Public Class MainFrm_D500MK2
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     RetVal = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(RetVal = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 MsgBox(languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)

@@ -595,14 +595,14 @@ Partial Public Class MainFrm_D501
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                                     ChckWrDev = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = MainControlModule.languageDict(If(ChckWrDev = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     MBVariable.SetMBVars(&H80, &H40, &H1E)
                                     SetPrgrssBrVal(True, 64, 30, 1, 1)
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                                     ChckWrDev = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = MainControlModule.languageDict(If(ChckWrDev = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 MsgBox(MainControlModule.languageDict("WriteToDeviceMsg1"), _

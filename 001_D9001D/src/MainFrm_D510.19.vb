@@ -600,14 +600,14 @@ Partial Public Class MainFrm_D510
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     Dim WrtRslt As Byte = MBVariable.Glb_WriteMultiRegister() 'modif to handle MBSrl response at write
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(WrtRslt = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     AdjustMBVars()
 
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     Dim WrtRslt As Byte = MBVariable.Glb_WriteMultiRegister() 'modif to handle MBSrl response at write
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(WrtRslt = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 MsgBox(languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)

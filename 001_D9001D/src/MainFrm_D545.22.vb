@@ -457,13 +457,13 @@ Partial Public Class MainFrm_D545
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     GetRstl = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(GetRstl = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     AdjustMBVars()
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     GetRstl = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(GetRstl = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
 
                             Else

@@ -402,13 +402,13 @@ Partial Public Class MainFrm_D700MK2
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ResultInt = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ResultInt = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     AdjustMBVars()
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ResultInt = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ResultInt = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 MsgBox(languageDict("WriteToDeviceMsg1"), vbExclamation, MsgBxPrgTitleStr)

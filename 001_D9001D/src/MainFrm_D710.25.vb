@@ -462,14 +462,14 @@ Partial Public Class MainFrm_D710
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ReadRetStatus = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(0, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ReadRetStatus = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     SetMBVars(&H80, 64, 30)
                                     SetPrgrssBrVal(1, 64, 30, 1, 1)
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ReadRetStatus = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(0, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(ReadRetStatus = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 MsgBox(languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation, msgbxPrgTitleStr)

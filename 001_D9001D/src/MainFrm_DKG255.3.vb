@@ -655,7 +655,7 @@ Partial Public Class MainFrm_DKG255
                 ' ignored.
                 SetPrgrssBrVal(False, 64, 32, 1, 0)
                 rslt = Glb_WriteMultiRegister()
-                TlStrp_ReadState.Text = "WriteDone"
+                TlStrp_ReadState.Text = If(rslt = 1, "WriteDone", "WriteFail")
                 Btn_RdFrmDev.Enabled = True
                 Btn_WrToDev.Enabled = True
                 Btn_WrToFile.Enabled = True

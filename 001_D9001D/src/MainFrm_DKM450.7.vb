@@ -351,7 +351,7 @@ Partial Public Class MainFrm_DKM450
                 SetPrgrssBrVal(True, 32, 24)
                 TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                 RsltPrm = MBVariable.Glb_WriteMultiRegister()
-                TlStrp_ReadState.Text = "WriteDone"
+                TlStrp_ReadState.Text = If(RsltPrm = 1, "WriteDone", "WriteFail")
 
                 SetPrgrssBrVal(False)
                 Btn_RdFrmDev.Enabled = True

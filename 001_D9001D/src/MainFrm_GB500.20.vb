@@ -452,14 +452,14 @@ Partial Public Class MainFrm_GB500
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     L_RdFromDevRslt = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(L_RdFromDevRslt = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     SetMBVars(128, 64, 30)
                                     SetPrgrssBrVal(True, 64, 30, 1, 1)
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     L_RdFromDevRslt = Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(L_RdFromDevRslt = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 End If
                             Else
                                 MsgBox(languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)

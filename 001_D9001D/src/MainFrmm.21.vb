@@ -441,13 +441,13 @@ Partial Public Class MainFrmm
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     RetVl = MBVariable.Glb_WriteMultiRegister()
                                     Call SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(RetVl = 1, "WriteDone", "Pleasechecktheconnection!"))
                                 Else
                                     AdjustMBVars()
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     RetVl = MBVariable.Glb_WriteMultiRegister()
                                     Call SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    TlStrp_ReadState.Text = languageDict(If(RetVl = 1, "WriteDone", "Pleasechecktheconnection!"))
 
                                 End If
                             Else
