@@ -44,9 +44,8 @@ Partial Public Class MainFrm_D10
             FileSaveTime = Now                                                 'The first time shows only the system date
             If (.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 ' On a successful load all four buttons are enabled, whatever they were before;
-                ' only a failed load or a cancelled dialog restores the saved states.
-                If (PrmtrsLoadToPrm(.FileName, MBRdRegBuf)) Then
-                    SetConfgPrgPrm()
+                ' only a failed load, a failed page update or a cancelled dialog restores the saved states.
+                If (PrmtrsLoadToPrm(.FileName, MBRdRegBuf) AndAlso SetConfgPrgPrm() = 1) Then
                     MsgBox("ReadOK!", MsgBoxStyle.Information, MsgBxPrgTitleStr)
                     Btn_RdFrmDev.Enabled = True
                     Btn_WrToDev.Enabled = True
@@ -128,8 +127,8 @@ Partial Public Class MainFrm_D10
         Dim PrmUpDwnFldrDlg As SaveFileDialog
         Dim PrmUpDwnFileDirInfo As FileInfo
 
+        Dim BtnRdFrmDevVal, BtnWrToDevVal, BtnRdFrmFileVal, BtnWrToFileVal As Boolean
         Try
-            Dim BtnRdFrmDevVal, BtnWrToDevVal, BtnRdFrmFileVal, BtnWrToFileVal As Boolean
             BtnRdFrmDevVal = Btn_RdFrmDev.Enabled
             BtnWrToDevVal = Btn_WrToDev.Enabled
             BtnRdFrmFileVal = Btn_RdFrmFile.Enabled
@@ -176,9 +175,11 @@ Partial Public Class MainFrm_D10
             Btn_RdFrmFile.Enabled = BtnRdFrmFileVal
 
         Catch ex As Exception
-            If (False) Then
-                MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            Btn_RdFrmDev.Enabled = BtnRdFrmDevVal
+            Btn_WrToDev.Enabled = BtnWrToDevVal
+            Btn_WrToFile.Enabled = BtnWrToFileVal
+            Btn_RdFrmFile.Enabled = BtnRdFrmFileVal
         End Try
     End Sub
 
@@ -222,9 +223,12 @@ Partial Public Class MainFrm_D10
             End If
 
         Catch ex As Exception
-            If (False) Then
-                MsgBox("WriteToDevice() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("WriteToDevice() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            TlStrp_ReadState.Text = "WriteFail"
+            Btn_RdFrmDev.Enabled = BtnRdFrmDevVal
+            Btn_WrToDev.Enabled = BtnWrToDevVal
+            Btn_WrToFile.Enabled = BtnWrToFileVal
+            Btn_RdFrmFile.Enabled = BtnRdFrmFileVal
         End Try
 
 
