@@ -371,7 +371,7 @@ Partial Class MainFrm_D10
         Me.TrckBr_DevInternalTempHighLimit.TabIndex = 113
         Me.TrckBr_DevInternalTempHighLimit.TickFrequency = 5
         Me.TrckBr_DevInternalTempHighLimit.TickStyle = System.Windows.Forms.TickStyle.None
-        Me.TrckBr_DevInternalTempHighLimit.Value = MBPollTimeMin
+        Me.TrckBr_DevInternalTempHighLimit.Value = 100
         '
         'NumUpDwn_DevInternalTempHighLimit
         '
@@ -382,7 +382,7 @@ Partial Class MainFrm_D10
         Me.NumUpDwn_DevInternalTempHighLimit.Size = New System.Drawing.Size(70, 20)
         Me.NumUpDwn_DevInternalTempHighLimit.TabIndex = 114
         Me.NumUpDwn_DevInternalTempHighLimit.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.NumUpDwn_DevInternalTempHighLimit.Value = New Decimal(New Integer() {MBPollTimeMin, 0, 0, 0})
+        Me.NumUpDwn_DevInternalTempHighLimit.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'Label28
         '
