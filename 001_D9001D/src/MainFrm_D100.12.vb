@@ -64,19 +64,18 @@ Partial Public Class MainFrm_D100
             CnfgElcPrm.SRegParam(21) = CUShort(NumUpDwn_Cnfg_GnFrqFlTmr.Value)
 
             CnfgElcPrm.SRegParam(27) = CUShort(NumUpDwn_Cnfg_GnUnBlVlt.Value * 10)
-            ' With no item selected SelectedIndex is -1, which overflows CUShort and aborts the
-            ' rest of the page.
-            CnfgElcPrm.SRegParam(28) = CUShort(CmbBx_Cnfg_GnUnBlAct.SelectedIndex)
+            ' With no item selected SelectedIndex is -1, which is stored as 0.
+            CnfgElcPrm.SRegParam(28) = CUShort(Max(0, CmbBx_Cnfg_GnUnBlAct.SelectedIndex))
 
             CnfgElcPrm.SRegParam(29) = CUShort(NumUpDwn_Cnfg_GnUnBlCur.Value * 10)
-            CnfgElcPrm.SRegParam(30) = CUShort(CmbBx_Cnfg_GnUnBlCurAct.SelectedIndex)
+            CnfgElcPrm.SRegParam(30) = CUShort(Max(0, CmbBx_Cnfg_GnUnBlCurAct.SelectedIndex))
             CnfgElcPrm.SRegParam(31) = CUShort(NumUpDwn_Cnfg_GnRvPwWrn.Value)
             CnfgElcPrm.SRegParam(32) = CUShort(NumUpDwn_Cnfg_GnRvPwLdDmp.Value)
             CnfgElcPrm.SRegParam(33) = CUShort(NumUpDwn_Cnfg_GnRvPwTmr.Value)
 
             CnfgElcPrm.SRegParam(34) = CUShort(NumUpDwn_Cnfg_GnOvrCur1.Value)
             CnfgElcPrm.SRegParam(35) = CUShort(NumUpDwn_Cnfg_GnOvrCur2.Value)
-            CnfgElcPrm.SRegParam(36) = CUShort(CmbBx_Cnfg_GnOvrCurAct.SelectedIndex)
+            CnfgElcPrm.SRegParam(36) = CUShort(Max(0, CmbBx_Cnfg_GnOvrCurAct.SelectedIndex))
             CnfgElcPrm.SRegParam(37) = CUShort(NumUpDwn_Cnfg_GnOvrCurMul.Value)
             CnfgElcPrm.SRegParam(38) = CUShort(NumUpDwn_Cnfg_GnOvrLdLDmp.Value)
             CnfgElcPrm.SRegParam(39) = CUShort(NumUpDwn_Cnfg_GnOvrLdTmr.Value)
@@ -89,7 +88,7 @@ Partial Public Class MainFrm_D100
 
             CnfgElcPrm.SRegParam(45) = CUShort(NumUpDwn_Cnfg_GnLnWait_Tmr.Value)
 
-            CnfgElcPrm.SRegParam(47) = CUShort(CmbBx_Cnfg_Gens_ConTyp.SelectedIndex)
+            CnfgElcPrm.SRegParam(47) = CUShort(Max(0, CmbBx_Cnfg_Gens_ConTyp.SelectedIndex))
             CnfgElcPrm.SRegParam(53) = CUShort(NumUpDwn_Cnfg_GnCntcTrns_Tmr.Value * 10)
             CnfgElcPrm.SRegParam(54) = CUShort(NumUpDwn_Cnfg_GnCntcClPls_Tmr.Value * 10)
             CnfgElcPrm.SRegParam(55) = CUShort(NumUpDwn_Cnfg_GnCntcOpPls_Tmr.Value * 10)
@@ -153,7 +152,7 @@ Partial Public Class MainFrm_D100
             CnfgElcPrm.SRegParam(10) = CUShort(NumUpDwn_Cnfg_FrqHLim.Value * 10 + 1000)
             CnfgElcPrm.SRegParam(11) = CUShort(NumUpDwn_Cnfg_FrqFlTmr.Value)
             CnfgElcPrm.SRegParam(44) = CUShort(NumUpDwn_Cnfg_MnVltDrp.Value * 10)
-            CnfgElcPrm.SRegParam(46) = CUShort(CmbBx_Cnfg_Mains_ConTyp.SelectedIndex)
+            CnfgElcPrm.SRegParam(46) = CUShort(Max(0, CmbBx_Cnfg_Mains_ConTyp.SelectedIndex))
 
             CnfgElcPrm.SRegParam(48) = CUShort(NumUpDwn_Cnfg_CntcTrns_Tmr2.Value * 10)
             CnfgElcPrm.SRegParam(49) = CUShort(NumUpDwn_Cnfg_CntcClsPls_Tmr2.Value * 10)
@@ -218,7 +217,7 @@ Partial Public Class MainFrm_D100
             CnfgEngPrm.SRegParam(6) = CUShort(NumUpDwn_Cnfg_FlTmr_Rpm.Value)
             CnfgEngPrm.SRegParam(7) = CUShort(NumUpDwn_Cnfg_OvrSpdOvrSht_Rpm.Value * 10)
 
-            CnfgEngPrm.SRegParam(8) = CUShort(CmbBx_LosSgnl_AlrmLvl.SelectedIndex)
+            CnfgEngPrm.SRegParam(8) = CUShort(Max(0, CmbBx_LosSgnl_AlrmLvl.SelectedIndex))
             CnfgEngPrm.SRegParam(9) = CUShort(NumUpDwn_Cnfg_LosSgnlDly_Mpu.Value)
 
             CnfgEngPrm.SRegParam(10) = CUShort(NumUpDwn_Cnfg_VFlWrn_Chrg.Value * 10)
@@ -291,19 +290,19 @@ Partial Public Class MainFrm_D100
 
             CnfgEngPrm.SRegParam(54) = CUShort(NumUpDwn_Cnfg_HrTSrvc1.Value)
             CnfgEngPrm.SRegParam(55) = CUShort(NumUpDwn_Cnfg_MtTSrvc1.Value)
-            CnfgEngPrm.SRegParam(56) = CUShort(CmbBx_Cnfg_Srvc1_AlrmL.SelectedIndex)
+            CnfgEngPrm.SRegParam(56) = CUShort(Max(0, CmbBx_Cnfg_Srvc1_AlrmL.SelectedIndex))
 
             CnfgEngPrm.SRegParam(57) = CUShort(NumUpDwn_Cnfg_HrTSrvc2.Value)
             CnfgEngPrm.SRegParam(58) = CUShort(NumUpDwn_Cnfg_MtTSrvc2.Value)
-            CnfgEngPrm.SRegParam(59) = CUShort(CmbBx_Cnfg_Srvc2_AlrmL.SelectedIndex)
+            CnfgEngPrm.SRegParam(59) = CUShort(Max(0, CmbBx_Cnfg_Srvc2_AlrmL.SelectedIndex))
 
             CnfgEngPrm.SRegParam(60) = CUShort(NumUpDwn_Cnfg_HrTSrvc3.Value)
             CnfgEngPrm.SRegParam(61) = CUShort(NumUpDwn_Cnfg_MtTSrvc3.Value)
-            CnfgEngPrm.SRegParam(62) = CUShort(CmbBx_Cnfg_Srvc3_AlrmL.SelectedIndex)
+            CnfgEngPrm.SRegParam(62) = CUShort(Max(0, CmbBx_Cnfg_Srvc3_AlrmL.SelectedIndex))
 
             'J1939 ECM (modified)
-            CnfgEngPrm.SRegParam(63) = CUShort(CmbBx_EngBrnd_J1939.SelectedIndex)
-            CnfgEngPrm.SRegParam(64) = CUShort(CmbBx_EcuTyp_J1939.SelectedIndex)
+            CnfgEngPrm.SRegParam(63) = CUShort(Max(0, CmbBx_EngBrnd_J1939.SelectedIndex))
+            CnfgEngPrm.SRegParam(64) = CUShort(Max(0, CmbBx_EcuTyp_J1939.SelectedIndex))
             ' The speed adjustment is signed and offset the same way, so -2.5 is stored as 975.
             CnfgEngPrm.SRegParam(65) = CUShort(NumUpDwn_Cnfg_SpdAdj_J1939.Value * 10 + 1000)
             CnfgEngPrm.SRegParam(66) = CUShort(NumUpDwn_Cnfg_HAirWrn_J1939.Value)
