@@ -41,7 +41,7 @@ Partial Public Class MainFrm_D100
             dLat = NmUpDown_Latitude.Value
 
             If (dLat < 0) Then
-                tempValue = CInt(dLat * 1000000) - 1
+                tempValue = BitConverter.ToUInt32(BitConverter.GetBytes(CInt(dLat * 1000000) - 1), 0)
             Else
                 ' Latitude is stored as millionths of a degree, so 12.345678 is written as
                 ' 12345678 into DRegParam(0). Digits past the sixth decimal are rounded away in
@@ -55,7 +55,7 @@ Partial Public Class MainFrm_D100
             dLong = NmUpDown_Longitude.Value
 
             If (dLong < 0) Then
-                tempValue1 = CInt(dLong * 1000000) - 1
+                tempValue1 = BitConverter.ToUInt32(BitConverter.GetBytes(CInt(dLong * 1000000) - 1), 0)
             Else
                 tempValue1 = dLong * 1000000
             End If
@@ -121,14 +121,14 @@ Partial Public Class MainFrm_D100
             CnfgCommPrm.SMSServCenterNo = CharBuf
 
             ECICMsgStr = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve ECICMsgStr(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
 
             'First part of APN name
             ReDim CharBuf(CnfgCommPrm.APNName.Length - 1)
             ' The APN text is split across two fields. Its first APNName.Length bytes go here, and
-            ' the next APNNameExtn.Length bytes go to the extension below. The text is not padded
-            ' before it is indexed, so the converted bytes must be at least as long as both fields
-            ' together. A shorter array throws, and the catch then skips every later field on this
-            ' page.
+            ' the next APNNameExtn.Length bytes go to the extension below. The converted bytes are
+            ' sized to both fields together before they are indexed, so shorter text is padded
+            ' with zero bytes and longer text is cut off.
             For I = 0 To (CnfgCommPrm.APNName.Length - 1)
                 CharBuf(I) = ECICMsgStr(I)
             Next
