@@ -69,8 +69,10 @@ Partial Public Class MainFrm_D100
         MyBmp = Nothing
         If (DeviceType = 1) Then
             MyBmp = My.Resources.D700a
+            Me.BackgroundImage = MyBmp
         ElseIf (DeviceType = 2) Then
             MyBmp = My.Resources.D500a
+            Me.BackgroundImage = MyBmp
         End If
     End Sub
 
