@@ -124,6 +124,8 @@ Partial Public Class MainFrm_D100
                 TlStrp_ReadState.Text = MainControlModule.languageDict("ReadPackageFail")
             End If
         Catch ex As Exception
+            TlStrp_ReadState.Text = MainControlModule.languageDict("ReadPackageFail")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             AllConfgTbPgEnbDis(True)
         End Try
         ' Btn_WrToDev and Btn_WrToFile were disabled above and are not restored here, so they stay
@@ -199,16 +201,17 @@ Partial Public Class MainFrm_D100
                     My.Settings.CnfgPrmPath = CnfgPrmPathStr
                 End If
             End With
-            SetWrRegBufChckSum(False)
-            Btn_WrToDev.Enabled = t_PrvsWrToDevSts
-            Btn_RdFrmDev.Enabled = t_PrvsRdFrmDevSts
-            Btn_RdFrmFile.Enabled = t_PrvsRdFrmFileSts
-            Btn_WrToFile.Enabled = t_PrvsWrToFileSts
-            Btn_Scd_Evnt_Read.Enabled = t_PrvScdEvntRead
-            Btn_Scd_Evnt_Write.Enabled = t_PrvScdEvntWrite
-            BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MainControlModule.languageDict("ParametersSaveToFile"))
         End Try
+        SetWrRegBufChckSum(False)
+        Btn_WrToDev.Enabled = t_PrvsWrToDevSts
+        Btn_RdFrmDev.Enabled = t_PrvsRdFrmDevSts
+        Btn_RdFrmFile.Enabled = t_PrvsRdFrmFileSts
+        Btn_WrToFile.Enabled = t_PrvsWrToFileSts
+        Btn_Scd_Evnt_Read.Enabled = t_PrvScdEvntRead
+        Btn_Scd_Evnt_Write.Enabled = t_PrvScdEvntWrite
+        BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
     End Sub
 
     'Write : THIS SUB SIMILAR "WriteToFile"
@@ -263,14 +266,18 @@ Partial Public Class MainFrm_D100
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                                     t_RgstrWrtSts = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
                                 Else
                                     MBVariable.SetMBVars(128, 64, 30)
                                     SetPrgrssBrVal(True, 64, 30, 1, 1)
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                                     t_RgstrWrtSts = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
+                                End If
+                                If t_RgstrWrtSts = 1 Then
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                Else
+                                    TlStrp_ReadState.Text = "Write to device failed."
+                                    MsgBox("Write to device failed.", MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
                                 End If
                             Else
                                 MsgBox(MainControlModule.languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
