@@ -93,7 +93,7 @@ Partial Public Class MainFrm_D100
             ' The group is taken before the dialog opens, so it follows the sender type selected
             ' at click time.
             wbySndTypGrp = FindSelectAnalogInputType(wbySndTyp)
-            SndPgIx = 1
+            SndPgIx = 0
             objSenderChart_Glb.getSenderPgIdx = SndPgIx
             objSenderChart_Glb.getSetSenderTable = SndTable
             ' ShowDialog blocks until the chart dialog closes, so the list rebuild and
@@ -167,7 +167,7 @@ Partial Public Class MainFrm_D100
             wbyCbmBxInp = CmbBx_InpTyp_Snd3.SelectedIndex
             wbySndTyp = CmbBx_SndTyp_Snd3.SelectedIndex
             wbySndTypGrp = FindSelectAnalogInputType(wbySndTyp)
-            SndPgIx = 1
+            SndPgIx = 2
             objSenderChart_Glb.getSenderPgIdx = SndPgIx
             objSenderChart_Glb.getSetSenderTable = SndTable
             objSenderChart_Glb.ShowDialog()
