@@ -252,9 +252,8 @@ Partial Public Class MainFrm_D102
         Dim OilTEn As Boolean = False
         Dim CnpTEn As Boolean = False
         Dim idx As Integer
-        ' SndINNo must be at least 1. At 0 the result -1 does not fit in a Byte and the conversion
-        ' overflows.
-        Dim Lmt As Byte = SndINNo - 1
+        ' When SndINNo is 0 the limit is -1 and the loop does not run.
+        Dim Lmt As Integer = CInt(SndINNo) - 1
         Dim tmpbool As Boolean
         For idx = 0 To Lmt
             ' Sensors are matched by localized text, so column 0 of SndCnfgStrTbl must be in the
@@ -344,7 +343,7 @@ Partial Public Class MainFrm_D102
             SetMBVars(10609, 3, 1)                     'make reading configuration setting
             IsConnected = Glb_ReadHoldingRegister() = 1   'if read holding success? 
             If (IsConnected) Then
-                IsConnected = MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD500 Or MBRdRegBuf(0) = &HD300 Or MBRdRegBuf(0) = &HD509 Or MBRdRegBuf(0) = &HD100 Or MBRdRegBuf(0) = &HD100
+                IsConnected = MBRdRegBuf(0) = &HD700 Or MBRdRegBuf(0) = &HD500 Or MBRdRegBuf(0) = &HD300 Or MBRdRegBuf(0) = &HD509 Or MBRdRegBuf(0) = &HD100 Or MBRdRegBuf(0) = &HD545
                 If (IsConnected) Then
                     Try
                         DevTypInfo(0) = MBRdRegBuf(0)
