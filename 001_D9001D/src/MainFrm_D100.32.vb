@@ -162,9 +162,9 @@ Partial Public Class MainFrm_D100
             StrLine = ""
             ChrSprtr = ";"
 
-            ' Append mode: picking an existing file adds a complete new block, headers and rows,
-            ' after its current content instead of replacing it.
-            StrWrtr = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Overwrite mode: picking an existing file replaces its current content with a
+            ' complete new block, headers and rows.
+            StrWrtr = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             '-Write header -device type
 
             StrVal = """Device Type : """ & ChrSprtr & """" & DeviceTypNm(DeviceType) & """" & ChrSprtr
@@ -230,10 +230,8 @@ Partial Public Class MainFrm_D100
             Next
             StrWrtr.Close()
         Catch ex As Exception
-            If False Then
-                MessageBox.Show("MainFrm_D100/EventListSaveToCSV()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
-            ' Failure is silent here. The caller only skips the success message and the folder
+            MessageBox.Show("MainFrm_D100/EventListSaveToCSV()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' The error is shown here. The caller only skips the success message and the folder
             ' update.
             Return False
         End Try
@@ -246,7 +244,7 @@ Partial Public Class MainFrm_D100
         Dim LnStrLn As String
         Const ChrSprtr As String = " "
         Dim ix As Integer
-        Dim StrWrtr As StreamWriter
+        Dim StrWrtr As StreamWriter = Nothing
         Dim ColLine1 As String
         Dim ColLine2 As String
         Dim Line As String
@@ -268,9 +266,8 @@ Partial Public Class MainFrm_D100
             ColLine2 = ""
 
 
-            ' Opens in append mode, like the CSV writer, so an existing file grows instead of
-            ' being replaced.
-            StrWrtr = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Overwrite mode, like the CSV writer: picking an existing file replaces its content.
+            StrWrtr = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             '-Write header -device type
             LnStrLn = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
@@ -350,6 +347,12 @@ Partial Public Class MainFrm_D100
             Next
             StrWrtr.Close()
         Catch ex As Exception
+            If StrWrtr IsNot Nothing Then
+                Try
+                    StrWrtr.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, vbExclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
@@ -737,12 +740,11 @@ Partial Public Class MainFrm_D100
             Return 1
 
         Catch ex As Exception
-            If False Then
-
-                MsgBox("GetAllEvents() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetAllEvents() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
             'Reset progress bar
             SetPrgrssBrVal(False, &H40I, &H20I, &H1UI, 0)
+            Btn_Scd_Evnt_Read.Enabled = True
+            TlStrp_ReadState.Text = languageDict("EventReadFail")
             Return 0
 
         End Try
