@@ -252,8 +252,8 @@ Partial Public Class MainFrm_D100
             tmpStr = FindDevice()
             ' InStr returns the match position, or 0 when absent. Or combines these Integers
             ' bitwise, so any nonzero result, meaning a model found anywhere in the string,
-            ' passes. This list accepts D300 but not D509, unlike the other connection routines.
-            If InStr(tmpStr, "D300") Or InStr(tmpStr, "D500") Or InStr(tmpStr, "D700") Or InStr(tmpStr, "D100") Then
+            ' passes. This list also accepts D300, unlike the other connection routines.
+            If InStr(tmpStr, "D300") Or InStr(tmpStr, "D500") Or InStr(tmpStr, "D700") Or InStr(tmpStr, "D100") Or InStr(tmpStr, "D509") Then
                 SetMainFrmBtn()
                 'Turn off the buttons for modbus
                 BtMdTlStrpMnItm.Enabled = False
