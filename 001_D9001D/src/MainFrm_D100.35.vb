@@ -389,7 +389,7 @@ Partial Public Class MainFrm_D100
                                             TlStrp_ReadState.Text = languageDict("LngWrToDevOK")
                                         End If
                                     Else
-                                        ' TotalErrs counts failed checks over all pages, not per
+                                        ' TotalErrs counts failures over all pages, not per
                                         ' page. The sixth failure ends the write, leaving later
                                         ' pages unsent.
                                         TotalErrs += 1
@@ -398,6 +398,8 @@ Partial Public Class MainFrm_D100
                                             Exit While
                                         End If
                                     End If
+                                Else
+                                    TotalErrs += 1
                                 End If
 
                             Case 2
@@ -412,7 +414,15 @@ Partial Public Class MainFrm_D100
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
+                            Case Else
+                                TotalErrs += 1
                         End Select
+                    Else
+                        TotalErrs += 1
+                    End If
+                    If TotalErrs > 5 Then
+                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") + " " + TotalErrs.ToString() + " " + languageDict("LngEditorMsg6")
+                        Exit While
                     End If
 
                 End While
@@ -498,8 +508,9 @@ Partial Public Class MainFrm_D100
     ''' 16387 words: 6 + 32768 + 4 = 32778 bytes, the size the loader requires.
     ''' </summary>
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim m_binWriter As New BinaryWriter(fs)
             Dim fileSmmryTtl, fileCntr1 As Integer
 
@@ -521,6 +532,12 @@ Partial Public Class MainFrm_D100
             fs.Close()
 
         Catch ex As Exception                          'error condition
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
