@@ -299,53 +299,53 @@ Partial Public Class MainFrm_D100
             'CmbBx_Scd_UsrPg_Prm1
             CmbBx_Scd_UsrPg_Prm1.Items.Clear()
             CmbBx_Scd_UsrPg_Prm1.Items.AddRange(UsrPgPrmStr)
-            ' Each stored index must lie inside UsrPgPrmStr. One bad index throws, which leaves
-            ' the later combos and the shadow-label loop below unset.
-            CmbBx_Scd_UsrPg_Prm1.SelectedIndex = UsrPgPrmIxBuf(0)
+            ' Each stored index should lie inside UsrPgPrmStr. A combo whose index is outside it
+            ' is left with no selection, and the later combos and the shadow-label loop still run.
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm1, UsrPgPrmIxBuf(0))
             'CmbBx_Scd_UsrPg_Prm2
             CmbBx_Scd_UsrPg_Prm2.Items.Clear()
             CmbBx_Scd_UsrPg_Prm2.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm2.SelectedIndex = UsrPgPrmIxBuf(1)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm2, UsrPgPrmIxBuf(1))
             'CmbBx_Scd_UsrPg_Prm3
             CmbBx_Scd_UsrPg_Prm3.Items.Clear()
             CmbBx_Scd_UsrPg_Prm3.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm3.SelectedIndex = UsrPgPrmIxBuf(2)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm3, UsrPgPrmIxBuf(2))
             'CmbBx_Scd_UsrPg_Prm4
             CmbBx_Scd_UsrPg_Prm4.Items.Clear()
             CmbBx_Scd_UsrPg_Prm4.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm4.SelectedIndex = UsrPgPrmIxBuf(3)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm4, UsrPgPrmIxBuf(3))
             'CmbBx_Scd_UsrPg_Prm5
             CmbBx_Scd_UsrPg_Prm5.Items.Clear()
             CmbBx_Scd_UsrPg_Prm5.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm5.SelectedIndex = UsrPgPrmIxBuf(4)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm5, UsrPgPrmIxBuf(4))
             'CmbBx_Scd_UsrPg_Prm6
             CmbBx_Scd_UsrPg_Prm6.Items.Clear()
             CmbBx_Scd_UsrPg_Prm6.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm6.SelectedIndex = UsrPgPrmIxBuf(5)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm6, UsrPgPrmIxBuf(5))
             'CmbBx_Scd_UsrPg_Prm7
             CmbBx_Scd_UsrPg_Prm7.Items.Clear()
             CmbBx_Scd_UsrPg_Prm7.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm7.SelectedIndex = UsrPgPrmIxBuf(6)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm7, UsrPgPrmIxBuf(6))
             'CmbBx_Scd_UsrPg_Prm8
             CmbBx_Scd_UsrPg_Prm8.Items.Clear()
             CmbBx_Scd_UsrPg_Prm8.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm8.SelectedIndex = UsrPgPrmIxBuf(7)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm8, UsrPgPrmIxBuf(7))
             'CmbBx_Scd_UsrPg_Prm9
             CmbBx_Scd_UsrPg_Prm9.Items.Clear()
             CmbBx_Scd_UsrPg_Prm9.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm9.SelectedIndex = UsrPgPrmIxBuf(8)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm9, UsrPgPrmIxBuf(8))
             'CmbBx_Scd_UsrPg_Prm10
             CmbBx_Scd_UsrPg_Prm10.Items.Clear()
             CmbBx_Scd_UsrPg_Prm10.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm10.SelectedIndex = UsrPgPrmIxBuf(9)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm10, UsrPgPrmIxBuf(9))
             'CmbBx_Scd_UsrPg_Prm11
             CmbBx_Scd_UsrPg_Prm11.Items.Clear()
             CmbBx_Scd_UsrPg_Prm11.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm11.SelectedIndex = UsrPgPrmIxBuf(10)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm11, UsrPgPrmIxBuf(10))
             'CmbBx_Scd_UsrPg_Prm12
             CmbBx_Scd_UsrPg_Prm12.Items.Clear()
             CmbBx_Scd_UsrPg_Prm12.Items.AddRange(UsrPgPrmStr)
-            CmbBx_Scd_UsrPg_Prm12.SelectedIndex = UsrPgPrmIxBuf(11)
+            SetUsrPgCmbIx(CmbBx_Scd_UsrPg_Prm12, UsrPgPrmIxBuf(11))
 
             ' UsrPgPrmIxBuf must hold 12 entries. Entries 0 to 11 map to Prm1 to Prm12.
             For Ix As Integer = 0 To 11
@@ -354,6 +354,12 @@ Partial Public Class MainFrm_D100
         Catch ex As Exception
             If 0 Then MsgBox(" DataBindUsrPg() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
+    End Sub
+
+    Private Sub SetUsrPgCmbIx(ByVal Cmb As ComboBox, ByVal PrmIx As Integer)
+        If PrmIx >= -1 AndAlso PrmIx < Cmb.Items.Count Then
+            Cmb.SelectedIndex = PrmIx
+        End If
     End Sub
 
 #End Region
