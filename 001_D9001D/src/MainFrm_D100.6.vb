@@ -415,10 +415,8 @@ Partial Public Class MainFrm_D100
 
 
         Catch ex As Exception
-            ' Errors are swallowed without a message because this branch never runs.
-            If False Then
-                MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            ' Errors are reported to the user in a message.
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -547,23 +545,23 @@ Partial Public Class MainFrm_D100
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, val As Integer)
         Try
             Dim valDbl As Double 'decimal can't be used, repeating values
-            If val > numUpDown.Maximum Then
-                valDbl = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
-                valDbl = numUpDown.Minimum
+            Dim scl As Decimal = CDec(10 ^ numUpDown.DecimalPlaces)
+            If val > numUpDown.Maximum * scl Then
+                valDbl = numUpDown.Maximum * scl
+            ElseIf val < numUpDown.Minimum * scl Then
+                valDbl = numUpDown.Minimum * scl
             Else
                 valDbl = val
-
-                Select Case numUpDown.DecimalPlaces
-                    Case Is = 0
-                        numUpDown.Value = valDbl
-                    Case Is = 1
-                        numUpDown.Value = valDbl / 10
-                    Case Is = 2
-                        numUpDown.Value = valDbl / 100
-                End Select
-
             End If
+
+            Select Case numUpDown.DecimalPlaces
+                Case Is = 0
+                    numUpDown.Value = valDbl
+                Case Is = 1
+                    numUpDown.Value = valDbl / 10
+                Case Is = 2
+                    numUpDown.Value = valDbl / 100
+            End Select
         Catch ex As Exception
             If False Then
                 MsgBox("SetNumUpDwnValue() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
