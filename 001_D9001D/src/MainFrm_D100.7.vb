@@ -217,7 +217,7 @@ Partial Public Class MainFrm_D100
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(TmpIx, ChckBitOnValue(LocalBitFld, TmpIx))
             Next
 
-            LocalBitFld = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            LocalBitFld = CnfgExtrPrm.SRegParam(19)
 
             For TmpIx = 0 To 7
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(TmpIx + 16, ChckBitOnValue(LocalBitFld, TmpIx))
