@@ -109,7 +109,7 @@ Partial Public Class MainFrm_D100
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, LocDelay)    'LFrzLLimitItems & _0
             LocDelay = (CnfgElcPrm.SRegParam(17) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, LocDelay)    'LFrzLWrnItems & _1
-            LocDelay = (CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+            LocDelay = (CnfgElcPrm.SRegParam(19) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, LocDelay)    'LFrzHWrnItems & _2
             LocDelay = (CnfgElcPrm.SRegParam(20) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, LocDelay)    'LFrzHLlimitItems & _3
