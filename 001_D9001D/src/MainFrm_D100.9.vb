@@ -21,7 +21,7 @@ Partial Public Class MainFrm_D100
             SetNumUpDwnValue(NumUpDwn_Cnfg_StrtNum, CnfgEngPrm.SRegParam(22))
             ' Zero selects timer-based heating, and any other value selects temperature-based
             ' heating.
-            If CnfgEngPrm.SRegParam(HarmChnIxMax) = 0 Then
+            If CnfgEngPrm.SRegParam(19) = 0 Then
                 RdBtn_Cnfg_HtMth_Tmr.Checked = True
             Else
                 RdBtn_Cnfg_HtMth_Tmp.Checked = True

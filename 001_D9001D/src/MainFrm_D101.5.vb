@@ -37,9 +37,9 @@ Partial Public Class MainFrm_D101
             SetNumUpDwnValue(NumUpDwn_Cnfg_Rpm2, CDec(CnfgEngPrm.SRegParam(1)))     'adjusted ded.
             SetNumUpDwnValue(NumUpDwn_Cnfg_HtTemp, CDec(CnfgEngPrm.SRegParam(13)))
             SetNumUpDwnValue(NumUpDwn_Cnfg_StrtNum, CnfgEngPrm.SRegParam(22))
-            ' The register at index HarmChnIxMax picks the heating method: zero selects the timer
+            ' Register 19 picks the heating method: zero selects the timer
             ' option and any other value selects the temperature option.
-            If (CnfgEngPrm.SRegParam(HarmChnIxMax) = 0) Then
+            If (CnfgEngPrm.SRegParam(19) = 0) Then
                 RdBtn_Cnfg_HtMth_Tmr.Checked = True
             Else
                 RdBtn_Cnfg_HtMth_Tmp.Checked = True
