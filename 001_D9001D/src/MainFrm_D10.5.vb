@@ -850,7 +850,7 @@ Partial Public Class MainFrm_D10
     ''' <summary>
     ''' For COM and TCP the bar maximum is BlckCnt*Cfc. For USB the bytes are split into packets of
     ''' 28 (&amp;H1C) for reads or 26 (&amp;H1A) for writes. With the defaults, 64*32 = 2048 bytes
-    ''' leave a remainder of 4 after dividing by 28, so the maximum becomes (32+1)*1 = 33. If the
+    ''' leave a remainder of 4 after dividing by 28, so the maximum becomes (73+1)*1 = 74. If the
     ''' bytes fit in one packet, val stays 0.
     ''' </summary>
     Sub SetPrgrssBrVal(ByVal sts As Boolean, Optional ByVal RegCnt As Integer = 64, Optional ByVal BlckCnt As Integer = 32, Optional ByVal Cfc As Integer = 1, Optional ByVal RdWr As Integer = 0)
@@ -873,7 +873,7 @@ Partial Public Class MainFrm_D10
                         ' CByte throws OverflowException when the quotient is above 255.
                         val = CByte(BytCnt \ MBVariable.UsbMaxDataSize) * Cfc
                         If (BytCnt Mod MBVariable.UsbMaxDataSize) > 0 Then
-                            val = CByte(BlckCnt + 1) * Cfc
+                            val = CByte((BytCnt \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

@@ -154,15 +154,16 @@ Partial Public Class MainFrm_D101
                     End If
 
                     ' A total that fits in one chunk leaves MxVal at 0, and so does an unlisted
-                    ' ConnectType. A remainder replaces the quotient with (BlckCnt + 1) * Cfc.
+                    ' ConnectType. A remainder adds one more chunk to the quotient, giving
+                    ' (quotient + 1) * Cfc.
                     ' Example: RegCnt 16, BlckCnt 2 on a read gives 32 words; 32 \ 28 = 1
-                    ' remainder 4, so MxVal = 3 * Cfc.
+                    ' remainder 4, so MxVal = 2 * Cfc.
                     If TotalSz > MBVariable.UsbMaxDataSize Then
                         ' CByte throws OverflowException once the quotient exceeds 255, that is
                         ' from 7168 words on reads or 6656 on writes.
                         MxVal = CByte(TotalSz \ MBVariable.UsbMaxDataSize) * Cfc
                         If ((TotalSz Mod MBVariable.UsbMaxDataSize)) > 0 Then
-                            MxVal = CByte(BlckCnt + 1) * Cfc
+                            MxVal = CByte((TotalSz \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

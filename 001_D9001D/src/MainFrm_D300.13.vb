@@ -157,9 +157,9 @@ Partial Public Class MainFrm_D300
                         ' OverflowException once the quotient exceeds 255.
                         MyTotValCnt = CByte(TotRegCnt \ MBVariable.UsbMaxDataSize) * Cfc
                         If (TotRegCnt Mod MBVariable.UsbMaxDataSize) > 0 Then
-                            ' A remainder replaces the quotient with BlckCnt+1. For example, 2048
-                            ' Mod 28=4, so the count becomes 33*Cfc.
-                            MyTotValCnt = CByte(BlckCnt + 1) * Cfc
+                            ' A remainder adds one packet to the quotient. For example, 2048
+                            ' Mod 28=4, so the count becomes 74*Cfc.
+                            MyTotValCnt = CByte((TotRegCnt \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                         End If
 
                     End If

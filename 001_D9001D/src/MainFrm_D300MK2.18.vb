@@ -280,7 +280,7 @@ Partial Public Class MainFrm_D300MK2
                         ' 28 = 2 steps per Cfc.
                         PrgrssBrMaxSize = (CByte(TtlAdrCnt \ UsbMaxDataSize) * Cfc)
                         If (TtlAdrCnt Mod UsbMaxDataSize) > 0 Then
-                            PrgrssBrMaxSize = (CByte(BlckCnt + 1) * Cfc)
+                            PrgrssBrMaxSize = (CByte((TtlAdrCnt \ UsbMaxDataSize) + 1) * Cfc)
                         End If
                     End If
             End Select

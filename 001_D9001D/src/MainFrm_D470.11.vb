@@ -325,7 +325,7 @@ Partial Public Class MainFrm_D470
                         ' handler.
                         i = CByte(NumOfBytes \ UsbMaxDataSize) * Cfc
                         If NumOfBytes Mod UsbMaxDataSize > 0 Then
-                            i = CByte(BlckCnt + 1) * Cfc
+                            i = CByte((NumOfBytes \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

@@ -203,7 +203,7 @@ Partial Public Class MainFrm_D500
                         ' here catches it. The defaults give 2048 \ 26 = 78.
                         TotalCnt = CByte(DtTtlCnt \ MBVariable.UsbMaxDataSize) * Cfc
                         If (DtTtlCnt Mod MBVariable.UsbMaxDataSize) > 0 Then
-                            TotalCnt = CByte(BlckCnt + 1) * Cfc
+                            TotalCnt = CByte((DtTtlCnt \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

@@ -364,7 +364,7 @@ Partial Public Class MainFrm_D500LiteMK2
                         ' for a read.
                         Vl = CByte(RegsCnt \ UsbMaxDataSize) * Cfc
                         If (RegsCnt Mod UsbMaxDataSize) > 0 Then
-                            Vl = CByte(BlckCnt + 1) * Cfc
+                            Vl = CByte((RegsCnt \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
 

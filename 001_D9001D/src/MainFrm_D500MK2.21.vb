@@ -230,10 +230,10 @@ Partial Public Class MainFrm_D500MK2
                         ' OverflowException is thrown. With the defaults, 64 * 32 = 2048 bytes; a
                         ' read (payload 28) gives 2048 \ 28 = 73.
                         TtlSndLen = CByte(RegByteTtlLnth \ UsbMaxDataSize) * Cfc
-                        ' A leftover partial payload replaces the count with (BlckCnt + 1) * Cfc.
-                        ' With the defaults, 2048 Mod 28 = 4, so the maximum becomes 33 * Cfc.
+                        ' A leftover partial payload adds one to the count, (quotient + 1) * Cfc.
+                        ' With the defaults, 2048 Mod 28 = 4, so the maximum becomes 74 * Cfc.
                         If RegByteTtlLnth Mod UsbMaxDataSize > 0 Then
-                            TtlSndLen = CByte(BlckCnt + 1) * Cfc
+                            TtlSndLen = CByte((RegByteTtlLnth \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
                 Case Else

@@ -311,7 +311,7 @@ Partial Public Class MainFrm_D501
                         ' not caught here.
                         DataCnt = CByte(Qty \ MBVariable.UsbMaxDataSize) * Cfc
                         If (Qty Mod MBVariable.UsbMaxDataSize) > 0 Then
-                            DataCnt = CByte(BlckCnt + 1) * Cfc
+                            DataCnt = CByte((Qty \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

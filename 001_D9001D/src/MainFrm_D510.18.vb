@@ -384,10 +384,9 @@ Partial Public Class MainFrm_D510
                         PrgsMax = CByte(PrgsChld \ UsbMaxDataSize) * Cfc
 
                         If ((PrgsChld Mod UsbMaxDataSize) > 0) Then
-                            ' With a remainder the maximum is replaced by BlckCnt + 1, not by
-                            ' quotient + 1. The defaults give 2048 Mod 28 = 4, so the maximum
-                            ' becomes 33 rather than 74.
-                            PrgsMax = CByte(BlckCnt + 1) * Cfc
+                            ' With a remainder the maximum is quotient + 1. The defaults give 2048
+                            ' Mod 28 = 4, so the maximum becomes 74.
+                            PrgsMax = CByte((PrgsChld \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
 

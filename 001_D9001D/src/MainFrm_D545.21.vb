@@ -215,10 +215,10 @@ Partial Public Class MainFrm_D545
                         ' exception is not caught here.
                         MaxCnt = CByte(MinCnt \ (MBVariable.UsbMaxDataSize)) * Cfc
                         If MinCnt Mod (MBVariable.UsbMaxDataSize) > 0 Then
-                            ' A remainder replaces the quotient-based value with (BlckCnt + 1) *
-                            ' Cfc. With the defaults, 2048 Mod 28 = 4, so MaxCnt becomes 33, not
+                            ' A remainder adds one packet to the quotient-based value, (quotient + 1) *
+                            ' Cfc. With the defaults, 2048 Mod 28 = 4, so MaxCnt becomes 74, not
                             ' 73.
-                            MaxCnt = (CByte(BlckCnt + 1) * Cfc)
+                            MaxCnt = (CByte((MinCnt \ MBVariable.UsbMaxDataSize) + 1) * Cfc)
                         End If
                     End If
             End Select

@@ -171,7 +171,7 @@ Partial Public Class MainFrm_D700MK2
                 Case 2
                     ' For ConnectType 2 the steps count packets, not blocks. With the defaults, 64
                     ' * 32 = 2048 registers; 2048 \ 28 = 73 with remainder 4, so the maximum
-                    ' becomes (32 + 1) * 1 = 33.
+                    ' becomes (73 + 1) * 1 = 74.
                     DataSize = RegCnt * BlckCnt
                     ' RdWr 0 allows 28 per packet and any other value allows 26.
                     If RdWr = 0 Then
@@ -182,11 +182,11 @@ Partial Public Class MainFrm_D700MK2
                     ' When DataSize fits in one packet, or ConnectType is not 0, 1 or 2, PrgrsMax
                     ' stays 0.
                     If DataSize > MBVariable.UsbMaxDataSize Then
-                        ' CByte limits the value to 0..255. A larger quotient, or a BlckCnt of 255
-                        ' or more, raises OverflowException, and this method does not catch it.
+                        ' CByte limits the value to 0..255. A larger quotient, or 255 with a
+                        ' remainder, raises OverflowException, and this method does not catch it.
                         PrgrsMax = CByte(DataSize \ MBVariable.UsbMaxDataSize) * Cfc
                         If DataSize Mod MBVariable.UsbMaxDataSize > 0 Then
-                            PrgrsMax = CByte(BlckCnt + 1) * Cfc
+                            PrgrsMax = CByte((DataSize \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

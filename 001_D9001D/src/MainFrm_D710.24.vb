@@ -241,7 +241,7 @@ Partial Public Class MainFrm_D710
             ' caught here.
             MaxVal = CByte(tmp1 \ UsbMaxDataSize) * Cfc
             If tmp1 Mod UsbMaxDataSize > 0 Then
-              MaxVal = CByte(BlckCnt + 1) * Cfc
+              MaxVal = CByte((tmp1 \ UsbMaxDataSize) + 1) * Cfc
             End If
           End If
       End Select

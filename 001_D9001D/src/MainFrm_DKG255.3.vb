@@ -434,7 +434,7 @@ Partial Public Class MainFrm_DKG255
                     If ((RgTb) > UsbMaxDataSize) Then
                         MxVal = CByte(RgTb \ UsbMaxDataSize) * Cfc
                         If ((RgTb Mod UsbMaxDataSize) > 0) Then
-                            MxVal = CByte(BlckCnt + 1) * Cfc
+                            MxVal = CByte((RgTb \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

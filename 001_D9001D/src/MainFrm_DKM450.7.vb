@@ -51,9 +51,9 @@ Partial Public Class MainFrm_DKM450
                         ' The quotient passes through CByte, so a quotient above 255 throws an
                         ' OverflowException.
                         PrgrsBrProcVal = CByte(DataSzie \ MBVariable.UsbMaxDataSize) * Cfc
-                        ' When the size is not an exact multiple of the packet size, this replaces
-                        ' the quotient with BlckCnt + 1, scaled by Cfc.
-                        If DataSzie Mod MBVariable.UsbMaxDataSize > 0 Then PrgrsBrProcVal = CByte(BlckCnt + 1) * Cfc
+                        ' When the size is not an exact multiple of the packet size, this adds one
+                        ' to the quotient, scaled by Cfc.
+                        If DataSzie Mod MBVariable.UsbMaxDataSize > 0 Then PrgrsBrProcVal = CByte((DataSzie \ MBVariable.UsbMaxDataSize) + 1) * Cfc
 
                     End If
 

@@ -302,11 +302,11 @@ Partial Public Class MainFrm_GB500
                         ' 28-byte size that happens once RegCnt * BlckCnt reaches 7168 (256 * 28).
                         ' The exception is not caught here.
                         TempVal = (CByte(TempVal1 \ UsbMaxDataSize) * Cfc)
-                        ' When the total does not divide evenly, the quotient is dropped and the
-                        ' maximum becomes (BlckCnt + 1) * Cfc. With the defaults, 64 * 32 = 2048
-                        ' and 2048 \ 28 = 73 remainder 4, so the maximum is 33, not 73.
+                        ' When the total does not divide evenly, one more packet is counted and the
+                        ' maximum becomes (quotient + 1) * Cfc. With the defaults, 64 * 32 = 2048
+                        ' and 2048 \ 28 = 73 remainder 4, so the maximum is 74.
                         If (TempVal1 Mod UsbMaxDataSize) > 0 Then
-                            TempVal = (CByte(BlckCnt + 1) * Cfc)
+                            TempVal = (CByte((TempVal1 \ UsbMaxDataSize) + 1) * Cfc)
                         End If
                     End If
             End Select

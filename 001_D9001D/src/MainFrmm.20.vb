@@ -204,11 +204,11 @@ Partial Public Class MainFrmm
                     ' becomes 0.
                     If TotalLngthWrd > UsbMaxDataSize Then
                         ' With the defaults, 64 * 32 = 2048 words and 2048 \ 28 = 73. The
-                        ' remainder of 4 then sends the next line's branch, giving (32 + 1) * 1 =
-                        ' 33. CByte throws once the value passes 255.
+                        ' remainder of 4 then sends the next line's branch, giving (73 + 1) * 1 =
+                        ' 74. CByte throws once the value passes 255.
                         Lngth = CByte(TotalLngthWrd \ UsbMaxDataSize) * Cfc
                         If TotalLngthWrd Mod UsbMaxDataSize > &H0 Then
-                            Lngth = CByte(BlckCnt + 1) * Cfc
+                            Lngth = CByte((TotalLngthWrd \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select

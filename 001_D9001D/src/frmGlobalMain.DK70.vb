@@ -250,11 +250,11 @@ Partial Public Class frmGlobalMain_DK70
                         If _TotalByteCnt > UsbMaxDataSize Then
                             ' With the default read sizes, RegCnt 64 and BlckCnt 1 give 64 bytes,
                             ' so 64 \ 28 = 2 packets. The remainder of 8 then replaces this with
-                            ' (1 + 1) * Cfc = 2. CByte throws above 255, and the catch leaves the
+                            ' (2 + 1) * Cfc = 3. CByte throws above 255, and the catch leaves the
                             ' bar untouched.
                             _ProgRssBrVal = CByte(_TotalByteCnt \ UsbMaxDataSize) * Cfc
                             If (_TotalByteCnt Mod UsbMaxDataSize) > 0 Then
-                                _ProgRssBrVal = CByte(BlckCnt + 1) * Cfc
+                                _ProgRssBrVal = CByte((_TotalByteCnt \ UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
 

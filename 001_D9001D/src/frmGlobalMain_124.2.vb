@@ -197,7 +197,7 @@ Partial Public Class frmGlobalMain_124
                         PrgBrVal = BlckCnt * Cfc
                     Case 3                                                          'Ethernet
                         ' Example with the defaults on a read: 64 x 32 = 2048 and 2048 \ 28 = 73,
-                        ' but the remainder is 4, so the maximum becomes (32 + 1) x 1 = 33. If the
+                        ' but the remainder is 4, so the maximum becomes (73 + 1) x 1 = 74. If the
                         ' total is 28 or less, or the type is unknown, the maximum stays 0.
                         RegSzPerUsb = RegCnt * BlckCnt
                         If (RdWr = 0) Then
@@ -210,7 +210,7 @@ Partial Public Class frmGlobalMain_124
                             ' Catch below then leaves the bar unchanged.
                             PrgBrVal = CByte(RegSzPerUsb \ MBVariable.UsbMaxDataSize) * Cfc
                             If ((RegSzPerUsb Mod MBVariable.UsbMaxDataSize) > 0) Then
-                                PrgBrVal = CByte(BlckCnt + 1) * Cfc
+                                PrgBrVal = CByte((RegSzPerUsb \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                 End Select                                                      'End Connection Type Check

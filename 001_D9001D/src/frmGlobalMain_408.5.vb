@@ -207,7 +207,7 @@ Partial Public Class frmGlobalMain_408
                         If RegCntAll > MBVariable.UsbMaxDataSize Then
                             PrBrMax = CByte(RegCntAll \ MBVariable.UsbMaxDataSize) * Cfc
                             If RegCntAll Mod MBVariable.UsbMaxDataSize > 0 Then
-                                PrBrMax = (BlckCnt + 1) * Cfc
+                                PrBrMax = ((RegCntAll \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                 End Select

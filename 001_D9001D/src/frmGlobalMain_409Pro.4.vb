@@ -276,7 +276,7 @@ Partial Public Class frmGlobalMain_409Pro
                             TmpMaxValu = PckCnt * Cfc
 
                             If (NOB Mod MBVariable.UsbMaxDataSize > 0) Then
-                                TmpMaxValu = (CByte(BlckCnt + 1) * Cfc)
+                                TmpMaxValu = (CByte((NOB \ MBVariable.UsbMaxDataSize) + 1) * Cfc)
                             End If
                         End If
                 End Select

@@ -223,7 +223,7 @@ Partial Public Class frmGlobalMain_410
                             ' Example: with the defaults, 64 * 32 = 2048 registers over 28 per
                             ' packet gives 73 packets, then times Cfc.
                             PrgrssBarMaxValue = Int(tmpInt \ MBVariable.UsbMaxDataSize) * Cfc
-                            If (tmpInt Mod MBVariable.UsbMaxDataSize) > 0 Then PrgrssBarMaxValue = (BlckCnt + 1) * Cfc
+                            If (tmpInt Mod MBVariable.UsbMaxDataSize) > 0 Then PrgrssBarMaxValue = ((tmpInt \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                         End If
 
                 End Select

@@ -99,8 +99,8 @@ Partial Public Class frmGlobalMain_411
                         max = BlckCnt * Cfc
                     Case ConnectionTypes.USB
                         ' USB example with the defaults: 64 * 32 = 2048. A read gives 2048 \ 28 =
-                        ' 73 with remainder 4, so max becomes (32 + 1) * 1 = 33. A write gives
-                        ' 2048 \ 26 = 78 with remainder 20, so max is also 33. If TmpInt <=
+                        ' 73 with remainder 4, so max becomes (73 + 1) * 1 = 74. A write gives
+                        ' 2048 \ 26 = 78 with remainder 20, so max is 79. If TmpInt <=
                         ' UsbMaxDataSize, max stays 0.
                         TmpInt = RegCnt * BlckCnt
                         If RdWr = 0 Then 'This is for the read operation
@@ -109,12 +109,12 @@ Partial Public Class frmGlobalMain_411
                             UsbMaxDataSize = 26
                         End If
                         If (TmpInt > UsbMaxDataSize) Then
-                            ' CByte throws when the quotient or BlckCnt + 1 exceeds 255. The catch
+                            ' CByte throws when the quotient or the quotient + 1 exceeds 255. The catch
                             ' below absorbs that, and the bar is left unchanged.
                             max = CByte(TmpInt \ UsbMaxDataSize) * Cfc 'Integer division
                             If (TmpInt Mod UsbMaxDataSize) > 0 Then
                                 'in case that 64 is not divisible with BlckCnt
-                                max = CByte(BlckCnt + 1) * Cfc
+                                max = CByte((TmpInt \ UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                 End Select

@@ -189,12 +189,12 @@ Partial Public Class frmGlobalMain_430
                         ' Maximum of 0.
                         If RegNum > UsbMaxDataSize Then
                             ' With the defaults on a read, RegNum is 64 * 32 = 2048 and 2048 \ 28
-                            ' = 73 with 4 left over, so the remainder branch sets maxVal to (32 +
-                            ' 1) * 1 = 33. CByte throws OverflowException above 255, and the empty
+                            ' = 73 with 4 left over, so the remainder branch sets maxVal to (73 +
+                            ' 1) * 1 = 74. CByte throws OverflowException above 255, and the empty
                             ' Catch then leaves the bar as it was.
                             maxVal = CByte(RegNum \ UsbMaxDataSize) * Cfc
                             If ((RegNum Mod UsbMaxDataSize) > 0) Then
-                                maxVal = CByte(BlckCnt + 1) * Cfc
+                                maxVal = CByte((RegNum \ UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                 End Select

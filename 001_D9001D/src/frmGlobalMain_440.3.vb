@@ -234,12 +234,12 @@ Partial Public Class frmGlobalMain_440
                             ' For USB the maximum counts packets of UsbMaxDataSize bytes, 28 on
                             ' read and 26 on write. Example: RegCnt 10 and BlckCnt 5 on a read
                             ' give 50 bytes; 50 \ 28 = 1, and then the remainder of 22 sets the
-                            ' value to (5 + 1) * Cfc. When all bytes fit in one packet, the
+                            ' value to (1 + 1) * Cfc. When all bytes fit in one packet, the
                             ' maximum stays 0.
                             Prgrssbarvar = CByte(bytCalc \ UsbMaxDataSize) * Cfc
                             ' CByte throws OverflowException above 255. The Catch below swallows
                             ' it, so the bar keeps its previous maximum and visibility.
-                            If (bytCalc Mod UsbMaxDataSize) > 0 Then Prgrssbarvar = CByte(BlckCnt + 1) * Cfc
+                            If (bytCalc Mod UsbMaxDataSize) > 0 Then Prgrssbarvar = CByte((bytCalc \ UsbMaxDataSize) + 1) * Cfc
                         End If
                 End Select
 

@@ -241,13 +241,13 @@ Partial Public Class frmGlobalMain_D620
                             UsbMaxDataSize = 26
                         End If
                         ' Example: RegCnt 4 and BlckCnt 14 give 56 registers, and 56 \ 28 = 2, so
-                        ' the maximum is 2 * Cfc. With a remainder the maximum becomes (BlckCnt +
+                        ' the maximum is 2 * Cfc. With a remainder the maximum becomes (quotient +
                         ' 1) * Cfc instead. If everything fits in one packet, VarCnt stays 0.
                         If (RegCntPerUsbPckt > UsbMaxDataSize) Then
                             ' This case applies when the block count is bigger than 1 = 4 registers from one address.
                             VarCnt = CByte(RegCntPerUsbPckt \ UsbMaxDataSize) * Cfc
                             If (RegCntPerUsbPckt Mod UsbMaxDataSize) > 0 Then
-                                VarCnt = CByte(BlckCnt + 1) * Cfc
+                                VarCnt = CByte((RegCntPerUsbPckt \ UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                 End Select

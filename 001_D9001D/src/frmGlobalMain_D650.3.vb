@@ -201,7 +201,7 @@ Partial Public Class frmGlobalMain_D650
                             PrgrsBrMaxVal = CByte(TtByts \ MBVariable.UsbMaxDataSize)
                             PrgrsBrMaxVal = PrgrsBrMaxVal * Cfc
                             If (TtByts Mod MBVariable.UsbMaxDataSize) > 0 Then
-                                PrgrsBrMaxVal = CByte(BlckCnt + 1) * Cfc
+                                PrgrsBrMaxVal = CByte((TtByts \ MBVariable.UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                 End Select

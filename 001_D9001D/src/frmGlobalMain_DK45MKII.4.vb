@@ -92,14 +92,14 @@ Partial Public Class frmGlobalMain_DK45MKII
 
                         ' With the defaults on a read, TmpVar = 64 * 32 = 2048, and 2048 \ 28 = 73
                         ' with remainder 4. The remainder branch therefore applies and the maximum
-                        ' becomes (32 + 1) * Cfc = 33. When TmpVar is 28 or less, neither branch
+                        ' becomes (73 + 1) * Cfc = 74. When TmpVar is 28 or less, neither branch
                         ' runs and the maximum is 0.
                         If TmpVar > UsbMaxDataSize Then
                             ' CByte throws OverflowException for values above 255. The empty Catch
                             ' then leaves the bar and PrgrsBarCnt as they were.
                             PrgrssBrSzVar = CByte(TmpVar \ UsbMaxDataSize) * Cfc
                             If TmpVar Mod UsbMaxDataSize > 0 Then
-                                PrgrssBrSzVar = CByte(BlckCnt + 1) * Cfc
+                                PrgrssBrSzVar = CByte((TmpVar \ UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                     Case ConnectionTypes.TCPIP

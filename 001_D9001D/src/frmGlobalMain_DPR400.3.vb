@@ -372,7 +372,7 @@ Partial Public Class frmGlobalMain_DPR400
                             ' swallows the exception and the bar is left unchanged.
                             ByteCount = CType(RegCount \ MBVariable.UsbMaxDataSize, Byte) * Cfc
                             If (RegCount Mod MBVariable.UsbMaxDataSize) > 0 Then
-                                ByteCount = CType(BlckCnt + 1, Byte) * Cfc
+                                ByteCount = CType((RegCount \ MBVariable.UsbMaxDataSize) + 1, Byte) * Cfc
                             End If
                         End If
                 End Select

@@ -259,7 +259,7 @@ Partial Public Class frmGlobalMain_OG0201
                     Case 3
                         ' Type 3 sends at most 28 data bytes per read packet and 26 per write
                         ' packet. With the defaults on a read, 64 * 32 = 2048 gives 2048 \ 28 =
-                        ' 73; the remainder of 4 then replaces that with (32 + 1) * Cfc = 33.
+                        ' 73; the remainder of 4 then replaces that with (73 + 1) * Cfc = 74.
                         Dim VarCalc As Integer = RegCnt * BlckCnt
                         If RdWr = 0 Then
                             ' UsbMaxDataSize is shared state, so this call changes it for other
@@ -273,7 +273,7 @@ Partial Public Class frmGlobalMain_OG0201
                             ' keeps its previous maximum and visibility.
                             ReturnMyValue = CByte(VarCalc \ UsbMaxDataSize) * Cfc
                             If VarCalc Mod UsbMaxDataSize > 0 Then
-                                ReturnMyValue = CByte(BlckCnt + 1) * Cfc
+                                ReturnMyValue = CByte((VarCalc \ UsbMaxDataSize) + 1) * Cfc
                             End If
                         End If
                 End Select
