@@ -213,7 +213,7 @@ Partial Public Class MainFrm_D101
 
             GetDevCnfgOK = False
 
-            If GetDevCnfgOK Then
+            If Not GetDevCnfgOK Then
                 MsgBox("ReadFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -225,7 +225,7 @@ Partial Public Class MainFrm_D101
         Btn_RdFrmFile.Enabled = True
 
         'Scada Read Write Buttons
-        Btn_Scd_Evnt_Read.Enabled = True
+        Btn_Scd_Evnt_Read.Enabled = Scd_Evnt_Read_PbBt
         ' Btn_WrToDev and Btn_WrToFile are not restored in this method, so they stay disabled
         ' after a device read.
         Btn_Scd_Evnt_Write.Enabled = Scd_Evnt_Write_PbBt
@@ -243,7 +243,6 @@ Partial Public Class MainFrm_D101
     ' please check click_event function
     Private Sub WriteToFile()
         Dim WriteFlOk As Boolean
-        Try
             MBVariable.BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled
             BtMdTlStrpMnItm.Enabled = False
 
@@ -275,6 +274,7 @@ Partial Public Class MainFrm_D101
             Scd_Evnt_Write_PbBt = Btn_Scd_Evnt_Write.Enabled
             Btn_Scd_Evnt_Write.Enabled = False
 
+        Try
             ' Page values are gathered into the write buffer and its checksum is set with True
             ' before saving. SetWrRegBufChckSum(False) after the dialog runs whether or not the
             ' user saved, so keep the two calls paired around PrmtrsSaveToPrm.
@@ -324,6 +324,14 @@ Partial Public Class MainFrm_D101
             ' update check sum
             SetWrRegBufChckSum(False)
 
+        Catch ex As Exception
+            ' show error message
+            WriteFlOk = False
+            If Not WriteFlOk Then
+                MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            End If
+        End Try
+
             ' WriteToDevice Button Available
             Btn_WrToDev.Enabled = WritePbBt
 
@@ -341,14 +349,6 @@ Partial Public Class MainFrm_D101
             Btn_Scd_Evnt_Write.Enabled = Scd_Evnt_Write_PbBt
 
             BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
-
-        Catch ex As Exception
-            ' show error message
-            WriteFlOk = False
-            If WriteFlOk Then
-                MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
-        End Try
     End Sub
 
     ''' <summary>
@@ -474,7 +474,7 @@ Partial Public Class MainFrm_D101
             ' enable all configuration pages
             AllConfgTbPgEnbDis(True)
             WriteToDevOK = False
-            If WriteToDevOK Then
+            If Not WriteToDevOK Then
                 MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
