@@ -652,6 +652,7 @@ Partial Public Class MainFrm_D101
     End Sub
     Private Sub CmbBx_Scd_UsrPg_Prm3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If AllEvntEnb = True Then
+            My.Settings.UsrPgPrmIx3 = UsrPgPrmIxBuf(&H2)
             '*))) set shadow label index
             SetUsrPgSdwLblIx(&H2, UsrPgPrmIxBuf(&H2))
         End If
