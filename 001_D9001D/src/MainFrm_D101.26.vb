@@ -605,9 +605,9 @@ Partial Public Class MainFrm_D101
             Const Quotes = """" 'Lainausmerkit
             SColon = ";" 'Puolipiste formaatin erotus merkkinä
 
-            ' Append is True, so choosing an existing file adds a new block after its old content
-            ' instead of replacing it.
-            tulostus = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Append is False, so choosing an existing file replaces its old content
+            ' instead of adding a new block after it.
+            tulostus = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Each field is wrapped in double quotes and followed by a semicolon, including the
             ' last field. Quotes is a single " character.
@@ -634,9 +634,9 @@ Partial Public Class MainFrm_D101
                 rowTeksti = ""
                 For i = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. It shows its own message box,
-                        ' and the loop goes on with the next cell.
-                        apu = Dgv.Rows(j).Cells(i).Value.ToString
+                        ' A cell whose Value is Nothing gives an empty field, so the later
+                        ' columns keep their places.
+                        apu = Convert.ToString(Dgv.Rows(j).Cells(i).Value)
                         teksti = apu
                         ' removes the carriage return from string 
                         While teksti.Contains(Chr(&HD) + Chr(&HA))

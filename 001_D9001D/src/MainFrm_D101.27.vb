@@ -63,9 +63,8 @@ Partial Public Class MainFrm_D101
             TabStr = ""
             HdrSpc = ""
 
-            ' Opens in append mode, so saving to an existing file adds a new block after its old
-            ' contents.
-            StWrtr = New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Append is False, so saving to an existing file replaces its old contents.
+            StWrtr = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Labels are right-aligned in 20 characters and values left-aligned in 25.
             subStr = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
@@ -101,9 +100,8 @@ Partial Public Class MainFrm_D101
             For Y = 0 To (Dgv.RowCount - 2)
                 strHdr = ""
                 For X = 0 To (Dgv.Columns.Count - 1)
-                    ' A cell with no value throws here, and the save ends with a message and
-                    ' returns False.
-                    subStr = Dgv.Rows(Y).Cells(X).Value.ToString
+                    ' A cell with no value gives an empty field.
+                    subStr = Convert.ToString(Dgv.Rows(Y).Cells(X).Value)
                     objStr = subStr
                     strFrmt = Dgv.Columns(X).Name
                     ' InStr is 1-based. For "AB" & vbCrLf & "CD", position 3 keeps "AB" and the
