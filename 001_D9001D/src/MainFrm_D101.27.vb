@@ -51,10 +51,10 @@ Partial Public Class MainFrm_D101
 
 #Region "Event List"
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
+        Dim StWrtr As System.IO.StreamWriter = Nothing
         Try
             Dim SR_SubIx As Integer
             Dim subStr, strFrmt, strHdr, strSpc, objStr, TabStr, HdrSpc As String
-            Dim StWrtr As System.IO.StreamWriter
             Dim X, Y As Integer
 
             subStr = ""
@@ -130,6 +130,7 @@ Partial Public Class MainFrm_D101
             StWrtr.Close()
 
         Catch ex As Exception
+            If StWrtr IsNot Nothing Then StWrtr.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
@@ -317,6 +318,7 @@ Partial Public Class MainFrm_D101
             Return 1
         Catch ex As Exception
             If False Then MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             Return 0
         End Try
@@ -404,6 +406,7 @@ Partial Public Class MainFrm_D101
             Return 1
         Catch ex As Exception
             If False Then MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             Return 0
         End Try
