@@ -2081,7 +2081,7 @@ Partial Public Class MainFrm_D100
                 Case 43
                     DigInStr = ChrToStr(CnfgInStr4Prm.DigIN44Str)
             End Select
-            DigInStr = "User Function"
+            If DigInStr.Trim = "" Then DigInStr = "User Function"
         Else
             ' For any other code, the default text for that function is used, trimmed of padding.
             DigInStr = DigINDefStr(tmpDINDataPars.InpFunc)

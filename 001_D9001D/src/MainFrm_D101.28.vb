@@ -253,7 +253,7 @@ Partial Public Class MainFrm_D101
             End If
         Next
 
-        For c = 0 To 7
+        For c = 0 To 43
             ScadaInputControlArry(c + 1).Text = CheckDigitalInputScadaName(c)
 
             If DeviceType = 1 Then
@@ -381,7 +381,7 @@ Partial Public Class MainFrm_D101
                 Case 43
                     DigInStr = ChrToStr(CnfgInStr4Prm.DigIN44Str)
             End Select
-            DigInStr = "User Function"
+            If DigInStr.Trim = "" Then DigInStr = "User Function"
         Else
             ' For any other code, the default text for that function is used, trimmed of padding.
             DigInStr = DigINDefStr(tmpDINDataPars.InpFunc)

@@ -2616,7 +2616,7 @@ LabelA:
                 Case 43
                     DigInStr = ChrToStr(CnfgInStr4Prm.DigIN44Str)
             End Select
-            DigInStr = "User Function"
+            If DigInStr.Trim = "" Then DigInStr = "User Function"
         Else
             ' For any other code, the default text for that function is used, trimmed of padding.
             DigInStr = DigINDefStr(tmpDINDataPars.InpFunc)
