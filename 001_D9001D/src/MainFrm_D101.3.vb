@@ -203,7 +203,7 @@ Partial Public Class MainFrm_D101
             For i = 0 To 15
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(i, ChckBitOnValue(BitData, i))
             Next
-            BitData = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            BitData = CnfgExtrPrm.SRegParam(19)
             For i = 0 To 7
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(i + 16, ChckBitOnValue(BitData, i))
             Next
