@@ -352,7 +352,7 @@ Partial Public Class MainFrm_D101
             DtGrdVw_Event.Columns(16).HeaderText = languageDict("EngineSpeed")
             DtGrdVw_Event.Columns(17).HeaderText = languageDict("BatteryVoltage")
             DtGrdVw_Event.Columns(18).HeaderText = languageDict("ChargeVoltage")
-            DtGrdVw_Event.Columns(HarmChnIxMax).HeaderText = languageDict("EngineHours")
+            DtGrdVw_Event.Columns(19).HeaderText = languageDict("EngineHours")
             DtGrdVw_Event.Columns(20).HeaderText = languageDict("AirFilterDiff.Pressure")
             DtGrdVw_Event.Columns(21).HeaderText = languageDict("AmbientAirTemperature")
             DtGrdVw_Event.Columns(22).HeaderText = languageDict("ExhaustGasTemperature")
