@@ -437,14 +437,21 @@ Partial Public Class MainFrm_D101
                                         End If
 
                                     Else
-                                        ' FailCnt is never reset per page, so six failed status
-                                        ' checks spread over all pages end the whole upload.
+                                        ' FailCnt is never reset per page, so six failed writes or
+                                        ' status checks spread over all pages end the whole upload.
                                         FailCnt = FailCnt + 1
 
                                         If (FailCnt > 5) Then
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & FailCnt.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit Do
                                         End If
+                                    End If
+                                Else
+                                    FailCnt = FailCnt + 1
+
+                                    If (FailCnt > 5) Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & FailCnt.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit Do
                                     End If
                                 End If
 
@@ -463,7 +470,20 @@ Partial Public Class MainFrm_D101
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit Do
+                            Case Else
+                                FailCnt = FailCnt + 1
+                                If (FailCnt > 5) Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & FailCnt.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit Do
+                                End If
                         End Select
+                    Else
+                        FailCnt = FailCnt + 1
+
+                        If (FailCnt > 5) Then
+                            TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & FailCnt.ToString & " " & languageDict("LngEditorMsg6")
+                            Exit Do
+                        End If
                     End If
                 Loop
 
@@ -552,11 +572,11 @@ Partial Public Class MainFrm_D101
         Dim VarIndx As Integer
         Dim CRCSum As UInt32
         Dim bf As BinaryWriter
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
 
         Try
 
-            fs = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             bf = New BinaryWriter(fs)
 
             VarSum = 0
@@ -585,6 +605,12 @@ Partial Public Class MainFrm_D101
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             Return False
 
         End Try

@@ -457,7 +457,7 @@ Partial Public Class MainFrm_D470
     Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
 
         Try
-            Dim fs As FileStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim w As BinaryWriter = New BinaryWriter(fs)
             Dim crccheck, ix, ix1 As Integer
 

@@ -465,7 +465,7 @@ exitLoop:
         Try
             ' BinaryWriter writes each UInt16 and the final UInt32 little-endian, the order
             ' BinaryReader expects on load.
-            fstream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fstream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             BnryWrtr = New BinaryWriter(fstream)
 
             CmpltCS = 0

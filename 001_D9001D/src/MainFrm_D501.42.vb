@@ -515,7 +515,7 @@ Partial Public Class MainFrm_D501
   Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
     Try
-      Dim strm As FileStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+      Dim strm As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
       Dim w As BinaryWriter = New BinaryWriter(strm)
       Dim sum As Integer = 0
 

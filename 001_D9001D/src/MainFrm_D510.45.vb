@@ -2190,7 +2190,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
         ' entries must go out as 2-byte values for the two to agree.
         Try
 
-            Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim bw As New BinaryWriter(fs)
             ' The sum of 16387 words is at most 16387 * 65535 = 1,073,922,045, which fits in an
             ' Integer; the And &HFFFFFFFF mask leaves the value unchanged.

@@ -456,7 +456,7 @@ Partial Public Class MainFrm_D545
 #Region "Read and Write Lng from and to devices/files"
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Try
-            Dim fstream As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fstream As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim fswriter As New BinaryWriter(fstream)
             ' The sum of 16387 words cannot exceed 16387 * 65535 = 1,073,922,045, which fits in
             ' Integer, so the sum never overflows.

@@ -431,7 +431,7 @@ Partial Public Class MainFrm_D710
             Dim binWriter As BinaryWriter
             Dim fs As FileStream
 
-            fs = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)     'Open File
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)     'Open File
             binWriter = New BinaryWriter(fs)                               'Written file
 
             ' BinaryWriter writes each word little-endian. LanguagesLoadToLang reads back the same

@@ -549,7 +549,7 @@ Partial Public Class MainFrm_GB500
             Dim binWriter As BinaryWriter
             Dim checkSum As Integer
 
-            fstream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fstream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             binWriter = New BinaryWriter(fstream)
 
             ' The checksum is the plain sum of all 16387 words. At most 16387 × 65535 =

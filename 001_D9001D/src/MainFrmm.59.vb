@@ -485,7 +485,7 @@ Partial Public Class MainFrmm
         Dim DatBuf As Integer
         Try
 
-            FiSt = New IO.FileStream(filename, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            FiSt = New IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Writer = New IO.BinaryWriter(FiSt)
 
             Chcksm = 0
