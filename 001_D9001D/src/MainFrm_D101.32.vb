@@ -246,8 +246,9 @@ Partial Public Class MainFrm_D101
 
                 Dim xd As New Xml.XmlDocument
                 'open the data file for reading
-                Dim fs As New IO.FileStream(.FileName, IO.FileMode.Open, IO.FileAccess.Read)
-                xd.Load(fs)
+                Using fs As New IO.FileStream(.FileName, IO.FileMode.Open, IO.FileAccess.Read)
+                    xd.Load(fs)
+                End Using
 
                 Dim xlFeat As Xml.XmlNodeList = xd.GetElementsByTagName("Feature")      'Search for all the Feature nodes.
 
