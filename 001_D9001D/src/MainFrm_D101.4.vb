@@ -82,7 +82,7 @@ Partial Public Class MainFrm_D101
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, regValueDecimal)
             regValueDecimal = CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, regValueDecimal)
-            regValueDecimal = CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+            regValueDecimal = CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, regValueDecimal)
             regValueDecimal = CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, regValueDecimal)
