@@ -424,7 +424,7 @@ Partial Public Class MainFrm_D101
                     bitTmp = bitTmp And BCLR(ixBit)
                 End If
             Next
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = bitTmp
+            CnfgExtrPrm.SRegParam(19) = bitTmp
             bitTmp = 0
             For ixBit = 0 To 15
                 If ChckdLBx_Cnfg_WklySch_Wed.GetItemChecked(ixBit) = True Then
