@@ -101,12 +101,12 @@ Partial Class MainFrm_D101
             ' 	GPRS ACCESS POINT NAME (APN)
             ' ==================================================================
             ChrBuf = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)   ' Load Up APN Text
+            ReDim Preserve ChrBuf(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             Dim TempStr(CnfgCommPrm.APNName.Length - 1) As Byte
             Dim n As Integer
 
-            ' These loops index ChrBuf directly. It must hold at least APNName.Length +
-            ' APNNameExtn.Length bytes, or the index exception ends the method before any field
-            ' below is copied.
+            ' These loops index ChrBuf directly, so it is padded above to APNName.Length +
+            ' APNNameExtn.Length bytes.
             For n = 0 To CnfgCommPrm.APNName.Length - 1    ' Get The First Part
                 TempStr(n) = ChrBuf(n)
             Next
@@ -135,6 +135,7 @@ Partial Class MainFrm_D101
             CnfgCommPrm.APNPassword = ChrBuf
 
             'DNS Address - page has no controls.
+            ChrBuf = CnfgInStr4Prm.DNSIpConfAddress
             ReDim Preserve ChrBuf(CnfgInStr4Prm.DNSIpConfAddress.Length - 1)
             CnfgInStr4Prm.DNSIpConfAddress = ChrBuf
 

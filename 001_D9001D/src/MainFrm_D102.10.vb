@@ -179,6 +179,7 @@ Partial Public Class MainFrm_D102
             ReDim Preserve XferStr(0 To CnfgCommPrm.APNPassword.Length - 1)
             CnfgCommPrm.APNPassword = XferStr
 
+            XferStr = CnfgInStr4Prm.DNSIpConfAddress
             ReDim Preserve XferStr(0 To CnfgInStr4Prm.DNSIpConfAddress.Length - 1)
             CnfgInStr4Prm.DNSIpConfAddress = XferStr
 

@@ -92,6 +92,7 @@ Partial Public Class MainFrm_D300MK2
             ReDim Preserve AsciiArray(CnfgCommPrm.SMSServCenterNo.Length - 1) : CnfgCommPrm.SMSServCenterNo = AsciiArray
 
             AsciiArray = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve AsciiArray(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             ReDim TempArray(CnfgCommPrm.APNName.Length - 1)
             For ChrIndx = 0 To CnfgCommPrm.APNName.Length - 1 Step 1
                 TempArray(ChrIndx) = AsciiArray(ChrIndx)
@@ -103,8 +104,8 @@ Partial Public Class MainFrm_D300MK2
             For ChrIndx = 0 To CnfgIOPrm.APNNameExtn.Length - 1 Step 1
                 ' The APN text is split across two records: bytes 0 to APNName.Length - 1 go to
                 ' CnfgCommPrm.APNName, and the bytes after them go to CnfgIOPrm.APNNameExtn. Both
-                ' loops index AsciiArray directly without resizing it first, so the text must
-                ' supply at least APNName.Length + APNNameExtn.Length bytes.
+                ' loops index AsciiArray directly, so it is padded above to APNName.Length +
+                ' APNNameExtn.Length bytes.
                 TempArray(ChrIndx) = AsciiArray(CnfgCommPrm.APNName.Length + ChrIndx)
             Next
             ReDim Preserve TempArray(CnfgIOPrm.APNNameExtn.Length - 1)

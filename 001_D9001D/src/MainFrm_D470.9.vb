@@ -133,14 +133,13 @@ Partial Public Class MainFrm_D470
 
             'Setting APN Name string:
             AscArr0 = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve AscArr0(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             ' The APN name is split across two fields in two tables. The first APNName.Length
             ' bytes go to CnfgCommPrm.APNName, and the next APNNameExtn.Length bytes go to
             ' CnfgIOPrm.APNNameExtn.
             ReDim AscArr1(CnfgCommPrm.APNName.Length - 1)
             For k = 0 To CnfgCommPrm.APNName.Length - 1 Step 1
-                ' AscArr0 is not padded before these loops, so the text must be at least as long
-                ' as both fields together. A shorter text raises an exception, and every field
-                ' from here on is left unchanged.
+                ' AscArr0 is padded above to the length of both fields together.
                 AscArr1(k) = AscArr0(k)
             Next
             ReDim Preserve AscArr1(CnfgCommPrm.APNName.Length - 1)

@@ -171,11 +171,11 @@ Partial Public Class MainFrm_D500
 
                 '+++Comm: APN name
                 TmpPhnNumTxtArr = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+                ReDim Preserve TmpPhnNumTxtArr(0 To (CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1))
                 ' The APN name is split across two blocks. The first APNName.Length bytes go to
                 ' CnfgCommPrm.APNName, and the next APNNameExtn.Length bytes go to
                 ' CnfgIOPrm.APNNameExtn. With a 20-byte APNName, byte 20 of the text becomes byte
-                ' 0 of the extension. StrToChr must return at least the two lengths added
-                ' together, or the index fails and the method stops here.
+                ' 0 of the extension.
                 TmpPhnNumTxtArr1 = New Byte(0 To (CnfgCommPrm.APNName.Length - 1)) {}
                 For Idx1 = 0 To (CnfgCommPrm.APNName.Length - 1)
                     TmpPhnNumTxtArr1(Idx1) = TmpPhnNumTxtArr(Idx1)

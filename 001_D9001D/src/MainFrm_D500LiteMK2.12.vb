@@ -148,6 +148,7 @@ Partial Public Class MainFrm_D500LiteMK2
             ' CnfgCommPrm.APNName and the next APNNameExtn.Length bytes go to
             ' CnfgIOPrm.APNNameExtn.
             lTempEAddr = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve lTempEAddr(0 To CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
 
             ReDim lTempESADx(0 To CnfgCommPrm.APNName.Length - 1)
             For lTempIDx = 0 To CnfgCommPrm.APNName.Length - 1

@@ -128,10 +128,10 @@ Partial Public Class MainFrm_D500MK2
 
             Dim I As Integer
             ' One APN string is split over two records. The first APNName.Length bytes go to
-            ' CnfgCommPrm and the following bytes go to CnfgIOPrm.APNNameExtn. The text must
-            ' supply at least both lengths combined, since the loops read ByteArry directly and do
-            ' not pad it.
+            ' CnfgCommPrm and the following bytes go to CnfgIOPrm.APNNameExtn. The loops read
+            ' ByteArry directly, so it is padded to both lengths combined.
             ByteArry = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve ByteArry(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             ReDim ByteArry2(CnfgCommPrm.APNName.Length - 1)
 
             For I = 0 To CnfgCommPrm.APNName.Length - 1

@@ -133,8 +133,9 @@ Partial Public Class MainFrm_D510
             ' APNNameExtn.
             Chrz = StrToChr(CStr(MskdTxtBx_Cnfg_ApnNm.Text))
 
-            ' Chrz must hold at least APNName.Length + APNNameExtn.Length bytes, because both
-            ' copies below index it directly.
+            ' Both copies below index Chrz directly, so it is padded to APNName.Length +
+            ' APNNameExtn.Length bytes.
+            ReDim Preserve Chrz(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             Chrz1 = New Byte((CnfgCommPrm.APNName.Length) - 1) {}
             For IdxV = 0 To CnfgCommPrm.APNName.Length - 1
                 Chrz1(IdxV) = Chrz(IdxV)

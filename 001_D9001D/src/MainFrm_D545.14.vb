@@ -137,9 +137,9 @@ Partial Public Class MainFrm_D545
 
             ' The APN text is split across two fields: the first APNName.Length bytes go to
             ' APNName, and the next APNNameExtn.Length bytes go to CnfgIOPrm.APNNameExtn. The text
-            ' must produce at least the sum of both lengths. If it does not, indexing throws and
-            ' all later fields are left unchanged.
+            ' is padded to the sum of both lengths.
             TempStrArray = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve TempStrArray(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             ReDim TempPhnArray(CnfgCommPrm.APNName.Length - 1)
             For k As Int32 = 0 To (CnfgCommPrm.APNName.Length - 1)
                 TempPhnArray(k) = TempStrArray(k)

@@ -139,6 +139,7 @@ Partial Public Class MainFrm_D700MK2
 
             ' Hasil convert ke bentuk stream of ASCII Code
             tmpMsgWebServerByte = StrToChr((MskdTxtBx_Cnfg_ApnNm.Text))
+            ReDim Preserve tmpMsgWebServerByte(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
 
             ' The APN name is split across two structures: the first APNName.Length bytes go into
             ' CommPrm and the following bytes into IOPrm.APNNameExtn. The loop overwrites every
@@ -153,8 +154,8 @@ Partial Public Class MainFrm_D700MK2
             ReDim Preserve CharConfig(CnfgIOPrm.APNNameExtn.Length - 1)
             For JJ = 0 To (CnfgIOPrm.APNNameExtn.Length - 1)
                 ' Reads up to index APNName.Length + APNNameExtn.Length - 1. With a 20-byte
-                ' APNName, text byte 25 lands in APNNameExtn(5). If the converted text is shorter
-                ' than both fields together, this throws and the rest of the page is not stored.
+                ' APNName, text byte 25 lands in APNNameExtn(5). The converted text is padded
+                ' above to both fields together.
                 CharConfig(JJ) = tmpMsgWebServerByte(CnfgCommPrm.APNName.Length + JJ)
             Next
             ReDim Preserve CharConfig(CnfgIOPrm.APNNameExtn.Length - 1)

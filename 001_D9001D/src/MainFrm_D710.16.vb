@@ -146,6 +146,7 @@ Partial Public Class MainFrm_D710
             CnfgCommPrm.SMSServCenterNo = U8Ds
 
             U8Ds = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)      ' APN Access Pt Name 
+            ReDim Preserve U8Ds(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
 
             ' The first APNName.Length bytes of the APN text fill the main field; the rest goes to
             ' the extension below.
@@ -158,8 +159,7 @@ Partial Public Class MainFrm_D710
 
             ' The APN text continues into the extension field of a different record. Bytes from
             ' offset APNName.Length onward go here, so with a 30-byte APNName the text's byte 30
-            ' becomes byte 0 of APNNameExtn. StrToChr must return at least both lengths combined,
-            ' or this loop throws and the Catch drops every later field.
+            ' becomes byte 0 of APNNameExtn. U8Ds is padded above to both lengths combined.
             ReDim U8Dots(CnfgIOPrm.APNNameExtn.Length - 1)
             For kk = 0 To CnfgIOPrm.APNNameExtn.Length - 1
                 U8Dots(kk) = U8Ds(CnfgCommPrm.APNName.Length + kk)

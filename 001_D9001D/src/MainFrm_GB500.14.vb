@@ -128,12 +128,12 @@ Partial Public Class MainFrm_GB500
             ' The APN text does not fit in one field. It is split across APNName in the comm block
             ' and APNNameExtn in the IO block.
             ArrayBytes = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve ArrayBytes(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
 
             ' SPLIT THE APN NAME
             tmpArr = New Byte(CnfgCommPrm.APNName.Length - 1) {}
-            ' The first APNName.Length bytes go to APNName. ArrayBytes must hold at least
-            ' APNName.Length plus APNNameExtn.Length bytes. If it holds fewer, the index throws
-            ' here or at the next loop, and the method stops.
+            ' The first APNName.Length bytes go to APNName. ArrayBytes is padded above to
+            ' APNName.Length plus APNNameExtn.Length bytes.
             For i = 0 To CnfgCommPrm.APNName.Length - 1
                 tmpArr(i) = ArrayBytes(i)
             Next
