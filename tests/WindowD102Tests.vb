@@ -43,6 +43,18 @@ Public Class WindowD102Tests
     End Sub
 
     <Fact>
+    Public Sub WriteToDevice_StoresASouthernLatitude()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NmUpDown_Latitude.Value = -12.5D
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&HFF41US, Register(130))      ' -12.5 is stored as 2^32 - 12500001, high word first
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D102Test_" & Guid.NewGuid().ToString("N") & ".prm")
         Dim port As Integer

@@ -61,7 +61,7 @@ Partial Public Class MainFrm_D102
                 ' Coordinates are stored as degrees times 1,000,000, which keeps six decimal
                 ' places. For example, 51.123456 becomes 51123456. A negative value goes through
                 ' Int32 and has 1 subtracted, so -12.5 becomes -12500001.
-                OutVar = -1 + CType(InpLcx * 1000000, Int32)
+                OutVar = CUInt((-1L + CType(InpLcx * 1000000, Int32)) And &HFFFFFFFFL)
             Else
                 ' The Decimal is rounded when converted to UInt32. The product is exact, so only
                 ' digits past the sixth decimal place are lost.
@@ -72,7 +72,7 @@ Partial Public Class MainFrm_D102
             'DRegister Reg: 1:
             InpLcx = NmUpDown_Longitude.Value
             If InpLcx < 0 Then
-                OutVar = -1 + CType(InpLcx * 1000000, Int32)
+                OutVar = CUInt((-1L + CType(InpLcx * 1000000, Int32)) And &HFFFFFFFFL)
             Else
                 OutVar = InpLcx * 1000000
             End If
@@ -146,15 +146,16 @@ Partial Public Class MainFrm_D102
 
             'Show Text Box on Configuration page update:
             XferStr = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
+            ReDim Preserve XferStr(0 To CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             ' The APN text is split across two fields. The first APNName.Length bytes go to
             ' CnfgCommPrm.APNName and the following APNNameExtn.Length bytes go to
             ' CnfgIOPrm.APNNameExtn. With a 20-byte APNName, byte 20 of the text becomes byte 0 of
             ' the extension.
             ModXferStr = New Byte((CnfgCommPrm.APNName.Length) - 1) {}
             For ByteIdx = 0 To CnfgCommPrm.APNName.Length - 1
-                ' Unlike the ReDim pattern, these loops index XferStr directly. XferStr must hold
-                ' at least APNName.Length plus APNNameExtn.Length bytes. A shorter array throws
-                ' here, and the Catch ends the method.
+                ' Unlike the ReDim pattern, these loops index XferStr directly. XferStr is sized
+                ' above to APNName.Length plus APNNameExtn.Length bytes, so every index used
+                ' here is in range.
                 ModXferStr(ByteIdx) = XferStr(ByteIdx)
             Next ByteIdx
             ReDim Preserve ModXferStr(0 To CnfgCommPrm.APNName.Length - 1)
@@ -487,10 +488,8 @@ Partial Public Class MainFrm_D102
             Next InLoopVar
 
         Catch ex As Exception
-            ' The message box never runs, so an exception returns without any notice.
-            If False Then
-                MsgBox("GetPageSnd1Config() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            ' The message box reports an exception to the user before returning.
+            MsgBox("GetPageSnd1Config() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 

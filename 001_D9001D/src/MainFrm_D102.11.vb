@@ -107,7 +107,7 @@ Partial Public Class MainFrm_D102
             '-----------------------------------------------------------------
 
         Catch ex As Exception
-            If (False) Then MsgBox("GetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("GetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -198,7 +198,7 @@ Partial Public Class MainFrm_D102
             Next
 
         Catch ex As Exception
-            If (False) Then MsgBox("GetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("GetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
