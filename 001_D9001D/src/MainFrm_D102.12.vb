@@ -12,10 +12,11 @@ Partial Public Class MainFrm_D102
 
         Dim flag As Boolean = False
 
+        Dim fs As FileStream = Nothing
         Try
             ' File layout is three UInt16 header words, then the data words, then one UInt32
             ' checksum.
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim r As New BinaryReader(fs)
             Dim Chck32BitSum As Integer = 0
             Dim Chck16BitVal As UInt16 = 0
@@ -64,6 +65,7 @@ Partial Public Class MainFrm_D102
 
         Catch ex As Exception
 
+            If fs IsNot Nothing Then fs.Close()
             MsgBox(languageDict("ParametersLoadFromFile") & ControlChars.NewLine & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             Return False
