@@ -127,7 +127,7 @@ Partial Public Class MainFrm_D102
                     If (PckVal > UsbMaxDataSize) Then
                         ' CByte throws OverflowException when the quotient is above 255.
                         PrgrsBrSetVal = (CByte(PckVal \ UsbMaxDataSize) * Cfc)
-                        If ((PckVal Mod UsbMaxDataSize) > 0) Then : PrgrsBrSetVal = (CByte(BlckCnt + 1) * Cfc)
+                        If ((PckVal Mod UsbMaxDataSize) > 0) Then : PrgrsBrSetVal = (CByte((PckVal \ UsbMaxDataSize) + 1) * Cfc)
                         End If
                     End If
             End Select
