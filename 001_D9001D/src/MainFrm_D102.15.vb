@@ -113,6 +113,8 @@ Partial Public Class MainFrm_D102
                 TlStrp_ReadState.Text = languageDict("ReadPackageFail")
             End If
         Catch ex As Exception
+            TlStrp_ReadState.Text = languageDict("ReadPackageFail")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             AllConfgTbPgEnbDis(True)
         End Try
         ' Read-from-device and read-from-file are always re-enabled. Write-to-device and
@@ -181,18 +183,19 @@ Partial Public Class MainFrm_D102
                 End If
             End With
             SetWrRegBufChckSum(False)
-
-            ' These restores sit inside the Try, so they run only when no earlier step throws.
-            ' After an exception the buttons stay disabled.
-            Btn_WrToDev.Enabled = Btn_WrToDevSts
-            Btn_RdFrmDev.Enabled = Btn_RdFrmDevSts
-            Btn_RdFrmFile.Enabled = Btn_RdFrmFileSts
-            Btn_WrToFile.Enabled = Btn_WrToFileSts
-            Btn_Scd_Evnt_Read.Enabled = Btn_Scd_Evnt_ReadSts
-            Btn_Scd_Evnt_Write.Enabled = Btn_Scd_Evnt_WriteSts
-            BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("ParametersSaveToFile"))
+            SetWrRegBufChckSum(False)
         End Try
+
+        ' These restores sit after the Try, so they also run when a step throws.
+        Btn_WrToDev.Enabled = Btn_WrToDevSts
+        Btn_RdFrmDev.Enabled = Btn_RdFrmDevSts
+        Btn_RdFrmFile.Enabled = Btn_RdFrmFileSts
+        Btn_WrToFile.Enabled = Btn_WrToFileSts
+        Btn_Scd_Evnt_Read.Enabled = Btn_Scd_Evnt_ReadSts
+        Btn_Scd_Evnt_Write.Enabled = Btn_Scd_Evnt_WriteSts
+        BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
     End Sub
 
     Private Sub WriteToDevice()
@@ -234,14 +237,22 @@ Partial Public Class MainFrm_D102
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ReturnByte = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, &H40, &H20, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    If ReturnByte = 1 Then
+                                        TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    Else
+                                        TlStrp_ReadState.Text = languageDict("Pleasechecktheconnection!")
+                                    End If
                                 Else
                                     MBVariable.SetMBVars(&H80, &H40, &H1E)
                                     SetPrgrssBrVal(True, &H40, &H1E, 1, 1)
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     ReturnByte = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, &H40, &H20, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    If ReturnByte = 1 Then
+                                        TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    Else
+                                        TlStrp_ReadState.Text = languageDict("Pleasechecktheconnection!")
+                                    End If
                                 End If
                             Else
                                 MsgBox(languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
@@ -257,6 +268,7 @@ Partial Public Class MainFrm_D102
                 TlStrpLbl1_DataSts.Text = languageDict("Pleasechecktheconnection!")
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             AllConfgTbPgEnbDis(True)
         End Try
         AllConfgTbPgEnbDis(True)
