@@ -118,7 +118,7 @@ Partial Public Class MainFrm_D102
     ''' </summary>
     Private Sub SetPageSnd1Config()
 
-        ' Any exception ends the method at that step with nothing reported. Controls already set
+        ' Any exception ends the method at that step and its message is shown. Controls already set
         ' keep their new values, and the rest keep what they showed before.
         Try
             Dim SndIx As Integer
@@ -303,7 +303,7 @@ Partial Public Class MainFrm_D102
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Sender 1")
         End Try
 
     End Sub
@@ -473,7 +473,7 @@ Partial Public Class MainFrm_D102
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Sender 2")
         End Try
 
     End Sub
@@ -644,7 +644,7 @@ Partial Public Class MainFrm_D102
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Sender 3")
         End Try
 
     End Sub
