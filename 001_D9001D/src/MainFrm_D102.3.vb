@@ -724,29 +724,28 @@ Partial Public Class MainFrm_D102
         Dim tmpoval As Double
 
         Try
+            ' val is a raw integer scaled by 10^DecimalPlaces, so 235 shows as 23.5 at one
+            ' decimal place. The range test below compares the scaled value, after the
+            ' division. DecimalPlaces above 2 leaves Value unchanged.
+            Select Case numUpDown.DecimalPlaces
+                Case 0
+                    tmpoval = val
+                Case 1
+                    tmpoval = val / 10
+                Case 2
+                    tmpoval = val / 100
+                Case Else
+                    Exit Sub
+            End Select
             'first check if value is > than Max or < than min, if yes then update value
-            If val > numUpDown.Maximum Then
+            If tmpoval > numUpDown.Maximum Then
                 tmpoval = numUpDown.Maximum
             Else
-
-
-                If val < numUpDown.Minimum Then
+                If tmpoval < numUpDown.Minimum Then
                     tmpoval = numUpDown.Minimum
-                Else
-                    tmpoval = val
-                    ' val is a raw integer scaled by 10^DecimalPlaces, so 235 shows as 23.5 at one
-                    ' decimal place. The range test above compares the raw val, before the
-                    ' division. DecimalPlaces above 2 leaves Value unchanged.
-                    Select Case numUpDown.DecimalPlaces
-                        Case 0
-                            numUpDown.Value = CType(tmpoval, Decimal)
-                        Case 1
-                            numUpDown.Value = CType(tmpoval / 10, Decimal)
-                        Case 2
-                            numUpDown.Value = CType(tmpoval / 100, Decimal)
-                    End Select
                 End If
             End If
+            numUpDown.Value = CType(tmpoval, Decimal)
 
         Catch e As Exception
             If False Then MsgBox("SetNumUpDwnValue() : ---> " & e.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
