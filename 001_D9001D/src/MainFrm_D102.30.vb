@@ -115,7 +115,7 @@ Partial Public Class MainFrm_D102
         Dim b As Integer
         Dim TmpStr As String
         Dim Delimm As String
-        Dim fs2 As StreamWriter
+        Dim fs2 As StreamWriter = Nothing
 
         Dim Header1Str As String
         Dim RowLnStr As String
@@ -131,9 +131,8 @@ Partial Public Class MainFrm_D102
             RowStr = ""
             RowLnStr = ""
             Delimm = ";"
-            ' Opened in append mode. Choosing an existing file adds a new block after its contents
-            ' instead of replacing them.
-            fs2 = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Opened in overwrite mode. Choosing an existing file replaces its contents.
+            fs2 = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             ' Every field is quoted and followed by ";", including the last one on a line.
             Header1Str = """" & "Device Type : " & """" & Delimm & """" & DeviceTypNm(DeviceType) & """" & Delimm
             fs2.WriteLine(Header1Str)
@@ -156,10 +155,10 @@ Partial Public Class MainFrm_D102
 
                 RowStr = ""
                 For c1 = 0 To CInt(Dgv.Columns.Count - 1)
-                    ' A cell that fails, such as one whose Value is Nothing, shows a message and
-                    ' is left out, so that row has one field fewer.
+                    ' A Value of Nothing is written as an empty field. Any other failing cell shows
+                    ' a message and is written as an empty field.
                     Try
-                        Header1Str = CStr(Dgv.Rows(c).Cells(c1).Value.ToString)
+                        Header1Str = Convert.ToString(Dgv.Rows(c).Cells(c1).Value)
                         x = Header1Str
                         Do While (x.Contains(ControlChars.CrLf))
                             b = InStr(x, ControlChars.CrLf)
@@ -170,6 +169,7 @@ Partial Public Class MainFrm_D102
                         Loop
                         RowStr = RowStr & """" & String.Format("{0}", x) & """" & Delimm
                     Catch ex As Exception
+                        RowStr = RowStr & """" & """" & Delimm
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                     End Try
                 Next
@@ -185,13 +185,16 @@ Partial Public Class MainFrm_D102
             Next
             fs2.Close()
         Catch ex As Exception
+            If (fs2 IsNot Nothing) Then
+                fs2.Close()
+            End If
             Dim bAllErr As Boolean
-            bAllErr = False
+            bAllErr = True
             If (bAllErr = True) Then
                 MessageBox.Show("MainFrm_D100/EventListSaveToCSV()" & ControlChars.CrLf &
                                 ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End If
-            ' Failures return False with no message, so the caller shows nothing either.
+            ' Failures show a message and return False.
             Return (False)
         End Try
         Return (True)
@@ -201,7 +204,7 @@ Partial Public Class MainFrm_D102
         Dim i As Integer
         Dim b As Integer
         Dim TmpStr As String
-        Dim fs2 As StreamWriter
+        Dim fs2 As StreamWriter = Nothing
 
         Dim Header1Str As String
         Dim Header2Str As String
@@ -219,8 +222,8 @@ Partial Public Class MainFrm_D102
             RowLnStr = ""
             RowStr = ""
             TmpStr = ""
-            ' Also append mode, as in the CSV writer.
-            fs2 = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Opened in overwrite mode, as in the CSV writer.
+            fs2 = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             ' Labels are right-aligned in 20 characters and values left-aligned in 25.
             Header1Str = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
             fs2.WriteLine(Header1Str)
@@ -257,9 +260,10 @@ Partial Public Class MainFrm_D102
 
                 RowStr = ""
                 For c1 = 0 To CInt(Dgv.Columns.Count - 1)
-                    ' There is no per-cell handler here. One failing cell, such as a Value of
-                    ' Nothing, ends the whole save with a message and returns False.
-                    Header1Str = CStr(Dgv.Rows(c).Cells(c1).Value.ToString)
+                    ' There is no per-cell handler here. A Value of Nothing is written as an empty
+                    ' field; any other failing cell ends the whole save with a message and returns
+                    ' False.
+                    Header1Str = Convert.ToString(Dgv.Rows(c).Cells(c1).Value)
                     x = Header1Str
                     StrF = Dgv.Columns(c1).Name
                     Do While (x.Contains(ControlChars.CrLf))
@@ -285,6 +289,9 @@ Partial Public Class MainFrm_D102
             Next
             fs2.Close()
         Catch ex As Exception
+            If (fs2 IsNot Nothing) Then
+                fs2.Close()
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return (False)
         End Try
@@ -596,7 +603,8 @@ Partial Public Class MainFrm_D102
             Return (1)
 
         Catch ex As Exception
-            OpResult = False
+            Btn_Scd_Evnt_Read.Enabled = True
+            OpResult = True
             If (OpResult = True) Then
                 MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If

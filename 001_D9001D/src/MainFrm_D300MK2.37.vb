@@ -192,9 +192,8 @@ Partial Public Class MainFrm_D300MK2
             InputSubLine = ""
             Comma = ";"
 
-            ' Append is True, so choosing an existing file adds to its end instead of replacing
-            ' it.
-            MyWriter = New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Append is False, so choosing an existing file replaces it.
+            MyWriter = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Fields are separated by semicolons and each one is wrapped in double quotes,
             ' including the four metadata lines.
@@ -285,8 +284,8 @@ Partial Public Class MainFrm_D300MK2
             RowLine = ""
             DataLine = ""
 
-            ' The file is appended to, as in the CSV export.
-            MyWriter = New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The file is overwritten, as in the CSV export.
+            MyWriter = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' The label is right-aligned in 20 characters and the value is left-aligned in 25.
             InputLine = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))

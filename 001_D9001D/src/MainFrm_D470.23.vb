@@ -45,9 +45,8 @@ Partial Public Class MainFrm_D470
             Dim DelimeterSign As String = ";"
             Dim intStrInd As Integer
 
-            ' The True argument appends, so saving to an existing file adds a new block below the
-            ' old content.
-            Dim RTF_File As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The False argument overwrites, so saving to an existing file replaces its content.
+            Dim RTF_File As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             strLine = """Device Type : """ + DelimeterSign + """" + DeviceTypNm(DeviceType) + """" + DelimeterSign
             RTF_File.WriteLine(strLine)
@@ -133,7 +132,7 @@ Partial Public Class MainFrm_D470
 
             Dim intStrInd As Integer
 
-            Dim RTF_File As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            Dim RTF_File As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Labels are right-aligned in 20 characters and values are left-aligned in 25.
             strHdrLine = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))

@@ -322,9 +322,8 @@ Partial Public Class MainFrm_D500
             strfmt = ""
             sepstr = ";"
 
-            ' Opened in append mode, so choosing an existing file adds a new block after its old
-            ' content instead of replacing it.
-            objWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Opened in overwrite mode, so choosing an existing file replaces its content.
+            objWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             With Dgv
                 ' Every field is wrapped in double quotes and ends with ";", so each line carries
@@ -399,7 +398,7 @@ Partial Public Class MainFrm_D500
             headerLine = ""
             rowLine = ""
             devAddrStr = ""
-            objWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            objWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             With Dgv
                 ' The label is right-aligned in 20 characters and the value left-aligned in 25.

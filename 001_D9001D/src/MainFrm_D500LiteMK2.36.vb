@@ -187,9 +187,8 @@ Partial Public Class MainFrm_D500LiteMK2
 
             Delimiter = ";"
 
-            ' The second argument True appends to an existing file rather than replacing it.
-            ' Saving over an earlier file therefore adds a second header and list to its end.
-            StrWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument False replaces an existing file rather than appending to it.
+            StrWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             linStr = """Device Type : """ & _
                   Delimiter & """" & _
@@ -323,7 +322,7 @@ Partial Public Class MainFrm_D500LiteMK2
             EventBEDesc1 = ""
             EventBEDesc2 = ""
 
-            StrWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            StrWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             linStr = String.Format("{0,20}{1,-25}", "Device Type : ", (DeviceTypNm(DeviceType)))
             StrWriter.WriteLine(linStr)

@@ -452,8 +452,8 @@ Partial Public Class MainFrm_D500MK2
 			' including the last one on a line.
 			ListDelim = ";"
 
-			' The writer opens in append mode, so choosing an existing file adds to its end.
-			Dim objWriter As New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+			' The writer opens in overwrite mode, so choosing an existing file replaces it.
+			Dim objWriter As New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
 			LineStr = """" + "Device Type : " + """" + ListDelim + """" + DeviceTypNm(DeviceType) + """" + ListDelim
 			objWriter.WriteLine(LineStr)

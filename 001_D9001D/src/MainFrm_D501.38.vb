@@ -182,9 +182,8 @@ Partial Public Class MainFrm_D501
             S5 = ""
             S = ";"
 
-            ' The file is opened for appending, so choosing an existing file adds to it rather
-            ' than replacing it.
-            writer = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The file is opened for overwriting, so choosing an existing file replaces it.
+            writer = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Fields are separated by ";" and each is quoted; every line also ends with a
             ' separator.
@@ -276,7 +275,7 @@ Partial Public Class MainFrm_D501
             S7 = ""
             S = ""
 
-            writer = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            writer = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             ' The label is right-aligned in 20 characters and the value left-aligned in 25.
             S1 = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
             writer.WriteLine(S1)

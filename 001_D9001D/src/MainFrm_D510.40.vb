@@ -351,9 +351,8 @@ Partial Public Class MainFrm_D510
             textos = ""
             clIx = ""
 
-            ' The file is opened in append mode, so choosing an existing file adds to its end
-            ' rather than replacing it.
-            Dim objWriter As New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The file is opened in overwrite mode, so choosing an existing file replaces it.
+            Dim objWriter As New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Write device information
             texto = """Device Type : """ + d + """" + DeviceTypNm(DeviceType) + """" + d
@@ -460,8 +459,8 @@ Partial Public Class MainFrm_D510
             clIx = ""
             clNm = ""
 
-            ' Append mode, as in the CSV writer.
-            Dim objWriter As New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Overwrite mode, as in the CSV writer.
+            Dim objWriter As New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Write device information
             texto = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))

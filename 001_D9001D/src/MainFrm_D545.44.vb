@@ -633,7 +633,7 @@ Partial Public Class MainFrm_D545
 
     End Sub
     ''' <summary>
-    ''' Appends the grid to filename as semicolon-separated, quoted fields. Returns False only when
+    ''' Writes the grid to filename as semicolon-separated, quoted fields. Returns False only when
     ''' an exception escapes the per-cell handler.
     ''' </summary>
     Public Function EventListSaveToCSV(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
@@ -661,9 +661,9 @@ Partial Public Class MainFrm_D545
 
             separator = ";"
 
-            ' The second argument is True, so choosing an existing file appends to it rather than
-            ' replacing it.
-            writer = New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument is False, so choosing an existing file replaces it rather than
+            ' appending to it.
+            writer = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             '----------------------------------------------------------------------------------
             'write general device and file information

@@ -32,9 +32,8 @@ Partial Public Class MainFrm_D545
             rowline = ""
             s_msg = ""
 
-            ' The second argument appends, so saving to an existing file adds another block with
-            ' its own header instead of replacing the file.
-            Dim objWriter As New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument overwrites, so saving to an existing file replaces the file.
+            Dim objWriter As New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             '*****************************************************
             '* Send Some Head data first.

@@ -616,10 +616,9 @@ Partial Public Class MainFrm_D700MK2
             Dim Line As String = ""
             Dim Hdr As String = ""
             Dim Cntrl As String = ";"
-            ' The writer opens in append mode. Choosing an existing file adds this record after
-            ' its old content instead of replacing it. Encoding.UTF8 also writes a byte order mark
-            ' when the file starts empty.
-            Dim writer As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The writer opens in overwrite mode. Choosing an existing file replaces its old
+            ' content. Encoding.UTF8 also writes a byte order mark at the start.
+            Dim writer As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             'Schreiben von Date, Time , EvntMesg
 

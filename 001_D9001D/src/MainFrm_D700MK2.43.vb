@@ -96,9 +96,9 @@ Partial Public Class MainFrm_D700MK2
             RowLine = ""
             TblLine = ""
 
-            ' The file is opened in append mode, so saving to an existing file adds another report
-            ' after the old contents.
-            Dim sw As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The file is opened in overwrite mode, so saving to an existing file replaces the old
+            ' contents.
+            Dim sw As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             'Cihaz tipi,
             Line = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))

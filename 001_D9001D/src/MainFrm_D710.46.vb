@@ -552,9 +552,9 @@ Partial Public Class MainFrm_D710
 
             Sep = ";"
 
-            ' The second argument True opens the file for append. Choosing an existing file adds a
-            ' new block after its old content instead of replacing it.
-            objSw = New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument False opens the file for overwriting. Choosing an existing file
+            ' replaces its old content.
+            objSw = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
             'header
             FrstClmnStr = Chr(34) & "Device Type : " & Chr(34) & Sep & Chr(34) & DeviceTypNm(DeviceType) & Chr(34) & Sep
             objSw.WriteLine(FrstClmnStr)

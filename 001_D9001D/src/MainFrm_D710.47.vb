@@ -16,9 +16,9 @@ Partial Public Class MainFrm_D710
         Dim ClmInd As Integer, RowInd As Integer, CellStr As String
 
         Try
-            ' Opened in append mode, so saving to an existing file adds a new report after the old
-            ' content. UTF-8 keeps the ° signs of the temperature cells.
-            Dim wf As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Opened in overwrite mode, so saving to an existing file replaces the old content.
+            ' UTF-8 keeps the ° signs of the temperature cells.
+            Dim wf As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             FmtStr = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
             wf.WriteLine(FmtStr)
             FmtStr = String.Format("{0,20}{1,-25}", "Device Address : ", MBVariable.MBSlvAddrVar)

@@ -173,9 +173,9 @@ Partial Public Class MainFrm_GB500
             strDgvCol = ""
             strDate_Line = ""
             ColumnSeparator = ";"
-            ' The second argument is True (append), so saving over an existing file adds after its
-            ' old content rather than replacing it.
-            StreamFile = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument is False (overwrite), so saving over an existing file replaces
+            ' its old content.
+            StreamFile = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             strComn_Line = "" & Chr(34) & "Device Type : " & Chr(34) & ColumnSeparator & Chr(34) & DeviceTypNm(DeviceType) & Chr(34) & ColumnSeparator
             StreamFile.WriteLine(strComn_Line)
@@ -280,7 +280,7 @@ Partial Public Class MainFrm_GB500
             strDgvLine = ""
             strSubColLine = ""
 
-            StreamFile = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            StreamFile = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             strComn_Line = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
             StreamFile.WriteLine(strComn_Line)
 

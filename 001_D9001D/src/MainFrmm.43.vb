@@ -469,9 +469,8 @@ Partial Public Class MainFrmm
         Const MaxRowCount As Integer = 25
 
         Try
-            ' The file is opened for append, so choosing an existing file adds another block after
-            ' its content instead of replacing it.
-            Dim fileNew As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The file is opened for overwriting, so choosing an existing file replaces its content.
+            Dim fileNew As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Export Devicetype   
             EventPrint = "" & ControlChars.Quote & "Device Type : " & ControlChars.Quote & Sprtr & ControlChars.Quote & DeviceTypNm(DeviceType) & ControlChars.Quote & Sprtr

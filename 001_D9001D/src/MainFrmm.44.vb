@@ -28,9 +28,9 @@ Partial Public Class MainFrmm
             Str_Out = ""
             EmptyOutTxt = ""
 
-            ' The file is opened in append mode, so saving twice to the same name stacks two
-            ' complete reports in one file.
-            Dim EvntsLiFiss As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The file is opened in overwrite mode, so saving twice to the same name keeps only the
+            ' second report.
+            Dim EvntsLiFiss As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             'Write device info
             '------------------------

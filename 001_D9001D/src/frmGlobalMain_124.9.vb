@@ -43,15 +43,15 @@ Partial Public Class frmGlobalMain_124
 
         Try
 
-            ' The writer opens in append mode. A new file is created, but saving to an existing
-            ' file adds another header block and all rows after its current content.
+            ' The writer opens in overwrite mode. A new file is created, and saving to an existing
+            ' file replaces its current content.
             temp = ""
             temp2 = ""
             temphdr = ""
             tempstr1 = ""
 
-            'Dosya yoksa yaratılıyor, varsa sonuna ekleniyor (UTF8)
-            swr = New IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            'Dosya yoksa yaratılıyor, varsa üzerine yazılıyor (UTF8)
+            swr = New IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             'Yazılan ilk kısım - yan yana
             temp = "" + """Device Type : """ + str + """" + DevTypInfo(0).ToString("X4") + """" + str
@@ -169,8 +169,7 @@ Partial Public Class frmGlobalMain_124
 
         Try
 
-            ' Append mode as in the CSV writer, so an existing file grows rather than being
-            ' replaced.
+            ' Overwrite mode as in the CSV writer, so an existing file is replaced.
             tempstr2 = ""
             tempstr3 = ""
 
@@ -181,8 +180,8 @@ Partial Public Class frmGlobalMain_124
             temprec = ""
             temphdr = ""
 
-            'Dosya yoksa yaratılıyor, varsa sonuna ekleniyor (UTF8)
-            swr = New IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            'Dosya yoksa yaratılıyor, varsa üzerine yazılıyor (UTF8)
+            swr = New IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             'Yazılan ilk kısım - alt alta
             temp = String.Format("{0,20}{1,-25}", "Device Type : ", DevTypInfo(0).ToString("X4"))

@@ -406,9 +406,9 @@ Partial Public Class frmGlobalMain_408
             TmpStrgCellBdy2 = ""
             TmpStrg = ""
             CommaChar = ";"
-            ' The second argument True opens the file for append, so choosing an existing file
-            ' adds a new header block and rows after its old content.
-            FileWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument False overwrites, so choosing an existing file replaces its old
+            ' content.
+            FileWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Every field is wrapped in quotes and followed by the ";" separator, so each line
             ' ends with a trailing separator.

@@ -16,9 +16,9 @@ Partial Public Class frmGlobalMain_408
             Dim Fs As StreamWriter
             Dim CrLf_Handler As Integer = 0
             Dim StrLine_foCrLf As String = ""
-            ' The second argument True appends to an existing file, so exporting twice to the same
-            ' name gives two reports in one file.
-            Fs = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument False overwrites an existing file, so exporting twice to the same
+            ' name keeps only the second report.
+            Fs = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' The label is right-aligned in 20 characters and the value left-aligned in 25. The
             ' device type is written as four uppercase hex digits.

@@ -116,9 +116,9 @@ Partial Public Class frmGlobalMain_409Pro
         Try
             TmpHdrLine_01 = "" : TmpHdrLine_02 = "" : SubLine = "" : TmpLine = "" : TmpVal = ""
             NLstr = ";"
-            ' The second argument True opens the file for appending. If the chosen file already
-            ' exists, the new records go after its old contents.
-            sw = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The second argument False opens the file for overwriting. If the chosen file already
+            ' exists, the new records replace its old contents.
+            sw = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Every field is quoted and followed by ";", so every line ends with a separator. The
             ' first four lines are label/value pairs.
@@ -202,9 +202,9 @@ Partial Public Class frmGlobalMain_409Pro
 
         Try
             TmpHdrLine_01 = "" : TmpHdrLine_02 = "" : SubLine = "" : TmpLine = "" : TmpVal = ""
-            ' Opened for appending, as in the CSV export. An existing file keeps its old contents
-            ' above these records.
-            sw = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Opened for overwriting, as in the CSV export. An existing file's old contents are
+            ' replaced by these records.
+            sw = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' The label is right-aligned in 20 characters and the value left-aligned in 25. Longer
             ' text is not cut.

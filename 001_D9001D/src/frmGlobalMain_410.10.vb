@@ -542,9 +542,8 @@ Partial Public Class frmGlobalMain_410
             ' separator.
             SpltChr = ";"
 
-            ' Append mode: saving to an existing file adds a new header block and rows after its
-            ' current contents.
-            Dim outFile As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Overwrite mode: saving to an existing file replaces its current contents.
+            Dim outFile As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             Str3 = _
             """Device Type : """ & _

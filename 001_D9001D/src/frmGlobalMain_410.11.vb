@@ -29,9 +29,9 @@ Partial Public Class frmGlobalMain_410
             SubLine = ""
             ASubLine = ""
 
-            ' The file is opened for appending, so saving onto an existing file adds another
-            ' report after the old content. UTF-8 keeps non-ASCII text such as "°" intact.
-            stm = New StreamWriter(filename, True, Encoding.UTF8)
+            ' The file is opened for overwriting, so saving onto an existing file replaces the old
+            ' content. UTF-8 keeps non-ASCII text such as "°" intact.
+            stm = New StreamWriter(filename, False, Encoding.UTF8)
 
             '___________________________ STEP 1 : FILE HEADER CREATING ______________________
 

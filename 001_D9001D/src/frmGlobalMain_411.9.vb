@@ -327,9 +327,9 @@ Partial Public Class frmGlobalMain_411
             strcmnt = ""
             Delimeter = ";"
 
-            ' The writer opens in append mode, so saving onto an existing file adds a new block
-            ' after its old contents instead of replacing it.
-            myStreamWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The writer opens in overwrite mode, so saving onto an existing file replaces its old
+            ' contents.
+            myStreamWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             'create StreamWriter
             tmpline = """Device Type : """ & Delimeter & """" & DevTypInfo(0).ToString("X4") & """" & Delimeter
             myStreamWriter.WriteLine(tmpline)
@@ -423,8 +423,8 @@ Partial Public Class frmGlobalMain_411
             strcmnt = ""
             tmpstr = ""
 
-            ' Append mode here too, so an existing file grows rather than being replaced.
-            myStreamWriter = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Overwrite mode here too, so an existing file is replaced.
+            myStreamWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             'create StreamWriter
 
             tmpline = String.Format("{0,20}{1,-25}", "Device Type : ", DevTypInfo(0).ToString("X4"))

@@ -135,10 +135,10 @@ Partial Public Class frmGlobalMain_430
             Dim Spr4 As String = ""
             Dim Delimit As String = ";"
 
-            ' The file is opened for append, so saving to an existing file adds another block
-            ' below the old content.
+            ' The file is opened for overwriting, so saving to an existing file replaces the old
+            ' content.
             Dim file As New System.IO.StreamWriter(filename,
-                                        True, System.Text.Encoding.UTF8)
+                                        False, System.Text.Encoding.UTF8)
 
             ' Every field is wrapped in quotes and followed by the delimiter, including the last,
             ' so each line ends with ";".
@@ -218,7 +218,7 @@ Partial Public Class frmGlobalMain_430
             Dim Spr3 As String = ""
             Dim Spr4 As String = ""
             Dim SpcSpl As String = ""
-            Dim file As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            Dim file As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
 
             ' The label is right-aligned in 20 characters and the value left-aligned in 25. Longer

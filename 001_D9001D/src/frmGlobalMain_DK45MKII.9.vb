@@ -12,8 +12,8 @@ Partial Public Class frmGlobalMain_DK45MKII
 
     ''' <summary>
     ''' Writes the event grid as semicolon-separated text and returns True only when the whole write
-    ''' completes. The file is opened for append, so saving to an existing name adds another block
-    ''' below the old content.
+    ''' completes. The file is opened for overwriting, so saving to an existing name replaces its
+    ''' old content.
     ''' </summary>
     Public Function EventListSaveToCSV(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
 
@@ -30,8 +30,8 @@ Partial Public Class frmGlobalMain_DK45MKII
 
         Try
 
-            ' The file is written as UTF-8, and the True argument appends rather than overwrites.
-            sw = New StreamWriter(filename, True, Encoding.UTF8)
+            ' The file is written as UTF-8, and the False argument overwrites rather than appends.
+            sw = New StreamWriter(filename, False, Encoding.UTF8)
 
             'Writing headers and info texts
             valstr = "" & """Device Type : """ & sepStr & """" & MBVariable.DevTypInfo(0).ToString("X4") & """" & sepStr
@@ -109,7 +109,7 @@ Partial Public Class frmGlobalMain_DK45MKII
 
 
     ''' <summary>
-    ''' Writes the same grid as fixed-width columns and appends to the file. Column widths come from
+    ''' Writes the same grid as fixed-width columns and overwrites the file. Column widths come from
     ''' EvntWrFormatter, keyed by the column's Name, not its HeaderText.
     ''' </summary>
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
@@ -128,7 +128,7 @@ Partial Public Class frmGlobalMain_DK45MKII
 
         Try
 
-            sw = New StreamWriter(filename, True, Encoding.UTF8)
+            sw = New StreamWriter(filename, False, Encoding.UTF8)
 
             ' The labels are right-aligned in 20 characters and the values are left-aligned in 25.
             ln = String.Format("{0,20}{1,-25}", "Device Type : ", MBVariable.DevTypInfo(0).ToString("X4"))

@@ -39,9 +39,9 @@ Partial Public Class frmGlobalMain_DK70
             tmpsubline = ""
             searchtext = ""
             SepChr = ";"
-            ' The True argument opens the file for appending. Saving onto an existing file adds
-            ' another header and list after the old contents rather than replacing them.
-            swf = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The False argument opens the file for overwriting. Saving onto an existing file replaces
+            ' its old contents.
+            swf = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             '
             ' Heading Part
             '
@@ -160,7 +160,7 @@ Partial Public Class frmGlobalMain_DK70
             DataLine = ""
             tmpHeadStr = ""
             '
-            swf = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            swf = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             '
             tmpstring = String.Format("{0,20}{1,-25}", "Device Type : ", MBVariable.DevTypInfo(0).ToString("X4"))
             ' {0,20} right-aligns the label in 20 characters and {1,-25} left-aligns the value in

@@ -480,9 +480,8 @@ Partial Public Class frmGlobalMain_OG0201
             Dim deger As String = ""
             Dim deli As String = ";"
             Dim strwrt As StreamWriter
-            ' Append mode: choosing an existing file adds a new block to its end rather than
-            ' replacing it.
-            strwrt = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' Overwrite mode: choosing an existing file replaces its old contents.
+            strwrt = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Every field is quoted and followed by the delimiter, so each line ends with ';'.
             resultstr = """Device Type : """ + deli + """DPR400""" + deli
@@ -588,7 +587,7 @@ Partial Public Class frmGlobalMain_OG0201
             Dim colname As String
 
             Dim wroptr As StreamWriter
-            wroptr = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            wroptr = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Labels are right-aligned in 20 characters and values left-aligned in 25.
             resultstr = String.Format("{0,20}{1,-25}", "Device Type : ", "DPR400")
