@@ -111,6 +111,16 @@ Public Class WindowD102Tests
             End Sub)
     End Sub
 
+    ' The newest event is slot 0 (last index 1); its engine temperature byte &HF6 is -10, in 2 degree steps.
+    <Fact>
+    Public Sub Events_ShowASubZeroTemperature()
+        Run({"11169=1", "3072=2048", "3084=246"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Assert.StartsWith("-020 °C", CStr(frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_EngTemp").Value))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub Counters_AreResetAndSetOnTheDevice()
         Run({},

@@ -1371,7 +1371,7 @@ Partial Public Class MainFrm_D100
                     ' Each byte temperature counts 2 °C steps, and &H7F means no reading.
                     ' Fahrenheit uses integer math, cnt3 * 18 \ 10 + 32, so a raw 45 gives 90 °C
                     ' and 194 °F.
-                    SByt = (DqYr) And &HFF
+                    SByt = CSByte(((DqYr And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"
@@ -1402,7 +1402,7 @@ Partial Public Class MainFrm_D100
 
                     ' -----> Tmh 
                     DqYr = EvntReadBuf(WrkIdx + 13)
-                    SByt = (DqYr) And &HFF
+                    SByt = CSByte(((DqYr And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"
@@ -1447,7 +1447,7 @@ Partial Public Class MainFrm_D100
 
                     ' -----> Tma 
                     DqYr = EvntReadBuf(WrkIdx + 16)
-                    SByt = (DqYr) And &HFF
+                    SByt = CSByte(((DqYr And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"
@@ -1462,7 +1462,7 @@ Partial Public Class MainFrm_D100
 
                     ' The high byte of word 16 is ambient temperature, with the same encoding as
                     ' the canopy temperature in the low byte.
-                    SByt = (DqYr >> 8) And &HFF
+                    SByt = CSByte((((DqYr >> 8) And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"

@@ -206,13 +206,13 @@ Partial Public Class MainFrm_D102
                     DqYr = EvntReadBuf(WrkIdx + 10)
                     ' The low byte of word 10 is the power factor in hundredths, read as a signed
                     ' byte: &HA0 is -96 and shows "-0.96". Positive values are capped at
-                    ' MBPollTimeMin, and values below -100 show as -1.00. Any exception here shows
+                    ' 100, and values below -100 show as -1.00. Any exception here shows
                     ' "0.00" and decoding goes on.
                     Try
                         cnt3 = Convert.ToByte(DqYr Mod 256)
                         If (cnt3 < &H80) Then
-                            If cnt3 > MBPollTimeMin Then
-                                cnt3 = MBPollTimeMin
+                            If cnt3 > 100 Then
+                                cnt3 = 100
                             End If
                             SByt = cnt3
                         Else
@@ -266,7 +266,7 @@ Partial Public Class MainFrm_D102
                     ' Each byte temperature counts 2 °C steps, and &H7F means no reading.
                     ' Fahrenheit uses integer math, cnt3 * 18 \ 10 + 32, so a raw 45 gives 90 °C
                     ' and 194 °F.
-                    SByt = (DqYr) And &HFF
+                    SByt = CSByte(((DqYr And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"
@@ -297,7 +297,7 @@ Partial Public Class MainFrm_D102
 
                     ' -----> Tmh 
                     DqYr = EvntReadBuf(WrkIdx + 13)
-                    SByt = (DqYr) And &HFF
+                    SByt = CSByte(((DqYr And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"
@@ -342,7 +342,7 @@ Partial Public Class MainFrm_D102
 
                     ' -----> Tma 
                     DqYr = EvntReadBuf(WrkIdx + 16)
-                    SByt = (DqYr) And &HFF
+                    SByt = CSByte(((DqYr And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"
@@ -357,7 +357,7 @@ Partial Public Class MainFrm_D102
 
                     ' The high byte of word 16 is ambient temperature, with the same encoding as
                     ' the canopy temperature in the low byte.
-                    SByt = (DqYr >> 8) And &HFF
+                    SByt = CSByte((((DqYr >> 8) And &HFF) Xor &H80) - &H80)
                     If SByt = &H7F Then
                         strng = ".... °C" & vbCrLf
                         strng &= ".... °F"
