@@ -122,7 +122,7 @@ Partial Public Class MainFrm_D102
             TrVw_MainConfig.Nodes(7).Nodes(3).Text = languageDict("Wifi")
             TrVw_MainConfig.Nodes(7).Nodes(4).Text = languageDict("GSM")
             TrVw_MainConfig.Nodes(7).Nodes(5).Text = languageDict("RS485")
-            TrVw_MainConfig.Nodes(7).Nodes(5).Text = languageDict("Ethernet")
+            TrVw_MainConfig.Nodes(7).Nodes(6).Text = languageDict("Ethernet")
 
             TbPg_General.Text = languageDict("General")
             ' ToUpperInvariant uppercases with culture-independent rules, so the panel buttons
