@@ -391,8 +391,8 @@ Partial Public Class MainFrm_D102
 
                                     Else
                                         ' This counter is never reset between sectors. Five
-                                        ' not-ready results in total are tolerated over the whole
-                                        ' upload, and the sixth aborts it.
+                                        ' not-ready or failed results in total are tolerated over
+                                        ' the whole upload, and the sixth aborts it.
                                         writeTimeOut = writeTimeOut + 1
                                         If writeTimeOut > 5 Then
                                             TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg5") + " " + writeTimeOut.ToString + " " + MainControlModule.languageDict("LngEditorMsg6")
@@ -400,6 +400,12 @@ Partial Public Class MainFrm_D102
                                         End If
                                     End If
 
+                                Else
+                                    writeTimeOut = writeTimeOut + 1
+                                    If writeTimeOut > 5 Then
+                                        TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg5") + " " + writeTimeOut.ToString + " " + MainControlModule.languageDict("LngEditorMsg6")
+                                        GoTo SaveExit
+                                    End If
                                 End If
 
                             Case 2
@@ -417,8 +423,18 @@ Partial Public Class MainFrm_D102
                                 MessageBox.Show(MainControlModule.languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 GoTo SaveExit
 
+                            Case Else
+                                writeTimeOut = writeTimeOut + 1
+                                If writeTimeOut > 5 Then
+                                    TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg5") + " " + writeTimeOut.ToString + " " + MainControlModule.languageDict("LngEditorMsg6")
+                                    GoTo SaveExit
+                                End If
+
                         End Select
 
+                    Else
+                        MessageBox.Show(MainControlModule.languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                        GoTo SaveExit
                     End If
                 End While
 
@@ -509,7 +525,7 @@ SaveExit:
         Dim chkSumSign As Integer = 0
         Dim f As FileStream
         Try
-            f = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            f = New FileStream(filename, FileMode.Create, FileAccess.Write)
 
             writer = New BinaryWriter(f)
 

@@ -342,11 +342,12 @@ Partial Public Class MainFrm_D470
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     MBWriteVar = Glb_WriteMultiRegister()
                     ' A page advances only after the multi-register write, the commit register and
-                    ' the status check all succeed. Results 2, 3 and 255 end the upload at once.
-                    If MBWriteVar > 0 Then
+                    ' the status check all succeed. Results 0, 2, 3 and 255 end the upload at once.
+                    If MBWriteVar >= 0 Then
                         Select Case MBWriteVar
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
                             Case 1 ' Write Finished OK
                                 Dim AkWrRet As Short
 
@@ -369,7 +370,7 @@ Partial Public Class MainFrm_D470
                                         End If
                                     Else
                                         ' RcCnt is not reset between pages, so the limit covers
-                                        ' the whole upload. The sixth failed status check on any
+                                        ' the whole upload. The sixth failed write or status check on any
                                         ' mix of pages ends it, and TempLoad stays put so the same
                                         ' page is sent again.
                                         RcCnt = RcCnt + 1
@@ -377,6 +378,12 @@ Partial Public Class MainFrm_D470
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & RcCnt.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit While
                                         End If
+                                    End If
+                                Else
+                                    RcCnt = RcCnt + 1
+                                    If RcCnt > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & RcCnt.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
                                     End If
                                 End If
                             Case 2
@@ -391,6 +398,12 @@ Partial Public Class MainFrm_D470
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
+                            Case Else
+                                RcCnt = RcCnt + 1
+                                If RcCnt > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & RcCnt.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
                 End While

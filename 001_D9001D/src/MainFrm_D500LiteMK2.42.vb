@@ -404,9 +404,7 @@ Partial Public Class MainFrm_D500LiteMK2
                     TlStrp_ReadState.Text = languageDict("Processing") & "..." '"Processing..."
 
                     Indx = Glb_WriteMultiRegister()
-                    ' Only a nonzero result is handled; when the multi-write returns 0 the same
-                    ' page is sent again on the next pass.
-                    If Indx > 0 Then
+                    If Indx >= 0 Then
                         ErrInProc = Indx
 
                         Select Case ErrInProc
@@ -414,6 +412,7 @@ Partial Public Class MainFrm_D500LiteMK2
                             Case 0
 
                                 MessageBox.Show(languageDict("LngEditorMsg2"), MsgBxPrgTitleStr, MessageBoxButtons.OK)
+                                Exit While
 
                             Case 1
 
@@ -438,11 +437,17 @@ Partial Public Class MainFrm_D500LiteMK2
                                     Else
                                         ErrCntr = ErrCntr + 1
                                         ' ErrCntr is never reset between pages, so the sixth
-                                        ' failed check anywhere in the write ends it.
+                                        ' failed write or check anywhere in the write ends it.
                                         If (ErrCntr > 5) Then
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit While
                                         End If
+                                    End If
+                                Else
+                                    ErrCntr = ErrCntr + 1
+                                    If (ErrCntr > 5) Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
                                     End If
                                 End If
 
@@ -463,6 +468,12 @@ Partial Public Class MainFrm_D500LiteMK2
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9") '"Comm Port Not Open"
                                 MessageBox.Show(languageDict("LngEditorMsg9"), MsgBxPrgTitleStr, MessageBoxButtons.OK)
                                 Exit While
+                            Case Else
+                                ErrCntr = ErrCntr + 1
+                                If (ErrCntr > 5) Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
                 End While

@@ -328,13 +328,13 @@ Partial Public Class MainFrm_D500MK2
                     SetMBVars(&HC00, &H40, &H20)
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     status = Glb_WriteMultiRegister()
-                    ' Only a positive status is handled. Status 1 is success; 2, 3 and &HFF stop
-                    ' the upload after a message.
-                    If status > 0 Then
+                    ' Status 1 is success; 0, 2, 3 and &HFF stop the upload after a message.
+                    If status >= 0 Then
 
                         Select Case status            'Modbus com state  machine status
                             Case 0 'MB_WRNGADDR
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                GoTo exitLoop
                             Case 1 'MB_OK
                                 ' After a page's words are accepted, selctedPage + 4 is written to
                                 ' a command register, and the same number is then checked as the
@@ -355,13 +355,19 @@ Partial Public Class MainFrm_D500MK2
                                         If selctedPage = 8 Then TlStrp_ReadState.Text = languageDict("LngWrToDevOK") ' "Lng Write to device OK"
 
                                     Else
-                                        ' failCount is not reset between pages, so six flash-check
-                                        ' failures across the whole upload end it.
+                                        ' failCount is not reset between pages, so six failed writes
+                                        ' or flash checks across the whole upload end it.
                                         failCount += 1
                                         If failCount > 5 Then
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & failCount.ToString() & " " & languageDict("LngEditorMsg6")
                                             GoTo exitLoop
                                         End If
+                                    End If
+                                Else
+                                    failCount += 1
+                                    If failCount > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & failCount.ToString() & " " & languageDict("LngEditorMsg6")
+                                        GoTo exitLoop
                                     End If
                                 End If
 
@@ -381,6 +387,11 @@ Partial Public Class MainFrm_D500MK2
 
                                 GoTo exitLoop
                             Case Else
+                                failCount += 1
+                                If failCount > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & failCount.ToString() & " " & languageDict("LngEditorMsg6")
+                                    GoTo exitLoop
+                                End If
 
                         End Select
 

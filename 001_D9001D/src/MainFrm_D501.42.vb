@@ -383,12 +383,13 @@ Partial Public Class MainFrm_D501
           MBVariable.SetMBVars(3072, 64, 32)
           TlStrp_ReadState.Text = MainControlModule.languageDict("Processing") + "..."
           rslt = MBVariable.Glb_WriteMultiRegister
-          If rslt > 0 Then
-            ' 2, 3 and 255 stop the upload and leave the remaining pages unwritten. Only 1 moves
+          If rslt >= 0 Then
+            ' 0, 2, 3 and 255 stop the upload and leave the remaining pages unwritten. Only 1 moves
             ' the loop forward.
             Select Case rslt
               Case 0
                 MessageBox.Show(MainControlModule.languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                Exit While
               Case 1
                 '
                 MBVariable.MBRegisterDataVar = 4 + eventPage
@@ -405,7 +406,7 @@ Partial Public Class MainFrm_D501
                       TlStrp_ReadState.Text = MainControlModule.languageDict("LngWrToDevOK")
                     End If
                   Else
-                    ' trialIdx is never reset between pages. The sixth failed status check in the
+                    ' trialIdx is never reset between pages. The sixth failed write or status check in the
                     ' whole upload ends it, and that check need not be on the same page as the
                     ' others.
                     trialIdx += 1
@@ -413,6 +414,12 @@ Partial Public Class MainFrm_D501
                       TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg5") + " " + trialIdx.ToString + " " + MainControlModule.languageDict("LngEditorMsg6")
                       Exit While
                     End If
+                  End If
+                Else
+                  trialIdx += 1
+                  If trialIdx > 5 Then
+                    TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg5") + " " + trialIdx.ToString + " " + MainControlModule.languageDict("LngEditorMsg6")
+                    Exit While
                   End If
                 End If
               Case 2
@@ -427,6 +434,12 @@ Partial Public Class MainFrm_D501
                 TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg9")
                 MessageBox.Show(MainControlModule.languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                 Exit While
+              Case Else
+                trialIdx += 1
+                If trialIdx > 5 Then
+                  TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg5") + " " + trialIdx.ToString + " " + MainControlModule.languageDict("LngEditorMsg6")
+                  Exit While
+                End If
             End Select
           End If
         End While

@@ -2048,9 +2048,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                     TlStrp_ReadState.Text = languageDict("Processing") & "..." '"Processing..."
 
                     Indx = Glb_WriteMultiRegister()
-                    ' Only a nonzero result is handled; when the multi-write returns 0 the same
-                    ' page is sent again on the next pass.
-                    If Indx > 0 Then
+                    If Indx >= 0 Then
                         ErrInProc = Indx
 
                         Select Case ErrInProc
@@ -2058,6 +2056,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                             Case 0
 
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
 
                             Case 1
 
@@ -2082,11 +2081,17 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                                     Else
                                         ErrCntr = ErrCntr + 1
                                         ' ErrCntr is never reset between pages, so the sixth
-                                        ' failed check anywhere in the write ends it.
+                                        ' failed write or check anywhere in the write ends it.
                                         If (ErrCntr > 5) Then
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit While
                                         End If
+                                    End If
+                                Else
+                                    ErrCntr = ErrCntr + 1
+                                    If (ErrCntr > 5) Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
                                     End If
                                 End If
 
@@ -2107,6 +2112,12 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9") '"Comm Port Not Open"
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
+                            Case Else
+                                ErrCntr = ErrCntr + 1
+                                If (ErrCntr > 5) Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
                 End While

@@ -340,10 +340,11 @@ Partial Public Class MainFrm_D545
                     Call SetMBVars(&HC00, &H40, &H20)
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     ErrCode = Glb_WriteMultiRegister()
-                    If ErrCode > 0 Then
+                    If ErrCode >= 0 Then
                         Select Case ErrCode
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
                             Case 1            'Process is ok
                                 ' Block n is committed by writing 4 + n to register &H2006. Block
                                 ' 0 sends 4 and block 7 sends 11, and CheckIAP_Status is asked
@@ -364,7 +365,7 @@ Partial Public Class MainFrm_D545
                                         End If
                                     Else
                                         ' This failure count is not reset between blocks. Six
-                                        ' failed status checks across the whole transfer abort it,
+                                        ' failed writes or status checks across the whole transfer abort it,
                                         ' wherever they occurred.
                                         TotalMsgDetPosErr += 1
                                         If TotalMsgDetPosErr > 5 Then
@@ -373,6 +374,11 @@ Partial Public Class MainFrm_D545
                                         End If
                                     End If
                                 Else
+                                    TotalMsgDetPosErr += 1
+                                    If TotalMsgDetPosErr > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & TotalMsgDetPosErr.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
+                                    End If
                                 End If
                             Case 2
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg7")
@@ -388,6 +394,12 @@ Partial Public Class MainFrm_D545
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
+                            Case Else
+                                TotalMsgDetPosErr += 1
+                                If TotalMsgDetPosErr > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & TotalMsgDetPosErr.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
                 End While

@@ -307,7 +307,7 @@ Partial Public Class MainFrm_D700MK2
                 SetPrgrssBrVal(True, 64, 32, 17, 1)
                 ' i advances only when CheckIAP_Status reports the page's bit clear. Otherwise the
                 ' same 2048-word page is sent again. noResponseCount is never reset, so six failed
-                ' checks across all pages end the loop.
+                ' writes or checks across all pages end the loop.
                 While (i < 8)
                     Dim j As Integer
                     For j = 0 To 2047
@@ -324,13 +324,13 @@ Partial Public Class MainFrm_D700MK2
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     tresult = Glb_WriteMultiRegister()
 
-                    ' Only nonzero results reach the Select. Any value not listed below repeats
-                    ' the same page.
-                    If tresult > 0 Then
+                    ' Any value not listed below counts as a failure and repeats the same page.
+                    If tresult >= 0 Then
                         Dim result As Byte = tresult
                         Select Case result
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
 
                             Case 1
                                 ' Page i is paired with sector 4 + i. Page 2 writes 6 and then
@@ -355,6 +355,12 @@ Partial Public Class MainFrm_D700MK2
                                         End If
                                     End If
 
+                                Else
+                                    noResponseCount = noResponseCount + 1
+                                    If noResponseCount > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & noResponseCount.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
+                                    End If
                                 End If
                             Case 2
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg7")
@@ -370,6 +376,12 @@ Partial Public Class MainFrm_D700MK2
                                 Exit While
 
 
+                            Case Else
+                                noResponseCount = noResponseCount + 1
+                                If noResponseCount > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & noResponseCount.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
                 End While

@@ -312,10 +312,11 @@ Partial Public Class MainFrm_D710
                     SetMBVars(3072, 64, 32)              ' Begin Modbus Language String Addr = 3072
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     RetVal = Glb_WriteMultiRegister()
-                    If RetVal > 0 Then
+                    If RetVal >= 0 Then
                         Select Case RetVal
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit Do
                             Case 1
                                 ' The value 4 + PageNum written to 8198 is the same sector passed
                                 ' to CheckIAP_Status, so page 0 maps to sector 4 and page 7 to
@@ -335,7 +336,7 @@ Partial Public Class MainFrm_D710
                                         PageNum += 1
                                         If PageNum = 8 Then TlStrp_ReadState.Text = languageDict("LngWrToDevOK")
                                     Else
-                                        ' Failed checks are counted over the whole upload, not per
+                                        ' Failed writes and checks are counted over the whole upload, not per
                                         ' page, and are never reset, so the sixth failure on any
                                         ' page ends the upload.
                                         AllAtmptNum += 1
@@ -343,6 +344,12 @@ Partial Public Class MainFrm_D710
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & AllAtmptNum.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit Do
                                         End If
+                                    End If
+                                Else
+                                    AllAtmptNum += 1
+                                    If AllAtmptNum > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & AllAtmptNum.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit Do
                                     End If
                                 End If
                             Case 2
@@ -357,6 +364,12 @@ Partial Public Class MainFrm_D710
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit Do
+                            Case Else
+                                AllAtmptNum += 1
+                                If AllAtmptNum > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & AllAtmptNum.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit Do
+                                End If
                         End Select
                     End If
                 Loop

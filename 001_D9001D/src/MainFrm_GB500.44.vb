@@ -409,13 +409,11 @@ Partial Public Class MainFrm_GB500
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     tmpByte = Glb_WriteMultiRegister()
 
-                    ' A return of 0 from the multi-register write, or of 0 from the
-                    ' single-register write below, moves neither counter, so the same page is sent
-                    ' again.
-                    If tmpByte > 0 Then
+                    If tmpByte >= 0 Then
                         Select Case tmpByte
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
                             Case 1
 
                                 ' The value written is the page number plus 4, and the same value
@@ -435,8 +433,8 @@ Partial Public Class MainFrm_GB500
                                         End If
 
                                     Else
-                                        ' tmpInt32 counts failed checks across all pages and is
-                                        ' never reset per page, so the sixth failure anywhere
+                                        ' tmpInt32 counts failed writes and checks across all pages
+                                        ' and is never reset per page, so the sixth failure anywhere
                                         ' stops the whole upload.
                                         tmpInt32 += 1
                                         If tmpInt32 > 5 Then
@@ -444,6 +442,12 @@ Partial Public Class MainFrm_GB500
 
                                             Exit While
                                         End If
+                                    End If
+                                Else
+                                    tmpInt32 += 1
+                                    If tmpInt32 > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & tmpInt32.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
                                     End If
                                 End If
 
@@ -459,6 +463,12 @@ Partial Public Class MainFrm_GB500
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
+                            Case Else
+                                tmpInt32 += 1
+                                If tmpInt32 > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & tmpInt32.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
 

@@ -356,10 +356,11 @@ Partial Public Class MainFrmm
                     SetMBVars(3072, 64, 32)
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     ErrEcho = Glb_WriteMultiRegister()
-                    If ErrEcho > 0 Then
+                    If ErrEcho >= 0 Then
                         Select Case ErrEcho
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit Do
                             Case 1
                                 ' The value written to register 8198 is the page number plus 4,
                                 ' and CheckIAP_Status is asked about that same number. Both
@@ -380,12 +381,18 @@ Partial Public Class MainFrmm
                                     Else
                                         ErrCntr += 1
 
-                                        ' ErrCntr is not reset for each page, so six failed checks
+                                        ' ErrCntr is not reset for each page, so six failed writes or checks
                                         ' across the whole upload end it.
                                         If ErrCntr > 5 Then
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit Do
                                         End If
+                                    End If
+                                Else
+                                    ErrCntr += 1
+                                    If ErrCntr > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit Do
                                     End If
                                 End If
 
@@ -403,6 +410,12 @@ Partial Public Class MainFrmm
 
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit Do
+                            Case Else
+                                ErrCntr += 1
+                                If ErrCntr > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ErrCntr.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit Do
+                                End If
                         End Select
                     End If
                 Loop

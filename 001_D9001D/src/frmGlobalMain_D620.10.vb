@@ -67,10 +67,11 @@ Partial Public Class frmGlobalMain_D620
                     SetMBVars(&HC00S, 64, 32)
                     Me.TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     iTmpErr = Glb_WriteMultiRegister()
-                    If iTmpErr > 0 Then
+                    If iTmpErr >= 0 Then
                         Select Case iTmpErr
                             Case 0 ' No response from modbus
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit Do
                             Case 1 'Errorcode Below 32 or above 256
                                 'Errorcode above 32
                                 MBRegisterDataVar = 4 + iTmp
@@ -91,7 +92,7 @@ Partial Public Class frmGlobalMain_D620
                                         iTmp += 1
                                         If iTmp = 8 Then Me.TlStrp_ReadState.Text = languageDict("LngWrToDevOK")        'Writting Finished
                                     Else
-                                        ' ii counts failed status checks over the whole write and
+                                        ' ii counts failed writes and status checks over the whole write and
                                         ' is never reset when a page succeeds, so the sixth
                                         ' failure on any page stops all remaining pages.
                                         ii += 1
@@ -99,6 +100,12 @@ Partial Public Class frmGlobalMain_D620
                                             Me.TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ii.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit Do
                                         End If
+                                    End If
+                                Else
+                                    ii += 1
+                                    If ii > 5 Then
+                                        Me.TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ii.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit Do
                                     End If
                                 End If
                             Case 2 ' Modbus function error
@@ -113,6 +120,12 @@ Partial Public Class frmGlobalMain_D620
                                 Me.TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit Do
+                            Case Else
+                                ii += 1
+                                If ii > 5 Then
+                                    Me.TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & ii.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit Do
+                                End If
                         End Select
                     End If
                 Loop

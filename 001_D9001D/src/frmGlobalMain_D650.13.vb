@@ -52,11 +52,12 @@ Partial Public Class frmGlobalMain_D650
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     MBFunctionReturnResult = Glb_WriteMultiRegister()
 
-                    If MBFunctionReturnResult > 0 Then
+                    If MBFunctionReturnResult >= 0 Then
                         Select Case MBFunctionReturnResult
 
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit Do
 
                             Case 1
                                 ' After a sector's block is sent, 4 + SectorNo is written to a
@@ -80,12 +81,18 @@ Partial Public Class frmGlobalMain_D650
                                     Else
                                         ' RetTry is never reset between sectors, so the limit
                                         ' covers the whole transfer. The loop gives up on the 6th
-                                        ' failed check.
+                                        ' failed write or check.
                                         RetTry = RetTry + 1
                                         If RetTry > 5 Then
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & RetTry.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit Do
                                         End If
+                                    End If
+                                Else
+                                    RetTry = RetTry + 1
+                                    If RetTry > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & RetTry.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit Do
                                     End If
                                 End If
 
@@ -101,6 +108,12 @@ Partial Public Class frmGlobalMain_D650
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit Do
+                            Case Else
+                                RetTry = RetTry + 1
+                                If RetTry > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & RetTry.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit Do
+                                End If
                         End Select
 
                     End If
