@@ -235,7 +235,7 @@ Partial Public Class MainFrm_D102
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(ModIndex, ChckBitOnValue(BitWitmValue, ModIndex))
             Next
 
-            BitWitmValue = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            BitWitmValue = CnfgExtrPrm.SRegParam(19)
             For ModIndex As Integer = 16 To 23
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(ModIndex, ChckBitOnValue(BitWitmValue, ModIndex - 16))
             Next
