@@ -84,9 +84,9 @@ Partial Public Class MainFrm_D102
             tmpdecVal = (CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, tmpdecVal)
             'High Freq. Shutdown
-            tmpdecVal = (CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10)
-            ' This value is read at index HarmChnIxMax, not at a literal index. Changing that
-            ' constant changes which register fills this box.
+            tmpdecVal = (CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10)
+            ' This value is read at register 19, after the low frequency pair. Changing that
+            ' index changes which register fills this box.
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, tmpdecVal)
             tmpdecVal = (CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, tmpdecVal)

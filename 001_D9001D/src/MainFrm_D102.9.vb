@@ -184,7 +184,7 @@ Partial Public Class MainFrm_D102
             ' register 17 of CnfgPrgPrm, a separate table, so neither overwrites the other.
             CnfgElcPrm.SRegParam(17) = Convert.ToUInt16((NumUpDwn_Cnfg_GnLFrqWrn.Value * 10) + 1000)
             CnfgElcPrm.SRegParam(18) = Convert.ToUInt16((NumUpDwn_Cnfg_GnLFrqShd.Value * 10) + 1000)
-            CnfgElcPrm.SRegParam(HarmChnIxMax) = Convert.ToUInt16((NumUpDwn_Cnfg_GnHFrqWrn.Value * 10) + 1000)
+            CnfgElcPrm.SRegParam(19) = Convert.ToUInt16((NumUpDwn_Cnfg_GnHFrqWrn.Value * 10) + 1000)
             CnfgElcPrm.SRegParam(20) = Convert.ToUInt16((NumUpDwn_Cnfg_GnHFrqShd.Value * 10) + 1000)
             CnfgElcPrm.SRegParam(21) = Convert.ToUInt16((NumUpDwn_Cnfg_GnFrqFlTmr.Value))
 
