@@ -59,7 +59,7 @@ Partial Public Class MainFrm_D102
             'Set Htr config method 
             '0 - Timer
             '1 - Temp
-            If CnfgEngPrm.SRegParam(HarmChnIxMax) = 0 Then
+            If CnfgEngPrm.SRegParam(19) = 0 Then
                 ' A zero register selects the timer method, and any nonzero value selects the
                 ' temperature method.
                 RdBtn_Cnfg_HtMth_Tmr.Checked = True

@@ -464,9 +464,9 @@ Partial Public Class MainFrm_D102
             ' Only the timer option gives 0. Whenever this radio button is unchecked the register
             ' is 1, including when no button in the group is checked.
             If RdBtn_Cnfg_HtMth_Tmr.Checked = True Then
-                CnfgEngPrm.SRegParam(HarmChnIxMax) = Convert.ToUInt16(0)
+                CnfgEngPrm.SRegParam(19) = Convert.ToUInt16(0)
             Else
-                CnfgEngPrm.SRegParam(HarmChnIxMax) = Convert.ToUInt16(1)
+                CnfgEngPrm.SRegParam(19) = Convert.ToUInt16(1)
             End If
             CnfgEngPrm.SRegParam(20) = Convert.ToUInt16((NumUpDwn_Cnfg_ColDwn_Tmr.Value))
             CnfgEngPrm.SRegParam(21) = Convert.ToUInt16((NumUpDwn_Cnfg_StpSlnd_Tmr.Value))
