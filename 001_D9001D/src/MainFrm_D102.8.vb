@@ -527,7 +527,7 @@ Partial Public Class MainFrm_D102
                     u16_BitsCounter = u16_BitsCounter And BCLR(IX)
                 End If
             Next
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = u16_BitsCounter
+            CnfgExtrPrm.SRegParam(19) = u16_BitsCounter
 
 
             u16_BitsCounter = 0
