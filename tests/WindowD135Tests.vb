@@ -56,6 +56,19 @@ Public Class WindowD135Tests
         IO.File.Delete(file)
     End Sub
 
+    ' A negative temperature calibration offset is a signed register: 65531 is -5.
+    <Fact>
+    Public Sub NegativeTempCalibOffset_IsReadAndWrittenBack()
+        Run({"8=65531"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(-5D, frm.NumUpDwn_TempCalibOffset.Value)
+                frm.NumUpDwn_TempCalibOffset.Value = -7
+                Press(frm.Btn_WrToDev)
+                Assert.Equal(65529US, Register(8))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ReadFromFile_RefusesAFileOfAnotherLengthOrChecksum()
         Dim file As String = DialogFile("d135_bad.prm")

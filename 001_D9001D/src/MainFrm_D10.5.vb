@@ -780,7 +780,7 @@ Partial Public Class MainFrm_D10
         Try
 
             'Open File For Binary Output
-            FStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            FStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             BinWrite = New BinaryWriter(FStream)
 
             'Initialize Checksum

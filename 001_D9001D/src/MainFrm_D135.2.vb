@@ -98,7 +98,7 @@ Partial Public Class MainFrm_D135
         Dim FileLength As Long = 0
         Try
 
-            Dim MyFileStreams As New System.IO.FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim MyFileStreams As New System.IO.FileStream(filename, FileMode.Create, FileAccess.Write)
 
             BinWriter = New System.IO.BinaryWriter(MyFileStreams)
             WChckSum = 0
@@ -188,7 +188,7 @@ Partial Public Class MainFrm_D135
                         ' handler here catches it.
                         _MaxVal = CInt(CByte(_RcvCnt \ UsbMaxDataSize) * Cfc)
                         If (_RcvCnt Mod UsbMaxDataSize) > 0 Then
-                            _MaxVal = CInt(CByte(BlckCnt + 1) * Cfc)
+                            _MaxVal = CInt(CByte(_RcvCnt \ UsbMaxDataSize + 1) * Cfc)
 
                         End If
 
@@ -347,9 +347,10 @@ Partial Public Class MainFrm_D135
 
             If .ShowDialog() = DialogResult.OK Then
 
-                ' Unlike ReadFromFile, this path does not call SetConfgPrgPrm, so the controls
-                ' keep their current values after a successful load.
+                ' As in ReadFromFile, SetConfgPrgPrm copies the loaded values into the controls
+                ' after a successful load.
                 If (PrmtrsLoadToPrm(.FileName, MBVariable.MBRdRegBuf)) Then
+                    SetConfgPrgPrm()
                     MsgBox(MainControlModule.languageDict("ReadOK!"), MsgBoxStyle.Information, MsgBxPrgTitleStr)
                     DeviceIsWriteable = True
                 End If
@@ -491,7 +492,13 @@ Partial Public Class MainFrm_D135
 
         Catch ex As Exception
 
-            If False Then MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+
+            Btn_RdFrmDev.Enabled = ReadFrmDevIsEnb
+            Btn_WrToDev.Enabled = RdWrFrmDevIsEnb
+
+            Btn_WrToFile.Enabled = WrtFlIsEnb
+            Btn_RdFrmFile.Enabled = RdFlIsEnb
 
         End Try
     End Sub
@@ -555,7 +562,7 @@ Partial Public Class MainFrm_D135
                             Thread.Sleep(50)
                             ' Fifteen registers at 6 per step reach exactly 90 on the last one.
                             ' The bar Maximum must be at least 90 beforehand, or setting Value
-                            ' throws and the outer Catch ends the write silently.
+                            ' throws and the outer Catch ends the write with a message.
                             TlStrpPrgrssBr.Value += 6
                             If (TlStrpPrgrssBr.Value = 90) Then
                                 Thread.Sleep(50)
@@ -569,6 +576,11 @@ Partial Public Class MainFrm_D135
                         ' them.
                         Me.Close()
                     Else
+                        Btn_RdFrmDev.Enabled = ReadFrmDevIsEnb
+                        Btn_WrToDev.Enabled = RdWrFrmDevIsEnb
+
+                        Btn_WrToFile.Enabled = WrtFlIsEnb
+                        Btn_RdFrmFile.Enabled = RdFlIsEnb
                     End If
 
                 Else
@@ -608,7 +620,14 @@ Partial Public Class MainFrm_D135
 
         Catch ex As Exception
 
-            If False Then MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            SetPrgrssBrVal(False)
+
+            Btn_RdFrmDev.Enabled = ReadFrmDevIsEnb
+            Btn_WrToDev.Enabled = RdWrFrmDevIsEnb
+
+            Btn_WrToFile.Enabled = WrtFlIsEnb
+            Btn_RdFrmFile.Enabled = RdFlIsEnb
 
         End Try
 
@@ -663,11 +682,14 @@ Partial Public Class MainFrm_D135
     Private Sub GetAllPageCnfgData()
         Try
 
-            GetConfgPrgPrm()
+            If GetConfgPrgPrm() = 0 Then
+                Throw New InvalidOperationException("Page parameters could not be read.")
+            End If
 
         Catch ex As Exception
 
             If False Then MsgBox("GetAllPageCnfgData() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            Throw
 
         End Try
     End Sub
@@ -683,7 +705,7 @@ Partial Public Class MainFrm_D135
 
         Try
 
-            SetNumUpDwnValue(NumUpDwn_TempCalibOffset, CShort(MBRdRegBuf(8)))
+            SetNumUpDwnValue(NumUpDwn_TempCalibOffset, BitConverter.ToInt16(BitConverter.GetBytes(MBRdRegBuf(8)), 0))
             ' Register 12 holds the temperature in tenths. For example, 235 shows as 23.5.
             ' GetConfgPrgPrm multiplies by 10 on the way back.
             SetNumUpDwnValue(NumUpDwn_Temperature, CDec(MBRdRegBuf(12)) / 10)
@@ -726,7 +748,7 @@ Partial Public Class MainFrm_D135
 
         Try
 
-            MBWrRegBuf(8) = CUShort(CShort(NumUpDwn_TempCalibOffset.Value))
+            MBWrRegBuf(8) = CUShort(CShort(NumUpDwn_TempCalibOffset.Value) And &HFFFF)
 
             MBWrRegBuf(12) = CUShort(NumUpDwn_Temperature.Value * 10)
 

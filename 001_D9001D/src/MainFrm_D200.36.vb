@@ -524,7 +524,7 @@ Partial Public Class MainFrm_D200
         Dim ByteSum As Integer 'unsigned int
         Dim i As Integer
         Try
-            LngFileStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            LngFileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             LngBW = New BinaryWriter(LngFileStream)
 
             ' The sum of 16387 words is at most 16387 * 65535 = 1,073,922,045, which is below the

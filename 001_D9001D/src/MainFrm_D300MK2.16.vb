@@ -260,7 +260,7 @@ Partial Public Class MainFrm_D300MK2
     ' writefile parameters with typeinfo from file - mp parameter buffer
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Try
-            Dim Savestream As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim Savestream As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim SaveBinStream As New BinaryWriter(Savestream)
             Dim ChckSumVal As Integer = 0
             Dim Ix As Integer = 0

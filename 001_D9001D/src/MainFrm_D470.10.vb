@@ -492,7 +492,7 @@ Partial Public Class MainFrm_D470
 
         Try
 
-            PrmFileStrem = New System.IO.FileStream(filename, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+            PrmFileStrem = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             PrmWrtr = New System.IO.BinaryWriter(PrmFileStrem)
 
             Chcksum = 0

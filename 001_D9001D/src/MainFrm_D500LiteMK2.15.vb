@@ -284,7 +284,7 @@ Partial Public Class MainFrm_D500LiteMK2
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Try
-            Dim SvPrmFl As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim SvPrmFl As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim SvPrmFlWr As New BinaryWriter(SvPrmFl)
             Dim ChckSum As Int32 = 0
 

@@ -418,7 +418,7 @@ Partial Public Class MainFrm_D500MK2
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Try
-            Dim PrmFileStrm As FileStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim PrmFileStrm As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
 
             ' Create a BinaryWrite on the file stream.
             Dim PrmBinWriter As BinaryWriter = New BinaryWriter(PrmFileStrm)

@@ -286,7 +286,7 @@ Partial Public Class MainFrm_D501
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Try
-            Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim w As New BinaryWriter(fs)
             Dim i, j, CheckSum32 As Integer
 

@@ -205,7 +205,7 @@ Partial Public Class MainFrm_D510
 
         Try
 
-            Dim DestinationFile_Stream As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim DestinationFile_Stream As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim DestinationFile_writer As New BinaryWriter(DestinationFile_Stream)
             Dim ixChkSum As Integer = 0               'generated check sum
             Dim ix As Integer = 0

@@ -498,7 +498,7 @@ Partial Public Class MainFrm_D545
         Try
             ' The written layout is 3 header words, 2048 data words and a UInt32 sum, in all 6 +
             ' 4096 + 4 = 4106 bytes. That passes the 3844-byte length check in PrmtrsLoadToPrm.
-            Dim mySfW As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim mySfW As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim myBW As New BinaryWriter(mySfW)
             Dim Sum As Integer = 0
             For n = 0 To 2

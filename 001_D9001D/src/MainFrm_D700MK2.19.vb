@@ -434,7 +434,7 @@ Partial Public Class MainFrm_D700MK2
         Dim IX3 As Integer
 
         Try
-            Dim MdBusPrmFileStr As New System.IO.FileStream(filename, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            Dim MdBusPrmFileStr As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim FileWriter As New System.IO.BinaryWriter(MdBusPrmFileStr)
 
             TtlByt = 0

@@ -491,7 +491,7 @@ Return_point:
 
         Try
 
-            Dim fileStrm As New System.IO.FileStream(filename, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            Dim fileStrm As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim writer As New BinaryWriter(fileStrm)
             Dim Checksum As Integer = 0
 

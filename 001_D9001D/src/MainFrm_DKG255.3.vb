@@ -355,7 +355,7 @@ Partial Public Class MainFrm_DKG255
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Try
 
-            Dim fs As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+            Dim fs As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim writer As System.IO.BinaryWriter = New System.IO.BinaryWriter(fs)
             Dim Cs As Int32
             Cs = 0

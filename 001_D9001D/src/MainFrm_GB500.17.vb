@@ -245,7 +245,7 @@ Partial Public Class MainFrm_GB500
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
 
         Try
-            Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim bw As New BinaryWriter(fs)
             Dim prmChckSum As Int32 = 0
 

@@ -437,7 +437,7 @@ Partial Public Class frmGlobalMain_124
 
         Try
 
-            fsOut = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fsOut = New FileStream(filename, FileMode.Create, FileAccess.Write)
             bw = New BinaryWriter(fsOut)
 
             CkSumSum = 0

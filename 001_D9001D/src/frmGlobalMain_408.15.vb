@@ -162,7 +162,7 @@ Partial Class frmGlobalMain_408
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Try
-            Dim pFile As New System.IO.FileStream(filename, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            Dim pFile As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim pd As New BinaryWriter(pFile)
             Dim DataSum As Integer = 0
             ' The loader reads each of these three entries back as a two-byte UInt16, so each

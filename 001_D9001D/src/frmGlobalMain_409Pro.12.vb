@@ -464,7 +464,7 @@ Partial Public Class frmGlobalMain_409Pro
 
         Try
 
-            Dim fs As New System.IO.FileStream(filename, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+            Dim fs As New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim binWriter As New System.IO.BinaryWriter(fs)
 
             sum = 0

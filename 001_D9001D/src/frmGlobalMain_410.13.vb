@@ -183,9 +183,8 @@ Partial Public Class frmGlobalMain_410
 
     Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Try
-            ' OpenOrCreate does not truncate, so bytes past the new end of an older, longer file
-            ' remain. The loader reads only the leading record.
-            Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            ' Create truncates, so no bytes of an older, longer file remain past the new end.
+            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim wrData As New BinaryWriter(fs)
             Dim i, j As Integer
             Dim sum32 As Int32 = 0

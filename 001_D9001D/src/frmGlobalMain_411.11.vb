@@ -556,7 +556,7 @@ xx:
         Dim FlStrm As FileStream
         Dim ChkSumU32 As UInteger
         Try
-            FlStrm = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            FlStrm = New FileStream(filename, FileMode.Create, FileAccess.Write)
             BinWr = New BinaryWriter(FlStrm)
             ChkSum = 0
             For Idx As Integer = 0 To 2

@@ -301,7 +301,7 @@ Partial Public Class frmGlobalMain_430
         Dim Chksum As UInt32
         Dim ChksumCalc As Int32
         Try
-            Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim bw As New BinaryWriter(fs)
             ChksumCalc = 0
 

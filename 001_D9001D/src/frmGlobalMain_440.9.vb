@@ -670,7 +670,7 @@ Partial Public Class frmGlobalMain_440
         Dim Chk32 As UInt32
 
         Try
-            Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim file As New BinaryWriter(fs)
 
             ' The device words and configuration bytes are summed in the same order the loader

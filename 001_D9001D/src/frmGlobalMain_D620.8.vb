@@ -663,7 +663,7 @@ Partial Public Class frmGlobalMain_D620
 
         Dim reslt As Boolean
         Try
-            frs = New System.IO.FileStream(filename, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            frs = New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             bws = New BinaryWriter(frs)
             tmpChksm = 0
             ' The file layout is the three header words, then 4096 config bytes, then a 4-byte

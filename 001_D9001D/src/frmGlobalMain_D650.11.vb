@@ -609,7 +609,7 @@ Partial Public Class frmGlobalMain_D650
 
         Try
             'save the stream to a filestream
-            Dim fileStrHandle As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+            Dim fileStrHandle As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
 
             'create a BinaryWriter for writing to the file
             Dim binwriter As System.IO.BinaryWriter = New System.IO.BinaryWriter(fileStrHandle)

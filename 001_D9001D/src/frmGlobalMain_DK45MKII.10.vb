@@ -815,9 +815,8 @@ Partial Public Class frmGlobalMain_DK45MKII
         Dim check As UInt32
         Dim itemp As Integer
         Try
-            ' OpenOrCreate does not truncate, so an existing longer file keeps its bytes past
-            ' those written here.
-            fstream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            ' Create truncates, so an existing longer file keeps no bytes past those written here.
+            fstream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             bwriter = New BinaryWriter(fstream)
             cnt = 0
             For itemp = 0 To 2

@@ -594,7 +594,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim CheckSum As UInt32
         Try
 
-            fstrm = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fstrm = New FileStream(filename, FileMode.Create, FileAccess.Write)
             binwriter = New BinaryWriter(fstrm)
             i = 0
             For devTyp = 0 To 2

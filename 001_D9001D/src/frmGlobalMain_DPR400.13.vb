@@ -731,7 +731,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' Has to be compitable to file write of Engineering Program.</remarks>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Try
-            Dim fstr As New System.IO.FileStream(filename, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            Dim fstr As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim bwrite As New System.IO.BinaryWriter(fstr)
 
             Dim variousData As Int32
