@@ -764,11 +764,8 @@ Partial Public Class MainFrm_D200
             '************************************************************************************************************************************
 
         Catch ex As Exception
-            ' The message box is never reached, so the exception is dropped without telling the
-            ' user.
-            If False Then
-                MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            ' The user is told which conversion failed.
+            MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub
