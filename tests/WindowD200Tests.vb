@@ -104,6 +104,22 @@ Public Class WindowD200Tests
         End Try
     End Sub
 
+    ' A site west of Greenwich: its negative longitude is saved with the rest of the page and loaded back.
+    <Fact>
+    Public Sub NegativeLongitude_IsSavedToAFileAndLoadedBack()
+        Dim file As String = DialogFile("D200Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NmUpDown_Longitude.Value = -3
+                Press(frm.Btn_WrToFile, file)
+                frm.NmUpDown_Longitude.Value = 0
+                Press(frm.Btn_RdFrmFile, file)
+                Assert.Equal(-3D, frm.NmUpDown_Longitude.Value)
+            End Sub)
+        IO.File.Delete(file)
+    End Sub
+
     <Fact>
     Public Sub PanelKeys_AreSentToTheDevice()
         Run({},

@@ -47,7 +47,7 @@ Partial Public Class MainFrm_D200
             ' even, so 0.0000005 becomes 0.
             nval = NmUpDown_Latitude.Value
             If nval < Decimal.Zero Then
-                dval1 = (-1 + Convert.ToInt32((nval * 1000000)))
+                dval1 = CUInt((-1L + Convert.ToInt32((nval * 1000000))) And &HFFFFFFFFL)
             Else
                 dval1 = Convert.ToUInt32((nval * 1000000))
             End If
@@ -57,7 +57,7 @@ Partial Public Class MainFrm_D200
             ' slot.
             nval = NmUpDown_Longitude.Value
             If nval < Decimal.Zero Then
-                dval2 = (-1 + Convert.ToInt32((nval * 1000000)))
+                dval2 = CUInt((-1L + Convert.ToInt32((nval * 1000000))) And &HFFFFFFFFL)
             Else
                 dval2 = Convert.ToUInt32((nval * 1000000))
             End If
@@ -126,8 +126,8 @@ Partial Public Class MainFrm_D200
             ' fields, byte 40 of the text lands at index 8 of the extension.
             ReDim cAsciiStr2(CnfgCommPrm.APNName.Length - 1)
             ' This loop and the next one index cAsciiStr1 directly, so the bytes from StrToChr
-            ' must cover both field lengths together. Reading past its end throws, and the empty
-            ' Catch then ends the method with every later field left as it was.
+            ' are first cut or padded with zero bytes to cover both field lengths together.
+            ReDim Preserve cAsciiStr1(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             For i = 0 To CnfgCommPrm.APNName.Length - 1
                 cAsciiStr2(i) = cAsciiStr1(i)
             Next i

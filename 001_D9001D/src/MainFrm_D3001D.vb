@@ -48,7 +48,7 @@ Partial Public Class MainFrm_D300
 
             tmpdata1 = NmUpDown_Latitude.Value
             If tmpdata1 < 0 Then
-                tmpang1 = CUInt(&HFFFFFFFF + Convert.ToInt32(tmpdata1 * 1000000))
+                tmpang1 = CUInt((-1L + Convert.ToInt32(tmpdata1 * 1000000)) And &HFFFFFFFFL)
             Else
                 ' Degrees are stored as millionths in a 32-bit word, so 45.5 becomes 45500000.
                 ' CUInt rounds to the nearest integer, with halves going to even.
@@ -58,7 +58,7 @@ Partial Public Class MainFrm_D300
 
             tmpdata2 = NmUpDown_Longitude.Value
             If tmpdata2 < 0 Then
-                tmpang2 = CUInt(&HFFFFFFFF + Convert.ToInt32(tmpdata2 * 1000000))
+                tmpang2 = CUInt((-1L + Convert.ToInt32(tmpdata2 * 1000000)) And &HFFFFFFFFL)
             Else
                 tmpang2 = CUInt(tmpdata2 * 1000000)
             End If
@@ -554,10 +554,9 @@ Partial Public Class MainFrm_D300
 
             tmpcalcdata = StrToChr(MskdTxtBx_SndName_Snd1.Text) ' Read text box
 
-            ' Unlike the comm page fields, these copies are not cut to the target length. Text
-            ' longer than the target array raises an exception, which ends the page at this point.
-            ' Bytes past the end of the text keep whatever FlushToChr left in them.
-            For idx1 As Int32 = 0 To tmpcalcdata.Length - 1 Step 1
+            ' Text longer than the target array is cut to its length. Bytes past the end of the
+            ' text keep whatever FlushToChr left in them.
+            For idx1 As Int32 = 0 To Math.Min(tmpcalcdata.Length, CnfgSnd01Prm.Snd0NameStr.Length) - 1 Step 1
 
                 CnfgSnd01Prm.Snd0NameStr(idx1) = tmpcalcdata(idx1)   '  Ascii String option.
 
@@ -565,7 +564,7 @@ Partial Public Class MainFrm_D300
 
             tmpcalcdata = StrToChr(MskdTxtBx_LowAlrm_Snd1.Text) ' Read text box
 
-            For idx1 As Int32 = 0 To tmpcalcdata.Length - 1 Step 1
+            For idx1 As Int32 = 0 To Math.Min(tmpcalcdata.Length, CnfgSnd01Prm.Snd0LowAlrmStr.Length) - 1 Step 1
 
                 CnfgSnd01Prm.Snd0LowAlrmStr(idx1) = tmpcalcdata(idx1)   '  Ascii String option.
 
@@ -573,7 +572,7 @@ Partial Public Class MainFrm_D300
 
             tmpcalcdata = StrToChr(MskdTxtBx_HighAlrm_Snd1.Text) ' Read text box
 
-            For idx1 As Int32 = 0 To tmpcalcdata.Length - 1 Step 1
+            For idx1 As Int32 = 0 To Math.Min(tmpcalcdata.Length, CnfgSnd01Prm.Snd0HighAlrmStr.Length) - 1 Step 1
 
                 CnfgSnd01Prm.Snd0HighAlrmStr(idx1) = tmpcalcdata(idx1)   '  Ascii String option.
 

@@ -46,13 +46,13 @@ Partial Public Class MainFrm_D300MK2
             ' The value is held as Decimal, so scaling by 1,000,000 keeps six decimal places
             ' exactly before conversion to the register.
             IntValue = NmUpDown_Latitude.Value
-            If IntValue < 0 Then CnfgPrgPrm.DRegParam(DReg.En_Dreg_Latitude) = &HFFFFFFFF + CInt(IntValue * 1000000) 'GPS Latitude
+            If IntValue < 0 Then CnfgPrgPrm.DRegParam(DReg.En_Dreg_Latitude) = CUInt((-1L + CInt(IntValue * 1000000)) And &HFFFFFFFFL) 'GPS Latitude
             ' A positive or zero degree value is stored as millionths of a degree, e.g. 41.123456
             ' becomes 41123456.
             If IntValue >= 0 Then CnfgPrgPrm.DRegParam(DReg.En_Dreg_Latitude) = IntValue * 1000000 'GPS Latitude
 
             IntValue = NmUpDown_Longitude.Value
-            If IntValue < 0 Then CnfgPrgPrm.DRegParam(DReg.En_Dreg_Longitude) = &HFFFFFFFF + CInt(IntValue * 1000000) 'GPS Longitude
+            If IntValue < 0 Then CnfgPrgPrm.DRegParam(DReg.En_Dreg_Longitude) = CUInt((-1L + CInt(IntValue * 1000000)) And &HFFFFFFFFL) 'GPS Longitude
             If IntValue >= 0 Then CnfgPrgPrm.DRegParam(DReg.En_Dreg_Longitude) = IntValue * 1000000 'GPS Longitude
 
             ' Starting from the stored word keeps any GenCnfg1 bits that no checkbox here

@@ -77,12 +77,12 @@ Partial Public Class MainFrm_D470
             Latitude_d = NmUpDown_Latitude.Value
             ' For a negative value, one is subtracted from the scaled Integer before it becomes
             ' UInt32. For example, -1.000000 gives -1000001 at that step.
-            If Latitude_d < 0 Then Latitude_u = CType((-1 + CType(Latitude_d * 1000000, Integer)), UInt32) Else Latitude_u = CType(Latitude_d * 1000000, UInt32)
+            If Latitude_d < 0 Then Latitude_u = CUInt((-1L + CType(Latitude_d * 1000000, Integer)) And &HFFFFFFFFL) Else Latitude_u = CType(Latitude_d * 1000000, UInt32)
             CnfgPrgPrm.DRegParam(0) = Latitude_u
             Longitude_d = NmUpDown_Longitude.Value
             ' Longitude uses the same scaling and negative path as latitude and goes to
             ' DRegParam(1).
-            If Longitude_d < 0 Then Longitude_u = CType((-1 + CType(Longitude_d * 1000000, Integer)), UInt32) Else Longitude_u = CType(Longitude_d * 1000000, UInt32)
+            If Longitude_d < 0 Then Longitude_u = CUInt((-1L + CType(Longitude_d * 1000000, Integer)) And &HFFFFFFFFL) Else Longitude_u = CType(Longitude_d * 1000000, UInt32)
             CnfgPrgPrm.DRegParam(1) = Longitude_u
 
             ' Starts from the stored word, so bits this page does not handle are written back as

@@ -73,7 +73,7 @@ Partial Public Class MainFrm_D500
                 ' 12345678. Convert.ToUInt32 rounds to nearest with ties to even, so 12.3456785
                 ' becomes 12345678.
                 If (DecVal < 0) Then
-                    IpLatVal = (-1 + Convert.ToInt32(DecVal * 1000000))
+                    IpLatVal = CUInt((-1L + Convert.ToInt32(DecVal * 1000000)) And &HFFFFFFFFL)
                 Else
                     IpLatVal = Convert.ToUInt32(DecVal * 1000000)
                 End If
@@ -82,7 +82,7 @@ Partial Public Class MainFrm_D500
                 '++++P: DWORD offset 1 - Geographical longitude
                 DecVal = NmUpDown_Longitude.Value
                 If (DecVal < 0) Then
-                    IpLgVal = (-1 + Convert.ToInt32(DecVal * 1000000))
+                    IpLgVal = CUInt((-1L + Convert.ToInt32(DecVal * 1000000)) And &HFFFFFFFFL)
                 Else
                     IpLgVal = Convert.ToUInt32(DecVal * 1000000)
                 End If

@@ -51,7 +51,7 @@ Partial Public Class MainFrm_D500LiteMK2
             ' most 90 degrees gives 90000000, well within UInt32.
             lTempDLat = NmUpDown_Latitude.Value
             If lTempDLat < 0 Then
-                lTmpDWrd1 = CInt(lTempDLat * 1000000) - 1
+                lTmpDWrd1 = CUInt((CInt(lTempDLat * 1000000) - 1L) And &HFFFFFFFFL)
             Else
                 ' CUInt rounds half to even, so digits past the sixth decimal are rounded, not
                 ' cut.
@@ -62,7 +62,7 @@ Partial Public Class MainFrm_D500LiteMK2
             ' At most 180 degrees gives 180000000, which also fits in UInt32.
             lTempDLon = NmUpDown_Longitude.Value
             If lTempDLon < 0 Then
-                lTmpDWrd2 = CInt(lTempDLon * 1000000) - 1
+                lTmpDWrd2 = CUInt((CInt(lTempDLon * 1000000) - 1L) And &HFFFFFFFFL)
             Else
                 lTmpDWrd2 = CUInt(lTempDLon * 1000000)
             End If

@@ -48,7 +48,7 @@ Partial Public Class MainFrm_D500MK2
             Dim DeciPart As UInteger
 
             If dLatitude < Convert.ToDecimal(0.0F) Then
-                DeciPart = (-1 + Convert.ToInt32(dLatitude * Convert.ToDecimal(1000000)))
+                DeciPart = CUInt((-1L + Convert.ToInt32(dLatitude * Convert.ToDecimal(1000000))) And &HFFFFFFFFL)
             Else        'It must be greater or equal to zero
                 ' Degrees are stored as a whole number of millionths. For example, 12.345678
                 ' becomes 12345678. Convert.ToUInt32 rounds any seventh and later decimal places
@@ -64,7 +64,7 @@ Partial Public Class MainFrm_D500MK2
             Dim DecimalPart As UInteger
 
             If dLongitude < Convert.ToDecimal(0.0F) Then
-                DecimalPart = (-1 + Convert.ToInt32(dLongitude * Convert.ToDecimal(1000000)))
+                DecimalPart = CUInt((-1L + Convert.ToInt32(dLongitude * Convert.ToDecimal(1000000))) And &HFFFFFFFFL)
             Else        'It must be greater or equal to zero
                 ' Longitude uses the same millionths scaling as latitude. For example, 76.5
                 ' becomes 76500000.

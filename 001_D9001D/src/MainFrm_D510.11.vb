@@ -42,7 +42,7 @@ Partial Public Class MainFrm_D510
 
             ' Position is scaled by 1,000,000 into a 32-bit word.
             If NmUpDown_Latitude.Value < 0 Then
-                CnfgPrgPrm.DRegParam(0) = CUInt(-1 + CInt((NmUpDown_Latitude.Value * 1000000)))
+                CnfgPrgPrm.DRegParam(0) = CUInt((-1L + CInt((NmUpDown_Latitude.Value * 1000000))) And &HFFFFFFFFL)
             Else
                 ' For example, 45.123456 is stored as 45123456. CUInt rounds any seventh decimal
                 ' place to the nearest whole number.
@@ -50,7 +50,7 @@ Partial Public Class MainFrm_D510
             End If
 
             If NmUpDown_Longitude.Value < 0 Then
-                CnfgPrgPrm.DRegParam(1) = CUInt(-1 + CInt((NmUpDown_Longitude.Value * 1000000)))
+                CnfgPrgPrm.DRegParam(1) = CUInt((-1L + CInt((NmUpDown_Longitude.Value * 1000000))) And &HFFFFFFFFL)
             Else
                 CnfgPrgPrm.DRegParam(1) = CUInt(NmUpDown_Longitude.Value * 1000000)
             End If

@@ -44,7 +44,7 @@ Partial Public Class MainFrm_D545
             Dim LongitudeUI As UInt32
 
             If (LatitudeDec < 0) Then
-                LatitudeUI = CUInt(-1 + CInt(LatitudeDec * 1000000))
+                LatitudeUI = CUInt((-1L + CInt(LatitudeDec * 1000000)) And &HFFFFFFFFL)
             Else
                 ' Decimal-to-integer conversion rounds half to even. For example, 41.0123456
                 ' becomes 41012345.6 and is stored as 41012346.
@@ -53,7 +53,7 @@ Partial Public Class MainFrm_D545
             CnfgPrgPrm.DRegParam(0) = LatitudeUI
 
             If (LongitudeDec < 0) Then
-                LongitudeUI = CUInt(-1 + CInt(LongitudeDec * 1000000))
+                LongitudeUI = CUInt((-1L + CInt(LongitudeDec * 1000000)) And &HFFFFFFFFL)
             Else
                 LongitudeUI = CUInt(LongitudeDec * 1000000)
             End If

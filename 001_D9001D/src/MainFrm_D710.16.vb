@@ -79,7 +79,7 @@ Partial Public Class MainFrm_D710
             DplACnv = NmUpDown_Latitude.Value
 
             If DplACnv < 0 Then
-                DplAUI = CInt(-1) + CInt(DplACnv * 1000000)
+                DplAUI = CUInt((-1L + CInt(DplACnv * 1000000)) And &HFFFFFFFFL)
             Else
                 DplAUI = CUInt(DplACnv * 1000000)
             End If
@@ -90,7 +90,7 @@ Partial Public Class MainFrm_D710
             DplBCnv = NmUpDown_Longitude.Value
 
             If DplBCnv < 0 Then
-                DplBUI = CInt(-1) + CInt(DplBCnv * 1000000)
+                DplBUI = CUInt((-1L + CInt(DplBCnv * 1000000)) And &HFFFFFFFFL)
             Else
                 DplBUI = CUInt(DplBCnv * 1000000)
             End If

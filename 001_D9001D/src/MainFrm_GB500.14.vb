@@ -46,7 +46,7 @@ Partial Public Class MainFrm_GB500
             ' Negative coordinates are scaled through Integer and then lowered by one before being
             ' stored as UInt32. For example, -33.5 gives -33500000, then -33500001.
             If (totalDegree < 0) Then
-                degrees = CType(CType(totalDegree * 1000000I, Integer) - 1I, UInt32)
+                degrees = CUInt((CType(totalDegree * 1000000I, Integer) - 1L) And &HFFFFFFFFL)
             Else
                 ' Positive values are scaled to millionths of a degree and rounded by the Decimal
                 ' conversion. For example, 41.0123456 gives 41012345.6, which is stored as
@@ -59,7 +59,7 @@ Partial Public Class MainFrm_GB500
             ' next double register.
             totalDegree = NmUpDown_Longitude.Value
             If (totalDegree < 0) Then
-                degrees = CType(CType(totalDegree * 1000000I, Integer) - 1I, UInt32)
+                degrees = CUInt((CType(totalDegree * 1000000I, Integer) - 1L) And &HFFFFFFFFL)
             Else
                 degrees = CType(totalDegree * 1000000I, UInt32)
             End If

@@ -48,7 +48,7 @@ Partial Public Class MainFrm_D501
             'Store the Lat Long Data
             LclLatDeg = NmUpDown_Latitude.Value
             If LclLatDeg < 0 Then
-                LclLatMicDeg = -1 + Convert.ToInt32(LclLatDeg * 1000000)
+                LclLatMicDeg = CUInt((-1L + Convert.ToInt32(LclLatDeg * 1000000)) And &HFFFFFFFFL)
             Else
                 ' Degrees are stored as millionths of a degree. For example, 51.123456 is stored
                 ' as 51123456.
@@ -59,7 +59,7 @@ Partial Public Class MainFrm_D501
             CnfgPrgPrm.DRegParam(0) = LclLatMicDeg
             LclLonDeg = NmUpDown_Longitude.Value
             If LclLonDeg < 0 Then
-                LclLonMicDeg = -1 + Convert.ToInt32(LclLonDeg * 1000000)
+                LclLonMicDeg = CUInt((-1L + Convert.ToInt32(LclLonDeg * 1000000)) And &HFFFFFFFFL)
             Else
                 LclLonMicDeg = LclLonDeg * 1000000
             End If
