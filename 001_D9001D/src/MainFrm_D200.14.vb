@@ -626,6 +626,8 @@ Partial Public Class MainFrm_D200
             ' Reading past the end of the file or failing to open it ends here with False.
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If ChkDataBr IsNot Nothing Then ChkDataBr.Close()
+            If ChkDataBw IsNot Nothing Then ChkDataBw.Close()
             Return False
         End Try
 
@@ -643,7 +645,7 @@ Partial Public Class MainFrm_D200
         Dim ChkSumAq, Dataix, Prmx As Integer
 
         Try
-            ChkDataBrwFl = New System.IO.FileStream(filename, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+            ChkDataBrwFl = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             ChkDataBrw = New BinaryWriter(ChkDataBrwFl)
             ChkSumAq = 0
             ' The header is PrmTypInfo as last loaded, which is all zeros after a failed load.
@@ -664,6 +666,8 @@ Partial Public Class MainFrm_D200
             ChkDataBrwFl.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            If ChkDataBrw IsNot Nothing Then ChkDataBrw.Close()
+            If ChkDataBrwFl IsNot Nothing Then ChkDataBrwFl.Close()
             Return False
         End Try
         Return True
