@@ -110,7 +110,7 @@ Partial Public Class MainFrm_D200
                         ' packets on a read.
                         CntrEnd = CByte(ReadReg \ UsbMaxDataSize) * Cfc
                         If ((ReadReg Mod UsbMaxDataSize) > 0) Then
-                            CntrEnd = CByte(BlckCnt + 1) * Cfc
+                            CntrEnd = CByte((ReadReg \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
             End Select
