@@ -124,6 +124,7 @@ Partial Public Class MainFrm_D200
             ' while tracing a failure.
             Dim DbgFlg = False
             AllConfgTbPgEnbDis(True)
+            TlStrp_ReadState.Text = MainControlModule.languageDict("ReadPackageFail")
             If DbgFlg Then
                 MsgBox("ReadFromDevice() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
@@ -212,6 +213,14 @@ Partial Public Class MainFrm_D200
 
         Catch ex As Exception
             Dim DbgFlg = False
+            SetWrRegBufChckSum(False)
+            Btn_WrToDev.Enabled = BtnWrToDevStat
+            Btn_RdFrmDev.Enabled = BtnRdFrmDevStat
+            Btn_RdFrmFile.Enabled = BtnRdFrmFileStat
+            Btn_WrToFile.Enabled = BtnWrToFileStat
+            Btn_Scd_Evnt_Read.Enabled = BtnScdRdFileStat
+            Btn_Scd_Evnt_Write.Enabled = BtnScdWrFileStat
+            BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
             If DbgFlg Then
                 MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
@@ -263,14 +272,22 @@ Partial Public Class MainFrm_D200
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                                     DevErrCod = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, &H40, &H20, 1, 0)
-                                    TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    If DevErrCod = 1 Then
+                                        TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    Else
+                                        TlStrp_ReadState.Text = MainControlModule.languageDict("Pleasechecktheconnection!")
+                                    End If
                                 Else
                                     MBVariable.SetMBVars(&H80, &H40, &H1E)
                                     SetPrgrssBrVal(True, &H40, &H1E, 1, 1)
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                                     DevErrCod = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, &H40, &H20, 1, 0)
-                                    TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    If DevErrCod = 1 Then
+                                        TlStrp_ReadState.Text = MainControlModule.languageDict("WriteDone")
+                                    Else
+                                        TlStrp_ReadState.Text = MainControlModule.languageDict("Pleasechecktheconnection!")
+                                    End If
                                 End If
                             Else
                                 MsgBox(MainControlModule.languageDict("WriteToDeviceMsg1"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
