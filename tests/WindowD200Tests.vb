@@ -69,6 +69,20 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    ' Every configuration block marked (registers 128 x k); sender 1 (block at 768) with its low alarm
+    ' enabled (type word &H1000) at -1.0 (65526), a curve from -40.0 to 100.0 and the name "AB".
+    <Fact>
+    Public Sub SenderPage_ANegativeLimitAndANameAreReadAndWrittenBack()
+        Run(Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"770=4096", "771=65526", "776=65136", "778=1000", "807=16961"}).ToArray(),
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(-1D, frm.NumUpDwn_LowAlrm_Snd1.Value)
+                Press(frm.Btn_WrToDev)
+                Assert.Equal(65526US, Register(771))
+                Assert.Equal(&H4241US, Register(807))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D200Test_" & Guid.NewGuid().ToString("N") & ".prm")

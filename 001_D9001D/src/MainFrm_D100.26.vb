@@ -276,14 +276,14 @@ Partial Public Class MainFrm_D100
             End If
 
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(CPtr + 2)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(CPtr + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(CPtr + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(CPtr + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(CPtr + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(CPtr + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(CPtr + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(CPtr + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(CPtr + 6) Xor &H8000) - &H8000)
 
             For Indx = 0 To 31
 
-                CnfgSnd01Prm.Snd0Table(Indx) = MBRdRegBuf(CPtr + 7 + Indx)
+                CnfgSnd01Prm.Snd0Table(Indx) = CShort((MBRdRegBuf(CPtr + 7 + Indx) Xor &H8000) - &H8000)
 
             Next Indx
 
@@ -314,14 +314,14 @@ Partial Public Class MainFrm_D100
             ' Sounder 1 repeats the layout of sounder 0 shifted 63 registers later: 2 becomes 65,
             ' 7 becomes 70, 39 becomes 102, 47 becomes 110 and 56 becomes 119.
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(CPtr + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(CPtr + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(CPtr + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(CPtr + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(CPtr + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(CPtr + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(CPtr + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(CPtr + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(CPtr + 69) Xor &H8000) - &H8000)
 
             For Indx = 0 To 31
 
-                CnfgSnd01Prm.Snd1Table(Indx) = MBRdRegBuf(CPtr + 70 + Indx)
+                CnfgSnd01Prm.Snd1Table(Indx) = CShort((MBRdRegBuf(CPtr + 70 + Indx) Xor &H8000) - &H8000)
 
             Next Indx
 
@@ -421,13 +421,13 @@ Partial Public Class MainFrm_D100
             End If
 
             MBWrRegBuf(CPtr + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(CPtr + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBWrRegBuf(CPtr + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBWrRegBuf(CPtr + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBWrRegBuf(CPtr + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf(CPtr + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(CPtr + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
 
             For Indx = 0 To 31
-                MBWrRegBuf(CPtr + 7 + Indx) = CnfgSnd01Prm.Snd0Table(Indx)
+                MBWrRegBuf(CPtr + 7 + Indx) = CUShort(CnfgSnd01Prm.Snd0Table(Indx) And &HFFFF)
             Next Indx
 
             For Indx = 0 To 7
@@ -449,13 +449,13 @@ Partial Public Class MainFrm_D100
             Next Indx
 
             MBWrRegBuf(CPtr + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBWrRegBuf(CPtr + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBWrRegBuf(CPtr + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBWrRegBuf(CPtr + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBWrRegBuf(CPtr + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf(CPtr + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(CPtr + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
 
             For Indx = 0 To 31
-                MBWrRegBuf(CPtr + 70 + Indx) = CnfgSnd01Prm.Snd1Table(Indx)
+                MBWrRegBuf(CPtr + 70 + Indx) = CUShort(CnfgSnd01Prm.Snd1Table(Indx) And &HFFFF)
             Next Indx
 
             For Indx = 0 To 7
@@ -561,13 +561,13 @@ Partial Public Class MainFrm_D100
             End If
 
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(CPtr + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(CPtr + 3)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(CPtr + 4)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(CPtr + 5)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(CPtr + 6)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(CPtr + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(CPtr + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(CPtr + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(CPtr + 6) Xor &H8000) - &H8000)
 
             For Indx = 0 To 31
-                CnfgSnd23Prm.Snd2Table(Indx) = MBRdRegBuf(CPtr + 7 + Indx)
+                CnfgSnd23Prm.Snd2Table(Indx) = CShort((MBRdRegBuf(CPtr + 7 + Indx) Xor &H8000) - &H8000)
             Next Indx
 
             For Indx = 0 To 7
@@ -587,13 +587,13 @@ Partial Public Class MainFrm_D100
             Next Indx
 
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(CPtr + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(CPtr + 66)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(CPtr + 67)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(CPtr + 68)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(CPtr + 69)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(CPtr + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(CPtr + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(CPtr + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(CPtr + 69) Xor &H8000) - &H8000)
 
             For Indx = 0 To 31
-                CnfgSnd23Prm.Snd3Table(Indx) = MBRdRegBuf(CPtr + 70 + Indx)
+                CnfgSnd23Prm.Snd3Table(Indx) = CShort((MBRdRegBuf(CPtr + 70 + Indx) Xor &H8000) - &H8000)
             Next Indx
 
             For Indx = 0 To 7
@@ -686,13 +686,13 @@ Partial Public Class MainFrm_D100
             End If
 
             MBWrRegBuf(CPtr + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBWrRegBuf(CPtr + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
-            MBWrRegBuf(CPtr + 4) = CnfgSnd23Prm.Snd2LowWarnLim
-            MBWrRegBuf(CPtr + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
-            MBWrRegBuf(CPtr + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBWrRegBuf(CPtr + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(CPtr + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
 
             For Indx = 0 To 31
-                MBWrRegBuf(CPtr + 7 + Indx) = CnfgSnd23Prm.Snd2Table(Indx)
+                MBWrRegBuf(CPtr + 7 + Indx) = CUShort(CnfgSnd23Prm.Snd2Table(Indx) And &HFFFF)
             Next Indx
 
             For Indx = 0 To 7
@@ -711,13 +711,13 @@ Partial Public Class MainFrm_D100
             Next Indx
 
             MBWrRegBuf(CPtr + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBWrRegBuf(CPtr + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
-            MBWrRegBuf(CPtr + 67) = CnfgSnd23Prm.Snd3LowWarnLim
-            MBWrRegBuf(CPtr + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
-            MBWrRegBuf(CPtr + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBWrRegBuf(CPtr + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(CPtr + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(CPtr + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
 
             For Indx = 0 To 31
-                MBWrRegBuf(CPtr + 70 + Indx) = CnfgSnd23Prm.Snd3Table(Indx)
+                MBWrRegBuf(CPtr + 70 + Indx) = CUShort(CnfgSnd23Prm.Snd3Table(Indx) And &HFFFF)
             Next Indx
 
             For Indx = 0 To 7

@@ -28,13 +28,13 @@ Partial Public Class MainFrm_D100
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(BlckBas + 2)
             ' Limits and table entries are signed 16-bit values in the record but raw 16-bit
             ' registers in the image.
-            CnfgSnd45Prm.Snd4LowAlrmLim = CType(MBRdRegBuf(BlckBas + 3), Short)
-            CnfgSnd45Prm.Snd4LowWarnLim = CType(MBRdRegBuf(BlckBas + 4), Short)
-            CnfgSnd45Prm.Snd4HighAlrmLim = CType(MBRdRegBuf(BlckBas + 5), Short)
-            CnfgSnd45Prm.Snd4HighWarnLim = CType(MBRdRegBuf(BlckBas + 6), Short)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(BlckBas + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(BlckBas + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(BlckBas + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(BlckBas + 6) Xor &H8000) - &H8000)
 
             For M = 0 To 31
-                CnfgSnd45Prm.Snd4Table(M) = CType(MBRdRegBuf(BlckBas + 7 + M), Short)
+                CnfgSnd45Prm.Snd4Table(M) = CShort((MBRdRegBuf(BlckBas + 7 + M) Xor &H8000) - &H8000)
             Next M
 
             For M = 0 To 7
@@ -54,13 +54,13 @@ Partial Public Class MainFrm_D100
 
             ' Snd5 fields sit 63 registers after the matching Snd4 fields, starting at offset 65.
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(BlckBas + 65)
-            CnfgSnd45Prm.Snd5LowAlrmLim = CType(MBRdRegBuf(BlckBas + 66), Short)
-            CnfgSnd45Prm.Snd5LowWarnLim = CType(MBRdRegBuf(BlckBas + 67), Short)
-            CnfgSnd45Prm.Snd5HighAlrmLim = CType(MBRdRegBuf(BlckBas + 68), Short)
-            CnfgSnd45Prm.Snd5HighWarnLim = CType(MBRdRegBuf(BlckBas + 69), Short)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(BlckBas + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(BlckBas + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(BlckBas + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(BlckBas + 69) Xor &H8000) - &H8000)
 
             For M = 0 To 31
-                CnfgSnd45Prm.Snd5Table(M) = CType(MBRdRegBuf(BlckBas + 70 + M), Short)
+                CnfgSnd45Prm.Snd5Table(M) = CShort((MBRdRegBuf(BlckBas + 70 + M) Xor &H8000) - &H8000)
             Next M
 
             For M = 0 To 7
@@ -107,13 +107,13 @@ Partial Public Class MainFrm_D100
 
             MBWrRegBuf(BlckBas + 2) = CnfgSnd45Prm.Snd4TypParam
 
-            MBWrRegBuf(BlckBas + 3) = CType(CnfgSnd45Prm.Snd4LowAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 4) = CType(CnfgSnd45Prm.Snd4LowWarnLim, UInt16)
-            MBWrRegBuf(BlckBas + 5) = CType(CnfgSnd45Prm.Snd4HighAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 6) = CType(CnfgSnd45Prm.Snd4HighWarnLim, UInt16)
+            MBWrRegBuf(BlckBas + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 
             For M = 0 To 31
-                MBWrRegBuf(BlckBas + 7 + M) = CType(CnfgSnd45Prm.Snd4Table(M), UInt16)
+                MBWrRegBuf(BlckBas + 7 + M) = CUShort(CnfgSnd45Prm.Snd4Table(M) And &HFFFF)
             Next M
 
             For M = 0 To 7
@@ -133,13 +133,13 @@ Partial Public Class MainFrm_D100
             Next M
 
             MBWrRegBuf(BlckBas + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(BlckBas + 66) = CType(CnfgSnd45Prm.Snd5LowAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 67) = CType(CnfgSnd45Prm.Snd5LowWarnLim, UInt16)
-            MBWrRegBuf(BlckBas + 68) = CType(CnfgSnd45Prm.Snd5HighAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 69) = CType(CnfgSnd45Prm.Snd5HighWarnLim, UInt16)
+            MBWrRegBuf(BlckBas + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
             For M = 0 To 31
-                MBWrRegBuf(BlckBas + 70 + M) = CType(CnfgSnd45Prm.Snd5Table(M), UInt16)
+                MBWrRegBuf(BlckBas + 70 + M) = CUShort(CnfgSnd45Prm.Snd5Table(M) And &HFFFF)
             Next M
 
             For M = 0 To 7
@@ -194,13 +194,13 @@ Partial Public Class MainFrm_D100
             If Not CnfgSnd67Prm.BlockInitMark = 43690 Then Exit Function
 
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(BlckBas + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = CType(MBRdRegBuf(BlckBas + 3), Short)
-            CnfgSnd67Prm.Snd6LowWarnLim = CType(MBRdRegBuf(BlckBas + 4), Short)
-            CnfgSnd67Prm.Snd6HighAlrmLim = CType(MBRdRegBuf(BlckBas + 5), Short)
-            CnfgSnd67Prm.Snd6HighWarnLim = CType(MBRdRegBuf(BlckBas + 6), Short)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(BlckBas + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(BlckBas + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(BlckBas + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(BlckBas + 6) Xor &H8000) - &H8000)
 
             For M = 0 To 31
-                CnfgSnd67Prm.Snd6Table(M) = CType(MBRdRegBuf(BlckBas + 7 + M), Short)
+                CnfgSnd67Prm.Snd6Table(M) = CShort((MBRdRegBuf(BlckBas + 7 + M) Xor &H8000) - &H8000)
             Next M
 
             For M = 0 To 7
@@ -217,13 +217,13 @@ Partial Public Class MainFrm_D100
             Next M
 
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(BlckBas + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = CType(MBRdRegBuf(BlckBas + 66), Short)
-            CnfgSnd67Prm.Snd7LowWarnLim = CType(MBRdRegBuf(BlckBas + 67), Short)
-            CnfgSnd67Prm.Snd7HighAlrmLim = CType(MBRdRegBuf(BlckBas + 68), Short)
-            CnfgSnd67Prm.Snd7HighWarnLim = CType(MBRdRegBuf(BlckBas + 69), Short)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(BlckBas + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(BlckBas + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(BlckBas + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(BlckBas + 69) Xor &H8000) - &H8000)
 
             For M = 0 To 31
-                CnfgSnd67Prm.Snd7Table(M) = CType(MBRdRegBuf(BlckBas + 70 + M), Short)
+                CnfgSnd67Prm.Snd7Table(M) = CShort((MBRdRegBuf(BlckBas + 70 + M) Xor &H8000) - &H8000)
             Next M
 
             For M = 0 To 7
@@ -266,13 +266,13 @@ Partial Public Class MainFrm_D100
 
             MBWrRegBuf(BlckBas + 2) = CnfgSnd67Prm.Snd6TypParam
 
-            MBWrRegBuf(BlckBas + 3) = CType(CnfgSnd67Prm.Snd6LowAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 4) = CType(CnfgSnd67Prm.Snd6LowWarnLim, UInt16)
-            MBWrRegBuf(BlckBas + 5) = CType(CnfgSnd67Prm.Snd6HighAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 6) = CType(CnfgSnd67Prm.Snd6HighWarnLim, UInt16)
+            MBWrRegBuf(BlckBas + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 
             For M = 0 To 31
-                MBWrRegBuf(BlckBas + 7 + M) = CType(CnfgSnd67Prm.Snd6Table(M), UInt16)
+                MBWrRegBuf(BlckBas + 7 + M) = CUShort(CnfgSnd67Prm.Snd6Table(M) And &HFFFF)
             Next M
 
             For M = 0 To 7
@@ -290,13 +290,13 @@ Partial Public Class MainFrm_D100
 
             MBWrRegBuf(BlckBas + 65) = CnfgSnd67Prm.Snd7TypParam
 
-            MBWrRegBuf(BlckBas + 66) = CType(CnfgSnd67Prm.Snd7LowAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 67) = CType(CnfgSnd67Prm.Snd7LowWarnLim, UInt16)
-            MBWrRegBuf(BlckBas + 68) = CType(CnfgSnd67Prm.Snd7HighAlrmLim, UInt16)
-            MBWrRegBuf(BlckBas + 69) = CType(CnfgSnd67Prm.Snd7HighWarnLim, UInt16)
+            MBWrRegBuf(BlckBas + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BlckBas + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 
             For M = 0 To 31
-                MBWrRegBuf(BlckBas + 70 + M) = CType(CnfgSnd67Prm.Snd7Table(M), UInt16)
+                MBWrRegBuf(BlckBas + 70 + M) = CUShort(CnfgSnd67Prm.Snd7Table(M) And &HFFFF)
             Next M
 
             For M = 0 To 7

@@ -41,12 +41,12 @@ Partial Public Class MainFrm_D101
             ' offsets 2-64 and the second 65-127, so the pair fills the 128-register block
             ' exactly.
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(RegInx + 2) ' Channel0 - Off/On
-            CnfgSnd01Prm.Snd0LowAlrmLim = CShort(MBRdRegBuf(RegInx + 3)) 'Channel 0 - Low Alrm Limit
-            CnfgSnd01Prm.Snd0LowWarnLim = CShort(MBRdRegBuf(RegInx + 4)) 'Channel 0 - Low Warn Limit
-            CnfgSnd01Prm.Snd0HighAlrmLim = CShort(MBRdRegBuf(RegInx + 5)) 'Channel 0 - High Alrm Limit
-            CnfgSnd01Prm.Snd0HighWarnLim = CShort(MBRdRegBuf(RegInx + 6)) 'Channel 0 - High Warn Limit
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(RegInx + 3) Xor &H8000) - &H8000) 'Channel 0 - Low Alrm Limit
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(RegInx + 4) Xor &H8000) - &H8000) 'Channel 0 - Low Warn Limit
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(RegInx + 5) Xor &H8000) - &H8000) 'Channel 0 - High Alrm Limit
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(RegInx + 6) Xor &H8000) - &H8000) 'Channel 0 - High Warn Limit
             For jj As Integer = 0 To 31
-                CnfgSnd01Prm.Snd0Table(jj) = CShort(MBRdRegBuf(RegInx + 7 + jj))
+                CnfgSnd01Prm.Snd0Table(jj) = CShort((MBRdRegBuf(RegInx + 7 + jj) Xor &H8000) - &H8000)
             Next
             For kk As Integer = 0 To 7
                 ' Each register holds two characters, low byte first. For example, register &H4241
@@ -64,12 +64,12 @@ Partial Public Class MainFrm_D101
             Next
 
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(RegInx + 65) ' Channel1 - Off/On
-            CnfgSnd01Prm.Snd1LowAlrmLim = CShort(MBRdRegBuf(RegInx + 66)) 'Channel 1 - Low Alrm Limit
-            CnfgSnd01Prm.Snd1LowWarnLim = CShort(MBRdRegBuf(RegInx + 67)) 'Channel 1 - Low Warn Limit
-            CnfgSnd01Prm.Snd1HighAlrmLim = CShort(MBRdRegBuf(RegInx + 68)) 'Channel 1 - High Alrm Limit
-            CnfgSnd01Prm.Snd1HighWarnLim = CShort(MBRdRegBuf(RegInx + 69)) 'Channel 1 - High Warn Limit
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(RegInx + 66) Xor &H8000) - &H8000) 'Channel 1 - Low Alrm Limit
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(RegInx + 67) Xor &H8000) - &H8000) 'Channel 1 - Low Warn Limit
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(RegInx + 68) Xor &H8000) - &H8000) 'Channel 1 - High Alrm Limit
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(RegInx + 69) Xor &H8000) - &H8000) 'Channel 1 - High Warn Limit
             For jj As Integer = 0 To 31
-                CnfgSnd01Prm.Snd1Table(jj) = CShort(MBRdRegBuf(RegInx + 70 + jj))
+                CnfgSnd01Prm.Snd1Table(jj) = CShort((MBRdRegBuf(RegInx + 70 + jj) Xor &H8000) - &H8000)
             Next
             For kk As Integer = 0 To 7
                 CnfgSnd01Prm.Snd1NameStr(kk * 2) = CByte(MBRdRegBuf(RegInx + 102 + kk) And &HFF)
@@ -109,12 +109,12 @@ Partial Public Class MainFrm_D101
                 Return InitGetCnfgSnd01Prm
             End If
             MBWrRegBuf(RegInx + 2) = CnfgSnd01Prm.Snd0TypParam ' Channel0 - Off/On
-            MBWrRegBuf(RegInx + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBWrRegBuf(RegInx + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBWrRegBuf(RegInx + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBWrRegBuf(RegInx + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf(RegInx + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegInx + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             For jj As Integer = 0 To 31
-                MBWrRegBuf(RegInx + 7 + jj) = CnfgSnd01Prm.Snd0Table(jj)
+                MBWrRegBuf(RegInx + 7 + jj) = CUShort(CnfgSnd01Prm.Snd0Table(jj) And &HFFFF)
             Next
             For kk As Integer = 0 To 7
                 ' The high byte is assigned first and the low byte is then added. The shifted
@@ -132,12 +132,12 @@ Partial Public Class MainFrm_D101
                 MBWrRegBuf(RegInx + 56 + kk) += CnfgSnd01Prm.Snd0HighAlrmStr(kk * 2)
             Next
             MBWrRegBuf(RegInx + 65) = CnfgSnd01Prm.Snd1TypParam ' Channel1 - Off/On
-            MBWrRegBuf(RegInx + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBWrRegBuf(RegInx + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBWrRegBuf(RegInx + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBWrRegBuf(RegInx + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf(RegInx + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegInx + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             For jj As Integer = 0 To 31
-                MBWrRegBuf(RegInx + 70 + jj) = CnfgSnd01Prm.Snd1Table(jj)
+                MBWrRegBuf(RegInx + 70 + jj) = CUShort(CnfgSnd01Prm.Snd1Table(jj) And &HFFFF)
             Next
             For kk As Integer = 0 To 7
                 MBWrRegBuf(RegInx + 102 + kk) = (CUShort(CnfgSnd01Prm.Snd1NameStr(kk * 2 + 1)) << 8) And &HFF00US
@@ -181,12 +181,12 @@ Partial Public Class MainFrm_D101
             ' The Channel0 and Channel1 labels in this block refer to its first and second
             ' channel, here Snd2 and Snd3.
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(RegInx + 2) ' Channel0 - Off/On
-            CnfgSnd23Prm.Snd2LowAlrmLim = CShort(MBRdRegBuf(RegInx + 3)) 'Channel 0 - Low Alrm Limit
-            CnfgSnd23Prm.Snd2LowWarnLim = CShort(MBRdRegBuf(RegInx + 4)) 'Channel 0 - Low Warn Limit
-            CnfgSnd23Prm.Snd2HighAlrmLim = CShort(MBRdRegBuf(RegInx + 5)) 'Channel 0 - High Alrm Limit
-            CnfgSnd23Prm.Snd2HighWarnLim = CShort(MBRdRegBuf(RegInx + 6)) 'Channel 0 - High Warn Limit
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(RegInx + 3) Xor &H8000) - &H8000) 'Channel 0 - Low Alrm Limit
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(RegInx + 4) Xor &H8000) - &H8000) 'Channel 0 - Low Warn Limit
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(RegInx + 5) Xor &H8000) - &H8000) 'Channel 0 - High Alrm Limit
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(RegInx + 6) Xor &H8000) - &H8000) 'Channel 0 - High Warn Limit
             For jj As Integer = 0 To 31
-                CnfgSnd23Prm.Snd2Table(jj) = CShort(MBRdRegBuf(RegInx + 7 + jj))
+                CnfgSnd23Prm.Snd2Table(jj) = CShort((MBRdRegBuf(RegInx + 7 + jj) Xor &H8000) - &H8000)
             Next
             For kk As Integer = 0 To 7
                 CnfgSnd23Prm.Snd2NameStr(kk * 2) = CByte(MBRdRegBuf(RegInx + 39 + kk) And &HFF)
@@ -202,12 +202,12 @@ Partial Public Class MainFrm_D101
             Next
 
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(RegInx + 65) ' Channel1 - Off/On
-            CnfgSnd23Prm.Snd3LowAlrmLim = CShort(MBRdRegBuf(RegInx + 66)) 'Channel 1 - Low Alrm Limit
-            CnfgSnd23Prm.Snd3LowWarnLim = CShort(MBRdRegBuf(RegInx + 67)) 'Channel 1 - Low Warn Limit
-            CnfgSnd23Prm.Snd3HighAlrmLim = CShort(MBRdRegBuf(RegInx + 68)) 'Channel 1 - High Alrm Limit
-            CnfgSnd23Prm.Snd3HighWarnLim = CShort(MBRdRegBuf(RegInx + 69)) 'Channel 1 - High Warn Limit
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(RegInx + 66) Xor &H8000) - &H8000) 'Channel 1 - Low Alrm Limit
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(RegInx + 67) Xor &H8000) - &H8000) 'Channel 1 - Low Warn Limit
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(RegInx + 68) Xor &H8000) - &H8000) 'Channel 1 - High Alrm Limit
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(RegInx + 69) Xor &H8000) - &H8000) 'Channel 1 - High Warn Limit
             For jj As Integer = 0 To 31
-                CnfgSnd23Prm.Snd3Table(jj) = CShort(MBRdRegBuf(RegInx + 70 + jj))
+                CnfgSnd23Prm.Snd3Table(jj) = CShort((MBRdRegBuf(RegInx + 70 + jj) Xor &H8000) - &H8000)
             Next
             For kk As Integer = 0 To 7
                 CnfgSnd23Prm.Snd3NameStr(kk * 2) = CByte(MBRdRegBuf(RegInx + 102 + kk) And &HFF)
@@ -242,12 +242,12 @@ Partial Public Class MainFrm_D101
                 Return InitGetCnfgSnd23Prm
             End If
             MBWrRegBuf(RegInx + 2) = CnfgSnd23Prm.Snd2TypParam ' Channel0 - Off/On
-            MBWrRegBuf(RegInx + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
-            MBWrRegBuf(RegInx + 4) = CnfgSnd23Prm.Snd2LowWarnLim
-            MBWrRegBuf(RegInx + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
-            MBWrRegBuf(RegInx + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBWrRegBuf(RegInx + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegInx + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             For jj As Integer = 0 To 31
-                MBWrRegBuf(RegInx + 7 + jj) = CnfgSnd23Prm.Snd2Table(jj)
+                MBWrRegBuf(RegInx + 7 + jj) = CUShort(CnfgSnd23Prm.Snd2Table(jj) And &HFFFF)
             Next
             For kk As Integer = 0 To 7
                 MBWrRegBuf(RegInx + 39 + kk) = (CUShort(CnfgSnd23Prm.Snd2NameStr(kk * 2 + 1)) << 8) And &HFF00US
@@ -262,12 +262,12 @@ Partial Public Class MainFrm_D101
                 MBWrRegBuf(RegInx + 56 + kk) += CnfgSnd23Prm.Snd2HighAlrmStr(kk * 2)
             Next
             MBWrRegBuf(RegInx + 65) = CnfgSnd23Prm.Snd3TypParam ' Channel1 - Off/On
-            MBWrRegBuf(RegInx + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
-            MBWrRegBuf(RegInx + 67) = CnfgSnd23Prm.Snd3LowWarnLim
-            MBWrRegBuf(RegInx + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
-            MBWrRegBuf(RegInx + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBWrRegBuf(RegInx + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegInx + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegInx + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             For jj As Integer = 0 To 31
-                MBWrRegBuf(RegInx + 70 + jj) = CnfgSnd23Prm.Snd3Table(jj)
+                MBWrRegBuf(RegInx + 70 + jj) = CUShort(CnfgSnd23Prm.Snd3Table(jj) And &HFFFF)
             Next
             For kk As Integer = 0 To 7
                 MBWrRegBuf(RegInx + 102 + kk) = (CUShort(CnfgSnd23Prm.Snd3NameStr(kk * 2 + 1)) << 8) And &HFF00US
@@ -307,12 +307,12 @@ Partial Public Class MainFrm_D101
             ' The Channel0 and Channel1 labels in this block refer to its first and second
             ' channel, here Snd4 and Snd5.
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(RegInx + 2) ' Channel0 - Off/On
-            CnfgSnd45Prm.Snd4LowAlrmLim = CShort(MBRdRegBuf(RegInx + 3)) 'Channel 0 - Low Alrm Limit
-            CnfgSnd45Prm.Snd4LowWarnLim = CShort(MBRdRegBuf(RegInx + 4)) 'Channel 0 - Low Warn Limit
-            CnfgSnd45Prm.Snd4HighAlrmLim = CShort(MBRdRegBuf(RegInx + 5)) 'Channel 0 - High Alrm Limit
-            CnfgSnd45Prm.Snd4HighWarnLim = CShort(MBRdRegBuf(RegInx + 6)) 'Channel 0 - High Warn Limit
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(RegInx + 3) Xor &H8000) - &H8000) 'Channel 0 - Low Alrm Limit
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(RegInx + 4) Xor &H8000) - &H8000) 'Channel 0 - Low Warn Limit
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(RegInx + 5) Xor &H8000) - &H8000) 'Channel 0 - High Alrm Limit
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(RegInx + 6) Xor &H8000) - &H8000) 'Channel 0 - High Warn Limit
             For jj As Integer = 0 To 31
-                CnfgSnd45Prm.Snd4Table(jj) = CShort(MBRdRegBuf(RegInx + 7 + jj))
+                CnfgSnd45Prm.Snd4Table(jj) = CShort((MBRdRegBuf(RegInx + 7 + jj) Xor &H8000) - &H8000)
             Next
             For kk As Integer = 0 To 7
                 CnfgSnd45Prm.Snd4NameStr(kk * 2) = CByte(MBRdRegBuf(RegInx + 39 + kk) And &HFF)
@@ -328,12 +328,12 @@ Partial Public Class MainFrm_D101
             Next
 
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(RegInx + 65) ' Channel1 - Off/On
-            CnfgSnd45Prm.Snd5LowAlrmLim = CShort(MBRdRegBuf(RegInx + 66)) 'Channel 1 - Low Alrm Limit
-            CnfgSnd45Prm.Snd5LowWarnLim = CShort(MBRdRegBuf(RegInx + 67)) 'Channel 1 - Low Warn Limit
-            CnfgSnd45Prm.Snd5HighAlrmLim = CShort(MBRdRegBuf(RegInx + 68)) 'Channel 1 - High Alrm Limit
-            CnfgSnd45Prm.Snd5HighWarnLim = CShort(MBRdRegBuf(RegInx + 69)) 'Channel 1 - High Warn Limit
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(RegInx + 66) Xor &H8000) - &H8000) 'Channel 1 - Low Alrm Limit
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(RegInx + 67) Xor &H8000) - &H8000) 'Channel 1 - Low Warn Limit
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(RegInx + 68) Xor &H8000) - &H8000) 'Channel 1 - High Alrm Limit
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(RegInx + 69) Xor &H8000) - &H8000) 'Channel 1 - High Warn Limit
             For jj As Integer = 0 To 31
-                CnfgSnd45Prm.Snd5Table(jj) = CShort(MBRdRegBuf(RegInx + 70 + jj))
+                CnfgSnd45Prm.Snd5Table(jj) = CShort((MBRdRegBuf(RegInx + 70 + jj) Xor &H8000) - &H8000)
             Next
             For kk As Integer = 0 To 7
                 CnfgSnd45Prm.Snd5NameStr(kk * 2) = CByte(MBRdRegBuf(RegInx + 102 + kk) And &HFF)

@@ -46,13 +46,13 @@ Partial Public Class MainFrm_D101
 
             ' ### Sound4 Parameters ###
             MBWrRegBuf(BaseAddress + 2) = CnfgSnd45Prm.Snd4TypParam             ' Units, Offset, NoDispDecPts, IsSigned
-            MBWrRegBuf(BaseAddress + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim)
-            MBWrRegBuf(BaseAddress + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim)
-            MBWrRegBuf(BaseAddress + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim)
-            MBWrRegBuf(BaseAddress + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim)
+            MBWrRegBuf(BaseAddress + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 
             For IntVar1 = 0 To (16 * 2) - 1
-                MBWrRegBuf(BaseAddress + 7 + IntVar1) = CUShort(CnfgSnd45Prm.Snd4Table(IntVar1))
+                MBWrRegBuf(BaseAddress + 7 + IntVar1) = CUShort(CnfgSnd45Prm.Snd4Table(IntVar1) And &HFFFF)
             Next
 
             For IntVar1 = 0 To (4 * 2) - 1
@@ -81,13 +81,13 @@ Partial Public Class MainFrm_D101
 
             ' ### Sound5 Parameters ###
             MBWrRegBuf(BaseAddress + 65) = CnfgSnd45Prm.Snd5TypParam              ' Units, Offset, NoDispDecPts, IsSigned
-            MBWrRegBuf(BaseAddress + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim)
-            MBWrRegBuf(BaseAddress + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim)
-            MBWrRegBuf(BaseAddress + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim)
-            MBWrRegBuf(BaseAddress + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim)
+            MBWrRegBuf(BaseAddress + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
             For IntVar1 = 0 To (16 * 2) - 1
-                MBWrRegBuf(BaseAddress + 70 + IntVar1) = CUShort(CnfgSnd45Prm.Snd5Table(IntVar1))
+                MBWrRegBuf(BaseAddress + 70 + IntVar1) = CUShort(CnfgSnd45Prm.Snd5Table(IntVar1) And &HFFFF)
             Next
 
             For IntVar1 = 0 To (4 * 2) - 1
@@ -170,13 +170,13 @@ Partial Public Class MainFrm_D101
 
             ' ### Sound6 Parameters ###
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(BaseAddress + 2)          ' Units, Offset, NoDispDecPts, IsSigned
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBRdRegBuf(BaseAddress + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBRdRegBuf(BaseAddress + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBRdRegBuf(BaseAddress + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBRdRegBuf(BaseAddress + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(BaseAddress + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(BaseAddress + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(BaseAddress + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(BaseAddress + 6) Xor &H8000) - &H8000)
 
             For IntVar1 = 0 To 31
-                CnfgSnd67Prm.Snd6Table(IntVar1) = MBRdRegBuf(BaseAddress + 7 + IntVar1)
+                CnfgSnd67Prm.Snd6Table(IntVar1) = CShort((MBRdRegBuf(BaseAddress + 7 + IntVar1) Xor &H8000) - &H8000)
             Next
 
             For IntVar1 = 0 To 7
@@ -203,13 +203,13 @@ Partial Public Class MainFrm_D101
 
             ' ### Sound7 Parameters ###
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(BaseAddress + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBRdRegBuf(BaseAddress + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBRdRegBuf(BaseAddress + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBRdRegBuf(BaseAddress + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBRdRegBuf(BaseAddress + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(BaseAddress + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(BaseAddress + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(BaseAddress + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(BaseAddress + 69) Xor &H8000) - &H8000)
 
             For IntVar1 = 0 To 31
-                CnfgSnd67Prm.Snd7Table(IntVar1) = MBRdRegBuf(BaseAddress + 70 + IntVar1)
+                CnfgSnd67Prm.Snd7Table(IntVar1) = CShort((MBRdRegBuf(BaseAddress + 70 + IntVar1) Xor &H8000) - &H8000)
             Next
 
             For IntVar1 = 0 To 7
@@ -275,13 +275,13 @@ Partial Public Class MainFrm_D101
 
             ' ### Sound6 Parameters ###
             MBWrRegBuf(BaseAddress + 2) = CnfgSnd67Prm.Snd6TypParam             ' Units, Offset, NoDispDecPts, IsSigned
-            MBWrRegBuf(BaseAddress + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim)
-            MBWrRegBuf(BaseAddress + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim)
-            MBWrRegBuf(BaseAddress + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim)
-            MBWrRegBuf(BaseAddress + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim)
+            MBWrRegBuf(BaseAddress + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 
             For IntVar1 = 0 To (16 * 2) - 1
-                MBWrRegBuf(BaseAddress + 7 + IntVar1) = CUShort(CnfgSnd67Prm.Snd6Table(IntVar1))
+                MBWrRegBuf(BaseAddress + 7 + IntVar1) = CUShort(CnfgSnd67Prm.Snd6Table(IntVar1) And &HFFFF)
             Next
 
             For IntVar1 = 0 To (4 * 2) - 1
@@ -306,13 +306,13 @@ Partial Public Class MainFrm_D101
 
             ' ### Sound7 Parameters ###
             MBWrRegBuf(BaseAddress + 65) = CnfgSnd67Prm.Snd7TypParam              ' Units, Offset, NoDispDecPts, IsSigned
-            MBWrRegBuf(BaseAddress + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim)
-            MBWrRegBuf(BaseAddress + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim)
-            MBWrRegBuf(BaseAddress + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim)
-            MBWrRegBuf(BaseAddress + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim)
+            MBWrRegBuf(BaseAddress + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddress + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 
             For IntVar1 = 0 To (16 * 2) - 1
-                MBWrRegBuf(BaseAddress + 70 + IntVar1) = CUShort(CnfgSnd67Prm.Snd7Table(IntVar1))
+                MBWrRegBuf(BaseAddress + 70 + IntVar1) = CUShort(CnfgSnd67Prm.Snd7Table(IntVar1) And &HFFFF)
             Next
 
             For IntVar1 = 0 To (4 * 2) - 1

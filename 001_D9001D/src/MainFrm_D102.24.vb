@@ -204,15 +204,13 @@ Partial Public Class MainFrm_D102
             ' Configure Soundings -                        Relative Address    -----
             ' Sounding-0
             CnfgSnd01Prm.Snd0TypParam = MBVariable.MBRdRegBuf(i + 2)
-            ' The limits and the table are signed. A register value outside the Short range makes
-            ' CShort throw. The method then returns 0, and the fields read before that point stay
-            ' overwritten.
-            CnfgSnd01Prm.Snd0LowAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 3))
-            CnfgSnd01Prm.Snd0LowWarnLim = CShort(MBVariable.MBRdRegBuf(i + 4))
-            CnfgSnd01Prm.Snd0HighAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 5))
-            CnfgSnd01Prm.Snd0HighWarnLim = CShort(MBVariable.MBRdRegBuf(i + 6))
+            ' The limits and the table are signed: a register above 32767 reads as a negative value.
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBVariable.MBRdRegBuf(i + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBVariable.MBRdRegBuf(i + 6) Xor &H8000) - &H8000)
             For j = 0 To 31
-                CnfgSnd01Prm.Snd0Table(j) = CShort(MBVariable.MBRdRegBuf(i + 7 + j))
+                CnfgSnd01Prm.Snd0Table(j) = CShort((MBVariable.MBRdRegBuf(i + 7 + j) Xor &H8000) - &H8000)
             Next
             For j = 0 To 7
                 CnfgSnd01Prm.Snd0NameStr(2 * j) = CByte(MBVariable.MBRdRegBuf(i + 39 + j) And &HFF)
@@ -230,12 +228,12 @@ Partial Public Class MainFrm_D102
 
             ' Sounding-1
             CnfgSnd01Prm.Snd1TypParam = MBVariable.MBRdRegBuf(i + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 66))
-            CnfgSnd01Prm.Snd1LowWarnLim = CShort(MBVariable.MBRdRegBuf(i + 67))
-            CnfgSnd01Prm.Snd1HighAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 68))
-            CnfgSnd01Prm.Snd1HighWarnLim = CShort(MBVariable.MBRdRegBuf(i + 69))
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBVariable.MBRdRegBuf(i + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBVariable.MBRdRegBuf(i + 69) Xor &H8000) - &H8000)
             For j = 0 To 31
-                CnfgSnd01Prm.Snd1Table(j) = CShort(MBVariable.MBRdRegBuf(i + 70 + j))
+                CnfgSnd01Prm.Snd1Table(j) = CShort((MBVariable.MBRdRegBuf(i + 70 + j) Xor &H8000) - &H8000)
             Next
             For j = 0 To 7
                 CnfgSnd01Prm.Snd1NameStr(2 * j) = CByte(MBVariable.MBRdRegBuf(i + 102 + j) And &HFF)
@@ -286,45 +284,45 @@ Partial Public Class MainFrm_D102
             ' Configure Soundings -                        Relative Address     -----
             ' Sounding-0
             MBVariable.MBWrRegBuf(i + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBVariable.MBWrRegBuf(i + 3) = CUInt(CnfgSnd01Prm.Snd0LowAlrmLim)
-            MBVariable.MBWrRegBuf(i + 4) = CUInt(CnfgSnd01Prm.Snd0LowWarnLim)
-            MBVariable.MBWrRegBuf(i + 5) = CUInt(CnfgSnd01Prm.Snd0HighAlrmLim)
-            MBVariable.MBWrRegBuf(i + 6) = CUInt(CnfgSnd01Prm.Snd0HighWarnLim)
+            MBVariable.MBWrRegBuf(i + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             For j = 0 To 31
-                MBVariable.MBWrRegBuf(i + 7 + j) = CUInt(CnfgSnd01Prm.Snd0Table(j))
+                MBVariable.MBWrRegBuf(i + 7 + j) = CUShort(CnfgSnd01Prm.Snd0Table(j) And &HFFFF)
             Next
             For j = 0 To 7
-                MBVariable.MBWrRegBuf(i + 39 + j) = (CnfgSnd01Prm.Snd0NameStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 39 + j) = (CInt(CnfgSnd01Prm.Snd0NameStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 39 + j) += CnfgSnd01Prm.Snd0NameStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 47 + j) = (CnfgSnd01Prm.Snd0LowAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 47 + j) = (CInt(CnfgSnd01Prm.Snd0LowAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 47 + j) += CnfgSnd01Prm.Snd0LowAlrmStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 56 + j) = (CnfgSnd01Prm.Snd0HighAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 56 + j) = (CInt(CnfgSnd01Prm.Snd0HighAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 56 + j) += CnfgSnd01Prm.Snd0HighAlrmStr(2 * j)
             Next
 
             ' Sounding-1
             MBVariable.MBWrRegBuf(i + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBVariable.MBWrRegBuf(i + 66) = CUInt(CnfgSnd01Prm.Snd1LowAlrmLim)
-            MBVariable.MBWrRegBuf(i + 67) = CUInt(CnfgSnd01Prm.Snd1LowWarnLim)
-            MBVariable.MBWrRegBuf(i + 68) = CUInt(CnfgSnd01Prm.Snd1HighAlrmLim)
-            MBVariable.MBWrRegBuf(i + 69) = CUInt(CnfgSnd01Prm.Snd1HighWarnLim)
+            MBVariable.MBWrRegBuf(i + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             For j = 0 To 31
-                MBVariable.MBWrRegBuf(i + 70 + j) = CUInt(CnfgSnd01Prm.Snd1Table(j))
+                MBVariable.MBWrRegBuf(i + 70 + j) = CUShort(CnfgSnd01Prm.Snd1Table(j) And &HFFFF)
             Next
             For j = 0 To 7
-                MBVariable.MBWrRegBuf(i + 102 + j) = (CnfgSnd01Prm.Snd1NameStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 102 + j) = (CInt(CnfgSnd01Prm.Snd1NameStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 102 + j) += CnfgSnd01Prm.Snd1NameStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 110 + j) = (CnfgSnd01Prm.Snd1LowAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 110 + j) = (CInt(CnfgSnd01Prm.Snd1LowAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 110 + j) += CnfgSnd01Prm.Snd1LowAlrmStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 119 + j) = (CnfgSnd01Prm.Snd1HighAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 119 + j) = (CInt(CnfgSnd01Prm.Snd1HighAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 119 + j) += CnfgSnd01Prm.Snd1HighAlrmStr(2 * j)
             Next
 
@@ -373,12 +371,12 @@ Partial Public Class MainFrm_D102
             ' Configure Soundings -                        Relative Address    -----
             ' Sounding-2
             CnfgSnd23Prm.Snd2TypParam = MBVariable.MBRdRegBuf(i + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 3))
-            CnfgSnd23Prm.Snd2LowWarnLim = CShort(MBVariable.MBRdRegBuf(i + 4))
-            CnfgSnd23Prm.Snd2HighAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 5))
-            CnfgSnd23Prm.Snd2HighWarnLim = CShort(MBVariable.MBRdRegBuf(i + 6))
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBVariable.MBRdRegBuf(i + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBVariable.MBRdRegBuf(i + 6) Xor &H8000) - &H8000)
             For j = 0 To 31
-                CnfgSnd23Prm.Snd2Table(j) = CShort(MBVariable.MBRdRegBuf(i + 7 + j))
+                CnfgSnd23Prm.Snd2Table(j) = CShort((MBVariable.MBRdRegBuf(i + 7 + j) Xor &H8000) - &H8000)
             Next
             For j = 0 To 7
                 CnfgSnd23Prm.Snd2NameStr(2 * j) = CByte(MBVariable.MBRdRegBuf(i + 39 + j) And &HFF)
@@ -395,12 +393,12 @@ Partial Public Class MainFrm_D102
 
             ' Sounding-3
             CnfgSnd23Prm.Snd3TypParam = MBVariable.MBRdRegBuf(i + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 66))
-            CnfgSnd23Prm.Snd3LowWarnLim = CShort(MBVariable.MBRdRegBuf(i + 67))
-            CnfgSnd23Prm.Snd3HighAlrmLim = CShort(MBVariable.MBRdRegBuf(i + 68))
-            CnfgSnd23Prm.Snd3HighWarnLim = CShort(MBVariable.MBRdRegBuf(i + 69))
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBVariable.MBRdRegBuf(i + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBVariable.MBRdRegBuf(i + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBVariable.MBRdRegBuf(i + 69) Xor &H8000) - &H8000)
             For j = 0 To 31
-                CnfgSnd23Prm.Snd3Table(j) = CShort(MBVariable.MBRdRegBuf(i + 70 + j))
+                CnfgSnd23Prm.Snd3Table(j) = CShort((MBVariable.MBRdRegBuf(i + 70 + j) Xor &H8000) - &H8000)
             Next
             For j = 0 To 7
                 CnfgSnd23Prm.Snd3NameStr(2 * j) = CByte(MBVariable.MBRdRegBuf(i + 102 + j) And &HFF)
@@ -450,45 +448,45 @@ Partial Public Class MainFrm_D102
             ' Configure Soundings -                        Relative Address     -----
             ' Sounding-2
             MBVariable.MBWrRegBuf(i + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBVariable.MBWrRegBuf(i + 3) = CUInt(CnfgSnd23Prm.Snd2LowAlrmLim)
-            MBVariable.MBWrRegBuf(i + 4) = CUInt(CnfgSnd23Prm.Snd2LowWarnLim)
-            MBVariable.MBWrRegBuf(i + 5) = CUInt(CnfgSnd23Prm.Snd2HighAlrmLim)
-            MBVariable.MBWrRegBuf(i + 6) = CUInt(CnfgSnd23Prm.Snd2HighWarnLim)
+            MBVariable.MBWrRegBuf(i + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             For j = 0 To 31
-                MBVariable.MBWrRegBuf(i + 7 + j) = CUInt(CnfgSnd23Prm.Snd2Table(j))
+                MBVariable.MBWrRegBuf(i + 7 + j) = CUShort(CnfgSnd23Prm.Snd2Table(j) And &HFFFF)
             Next
             For j = 0 To 7
-                MBVariable.MBWrRegBuf(i + 39 + j) = (CnfgSnd23Prm.Snd2NameStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 39 + j) = (CInt(CnfgSnd23Prm.Snd2NameStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 39 + j) += CnfgSnd23Prm.Snd2NameStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 47 + j) = (CnfgSnd23Prm.Snd2LowAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 47 + j) = (CInt(CnfgSnd23Prm.Snd2LowAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 47 + j) += CnfgSnd23Prm.Snd2LowAlrmStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 56 + j) = (CnfgSnd23Prm.Snd2HighAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 56 + j) = (CInt(CnfgSnd23Prm.Snd2HighAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 56 + j) += CnfgSnd23Prm.Snd2HighAlrmStr(2 * j)
             Next
 
             ' Sounding-3
             MBVariable.MBWrRegBuf(i + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBVariable.MBWrRegBuf(i + 66) = CUInt(CnfgSnd23Prm.Snd3LowAlrmLim)
-            MBVariable.MBWrRegBuf(i + 67) = CUInt(CnfgSnd23Prm.Snd3LowWarnLim)
-            MBVariable.MBWrRegBuf(i + 68) = CUInt(CnfgSnd23Prm.Snd3HighAlrmLim)
-            MBVariable.MBWrRegBuf(i + 69) = CUInt(CnfgSnd23Prm.Snd3HighWarnLim)
+            MBVariable.MBWrRegBuf(i + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(i + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             For j = 0 To 31
-                MBVariable.MBWrRegBuf(i + 70 + j) = CUInt(CnfgSnd23Prm.Snd3Table(j))
+                MBVariable.MBWrRegBuf(i + 70 + j) = CUShort(CnfgSnd23Prm.Snd3Table(j) And &HFFFF)
             Next
             For j = 0 To 7
-                MBVariable.MBWrRegBuf(i + 102 + j) = (CnfgSnd23Prm.Snd3NameStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 102 + j) = (CInt(CnfgSnd23Prm.Snd3NameStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 102 + j) += CnfgSnd23Prm.Snd3NameStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 110 + j) = (CnfgSnd23Prm.Snd3LowAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 110 + j) = (CInt(CnfgSnd23Prm.Snd3LowAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 110 + j) += CnfgSnd23Prm.Snd3LowAlrmStr(2 * j)
             Next
             For j = 0 To 8
-                MBVariable.MBWrRegBuf(i + 119 + j) = (CnfgSnd23Prm.Snd3HighAlrmStr(2 * j + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(i + 119 + j) = (CInt(CnfgSnd23Prm.Snd3HighAlrmStr(2 * j + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(i + 119 + j) += CnfgSnd23Prm.Snd3HighAlrmStr(2 * j)
             Next
 

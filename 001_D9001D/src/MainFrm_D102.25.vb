@@ -28,17 +28,17 @@ Partial Public Class MainFrm_D102
 
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(BufAddrOfst + 2)
 
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf(BufAddrOfst + 3)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf(BufAddrOfst + 4)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf(BufAddrOfst + 5)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf(BufAddrOfst + 6)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 6) Xor &H8000) - &H8000)
 
             ' Each channel has the same layout. The type is at +2, the four limits at +3 to +6,
             ' the 32-word table at +7 to +38 and the 8-word name at +39 to +46. The 9-word low
             ' alarm text is at +47 to +55 and the 9-word high alarm text at +56 to +64. Snd5
             ' repeats this layout 63 registers later, from +65 to +127.
             For ByCnt = 0 To 31
-                CnfgSnd45Prm.Snd4Table(ByCnt) = MBRdRegBuf(BufAddrOfst + 7 + ByCnt)
+                CnfgSnd45Prm.Snd4Table(ByCnt) = CShort((MBRdRegBuf(BufAddrOfst + 7 + ByCnt) Xor &H8000) - &H8000)
             Next
 
             For ByCnt = 0 To 7
@@ -61,13 +61,13 @@ Partial Public Class MainFrm_D102
             '--- 065 ----------------------------------------
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(BufAddrOfst + 65)
 
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf(BufAddrOfst + 66)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf(BufAddrOfst + 67)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf(BufAddrOfst + 68)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf(BufAddrOfst + 69)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 69) Xor &H8000) - &H8000)
 
             For ByCnt = 0 To 31
-                CnfgSnd45Prm.Snd5Table(ByCnt) = MBRdRegBuf(BufAddrOfst + 70 + ByCnt)
+                CnfgSnd45Prm.Snd5Table(ByCnt) = CShort((MBRdRegBuf(BufAddrOfst + 70 + ByCnt) Xor &H8000) - &H8000)
             Next
 
             For ByCnt = 0 To 7
@@ -127,13 +127,13 @@ Partial Public Class MainFrm_D102
             '-- Snd4 -----------------------------
             MBWrRegBuf(BufAddrOfst + 2) = CnfgSnd45Prm.Snd4TypParam
 
-            MBWrRegBuf(BufAddrOfst + 3) = CnfgSnd45Prm.Snd4LowAlrmLim
-            MBWrRegBuf(BufAddrOfst + 4) = CnfgSnd45Prm.Snd4LowWarnLim
-            MBWrRegBuf(BufAddrOfst + 5) = CnfgSnd45Prm.Snd4HighAlrmLim
-            MBWrRegBuf(BufAddrOfst + 6) = CnfgSnd45Prm.Snd4HighWarnLim
+            MBWrRegBuf(BufAddrOfst + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 
             For ByCnt = 0 To 31
-                MBWrRegBuf(BufAddrOfst + 7 + ByCnt) = CnfgSnd45Prm.Snd4Table(ByCnt)
+                MBWrRegBuf(BufAddrOfst + 7 + ByCnt) = CUShort(CnfgSnd45Prm.Snd4Table(ByCnt) And &HFFFF)
             Next
 
             For ByCnt = 0 To 7
@@ -156,13 +156,13 @@ Partial Public Class MainFrm_D102
             '-- Snd5 -----------------------------
             MBWrRegBuf(BufAddrOfst + 65) = CnfgSnd45Prm.Snd5TypParam
 
-            MBWrRegBuf(BufAddrOfst + 66) = CnfgSnd45Prm.Snd5LowAlrmLim
-            MBWrRegBuf(BufAddrOfst + 67) = CnfgSnd45Prm.Snd5LowWarnLim
-            MBWrRegBuf(BufAddrOfst + 68) = CnfgSnd45Prm.Snd5HighAlrmLim
-            MBWrRegBuf(BufAddrOfst + 69) = CnfgSnd45Prm.Snd5HighWarnLim
+            MBWrRegBuf(BufAddrOfst + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
             For ByCnt = 0 To 31
-                MBWrRegBuf(BufAddrOfst + 70 + ByCnt) = CnfgSnd45Prm.Snd5Table(ByCnt)
+                MBWrRegBuf(BufAddrOfst + 70 + ByCnt) = CUShort(CnfgSnd45Prm.Snd5Table(ByCnt) And &HFFFF)
             Next
 
             For ByCnt = 0 To 7
@@ -226,13 +226,13 @@ Partial Public Class MainFrm_D102
 
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(BufAddrOfst + 2)
 
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBRdRegBuf(BufAddrOfst + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBRdRegBuf(BufAddrOfst + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBRdRegBuf(BufAddrOfst + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBRdRegBuf(BufAddrOfst + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 6) Xor &H8000) - &H8000)
 
             For ByCnt = 0 To 31
-                CnfgSnd67Prm.Snd6Table(ByCnt) = MBRdRegBuf(BufAddrOfst + 7 + ByCnt)
+                CnfgSnd67Prm.Snd6Table(ByCnt) = CShort((MBRdRegBuf(BufAddrOfst + 7 + ByCnt) Xor &H8000) - &H8000)
             Next
 
             For ByCnt = 0 To 7
@@ -252,13 +252,13 @@ Partial Public Class MainFrm_D102
             '--- 065 ----------------------------------------
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(BufAddrOfst + 65)
 
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBRdRegBuf(BufAddrOfst + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBRdRegBuf(BufAddrOfst + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBRdRegBuf(BufAddrOfst + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBRdRegBuf(BufAddrOfst + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(BufAddrOfst + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(BufAddrOfst + 69) Xor &H8000) - &H8000)
 
             For ByCnt = 0 To 31
-                CnfgSnd67Prm.Snd7Table(ByCnt) = MBRdRegBuf(BufAddrOfst + 70 + ByCnt)
+                CnfgSnd67Prm.Snd7Table(ByCnt) = CShort((MBRdRegBuf(BufAddrOfst + 70 + ByCnt) Xor &H8000) - &H8000)
             Next
 
             For ByCnt = 0 To 7
@@ -314,13 +314,13 @@ Partial Public Class MainFrm_D102
             '-- Snd6 -----------------------------
             MBWrRegBuf(BufAddrOfst + 2) = CnfgSnd67Prm.Snd6TypParam
 
-            MBWrRegBuf(BufAddrOfst + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-            MBWrRegBuf(BufAddrOfst + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-            MBWrRegBuf(BufAddrOfst + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-            MBWrRegBuf(BufAddrOfst + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+            MBWrRegBuf(BufAddrOfst + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 
             For ByCnt = 0 To 31
-                MBWrRegBuf(BufAddrOfst + 7 + ByCnt) = CnfgSnd67Prm.Snd6Table(ByCnt)
+                MBWrRegBuf(BufAddrOfst + 7 + ByCnt) = CUShort(CnfgSnd67Prm.Snd6Table(ByCnt) And &HFFFF)
             Next
 
             For ByCnt = 0 To 7
@@ -340,13 +340,13 @@ Partial Public Class MainFrm_D102
             '-- Snd7 -----------------------------
             MBWrRegBuf(BufAddrOfst + 65) = CnfgSnd67Prm.Snd7TypParam
 
-            MBWrRegBuf(BufAddrOfst + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-            MBWrRegBuf(BufAddrOfst + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-            MBWrRegBuf(BufAddrOfst + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-            MBWrRegBuf(BufAddrOfst + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+            MBWrRegBuf(BufAddrOfst + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BufAddrOfst + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 
             For ByCnt = 0 To 31
-                MBWrRegBuf(BufAddrOfst + 70 + ByCnt) = CnfgSnd67Prm.Snd7Table(ByCnt)
+                MBWrRegBuf(BufAddrOfst + 70 + ByCnt) = CUShort(CnfgSnd67Prm.Snd7Table(ByCnt) And &HFFFF)
             Next
 
             For ByCnt = 0 To 7

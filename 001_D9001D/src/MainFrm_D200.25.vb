@@ -130,13 +130,13 @@ Partial Public Class MainFrm_D200
                 Return RetVal
             End If
             CnfgSnd01Prm.Snd0TypParam = MBVariable.MBRdRegBuf(BLck + 2)
-            CnfgSnd01Prm.Snd0LowAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 3), Int16)
-            CnfgSnd01Prm.Snd0LowWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 4), Int16)
-            CnfgSnd01Prm.Snd0HighAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 5), Int16)
-            CnfgSnd01Prm.Snd0HighWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 6), Int16)
+            CnfgSnd01Prm.Snd0LowAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 3))
+            CnfgSnd01Prm.Snd0LowWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 4))
+            CnfgSnd01Prm.Snd0HighAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 5))
+            CnfgSnd01Prm.Snd0HighWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 6))
 
             For I01 = 0 To 31
-                CnfgSnd01Prm.Snd0Table(I01) = CType(MBVariable.MBRdRegBuf(BLck + 7 + I01), Int16)
+                CnfgSnd01Prm.Snd0Table(I01) = ToSigned16(MBVariable.MBRdRegBuf(BLck + 7 + I01))
             Next
 
             For I01 = 0 To 7
@@ -162,13 +162,13 @@ Partial Public Class MainFrm_D200
             CnfgSnd01Prm.Snd1TypParam = MBVariable.MBRdRegBuf(BLck + 65)
             ' Sensor 1 repeats sensor 0's layout shifted by 63 registers: type at 65, limits at 66
             ' to 69, table at 70 to 101, and texts at 102 to 127.
-            CnfgSnd01Prm.Snd1LowAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 66), Int16)
-            CnfgSnd01Prm.Snd1LowWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 67), Int16)
-            CnfgSnd01Prm.Snd1HighAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 68), Int16)
-            CnfgSnd01Prm.Snd1HighWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 69), Int16)
+            CnfgSnd01Prm.Snd1LowAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 66))
+            CnfgSnd01Prm.Snd1LowWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 67))
+            CnfgSnd01Prm.Snd1HighAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 68))
+            CnfgSnd01Prm.Snd1HighWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 69))
 
             For I01 = 0 To 31
-                CnfgSnd01Prm.Snd1Table(I01) = CType(MBVariable.MBRdRegBuf(BLck + 70 + I01), Int16)
+                CnfgSnd01Prm.Snd1Table(I01) = ToSigned16(MBVariable.MBRdRegBuf(BLck + 70 + I01))
             Next
 
             For I01 = 0 To 7
@@ -216,56 +216,56 @@ Partial Public Class MainFrm_D200
             '.................... SND[0]
 
             MBVariable.MBWrRegBuf(BLck + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBVariable.MBWrRegBuf(BLck + 3) = CType(CnfgSnd01Prm.Snd0LowAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 4) = CType(CnfgSnd01Prm.Snd0LowWarnLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 5) = CType(CnfgSnd01Prm.Snd0HighAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 6) = CType(CnfgSnd01Prm.Snd0HighWarnLim, UInt16)
+            MBVariable.MBWrRegBuf(BLck + 3) = ToUnsigned16(CnfgSnd01Prm.Snd0LowAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 4) = ToUnsigned16(CnfgSnd01Prm.Snd0LowWarnLim)
+            MBVariable.MBWrRegBuf(BLck + 5) = ToUnsigned16(CnfgSnd01Prm.Snd0HighAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 6) = ToUnsigned16(CnfgSnd01Prm.Snd0HighWarnLim)
 
             For I01 = 0 To 31
-                MBVariable.MBWrRegBuf(BLck + 7 + I01) = CType(CnfgSnd01Prm.Snd0Table(I01), UInt16)
+                MBVariable.MBWrRegBuf(BLck + 7 + I01) = ToUnsigned16(CnfgSnd01Prm.Snd0Table(I01))
             Next
 
             For I01 = 0 To 7
                 ' Here the high byte is written first and the low byte added; the result matches
                 ' the low-byte-first packing of the I/O block.
-                MBVariable.MBWrRegBuf(BLck + 39 + I01) = (CnfgSnd01Prm.Snd0NameStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 39 + I01) = (CInt(CnfgSnd01Prm.Snd0NameStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 39 + I01) += CnfgSnd01Prm.Snd0NameStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 47 + I01) = (CnfgSnd01Prm.Snd0LowAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 47 + I01) = (CInt(CnfgSnd01Prm.Snd0LowAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 47 + I01) += CnfgSnd01Prm.Snd0LowAlrmStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 56 + I01) = (CnfgSnd01Prm.Snd0HighAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 56 + I01) = (CInt(CnfgSnd01Prm.Snd0HighAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 56 + I01) += CnfgSnd01Prm.Snd0HighAlrmStr(2 * I01)
             Next
 
             '.................... SND[1]
 
             MBVariable.MBWrRegBuf(BLck + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBVariable.MBWrRegBuf(BLck + 66) = CType(CnfgSnd01Prm.Snd1LowAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 67) = CType(CnfgSnd01Prm.Snd1LowWarnLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 68) = CType(CnfgSnd01Prm.Snd1HighAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 69) = CType(CnfgSnd01Prm.Snd1HighWarnLim, UInt16)
+            MBVariable.MBWrRegBuf(BLck + 66) = ToUnsigned16(CnfgSnd01Prm.Snd1LowAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 67) = ToUnsigned16(CnfgSnd01Prm.Snd1LowWarnLim)
+            MBVariable.MBWrRegBuf(BLck + 68) = ToUnsigned16(CnfgSnd01Prm.Snd1HighAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 69) = ToUnsigned16(CnfgSnd01Prm.Snd1HighWarnLim)
 
             For I01 = 0 To 31
-                MBVariable.MBWrRegBuf(BLck + 70 + I01) = CType(CnfgSnd01Prm.Snd1Table(I01), UInt16)
+                MBVariable.MBWrRegBuf(BLck + 70 + I01) = ToUnsigned16(CnfgSnd01Prm.Snd1Table(I01))
             Next
 
             For I01 = 0 To 7
-                MBVariable.MBWrRegBuf(BLck + 102 + I01) = (CnfgSnd01Prm.Snd1NameStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 102 + I01) = (CInt(CnfgSnd01Prm.Snd1NameStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 102 + I01) += CnfgSnd01Prm.Snd1NameStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 110 + I01) = (CnfgSnd01Prm.Snd1LowAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 110 + I01) = (CInt(CnfgSnd01Prm.Snd1LowAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 110 + I01) += CnfgSnd01Prm.Snd1LowAlrmStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 119 + I01) = (CnfgSnd01Prm.Snd1HighAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 119 + I01) = (CInt(CnfgSnd01Prm.Snd1HighAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 119 + I01) += CnfgSnd01Prm.Snd1HighAlrmStr(2 * I01)
             Next
 
@@ -309,13 +309,13 @@ Partial Public Class MainFrm_D200
             '.................... SND[2]
 
             CnfgSnd23Prm.Snd2TypParam = MBVariable.MBRdRegBuf(BLck + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 3), Int16)
-            CnfgSnd23Prm.Snd2LowWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 4), Int16)
-            CnfgSnd23Prm.Snd2HighAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 5), Int16)
-            CnfgSnd23Prm.Snd2HighWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 6), Int16)
+            CnfgSnd23Prm.Snd2LowAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 3))
+            CnfgSnd23Prm.Snd2LowWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 4))
+            CnfgSnd23Prm.Snd2HighAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 5))
+            CnfgSnd23Prm.Snd2HighWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 6))
 
             For I01 = 0 To 31
-                CnfgSnd23Prm.Snd2Table(I01) = CType(MBVariable.MBRdRegBuf(BLck + 7 + I01), Int16)
+                CnfgSnd23Prm.Snd2Table(I01) = ToSigned16(MBVariable.MBRdRegBuf(BLck + 7 + I01))
             Next
 
             For I01 = 0 To 7
@@ -336,13 +336,13 @@ Partial Public Class MainFrm_D200
             '.................... SND[3]
 
             CnfgSnd23Prm.Snd3TypParam = MBVariable.MBRdRegBuf(BLck + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 66), Int16)
-            CnfgSnd23Prm.Snd3LowWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 67), Int16)
-            CnfgSnd23Prm.Snd3HighAlrmLim = CType(MBVariable.MBRdRegBuf(BLck + 68), Int16)
-            CnfgSnd23Prm.Snd3HighWarnLim = CType(MBVariable.MBRdRegBuf(BLck + 69), Int16)
+            CnfgSnd23Prm.Snd3LowAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 66))
+            CnfgSnd23Prm.Snd3LowWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 67))
+            CnfgSnd23Prm.Snd3HighAlrmLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 68))
+            CnfgSnd23Prm.Snd3HighWarnLim = ToSigned16(MBVariable.MBRdRegBuf(BLck + 69))
 
             For I01 = 0 To 31
-                CnfgSnd23Prm.Snd3Table(I01) = CType(MBVariable.MBRdRegBuf(BLck + 70 + I01), Int16)
+                CnfgSnd23Prm.Snd3Table(I01) = ToSigned16(MBVariable.MBRdRegBuf(BLck + 70 + I01))
             Next
 
             For I01 = 0 To 7
@@ -388,54 +388,54 @@ Partial Public Class MainFrm_D200
             '.................... SND[2]
 
             MBVariable.MBWrRegBuf(BLck + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBVariable.MBWrRegBuf(BLck + 3) = CType(CnfgSnd23Prm.Snd2LowAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 4) = CType(CnfgSnd23Prm.Snd2LowWarnLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 5) = CType(CnfgSnd23Prm.Snd2HighAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 6) = CType(CnfgSnd23Prm.Snd2HighWarnLim, UInt16)
+            MBVariable.MBWrRegBuf(BLck + 3) = ToUnsigned16(CnfgSnd23Prm.Snd2LowAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 4) = ToUnsigned16(CnfgSnd23Prm.Snd2LowWarnLim)
+            MBVariable.MBWrRegBuf(BLck + 5) = ToUnsigned16(CnfgSnd23Prm.Snd2HighAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 6) = ToUnsigned16(CnfgSnd23Prm.Snd2HighWarnLim)
 
             For I01 = 0 To 31
-                MBVariable.MBWrRegBuf(BLck + 7 + I01) = CType(CnfgSnd23Prm.Snd2Table(I01), UInt16)
+                MBVariable.MBWrRegBuf(BLck + 7 + I01) = ToUnsigned16(CnfgSnd23Prm.Snd2Table(I01))
             Next
 
             For I01 = 0 To 7
-                MBVariable.MBWrRegBuf(BLck + 39 + I01) = (CnfgSnd23Prm.Snd2NameStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 39 + I01) = (CInt(CnfgSnd23Prm.Snd2NameStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 39 + I01) += CnfgSnd23Prm.Snd2NameStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 47 + I01) = (CnfgSnd23Prm.Snd2LowAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 47 + I01) = (CInt(CnfgSnd23Prm.Snd2LowAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 47 + I01) += CnfgSnd23Prm.Snd2LowAlrmStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 56 + I01) = (CnfgSnd23Prm.Snd2HighAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 56 + I01) = (CInt(CnfgSnd23Prm.Snd2HighAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 56 + I01) += CnfgSnd23Prm.Snd2HighAlrmStr(2 * I01)
             Next
 
             '.................... SND[3]
 
             MBVariable.MBWrRegBuf(BLck + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBVariable.MBWrRegBuf(BLck + 66) = CType(CnfgSnd23Prm.Snd3LowAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 67) = CType(CnfgSnd23Prm.Snd3LowWarnLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 68) = CType(CnfgSnd23Prm.Snd3HighAlrmLim, UInt16)
-            MBVariable.MBWrRegBuf(BLck + 69) = CType(CnfgSnd23Prm.Snd3HighWarnLim, UInt16)
+            MBVariable.MBWrRegBuf(BLck + 66) = ToUnsigned16(CnfgSnd23Prm.Snd3LowAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 67) = ToUnsigned16(CnfgSnd23Prm.Snd3LowWarnLim)
+            MBVariable.MBWrRegBuf(BLck + 68) = ToUnsigned16(CnfgSnd23Prm.Snd3HighAlrmLim)
+            MBVariable.MBWrRegBuf(BLck + 69) = ToUnsigned16(CnfgSnd23Prm.Snd3HighWarnLim)
 
             For I01 = 0 To 31
-                MBVariable.MBWrRegBuf(BLck + 70 + I01) = CType(CnfgSnd23Prm.Snd3Table(I01), UInt16)
+                MBVariable.MBWrRegBuf(BLck + 70 + I01) = ToUnsigned16(CnfgSnd23Prm.Snd3Table(I01))
             Next
 
             For I01 = 0 To 7
-                MBVariable.MBWrRegBuf(BLck + 102 + I01) = (CnfgSnd23Prm.Snd3NameStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 102 + I01) = (CInt(CnfgSnd23Prm.Snd3NameStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 102 + I01) += CnfgSnd23Prm.Snd3NameStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 110 + I01) = (CnfgSnd23Prm.Snd3LowAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 110 + I01) = (CInt(CnfgSnd23Prm.Snd3LowAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 110 + I01) += CnfgSnd23Prm.Snd3LowAlrmStr(2 * I01)
             Next
 
             For I01 = 0 To 8
-                MBVariable.MBWrRegBuf(BLck + 119 + I01) = (CnfgSnd23Prm.Snd3HighAlrmStr(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 119 + I01) = (CInt(CnfgSnd23Prm.Snd3HighAlrmStr(2 * I01 + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(BLck + 119 + I01) += CnfgSnd23Prm.Snd3HighAlrmStr(2 * I01)
             Next
 
@@ -455,6 +455,16 @@ Partial Public Class MainFrm_D200
         Catch ex As Exception
             Return 0
         End Try
+    End Function
+
+    Private Shared Function ToSigned16(ByVal Value As Integer) As Int16
+        ' Reads the register's 16 bits as a two's complement value.
+        Return CShort(((Value And &HFFFF) Xor &H8000) - &H8000)
+    End Function
+
+    Private Shared Function ToUnsigned16(ByVal Value As Integer) As UInt16
+        ' Keeps the 16 bits of a signed value for a register.
+        Return CUShort(Value And &HFFFF)
     End Function
 
 #End Region

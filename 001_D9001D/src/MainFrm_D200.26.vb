@@ -33,15 +33,14 @@ Partial Public Class MainFrm_D200
             ' registers and two sets of 9 alarm-text registers. The first sensor starts at offset
             ' 2, and the second repeats the same layout from 2 + 63 = 65.
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(Wk_Index + 2)
-            ' Under default overflow checking, CShort of a register above 32767 throws. The catch
-            ' then returns 0 and leaves the struct partly filled.
-            CnfgSnd45Prm.Snd4LowAlrmLim = CShort(MBRdRegBuf(Wk_Index + 3))
-            CnfgSnd45Prm.Snd4LowWarnLim = CShort(MBRdRegBuf(Wk_Index + 4))
-            CnfgSnd45Prm.Snd4HighAlrmLim = CShort(MBRdRegBuf(Wk_Index + 5))
-            CnfgSnd45Prm.Snd4HighWarnLim = CShort(MBRdRegBuf(Wk_Index + 6))
+            ' Limits and table entries are signed: a register above 32767 reads as a negative value.
+            CnfgSnd45Prm.Snd4LowAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 3))
+            CnfgSnd45Prm.Snd4LowWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 4))
+            CnfgSnd45Prm.Snd4HighAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 5))
+            CnfgSnd45Prm.Snd4HighWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 6))
             '
             For Wk_i = 0 To 31
-                CnfgSnd45Prm.Snd4Table(Wk_i) = CShort(MBRdRegBuf(Wk_Index + 7 + Wk_i))
+                CnfgSnd45Prm.Snd4Table(Wk_i) = ToSigned16(MBRdRegBuf(Wk_Index + 7 + Wk_i))
             Next
             '
             For Wk_i = 0 To 7
@@ -63,13 +62,13 @@ Partial Public Class MainFrm_D200
             Next
 
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(Wk_Index + 65)
-            CnfgSnd45Prm.Snd5LowAlrmLim = CShort(MBRdRegBuf(Wk_Index + 66))
-            CnfgSnd45Prm.Snd5LowWarnLim = CShort(MBRdRegBuf(Wk_Index + 67))
-            CnfgSnd45Prm.Snd5HighAlrmLim = CShort(MBRdRegBuf(Wk_Index + 68))
-            CnfgSnd45Prm.Snd5HighWarnLim = CShort(MBRdRegBuf(Wk_Index + 69))
+            CnfgSnd45Prm.Snd5LowAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 66))
+            CnfgSnd45Prm.Snd5LowWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 67))
+            CnfgSnd45Prm.Snd5HighAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 68))
+            CnfgSnd45Prm.Snd5HighWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 69))
             '
             For Wk_i = 0 To 31
-                CnfgSnd45Prm.Snd5Table(Wk_i) = CShort(MBRdRegBuf(Wk_Index + 70 + Wk_i))
+                CnfgSnd45Prm.Snd5Table(Wk_i) = ToSigned16(MBRdRegBuf(Wk_Index + 70 + Wk_i))
             Next
             '
             For Wk_i = 0 To 7
@@ -122,15 +121,14 @@ Partial Public Class MainFrm_D200
             If (CnfgSnd45Prm.BlockInitMark = &HAAAA) = False Then Return Result
 
             MBWrRegBuf(Wk_Index + 2) = CnfgSnd45Prm.Snd4TypParam
-            ' Under default overflow checking, CUShort of a negative limit throws. The method then
-            ' returns 0, with the registers before this point already overwritten.
-            MBWrRegBuf(Wk_Index + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim)
-            MBWrRegBuf(Wk_Index + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim)
-            MBWrRegBuf(Wk_Index + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim)
-            MBWrRegBuf(Wk_Index + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim)
+            ' A negative limit keeps its 16 bits in the register.
+            MBWrRegBuf(Wk_Index + 3) = ToUnsigned16(CnfgSnd45Prm.Snd4LowAlrmLim)
+            MBWrRegBuf(Wk_Index + 4) = ToUnsigned16(CnfgSnd45Prm.Snd4LowWarnLim)
+            MBWrRegBuf(Wk_Index + 5) = ToUnsigned16(CnfgSnd45Prm.Snd4HighAlrmLim)
+            MBWrRegBuf(Wk_Index + 6) = ToUnsigned16(CnfgSnd45Prm.Snd4HighWarnLim)
             '
             For Wk_i = 0 To 31
-                MBWrRegBuf(Wk_Index + 7 + Wk_i) = CUShort(CnfgSnd45Prm.Snd4Table(Wk_i))
+                MBWrRegBuf(Wk_Index + 7 + Wk_i) = ToUnsigned16(CnfgSnd45Prm.Snd4Table(Wk_i))
             Next
 
             For Wk_i = 0 To 7
@@ -152,13 +150,13 @@ Partial Public Class MainFrm_D200
             Next
 
             MBWrRegBuf(Wk_Index + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(Wk_Index + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim)
-            MBWrRegBuf(Wk_Index + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim)
-            MBWrRegBuf(Wk_Index + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim)
-            MBWrRegBuf(Wk_Index + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim)
+            MBWrRegBuf(Wk_Index + 66) = ToUnsigned16(CnfgSnd45Prm.Snd5LowAlrmLim)
+            MBWrRegBuf(Wk_Index + 67) = ToUnsigned16(CnfgSnd45Prm.Snd5LowWarnLim)
+            MBWrRegBuf(Wk_Index + 68) = ToUnsigned16(CnfgSnd45Prm.Snd5HighAlrmLim)
+            MBWrRegBuf(Wk_Index + 69) = ToUnsigned16(CnfgSnd45Prm.Snd5HighWarnLim)
             '
             For Wk_i = 0 To 31
-                MBWrRegBuf(Wk_Index + 70 + Wk_i) = CUShort(CnfgSnd45Prm.Snd5Table(Wk_i))
+                MBWrRegBuf(Wk_Index + 70 + Wk_i) = ToUnsigned16(CnfgSnd45Prm.Snd5Table(Wk_i))
             Next
 
             For Wk_i = 0 To 7
@@ -221,13 +219,13 @@ Partial Public Class MainFrm_D200
             If (CnfgSnd67Prm.BlockInitMark = &HAAAA) = False Then Return Result
 
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(Wk_Index + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = CShort(MBRdRegBuf(Wk_Index + 3))
-            CnfgSnd67Prm.Snd6LowWarnLim = CShort(MBRdRegBuf(Wk_Index + 4))
-            CnfgSnd67Prm.Snd6HighAlrmLim = CShort(MBRdRegBuf(Wk_Index + 5))
-            CnfgSnd67Prm.Snd6HighWarnLim = CShort(MBRdRegBuf(Wk_Index + 6))
+            CnfgSnd67Prm.Snd6LowAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 3))
+            CnfgSnd67Prm.Snd6LowWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 4))
+            CnfgSnd67Prm.Snd6HighAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 5))
+            CnfgSnd67Prm.Snd6HighWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 6))
             '
             For Wk_i = 0 To 31
-                CnfgSnd67Prm.Snd6Table(Wk_i) = CShort(MBRdRegBuf(Wk_Index + 7 + Wk_i))
+                CnfgSnd67Prm.Snd6Table(Wk_i) = ToSigned16(MBRdRegBuf(Wk_Index + 7 + Wk_i))
             Next
             '
             For Wk_i = 0 To 7
@@ -246,13 +244,13 @@ Partial Public Class MainFrm_D200
             Next
 
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(Wk_Index + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = CShort(MBRdRegBuf(Wk_Index + 66))
-            CnfgSnd67Prm.Snd7LowWarnLim = CShort(MBRdRegBuf(Wk_Index + 67))
-            CnfgSnd67Prm.Snd7HighAlrmLim = CShort(MBRdRegBuf(Wk_Index + 68))
-            CnfgSnd67Prm.Snd7HighWarnLim = CShort(MBRdRegBuf(Wk_Index + 69))
+            CnfgSnd67Prm.Snd7LowAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 66))
+            CnfgSnd67Prm.Snd7LowWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 67))
+            CnfgSnd67Prm.Snd7HighAlrmLim = ToSigned16(MBRdRegBuf(Wk_Index + 68))
+            CnfgSnd67Prm.Snd7HighWarnLim = ToSigned16(MBRdRegBuf(Wk_Index + 69))
             '
             For Wk_i = 0 To 31
-                CnfgSnd67Prm.Snd7Table(Wk_i) = CShort(MBRdRegBuf(Wk_Index + 70 + Wk_i))
+                CnfgSnd67Prm.Snd7Table(Wk_i) = ToSigned16(MBRdRegBuf(Wk_Index + 70 + Wk_i))
             Next
             '
             For Wk_i = 0 To 7
@@ -302,13 +300,13 @@ Partial Public Class MainFrm_D200
             If (CnfgSnd67Prm.BlockInitMark = &HAAAA) = False Then Return Result
 
             MBWrRegBuf(Wk_Index + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBWrRegBuf(Wk_Index + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim)
-            MBWrRegBuf(Wk_Index + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim)
-            MBWrRegBuf(Wk_Index + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim)
-            MBWrRegBuf(Wk_Index + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim)
+            MBWrRegBuf(Wk_Index + 3) = ToUnsigned16(CnfgSnd67Prm.Snd6LowAlrmLim)
+            MBWrRegBuf(Wk_Index + 4) = ToUnsigned16(CnfgSnd67Prm.Snd6LowWarnLim)
+            MBWrRegBuf(Wk_Index + 5) = ToUnsigned16(CnfgSnd67Prm.Snd6HighAlrmLim)
+            MBWrRegBuf(Wk_Index + 6) = ToUnsigned16(CnfgSnd67Prm.Snd6HighWarnLim)
             '
             For Wk_i = 0 To 31
-                MBWrRegBuf(Wk_Index + 7 + Wk_i) = CUShort(CnfgSnd67Prm.Snd6Table(Wk_i))
+                MBWrRegBuf(Wk_Index + 7 + Wk_i) = ToUnsigned16(CnfgSnd67Prm.Snd6Table(Wk_i))
             Next
 
             For Wk_i = 0 To 7
@@ -327,13 +325,13 @@ Partial Public Class MainFrm_D200
             Next
 
             MBWrRegBuf(Wk_Index + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBWrRegBuf(Wk_Index + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim)
-            MBWrRegBuf(Wk_Index + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim)
-            MBWrRegBuf(Wk_Index + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim)
-            MBWrRegBuf(Wk_Index + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim)
+            MBWrRegBuf(Wk_Index + 66) = ToUnsigned16(CnfgSnd67Prm.Snd7LowAlrmLim)
+            MBWrRegBuf(Wk_Index + 67) = ToUnsigned16(CnfgSnd67Prm.Snd7LowWarnLim)
+            MBWrRegBuf(Wk_Index + 68) = ToUnsigned16(CnfgSnd67Prm.Snd7HighAlrmLim)
+            MBWrRegBuf(Wk_Index + 69) = ToUnsigned16(CnfgSnd67Prm.Snd7HighWarnLim)
             '
             For Wk_i = 0 To 31
-                MBWrRegBuf(Wk_Index + 70 + Wk_i) = CUShort(CnfgSnd67Prm.Snd7Table(Wk_i))
+                MBWrRegBuf(Wk_Index + 70 + Wk_i) = ToUnsigned16(CnfgSnd67Prm.Snd7Table(Wk_i))
             Next
 
             For Wk_i = 0 To 7

@@ -47,17 +47,17 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             For I = 0 To 7
-                MBWrRegBuf(Addr + 39 + I) = (CnfgSnd01Prm.Snd0NameStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 39 + I) = (CInt(CnfgSnd01Prm.Snd0NameStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 39 + I) = MBWrRegBuf(Addr + 39 + I) + CnfgSnd01Prm.Snd0NameStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 47 + I) = (CnfgSnd01Prm.Snd0LowAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 47 + I) = (CInt(CnfgSnd01Prm.Snd0LowAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 47 + I) = MBWrRegBuf(Addr + 47 + I) + CnfgSnd01Prm.Snd0LowAlrmStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 56 + I) = (CnfgSnd01Prm.Snd0HighAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 56 + I) = (CInt(CnfgSnd01Prm.Snd0HighAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 56 + I) = MBWrRegBuf(Addr + 56 + I) + CnfgSnd01Prm.Snd0HighAlrmStr(2 * I)
             Next I
 
@@ -74,17 +74,17 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             For I = 0 To 7
-                MBWrRegBuf(Addr + 102 + I) = (CnfgSnd01Prm.Snd1NameStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 102 + I) = (CInt(CnfgSnd01Prm.Snd1NameStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 102 + I) = MBWrRegBuf(Addr + 102 + I) + CnfgSnd01Prm.Snd1NameStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 110 + I) = (CnfgSnd01Prm.Snd1LowAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 110 + I) = (CInt(CnfgSnd01Prm.Snd1LowAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 110 + I) = MBWrRegBuf(Addr + 110 + I) + CnfgSnd01Prm.Snd1LowAlrmStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 119 + I) = (CnfgSnd01Prm.Snd1HighAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 119 + I) = (CInt(CnfgSnd01Prm.Snd1HighAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 119 + I) = MBWrRegBuf(Addr + 119 + I) + CnfgSnd01Prm.Snd1HighAlrmStr(2 * I)
             Next I
 
@@ -219,17 +219,17 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             For I = 0 To 7
-                MBWrRegBuf(Addr + 39 + I) = (CnfgSnd23Prm.Snd2NameStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 39 + I) = (CInt(CnfgSnd23Prm.Snd2NameStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 39 + I) = MBWrRegBuf(Addr + 39 + I) + CnfgSnd23Prm.Snd2NameStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 47 + I) = (CnfgSnd23Prm.Snd2LowAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 47 + I) = (CInt(CnfgSnd23Prm.Snd2LowAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 47 + I) = MBWrRegBuf(Addr + 47 + I) + CnfgSnd23Prm.Snd2LowAlrmStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 56 + I) = (CnfgSnd23Prm.Snd2HighAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 56 + I) = (CInt(CnfgSnd23Prm.Snd2HighAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 56 + I) = MBWrRegBuf(Addr + 56 + I) + CnfgSnd23Prm.Snd2HighAlrmStr(2 * I)
             Next I
 
@@ -244,17 +244,17 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             For I = 0 To 7
-                MBWrRegBuf(Addr + 102 + I) = (CnfgSnd23Prm.Snd3NameStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 102 + I) = (CInt(CnfgSnd23Prm.Snd3NameStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 102 + I) = MBWrRegBuf(Addr + 102 + I) + CnfgSnd23Prm.Snd3NameStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 110 + I) = (CnfgSnd23Prm.Snd3LowAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 110 + I) = (CInt(CnfgSnd23Prm.Snd3LowAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 110 + I) = MBWrRegBuf(Addr + 110 + I) + CnfgSnd23Prm.Snd3LowAlrmStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 119 + I) = (CnfgSnd23Prm.Snd3HighAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 119 + I) = (CInt(CnfgSnd23Prm.Snd3HighAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 119 + I) = MBWrRegBuf(Addr + 119 + I) + CnfgSnd23Prm.Snd3HighAlrmStr(2 * I)
             Next I
 
@@ -377,17 +377,17 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             For I = 0 To 7
-                MBWrRegBuf(Addr + 39 + I) = (CnfgSnd45Prm.Snd4NameStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 39 + I) = (CInt(CnfgSnd45Prm.Snd4NameStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 39 + I) = MBWrRegBuf(Addr + 39 + I) + CnfgSnd45Prm.Snd4NameStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 47 + I) = (CnfgSnd45Prm.Snd4LowAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 47 + I) = (CInt(CnfgSnd45Prm.Snd4LowAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 47 + I) = MBWrRegBuf(Addr + 47 + I) + CnfgSnd45Prm.Snd4LowAlrmStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 56 + I) = (CnfgSnd45Prm.Snd4HighAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 56 + I) = (CInt(CnfgSnd45Prm.Snd4HighAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 56 + I) = MBWrRegBuf(Addr + 56 + I) + CnfgSnd45Prm.Snd4HighAlrmStr(2 * I)
             Next I
 
@@ -402,17 +402,17 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             For I = 0 To 7
-                MBWrRegBuf(Addr + 102 + I) = (CnfgSnd45Prm.Snd5NameStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 102 + I) = (CInt(CnfgSnd45Prm.Snd5NameStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 102 + I) = MBWrRegBuf(Addr + 102 + I) + CnfgSnd45Prm.Snd5NameStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 110 + I) = (CnfgSnd45Prm.Snd5LowAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 110 + I) = (CInt(CnfgSnd45Prm.Snd5LowAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 110 + I) = MBWrRegBuf(Addr + 110 + I) + CnfgSnd45Prm.Snd5LowAlrmStr(2 * I)
             Next I
 
             For I = 0 To 8
-                MBWrRegBuf(Addr + 119 + I) = (CnfgSnd45Prm.Snd5HighAlrmStr(2 * I + 1) << 8) And &HFF00
+                MBWrRegBuf(Addr + 119 + I) = (CInt(CnfgSnd45Prm.Snd5HighAlrmStr(2 * I + 1)) << 8) And &HFF00
                 MBWrRegBuf(Addr + 119 + I) = MBWrRegBuf(Addr + 119 + I) + CnfgSnd45Prm.Snd5HighAlrmStr(2 * I)
             Next I
 

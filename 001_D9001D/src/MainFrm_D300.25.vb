@@ -42,15 +42,15 @@ Partial Public Class MainFrm_D300
                 For i = 0 To 7
                     ' The even-index element fills the low byte and the odd-index element is
                     ' shifted into the high byte. The Set methods unpack in the same order.
-                    MBWrRegBuf(SlvRegIndx + 39 + i) = CnfgSnd67Prm.Snd6NameStr(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 39 + i) = CInt(CnfgSnd67Prm.Snd6NameStr(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 39 + i) += CnfgSnd67Prm.Snd6NameStr(2 * i)
                 Next
                 For i = 0 To 8
-                    MBWrRegBuf(SlvRegIndx + 47 + i) = CnfgSnd67Prm.Snd6LowAlrmStr(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 47 + i) = CInt(CnfgSnd67Prm.Snd6LowAlrmStr(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 47 + i) += CnfgSnd67Prm.Snd6LowAlrmStr(2 * i)
                 Next
                 For i = 0 To 8
-                    MBWrRegBuf(SlvRegIndx + 56 + i) = CnfgSnd67Prm.Snd6HighAlrmStr(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 56 + i) = CInt(CnfgSnd67Prm.Snd6HighAlrmStr(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 56 + i) += CnfgSnd67Prm.Snd6HighAlrmStr(2 * i)
                 Next
                 MBWrRegBuf(SlvRegIndx + 65) = CnfgSnd67Prm.Snd7TypParam
@@ -62,15 +62,15 @@ Partial Public Class MainFrm_D300
                     MBWrRegBuf(SlvRegIndx + 70 + i) = CnfgSnd67Prm.Snd7Table(i)
                 Next
                 For i = 0 To 7
-                    MBWrRegBuf(SlvRegIndx + 102 + i) = CnfgSnd67Prm.Snd7NameStr(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 102 + i) = CInt(CnfgSnd67Prm.Snd7NameStr(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 102 + i) += CnfgSnd67Prm.Snd7NameStr(2 * i)
                 Next
                 For i = 0 To 8
-                    MBWrRegBuf(SlvRegIndx + 110 + i) = CnfgSnd67Prm.Snd7LowAlrmStr(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 110 + i) = CInt(CnfgSnd67Prm.Snd7LowAlrmStr(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 110 + i) += CnfgSnd67Prm.Snd7LowAlrmStr(2 * i)
                 Next
                 For i = 0 To 8
-                    MBWrRegBuf(SlvRegIndx + 119 + i) = CnfgSnd67Prm.Snd7HighAlrmStr(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 119 + i) = CInt(CnfgSnd67Prm.Snd7HighAlrmStr(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 119 + i) += CnfgSnd67Prm.Snd7HighAlrmStr(2 * i)
                 Next
 

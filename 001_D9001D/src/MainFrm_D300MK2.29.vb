@@ -320,13 +320,13 @@ Partial Public Class MainFrm_D300MK2
 
             'General parameters:
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(ModBsAddr + cLSND0TYPE)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(ModBsAddr + cLSND0LWA)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(ModBsAddr + cLSND0LWW)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(ModBsAddr + cLSND0HIA)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(ModBsAddr + cLSND0HIW)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0LWA) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0LWW) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0HIA) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0HIW) Xor &H8000) - &H8000)
             'Table content:
             For RdIdx = 0 To 31
-                CnfgSnd01Prm.Snd0Table(RdIdx) = MBRdRegBuf(ModBsAddr + (cLSND0TBL + RdIdx))
+                CnfgSnd01Prm.Snd0Table(RdIdx) = CShort((MBRdRegBuf(ModBsAddr + (cLSND0TBL + RdIdx)) Xor &H8000) - &H8000)
             Next RdIdx
 
             'Channel name:
@@ -349,13 +349,13 @@ Partial Public Class MainFrm_D300MK2
 
             'General parameters:
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(ModBsAddr + (cLSND0TYPE + cLSND1ADDR))
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(ModBsAddr + (cLSND0LWA + cLSND1ADDR))
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(ModBsAddr + (cLSND0LWW + cLSND1ADDR))
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(ModBsAddr + (cLSND0HIA + cLSND1ADDR))
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(ModBsAddr + (cLSND0HIW + cLSND1ADDR))
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0LWA + cLSND1ADDR)) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0LWW + cLSND1ADDR)) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0HIA + cLSND1ADDR)) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0HIW + cLSND1ADDR)) Xor &H8000) - &H8000)
             'Table content:
             For RdIdx = 0 To 31
-                CnfgSnd01Prm.Snd1Table(RdIdx) = MBRdRegBuf(ModBsAddr + ((cLSND0TBL + cLSND1ADDR) + RdIdx))
+                CnfgSnd01Prm.Snd1Table(RdIdx) = CShort((MBRdRegBuf(ModBsAddr + ((cLSND0TBL + cLSND1ADDR) + RdIdx)) Xor &H8000) - &H8000)
             Next RdIdx
 
             'Channel name:
@@ -411,13 +411,13 @@ Partial Public Class MainFrm_D300MK2
 
             'General parameters:
             MBWrRegBuf(ModBsAddr + cLSND0TYPE) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(ModBsAddr + cLSND0LWA) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBWrRegBuf(ModBsAddr + cLSND0LWW) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBWrRegBuf(ModBsAddr + cLSND0HIA) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBWrRegBuf(ModBsAddr + cLSND0HIW) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf(ModBsAddr + cLSND0LWA) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(ModBsAddr + cLSND0LWW) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(ModBsAddr + cLSND0HIA) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(ModBsAddr + cLSND0HIW) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             'Table content:
             For WrIdx = 0 To 31
-                MBWrRegBuf(ModBsAddr + (cLSND0TBL + WrIdx)) = CnfgSnd01Prm.Snd0Table(WrIdx)
+                MBWrRegBuf(ModBsAddr + (cLSND0TBL + WrIdx)) = CUShort(CnfgSnd01Prm.Snd0Table(WrIdx) And &HFFFF)
             Next WrIdx
 
             'Channel name:
@@ -440,13 +440,13 @@ Partial Public Class MainFrm_D300MK2
 
             'General parameters:
             MBWrRegBuf(ModBsAddr + (cLSND0TYPE + cLSND1ADDR)) = CnfgSnd01Prm.Snd1TypParam
-            MBWrRegBuf(ModBsAddr + (cLSND0LWA + cLSND1ADDR)) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBWrRegBuf(ModBsAddr + (cLSND0LWW + cLSND1ADDR)) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBWrRegBuf(ModBsAddr + (cLSND0HIA + cLSND1ADDR)) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBWrRegBuf(ModBsAddr + (cLSND0HIW + cLSND1ADDR)) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf(ModBsAddr + (cLSND0LWA + cLSND1ADDR)) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(ModBsAddr + (cLSND0LWW + cLSND1ADDR)) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(ModBsAddr + (cLSND0HIA + cLSND1ADDR)) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(ModBsAddr + (cLSND0HIW + cLSND1ADDR)) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             'Table content:
             For WrIdx = 0 To 31
-                MBWrRegBuf(ModBsAddr + ((cLSND0TBL + cLSND1ADDR) + WrIdx)) = CnfgSnd01Prm.Snd1Table(WrIdx)
+                MBWrRegBuf(ModBsAddr + ((cLSND0TBL + cLSND1ADDR) + WrIdx)) = CUShort(CnfgSnd01Prm.Snd1Table(WrIdx) And &HFFFF)
             Next WrIdx
 
             'Channel name:
@@ -514,13 +514,13 @@ Partial Public Class MainFrm_D300MK2
 
             'General parameters:
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(ModBsAddr + cLSND0TYPE)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(ModBsAddr + cLSND0LWA)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(ModBsAddr + cLSND0LWW)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(ModBsAddr + cLSND0HIA)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(ModBsAddr + cLSND0HIW)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0LWA) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0LWW) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0HIA) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(ModBsAddr + cLSND0HIW) Xor &H8000) - &H8000)
             'Table content:
             For RdIdx = 0 To 31
-                CnfgSnd23Prm.Snd2Table(RdIdx) = MBRdRegBuf(ModBsAddr + (cLSND0TBL + RdIdx))
+                CnfgSnd23Prm.Snd2Table(RdIdx) = CShort((MBRdRegBuf(ModBsAddr + (cLSND0TBL + RdIdx)) Xor &H8000) - &H8000)
             Next RdIdx
 
             'Channel name:
@@ -541,13 +541,13 @@ Partial Public Class MainFrm_D300MK2
 
             'General parameters:
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(ModBsAddr + (cLSND0TYPE + cLSND1ADDR))
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(ModBsAddr + (cLSND0LWA + cLSND1ADDR))
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(ModBsAddr + (cLSND0LWW + cLSND1ADDR))
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(ModBsAddr + (cLSND0HIA + cLSND1ADDR))
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(ModBsAddr + (cLSND0HIW + cLSND1ADDR))
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0LWA + cLSND1ADDR)) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0LWW + cLSND1ADDR)) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0HIA + cLSND1ADDR)) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(ModBsAddr + (cLSND0HIW + cLSND1ADDR)) Xor &H8000) - &H8000)
             'Table content:
             For RdIdx = 0 To 31
-                CnfgSnd23Prm.Snd3Table(RdIdx) = MBRdRegBuf(ModBsAddr + ((cLSND0TBL + cLSND1ADDR) + RdIdx))
+                CnfgSnd23Prm.Snd3Table(RdIdx) = CShort((MBRdRegBuf(ModBsAddr + ((cLSND0TBL + cLSND1ADDR) + RdIdx)) Xor &H8000) - &H8000)
             Next RdIdx
 
             'Channel name:

@@ -39,15 +39,15 @@ Partial Public Class MainFrm_D300MK2
 			'
 			MBWrRegBuf(Offs + 2) = CnfgSnd23Prm.Snd2TypParam
 			'
-			MBWrRegBuf(Offs + 3) = CUInt(CnfgSnd23Prm.Snd2LowAlrmLim)
-			MBWrRegBuf(Offs + 4) = CUInt(CnfgSnd23Prm.Snd2LowWarnLim)
-			MBWrRegBuf(Offs + 5) = CUInt(CnfgSnd23Prm.Snd2HighAlrmLim)
-			MBWrRegBuf(Offs + 6) = CUInt(CnfgSnd23Prm.Snd2HighWarnLim)
+			MBWrRegBuf(Offs + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+			MBWrRegBuf(Offs + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
 				' The 32 table entries fill registers 7 to 38. The second sensor's table uses the
 				' same span at 70 to 101.
-				MBWrRegBuf(Offs + 7 + Idx) = CUInt(CnfgSnd23Prm.Snd2Table(Idx))
+				MBWrRegBuf(Offs + 7 + Idx) = CUShort(CnfgSnd23Prm.Snd2Table(Idx) And &HFFFF)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -73,13 +73,13 @@ Partial Public Class MainFrm_D300MK2
 			'--------------------------------------------------------------------
 			MBWrRegBuf(Offs + 65) = CnfgSnd23Prm.Snd3TypParam
 			'--------------------------------------------------------------------
-			MBWrRegBuf(Offs + 66) = CUInt(CnfgSnd23Prm.Snd3LowAlrmLim)
-			MBWrRegBuf(Offs + 67) = CUInt(CnfgSnd23Prm.Snd3LowWarnLim)
-			MBWrRegBuf(Offs + 68) = CUInt(CnfgSnd23Prm.Snd3HighAlrmLim)
-			MBWrRegBuf(Offs + 69) = CUInt(CnfgSnd23Prm.Snd3HighWarnLim)
+			MBWrRegBuf(Offs + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+			MBWrRegBuf(Offs + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				MBWrRegBuf(Offs + 70 + Idx) = CUInt(CnfgSnd23Prm.Snd3Table(Idx))
+				MBWrRegBuf(Offs + 70 + Idx) = CUShort(CnfgSnd23Prm.Snd3Table(Idx) And &HFFFF)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -142,13 +142,13 @@ L0:		Return SetOK
 			'
 			CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(Offs + 2)
 			'
-			CnfgSnd45Prm.Snd4LowAlrmLim = CShort(MBRdRegBuf(Offs + 3))
-			CnfgSnd45Prm.Snd4LowWarnLim = CShort(MBRdRegBuf(Offs + 4))
-			CnfgSnd45Prm.Snd4HighAlrmLim = CShort(MBRdRegBuf(Offs + 5))
-			CnfgSnd45Prm.Snd4HighWarnLim = CShort(MBRdRegBuf(Offs + 6))
+			CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(Offs + 3) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(Offs + 4) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(Offs + 5) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(Offs + 6) Xor &H8000) - &H8000)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				CnfgSnd45Prm.Snd4Table(Idx) = CShort(MBRdRegBuf(Offs + 7 + Idx))
+				CnfgSnd45Prm.Snd4Table(Idx) = CShort((MBRdRegBuf(Offs + 7 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -170,13 +170,13 @@ L0:		Return SetOK
 			'--------------------------------------------------------------------
 			CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(Offs + 65)
 			'--------------------------------------------------------------------
-			CnfgSnd45Prm.Snd5LowAlrmLim = CShort(MBRdRegBuf(Offs + 66))
-			CnfgSnd45Prm.Snd5LowWarnLim = CShort(MBRdRegBuf(Offs + 67))
-			CnfgSnd45Prm.Snd5HighAlrmLim = CShort(MBRdRegBuf(Offs + 68))
-			CnfgSnd45Prm.Snd5HighWarnLim = CShort(MBRdRegBuf(Offs + 69))
+			CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(Offs + 66) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(Offs + 67) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(Offs + 68) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(Offs + 69) Xor &H8000) - &H8000)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				CnfgSnd45Prm.Snd5Table(Idx) = CShort(MBRdRegBuf(Offs + 70 + Idx))
+				CnfgSnd45Prm.Snd5Table(Idx) = CShort((MBRdRegBuf(Offs + 70 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -223,13 +223,13 @@ L0:		Return SetOK
 			'
 			MBWrRegBuf(Offs + 2) = CnfgSnd45Prm.Snd4TypParam
 			'
-			MBWrRegBuf(Offs + 3) = CUInt(CnfgSnd45Prm.Snd4LowAlrmLim)
-			MBWrRegBuf(Offs + 4) = CUInt(CnfgSnd45Prm.Snd4LowWarnLim)
-			MBWrRegBuf(Offs + 5) = CUInt(CnfgSnd45Prm.Snd4HighAlrmLim)
-			MBWrRegBuf(Offs + 6) = CUInt(CnfgSnd45Prm.Snd4HighWarnLim)
+			MBWrRegBuf(Offs + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+			MBWrRegBuf(Offs + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				MBWrRegBuf(Offs + 7 + Idx) = CUInt(CnfgSnd45Prm.Snd4Table(Idx))
+				MBWrRegBuf(Offs + 7 + Idx) = CUShort(CnfgSnd45Prm.Snd4Table(Idx) And &HFFFF)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -249,13 +249,13 @@ L0:		Return SetOK
 			'--------------------------------------------------------------------
 			MBWrRegBuf(Offs + 65) = CnfgSnd45Prm.Snd5TypParam
 			'--------------------------------------------------------------------
-			MBWrRegBuf(Offs + 66) = CUInt(CnfgSnd45Prm.Snd5LowAlrmLim)
-			MBWrRegBuf(Offs + 67) = CUInt(CnfgSnd45Prm.Snd5LowWarnLim)
-			MBWrRegBuf(Offs + 68) = CUInt(CnfgSnd45Prm.Snd5HighAlrmLim)
-			MBWrRegBuf(Offs + 69) = CUInt(CnfgSnd45Prm.Snd5HighWarnLim)
+			MBWrRegBuf(Offs + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+			MBWrRegBuf(Offs + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				MBWrRegBuf(Offs + 70 + Idx) = CUInt(CnfgSnd45Prm.Snd5Table(Idx))
+				MBWrRegBuf(Offs + 70 + Idx) = CUShort(CnfgSnd45Prm.Snd5Table(Idx) And &HFFFF)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -308,13 +308,13 @@ L0:		Return SetOK
 			'
 			CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(Offs + 2)
 			'
-			CnfgSnd67Prm.Snd6LowAlrmLim = CShort(MBRdRegBuf(Offs + 3))
-			CnfgSnd67Prm.Snd6LowWarnLim = CShort(MBRdRegBuf(Offs + 4))
-			CnfgSnd67Prm.Snd6HighAlrmLim = CShort(MBRdRegBuf(Offs + 5))
-			CnfgSnd67Prm.Snd6HighWarnLim = CShort(MBRdRegBuf(Offs + 6))
+			CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(Offs + 3) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(Offs + 4) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(Offs + 5) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(Offs + 6) Xor &H8000) - &H8000)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				CnfgSnd67Prm.Snd6Table(Idx) = CShort(MBRdRegBuf(Offs + 7 + Idx))
+				CnfgSnd67Prm.Snd6Table(Idx) = CShort((MBRdRegBuf(Offs + 7 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -334,13 +334,13 @@ L0:		Return SetOK
 			'--------------------------------------------------------------------
 			CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(Offs + 65)
 			'--------------------------------------------------------------------
-			CnfgSnd67Prm.Snd7LowAlrmLim = CShort(MBRdRegBuf(Offs + 66))
-			CnfgSnd67Prm.Snd7LowWarnLim = CShort(MBRdRegBuf(Offs + 67))
-			CnfgSnd67Prm.Snd7HighAlrmLim = CShort(MBRdRegBuf(Offs + 68))
-			CnfgSnd67Prm.Snd7HighWarnLim = CShort(MBRdRegBuf(Offs + 69))
+			CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(Offs + 66) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(Offs + 67) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(Offs + 68) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(Offs + 69) Xor &H8000) - &H8000)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				CnfgSnd67Prm.Snd7Table(Idx) = CShort(MBRdRegBuf(Offs + 70 + Idx))
+				CnfgSnd67Prm.Snd7Table(Idx) = CShort((MBRdRegBuf(Offs + 70 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -384,13 +384,13 @@ L0:		Return SetOK
 			'
 			MBWrRegBuf(Offs + 2) = CnfgSnd67Prm.Snd6TypParam
 			'
-			MBWrRegBuf(Offs + 3) = CUInt(CnfgSnd67Prm.Snd6LowAlrmLim)
-			MBWrRegBuf(Offs + 4) = CUInt(CnfgSnd67Prm.Snd6LowWarnLim)
-			MBWrRegBuf(Offs + 5) = CUInt(CnfgSnd67Prm.Snd6HighAlrmLim)
-			MBWrRegBuf(Offs + 6) = CUInt(CnfgSnd67Prm.Snd6HighWarnLim)
+			MBWrRegBuf(Offs + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+			MBWrRegBuf(Offs + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				MBWrRegBuf(Offs + 7 + Idx) = CUInt(CnfgSnd67Prm.Snd6Table(Idx))
+				MBWrRegBuf(Offs + 7 + Idx) = CUShort(CnfgSnd67Prm.Snd6Table(Idx) And &HFFFF)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7
@@ -410,13 +410,13 @@ L0:		Return SetOK
 			'--------------------------------------------------------------------
 			MBWrRegBuf(Offs + 65) = CnfgSnd67Prm.Snd7TypParam
 			'--------------------------------------------------------------------
-			MBWrRegBuf(Offs + 66) = CUInt(CnfgSnd67Prm.Snd7LowAlrmLim)
-			MBWrRegBuf(Offs + 67) = CUInt(CnfgSnd67Prm.Snd7LowWarnLim)
-			MBWrRegBuf(Offs + 68) = CUInt(CnfgSnd67Prm.Snd7HighAlrmLim)
-			MBWrRegBuf(Offs + 69) = CUInt(CnfgSnd67Prm.Snd7HighWarnLim)
+			MBWrRegBuf(Offs + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+			MBWrRegBuf(Offs + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+			MBWrRegBuf(Offs + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 			'--------------------------------------------------------------------
 			For Idx = 0 To 31
-				MBWrRegBuf(Offs + 70 + Idx) = CUInt(CnfgSnd67Prm.Snd7Table(Idx))
+				MBWrRegBuf(Offs + 70 + Idx) = CUShort(CnfgSnd67Prm.Snd7Table(Idx) And &HFFFF)
 			Next Idx
 			'--------------------------------------------------------------------
 			For Idx = 0 To 7

@@ -237,12 +237,12 @@ Namespace D9001D
                     Exit Function
                 End If
                 CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(ModAddr + 2)
-                CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(ModAddr + 3)
-                CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(ModAddr + 4)
-                CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(ModAddr + 5)
-                CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(ModAddr + 6)
+                CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(ModAddr + 3) Xor &H8000) - &H8000)
+                CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(ModAddr + 4) Xor &H8000) - &H8000)
+                CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(ModAddr + 5) Xor &H8000) - &H8000)
+                CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(ModAddr + 6) Xor &H8000) - &H8000)
                 For LpCnt = 0 To 31
-                    CnfgSnd01Prm.Snd0Table(LpCnt) = MBRdRegBuf(ModAddr + 7 + LpCnt)
+                    CnfgSnd01Prm.Snd0Table(LpCnt) = CShort((MBRdRegBuf(ModAddr + 7 + LpCnt) Xor &H8000) - &H8000)
                 Next LpCnt
                 For LpCnt = 0 To 8 - 1
                     CnfgSnd01Prm.Snd0NameStr(2 * LpCnt) = CByte(MBRdRegBuf(ModAddr + 39 + LpCnt) And 255)
@@ -260,12 +260,12 @@ Namespace D9001D
                 ' Each sounder 1 field sits exactly 63 registers after the matching sounder 0
                 ' field.
                 CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(ModAddr + 65)
-                CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(ModAddr + 66)
-                CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(ModAddr + 67)
-                CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(ModAddr + 68)
-                CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(ModAddr + 69)
+                CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(ModAddr + 66) Xor &H8000) - &H8000)
+                CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(ModAddr + 67) Xor &H8000) - &H8000)
+                CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(ModAddr + 68) Xor &H8000) - &H8000)
+                CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(ModAddr + 69) Xor &H8000) - &H8000)
                 For LpCnt = 0 To 31
-                    CnfgSnd01Prm.Snd1Table(LpCnt) = MBRdRegBuf(ModAddr + 70 + LpCnt)
+                    CnfgSnd01Prm.Snd1Table(LpCnt) = CShort((MBRdRegBuf(ModAddr + 70 + LpCnt) Xor &H8000) - &H8000)
                 Next LpCnt
                 For LpCnt = 0 To 8 - 1
                     CnfgSnd01Prm.Snd1NameStr(2 * LpCnt) = CByte(MBRdRegBuf(ModAddr + 102 + LpCnt) And 255)
@@ -311,12 +311,12 @@ Namespace D9001D
                     Exit Function
                 End If
                 MBWrRegBuf(ModAddr + 2) = CnfgSnd01Prm.Snd0TypParam
-                MBWrRegBuf(ModAddr + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-                MBWrRegBuf(ModAddr + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-                MBWrRegBuf(ModAddr + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-                MBWrRegBuf(ModAddr + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+                MBWrRegBuf(ModAddr + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+                MBWrRegBuf(ModAddr + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+                MBWrRegBuf(ModAddr + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+                MBWrRegBuf(ModAddr + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
                 For LpCnt = 0 To 31
-                    MBWrRegBuf(ModAddr + 7 + LpCnt) = CnfgSnd01Prm.Snd0Table(LpCnt)
+                    MBWrRegBuf(ModAddr + 7 + LpCnt) = CUShort(CnfgSnd01Prm.Snd0Table(LpCnt) And &HFFFF)
                 Next LpCnt
                 For LpCnt = 0 To 8 - 1
                     ' The odd-indexed byte is placed in the high half first, then the even-indexed
@@ -335,12 +335,12 @@ Namespace D9001D
                 Next LpCnt
 
                 MBWrRegBuf(ModAddr + 65) = CnfgSnd01Prm.Snd1TypParam
-                MBWrRegBuf(ModAddr + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-                MBWrRegBuf(ModAddr + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-                MBWrRegBuf(ModAddr + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-                MBWrRegBuf(ModAddr + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+                MBWrRegBuf(ModAddr + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+                MBWrRegBuf(ModAddr + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+                MBWrRegBuf(ModAddr + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+                MBWrRegBuf(ModAddr + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
                 For LpCnt = 0 To 31
-                    MBWrRegBuf(ModAddr + 70 + LpCnt) = CnfgSnd01Prm.Snd1Table(LpCnt)
+                    MBWrRegBuf(ModAddr + 70 + LpCnt) = CUShort(CnfgSnd01Prm.Snd1Table(LpCnt) And &HFFFF)
                 Next LpCnt
                 For LpCnt = 0 To 8 - 1
                     MBWrRegBuf(ModAddr + 102 + LpCnt) = ((CUShort(CnfgSnd01Prm.Snd1NameStr(2 * LpCnt + 1)) << 8) And 65280)
@@ -391,12 +391,12 @@ Namespace D9001D
                     Exit Function
                 End If
                 CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(ModAddr + 2)
-                CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(ModAddr + 3)
-                CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(ModAddr + 4)
-                CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(ModAddr + 5)
-                CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(ModAddr + 6)
+                CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(ModAddr + 3) Xor &H8000) - &H8000)
+                CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(ModAddr + 4) Xor &H8000) - &H8000)
+                CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(ModAddr + 5) Xor &H8000) - &H8000)
+                CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(ModAddr + 6) Xor &H8000) - &H8000)
                 For LpCnt = 0 To 31
-                    CnfgSnd23Prm.Snd2Table(LpCnt) = MBRdRegBuf(ModAddr + 7 + LpCnt)
+                    CnfgSnd23Prm.Snd2Table(LpCnt) = CShort((MBRdRegBuf(ModAddr + 7 + LpCnt) Xor &H8000) - &H8000)
                 Next LpCnt
                 For LpCnt = 0 To 8 - 1
                     CnfgSnd23Prm.Snd2NameStr(2 * LpCnt) = CByte(MBRdRegBuf(ModAddr + 39 + LpCnt) And 255)
@@ -413,12 +413,12 @@ Namespace D9001D
 
                 ' Sounder 3 fields sit 63 registers after the matching sounder 2 fields.
                 CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(ModAddr + 65)
-                CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(ModAddr + 66)
-                CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(ModAddr + 67)
-                CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(ModAddr + 68)
-                CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(ModAddr + 69)
+                CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(ModAddr + 66) Xor &H8000) - &H8000)
+                CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(ModAddr + 67) Xor &H8000) - &H8000)
+                CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(ModAddr + 68) Xor &H8000) - &H8000)
+                CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(ModAddr + 69) Xor &H8000) - &H8000)
                 For LpCnt = 0 To 31
-                    CnfgSnd23Prm.Snd3Table(LpCnt) = MBRdRegBuf(ModAddr + 70 + LpCnt)
+                    CnfgSnd23Prm.Snd3Table(LpCnt) = CShort((MBRdRegBuf(ModAddr + 70 + LpCnt) Xor &H8000) - &H8000)
                 Next LpCnt
                 For LpCnt = 0 To 8 - 1
                     CnfgSnd23Prm.Snd3NameStr(2 * LpCnt) = CByte(MBRdRegBuf(ModAddr + 102 + LpCnt) And 255)

@@ -37,14 +37,14 @@ Partial Public Class MainFrm_D470
             ' result alone does not tell an uninitialized block from a failure.
             If CnfgSnd23Prm.BlockInitMark <> &HAAAA Then Return ByteBuf                                                                     'Проверка инициализационной маркерной сигнатуры
             MBWrRegBuf(BaseIndx + 2) = CnfgSnd23Prm.Snd2TypParam                                                                            'Тип неисправности 
-            MBWrRegBuf(BaseIndx + 3) = CnfgSnd23Prm.Snd2LowAlrmLim                                                                          'Аварийный нижний предел
-            MBWrRegBuf(BaseIndx + 4) = CnfgSnd23Prm.Snd2LowWarnLim                                                                          'Предупредительный нижний предел
-            MBWrRegBuf(BaseIndx + 5) = CnfgSnd23Prm.Snd2HighAlrmLim                                                                         'Аварийный верхний предел
-            MBWrRegBuf(BaseIndx + 6) = CnfgSnd23Prm.Snd2HighWarnLim                                                                         'Предупредительный верхний предел
+            MBWrRegBuf(BaseIndx + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)                                                                          'Аварийный нижний предел
+            MBWrRegBuf(BaseIndx + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)                                                                          'Предупредительный нижний предел
+            MBWrRegBuf(BaseIndx + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)                                                                         'Аварийный верхний предел
+            MBWrRegBuf(BaseIndx + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)                                                                         'Предупредительный верхний предел
             ' Table points 0..31 occupy +7..+38, directly after the five limits at +2..+6, so the
             ' table must have at least 32 elements.
             For Indx = 0 To 31                                                                                                              '32 точки таблицы разряжения/тяги
-                MBWrRegBuf(BaseIndx + 7 + Indx) = CnfgSnd23Prm.Snd2Table(Indx)
+                MBWrRegBuf(BaseIndx + 7 + Indx) = CUShort(CnfgSnd23Prm.Snd2Table(Indx) And &HFFFF)
             Next
             ' Eight registers, +39..+46, are packed from bytes 0..15. Byte 2*Indx goes to the low
             ' half and byte 2*Indx+1 to the high half.
@@ -76,12 +76,12 @@ Partial Public Class MainFrm_D470
             MBWrRegBuf(BaseIndx + 65) = CnfgSnd23Prm.Snd3TypParam                                                                            'Тип неисправности 
             ' The second output repeats the first one's layout shifted by 63 registers: +65 type,
             ' +70 table, +102 name, +110 and +119 alarm texts (2 + 63 = 65, 7 + 63 = 70).
-            MBWrRegBuf(BaseIndx + 66) = CnfgSnd23Prm.Snd3LowAlrmLim                                                                          'Аварийный нижний предел
-            MBWrRegBuf(BaseIndx + 67) = CnfgSnd23Prm.Snd3LowWarnLim                                                                          'Предупредительный нижний предел
-            MBWrRegBuf(BaseIndx + 68) = CnfgSnd23Prm.Snd3HighAlrmLim                                                                         'Аварийный верхний предел
-            MBWrRegBuf(BaseIndx + 69) = CnfgSnd23Prm.Snd3HighWarnLim                                                                         'Предупредительный верхний предел
+            MBWrRegBuf(BaseIndx + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)                                                                          'Аварийный нижний предел
+            MBWrRegBuf(BaseIndx + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)                                                                          'Предупредительный нижний предел
+            MBWrRegBuf(BaseIndx + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)                                                                         'Аварийный верхний предел
+            MBWrRegBuf(BaseIndx + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)                                                                         'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                               '32 точки таблицы разряжения/тяги
-                MBWrRegBuf(BaseIndx + 70 + Indx) = CnfgSnd23Prm.Snd3Table(Indx)
+                MBWrRegBuf(BaseIndx + 70 + Indx) = CUShort(CnfgSnd23Prm.Snd3Table(Indx) And &HFFFF)
             Next
             For Indx = 0 To 7                                                                                                                '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 MBWrRegBuf(BaseIndx + 102 + Indx) = (CUShort(CnfgSnd23Prm.Snd3NameStr(2 * Indx + 1)) << 8) And &HFF00US                      'Старший байт входной строки
@@ -145,12 +145,12 @@ Partial Public Class MainFrm_D470
             CnfgSnd45Prm.BlockChckSum = MBRdRegBuf(BaseIndx + 1)                                                                            'Контрольная сумма структуры            
             If (CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Return ByteBuf                                                                   'Проверка инициализационной маркерной сигнатуры
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(BaseIndx + 2)                                                                            'Тип неисправности 
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf(BaseIndx + 3)                                                                          'Аварийный нижний предел
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf(BaseIndx + 4)                                                                          'Предупредительный нижний предел
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf(BaseIndx + 5)                                                                         'Аварийный верхний предел
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf(BaseIndx + 6)                                                                         'Предупредительный верхний предел
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(BaseIndx + 3) Xor &H8000) - &H8000)                                                                          'Аварийный нижний предел
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(BaseIndx + 4) Xor &H8000) - &H8000)                                                                          'Предупредительный нижний предел
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(BaseIndx + 5) Xor &H8000) - &H8000)                                                                         'Аварийный верхний предел
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(BaseIndx + 6) Xor &H8000) - &H8000)                                                                         'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                              '32 точки таблицы разряжения/тяги
-                CnfgSnd45Prm.Snd4Table(Indx) = MBRdRegBuf(BaseIndx + 7 + Indx)
+                CnfgSnd45Prm.Snd4Table(Indx) = CShort((MBRdRegBuf(BaseIndx + 7 + Indx) Xor &H8000) - &H8000)
             Next
             For Indx = 0 To 7                                                                                                               '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 ' The even index takes the low byte and the odd index takes the high byte, the
@@ -176,12 +176,12 @@ Partial Public Class MainFrm_D470
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(BaseIndx + 65)                                                                           'Тип неисправности 
             ' The offsets for output 5 are those of output 4 plus 63, matching the layout in
             ' InitGetCnfgSnd45Prm.
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf(BaseIndx + 66)                                                                         'Аварийный нижний предел
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf(BaseIndx + 67)                                                                         'Предупредительный нижний предел
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf(BaseIndx + 68)                                                                        'Аварийный верхний предел
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf(BaseIndx + 69)                                                                        'Предупредительный верхний предел
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(BaseIndx + 66) Xor &H8000) - &H8000)                                                                         'Аварийный нижний предел
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(BaseIndx + 67) Xor &H8000) - &H8000)                                                                         'Предупредительный нижний предел
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(BaseIndx + 68) Xor &H8000) - &H8000)                                                                        'Аварийный верхний предел
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(BaseIndx + 69) Xor &H8000) - &H8000)                                                                        'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                              '32 точки таблицы разряжения/тяги
-                CnfgSnd45Prm.Snd5Table(Indx) = MBRdRegBuf(BaseIndx + 70 + Indx)
+                CnfgSnd45Prm.Snd5Table(Indx) = CShort((MBRdRegBuf(BaseIndx + 70 + Indx) Xor &H8000) - &H8000)
             Next
             For Indx = 0 To 7                                                                                                               '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 CnfgSnd45Prm.Snd5NameStr(2 * Indx) = MBRdRegBuf(BaseIndx + 102 + Indx) And &HFF                                             'Младший байт входной строки
@@ -222,12 +222,12 @@ Partial Public Class MainFrm_D470
             ' +1.
             If CnfgSnd45Prm.BlockInitMark <> &HAAAA Then Return ByteBuf                                                                     'Проверка инициализационной маркерной сигнатуры
             MBWrRegBuf(BaseIndx + 2) = CnfgSnd45Prm.Snd4TypParam                                                                            'Тип неисправности 
-            MBWrRegBuf(BaseIndx + 3) = CnfgSnd45Prm.Snd4LowAlrmLim                                                                          'Аварийный нижний предел
-            MBWrRegBuf(BaseIndx + 4) = CnfgSnd45Prm.Snd4LowWarnLim                                                                          'Предупредительный нижний предел
-            MBWrRegBuf(BaseIndx + 5) = CnfgSnd45Prm.Snd4HighAlrmLim                                                                         'Аварийный верхний предел
-            MBWrRegBuf(BaseIndx + 6) = CnfgSnd45Prm.Snd4HighWarnLim                                                                         'Предупредительный верхний предел
+            MBWrRegBuf(BaseIndx + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)                                                                          'Аварийный нижний предел
+            MBWrRegBuf(BaseIndx + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)                                                                          'Предупредительный нижний предел
+            MBWrRegBuf(BaseIndx + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)                                                                         'Аварийный верхний предел
+            MBWrRegBuf(BaseIndx + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)                                                                         'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                              '32 точки таблицы разряжения/тяги
-                MBWrRegBuf(BaseIndx + 7 + Indx) = CnfgSnd45Prm.Snd4Table(Indx)
+                MBWrRegBuf(BaseIndx + 7 + Indx) = CUShort(CnfgSnd45Prm.Snd4Table(Indx) And &HFFFF)
             Next
             For Indx = 0 To 7                                                                                                               '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 MBWrRegBuf(BaseIndx + 39 + Indx) = (CUShort(CnfgSnd45Prm.Snd4NameStr(2 * Indx + 1)) << 8) And &HFF00US                     'Старший байт входной строки
@@ -243,12 +243,12 @@ Partial Public Class MainFrm_D470
             Next
             '-------------------------------------------------------------------------------------------------------------------------------------------------------------------
             MBWrRegBuf(BaseIndx + 65) = CnfgSnd45Prm.Snd5TypParam                                                                            'Тип неисправности 
-            MBWrRegBuf(BaseIndx + 66) = CnfgSnd45Prm.Snd5LowAlrmLim                                                                          'Аварийный нижний предел
-            MBWrRegBuf(BaseIndx + 67) = CnfgSnd45Prm.Snd5LowWarnLim                                                                          'Предупредительный нижний предел
-            MBWrRegBuf(BaseIndx + 68) = CnfgSnd45Prm.Snd5HighAlrmLim                                                                         'Аварийный верхний предел
-            MBWrRegBuf(BaseIndx + 69) = CnfgSnd45Prm.Snd5HighWarnLim                                                                         'Предупредительный верхний предел
+            MBWrRegBuf(BaseIndx + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)                                                                          'Аварийный нижний предел
+            MBWrRegBuf(BaseIndx + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)                                                                          'Предупредительный нижний предел
+            MBWrRegBuf(BaseIndx + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)                                                                         'Аварийный верхний предел
+            MBWrRegBuf(BaseIndx + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)                                                                         'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                               '32 точки таблицы разряжения/тяги
-                MBWrRegBuf(BaseIndx + 70 + Indx) = CnfgSnd45Prm.Snd5Table(Indx)
+                MBWrRegBuf(BaseIndx + 70 + Indx) = CUShort(CnfgSnd45Prm.Snd5Table(Indx) And &HFFFF)
             Next
             For Indx = 0 To 7                                                                                                                '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 MBWrRegBuf(BaseIndx + 102 + Indx) = (CUShort(CnfgSnd45Prm.Snd5NameStr(2 * Indx + 1)) << 8) And &HFF00US                      'Старший байт входной строки
@@ -295,12 +295,12 @@ Partial Public Class MainFrm_D470
             ' With a bad mark, only BlockInitMark and BlockChckSum are updated before returning 0.
             If (CnfgSnd67Prm.BlockInitMark <> &HAAAA) Then Return ByteBuf                                                                   'Проверка инициализационной маркерной сигнатуры
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(BaseIndx + 2)                                                                            'Тип неисправности 
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBRdRegBuf(BaseIndx + 3)                                                                          'Аварийный нижний предел
-            CnfgSnd67Prm.Snd6LowWarnLim = MBRdRegBuf(BaseIndx + 4)                                                                          'Предупредительный нижний предел
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBRdRegBuf(BaseIndx + 5)                                                                         'Аварийный верхний предел
-            CnfgSnd67Prm.Snd6HighWarnLim = MBRdRegBuf(BaseIndx + 6)                                                                         'Предупредительный верхний предел
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(BaseIndx + 3) Xor &H8000) - &H8000)                                                                          'Аварийный нижний предел
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(BaseIndx + 4) Xor &H8000) - &H8000)                                                                          'Предупредительный нижний предел
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(BaseIndx + 5) Xor &H8000) - &H8000)                                                                         'Аварийный верхний предел
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(BaseIndx + 6) Xor &H8000) - &H8000)                                                                         'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                              '32 точки таблицы разряжения/тяги
-                CnfgSnd67Prm.Snd6Table(Indx) = MBRdRegBuf(BaseIndx + 7 + Indx)
+                CnfgSnd67Prm.Snd6Table(Indx) = CShort((MBRdRegBuf(BaseIndx + 7 + Indx) Xor &H8000) - &H8000)
             Next
             For Indx = 0 To 7                                                                                                               '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 CnfgSnd67Prm.Snd6NameStr(2 * Indx) = MBRdRegBuf(BaseIndx + 39 + Indx) And &HFF                                              'Младший байт входной строки
@@ -316,12 +316,12 @@ Partial Public Class MainFrm_D470
             Next
             '-------------------------------------------------------------------------------------------------------------------------------------------------------------------
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(BaseIndx + 65)                                                                           'Тип неисправности 
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBRdRegBuf(BaseIndx + 66)                                                                         'Аварийный нижний предел
-            CnfgSnd67Prm.Snd7LowWarnLim = MBRdRegBuf(BaseIndx + 67)                                                                         'Предупредительный нижний предел
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBRdRegBuf(BaseIndx + 68)                                                                        'Аварийный верхний предел
-            CnfgSnd67Prm.Snd7HighWarnLim = MBRdRegBuf(BaseIndx + 69)                                                                        'Предупредительный верхний предел
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(BaseIndx + 66) Xor &H8000) - &H8000)                                                                         'Аварийный нижний предел
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(BaseIndx + 67) Xor &H8000) - &H8000)                                                                         'Предупредительный нижний предел
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(BaseIndx + 68) Xor &H8000) - &H8000)                                                                        'Аварийный верхний предел
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(BaseIndx + 69) Xor &H8000) - &H8000)                                                                        'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                              '32 точки таблицы разряжения/тяги
-                CnfgSnd67Prm.Snd7Table(Indx) = MBRdRegBuf(BaseIndx + 70 + Indx)
+                CnfgSnd67Prm.Snd7Table(Indx) = CShort((MBRdRegBuf(BaseIndx + 70 + Indx) Xor &H8000) - &H8000)
             Next
             ' Eight registers for the name, +102..+109, then nine each for the two alarm texts.
             For Indx = 0 To 7                                                                                                               '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
@@ -362,12 +362,12 @@ Partial Public Class MainFrm_D470
             ' +1.
             If CnfgSnd67Prm.BlockInitMark <> &HAAAA Then Return ByteBuf                                                                     'Проверка инициализационной маркерной сигнатуры
             MBWrRegBuf(BaseIndx + 2) = CnfgSnd67Prm.Snd6TypParam                                                                            'Тип неисправности 
-            MBWrRegBuf(BaseIndx + 3) = CnfgSnd67Prm.Snd6LowAlrmLim                                                                          'Аварийный нижний предел
-            MBWrRegBuf(BaseIndx + 4) = CnfgSnd67Prm.Snd6LowWarnLim                                                                          'Предупредительный нижний предел
-            MBWrRegBuf(BaseIndx + 5) = CnfgSnd67Prm.Snd6HighAlrmLim                                                                         'Аварийный верхний предел
-            MBWrRegBuf(BaseIndx + 6) = CnfgSnd67Prm.Snd6HighWarnLim                                                                         'Предупредительный верхний предел
+            MBWrRegBuf(BaseIndx + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)                                                                          'Аварийный нижний предел
+            MBWrRegBuf(BaseIndx + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)                                                                          'Предупредительный нижний предел
+            MBWrRegBuf(BaseIndx + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)                                                                         'Аварийный верхний предел
+            MBWrRegBuf(BaseIndx + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)                                                                         'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                              '32 точки таблицы разряжения/тяги
-                MBWrRegBuf(BaseIndx + 7 + Indx) = CnfgSnd67Prm.Snd6Table(Indx)
+                MBWrRegBuf(BaseIndx + 7 + Indx) = CUShort(CnfgSnd67Prm.Snd6Table(Indx) And &HFFFF)
             Next
             For Indx = 0 To 7                                                                                                               '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 MBWrRegBuf(BaseIndx + 39 + Indx) = (CUShort(CnfgSnd67Prm.Snd6NameStr(2 * Indx + 1)) << 8) And &HFF00US                     'Старший байт входной строки
@@ -383,12 +383,12 @@ Partial Public Class MainFrm_D470
             Next
             '-------------------------------------------------------------------------------------------------------------------------------------------------------------------
             MBWrRegBuf(BaseIndx + 65) = CnfgSnd67Prm.Snd7TypParam                                                                            'Тип неисправности 
-            MBWrRegBuf(BaseIndx + 66) = CnfgSnd67Prm.Snd7LowAlrmLim                                                                          'Аварийный нижний предел
-            MBWrRegBuf(BaseIndx + 67) = CnfgSnd67Prm.Snd7LowWarnLim                                                                          'Предупредительный нижний предел
-            MBWrRegBuf(BaseIndx + 68) = CnfgSnd67Prm.Snd7HighAlrmLim                                                                         'Аварийный верхний предел
-            MBWrRegBuf(BaseIndx + 69) = CnfgSnd67Prm.Snd7HighWarnLim                                                                         'Предупредительный верхний предел
+            MBWrRegBuf(BaseIndx + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)                                                                          'Аварийный нижний предел
+            MBWrRegBuf(BaseIndx + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)                                                                          'Предупредительный нижний предел
+            MBWrRegBuf(BaseIndx + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)                                                                         'Аварийный верхний предел
+            MBWrRegBuf(BaseIndx + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)                                                                         'Предупредительный верхний предел
             For Indx = 0 To 31                                                                                                               '32 точки таблицы разряжения/тяги
-                MBWrRegBuf(BaseIndx + 70 + Indx) = CnfgSnd67Prm.Snd7Table(Indx)
+                MBWrRegBuf(BaseIndx + 70 + Indx) = CUShort(CnfgSnd67Prm.Snd7Table(Indx) And &HFFFF)
             Next
             For Indx = 0 To 7                                                                                                                '(Круповый) Название неисправности в виде 8-ми строк по 16 (15+0) символов UNICODE                
                 MBWrRegBuf(BaseIndx + 102 + Indx) = (CUShort(CnfgSnd67Prm.Snd7NameStr(2 * Indx + 1)) << 8) And &HFF00US                      'Старший байт входной строки

@@ -236,13 +236,13 @@ Partial Public Class MainFrm_D500
 
             CnfgSnd01Prm.Snd0TypParam = MBVariable.MBRdRegBuf(BaseAdr + 2)
             ' Limits and table entries are taken as signed 16-bit values.
-            CnfgSnd01Prm.Snd0LowAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 3))
-            CnfgSnd01Prm.Snd0LowWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 4))
-            CnfgSnd01Prm.Snd0HighAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 5))
-            CnfgSnd01Prm.Snd0HighWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 6))
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 6) Xor &H8000) - &H8000)
 
             For Idx = 0 To 31
-                CnfgSnd01Prm.Snd0Table(Idx) = CShort(MBVariable.MBRdRegBuf(BaseAdr + 7 + Idx))
+                CnfgSnd01Prm.Snd0Table(Idx) = CShort((MBVariable.MBRdRegBuf(BaseAdr + 7 + Idx) Xor &H8000) - &H8000)
             Next
 
             For Idx = 0 To 7
@@ -263,13 +263,13 @@ Partial Public Class MainFrm_D500
             ' Every channel 1 field sits exactly 63 registers after its channel 0 counterpart, for
             ' example 2 to 65, 7 to 70 and 39 to 102.
             CnfgSnd01Prm.Snd1TypParam = MBVariable.MBRdRegBuf(BaseAdr + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 66))
-            CnfgSnd01Prm.Snd1LowWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 67))
-            CnfgSnd01Prm.Snd1HighAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 68))
-            CnfgSnd01Prm.Snd1HighWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 69))
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 69) Xor &H8000) - &H8000)
 
             For Idx = 0 To 31
-                CnfgSnd01Prm.Snd1Table(Idx) = CShort(MBVariable.MBRdRegBuf(BaseAdr + 70 + Idx))
+                CnfgSnd01Prm.Snd1Table(Idx) = CShort((MBVariable.MBRdRegBuf(BaseAdr + 70 + Idx) Xor &H8000) - &H8000)
             Next
 
             For Idx = 0 To 7
@@ -313,13 +313,13 @@ Partial Public Class MainFrm_D500
             End If
 
             MBVariable.MBWrRegBuf(BaseAdr + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBVariable.MBWrRegBuf(BaseAdr + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim)
-            MBVariable.MBWrRegBuf(BaseAdr + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim)
-            MBVariable.MBWrRegBuf(BaseAdr + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim)
-            MBVariable.MBWrRegBuf(BaseAdr + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim)
+            MBVariable.MBWrRegBuf(BaseAdr + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(BaseAdr + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(BaseAdr + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(BaseAdr + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
 
             For Idx = 0 To 31
-                MBVariable.MBWrRegBuf(BaseAdr + 7 + Idx) = CUShort(CnfgSnd01Prm.Snd0Table(Idx))
+                MBVariable.MBWrRegBuf(BaseAdr + 7 + Idx) = CUShort(CnfgSnd01Prm.Snd0Table(Idx) And &HFFFF)
             Next
 
             For Idx = 0 To 7
@@ -340,13 +340,13 @@ Partial Public Class MainFrm_D500
             Next
 
             MBVariable.MBWrRegBuf(BaseAdr + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBVariable.MBWrRegBuf(BaseAdr + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim)
-            MBVariable.MBWrRegBuf(BaseAdr + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim)
-            MBVariable.MBWrRegBuf(BaseAdr + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim)
-            MBVariable.MBWrRegBuf(BaseAdr + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim)
+            MBVariable.MBWrRegBuf(BaseAdr + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(BaseAdr + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(BaseAdr + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(BaseAdr + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
 
             For Idx = 0 To 31
-                MBVariable.MBWrRegBuf(BaseAdr + 70 + Idx) = CUShort(CnfgSnd01Prm.Snd1Table(Idx))
+                MBVariable.MBWrRegBuf(BaseAdr + 70 + Idx) = CUShort(CnfgSnd01Prm.Snd1Table(Idx) And &HFFFF)
             Next
 
             For Idx = 0 To 7
@@ -396,13 +396,13 @@ Partial Public Class MainFrm_D500
             End If
 
             CnfgSnd23Prm.Snd2TypParam = MBVariable.MBRdRegBuf(BaseAdr + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 3))
-            CnfgSnd23Prm.Snd2LowWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 4))
-            CnfgSnd23Prm.Snd2HighAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 5))
-            CnfgSnd23Prm.Snd2HighWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 6))
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 6) Xor &H8000) - &H8000)
 
             For Idx = 0 To 31
-                CnfgSnd23Prm.Snd2Table(Idx) = CShort(MBVariable.MBRdRegBuf(BaseAdr + 7 + Idx))
+                CnfgSnd23Prm.Snd2Table(Idx) = CShort((MBVariable.MBRdRegBuf(BaseAdr + 7 + Idx) Xor &H8000) - &H8000)
             Next
 
             For Idx = 0 To 7
@@ -421,13 +421,13 @@ Partial Public Class MainFrm_D500
             Next
 
             CnfgSnd23Prm.Snd3TypParam = MBVariable.MBRdRegBuf(BaseAdr + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 66))
-            CnfgSnd23Prm.Snd3LowWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 67))
-            CnfgSnd23Prm.Snd3HighAlrmLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 68))
-            CnfgSnd23Prm.Snd3HighWarnLim = CShort(MBVariable.MBRdRegBuf(BaseAdr + 69))
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBVariable.MBRdRegBuf(BaseAdr + 69) Xor &H8000) - &H8000)
 
             For Idx = 0 To 31
-                CnfgSnd23Prm.Snd3Table(Idx) = CShort(MBVariable.MBRdRegBuf(BaseAdr + 70 + Idx))
+                CnfgSnd23Prm.Snd3Table(Idx) = CShort((MBVariable.MBRdRegBuf(BaseAdr + 70 + Idx) Xor &H8000) - &H8000)
             Next
 
             For Idx = 0 To 7

@@ -34,14 +34,14 @@ Partial Public Class MainFrm_D500
             End If
             'Snd-2 Config Parameters
             MBWrRegBuf(StartAdd + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBWrRegBuf(StartAdd + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
-            MBWrRegBuf(StartAdd + 4) = CnfgSnd23Prm.Snd2LowWarnLim
-            MBWrRegBuf(StartAdd + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
-            MBWrRegBuf(StartAdd + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBWrRegBuf(StartAdd + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             ' The table needs at least 32 entries, the name 16 bytes and each alarm text 18 bytes.
             ' A shorter array throws, and the method returns 0.
             For I = 0 To 31
-                MBWrRegBuf(StartAdd + 7 + I) = CnfgSnd23Prm.Snd2Table(I)
+                MBWrRegBuf(StartAdd + 7 + I) = CUShort(CnfgSnd23Prm.Snd2Table(I) And &HFFFF)
             Next I
             For I = 0 To 7
                 ' Two bytes go into each register, with the odd-index byte high and the even-index
@@ -63,12 +63,12 @@ Partial Public Class MainFrm_D500
             'Snd-3 Config Parameters
             MBWrRegBuf(StartAdd + 65) = CnfgSnd23Prm.Snd3TypParam
             ' Offsets 65 to 127 repeat the first sensor's layout shifted by 63.
-            MBWrRegBuf(StartAdd + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
-            MBWrRegBuf(StartAdd + 67) = CnfgSnd23Prm.Snd3LowWarnLim
-            MBWrRegBuf(StartAdd + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
-            MBWrRegBuf(StartAdd + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBWrRegBuf(StartAdd + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             For I = 0 To 31
-                MBWrRegBuf(StartAdd + 70 + I) = CnfgSnd23Prm.Snd3Table(I)
+                MBWrRegBuf(StartAdd + 70 + I) = CUShort(CnfgSnd23Prm.Snd3Table(I) And &HFFFF)
             Next I
             For I = 0 To 7
                 MBWrRegBuf(StartAdd + 102 + I) = (CUShort(CnfgSnd23Prm.Snd3NameStr(2 * I + 1)) << 8) And &HFF00US
@@ -121,12 +121,12 @@ Partial Public Class MainFrm_D500
             End If
             'Snd-4 Config Parameters
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(StartAdd + 2)
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf(StartAdd + 3)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf(StartAdd + 4)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf(StartAdd + 5)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf(StartAdd + 6)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(StartAdd + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(StartAdd + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(StartAdd + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(StartAdd + 6) Xor &H8000) - &H8000)
             For I = 0 To 31
-                CnfgSnd45Prm.Snd4Table(I) = MBRdRegBuf(StartAdd + 7 + I)
+                CnfgSnd45Prm.Snd4Table(I) = CShort((MBRdRegBuf(StartAdd + 7 + I) Xor &H8000) - &H8000)
             Next I
             For I = 0 To 7
                 ' This reverses the packing: the low byte goes to the even index and the high byte
@@ -145,12 +145,12 @@ Partial Public Class MainFrm_D500
 
             'Snd-5 Config Parameters
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(StartAdd + 65)
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf(StartAdd + 66)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf(StartAdd + 67)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf(StartAdd + 68)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf(StartAdd + 69)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(StartAdd + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(StartAdd + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(StartAdd + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(StartAdd + 69) Xor &H8000) - &H8000)
             For I = 0 To 31
-                CnfgSnd45Prm.Snd5Table(I) = MBRdRegBuf(StartAdd + 70 + I)
+                CnfgSnd45Prm.Snd5Table(I) = CShort((MBRdRegBuf(StartAdd + 70 + I) Xor &H8000) - &H8000)
             Next I
             For I = 0 To 7
                 CnfgSnd45Prm.Snd5NameStr(2 * I) = MBRdRegBuf(StartAdd + 102 + I) And &HFFUS
@@ -192,12 +192,12 @@ Partial Public Class MainFrm_D500
             End If
             'Snd-4 Config Parameters
             MBWrRegBuf(StartAdd + 2) = CnfgSnd45Prm.Snd4TypParam
-            MBWrRegBuf(StartAdd + 3) = CnfgSnd45Prm.Snd4LowAlrmLim
-            MBWrRegBuf(StartAdd + 4) = CnfgSnd45Prm.Snd4LowWarnLim
-            MBWrRegBuf(StartAdd + 5) = CnfgSnd45Prm.Snd4HighAlrmLim
-            MBWrRegBuf(StartAdd + 6) = CnfgSnd45Prm.Snd4HighWarnLim
+            MBWrRegBuf(StartAdd + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
             For I = 0 To 31
-                MBWrRegBuf(StartAdd + 7 + I) = CnfgSnd45Prm.Snd4Table(I)
+                MBWrRegBuf(StartAdd + 7 + I) = CUShort(CnfgSnd45Prm.Snd4Table(I) And &HFFFF)
             Next I
             For I = 0 To 7
                 MBWrRegBuf(StartAdd + 39 + I) = (CUShort(CnfgSnd45Prm.Snd4NameStr(2 * I + 1)) << 8) And &HFF00US
@@ -214,12 +214,12 @@ Partial Public Class MainFrm_D500
 
             'Snd-5 Config Parameters
             MBWrRegBuf(StartAdd + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(StartAdd + 66) = CnfgSnd45Prm.Snd5LowAlrmLim
-            MBWrRegBuf(StartAdd + 67) = CnfgSnd45Prm.Snd5LowWarnLim
-            MBWrRegBuf(StartAdd + 68) = CnfgSnd45Prm.Snd5HighAlrmLim
-            MBWrRegBuf(StartAdd + 69) = CnfgSnd45Prm.Snd5HighWarnLim
+            MBWrRegBuf(StartAdd + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
             For I = 0 To 31
-                MBWrRegBuf(StartAdd + 70 + I) = CnfgSnd45Prm.Snd5Table(I)
+                MBWrRegBuf(StartAdd + 70 + I) = CUShort(CnfgSnd45Prm.Snd5Table(I) And &HFFFF)
             Next I
             For I = 0 To 7
                 MBWrRegBuf(StartAdd + 102 + I) = (CUShort(CnfgSnd45Prm.Snd5NameStr(2 * I + 1)) << 8) And &HFF00US
@@ -267,12 +267,12 @@ Partial Public Class MainFrm_D500
             End If
             'Snd-6 Config Parameters
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(StartAdd + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBRdRegBuf(StartAdd + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBRdRegBuf(StartAdd + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBRdRegBuf(StartAdd + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBRdRegBuf(StartAdd + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(StartAdd + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(StartAdd + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(StartAdd + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(StartAdd + 6) Xor &H8000) - &H8000)
             For I = 0 To 31
-                CnfgSnd67Prm.Snd6Table(I) = MBRdRegBuf(StartAdd + 7 + I)
+                CnfgSnd67Prm.Snd6Table(I) = CShort((MBRdRegBuf(StartAdd + 7 + I) Xor &H8000) - &H8000)
             Next I
             For I = 0 To 7
                 CnfgSnd67Prm.Snd6NameStr(2 * I) = MBRdRegBuf(StartAdd + 39 + I) And &HFFUS
@@ -289,12 +289,12 @@ Partial Public Class MainFrm_D500
 
             'Snd-7 Config Parameters
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(StartAdd + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBRdRegBuf(StartAdd + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBRdRegBuf(StartAdd + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBRdRegBuf(StartAdd + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBRdRegBuf(StartAdd + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(StartAdd + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(StartAdd + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(StartAdd + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(StartAdd + 69) Xor &H8000) - &H8000)
             For I = 0 To 31
-                CnfgSnd67Prm.Snd7Table(I) = MBRdRegBuf(StartAdd + 70 + I)
+                CnfgSnd67Prm.Snd7Table(I) = CShort((MBRdRegBuf(StartAdd + 70 + I) Xor &H8000) - &H8000)
             Next I
             For I = 0 To 7
                 CnfgSnd67Prm.Snd7NameStr(2 * I) = MBRdRegBuf(StartAdd + 102 + I) And &HFFUS
@@ -335,12 +335,12 @@ Partial Public Class MainFrm_D500
             End If
             'Snd-6 Config Parameters
             MBWrRegBuf(StartAdd + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBWrRegBuf(StartAdd + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-            MBWrRegBuf(StartAdd + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-            MBWrRegBuf(StartAdd + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-            MBWrRegBuf(StartAdd + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+            MBWrRegBuf(StartAdd + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
             For I = 0 To 31
-                MBWrRegBuf(StartAdd + 7 + I) = CnfgSnd67Prm.Snd6Table(I)
+                MBWrRegBuf(StartAdd + 7 + I) = CUShort(CnfgSnd67Prm.Snd6Table(I) And &HFFFF)
             Next I
             For I = 0 To 7
                 MBWrRegBuf(StartAdd + 39 + I) = (CUShort(CnfgSnd67Prm.Snd6NameStr(2 * I + 1)) << 8) And &HFF00US
@@ -357,12 +357,12 @@ Partial Public Class MainFrm_D500
 
             'Snd-7 Config Parameters
             MBWrRegBuf(StartAdd + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBWrRegBuf(StartAdd + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-            MBWrRegBuf(StartAdd + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-            MBWrRegBuf(StartAdd + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-            MBWrRegBuf(StartAdd + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+            MBWrRegBuf(StartAdd + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartAdd + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
             For I = 0 To 31
-                MBWrRegBuf(StartAdd + 70 + I) = CnfgSnd67Prm.Snd7Table(I)
+                MBWrRegBuf(StartAdd + 70 + I) = CUShort(CnfgSnd67Prm.Snd7Table(I) And &HFFFF)
             Next I
             For I = 0 To 7
                 MBWrRegBuf(StartAdd + 102 + I) = (CUShort(CnfgSnd67Prm.Snd7NameStr(2 * I + 1)) << 8) And &HFF00US

@@ -52,12 +52,12 @@ Partial Public Class MainFrm_D500LiteMK2
 			CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(StartAddrRd + 2)
 			' Limits and table points are held as Short in the structure but travel as UShort
 			' registers.
-			CnfgSnd01Prm.Snd0LowAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 3))
-			CnfgSnd01Prm.Snd0LowWarnLim = CShort(MBRdRegBuf(StartAddrRd + 4))
-			CnfgSnd01Prm.Snd0HighAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 5))
-			CnfgSnd01Prm.Snd0HighWarnLim = CShort(MBRdRegBuf(StartAddrRd + 6))
+			CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 3) Xor &H8000) - &H8000)
+			CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(StartAddrRd + 4) Xor &H8000) - &H8000)
+			CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 5) Xor &H8000) - &H8000)
+			CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(StartAddrRd + 6) Xor &H8000) - &H8000)
 			For Idx = 0 To 31
-				CnfgSnd01Prm.Snd0Table(Idx) = CShort(MBRdRegBuf(StartAddrRd + 7 + Idx))
+				CnfgSnd01Prm.Snd0Table(Idx) = CShort((MBRdRegBuf(StartAddrRd + 7 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			For Idx = 0 To 7
 				' Two characters per register, low byte first: register &H4241 gives &H41 at the
@@ -77,12 +77,12 @@ Partial Public Class MainFrm_D500LiteMK2
 
 			' The second sensor starts right after the first sensor's 63 registers (2..64).
 			CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(StartAddrRd + 65)
-			CnfgSnd01Prm.Snd1LowAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 66))
-			CnfgSnd01Prm.Snd1LowWarnLim = CShort(MBRdRegBuf(StartAddrRd + 67))
-			CnfgSnd01Prm.Snd1HighAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 68))
-			CnfgSnd01Prm.Snd1HighWarnLim = CShort(MBRdRegBuf(StartAddrRd + 69))
+			CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 66) Xor &H8000) - &H8000)
+			CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(StartAddrRd + 67) Xor &H8000) - &H8000)
+			CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 68) Xor &H8000) - &H8000)
+			CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(StartAddrRd + 69) Xor &H8000) - &H8000)
 			For Idx = 0 To 31
-				CnfgSnd01Prm.Snd1Table(Idx) = CShort(MBRdRegBuf(StartAddrRd + 70 + Idx))
+				CnfgSnd01Prm.Snd1Table(Idx) = CShort((MBRdRegBuf(StartAddrRd + 70 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			For Idx = 0 To 7
 				CnfgSnd01Prm.Snd1NameStr(2 * Idx) = CByte((MBRdRegBuf(StartAddrRd + 102 + Idx) And &HFF))
@@ -132,12 +132,12 @@ Partial Public Class MainFrm_D500LiteMK2
 				Return (InitRes)
 			End If
 			MBWrRegBuf(StartAddrRd + 2) = CnfgSnd01Prm.Snd0TypParam
-			MBWrRegBuf(StartAddrRd + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim)
-			MBWrRegBuf(StartAddrRd + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim)
-			MBWrRegBuf(StartAddrRd + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim)
-			MBWrRegBuf(StartAddrRd + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim)
+			MBWrRegBuf(StartAddrRd + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
 			For Idx = 0 To 31
-				MBWrRegBuf(StartAddrRd + 7 + Idx) = CUShort(CnfgSnd01Prm.Snd0Table(Idx))
+				MBWrRegBuf(StartAddrRd + 7 + Idx) = CUShort(CnfgSnd01Prm.Snd0Table(Idx) And &HFFFF)
 			Next Idx
 			For Idx = 0 To 7
 				' The odd-index character goes to the high byte. The shift leaves the low byte
@@ -156,12 +156,12 @@ Partial Public Class MainFrm_D500LiteMK2
 			Next Idx
 
 			MBWrRegBuf(StartAddrRd + 65) = CnfgSnd01Prm.Snd1TypParam
-			MBWrRegBuf(StartAddrRd + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim)
-			MBWrRegBuf(StartAddrRd + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim)
-			MBWrRegBuf(StartAddrRd + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim)
-			MBWrRegBuf(StartAddrRd + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim)
+			MBWrRegBuf(StartAddrRd + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
 			For Idx = 0 To 31
-				MBWrRegBuf(StartAddrRd + 70 + Idx) = CUShort(CnfgSnd01Prm.Snd1Table(Idx))
+				MBWrRegBuf(StartAddrRd + 70 + Idx) = CUShort(CnfgSnd01Prm.Snd1Table(Idx) And &HFFFF)
 			Next Idx
 			For Idx = 0 To 7
 				MBWrRegBuf(StartAddrRd + 102 + Idx) = CUShort(CUShort(CUShort(CnfgSnd01Prm.Snd1NameStr((2 * Idx) + 1)) << 8) And (&HFF00))
@@ -223,12 +223,12 @@ Partial Public Class MainFrm_D500LiteMK2
 			End If
 
 			CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(StartAddrRd + 2)
-			CnfgSnd23Prm.Snd2LowAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 3))
-			CnfgSnd23Prm.Snd2LowWarnLim = CShort(MBRdRegBuf(StartAddrRd + 4))
-			CnfgSnd23Prm.Snd2HighAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 5))
-			CnfgSnd23Prm.Snd2HighWarnLim = CShort(MBRdRegBuf(StartAddrRd + 6))
+			CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 3) Xor &H8000) - &H8000)
+			CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(StartAddrRd + 4) Xor &H8000) - &H8000)
+			CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 5) Xor &H8000) - &H8000)
+			CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(StartAddrRd + 6) Xor &H8000) - &H8000)
 			For Idx = 0 To 31
-				CnfgSnd23Prm.Snd2Table(Idx) = CShort(MBRdRegBuf(StartAddrRd + 7 + Idx))
+				CnfgSnd23Prm.Snd2Table(Idx) = CShort((MBRdRegBuf(StartAddrRd + 7 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			For Idx = 0 To 7
 				CnfgSnd23Prm.Snd2NameStr(2 * Idx) = CByte((MBRdRegBuf(StartAddrRd + 39 + Idx) And &HFF))
@@ -244,12 +244,12 @@ Partial Public Class MainFrm_D500LiteMK2
 			Next Idx
 
 			CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(StartAddrRd + 65)
-			CnfgSnd23Prm.Snd3LowAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 66))
-			CnfgSnd23Prm.Snd3LowWarnLim = CShort(MBRdRegBuf(StartAddrRd + 67))
-			CnfgSnd23Prm.Snd3HighAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 68))
-			CnfgSnd23Prm.Snd3HighWarnLim = CShort(MBRdRegBuf(StartAddrRd + 69))
+			CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 66) Xor &H8000) - &H8000)
+			CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(StartAddrRd + 67) Xor &H8000) - &H8000)
+			CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 68) Xor &H8000) - &H8000)
+			CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(StartAddrRd + 69) Xor &H8000) - &H8000)
 			For Idx = 0 To 31
-				CnfgSnd23Prm.Snd3Table(Idx) = CShort(MBRdRegBuf(StartAddrRd + 70 + Idx))
+				CnfgSnd23Prm.Snd3Table(Idx) = CShort((MBRdRegBuf(StartAddrRd + 70 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			For Idx = 0 To 7
 				CnfgSnd23Prm.Snd3NameStr(2 * Idx) = CByte((MBRdRegBuf(StartAddrRd + 102 + Idx) And &HFF))
@@ -298,12 +298,12 @@ Partial Public Class MainFrm_D500LiteMK2
 				Return (InitRes)
 			End If
 			MBWrRegBuf(StartAddrRd + 2) = CnfgSnd23Prm.Snd2TypParam
-			MBWrRegBuf(StartAddrRd + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim)
-			MBWrRegBuf(StartAddrRd + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim)
-			MBWrRegBuf(StartAddrRd + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim)
-			MBWrRegBuf(StartAddrRd + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim)
+			MBWrRegBuf(StartAddrRd + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
 			For Idx = 0 To 31
-				MBWrRegBuf(StartAddrRd + 7 + Idx) = CUShort(CnfgSnd23Prm.Snd2Table(Idx))
+				MBWrRegBuf(StartAddrRd + 7 + Idx) = CUShort(CnfgSnd23Prm.Snd2Table(Idx) And &HFFFF)
 			Next Idx
 			For Idx = 0 To 7
 				MBWrRegBuf(StartAddrRd + 39 + Idx) = CUShort(CUShort(CUShort(CnfgSnd23Prm.Snd2NameStr(2 * Idx + 1)) << 8) And (&HFF00))
@@ -319,12 +319,12 @@ Partial Public Class MainFrm_D500LiteMK2
 			Next Idx
 
 			MBWrRegBuf(StartAddrRd + 65) = CnfgSnd23Prm.Snd3TypParam
-			MBWrRegBuf(StartAddrRd + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim)
-			MBWrRegBuf(StartAddrRd + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim)
-			MBWrRegBuf(StartAddrRd + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim)
-			MBWrRegBuf(StartAddrRd + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim)
+			MBWrRegBuf(StartAddrRd + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+			MBWrRegBuf(StartAddrRd + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
 			For Idx = 0 To 31
-				MBWrRegBuf(StartAddrRd + 70 + Idx) = CUShort(CnfgSnd23Prm.Snd3Table(Idx))
+				MBWrRegBuf(StartAddrRd + 70 + Idx) = CUShort(CnfgSnd23Prm.Snd3Table(Idx) And &HFFFF)
 			Next Idx
 			For Idx = 0 To 7
 				MBWrRegBuf(StartAddrRd + 102 + Idx) = CUShort(CUShort(CUShort(CnfgSnd23Prm.Snd3NameStr((2 * Idx) + 1)) << 8) And (&HFF00))
@@ -384,12 +384,12 @@ Partial Public Class MainFrm_D500LiteMK2
 			End If
 
 			CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(StartAddrRd + 2)
-			CnfgSnd45Prm.Snd4LowAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 3))
-			CnfgSnd45Prm.Snd4LowWarnLim = CShort(MBRdRegBuf(StartAddrRd + 4))
-			CnfgSnd45Prm.Snd4HighAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 5))
-			CnfgSnd45Prm.Snd4HighWarnLim = CShort(MBRdRegBuf(StartAddrRd + 6))
+			CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 3) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(StartAddrRd + 4) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 5) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(StartAddrRd + 6) Xor &H8000) - &H8000)
 			For Idx = 0 To 31
-				CnfgSnd45Prm.Snd4Table(Idx) = CShort(MBRdRegBuf(StartAddrRd + 7 + Idx))
+				CnfgSnd45Prm.Snd4Table(Idx) = CShort((MBRdRegBuf(StartAddrRd + 7 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			For Idx = 0 To 7
 				CnfgSnd45Prm.Snd4NameStr(2 * Idx) = CByte((MBRdRegBuf(StartAddrRd + 39 + Idx) And &HFF))
@@ -405,12 +405,12 @@ Partial Public Class MainFrm_D500LiteMK2
 			Next Idx
 
 			CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(StartAddrRd + 65)
-			CnfgSnd45Prm.Snd5LowAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 66))
-			CnfgSnd45Prm.Snd5LowWarnLim = CShort(MBRdRegBuf(StartAddrRd + 67))
-			CnfgSnd45Prm.Snd5HighAlrmLim = CShort(MBRdRegBuf(StartAddrRd + 68))
-			CnfgSnd45Prm.Snd5HighWarnLim = CShort(MBRdRegBuf(StartAddrRd + 69))
+			CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 66) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(StartAddrRd + 67) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(StartAddrRd + 68) Xor &H8000) - &H8000)
+			CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(StartAddrRd + 69) Xor &H8000) - &H8000)
 			For Idx = 0 To 31
-				CnfgSnd45Prm.Snd5Table(Idx) = CShort(MBRdRegBuf(StartAddrRd + 70 + Idx))
+				CnfgSnd45Prm.Snd5Table(Idx) = CShort((MBRdRegBuf(StartAddrRd + 70 + Idx) Xor &H8000) - &H8000)
 			Next Idx
 			For Idx = 0 To 7
 				CnfgSnd45Prm.Snd5NameStr(2 * Idx) = CByte((MBRdRegBuf(StartAddrRd + 102 + Idx) And &HFF))

@@ -40,14 +40,14 @@ Namespace D9001D
                 If CnfgSnd45Prm.BlockInitMark <> &HAAAA Then Exit Function
 
                 MBVariable.MBWrRegBuf(WrInitAddrVar + 2) = CnfgSnd45Prm.Snd4TypParam
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 3) = CnfgSnd45Prm.Snd4LowAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 4) = CnfgSnd45Prm.Snd4LowWarnLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 5) = CnfgSnd45Prm.Snd4HighAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 6) = CnfgSnd45Prm.Snd4HighWarnLim
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 
                 ' 32 table entries at offsets 7 to 38, one register each.
                 For Idx = 0 To 31
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 7 + Idx) = CnfgSnd45Prm.Snd4Table(Idx)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 7 + Idx) = CUShort(CnfgSnd45Prm.Snd4Table(Idx) And &HFFFF)
                 Next
 
                 ' Labels take two bytes per register. 8 registers hold the 16-byte name at 39,
@@ -55,44 +55,44 @@ Namespace D9001D
                 ' pairing must mirror the read routines, which put index 2*Idx in the low half and
                 ' 2*Idx+1 in the high half.
                 For Idx = 0 To 7
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 39 + Idx) = CType(CnfgSnd45Prm.Snd4NameStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 39 + Idx) = CType(CInt(CnfgSnd45Prm.Snd4NameStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 39 + Idx) += CType(CnfgSnd45Prm.Snd4NameStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 47 + Idx) = CType(CnfgSnd45Prm.Snd4LowAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 47 + Idx) = CType(CInt(CnfgSnd45Prm.Snd4LowAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 47 + Idx) += CType(CnfgSnd45Prm.Snd4LowAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 56 + Idx) = CType(CnfgSnd45Prm.Snd4HighAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 56 + Idx) = CType(CInt(CnfgSnd45Prm.Snd4HighAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 56 + Idx) += CType(CnfgSnd45Prm.Snd4HighAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 
                 ' Sensor 5 repeats the sensor 4 layout shifted by 63: parameters at 65 to 69,
                 ' table at 70, name at 102, alarm texts at 110 and 119.
                 MBVariable.MBWrRegBuf(WrInitAddrVar + 65) = CnfgSnd45Prm.Snd5TypParam
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 66) = CnfgSnd45Prm.Snd5LowAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 67) = CnfgSnd45Prm.Snd5LowWarnLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 68) = CnfgSnd45Prm.Snd5HighAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 69) = CnfgSnd45Prm.Snd5HighWarnLim
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
                 For Idx = 0 To 31
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 70 + Idx) = CnfgSnd45Prm.Snd5Table(Idx)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 70 + Idx) = CUShort(CnfgSnd45Prm.Snd5Table(Idx) And &HFFFF)
                 Next
 
                 For Idx = 0 To 7
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 102 + Idx) = CType(CnfgSnd45Prm.Snd5NameStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 102 + Idx) = CType(CInt(CnfgSnd45Prm.Snd5NameStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 102 + Idx) += CType(CnfgSnd45Prm.Snd5NameStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 110 + Idx) = CType(CnfgSnd45Prm.Snd5LowAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 110 + Idx) = CType(CInt(CnfgSnd45Prm.Snd5LowAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 110 + Idx) += CType(CnfgSnd45Prm.Snd5LowAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 119 + Idx) = CType(CnfgSnd45Prm.Snd5HighAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 119 + Idx) = CType(CInt(CnfgSnd45Prm.Snd5HighAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 119 + Idx) += CType(CnfgSnd45Prm.Snd5HighAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 
@@ -140,13 +140,13 @@ Namespace D9001D
                 CnfgSnd67Prm.Snd6TypParam = MBVariable.MBRdRegBuf(RdInitAddrVar + 2)
                 ' Limits and table entries are converted to Int16. A failed conversion lands in
                 ' the handler and leaves the earlier fields already updated.
-                CnfgSnd67Prm.Snd6LowAlrmLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 3), Int16)
-                CnfgSnd67Prm.Snd6LowWarnLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 4), Int16)
-                CnfgSnd67Prm.Snd6HighAlrmLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 5), Int16)
-                CnfgSnd67Prm.Snd6HighWarnLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 6), Int16)
+                CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 3) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 4) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 5) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 6) Xor &H8000) - &H8000)
 
                 For Idx = 0 To 31
-                    CnfgSnd67Prm.Snd6Table(Idx) = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 7 + Idx), Int16)
+                    CnfgSnd67Prm.Snd6Table(Idx) = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 7 + Idx) Xor &H8000) - &H8000)
                 Next
 
                 ' Each register gives two label bytes: the low byte goes to index 2*Idx and the
@@ -169,13 +169,13 @@ Namespace D9001D
 
                 ' Sensor 7 uses the sensor 6 layout shifted by 63 registers.
                 CnfgSnd67Prm.Snd7TypParam = MBVariable.MBRdRegBuf(RdInitAddrVar + 65)
-                CnfgSnd67Prm.Snd7LowAlrmLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 66), Int16)
-                CnfgSnd67Prm.Snd7LowWarnLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 67), Int16)
-                CnfgSnd67Prm.Snd7HighAlrmLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 68), Int16)
-                CnfgSnd67Prm.Snd7HighWarnLim = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 69), Int16)
+                CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 66) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 67) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 68) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 69) Xor &H8000) - &H8000)
 
                 For Idx = 0 To 31
-                    CnfgSnd67Prm.Snd7Table(Idx) = CType(MBVariable.MBRdRegBuf(RdInitAddrVar + 70 + Idx), Int16)
+                    CnfgSnd67Prm.Snd7Table(Idx) = CShort((MBVariable.MBRdRegBuf(RdInitAddrVar + 70 + Idx) Xor &H8000) - &H8000)
                 Next
 
                 For Idx = 0 To 7
@@ -218,52 +218,52 @@ Namespace D9001D
                 If CnfgSnd67Prm.BlockInitMark <> &HAAAA Then Exit Function
 
                 MBVariable.MBWrRegBuf(WrInitAddrVar + 2) = CnfgSnd67Prm.Snd6TypParam
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 
                 For Idx = 0 To 31
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 7 + Idx) = CnfgSnd67Prm.Snd6Table(Idx)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 7 + Idx) = CUShort(CnfgSnd67Prm.Snd6Table(Idx) And &HFFFF)
                 Next
 
                 For Idx = 0 To 7
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 39 + Idx) = CType(CnfgSnd67Prm.Snd6NameStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 39 + Idx) = CType(CInt(CnfgSnd67Prm.Snd6NameStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 39 + Idx) += CType(CnfgSnd67Prm.Snd6NameStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 47 + Idx) = CType(CnfgSnd67Prm.Snd6LowAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 47 + Idx) = CType(CInt(CnfgSnd67Prm.Snd6LowAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 47 + Idx) += CType(CnfgSnd67Prm.Snd6LowAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 56 + Idx) = CType(CnfgSnd67Prm.Snd6HighAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 56 + Idx) = CType(CInt(CnfgSnd67Prm.Snd6HighAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 56 + Idx) += CType(CnfgSnd67Prm.Snd6HighAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 
                 MBVariable.MBWrRegBuf(WrInitAddrVar + 65) = CnfgSnd67Prm.Snd7TypParam
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-                MBVariable.MBWrRegBuf(WrInitAddrVar + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(WrInitAddrVar + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 
                 For Idx = 0 To 31
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 70 + Idx) = CnfgSnd67Prm.Snd7Table(Idx)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 70 + Idx) = CUShort(CnfgSnd67Prm.Snd7Table(Idx) And &HFFFF)
                 Next
 
                 For Idx = 0 To 7
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 102 + Idx) = CType(CnfgSnd67Prm.Snd7NameStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 102 + Idx) = CType(CInt(CnfgSnd67Prm.Snd7NameStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 102 + Idx) += CType(CnfgSnd67Prm.Snd7NameStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 110 + Idx) = CType(CnfgSnd67Prm.Snd7LowAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 110 + Idx) = CType(CInt(CnfgSnd67Prm.Snd7LowAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 110 + Idx) += CType(CnfgSnd67Prm.Snd7LowAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 
                 For Idx = 0 To 8
-                    MBVariable.MBWrRegBuf(WrInitAddrVar + 119 + Idx) = CType(CnfgSnd67Prm.Snd7HighAlrmStr((2 * Idx) + 1) << 8 And &HFF00, UInt16)
+                    MBVariable.MBWrRegBuf(WrInitAddrVar + 119 + Idx) = CType(CInt(CnfgSnd67Prm.Snd7HighAlrmStr((2 * Idx) + 1)) << 8 And &HFF00, UInt16)
                     MBVariable.MBWrRegBuf(WrInitAddrVar + 119 + Idx) += CType(CnfgSnd67Prm.Snd7HighAlrmStr((2 * Idx) + 0), UInt16)
                 Next
 

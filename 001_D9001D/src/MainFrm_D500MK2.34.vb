@@ -51,15 +51,15 @@ Partial Public Class MainFrm_D500MK2
             '
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(PrmBse + 2)
             '
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(PrmBse + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(PrmBse + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(PrmBse + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(PrmBse + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(PrmBse + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(PrmBse + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(PrmBse + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(PrmBse + 6) Xor &H8000) - &H8000)
             '
             For PrmNm = 0 To 31
                 ' The calibration table takes 32 registers, offsets 7 to 38, so the name begins at
                 ' 39.
-                CnfgSnd01Prm.Snd0Table(PrmNm) = MBRdRegBuf(PrmBse + 7 + PrmNm)
+                CnfgSnd01Prm.Snd0Table(PrmNm) = CShort((MBRdRegBuf(PrmBse + 7 + PrmNm) Xor &H8000) - &H8000)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -85,16 +85,16 @@ Partial Public Class MainFrm_D500MK2
             ' 
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(PrmBse + 65)
             '
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(PrmBse + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(PrmBse + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(PrmBse + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(PrmBse + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(PrmBse + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(PrmBse + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(PrmBse + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(PrmBse + 69) Xor &H8000) - &H8000)
             '
             For PrmNm = 0 To 31
                 ' The second channel repeats the first channel's layout 63 registers later (65 = 2
                 ' + 63, 70 = 7 + 63, 102 = 39 + 63). Its high alarm text therefore ends at offset
                 ' 127, the last register of the block.
-                CnfgSnd01Prm.Snd1Table(PrmNm) = MBRdRegBuf(PrmBse + 70 + PrmNm)
+                CnfgSnd01Prm.Snd1Table(PrmNm) = CShort((MBRdRegBuf(PrmBse + 70 + PrmNm) Xor &H8000) - &H8000)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -159,13 +159,13 @@ Partial Public Class MainFrm_D500MK2
             '
             MBWrRegBuf(PrmBse + 2) = CnfgSnd01Prm.Snd0TypParam
             '
-            MBWrRegBuf(PrmBse + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBWrRegBuf(PrmBse + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBWrRegBuf(PrmBse + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBWrRegBuf(PrmBse + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf(PrmBse + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             '
             For PrmNm = 0 To 31
-                MBWrRegBuf(PrmBse + 7 + PrmNm) = CnfgSnd01Prm.Snd0Table(PrmNm)
+                MBWrRegBuf(PrmBse + 7 + PrmNm) = CUShort(CnfgSnd01Prm.Snd0Table(PrmNm) And &HFFFF)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -191,13 +191,13 @@ Partial Public Class MainFrm_D500MK2
             '
             MBWrRegBuf(PrmBse + 65) = CnfgSnd01Prm.Snd1TypParam
             '
-            MBWrRegBuf(PrmBse + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBWrRegBuf(PrmBse + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBWrRegBuf(PrmBse + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBWrRegBuf(PrmBse + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf(PrmBse + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             '
             For PrmNm = 0 To 31
-                MBWrRegBuf(PrmBse + 70 + PrmNm) = CnfgSnd01Prm.Snd1Table(PrmNm)
+                MBWrRegBuf(PrmBse + 70 + PrmNm) = CUShort(CnfgSnd01Prm.Snd1Table(PrmNm) And &HFFFF)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -266,13 +266,13 @@ Partial Public Class MainFrm_D500MK2
             '
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(PrmBse + 2)
             '
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(PrmBse + 3)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(PrmBse + 4)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(PrmBse + 5)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(PrmBse + 6)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(PrmBse + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(PrmBse + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(PrmBse + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(PrmBse + 6) Xor &H8000) - &H8000)
             '
             For PrmNm = 0 To 31
-                CnfgSnd23Prm.Snd2Table(PrmNm) = MBRdRegBuf(PrmBse + 7 + PrmNm)
+                CnfgSnd23Prm.Snd2Table(PrmNm) = CShort((MBRdRegBuf(PrmBse + 7 + PrmNm) Xor &H8000) - &H8000)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -294,13 +294,13 @@ Partial Public Class MainFrm_D500MK2
             ' 
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(PrmBse + 65)
             '
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(PrmBse + 66)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(PrmBse + 67)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(PrmBse + 68)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(PrmBse + 69)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(PrmBse + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(PrmBse + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(PrmBse + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(PrmBse + 69) Xor &H8000) - &H8000)
             '
             For PrmNm = 0 To 31
-                CnfgSnd23Prm.Snd3Table(PrmNm) = MBRdRegBuf(PrmBse + 70 + PrmNm)
+                CnfgSnd23Prm.Snd3Table(PrmNm) = CShort((MBRdRegBuf(PrmBse + 70 + PrmNm) Xor &H8000) - &H8000)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -356,13 +356,13 @@ Partial Public Class MainFrm_D500MK2
             '
             MBWrRegBuf(PrmBse + 2) = CnfgSnd23Prm.Snd2TypParam
             '
-            MBWrRegBuf(PrmBse + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
-            MBWrRegBuf(PrmBse + 4) = CnfgSnd23Prm.Snd2LowWarnLim
-            MBWrRegBuf(PrmBse + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
-            MBWrRegBuf(PrmBse + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBWrRegBuf(PrmBse + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             '
             For PrmNm = 0 To 31
-                MBWrRegBuf(PrmBse + 7 + PrmNm) = CnfgSnd23Prm.Snd2Table(PrmNm)
+                MBWrRegBuf(PrmBse + 7 + PrmNm) = CUShort(CnfgSnd23Prm.Snd2Table(PrmNm) And &HFFFF)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -384,13 +384,13 @@ Partial Public Class MainFrm_D500MK2
             '
             MBWrRegBuf(PrmBse + 65) = CnfgSnd23Prm.Snd3TypParam
             '
-            MBWrRegBuf(PrmBse + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
-            MBWrRegBuf(PrmBse + 67) = CnfgSnd23Prm.Snd3LowWarnLim
-            MBWrRegBuf(PrmBse + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
-            MBWrRegBuf(PrmBse + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBWrRegBuf(PrmBse + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(PrmBse + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             '
             For PrmNm = 0 To 31
-                MBWrRegBuf(PrmBse + 70 + PrmNm) = CnfgSnd23Prm.Snd3Table(PrmNm)
+                MBWrRegBuf(PrmBse + 70 + PrmNm) = CUShort(CnfgSnd23Prm.Snd3Table(PrmNm) And &HFFFF)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -457,13 +457,13 @@ Partial Public Class MainFrm_D500MK2
             '
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(PrmBse + 2)
             '
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf(PrmBse + 3)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf(PrmBse + 4)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf(PrmBse + 5)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf(PrmBse + 6)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(PrmBse + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(PrmBse + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(PrmBse + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(PrmBse + 6) Xor &H8000) - &H8000)
             '
             For PrmNm = 0 To 31
-                CnfgSnd45Prm.Snd4Table(PrmNm) = MBRdRegBuf(PrmBse + 7 + PrmNm)
+                CnfgSnd45Prm.Snd4Table(PrmNm) = CShort((MBRdRegBuf(PrmBse + 7 + PrmNm) Xor &H8000) - &H8000)
             Next PrmNm
             '
             For PrmNm = 0 To 7
@@ -485,13 +485,13 @@ Partial Public Class MainFrm_D500MK2
             ' 
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(PrmBse + 65)
             '
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf(PrmBse + 66)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf(PrmBse + 67)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf(PrmBse + 68)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf(PrmBse + 69)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(PrmBse + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(PrmBse + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(PrmBse + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(PrmBse + 69) Xor &H8000) - &H8000)
             '
             For PrmNm = 0 To 31
-                CnfgSnd45Prm.Snd5Table(PrmNm) = MBRdRegBuf(PrmBse + 70 + PrmNm)
+                CnfgSnd45Prm.Snd5Table(PrmNm) = CShort((MBRdRegBuf(PrmBse + 70 + PrmNm) Xor &H8000) - &H8000)
             Next PrmNm
             '
             For PrmNm = 0 To 7

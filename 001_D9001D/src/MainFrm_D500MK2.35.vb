@@ -37,13 +37,13 @@ Partial Public Class MainFrm_D500MK2
             End If
 
             MBWrRegBuf(BaseAddrs + 2) = CnfgSnd45Prm.Snd4TypParam
-            MBWrRegBuf(BaseAddrs + 3) = CnfgSnd45Prm.Snd4LowAlrmLim
-            MBWrRegBuf(BaseAddrs + 4) = CnfgSnd45Prm.Snd4LowWarnLim
-            MBWrRegBuf(BaseAddrs + 5) = CnfgSnd45Prm.Snd4HighAlrmLim
-            MBWrRegBuf(BaseAddrs + 6) = CnfgSnd45Prm.Snd4HighWarnLim
+            MBWrRegBuf(BaseAddrs + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddrs + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddrs + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddrs + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
             ' The 32-point table takes offsets 7 to 38, one register per point.
             For loopCnt = 0 To 31
-                MBWrRegBuf(BaseAddrs + 7 + loopCnt) = CnfgSnd45Prm.Snd4Table(loopCnt)
+                MBWrRegBuf(BaseAddrs + 7 + loopCnt) = CUShort(CnfgSnd45Prm.Snd4Table(loopCnt) And &HFFFF)
             Next
             For loopCnt = 0 To 7
                 ' Two text bytes go into one register, with the even index in the low byte and the
@@ -66,12 +66,12 @@ Partial Public Class MainFrm_D500MK2
             ' The second channel repeats the first channel's layout 63 registers later: type, four
             ' limits, a 32-entry table, 8 name registers and two sets of 9 alarm text registers.
             MBWrRegBuf(BaseAddrs + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(BaseAddrs + 66) = CnfgSnd45Prm.Snd5LowAlrmLim
-            MBWrRegBuf(BaseAddrs + 67) = CnfgSnd45Prm.Snd5LowWarnLim
-            MBWrRegBuf(BaseAddrs + 68) = CnfgSnd45Prm.Snd5HighAlrmLim
-            MBWrRegBuf(BaseAddrs + 69) = CnfgSnd45Prm.Snd5HighWarnLim
+            MBWrRegBuf(BaseAddrs + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddrs + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddrs + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddrs + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
             For loopCnt = 0 To 31
-                MBWrRegBuf(BaseAddrs + 70 + loopCnt) = CnfgSnd45Prm.Snd5Table(loopCnt)
+                MBWrRegBuf(BaseAddrs + 70 + loopCnt) = CUShort(CnfgSnd45Prm.Snd5Table(loopCnt) And &HFFFF)
             Next
             For loopCnt = 0 To 7
                 MBWrRegBuf(BaseAddrs + 102 + loopCnt) = (CInt(CnfgSnd45Prm.Snd5NameStr(2 * loopCnt + 1)) << 8) And &HFF00
@@ -142,12 +142,12 @@ Partial Public Class MainFrm_D500MK2
             End If
 
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(PosBase + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBRdRegBuf(PosBase + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBRdRegBuf(PosBase + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBRdRegBuf(PosBase + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBRdRegBuf(PosBase + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(PosBase + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(PosBase + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(PosBase + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(PosBase + 6) Xor &H8000) - &H8000)
             For loopCnt = 0 To 31
-                CnfgSnd67Prm.Snd6Table(loopCnt) = MBRdRegBuf(PosBase + 7 + loopCnt)
+                CnfgSnd67Prm.Snd6Table(loopCnt) = CShort((MBRdRegBuf(PosBase + 7 + loopCnt) Xor &H8000) - &H8000)
             Next
             For loopCnt = 0 To 7
                 ' This is the reverse of the packing. The low byte goes to the even index and the
@@ -165,12 +165,12 @@ Partial Public Class MainFrm_D500MK2
             Next
 
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(PosBase + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBRdRegBuf(PosBase + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBRdRegBuf(PosBase + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBRdRegBuf(PosBase + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBRdRegBuf(PosBase + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(PosBase + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(PosBase + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(PosBase + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(PosBase + 69) Xor &H8000) - &H8000)
             For loopCnt = 0 To 31
-                CnfgSnd67Prm.Snd7Table(loopCnt) = MBRdRegBuf(PosBase + 70 + loopCnt)
+                CnfgSnd67Prm.Snd7Table(loopCnt) = CShort((MBRdRegBuf(PosBase + 70 + loopCnt) Xor &H8000) - &H8000)
             Next
             For loopCnt = 0 To 7
                 CnfgSnd67Prm.Snd7NameStr(2 * loopCnt) = (MBRdRegBuf(PosBase + 102 + loopCnt) And &HFF)
@@ -219,12 +219,12 @@ Partial Public Class MainFrm_D500MK2
             End If
 
             MBWrRegBuf(PosBase + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBWrRegBuf(PosBase + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-            MBWrRegBuf(PosBase + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-            MBWrRegBuf(PosBase + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-            MBWrRegBuf(PosBase + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+            MBWrRegBuf(PosBase + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(PosBase + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(PosBase + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(PosBase + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
             For loopCnt = 0 To 31
-                MBWrRegBuf(PosBase + 7 + loopCnt) = CnfgSnd67Prm.Snd6Table(loopCnt)
+                MBWrRegBuf(PosBase + 7 + loopCnt) = CUShort(CnfgSnd67Prm.Snd6Table(loopCnt) And &HFFFF)
             Next
             For loopCnt = 0 To 7
                 MBWrRegBuf(PosBase + 39 + loopCnt) = (CInt(CnfgSnd67Prm.Snd6NameStr(2 * loopCnt + 1)) << 8) And &HFF00
@@ -240,12 +240,12 @@ Partial Public Class MainFrm_D500MK2
             Next
 
             MBWrRegBuf(PosBase + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBWrRegBuf(PosBase + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-            MBWrRegBuf(PosBase + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-            MBWrRegBuf(PosBase + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-            MBWrRegBuf(PosBase + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+            MBWrRegBuf(PosBase + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(PosBase + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(PosBase + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(PosBase + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
             For loopCnt = 0 To 31
-                MBWrRegBuf(PosBase + 70 + loopCnt) = CnfgSnd67Prm.Snd7Table(loopCnt)
+                MBWrRegBuf(PosBase + 70 + loopCnt) = CUShort(CnfgSnd67Prm.Snd7Table(loopCnt) And &HFFFF)
             Next
             For loopCnt = 0 To 7
                 MBWrRegBuf(PosBase + 102 + loopCnt) = (CInt(CnfgSnd67Prm.Snd7NameStr(2 * loopCnt + 1)) << 8) And &HFF00

@@ -46,14 +46,14 @@ Partial Public Class MainFrm_D501
             CnfgSnd01Prm.Snd0TypParam = CType(MBVariable.MBRdRegBuf(RegCntr + 2), UInt16)
             ' Limits and table entries are signed 16-bit values. Type, mark and checksum are
             ' unsigned.
-            CnfgSnd01Prm.Snd0LowAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 3), Int16)
-            CnfgSnd01Prm.Snd0LowWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 4), Int16)
-            CnfgSnd01Prm.Snd0HighAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 5), Int16)
-            CnfgSnd01Prm.Snd0HighWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 6), Int16)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 6) Xor &H8000) - &H8000)
             ' The calibration table is 32 registers, offsets 7..38, so Snd0Table needs at least 32
             ' elements.
             For Cntr = 0 To 31
-                CnfgSnd01Prm.Snd0Table(Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 7 + Cntr), Int16)
+                CnfgSnd01Prm.Snd0Table(Cntr) = CShort((MBVariable.MBRdRegBuf(RegCntr + 7 + Cntr) Xor &H8000) - &H8000)
             Next
             For Cntr = 0 To 7
                 ' Each register carries two characters with the even-indexed byte in the low half.
@@ -75,12 +75,12 @@ Partial Public Class MainFrm_D501
             ' The second sensor record repeats the first one's layout 63 registers later: type 65,
             ' limits 66..69, table 70..101, name 102..109, texts 110..118 and 119..127.
             CnfgSnd01Prm.Snd1TypParam = CType(MBVariable.MBRdRegBuf(RegCntr + 65), UInt16)
-            CnfgSnd01Prm.Snd1LowAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 66), Int16)
-            CnfgSnd01Prm.Snd1LowWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 67), Int16)
-            CnfgSnd01Prm.Snd1HighAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 68), Int16)
-            CnfgSnd01Prm.Snd1HighWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 69), Int16)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 69) Xor &H8000) - &H8000)
             For Cntr = 0 To 31
-                CnfgSnd01Prm.Snd1Table(Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 70 + Cntr), Int16)
+                CnfgSnd01Prm.Snd1Table(Cntr) = CShort((MBVariable.MBRdRegBuf(RegCntr + 70 + Cntr) Xor &H8000) - &H8000)
             Next
             For Cntr = 0 To 7
                 CnfgSnd01Prm.Snd1NameStr(2 * Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 102 + Cntr) And &HFFUS, Byte)
@@ -134,12 +134,12 @@ Partial Public Class MainFrm_D501
             End If
 
             MBWrRegBuf(RegCntr + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(RegCntr + 3) = CType(CnfgSnd01Prm.Snd0LowAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 4) = CType(CnfgSnd01Prm.Snd0LowWarnLim, UInt16)
-            MBWrRegBuf(RegCntr + 5) = CType(CnfgSnd01Prm.Snd0HighAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 6) = CType(CnfgSnd01Prm.Snd0HighWarnLim, UInt16)
+            MBWrRegBuf(RegCntr + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             For Cntr = 0 To 31
-                MBWrRegBuf(RegCntr + 7 + Cntr) = CType(CnfgSnd01Prm.Snd0Table(Cntr), UInt16)
+                MBWrRegBuf(RegCntr + 7 + Cntr) = CUShort(CnfgSnd01Prm.Snd0Table(Cntr) And &HFFFF)
             Next
             For Cntr = 0 To 7
                 ' This is the inverse of the reader's unpacking. The odd-indexed byte goes to the
@@ -159,12 +159,12 @@ Partial Public Class MainFrm_D501
             Next
 
             MBWrRegBuf(RegCntr + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBWrRegBuf(RegCntr + 66) = CType(CnfgSnd01Prm.Snd1LowAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 67) = CType(CnfgSnd01Prm.Snd1LowWarnLim, UInt16)
-            MBWrRegBuf(RegCntr + 68) = CType(CnfgSnd01Prm.Snd1HighAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 69) = CType(CnfgSnd01Prm.Snd1HighWarnLim, UInt16)
+            MBWrRegBuf(RegCntr + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             For Cntr = 0 To 31
-                MBWrRegBuf(RegCntr + 70 + Cntr) = CType(CnfgSnd01Prm.Snd1Table(Cntr), UInt16)
+                MBWrRegBuf(RegCntr + 70 + Cntr) = CUShort(CnfgSnd01Prm.Snd1Table(Cntr) And &HFFFF)
             Next
             For Cntr = 0 To 7
                 MBWrRegBuf(RegCntr + 102 + Cntr) = CType((CType(CnfgSnd01Prm.Snd1NameStr(2 * Cntr + 1), UInt16) << 8) And &HFF00US, UInt16)
@@ -226,12 +226,12 @@ Partial Public Class MainFrm_D501
 
             '************************************* S23 *******************************************
             CnfgSnd23Prm.Snd2TypParam = CType(MBVariable.MBRdRegBuf(RegCntr + 2), UInt16)
-            CnfgSnd23Prm.Snd2LowAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 3), Int16)
-            CnfgSnd23Prm.Snd2LowWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 4), Int16)
-            CnfgSnd23Prm.Snd2HighAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 5), Int16)
-            CnfgSnd23Prm.Snd2HighWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 6), Int16)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 6) Xor &H8000) - &H8000)
             For Cntr = 0 To 31
-                CnfgSnd23Prm.Snd2Table(Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 7 + Cntr), Int16)
+                CnfgSnd23Prm.Snd2Table(Cntr) = CShort((MBVariable.MBRdRegBuf(RegCntr + 7 + Cntr) Xor &H8000) - &H8000)
             Next
             For Cntr = 0 To 7
                 CnfgSnd23Prm.Snd2NameStr(2 * Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 39 + Cntr) And &HFFUS, Byte)
@@ -247,12 +247,12 @@ Partial Public Class MainFrm_D501
             Next
 
             CnfgSnd23Prm.Snd3TypParam = CType(MBVariable.MBRdRegBuf(RegCntr + 65), UInt16)
-            CnfgSnd23Prm.Snd3LowAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 66), Int16)
-            CnfgSnd23Prm.Snd3LowWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 67), Int16)
-            CnfgSnd23Prm.Snd3HighAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 68), Int16)
-            CnfgSnd23Prm.Snd3HighWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 69), Int16)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 69) Xor &H8000) - &H8000)
             For Cntr = 0 To 31
-                CnfgSnd23Prm.Snd3Table(Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 70 + Cntr), Int16)
+                CnfgSnd23Prm.Snd3Table(Cntr) = CShort((MBVariable.MBRdRegBuf(RegCntr + 70 + Cntr) Xor &H8000) - &H8000)
             Next
             For Cntr = 0 To 7
                 CnfgSnd23Prm.Snd3NameStr(2 * Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 102 + Cntr) And &HFFUS, Byte)
@@ -301,12 +301,12 @@ Partial Public Class MainFrm_D501
 
             '************************************* S23 *******************************************
             MBWrRegBuf(RegCntr + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBWrRegBuf(RegCntr + 3) = CType(CnfgSnd23Prm.Snd2LowAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 4) = CType(CnfgSnd23Prm.Snd2LowWarnLim, UInt16)
-            MBWrRegBuf(RegCntr + 5) = CType(CnfgSnd23Prm.Snd2HighAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 6) = CType(CnfgSnd23Prm.Snd2HighWarnLim, UInt16)
+            MBWrRegBuf(RegCntr + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             For Cntr = 0 To 31
-                MBWrRegBuf(RegCntr + 7 + Cntr) = CType(CnfgSnd23Prm.Snd2Table(Cntr), UInt16)
+                MBWrRegBuf(RegCntr + 7 + Cntr) = CUShort(CnfgSnd23Prm.Snd2Table(Cntr) And &HFFFF)
             Next
             For Cntr = 0 To 7
                 MBWrRegBuf(RegCntr + 39 + Cntr) = CType((CType(CnfgSnd23Prm.Snd2NameStr(2 * Cntr + 1), UInt16) << 8) And &HFF00US, UInt16)
@@ -322,12 +322,12 @@ Partial Public Class MainFrm_D501
             Next
 
             MBWrRegBuf(RegCntr + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBWrRegBuf(RegCntr + 66) = CType(CnfgSnd23Prm.Snd3LowAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 67) = CType(CnfgSnd23Prm.Snd3LowWarnLim, UInt16)
-            MBWrRegBuf(RegCntr + 68) = CType(CnfgSnd23Prm.Snd3HighAlrmLim, UInt16)
-            MBWrRegBuf(RegCntr + 69) = CType(CnfgSnd23Prm.Snd3HighWarnLim, UInt16)
+            MBWrRegBuf(RegCntr + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(RegCntr + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             For Cntr = 0 To 31
-                MBWrRegBuf(RegCntr + 70 + Cntr) = CType(CnfgSnd23Prm.Snd3Table(Cntr), UInt16)
+                MBWrRegBuf(RegCntr + 70 + Cntr) = CUShort(CnfgSnd23Prm.Snd3Table(Cntr) And &HFFFF)
             Next
             For Cntr = 0 To 7
                 MBWrRegBuf(RegCntr + 102 + Cntr) = CType((CType(CnfgSnd23Prm.Snd3NameStr(2 * Cntr + 1), UInt16) << 8) And &HFF00US, UInt16)
@@ -388,12 +388,12 @@ Partial Public Class MainFrm_D501
 
             '************************************* S45 *******************************************
             CnfgSnd45Prm.Snd4TypParam = CType(MBVariable.MBRdRegBuf(RegCntr + 2), UInt16)
-            CnfgSnd45Prm.Snd4LowAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 3), Int16)
-            CnfgSnd45Prm.Snd4LowWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 4), Int16)
-            CnfgSnd45Prm.Snd4HighAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 5), Int16)
-            CnfgSnd45Prm.Snd4HighWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 6), Int16)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 6) Xor &H8000) - &H8000)
             For Cntr = 0 To 31
-                CnfgSnd45Prm.Snd4Table(Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 7 + Cntr), Int16)
+                CnfgSnd45Prm.Snd4Table(Cntr) = CShort((MBVariable.MBRdRegBuf(RegCntr + 7 + Cntr) Xor &H8000) - &H8000)
             Next
             For Cntr = 0 To 7
                 CnfgSnd45Prm.Snd4NameStr(2 * Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 39 + Cntr) And &HFFUS, Byte)
@@ -409,12 +409,12 @@ Partial Public Class MainFrm_D501
             Next
 
             CnfgSnd45Prm.Snd5TypParam = CType(MBVariable.MBRdRegBuf(RegCntr + 65), UInt16)
-            CnfgSnd45Prm.Snd5LowAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 66), Int16)
-            CnfgSnd45Prm.Snd5LowWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 67), Int16)
-            CnfgSnd45Prm.Snd5HighAlrmLim = CType(MBVariable.MBRdRegBuf(RegCntr + 68), Int16)
-            CnfgSnd45Prm.Snd5HighWarnLim = CType(MBVariable.MBRdRegBuf(RegCntr + 69), Int16)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegCntr + 69) Xor &H8000) - &H8000)
             For Cntr = 0 To 31
-                CnfgSnd45Prm.Snd5Table(Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 70 + Cntr), Int16)
+                CnfgSnd45Prm.Snd5Table(Cntr) = CShort((MBVariable.MBRdRegBuf(RegCntr + 70 + Cntr) Xor &H8000) - &H8000)
             Next
             For Cntr = 0 To 7
                 CnfgSnd45Prm.Snd5NameStr(2 * Cntr) = CType(MBVariable.MBRdRegBuf(RegCntr + 102 + Cntr) And &HFFUS, Byte)

@@ -43,13 +43,13 @@ Partial Public Class MainFrm_D501
             ' 9-register alarm texts (18 bytes each). Sensor 5 repeats this from offset 65, so
             ' offset 127 ends the block.
             MBWrRegBuf(BaseAddr + 2) = CnfgSnd45Prm.Snd4TypParam
-            MBWrRegBuf(BaseAddr + 3) = CType(CnfgSnd45Prm.Snd4LowAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 4) = CType(CnfgSnd45Prm.Snd4LowWarnLim, UInt16)
-            MBWrRegBuf(BaseAddr + 5) = CType(CnfgSnd45Prm.Snd4HighAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 6) = CType(CnfgSnd45Prm.Snd4HighWarnLim, UInt16)
+            MBWrRegBuf(BaseAddr + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 
             For LpIntgr = 0 To 31
-                MBWrRegBuf(BaseAddr + 7 + LpIntgr) = CnfgSnd45Prm.Snd4Table(LpIntgr)
+                MBWrRegBuf(BaseAddr + 7 + LpIntgr) = CUShort(CnfgSnd45Prm.Snd4Table(LpIntgr) And &HFFFF)
             Next LpIntgr
 
             For LpIntgr = 0 To 7
@@ -72,13 +72,13 @@ Partial Public Class MainFrm_D501
             Next LpIntgr
 
             MBWrRegBuf(BaseAddr + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(BaseAddr + 66) = CType(CnfgSnd45Prm.Snd5LowAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 67) = CType(CnfgSnd45Prm.Snd5LowWarnLim, UInt16)
-            MBWrRegBuf(BaseAddr + 68) = CType(CnfgSnd45Prm.Snd5HighAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 69) = CType(CnfgSnd45Prm.Snd5HighWarnLim, UInt16)
+            MBWrRegBuf(BaseAddr + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
             For LpIntgr = 0 To 31
-                MBWrRegBuf(BaseAddr + 70 + LpIntgr) = CnfgSnd45Prm.Snd5Table(LpIntgr)
+                MBWrRegBuf(BaseAddr + 70 + LpIntgr) = CUShort(CnfgSnd45Prm.Snd5Table(LpIntgr) And &HFFFF)
             Next LpIntgr
 
             For LpIntgr = 0 To 7
@@ -153,13 +153,13 @@ Partial Public Class MainFrm_D501
             End If
 
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(BaseAddr + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = CType(MBRdRegBuf(BaseAddr + 3), Int16)
-            CnfgSnd67Prm.Snd6LowWarnLim = CType(MBRdRegBuf(BaseAddr + 4), Int16)
-            CnfgSnd67Prm.Snd6HighAlrmLim = CType(MBRdRegBuf(BaseAddr + 5), Int16)
-            CnfgSnd67Prm.Snd6HighWarnLim = CType(MBRdRegBuf(BaseAddr + 6), Int16)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(BaseAddr + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(BaseAddr + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(BaseAddr + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(BaseAddr + 6) Xor &H8000) - &H8000)
 
             For LpIntgr = 0 To 31
-                CnfgSnd67Prm.Snd6Table(LpIntgr) = CType(MBRdRegBuf(BaseAddr + 7 + LpIntgr), Int16)
+                CnfgSnd67Prm.Snd6Table(LpIntgr) = CShort((MBRdRegBuf(BaseAddr + 7 + LpIntgr) Xor &H8000) - &H8000)
             Next LpIntgr
 
             For LpIntgr = 0 To 7
@@ -180,13 +180,13 @@ Partial Public Class MainFrm_D501
             Next LpIntgr
 
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(BaseAddr + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = CType(MBRdRegBuf(BaseAddr + 66), Int16)
-            CnfgSnd67Prm.Snd7LowWarnLim = CType(MBRdRegBuf(BaseAddr + 67), Int16)
-            CnfgSnd67Prm.Snd7HighAlrmLim = CType(MBRdRegBuf(BaseAddr + 68), Int16)
-            CnfgSnd67Prm.Snd7HighWarnLim = CType(MBRdRegBuf(BaseAddr + 69), Int16)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(BaseAddr + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(BaseAddr + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(BaseAddr + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(BaseAddr + 69) Xor &H8000) - &H8000)
 
             For LpIntgr = 0 To 31
-                CnfgSnd67Prm.Snd7Table(LpIntgr) = CType(MBRdRegBuf(BaseAddr + 70 + LpIntgr), Int16)
+                CnfgSnd67Prm.Snd7Table(LpIntgr) = CShort((MBRdRegBuf(BaseAddr + 70 + LpIntgr) Xor &H8000) - &H8000)
             Next LpIntgr
 
             For LpIntgr = 0 To 7
@@ -245,13 +245,13 @@ Partial Public Class MainFrm_D501
             End If
 
             MBWrRegBuf(BaseAddr + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBWrRegBuf(BaseAddr + 3) = CType(CnfgSnd67Prm.Snd6LowAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 4) = CType(CnfgSnd67Prm.Snd6LowWarnLim, UInt16)
-            MBWrRegBuf(BaseAddr + 5) = CType(CnfgSnd67Prm.Snd6HighAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 6) = CType(CnfgSnd67Prm.Snd6HighWarnLim, UInt16)
+            MBWrRegBuf(BaseAddr + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 
             For LpIntgr = 0 To 31
-                MBWrRegBuf(BaseAddr + 7 + LpIntgr) = CnfgSnd67Prm.Snd6Table(LpIntgr)
+                MBWrRegBuf(BaseAddr + 7 + LpIntgr) = CUShort(CnfgSnd67Prm.Snd6Table(LpIntgr) And &HFFFF)
             Next LpIntgr
 
             For LpIntgr = 0 To 7
@@ -270,13 +270,13 @@ Partial Public Class MainFrm_D501
             Next LpIntgr
 
             MBWrRegBuf(BaseAddr + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBWrRegBuf(BaseAddr + 66) = CType(CnfgSnd67Prm.Snd7LowAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 67) = CType(CnfgSnd67Prm.Snd7LowWarnLim, UInt16)
-            MBWrRegBuf(BaseAddr + 68) = CType(CnfgSnd67Prm.Snd7HighAlrmLim, UInt16)
-            MBWrRegBuf(BaseAddr + 69) = CType(CnfgSnd67Prm.Snd7HighWarnLim, UInt16)
+            MBWrRegBuf(BaseAddr + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BaseAddr + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 
             For LpIntgr = 0 To 31
-                MBWrRegBuf(BaseAddr + 70 + LpIntgr) = CnfgSnd67Prm.Snd7Table(LpIntgr)
+                MBWrRegBuf(BaseAddr + 70 + LpIntgr) = CUShort(CnfgSnd67Prm.Snd7Table(LpIntgr) And &HFFFF)
             Next LpIntgr
 
             For LpIntgr = 0 To 7

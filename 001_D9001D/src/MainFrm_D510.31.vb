@@ -201,12 +201,12 @@ Partial Public Class MainFrm_D510
             ' Channel layout, counted from its type register: limits +1..+4 (low alarm, low warn,
             ' high alarm, high warn), table +5..+36, name +37..+44 (16 bytes), low alarm text
             ' +45..+53 and high alarm text +54..+62 (18 bytes each).
-            CnfgSnd01Prm.Snd0LowAlrmLim = CShort(MBRdRegBuf(MBBuf + 3))
-            CnfgSnd01Prm.Snd0LowWarnLim = CShort(MBRdRegBuf(MBBuf + 4))
-            CnfgSnd01Prm.Snd0HighAlrmLim = CShort(MBRdRegBuf(MBBuf + 5))
-            CnfgSnd01Prm.Snd0HighWarnLim = CShort(MBRdRegBuf(MBBuf + 6))
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(MBBuf + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(MBBuf + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(MBBuf + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(MBBuf + 6) Xor &H8000) - &H8000)
             For k = 0 To 31
-                CnfgSnd01Prm.Snd0Table(k) = CShort(MBRdRegBuf(MBBuf + 7 + k))
+                CnfgSnd01Prm.Snd0Table(k) = CShort((MBRdRegBuf(MBBuf + 7 + k) Xor &H8000) - &H8000)
             Next k
             For k = 0 To 7
                 ' Text fields use the same low-byte-first packing as the e-mail addresses.
@@ -224,12 +224,12 @@ Partial Public Class MainFrm_D510
             'Config Parameters Soundcard 1
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(MBBuf + 65)
             ' Channel 1 repeats the channel 0 layout 63 registers further on.
-            CnfgSnd01Prm.Snd1LowAlrmLim = CShort(MBRdRegBuf(MBBuf + 66))
-            CnfgSnd01Prm.Snd1LowWarnLim = CShort(MBRdRegBuf(MBBuf + 67))
-            CnfgSnd01Prm.Snd1HighAlrmLim = CShort(MBRdRegBuf(MBBuf + 68))
-            CnfgSnd01Prm.Snd1HighWarnLim = CShort(MBRdRegBuf(MBBuf + 69))
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(MBBuf + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(MBBuf + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(MBBuf + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(MBBuf + 69) Xor &H8000) - &H8000)
             For k = 0 To 31
-                CnfgSnd01Prm.Snd1Table(k) = CShort(MBRdRegBuf(MBBuf + 70 + k))
+                CnfgSnd01Prm.Snd1Table(k) = CShort((MBRdRegBuf(MBBuf + 70 + k) Xor &H8000) - &H8000)
             Next k
             For k = 0 To 7
                 CnfgSnd01Prm.Snd1NameStr(2 * k) = CByte(MBRdRegBuf(MBBuf + 102 + k) And &HFFS)
@@ -284,12 +284,12 @@ Partial Public Class MainFrm_D510
             End If
             'Config Parameters Soundcard 0
             MBWrRegBuf(MBBuf + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(MBBuf + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim)
-            MBWrRegBuf(MBBuf + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim)
-            MBWrRegBuf(MBBuf + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim)
-            MBWrRegBuf(MBBuf + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim)
+            MBWrRegBuf(MBBuf + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             For k = 0 To 31
-                MBWrRegBuf(MBBuf + 7 + k) = CUShort(CnfgSnd01Prm.Snd0Table(k))
+                MBWrRegBuf(MBBuf + 7 + k) = CUShort(CnfgSnd01Prm.Snd0Table(k) And &HFFFF)
             Next k
             For k = 0 To 7
                 ' The high byte is placed first and the low byte added to it; a byte is at most
@@ -308,12 +308,12 @@ Partial Public Class MainFrm_D510
             'Config Parameters Soundcard 1
             MBWrRegBuf(MBBuf + 65) = CnfgSnd01Prm.Snd1TypParam
             ' Channel 1 mirrors channel 0 at 63 registers further on.
-            MBWrRegBuf(MBBuf + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim)
-            MBWrRegBuf(MBBuf + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim)
-            MBWrRegBuf(MBBuf + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim)
-            MBWrRegBuf(MBBuf + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim)
+            MBWrRegBuf(MBBuf + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             For k = 0 To 31
-                MBWrRegBuf(MBBuf + 70 + k) = CUShort(CnfgSnd01Prm.Snd1Table(k))
+                MBWrRegBuf(MBBuf + 70 + k) = CUShort(CnfgSnd01Prm.Snd1Table(k) And &HFFFF)
             Next k
             For k = 0 To 7
                 MBWrRegBuf(MBBuf + 102 + k) = (CUShort(CnfgSnd01Prm.Snd1NameStr(2 * k + 1)) << 8) And &HFF00US
@@ -379,12 +379,12 @@ Partial Public Class MainFrm_D510
             End If
             'Config Parameters Soundcard 2
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(MBBuf + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = CShort(MBRdRegBuf(MBBuf + 3))
-            CnfgSnd23Prm.Snd2LowWarnLim = CShort(MBRdRegBuf(MBBuf + 4))
-            CnfgSnd23Prm.Snd2HighAlrmLim = CShort(MBRdRegBuf(MBBuf + 5))
-            CnfgSnd23Prm.Snd2HighWarnLim = CShort(MBRdRegBuf(MBBuf + 6))
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(MBBuf + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(MBBuf + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(MBBuf + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(MBBuf + 6) Xor &H8000) - &H8000)
             For k = 0 To 31
-                CnfgSnd23Prm.Snd2Table(k) = CShort(MBRdRegBuf(MBBuf + 7 + k))
+                CnfgSnd23Prm.Snd2Table(k) = CShort((MBRdRegBuf(MBBuf + 7 + k) Xor &H8000) - &H8000)
             Next k
             For k = 0 To 7
                 CnfgSnd23Prm.Snd2NameStr(2 * k) = CByte(MBRdRegBuf(MBBuf + 39 + k) And &HFFS)
@@ -400,12 +400,12 @@ Partial Public Class MainFrm_D510
             Next k
             'Config Parameters Soundcard 3
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(MBBuf + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = CShort(MBRdRegBuf(MBBuf + 66))
-            CnfgSnd23Prm.Snd3LowWarnLim = CShort(MBRdRegBuf(MBBuf + 67))
-            CnfgSnd23Prm.Snd3HighAlrmLim = CShort(MBRdRegBuf(MBBuf + 68))
-            CnfgSnd23Prm.Snd3HighWarnLim = CShort(MBRdRegBuf(MBBuf + 69))
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(MBBuf + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(MBBuf + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(MBBuf + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(MBBuf + 69) Xor &H8000) - &H8000)
             For k = 0 To 31
-                CnfgSnd23Prm.Snd3Table(k) = CShort(MBRdRegBuf(MBBuf + 70 + k))
+                CnfgSnd23Prm.Snd3Table(k) = CShort((MBRdRegBuf(MBBuf + 70 + k) Xor &H8000) - &H8000)
             Next k
             For k = 0 To 7
                 CnfgSnd23Prm.Snd3NameStr(2 * k) = CByte(MBRdRegBuf(MBBuf + 102 + k) And &HFFS)
@@ -460,12 +460,12 @@ Partial Public Class MainFrm_D510
             End If
             'Config Parameters Soundcard 2
             MBWrRegBuf(MBBuf + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBWrRegBuf(MBBuf + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim)
-            MBWrRegBuf(MBBuf + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim)
-            MBWrRegBuf(MBBuf + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim)
-            MBWrRegBuf(MBBuf + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim)
+            MBWrRegBuf(MBBuf + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             For k = 0 To 31
-                MBWrRegBuf(MBBuf + 7 + k) = CUShort(CnfgSnd23Prm.Snd2Table(k))
+                MBWrRegBuf(MBBuf + 7 + k) = CUShort(CnfgSnd23Prm.Snd2Table(k) And &HFFFF)
             Next k
             For k = 0 To 7
                 MBWrRegBuf(MBBuf + 39 + k) = (CUShort(CnfgSnd23Prm.Snd2NameStr(2 * k + 1)) << 8) And &HFF00US
@@ -481,12 +481,12 @@ Partial Public Class MainFrm_D510
             Next k
             'Config Parameters Soundcard 3
             MBWrRegBuf(MBBuf + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBWrRegBuf(MBBuf + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim)
-            MBWrRegBuf(MBBuf + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim)
-            MBWrRegBuf(MBBuf + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim)
-            MBWrRegBuf(MBBuf + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim)
+            MBWrRegBuf(MBBuf + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(MBBuf + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             For k = 0 To 31
-                MBWrRegBuf(MBBuf + 70 + k) = CUShort(CnfgSnd23Prm.Snd3Table(k))
+                MBWrRegBuf(MBBuf + 70 + k) = CUShort(CnfgSnd23Prm.Snd3Table(k) And &HFFFF)
             Next k
             For k = 0 To 7
                 MBWrRegBuf(MBBuf + 102 + k) = (CUShort(CnfgSnd23Prm.Snd3NameStr(2 * k + 1)) << 8) And &HFF00US

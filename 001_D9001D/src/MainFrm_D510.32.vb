@@ -39,12 +39,12 @@ Namespace D9001D
                 If (CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
                 CnfgSnd45Prm.Snd4TypParam = CType(MBVariable.MBRdRegBuf(n + 2), UShort)
-                CnfgSnd45Prm.Snd4LowAlrmLim = CType(MBVariable.MBRdRegBuf(n + 3), Short)
-                CnfgSnd45Prm.Snd4LowWarnLim = CType(MBVariable.MBRdRegBuf(n + 4), Short)
-                CnfgSnd45Prm.Snd4HighAlrmLim = CType(MBVariable.MBRdRegBuf(n + 5), Short)
-                CnfgSnd45Prm.Snd4HighWarnLim = CType(MBVariable.MBRdRegBuf(n + 6), Short)
+                CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 3) Xor &H8000) - &H8000)
+                CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBVariable.MBRdRegBuf(n + 4) Xor &H8000) - &H8000)
+                CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 5) Xor &H8000) - &H8000)
+                CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBVariable.MBRdRegBuf(n + 6) Xor &H8000) - &H8000)
                 For i = 0 To 31
-                    CnfgSnd45Prm.Snd4Table(i) = CType(MBVariable.MBRdRegBuf(n + 7 + i), Short)
+                    CnfgSnd45Prm.Snd4Table(i) = CShort((MBVariable.MBRdRegBuf(n + 7 + i) Xor &H8000) - &H8000)
                 Next
 
                 For i = 0 To 7
@@ -66,12 +66,12 @@ Namespace D9001D
                 ' Channel 5 offsets are channel 4 offsets plus 63: the table moves from 7 to 70,
                 ' the high alarm text from 56 to 119, and the last register is 127.
                 CnfgSnd45Prm.Snd5TypParam = CType(MBVariable.MBRdRegBuf(n + 65), UShort)
-                CnfgSnd45Prm.Snd5LowAlrmLim = CType(MBVariable.MBRdRegBuf(n + 66), Short)
-                CnfgSnd45Prm.Snd5LowWarnLim = CType(MBVariable.MBRdRegBuf(n + 67), Short)
-                CnfgSnd45Prm.Snd5HighAlrmLim = CType(MBVariable.MBRdRegBuf(n + 68), Short)
-                CnfgSnd45Prm.Snd5HighWarnLim = CType(MBVariable.MBRdRegBuf(n + 69), Short)
+                CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 66) Xor &H8000) - &H8000)
+                CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBVariable.MBRdRegBuf(n + 67) Xor &H8000) - &H8000)
+                CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 68) Xor &H8000) - &H8000)
+                CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBVariable.MBRdRegBuf(n + 69) Xor &H8000) - &H8000)
                 For i = 0 To 31
-                    CnfgSnd45Prm.Snd5Table(i) = CType(MBVariable.MBRdRegBuf(n + 70 + i), Short)
+                    CnfgSnd45Prm.Snd5Table(i) = CShort((MBVariable.MBRdRegBuf(n + 70 + i) Xor &H8000) - &H8000)
                 Next
 
                 For i = 0 To 7
@@ -124,12 +124,12 @@ Namespace D9001D
                 If (Me.CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
                 MBVariable.MBWrRegBuf(n + 2) = Me.CnfgSnd45Prm.Snd4TypParam
-                MBVariable.MBWrRegBuf(n + 3) = Me.CnfgSnd45Prm.Snd4LowAlrmLim
-                MBVariable.MBWrRegBuf(n + 4) = Me.CnfgSnd45Prm.Snd4LowWarnLim
-                MBVariable.MBWrRegBuf(n + 5) = Me.CnfgSnd45Prm.Snd4HighAlrmLim
-                MBVariable.MBWrRegBuf(n + 6) = Me.CnfgSnd45Prm.Snd4HighWarnLim
+                MBVariable.MBWrRegBuf(n + 3) = CUShort(Me.CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 4) = CUShort(Me.CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 5) = CUShort(Me.CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 6) = CUShort(Me.CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
                 For i = 0 To 31
-                    MBVariable.MBWrRegBuf(n + 7 + i) = Me.CnfgSnd45Prm.Snd4Table(i)
+                    MBVariable.MBWrRegBuf(n + 7 + i) = CUShort(Me.CnfgSnd45Prm.Snd4Table(i) And &HFFFF)
                 Next
 
                 For i = 0 To 7
@@ -149,12 +149,12 @@ Namespace D9001D
                 Next
 
                 MBVariable.MBWrRegBuf(n + 65) = Me.CnfgSnd45Prm.Snd5TypParam
-                MBVariable.MBWrRegBuf(n + 66) = Me.CnfgSnd45Prm.Snd5LowAlrmLim
-                MBVariable.MBWrRegBuf(n + 67) = Me.CnfgSnd45Prm.Snd5LowWarnLim
-                MBVariable.MBWrRegBuf(n + 68) = Me.CnfgSnd45Prm.Snd5HighAlrmLim
-                MBVariable.MBWrRegBuf(n + 69) = Me.CnfgSnd45Prm.Snd5HighWarnLim
+                MBVariable.MBWrRegBuf(n + 66) = CUShort(Me.CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 67) = CUShort(Me.CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 68) = CUShort(Me.CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 69) = CUShort(Me.CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
                 For i = 0 To 31
-                    MBVariable.MBWrRegBuf(n + 70 + i) = Me.CnfgSnd45Prm.Snd5Table(i)
+                    MBVariable.MBWrRegBuf(n + 70 + i) = CUShort(Me.CnfgSnd45Prm.Snd5Table(i) And &HFFFF)
                 Next
 
                 For i = 0 To 7
@@ -213,12 +213,12 @@ Namespace D9001D
                 If (CnfgSnd67Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
                 CnfgSnd67Prm.Snd6TypParam = CType(MBVariable.MBRdRegBuf(n + 2), UShort)
-                CnfgSnd67Prm.Snd6LowAlrmLim = CType(MBVariable.MBRdRegBuf(n + 3), Short)
-                CnfgSnd67Prm.Snd6LowWarnLim = CType(MBVariable.MBRdRegBuf(n + 4), Short)
-                CnfgSnd67Prm.Snd6HighAlrmLim = CType(MBVariable.MBRdRegBuf(n + 5), Short)
-                CnfgSnd67Prm.Snd6HighWarnLim = CType(MBVariable.MBRdRegBuf(n + 6), Short)
+                CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 3) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBVariable.MBRdRegBuf(n + 4) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 5) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBVariable.MBRdRegBuf(n + 6) Xor &H8000) - &H8000)
                 For i = 0 To 31
-                    CnfgSnd67Prm.Snd6Table(i) = CType(MBVariable.MBRdRegBuf(n + 7 + i), Short)
+                    CnfgSnd67Prm.Snd6Table(i) = CShort((MBVariable.MBRdRegBuf(n + 7 + i) Xor &H8000) - &H8000)
                 Next
 
                 For i = 0 To 7
@@ -235,12 +235,12 @@ Namespace D9001D
                 Next
 
                 CnfgSnd67Prm.Snd7TypParam = CType(MBVariable.MBRdRegBuf(n + 65), UShort)
-                CnfgSnd67Prm.Snd7LowAlrmLim = CType(MBVariable.MBRdRegBuf(n + 66), Short)
-                CnfgSnd67Prm.Snd7LowWarnLim = CType(MBVariable.MBRdRegBuf(n + 67), Short)
-                CnfgSnd67Prm.Snd7HighAlrmLim = CType(MBVariable.MBRdRegBuf(n + 68), Short)
-                CnfgSnd67Prm.Snd7HighWarnLim = CType(MBVariable.MBRdRegBuf(n + 69), Short)
+                CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 66) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBVariable.MBRdRegBuf(n + 67) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBVariable.MBRdRegBuf(n + 68) Xor &H8000) - &H8000)
+                CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBVariable.MBRdRegBuf(n + 69) Xor &H8000) - &H8000)
                 For i = 0 To 31
-                    CnfgSnd67Prm.Snd7Table(i) = CType(MBVariable.MBRdRegBuf(n + 70 + i), Short)
+                    CnfgSnd67Prm.Snd7Table(i) = CShort((MBVariable.MBRdRegBuf(n + 70 + i) Xor &H8000) - &H8000)
                 Next
 
                 For i = 0 To 7
@@ -287,12 +287,12 @@ Namespace D9001D
                 If (Me.CnfgSnd67Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
                 MBVariable.MBWrRegBuf(n + 2) = Me.CnfgSnd67Prm.Snd6TypParam
-                MBVariable.MBWrRegBuf(n + 3) = Me.CnfgSnd67Prm.Snd6LowAlrmLim
-                MBVariable.MBWrRegBuf(n + 4) = Me.CnfgSnd67Prm.Snd6LowWarnLim
-                MBVariable.MBWrRegBuf(n + 5) = Me.CnfgSnd67Prm.Snd6HighAlrmLim
-                MBVariable.MBWrRegBuf(n + 6) = Me.CnfgSnd67Prm.Snd6HighWarnLim
+                MBVariable.MBWrRegBuf(n + 3) = CUShort(Me.CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 4) = CUShort(Me.CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 5) = CUShort(Me.CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 6) = CUShort(Me.CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
                 For i = 0 To 31
-                    MBVariable.MBWrRegBuf(n + 7 + i) = Me.CnfgSnd67Prm.Snd6Table(i)
+                    MBVariable.MBWrRegBuf(n + 7 + i) = CUShort(Me.CnfgSnd67Prm.Snd6Table(i) And &HFFFF)
                 Next
 
                 For i = 0 To 7
@@ -309,12 +309,12 @@ Namespace D9001D
                 Next
 
                 MBVariable.MBWrRegBuf(n + 65) = Me.CnfgSnd67Prm.Snd7TypParam
-                MBVariable.MBWrRegBuf(n + 66) = Me.CnfgSnd67Prm.Snd7LowAlrmLim
-                MBVariable.MBWrRegBuf(n + 67) = Me.CnfgSnd67Prm.Snd7LowWarnLim
-                MBVariable.MBWrRegBuf(n + 68) = Me.CnfgSnd67Prm.Snd7HighAlrmLim
-                MBVariable.MBWrRegBuf(n + 69) = Me.CnfgSnd67Prm.Snd7HighWarnLim
+                MBVariable.MBWrRegBuf(n + 66) = CUShort(Me.CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 67) = CUShort(Me.CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 68) = CUShort(Me.CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+                MBVariable.MBWrRegBuf(n + 69) = CUShort(Me.CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
                 For i = 0 To 31
-                    MBVariable.MBWrRegBuf(n + 70 + i) = Me.CnfgSnd67Prm.Snd7Table(i)
+                    MBVariable.MBWrRegBuf(n + 70 + i) = CUShort(Me.CnfgSnd67Prm.Snd7Table(i) And &HFFFF)
                 Next
 
                 For i = 0 To 7

@@ -54,23 +54,23 @@ Partial Public Class MainFrm_D545
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf((RegAdd) + 2)
 
             '   Snd0 Low Alarm Limit
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf((RegAdd) + 3)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf((RegAdd) + 3) Xor &H8000) - &H8000)
 
             '   Snd0 Low Warning Limit
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf((RegAdd) + 4)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf((RegAdd) + 4) Xor &H8000) - &H8000)
 
             '   Snd0 High Alarm Limit
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf((RegAdd) + 5)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf((RegAdd) + 5) Xor &H8000) - &H8000)
 
             '   Snd0 High Warning Limit
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf((RegAdd) + 6)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf((RegAdd) + 6) Xor &H8000) - &H8000)
 
             '   Snd0 Table
             For Indx = 0 To 31
 
                 ' The 32 table points are copied one register each, unchanged, from offsets 7 to
                 ' 38.
-                CnfgSnd01Prm.Snd0Table(Indx) = MBRdRegBuf((RegAdd) + 7 + Indx)
+                CnfgSnd01Prm.Snd0Table(Indx) = CShort((MBRdRegBuf((RegAdd) + 7 + Indx) Xor &H8000) - &H8000)
 
             Next
 
@@ -110,23 +110,23 @@ Partial Public Class MainFrm_D545
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf((RegAdd) + 65)
 
             '   Snd1 Low Alarm Limit
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf((RegAdd) + 66)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf((RegAdd) + 66) Xor &H8000) - &H8000)
 
             '   Snd1 Low Warning Limit
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf((RegAdd) + 67)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf((RegAdd) + 67) Xor &H8000) - &H8000)
 
             '   Snd1 High Alarm Limit
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf((RegAdd) + 68)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf((RegAdd) + 68) Xor &H8000) - &H8000)
 
             '   Snd1 High Warning Limit
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf((RegAdd) + 69)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf((RegAdd) + 69) Xor &H8000) - &H8000)
 
             '   Snd1 Table
             For Indx = 0 To 31
 
                 ' The second channel repeats the first channel's order with every offset raised by
                 ' 63, ending exactly at offset 127.
-                CnfgSnd01Prm.Snd1Table(Indx) = MBRdRegBuf((RegAdd) + 70 + Indx)
+                CnfgSnd01Prm.Snd1Table(Indx) = CShort((MBRdRegBuf((RegAdd) + 70 + Indx) Xor &H8000) - &H8000)
 
             Next
 
@@ -212,21 +212,21 @@ Partial Public Class MainFrm_D545
             MBWrRegBuf((RegAdd) + 2) = CnfgSnd01Prm.Snd0TypParam
 
             '   Snd0 Low Alarm Limit
-            MBWrRegBuf((RegAdd) + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
+            MBWrRegBuf((RegAdd) + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
 
             '   Snd0 Low Warning Limit
-            MBWrRegBuf((RegAdd) + 4) = CnfgSnd01Prm.Snd0LowWarnLim
+            MBWrRegBuf((RegAdd) + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
 
             '   Snd0 High Alarm Limit
-            MBWrRegBuf((RegAdd) + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
+            MBWrRegBuf((RegAdd) + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
 
             '   Snd0 High Warning Limit
-            MBWrRegBuf((RegAdd) + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf((RegAdd) + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
 
             '   Snd0 Table
             For Indx = 0 To 31
 
-                MBWrRegBuf((RegAdd) + 7 + Indx) = CnfgSnd01Prm.Snd0Table(Indx)
+                MBWrRegBuf((RegAdd) + 7 + Indx) = CUShort(CnfgSnd01Prm.Snd0Table(Indx) And &HFFFF)
 
             Next
 
@@ -264,21 +264,21 @@ Partial Public Class MainFrm_D545
             MBWrRegBuf((RegAdd) + 65) = CnfgSnd01Prm.Snd1TypParam
 
             '   Snd1 Low Alarm Limit
-            MBWrRegBuf((RegAdd) + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
+            MBWrRegBuf((RegAdd) + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
 
             '   Snd1 Low Warning Limit
-            MBWrRegBuf((RegAdd) + 67) = CnfgSnd01Prm.Snd1LowWarnLim
+            MBWrRegBuf((RegAdd) + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
 
             '   Snd1 High Alarm Limit
-            MBWrRegBuf((RegAdd) + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
+            MBWrRegBuf((RegAdd) + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
 
             '   Snd1 High Warning Limit
-            MBWrRegBuf((RegAdd) + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf((RegAdd) + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
 
             '   Snd1 Table
             For Indx = 0 To 31
 
-                MBWrRegBuf((RegAdd) + 70 + Indx) = CnfgSnd01Prm.Snd1Table(Indx)
+                MBWrRegBuf((RegAdd) + 70 + Indx) = CUShort(CnfgSnd01Prm.Snd1Table(Indx) And &HFFFF)
 
             Next
 
@@ -383,21 +383,21 @@ Partial Public Class MainFrm_D545
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf((RegAdd) + 2)
 
             '   Snd2 Low Alarm Limit
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf((RegAdd) + 3)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf((RegAdd) + 3) Xor &H8000) - &H8000)
 
             '   Snd2 Low Warning Limit
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf((RegAdd) + 4)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf((RegAdd) + 4) Xor &H8000) - &H8000)
 
             '   Snd2 High Alarm Limit
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf((RegAdd) + 5)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf((RegAdd) + 5) Xor &H8000) - &H8000)
 
             '   Snd2 High Warning Limit
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf((RegAdd) + 6)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf((RegAdd) + 6) Xor &H8000) - &H8000)
 
             '   Snd2 Table
             For Indx = 0 To 31
 
-                CnfgSnd23Prm.Snd2Table(Indx) = MBRdRegBuf((RegAdd) + 7 + Indx)
+                CnfgSnd23Prm.Snd2Table(Indx) = CShort((MBRdRegBuf((RegAdd) + 7 + Indx) Xor &H8000) - &H8000)
 
             Next
 
@@ -429,21 +429,21 @@ Partial Public Class MainFrm_D545
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf((RegAdd) + 65)
 
             '   Snd3 Low Alarm Limit
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf((RegAdd) + 66)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf((RegAdd) + 66) Xor &H8000) - &H8000)
 
             '   Snd3 Low Warning Limit
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf((RegAdd) + 67)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf((RegAdd) + 67) Xor &H8000) - &H8000)
 
             '   Snd3 High Alarm Limit
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf((RegAdd) + 68)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf((RegAdd) + 68) Xor &H8000) - &H8000)
 
             '   Snd3 High Warning Limit
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf((RegAdd) + 69)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf((RegAdd) + 69) Xor &H8000) - &H8000)
 
             '   Snd3 Table
             For Indx = 0 To 31
 
-                CnfgSnd23Prm.Snd3Table(Indx) = MBRdRegBuf((RegAdd) + 70 + Indx)
+                CnfgSnd23Prm.Snd3Table(Indx) = CShort((MBRdRegBuf((RegAdd) + 70 + Indx) Xor &H8000) - &H8000)
 
             Next
 
@@ -526,21 +526,21 @@ Partial Public Class MainFrm_D545
             MBWrRegBuf((RegAdd) + 2) = CnfgSnd23Prm.Snd2TypParam
 
             '   Snd2 Low Alarm Limit
-            MBWrRegBuf((RegAdd) + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
+            MBWrRegBuf((RegAdd) + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
 
             '   Snd2 Low Warning Limit
-            MBWrRegBuf((RegAdd) + 4) = CnfgSnd23Prm.Snd2LowWarnLim
+            MBWrRegBuf((RegAdd) + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
 
             '   Snd2 High Alarm Limit
-            MBWrRegBuf((RegAdd) + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
+            MBWrRegBuf((RegAdd) + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
 
             '   Snd2 High Warning Limit
-            MBWrRegBuf((RegAdd) + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBWrRegBuf((RegAdd) + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
 
             '   Snd2 Table
             For Indx = 0 To 31
 
-                MBWrRegBuf((RegAdd) + 7 + Indx) = CnfgSnd23Prm.Snd2Table(Indx)
+                MBWrRegBuf((RegAdd) + 7 + Indx) = CUShort(CnfgSnd23Prm.Snd2Table(Indx) And &HFFFF)
 
             Next
 
@@ -572,21 +572,21 @@ Partial Public Class MainFrm_D545
             MBWrRegBuf((RegAdd) + 65) = CnfgSnd23Prm.Snd3TypParam
 
             '   Snd3 Low Alarm Limit
-            MBWrRegBuf((RegAdd) + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
+            MBWrRegBuf((RegAdd) + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
 
             '   Snd3 Low Warning Limit
-            MBWrRegBuf((RegAdd) + 67) = CnfgSnd23Prm.Snd3LowWarnLim
+            MBWrRegBuf((RegAdd) + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
 
             '   Snd3 High Alarm Limit
-            MBWrRegBuf((RegAdd) + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
+            MBWrRegBuf((RegAdd) + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
 
             '   Snd3 High Warning Limit
-            MBWrRegBuf((RegAdd) + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBWrRegBuf((RegAdd) + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
 
             '   Snd3 Table
             For Indx = 0 To 31
 
-                MBWrRegBuf((RegAdd) + 70 + Indx) = CnfgSnd23Prm.Snd3Table(Indx)
+                MBWrRegBuf((RegAdd) + 70 + Indx) = CUShort(CnfgSnd23Prm.Snd3Table(Indx) And &HFFFF)
 
             Next
 
@@ -681,21 +681,21 @@ Partial Public Class MainFrm_D545
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf((RegAdd) + 2)
 
             '   Snd4 Low Alarm Limit
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf((RegAdd) + 3)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf((RegAdd) + 3) Xor &H8000) - &H8000)
 
             '   Snd4 Low Warning Limit
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf((RegAdd) + 4)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf((RegAdd) + 4) Xor &H8000) - &H8000)
 
             '   Snd4 High Alarm Limit
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf((RegAdd) + 5)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf((RegAdd) + 5) Xor &H8000) - &H8000)
 
             '   Snd4 High Warning Limit
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf((RegAdd) + 6)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf((RegAdd) + 6) Xor &H8000) - &H8000)
 
             '   Snd4 Table
             For Indx = 0 To 31
 
-                CnfgSnd45Prm.Snd4Table(Indx) = MBRdRegBuf((RegAdd) + 7 + Indx)
+                CnfgSnd45Prm.Snd4Table(Indx) = CShort((MBRdRegBuf((RegAdd) + 7 + Indx) Xor &H8000) - &H8000)
 
             Next
 
@@ -727,21 +727,21 @@ Partial Public Class MainFrm_D545
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf((RegAdd) + 65)
 
             '   Snd5 Low Alarm Limit
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf((RegAdd) + 66)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf((RegAdd) + 66) Xor &H8000) - &H8000)
 
             '   Snd5 Low Warning Limit
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf((RegAdd) + 67)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf((RegAdd) + 67) Xor &H8000) - &H8000)
 
             '   Snd5 High Alarm Limit
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf((RegAdd) + 68)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf((RegAdd) + 68) Xor &H8000) - &H8000)
 
             '   Snd5 High Warning Limit
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf((RegAdd) + 69)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf((RegAdd) + 69) Xor &H8000) - &H8000)
 
             '   Snd5 Table
             For Indx = 0 To 31
 
-                CnfgSnd45Prm.Snd5Table(Indx) = MBRdRegBuf((RegAdd) + 70 + Indx)
+                CnfgSnd45Prm.Snd5Table(Indx) = CShort((MBRdRegBuf((RegAdd) + 70 + Indx) Xor &H8000) - &H8000)
 
             Next
 

@@ -25,15 +25,15 @@ Partial Public Class MainFrm_D545
                 Return (BoolRet)
             End If
             MBWrRegBuf(StartIndx + 2) = CnfgSnd45Prm.Snd4TypParam
-            MBWrRegBuf(StartIndx + 3) = CnfgSnd45Prm.Snd4LowAlrmLim
-            MBWrRegBuf(StartIndx + 4) = CnfgSnd45Prm.Snd4LowWarnLim
-            MBWrRegBuf(StartIndx + 5) = CnfgSnd45Prm.Snd4HighAlrmLim
-            MBWrRegBuf(StartIndx + 6) = CnfgSnd45Prm.Snd4HighWarnLim
+            MBWrRegBuf(StartIndx + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 
             ' The table fills registers 7 to 38. The labels that follow fill 39 to 64, and sender
             ' 5 repeats this layout 63 registers later, ending exactly at register 127.
             For IntI = 0 To 31
-                MBWrRegBuf(StartIndx + 7 + IntI) = CnfgSnd45Prm.Snd4Table(IntI)
+                MBWrRegBuf(StartIndx + 7 + IntI) = CUShort(CnfgSnd45Prm.Snd4Table(IntI) And &HFFFF)
             Next
 
             For IntI = 0 To 7
@@ -56,13 +56,13 @@ Partial Public Class MainFrm_D545
             Next
 
             MBWrRegBuf(StartIndx + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(StartIndx + 66) = CnfgSnd45Prm.Snd5LowAlrmLim
-            MBWrRegBuf(StartIndx + 67) = CnfgSnd45Prm.Snd5LowWarnLim
-            MBWrRegBuf(StartIndx + 68) = CnfgSnd45Prm.Snd5HighAlrmLim
-            MBWrRegBuf(StartIndx + 69) = CnfgSnd45Prm.Snd5HighWarnLim
+            MBWrRegBuf(StartIndx + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
             For IntI = 0 To 31
-                MBWrRegBuf(StartIndx + 70 + IntI) = CnfgSnd45Prm.Snd5Table(IntI)
+                MBWrRegBuf(StartIndx + 70 + IntI) = CUShort(CnfgSnd45Prm.Snd5Table(IntI) And &HFFFF)
             Next
             For IntI = 0 To 7
                 MBWrRegBuf(StartIndx + 102 + IntI) = ((CUShort(CnfgSnd45Prm.Snd5NameStr(2 * IntI + 1)) << 8) And 65280US)
@@ -123,13 +123,13 @@ Partial Public Class MainFrm_D545
             End If
 
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(StartIndx + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBRdRegBuf(StartIndx + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBRdRegBuf(StartIndx + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBRdRegBuf(StartIndx + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBRdRegBuf(StartIndx + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(StartIndx + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(StartIndx + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(StartIndx + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(StartIndx + 6) Xor &H8000) - &H8000)
 
             For IntI = 0 To 31
-                CnfgSnd67Prm.Snd6Table(IntI) = MBRdRegBuf(StartIndx + 7 + IntI)
+                CnfgSnd67Prm.Snd6Table(IntI) = CShort((MBRdRegBuf(StartIndx + 7 + IntI) Xor &H8000) - &H8000)
             Next
             For IntI = 0 To 7
                 ' This is the reverse of the packing: the low byte gives the even-index character
@@ -147,13 +147,13 @@ Partial Public Class MainFrm_D545
             Next
 
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(StartIndx + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBRdRegBuf(StartIndx + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBRdRegBuf(StartIndx + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBRdRegBuf(StartIndx + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBRdRegBuf(StartIndx + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(StartIndx + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(StartIndx + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(StartIndx + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(StartIndx + 69) Xor &H8000) - &H8000)
 
             For IntI = 0 To 31
-                CnfgSnd67Prm.Snd7Table(IntI) = MBRdRegBuf(StartIndx + 70 + IntI)
+                CnfgSnd67Prm.Snd7Table(IntI) = CShort((MBRdRegBuf(StartIndx + 70 + IntI) Xor &H8000) - &H8000)
             Next
             For IntI = 0 To 7
                 CnfgSnd67Prm.Snd7NameStr(2 * IntI) = MBRdRegBuf(StartIndx + 102 + IntI) And 255
@@ -196,13 +196,13 @@ Partial Public Class MainFrm_D545
                 Return (BoolRet)
             End If
             MBWrRegBuf(StartIndx + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBWrRegBuf(StartIndx + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-            MBWrRegBuf(StartIndx + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-            MBWrRegBuf(StartIndx + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-            MBWrRegBuf(StartIndx + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+            MBWrRegBuf(StartIndx + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 
             For IntI = 0 To 31
-                MBWrRegBuf(StartIndx + 7 + IntI) = CnfgSnd67Prm.Snd6Table(IntI)
+                MBWrRegBuf(StartIndx + 7 + IntI) = CUShort(CnfgSnd67Prm.Snd6Table(IntI) And &HFFFF)
             Next
 
             For IntI = 0 To 7
@@ -219,13 +219,13 @@ Partial Public Class MainFrm_D545
             Next
 
             MBWrRegBuf(StartIndx + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBWrRegBuf(StartIndx + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-            MBWrRegBuf(StartIndx + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-            MBWrRegBuf(StartIndx + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-            MBWrRegBuf(StartIndx + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+            MBWrRegBuf(StartIndx + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndx + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 
             For IntI = 0 To 31
-                MBWrRegBuf(StartIndx + 70 + IntI) = CnfgSnd67Prm.Snd7Table(IntI)
+                MBWrRegBuf(StartIndx + 70 + IntI) = CUShort(CnfgSnd67Prm.Snd7Table(IntI) And &HFFFF)
             Next
             For IntI = 0 To 7
                 MBWrRegBuf(StartIndx + 102 + IntI) = ((CUShort(CnfgSnd67Prm.Snd7NameStr(2 * IntI + 1)) << 8) And 65280US)

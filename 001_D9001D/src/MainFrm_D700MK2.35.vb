@@ -33,13 +33,13 @@ Partial Public Class MainFrm_D700MK2
             ' field keeps its earlier value.
             If (CnfgSnd01Prm.BlockInitMark <> &HAAAA) Then Return (RetVal)
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(BscAdr + 2)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(BscAdr + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(BscAdr + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(BscAdr + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(BscAdr + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(BscAdr + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(BscAdr + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(BscAdr + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(BscAdr + 6) Xor &H8000) - &H8000)
             ' The 32-entry table occupies offsets 7..38, which is why the name starts at 39.
             For i = 0 To 31
-                CnfgSnd01Prm.Snd0Table(i) = MBRdRegBuf(BscAdr + 7 + i)
+                CnfgSnd01Prm.Snd0Table(i) = CShort((MBRdRegBuf(BscAdr + 7 + i) Xor &H8000) - &H8000)
             Next
             ' Each register holds two characters, the even index in the low byte and the odd index
             ' in the high byte. For example, register &H3412 gives bytes &H12 then &H34. Eight
@@ -62,12 +62,12 @@ Partial Public Class MainFrm_D700MK2
             ' The second channel repeats the first channel's layout shifted by 63 registers (2 ->
             ' 65, 7 -> 70, 39 -> 102, 47 -> 110, 56 -> 119).
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(BscAdr + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(BscAdr + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(BscAdr + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(BscAdr + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(BscAdr + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(BscAdr + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(BscAdr + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(BscAdr + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(BscAdr + 69) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd01Prm.Snd1Table(i) = MBRdRegBuf(BscAdr + 70 + i)
+                CnfgSnd01Prm.Snd1Table(i) = CShort((MBRdRegBuf(BscAdr + 70 + i) Xor &H8000) - &H8000)
             Next
             For i = 0 To 7
                 CnfgSnd01Prm.Snd1NameStr((i * 2)) = CType(MBRdRegBuf(BscAdr + 102 + i) And 255, Byte)
@@ -113,12 +113,12 @@ Partial Public Class MainFrm_D700MK2
             If (CnfgSnd01Prm.BlockInitMark <> &HAAAA) Then Return (RetVal)
 
             MBWrRegBuf(BscAdr + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(BscAdr + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBWrRegBuf(BscAdr + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBWrRegBuf(BscAdr + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBWrRegBuf(BscAdr + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf(BscAdr + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             For i = 0 To 31
-                MBWrRegBuf(BscAdr + 7 + i) = CnfgSnd01Prm.Snd0Table(i)
+                MBWrRegBuf(BscAdr + 7 + i) = CUShort(CnfgSnd01Prm.Snd0Table(i) And &HFFFF)
             Next
             For i = 0 To 7
                 ' This step places the odd-index byte in the high half and leaves the low half
@@ -137,12 +137,12 @@ Partial Public Class MainFrm_D700MK2
                 MBWrRegBuf(BscAdr + 56 + i) = CType(MBWrRegBuf(BscAdr + 56 + i) + CnfgSnd01Prm.Snd0HighAlrmStr((i * 2)), UInt16)
             Next
             MBWrRegBuf(BscAdr + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBWrRegBuf(BscAdr + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBWrRegBuf(BscAdr + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBWrRegBuf(BscAdr + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBWrRegBuf(BscAdr + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf(BscAdr + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             For i = 0 To 31
-                MBWrRegBuf(BscAdr + 70 + i) = CnfgSnd01Prm.Snd1Table(i)
+                MBWrRegBuf(BscAdr + 70 + i) = CUShort(CnfgSnd01Prm.Snd1Table(i) And &HFFFF)
             Next
             For i = 0 To 7
                 MBWrRegBuf(BscAdr + 102 + i) = CType((CType(CnfgSnd01Prm.Snd1NameStr((i * 2) + 1), UInt16) << 8) And 65280, UInt16)
@@ -191,12 +191,12 @@ Partial Public Class MainFrm_D700MK2
             CnfgSnd23Prm.BlockChckSum = MBRdRegBuf(BscAdr + 1)
             If (CnfgSnd23Prm.BlockInitMark <> &HAAAA) Then Return (RetVal)
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(BscAdr + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(BscAdr + 3)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(BscAdr + 4)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(BscAdr + 5)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(BscAdr + 6)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(BscAdr + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(BscAdr + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(BscAdr + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(BscAdr + 6) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd23Prm.Snd2Table(i) = MBRdRegBuf(BscAdr + 7 + i)
+                CnfgSnd23Prm.Snd2Table(i) = CShort((MBRdRegBuf(BscAdr + 7 + i) Xor &H8000) - &H8000)
             Next
             For i = 0 To 7
                 CnfgSnd23Prm.Snd2NameStr((i * 2)) = CType(MBRdRegBuf(BscAdr + 39 + i) And 255, Byte)
@@ -211,12 +211,12 @@ Partial Public Class MainFrm_D700MK2
                 CnfgSnd23Prm.Snd2HighAlrmStr((i * 2) + 1) = CType((MBRdRegBuf(BscAdr + 56 + i) >> 8) And 255, Byte)
             Next i
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(BscAdr + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(BscAdr + 66)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(BscAdr + 67)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(BscAdr + 68)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(BscAdr + 69)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(BscAdr + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(BscAdr + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(BscAdr + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(BscAdr + 69) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd23Prm.Snd3Table(i) = MBRdRegBuf(BscAdr + 70 + i)
+                CnfgSnd23Prm.Snd3Table(i) = CShort((MBRdRegBuf(BscAdr + 70 + i) Xor &H8000) - &H8000)
             Next
             For i = 0 To 7
                 CnfgSnd23Prm.Snd3NameStr((i * 2)) = CType(MBRdRegBuf(BscAdr + 102 + i) And 255, Byte)
@@ -256,12 +256,12 @@ Partial Public Class MainFrm_D700MK2
             If (CnfgSnd23Prm.BlockInitMark <> &HAAAA) Then Return (RetVal)
 
             MBWrRegBuf(BscAdr + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBWrRegBuf(BscAdr + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
-            MBWrRegBuf(BscAdr + 4) = CnfgSnd23Prm.Snd2LowWarnLim
-            MBWrRegBuf(BscAdr + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
-            MBWrRegBuf(BscAdr + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBWrRegBuf(BscAdr + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             For i = 0 To 31
-                MBWrRegBuf(BscAdr + 7 + i) = CnfgSnd23Prm.Snd2Table(i)
+                MBWrRegBuf(BscAdr + 7 + i) = CUShort(CnfgSnd23Prm.Snd2Table(i) And &HFFFF)
             Next
             For i = 0 To 7
                 MBWrRegBuf(BscAdr + 39 + i) = CType((CType(CnfgSnd23Prm.Snd2NameStr((i * 2) + 1), UInt16) << 8) And 65280, UInt16)
@@ -276,12 +276,12 @@ Partial Public Class MainFrm_D700MK2
                 MBWrRegBuf(BscAdr + 56 + i) = CType(MBWrRegBuf(BscAdr + 56 + i) + CnfgSnd23Prm.Snd2HighAlrmStr((i * 2)), UInt16)
             Next
             MBWrRegBuf(BscAdr + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBWrRegBuf(BscAdr + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
-            MBWrRegBuf(BscAdr + 67) = CnfgSnd23Prm.Snd3LowWarnLim
-            MBWrRegBuf(BscAdr + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
-            MBWrRegBuf(BscAdr + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBWrRegBuf(BscAdr + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(BscAdr + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             For i = 0 To 31
-                MBWrRegBuf(BscAdr + 70 + i) = CnfgSnd23Prm.Snd3Table(i)
+                MBWrRegBuf(BscAdr + 70 + i) = CUShort(CnfgSnd23Prm.Snd3Table(i) And &HFFFF)
             Next
             For i = 0 To 7
                 MBWrRegBuf(BscAdr + 102 + i) = CType((CType(CnfgSnd23Prm.Snd3NameStr((i * 2) + 1), UInt16) << 8) And 65280, UInt16)
@@ -327,12 +327,12 @@ Partial Public Class MainFrm_D700MK2
             CnfgSnd45Prm.BlockChckSum = MBRdRegBuf(BscAdr + 1)
             If (CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Return (RetVal)
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(BscAdr + 2)
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf(BscAdr + 3)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf(BscAdr + 4)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf(BscAdr + 5)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf(BscAdr + 6)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(BscAdr + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(BscAdr + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(BscAdr + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(BscAdr + 6) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd45Prm.Snd4Table(i) = MBRdRegBuf(BscAdr + 7 + i)
+                CnfgSnd45Prm.Snd4Table(i) = CShort((MBRdRegBuf(BscAdr + 7 + i) Xor &H8000) - &H8000)
             Next
             For i = 0 To 7
                 CnfgSnd45Prm.Snd4NameStr((i * 2)) = CType(MBRdRegBuf(BscAdr + 39 + i) And 255, Byte)
@@ -347,12 +347,12 @@ Partial Public Class MainFrm_D700MK2
                 CnfgSnd45Prm.Snd4HighAlrmStr((i * 2) + 1) = CType((MBRdRegBuf(BscAdr + 56 + i) >> 8) And 255, Byte)
             Next i
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(BscAdr + 65)
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf(BscAdr + 66)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf(BscAdr + 67)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf(BscAdr + 68)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf(BscAdr + 69)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(BscAdr + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(BscAdr + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(BscAdr + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(BscAdr + 69) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd45Prm.Snd5Table(i) = MBRdRegBuf(BscAdr + 70 + i)
+                CnfgSnd45Prm.Snd5Table(i) = CShort((MBRdRegBuf(BscAdr + 70 + i) Xor &H8000) - &H8000)
             Next
             For i = 0 To 7
                 CnfgSnd45Prm.Snd5NameStr((i * 2)) = CType(MBRdRegBuf(BscAdr + 102 + i) And 255, Byte)

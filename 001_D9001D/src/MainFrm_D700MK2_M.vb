@@ -50,14 +50,14 @@ Partial Public Class MainFrm_D700MK2
 
             MBVariable.MBWrRegBuf(blkadrs + 2) = CnfgSnd45Prm.Snd4TypParam
 
-            MBVariable.MBWrRegBuf(blkadrs + 3) = CnfgSnd45Prm.Snd4LowAlrmLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 4) = CnfgSnd45Prm.Snd4LowWarnLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 5) = CnfgSnd45Prm.Snd4HighAlrmLim      ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 6) = CnfgSnd45Prm.Snd4HighWarnLim      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)      ' Format UInt16
 
             ' The calibration table takes 32 registers, 7 to 38.
             For i = 0 To 31
-                MBVariable.MBWrRegBuf(blkadrs + 7 + i) = CnfgSnd45Prm.Snd4Table(i)
+                MBVariable.MBWrRegBuf(blkadrs + 7 + i) = CUShort(CnfgSnd45Prm.Snd4Table(i) And &HFFFF)
             Next
 
             ' Two characters per register, with the odd index in the high byte and the even index
@@ -85,13 +85,13 @@ Partial Public Class MainFrm_D700MK2
             ' alarm text ends at register 127, which fills the block exactly.
             MBVariable.MBWrRegBuf(blkadrs + 65) = CnfgSnd45Prm.Snd5TypParam
 
-            MBVariable.MBWrRegBuf(blkadrs + 66) = CnfgSnd45Prm.Snd5LowAlrmLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 67) = CnfgSnd45Prm.Snd5LowWarnLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 68) = CnfgSnd45Prm.Snd5HighAlrmLim      ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 69) = CnfgSnd45Prm.Snd5HighWarnLim      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)      ' Format UInt16
 
             For i = 0 To 31
-                MBVariable.MBWrRegBuf(blkadrs + 70 + i) = CnfgSnd45Prm.Snd5Table(i)
+                MBVariable.MBWrRegBuf(blkadrs + 70 + i) = CUShort(CnfgSnd45Prm.Snd5Table(i) And &HFFFF)
             Next
 
             For i = 0 To 7
@@ -153,13 +153,13 @@ Partial Public Class MainFrm_D700MK2
 
 
             CnfgSnd67Prm.Snd6TypParam = MBVariable.MBRdRegBuf(blkadrs + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBVariable.MBRdRegBuf(blkadrs + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBVariable.MBRdRegBuf(blkadrs + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBVariable.MBRdRegBuf(blkadrs + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBVariable.MBRdRegBuf(blkadrs + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 6) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd67Prm.Snd6Table(i) = MBVariable.MBRdRegBuf(blkadrs + 7 + i)
+                CnfgSnd67Prm.Snd6Table(i) = CShort((MBVariable.MBRdRegBuf(blkadrs + 7 + i) Xor &H8000) - &H8000)
             Next
 
             For i = 0 To 7
@@ -180,13 +180,13 @@ Partial Public Class MainFrm_D700MK2
             Next
 
             CnfgSnd67Prm.Snd7TypParam = MBVariable.MBRdRegBuf(blkadrs + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBVariable.MBRdRegBuf(blkadrs + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBVariable.MBRdRegBuf(blkadrs + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBVariable.MBRdRegBuf(blkadrs + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBVariable.MBRdRegBuf(blkadrs + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBVariable.MBRdRegBuf(blkadrs + 69) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd67Prm.Snd7Table(i) = MBVariable.MBRdRegBuf(blkadrs + 70 + i)
+                CnfgSnd67Prm.Snd7Table(i) = CShort((MBVariable.MBRdRegBuf(blkadrs + 70 + i) Xor &H8000) - &H8000)
             Next
 
             For i = 0 To 7
@@ -237,13 +237,13 @@ Partial Public Class MainFrm_D700MK2
             End If
             MBVariable.MBWrRegBuf(blkadrs + 2) = CnfgSnd67Prm.Snd6TypParam
 
-            MBVariable.MBWrRegBuf(blkadrs + 3) = CnfgSnd67Prm.Snd6LowAlrmLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 4) = CnfgSnd67Prm.Snd6LowWarnLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 5) = CnfgSnd67Prm.Snd6HighAlrmLim      ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 6) = CnfgSnd67Prm.Snd6HighWarnLim      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)      ' Format UInt16
 
             For i = 0 To 31
-                MBVariable.MBWrRegBuf(blkadrs + 7 + i) = CnfgSnd67Prm.Snd6Table(i)
+                MBVariable.MBWrRegBuf(blkadrs + 7 + i) = CUShort(CnfgSnd67Prm.Snd6Table(i) And &HFFFF)
             Next
 
             For i = 0 To 7
@@ -263,13 +263,13 @@ Partial Public Class MainFrm_D700MK2
 
             MBVariable.MBWrRegBuf(blkadrs + 65) = CnfgSnd67Prm.Snd7TypParam
 
-            MBVariable.MBWrRegBuf(blkadrs + 66) = CnfgSnd67Prm.Snd7LowAlrmLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 67) = CnfgSnd67Prm.Snd7LowWarnLim       ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 68) = CnfgSnd67Prm.Snd7HighAlrmLim      ' Format UInt16
-            MBVariable.MBWrRegBuf(blkadrs + 69) = CnfgSnd67Prm.Snd7HighWarnLim      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)       ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)      ' Format UInt16
+            MBVariable.MBWrRegBuf(blkadrs + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)      ' Format UInt16
 
             For i = 0 To 31
-                MBVariable.MBWrRegBuf(blkadrs + 70 + i) = CnfgSnd67Prm.Snd7Table(i)
+                MBVariable.MBWrRegBuf(blkadrs + 70 + i) = CUShort(CnfgSnd67Prm.Snd7Table(i) And &HFFFF)
             Next
 
             For i = 0 To 7

@@ -340,13 +340,13 @@ Partial Public Class MainFrm_D710
             If (CnfgSnd01Prm.BlockInitMark <> 43690) Then Exit Function
 
             CnfgSnd01Prm.Snd0TypParam = MBVariable.MBRdRegBuf(MMBPtr + 2)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBVariable.MBRdRegBuf(MMBPtr + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBVariable.MBRdRegBuf(MMBPtr + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBVariable.MBRdRegBuf(MMBPtr + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBVariable.MBRdRegBuf(MMBPtr + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 6) Xor &H8000) - &H8000)
 
             For ii = 0 To 31
-                CnfgSnd01Prm.Snd0Table(ii) = MBVariable.MBRdRegBuf(MMBPtr + 7 + ii)
+                CnfgSnd01Prm.Snd0Table(ii) = CShort((MBVariable.MBRdRegBuf(MMBPtr + 7 + ii) Xor &H8000) - &H8000)
             Next
 
             For ii = 0 To 7
@@ -367,13 +367,13 @@ Partial Public Class MainFrm_D710
             Next
 
             CnfgSnd01Prm.Snd1TypParam = MBVariable.MBRdRegBuf(MMBPtr + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBVariable.MBRdRegBuf(MMBPtr + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBVariable.MBRdRegBuf(MMBPtr + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBVariable.MBRdRegBuf(MMBPtr + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBVariable.MBRdRegBuf(MMBPtr + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBVariable.MBRdRegBuf(MMBPtr + 69) Xor &H8000) - &H8000)
 
             For ii = 0 To 31
-                CnfgSnd01Prm.Snd1Table(ii) = MBVariable.MBRdRegBuf(MMBPtr + 70 + ii)
+                CnfgSnd01Prm.Snd1Table(ii) = CShort((MBVariable.MBRdRegBuf(MMBPtr + 70 + ii) Xor &H8000) - &H8000)
             Next
 
             For ii = 0 To 7

@@ -35,13 +35,13 @@ Partial Public Class MainFrm_D710
             If (CnfgSnd01Prm.BlockInitMark <> &HAAAA) Then Return RtnCode
 
             MBWrRegBuf(WrBfrIndx + 2) = CnfgSnd01Prm.Snd0TypParam                         ' Sound Id
-            MBWrRegBuf(WrBfrIndx + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim)              ' Sound Low Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim)              ' Sound Low Warning Lim Value
-            MBWrRegBuf(WrBfrIndx + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim)             ' Sound High Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim)             ' Sound High Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)              ' Sound Low Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)              ' Sound Low Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)             ' Sound High Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)             ' Sound High Warning Lim Value
 
             For Indx = 0 To 31                                                ' Start Frq Table
-                MBWrRegBuf(WrBfrIndx + 7 + Indx) = CUShort(CnfgSnd01Prm.Snd0Table(Indx))  ' Start Frq Table
+                MBWrRegBuf(WrBfrIndx + 7 + Indx) = CUShort(CnfgSnd01Prm.Snd0Table(Indx) And &HFFFF)  ' Start Frq Table
             Next
             For Indx = 0 To 7
                 ' Two string bytes go into each register: the even byte index is the low byte and
@@ -66,13 +66,13 @@ Partial Public Class MainFrm_D710
             ' registers: 5 parameters, a 32-entry table, an 8-register name and two 9-register
             ' alarm strings. Offsets here must stay in step with the matching Set function.
             MBWrRegBuf(WrBfrIndx + 65) = CnfgSnd01Prm.Snd1TypParam                         ' Sound Id
-            MBWrRegBuf(WrBfrIndx + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim)              ' Sound Low Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim)              ' Sound Low Warning Lim Value
-            MBWrRegBuf(WrBfrIndx + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim)             ' Sound High Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim)             ' Sound High Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)              ' Sound Low Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)              ' Sound Low Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)             ' Sound High Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)             ' Sound High Warning Lim Value
 
             For Indx = 0 To 31                                                             ' Start Frq Table
-                MBWrRegBuf(WrBfrIndx + 70 + Indx) = CUShort(CnfgSnd01Prm.Snd1Table(Indx))  ' Start Frq Table
+                MBWrRegBuf(WrBfrIndx + 70 + Indx) = CUShort(CnfgSnd01Prm.Snd1Table(Indx) And &HFFFF)  ' Start Frq Table
             Next
 
             For Indx = 0 To 7                                                              ' Sound Identifier
@@ -143,15 +143,15 @@ Partial Public Class MainFrm_D710
 
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(RdBfrIndx + 2)                                          ' Sound Id
             ' The limits are sent as raw 16-bit registers and are converted to Short here. Writing
-            ' them back uses CUShort on the same values.
-            CnfgSnd23Prm.Snd2LowAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 3))                                ' Sound Low Alarm Value
-            CnfgSnd23Prm.Snd2LowWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 4))                                ' Sound Low Warning Value
-            CnfgSnd23Prm.Snd2HighAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 5))                               ' Sound High Alarm Value
-            CnfgSnd23Prm.Snd2HighWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 6))                               ' Sound High Warning Value
+            ' them back keeps their 16 bits.
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 3) Xor &H8000) - &H8000)                                ' Sound Low Alarm Value
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 4) Xor &H8000) - &H8000)                                ' Sound Low Warning Value
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 5) Xor &H8000) - &H8000)                               ' Sound High Alarm Value
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 6) Xor &H8000) - &H8000)                               ' Sound High Warning Value
 
             Dim Indx As Integer
             For Indx = 0 To 31
-                CnfgSnd23Prm.Snd2Table(Indx) = CShort(MBRdRegBuf(RdBfrIndx + 7 + Indx))                   ' Start Frq Table
+                CnfgSnd23Prm.Snd2Table(Indx) = CShort((MBRdRegBuf(RdBfrIndx + 7 + Indx) Xor &H8000) - &H8000)                   ' Start Frq Table
             Next
             For Indx = 0 To 7
                 ' The read side mirrors the write packing, with the low byte going to the even
@@ -172,13 +172,13 @@ Partial Public Class MainFrm_D710
             Next
 
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(RdBfrIndx + 65)                                         ' Sound Id
-            CnfgSnd23Prm.Snd3LowAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 66))                               ' Sound Low Alarm Value
-            CnfgSnd23Prm.Snd3LowWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 67))                               ' Sound Low Warning Value
-            CnfgSnd23Prm.Snd3HighAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 68))                              ' Sound High Alarm Value
-            CnfgSnd23Prm.Snd3HighWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 69))                              ' Sound High Warning Value
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 66) Xor &H8000) - &H8000)                               ' Sound Low Alarm Value
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 67) Xor &H8000) - &H8000)                               ' Sound Low Warning Value
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 68) Xor &H8000) - &H8000)                              ' Sound High Alarm Value
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 69) Xor &H8000) - &H8000)                              ' Sound High Warning Value
 
             For Indx = 0 To 31
-                CnfgSnd23Prm.Snd3Table(Indx) = CShort(MBRdRegBuf(RdBfrIndx + 70 + Indx))                   ' Start Frq Table
+                CnfgSnd23Prm.Snd3Table(Indx) = CShort((MBRdRegBuf(RdBfrIndx + 70 + Indx) Xor &H8000) - &H8000)                   ' Start Frq Table
             Next
             For Indx = 0 To 7
                 CnfgSnd23Prm.Snd3NameStr(2 * Indx) = CByte(MBRdRegBuf(RdBfrIndx + 102 + Indx) And &HFF)         ' String Id
@@ -228,13 +228,13 @@ Partial Public Class MainFrm_D710
             If (CnfgSnd23Prm.BlockInitMark <> &HAAAA) Then Return RtnCode
 
             MBWrRegBuf(WrBfrIndx + 2) = CnfgSnd23Prm.Snd2TypParam                         ' Sound Id
-            MBWrRegBuf(WrBfrIndx + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim)              ' Sound Low Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim)              ' Sound Low Warning Lim Value
-            MBWrRegBuf(WrBfrIndx + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim)             ' Sound High Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim)             ' Sound High Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)              ' Sound Low Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)              ' Sound Low Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)             ' Sound High Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)             ' Sound High Warning Lim Value
 
             For Indx = 0 To 31                                                ' Start Frq Table
-                MBWrRegBuf(WrBfrIndx + 7 + Indx) = CUShort(CnfgSnd23Prm.Snd2Table(Indx))  ' Start Frq Table
+                MBWrRegBuf(WrBfrIndx + 7 + Indx) = CUShort(CnfgSnd23Prm.Snd2Table(Indx) And &HFFFF)  ' Start Frq Table
             Next
             For Indx = 0 To 7
                 MBWrRegBuf(WrBfrIndx + 39 + Indx) = CUShort((CUShort(CnfgSnd23Prm.Snd2NameStr(2 * Indx + 1)) << 8) And &HFF00)    ' Sound Identifier
@@ -252,13 +252,13 @@ Partial Public Class MainFrm_D710
             Next
 
             MBWrRegBuf(WrBfrIndx + 65) = CnfgSnd23Prm.Snd3TypParam                         ' Sound Id
-            MBWrRegBuf(WrBfrIndx + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim)              ' Sound Low Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim)              ' Sound Low Warning Lim Value
-            MBWrRegBuf(WrBfrIndx + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim)             ' Sound High Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim)             ' Sound High Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)              ' Sound Low Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)              ' Sound Low Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)             ' Sound High Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)             ' Sound High Warning Lim Value
 
             For Indx = 0 To 31                                                             ' Start Frq Table
-                MBWrRegBuf(WrBfrIndx + 70 + Indx) = CUShort(CnfgSnd23Prm.Snd3Table(Indx))  ' Start Frq Table
+                MBWrRegBuf(WrBfrIndx + 70 + Indx) = CUShort(CnfgSnd23Prm.Snd3Table(Indx) And &HFFFF)  ' Start Frq Table
             Next
 
             For Indx = 0 To 7                                                              ' Sound Identifier
@@ -320,14 +320,14 @@ Partial Public Class MainFrm_D710
             If (CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Return RtnCode
 
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(RdBfrIndx + 2)                                          ' Sound Id
-            CnfgSnd45Prm.Snd4LowAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 3))                                ' Sound Low Alarm Value
-            CnfgSnd45Prm.Snd4LowWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 4))                                ' Sound Low Warning Value
-            CnfgSnd45Prm.Snd4HighAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 5))                               ' Sound High Alarm Value
-            CnfgSnd45Prm.Snd4HighWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 6))                               ' Sound High Warning Value
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 3) Xor &H8000) - &H8000)                                ' Sound Low Alarm Value
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 4) Xor &H8000) - &H8000)                                ' Sound Low Warning Value
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 5) Xor &H8000) - &H8000)                               ' Sound High Alarm Value
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 6) Xor &H8000) - &H8000)                               ' Sound High Warning Value
 
             Dim Indx As Integer
             For Indx = 0 To 31
-                CnfgSnd45Prm.Snd4Table(Indx) = CShort(MBRdRegBuf(RdBfrIndx + 7 + Indx))                   ' Start Frq Table
+                CnfgSnd45Prm.Snd4Table(Indx) = CShort((MBRdRegBuf(RdBfrIndx + 7 + Indx) Xor &H8000) - &H8000)                   ' Start Frq Table
             Next
             For Indx = 0 To 7
                 CnfgSnd45Prm.Snd4NameStr(2 * Indx) = CByte(MBRdRegBuf(RdBfrIndx + 39 + Indx) And &HFF)          ' Sound Identifier
@@ -345,13 +345,13 @@ Partial Public Class MainFrm_D710
             Next
 
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(RdBfrIndx + 65)                                         ' Sound Id
-            CnfgSnd45Prm.Snd5LowAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 66))                               ' Sound Low Alarm Value
-            CnfgSnd45Prm.Snd5LowWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 67))                               ' Sound Low Warning Value
-            CnfgSnd45Prm.Snd5HighAlrmLim = CShort(MBRdRegBuf(RdBfrIndx + 68))                              ' Sound High Alarm Value
-            CnfgSnd45Prm.Snd5HighWarnLim = CShort(MBRdRegBuf(RdBfrIndx + 69))                              ' Sound High Warning Value
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 66) Xor &H8000) - &H8000)                               ' Sound Low Alarm Value
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 67) Xor &H8000) - &H8000)                               ' Sound Low Warning Value
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(RdBfrIndx + 68) Xor &H8000) - &H8000)                              ' Sound High Alarm Value
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(RdBfrIndx + 69) Xor &H8000) - &H8000)                              ' Sound High Warning Value
 
             For Indx = 0 To 31
-                CnfgSnd45Prm.Snd5Table(Indx) = CShort(MBRdRegBuf(RdBfrIndx + 70 + Indx))                   ' Start Frq Table
+                CnfgSnd45Prm.Snd5Table(Indx) = CShort((MBRdRegBuf(RdBfrIndx + 70 + Indx) Xor &H8000) - &H8000)                   ' Start Frq Table
             Next
             For Indx = 0 To 7
                 CnfgSnd45Prm.Snd5NameStr(2 * Indx) = CByte(MBRdRegBuf(RdBfrIndx + 102 + Indx) And &HFF)         ' String Id
@@ -398,13 +398,13 @@ Partial Public Class MainFrm_D710
             If (CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Return RtnCode
 
             MBWrRegBuf(WrBfrIndx + 2) = CnfgSnd45Prm.Snd4TypParam                         ' Sound Id
-            MBWrRegBuf(WrBfrIndx + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim)              ' Sound Low Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim)              ' Sound Low Warning Lim Value
-            MBWrRegBuf(WrBfrIndx + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim)             ' Sound High Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim)             ' Sound High Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)              ' Sound Low Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)              ' Sound Low Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)             ' Sound High Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)             ' Sound High Warning Lim Value
 
             For Indx = 0 To 31                                                ' Start Frq Table
-                MBWrRegBuf(WrBfrIndx + 7 + Indx) = CUShort(CnfgSnd45Prm.Snd4Table(Indx))  ' Start Frq Table
+                MBWrRegBuf(WrBfrIndx + 7 + Indx) = CUShort(CnfgSnd45Prm.Snd4Table(Indx) And &HFFFF)  ' Start Frq Table
             Next
             For Indx = 0 To 7
                 MBWrRegBuf(WrBfrIndx + 39 + Indx) = CUShort((CUShort(CnfgSnd45Prm.Snd4NameStr(2 * Indx + 1)) << 8) And &HFF00)    ' Sound Identifier
@@ -422,13 +422,13 @@ Partial Public Class MainFrm_D710
             Next
 
             MBWrRegBuf(WrBfrIndx + 65) = CnfgSnd45Prm.Snd5TypParam                         ' Sound Id
-            MBWrRegBuf(WrBfrIndx + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim)              ' Sound Low Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim)              ' Sound Low Warning Lim Value
-            MBWrRegBuf(WrBfrIndx + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim)             ' Sound High Alrm Lim Value
-            MBWrRegBuf(WrBfrIndx + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim)             ' Sound High Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)              ' Sound Low Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)              ' Sound Low Warning Lim Value
+            MBWrRegBuf(WrBfrIndx + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)             ' Sound High Alrm Lim Value
+            MBWrRegBuf(WrBfrIndx + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)             ' Sound High Warning Lim Value
 
             For Indx = 0 To 31                                                             ' Start Frq Table
-                MBWrRegBuf(WrBfrIndx + 70 + Indx) = CUShort(CnfgSnd45Prm.Snd5Table(Indx))  ' Start Frq Table
+                MBWrRegBuf(WrBfrIndx + 70 + Indx) = CUShort(CnfgSnd45Prm.Snd5Table(Indx) And &HFFFF)  ' Start Frq Table
             Next
 
             For Indx = 0 To 7                                                              ' Sound Identifier

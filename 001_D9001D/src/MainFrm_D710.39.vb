@@ -57,14 +57,14 @@ Partial Public Class MainFrm_D710
             ' Copy the configuration parameter values into the variables
             ' ---------------------------------------------------------
             CnfgSnd67Prm.Snd6TypParam = MBVariable.MBRdRegBuf(AddrOffst + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBVariable.MBRdRegBuf(AddrOffst + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBVariable.MBRdRegBuf(AddrOffst + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBVariable.MBRdRegBuf(AddrOffst + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBVariable.MBRdRegBuf(AddrOffst + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 6) Xor &H8000) - &H8000)
 
             ' The table occupies registers 7-38, and the name follows directly at 39.
             For ii = 0 To 31 ' Number=32 registers
-                CnfgSnd67Prm.Snd6Table(ii) = MBVariable.MBRdRegBuf(AddrOffst + 7 + ii)
+                CnfgSnd67Prm.Snd6Table(ii) = CShort((MBVariable.MBRdRegBuf(AddrOffst + 7 + ii) Xor &H8000) - &H8000)
             Next
             For ii = 0 To 7  ' Number=16 bytes
                 ' Each register holds two characters, low byte first. For example, register value
@@ -83,12 +83,12 @@ Partial Public Class MainFrm_D710
             ' The sensor 7 fields repeat the sensor 6 layout shifted by 63 registers: 2 becomes
             ' 65, 7 becomes 70, 39 becomes 102, 47 becomes 110 and 56 becomes 119.
             CnfgSnd67Prm.Snd7TypParam = MBVariable.MBRdRegBuf(AddrOffst + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBVariable.MBRdRegBuf(AddrOffst + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBVariable.MBRdRegBuf(AddrOffst + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBVariable.MBRdRegBuf(AddrOffst + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBVariable.MBRdRegBuf(AddrOffst + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBVariable.MBRdRegBuf(AddrOffst + 69) Xor &H8000) - &H8000)
             For ii = 0 To 31 ' Number=32 registers
-                CnfgSnd67Prm.Snd7Table(ii) = MBVariable.MBRdRegBuf(AddrOffst + 70 + ii)
+                CnfgSnd67Prm.Snd7Table(ii) = CShort((MBVariable.MBRdRegBuf(AddrOffst + 70 + ii) Xor &H8000) - &H8000)
             Next
             For ii = 0 To 7  ' Number=16 bytes
                 CnfgSnd67Prm.Snd7NameStr(2 * ii) = MBVariable.MBRdRegBuf(AddrOffst + 102 + ii) And &HFF
@@ -150,12 +150,12 @@ Partial Public Class MainFrm_D710
             End If
 
             MBVariable.MBWrRegBuf(AddrOffst + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBVariable.MBWrRegBuf(AddrOffst + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-            MBVariable.MBWrRegBuf(AddrOffst + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-            MBVariable.MBWrRegBuf(AddrOffst + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-            MBVariable.MBWrRegBuf(AddrOffst + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+            MBVariable.MBWrRegBuf(AddrOffst + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(AddrOffst + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(AddrOffst + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(AddrOffst + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
             For ii = 0 To 31 ' Number=32 registers
-                MBVariable.MBWrRegBuf(AddrOffst + 7 + ii) = CnfgSnd67Prm.Snd6Table(ii)
+                MBVariable.MBWrRegBuf(AddrOffst + 7 + ii) = CUShort(CnfgSnd67Prm.Snd6Table(ii) And &HFFFF)
             Next
             For ii = 0 To 7  ' Number=8 registers; Total 16 Bytes 
                 ' Packing mirrors the read: the odd index goes to the high byte and the even index
@@ -174,12 +174,12 @@ Partial Public Class MainFrm_D710
             Next
             ' The same 63-register shift applies as on the read side.
             MBVariable.MBWrRegBuf(AddrOffst + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBVariable.MBWrRegBuf(AddrOffst + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-            MBVariable.MBWrRegBuf(AddrOffst + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-            MBVariable.MBWrRegBuf(AddrOffst + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-            MBVariable.MBWrRegBuf(AddrOffst + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+            MBVariable.MBWrRegBuf(AddrOffst + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(AddrOffst + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(AddrOffst + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(AddrOffst + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
             For ii = 0 To 31 ' Number=32 registers
-                MBVariable.MBWrRegBuf(AddrOffst + 70 + ii) = CnfgSnd67Prm.Snd7Table(ii)
+                MBVariable.MBWrRegBuf(AddrOffst + 70 + ii) = CUShort(CnfgSnd67Prm.Snd7Table(ii) And &HFFFF)
             Next
             For ii = 0 To 7  ' Number=8 registers; Total 16 Bytes 
                 MBVariable.MBWrRegBuf(AddrOffst + 102 + ii) = (CUShort(CnfgSnd67Prm.Snd7NameStr(2 * ii + 1)) << 8) And &HFF00

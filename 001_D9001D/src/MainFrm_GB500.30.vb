@@ -39,14 +39,14 @@ Partial Public Class MainFrm_GB500
             End If
 
             CnfgSnd01Prm.Snd0TypParam = MBVariable.MBRdRegBuf(RgBuf + 2)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBVariable.MBRdRegBuf(RgBuf + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBVariable.MBRdRegBuf(RgBuf + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 6) Xor &H8000) - &H8000)
 
             ' Table 
             For ctr = 0 To 31
-                CnfgSnd01Prm.Snd0Table(ctr) = MBVariable.MBRdRegBuf(RgBuf + 7 + ctr)
+                CnfgSnd01Prm.Snd0Table(ctr) = CShort((MBVariable.MBRdRegBuf(RgBuf + 7 + ctr) Xor &H8000) - &H8000)
             Next ctr
 
             'Name
@@ -73,14 +73,14 @@ Partial Public Class MainFrm_GB500
 
             '------------------
             CnfgSnd01Prm.Snd1TypParam = MBVariable.MBRdRegBuf(RgBuf + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBVariable.MBRdRegBuf(RgBuf + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBVariable.MBRdRegBuf(RgBuf + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 69) Xor &H8000) - &H8000)
 
             ' Table 
             For ctr = 0 To 31
-                CnfgSnd01Prm.Snd1Table(ctr) = MBVariable.MBRdRegBuf(RgBuf + 70 + ctr)
+                CnfgSnd01Prm.Snd1Table(ctr) = CShort((MBVariable.MBRdRegBuf(RgBuf + 70 + ctr) Xor &H8000) - &H8000)
             Next ctr
 
             'Name
@@ -136,14 +136,14 @@ Partial Public Class MainFrm_GB500
             End If
 
             MBVariable.MBWrRegBuf(StartInitGB500Rg + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
 
             ' Table 
             For ctr = 0 To 31
-                MBVariable.MBWrRegBuf(StartInitGB500Rg + 7 + ctr) = CnfgSnd01Prm.Snd0Table(ctr)
+                MBVariable.MBWrRegBuf(StartInitGB500Rg + 7 + ctr) = CUShort(CnfgSnd01Prm.Snd0Table(ctr) And &HFFFF)
             Next ctr
 
             'Name
@@ -169,14 +169,14 @@ Partial Public Class MainFrm_GB500
             Next ctr
             '-----------------------------------------------------------
             MBVariable.MBWrRegBuf(StartInitGB500Rg + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
 
             ' Table 
             For ctr = 0 To 31
-                MBVariable.MBWrRegBuf(StartInitGB500Rg + 70 + ctr) = CnfgSnd01Prm.Snd1Table(ctr)
+                MBVariable.MBWrRegBuf(StartInitGB500Rg + 70 + ctr) = CUShort(CnfgSnd01Prm.Snd1Table(ctr) And &HFFFF)
             Next ctr
 
             'Name
@@ -240,14 +240,14 @@ Partial Public Class MainFrm_GB500
             End If
 
             CnfgSnd23Prm.Snd2TypParam = MBVariable.MBRdRegBuf(RgBuf + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 3)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBVariable.MBRdRegBuf(RgBuf + 4)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 5)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBVariable.MBRdRegBuf(RgBuf + 6)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 6) Xor &H8000) - &H8000)
 
             ' Table 
             For ctr = 0 To 31
-                CnfgSnd23Prm.Snd2Table(ctr) = MBVariable.MBRdRegBuf(RgBuf + 7 + ctr)
+                CnfgSnd23Prm.Snd2Table(ctr) = CShort((MBVariable.MBRdRegBuf(RgBuf + 7 + ctr) Xor &H8000) - &H8000)
             Next ctr
 
             'Name
@@ -270,14 +270,14 @@ Partial Public Class MainFrm_GB500
 
             '------------------
             CnfgSnd23Prm.Snd3TypParam = MBVariable.MBRdRegBuf(RgBuf + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 66)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBVariable.MBRdRegBuf(RgBuf + 67)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 68)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBVariable.MBRdRegBuf(RgBuf + 69)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 69) Xor &H8000) - &H8000)
 
             ' Table 
             For ctr = 0 To 31
-                CnfgSnd23Prm.Snd3Table(ctr) = MBVariable.MBRdRegBuf(RgBuf + 70 + ctr)
+                CnfgSnd23Prm.Snd3Table(ctr) = CShort((MBVariable.MBRdRegBuf(RgBuf + 70 + ctr) Xor &H8000) - &H8000)
             Next ctr
 
             'Name
@@ -333,14 +333,14 @@ Partial Public Class MainFrm_GB500
             End If
 
             MBVariable.MBWrRegBuf(StartInitGB500Rg + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 4) = CnfgSnd23Prm.Snd2LowWarnLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
 
             ' Table 
             For ctr = 0 To 31
-                MBVariable.MBWrRegBuf(StartInitGB500Rg + 7 + ctr) = CnfgSnd23Prm.Snd2Table(ctr)
+                MBVariable.MBWrRegBuf(StartInitGB500Rg + 7 + ctr) = CUShort(CnfgSnd23Prm.Snd2Table(ctr) And &HFFFF)
             Next ctr
 
             'Name
@@ -364,14 +364,14 @@ Partial Public Class MainFrm_GB500
             Next ctr
             '--------------------------------------------------------
             MBVariable.MBWrRegBuf(StartInitGB500Rg + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 67) = CnfgSnd23Prm.Snd3LowWarnLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
-            MBVariable.MBWrRegBuf(StartInitGB500Rg + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBVariable.MBWrRegBuf(StartInitGB500Rg + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
 
             ' Table 
             For ctr = 0 To 31
-                MBVariable.MBWrRegBuf(StartInitGB500Rg + 70 + ctr) = CnfgSnd23Prm.Snd3Table(ctr)
+                MBVariable.MBWrRegBuf(StartInitGB500Rg + 70 + ctr) = CUShort(CnfgSnd23Prm.Snd3Table(ctr) And &HFFFF)
             Next ctr
 
             'Name
@@ -433,14 +433,14 @@ Partial Public Class MainFrm_GB500
             End If
 
             CnfgSnd45Prm.Snd4TypParam = MBVariable.MBRdRegBuf(RgBuf + 2)
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 3)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBVariable.MBRdRegBuf(RgBuf + 4)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 5)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBVariable.MBRdRegBuf(RgBuf + 6)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 6) Xor &H8000) - &H8000)
 
             ' Table 
             For ctr = 0 To 31
-                CnfgSnd45Prm.Snd4Table(ctr) = MBVariable.MBRdRegBuf(RgBuf + 7 + ctr)
+                CnfgSnd45Prm.Snd4Table(ctr) = CShort((MBVariable.MBRdRegBuf(RgBuf + 7 + ctr) Xor &H8000) - &H8000)
             Next ctr
 
             'Name
@@ -465,14 +465,14 @@ Partial Public Class MainFrm_GB500
 
             '------------------
             CnfgSnd45Prm.Snd5TypParam = MBVariable.MBRdRegBuf(RgBuf + 65)
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 66)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBVariable.MBRdRegBuf(RgBuf + 67)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBVariable.MBRdRegBuf(RgBuf + 68)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBVariable.MBRdRegBuf(RgBuf + 69)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBVariable.MBRdRegBuf(RgBuf + 69) Xor &H8000) - &H8000)
 
             ' Table 
             For ctr = 0 To 31
-                CnfgSnd45Prm.Snd5Table(ctr) = MBVariable.MBRdRegBuf(RgBuf + 70 + ctr)
+                CnfgSnd45Prm.Snd5Table(ctr) = CShort((MBVariable.MBRdRegBuf(RgBuf + 70 + ctr) Xor &H8000) - &H8000)
             Next ctr
 
             'Name

@@ -43,15 +43,15 @@ Partial Public Class MainFrm_GB500
                 Return ReturnStatus
             End If
             MBWrRegBuf(Offset + 2) = CnfgSnd45Prm.Snd4TypParam
-            MBWrRegBuf(Offset + 3) = CnfgSnd45Prm.Snd4LowAlrmLim
-            MBWrRegBuf(Offset + 4) = CnfgSnd45Prm.Snd4LowWarnLim
-            MBWrRegBuf(Offset + 5) = CnfgSnd45Prm.Snd4HighAlrmLim
-            MBWrRegBuf(Offset + 6) = CnfgSnd45Prm.Snd4HighWarnLim
+            MBWrRegBuf(Offset + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            MBWrRegBuf(Offset + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
             ' Each sensor takes 63 words: type and four limits in 5 words, a 32-word table, a
             ' 16-byte name in 8 words, and two 18-byte alarm texts in 9 words each. Sensor 5
             ' starts 63 words later at 65, so the two sensors fill words 2 to 127 exactly.
             For i = 0 To 31
-                MBWrRegBuf(Offset + 7 + i) = CnfgSnd45Prm.Snd4Table(i)
+                MBWrRegBuf(Offset + 7 + i) = CUShort(CnfgSnd45Prm.Snd4Table(i) And &HFFFF)
             Next i
             For i = 0 To 7
                 ' Two characters go in each register: the odd-index byte in the high half and the
@@ -69,12 +69,12 @@ Partial Public Class MainFrm_GB500
                 MBWrRegBuf(Offset + 56 + i) += CnfgSnd45Prm.Snd4HighAlrmStr(2 * i)
             Next i
             MBWrRegBuf(Offset + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(Offset + 66) = CnfgSnd45Prm.Snd5LowAlrmLim
-            MBWrRegBuf(Offset + 67) = CnfgSnd45Prm.Snd5LowWarnLim
-            MBWrRegBuf(Offset + 68) = CnfgSnd45Prm.Snd5HighAlrmLim
-            MBWrRegBuf(Offset + 69) = CnfgSnd45Prm.Snd5HighWarnLim
+            MBWrRegBuf(Offset + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            MBWrRegBuf(Offset + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
             For i = 0 To 31
-                MBWrRegBuf(Offset + 70 + i) = CnfgSnd45Prm.Snd5Table(i)
+                MBWrRegBuf(Offset + 70 + i) = CUShort(CnfgSnd45Prm.Snd5Table(i) And &HFFFF)
             Next i
             For i = 0 To 7
                 MBWrRegBuf(Offset + 102 + i) = (CUShort(CnfgSnd45Prm.Snd5NameStr((2 * i) + 1)) << 8) And &HFF00
@@ -127,12 +127,12 @@ Partial Public Class MainFrm_GB500
             End If
             ' SND 6 initialisations
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(BuffOffset + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBRdRegBuf(BuffOffset + 3)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBRdRegBuf(BuffOffset + 4)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBRdRegBuf(BuffOffset + 5)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBRdRegBuf(BuffOffset + 6)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBRdRegBuf(BuffOffset + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBRdRegBuf(BuffOffset + 4) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBRdRegBuf(BuffOffset + 5) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBRdRegBuf(BuffOffset + 6) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd67Prm.Snd6Table(i) = MBRdRegBuf(BuffOffset + 7 + i)
+                CnfgSnd67Prm.Snd6Table(i) = CShort((MBRdRegBuf(BuffOffset + 7 + i) Xor &H8000) - &H8000)
             Next i
             For i = 0 To 7
                 ' Unpacking mirrors the writer: the low byte goes to the even index and the high
@@ -150,12 +150,12 @@ Partial Public Class MainFrm_GB500
             Next i
             ' SND 7 initialisations
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(BuffOffset + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBRdRegBuf(BuffOffset + 66)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBRdRegBuf(BuffOffset + 67)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBRdRegBuf(BuffOffset + 68)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBRdRegBuf(BuffOffset + 69)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBRdRegBuf(BuffOffset + 66) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBRdRegBuf(BuffOffset + 67) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBRdRegBuf(BuffOffset + 68) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBRdRegBuf(BuffOffset + 69) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd67Prm.Snd7Table(i) = MBRdRegBuf(BuffOffset + 70 + i)
+                CnfgSnd67Prm.Snd7Table(i) = CShort((MBRdRegBuf(BuffOffset + 70 + i) Xor &H8000) - &H8000)
             Next i
             For i = 0 To 7
                 CnfgSnd67Prm.Snd7NameStr(2 * i) = MBRdRegBuf(BuffOffset + 102 + i) And &HFF
@@ -192,12 +192,12 @@ Partial Public Class MainFrm_GB500
                 Return ReturnStatus
             End If
             MBWrRegBuf(Offset + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBWrRegBuf(Offset + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-            MBWrRegBuf(Offset + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-            MBWrRegBuf(Offset + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-            MBWrRegBuf(Offset + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+            MBWrRegBuf(Offset + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            MBWrRegBuf(Offset + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
             For i = 0 To 31
-                MBWrRegBuf(Offset + 7 + i) = CnfgSnd67Prm.Snd6Table(i)
+                MBWrRegBuf(Offset + 7 + i) = CUShort(CnfgSnd67Prm.Snd6Table(i) And &HFFFF)
             Next i
             For i = 0 To 7
                 MBWrRegBuf(Offset + 39 + i) = (CUShort(CnfgSnd67Prm.Snd6NameStr((2 * i) + 1)) << 8) And &HFF00
@@ -212,12 +212,12 @@ Partial Public Class MainFrm_GB500
                 MBWrRegBuf(Offset + 56 + i) += CnfgSnd67Prm.Snd6HighAlrmStr(2 * i)
             Next i
             MBWrRegBuf(Offset + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBWrRegBuf(Offset + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-            MBWrRegBuf(Offset + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-            MBWrRegBuf(Offset + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-            MBWrRegBuf(Offset + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+            MBWrRegBuf(Offset + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+            MBWrRegBuf(Offset + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+            MBWrRegBuf(Offset + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
             For i = 0 To 31
-                MBWrRegBuf(Offset + 70 + i) = CnfgSnd67Prm.Snd7Table(i)
+                MBWrRegBuf(Offset + 70 + i) = CUShort(CnfgSnd67Prm.Snd7Table(i) And &HFFFF)
             Next i
             For i = 0 To 7
                 MBWrRegBuf(Offset + 102 + i) = (CUShort(CnfgSnd67Prm.Snd7NameStr((2 * i) + 1)) << 8) And &HFF00

@@ -41,14 +41,14 @@ Partial Public Class MainFrmm
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(StartIndex + 2)
             ' Offsets 2 to 6 hold type, low alarm, low warning, high alarm and high warning. Low
             ' alarm comes before low warning, but high alarm also comes before high warning.
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(StartIndex + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(StartIndex + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(StartIndex + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(StartIndex + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(StartIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(StartIndex + 4) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(StartIndex + 5) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(StartIndex + 6) Xor &H8000) - &H8000)
 
             ' The calibration table is 32 registers, offsets 7 to 38.
             For Counter = 0 To 31
-                CnfgSnd01Prm.Snd0Table(Counter) = MBRdRegBuf(StartIndex + 7 + Counter)
+                CnfgSnd01Prm.Snd0Table(Counter) = CShort((MBRdRegBuf(StartIndex + 7 + Counter) Xor &H8000) - &H8000)
             Next
 
             ' Each register holds two characters with the even-indexed one in the low byte. For
@@ -78,13 +78,13 @@ Partial Public Class MainFrmm
             ' The second channel repeats the same 63-register layout, shifted by 63 to offsets 65
             ' to 127.
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(StartIndex + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(StartIndex + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(StartIndex + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(StartIndex + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(StartIndex + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(StartIndex + 66) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(StartIndex + 67) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(StartIndex + 68) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(StartIndex + 69) Xor &H8000) - &H8000)
 
             For Counter = 0 To 31
-                CnfgSnd01Prm.Snd1Table(Counter) = MBRdRegBuf(StartIndex + 70 + Counter)
+                CnfgSnd01Prm.Snd1Table(Counter) = CShort((MBRdRegBuf(StartIndex + 70 + Counter) Xor &H8000) - &H8000)
             Next
 
             For Counter = 0 To 7
@@ -150,13 +150,13 @@ Partial Public Class MainFrmm
 
             ' Set configuration parameters 
             MBWrRegBuf(StartIndex + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(StartIndex + 3) = CType(CnfgSnd01Prm.Snd0LowAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 4) = CType(CnfgSnd01Prm.Snd0LowWarnLim, UInt16)
-            MBWrRegBuf(StartIndex + 5) = CType(CnfgSnd01Prm.Snd0HighAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 6) = CType(CnfgSnd01Prm.Snd0HighWarnLim, UInt16)
+            MBWrRegBuf(StartIndex + 3) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 4) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 5) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 6) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
 
             For Counter = 0 To 31
-                MBWrRegBuf(StartIndex + 7 + Counter) = CType(CnfgSnd01Prm.Snd0Table(Counter), UInt16)
+                MBWrRegBuf(StartIndex + 7 + Counter) = CUShort(CnfgSnd01Prm.Snd0Table(Counter) And &HFFFF)
             Next
 
             For Counter = 0 To 7
@@ -181,13 +181,13 @@ Partial Public Class MainFrmm
             Next
 
             MBWrRegBuf(StartIndex + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBWrRegBuf(StartIndex + 66) = CType(CnfgSnd01Prm.Snd1LowAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 67) = CType(CnfgSnd01Prm.Snd1LowWarnLim, UInt16)
-            MBWrRegBuf(StartIndex + 68) = CType(CnfgSnd01Prm.Snd1HighAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 69) = CType(CnfgSnd01Prm.Snd1HighWarnLim, UInt16)
+            MBWrRegBuf(StartIndex + 66) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 67) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 68) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 69) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
 
             For Counter = 0 To 31
-                MBWrRegBuf(StartIndex + 70 + Counter) = CType(CnfgSnd01Prm.Snd1Table(Counter), UInt16)
+                MBWrRegBuf(StartIndex + 70 + Counter) = CUShort(CnfgSnd01Prm.Snd1Table(Counter) And &HFFFF)
             Next
 
             For Counter = 0 To 7
@@ -257,13 +257,13 @@ Partial Public Class MainFrmm
 
             'Get Configuration Parameters from IOT read buffer
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(StartIndex + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(StartIndex + 3)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(StartIndex + 4)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(StartIndex + 5)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(StartIndex + 6)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(StartIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(StartIndex + 4) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(StartIndex + 5) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(StartIndex + 6) Xor &H8000) - &H8000)
 
             For Counter = 0 To 31
-                CnfgSnd23Prm.Snd2Table(Counter) = MBRdRegBuf(StartIndex + 7 + Counter)
+                CnfgSnd23Prm.Snd2Table(Counter) = CShort((MBRdRegBuf(StartIndex + 7 + Counter) Xor &H8000) - &H8000)
             Next
 
             For Counter = 0 To 7
@@ -285,13 +285,13 @@ Partial Public Class MainFrmm
             Next
 
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(StartIndex + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(StartIndex + 66)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(StartIndex + 67)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(StartIndex + 68)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(StartIndex + 69)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(StartIndex + 66) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(StartIndex + 67) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(StartIndex + 68) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(StartIndex + 69) Xor &H8000) - &H8000)
 
             For Counter = 0 To 31
-                CnfgSnd23Prm.Snd3Table(Counter) = MBRdRegBuf(StartIndex + 70 + Counter)
+                CnfgSnd23Prm.Snd3Table(Counter) = CShort((MBRdRegBuf(StartIndex + 70 + Counter) Xor &H8000) - &H8000)
             Next
 
             For Counter = 0 To 7
@@ -349,13 +349,13 @@ Partial Public Class MainFrmm
 
             ' Set configuration parameters 
             MBWrRegBuf(StartIndex + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBWrRegBuf(StartIndex + 3) = CType(CnfgSnd23Prm.Snd2LowAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 4) = CType(CnfgSnd23Prm.Snd2LowWarnLim, UInt16)
-            MBWrRegBuf(StartIndex + 5) = CType(CnfgSnd23Prm.Snd2HighAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 6) = CType(CnfgSnd23Prm.Snd2HighWarnLim, UInt16)
+            MBWrRegBuf(StartIndex + 3) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 4) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 5) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 6) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
 
             For Counter = 0 To 31
-                MBWrRegBuf(StartIndex + 7 + Counter) = CType(CnfgSnd23Prm.Snd2Table(Counter), UInt16)
+                MBWrRegBuf(StartIndex + 7 + Counter) = CUShort(CnfgSnd23Prm.Snd2Table(Counter) And &HFFFF)
             Next
 
             For Counter = 0 To 7
@@ -377,13 +377,13 @@ Partial Public Class MainFrmm
             Next
 
             MBWrRegBuf(StartIndex + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBWrRegBuf(StartIndex + 66) = CType(CnfgSnd23Prm.Snd3LowAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 67) = CType(CnfgSnd23Prm.Snd3LowWarnLim, UInt16)
-            MBWrRegBuf(StartIndex + 68) = CType(CnfgSnd23Prm.Snd3HighAlrmLim, UInt16)
-            MBWrRegBuf(StartIndex + 69) = CType(CnfgSnd23Prm.Snd3HighWarnLim, UInt16)
+            MBWrRegBuf(StartIndex + 66) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 67) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 68) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            MBWrRegBuf(StartIndex + 69) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
 
             For Counter = 0 To 31
-                MBWrRegBuf(StartIndex + 70 + Counter) = CType(CnfgSnd23Prm.Snd3Table(Counter), UInt16)
+                MBWrRegBuf(StartIndex + 70 + Counter) = CUShort(CnfgSnd23Prm.Snd3Table(Counter) And &HFFFF)
             Next
 
             For Counter = 0 To 7
@@ -450,13 +450,13 @@ Partial Public Class MainFrmm
 
             'Get Configuration Parameters from IOT read buffer
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(StartIndex + 2)
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf(StartIndex + 3)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf(StartIndex + 4)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf(StartIndex + 5)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf(StartIndex + 6)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBRdRegBuf(StartIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBRdRegBuf(StartIndex + 4) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBRdRegBuf(StartIndex + 5) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBRdRegBuf(StartIndex + 6) Xor &H8000) - &H8000)
 
             For Counter = 0 To 31
-                CnfgSnd45Prm.Snd4Table(Counter) = MBRdRegBuf(StartIndex + 7 + Counter)
+                CnfgSnd45Prm.Snd4Table(Counter) = CShort((MBRdRegBuf(StartIndex + 7 + Counter) Xor &H8000) - &H8000)
             Next
 
             For Counter = 0 To 7
@@ -478,13 +478,13 @@ Partial Public Class MainFrmm
             Next
 
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(StartIndex + 65)
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf(StartIndex + 66)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf(StartIndex + 67)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf(StartIndex + 68)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf(StartIndex + 69)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBRdRegBuf(StartIndex + 66) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBRdRegBuf(StartIndex + 67) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBRdRegBuf(StartIndex + 68) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBRdRegBuf(StartIndex + 69) Xor &H8000) - &H8000)
 
             For Counter = 0 To 31
-                CnfgSnd45Prm.Snd5Table(Counter) = MBRdRegBuf(StartIndex + 70 + Counter)
+                CnfgSnd45Prm.Snd5Table(Counter) = CShort((MBRdRegBuf(StartIndex + 70 + Counter) Xor &H8000) - &H8000)
             Next
 
             For Counter = 0 To 7

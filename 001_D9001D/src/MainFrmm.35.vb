@@ -40,12 +40,12 @@ Partial Public Class MainFrmm
 			' registers, then 9 each for the low and high alarm texts. Sensor 5 starts at offset
 			' 65 = 2 + 63, so the two sensors fill offsets 2 to 127 exactly.
 			MBVariable.MBWrRegBuf(j + 2) = CnfgSnd45Prm.Snd4TypParam
-			MBVariable.MBWrRegBuf(j + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim)
-			MBVariable.MBWrRegBuf(j + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim)
-			MBVariable.MBWrRegBuf(j + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim)
-			MBVariable.MBWrRegBuf(j + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim)
+			MBVariable.MBWrRegBuf(j + 3) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 4) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 5) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 6) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 			For i = 0 To 31
-				MBVariable.MBWrRegBuf(j + 7 + i) = CUShort(CnfgSnd45Prm.Snd4Table(i))
+				MBVariable.MBWrRegBuf(j + 7 + i) = CUShort(CnfgSnd45Prm.Snd4Table(i) And &HFFFF)
 			Next
 
 			' Two characters per register, with the even index in the low byte: &H41, &H42 pack to
@@ -68,13 +68,13 @@ Partial Public Class MainFrmm
 
 
 			MBVariable.MBWrRegBuf(j + 65) = CnfgSnd45Prm.Snd5TypParam
-			MBVariable.MBWrRegBuf(j + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim)
-			MBVariable.MBWrRegBuf(j + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim)
-			MBVariable.MBWrRegBuf(j + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim)
-			MBVariable.MBWrRegBuf(j + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim)
+			MBVariable.MBWrRegBuf(j + 66) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 67) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 68) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 69) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
 			For i = 0 To 31
-				MBVariable.MBWrRegBuf(j + 70 + i) = CUShort(CnfgSnd45Prm.Snd5Table(i))
+				MBVariable.MBWrRegBuf(j + 70 + i) = CUShort(CnfgSnd45Prm.Snd5Table(i) And &HFFFF)
 			Next
 
 			For i = 0 To 7
@@ -147,12 +147,12 @@ Partial Public Class MainFrmm
 			End If
 
 			CnfgSnd67Prm.Snd6TypParam = MBVariable.MBRdRegBuf(j + 2)
-			CnfgSnd67Prm.Snd6LowAlrmLim = CShort(MBVariable.MBRdRegBuf(j + 3))
-			CnfgSnd67Prm.Snd6LowWarnLim = CShort(MBVariable.MBRdRegBuf(j + 4))
-			CnfgSnd67Prm.Snd6HighAlrmLim = CShort(MBVariable.MBRdRegBuf(j + 5))
-			CnfgSnd67Prm.Snd6HighWarnLim = CShort(MBVariable.MBRdRegBuf(j + 6))
+			CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBVariable.MBRdRegBuf(j + 3) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBVariable.MBRdRegBuf(j + 4) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBVariable.MBRdRegBuf(j + 5) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBVariable.MBRdRegBuf(j + 6) Xor &H8000) - &H8000)
 			For i = 0 To 31
-				CnfgSnd67Prm.Snd6Table(i) = CShort(MBVariable.MBRdRegBuf(j + 7 + i))
+				CnfgSnd67Prm.Snd6Table(i) = CShort((MBVariable.MBRdRegBuf(j + 7 + i) Xor &H8000) - &H8000)
 			Next
 
 			' The low byte goes to the even index, the inverse of the packing in the Get methods.
@@ -173,12 +173,12 @@ Partial Public Class MainFrmm
 
 
 			CnfgSnd67Prm.Snd7TypParam = MBVariable.MBRdRegBuf(j + 65)
-			CnfgSnd67Prm.Snd7LowAlrmLim = CShort(MBVariable.MBRdRegBuf(j + 66))
-			CnfgSnd67Prm.Snd7LowWarnLim = CShort(MBVariable.MBRdRegBuf(j + 67))
-			CnfgSnd67Prm.Snd7HighAlrmLim = CShort(MBVariable.MBRdRegBuf(j + 68))
-			CnfgSnd67Prm.Snd7HighWarnLim = CShort(MBVariable.MBRdRegBuf(j + 69))
+			CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBVariable.MBRdRegBuf(j + 66) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBVariable.MBRdRegBuf(j + 67) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBVariable.MBRdRegBuf(j + 68) Xor &H8000) - &H8000)
+			CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBVariable.MBRdRegBuf(j + 69) Xor &H8000) - &H8000)
 			For i = 0 To 31
-				CnfgSnd67Prm.Snd7Table(i) = CShort(MBVariable.MBRdRegBuf(j + 70 + i))
+				CnfgSnd67Prm.Snd7Table(i) = CShort((MBVariable.MBRdRegBuf(j + 70 + i) Xor &H8000) - &H8000)
 			Next
 
 			For i = 0 To 7
@@ -238,12 +238,12 @@ Partial Public Class MainFrmm
 			End If
 
 			MBVariable.MBWrRegBuf(j + 2) = CnfgSnd67Prm.Snd6TypParam
-			MBVariable.MBWrRegBuf(j + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim)
-			MBVariable.MBWrRegBuf(j + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim)
-			MBVariable.MBWrRegBuf(j + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim)
-			MBVariable.MBWrRegBuf(j + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim)
+			MBVariable.MBWrRegBuf(j + 3) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 4) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 5) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 6) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 			For i = 0 To 31
-				MBVariable.MBWrRegBuf(j + 7 + i) = CUShort(CnfgSnd67Prm.Snd6Table(i))
+				MBVariable.MBWrRegBuf(j + 7 + i) = CUShort(CnfgSnd67Prm.Snd6Table(i) And &HFFFF)
 			Next
 
 			For i = 0 To 7
@@ -263,12 +263,12 @@ Partial Public Class MainFrmm
 
 
 			MBVariable.MBWrRegBuf(j + 65) = CnfgSnd67Prm.Snd7TypParam
-			MBVariable.MBWrRegBuf(j + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim)
-			MBVariable.MBWrRegBuf(j + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim)
-			MBVariable.MBWrRegBuf(j + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim)
-			MBVariable.MBWrRegBuf(j + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim)
+			MBVariable.MBWrRegBuf(j + 66) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 67) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 68) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)
+			MBVariable.MBWrRegBuf(j + 69) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)
 			For i = 0 To 31
-				MBVariable.MBWrRegBuf(j + 70 + i) = CUShort(CnfgSnd67Prm.Snd7Table(i))
+				MBVariable.MBWrRegBuf(j + 70 + i) = CUShort(CnfgSnd67Prm.Snd7Table(i) And &HFFFF)
 			Next
 
 			For i = 0 To 7

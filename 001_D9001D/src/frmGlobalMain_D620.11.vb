@@ -123,13 +123,13 @@ Partial Public Class frmGlobalMain_D620
             mbIx = CInt(mbAdr / 2)
 
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(mbIx)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(mbIx + 1)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(mbIx + 2)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(mbIx + 3)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(mbIx + 4)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBRdRegBuf(mbIx + 1) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBRdRegBuf(mbIx + 2) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBRdRegBuf(mbIx + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBRdRegBuf(mbIx + 4) Xor &H8000) - &H8000)
 
             For ix = 0 To 31
-                CnfgSnd01Prm.Snd0Table(ix) = MBRdRegBuf(mbIx + 5 + ix)
+                CnfgSnd01Prm.Snd0Table(ix) = CShort((MBRdRegBuf(mbIx + 5 + ix) Xor &H8000) - &H8000)
             Next
 
             For ix = 0 To 7
@@ -175,13 +175,13 @@ Partial Public Class frmGlobalMain_D620
             mbIx = CInt(mbAdr / 2)
 
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(mbIx)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(mbIx + 1)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(mbIx + 2)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(mbIx + 3)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(mbIx + 4)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBRdRegBuf(mbIx + 1) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBRdRegBuf(mbIx + 2) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBRdRegBuf(mbIx + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBRdRegBuf(mbIx + 4) Xor &H8000) - &H8000)
 
             For ix = 0 To 31
-                CnfgSnd01Prm.Snd1Table(ix) = MBRdRegBuf(mbIx + 5 + ix)
+                CnfgSnd01Prm.Snd1Table(ix) = CShort((MBRdRegBuf(mbIx + 5 + ix) Xor &H8000) - &H8000)
             Next
 
             For ix = 0 To 7
@@ -221,13 +221,13 @@ Partial Public Class frmGlobalMain_D620
             mbIx = CInt(mbAdr / 2)
 
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(mbIx)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(mbIx + 1)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(mbIx + 2)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(mbIx + 3)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(mbIx + 4)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBRdRegBuf(mbIx + 1) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBRdRegBuf(mbIx + 2) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBRdRegBuf(mbIx + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBRdRegBuf(mbIx + 4) Xor &H8000) - &H8000)
 
             For ix = 0 To 31
-                CnfgSnd23Prm.Snd2Table(ix) = MBRdRegBuf(mbIx + 5 + ix)
+                CnfgSnd23Prm.Snd2Table(ix) = CShort((MBRdRegBuf(mbIx + 5 + ix) Xor &H8000) - &H8000)
             Next
 
             For ix = 0 To 7
@@ -267,13 +267,13 @@ Partial Public Class frmGlobalMain_D620
             mbIx = CInt(mbAdr / 2)
 
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(mbIx)
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(mbIx + 1)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(mbIx + 2)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(mbIx + 3)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(mbIx + 4)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBRdRegBuf(mbIx + 1) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBRdRegBuf(mbIx + 2) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBRdRegBuf(mbIx + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBRdRegBuf(mbIx + 4) Xor &H8000) - &H8000)
 
             For ix = 0 To 31
-                CnfgSnd23Prm.Snd3Table(ix) = MBRdRegBuf(mbIx + 5 + ix)
+                CnfgSnd23Prm.Snd3Table(ix) = CShort((MBRdRegBuf(mbIx + 5 + ix) Xor &H8000) - &H8000)
             Next
 
             For ix = 0 To 7

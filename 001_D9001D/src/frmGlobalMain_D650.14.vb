@@ -123,14 +123,14 @@ Partial Public Class frmGlobalMain_D650
             ' Register offsets: 0 type, 1 low alarm, 2 low warning, 3 high alarm, 4 high warning,
             ' 5 to 36 the 32-point table, 37 to 44 name, 45 to 53 low alarm text, 54 to 62 high
             ' alarm text.
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd01Prm.Snd0LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd0HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
 
             ' Table entries are copied register for register, without scaling.
             For i = 0 To 31
-                CnfgSnd01Prm.Snd0Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd01Prm.Snd0Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 
@@ -186,13 +186,13 @@ Partial Public Class frmGlobalMain_D650
 
             'TypParam
             CnfgSnd01Prm.Snd1TypParam = MBVariable.MBRdRegBuf(RegIndex)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd01Prm.Snd1LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd01Prm.Snd1HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd01Prm.Snd1Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd01Prm.Snd1Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 
@@ -241,13 +241,13 @@ Partial Public Class frmGlobalMain_D650
 
             'TypParam
             CnfgSnd23Prm.Snd2TypParam = MBVariable.MBRdRegBuf(RegIndex)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd23Prm.Snd2LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd2HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd23Prm.Snd2Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd23Prm.Snd2Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 
@@ -296,13 +296,13 @@ Partial Public Class frmGlobalMain_D650
 
             'TypParam
             CnfgSnd23Prm.Snd3TypParam = MBVariable.MBRdRegBuf(RegIndex)
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd23Prm.Snd3LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd23Prm.Snd3HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd23Prm.Snd3Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd23Prm.Snd3Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 
@@ -350,13 +350,13 @@ Partial Public Class frmGlobalMain_D650
 
             'TypParam
             CnfgSnd45Prm.Snd4TypParam = MBVariable.MBRdRegBuf(RegIndex)
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd45Prm.Snd4LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd4HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd45Prm.Snd4Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd45Prm.Snd4Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 
@@ -404,13 +404,13 @@ Partial Public Class frmGlobalMain_D650
 
             'TypParam
             CnfgSnd45Prm.Snd5TypParam = MBVariable.MBRdRegBuf(RegIndex)
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd45Prm.Snd5LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd45Prm.Snd5HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd45Prm.Snd5Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd45Prm.Snd5Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 
@@ -458,12 +458,12 @@ Partial Public Class frmGlobalMain_D650
 
             'TypParam
             CnfgSnd67Prm.Snd6TypParam = MBVariable.MBRdRegBuf(RegIndex)
-            CnfgSnd67Prm.Snd6LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd67Prm.Snd6LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd67Prm.Snd6HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd67Prm.Snd6HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd67Prm.Snd6LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd6HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
             For i = 0 To 31
-                CnfgSnd67Prm.Snd6Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd67Prm.Snd6Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 
@@ -511,13 +511,13 @@ Partial Public Class frmGlobalMain_D650
 
             'TypParam
             CnfgSnd67Prm.Snd7TypParam = MBVariable.MBRdRegBuf(RegIndex)
-            CnfgSnd67Prm.Snd7LowAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 1)
-            CnfgSnd67Prm.Snd7LowWarnLim = MBVariable.MBRdRegBuf(RegIndex + 2)
-            CnfgSnd67Prm.Snd7HighAlrmLim = MBVariable.MBRdRegBuf(RegIndex + 3)
-            CnfgSnd67Prm.Snd7HighWarnLim = MBVariable.MBRdRegBuf(RegIndex + 4)
+            CnfgSnd67Prm.Snd7LowAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 1) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7LowWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 2) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighAlrmLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 3) Xor &H8000) - &H8000)
+            CnfgSnd67Prm.Snd7HighWarnLim = CShort((MBVariable.MBRdRegBuf(RegIndex + 4) Xor &H8000) - &H8000)
 
             For i = 0 To 31
-                CnfgSnd67Prm.Snd7Table(i) = MBVariable.MBRdRegBuf(RegIndex + 5 + i)
+                CnfgSnd67Prm.Snd7Table(i) = CShort((MBVariable.MBRdRegBuf(RegIndex + 5 + i) Xor &H8000) - &H8000)
             Next
 
 

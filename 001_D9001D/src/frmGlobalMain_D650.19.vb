@@ -46,13 +46,13 @@ Partial Public Class frmGlobalMain_D650
 
             ' DECOMPOSE PARAMETERS IN THE ARRAY
             ConfigParTable(0) = CnfgSnd67Prm.Snd7TypParam
-            ConfigParTable(1) = CnfgSnd67Prm.Snd7LowAlrmLim  'Low Alarm Limit
-            ConfigParTable(2) = CnfgSnd67Prm.Snd7LowWarnLim  'Low Warning Limit
-            ConfigParTable(3) = CnfgSnd67Prm.Snd7HighAlrmLim    'Hi Alarm Limit
-            ConfigParTable(4) = CnfgSnd67Prm.Snd7HighWarnLim   ' Hi Warning Limit
+            ConfigParTable(1) = CUShort(CnfgSnd67Prm.Snd7LowAlrmLim And &HFFFF)  'Low Alarm Limit
+            ConfigParTable(2) = CUShort(CnfgSnd67Prm.Snd7LowWarnLim And &HFFFF)  'Low Warning Limit
+            ConfigParTable(3) = CUShort(CnfgSnd67Prm.Snd7HighAlrmLim And &HFFFF)    'Hi Alarm Limit
+            ConfigParTable(4) = CUShort(CnfgSnd67Prm.Snd7HighWarnLim And &HFFFF)   ' Hi Warning Limit
 
             For i = 0 To 31
-                ConfigParTable(5 + i) = CnfgSnd67Prm.Snd7Table(i)
+                ConfigParTable(5 + i) = CUShort(CnfgSnd67Prm.Snd7Table(i) And &HFFFF)
             Next i
 
             'Now load ASCII chars
@@ -60,19 +60,19 @@ Partial Public Class frmGlobalMain_D650
                 ' Each register packs two characters. The odd-index character goes in bits 8 to 15
                 ' and the even-index one in bits 0 to 7. The name array needs at least 16
                 ' elements, and each alarm text array at least 18.
-                ConfigParTable(37 + i) = (CUShort(CnfgSnd67Prm.Snd7NameStr(2 * i + 1) << 8)) And 65280 'D8-D15 of Snd7NAmeStr(1)
+                ConfigParTable(37 + i) = (CUShort(CInt(CnfgSnd67Prm.Snd7NameStr(2 * i + 1)) << 8)) And 65280 'D8-D15 of Snd7NAmeStr(1)
                 ConfigParTable(37 + i) += CnfgSnd67Prm.Snd7NameStr(2 * i) 'And D0-D7 of Snd7NameStr(0)
             Next i
 
             'Now load ASCII chars
             For i = 0 To 8
-                ConfigParTable(45 + i) = (CUShort(CnfgSnd67Prm.Snd7LowAlrmStr(2 * i + 1) << 8)) And 65280 'D8-D15 of Snd7LowAlrmStr(1)
+                ConfigParTable(45 + i) = (CUShort(CInt(CnfgSnd67Prm.Snd7LowAlrmStr(2 * i + 1)) << 8)) And 65280 'D8-D15 of Snd7LowAlrmStr(1)
                 ConfigParTable(45 + i) += CnfgSnd67Prm.Snd7LowAlrmStr(2 * i) 'And D0-D7 of Snd7LowAlrmStr(0)
             Next i
 
             'Now load ASCII chars
             For i = 0 To 8
-                ConfigParTable(54 + i) = (CUShort(CnfgSnd67Prm.Snd7HighAlrmStr(2 * i + 1) << 8)) And 65280 'D8-D15 of Snd7HighAlrmStr(1)
+                ConfigParTable(54 + i) = (CUShort(CInt(CnfgSnd67Prm.Snd7HighAlrmStr(2 * i + 1)) << 8)) And 65280 'D8-D15 of Snd7HighAlrmStr(1)
                 ConfigParTable(54 + i) += CnfgSnd67Prm.Snd7HighAlrmStr(2 * i) 'And D0-D7 of Snd7HighAlrmStr(0)
             Next i
 
