@@ -195,7 +195,7 @@ Partial Public Class MainFrm_D200
                 NumUpDwn_HighWarn_Snd1.Value = SndLimDecmVal / 10D
             End If
         Catch Ex As Exception
-            If 0 Then MsgBox("SetPageSnd1Config() : ---> " & Ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd1Config() : ---> " & Ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
     Private Sub SetPageSnd2Config()
@@ -293,7 +293,7 @@ Partial Public Class MainFrm_D200
                 NumUpDwn_HighWarn_Snd2.Value = SndLimDecmVal / 10D
             End If
         Catch Ex As Exception
-            If 0 Then MsgBox("SetPageSnd2Config() : ---> " & Ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd2Config() : ---> " & Ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 

@@ -17,7 +17,7 @@ Partial Public Class MainFrm_D200
     ''' <remarks></remarks>
     Private Sub SetPageSnd3Config()
         ' Any exception below, including a value rejected by a TrackBar or a NumericUpDown, stops
-        ' the rest of the page load. The message appears only when ManuelDebug is set.
+        ' the rest of the page load and shows its message.
         Try
             ' Read each parameter from sender to parse
             Dim SndParBuf As UInt16 = CnfgSnd23Prm.Snd2TypParam
@@ -150,7 +150,7 @@ Partial Public Class MainFrm_D200
                 NumUpDwn_HighWarn_Snd3.Value = (SliderChangeVal / 10)
             End If
         Catch ex As Exception
-            If ManuelDebug Then MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 

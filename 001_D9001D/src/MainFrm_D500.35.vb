@@ -191,7 +191,7 @@ Partial Public Class MainFrm_D500
             End If
 
         Catch ex As Exception
-            If 1 = 0 Then MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -290,7 +290,7 @@ Partial Public Class MainFrm_D500
             End If
 
         Catch ex As Exception
-            If 1 = 0 Then MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -389,7 +389,7 @@ Partial Public Class MainFrm_D500
             End If
 
         Catch ex As Exception
-            If 1 = 0 Then MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -131,9 +131,9 @@ Partial Public Class MainFrm_D500
 
         Catch ex As Exception
 
-            ' The message is switched off. Any exception ends the load silently, and every control
-            ' after the failing step keeps its old value.
-            If False Then MsgBox("SetPageSnd4Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' Any exception ends the load with its message, and every control after the failing
+            ' step keeps its old value.
+            MsgBox("SetPageSnd4Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -101,7 +101,7 @@ Partial Public Class MainFrm_D510
 
         Dim LocEx As Exception
 
-        ' Any exception ends the fill part way and is swallowed here, so controls after the
+        ' Any exception ends the fill part way and shows its message, and controls after the
         ' failing step keep whatever they showed before.
         Try
             ' The packed type word holds the sensor type, alarm level, alarm handling, open alarm
@@ -229,7 +229,7 @@ Partial Public Class MainFrm_D510
             End If
 
         Catch LocEx
-            If False Then MsgBox("SetPageSnd1Config() : ---> " & LocEx.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd1Config() : ---> " & LocEx.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -355,7 +355,7 @@ Partial Public Class MainFrm_D510
             End If
 
         Catch LocEx
-            If False Then MsgBox("SetPageSnd2Config() : ---> " & LocEx.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd2Config() : ---> " & LocEx.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -129,9 +129,8 @@ Partial Public Class MainFrm_D545
 
         Catch ex As Exception
             ' An exception ends the fill at the failing step. Controls set before it keep their
-            ' new values and later ones keep their old values. The condition 0 is False, so no
-            ' message box appears.
-            If 0 Then MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' new values and later ones keep their old values, and its message is shown.
+            MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -237,7 +236,7 @@ Partial Public Class MainFrm_D545
             End If
 
         Catch ex As Exception
-            If 0 Then MsgBox("SetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -349,7 +348,7 @@ Partial Public Class MainFrm_D545
             End If
 
         Catch ex As Exception
-            If 0 Then MsgBox("SetPageSnd5Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd5Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -460,7 +459,7 @@ Partial Public Class MainFrm_D545
             End If
 
         Catch ex As Exception
-            If 0 Then MsgBox("SetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 

@@ -82,7 +82,7 @@ Partial Public Class MainFrmm
         Dim Temp As Decimal
         Dim NumVal As Short = 0
         Dim ex As Exception
-        ' Any exception skips every later step and shows nothing, so the remaining fields keep the
+        ' Any exception skips every later step and shows its message, and the remaining fields keep the
         ' values they held before this call.
         Try
             regDat = CnfgSnd01Prm.Snd0TypParam
@@ -165,7 +165,7 @@ Partial Public Class MainFrmm
                 NumUpDwn_HighWarn_Snd1.Value = Temp / 10
             End If
         Catch ex
-            If False Then MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         End Try
 
@@ -256,7 +256,7 @@ Partial Public Class MainFrmm
                 NumUpDwn_HighWarn_Snd2.Value = Temp / 10
             End If
         Catch ex
-            If False Then MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         End Try
 

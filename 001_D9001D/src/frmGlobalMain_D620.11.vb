@@ -448,7 +448,7 @@ Partial Public Class frmGlobalMain_D620
             End If
 
         Catch ex As Exception
-            If False Then MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -592,7 +592,7 @@ Partial Public Class frmGlobalMain_D620
             End If
 
         Catch ex As Exception
-            If False Then MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -20,8 +20,7 @@ Partial Public Class frmGlobalMain_D620
 
     ''' <summary>
     ''' Loads sensor 2 (the Snd2 fields of CnfgSnd23Prm) into the page. Any exception ends the load
-    ''' at that step, so later controls keep whatever they held before. No message appears because
-    ''' the If 0 test is always false.
+    ''' at that step, so later controls keep whatever they held before. Its message is shown.
     ''' </summary>
     Private Sub SetPageSnd3Config(ByVal cntrl As DK_MultiControls.DK_SenderD650)
 
@@ -139,7 +138,7 @@ Partial Public Class frmGlobalMain_D620
             End If
 
         Catch ex As Exception
-            If 0 Then MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -248,7 +247,7 @@ Partial Public Class frmGlobalMain_D620
             End If
 
         Catch ex As Exception
-            If 0 Then MsgBox("SetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

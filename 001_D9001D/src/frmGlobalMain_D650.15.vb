@@ -163,10 +163,9 @@ Partial Public Class frmGlobalMain_D650
                 cntrl.NumUpDwn_HighWarn_Snd.Value = setVal / 10
             End If
         Catch ex As Exception
-            ' The condition is always false, so no message is ever shown. Any exception ends the
-            ' page load silently, and every control after the failing step keeps its previous
-            ' content.
-            If (1 = 0) Then MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            ' Any exception ends the page load with its message, and every control after the
+            ' failing step keeps its previous content.
+            MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -305,9 +304,9 @@ Partial Public Class frmGlobalMain_D650
                 cntrl.NumUpDwn_HighWarn_Snd.Value = setVal / 10
             End If
         Catch ex As Exception
-            ' The condition is always false, so exceptions are swallowed silently and the
-            ' remaining controls keep their previous content.
-            If (1 = 0) Then MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            ' An exception shows its message, and the remaining controls keep their previous
+            ' content.
+            MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -446,9 +445,9 @@ Partial Public Class frmGlobalMain_D650
                 cntrl.NumUpDwn_HighWarn_Snd.Value = setVal / 10
             End If
         Catch ex As Exception
-            ' The condition is always false, so exceptions are swallowed silently and the
-            ' remaining controls keep their previous content.
-            If (1 = 0) Then MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            ' An exception shows its message, and the remaining controls keep their previous
+            ' content.
+            MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -587,9 +586,9 @@ Partial Public Class frmGlobalMain_D650
                 cntrl.NumUpDwn_HighWarn_Snd.Value = setVal / 10
             End If
         Catch ex As Exception
-            ' The condition is always false, so exceptions are swallowed silently and the
-            ' remaining controls keep their previous content.
-            If (1 = 0) Then MsgBox("SetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            ' An exception shows its message, and the remaining controls keep their previous
+            ' content.
+            MsgBox("SetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
