@@ -164,6 +164,18 @@ Public Class WindowD200Tests
     End Sub
 
     <Fact>
+    Public Sub EventLog_SavedTwiceToAFile_TheSecondSaveReplacesTheFirst()
+        Dim csv As String = DialogFile("d200_" & Guid.NewGuid().ToString("N") & ".csv")
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+            End Sub)
+        Assert.Single(File.ReadAllLines(csv).Where(Function(l) l.StartsWith("""Device Type")))
+        File.Delete(csv)
+    End Sub
+
+    <Fact>
     Public Sub Counters_AreResetAndSetOnTheDevice()
         Run({},
             Sub(frm)

@@ -346,12 +346,11 @@ Partial Public Class MainFrm_D200
             Dim SubLine As String = ""              ' Data line
             Dim Emty As String = ""                 ' Emty line
             ' Every field is in double quotes and every line ends with this separator. The writer
-            ' below opens in append mode, so choosing an existing file adds a new block at its end
-            ' instead of replacing it.
+            ' below overwrites the content of an existing file.
             Dim SubStr As String = ";"              ' Seperator
 
             ' Creating new file stream
-            Dim OutputFile As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            Dim OutputFile As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' add column title
             outputString = """Device Type : """ & SubStr & """" & DeviceTypNm(DeviceType) & """" & SubStr
@@ -385,9 +384,8 @@ Partial Public Class MainFrm_D200
                 SubLine = ""
                 For k = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The message is shown and that
-                        ' cell is left out, so the later fields in that row move one place left.
-                        outputString = Dgv.Rows(j).Cells(k).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field.
+                        outputString = Convert.ToString(Dgv.Rows(j).Cells(k).Value)
                         CellBuffer = outputString
 
                         ' Replacing new lines in the cell with spaces
@@ -441,7 +439,7 @@ Partial Public Class MainFrm_D200
             Dim FrmtCell As String                  ' format cell template
             Dim CellLine As String                  ' format line of a single column
             ' Creating new file stream
-            Dim OutputFile As New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            Using OutputFile As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' add column title
             outputString = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
@@ -512,7 +510,7 @@ Partial Public Class MainFrm_D200
                     OutputFile.WriteLine()
                 End If
             Next
-            OutputFile.Close()
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
