@@ -163,6 +163,17 @@ Public Class WindowD200Tests
         File.Delete(csv)
     End Sub
 
+    ' The power-on record with an engine temperature of -20 C: its word 12 low byte &HF6, in 2 C steps.
+    <Fact>
+    Public Sub EventLog_ShowsATemperatureBelowZero()
+        Run({"3072=2048", "3084=246"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim powerOn As DataGridViewRow = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                Assert.StartsWith("-020", CStr(powerOn.Cells("DtGrd_Col_EngTemp").Value))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub EventLog_SavedTwiceToAFile_TheSecondSaveReplacesTheFirst()
         Dim csv As String = DialogFile("d200_" & Guid.NewGuid().ToString("N") & ".csv")

@@ -44,6 +44,7 @@ Partial Public Class MainFrm_D200
                     evntStartIx = 0
                 End If
             Else : Btn_Scd_Evnt_Read.Enabled = True
+                Btn_Scd_Evnt_Write.Enabled = True
                 Return RdErr
             End If
 
@@ -68,11 +69,13 @@ Partial Public Class MainFrm_D200
                             EvntReadAllBuf(((RdPage * 2048) + stgArrIx)) = MBVariable.MBRdRegBuf(stgArrIx)
                         Next
                     Else : Btn_Scd_Evnt_Read.Enabled = True
+                        Btn_Scd_Evnt_Write.Enabled = True
                         SetPrgrssBrVal(False, 64, 32, 1, 0)
                         TlStrp_ReadState.Text = languageDict("EventReadFail")
                         Return RdErr
                     End If
                 Else : Btn_Scd_Evnt_Read.Enabled = True
+                    Btn_Scd_Evnt_Write.Enabled = True
                     SetPrgrssBrVal(False, 64, 32, 1, 0)
                     TlStrp_ReadState.Text = languageDict("EventReadFail")
                     Return RdErr
@@ -110,6 +113,8 @@ Partial Public Class MainFrm_D200
             If (False) Then
                 MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
+            Btn_Scd_Evnt_Read.Enabled = True
+            Btn_Scd_Evnt_Write.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             Return 0
         End Try
@@ -318,7 +323,7 @@ Partial Public Class MainFrm_D200
                     ' Single-byte temperatures are signed and count in 2 °C steps; 127 means no
                     ' reading. &H2D gives 90 °C and 194 °F. &HF6 gives -20 °C and -4 °F, since \
                     ' truncates toward zero.
-                    evntVal = CType((evntYear And &HFF), SByte)
+                    evntVal = ((evntYear And &HFF) Xor &H80) - &H80
                     If (evntVal = 127) Then
                         PrntStr = "...." & " °C" & Chr(13) & Chr(10)
                         PrntStr &= "...." & " °F"
@@ -337,7 +342,7 @@ Partial Public Class MainFrm_D200
                     DtGrdVw_Event.Rows(EvntNumOffs + i).Cells("DtGrd_Col_FlLvl").Value = PrntStr
 
                     evntYear = EvntReadBuf(BufferOffset + 13)
-                    evntVal = CType((evntYear And &HFF), SByte)
+                    evntVal = ((evntYear And &HFF) Xor &H80) - &H80
                     If (evntVal = 127) Then
                         PrntStr = "...." & " °C" & Chr(13) & Chr(10)
                         PrntStr &= "...." & " °F"
@@ -371,7 +376,7 @@ Partial Public Class MainFrm_D200
                     DtGrdVw_Event.Rows(EvntNumOffs + i).Cells("DtGrd_Col_ChrgVlt").Value = PrntStr
 
                     evntYear = EvntReadBuf(BufferOffset + 16)
-                    evntVal = CType((evntYear And &HFF), SByte)
+                    evntVal = ((evntYear And &HFF) Xor &H80) - &H80
                     If (evntVal = 127) Then
                         PrntStr = "...." & " °C" & Chr(13) & Chr(10)
                         PrntStr &= "...." & " °F"
@@ -382,7 +387,7 @@ Partial Public Class MainFrm_D200
                     End If
                     DtGrdVw_Event.Rows(EvntNumOffs + i).Cells("DtGrd_Col_CnpyTemp").Value = PrntStr
 
-                    evntVal = CType(((evntYear >> 8) And &HFF), SByte)
+                    evntVal = ((((evntYear >> 8) And &HFF) Xor &H80) - &H80)
                     If (evntVal = 127) Then
                         PrntStr = "...." & " °C" & Chr(13) & Chr(10)
                         PrntStr &= "...." & " °F"

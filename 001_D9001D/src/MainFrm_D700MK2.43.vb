@@ -664,7 +664,7 @@ Partial Public Class MainFrm_D700MK2
                     ' 0x7F marks a missing reading. Otherwise each step is 2 °C, and Fahrenheit
                     ' uses integer arithmetic, so 45 gives "090 °C" and "194 °F". The oil, housing
                     ' and ambient temperatures below use the same rule.
-                    RxSByte = CSByte(EvntWord And &HFF)
+                    RxSByte = CSByte(((EvntWord And &HFF) Xor &H80) - &H80)
                     If RxSByte = &H7F Then
                         Str = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -688,7 +688,7 @@ Partial Public Class MainFrm_D700MK2
 
                     '--------------------------EvntEngineOilTemperature
                     EvntWord = EvntReadBuf(RxIx + 13)
-                    RxSByte = CSByte(EvntWord And &HFF)
+                    RxSByte = CSByte(((EvntWord And &HFF) Xor &H80) - &H80)
                     If RxSByte = &H7F Then
                         Str = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -729,7 +729,7 @@ Partial Public Class MainFrm_D700MK2
 
                     '--------------------------EvntEngineHousingTemperature
                     EvntWord = EvntReadBuf(RxIx + 16)
-                    RxSByte = CSByte(EvntWord And &HFF)
+                    RxSByte = CSByte(((EvntWord And &HFF) Xor &H80) - &H80)
                     If RxSByte = &H7F Then
                         Str = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -741,7 +741,7 @@ Partial Public Class MainFrm_D700MK2
                     DtGrdVw_Event.Rows(EvntNumOffs + Ix).Cells("DtGrd_Col_CnpyTemp").Value = Str
 
                     '--------------------------EvntAmbientTemperature..
-                    RxSByte = CSByte((EvntWord >> 8) And &HFF)
+                    RxSByte = CSByte((((EvntWord >> 8) And &HFF) Xor &H80) - &H80)
                     If RxSByte = &H7F Then
                         Str = ".... °C" & vbCrLf & ".... °F"
                     Else

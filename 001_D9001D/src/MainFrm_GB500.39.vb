@@ -246,7 +246,7 @@ Partial Class MainFrm_GB500
                     ' Each temperature byte counts in 2 °C steps, and &H7F means no reading. For
                     ' example, 45 shows 090 °C and 194 °F. The Fahrenheit integer divide truncates
                     ' toward zero.
-                    tempSByte = CSByte(KeyInt And &HFF)
+                    tempSByte = CSByte(((KeyInt And &HFF) Xor &H80) - &H80)
                     If tempSByte = &H7F Then
                         sTempStr1 = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -275,7 +275,7 @@ Partial Class MainFrm_GB500
 
                     ' Oil Temperature:
                     KeyInt = EvntReadBuf(rdIx + 13)
-                    tempSByte = CSByte(KeyInt And &HFF)
+                    tempSByte = CSByte(((KeyInt And &HFF) Xor &H80) - &H80)
 
                     If tempSByte = &H7F Then
                         sTempStr1 = ".... °C" + vbCrLf + ".... °F"
@@ -325,7 +325,7 @@ Partial Class MainFrm_GB500
                     KeyInt = EvntReadBuf(rdIx + 16)
                     ' The low byte of word 16 is canopy temperature and the high byte is ambient
                     ' temperature, both in the 2 °C steps above.
-                    tempSByte = CSByte(KeyInt And &HFF)
+                    tempSByte = CSByte(((KeyInt And &HFF) Xor &H80) - &H80)
                     If tempSByte = &H7F Then
                         sTempStr1 = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -340,7 +340,7 @@ Partial Class MainFrm_GB500
                     DtGrdVw_Event.Rows(EvntNumOffs + ReadCurrentEvntNum).Cells("DtGrd_Col_CnpyTemp").Value = sTempStr1
 
                     ' Ambient Temperature:
-                    tempSByte = CSByte((KeyInt >> 8) And &HFF)
+                    tempSByte = CSByte((((KeyInt >> 8) And &HFF) Xor &H80) - &H80)
                     If tempSByte = &H7F Then
                         sTempStr1 = ".... °C" + vbCrLf + ".... °F"
                     Else
