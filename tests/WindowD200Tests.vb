@@ -200,6 +200,17 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    ' 70000 = 1 x 65536 + 4464: the counter's two words at 3072.
+    <Fact>
+    Public Sub Counters_AValueAbove65535IsSet()
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_SetMainsTotalKWh, "70000")
+                Assert.Equal(4464US, Register(3072))
+                Assert.Equal(1US, Register(3073))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub WeeklyScheduler_DayAllOffClearsTheDaysHours()
         Run({},

@@ -132,7 +132,7 @@ Public Class WindowD500MK2Tests
         Run({},
             Sub(frm)
                 Assert.Equal(MainControlModule.languageDict("CntrsSetClearMsg4"), Press(frm.Btn_SetMainsTotalKWh, "abc"))
-                Assert.Equal(MainControlModule.languageDict("CntrsSetClearMsg3"), Press(frm.Btn_SetMainsTotalKWh, "70000"))
+                Assert.Equal(MainControlModule.languageDict("CntrsSetClearMsg3"), Press(frm.Btn_SetMainsTotalKWh, "4294967296"))
                 frm.PollingTimer.Stop()
                 Assert.Equal(0US, Register(&H2013))
             End Sub)

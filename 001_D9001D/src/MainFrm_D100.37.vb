@@ -737,7 +737,7 @@ Partial Public Class MainFrm_D100
             End If
         Next
 
-        For c = 0 To 7
+        For c = 0 To 43
             ScadaInputControlArry(c + 1).Text = CheckDigitalInputScadaName(c)
 
             If DeviceType = 1 Then

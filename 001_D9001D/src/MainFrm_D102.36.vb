@@ -2222,7 +2222,7 @@ LabelA:
             strValue = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", MsgBxPrgTitleStr)
 
             If IsNumeric(strValue) = True Then
-                If strValue.IsUShort = True Then
+                If strValue.IsUint32 = True Then
                     UInt32.TryParse(strValue, value)
                     CounterSetVal = value
                     CounterSetAddr = &H2014
@@ -2247,7 +2247,7 @@ LabelA:
             ' shows CntrsSetClearMsg4 and stages nothing.
             resp = InputBox(languageDict.Item("SetMainsTotalKVArh(Cap)") & " :", MsgBxPrgTitleStr)
             If IsNumeric(resp) Then
-                If (IsUShort(resp)) Then
+                If (IsUint32(resp)) Then
                     UInt32.TryParse(resp, tmpUInt32)
                     ' This only stages the request. Fill value, address and type before
                     ' RequestPending, so the flag is never set alongside fields left over from an
@@ -2275,7 +2275,7 @@ LabelA:
             Dim tmpUInt32 As UInt32 = 0
             resp = InputBox(languageDict.Item("SetExportedKWh") & " :", MsgBxPrgTitleStr)
             If IsNumeric(resp) Then
-                If (IsUShort(resp)) Then
+                If (IsUint32(resp)) Then
                     UInt32.TryParse(resp, tmpUInt32)
                     CounterSetVal = tmpUInt32
                     CounterSetAddr = 8214
@@ -2299,7 +2299,7 @@ LabelA:
             Dim tmpUInt32 As UInt32 = 0
             resp = InputBox(languageDict.Item("SetFuelFillingCnt") & " :", MsgBxPrgTitleStr)
             If IsNumeric(resp) Then
-                If (IsUShort(resp)) Then
+                If (IsUint32(resp)) Then
                     UInt32.TryParse(resp, tmpUInt32)
                     CounterSetVal = tmpUInt32
                     CounterSetAddr = 8215
@@ -2323,7 +2323,7 @@ LabelA:
             Dim tmpUInt32 As UInt32 = 0
             resp = InputBox(languageDict.Item("SetFuelConsumptionCnt") & " :", MsgBxPrgTitleStr)
             If IsNumeric(resp) Then
-                If (IsUShort(resp)) Then
+                If (IsUint32(resp)) Then
                     UInt32.TryParse(resp, tmpUInt32)
                     CounterSetVal = tmpUInt32
                     CounterSetAddr = 8217
@@ -2488,7 +2488,7 @@ LabelA:
             End If
         Next
 
-        For c = 0 To 7
+        For c = 0 To 43
             ScadaInputControlArry(c + 1).Text = CheckDigitalInputScadaName(c)
 
             If DeviceType = 1 Then

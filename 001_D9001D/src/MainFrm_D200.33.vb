@@ -244,9 +244,9 @@ Partial Public Class MainFrm_D200
             Dim value As UInt32 = 0
             Dim str As String = InputBox(languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus")
             If IsNumeric(str) = True Then
-                ' The check here is IsUShort, while the value is carried in the 32-bit
-                ' CounterSetVal. The same applies to the other counter buttons below.
-                If IsUShort(str) = True Then
+                ' The check here is IsUint32, matching the 32-bit CounterSetVal. The same
+                ' applies to the other counter buttons below.
+                If IsUint32(str) = True Then
                     System.UInt32.TryParse(str, value)
                     CounterSetVal = value
                     ' Each button differs only in this address: 8211 mains kWh, 8212 kVArh
@@ -275,7 +275,7 @@ Partial Public Class MainFrm_D200
             Dim value As UInt32 = 0
             Dim str As String = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
             If IsNumeric(str) = True Then
-                If IsUShort(str) = True Then
+                If IsUint32(str) = True Then
                     System.UInt32.TryParse(str, value)
                     CounterSetVal = value
                     CounterSetAddr = 8212
@@ -299,7 +299,7 @@ Partial Public Class MainFrm_D200
             Dim value As UInt32 = 0
             Dim str As String = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
             If IsNumeric(str) = True Then
-                If IsUShort(str) = True Then
+                If IsUint32(str) = True Then
                     System.UInt32.TryParse(str, value)
                     CounterSetVal = value
                     CounterSetAddr = 8213
@@ -323,7 +323,7 @@ Partial Public Class MainFrm_D200
             Dim value As UInt32 = 0
             Dim str As String = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus")
             If IsNumeric(str) = True Then
-                If IsUShort(str) = True Then
+                If IsUint32(str) = True Then
                     System.UInt32.TryParse(str, value)
                     CounterSetVal = value
                     CounterSetAddr = 8214
@@ -347,7 +347,7 @@ Partial Public Class MainFrm_D200
             Dim value As UInt32 = 0
             Dim str As String = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
             If IsNumeric(str) = True Then
-                If IsUShort(str) = True Then
+                If IsUint32(str) = True Then
                     System.UInt32.TryParse(str, value)
                     CounterSetVal = value
                     CounterSetAddr = 8215
@@ -371,7 +371,7 @@ Partial Public Class MainFrm_D200
             Dim value As UInt32 = 0
             Dim str As String = InputBox(languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus")
             If IsNumeric(str) = True Then
-                If IsUShort(str) = True Then
+                If IsUint32(str) = True Then
                     System.UInt32.TryParse(str, value)
                     CounterSetVal = value
                     CounterSetAddr = 8217
@@ -562,9 +562,9 @@ Partial Public Class MainFrm_D200
         Next
 
 
-        ' With the bound at 7, only the i < 12 and i < 8 branches are reached. The extended-input
-        ' branches run only if the bound is raised.
-        For i As Int32 = 0 To 7 Step 1
+        ' The i < 12 and i < 8 branches cover the base inputs. The extended-input branches
+        ' cover the remaining inputs up to I44.
+        For i As Int32 = 0 To 43 Step 1
             ScadaInputControlArry(i + 1).Text = CheckDigitalInputScadaName(i)
             If Me.DeviceType = 1 Then ' if the PCMI Panel type is D200 -----------------------------------------------------------------------------------
                 If i < 12 Then

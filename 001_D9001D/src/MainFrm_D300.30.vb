@@ -516,7 +516,7 @@ Partial Public Class MainFrm_D300
             Dim num As UInt32 = 0
             input = InputBox(languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus")
             If (IsNumeric(input)) Then
-                If (input.IsUShort()) Then
+                If (input.IsUint32()) Then
                     UInt32.TryParse(input, num)
                     ' Counter registers: &H2013 mains kWh, &H2014 kVArh inductive, &H2015 kVArh
                     ' capacitive, &H2016 exported kWh, &H2017 fuel filling, &H2019 fuel
@@ -545,7 +545,7 @@ Partial Public Class MainFrm_D300
             Dim num As UInt32 = 0
             input = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
             If (IsNumeric(input)) Then
-                If (input.IsUShort()) Then
+                If (input.IsUint32()) Then
                     UInt32.TryParse(input, num)
                     CounterSetVal = num : CounterSetAddr = &H2014
                     RequestType = 13
@@ -572,7 +572,7 @@ Partial Public Class MainFrm_D300
             Dim num As UInt32 = 0
             input = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
             If (IsNumeric(input)) Then
-                If (input.IsUShort()) Then
+                If (input.IsUint32()) Then
                     UInt32.TryParse(input, num)
                     CounterSetVal = num : CounterSetAddr = &H2015
                     RequestType = 13
@@ -600,7 +600,7 @@ Partial Public Class MainFrm_D300
             Dim num As UInt32 = 0
             input = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus")
             If (IsNumeric(input)) Then
-                If (input.IsUShort()) Then
+                If (input.IsUint32()) Then
                     UInt32.TryParse(input, num)
                     CounterSetVal = num : CounterSetAddr = &H2016
                     RequestType = 13
@@ -627,7 +627,7 @@ Partial Public Class MainFrm_D300
             Dim num As UInt32 = 0
             input = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
             If (IsNumeric(input)) Then
-                If (input.IsUShort()) Then
+                If (input.IsUint32()) Then
                     UInt32.TryParse(input, num)
                     CounterSetVal = num : CounterSetAddr = &H2017
                     RequestType = 13
@@ -650,7 +650,7 @@ Partial Public Class MainFrm_D300
             Dim num As UInt32 = 0
             input = InputBox(languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus")
             If (IsNumeric(input)) Then
-                If (input.IsUShort()) Then
+                If (input.IsUint32()) Then
                     UInt32.TryParse(input, num)
                     CounterSetVal = num : CounterSetAddr = &H2019
                     RequestType = 13

@@ -68,8 +68,8 @@ Partial Public Class MainFrm_D300
                 ScadaInputControlState(CInt(InNo)) = cntrl
             End If
         Next
-        ' Only inputs 0 to 7 are named and coloured by this loop.
-        For Cnt As Integer = 0 To 7
+        ' Inputs 0 to 43 are named and coloured by this loop.
+        For Cnt As Integer = 0 To 43
             ScadaInputControlArry(Cnt + 1).Text = CheckDigitalInputScadaName(Cnt)
             ' On DeviceType 1, inputs below 12 use the DigINSts tables and later ones use the
             ' extension tables. Other devices switch tables at 8.

@@ -133,7 +133,7 @@ Partial Public Class MainFrm_D300MK2
 
             If IsNumeric(tempStr) Then '' enter only number
                 ' The limit is 16 bits even though the value is carried in a 32-bit field.
-                If IsUShort(tempStr) Then '' check if the number is 16 bit type
+                If IsUint32(tempStr) Then '' check if the number is 16 bit type
                     UInteger.TryParse(tempStr, ValReadFrmMdbs) '' convert it from string to UInteger
                     ' The value and address are set before RequestPending, so the request is
                     ' complete when it is seen as pending.
@@ -158,7 +158,7 @@ Partial Public Class MainFrm_D300MK2
             Dim tempStr As String = InputBox(languageDict("SetMainsTotalKVArh(Ind)") + " :", "Rainbow Plus")
 
             If IsNumeric(tempStr) Then '' enter only number
-                If IsUShort(tempStr) Then '' check if the number is 16 bit type
+                If IsUint32(tempStr) Then '' check if the number is 16 bit type
                     UInteger.TryParse(tempStr, ValReadFrmMdbs) '' convert it from string to UInteger
 
                     CounterSetVal = ValReadFrmMdbs
@@ -182,7 +182,7 @@ Partial Public Class MainFrm_D300MK2
             Dim tempStr As String = InputBox(languageDict("SetMainsTotalKVArh(Cap)") + " :", "Rainbow Plus")
 
             If IsNumeric(tempStr) Then '' enter only number
-                If IsUShort(tempStr) Then '' check if the number is 16 bit type
+                If IsUint32(tempStr) Then '' check if the number is 16 bit type
                     UInteger.TryParse(tempStr, ValReadFrmMdbs) '' convert it from string to UInteger
 
                     CounterSetVal = ValReadFrmMdbs
@@ -206,7 +206,7 @@ Partial Public Class MainFrm_D300MK2
             Dim tempStr As String = InputBox(languageDict("SetExportedKWh") + " :", "Rainbow Plus")
 
             If IsNumeric(tempStr) Then '' enter only number
-                If IsUShort(tempStr) Then '' check if the number is 16 bit type
+                If IsUint32(tempStr) Then '' check if the number is 16 bit type
                     UInteger.TryParse(tempStr, ValReadFrmMdbs) '' convert it from string to UInteger
 
                     CounterSetVal = ValReadFrmMdbs
@@ -230,7 +230,7 @@ Partial Public Class MainFrm_D300MK2
             Dim tempStr As String = InputBox(languageDict("SetFuelFillingCnt") + " :", "Rainbow Plus")
 
             If IsNumeric(tempStr) Then '' enter only number
-                If IsUShort(tempStr) Then '' check if the number is 16 bit type
+                If IsUint32(tempStr) Then '' check if the number is 16 bit type
                     UInteger.TryParse(tempStr, ValReadFrmMdbs) '' convert it from string to UInteger
 
                     CounterSetVal = ValReadFrmMdbs
@@ -254,7 +254,7 @@ Partial Public Class MainFrm_D300MK2
             Dim tempStr As String = InputBox(languageDict("SetFuelConsumptionCnt") + " :", "Rainbow Plus")
 
             If IsNumeric(tempStr) Then '' enter only number
-                If IsUShort(tempStr) Then '' check if the number is 16 bit type
+                If IsUint32(tempStr) Then '' check if the number is 16 bit type
                     UInteger.TryParse(tempStr, ValReadFrmMdbs) '' convert it from string to UInteger
 
                     CounterSetVal = ValReadFrmMdbs

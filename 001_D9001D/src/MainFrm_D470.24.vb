@@ -563,7 +563,7 @@ Partial Public Class MainFrm_D470
             If IsNumeric(s) Then
                 ' Only values up to 65535 pass, although the value is kept as UInt32 and later
                 ' written as two words.
-                If s.IsUShort Then
+                If s.IsUint32 Then
                     UInt32.TryParse(s, val)
                     ' This only records the value and address and raises request type 13. The
                     ' handler itself does no Modbus write.
@@ -594,7 +594,7 @@ Partial Public Class MainFrm_D470
 
             s = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
             If IsNumeric(s) Then
-                If s.IsUShort Then
+                If s.IsUint32 Then
                     UInt32.TryParse(s, val)
                     CounterSetVal = val
                     CounterSetAddr = 8215
@@ -622,7 +622,7 @@ Partial Public Class MainFrm_D470
 
             s = InputBox(languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus")
             If IsNumeric(s) Then
-                If s.IsUShort Then
+                If s.IsUint32 Then
                     UInt32.TryParse(s, val)
                     CounterSetVal = val
                     CounterSetAddr = 8217

@@ -217,9 +217,9 @@ Partial Public Class MainFrm_D500
             strValue = InputBox(languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus")
 
             If IsNumeric(strValue) = True Then
-                ' Only values that pass IsUShort reach the write, even though the value is held
-                ' and sent as 32 bits.
-                If strValue.IsUShort = True Then
+                ' Only values that pass IsUint32 reach the write; the value is held and sent as
+                ' 32 bits.
+                If strValue.IsUint32 = True Then
                     UInt32.TryParse(strValue, value)
                     ' CounterSetVal and CounterSetAddr hold a single pending request; a second
                     ' counter button pressed before it is serviced overwrites the first.
@@ -247,7 +247,7 @@ Partial Public Class MainFrm_D500
             strValue = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
 
             If IsNumeric(strValue) = True Then
-                If strValue.IsUShort = True Then
+                If strValue.IsUint32 = True Then
                     UInt32.TryParse(strValue, value)
                     CounterSetVal = value
                     CounterSetAddr = &H2014
@@ -271,7 +271,7 @@ Partial Public Class MainFrm_D500
             strValue = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
 
             If IsNumeric(strValue) = True Then
-                If strValue.IsUShort = True Then
+                If strValue.IsUint32 = True Then
                     UInt32.TryParse(strValue, value)
                     CounterSetVal = value
                     CounterSetAddr = &H2015
@@ -295,7 +295,7 @@ Partial Public Class MainFrm_D500
             strValue = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus")
 
             If IsNumeric(strValue) = True Then
-                If strValue.IsUShort = True Then
+                If strValue.IsUint32 = True Then
                     UInt32.TryParse(strValue, value)
                     CounterSetVal = value
                     CounterSetAddr = &H2016
@@ -319,7 +319,7 @@ Partial Public Class MainFrm_D500
             strValue = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
 
             If IsNumeric(strValue) = True Then
-                If strValue.IsUShort = True Then
+                If strValue.IsUint32 = True Then
                     UInt32.TryParse(strValue, value)
                     CounterSetVal = value
                     CounterSetAddr = &H2017
@@ -343,7 +343,7 @@ Partial Public Class MainFrm_D500
             strValue = InputBox(languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus")
 
             If IsNumeric(strValue) = True Then
-                If strValue.IsUShort = True Then
+                If strValue.IsUint32 = True Then
                     UInt32.TryParse(strValue, value)
                     CounterSetVal = value
                     CounterSetAddr = &H2019

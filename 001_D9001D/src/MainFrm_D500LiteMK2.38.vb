@@ -110,7 +110,7 @@ Partial Public Class MainFrm_D500LiteMK2
             ' Message 4 is for non-numeric input and message 3 for numbers that fail the range
             ' check.
             If IsNumeric(_input) Then
-                If IsUShort(_input) Then
+                If IsUint32(_input) Then
                     UInt32.TryParse(_input, InpValue)
                     ' The value and address are only stored here, and RequestType 13 marks the
                     ' pending request. Another request set before this one is handled overwrites
@@ -138,7 +138,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
             _input = InputBox(languageDict("SetMainsTotalKVArh(Ind)") + " :", "Rainbow Plus")
             If IsNumeric(_input) Then
-                If IsUShort(_input) Then
+                If IsUint32(_input) Then
                     UInt32.TryParse(_input, InpValue)
                     CounterSetVal = InpValue
                     CounterSetAddr = &H2014 '8212
@@ -163,7 +163,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
             _input = InputBox(languageDict("SetMainsTotalKVArh(Cap)") + " :", "Rainbow Plus")
             If IsNumeric(_input) Then
-                If IsUShort(_input) Then
+                If IsUint32(_input) Then
                     UInt32.TryParse(_input, InpValue)
                     CounterSetVal = InpValue
                     CounterSetAddr = &H2015 '8213
@@ -189,7 +189,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
             _input = InputBox(languageDict("SetExportedKWh") + " :", "Rainbow Plus")
             If IsNumeric(_input) Then
-                If IsUShort(_input) Then
+                If IsUint32(_input) Then
                     UInt32.TryParse(_input, InpValue)
                     CounterSetVal = InpValue
                     CounterSetAddr = &H2016 '8214
@@ -214,7 +214,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
             _input = InputBox(languageDict("SetFuelFillingCnt") + " :", "Rainbow Plus")
             If IsNumeric(_input) Then
-                If IsUShort(_input) Then
+                If IsUint32(_input) Then
                     UInt32.TryParse(_input, InpValue)
                     CounterSetVal = InpValue
                     CounterSetAddr = &H2017 '8215
@@ -239,7 +239,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
             _input = InputBox(languageDict("SetFuelConsumptionCnt") + " :", "Rainbow Plus")
             If IsNumeric(_input) Then
-                If IsUShort(_input) Then
+                If IsUint32(_input) Then
                     UInt32.TryParse(_input, InpValue)
                     CounterSetVal = InpValue
                     ' This button uses &H2019. The message boxes below show an error icon, unlike

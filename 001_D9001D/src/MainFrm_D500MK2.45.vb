@@ -652,8 +652,8 @@ Partial Public Class MainFrm_D500MK2
             CounterSetVal = 0
             InBoxTxtStr = InputBox(languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus")
             If IsNumeric(InBoxTxtStr) = True Then
-                ' The input must pass IsUShort, even though it is parsed into a UInt32.
-                If IsUShort(InBoxTxtStr) = True Then
+                ' The input must pass IsUint32, as it is parsed into a UInt32.
+                If IsUint32(InBoxTxtStr) = True Then
                     UInt32.TryParse(InBoxTxtStr, CounterSetVal)
                     ' The local CounterSetVal shadows this field, so Me. is needed for the value
                     ' to reach the pending request.
@@ -682,7 +682,7 @@ Partial Public Class MainFrm_D500MK2
             CounterSetVal = 0
             InBoxTxtStr = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
             If IsNumeric(InBoxTxtStr) = True Then
-                If IsUShort(InBoxTxtStr) = True Then
+                If IsUint32(InBoxTxtStr) = True Then
                     UInt32.TryParse(InBoxTxtStr, CounterSetVal)
                     Me.CounterSetVal = CounterSetVal
                     CounterSetAddr = 8212
@@ -709,7 +709,7 @@ Partial Public Class MainFrm_D500MK2
             CounterSetVal = 0
             InBoxTxtStr = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
             If IsNumeric(InBoxTxtStr) = True Then
-                If IsUShort(InBoxTxtStr) = True Then
+                If IsUint32(InBoxTxtStr) = True Then
                     UInt32.TryParse(InBoxTxtStr, CounterSetVal)
                     Me.CounterSetVal = CounterSetVal
                     CounterSetAddr = 8213
@@ -736,7 +736,7 @@ Partial Public Class MainFrm_D500MK2
             CounterSetVal = 0
             InBoxTxtStr = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus")
             If IsNumeric(InBoxTxtStr) = True Then
-                If IsUShort(InBoxTxtStr) = True Then
+                If IsUint32(InBoxTxtStr) = True Then
                     UInt32.TryParse(InBoxTxtStr, CounterSetVal)
                     Me.CounterSetVal = CounterSetVal
                     CounterSetAddr = 8214
@@ -767,7 +767,7 @@ Partial Public Class MainFrm_D500MK2
             CounterSetVal = 0
             InBoxTxtStr = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
             If IsNumeric(InBoxTxtStr) = True Then
-                If IsUShort(InBoxTxtStr) = True Then
+                If IsUint32(InBoxTxtStr) = True Then
                     UInt32.TryParse(InBoxTxtStr, CounterSetVal)
                     Me.CounterSetVal = CounterSetVal
                     CounterSetAddr = 8215
@@ -794,7 +794,7 @@ Partial Public Class MainFrm_D500MK2
             CounterSetVal = 0
             InBoxTxtStr = InputBox(languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus")
             If IsNumeric(InBoxTxtStr) = True Then
-                If IsUShort(InBoxTxtStr) = True Then
+                If IsUint32(InBoxTxtStr) = True Then
                     UInt32.TryParse(InBoxTxtStr, CounterSetVal)
                     Me.CounterSetVal = CounterSetVal
                     CounterSetAddr = 8217

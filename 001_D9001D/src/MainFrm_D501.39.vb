@@ -182,7 +182,7 @@ UploadLogoToolStripMenuItem.Click
             If IsNumeric(InputStr) Then
                 ' Only 0 to 65535 passes here, although the value is held as UInt32. Engine run
                 ' hours uses the full 32-bit check instead.
-                If InputStr.IsUShort Then
+                If InputStr.IsUint32 Then
                     UInt32.TryParse(InputStr, tempInt32)
                     CounterSetVal = tempInt32
                     ' This only stages the address and value and raises request 13. Nothing is
@@ -210,7 +210,7 @@ UploadLogoToolStripMenuItem.Click
 
             InputStr = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
             If IsNumeric(InputStr) Then
-                If InputStr.IsUShort Then
+                If InputStr.IsUint32 Then
                     UInt32.TryParse(InputStr, tempInt32)
                     CounterSetVal = tempInt32
                     CounterSetAddr = 8212
@@ -236,7 +236,7 @@ UploadLogoToolStripMenuItem.Click
 
             InputStr = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
             If IsNumeric(InputStr) Then
-                If InputStr.IsUShort Then
+                If InputStr.IsUint32 Then
                     UInt32.TryParse(InputStr, tempInt32)
                     CounterSetVal = tempInt32
                     CounterSetAddr = 8213
@@ -262,7 +262,7 @@ UploadLogoToolStripMenuItem.Click
 
             InputStr = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus")
             If IsNumeric(InputStr) Then
-                If InputStr.IsUShort Then
+                If InputStr.IsUint32 Then
                     UInt32.TryParse(InputStr, tempInt32)
                     CounterSetVal = tempInt32
                     CounterSetAddr = 8214
@@ -290,7 +290,7 @@ UploadLogoToolStripMenuItem.Click
 
             InputStr = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
             If IsNumeric(InputStr) Then
-                If InputStr.IsUShort Then
+                If InputStr.IsUint32 Then
                     UInt32.TryParse(InputStr, tempInt32)
                     CounterSetVal = tempInt32
                     CounterSetAddr = 8215
@@ -316,7 +316,7 @@ UploadLogoToolStripMenuItem.Click
 
             InputStr = InputBox(languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus")
             If IsNumeric(InputStr) Then
-                If InputStr.IsUShort Then
+                If InputStr.IsUint32 Then
                     UInt32.TryParse(InputStr, tempInt32)
                     CounterSetVal = tempInt32
                     ' Address 8216 is the engine run hours register written by

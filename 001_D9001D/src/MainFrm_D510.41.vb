@@ -540,7 +540,7 @@ Partial Public Class MainFrm_D510
 
     ''' <summary>
     ''' Queues the write as request type &amp;HD with the address and value held in CounterSetAddr
-    ''' and CounterSetVal. The input must pass IsUShort, yet it is kept as UInt32.
+    ''' and CounterSetVal. The input must pass IsUint32, as it is kept as UInt32.
     ''' </summary>
     Private Sub Btn_SetMainsTotalKWh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_SetMainsTotalKWh.Click
         Try
@@ -549,7 +549,7 @@ Partial Public Class MainFrm_D510
             DevCntr = InputBox(MainControlModule.languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus")
 
             If IsNumeric(DevCntr) Then
-                If IsUShort(DevCntr) Then
+                If IsUint32(DevCntr) Then
                     UInt32.TryParse(DevCntr, Hours)
                     Me.CounterSetVal = Hours
                     ' The counter registers are &H2013 to &H2019, with &H2018 used for engine run
@@ -577,7 +577,7 @@ Partial Public Class MainFrm_D510
             DevCntr = InputBox(MainControlModule.languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
 
             If IsNumeric(DevCntr) Then
-                If IsUShort(DevCntr) Then
+                If IsUint32(DevCntr) Then
                     UInt32.TryParse(DevCntr, Hours)
                     Me.CounterSetVal = Hours
                     Me.CounterSetAddr = &H2014
@@ -603,7 +603,7 @@ Partial Public Class MainFrm_D510
             DevCntr = InputBox(MainControlModule.languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
 
             If IsNumeric(DevCntr) Then
-                If IsUShort(DevCntr) Then
+                If IsUint32(DevCntr) Then
                     UInt32.TryParse(DevCntr, Hours)
                     Me.CounterSetVal = Hours
                     Me.CounterSetAddr = &H2015
@@ -629,7 +629,7 @@ Partial Public Class MainFrm_D510
             DevCntr = InputBox(MainControlModule.languageDict("SetExportedKWh") & " :", "Rainbow Plus")
 
             If IsNumeric(DevCntr) Then
-                If IsUShort(DevCntr) Then
+                If IsUint32(DevCntr) Then
                     UInt32.TryParse(DevCntr, Hours)
                     Me.CounterSetVal = Hours
                     Me.CounterSetAddr = &H2016
@@ -656,7 +656,7 @@ Partial Public Class MainFrm_D510
             DevCntr = InputBox(MainControlModule.languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
 
             If IsNumeric(DevCntr) Then
-                If IsUShort(DevCntr) Then
+                If IsUint32(DevCntr) Then
                     UInt32.TryParse(DevCntr, Hours)
                     Me.CounterSetVal = Hours
                     Me.CounterSetAddr = &H2017
@@ -683,7 +683,7 @@ Partial Public Class MainFrm_D510
             DevCntr = InputBox(MainControlModule.languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus")
 
             If IsNumeric(DevCntr) Then
-                If IsUShort(DevCntr) Then
+                If IsUint32(DevCntr) Then
                     UInt32.TryParse(DevCntr, Hours)
                     Me.CounterSetVal = Hours
                     Me.CounterSetAddr = &H2019

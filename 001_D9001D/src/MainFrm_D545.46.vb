@@ -631,11 +631,11 @@ Partial Public Class MainFrm_D545
             '"Get Current Active Language Description From resource file in variable languageDict_KeyValue "
             Txt_RegisterValue = InputBox(languageDict.Item("SetMainsTotalKWh") _
                                                          + " :", "Rainbow Plus")
-            ' The value must pass IsUShort even though CounterSetVal is 32-bit. The write is
+            ' The value must pass IsUint32, as CounterSetVal is 32-bit. The write is
             ' queued as request 13 using CounterSetAddr and CounterSetVal. A second click before
             ' the request is serviced replaces both values.
             If IsNumeric(Txt_RegisterValue) = True Then
-                If IsUShort(Txt_RegisterValue) = True Then
+                If IsUint32(Txt_RegisterValue) = True Then
                     UInteger.TryParse(Txt_RegisterValue, registersToSet)
                     CounterSetVal = registersToSet
 
@@ -674,9 +674,9 @@ Partial Public Class MainFrm_D545
             Txt_RegisterValue = InputBox(languageDict.Item("SetMainsTotalKVArh(Ind)") _
                                                         + " :", "Rainbow Plus")
             If IsNumeric(Txt_RegisterValue) = True Then
-                ' Same IsUShort limit and request 13 queue as the kWh counter. Only the address
+                ' Same IsUint32 limit and request 13 queue as the kWh counter. Only the address
                 ' differs.
-                If IsUShort(Txt_RegisterValue) = True Then
+                If IsUint32(Txt_RegisterValue) = True Then
                     UInteger.TryParse(Txt_RegisterValue, registersToSet)
                     CounterSetVal = registersToSet
 
@@ -713,7 +713,7 @@ Partial Public Class MainFrm_D545
             Txt_RegisterValue = InputBox(languageDict.Item("SetMainsTotalKVArh(Cap)") _
                                                         + " :", "Rainbow Plus")
             If IsNumeric(Txt_RegisterValue) = True Then
-                If IsUShort(Txt_RegisterValue) = True Then
+                If IsUint32(Txt_RegisterValue) = True Then
                     UInteger.TryParse(Txt_RegisterValue, registersToSet)
                     CounterSetVal = registersToSet
 
@@ -749,7 +749,7 @@ Partial Public Class MainFrm_D545
             Txt_RegisterValue = InputBox(languageDict.Item("SetExportedKWh") _
                                                         + " :", "Rainbow Plus")
             If IsNumeric(Txt_RegisterValue) = True Then
-                If IsUShort(Txt_RegisterValue) = True Then
+                If IsUint32(Txt_RegisterValue) = True Then
                     UInteger.TryParse(Txt_RegisterValue, registersToSet)
                     CounterSetVal = registersToSet
 
@@ -785,8 +785,8 @@ Partial Public Class MainFrm_D545
             Txt_RegisterValue = InputBox(languageDict.Item("SetFuelFillingCnt") _
                                                        + " :", "Rainbow Plus")
             If IsNumeric(Txt_RegisterValue) = True Then
-                ' Same IsUShort limit and request 13 queue. Only the address differs.
-                If IsUShort(Txt_RegisterValue) = True Then
+                ' Same IsUint32 limit and request 13 queue. Only the address differs.
+                If IsUint32(Txt_RegisterValue) = True Then
                     UInteger.TryParse(Txt_RegisterValue, registersToSet)
                     CounterSetVal = registersToSet
 
@@ -821,9 +821,9 @@ Partial Public Class MainFrm_D545
             Txt_RegisterValue = InputBox(languageDict.Item("SetFuelConsumptionCnt") _
                                                          + " :", "Rainbow Plus")
             If IsNumeric(Txt_RegisterValue) = True Then
-                ' Same IsUShort limit and request 13 queue. This handler shows its errors with an
+                ' Same IsUint32 limit and request 13 queue. This handler shows its errors with an
                 ' error icon instead of MsgBox.
-                If IsUShort(Txt_RegisterValue) = True Then
+                If IsUint32(Txt_RegisterValue) = True Then
                     UInteger.TryParse(Txt_RegisterValue, registersToSet)
                     CounterSetVal = registersToSet
 

@@ -21,8 +21,8 @@ Partial Public Class MainFrm_D700MK2
             ' A cancelled InputBox returns an empty string, which fails IsNumeric and shows
             ' message 4.
             If IsNumeric(InputBoxVal) Then
-                ' Numeric text rejected by IsUShort shows message 3, and nothing is queued.
-                If (InputBoxVal.IsUShort) Then
+                ' Numeric text rejected by IsUint32 shows message 3, and nothing is queued.
+                If (InputBoxVal.IsUint32) Then
                     UInt32.TryParse(InputBoxVal, IntVal)
                     ' RequestPending is set only after the value, address and type are all in
                     ' place.

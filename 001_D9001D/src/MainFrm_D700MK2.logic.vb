@@ -587,7 +587,7 @@ Partial Public Class MainFrm_D700MK2
 
             inpstr = InputBox(languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus")
             If (IsNumeric(inpstr)) Then
-                If (IsUShort(inpstr)) Then
+                If (IsUint32(inpstr)) Then
                     UInt32.TryParse(inpstr, tempEngineRunHoursCnt)
                     CounterSetVal = tempEngineRunHoursCnt
                     ' All counter buttons share request 13, so CounterSetAddr (8211 to 8215) is
@@ -614,7 +614,7 @@ Partial Public Class MainFrm_D700MK2
 
             inpstr = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
             If (IsNumeric(inpstr)) Then
-                If (IsUShort(inpstr)) Then
+                If (IsUint32(inpstr)) Then
                     UInt32.TryParse(inpstr, tempEngineRunHoursCnt)
                     CounterSetVal = tempEngineRunHoursCnt
                     CounterSetAddr = 8212
@@ -639,7 +639,7 @@ Partial Public Class MainFrm_D700MK2
 
             inpstr = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
             If (IsNumeric(inpstr)) Then
-                If (IsUShort(inpstr)) Then
+                If (IsUint32(inpstr)) Then
                     UInt32.TryParse(inpstr, tempEngineRunHoursCnt)
                     CounterSetVal = tempEngineRunHoursCnt
                     CounterSetAddr = 8213
@@ -664,7 +664,7 @@ Partial Public Class MainFrm_D700MK2
 
             inpstr = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus")
             If (IsNumeric(inpstr)) Then
-                If (IsUShort(inpstr)) Then
+                If (IsUint32(inpstr)) Then
                     UInt32.TryParse(inpstr, tempEngineRunHoursCnt)
                     CounterSetVal = tempEngineRunHoursCnt
                     CounterSetAddr = 8214
@@ -689,7 +689,7 @@ Partial Public Class MainFrm_D700MK2
 
             inpstr = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
             If (IsNumeric(inpstr)) Then
-                If (IsUShort(inpstr)) Then
+                If (IsUint32(inpstr)) Then
                     UInt32.TryParse(inpstr, tempEngineRunHoursCnt)
                     CounterSetVal = tempEngineRunHoursCnt
                     CounterSetAddr = 8215

@@ -598,7 +598,7 @@ Partial Public Class MainFrm_D710
             If IsNumeric(strVal) Then
 
                 ' The range check is UShort even though the value travels in a UInt32.
-                If IsUShort(strVal) Then
+                If IsUint32(strVal) Then
 
                     UInt32.TryParse(strVal, intVal)
                     'Writing Counter Value
@@ -634,7 +634,7 @@ Partial Public Class MainFrm_D710
 
             If IsNumeric(strVal) Then
 
-                If IsUShort(strVal) Then
+                If IsUint32(strVal) Then
 
                     UInt32.TryParse(strVal, intVal)
 
@@ -667,7 +667,7 @@ Partial Public Class MainFrm_D710
             strVal = InputBox(languageDict("SetMainsTotalKVArh(Cap)") + " :", "Rainbow Plus")
 
             If IsNumeric(strVal) Then
-                If IsUShort(strVal) Then
+                If IsUint32(strVal) Then
 
                     UInt32.TryParse(strVal, intVal)
 
@@ -698,7 +698,7 @@ Partial Public Class MainFrm_D710
             strVal = InputBox(languageDict("SetExportedKWh") + " :", "Rainbow Plus")
 
             If IsNumeric(strVal) Then
-                If IsUShort(strVal) Then
+                If IsUint32(strVal) Then
 
                     UInt32.TryParse(strVal, intVal)
 
@@ -728,7 +728,7 @@ Partial Public Class MainFrm_D710
             strVal = InputBox(languageDict("SetFuelFillingCnt") + " :", "Rainbow Plus")
 
             If IsNumeric(strVal) Then
-                If IsUShort(strVal) Then
+                If IsUint32(strVal) Then
 
                     UInt32.TryParse(strVal, intVal)
 
@@ -758,7 +758,7 @@ Partial Public Class MainFrm_D710
             strVal = InputBox(languageDict("SetFuelConsumptionCnt") + " :", "Rainbow Plus")
 
             If IsNumeric(strVal) Then
-                If IsUShort(strVal) Then
+                If IsUint32(strVal) Then
 
                     UInt32.TryParse(strVal, intVal)
 

@@ -119,9 +119,9 @@ Partial Public Class MainFrm_GB500
             Dim txtVal As UInt32 = 0
             Dim txtValStr As String = InputBox(languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus", "")
             If IsNumeric(txtValStr) = True Then
-                ' Every counter except run hours must pass IsUShort, even though CounterSetVal is
-                ' a UInt32. Failing values show the out-of-range message, and nothing is sent.
-                If IsUShort(txtValStr) = True Then
+                ' Every counter must pass IsUint32, as CounterSetVal is a UInt32. Failing values
+                ' show the out-of-range message, and nothing is sent.
+                If IsUint32(txtValStr) = True Then
                     UInt32.TryParse(txtValStr, txtVal)
                     ' Value and address are stored before RequestPending is raised so both are
                     ' valid once the request is seen.
@@ -150,7 +150,7 @@ Partial Public Class MainFrm_GB500
             Dim txtVal As UInt32 = 0
             Dim txtValStr As String = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus", "")
             If IsNumeric(txtValStr) = True Then
-                If IsUShort(txtValStr) = True Then
+                If IsUint32(txtValStr) = True Then
                     UInt32.TryParse(txtValStr, txtVal)
                     CounterSetVal = txtVal
                     CounterSetAddr = CountersRegsAddr.MAINSKVARHIND
@@ -177,7 +177,7 @@ Partial Public Class MainFrm_GB500
             Dim txtVal As UInt32 = 0
             Dim txtValStr As String = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus", "")
             If IsNumeric(txtValStr) = True Then
-                If IsUShort(txtValStr) = True Then
+                If IsUint32(txtValStr) = True Then
                     UInt32.TryParse(txtValStr, txtVal)
                     CounterSetVal = txtVal
                     CounterSetAddr = CountersRegsAddr.MAINSKVARHCAP
@@ -204,7 +204,7 @@ Partial Public Class MainFrm_GB500
             Dim txtVal As UInt32 = 0
             Dim txtValStr As String = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus", "")
             If IsNumeric(txtValStr) = True Then
-                If IsUShort(txtValStr) = True Then
+                If IsUint32(txtValStr) = True Then
                     UInt32.TryParse(txtValStr, txtVal)
                     CounterSetVal = txtVal
                     CounterSetAddr = CountersRegsAddr.EXPORTEDKWH
@@ -231,7 +231,7 @@ Partial Public Class MainFrm_GB500
             Dim txtVal As UInt32 = 0
             Dim txtValStr As String = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus", "")
             If IsNumeric(txtValStr) = True Then
-                If IsUShort(txtValStr) = True Then
+                If IsUint32(txtValStr) = True Then
                     UInt32.TryParse(txtValStr, txtVal)
                     CounterSetVal = txtVal
                     CounterSetAddr = CountersRegsAddr.FUELFILLINGCOUNTER
@@ -258,7 +258,7 @@ Partial Public Class MainFrm_GB500
             Dim txtVal As UInt32 = 0
             Dim txtValStr As String = InputBox(languageDict("SetFuelConsumptionCnt") & " :", "Rainbow Plus", "")
             If IsNumeric(txtValStr) = True Then
-                If IsUShort(txtValStr) = True Then
+                If IsUint32(txtValStr) = True Then
                     UInt32.TryParse(txtValStr, txtVal)
                     CounterSetVal = txtVal
                     CounterSetAddr = CountersRegsAddr.FUELCONSUMPTION_L

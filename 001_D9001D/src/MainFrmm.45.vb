@@ -518,7 +518,7 @@ Partial Public Class MainFrmm
             inputStr = InputBox(languageDict("SetMainsTotalKWh") & " :", "Rainbow Plus")
 
             If IsNumeric(inputStr) Then
-                If inputStr.IsUShort Then
+                If inputStr.IsUint32 Then
                     UInt32.TryParse(inputStr, cntrsSetValue)
                     CounterSetVal = cntrsSetValue
                     ' Address 8211 selects this counter for request 13. The other counters use
@@ -542,7 +542,7 @@ Partial Public Class MainFrmm
             inputStr = InputBox(languageDict("SetMainsTotalKVArh(Ind)") & " :", "Rainbow Plus")
 
             If IsNumeric(inputStr) Then
-                If inputStr.IsUShort Then
+                If inputStr.IsUint32 Then
                     UInt32.TryParse(inputStr, cntrsSetValue)
                     CounterSetVal = cntrsSetValue
                     CounterSetAddr = 8212
@@ -565,7 +565,7 @@ Partial Public Class MainFrmm
             inputStr = InputBox(languageDict("SetMainsTotalKVArh(Cap)") & " :", "Rainbow Plus")
 
             If IsNumeric(inputStr) Then
-                If inputStr.IsUShort Then
+                If inputStr.IsUint32 Then
                     UInt32.TryParse(inputStr, cntrsSetValue)
                     CounterSetVal = cntrsSetValue
                     CounterSetAddr = 8213
@@ -588,7 +588,7 @@ Partial Public Class MainFrmm
             inputStr = InputBox(languageDict("SetExportedKWh") & " :", "Rainbow Plus")
 
             If IsNumeric(inputStr) Then
-                If inputStr.IsUShort Then
+                If inputStr.IsUint32 Then
                     UInt32.TryParse(inputStr, cntrsSetValue)
                     CounterSetVal = cntrsSetValue
                     CounterSetAddr = 8214
@@ -611,7 +611,7 @@ Partial Public Class MainFrmm
             inputStr = InputBox(languageDict("SetFuelFillingCnt") & " :", "Rainbow Plus")
 
             If IsNumeric(inputStr) Then
-                If inputStr.IsUShort Then
+                If inputStr.IsUint32 Then
                     UInt32.TryParse(inputStr, cntrsSetValue)
                     CounterSetVal = cntrsSetValue
                     CounterSetAddr = 8215

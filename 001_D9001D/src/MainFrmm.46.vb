@@ -71,7 +71,7 @@ Partial Public Class MainFrmm
 
             UserInput = InputBox(languageDict("SetFuelConsumptionCnt") + " :", "Rainbow Plus", "")
             If IsNumeric(UserInput) Then
-                If UserInput.IsUShort Then
+                If UserInput.IsUint32 Then
                     ' If TryParse fails, SetValue becomes 0 and that 0 is what gets queued.
                     UInteger.TryParse(UserInput, SetValue)
                     CounterSetVal = SetValue
