@@ -415,7 +415,7 @@ Partial Public Class MainFrm_D200
             DtGrdVw_Event.Columns(16).HeaderText = languageDict.Item("CanopyTemperature")
             DtGrdVw_Event.Columns(17).HeaderText = languageDict.Item("AmbientTemperature")
             DtGrdVw_Event.Columns(18).HeaderText = languageDict.Item("EngineSpeed")
-            DtGrdVw_Event.Columns(HarmChnIxMax).HeaderText = languageDict.Item("BatteryVoltage")
+            DtGrdVw_Event.Columns(19).HeaderText = languageDict.Item("BatteryVoltage")
             DtGrdVw_Event.Columns(20).HeaderText = languageDict.Item("ChargeVoltage")
             DtGrdVw_Event.Columns(21).HeaderText = languageDict.Item("EngineHours")
 
