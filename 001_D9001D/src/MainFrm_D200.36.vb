@@ -424,7 +424,13 @@ Partial Public Class MainFrm_D200
                                 MessageBox.Show(languageDict.Item("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
 
+                            Case Else : MessageBox.Show(languageDict.Item("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
+
                         End Select
+                    Else
+                        MessageBox.Show(languageDict.Item("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                        Exit While
                     End If
 
                 End While
@@ -519,8 +525,8 @@ Partial Public Class MainFrm_D200
     ''' only length LanguagesLoadToLang accepts.
     ''' </summary>
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
-        Dim LngFileStream As FileStream
-        Dim LngBW As BinaryWriter
+        Dim LngFileStream As FileStream = Nothing
+        Dim LngBW As BinaryWriter = Nothing
         Dim ByteSum As Integer 'unsigned int
         Dim i As Integer
         Try
@@ -552,6 +558,9 @@ Partial Public Class MainFrm_D200
         Catch ex As Exception
             MsgBox(ex.Message(), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
+        Finally
+            If LngBW IsNot Nothing Then LngBW.Close()
+            If LngFileStream IsNot Nothing Then LngFileStream.Close()
         End Try
 
         Return True
