@@ -449,14 +449,15 @@ Partial Public Class MainFrm_D101
             If RdBtn_Cnfg_MdPcTm.Checked Then
 
                 'Year minus 2000 (21st century)
-                IntArrTm(0) = Now.Year - 2000
-                IntArrTm(1) = Now.Month
-                IntArrTm(2) = Now.Day
+                Dim TmNow As DateTime = Now
+                IntArrTm(0) = TmNow.Year - 2000
+                IntArrTm(1) = TmNow.Month
+                IntArrTm(2) = TmNow.Day
                 ' DayOfWeek counts Sunday as 0 and Saturday as 6.
-                IntArrTm(3) = Now.DayOfWeek
-                IntArrTm(4) = Now.Hour
-                IntArrTm(5) = Now.Minute
-                IntArrTm(6) = Now.Second
+                IntArrTm(3) = TmNow.DayOfWeek
+                IntArrTm(4) = TmNow.Hour
+                IntArrTm(5) = TmNow.Minute
+                IntArrTm(6) = TmNow.Second
 
             Else
 

@@ -418,14 +418,15 @@ Partial Public Class MainFrm_D200
             If (RdBtn_Cnfg_MdPcTm.Checked) Then
                 ' The year is sent as an offset from 2000, so 2000 + n is sent as n. A picker year
                 ' before 2000 overflows the UInt16 and ends in the Catch, so nothing is written.
-                MBDateTime(0) = Now.Year - 2000
-                MBDateTime(1) = Now.Month
-                MBDateTime(2) = Now.Day
+                Dim TmNow As DateTime = Now
+                MBDateTime(0) = TmNow.Year - 2000
+                MBDateTime(1) = TmNow.Month
+                MBDateTime(2) = TmNow.Day
                 ' DayOfWeek counts Sunday as 0 through Saturday as 6.
-                MBDateTime(3) = Now.DayOfWeek
-                MBDateTime(4) = Now.Hour
-                MBDateTime(5) = Now.Minute
-                MBDateTime(6) = Now.Second
+                MBDateTime(3) = TmNow.DayOfWeek
+                MBDateTime(4) = TmNow.Hour
+                MBDateTime(5) = TmNow.Minute
+                MBDateTime(6) = TmNow.Second
             Else
                 ' Date fields come from the date picker and time fields from the time picker, so
                 ' the other half of each picker is ignored.
@@ -578,7 +579,7 @@ Partial Public Class MainFrm_D200
 
     ''' <summary>
     ''' val is the raw integer. The shown value is val divided by 10 for each decimal place, so 1234
-    ''' with DecimalPlaces 2 shows 12.34. The range check compares the raw val with Minimum and
+    ''' with DecimalPlaces 2 shows 12.34. The range check compares the scaled value with Minimum and
     ''' Maximum.
     ''' </summary>
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
@@ -586,10 +587,11 @@ Partial Public Class MainFrm_D200
         Dim OutVal As Double
         Try
 
-            If (val > numUpDown.Maximum) Then
-                OutVal = numUpDown.Maximum
-            ElseIf (val < numUpDown.Minimum) Then
-                OutVal = numUpDown.Minimum
+            OutVal = val / Math.Pow(10, numUpDown.DecimalPlaces)
+            If (OutVal > numUpDown.Maximum) Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf (OutVal < numUpDown.Minimum) Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 OutVal = val
 

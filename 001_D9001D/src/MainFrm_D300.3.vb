@@ -502,13 +502,14 @@ Partial Public Class MainFrm_D300
             '**** collect time into time cnt register set
 
             If RdBtn_Cnfg_MdPcTm.Checked = True Then
-                WrRegBuff(0) = CUShort(DateAndTime.Now.Year - 2000)
-                WrRegBuff(1) = CUShort(DateAndTime.Now.Month)
-                WrRegBuff(2) = CUShort(DateAndTime.Now.Day)
-                WrRegBuff(3) = CUShort(DateAndTime.Now.DayOfWeek)
-                WrRegBuff(4) = CUShort(DateAndTime.Now.Hour)
-                WrRegBuff(5) = CUShort(DateAndTime.Now.Minute)
-                WrRegBuff(6) = CUShort(DateAndTime.Now.Second)
+                Dim TmNow As DateTime = Now
+                WrRegBuff(0) = CUShort(TmNow.Year - 2000)
+                WrRegBuff(1) = CUShort(TmNow.Month)
+                WrRegBuff(2) = CUShort(TmNow.Day)
+                WrRegBuff(3) = CUShort(TmNow.DayOfWeek)
+                WrRegBuff(4) = CUShort(TmNow.Hour)
+                WrRegBuff(5) = CUShort(TmNow.Minute)
+                WrRegBuff(6) = CUShort(TmNow.Second)
             Else
                 ' In user mode the date comes from the date picker and the time from the separate
                 ' time picker. The date parts of the time picker are ignored.

@@ -570,13 +570,14 @@ Partial Public Class MainFrm_D300MK2
             If RdBtn_Cnfg_MdPcTm.Checked Then   ' Set Date/Time To System DateTime
                 ' A year before 2000 goes negative, and the conversion to UInt16 throws. The Catch
                 ' below ends the call without writing anything.
-                DtTmBuf(0) = Now.Year - 2000
-                DtTmBuf(1) = Now.Month
-                DtTmBuf(2) = Now.Day
-                DtTmBuf(3) = Now.DayOfWeek
-                DtTmBuf(4) = Now.Hour
-                DtTmBuf(5) = Now.Minute
-                DtTmBuf(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                DtTmBuf(0) = TmNow.Year - 2000
+                DtTmBuf(1) = TmNow.Month
+                DtTmBuf(2) = TmNow.Day
+                DtTmBuf(3) = TmNow.DayOfWeek
+                DtTmBuf(4) = TmNow.Hour
+                DtTmBuf(5) = TmNow.Minute
+                DtTmBuf(6) = TmNow.Second
             Else                                ' Set Date/Time to User Defined Date/Time Date/Time
                 ' The date comes from the date picker and the time from the separate time picker.
                 ' The two are combined only in this buffer.

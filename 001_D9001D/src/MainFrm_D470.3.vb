@@ -677,13 +677,14 @@ Partial Public Class MainFrm_D470
             If (RdBtn_Cnfg_MdPcTm.Checked = True) Then
                 ' A year before 2000 makes CUShort overflow, and the catch below ends the method
                 ' without writing.
-                WrDtVPADBuff(0) = CUShort(Now.Year - 2000)  '2007
-                WrDtVPADBuff(1) = CUShort(Now.Month)       '8
-                WrDtVPADBuff(2) = CUShort(Now.Day)         '14
-                WrDtVPADBuff(3) = CUShort(Now.DayOfWeek)   'Thu = 4
-                WrDtVPADBuff(4) = CUShort(Now.Hour)        '16
-                WrDtVPADBuff(5) = CUShort(Now.Minute)      ' 31
-                WrDtVPADBuff(6) = CUShort(Now.Second)      ' 40
+                Dim TmNow As DateTime = Now
+                WrDtVPADBuff(0) = CUShort(TmNow.Year - 2000)  '2007
+                WrDtVPADBuff(1) = CUShort(TmNow.Month)       '8
+                WrDtVPADBuff(2) = CUShort(TmNow.Day)         '14
+                WrDtVPADBuff(3) = CUShort(TmNow.DayOfWeek)   'Thu = 4
+                WrDtVPADBuff(4) = CUShort(TmNow.Hour)        '16
+                WrDtVPADBuff(5) = CUShort(TmNow.Minute)      ' 31
+                WrDtVPADBuff(6) = CUShort(TmNow.Second)      ' 40
             Else
                 ' In user mode the date comes from the date picker and the time from the separate
                 ' time picker.

@@ -434,14 +434,15 @@ Partial Public Class MainFrm_D500
 
                 ' A year before 2000 makes this negative, and the UShort assignment throws into
                 ' the Catch with nothing written.
-                WrtRegBuf(0) = [Date].Now.Year - 2000  ' Year
-                WrtRegBuf(1) = [Date].Now.Month         ' Month
-                WrtRegBuf(2) = [Date].Now.Day           ' Day
+                Dim TmNow As DateTime = Now
+                WrtRegBuf(0) = TmNow.Year - 2000  ' Year
+                WrtRegBuf(1) = TmNow.Month         ' Month
+                WrtRegBuf(2) = TmNow.Day           ' Day
                 ' DayOfWeek counts Sunday as 0 through Saturday as 6.
-                WrtRegBuf(3) = [Date].Now.DayOfWeek    ' Day of Week
-                WrtRegBuf(4) = [Date].Now.Hour          ' Hour
-                WrtRegBuf(5) = [Date].Now.Minute        ' Minute
-                WrtRegBuf(6) = [Date].Now.Second        ' Second
+                WrtRegBuf(3) = TmNow.DayOfWeek    ' Day of Week
+                WrtRegBuf(4) = TmNow.Hour          ' Hour
+                WrtRegBuf(5) = TmNow.Minute        ' Minute
+                WrtRegBuf(6) = TmNow.Second        ' Second
 
             Else
 

@@ -574,14 +574,15 @@ Partial Public Class MainFrm_D500LiteMK2
             If RdBtn_Cnfg_MdPcTm.Checked = True Then
                 ' A year before 2000 gives a negative value that cannot be stored in UInt16; the
                 ' conversion throws, and the catch reports it only when ShowErrors is set.
-                TimeBuf(0) = CInt(Now.Year - 2000)
-                TimeBuf(1) = CInt(Now.Month)
-                TimeBuf(2) = CInt(Now.Day)
-                TimeBuf(3) = CInt(Now.DayOfWeek)
+                Dim TmNow As DateTime = Now
+                TimeBuf(0) = CInt(TmNow.Year - 2000)
+                TimeBuf(1) = CInt(TmNow.Month)
+                TimeBuf(2) = CInt(TmNow.Day)
+                TimeBuf(3) = CInt(TmNow.DayOfWeek)
 
-                TimeBuf(4) = CInt(Now.Hour)
-                TimeBuf(5) = CInt(Now.Minute)
-                TimeBuf(6) = CInt(Now.Second)
+                TimeBuf(4) = CInt(TmNow.Hour)
+                TimeBuf(5) = CInt(TmNow.Minute)
+                TimeBuf(6) = CInt(TmNow.Second)
             Else
                 ' User mode takes the date from the date picker and the time from the separate
                 ' time picker; the same year limit applies.

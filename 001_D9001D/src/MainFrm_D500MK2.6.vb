@@ -398,13 +398,14 @@ Partial Public Class MainFrm_D500MK2
             If RdBtn_Cnfg_MdPcTm.Checked Then
                 ' A year before 2000 gives a negative number that cannot go into UShort. The
                 ' overflow is caught below, and no time is written.
-                SetDevTimeBuf(0) = Now.Year - 2000
-                SetDevTimeBuf(1) = Now.Month
-                SetDevTimeBuf(2) = Now.Day
-                SetDevTimeBuf(3) = Now.DayOfWeek
-                SetDevTimeBuf(4) = Now.Hour
-                SetDevTimeBuf(5) = Now.Minute
-                SetDevTimeBuf(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                SetDevTimeBuf(0) = TmNow.Year - 2000
+                SetDevTimeBuf(1) = TmNow.Month
+                SetDevTimeBuf(2) = TmNow.Day
+                SetDevTimeBuf(3) = TmNow.DayOfWeek
+                SetDevTimeBuf(4) = TmNow.Hour
+                SetDevTimeBuf(5) = TmNow.Minute
+                SetDevTimeBuf(6) = TmNow.Second
 
             Else
                 ' In user mode the date comes from the date picker and the time from the separate

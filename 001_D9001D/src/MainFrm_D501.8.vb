@@ -633,15 +633,16 @@ End Sub
         Try
 
             If RdBtn_Cnfg_MdPcTm.Checked Then     ' If PC Time has been selected
-                TmBufDt(0) = Now.Year - 2000
-                TmBufDt(1) = Now.Month
-                TmBufDt(2) = Now.Day
+                Dim TmNow As DateTime = Now
+                TmBufDt(0) = TmNow.Year - 2000
+                TmBufDt(1) = TmNow.Month
+                TmBufDt(2) = TmNow.Day
                 ' DayOfWeek counts Sunday as 0 and Saturday as 6.
-                TmBufDt(3) = Now.DayOfWeek         ' (DayOfWeek Enumeration) in this case 0 se first day of weke 
+                TmBufDt(3) = TmNow.DayOfWeek         ' (DayOfWeek Enumeration) in this case 0 se first day of weke 
 
-                TmBufDt(4) = Now.Hour()
-                TmBufDt(5) = Now.Minute()
-                TmBufDt(6) = Now.Second()
+                TmBufDt(4) = TmNow.Hour()
+                TmBufDt(5) = TmNow.Minute()
+                TmBufDt(6) = TmNow.Second()
 
 
             Else

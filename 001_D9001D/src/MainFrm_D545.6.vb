@@ -350,13 +350,14 @@ Partial Public Class MainFrm_D545
             ' 0), hour, minute, second.
             WrBuf = New UShort(6) {}
             If RdBtn_Cnfg_MdPcTm.Checked Then
-                WrBuf(0) = CType(Now.Year - 2000, UShort)
-                WrBuf(1) = CType(Now.Month, UShort)
-                WrBuf(2) = CType(Now.Day, UShort)
-                WrBuf(3) = CType(Now.DayOfWeek, UShort)
-                WrBuf(4) = CType(Now.Hour, UShort)
-                WrBuf(5) = CType(Now.Minute, UShort)
-                WrBuf(6) = CType(Now.Second, UShort)
+                Dim TmNow As DateTime = Now
+                WrBuf(0) = CType(TmNow.Year - 2000, UShort)
+                WrBuf(1) = CType(TmNow.Month, UShort)
+                WrBuf(2) = CType(TmNow.Day, UShort)
+                WrBuf(3) = CType(TmNow.DayOfWeek, UShort)
+                WrBuf(4) = CType(TmNow.Hour, UShort)
+                WrBuf(5) = CType(TmNow.Minute, UShort)
+                WrBuf(6) = CType(TmNow.Second, UShort)
             Else
                 ' In user mode the date comes only from the date picker and the time only from the
                 ' time picker. A year before 2000 gives a negative value, the UShort conversion

@@ -527,15 +527,16 @@ Partial Public Class MainFrm_D700MK2
 
                 ' Seven registers in this order: year minus 2000, month, day, day of week
                 ' (DayOfWeek gives 0 for Sunday), hour, minute, second.
-                AllTimeArray(0) = (Now.Year - 2000)
-                AllTimeArray(1) = (Now.Month)
-                AllTimeArray(2) = (Now.Day)
-                AllTimeArray(3) = (Now.DayOfWeek)
+                Dim TmNow As DateTime = Now
+                AllTimeArray(0) = (TmNow.Year - 2000)
+                AllTimeArray(1) = (TmNow.Month)
+                AllTimeArray(2) = (TmNow.Day)
+                AllTimeArray(3) = (TmNow.DayOfWeek)
 
 
-                AllTimeArray(4) = (Now.Hour)
-                AllTimeArray(5) = (Now.Minute)
-                AllTimeArray(6) = (Now.Second)
+                AllTimeArray(4) = (TmNow.Hour)
+                AllTimeArray(5) = (TmNow.Minute)
+                AllTimeArray(6) = (TmNow.Second)
 
             Else
                 AllTimeArray(0) = (DtTmPckr_Cnfg_MdDate.Value.Year - 2000)

@@ -767,13 +767,14 @@ Partial Public Class MainFrm_D710
                 ' The year is sent as an offset from 2000, so 2024 becomes 24. DayOfWeek counts
                 ' from Sunday 0 to Saturday 6. The word order is year, month, day, weekday, hour,
                 ' minute, second, matching the seven registers written at 0x1400.
-                DtBffVar(0) = Now.Year - 2000
-                DtBffVar(1) = Now.Month
-                DtBffVar(2) = Now.Day
-                DtBffVar(3) = Now.DayOfWeek
-                DtBffVar(4) = Now.Hour
-                DtBffVar(5) = Now.Minute
-                DtBffVar(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                DtBffVar(0) = TmNow.Year - 2000
+                DtBffVar(1) = TmNow.Month
+                DtBffVar(2) = TmNow.Day
+                DtBffVar(3) = TmNow.DayOfWeek
+                DtBffVar(4) = TmNow.Hour
+                DtBffVar(5) = TmNow.Minute
+                DtBffVar(6) = TmNow.Second
             Else
 
                 ' Date fields come only from the date picker and time fields only from the time

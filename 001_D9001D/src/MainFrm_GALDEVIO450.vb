@@ -489,13 +489,14 @@ Partial Public Class MainFrm_DKM450
             ReDim Bytes(6)
             'Read selection from rdbtns
             If RdBtn_Cnfg_MdPcTm.Checked Then
-                Bytes(0) = Now.Year
-                Bytes(1) = Now.Month
-                Bytes(2) = Now.Day
-                Bytes(3) = Now.DayOfWeek
-                Bytes(4) = Now.Hour
-                Bytes(5) = Now.Minute
-                Bytes(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                Bytes(0) = TmNow.Year
+                Bytes(1) = TmNow.Month
+                Bytes(2) = TmNow.Day
+                Bytes(3) = TmNow.DayOfWeek
+                Bytes(4) = TmNow.Hour
+                Bytes(5) = TmNow.Minute
+                Bytes(6) = TmNow.Second
             Else
                 Bytes(0) = DtTmPckr_Cnfg_MdDate.Value.Year
                 Bytes(1) = DtTmPckr_Cnfg_MdDate.Value.Month

@@ -493,13 +493,14 @@ Partial Public Class MainFrm_GB500
             If (RdBtn_Cnfg_MdPcTm.Checked = True) Then
                 ' A year before 2000 gives a negative value, and the UInt16 conversion then
                 ' throws. The catch ends the call with no message and nothing written.
-                WrRegBuf(0) = Now.Year - 2000
-                WrRegBuf(1) = Now.Month
-                WrRegBuf(2) = Now.Day
-                WrRegBuf(3) = Now.DayOfWeek
-                WrRegBuf(4) = Now.Hour
-                WrRegBuf(5) = Now.Minute
-                WrRegBuf(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                WrRegBuf(0) = TmNow.Year - 2000
+                WrRegBuf(1) = TmNow.Month
+                WrRegBuf(2) = TmNow.Day
+                WrRegBuf(3) = TmNow.DayOfWeek
+                WrRegBuf(4) = TmNow.Hour
+                WrRegBuf(5) = TmNow.Minute
+                WrRegBuf(6) = TmNow.Second
             Else
                 ' In user mode the date comes from the date picker and the time from the separate
                 ' time picker.

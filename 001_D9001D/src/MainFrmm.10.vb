@@ -679,13 +679,14 @@ Partial Public Class MainFrmm
                 ' Register layout: year minus 2000, month, day, day of week, hour, minute, second.
                 ' DayOfWeek converts as Sunday 0 through Saturday 6, matching the order noted
                 ' above.
-                TempReg(0) = Now.Year - 2000
-                TempReg(1) = Now.Month
-                TempReg(2) = Now.Day
-                TempReg(3) = Now.DayOfWeek
-                TempReg(4) = Now.Hour
-                TempReg(5) = Now.Minute
-                TempReg(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                TempReg(0) = TmNow.Year - 2000
+                TempReg(1) = TmNow.Month
+                TempReg(2) = TmNow.Day
+                TempReg(3) = TmNow.DayOfWeek
+                TempReg(4) = TmNow.Hour
+                TempReg(5) = TmNow.Minute
+                TempReg(6) = TmNow.Second
             Else
                 ' The date fields come from the date picker and the time fields from the separate
                 ' time picker. Only the matching part of each picker is used.

@@ -763,13 +763,14 @@ Partial Public Class frmGlobalMain_124
         Dim rtcData(6) As UInt16
         Dim lockPW As Byte = 0
         Try
-            rtcData(0) = Now.Year
-            rtcData(1) = Now.Month
-            rtcData(2) = Now.Day
-            rtcData(3) = Now.DayOfWeek
-            rtcData(4) = Now.Hour
-            rtcData(5) = Now.Minute
-            rtcData(6) = Now.Second
+            Dim TmNow As DateTime = Now
+            rtcData(0) = TmNow.Year
+            rtcData(1) = TmNow.Month
+            rtcData(2) = TmNow.Day
+            rtcData(3) = TmNow.DayOfWeek
+            rtcData(4) = TmNow.Hour
+            rtcData(5) = TmNow.Minute
+            rtcData(6) = TmNow.Second
 
             lockPW = UnLockDevCnfgRdPassWord()
             If (lockPW = 1) Then

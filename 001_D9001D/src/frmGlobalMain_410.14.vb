@@ -325,14 +325,15 @@ Partial Public Class frmGlobalMain_410
         Try
             Dim iDateTimeVal(6) As Integer
 
-            iDateTimeVal(0) = Date.Now.Year
-            iDateTimeVal(1) = Date.Now.Month
-            iDateTimeVal(2) = Date.Now.Day
+            Dim TmNow As DateTime = Now
+            iDateTimeVal(0) = TmNow.Year
+            iDateTimeVal(1) = TmNow.Month
+            iDateTimeVal(2) = TmNow.Day
             ' DayOfWeek converts to 0 for Sunday through 6 for Saturday.
-            iDateTimeVal(3) = Date.Now.DayOfWeek
-            iDateTimeVal(4) = Date.Now.Hour
-            iDateTimeVal(5) = Date.Now.Minute
-            iDateTimeVal(6) = Date.Now.Second
+            iDateTimeVal(3) = TmNow.DayOfWeek
+            iDateTimeVal(4) = TmNow.Hour
+            iDateTimeVal(5) = TmNow.Minute
+            iDateTimeVal(6) = TmNow.Second
 
             Dim bByte() As Byte
             ' Field i fills bytes 2i and 2i+1; for example Second, index 6, lands in bytes 12 and

@@ -239,13 +239,14 @@ Partial Public Class frmGlobalMain_411
 
         Try
             Dim RTCValue(6) As Integer
-            RTCValue(0) = DateTime.Now.Year ' 2017
-            RTCValue(1) = DateTime.Now.Month ' 01
-            RTCValue(2) = DateTime.Now.Day ' 1 - 31
-            RTCValue(3) = CInt(DateTime.Now.DayOfWeek) '0-6 Sunday 0
-            RTCValue(4) = DateTime.Now.Hour ' 0-23
-            RTCValue(5) = DateTime.Now.Minute ' 0-59
-            RTCValue(6) = DateTime.Now.Second ' 0-59
+            Dim TmNow As DateTime = Now
+            RTCValue(0) = TmNow.Year ' 2017
+            RTCValue(1) = TmNow.Month ' 01
+            RTCValue(2) = TmNow.Day ' 1 - 31
+            RTCValue(3) = CInt(TmNow.DayOfWeek) '0-6 Sunday 0
+            RTCValue(4) = TmNow.Hour ' 0-23
+            RTCValue(5) = TmNow.Minute ' 0-59
+            RTCValue(6) = TmNow.Second ' 0-59
 
             For i As Integer = 0 To RTCValue.Length - 1
                 ' Only the first two bytes of each converted value are kept.

@@ -18,14 +18,15 @@ Partial Public Class frmGlobalMain_440
         Dim refcurtime(13) As Byte
         Try
             Dim t1(6) As Integer                    't1 is Base Bytes Array Variable (yr,mo,date,day,hr,min,sc)
-            t1(0) = Date.Now.Year                   ' Get current System Time
-            t1(1) = Date.Now.Month
-            t1(2) = Date.Now.Day
+            Dim TmNow As DateTime = Now
+            t1(0) = TmNow.Year                   ' Get current System Time
+            t1(1) = TmNow.Month
+            t1(2) = TmNow.Day
             ' DayOfWeek is the .NET enum, so Sunday is 0 and Saturday is 6.
-            t1(3) = Date.Now.DayOfWeek
-            t1(4) = Date.Now.Hour
-            t1(5) = Date.Now.Minute
-            t1(6) = Date.Now.Second
+            t1(3) = TmNow.DayOfWeek
+            t1(4) = TmNow.Hour
+            t1(5) = TmNow.Minute
+            t1(6) = TmNow.Second
 
             ' The byte order inside each pair is whatever IntToByte returns; element 0 goes first,
             ' element 1 second.

@@ -876,13 +876,14 @@ Partial Public Class frmGlobalMain_D620
         Try
             tmpInt = New Integer(6) {}
 
-            tmpInt(0) = DateTime.Now.Year
-            tmpInt(1) = DateTime.Now.Month
-            tmpInt(2) = DateTime.Now.Day
-            tmpInt(3) = DateTime.Now.DayOfWeek
-            tmpInt(4) = DateTime.Now.Hour
-            tmpInt(5) = DateTime.Now.Minute
-            tmpInt(6) = DateTime.Now.Second
+            Dim TmNow As DateTime = Now
+            tmpInt(0) = TmNow.Year
+            tmpInt(1) = TmNow.Month
+            tmpInt(2) = TmNow.Day
+            tmpInt(3) = TmNow.DayOfWeek
+            tmpInt(4) = TmNow.Hour
+            tmpInt(5) = TmNow.Minute
+            tmpInt(6) = TmNow.Second
 
             For i As Integer = 0 To tmpInt.Length - 1
 

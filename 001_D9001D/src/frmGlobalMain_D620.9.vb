@@ -423,14 +423,15 @@ Partial Public Class frmGlobalMain_D620
                 ' The controller year is stored as an offset from 2000, so 2024 becomes 24. A year
                 ' before 2000 gives a negative value that cannot go into UInt16 and throws. The
                 ' catch below swallows it, so no time is written.
-                CfgMdlTmBuf(0) = Now.Year - 2000
-                CfgMdlTmBuf(1) = Now.Month
-                CfgMdlTmBuf(2) = Now.Day
+                Dim TmNow As DateTime = Now
+                CfgMdlTmBuf(0) = TmNow.Year - 2000
+                CfgMdlTmBuf(1) = TmNow.Month
+                CfgMdlTmBuf(2) = TmNow.Day
                 ' DayOfWeek converts as Sunday = 0 through Saturday = 6.
-                CfgMdlTmBuf(3) = Now.DayOfWeek
-                CfgMdlTmBuf(4) = Now.Hour
-                CfgMdlTmBuf(5) = Now.Minute
-                CfgMdlTmBuf(6) = Now.Second
+                CfgMdlTmBuf(3) = TmNow.DayOfWeek
+                CfgMdlTmBuf(4) = TmNow.Hour
+                CfgMdlTmBuf(5) = TmNow.Minute
+                CfgMdlTmBuf(6) = TmNow.Second
             Else
                 ' In picker mode the date parts come from the date picker and the time parts from
                 ' the separate time picker.

@@ -808,13 +808,14 @@ Partial Public Class frmGlobalMain_D650
         Dim tmpTime(6) As Int32
         Try
 
-            tmpTime(0) = DateTime.Now.Year
-            tmpTime(1) = DateTime.Now.Month
-            tmpTime(2) = DateTime.Now.Day
-            tmpTime(3) = CType(DateTime.Now.DayOfWeek, Int32)
-            tmpTime(4) = DateTime.Now.Hour
-            tmpTime(5) = DateTime.Now.Minute
-            tmpTime(6) = DateTime.Now.Second
+            Dim TmNow As DateTime = Now
+            tmpTime(0) = TmNow.Year
+            tmpTime(1) = TmNow.Month
+            tmpTime(2) = TmNow.Day
+            tmpTime(3) = CType(TmNow.DayOfWeek, Int32)
+            tmpTime(4) = TmNow.Hour
+            tmpTime(5) = TmNow.Minute
+            tmpTime(6) = TmNow.Second
 
             Dim i As Integer
             Dim tmpByte() As Byte

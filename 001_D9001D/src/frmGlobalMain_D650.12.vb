@@ -430,14 +430,15 @@ Partial Public Class frmGlobalMain_D650
                 ' A year before 2000 gives a negative value, and CType to UShort then throws an
                 ' OverflowException. The error is shown only when EXCEPTION_MSG_PERMISSION is set, and
                 ' nothing is written.
-                UShrtDtTmBuf(0) = CType(Now.Year - 2000, UShort)
-                UShrtDtTmBuf(1) = CType(Now.Month, UShort)
-                UShrtDtTmBuf(2) = CType(Now.Day, UShort)
+                Dim TmNow As DateTime = Now
+                UShrtDtTmBuf(0) = CType(TmNow.Year - 2000, UShort)
+                UShrtDtTmBuf(1) = CType(TmNow.Month, UShort)
+                UShrtDtTmBuf(2) = CType(TmNow.Day, UShort)
                 ' DayOfWeek counts from Sunday = 0 to Saturday = 6.
-                UShrtDtTmBuf(3) = CType(Now.DayOfWeek, UShort)
-                UShrtDtTmBuf(4) = CType(Now.Hour, UShort)
-                UShrtDtTmBuf(5) = CType(Now.Minute, UShort)
-                UShrtDtTmBuf(6) = CType(Now.Second, UShort)
+                UShrtDtTmBuf(3) = CType(TmNow.DayOfWeek, UShort)
+                UShrtDtTmBuf(4) = CType(TmNow.Hour, UShort)
+                UShrtDtTmBuf(5) = CType(TmNow.Minute, UShort)
+                UShrtDtTmBuf(6) = CType(TmNow.Second, UShort)
             Else
                 ' In manual mode, the date fields come from the date picker and the time fields
                 ' come from the separate time picker.

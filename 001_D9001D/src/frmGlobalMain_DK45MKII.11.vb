@@ -193,13 +193,14 @@ Partial Public Class frmGlobalMain_DK45MKII
             Dim RTC_Buffer(6) As Integer
 
             'Fill RTC buffer with values
-            RTC_Buffer(0) = DateTime.Now.Year
-            RTC_Buffer(1) = DateTime.Now.Month
-            RTC_Buffer(2) = DateTime.Now.Day
-            RTC_Buffer(3) = DateTime.Now.DayOfWeek
-            RTC_Buffer(4) = DateTime.Now.Hour
-            RTC_Buffer(5) = DateTime.Now.Minute
-            RTC_Buffer(6) = DateTime.Now.Second
+            Dim TmNow As DateTime = Now
+            RTC_Buffer(0) = TmNow.Year
+            RTC_Buffer(1) = TmNow.Month
+            RTC_Buffer(2) = TmNow.Day
+            RTC_Buffer(3) = TmNow.DayOfWeek
+            RTC_Buffer(4) = TmNow.Hour
+            RTC_Buffer(5) = TmNow.Minute
+            RTC_Buffer(6) = TmNow.Second
 
             For i As Integer = 0 To RTC_Buffer.Length - 1
                 Dim temp As Byte()

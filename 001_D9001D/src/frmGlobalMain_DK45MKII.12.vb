@@ -505,14 +505,15 @@ TheEnd:
             If RdBtn_Cnfg_MdPcTm.Checked Then
                 ' The device takes the year minus 2000. A picker year before 2000 makes this
                 ' negative, the UInt16 conversion throws, and the silent Catch skips the write.
-                SetRTCData(0) = Now.Year - 2000
-                SetRTCData(1) = Now.Month
-                SetRTCData(2) = Now.Day
+                Dim TmNow As DateTime = Now
+                SetRTCData(0) = TmNow.Year - 2000
+                SetRTCData(1) = TmNow.Month
+                SetRTCData(2) = TmNow.Day
                 ' DayOfWeek runs from Sunday = 0 to Saturday = 6.
-                SetRTCData(3) = Now.DayOfWeek
-                SetRTCData(4) = Now.Hour
-                SetRTCData(5) = Now.Minute
-                SetRTCData(6) = Now.Second
+                SetRTCData(3) = TmNow.DayOfWeek
+                SetRTCData(4) = TmNow.Hour
+                SetRTCData(5) = TmNow.Minute
+                SetRTCData(6) = TmNow.Second
             Else
                 ' The date comes from one picker and the time from the other, so both must be set.
                 SetRTCData(0) = Me.DtTmPckr_Cnfg_MdDate.Value.Year - 2000

@@ -786,13 +786,14 @@ Partial Public Class frmGlobalMain_DK70
 
         Try
             Dim RegValues(6) As Int32
-            RegValues(0) = DateTime.Now.Year
-            RegValues(1) = DateTime.Now.Month
-            RegValues(2) = DateTime.Now.Day
-            RegValues(3) = DateTime.Now.DayOfWeek
-            RegValues(4) = DateTime.Now.Hour
-            RegValues(5) = DateTime.Now.Minute
-            RegValues(6) = DateTime.Now.Second
+            Dim TmNow As DateTime = Now
+            RegValues(0) = TmNow.Year
+            RegValues(1) = TmNow.Month
+            RegValues(2) = TmNow.Day
+            RegValues(3) = TmNow.DayOfWeek
+            RegValues(4) = TmNow.Hour
+            RegValues(5) = TmNow.Minute
+            RegValues(6) = TmNow.Second
 
             For i As Integer = 0 To RegValues.Length - 1
                 Dim temp() As Byte

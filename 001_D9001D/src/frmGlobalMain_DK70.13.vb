@@ -497,14 +497,15 @@ Partial Public Class frmGlobalMain_DK70
                 ' Seven words go to the device in this order: years since 2000, month, day, day of
                 ' week, hour, minute, second. For a Tuesday, 2024-03-05 14:07:09, that is 24, 3,
                 ' 5, 2, 14, 7, 9.
-                DevTmBuf(0) = Now.Year - 2000
-                DevTmBuf(1) = Now.Month
-                DevTmBuf(2) = Now.Day
+                Dim TmNow As DateTime = Now
+                DevTmBuf(0) = TmNow.Year - 2000
+                DevTmBuf(1) = TmNow.Month
+                DevTmBuf(2) = TmNow.Day
                 ' DayOfWeek counts from Sunday as 0 to Saturday as 6.
-                DevTmBuf(3) = Now.DayOfWeek
-                DevTmBuf(4) = Now.Hour
-                DevTmBuf(5) = Now.Minute
-                DevTmBuf(6) = Now.Second
+                DevTmBuf(3) = TmNow.DayOfWeek
+                DevTmBuf(4) = TmNow.Hour
+                DevTmBuf(5) = TmNow.Minute
+                DevTmBuf(6) = TmNow.Second
             Else
                 ' A year before 2000 gives a negative value, which UInt16 cannot hold. The
                 ' conversion throws, the catch swallows it and nothing is written to the device.

@@ -154,14 +154,15 @@ Partial Public Class frmGlobalMain_DPR400
 
             Dim intarray(6) As Integer
 
-            intarray(0) = Date.Now.Year
-            intarray(1) = Date.Now.Month
-            intarray(2) = Date.Now.Day
+            Dim TmNow As DateTime = Now
+            intarray(0) = TmNow.Year
+            intarray(1) = TmNow.Month
+            intarray(2) = TmNow.Day
             ' DayOfWeek counts Sunday as 0 up to Saturday as 6.
-            intarray(3) = CInt(Date.Now.DayOfWeek)
-            intarray(4) = Date.Now.Hour
-            intarray(5) = Date.Now.Minute
-            intarray(6) = Date.Now.Second
+            intarray(3) = CInt(TmNow.DayOfWeek)
+            intarray(4) = TmNow.Hour
+            intarray(5) = TmNow.Minute
+            intarray(6) = TmNow.Second
             Dim intVal As Integer
             For intVal = 0 To intarray.Length - 1
                 Dim BytesArray As Byte()

@@ -551,13 +551,14 @@ Partial Public Class frmGlobalMain_OG0201
         Dim bytes As Byte()
         Try
             Dim RTCtoInt(6) As Integer
-            RTCtoInt(0) = Date.Now.Year
-            RTCtoInt(1) = Date.Now.Month
-            RTCtoInt(2) = Date.Now.Day
-            RTCtoInt(3) = Date.Now.DayOfWeek
-            RTCtoInt(4) = Date.Now.Hour
-            RTCtoInt(5) = Date.Now.Minute
-            RTCtoInt(6) = Date.Now.Second
+            Dim TmNow As DateTime = Now
+            RTCtoInt(0) = TmNow.Year
+            RTCtoInt(1) = TmNow.Month
+            RTCtoInt(2) = TmNow.Day
+            RTCtoInt(3) = TmNow.DayOfWeek
+            RTCtoInt(4) = TmNow.Hour
+            RTCtoInt(5) = TmNow.Minute
+            RTCtoInt(6) = TmNow.Second
             For index = 0 To RTCtoInt.Length - 1
                 bytes = IntToByte(RTCtoInt(index))
                 OutputArray((index * 2)) = bytes(0)

@@ -485,13 +485,14 @@ Partial Public Class MainFrm_D510
         Dim j As Integer
         Try
             If RdBtn_Cnfg_MdPcTm.Checked Then
-                MdlDataBuf(0) = Now.Year - 2000
-                MdlDataBuf(1) = Now.Month
-                MdlDataBuf(2) = Now.Day
-                MdlDataBuf(3) = Now.DayOfWeek
-                MdlDataBuf(4) = Now.Hour
-                MdlDataBuf(5) = Now.Minute
-                MdlDataBuf(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                MdlDataBuf(0) = TmNow.Year - 2000
+                MdlDataBuf(1) = TmNow.Month
+                MdlDataBuf(2) = TmNow.Day
+                MdlDataBuf(3) = TmNow.DayOfWeek
+                MdlDataBuf(4) = TmNow.Hour
+                MdlDataBuf(5) = TmNow.Minute
+                MdlDataBuf(6) = TmNow.Second
             Else
                 MdlDataBuf(0) = DtTmPckr_Cnfg_MdDate.Value.Year - 2000
                 MdlDataBuf(1) = DtTmPckr_Cnfg_MdDate.Value.Month
