@@ -259,7 +259,7 @@ Partial Public Class MainFrm_D200
             Next
             '_______________________________________________________
 
-            Reg16Value = CnfgExtrPrm.SRegParam(HarmChnIxMax)    'address  20
+            Reg16Value = CnfgExtrPrm.SRegParam(19)    'address  20
             For i = 0 To 7                                                          ' 16 MSD Tuesday
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(i + 16, ChckBitOnValue(Reg16Value, i))
             Next
