@@ -86,7 +86,7 @@ Partial Public Class MainFrm_D200
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, _tmp)
             _tmp = CDec((CnfgElcPrm.SRegParam(17) - 1000)) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, _tmp)
-            _tmp = CDec((CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000)) / 10
+            _tmp = CDec((CnfgElcPrm.SRegParam(19) - 1000)) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, _tmp)
             _tmp = CDec((CnfgElcPrm.SRegParam(20) - 1000)) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, _tmp)
