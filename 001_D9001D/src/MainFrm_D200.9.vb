@@ -203,6 +203,7 @@ Partial Public Class MainFrm_D200
             MBVariable.GensetMultiLoadParameters(1) = CnfgEngPrm.SRegParam(74)
             MBVariable.GensetMultiLoadParameters(2) = CnfgEngPrm.SRegParam(75)
             MBVariable.GensetMultiLoadParameters(3) = CnfgEngPrm.SRegParam(76)
+            MBVariable.GensetMultiLoadParameters(4) = CnfgEngPrm.SRegParam(77)
             MBVariable.GensetMultiLoadParameters(5) = CnfgEngPrm.SRegParam(78)
             MBVariable.GensetMultiLoadParameters(6) = CnfgEngPrm.SRegParam(79)
             MBVariable.GensetMultiLoadParameters(7) = CnfgEngPrm.SRegParam(80)
