@@ -187,9 +187,7 @@ Namespace D9001D
                 CnfgExtrPrm.SRegParam(15) = CType(NumUpDwn_Cnfg_GnOvrLdReactiveTmr.Value, UInt16)
             Catch ex As Exception
 
-                If False Then
-                    MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
 
         End Sub
@@ -242,9 +240,7 @@ Namespace D9001D
 
             Catch ex As Exception
 
-                If False Then
-                    MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
 
         End Sub

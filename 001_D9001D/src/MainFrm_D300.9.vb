@@ -168,9 +168,8 @@ Partial Public Class MainFrm_D300
             CnfgElcPrm.DRegParam(4) = CUShort(NumUpDwn_Cnfg_GnOvrLdWarnLimit.Value)
 
         Catch ex As Exception
-            ' The error is only shown when blnTest is set. Otherwise a failed copy leaves no
-            ' trace.
-            If blnTest Then MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' The error is shown.
+            MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -230,9 +229,8 @@ Partial Public Class MainFrm_D300
             CnfgElcPrm.SRegParam(GnsCfgReg52Ix) = CUShort(NumUpDwn_Cnfg_CntcOpnClsFl_Tmr2.Value * 2)
 
         Catch ex As Exception
-            ' The error is only shown when blnTest is set. Registers assigned before the failure
-            ' keep their new values.
-            If blnTest Then MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' The error is shown. Registers assigned before the failure keep their new values.
+            MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -498,9 +496,8 @@ Partial Public Class MainFrm_D300
             CnfgPrgPrm.BitParam(3) = BitsTmp_1
 
         Catch ex As Exception
-            ' The error is only shown when blnTest is set. Registers assigned before the failure
-            ' keep their new values.
-            If blnTest Then MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' The error is shown. Registers assigned before the failure keep their new values.
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
