@@ -8,7 +8,7 @@ Partial Public Class MainFrm_D200MK2
     ''' Copies this page's controls into the three parameter sets as register values and flag bits.
     ''' Flag words are read, changed bit by bit and written back, so bits this page does not own
     ''' keep their stored state. An exception in any step skips every later assignment, and
-    ''' registers already written keep their new values with no error shown.
+    ''' registers already written keep their new values; the error message is shown.
     ''' </summary>
     Private Sub GetPageEngineConfig()
         Dim CnfVar As UInt16
@@ -240,6 +240,7 @@ Partial Public Class MainFrm_D200MK2
             CnfgPrgPrm.BitParam(3) = CnfVar_P
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
