@@ -42,7 +42,7 @@ Namespace D9001D
                 'Load Latitude
                 FloatValue = NmUpDown_Latitude.Value
                 If FloatValue < 0 Then
-                    LongAngle = CType(-1 + CType((FloatValue * 1000000), Integer), UInt32)
+                    LongAngle = BitConverter.ToUInt32(BitConverter.GetBytes(-1 + CType((FloatValue * 1000000), Integer)), 0)
                 Else
                     ' Degrees are stored as millionths of a degree. For example, 12.345678 becomes
                     ' 12345678. Decimal to UInt32 rounds any finer fraction.
@@ -54,7 +54,7 @@ Namespace D9001D
                 'Load Longitude
                 FloatValue = NmUpDown_Longitude.Value
                 If FloatValue < 0 Then
-                    LongAngle = CType(-1 + CType((FloatValue * 1000000), Integer), UInt32)
+                    LongAngle = BitConverter.ToUInt32(BitConverter.GetBytes(-1 + CType((FloatValue * 1000000), Integer)), 0)
                 Else
                     LongAngle = CType((FloatValue * 1000000), UInt32)
                 End If
