@@ -80,6 +80,22 @@ Public Class WindowD200MK2Tests
     End Sub
 
     <Fact>
+    Public Sub SaveToFile_OverALongerFile_OpensAgain()
+        Dim file As String = DialogFile("D200MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")
+        IO.File.WriteAllBytes(file, New Byte(4999) {})
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.EndsWith(MainControlModule.languageDict("WriteOK"), Press(frm.Btn_WrToFile, file))
+                frm.NumUpDwn_Cnfg_LcdCntrst.Value = 3
+                Press(frm.Btn_RdFrmFile, file)
+                frm.PollingTimer.Stop()
+                IO.File.Delete(file)
+                Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PanelKeys_AreSentToTheDevice()
         Run({},
             Sub(frm)

@@ -16,7 +16,7 @@ Partial Public Class MainFrm_D200MK2
         Dim IsLoadOk As Boolean = False
         Try
 
-            Dim FileStrm As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)    'ایجاد فایل استریم وخواندن انهادرهارد
+            Using FileStrm As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)    'ایجاد فایل استریم وخواندن انهادرهارد
             Dim BinRdr As BinaryReader = New BinaryReader(FileStrm) 'خواندن اطلاعات باینری ازفایل استریم قبلی
             Dim ChkSum As Integer = 0
             Dim Buf As UShort = 0
@@ -65,6 +65,7 @@ Partial Public Class MainFrm_D200MK2
 
             BinRdr.Close()
             FileStrm.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
@@ -77,7 +78,7 @@ Partial Public Class MainFrm_D200MK2
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Try
 
-            Dim FileStrm As FileStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Using FileStrm As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim BinWrtr As BinaryWriter = New BinaryWriter(FileStrm) 'نوشتن اطلاعات باینری ازفایل استریم قبلی
             Dim ChkSum As Integer = 0
             Dim i As Integer = 0
@@ -100,6 +101,7 @@ Partial Public Class MainFrm_D200MK2
 
             BinWrtr.Close()
             FileStrm.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
