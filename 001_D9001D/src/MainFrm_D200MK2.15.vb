@@ -226,7 +226,7 @@ Partial Public Class MainFrm_D200MK2
                         ' For example, RegCnt = 4 and BlckCnt = 14 read 56 registers, which gives
                         ' 56 \ 28 = 2 packets, so the maximum is 2 * Cfc.
                         PrgrsBrMaxValue = CByte(RegsInFullMsg \ UsbMaxDataSize) * Cfc
-                        If (RegsInFullMsg Mod UsbMaxDataSize) > 0 Then PrgrsBrMaxValue = CByte(BlckCnt + 1) * Cfc
+                        If (RegsInFullMsg Mod UsbMaxDataSize) > 0 Then PrgrsBrMaxValue = CByte((RegsInFullMsg \ UsbMaxDataSize) + 1) * Cfc
 
                     End If
 
