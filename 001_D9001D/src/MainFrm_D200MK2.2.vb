@@ -39,7 +39,7 @@ Partial Public Class MainFrm_D200MK2
                 MaskValue = MaskValue >> (SndCnfgShft(0) And &HF)
                 MaskValue = MaskValue And SndCnfgShftMask(0)
 
-                If MaskValue > SenderNameStr.Length Then MaskValue = SenderNameStr.Length - 1
+                If MaskValue >= SenderNameStr.Length Then MaskValue = SenderNameStr.Length - 1
 
                 ' Field value 0 means no sender is configured on this channel, so its row is
                 ' hidden and its name, unit and option strings are not updated.
@@ -82,7 +82,7 @@ Partial Public Class MainFrm_D200MK2
                 ' Output settings are stored as plain table indexes, with no bit fields.
                 MaskValue = OutCnfgPar(ChIndex)
 
-                If MaskValue > DigOUTDefStr.Length Then MaskValue = DigOUTDefStr.Length - 1
+                If MaskValue >= DigOUTDefStr.Length Then MaskValue = DigOUTDefStr.Length - 1
                 OutCnfgStrTbl(ChIndex) = DigOUTDefStr(MaskValue).Trim
             Next
 

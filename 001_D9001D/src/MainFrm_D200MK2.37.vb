@@ -178,7 +178,7 @@ Partial Public Class MainFrm_D200MK2
                 ' mask &HF, a parameter of &H0035 gives 3.
                 PtrCnt = (PtrCnt >> (InCnfgShft(0) And 15)) And InCnfgShftMask(0)
                 ' Codes beyond the table fall back to the last entry of DigINDefStr.
-                If PtrCnt > DigINDefStr.Length Then PtrCnt = DigINDefStr.Length - 1
+                If PtrCnt >= DigINDefStr.Length Then PtrCnt = DigINDefStr.Length - 1
                 InCnfgStrTbl(i, 0) = DigINDefStr(PtrCnt).Trim
 
                 For j = 1 To 6

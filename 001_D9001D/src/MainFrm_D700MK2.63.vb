@@ -768,7 +768,7 @@ Partial Public Class MainFrm_D700MK2
                 ' mask &HF, a parameter of &H0035 gives 3.
                 PtrCnt = (PtrCnt >> (InCnfgShft(0) And 15)) And InCnfgShftMask(0)
                 ' Codes beyond the table fall back to the last entry of DigINDefStr.
-                If PtrCnt > DigINDefStr.Length Then PtrCnt = DigINDefStr.Length - 1
+                If PtrCnt >= DigINDefStr.Length Then PtrCnt = DigINDefStr.Length - 1
                 InCnfgStrTbl(i, 0) = DigINDefStr(PtrCnt).Trim
 
                 For j = 1 To 6
@@ -801,7 +801,7 @@ Partial Public Class MainFrm_D700MK2
                 PtrCnt = SndCnfgPar(i) And SndCnfgMask(0)
                 PtrCnt = (PtrCnt >> (SndCnfgShft(0) And 15)) And SndCnfgShftMask(0)
                 ' Codes beyond the table fall back to the last sender name.
-                If PtrCnt > SenderNameStr.Length Then PtrCnt = SenderNameStr.Length - 1
+                If PtrCnt >= SenderNameStr.Length Then PtrCnt = SenderNameStr.Length - 1
                 ' Sender type 0 means the channel has no sender. Its labels are hidden and its
                 ' string table entries are left as they were.
                 If PtrCnt > 0 Then
