@@ -211,6 +211,9 @@ Partial Public Class MainFrm_D200MK2
             End If
             GetDeviceCnfgAll = RetByte
         Catch ex As Exception
+            Btn_WrToDev.Enabled = False
+            Btn_WrToFile.Enabled = False
+            Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
             SetPrgrssBrVal(False, &H40, 32, 1, 0)
             TlStrp_ReadState.Text = MainControlModule.languageDict("ReadFail")
             GetDeviceCnfgAll = 0

@@ -302,8 +302,8 @@ Partial Public Class MainFrm_D300
 
                     Me.Btn_WrToFile.Enabled = False
 
-                    ' PrmTypInfo is cleared only on this path, not on a password failure or an
-                    ' exception.
+                    ' PrmTypInfo is cleared on this path and on an exception, not on a password
+                    ' failure.
                     Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
 
                     Me.TlStrp_ReadState.Text = languageDict("ReadFail")
@@ -332,6 +332,9 @@ Partial Public Class MainFrm_D300
 
             ' ReadSequenceSuccesfullyDone is not touched here. It stays False if the exception
             ' came after the read started, and otherwise keeps its earlier value.
+            Me.Btn_WrToDev.Enabled = False
+            Me.Btn_WrToFile.Enabled = False
+            Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             SetPrgrssBrVal(False, 64, 32, 1, 0)
 
             Me.TlStrp_ReadState.Text = languageDict("ReadFail")
