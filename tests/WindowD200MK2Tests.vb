@@ -44,6 +44,17 @@ Public Class WindowD200MK2Tests
             End Sub)
     End Sub
 
+    ' Sender 1's block (mark at register 768) with its low alarm limit below zero: -10.0, stored as 65436 at 771.
+    <Fact>
+    Public Sub ReadFromDevice_TakesASenderLimitBelowZero()
+        Run({"768=43690", "771=65436"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(-100S, frm.CnfgSnd01Prm.Snd0LowAlrmLim)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D200MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -352,13 +352,13 @@ Partial Public Class MainFrm_D200MK2
             End If
 
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(k + 2)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(k + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(k + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(k + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(k + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 3)), 0)
+            CnfgSnd01Prm.Snd0LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 4)), 0)
+            CnfgSnd01Prm.Snd0HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 5)), 0)
+            CnfgSnd01Prm.Snd0HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 6)), 0)
             ' Each table is 32 registers: offsets 7 to 38 for sensor 0 and 70 to 101 for sensor 1.
             For i = 0 To 31
-                CnfgSnd01Prm.Snd0Table(i) = MBRdRegBuf(k + 7 + i)
+                CnfgSnd01Prm.Snd0Table(i) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 7 + i)), 0)
             Next
             For i = 0 To 7
                 ' The name is 8 registers (16 characters) and each alarm text is 9 registers (18
@@ -376,12 +376,12 @@ Partial Public Class MainFrm_D200MK2
             Next
 
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(k + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(k + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(k + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(k + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(k + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 66)), 0)
+            CnfgSnd01Prm.Snd1LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 67)), 0)
+            CnfgSnd01Prm.Snd1HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 68)), 0)
+            CnfgSnd01Prm.Snd1HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 69)), 0)
             For i = 0 To 31
-                CnfgSnd01Prm.Snd1Table(i) = MBRdRegBuf(k + 70 + i)
+                CnfgSnd01Prm.Snd1Table(i) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(k + 70 + i)), 0)
             Next
             For i = 0 To 7
                 CnfgSnd01Prm.Snd1NameStr(2 * i) = CUShort((MBRdRegBuf(k + 102 + i)) And &HFF)

@@ -37,13 +37,13 @@ Partial Public Class MainFrm_D200MK2
             If (CnfgSnd01Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
             MBWrRegBuf(Addr + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(Addr + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBWrRegBuf(Addr + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBWrRegBuf(Addr + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBWrRegBuf(Addr + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf(Addr + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0LowAlrmLim), 0)
+            MBWrRegBuf(Addr + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0LowWarnLim), 0)
+            MBWrRegBuf(Addr + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0HighAlrmLim), 0)
+            MBWrRegBuf(Addr + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0HighWarnLim), 0)
 
             For I = 0 To 31 Step 1
-                MBWrRegBuf(Addr + 7 + I) = CnfgSnd01Prm.Snd0Table(I)
+                MBWrRegBuf(Addr + 7 + I) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0Table(I)), 0)
             Next I
 
             For I = 0 To 7
@@ -64,13 +64,13 @@ Partial Public Class MainFrm_D200MK2
             ' The second sensor repeats the first sensor's layout shifted by 63 registers, so
             ' offset 2 becomes 65, 7 becomes 70, 39 becomes 102, and so on.
             MBWrRegBuf(Addr + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBWrRegBuf(Addr + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBWrRegBuf(Addr + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBWrRegBuf(Addr + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBWrRegBuf(Addr + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf(Addr + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1LowAlrmLim), 0)
+            MBWrRegBuf(Addr + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1LowWarnLim), 0)
+            MBWrRegBuf(Addr + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1HighAlrmLim), 0)
+            MBWrRegBuf(Addr + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1HighWarnLim), 0)
 
             For I = 0 To 31 Step 1
-                MBWrRegBuf(Addr + 70 + I) = CnfgSnd01Prm.Snd1Table(I)
+                MBWrRegBuf(Addr + 70 + I) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1Table(I)), 0)
             Next I
 
             For I = 0 To 7
@@ -132,13 +132,13 @@ Partial Public Class MainFrm_D200MK2
             If (CnfgSnd23Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
             CnfgSnd23Prm.Snd2TypParam = MBRdRegBuf(Addr + 2)
-            CnfgSnd23Prm.Snd2LowAlrmLim = MBRdRegBuf(Addr + 3)
-            CnfgSnd23Prm.Snd2LowWarnLim = MBRdRegBuf(Addr + 4)
-            CnfgSnd23Prm.Snd2HighAlrmLim = MBRdRegBuf(Addr + 5)
-            CnfgSnd23Prm.Snd2HighWarnLim = MBRdRegBuf(Addr + 6)
+            CnfgSnd23Prm.Snd2LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 3)), 0)
+            CnfgSnd23Prm.Snd2LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 4)), 0)
+            CnfgSnd23Prm.Snd2HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 5)), 0)
+            CnfgSnd23Prm.Snd2HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 6)), 0)
 
             For I = 0 To 31 Step 1
-                CnfgSnd23Prm.Snd2Table(I) = MBRdRegBuf(Addr + 7 + I)
+                CnfgSnd23Prm.Snd2Table(I) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 7 + I)), 0)
             Next I
 
             For I = 0 To 7
@@ -157,13 +157,13 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             CnfgSnd23Prm.Snd3TypParam = MBRdRegBuf(Addr + 65)
-            CnfgSnd23Prm.Snd3LowAlrmLim = MBRdRegBuf(Addr + 66)
-            CnfgSnd23Prm.Snd3LowWarnLim = MBRdRegBuf(Addr + 67)
-            CnfgSnd23Prm.Snd3HighAlrmLim = MBRdRegBuf(Addr + 68)
-            CnfgSnd23Prm.Snd3HighWarnLim = MBRdRegBuf(Addr + 69)
+            CnfgSnd23Prm.Snd3LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 66)), 0)
+            CnfgSnd23Prm.Snd3LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 67)), 0)
+            CnfgSnd23Prm.Snd3HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 68)), 0)
+            CnfgSnd23Prm.Snd3HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 69)), 0)
 
             For I = 0 To 31 Step 1
-                CnfgSnd23Prm.Snd3Table(I) = MBRdRegBuf(Addr + 70 + I)
+                CnfgSnd23Prm.Snd3Table(I) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 70 + I)), 0)
             Next I
 
             For I = 0 To 7
@@ -209,13 +209,13 @@ Partial Public Class MainFrm_D200MK2
             If (CnfgSnd23Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
             MBWrRegBuf(Addr + 2) = CnfgSnd23Prm.Snd2TypParam
-            MBWrRegBuf(Addr + 3) = CnfgSnd23Prm.Snd2LowAlrmLim
-            MBWrRegBuf(Addr + 4) = CnfgSnd23Prm.Snd2LowWarnLim
-            MBWrRegBuf(Addr + 5) = CnfgSnd23Prm.Snd2HighAlrmLim
-            MBWrRegBuf(Addr + 6) = CnfgSnd23Prm.Snd2HighWarnLim
+            MBWrRegBuf(Addr + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2LowAlrmLim), 0)
+            MBWrRegBuf(Addr + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2LowWarnLim), 0)
+            MBWrRegBuf(Addr + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2HighAlrmLim), 0)
+            MBWrRegBuf(Addr + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2HighWarnLim), 0)
 
             For I = 0 To 31 Step 1
-                MBWrRegBuf(Addr + 7 + I) = CnfgSnd23Prm.Snd2Table(I)
+                MBWrRegBuf(Addr + 7 + I) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2Table(I)), 0)
             Next I
 
             For I = 0 To 7
@@ -234,13 +234,13 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             MBWrRegBuf(Addr + 65) = CnfgSnd23Prm.Snd3TypParam
-            MBWrRegBuf(Addr + 66) = CnfgSnd23Prm.Snd3LowAlrmLim
-            MBWrRegBuf(Addr + 67) = CnfgSnd23Prm.Snd3LowWarnLim
-            MBWrRegBuf(Addr + 68) = CnfgSnd23Prm.Snd3HighAlrmLim
-            MBWrRegBuf(Addr + 69) = CnfgSnd23Prm.Snd3HighWarnLim
+            MBWrRegBuf(Addr + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3LowAlrmLim), 0)
+            MBWrRegBuf(Addr + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3LowWarnLim), 0)
+            MBWrRegBuf(Addr + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3HighAlrmLim), 0)
+            MBWrRegBuf(Addr + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3HighWarnLim), 0)
 
             For I = 0 To 31 Step 1
-                MBWrRegBuf(Addr + 70 + I) = CnfgSnd23Prm.Snd3Table(I)
+                MBWrRegBuf(Addr + 70 + I) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3Table(I)), 0)
             Next I
 
             For I = 0 To 7
@@ -293,13 +293,13 @@ Partial Public Class MainFrm_D200MK2
             If (CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
             CnfgSnd45Prm.Snd4TypParam = MBRdRegBuf(Addr + 2)
-            CnfgSnd45Prm.Snd4LowAlrmLim = MBRdRegBuf(Addr + 3)
-            CnfgSnd45Prm.Snd4LowWarnLim = MBRdRegBuf(Addr + 4)
-            CnfgSnd45Prm.Snd4HighAlrmLim = MBRdRegBuf(Addr + 5)
-            CnfgSnd45Prm.Snd4HighWarnLim = MBRdRegBuf(Addr + 6)
+            CnfgSnd45Prm.Snd4LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 3)), 0)
+            CnfgSnd45Prm.Snd4LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 4)), 0)
+            CnfgSnd45Prm.Snd4HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 5)), 0)
+            CnfgSnd45Prm.Snd4HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 6)), 0)
 
             For I = 0 To 31 Step 1
-                CnfgSnd45Prm.Snd4Table(I) = MBRdRegBuf(Addr + 7 + I)
+                CnfgSnd45Prm.Snd4Table(I) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 7 + I)), 0)
             Next I
 
             For I = 0 To 7
@@ -318,13 +318,13 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             CnfgSnd45Prm.Snd5TypParam = MBRdRegBuf(Addr + 65)
-            CnfgSnd45Prm.Snd5LowAlrmLim = MBRdRegBuf(Addr + 66)
-            CnfgSnd45Prm.Snd5LowWarnLim = MBRdRegBuf(Addr + 67)
-            CnfgSnd45Prm.Snd5HighAlrmLim = MBRdRegBuf(Addr + 68)
-            CnfgSnd45Prm.Snd5HighWarnLim = MBRdRegBuf(Addr + 69)
+            CnfgSnd45Prm.Snd5LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 66)), 0)
+            CnfgSnd45Prm.Snd5LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 67)), 0)
+            CnfgSnd45Prm.Snd5HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 68)), 0)
+            CnfgSnd45Prm.Snd5HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 69)), 0)
 
             For I = 0 To 31 Step 1
-                CnfgSnd45Prm.Snd5Table(I) = MBRdRegBuf(Addr + 70 + I)
+                CnfgSnd45Prm.Snd5Table(I) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Addr + 70 + I)), 0)
             Next I
 
             For I = 0 To 7
@@ -367,13 +367,13 @@ Partial Public Class MainFrm_D200MK2
             If (CnfgSnd45Prm.BlockInitMark <> &HAAAA) Then Exit Function
 
             MBWrRegBuf(Addr + 2) = CnfgSnd45Prm.Snd4TypParam
-            MBWrRegBuf(Addr + 3) = CnfgSnd45Prm.Snd4LowAlrmLim
-            MBWrRegBuf(Addr + 4) = CnfgSnd45Prm.Snd4LowWarnLim
-            MBWrRegBuf(Addr + 5) = CnfgSnd45Prm.Snd4HighAlrmLim
-            MBWrRegBuf(Addr + 6) = CnfgSnd45Prm.Snd4HighWarnLim
+            MBWrRegBuf(Addr + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4LowAlrmLim), 0)
+            MBWrRegBuf(Addr + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4LowWarnLim), 0)
+            MBWrRegBuf(Addr + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4HighAlrmLim), 0)
+            MBWrRegBuf(Addr + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4HighWarnLim), 0)
 
             For I = 0 To 31 Step 1
-                MBWrRegBuf(Addr + 7 + I) = CnfgSnd45Prm.Snd4Table(I)
+                MBWrRegBuf(Addr + 7 + I) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4Table(I)), 0)
             Next I
 
             For I = 0 To 7
@@ -392,13 +392,13 @@ Partial Public Class MainFrm_D200MK2
             Next I
 
             MBWrRegBuf(Addr + 65) = CnfgSnd45Prm.Snd5TypParam
-            MBWrRegBuf(Addr + 66) = CnfgSnd45Prm.Snd5LowAlrmLim
-            MBWrRegBuf(Addr + 67) = CnfgSnd45Prm.Snd5LowWarnLim
-            MBWrRegBuf(Addr + 68) = CnfgSnd45Prm.Snd5HighAlrmLim
-            MBWrRegBuf(Addr + 69) = CnfgSnd45Prm.Snd5HighWarnLim
+            MBWrRegBuf(Addr + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5LowAlrmLim), 0)
+            MBWrRegBuf(Addr + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5LowWarnLim), 0)
+            MBWrRegBuf(Addr + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5HighAlrmLim), 0)
+            MBWrRegBuf(Addr + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5HighWarnLim), 0)
 
             For I = 0 To 31 Step 1
-                MBWrRegBuf(Addr + 70 + I) = CnfgSnd45Prm.Snd5Table(I)
+                MBWrRegBuf(Addr + 70 + I) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5Table(I)), 0)
             Next I
 
             For I = 0 To 7

@@ -31,14 +31,14 @@ Partial Public Class MainFrm_D200MK2
             If CnfgSnd67Prm.BlockInitMark <> &HAAAA Then Return iRet
 
             CnfgSnd67Prm.Snd6TypParam = MBRdRegBuf(qud + 2)
-            CnfgSnd67Prm.Snd6LowAlrmLim = CType(MBRdRegBuf(qud + 3), Int16)
-            CnfgSnd67Prm.Snd6LowWarnLim = CType(MBRdRegBuf(qud + 4), Int16)
-            CnfgSnd67Prm.Snd6HighAlrmLim = CType(MBRdRegBuf(qud + 5), Int16)
-            CnfgSnd67Prm.Snd6HighWarnLim = CType(MBRdRegBuf(qud + 6), Int16)
+            CnfgSnd67Prm.Snd6LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 3)), 0)
+            CnfgSnd67Prm.Snd6LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 4)), 0)
+            CnfgSnd67Prm.Snd6HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 5)), 0)
+            CnfgSnd67Prm.Snd6HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 6)), 0)
 
             ' Registers 7 to 38 hold the 32-entry sensor 6 table, one signed value per register.
             For iRdx = 0 To 31
-                CnfgSnd67Prm.Snd6Table(iRdx) = CType(MBRdRegBuf(qud + 7 + iRdx), Int16)
+                CnfgSnd67Prm.Snd6Table(iRdx) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 7 + iRdx)), 0)
             Next iRdx
 
             ' Text is packed two bytes per register, low byte first. A register reading &H4241
@@ -62,13 +62,13 @@ Partial Public Class MainFrm_D200MK2
 
 
             CnfgSnd67Prm.Snd7TypParam = MBRdRegBuf(qud + 65)
-            CnfgSnd67Prm.Snd7LowAlrmLim = CType(MBRdRegBuf(qud + 66), Int16)
-            CnfgSnd67Prm.Snd7LowWarnLim = CType(MBRdRegBuf(qud + 67), Int16)
-            CnfgSnd67Prm.Snd7HighAlrmLim = CType(MBRdRegBuf(qud + 68), Int16)
-            CnfgSnd67Prm.Snd7HighWarnLim = CType(MBRdRegBuf(qud + 69), Int16)
+            CnfgSnd67Prm.Snd7LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 66)), 0)
+            CnfgSnd67Prm.Snd7LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 67)), 0)
+            CnfgSnd67Prm.Snd7HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 68)), 0)
+            CnfgSnd67Prm.Snd7HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 69)), 0)
 
             For iRdx = 0 To 31
-                CnfgSnd67Prm.Snd7Table(iRdx) = CType(MBRdRegBuf(qud + 70 + iRdx), Int16)
+                CnfgSnd67Prm.Snd7Table(iRdx) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(qud + 70 + iRdx)), 0)
             Next iRdx
             For iRdx = 0 To 7
                 CnfgSnd67Prm.Snd7NameStr(2 * iRdx) = CType(MBRdRegBuf(qud + 102 + iRdx) And 255, Byte)
@@ -115,13 +115,13 @@ Partial Public Class MainFrm_D200MK2
             If CnfgSnd67Prm.BlockInitMark <> &HAAAA Then Return iRet  
 
             MBWrRegBuf(qud + 2) = CnfgSnd67Prm.Snd6TypParam
-            MBWrRegBuf(qud + 3) = CType(CnfgSnd67Prm.Snd6LowAlrmLim, UInt16)
-            MBWrRegBuf(qud + 4) = CType(CnfgSnd67Prm.Snd6LowWarnLim, UInt16)
-            MBWrRegBuf(qud + 5) = CType(CnfgSnd67Prm.Snd6HighAlrmLim, UInt16)
-            MBWrRegBuf(qud + 6) = CType(CnfgSnd67Prm.Snd6HighWarnLim, UInt16)
+            MBWrRegBuf(qud + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6LowAlrmLim), 0)
+            MBWrRegBuf(qud + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6LowWarnLim), 0)
+            MBWrRegBuf(qud + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6HighAlrmLim), 0)
+            MBWrRegBuf(qud + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6HighWarnLim), 0)
 
             For iRdx = 0 To 31
-                MBWrRegBuf(qud + 7 + iRdx) = CType(CnfgSnd67Prm.Snd6Table(iRdx), UInt16)
+                MBWrRegBuf(qud + 7 + iRdx) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6Table(iRdx)), 0)
             Next iRdx
 
             For iRdx = 0 To 7
@@ -143,13 +143,13 @@ Partial Public Class MainFrm_D200MK2
             Next iRdx
 
             MBWrRegBuf(qud + 65) = CnfgSnd67Prm.Snd7TypParam
-            MBWrRegBuf(qud + 66) = CType(CnfgSnd67Prm.Snd7LowAlrmLim, UInt16)
-            MBWrRegBuf(qud + 67) = CType(CnfgSnd67Prm.Snd7LowWarnLim, UInt16)
-            MBWrRegBuf(qud + 68) = CType(CnfgSnd67Prm.Snd7HighAlrmLim, UInt16)
-            MBWrRegBuf(qud + 69) = CType(CnfgSnd67Prm.Snd7HighWarnLim, UInt16)
+            MBWrRegBuf(qud + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7LowAlrmLim), 0)
+            MBWrRegBuf(qud + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7LowWarnLim), 0)
+            MBWrRegBuf(qud + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7HighAlrmLim), 0)
+            MBWrRegBuf(qud + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7HighWarnLim), 0)
 
             For iRdx = 0 To 31
-                MBWrRegBuf(qud + 70 + iRdx) = CType(CnfgSnd67Prm.Snd7Table(iRdx), UInt16)
+                MBWrRegBuf(qud + 70 + iRdx) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7Table(iRdx)), 0)
             Next iRdx
 
             For iRdx = 0 To 7

@@ -438,12 +438,12 @@ Partial Public Class MainFrm_D300
             ' 65 to 127. Each has a type, four limits, a 32-entry table, an 8-register name and
             ' two 9-register alarm strings.
             CnfgSnd01Prm.Snd0TypParam = MBRdRegBuf(Indx + 2)
-            CnfgSnd01Prm.Snd0LowAlrmLim = MBRdRegBuf(Indx + 3)
-            CnfgSnd01Prm.Snd0LowWarnLim = MBRdRegBuf(Indx + 4)
-            CnfgSnd01Prm.Snd0HighAlrmLim = MBRdRegBuf(Indx + 5)
-            CnfgSnd01Prm.Snd0HighWarnLim = MBRdRegBuf(Indx + 6)
+            CnfgSnd01Prm.Snd0LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 3)), 0)
+            CnfgSnd01Prm.Snd0LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 4)), 0)
+            CnfgSnd01Prm.Snd0HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 5)), 0)
+            CnfgSnd01Prm.Snd0HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 6)), 0)
             For K = 0 To 31
-                CnfgSnd01Prm.Snd0Table(K) = MBRdRegBuf(Indx + 7 + K)
+                CnfgSnd01Prm.Snd0Table(K) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 7 + K)), 0)
             Next
             For K = 0 To 7
                 CnfgSnd01Prm.Snd0NameStr(K * 2) = MBRdRegBuf(Indx + 39 + K) And &HFFUS
@@ -459,12 +459,12 @@ Partial Public Class MainFrm_D300
             Next
 
             CnfgSnd01Prm.Snd1TypParam = MBRdRegBuf(Indx + 65)
-            CnfgSnd01Prm.Snd1LowAlrmLim = MBRdRegBuf(Indx + 66)
-            CnfgSnd01Prm.Snd1LowWarnLim = MBRdRegBuf(Indx + 67)
-            CnfgSnd01Prm.Snd1HighAlrmLim = MBRdRegBuf(Indx + 68)
-            CnfgSnd01Prm.Snd1HighWarnLim = MBRdRegBuf(Indx + 69)
+            CnfgSnd01Prm.Snd1LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 66)), 0)
+            CnfgSnd01Prm.Snd1LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 67)), 0)
+            CnfgSnd01Prm.Snd1HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 68)), 0)
+            CnfgSnd01Prm.Snd1HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 69)), 0)
             For K = 0 To 31
-                CnfgSnd01Prm.Snd1Table(K) = MBRdRegBuf(Indx + 70 + K)
+                CnfgSnd01Prm.Snd1Table(K) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBRdRegBuf(Indx + 70 + K)), 0)
             Next
 
             For K = 0 To 7
@@ -520,13 +520,13 @@ Partial Public Class MainFrm_D300
             End If
 
             MBWrRegBuf(Indx + 2) = CnfgSnd01Prm.Snd0TypParam
-            MBWrRegBuf(Indx + 3) = CnfgSnd01Prm.Snd0LowAlrmLim
-            MBWrRegBuf(Indx + 4) = CnfgSnd01Prm.Snd0LowWarnLim
-            MBWrRegBuf(Indx + 5) = CnfgSnd01Prm.Snd0HighAlrmLim
-            MBWrRegBuf(Indx + 6) = CnfgSnd01Prm.Snd0HighWarnLim
+            MBWrRegBuf(Indx + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0LowAlrmLim), 0)
+            MBWrRegBuf(Indx + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0LowWarnLim), 0)
+            MBWrRegBuf(Indx + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0HighAlrmLim), 0)
+            MBWrRegBuf(Indx + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0HighWarnLim), 0)
 
             For K = 0 To 31
-                MBWrRegBuf(Indx + 7 + K) = CnfgSnd01Prm.Snd0Table(K)
+                MBWrRegBuf(Indx + 7 + K) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd0Table(K)), 0)
             Next
 
             For K = 0 To 7
@@ -545,12 +545,12 @@ Partial Public Class MainFrm_D300
             Next
 
             MBWrRegBuf(Indx + 65) = CnfgSnd01Prm.Snd1TypParam
-            MBWrRegBuf(Indx + 66) = CnfgSnd01Prm.Snd1LowAlrmLim
-            MBWrRegBuf(Indx + 67) = CnfgSnd01Prm.Snd1LowWarnLim
-            MBWrRegBuf(Indx + 68) = CnfgSnd01Prm.Snd1HighAlrmLim
-            MBWrRegBuf(Indx + 69) = CnfgSnd01Prm.Snd1HighWarnLim
+            MBWrRegBuf(Indx + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1LowAlrmLim), 0)
+            MBWrRegBuf(Indx + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1LowWarnLim), 0)
+            MBWrRegBuf(Indx + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1HighAlrmLim), 0)
+            MBWrRegBuf(Indx + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1HighWarnLim), 0)
             For K = 0 To 31
-                MBWrRegBuf(Indx + 70 + K) = CnfgSnd01Prm.Snd1Table(K)
+                MBWrRegBuf(Indx + 70 + K) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd01Prm.Snd1Table(K)), 0)
             Next
 
 

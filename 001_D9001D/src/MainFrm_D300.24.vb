@@ -39,16 +39,16 @@ Partial Public Class MainFrm_D300
       If CnfgSnd23Prm.BlockInitMark <> &HAAAA Then Exit Function
 
       CnfgSnd23Prm.Snd2TypParam = MBVariable.MBRdRegBuf(RdWrRegNmbr + 2) '= =RW  0x0302 Signals parameters Sn2,3   0xC400
-      CnfgSnd23Prm.Snd2LowAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 3) '= =RW  0x0303 limit parameters Sn2
-      CnfgSnd23Prm.Snd2LowWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 4) '= =RW  0x0304 limit parameters Sn2
-      CnfgSnd23Prm.Snd2HighAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 5) '= =RW  0x0305 limit parameters Sn2
-      CnfgSnd23Prm.Snd2HighWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 6) '= =RW  0x0306 limit parameters Sn2
+      CnfgSnd23Prm.Snd2LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 3)), 0) '= =RW  0x0303 limit parameters Sn2
+      CnfgSnd23Prm.Snd2LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 4)), 0) '= =RW  0x0304 limit parameters Sn2
+      CnfgSnd23Prm.Snd2HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 5)), 0) '= =RW  0x0305 limit parameters Sn2
+      CnfgSnd23Prm.Snd2HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 6)), 0) '= =RW  0x0306 limit parameters Sn2
 
       ' Layout per sensor: type at +2, four limits at +3..+6, 32-register table at +7..+38,
       ' 16-byte name at +39..+46, and two 18-byte alarm texts at +47..+55 and +56..+64. The second
       ' sensor repeats this 63 registers later, starting at +65.
       For k = 0 To 32 - 1
-        CnfgSnd23Prm.Snd2Table(k) = MBVariable.MBRdRegBuf(RdWrRegNmbr + 7 + k) '= =RW  0x0307 0x0326 noninear dependanse coeff.  ' 2 Byte zero Sn2
+        CnfgSnd23Prm.Snd2Table(k) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 7 + k)), 0) '= =RW  0x0307 0x0326 noninear dependanse coeff.  ' 2 Byte zero Sn2
       Next
 
       ' Eight registers give 16 name bytes, so the name arrays need at least 16 entries.
@@ -71,13 +71,13 @@ Partial Public Class MainFrm_D300
       Next
 
       CnfgSnd23Prm.Snd3TypParam = MBVariable.MBRdRegBuf(RdWrRegNmbr + 65) '= =RW  0x0341 Signals parameters Sn2,3     0xC400
-      CnfgSnd23Prm.Snd3LowAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 66) '= =RW  0x0342 limit parameters Sn3
-      CnfgSnd23Prm.Snd3LowWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 67) '= =RW  0x0343 limit parameters Sn3
-      CnfgSnd23Prm.Snd3HighAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 68) '= =RW  0x0344 limit parameters Sn3
-      CnfgSnd23Prm.Snd3HighWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 69) '= =RW  0x0345 limit parameters Sn3
+      CnfgSnd23Prm.Snd3LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 66)), 0) '= =RW  0x0342 limit parameters Sn3
+      CnfgSnd23Prm.Snd3LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 67)), 0) '= =RW  0x0343 limit parameters Sn3
+      CnfgSnd23Prm.Snd3HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 68)), 0) '= =RW  0x0344 limit parameters Sn3
+      CnfgSnd23Prm.Snd3HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 69)), 0) '= =RW  0x0345 limit parameters Sn3
 
       For k = 0 To 32 - 1
-        CnfgSnd23Prm.Snd3Table(k) = MBVariable.MBRdRegBuf(RdWrRegNmbr + 70 + k) '= =RW  0x0346 0x0365 noninear dependanse coeff.  ' 2 Byte zero Sn3
+        CnfgSnd23Prm.Snd3Table(k) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 70 + k)), 0) '= =RW  0x0346 0x0365 noninear dependanse coeff.  ' 2 Byte zero Sn3
       Next
 
       For k = 0 To 8 - 1
@@ -133,14 +133,14 @@ Partial Public Class MainFrm_D300
       If CnfgSnd23Prm.BlockInitMark <> &HAAAA Then Exit Function
 
       MBVariable.MBWrRegBuf(RdWrRegNmbr + 2) = CnfgSnd23Prm.Snd2TypParam '= =RW  0x0302 Signals parameters Sn2,3   0xC400
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 3) = CnfgSnd23Prm.Snd2LowAlrmLim '= =RW  0x0303 limit parameters Sn2
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 4) = CnfgSnd23Prm.Snd2LowWarnLim '= =RW  0x0304 limit parameters Sn2
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 5) = CnfgSnd23Prm.Snd2HighAlrmLim '= =RW  0x0305 limit parameters Sn2
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 6) = CnfgSnd23Prm.Snd2HighWarnLim '= =RW  0x0306 limit parameters Sn2
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2LowAlrmLim), 0) '= =RW  0x0303 limit parameters Sn2
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2LowWarnLim), 0) '= =RW  0x0304 limit parameters Sn2
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2HighAlrmLim), 0) '= =RW  0x0305 limit parameters Sn2
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2HighWarnLim), 0) '= =RW  0x0306 limit parameters Sn2
 
       For k = 0 To 32 - 1
         ' Calibration table words are copied unchanged, 32 registers per sensor.
-        MBVariable.MBWrRegBuf(RdWrRegNmbr + 7 + k) = CnfgSnd23Prm.Snd2Table(k) '= =RW  0x0307 0x0326 noninear dependanse coeff.  ' 2 Byte zero Sn2
+        MBVariable.MBWrRegBuf(RdWrRegNmbr + 7 + k) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd2Table(k)), 0) '= =RW  0x0307 0x0326 noninear dependanse coeff.  ' 2 Byte zero Sn2
       Next
 
       For k = 0 To 8 - 1
@@ -158,13 +158,13 @@ Partial Public Class MainFrm_D300
       Next
 
       MBVariable.MBWrRegBuf(RdWrRegNmbr + 65) = CnfgSnd23Prm.Snd3TypParam '= =RW  0x0341 Signals parameters Sn2,3     0xC400
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 66) = CnfgSnd23Prm.Snd3LowAlrmLim '= =RW  0x0342 limit parameters Sn3
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 67) = CnfgSnd23Prm.Snd3LowWarnLim '= =RW  0x0343 limit parameters Sn3
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 68) = CnfgSnd23Prm.Snd3HighAlrmLim '= =RW  0x0344 limit parameters Sn3
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 69) = CnfgSnd23Prm.Snd3HighWarnLim '= =RW  0x0345 limit parameters Sn3
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3LowAlrmLim), 0) '= =RW  0x0342 limit parameters Sn3
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3LowWarnLim), 0) '= =RW  0x0343 limit parameters Sn3
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3HighAlrmLim), 0) '= =RW  0x0344 limit parameters Sn3
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3HighWarnLim), 0) '= =RW  0x0345 limit parameters Sn3
 
       For k = 0 To 32 - 1
-        MBVariable.MBWrRegBuf(RdWrRegNmbr + 70 + k) = CnfgSnd23Prm.Snd3Table(k) '= =RW  0x0346 0x0365 noninear dependanse coeff.  ' 2 Byte zero Sn3
+        MBVariable.MBWrRegBuf(RdWrRegNmbr + 70 + k) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd23Prm.Snd3Table(k)), 0) '= =RW  0x0346 0x0365 noninear dependanse coeff.  ' 2 Byte zero Sn3
       Next
 
       For k = 0 To 8 - 1
@@ -229,13 +229,13 @@ Partial Public Class MainFrm_D300
       If CnfgSnd45Prm.BlockInitMark <> &HAAAA Then Exit Function
 
       CnfgSnd45Prm.Snd4TypParam = MBVariable.MBRdRegBuf(RdWrRegNmbr + 2) '= =RW  0x0382 Signals parameters Sn4,5   0xC400
-      CnfgSnd45Prm.Snd4LowAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 3) '= =RW  0x0383 limit parameters Sn4
-      CnfgSnd45Prm.Snd4LowWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 4) '= =RW  0x0384 limit parameters Sn4
-      CnfgSnd45Prm.Snd4HighAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 5) '= =RW  0x0385 limit parameters Sn4
-      CnfgSnd45Prm.Snd4HighWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 6) '= =RW  0x0386 limit parameters Sn4
+      CnfgSnd45Prm.Snd4LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 3)), 0) '= =RW  0x0383 limit parameters Sn4
+      CnfgSnd45Prm.Snd4LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 4)), 0) '= =RW  0x0384 limit parameters Sn4
+      CnfgSnd45Prm.Snd4HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 5)), 0) '= =RW  0x0385 limit parameters Sn4
+      CnfgSnd45Prm.Snd4HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 6)), 0) '= =RW  0x0386 limit parameters Sn4
 
       For k = 0 To 32 - 1
-        CnfgSnd45Prm.Snd4Table(k) = MBVariable.MBRdRegBuf(RdWrRegNmbr + 7 + k) '= =RW  0x0387 0x03A6 noninear dependanse coeff.  ' 2 Byte zero Sn4
+        CnfgSnd45Prm.Snd4Table(k) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 7 + k)), 0) '= =RW  0x0387 0x03A6 noninear dependanse coeff.  ' 2 Byte zero Sn4
       Next
       For k = 0 To 8 - 1
         CnfgSnd45Prm.Snd4NameStr(2 * k + 0) = CByte(MBVariable.MBRdRegBuf(RdWrRegNmbr + 39 + k) And &HFF)        '= =RW  0x03A7 0x03AE signal name MAX LEN=16
@@ -252,13 +252,13 @@ Partial Public Class MainFrm_D300
       Next
 
       CnfgSnd45Prm.Snd5TypParam = MBVariable.MBRdRegBuf(RdWrRegNmbr + 65) '= =RW  0x03C1 Signals parameters Sn4,5   0xC400
-      CnfgSnd45Prm.Snd5LowAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 66) '= =RW  0x03C2 limit parameters Sn5
-      CnfgSnd45Prm.Snd5LowWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 67) '= =RW  0x03C3 limit parameters Sn5
-      CnfgSnd45Prm.Snd5HighAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 68) '= =RW  0x03C4 limit parameters Sn5
-      CnfgSnd45Prm.Snd5HighWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 69) '= =RW  0x03C5 limit parameters Sn5
+      CnfgSnd45Prm.Snd5LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 66)), 0) '= =RW  0x03C2 limit parameters Sn5
+      CnfgSnd45Prm.Snd5LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 67)), 0) '= =RW  0x03C3 limit parameters Sn5
+      CnfgSnd45Prm.Snd5HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 68)), 0) '= =RW  0x03C4 limit parameters Sn5
+      CnfgSnd45Prm.Snd5HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 69)), 0) '= =RW  0x03C5 limit parameters Sn5
 
       For k = 0 To 32 - 1
-        CnfgSnd45Prm.Snd5Table(k) = MBVariable.MBRdRegBuf(RdWrRegNmbr + 70 + k) '= =RW  0x03C6 0x03E5 noninear dependanse coeff.  ' 2 Byte zero Sn5
+        CnfgSnd45Prm.Snd5Table(k) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 70 + k)), 0) '= =RW  0x03C6 0x03E5 noninear dependanse coeff.  ' 2 Byte zero Sn5
       Next
 
       For k = 0 To 8 - 1
@@ -307,13 +307,13 @@ Partial Public Class MainFrm_D300
       If CnfgSnd45Prm.BlockInitMark <> &HAAAA Then Exit Function
 
       MBVariable.MBWrRegBuf(RdWrRegNmbr + 2) = CnfgSnd45Prm.Snd4TypParam '= =RW  0x0382 Signals parameters Sn4,5   0xC400
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 3) = CnfgSnd45Prm.Snd4LowAlrmLim '= =RW  0x0383 limit parameters Sn4
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 4) = CnfgSnd45Prm.Snd4LowWarnLim '= =RW  0x0384 limit parameters Sn4
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 5) = CnfgSnd45Prm.Snd4HighAlrmLim '= =RW  0x0385 limit parameters Sn4
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 6) = CnfgSnd45Prm.Snd4HighWarnLim '= =RW  0x0386 limit parameters Sn4
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4LowAlrmLim), 0) '= =RW  0x0383 limit parameters Sn4
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4LowWarnLim), 0) '= =RW  0x0384 limit parameters Sn4
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4HighAlrmLim), 0) '= =RW  0x0385 limit parameters Sn4
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4HighWarnLim), 0) '= =RW  0x0386 limit parameters Sn4
 
       For k = 0 To 32 - 1
-        MBVariable.MBWrRegBuf(RdWrRegNmbr + 7 + k) = CnfgSnd45Prm.Snd4Table(k) '= =RW  0x0387 0x03A6 noninear dependanse coeff.  ' 2 Byte zero Sn4
+        MBVariable.MBWrRegBuf(RdWrRegNmbr + 7 + k) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd4Table(k)), 0) '= =RW  0x0387 0x03A6 noninear dependanse coeff.  ' 2 Byte zero Sn4
       Next
 
       For k = 0 To 8 - 1
@@ -328,13 +328,13 @@ Partial Public Class MainFrm_D300
       Next
 
       MBVariable.MBWrRegBuf(RdWrRegNmbr + 65) = CnfgSnd45Prm.Snd5TypParam '= =RW  0x03C1 Signals parameters Sn4,5   0xC400
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 66) = CnfgSnd45Prm.Snd5LowAlrmLim '= =RW  0x03C2 limit parameters Sn5
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 67) = CnfgSnd45Prm.Snd5LowWarnLim '= =RW  0x03C3 limit parameters Sn5
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 68) = CnfgSnd45Prm.Snd5HighAlrmLim '= =RW  0x03C4 limit parameters Sn5
-      MBVariable.MBWrRegBuf(RdWrRegNmbr + 69) = CnfgSnd45Prm.Snd5HighWarnLim '= =RW  0x03C5 limit parameters Sn5
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5LowAlrmLim), 0) '= =RW  0x03C2 limit parameters Sn5
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5LowWarnLim), 0) '= =RW  0x03C3 limit parameters Sn5
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5HighAlrmLim), 0) '= =RW  0x03C4 limit parameters Sn5
+      MBVariable.MBWrRegBuf(RdWrRegNmbr + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5HighWarnLim), 0) '= =RW  0x03C5 limit parameters Sn5
 
       For k = 0 To 32 - 1
-        MBVariable.MBWrRegBuf(RdWrRegNmbr + 70 + k) = CnfgSnd45Prm.Snd5Table(k) '= =RW  0x03C6 0x03E5 noninear dependanse coeff.  ' 2 Byte zero Sn5
+        MBVariable.MBWrRegBuf(RdWrRegNmbr + 70 + k) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd45Prm.Snd5Table(k)), 0) '= =RW  0x03C6 0x03E5 noninear dependanse coeff.  ' 2 Byte zero Sn5
       Next
 
       For k = 0 To 8 - 1
@@ -394,13 +394,13 @@ Partial Public Class MainFrm_D300
       If CnfgSnd67Prm.BlockInitMark <> &HAAAA Then Exit Function
 
       CnfgSnd67Prm.Snd6TypParam = MBVariable.MBRdRegBuf(RdWrRegNmbr + 2)  '= =RW  0x0402 Signals parameters Sn6,7   0xC400
-      CnfgSnd67Prm.Snd6LowAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 3)  '= =RW  0x0403 limit parameters Sn6
-      CnfgSnd67Prm.Snd6LowWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 4)  '= =RW  0x0404 limit parameters Sn6
-      CnfgSnd67Prm.Snd6HighAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 5)  '= =RW  0x0405 limit parameters Sn6
-      CnfgSnd67Prm.Snd6HighWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 6)  '= =RW  0x0406 limit parameters Sn6
+      CnfgSnd67Prm.Snd6LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 3)), 0)  '= =RW  0x0403 limit parameters Sn6
+      CnfgSnd67Prm.Snd6LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 4)), 0)  '= =RW  0x0404 limit parameters Sn6
+      CnfgSnd67Prm.Snd6HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 5)), 0)  '= =RW  0x0405 limit parameters Sn6
+      CnfgSnd67Prm.Snd6HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 6)), 0)  '= =RW  0x0406 limit parameters Sn6
 
       For k = 0 To 32 - 1
-        CnfgSnd67Prm.Snd6Table(k) = MBVariable.MBRdRegBuf(RdWrRegNmbr + 7 + k)  '= =RW  0x0407 0x0426 noninear dependanse coeff.  ' 2 Byte zero Sn6
+        CnfgSnd67Prm.Snd6Table(k) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 7 + k)), 0)  '= =RW  0x0407 0x0426 noninear dependanse coeff.  ' 2 Byte zero Sn6
       Next
       'Signals names
       For k = 0 To 8 - 1
@@ -418,13 +418,13 @@ Partial Public Class MainFrm_D300
       Next
 
       CnfgSnd67Prm.Snd7TypParam = MBVariable.MBRdRegBuf(RdWrRegNmbr + 65) '= =RW  0x0441 Signals parameters Sn7, Sn7     0xC400
-      CnfgSnd67Prm.Snd7LowAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 66) '= =RW  0x0442 limit parameters Sn7 
-      CnfgSnd67Prm.Snd7LowWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 67) '= =RW  0x0443 limit parameters Sn7 
-      CnfgSnd67Prm.Snd7HighAlrmLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 68) '= =RW  0x0444 limit parameters Sn7 
-      CnfgSnd67Prm.Snd7HighWarnLim = MBVariable.MBRdRegBuf(RdWrRegNmbr + 69) '= =RW  0x0445 limit parameters Sn7 
+      CnfgSnd67Prm.Snd7LowAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 66)), 0) '= =RW  0x0442 limit parameters Sn7 
+      CnfgSnd67Prm.Snd7LowWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 67)), 0) '= =RW  0x0443 limit parameters Sn7 
+      CnfgSnd67Prm.Snd7HighAlrmLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 68)), 0) '= =RW  0x0444 limit parameters Sn7 
+      CnfgSnd67Prm.Snd7HighWarnLim = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 69)), 0) '= =RW  0x0445 limit parameters Sn7 
 
       For k = 0 To 32 - 1
-        CnfgSnd67Prm.Snd7Table(k) = MBVariable.MBRdRegBuf(RdWrRegNmbr + 70 + k) '= =RW  0x0446 0x0465 noninear dependanse coeff.  ' 2 Byte zero Sn7
+        CnfgSnd67Prm.Snd7Table(k) = System.BitConverter.ToInt16(System.BitConverter.GetBytes(MBVariable.MBRdRegBuf(RdWrRegNmbr + 70 + k)), 0) '= =RW  0x0446 0x0465 noninear dependanse coeff.  ' 2 Byte zero Sn7
       Next
       'Signals names
       For k = 0 To 8 - 1

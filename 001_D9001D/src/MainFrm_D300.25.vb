@@ -32,12 +32,12 @@ Partial Public Class MainFrm_D300
                 ' Snd6 data fill registers 2 to 64 and Snd7 data fill 65 to 127 in the same
                 ' layout, so the block has no spare register.
                 MBWrRegBuf(SlvRegIndx + 2) = CnfgSnd67Prm.Snd6TypParam
-                MBWrRegBuf(SlvRegIndx + 3) = CnfgSnd67Prm.Snd6LowAlrmLim
-                MBWrRegBuf(SlvRegIndx + 4) = CnfgSnd67Prm.Snd6LowWarnLim
-                MBWrRegBuf(SlvRegIndx + 5) = CnfgSnd67Prm.Snd6HighAlrmLim
-                MBWrRegBuf(SlvRegIndx + 6) = CnfgSnd67Prm.Snd6HighWarnLim
+                MBWrRegBuf(SlvRegIndx + 3) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6LowAlrmLim), 0)
+                MBWrRegBuf(SlvRegIndx + 4) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6LowWarnLim), 0)
+                MBWrRegBuf(SlvRegIndx + 5) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6HighAlrmLim), 0)
+                MBWrRegBuf(SlvRegIndx + 6) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6HighWarnLim), 0)
                 For i = 0 To 31
-                    MBWrRegBuf(SlvRegIndx + 7 + i) = CnfgSnd67Prm.Snd6Table(i)
+                    MBWrRegBuf(SlvRegIndx + 7 + i) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd6Table(i)), 0)
                 Next
                 For i = 0 To 7
                     ' The even-index element fills the low byte and the odd-index element is
@@ -54,12 +54,12 @@ Partial Public Class MainFrm_D300
                     MBWrRegBuf(SlvRegIndx + 56 + i) += CnfgSnd67Prm.Snd6HighAlrmStr(2 * i)
                 Next
                 MBWrRegBuf(SlvRegIndx + 65) = CnfgSnd67Prm.Snd7TypParam
-                MBWrRegBuf(SlvRegIndx + 66) = CnfgSnd67Prm.Snd7LowAlrmLim
-                MBWrRegBuf(SlvRegIndx + 67) = CnfgSnd67Prm.Snd7LowWarnLim
-                MBWrRegBuf(SlvRegIndx + 68) = CnfgSnd67Prm.Snd7HighAlrmLim
-                MBWrRegBuf(SlvRegIndx + 69) = CnfgSnd67Prm.Snd7HighWarnLim
+                MBWrRegBuf(SlvRegIndx + 66) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7LowAlrmLim), 0)
+                MBWrRegBuf(SlvRegIndx + 67) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7LowWarnLim), 0)
+                MBWrRegBuf(SlvRegIndx + 68) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7HighAlrmLim), 0)
+                MBWrRegBuf(SlvRegIndx + 69) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7HighWarnLim), 0)
                 For i = 0 To 31
-                    MBWrRegBuf(SlvRegIndx + 70 + i) = CnfgSnd67Prm.Snd7Table(i)
+                    MBWrRegBuf(SlvRegIndx + 70 + i) = System.BitConverter.ToUInt16(System.BitConverter.GetBytes(CnfgSnd67Prm.Snd7Table(i)), 0)
                 Next
                 For i = 0 To 7
                     MBWrRegBuf(SlvRegIndx + 102 + i) = CInt(CnfgSnd67Prm.Snd7NameStr(2 * i + 1)) << 8 And &HFF00
