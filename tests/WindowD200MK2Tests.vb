@@ -134,6 +134,21 @@ Public Class WindowD200MK2Tests
     End Sub
 
     <Fact>
+    Public Sub Events_SavedOverAnEarlierFile_ReplaceIt()
+        Run({"3072=2048", "3075=4"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim csv As String = DialogFile("d200mk2_" & Guid.NewGuid().ToString("N") & ".csv")
+                IO.File.WriteAllText(csv, "an earlier save")
+                Press(frm.Btn_Scd_Evnt_Write, csv)
+                frm.PollingTimer.Stop()
+                Dim text As String = IO.File.ReadAllText(csv)
+                IO.File.Delete(csv)
+                Assert.DoesNotContain("an earlier save", text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Counters_AreResetAndSet()
         Run({},
             Sub(frm)

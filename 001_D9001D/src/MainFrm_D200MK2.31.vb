@@ -542,9 +542,9 @@ Partial Public Class MainFrm_D200MK2
             Dim Dlm_String = ";"
             'open the file outputstream
 
-            Dim writer As New IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
-            ' The writer opens with append set to True. Saving onto an existing file adds this
-            ' whole block after the old content instead of replacing it.
+            Dim writer As New IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            ' The writer opens with append set to False. Saving onto an existing file replaces
+            ' the old content with this whole block.
             strhead = "" & Chr(34) & "Device Type : " & Chr(34) & Dlm_String & Chr(34) & DeviceTypNm(DeviceType) & Chr(34) & Dlm_String
             writer.WriteLine(strhead)
             strhead = "" & Chr(34) & "Device Address : " & Chr(34) & Dlm_String & Chr(34) & MBSlvAddrVar.ToString & Chr(34) & Dlm_String
@@ -574,10 +574,9 @@ Partial Public Class MainFrm_D200MK2
                 inString = ""
                 For inx2 = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The inner catch shows a
-                        ' message for that cell and leaves it out of the line, so the later fields
-                        ' of that row move one column to the left and the export goes on.
-                        strhead = Dgv.Rows(inx).Cells(inx2).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field, so the
+                        ' later fields of that row keep their columns.
+                        strhead = Convert.ToString(Dgv.Rows(inx).Cells(inx2).Value)
                         Dgv_String = strhead
 
                         ' Each CR LF pair becomes one space so a record stays on one line. InStr

@@ -23,9 +23,8 @@ Partial Public Class MainFrm_D200MK2
             HdrLine = ""
             ResStr = ""
             HdrSepLine = ""
-            ' True opens in append mode, so saving to an existing file adds a new block after its
-            ' content.
-            rds = New IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' False replaces the content of an existing file.
+            rds = New IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Labels are right-aligned to 20 characters and values left-aligned to 25. Date and
             ' time both come from the one FileSaveTime value.

@@ -518,9 +518,8 @@ Partial Public Class MainFrm_D300
             strLn = ""
             myDeviderStr = ";"
 
-            ' The writer opens in append mode. Saving to a file that already exists adds a new
-            ' header block and rows to its end instead of replacing it.
-            sw = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            ' The writer does not append: saving to a file that already exists replaces it.
+            sw = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Every field is wrapped in double quotes and followed by ";", including the last one
             ' on each line.
@@ -551,10 +550,8 @@ Partial Public Class MainFrm_D300
                 RowsStr = ""
                 For j = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing raises an exception here. The inner Catch
-                        ' shows one message box per such cell, and the row goes on without that
-                        ' cell.
-                        ValStr = Dgv.Rows(i).Cells(j).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field.
+                        ValStr = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                         Mystr = ValStr
                         ' Each CR+LF pair in a cell becomes one space, so a value keeps to a
                         ' single CSV line. Example: "ab" & vbCrLf & "c" has length 5 and InStr

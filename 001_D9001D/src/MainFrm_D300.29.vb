@@ -26,9 +26,8 @@ Namespace D9001D
 
                 Dim StrFrmt As String = ""
 
-                ' The file is opened in append mode, so saving to an existing file adds a new
-                ' report after its contents.
-                Dim SW As New System.IO.StreamWriter(filename, True, System.Text.Encoding.UTF8)
+                ' The file is not opened in append mode, so saving to an existing file replaces it.
+                Dim SW As New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
                 ' Header
                 Linestring = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
