@@ -9,7 +9,7 @@ Partial Public Class MainFrm_D200MK2
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
         Dim CelStr As String
         Dim i, k As Integer
-        Dim rds As IO.StreamWriter
+        Dim rds As IO.StreamWriter = Nothing
         Dim MyStr As String
         Dim MyFrmt As String
         Dim MyLn As String
@@ -93,6 +93,8 @@ Partial Public Class MainFrm_D200MK2
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
+        Finally
+            If rds IsNot Nothing Then rds.Close()
         End Try
         Return True
     End Function
@@ -562,7 +564,7 @@ Partial Public Class MainFrm_D200MK2
 
                     ' Engine Temp
                     MyBgRead = EvntReadBuf(i + 12)
-                    EvSgCode = MyBgRead And &HFF
+                    EvSgCode = CSByte(((MyBgRead And &HFF) Xor &H80) - &H80)
                     If (EvSgCode = &H7F) Then
                         ErrStr = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -592,7 +594,7 @@ Partial Public Class MainFrm_D200MK2
 
                     ' Oil Temp
                     MyBgRead = EvntReadBuf(i + 13)
-                    EvSgCode = MyBgRead And &HFF
+                    EvSgCode = CSByte(((MyBgRead And &HFF) Xor &H80) - &H80)
                     If (EvSgCode = &H7F) Then
                         ErrStr = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -639,7 +641,7 @@ Partial Public Class MainFrm_D200MK2
 
                     ' Canopy Temp
                     MyBgRead = EvntReadBuf(i + 16)
-                    EvSgCode = MyBgRead And &HFF
+                    EvSgCode = CSByte(((MyBgRead And &HFF) Xor &H80) - &H80)
                     If (EvSgCode = &H7F) Then
                         ErrStr = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -652,7 +654,7 @@ Partial Public Class MainFrm_D200MK2
                     DtGrdVw_Event.Rows(EvntNumOffs + j).Cells("DtGrd_Col_CnpyTemp").Value = ErrStr
 
                     ' Ambient Temp
-                    EvSgCode = MyBgRead >> 8 And &HFF
+                    EvSgCode = CSByte((((MyBgRead >> 8) And &HFF) Xor &H80) - &H80)
                     ' Ambient temperature is the high byte of word 16, with the same scale and
                     ' no-reading marker as canopy temperature.
                     If (EvSgCode = &H7F) Then

@@ -14,6 +14,7 @@ Namespace D9001D
         ''' message and returns False.
         ''' </summary>
         Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
+            Dim SW As System.IO.StreamWriter = Nothing
             Try
                 Dim Linestring As String = ""
                 Dim Sub_Line As String = ""
@@ -27,7 +28,7 @@ Namespace D9001D
                 Dim StrFrmt As String = ""
 
                 ' The file is not opened in append mode, so saving to an existing file replaces it.
-                Dim SW As New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
+                SW = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
                 ' Header
                 Linestring = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
@@ -106,6 +107,8 @@ Namespace D9001D
             Catch ex As Exception
                 MsgBox(ex.Message, vbExclamation, languageDict("EventsSaveToFile"))
                 Return False
+            Finally
+                If SW IsNot Nothing Then SW.Close()
             End Try
             Return True
         End Function
@@ -534,7 +537,7 @@ Namespace D9001D
                         EvntData = EvntReadBuf(BuffIx + 12)
                         ' The low byte times two gives °C, and 127 means no reading. °F uses
                         ' integer arithmetic, so a raw 40 gives 80 °C and 176 °F.
-                        LclSByte = CType(EvntData And &HFF, SByte)
+                        LclSByte = CType(((EvntData And &HFF) Xor &H80) - &H80, SByte)
                         If (LclSByte = 127) Then
                             LclStr = ".... °C" + vbCrLf + ".... °F"
                         Else
@@ -555,7 +558,7 @@ Namespace D9001D
                         DtGrdVw_Event.Rows(EvntNumOffs + LclEvntCnt).Cells("DtGrd_Col_FlLvl").Value = LclStr
 
                         EvntData = EvntReadBuf(BuffIx + 13)
-                        LclSByte = CType(EvntData And &HFF, SByte)
+                        LclSByte = CType(((EvntData And &HFF) Xor &H80) - &H80, SByte)
                         If (LclSByte = 127) Then
                             LclStr = ".... °C" + vbCrLf + ".... °F"
                         Else
@@ -590,7 +593,7 @@ Namespace D9001D
                         DtGrdVw_Event.Rows(EvntNumOffs + LclEvntCnt).Cells("DtGrd_Col_ChrgVlt").Value = LclStr
 
                         EvntData = EvntReadBuf(BuffIx + 16)
-                        LclSByte = CType(EvntData And &HFF, SByte)
+                        LclSByte = CType(((EvntData And &HFF) Xor &H80) - &H80, SByte)
                         If (LclSByte = 127) Then
                             LclStr = ".... °C" + vbCrLf + ".... °F"
                         Else
@@ -600,7 +603,7 @@ Namespace D9001D
                         End If
                         DtGrdVw_Event.Rows(EvntNumOffs + LclEvntCnt).Cells("DtGrd_Col_CnpyTemp").Value = LclStr
 
-                        LclSByte = CType((EvntData >> 8) And &HFF, SByte)
+                        LclSByte = CType((((EvntData >> 8) And &HFF) Xor &H80) - &H80, SByte)
                         If (LclSByte = 127) Then
                             LclStr = ".... °C" + vbCrLf + ".... °F"
                         Else
