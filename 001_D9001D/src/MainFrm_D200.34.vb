@@ -61,17 +61,17 @@ Partial Public Class MainFrm_D200
         Dim aODT_InputNo As Integer = 0
 
         RESLT = ""
-        ' Record codes map to input numbers in three bands: below 44 as they are, 257 to 299 minus
-        ' 256, and 513 to 555 minus 512. For example, 259 and 515 both give input 3. Every other
-        ' code, including 256, 300 and 512, is treated as an alarm and looked up by code Mod 256,
-        ' so 300 reads AlarmDefStr(44).
+        ' Record codes map to input numbers in three bands: below 44 as they are, 256 to 299 minus
+        ' 256, and 512 to 555 minus 512. For example, 259 and 515 both give input 3. Every other
+        ' code, such as 300, is treated as an alarm and looked up by code Mod 256, so 300 reads
+        ' AlarmDefStr(44).
         If (tmpRecordCode < 44) Then
             AlarmExist = True
             aODT_InputNo = tmpRecordCode
-        ElseIf (tmpRecordCode > 256) And (tmpRecordCode < 300) Then
+        ElseIf (tmpRecordCode >= 256) And (tmpRecordCode < 300) Then
             AlarmExist = True
             aODT_InputNo = tmpRecordCode - 256
-        ElseIf (tmpRecordCode > 512) And (tmpRecordCode < 556) Then
+        ElseIf (tmpRecordCode >= 512) And (tmpRecordCode < 556) Then
             AlarmExist = True
             aODT_InputNo = tmpRecordCode - 512
         End If

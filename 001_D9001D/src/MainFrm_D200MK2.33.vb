@@ -52,7 +52,7 @@ Partial Public Class MainFrm_D200MK2
             End If
         Next
         For Oindx As Integer = 0 To 39
-            ' Label slots are 1-based, so label Oindx+1 shows output Oindx for the first four.
+            ' Label slots are 1-based, so label Oindx+1 shows output Oindx for the first six.
             ' From the seventh label on, the data index is two ahead: label 7 reads entry 8 of
             ' OutCnfgPar and DigOUTSts.
             If Oindx < 4 Then
@@ -60,9 +60,9 @@ Partial Public Class MainFrm_D200MK2
                 ScadaOutputControlState(Oindx + 1).Text = ExtDigOut_State_String(DigOUTSts(Oindx))
                 ScadaOutputControlState(Oindx + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(Oindx))
             ElseIf Oindx < 6 Then
-                ScadaOutputControlArry(Oindx + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(Oindx + 4))
-                ScadaOutputControlState(Oindx + 1).Text = ExtDigOut_State_String(DigOUTSts(Oindx + 4))
-                ScadaOutputControlState(Oindx + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(Oindx + 4))
+                ScadaOutputControlArry(Oindx + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(Oindx))
+                ScadaOutputControlState(Oindx + 1).Text = ExtDigOut_State_String(DigOUTSts(Oindx))
+                ScadaOutputControlState(Oindx + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(Oindx))
             Else
                 ScadaOutputControlArry(Oindx + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(Oindx + 2))
                 ScadaOutputControlState(Oindx + 1).Text = ExtDigOut_State_String(DigOUTSts(Oindx + 2))
@@ -281,10 +281,10 @@ Partial Public Class MainFrm_D200MK2
         If tmpRecordCode < 44 Then
             tmpDecision = True
             tmpInputNumber = tmpRecordCode
-        ElseIf tmpRecordCode > 256 And tmpRecordCode < 300 Then
+        ElseIf tmpRecordCode >= 256 And tmpRecordCode < 300 Then
             tmpDecision = True
             tmpInputNumber = tmpRecordCode - 256
-        ElseIf tmpRecordCode > 512 And tmpRecordCode < 556 Then
+        ElseIf tmpRecordCode >= 512 And tmpRecordCode < 556 Then
             tmpDecision = True
             tmpInputNumber = tmpRecordCode - 512
         End If

@@ -235,10 +235,10 @@ Partial Public Class MainFrm_D300
         If tmpRecordCode < 44 Then
             IsInputFunctionCode = True
             tmpInputNo = tmpRecordCode
-        ElseIf tmpRecordCode > (256 + 0) And tmpRecordCode < (256 + 44) Then
+        ElseIf tmpRecordCode >= (256 + 0) And tmpRecordCode < (256 + 44) Then
             IsInputFunctionCode = True
             tmpInputNo = tmpRecordCode - 256
-        ElseIf tmpRecordCode > (512 + 0) And tmpRecordCode < (512 + 44) Then
+        ElseIf tmpRecordCode >= (512 + 0) And tmpRecordCode < (512 + 44) Then
             IsInputFunctionCode = True
             tmpInputNo = tmpRecordCode - 512
         End If
@@ -253,7 +253,7 @@ Partial Public Class MainFrm_D300
             End If
         Else
             ' Any code that is not an input code is named by its low byte, e.g. code 300 gives 300
-            ' Mod 256 = 44 and so AlarmDefStr(44). Codes 256 and 512 both give AlarmDefStr(0).
+            ' Mod 256 = 44 and so AlarmDefStr(44).
             tmpInputString += ModBusRam.AlarmDefStr((tmpRecordCode Mod 256)).Trim
         End If
 

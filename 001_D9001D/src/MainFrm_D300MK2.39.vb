@@ -455,8 +455,8 @@ Partial Public Class MainFrm_D300MK2
         '' read current  config Labels
         Dim tempIdx As Integer = 0
 
-        ' Slot n shows data entry n-1 for the first four. Slots 5-6 read entries 8-9. From slot 7
-        ' on, entries are read at outputIdx+2, so slot 40 reads entry 41.
+        ' Slot n shows data entry n-1 for the first six. From slot 7 on, entries are read at
+        ' outputIdx+2, so slot 40 reads entry 41.
         For outputIdx As Integer = 0 To 39
             If outputIdx < 4 Then '' relay 1 --> 3
                 ' Every configured function code must have an entry in AlarmsStringForOutPuts, or
@@ -465,9 +465,9 @@ Partial Public Class MainFrm_D300MK2
                 ScadaOutputControlState(outputIdx + 1).Text = ExtDigOut_State_String(DigOUTSts(outputIdx))
                 ScadaOutputControlState(outputIdx + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(outputIdx))
             ElseIf outputIdx < 6 Then '' relay4 --> 5
-                ScadaOutputControlArry(outputIdx + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(outputIdx + 4))
-                ScadaOutputControlState(outputIdx + 1).Text = ExtDigOut_State_String(DigOUTSts(outputIdx + 4))
-                ScadaOutputControlState(outputIdx + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(outputIdx + 4))
+                ScadaOutputControlArry(outputIdx + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(outputIdx))
+                ScadaOutputControlState(outputIdx + 1).Text = ExtDigOut_State_String(DigOUTSts(outputIdx))
+                ScadaOutputControlState(outputIdx + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(outputIdx))
             Else '' load shed 1 --> 8
                 ScadaOutputControlArry(outputIdx + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(outputIdx + 2))
                 ScadaOutputControlState(outputIdx + 1).Text = ExtDigOut_State_String(DigOUTSts(outputIdx + 2))

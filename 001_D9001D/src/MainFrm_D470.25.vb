@@ -152,10 +152,10 @@ Partial Public Class MainFrm_D470
         If tmpRecordCode < 44 Then
             tmpResult = True
             IoChId = tmpRecordCode
-        ElseIf (tmpRecordCode > 256) And (tmpRecordCode < 300) Then
+        ElseIf (tmpRecordCode >= 256) And (tmpRecordCode < 300) Then
             tmpResult = True
             IoChId = tmpRecordCode - 256
-        ElseIf (tmpRecordCode > 512) And (tmpRecordCode < 556) Then
+        ElseIf (tmpRecordCode >= 512) And (tmpRecordCode < 556) Then
             tmpResult = True
             IoChId = tmpRecordCode - 512
         End If

@@ -284,16 +284,15 @@ Partial Public Class MainFrm_D500
         Dim tmpNames As Boolean = False
         Dim tmpString As String = ""
 
-        ' Codes 0..43 name the input directly, 257..299 name input code-256 and 513..555 name
-        ' input code-512, e.g. 260 gives input 4 and 530 gives input 18. The bounds are strict, so
-        ' 256 and 512 fall through to the alarm table and input 0 is reached only through code 0.
+        ' Codes 0..43 name the input directly, 256..299 name input code-256 and 512..555 name
+        ' input code-512, e.g. 260 gives input 4 and 530 gives input 18.
         If tmpRecordCode < 44 Then
             tmpNames = True
             tmpInputNo = tmpRecordCode
-        ElseIf tmpRecordCode > 256 And tmpRecordCode < 300 Then
+        ElseIf tmpRecordCode >= 256 And tmpRecordCode < 300 Then
             tmpNames = True
             tmpInputNo = tmpRecordCode - 256
-        ElseIf tmpRecordCode > 512 And tmpRecordCode < 556 Then
+        ElseIf tmpRecordCode >= 512 And tmpRecordCode < 556 Then
             tmpNames = True
             tmpInputNo = tmpRecordCode - 512
         End If

@@ -408,9 +408,8 @@ Partial Public Class MainFrm_D500LiteMK2
             End If
         Next
 
-        ' Screen slots are 1-based and device indices are not contiguous. Slots 1 to 4 read
-        ' indices 0 to 3, slots 5 and 6 read indices 8 and 9, and slot 7 onward reads i+2, so slot
-        ' 40 reads index 41.
+        ' Screen slots are 1-based and device indices are not contiguous. Slots 1 to 6 read
+        ' indices 0 to 5, and slot 7 onward reads i+2, so slot 40 reads index 41.
         For i = 0 To 39
             If i < 4 Then
                 ' OutCnfgPar and DigOUTSts must hold at least 42 entries, or this loop throws.
@@ -418,9 +417,9 @@ Partial Public Class MainFrm_D500LiteMK2
                 ScadaOutputControlState(i + 1).Text = ExtDigOut_State_String(DigOUTSts(i))
                 ScadaOutputControlState(i + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(i))
             ElseIf i < 6 Then
-                ScadaOutputControlArry(i + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(i + 4))
-                ScadaOutputControlState(i + 1).Text = ExtDigOut_State_String(DigOUTSts(i + 4))
-                ScadaOutputControlState(i + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(i + 4))
+                ScadaOutputControlArry(i + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(i))
+                ScadaOutputControlState(i + 1).Text = ExtDigOut_State_String(DigOUTSts(i))
+                ScadaOutputControlState(i + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(i))
             Else
                 ScadaOutputControlArry(i + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(i + 2))
                 ScadaOutputControlState(i + 1).Text = ExtDigOut_State_String(DigOUTSts(i + 2))

@@ -173,16 +173,15 @@ Partial Public Class MainFrm_D500LiteMK2
 
         Dim ret_val As String = ""
 
-        ' Record codes map to digital input indices in three bands: 0..43 as they are, 257..299
-        ' minus 256, and 513..555 minus 512. Code 260 gives input 4. Codes 256 and 512 fall
-        ' outside every band.
+        ' Record codes map to digital input indices in three bands: 0..43 as they are, 256..299
+        ' minus 256, and 512..555 minus 512. Code 260 gives input 4.
         If tmpRecordCode < 44 Then
             isDigitalInput = True
             digitalInputIndex = tmpRecordCode
-        ElseIf tmpRecordCode > 256 And tmpRecordCode < 300 Then
+        ElseIf tmpRecordCode >= 256 And tmpRecordCode < 300 Then
             isDigitalInput = True
             digitalInputIndex = tmpRecordCode - 256
-        ElseIf tmpRecordCode > 512 And tmpRecordCode < 556 Then
+        ElseIf tmpRecordCode >= 512 And tmpRecordCode < 556 Then
             isDigitalInput = True
             digitalInputIndex = tmpRecordCode - 512
         End If
@@ -204,7 +203,7 @@ Partial Public Class MainFrm_D500LiteMK2
         Else
 
             ' Every code outside the input bands is read as an alarm by its low byte. Code 300
-            ' gives AlarmDefStr(44), and code 256 gives AlarmDefStr(0).
+            ' gives AlarmDefStr(44).
             ret_val = ret_val & ModBusRam.AlarmDefStr(tmpRecordCode Mod 256).Trim
 
         End If

@@ -95,9 +95,8 @@ Partial Public Class MainFrm_D500MK2
 
     ''' <summary>
     ''' Maps an event record code to a name. Codes below 44 are input indexes as they stand. Codes
-    ''' 257 to 299 take off 256 and codes 513 to 555 take off 512, so 260 and 516 both give input 4.
-    ''' 256 and 512 fall outside both ranges, so they go to the alarm table. Every other code uses
-    ''' the alarm table at code Mod 256, so 300 gives entry 44.
+    ''' 256 to 299 take off 256 and codes 512 to 555 take off 512, so 260 and 516 both give input 4.
+    ''' Every other code uses the alarm table at code Mod 256, so 300 gives entry 44.
     ''' </summary>
     Private Function EventRecordsInputFunctionTest(ByVal tmpRecordCode As Integer) As String
         Dim BoolToSearch As Boolean = False
@@ -106,10 +105,10 @@ Partial Public Class MainFrm_D500MK2
         If tmpRecordCode < 44 Then
             BoolToSearch = True
             StrToSearch = tmpRecordCode
-        ElseIf tmpRecordCode > 256 And tmpRecordCode < 300 Then
+        ElseIf tmpRecordCode >= 256 And tmpRecordCode < 300 Then
             BoolToSearch = True
             StrToSearch = tmpRecordCode - 256
-        ElseIf tmpRecordCode > 512 And tmpRecordCode < 556 Then
+        ElseIf tmpRecordCode >= 512 And tmpRecordCode < 556 Then
             BoolToSearch = True
             StrToSearch = tmpRecordCode - 512
         End If

@@ -164,16 +164,16 @@ Partial Public Class MainFrm_D501
         Dim tmpINParam1 As INDataPars
         Dim tmpInputInt As Integer = 0
         Dim Str As String = ""
-        ' Record codes map to digital inputs in three blocks: below 44 directly, 257..299 minus
-        ' 256, and 513..555 minus 512, e.g. 260 is input 4. Any other code, such as 300, is looked
+        ' Record codes map to digital inputs in three blocks: below 44 directly, 256..299 minus
+        ' 256, and 512..555 minus 512, e.g. 260 is input 4. Any other code, such as 300, is looked
         ' up in AlarmDefStr by code Mod 256, here 44.
         If tmpRecordCode < 44 Then
             isDigInput = True
             tmpInputInt = tmpRecordCode
-        ElseIf tmpRecordCode > 255 + 1 And tmpRecordCode < 255 + 45 Then
+        ElseIf tmpRecordCode > 255 And tmpRecordCode < 255 + 45 Then
             isDigInput = True
             tmpInputInt = tmpRecordCode - 256
-        ElseIf tmpRecordCode > 512 And tmpRecordCode < 512 + 44 Then
+        ElseIf tmpRecordCode >= 512 And tmpRecordCode < 512 + 44 Then
             isDigInput = True
             tmpInputInt = tmpRecordCode - 512
         End If

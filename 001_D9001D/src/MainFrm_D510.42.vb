@@ -423,18 +423,18 @@ Partial Public Class MainFrm_D510
         Dim tmpRetStr As String = ""
 
         ' Record codes map to an input in three bands. Below 44 the code is the input number. From
-        ' 257 to 299 subtract 256, and from 513 to 555 subtract 512, so 258 and 514 both give
-        ' input 2. 256 and 512 themselves fall outside the bands because the tests are strict.
+        ' 256 to 299 subtract 256, and from 512 to 555 subtract 512, so 258 and 514 both give
+        ' input 2.
         If (tmpRecordCode < 44) Then
             tmpBoolVar = True
             InpNumber = tmpRecordCode
 
 
-        ElseIf (tmpRecordCode > 256 And tmpRecordCode < 300) Then
+        ElseIf (tmpRecordCode >= 256 And tmpRecordCode < 300) Then
             tmpBoolVar = True
             InpNumber = tmpRecordCode - 256
 
-        ElseIf (tmpRecordCode > 512 And tmpRecordCode < 556) Then
+        ElseIf (tmpRecordCode >= 512 And tmpRecordCode < 556) Then
 
             tmpBoolVar = True
             InpNumber = tmpRecordCode - 512
@@ -461,7 +461,7 @@ Partial Public Class MainFrm_D510
         Else
 
             ' Any other code is shown as an alarm text picked by the code Mod 256, so 300 uses
-            ' entry 44 and 256 uses entry 0.
+            ' entry 44.
             tmpRetStr = tmpRetStr + AlarmDefStr(tmpRecordCode Mod 256).Trim()
 
         End If

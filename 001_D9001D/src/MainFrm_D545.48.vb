@@ -50,16 +50,16 @@ Partial Public Class MainFrm_D545
         outString = ""
 
         ' The record code range picks the input index. Codes below 44 use the code itself. Codes
-        ' 257 to 299 subtract 256 and codes 513 to 555 subtract 512, so 260 and 516 both give
+        ' 256 to 299 subtract 256 and codes 512 to 555 subtract 512, so 260 and 516 both give
         ' input 4.
         If tmpRecordCode < 44 Then          'Input Alarm
             ActivateFlg = True
             inputConstant = tmpRecordCode
-        ElseIf (tmpRecordCode > (256) And tmpRecordCode < (256 + 44)) Then
+        ElseIf (tmpRecordCode >= (256) And tmpRecordCode < (256 + 44)) Then
             'Input Active
             ActivateFlg = True
             inputConstant = tmpRecordCode - 256
-        ElseIf (tmpRecordCode > (512) And tmpRecordCode < (512 + 44)) Then
+        ElseIf (tmpRecordCode >= (512) And tmpRecordCode < (512 + 44)) Then
             'Input Deactive
             ActivateFlg = True
             inputConstant = tmpRecordCode - 512

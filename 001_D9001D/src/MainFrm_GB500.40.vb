@@ -435,8 +435,8 @@ Partial Public Class MainFrm_GB500
 
 
 
-        ' Labels are numbered from 1, so list slot 0 is never written. Labels 1-4 read entries
-        ' 0-3, labels 5-6 read entries 8-9, and from label 7 on label n reads entry n + 1.
+        ' Labels are numbered from 1, so list slot 0 is never written. Labels 1-6 read entries
+        ' 0-5, and from label 7 on label n reads entry n + 1.
         For i = 0 To 39
             If i < 4 Then
                 ScadaOutputControlArry(i + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(i))
@@ -446,9 +446,9 @@ Partial Public Class MainFrm_GB500
             ElseIf i < 6 Then
 
 
-                ScadaOutputControlArry(i + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(i + 4))
-                ScadaOutputControlState(i + 1).Text = ExtDigOut_State_String(DigOUTSts(i + 4))
-                ScadaOutputControlState(i + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(i + 4))
+                ScadaOutputControlArry(i + 1).Text = AlarmsStringForOutPuts(OutCnfgPar(i))
+                ScadaOutputControlState(i + 1).Text = ExtDigOut_State_String(DigOUTSts(i))
+                ScadaOutputControlState(i + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(i))
 
             Else
 

@@ -130,16 +130,15 @@ Namespace D9001D
 
             EventRecordsInputFunctionTest = ""
 
-            ' Record codes 0..43 name an input directly. Codes 257..299 and 513..555 name inputs
-            ' 1..43 after subtracting 256 or 512, e.g. 300 is not an input but 299 is input 43.
-            ' Codes 256 and 512 fall to the alarm lookup.
+            ' Record codes 0..43 name an input directly. Codes 256..299 and 512..555 name inputs
+            ' 0..43 after subtracting 256 or 512, e.g. 300 is not an input but 299 is input 43.
             If tmpRecordCode < 44 Then
                 btTmp_IsDigitalInputText = True
                 tmpInputNo = tmpRecordCode
-            ElseIf tmpRecordCode > 256 And tmpRecordCode < 300 Then
+            ElseIf tmpRecordCode >= 256 And tmpRecordCode < 300 Then
                 btTmp_IsDigitalInputText = True
                 tmpInputNo = tmpRecordCode - 256
-            ElseIf tmpRecordCode > 512 And tmpRecordCode < 556 Then
+            ElseIf tmpRecordCode >= 512 And tmpRecordCode < 556 Then
                 btTmp_IsDigitalInputText = True
                 tmpInputNo = tmpRecordCode - 512
             End If

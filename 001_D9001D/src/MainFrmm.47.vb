@@ -105,16 +105,15 @@ Partial Public Class MainFrmm
         Dim IsDigitalInputAlarm As Boolean = False
         Dim DINo As Integer = 0
         Dim retStr As String = ""
-        ' Three bands map to digital inputs 0 to 43: codes below 44 as they stand, 257 to 299 less
-        ' 256, and 513 to 555 less 512. For example 300 maps to 257 and 530 maps to 18. Codes 256
-        ' and 512 themselves fall outside the bands.
+        ' Three bands map to digital inputs 0 to 43: codes below 44 as they stand, 256 to 299 less
+        ' 256, and 512 to 555 less 512. For example 530 maps to 18.
         If (tmpRecordCode < 44) Then
             IsDigitalInputAlarm = True
             DINo = tmpRecordCode
-        ElseIf (tmpRecordCode > 256 And tmpRecordCode < 300) Then
+        ElseIf (tmpRecordCode >= 256 And tmpRecordCode < 300) Then
             IsDigitalInputAlarm = True
             DINo = tmpRecordCode - 256
-        ElseIf (tmpRecordCode > 512 And tmpRecordCode < 556) Then
+        ElseIf (tmpRecordCode >= 512 And tmpRecordCode < 556) Then
             IsDigitalInputAlarm = True
             DINo = tmpRecordCode - 512
         End If
@@ -130,7 +129,7 @@ Partial Public Class MainFrmm
             End If
         Else
             ' Every other code looks up AlarmDefStr by its low byte. For example 600 gives entry
-            ' 88, and 256 gives entry 0.
+            ' 88.
             retStr += AlarmDefStr(tmpRecordCode Mod 256).Trim
         End If
         Return retStr
