@@ -380,7 +380,7 @@ Partial Public Class MainFrm_D200MK2
             DtGrdVw_Event.Columns(16).HeaderText = languageDict("CanopyTemperature")
             DtGrdVw_Event.Columns(17).HeaderText = languageDict("AmbientTemperature")
             DtGrdVw_Event.Columns(18).HeaderText = languageDict("EngineSpeed")
-            DtGrdVw_Event.Columns(HarmChnIxMax).HeaderText = languageDict("BatteryVoltage")
+            DtGrdVw_Event.Columns(19).HeaderText = languageDict("BatteryVoltage")
             DtGrdVw_Event.Columns(20).HeaderText = languageDict("ChargeVoltage")
             DtGrdVw_Event.Columns(21).HeaderText = languageDict("EngineHours")
             DtGrdVw_Event.Columns(22).HeaderText = languageDict("AirFilterDiff.Pressure")
@@ -1509,7 +1509,7 @@ Partial Public Class MainFrm_D200MK2
             Lbl_Cnfg_Rs485_Baud.Text = languageDict("RS-485BaudRate")
             ChckBx_Cnfg_MdbMstrAct.Text = languageDict("ModbusMasterActive")
             ' RS485/RS232
-            TbPg_ComCnfgRS485.Text = languageDict("RS232")
+            TbPg_ComCnfgRS485.Text = languageDict("RS485RS232")
             GrpBx_Cnfg_Comm_RS232.Text = languageDict("RS232")
 
             ' WİFİ
