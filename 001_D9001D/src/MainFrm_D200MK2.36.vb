@@ -347,7 +347,7 @@ Partial Public Class MainFrm_D200MK2
 
                 ' PageNum only advances once the device confirms the page, so a failed
                 ' confirmation retries the same page. FaiCnt is never reset between pages: six
-                ' failed confirmations in total, not per page, end the upload.
+                ' failures in total, not per page, end the upload.
                 While (PageNum < 8)
                     AddrIdx = 0
                     While AddrIdx < 2048
@@ -362,10 +362,11 @@ Partial Public Class MainFrm_D200MK2
                     MBVariable.SetMBVars(MBVariable.BaseAddrLng, MBVariable.TtlRegPerPage, MBVariable.TtlPageNum)
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     retByte = MBVariable.Glb_WriteMultiRegister
-                    If retByte > 0 Then
+                    If retByte >= 0 Then
                         Select Case retByte
                             Case 0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
                             Case 1
 
                                 ' After the 2048 words are written, this single-register write
@@ -392,6 +393,12 @@ Partial Public Class MainFrm_D200MK2
                                             Exit While
                                         End If
                                     End If
+                                Else
+                                    FaiCnt = FaiCnt + 1
+                                    If FaiCnt > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & FaiCnt.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
+                                    End If
                                 End If
                             ' Codes 2, 3 and &HFF abort the whole upload. Pages already confirmed
                             ' are not rolled back.
@@ -408,6 +415,12 @@ Partial Public Class MainFrm_D200MK2
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
+                            Case Else
+                                FaiCnt = FaiCnt + 1
+                                If FaiCnt > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & FaiCnt.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
                 End While
@@ -497,7 +510,7 @@ Partial Public Class MainFrm_D200MK2
         Dim _hdr1 As Integer
         Dim _total As Integer
         Try
-            fs = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             bw = New BinaryWriter(fs)
             _total = 0
 

@@ -330,10 +330,11 @@ Partial Public Class MainFrm_D300
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
 
                     MBStatus = Glb_WriteMultiRegister()
-                    If MBStatus > 0 Then
+                    If MBStatus >= 0 Then
                         Select Case MBStatus
                             Case &H0
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK)
+                                Exit While
 
                             Case &H1
                                 ' Page i is committed as sector 4 + i (pages 0–7 map to sectors
@@ -352,7 +353,7 @@ Partial Public Class MainFrm_D300
                                             TlStrp_ReadState.Text = languageDict("LngWrToDevOK")
                                         End If
                                     Else
-                                        ' j counts failed checks across all sectors together and
+                                        ' j counts failures across all sectors together and
                                         ' is never reset. The sixth failure, on any sector, stops
                                         ' the whole transfer.
                                         j = j + 1
@@ -360,6 +361,12 @@ Partial Public Class MainFrm_D300
                                             TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & j.ToString & " " & languageDict("LngEditorMsg6")
                                             Exit While   'If None pass the times stop the prosses
                                         End If
+                                    End If
+                                Else
+                                    j = j + 1
+                                    If j > 5 Then
+                                        TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & j.ToString & " " & languageDict("LngEditorMsg6")
+                                        Exit While
                                     End If
                                 End If
                             ' Timeout, illegal operation and status &HFF each abandon the
@@ -379,7 +386,12 @@ Partial Public Class MainFrm_D300
                                 TlStrp_ReadState.Text = languageDict("LngEditorMsg9")
                                 MessageBox.Show(languageDict("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 Exit While
-
+                            Case Else
+                                j = j + 1
+                                If j > 5 Then
+                                    TlStrp_ReadState.Text = languageDict("LngEditorMsg5") & " " & j.ToString & " " & languageDict("LngEditorMsg6")
+                                    Exit While
+                                End If
                         End Select
                     End If
 
@@ -452,7 +464,7 @@ Partial Public Class MainFrm_D300
         Try
 
             Dim writer As System.IO.BinaryWriter
-            Dim FStream As New System.IO.FileStream(filename, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            Dim FStream As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             writer = New BinaryWriter(FStream)
 
 
