@@ -247,6 +247,7 @@ Partial Public Class MainFrm_D200MK2
 
             ' Fill DigIN Cmbox
             For SqnsCntrlCnt = 0 To 4
+                If SqnsCntrl(SqnsCntrlCnt) Is Nothing Then Continue For
                 For Each TbPgCntrlChld In SqnsCntrl(SqnsCntrlCnt).Controls(0).Controls
                     If TypeOf TbPgCntrlChld Is ComboBox Then
                         If InStr(TbPgCntrlChld.Name, "CmbBx_Cnfg_Fnc_DigIN", CompareMethod.Binary) Then
@@ -303,6 +304,7 @@ Partial Public Class MainFrm_D200MK2
             AlarmsStringForOutPuts.AddRange(DigOUTWarnDefStr)
 
             For SqnsCntrlCnt = 0 To 3
+                If SqnsCntrl(SqnsCntrlCnt) Is Nothing Then Continue For
                 For Each TbPgCntrlChld In SqnsCntrl(SqnsCntrlCnt).Controls(0).Controls
                     If TypeOf TbPgCntrlChld Is ComboBox Then
                         If InStr(TbPgCntrlChld.Name, "CmbBx_Cnfg_Fnc_DigOUT", CompareMethod.Binary) Then
