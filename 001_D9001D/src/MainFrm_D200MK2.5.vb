@@ -1010,11 +1010,13 @@ Partial Public Class MainFrm_D200MK2
             '-----------------------
             '-- Check & Set Value
             '-- 
-            If val > numUpDown.Maximum Then
+            If val / 10 ^ numUpDown.DecimalPlaces > numUpDown.Maximum Then
                 ValD = CType(numUpDown.Maximum, Double)
+                numUpDown.Value = numUpDown.Maximum
             Else
-                If val < numUpDown.Minimum Then
+                If val / 10 ^ numUpDown.DecimalPlaces < numUpDown.Minimum Then
                     ValD = CType(numUpDown.Minimum, Double)
+                    numUpDown.Value = numUpDown.Minimum
                 Else
                     ValD = CType(val, Double)
                     '-----------
