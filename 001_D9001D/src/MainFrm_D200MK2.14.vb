@@ -111,8 +111,8 @@ Partial Public Class MainFrm_D200MK2
     End Function
     '=================================================================================================================
     Private Sub GetAllPageCnfgData()
-        ' One exception stops every remaining step without any message, so a later page or
-        ' parameter group can be left unread.
+        ' One exception stops every remaining step and is passed on to the caller, which then
+        ' writes nothing.
         Try
 
             GetPageModuleConfig()
@@ -144,6 +144,7 @@ Partial Public Class MainFrm_D200MK2
             InitGetCnfgInStr4Prm()
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     '=================================================================================================================

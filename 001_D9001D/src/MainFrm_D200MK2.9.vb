@@ -710,8 +710,9 @@ Partial Public Class MainFrm_D200MK2
         Catch ex As Exception
             ' Any exception thrown above lands here, and every register after the failing step
             ' keeps its old value while earlier ones are already overwritten. The message appears
-            ' only when OptnDeBug is set; otherwise the failure is silent.
+            ' only when OptnDeBug is set; the exception is then passed on to the caller.
             If MBVariable.OptnDeBug Then Call MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            Throw
         End Try
 
 
