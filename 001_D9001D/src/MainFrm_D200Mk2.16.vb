@@ -288,8 +288,6 @@ Partial Public Class MainFrm_D200MK2
     'Write To File
     Private Sub WriteToFile()
 
-        Try
-
             MBVariable.BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled
             BtMdTlStrpMnItm.Enabled = False
 
@@ -310,6 +308,8 @@ Partial Public Class MainFrm_D200MK2
 
             Dim Btn_Scd_Evnt_Write_Sts As Boolean = Btn_Scd_Evnt_Write.Enabled
             Btn_Scd_Evnt_Write.Enabled = False
+
+        Try
 
             'Fill MBWrRegBuf
             GetAllPageCnfgData()
@@ -371,7 +371,18 @@ Partial Public Class MainFrm_D200MK2
 
         Catch ex As Exception
 
-            If False Then MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            SetWrRegBufChckSum(False)
+
+            Btn_WrToDev.Enabled = Btn_WrToDev_Sts
+            Btn_RdFrmDev.Enabled = Btn_RdFrmDev_Sts
+            Btn_RdFrmFile.Enabled = Btn_RdFrmFile_Sts
+            Btn_WrToFile.Enabled = Btn_WrToFile_Sts
+            Btn_Scd_Evnt_Read.Enabled = Btn_Scd_Evnt_Read_Sts
+            Btn_Scd_Evnt_Write.Enabled = Btn_Scd_Evnt_Write_Sts
+
+            BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
+
+            MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         End Try
 
@@ -445,7 +456,12 @@ Partial Public Class MainFrm_D200MK2
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     Dim CnfgInfo As Byte = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    If CnfgInfo = 1 Then
+                                        TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    Else
+                                        TlStrp_ReadState.Text = String.Empty
+                                        MsgBox("WriteToDevice() : ---> " & CnfgInfo.ToString(), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                                    End If
 
                                 Else
 
@@ -454,7 +470,12 @@ Partial Public Class MainFrm_D200MK2
                                     TlStrp_ReadState.Text = languageDict("WriteStarted")
                                     Dim CnfgInfo As Byte = MBVariable.Glb_WriteMultiRegister()
                                     SetPrgrssBrVal(False, 64, 32, 1, 0)
-                                    TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    If CnfgInfo = 1 Then
+                                        TlStrp_ReadState.Text = languageDict("WriteDone")
+                                    Else
+                                        TlStrp_ReadState.Text = String.Empty
+                                        MsgBox("WriteToDevice() : ---> " & CnfgInfo.ToString(), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                                    End If
 
                                 End If
 
@@ -480,7 +501,8 @@ Partial Public Class MainFrm_D200MK2
 
             AllConfgTbPgEnbDis(True)
 
-            If False Then MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            TlStrp_ReadState.Text = String.Empty
+            MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         End Try
 
