@@ -481,24 +481,23 @@ Namespace D9001D
                 FlushToChr(CnfgSnd01Prm.Snd0HighAlrmStr, " "c)
 
                 ' Unlike the fields on the communication page, these texts are copied with no
-                ' ReDim. Text longer than the field indexes past its end, and the exception ends
-                ' the method at that point. The rest of the field stays filled with spaces rather
-                ' than zeros.
+                ' ReDim. Text longer than the field is cut to its length. The rest of the field
+                ' stays filled with spaces rather than zeros.
                 TmpChr = StrToChr(MskdTxtBx_SndName_Snd1.Text)
-                For i = 0 To TmpChr.Length - 1
+                For i = 0 To Math.Min(TmpChr.Length, CnfgSnd01Prm.Snd0NameStr.Length) - 1
                     CnfgSnd01Prm.Snd0NameStr(i) = TmpChr(i)
                 Next
 
                 ' Same overlay rule as the name: the text starts at byte 0 and the space fill
                 ' stays after it.
                 TmpChr = StrToChr(MskdTxtBx_LowAlrm_Snd1.Text)
-                For i = 0 To TmpChr.Length - 1
+                For i = 0 To Math.Min(TmpChr.Length, CnfgSnd01Prm.Snd0LowAlrmStr.Length) - 1
                     CnfgSnd01Prm.Snd0LowAlrmStr(i) = TmpChr(i)
                 Next
 
                 ' The same overlay rule applies to the high alarm text.
                 TmpChr = StrToChr(MskdTxtBx_HighAlrm_Snd1.Text)
-                For i = 0 To TmpChr.Length - 1
+                For i = 0 To Math.Min(TmpChr.Length, CnfgSnd01Prm.Snd0HighAlrmStr.Length) - 1
                     CnfgSnd01Prm.Snd0HighAlrmStr(i) = TmpChr(i)
                 Next
 

@@ -66,20 +66,19 @@ Partial Public Class MainFrm_D200MK2
 
             Dim TmpByte1() As Byte
 
-            ' Copies only as many bytes as the text has. A text longer than the buffer throws
-            ' here, and the Catch then leaves the remaining buffers unwritten.
+            ' Copies only as many bytes as the text has, cut to the buffer's length.
             TmpByte1 = StrToChr(MskdTxtBx_SndName_Snd2.Text)
-            For j As Integer = 0 To TmpByte1.Length - 1
+            For j As Integer = 0 To Math.Min(TmpByte1.Length, CnfgSnd01Prm.Snd1NameStr.Length) - 1
                 CnfgSnd01Prm.Snd1NameStr(j) = TmpByte1(j)
             Next
 
             TmpByte1 = StrToChr(MskdTxtBx_LowAlrm_Snd2.Text)
-            For j As Integer = 0 To TmpByte1.Length - 1
+            For j As Integer = 0 To Math.Min(TmpByte1.Length, CnfgSnd01Prm.Snd1LowAlrmStr.Length) - 1
                 CnfgSnd01Prm.Snd1LowAlrmStr(j) = TmpByte1(j)
             Next
 
             TmpByte1 = StrToChr(MskdTxtBx_HighAlrm_Snd2.Text)
-            For j As Integer = 0 To TmpByte1.Length - 1
+            For j As Integer = 0 To Math.Min(TmpByte1.Length, CnfgSnd01Prm.Snd1HighAlrmStr.Length) - 1
                 CnfgSnd01Prm.Snd1HighAlrmStr(j) = TmpByte1(j)
             Next
             '***************************************************************************************************
@@ -151,17 +150,17 @@ Partial Public Class MainFrm_D200MK2
             Dim TmpByte1() As Byte
 
             TmpByte1 = StrToChr(MskdTxtBx_SndName_Snd3.Text)
-            For j As Integer = 0 To TmpByte1.Length - 1
+            For j As Integer = 0 To Math.Min(TmpByte1.Length, CnfgSnd23Prm.Snd2NameStr.Length) - 1
                 CnfgSnd23Prm.Snd2NameStr(j) = TmpByte1(j)
             Next
 
             TmpByte1 = StrToChr(MskdTxtBx_LowAlrm_Snd3.Text)
-            For j As Integer = 0 To TmpByte1.Length - 1
+            For j As Integer = 0 To Math.Min(TmpByte1.Length, CnfgSnd23Prm.Snd2LowAlrmStr.Length) - 1
                 CnfgSnd23Prm.Snd2LowAlrmStr(j) = TmpByte1(j)
             Next
 
             TmpByte1 = StrToChr(MskdTxtBx_HighAlrm_Snd3.Text)
-            For j As Integer = 0 To TmpByte1.Length - 1
+            For j As Integer = 0 To Math.Min(TmpByte1.Length, CnfgSnd23Prm.Snd2HighAlrmStr.Length) - 1
                 CnfgSnd23Prm.Snd2HighAlrmStr(j) = TmpByte1(j)
             Next
             '***************************************************************************************************

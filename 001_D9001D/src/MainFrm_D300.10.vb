@@ -62,15 +62,14 @@ Partial Public Class MainFrm_D300
             FlushToChr(CnfgSnd01Prm.Snd1NameStr, " ")
             FlushToChr(CnfgSnd01Prm.Snd1LowAlrmStr, " ")
             FlushToChr(CnfgSnd01Prm.Snd1HighAlrmStr, " ")
-            ' Text longer than its buffer throws here. The catch shows no message, and fields
-            ' written before that point keep their new values.
-            For Indx = 0 To StrToChr(MskdTxtBx_SndName_Snd2.Text).Length - 1 Step 1
+            ' Text longer than its buffer is cut to the buffer length.
+            For Indx = 0 To Math.Min(StrToChr(MskdTxtBx_SndName_Snd2.Text).Length, CnfgSnd01Prm.Snd1NameStr.Length) - 1 Step 1
                 CnfgSnd01Prm.Snd1NameStr(Indx) = StrToChr(MskdTxtBx_SndName_Snd2.Text)(Indx)
             Next
-            For Indx = 0 To StrToChr(MskdTxtBx_LowAlrm_Snd2.Text).Length - 1 Step 1
+            For Indx = 0 To Math.Min(StrToChr(MskdTxtBx_LowAlrm_Snd2.Text).Length, CnfgSnd01Prm.Snd1LowAlrmStr.Length) - 1 Step 1
                 CnfgSnd01Prm.Snd1LowAlrmStr(Indx) = StrToChr(MskdTxtBx_LowAlrm_Snd2.Text)(Indx)
             Next
-            For Indx = 0 To StrToChr(MskdTxtBx_HighAlrm_Snd2.Text).Length - 1 Step 1
+            For Indx = 0 To Math.Min(StrToChr(MskdTxtBx_HighAlrm_Snd2.Text).Length, CnfgSnd01Prm.Snd1HighAlrmStr.Length) - 1 Step 1
                 CnfgSnd01Prm.Snd1HighAlrmStr(Indx) = StrToChr(MskdTxtBx_HighAlrm_Snd2.Text)(Indx)
             Next
         Catch ex As Exception
@@ -133,13 +132,13 @@ Partial Public Class MainFrm_D300
             FlushToChr(CnfgSnd23Prm.Snd2NameStr, " ")
             FlushToChr(CnfgSnd23Prm.Snd2LowAlrmStr, " ")
             FlushToChr(CnfgSnd23Prm.Snd2HighAlrmStr, " ")
-            For Indx = 0 To StrToChr(MskdTxtBx_SndName_Snd3.Text).Length - 1 Step 1
+            For Indx = 0 To Math.Min(StrToChr(MskdTxtBx_SndName_Snd3.Text).Length, CnfgSnd23Prm.Snd2NameStr.Length) - 1 Step 1
                 CnfgSnd23Prm.Snd2NameStr(Indx) = StrToChr(MskdTxtBx_SndName_Snd3.Text)(Indx)
             Next
-            For Indx = 0 To StrToChr(MskdTxtBx_LowAlrm_Snd3.Text).Length - 1 Step 1
+            For Indx = 0 To Math.Min(StrToChr(MskdTxtBx_LowAlrm_Snd3.Text).Length, CnfgSnd23Prm.Snd2LowAlrmStr.Length) - 1 Step 1
                 CnfgSnd23Prm.Snd2LowAlrmStr(Indx) = StrToChr(MskdTxtBx_LowAlrm_Snd3.Text)(Indx)
             Next
-            For Indx = 0 To StrToChr(MskdTxtBx_HighAlrm_Snd3.Text).Length - 1 Step 1
+            For Indx = 0 To Math.Min(StrToChr(MskdTxtBx_HighAlrm_Snd3.Text).Length, CnfgSnd23Prm.Snd2HighAlrmStr.Length) - 1 Step 1
                 CnfgSnd23Prm.Snd2HighAlrmStr(Indx) = StrToChr(MskdTxtBx_HighAlrm_Snd3.Text)(Indx)
             Next
         Catch ex As Exception
