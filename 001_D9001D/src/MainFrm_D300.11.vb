@@ -395,7 +395,7 @@ Partial Public Class MainFrm_D300
                                 ByRef DataBuf() As UInt16) As Boolean
         Dim flagHeader As Boolean = False
         Try
-            Dim stream As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using stream As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim binReader As BinaryReader = New BinaryReader(stream)
             Dim checkSum As Integer = 0
             Dim dataRdd As UInt16 = 0
@@ -436,6 +436,7 @@ Partial Public Class MainFrm_D300
             End If
             binReader.Close()
             stream.Close()
+            End Using
         Catch ex As Exception
             MsgBox(languageDict("ParametersLoadFromFile") & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
@@ -449,7 +450,7 @@ Partial Public Class MainFrm_D300
         Try
             ' Layout is three header words, 2048 data words, then a UInt32 sum of all of them: 6 +
             ' 4096 + 4 = 4106 bytes, which passes the 3844-byte minimum on load.
-            Dim stream As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            Using stream As New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim binWriter As New BinaryWriter(stream)
             Dim checkSum As Integer = 0
 
@@ -468,6 +469,7 @@ Partial Public Class MainFrm_D300
 
             binWriter.Close()
             stream.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
