@@ -330,7 +330,7 @@ Partial Public Class MainFrm_D300
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(index, ChckBitOnValue(Aux, index))
             Next
 
-            Aux = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            Aux = CnfgExtrPrm.SRegParam(19)
             For index As Integer = 0 To 7
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(index + 16, ChckBitOnValue(Aux, index))
             Next
