@@ -93,7 +93,7 @@ Partial Public Class MainFrm_D300
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, Value2Show)
             Value2Show = (CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10D)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, Value2Show)
-            Value2Show = (CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10D)
+            Value2Show = (CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10D)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, Value2Show)
             Value2Show = (CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10D)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, Value2Show)
