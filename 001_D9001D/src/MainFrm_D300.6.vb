@@ -34,7 +34,7 @@ Partial Public Class MainFrm_D300
             '-- ----------------------------------------------------------------------------
             'Temp = 1   Timer = 0
             '-- ----------------------------------------------------------------------------
-            If CnfgEngPrm.SRegParam(HarmChnIxMax) = 0 Then                                                      ' Startup heating method
+            If CnfgEngPrm.SRegParam(19) = 0 Then                                                                ' Startup heating method
                 RdBtn_Cnfg_HtMth_Tmr.Checked = True
             Else
                 RdBtn_Cnfg_HtMth_Tmp.Checked = True
