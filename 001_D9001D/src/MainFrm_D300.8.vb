@@ -496,7 +496,7 @@ Partial Public Class MainFrm_D300
                     tmp_BitParam = tmp_BitParam And BCLR(iii)
                 End If
             Next
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = tmp_BitParam
+            CnfgExtrPrm.SRegParam(19) = tmp_BitParam
 
             '/////////////////////////////////////////////////////////////////////////
             '//////////////////////////////////////////////////////////////////
