@@ -254,7 +254,7 @@ Partial Public Class MainFrm_D300MK2
                     Element = Element And Bclr(LI)                                          ' Dinsdag
                 End If                                                                      ' Dinsdag
             Next LI
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = Element
+            CnfgExtrPrm.SRegParam(19) = Element
 
             Element = 0
             LI = 0                                                                          ' Woensdag
