@@ -20,8 +20,8 @@ Partial Public Class MainFrm_D300MK2
     ''' <summary>
     ''' Despite its name, this copies the engine page controls into CnfgPrgPrm, CnfgElcPrm and
     ''' CnfgEngPrm. Bit words are read first, changed one bit at a time, then written back, so bits
-    ''' this page does not own keep their stored value. The first exception ends the method through
-    ''' the empty Catch with no message: fields already written stay changed and every later field,
+    ''' this page does not own keep their stored value. The first exception ends the method with a
+    ''' message: fields already written stay changed and every later field,
     ''' including both bit words, is skipped.
     ''' </summary>
     Private Sub GetPageEngineConfig()
@@ -332,6 +332,7 @@ Partial Public Class MainFrm_D300MK2
             CnfgPrgPrm.BitParam(3) = TempBitPrm1     ' SET Optn Prm [3]
 
         Catch ex As Exception
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 #End Region
