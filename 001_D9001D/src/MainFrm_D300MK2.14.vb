@@ -175,7 +175,7 @@ Partial Public Class MainFrm_D300MK2
                 .InpDly = CmbBx_Cnfg_IDly_DigIN20.SelectedIndex
             End With
             InpParam = RevParseInputData(InpDts)
-            CnfgIOPrm.DigINParam(HarmChnIxMax) = InpParam
+            CnfgIOPrm.DigINParam(19) = InpParam
             If CmbBx_Cnfg_Fnc_DigIN20.SelectedIndex = 0 Then
                 StrTmp = ComFunc.StrToChr(Mskd_TxtBx_Cnfg_DigIN20.Text)
                 ReDim Preserve StrTmp(CnfgInStr2Prm.DigIN20Str.Length - 1)
