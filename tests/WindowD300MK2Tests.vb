@@ -96,6 +96,17 @@ Public Class WindowD300MK2Tests
     End Sub
 
     <Fact>
+    Public Sub Events_ABelowZeroEngineTemperatureIsShownAndTheRecordFilled()
+        ' The same records with engine temperature byte &HFB (-5, i.e. -10 °C) in word 12.
+        Run({"3072=2048", "3075=4", "3084=251"}, Sub(frm)
+                                                     Press(frm.Btn_Scd_Evnt_Read)
+                                                     Dim cold = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CStr(r.Cells("DtGrd_Col_EngTemp").Value) Like "-010 °C*").ToList()
+                                                     Assert.NotEmpty(cold)
+                                                     Assert.All(cold, Sub(r) Assert.NotEqual("", CStr(r.Cells("DtGrd_Col_Event").Value)))
+                                                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Counters_AreResetAndSetOnTheDevice()
         Run({}, Sub(frm)
                     Press(frm.Btn_Rst_GenkW, "")

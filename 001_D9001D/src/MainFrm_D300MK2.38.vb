@@ -230,7 +230,7 @@ Partial Public Class MainFrm_D300MK2
                     Dim TempSbyte As Sbyte = 0
                     ' The low byte of word 12 is a signed temperature in 2 °C steps, and 127 means
                     ' no reading.
-                    TempSbyte = CType(TmpRegVar And &HFF, Sbyte)
+                    TempSbyte = CType(((TmpRegVar And &HFF) Xor &H80) - &H80, Sbyte)
                     If TempSbyte = 127 Then
                         Str_Date_Time_Line_1 = ".... °C" + vbCrLf
                         Str_Date_Time_Line_1 += ".... °F"
@@ -258,7 +258,7 @@ Partial Public Class MainFrm_D300MK2
                     TmpRegVar = EvntReadBuf(EvntSrceAddr + 13)
                     ' Same signed 2 °C encoding as engine temperature, taken from the low byte of
                     ' word 13.
-                    TempSbyte = CType(TmpRegVar And &HFF, Sbyte)
+                    TempSbyte = CType(((TmpRegVar And &HFF) Xor &H80) - &H80, Sbyte)
                     If TempSbyte = 127 Then
                         Str_Date_Time_Line_1 = ".... °C" + vbCrLf
                         Str_Date_Time_Line_1 += ".... °F"
@@ -297,7 +297,7 @@ Partial Public Class MainFrm_D300MK2
                     TmpRegVar = EvntReadBuf(EvntSrceAddr + 16)
                     ' Word 16 holds two temperatures with the signed 2 °C encoding: canopy in the
                     ' low byte and ambient in the high byte.
-                    TempSbyte = CType(TmpRegVar And &HFF, Sbyte)
+                    TempSbyte = CType(((TmpRegVar And &HFF) Xor &H80) - &H80, Sbyte)
                     If TempSbyte = 127 Then
                         Str_Date_Time_Line_1 = ".... °C" + vbCrLf
                         Str_Date_Time_Line_1 += ".... °F"
@@ -309,7 +309,7 @@ Partial Public Class MainFrm_D300MK2
                     DtGrdVw_Event.Rows(EvntNumOffs + CurLoopIx).Cells("DtGrd_Col_CnpyTemp").Value = Str_Date_Time_Line_1
 
                     'Ambient temperature
-                    TempSbyte = CType((TmpRegVar >> 8) And &HFF, Sbyte)
+                    TempSbyte = CType((((TmpRegVar >> 8) And &HFF) Xor &H80) - &H80, Sbyte)
                     If TempSbyte = 127 Then
                         Str_Date_Time_Line_1 = ".... °C" + vbCrLf
                         Str_Date_Time_Line_1 += ".... °F"
