@@ -348,7 +348,7 @@ Partial Public Class MainFrm_D300MK2
             AlarmsStringForOutPuts.AddRange(DigOUTLdDmpDefStr)
             AlarmsStringForOutPuts.AddRange(DigOUTWarnDefStr)
 
-            For i = 0 To 3
+            For i = 0 To 2
                 For Each ctrl In TbPgArray(i).Controls.Item(0).Controls
                     If TypeOf ctrl Is ComboBox Then
                         If InStr(ctrl.Name, "CmbBx_Cnfg_Fnc_DigOUT") Then
