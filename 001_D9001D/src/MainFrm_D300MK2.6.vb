@@ -747,23 +747,23 @@ Partial Public Class MainFrm_D300MK2
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
         Try
 
-            Dim NmrcPrs As Double
-            If val > numUpDown.Maximum Then
-                NmrcPrs = Convert.ToDouble(numUpDown.Maximum)
-            ElseIf val < numUpDown.Minimum Then
-                NmrcPrs = Convert.ToDouble(numUpDown.Minimum)
+            Dim NmrcPrs As Decimal = val
+            ' Only 0 to 2 decimal places are handled. Any other setting leaves Value
+            ' unchanged.
+            Select Case numUpDown.DecimalPlaces
+                Case 1
+                    NmrcPrs = val / 10D
+                Case 2
+                    NmrcPrs = val / 100D
+                Case Is > 2
+                    Exit Sub
+            End Select
+            If NmrcPrs > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf NmrcPrs < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
-                NmrcPrs = val
-                ' Only 0 to 2 decimal places are handled. Any other setting leaves Value
-                ' unchanged.
-                Select Case numUpDown.DecimalPlaces
-                    Case 0
-                        numUpDown.Value = CDec(NmrcPrs)
-                    Case 1
-                        numUpDown.Value = CDec(NmrcPrs / 10.0)
-                    Case 2
-                        numUpDown.Value = CDec(NmrcPrs / 100.0)
-                End Select
+                numUpDown.Value = NmrcPrs
             End If
 
         Catch ex As Exception
