@@ -93,7 +93,7 @@ Partial Public Class MainFrm_D300MK2
 			SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, CnfgVal)
 			CnfgVal = CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10
 			SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, CnfgVal)
-			CnfgVal = CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+			CnfgVal = CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10
 			SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, CnfgVal)
 			CnfgVal = CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10
 			SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, CnfgVal)
