@@ -186,7 +186,7 @@ Partial Public Class MainFrm_D470
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
             retSuccess = False
-            If retSuccess = True Then
+            If retSuccess = False Then
                 MsgBox("ReadFromDevice() : ---> " + ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -254,8 +254,8 @@ Partial Public Class MainFrm_D470
             End With
             SetWrRegBufChckSum(False)
 
-            ' The saved button states are restored only inside the Try, so an exception above
-            ' leaves these controls disabled.
+            ' The saved button states are restored here, and again in the handler if an exception
+            ' occurs above.
             Btn_WrToDev.Enabled = FileWr_Cnnct_Enabled
             Btn_RdFrmDev.Enabled = Cnnct_FileRd_Enabled
             Btn_RdFrmFile.Enabled = Cnnct_FileWr_Enabled
@@ -264,8 +264,16 @@ Partial Public Class MainFrm_D470
             Btn_Scd_Evnt_Write.Enabled = Btn_Scd_Evnt_Write_Enabled
             BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
         Catch ex As Exception
+            SetWrRegBufChckSum(False)
+            Btn_WrToDev.Enabled = FileWr_Cnnct_Enabled
+            Btn_RdFrmDev.Enabled = Cnnct_FileRd_Enabled
+            Btn_RdFrmFile.Enabled = Cnnct_FileWr_Enabled
+            Btn_WrToFile.Enabled = FileRd_Cnnct_Enabled
+            Btn_Scd_Evnt_Read.Enabled = Btn_Scd_Evnt_Read_Enabled
+            Btn_Scd_Evnt_Write.Enabled = Btn_Scd_Evnt_Write_Enabled
+            BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
             retSuccess = False
-            If retSuccess = True Then
+            If retSuccess = False Then
                 MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -354,7 +362,7 @@ Partial Public Class MainFrm_D470
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
             retSuccess = False
-            If retSuccess = True Then
+            If retSuccess = False Then
                 MsgBox("WriteToDevice() : ---> " + ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
