@@ -28,6 +28,7 @@ Partial Public Class MainFrm_D470
             End If
             GetDevCommCnfg = 0
             Dim Dum(,) As Integer
+            Dim FirstErr As Byte = 1
             'Read from
             Dum = RDConfigComm
             ' The configuration read password is unlocked before any register read. If the unlock
@@ -36,9 +37,10 @@ Partial Public Class MainFrm_D470
             If GetDevCommCnfg = 1 Then
                 ' ModbusIdAddress
                 MBVariable.SetMBVars(Dum, 0)
-                ' The function result is overwritten by every read, so it reflects only the last
-                ' register read. An earlier failed read in the chain is not reported.
+                ' The function result is overwritten by every read; the first failed read in the
+                ' chain is kept in FirstErr and returned at the end.
                 GetDevCommCnfg = Glb_ReadHoldingRegister()
+                If FirstErr = 1 Then FirstErr = GetDevCommCnfg
                 If GetDevCommCnfg = 1 Then
                     ' NumericUpDown.Value throws when the value is outside Minimum..Maximum. That
                     ' lands in the Catch, skips the remaining reads and returns 0.
@@ -49,12 +51,14 @@ Partial Public Class MainFrm_D470
                     ' BaudId
                     MBVariable.SetMBVars(Dum, 1)
                     GetDevCommCnfg = Glb_ReadHoldingRegister()
+                    If FirstErr = 1 Then FirstErr = GetDevCommCnfg
                     If GetDevCommCnfg = 1 Then
                         SetCmbBxIndex(CmbBx_Cnfg_Rs485_Baud, MBVariable.MBRdRegBuf(0))
                     End If
                     ' ModeId
                     MBVariable.SetMBVars(Dum, 3)
                     GetDevCommCnfg = Glb_ReadHoldingRegister()
+                    If FirstErr = 1 Then FirstErr = GetDevCommCnfg
                     If GetDevCommCnfg = 1 Then
                         ChckBx_Cnfg_Rs485Enb.Checked = ChckBitOnValue(MBVariable.MBRdRegBuf(0), 7)
 
@@ -63,11 +67,13 @@ Partial Public Class MainFrm_D470
                 ElseIf ConTyp = 1 Then
                     MBVariable.SetMBVars(Dum, 2)
                     GetDevCommCnfg = Glb_ReadHoldingRegister()
+                    If FirstErr = 1 Then FirstErr = GetDevCommCnfg
                     If GetDevCommCnfg = 1 Then
                         SetNumUpDwnValue(NumUpDwn_Cnfg_ModBusTcpPort, MBVariable.MBRdRegBuf(0))
                     End If
                     MBVariable.SetMBVars(Dum, 3)
                     GetDevCommCnfg = Glb_ReadHoldingRegister()
+                    If FirstErr = 1 Then FirstErr = GetDevCommCnfg
                     If GetDevCommCnfg = 1 Then
                         ' Serial and Ethernet enable flags share register index 3: bit 7 is RS485
                         ' and bit 8 is Ethernet.
@@ -75,6 +81,7 @@ Partial Public Class MainFrm_D470
                     End If
                     MBVariable.SetMBVars(Dum, 4)
                     GetDevCommCnfg = Glb_ReadHoldingRegister()
+                    If FirstErr = 1 Then FirstErr = GetDevCommCnfg
                     If GetDevCommCnfg = 1 Then
                         ' Each 16-bit register packs two octets, low byte first. Example: a
                         ' register value of &H01C0 gives octet 1 = 192 and octet 2 = 1. Registers
@@ -107,6 +114,7 @@ Partial Public Class MainFrm_D470
                     End If
 
                 End If
+                If FirstErr <> 1 Then GetDevCommCnfg = FirstErr
             End If
         Catch ex As Exception
             If False Then MsgBox("GetDevCommCnfg() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
