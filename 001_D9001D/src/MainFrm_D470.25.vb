@@ -114,6 +114,8 @@ Partial Public Class MainFrm_D470
                     SCADAINSTR = System.Text.Encoding.ASCII.GetChars(CnfgInStr1Prm.DigIN04Str)
                 Case 4
                     SCADAINSTR = System.Text.Encoding.ASCII.GetChars(CnfgInStr1Prm.DigIN05Str)
+                Case Else
+                    SCADAINSTR = DigitalInputNames(InputNumber)
             End Select
             '--------------------------------------------------------------------------------------------------------------
         Else
