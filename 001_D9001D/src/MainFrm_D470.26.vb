@@ -11,8 +11,8 @@ Partial Public Class MainFrm_D470
     Private Sub ChangeComponentLanguage()
         ' One Try covers every assignment. The first lookup or index that throws ends the
         ' relabelling at that step. Everything above it already shows the new language, everything
-        ' below keeps its earlier text, and the empty Catch drops the exception so the caller sees
-        ' no error. Statement order therefore decides what gets translated when one step fails: a
+        ' below keeps its earlier text, and the Catch shows the exception in a message box.
+        ' Statement order therefore decides what gets translated when one step fails: a
         ' failing line placed near the top blocks everything after it.
         Try
             ' SLM_Confg
@@ -800,7 +800,7 @@ Partial Public Class MainFrm_D470
             ' *********************** D500_CONFIG_COMMUNICATION_RS485 ************
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
     End Sub
 
