@@ -859,21 +859,23 @@ Partial Public Class MainFrm_D470
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
         Dim ValNum As Double
         Try
-            If (val > numUpDown.Maximum) Then
-                ValNum = CDbl(numUpDown.Maximum)
-            ElseIf (val < numUpDown.Minimum) Then
-                ValNum = CDbl(numUpDown.Minimum)
+            Select Case (numUpDown.DecimalPlaces)
+                Case 0
+                    ValNum = CDbl(val)
+                Case 1
+                    ValNum = CDbl(val) / 10
+                Case 2
+                    ValNum = CDbl(val) / 100
+                Case Else
+                    Return
+            End Select
+            If (ValNum > numUpDown.Maximum) Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf (ValNum < numUpDown.Minimum) Then
+                numUpDown.Value = numUpDown.Minimum
 
             Else
-                ValNum = CDbl(val)
-                Select Case (numUpDown.DecimalPlaces)
-                    Case 0
-                        numUpDown.Value = ValNum
-                    Case 1
-                        numUpDown.Value = ValNum / 10
-                    Case 2
-                        numUpDown.Value = ValNum / 100
-                End Select
+                numUpDown.Value = CDec(ValNum)
             End If
         Catch ex As Exception
             If (debugShowError) Then
