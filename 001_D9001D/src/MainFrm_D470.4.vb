@@ -60,6 +60,9 @@ Partial Public Class MainFrm_D470
     Private Function CnvrtDtTmIntToStr(ByVal DtTMVal As UInt16) As String
         Try
             Dim RtnVal As String = ""
+            If (DtTMVal And &HFF) > 23 OrElse (DtTMVal >> 8) > 59 Then
+                Return "01.01.2001 00:00"
+            End If
             ' The low byte is the hour and the high byte is the minute, so &H1E08 gives
             ' "01.01.2001 08:30". Only the time part is used. Day and month are both 01, so either
             ' date order parses to the same day.
@@ -178,9 +181,9 @@ Partial Public Class MainFrm_D470
             ' the high byte is the day index, so &H0302 selects week 2, day 3.
             SetCmbBxIndex(CmbBx_Cnfg_MdExrWk1, CnfgExtrPrm.SRegParam(30) And &HFF)
             SetCmbBxIndex(CmbBx_Cnfg_MdExrDay1, CnfgExtrPrm.SRegParam(30) >> 8)
-            ' An hour byte above 23 or a minute byte above 59 makes the string-to-Date conversion
-            ' on this assignment throw. The empty Catch below then skips every remaining field on
-            ' the page, which keeps its previous value.
+            ' An hour byte above 23 or a minute byte above 59 comes back from CnvrtDtTmIntToStr as
+            ' 00:00, so the string-to-Date conversion on this assignment does not throw and the
+            ' remaining fields on the page are still filled.
             DtTmPckr_ExrStrTm1.Value = CnvrtDtTmIntToStr(CnfgExtrPrm.SRegParam(31))
             ' GnrlSer2TimeCntrRst is 32, so this reads the duration of exercise entry 1. It keeps
             ' the three-register stride 30, 31, 32 that entries 2 to 7 follow with literal
