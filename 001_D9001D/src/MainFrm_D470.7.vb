@@ -146,7 +146,7 @@ Partial Public Class MainFrm_D470
 
     '--------------------------------------------------------------------------
     'Get data from page ConfigModuleTab
-    'NOTE: error messages are suppressed, otherwise big mess
+    'NOTE: an error stops the save and shows a message
     '--------------------------------------------------------------------------
     Private Sub GetPageModuleConfig()
         Dim xUShv1 As UShort
@@ -156,8 +156,8 @@ Partial Public Class MainFrm_D470
         Dim TTicks As Date
         Dim bTmp As Boolean
 
-        ' Registers are written in order. Any exception jumps to the empty Catch, so registers
-        ' before the failing step hold the new values, those after keep their old ones, and no
+        ' Registers are written in order. Any exception jumps to the Catch, so registers
+        ' before the failing step hold the new values, those after keep their old ones, and a
         ' message is shown.
         Try
             'G200
@@ -499,6 +499,7 @@ Partial Public Class MainFrm_D470
             CnfgPrgPrm.SNTPAddr2 = xStrv
 
         Catch e
+            MessageBox.Show("GetPageModuleConfig() ---> : " & e.Message, "Rainbow Plus", MessageBoxButtons.OK)
         End Try
     End Sub 'Get config module
 
