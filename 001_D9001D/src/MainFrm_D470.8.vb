@@ -442,8 +442,8 @@ Partial Public Class MainFrm_D470
             End With
         Catch ex As Exception
             ' A failure leaves the three blocks partly updated. Nothing is rolled back, and the
-            ' message appears only in debug mode.
-            If DebugMode Then MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' message is always shown.
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             Exit Sub
         End Try
     End Sub
