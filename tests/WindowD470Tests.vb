@@ -26,16 +26,18 @@ Public Class WindowD470Tests
     End Sub
 
     ' Input L1-N 230.5 V (&H2800, two words), the frequency 50.0 Hz (value 52, &H2868), the second
-    ' input on (&H28D0), shutdown alarm bit 3 (&H28D4), 1234 work hours (&H2EFE).
+    ' and the top (32nd) input on (&H28D0), shutdown alarm bit 3 (&H28D4), warning bit 1 (alarm
+    ' word 4), 1234 work hours (&H2EFE).
     <Fact>
     Public Sub Monitoring_ShowsTheRegistersOnItsOwnTimer_AndTheTreeSwitchesThePages()
-        Run({"10240=2305", "10344=500", "10448=2", "10452=8", "12030=1234"},
+        Run({"10240=2305", "10344=500", "10448=2", "10449=32768", "10452=8", "10456=2", "12030=1234"},
             Sub(frm)
                 WaitUntil(Function() frm.Lbl_Mains_Val_V_L1N.Text = "230.5")
                 Assert.Equal("230.5", frm.Lbl_Mains_Val_V_L1N.Text)
                 Assert.Equal("50.0", frm.Lbl_Mains_Val_Hz_NA.Text)
                 Assert.Equal(1US, frm.DigINSts(1))
                 Assert.Equal("3", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+                Assert.Equal("1", frm.Lbl_Alarm_Val_Wrn.Text.Trim())
                 Assert.Equal("1234", frm.Lbl_Cntrs_EngRunHr_Val.Text)
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(2)
                 Assert.Equal(2, frm.TbCntrl_AllViewScd.SelectedIndex)

@@ -230,6 +230,8 @@ Partial Public Class MainFrm_D470
                     Next
                     Call GetOUTConfigType()
                     Call SetDigOUTLbl(0)
+                Else
+                    Return ReturnVal
                 End If
                 MBVariable.SetMBVars(MBSvSequnce, 10)
                 ReturnVal = MBVariable.Glb_ReadHoldingRegister()
@@ -357,6 +359,9 @@ Partial Public Class MainFrm_D470
                     ' been shown. Bit n is the state of digital input n.
                     Rdint64 = MBVariable.MBRdRegBuf(1)
                     Rdint64 = (Rdint64 << 16) + MBVariable.MBRdRegBuf(0)
+                    If (Rdint64 And &H80000000) <> 0 Then
+                        Rdint64 = Rdint64 - &H100000000&
+                    End If
                     ScdRdBuffer(0) = Rdint64
                     For Rdlpcnt = 0 To (DigINNo - 1) Step 1
                         If MBVariable.FastRqstRspns = True Then
@@ -465,7 +470,7 @@ Partial Public Class MainFrm_D470
                             ' Bit i of word Rdlpcnt maps to text entry Rdlpcnt*16+i. For example,
                             ' bit 3 of word 2 gives entry 35.
                             JmpByyte = Rdlpcnt * 16 + i
-                            If JmpByyte <= AlarmDefStrDKM470.Length Then
+                            If JmpByyte < AlarmDefStrDKM470.Length Then
                                 SctionHdrStr = AlarmDefStrDKM470(JmpByyte).Trim
                                 Lbl_Alarm_Val_ShtDwn.Text = Lbl_Alarm_Val_ShtDwn.Text & SctionHdrStr & Chr(13) & Chr(10)
                             End If
@@ -474,7 +479,7 @@ Partial Public Class MainFrm_D470
                     tmptotl += 1
                 Next
 
-                tmptotl = 0
+                tmptotl = 4
                 For Rdlpcnt = 0 To 1 Step 1
                     For i = 0 To 15 Step 1
                         If MBVariable.FastRqstRspns = True Then
@@ -486,7 +491,7 @@ Partial Public Class MainFrm_D470
                         AlrmBytes = (ScdRdBuffer(tmptotl) >> i) And 1
                         If AlrmBytes = 1 Then
                             JmpByyte = Rdlpcnt * 16 + i
-                            If JmpByyte <= WarnDefStrDKM470.Length Then
+                            If JmpByyte < WarnDefStrDKM470.Length Then
                                 SctionHdrStr = WarnDefStrDKM470(JmpByyte).Trim
                                 Lbl_Alarm_Val_Wrn.Text = Lbl_Alarm_Val_Wrn.Text & SctionHdrStr & Chr(13) & Chr(10)
                             End If
@@ -588,6 +593,7 @@ Partial Public Class MainFrm_D470
                 ReturnVal = MBVariable.Glb_ReadHoldingRegister()
                 If ReturnVal = 1 Then
                    
+                    ScdBuffPtr = 0
                     For Rdlpcnt = 0 To 5
                         If MBVariable.FastRqstRspns = True Then
                             PollingTimer.Interval = CalcPollTmrInterval(Start)
