@@ -721,7 +721,7 @@ Partial Public Class MainFrm_D500
             CnfgPrgPrm.WRegParam(5) = TrackBar5.Value
             CnfgPrgPrm.WRegParam(6) = TrackBar2.Value
         Catch ex As Exception
-            ret = False
+            ret = True
             If ret = True Then MsgBox("GetPageModuleConfig() : " & "---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
