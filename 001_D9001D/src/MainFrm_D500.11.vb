@@ -14,7 +14,7 @@ Partial Public Class MainFrm_D500
     Private Sub GetPageGensConfig()
         ' Any exception from the conversions below ends this method at that point. Registers
         ' assigned before it hold the new values and the rest keep their previous ones. The Catch
-        ' block shows nothing, so a failed save stays silent.
+        ' block shows the error in a message box, so a failed save is reported.
         Try
             ''Config Page 1 Mem Location
 
@@ -126,7 +126,7 @@ Partial Public Class MainFrm_D500
 
             CnfgElcPrm.DRegParam(4) = Convert.ToUInt16(NumUpDwn_Cnfg_GnOvrLdWarnLimit.Value)
         Catch ex As Exception
-            If 0 Then
+            If True Then
                 MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -170,7 +170,7 @@ Partial Public Class MainFrm_D500
             CnfgElcPrm.SRegParam(52) = Convert.ToUInt16(NumUpDwn_Cnfg_CntcOpnClsFl_Tmr2.Value * 2)
 
         Catch ex As Exception
-            If 0 Then
+            If True Then
                 MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
@@ -398,7 +398,7 @@ Partial Public Class MainFrm_D500
             CnfgPrgPrm.BitParam(3) = TmpVal
 
         Catch ex As Exception
-            If 0 Then
+            If True Then
                 MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
         End Try
