@@ -207,6 +207,15 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
+    Public Sub Counters_ShowAHighWordFrom8000hUpAsPositive()
+        ' Genset runs (&H2978, two words, low word first) with the top bit of its high word set.
+        OnDevice(Sub(frm, port)
+                     WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "2147483648")
+                     Assert.Equal("2147483648", frm.Lbl_Cntrs_GensRun_Val.Text)
+                 End Sub, "10617=32768")
+    End Sub
+
+    <Fact>
     Public Sub WeeklyScheduler_DayAllOnAndAllOffSwitchTheDaysHours()
         OnDevice(Sub(frm, port)
                      Click(frm.Btn_Schdl_MonAllOn)
