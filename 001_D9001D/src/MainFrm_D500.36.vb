@@ -350,10 +350,9 @@ Partial Public Class MainFrm_D500
                     subLine = ""
                     For col = 0 To .Columns.Count - 1
                         Try
-                            ' A cell without a value throws here. Its message is shown and that
-                            ' field is left out of the line, which moves the fields after it one
-                            ' column to the left.
-                            fullLine = .Rows(row).Cells(col).Value.ToString
+                            ' A cell without a value is written as an empty field, so the fields
+                            ' after it keep their columns.
+                            fullLine = Convert.ToString(.Rows(row).Cells(col).Value)
                             result = fullLine
                             ' Replaces each CR LF pair with one space so a record stays on one
                             ' line. For "A" CR LF "B", InStr gives 2 and the result is "A B". A
@@ -439,10 +438,9 @@ Partial Public Class MainFrm_D500
                 For row = 0 To .RowCount - 2
                     rowLine = ""
                     For col = 0 To .Columns.Count - 1
-                        ' There is no per-cell catch here. A cell without a value ends the save
-                        ' through the outer handler, which returns False and leaves the lines
-                        ' written so far in the file.
-                        fullLine = Dgv.Rows(row).Cells(col).Value.ToString
+                        ' There is no per-cell catch here. A cell without a value is written as
+                        ' empty text.
+                        fullLine = Convert.ToString(Dgv.Rows(row).Cells(col).Value)
                         result = fullLine
                         strfmt = .Columns(col).Name
                         While result.Contains(vbCrLf)
