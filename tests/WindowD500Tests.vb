@@ -174,6 +174,16 @@ Public Class WindowD500Tests
     End Sub
 
     <Fact>
+    Public Sub Events_ShowABelowZeroEngineTemperature()
+        ' The engine temperature byte of the record at &HC00 (word 12) is &HFE: -2 steps of 2 degrees.
+        OnDevice(Sub(frm, port)
+                     Press(frm.Btn_Scd_Evnt_Read)
+                     Dim powerOn As DataGridViewRow = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                     Assert.StartsWith("-004 ", CStr(powerOn.Cells("DtGrd_Col_EngTemp").Value))
+                 End Sub, "3072=2048", "3084=254")
+    End Sub
+
+    <Fact>
     Public Sub UserOutputs_SwitchThroughTheDevice()
         OnDevice(Sub(frm, port)
                      Press(frm.Btn_UserOutputs_3)

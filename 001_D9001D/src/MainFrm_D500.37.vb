@@ -369,7 +369,7 @@ Partial Public Class MainFrm_D500
                     'engine temp
                     TmpVal = EvntReadBuf(TmpVar + 12)
                     'conv shrt number to signed sbyte
-                    ShrtTmp = TmpVal And &HFF
+                    ShrtTmp = CSByte(((TmpVal And &HFF) Xor &H80) - &H80)
                     'resolution 2
                     If ShrtTmp = &H7F Then
                         StrTmp = ".... °C" & ControlChars.CrLf & ".... °F"
@@ -396,7 +396,7 @@ Partial Public Class MainFrm_D500
                     'Oil Temp
                     TmpVal = EvntReadBuf(TmpVar + 13)
                     'conv shrt number to signed sbyte
-                    ShrtTmp = TmpVal And &HFF
+                    ShrtTmp = CSByte(((TmpVal And &HFF) Xor &H80) - &H80)
                     'resolution 2
                     If ShrtTmp = &H7F Then
                         StrTmp = ".... °C" & ControlChars.CrLf & ".... °F"
@@ -434,7 +434,7 @@ Partial Public Class MainFrm_D500
                     ''Cabinet Temp
                     TmpVal = EvntReadBuf(TmpVar + 16)
                     ''************************************************************************************
-                    ShrtTmp = TmpVal And &HFF
+                    ShrtTmp = CSByte(((TmpVal And &HFF) Xor &H80) - &H80)
                     'resolution 2
                     If ShrtTmp = &H7F Then
                         StrTmp = ".... °C" & ControlChars.CrLf & ".... °F"
@@ -447,7 +447,7 @@ Partial Public Class MainFrm_D500
                     ''************************************************************************************
                     'resolution 2
                     'amb temp
-                    ShrtTmp = (TmpVal >> 8) And &HFF
+                    ShrtTmp = CSByte((((TmpVal >> 8) And &HFF) Xor &H80) - &H80)
                     ' Ambient temperature is the high byte of word 16, with the same 2 °C scale
                     ' and &H7F marker as the canopy value.
                     If ShrtTmp = &H7F Then
