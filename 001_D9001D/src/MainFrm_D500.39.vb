@@ -462,6 +462,8 @@ Partial Public Class MainFrm_D500
 
 #Region "Synchronization Parameters"
 
+    Private ReadOnly SyncMultiplyBy10Controls As New System.Collections.Generic.HashSet(Of Control)
+
 
     Private Sub LoadValuesToGUI_GensetSynchronizationParameters()
 
@@ -540,6 +542,8 @@ Partial Public Class MainFrm_D500
     ''' </summary>
     Private Sub Set_SynchronizationParamatersGUI_Object(ByRef trcBar As TrackBar, ByRef nmUpDown As NumericUpDown, ByVal minVal As Integer, ByVal maxVal As Integer, ByVal defVal As Integer, ByVal DisplayType As ModBusRam.D700SynchronizationDisplayType)
 
+        SyncMultiplyBy10Controls.Remove(trcBar)
+        SyncMultiplyBy10Controls.Remove(nmUpDown)
         trcBar.Minimum = minVal
         trcBar.Maximum = maxVal
         trcBar.Value = defVal
@@ -548,10 +552,10 @@ Partial Public Class MainFrm_D500
         ' display type leaves the box as it was while the slider still changes.
         Select Case DisplayType
             Case ModBusRam.D700SynchronizationDisplayType.BX1
-                ' DecimalPlaces is the only record of the scale kept on the box.
+                ' DecimalPlaces records the scale kept on the box.
                 ' SetNumUpDown_SynchronizationValue and SetTrackBar_SynchronizationValue read it
                 ' back and handle only 0, 1 and 2 places. MULTPLY_BY_10 also sets 0, so those
-                ' helpers treat it like INT.
+                ' helpers tell it from INT through SyncMultiplyBy10Controls.
                 nmUpDown.DecimalPlaces = 0
                 nmUpDown.Minimum = minVal
                 nmUpDown.Maximum = maxVal
@@ -581,6 +585,8 @@ Partial Public Class MainFrm_D500
                 nmUpDown.Maximum = CDec(maxVal) * 10
                 nmUpDown.Value = CDec(defVal) * 10
                 nmUpDown.Increment = 10
+                SyncMultiplyBy10Controls.Add(trcBar)
+                SyncMultiplyBy10Controls.Add(nmUpDown)
         End Select
 
 
@@ -597,7 +603,11 @@ Partial Public Class MainFrm_D500
 
         Select Case numUpDown.DecimalPlaces
             Case 0 'ModBusRam.D700SynchronizationDisplayType.BX1
-                numUpDown.Value = val
+                If SyncMultiplyBy10Controls.Contains(numUpDown) Then
+                    numUpDown.Value = CDec(val) * 10
+                Else
+                    numUpDown.Value = val
+                End If
             Case 1 'ModBusRam.D700SynchronizationDisplayType.BX01
                 numUpDown.Value = CDec(val) / 10
             Case 2 'ModBusRam.D700SynchronizationDisplayType.BX001
@@ -616,7 +626,11 @@ Partial Public Class MainFrm_D500
             Case 0 'ModBusRam.D700SynchronizationDisplayType.BX1
                 ' CInt rounds to the nearest whole number with halves going to even, so 0.125 with
                 ' 2 places gives 12.5 and lands on 12.
-                trcBar.Value = CInt(val)
+                If SyncMultiplyBy10Controls.Contains(trcBar) Then
+                    trcBar.Value = CInt(val / 10)
+                Else
+                    trcBar.Value = CInt(val)
+                End If
             Case 1 'ModBusRam.D700SynchronizationDisplayType.BX01
                 trcBar.Value = CInt(10 * val)
             Case 2 'ModBusRam.D700SynchronizationDisplayType.BX001
