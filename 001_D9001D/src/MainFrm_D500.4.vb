@@ -15,6 +15,7 @@ Partial Public Class MainFrm_D500
         Dim ADResultByt As Byte
         Dim AllRdRegs(,) As Integer
         Dim boo_Dbg As Boolean
+        Dim boo_RdFail As Boolean
 
         Try
             ' For ConTyp 2 this reports success without touching the device or any control.
@@ -31,23 +32,24 @@ Partial Public Class MainFrm_D500
                 '---------------------Device Id
                 MBVariable.SetMBVars(AllRdRegs, 0)
                 ADResultByt = MBVariable.Glb_ReadHoldingRegister()
+                If ADResultByt <> 1 Then boo_RdFail = True
                 If ADResultByt = 1 Then
-                    ' This value is assigned directly rather than through SetNumUpDwnValue.
-                    ' NumericUpDown throws if the value is out of its range, and the Catch then
-                    ' returns 0 and skips the remaining reads.
-                    NumUpDwn_Cnfg_ModBusAdr.Value = MBVariable.MBRdRegBuf(0)
+                    ' This value is assigned through SetNumUpDwnValue, like the other numeric controls.
+                    SetNumUpDwnValue(NumUpDwn_Cnfg_ModBusAdr, MBVariable.MBRdRegBuf(0))
                 End If
                 '----------------------------------------
                 If ConTyp = 0 Then
                     'read baud rate  
                     MBVariable.SetMBVars(AllRdRegs, 1)
                     ADResultByt = MBVariable.Glb_ReadHoldingRegister()
+                    If ADResultByt <> 1 Then boo_RdFail = True
                     If ADResultByt = 1 Then
                         SetCmbBxIndex(CmbBx_Cnfg_Rs485_Baud, MBVariable.MBRdRegBuf(0))
                     End If
                     'read rs485 enable
                     MBVariable.SetMBVars(AllRdRegs, 3)
                     ADResultByt = MBVariable.Glb_ReadHoldingRegister()
+                    If ADResultByt <> 1 Then boo_RdFail = True
                     If ADResultByt = 1 Then
                         ' The RS485 and Ethernet enables share register row 3. RS485 uses bit 7
                         ' and Ethernet uses bit 8.
@@ -58,18 +60,21 @@ Partial Public Class MainFrm_D500
                     '---------------------TCP/IP port
                     MBVariable.SetMBVars(AllRdRegs, 2)
                     ADResultByt = MBVariable.Glb_ReadHoldingRegister()
+                    If ADResultByt <> 1 Then boo_RdFail = True
                     If ADResultByt = 1 Then
                         SetNumUpDwnValue(NumUpDwn_Cnfg_ModBusTcpPort, MBVariable.MBRdRegBuf(0))
                     End If
                     'read tcpip enable
                     MBVariable.SetMBVars(AllRdRegs, 3)
                     ADResultByt = MBVariable.Glb_ReadHoldingRegister()
+                    If ADResultByt <> 1 Then boo_RdFail = True
                     If ADResultByt = 1 Then
                         ChckBx_Cnfg_EthrntEnb.Checked = ChckBitOnValue(MBVariable.MBRdRegBuf(0), 8)
                     End If
                     '------------------------------------------------------------------
                     MBVariable.SetMBVars(AllRdRegs, 4)
                     ADResultByt = MBVariable.Glb_ReadHoldingRegister()
+                    If ADResultByt <> 1 Then boo_RdFail = True
                     If ADResultByt = 1 Then
                         'Ip address
                         SetNumUpDwnValue(NumUpDwn_Cnfg_NtwIpOct1, CByte(MBVariable.MBRdRegBuf(0) And &HFF))
@@ -105,8 +110,8 @@ Partial Public Class MainFrm_D500
                 End If
             End If
 
-            ' This holds the status of the last read performed on this path, so an earlier failed
-            ' read is masked by a later successful one.
+            ' Any failed read on this path makes the status 0, even if a later read succeeded.
+            If boo_RdFail Then ADResultByt = 0
             GetDevCommCnfg = ADResultByt
 
             Exit Function
