@@ -92,7 +92,7 @@ Partial Public Class MainFrm_D500
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, tmpDecimal)
             tmpDecimal = (CnfgElcPrm.SRegParam(17) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, tmpDecimal)
-            tmpDecimal = (CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+            tmpDecimal = (CnfgElcPrm.SRegParam(19) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, tmpDecimal)
             tmpDecimal = (CnfgElcPrm.SRegParam(20) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, tmpDecimal)
