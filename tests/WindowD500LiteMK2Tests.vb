@@ -67,6 +67,20 @@ Public Class WindowD500LiteMK2Tests
                                     End Sub)
     End Sub
 
+    ' A SIM PIN that is not a number is reported, and the settings read after it (TrackBar4, the
+    ' program block's WRegParam 4 at 140) are still written.
+    <Fact>
+    Public Sub AWrongSimPin_LeavesTheLaterSettingsWritten()
+        Run(ConfigValues, Sub(frm)
+                              Press(frm.Btn_RdFrmDev)
+                              frm.MskdTxtBx_Cnfg_SimCPin.Text = "12a"
+                              frm.TrackBar4.Value = 7
+                              Press(frm.Btn_WrToDev)
+                              frm.PollingTimer.Stop()
+                              Assert.Equal(7US, Register(140))
+                          End Sub)
+    End Sub
+
     <Fact>
     Public Sub PanelKey_IsSentToTheDevice()
         Run({}, Sub(frm)

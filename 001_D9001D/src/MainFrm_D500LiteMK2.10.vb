@@ -40,10 +40,14 @@ Partial Public Class MainFrm_D500LiteMK2
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                ' Convert.ToUInt16 throws for text that is not a plain number or is above 65535.
-                ' The empty Catch then skips every setting that follows, the schedule and time
-                ' server addresses included.
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                ' Text that is not a plain number or is above 65535 is reported, the register keeps
+                ' its earlier value, and the settings that follow are still read.
+                Dim SimPin As UShort
+                If UShort.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
 
             'Read tab "Fault Handling "
