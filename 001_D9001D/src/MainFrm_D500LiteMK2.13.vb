@@ -918,15 +918,13 @@ Partial Public Class MainFrm_D500LiteMK2
 
         Catch ex As Exception
 
-            ' With BlnErrShow fixed at False the message box below is never reached. A failure is
-            ' absorbed with no sign to the user, and the caller cannot tell how many inputs were
-            ' updated before it happened.
-            Dim BlnErrShow As Boolean = False
+            ' With BlnErrShow set to True the message box below tells the user that a failure
+            ' happened, though the caller still cannot tell how many inputs were updated before it.
+            Dim BlnErrShow As Boolean = True
 
             If (BlnErrShow) Then
-                ' MsgBox is modal, so if it were reached it would hold this method until
-                ' dismissed. The remaining inputs would still be skipped either way, because
-                ' control has already left the Try.
+                ' MsgBox is modal, so it holds this method until dismissed. The remaining inputs
+                ' are still skipped, because control has already left the Try.
                 MsgBox("GetPageExtInConfig() : ---> " & ex.Message, _
                 MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
