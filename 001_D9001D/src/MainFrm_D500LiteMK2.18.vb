@@ -350,6 +350,7 @@ Partial Public Class MainFrm_D500LiteMK2
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
         ' Write-to-device and write-to-file are not restored here. They stay disabled after this
         ' method.
@@ -411,15 +412,16 @@ Partial Public Class MainFrm_D500LiteMK2
             End With
             ' The checksum flag is reset after saving, whether or not the dialog was confirmed.
             SetWrRegBufChckSum(False)
-            Btn_WrToDev.Enabled = WrToDevSts
-            Btn_RdFrmDev.Enabled = RdFrmDevSts
-            Btn_RdFrmFile.Enabled = RdFrmFileSts
-            Btn_WrToFile.Enabled = WrToFileSts
-            Btn_Scd_Evnt_Read.Enabled = RdScdEvtSts
-            Btn_Scd_Evnt_Write.Enabled = WrScdEvtSts
-            BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
+        Btn_WrToDev.Enabled = WrToDevSts
+        Btn_RdFrmDev.Enabled = RdFrmDevSts
+        Btn_RdFrmFile.Enabled = RdFrmFileSts
+        Btn_WrToFile.Enabled = WrToFileSts
+        Btn_Scd_Evnt_Read.Enabled = RdScdEvtSts
+        Btn_Scd_Evnt_Write.Enabled = WrScdEvtSts
+        BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
     End Sub
     ''' <summary>
     ''' Steps run in a fixed order, and each one gates the next: connection, matching parameter and
