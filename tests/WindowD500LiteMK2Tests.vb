@@ -179,6 +179,16 @@ Public Class WindowD500LiteMK2Tests
                                      End Sub)
     End Sub
 
+    ' The first record's engine temperature byte (register 12 of the record, &HC0C) is a signed byte
+    ' in 2 °C steps: &HF6 is -10, so -20 °C and -4 °F.
+    <Fact>
+    Public Sub Events_ABelowZeroTemperatureIsShown()
+        Run({"3072=2048", "3075=4", "3084=246"}, Sub(frm)
+                                                      Press(frm.Btn_Scd_Evnt_Read)
+                                                      Assert.Contains(frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("DtGrd_Col_EngTemp").Value) = "-020 °C" & vbCrLf & "-004 °F")
+                                                  End Sub)
+    End Sub
+
     <Fact>
     Public Sub Counters_AreResetAndSetOnTheDevice()
         Run({}, Sub(frm)

@@ -234,7 +234,7 @@ Partial Public Class MainFrm_D500LiteMK2
                     ' For example, 45 gives 90 °C and 194 °F. The Fahrenheit value uses integer
                     ' division, so fractions are dropped.
                     dataword = EvntReadBuf(Ix + 12)
-                    TempValVar = dataword And &HFF
+                    TempValVar = CSByte(((dataword And &HFF) Xor &H80) - &H80)
                     If TempValVar = 127 Then
                         InfoStr = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -253,7 +253,7 @@ Partial Public Class MainFrm_D500LiteMK2
                     DtGrdVw_Event.Rows(EvntNumOffs + v).Cells("DtGrd_Col_FlLvl").Value = InfoStr
 
                     dataword = EvntReadBuf(Ix + 13)
-                    TempValVar = dataword And &HFF
+                    TempValVar = CSByte(((dataword And &HFF) Xor &H80) - &H80)
                     If TempValVar = 127 Then
                         InfoStr = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -286,7 +286,7 @@ Partial Public Class MainFrm_D500LiteMK2
                     DtGrdVw_Event.Rows(EvntNumOffs + v).Cells("DtGrd_Col_ChrgVlt").Value = InfoStr
 
                     dataword = EvntReadBuf(Ix + 16)
-                    TempValVar = dataword And &HFF
+                    TempValVar = CSByte(((dataword And &HFF) Xor &H80) - &H80)
                     If TempValVar = 127 Then
                         InfoStr = ".... °C" & vbCrLf & ".... °F"
                     Else
@@ -295,7 +295,7 @@ Partial Public Class MainFrm_D500LiteMK2
                     End If
                     DtGrdVw_Event.Rows(EvntNumOffs + v).Cells("DtGrd_Col_CnpyTemp").Value = InfoStr
 
-                    TempValVar = (dataword >> 8) And &HFF
+                    TempValVar = CSByte((((dataword >> 8) And &HFF) Xor &H80) - &H80)
                     If TempValVar = 127 Then
                         InfoStr = ".... °C" & vbCrLf & ".... °F"
                     Else
