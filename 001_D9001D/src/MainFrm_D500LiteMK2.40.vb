@@ -38,6 +38,7 @@ Partial Public Class MainFrm_D500LiteMK2
             Or InStr(DevFind, "D500") Or InStr(DevFind, "D700") _
             Or InStr(DevFind, "D300 MK2") Or InStr(DevFind, "D200 MK2") _
             Or InStr(DevFind, "D500 Lite MK2") _
+            Or InStr(DevFind, "D509") _
             Or InStr(DevFind, "D600") _
             Or InStr(DevFind, "D500 MK2") Then
                 SetMainFrmBtn()
