@@ -1474,7 +1474,7 @@ Partial Public Class MainFrm_D500LiteMK2
             ChckBx_Cnfg_Rs485Enb.Text = languageDict("RS-485Enable")
             Lbl_Cnfg_Rs485_Baud.Text = languageDict("RS-485BaudRate")
             ChckBx_Cnfg_MdbMstrAct.Text = languageDict("ModbusMasterActive")
-            TbPg_ComCnfgRS485.Text = languageDict("RS232")
+            TbPg_ComCnfgRS485.Text = languageDict("RS485RS232")
             GrpBx_Cnfg_Comm_RS232.Text = languageDict("RS232")
 
             'WIFI
