@@ -382,7 +382,7 @@ Partial Public Class MainFrm_D500LiteMK2
             AlarmsStringForOutPuts.AddRange(DigOUTWarnDefStr)
 
 
-            For I = 0 To 3
+            For I = 0 To 2
                 ThisTabPage = TbNoneOne(I)
                 For Each ctrl As Control In ThisTabPage.Controls.Item(0).Controls
                     If TypeOf ctrl Is ComboBox Then
