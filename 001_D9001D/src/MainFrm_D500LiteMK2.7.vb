@@ -268,8 +268,8 @@ Partial Public Class MainFrm_D500LiteMK2
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(Ix, ChckBitOnValue(BitVal, Ix))
             Next
             ' This reads the same way as the other days, taking items 16 to 23 of the Tuesday list
-            ' from the register HarmChnIxMax.
-            BitVal = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            ' from register 19.
+            BitVal = CnfgExtrPrm.SRegParam(19)
             For Ix = 0 To 7
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(Ix + 16, ChckBitOnValue(BitVal, Ix))
             Next
