@@ -764,10 +764,10 @@ Partial Public Class MainFrm_D500LiteMK2
         Dim v As Double
 
         Try
-            If val > numUpDown.Maximum Then
-                v = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
-                v = numUpDown.Minimum
+            If val / (10.0 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf val / (10.0 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 v = val
                 Select Case numUpDown.DecimalPlaces
