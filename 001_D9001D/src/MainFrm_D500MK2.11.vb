@@ -21,9 +21,9 @@ Partial Public Class MainFrm_D500MK2
     ''' </summary>
     Private Sub GetPageModuleConfig()
 
-        ' This one Try covers the whole copy. Any conversion or list error lands in the empty
-        ' Catch, which ends the method without a message. A single bad field can therefore leave
-        ' the tables half updated with no sign to the user.
+        ' This one Try covers the whole copy. Any conversion or list error lands in the
+        ' Catch, which shows it in a message box. A single bad field can therefore leave
+        ' the tables half updated, and the user is told so.
         Try
             ' Holds the value of the status bits 
             Dim BitParamValue As UShort
@@ -785,7 +785,7 @@ Partial Public Class MainFrm_D500MK2
                     BitParamValue = BitParamValue And BCLR(BitCounter)
                 End If
             Next
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = BitParamValue
+            CnfgExtrPrm.SRegParam(19) = BitParamValue
 
             BitParamValue = 0
 
@@ -939,10 +939,9 @@ Partial Public Class MainFrm_D500MK2
             ReDim Preserve TempArray(CnfgPrgPrm.SNTPAddr2.Length - 1)
             CnfgPrgPrm.SNTPAddr2 = TempArray
 
-            ' If no source is selected, SelectedIndex -1 cannot convert to UInt16 and throws
-            ' OverflowException. The min, max and trackbar registers after this line are then not
-            ' stored.
-            CnfgPrgPrm.WRegParam(8) = CType(CmbBx_AnOutput1Source.SelectedIndex, UInt16)
+            ' If no source is selected, the source already held (read from the device or file) is
+            ' kept.
+            If CmbBx_AnOutput1Source.SelectedIndex >= 0 Then CnfgPrgPrm.WRegParam(8) = CType(CmbBx_AnOutput1Source.SelectedIndex, UInt16)
             ' The min and max values are stored exactly as entered. A value outside 0 to 65535, or
             ' with a fraction that rounds out of that range, throws and skips the remaining lines.
             CnfgPrgPrm.SRegParam(47) = CType(NumUpDwn_AnOutput1_min.Value, UInt16)
@@ -951,7 +950,7 @@ Partial Public Class MainFrm_D500MK2
 
             ' The second analogue output follows the same layout as the first: source in
             ' WRegParam(9), min and max in SRegParam 49 and 50.
-            CnfgPrgPrm.WRegParam(9) = CType(CmbBx_AnOutput2Source.SelectedIndex, UInt16)
+            If CmbBx_AnOutput2Source.SelectedIndex >= 0 Then CnfgPrgPrm.WRegParam(9) = CType(CmbBx_AnOutput2Source.SelectedIndex, UInt16)
             CnfgPrgPrm.SRegParam(49) = CType(NumUpDwn_AnOutput2_min.Value, UInt16)
             CnfgPrgPrm.SRegParam(50) = CType(NumUpDwn_AnOutput2_max.Value, UInt16)
 
@@ -964,6 +963,7 @@ Partial Public Class MainFrm_D500MK2
             CnfgPrgPrm.WRegParam(6) = CType(TrackBar2.Value, UInt16)
 
         Catch ex As Exception
+            MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 End Class
