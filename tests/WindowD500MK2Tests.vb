@@ -35,8 +35,10 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
-    ' The program block's mark at register 128 and its LCD contrast word (SRegParam 0) at 146.
-    Private ReadOnly ConfigValues() As String = {"128=43690", "146=7"}
+    ' The sixteen blocks' marks at registers 128 * k, the generator voltage limits in their order (low warning -15.0,
+    ' low shutdown -20.0, high warning 10.0, high shutdown 15.0 at 286-289), and the LCD contrast word (SRegParam 0) at 146.
+    Private ReadOnly Marks() As String = Enumerable.Range(1, 16).Select(Function(k) (128 * k) & "=43690").Concat({"286=850", "287=800", "288=1100", "289=1150"}).ToArray()
+    Private ReadOnly ConfigValues() As String = Marks.Concat({"146=7"}).ToArray()
 
     <Fact>
     Public Sub ReadFromDevice_AndWriteAChangeBack()
@@ -361,7 +363,7 @@ Public Class WindowD500MK2Tests
     ' then reads as that name, and the list is saved to a .csv.
     <Fact>
     Public Sub InputOneNamedAndWritten_ItsEventRecordShowsTheName_AndIsSavedToACsv()
-        Run({"128=43690", "640=43690", "642=643", "1536=43690", "11169=1", "3072=0", "3073=35959", "3074=13711"},
+        Run(Marks.Concat({"642=643", "11169=1", "3072=0", "3073=35959", "3074=13711"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(3, frm.CmbBx_Cnfg_Fnc_DigIN01.SelectedIndex)
@@ -386,7 +388,7 @@ Public Class WindowD500MK2Tests
     <Fact>
     Public Sub ReadFromDevice_SenderSevensPageTakesItsLimitsFromTheSenderTableRead()
         ' Senders 7 and 8's block: its mark at 1152, sender 7's first curve point 100.0 at 1160 (the range is 10% above the curve).
-        Run({"1152=43690", "1160=1000"},
+        Run(Marks.Concat({"1160=1000"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 Assert.Equal(110D, frm.NumUpDwn_HighAlrm_Snd7.Maximum)

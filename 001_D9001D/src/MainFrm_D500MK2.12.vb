@@ -183,9 +183,9 @@ Partial Public Class MainFrm_D500MK2
             CnfgEngPrm.SRegParam(94) = CUShort(NumUpDwn_Cnfg_GnOvrLdInductiveLimit.Value)
             CnfgExtrPrm.SRegParam(15) = CUShort(NumUpDwn_Cnfg_GnOvrLdReactiveTmr.Value)
         Catch ErrEx
-            ' Cond is forced False, so the message box is never shown and the exception ends the
-            ' method without any notice.
-            Cond = False
+            ' Cond is forced True, so the message box reports the exception that ended the
+            ' method early.
+            Cond = True
             If Cond Then MsgBox("GetPageGensConfig() : ---> " & ErrEx.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
@@ -228,7 +228,7 @@ Partial Public Class MainFrm_D500MK2
             CnfgElcPrm.SRegParam(52) = CUShort(NumUpDwn_Cnfg_CntcOpnClsFl_Tmr2.Value * 2)
             CnfgElcPrm.DRegParam(3) = CUShort(NumUpDwn_Cnfg_MainsCTPrm.Value)
         Catch ErrEx
-            Cond = False
+            Cond = True
             If Cond Then MsgBox("GetPageMainsConfig() : ---> " & ErrEx.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
