@@ -23,7 +23,7 @@ Partial Public Class MainFrm_D500MK2
         Dim InParam As INDataPars
         Dim OutStrByte() As Byte
 
-        ' Any exception ends the whole method and is not reported. Inputs finished before the
+        ' Any exception ends the whole method and is shown in a message box. Inputs finished before the
         ' failing one keep their new words and labels. Inputs after it keep their earlier values.
         ' The failing input itself may have its word written but not its label.
         Try
@@ -540,6 +540,7 @@ Partial Public Class MainFrm_D500MK2
             End If
 
         Catch ex As Exception
+            MsgBox("GetPageExtInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
