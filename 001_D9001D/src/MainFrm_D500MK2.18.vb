@@ -36,8 +36,8 @@ Partial Public Class MainFrm_D500MK2
   Private Sub GetPageSnd6Config()
     ''**********
     Dim Cnt_Snd6 As Integer
-    ' Copies sounder page 6 from the form into CnfgSnd45Prm. Any exception is discarded without a
-    ' message, so fields assigned before the failure keep their new values and the rest keep their
+    ' Copies sounder page 6 from the form into CnfgSnd45Prm. Any exception is shown in a message
+    ' box; fields assigned before the failure keep their new values and the rest keep their
     ' previous ones.
     Dim SndVal6 As UShort
     ' Each combo's SelectedIndex is packed directly, so it must fit its field: sound type 0-15,
@@ -156,7 +156,7 @@ Partial Public Class MainFrm_D500MK2
       Next
       ''==================================================================================
     Catch ex As Exception
-      If False Then MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+      MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
     End Try
   End Sub
 
@@ -172,7 +172,7 @@ Partial Public Class MainFrm_D500MK2
     ''**********
     Dim Cnt_Snd7 As Integer
     ' Same steps as page 6, stored in the Snd6 fields of CnfgSnd67Prm and SndTable channel 6.
-    ' Failures are discarded in the same way, leaving a partial update.
+    ' Failures are shown in the same way, leaving a partial update.
     Dim SndVal7 As UShort
     Dim SnddetParse7 As SndTypDataPars
     Dim LcdStrBuf7() As Byte
@@ -273,7 +273,7 @@ Partial Public Class MainFrm_D500MK2
       Next
       ''==================================================================================
     Catch ex As Exception
-      If False Then MsgBox("GetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+      MsgBox("GetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
     End Try
   End Sub
 
@@ -404,7 +404,7 @@ Partial Public Class MainFrm_D500MK2
       Next
       ''==================================================================================
     Catch ex As Exception
-      If False Then MsgBox("GetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+      MsgBox("GetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
     End Try
   End Sub
 
