@@ -333,52 +333,51 @@ Partial Public Class MainFrm_D500MK2
                 TbCntrl_CommCnfg.SelectedIndex = 8
                 SlctMainTab(90)
 
-            ' The synchronisation group passes MBPollTimeMin rather than a literal code, so the
-            ' main tab opened here follows that shared constant. Any change to it also changes
-            ' where these nodes lead.
+            ' The synchronisation group, top-level node 9, opens main tab 100, following the
+            ' same step of 10 per top-level node as the other groups.
             Case TrVw_MainConfig.Nodes(9).Name
                 TbCntrl_Synchronization.SelectedIndex = 0
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(0).Name
                 TbCntrl_Synchronization.SelectedIndex = 0
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(1).Name
                 TbCntrl_Synchronization.SelectedIndex = 1
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(2).Name
                 TbCntrl_Synchronization.SelectedIndex = 2
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(3).Name
                 TbCntrl_Synchronization.SelectedIndex = 3
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(4).Name
                 TbCntrl_Synchronization.SelectedIndex = 4
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(5).Name
                 TbCntrl_Synchronization.SelectedIndex = 5
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(6).Name
                 TbCntrl_Synchronization.SelectedIndex = 6
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(7).Name
                 TbCntrl_Synchronization.SelectedIndex = 7
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(8).Name
                 TbCntrl_Synchronization.SelectedIndex = 8
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             Case TrVw_MainConfig.Nodes(9).Nodes(9).Name
                 TbCntrl_Synchronization.SelectedIndex = 9
-                SlctMainTab(MBPollTimeMin)
+                SlctMainTab(100)
 
             ' Top-level node 10 continues the numbering with main tab 110. A new group added after
             ' it needs its own cases, because unmatched names are silently ignored.
