@@ -276,16 +276,16 @@ Partial Public Class MainFrm_D500MK2
 #Region " Write Config To File "
 
     Private Sub WriteToFile()
+        BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled : BtMdTlStrpMnItm.Enabled = False
+
+        Dim WrToDevSts As Boolean = Btn_WrToDev.Enabled : Btn_WrToDev.Enabled = False
+        Dim RdeFrmDevSts As Boolean = Btn_RdFrmDev.Enabled : Btn_RdFrmDev.Enabled = False
+        Dim WrToFileSts As Boolean = Btn_WrToFile.Enabled : Btn_WrToFile.Enabled = False
+        Dim RdeFrmFileSts As Boolean = Btn_RdFrmFile.Enabled : Btn_RdFrmFile.Enabled = False
+        Dim ScdEvntRdeSts As Boolean = Btn_Scd_Evnt_Read.Enabled : Btn_Scd_Evnt_Read.Enabled = False
+        Dim ScdEvntWrSts As Boolean = Btn_Scd_Evnt_Write.Enabled : Btn_Scd_Evnt_Write.Enabled = False
+
         Try
-            BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled : BtMdTlStrpMnItm.Enabled = False
-
-            Dim WrToDevSts As Boolean = Btn_WrToDev.Enabled : Btn_WrToDev.Enabled = False
-            Dim RdeFrmDevSts As Boolean = Btn_RdFrmDev.Enabled : Btn_RdFrmDev.Enabled = False
-            Dim WrToFileSts As Boolean = Btn_WrToFile.Enabled : Btn_WrToFile.Enabled = False
-            Dim RdeFrmFileSts As Boolean = Btn_RdFrmFile.Enabled : Btn_RdFrmFile.Enabled = False
-            Dim ScdEvntRdeSts As Boolean = Btn_Scd_Evnt_Read.Enabled : Btn_Scd_Evnt_Read.Enabled = False
-            Dim ScdEvntWrSts As Boolean = Btn_Scd_Evnt_Write.Enabled : Btn_Scd_Evnt_Write.Enabled = False
-
             GetAllPageCnfgData()
             ' The checksum must be set after the page data is collected into the write buffer and
             ' before the buffer is saved. It is called again with False once the dialog closes,
@@ -317,6 +317,9 @@ Partial Public Class MainFrm_D500MK2
 
             SetWrRegBufChckSum(False)
 
+        Catch Ex As Exception
+            MsgBox("WriteToFile() : ---> " & Ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+        Finally
             Btn_WrToDev.Enabled = WrToDevSts
             Btn_RdFrmDev.Enabled = RdeFrmDevSts
             Btn_RdFrmFile.Enabled = RdeFrmFileSts
@@ -324,9 +327,6 @@ Partial Public Class MainFrm_D500MK2
             Btn_Scd_Evnt_Read.Enabled = ScdEvntRdeSts
             Btn_Scd_Evnt_Write.Enabled = ScdEvntWrSts
             BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
-
-        Catch Ex As Exception
-            If False Then MsgBox("WriteToFile() : ---> " & Ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub
