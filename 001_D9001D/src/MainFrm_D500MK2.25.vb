@@ -492,7 +492,7 @@ Partial Public Class MainFrm_D500MK2
     ''' &lt; high shutdown, with gaps of 0.1. When one limit reaches or passes a neighbour, that
     ''' neighbour and any limit beyond it are pushed just clear of the new value.
     ''' </summary>
-    Private Sub NumUpDwn_Cnfg_GnVltLim_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_Cnfg_GnHVltShd.ValueChanged, NumUpDwn_Cnfg_GnHVltWrn.ValueChanged
+    Private Sub NumUpDwn_Cnfg_GnVltLim_ValueChanged(sender As Object, e As EventArgs) Handles NumUpDwn_Cnfg_GnHVltShd.ValueChanged, NumUpDwn_Cnfg_GnHVltWrn.ValueChanged, NumUpDwn_Cnfg_GnLVltShd.ValueChanged, NumUpDwn_Cnfg_GnLVltWrn.ValueChanged
         If MBVariable.AllEvntEnb Then
             Dim numerpick As NumericUpDown = DirectCast(sender, NumericUpDown)
             Dim pickervalue As Double = Convert.ToDouble(numerpick.Value)

@@ -19,7 +19,7 @@ Partial Public Class MainFrm_D500MK2
     ''' Voltage limit sliders hold tenths: position 2305 shows 230.5 in the box. The index passed to
     ''' GensVoltLimLblSet follows the case order below, 0 to 3.
     ''' </summary>
-    Private Sub TrckBr_Cnfg_GnVltLim_Scroll(sender As Object, e As EventArgs) Handles TrckBr_Cnfg_GnHVltShd.Scroll, TrckBr_Cnfg_GnHVltWrn.Scroll, TrckBr_Cnfg_GnLVltShd.Scroll
+    Private Sub TrckBr_Cnfg_GnVltLim_Scroll(sender As Object, e As EventArgs) Handles TrckBr_Cnfg_GnHVltShd.Scroll, TrckBr_Cnfg_GnHVltWrn.Scroll, TrckBr_Cnfg_GnLVltShd.Scroll, TrckBr_Cnfg_GnLVltWrn.Scroll
         ' Every handler is gated on AllEvntEnb. While it is false, values written by code are not
         ' copied between boxes and sliders.
         If AllEvntEnb Then
