@@ -28,6 +28,7 @@ Partial Public Class MainFrm_D500MK2
     Public Function GetDeviceCnfg() As Byte
         Try
             Dim ErrorCode As Byte = 0 '***** Error status on read by underline function
+            Dim ReadFailed As Boolean = False '***** True once any read after unlock fails
             Dim RegArray(,) As Integer '***** Register numbers
 
             RegArray = RDCnfgSequnce
@@ -38,6 +39,7 @@ Partial Public Class MainFrm_D500MK2
 
                 SetMBVars(RegArray, 0) ' Set Modbus Argument for HoldingRegister
                 ErrorCode = Glb_ReadHoldingRegister() ' Read HoldingRegister
+                If ErrorCode <> 1 Then ReadFailed = True
 
                 If ErrorCode = 1 Then
 
@@ -87,6 +89,7 @@ Partial Public Class MainFrm_D500MK2
                 ' End of Process Cnfg 
 
 
+                If ErrorCode <> 1 Then ReadFailed = True
                 If ErrorCode = 1 Then
                     Call GetSndINConfigType()  'load to SndCnfgType array
                     Call SetAnINLbl()
@@ -95,6 +98,7 @@ Partial Public Class MainFrm_D500MK2
                 Call SetEngnSndLblVisible() 'Visibility Of EngineSnd Lbl According to Cnfg
                 SetMBVars(RegArray, 10) ' Set Modbus Argument for HoldingRegister
                 ErrorCode = Glb_ReadHoldingRegister() ' Read HoldingRegister
+                If ErrorCode <> 1 Then ReadFailed = True
 
                 ' Each counter is configured by a word pair, (0,1), (3,4) and (6,7). When both
                 ' words are zero, that counter's labels are disabled. Words 2 and 5 are not
@@ -139,10 +143,11 @@ Partial Public Class MainFrm_D500MK2
 
                 SetMBVars(RDExternalIO, 0) ' Set Modbus Argument for ReadExternal IO
                 ErrorCode = Glb_ReadHoldingRegister() ' Read HoldingRegister
+                If ReadFailed Then ErrorCode = 0
 
             End If
-            ' After a successful unlock, this returns only the result of the external I/O read, so
-            ' an earlier failed read is not reported here.
+            ' After a successful unlock, this returns 0 if any earlier read failed, otherwise the
+            ' result of the external I/O read.
             Return ErrorCode
 
         Catch ex As Exception
