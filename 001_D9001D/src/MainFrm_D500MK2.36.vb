@@ -115,8 +115,8 @@ Partial Public Class MainFrm_D500MK2
                 MBVariable.MBWrRegBuf((RefAddr) + 81 + LoopVar) = ((CUShort(CnfgCommPrm.AnnunciatorIP((2 * LoopVar) + 1)) << 8) And (&HFF00))
                 MBVariable.MBWrRegBuf((RefAddr) + 81 + LoopVar) = MBVariable.MBWrRegBuf((RefAddr) + 81 + LoopVar) + CnfgCommPrm.AnnunciatorIP((2 * LoopVar))
             Next LoopVar
-            MBVariable.MBWrRegBuf((RefAddr) + 127 + LoopVar) = ((CUShort(CnfgCommPrm.DummyByte2) << 8) And (&HFF00))
-            MBVariable.MBWrRegBuf((RefAddr) + 127 + LoopVar) = MBVariable.MBWrRegBuf((RefAddr) + 127 + LoopVar) + CnfgCommPrm.DummyByte1
+            MBVariable.MBWrRegBuf((RefAddr) + 127) = ((CUShort(CnfgCommPrm.DummyByte2) << 8) And (&HFF00))
+            MBVariable.MBWrRegBuf((RefAddr) + 127) = MBVariable.MBWrRegBuf((RefAddr) + 127) + CnfgCommPrm.DummyByte1
 
             ' Sums both bytes of every data word, not the words themselves; words 0 and 1 are
             ' excluded. 126 words × 2 × 255 = 64260 fits in a UShort, so the sum cannot overflow.
