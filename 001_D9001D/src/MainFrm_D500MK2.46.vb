@@ -140,7 +140,8 @@ Partial Public Class MainFrm_D500MK2
         Dim CounterVar As Integer
 
         For CounterVar = 0 To 39 Step 1
-            ScadaOutputControlArry(CounterVar + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(CounterVar))
+            ScadaOutputControlState(CounterVar + 1).Text = ExtDigOut_State_String(DigOUTSts(CounterVar))
+            ScadaOutputControlState(CounterVar + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(CounterVar))
         Next
 
     End Sub
