@@ -217,7 +217,7 @@ Partial Public Class MainFrm_D500MK2
             ' to 98, so limit row = file index + 41. Exported power is file 48 with row 89.
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWGGain, nmUpDown_FixedkWGGain, SynchronizationGlobalParametersFileArray(50),
                                     D700SynchronizationParametersLimit(91, 4), "")
-            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWIGain, nmUpDown_FixedkWPGain, SynchronizationGlobalParametersFileArray(51),
+            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWPGain, nmUpDown_FixedkWPGain, SynchronizationGlobalParametersFileArray(51),
                                     D700SynchronizationParametersLimit(92, 4), "")
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWIGain, nmUpDown_FixedkWIGain, SynchronizationGlobalParametersFileArray(52),
                                    D700SynchronizationParametersLimit(93, 4), "")
