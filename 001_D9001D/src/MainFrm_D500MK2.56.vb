@@ -464,7 +464,7 @@ Partial Public Class MainFrm_D500MK2
     Private Sub nmUpDown_GensetDelayedStop_ValueChanged(ByVal sender As System.Object,
                                                  ByVal e As System.EventArgs) Handles nmUpDown_GensetDelayedStop.ValueChanged
         If AllEvntEnb = True Then
-            SetTrackBar_SynchronizationValue(trcBr_GensetDelayedStop, nmUpDown_GensetDelayedStop.Value, nmUpDown_GensetDelayedStart.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(trcBr_GensetDelayedStop, nmUpDown_GensetDelayedStop.Value, nmUpDown_GensetDelayedStop.DecimalPlaces)
         End If
 
     End Sub
