@@ -395,4 +395,14 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' Over TCP the device's IP address is the live link's address, so its group is locked as over SCADA.
+    <Fact>
+    Public Sub TcpConnect_LocksTheDeviceIpAddress()
+        Run({},
+            Sub(frm)
+                frm.PollingTimer.Stop()
+                Assert.False(frm.GrpBx_Cnfg_Comm_IPAdr.Enabled)
+            End Sub)
+    End Sub
+
 End Class

@@ -255,6 +255,7 @@ Partial Public Class MainFrm_D500MK2
                 NumUpDwn_Cnfg_ModBusAdr.Enabled = False
                 NumUpDwn_Cnfg_ModBusTcpPort.Enabled = False
                 ChckBx_Cnfg_EthrntEnb.Enabled = False
+                GrpBx_Cnfg_Comm_IPAdr.Enabled = False
                 GrpBx_Cnfg_Comm_UsrIPAdr.Enabled = False
                 ' TCP and SCADA links share link icon 1.
                 TlStrpLbl_CnctType.BackgroundImage = MBVariable.CnctTypImg(1)
@@ -337,6 +338,7 @@ Partial Public Class MainFrm_D500MK2
             If InStr(rtnstr, "D701") Or InStr(rtnstr, "D500") Or InStr(rtnstr, "D700") Or InStr(rtnstr, "D545") Or InStr(rtnstr, "D509") Or InStr(rtnstr, "D500 MK2") Or InStr(rtnstr, "TJ-509-T MK2") Then
                 ' Over USB, the Ethernet enable and the IP address group stay editable, while the
                 ' Modbus address, the TCP port and the user IP group are locked.
+                SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = True
                 NumUpDwn_Cnfg_ModBusAdr.Enabled = False
                 NumUpDwn_Cnfg_ModBusTcpPort.Enabled = False
