@@ -178,6 +178,7 @@ Partial Public Class MainFrm_D500MK2
         TbCntrl_MainsCnfg.Enabled = sts
         TbCntrl_EngineCnfg.Enabled = sts
         TbCntrl_SndCnfg.Enabled = sts
+        TbCntrl_AnOutputs.Enabled = sts
         TbCntrl_DigINCnfg.Enabled = sts
         TbCntrl_DigOUTCnfg.Enabled = sts
         TbCntrl_CommCnfg.Enabled = sts
@@ -556,15 +557,18 @@ Partial Public Class MainFrm_D500MK2
     End Sub
     ''' <summary>
     ''' val is a raw integer scaled by the control's DecimalPlaces: 1234 shows as 123.4 with one
-    ''' place and 12.34 with two. The range check compares the raw val, before scaling.
+    ''' place and 12.34 with two. The range check compares val against the limits scaled the same way.
     ''' </summary>
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
         Try
             Dim value As Double
-            If val > numUpDown.Maximum Then
+            Dim scl As Decimal = CDec(10 ^ numUpDown.DecimalPlaces)
+            If val > numUpDown.Maximum * scl Then
                 value = CDbl(numUpDown.Maximum)
-            ElseIf val < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf val < numUpDown.Minimum * scl Then
                 value = CDbl(numUpDown.Minimum)
+                numUpDown.Value = numUpDown.Minimum
             Else
                 value = val
                 Select Case numUpDown.DecimalPlaces
