@@ -103,10 +103,9 @@ Partial Public Class MainFrm_D500MK2
             dMinVal = CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10D
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, dMinVal)                                      ' Register 18
 
-            ' The index here comes from HarmChnIxMax rather than a literal, so it follows whatever
-            ' value that member holds.
-            dMinVal = CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10D
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, dMinVal)
+            ' The high frequency warning limit is read from register 20, like the limits around it.
+            dMinVal = CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10D
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, dMinVal)                                      ' Register 20
 
             dMinVal = CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10D
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, dMinVal)                                      ' Register 21
