@@ -142,7 +142,7 @@ Partial Public Class MainFrm_D500MK2
                 Case 1
                     CnvrtStr = String.Format("{0:0.0}", CnvrtCntToFhr(Val))
                 Case 2
-                    CnvrtStr = "---"
+                    CnvrtStr = ""
             End Select
             Return CnvrtStr
 
