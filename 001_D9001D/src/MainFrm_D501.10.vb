@@ -130,7 +130,7 @@ Partial Public Class MainFrm_D501
             ToleranceDiv = CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, ToleranceDiv)              '#Gens Low Frequency widornimg  Limit
 
-            ToleranceDiv = CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+            ToleranceDiv = CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, ToleranceDiv)              '#Gens High Frequency widornimg  Limit
 
             ToleranceDiv = CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10
