@@ -20,7 +20,7 @@ Partial Public Class MainFrm_D501
     Private Sub GetPageModuleConfig()
 
         ' Any exception ends the method at the step that failed. Registers already written keep
-        ' their new values, later ones keep their old values, and no message reaches the user.
+        ' their new values, later ones keep their old values, and a message shows the error.
         Try
             Dim tmpUshort As UInt16
             Dim ix As Integer
@@ -633,7 +633,7 @@ Partial Public Class MainFrm_D501
             End With
         Catch ex As Exception
             Dim isFalse As Boolean = False
-            If isFalse = True Then
+            If isFalse = False Then
                 MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try

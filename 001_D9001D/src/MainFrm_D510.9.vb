@@ -12,8 +12,8 @@ Partial Public Class MainFrm_D510
 
     ''' <summary>
     ''' Copies the configuration screen into the CnfgPrgPrm and CnfgExtrPrm registers. Any exception
-    ''' is caught and dropped, so registers written before the failing step keep their new values,
-    ''' later ones keep their old values, and the caller is not told.
+    ''' is caught and shown in a message; registers written before the failing step keep their new
+    ''' values and later ones keep their old values.
     ''' </summary>
     Private Sub GetPageModuleConfig()
 
@@ -743,6 +743,7 @@ Partial Public Class MainFrm_D510
 
 
         Catch ex As Exception
+            MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
 
