@@ -178,7 +178,7 @@ Partial Public Class MainFrm_D501
             LocalDigInPrm.SwtchTyp = 0
             LocalDigInPrm.InpDly = CmbBx_Cnfg_IDly_DigIN20.SelectedIndex
             LocalRetByte = RevParseInputData(LocalDigInPrm)
-            CnfgIOPrm.DigINParam(HarmChnIxMax) = LocalRetByte
+            CnfgIOPrm.DigINParam(19) = LocalRetByte
 
             If CmbBx_Cnfg_Fnc_DigIN20.SelectedIndex = 0 Then
                 Local_StrByte = ComFunc.StrToChr(Mskd_TxtBx_Cnfg_DigIN20.Text)
