@@ -104,7 +104,7 @@ Partial Public Class MainFrm_D501
         Call SetCmbBxIndex(CmbBx_Cnfg_IDly_DigIN19, rData.InpDly)
         Mskd_TxtBx_Cnfg_DigIN19.Text = ComFunc.ChrToStr(CnfgInStr2Prm.DigIN19Str)
 
-        ItmCnfg = CnfgIOPrm.DigINParam(HarmChnIxMax)
+        ItmCnfg = CnfgIOPrm.DigINParam(19)
         rData = ParseInputData(ItmCnfg)
         Call SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigIN20, rData.InpFunc)
         Call SetCmbBxIndex(CmbBx_Cnfg_Ltch_DigIN20, rData.LatchTyp)
