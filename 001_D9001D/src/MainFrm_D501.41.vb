@@ -641,7 +641,7 @@ Partial Public Class MainFrm_D501
             DtGrdVw_Event.Columns(16).HeaderText = languageDict("CanopyTemperature") '"Canopy Temperature"
             DtGrdVw_Event.Columns(17).HeaderText = languageDict("AmbientTemperature") '"Ambient Temperature"
             DtGrdVw_Event.Columns(18).HeaderText = languageDict("EngineSpeed") '"Engine Speed"
-            DtGrdVw_Event.Columns(HarmChnIxMax).HeaderText = languageDict("BatteryVoltage") '"Battery Voltage"
+            DtGrdVw_Event.Columns(19).HeaderText = languageDict("BatteryVoltage") '"Battery Voltage"
             DtGrdVw_Event.Columns(20).HeaderText = languageDict("ChargeVoltage") '"Charge Voltage"
             DtGrdVw_Event.Columns(21).HeaderText = languageDict("EngineHours") ' "Engine Hours"
             DtGrdVw_Event.Columns(22).HeaderText = languageDict("AirFilterDiff.Pressure") '"Air Filter Diff.Pressure"
