@@ -43,6 +43,16 @@ Public Class WindowD501Tests
             End Sub)
     End Sub
 
+    ' The top bit of the last shutdown alarm word (&H2B17) is alarm 256, the table's last name.
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheLastAlarmOfTheTable()
+        Run({"10519=32768"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Alarm_Val_ShtDwn.Text <> "")
+                Assert.Equal("Device Tilt Failure", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
         Run(ConfigValues,

@@ -81,6 +81,7 @@ Partial Public Class MainFrm_D501
 
         Dim AlarmStr As String
         Dim AlarmBitSts As UInt16
+        Dim AlarmNo As Integer
 
         Dim ShtDwnCnt, LoadDumpCnt, WarnninCnt As Byte
 
@@ -416,24 +417,27 @@ Partial Public Class MainFrm_D501
                             ' Row 0 is shutdown, row 1 load dump and row 2 warning. The column is
                             ' the running count, which already includes the input alarms found
                             ' above.
-                            AlarmIxTbl(0, ShtDwnCnt) = (LedCnt * 16) + i + 1
-                            AlarmStr = AlarmDefStr(AlarmIxTbl(0, ShtDwnCnt) - 1).Trim()
+                            AlarmNo = (LedCnt * 16) + i + 1
+                            If AlarmNo <= Byte.MaxValue Then AlarmIxTbl(0, ShtDwnCnt) = CByte(AlarmNo)
+                            AlarmStr = AlarmDefStr(AlarmNo - 1).Trim()
                             Me.Lbl_Alarm_Val_ShtDwn.Text &= AlarmStr & vbCrLf
                             ShtDwnCnt += 1
                         End If
 
                         AlarmBitSts = (ScdRdBuffer(131 + LedCnt) >> i) And &H1
                         If AlarmBitSts = 1 Then
-                            AlarmIxTbl(1, LoadDumpCnt) = (LedCnt * 16) + i + 1
-                            AlarmStr = AlarmDefStr(AlarmIxTbl(1, LoadDumpCnt) - 1).Trim()
+                            AlarmNo = (LedCnt * 16) + i + 1
+                            If AlarmNo <= Byte.MaxValue Then AlarmIxTbl(1, LoadDumpCnt) = CByte(AlarmNo)
+                            AlarmStr = AlarmDefStr(AlarmNo - 1).Trim()
                             Me.Lbl_Alarm_Val_LdDmp.Text &= AlarmStr & vbCrLf
                             LoadDumpCnt += 1
                         End If
 
                         AlarmBitSts = (ScdRdBuffer(147 + LedCnt) >> i) And &H1
                         If AlarmBitSts = 1 Then
-                            AlarmIxTbl(2, WarnninCnt) = (LedCnt * 16) + i + 1
-                            AlarmStr = AlarmDefStr(AlarmIxTbl(2, WarnninCnt) - 1).Trim()
+                            AlarmNo = (LedCnt * 16) + i + 1
+                            If AlarmNo <= Byte.MaxValue Then AlarmIxTbl(2, WarnninCnt) = CByte(AlarmNo)
+                            AlarmStr = AlarmDefStr(AlarmNo - 1).Trim()
                             Me.Lbl_Alarm_Val_Wrn.Text &= AlarmStr & vbCrLf
                             WarnninCnt += 1
                         End If

@@ -327,6 +327,7 @@ Partial Public Class MainFrm_D510
             alrm = ""
             Dim bitVal As UInt16
             Dim AlramIx As Int32
+            Dim AlarmNo As Int32
             For AlramIx = 0 To 2
                 For ii = 0 To 15
                     If FastRqstRspns = True Then
@@ -371,23 +372,26 @@ Partial Public Class MainFrm_D510
                     End If
                     bitVal = ((ScdRdBuffer(115 + AlramIx) >> ii) And &H1)
                     If bitVal = 1 Then
-                        AlarmIxTbl(0, ShtDwnCunt) = (AlramIx * 16) + ii + 1
-                        alrm = AlarmDefStr(AlarmIxTbl(0, ShtDwnCunt) - 1).Trim()
+                        AlarmNo = (AlramIx * 16) + ii + 1
+                        If AlarmNo <= Byte.MaxValue Then AlarmIxTbl(0, ShtDwnCunt) = CByte(AlarmNo)
+                        alrm = AlarmDefStr(AlarmNo - 1).Trim()
                         Lbl_Alarm_Val_ShtDwn.Text = Lbl_Alarm_Val_ShtDwn.Text & alrm & vbNewLine
                         ShtDwnCunt = ShtDwnCunt + 1
                     End If
                     bitVal = ((ScdRdBuffer(131 + AlramIx) >> ii) And &H1)
                     If bitVal = 1 Then
-                        AlarmIxTbl(1, LoadDumpCunt) = (AlramIx * 16) + ii + 1
-                        alrm = AlarmDefStr(AlarmIxTbl(1, LoadDumpCunt) - 1).Trim()
+                        AlarmNo = (AlramIx * 16) + ii + 1
+                        If AlarmNo <= Byte.MaxValue Then AlarmIxTbl(1, LoadDumpCunt) = CByte(AlarmNo)
+                        alrm = AlarmDefStr(AlarmNo - 1).Trim()
                         Lbl_Alarm_Val_LdDmp.Text = Lbl_Alarm_Val_LdDmp.Text + alrm + vbNewLine
                         LoadDumpCunt = LoadDumpCunt + 1
 
                     End If
                     bitVal = ((ScdRdBuffer(147 + AlramIx) >> ii) And &H1)
                     If bitVal = 1 Then
-                        AlarmIxTbl(2, WrnCunt) = (AlramIx * 16) + ii + 1
-                        alrm = AlarmDefStr(AlarmIxTbl(2, WrnCunt) - 1).Trim()
+                        AlarmNo = (AlramIx * 16) + ii + 1
+                        If AlarmNo <= Byte.MaxValue Then AlarmIxTbl(2, WrnCunt) = CByte(AlarmNo)
+                        alrm = AlarmDefStr(AlarmNo - 1).Trim()
                         Lbl_Alarm_Val_Wrn.Text = Lbl_Alarm_Val_Wrn.Text + alrm + vbNewLine
                         WrnCunt = WrnCunt + 1
 
