@@ -66,6 +66,17 @@ Public Class WindowD501Tests
             End Sub)
     End Sub
 
+    ' Exercise 1's start time (extra block SRegParam 31, register 561) holds hour 25; its duration
+    ' (register 562) is 08:30, &H1E08.
+    <Fact>
+    Public Sub ReadsAnExerciseHourAbove23_AndStillFillsTheRestOfThePage()
+        Run(ConfigValues.Concat({"561=25", "562=7688"}).ToArray(),
+            Sub(frm)
+                Assert.Equal("", Press(frm.Btn_RdFrmDev))
+                Assert.Equal(New TimeSpan(8, 30, 0), frm.DtTmPckr_ExrDrtTm1.Value.TimeOfDay)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SavesToAPrmFile_OpensItAgainOnlineAndOffline()
         Dim file As String = DialogFile("D501Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -150,6 +150,7 @@ Partial Public Class MainFrm_D501
         Try
             Dim DtTmStr As String = ""
 
+            If (DtTMVal And &HFF) > 23 Or (DtTMVal >> 8) > 59 Then Return ("01.01.2001 00:00")
             DtTmStr = String.Format("01.01.2001 {0:00}:{1:00}", DtTMVal And &HFF, DtTMVal >> 8)
             Return DtTmStr
 
@@ -289,8 +290,7 @@ Partial Public Class MainFrm_D501
             ' 48.
             SetCmbBxIndex(CmbBx_Cnfg_MdExrWk1, CnfgExtrPrm.SRegParam(30) And &HFFUS)
             SetCmbBxIndex(CmbBx_Cnfg_MdExrDay1, CnfgExtrPrm.SRegParam(30) >> 8)
-            ' A time that does not convert, such as an hour above 23, throws and ends the whole
-            ' page fill.
+            ' A time that does not convert, such as an hour above 23, shows as 00:00.
             DtTmPckr_ExrStrTm1.Value = CnvrtDtTmIntToStr(CnfgExtrPrm.SRegParam(31))
             DtTmPckr_ExrDrtTm1.Value = CnvrtDtTmIntToStr(CnfgExtrPrm.SRegParam(32))
 

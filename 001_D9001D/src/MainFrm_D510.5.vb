@@ -11,6 +11,7 @@ Partial Public Class MainFrm_D510
             ' The low byte is the hour and the high byte is the minute, so &H1E08 gives
             ' "01.01.2001 08:30". The date is fixed, so only the hour and minute differ between
             ' values.
+            If (DtTMVal And &HFF) > 23 Or (DtTMVal >> 8) > 59 Then Return "01.01.2001 00:00"
             TmpStr = String.Format("01.01.2001 {0:00}:{1:00}", (DtTMVal And &HFF), (DtTMVal >> 8))
             Return TmpStr
         Catch ex As Exception
