@@ -140,6 +140,16 @@ Public Class WindowD501Tests
             End Sub)
     End Sub
 
+    ' The newest record's engine temperature byte (word 12, &HC0C) is &HF6, that is -10 in 2 °C steps.
+    <Fact>
+    Public Sub Events_ShowATemperatureBelowZero()
+        Run({"11169=1", "3072=2048", "3084=246"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Assert.StartsWith("-020 °C", CStr(frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_EngTemp").Value))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub Counters_AreResetAndSetOnTheDevice()
         Run({},

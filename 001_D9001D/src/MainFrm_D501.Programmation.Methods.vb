@@ -251,7 +251,7 @@ Partial Public Class MainFrm_D501
 
                     ' Temperature bytes count 2 °C per step and &H7F means no reading. A raw 45
                     ' gives 90 °C, and 90 × 18 \ 10 + 32 = 194 °F.
-                    Prmtr = EvntCd And &HFF
+                    Prmtr = CSByte(((EvntCd And &HFF) Xor &H80) - &H80)
                     If Prmtr = &H7F Then
                         s = ".... °C" & Constants.vbCrLf & ".... °F"
                     Else
@@ -274,7 +274,7 @@ Partial Public Class MainFrm_D501
                     'Oil temperature
                     EvntCd = EvntReadBuf(cntr + 13)
 
-                    Prmtr = EvntCd And &HFF
+                    Prmtr = CSByte(((EvntCd And &HFF) Xor &H80) - &H80)
                     If Prmtr = &H7F Then
                         s = ".... °C" & Constants.vbCrLf & ".... °F"
                     Else
@@ -316,7 +316,7 @@ Partial Public Class MainFrm_D501
                     'Canopy temperature
                     EvntCd = EvntReadBuf(cntr + 16)
 
-                    Prmtr = EvntCd And &HFF
+                    Prmtr = CSByte(((EvntCd And &HFF) Xor &H80) - &H80)
                     If Prmtr = &H7F Then
                         s = ".... °C" & Constants.vbCrLf & ".... °F"
                     Else
@@ -327,7 +327,7 @@ Partial Public Class MainFrm_D501
                     DtGrdVw_Event.Rows(EvntNumOffs + i).Cells("DtGrd_Col_CnpyTemp").Value = s
 
                     'Ambiant temperature
-                    Prmtr = (EvntCd >> 8) And &HFF
+                    Prmtr = CSByte((((EvntCd >> 8) And &HFF) Xor &H80) - &H80)
                     If Prmtr = &H7F Then
                         s = ".... °C" & Constants.vbCrLf & ".... °F"
                     Else
