@@ -17,7 +17,7 @@ Partial Public Class MainFrm_D501
         ' multiplied by 10, or by 2 for the two "* 2" entries. Offset entries also add 1000, so
         ' 49.5 becomes 495 + 1000 = 1495 and -5 becomes 950. Any input at or above -100 stays at
         ' zero or higher. If a conversion into a register throws, the Catch ends the method with
-        ' no message. Every register written before that point keeps its new value, and all later
+        ' a message. Every register written before that point keeps its new value, and all later
         ' ones keep their old value.
         Try
             ' A 16-bit working copy is used so that Or and And act on the same width as the stored
@@ -217,6 +217,7 @@ Partial Public Class MainFrm_D501
             CnfgElcPrm.DRegParam(4) = NumUpDwn_Cnfg_GnOvrLdWarnLimit.Value()
             '''''''''''''''''''''''''''''''''''''''''''' End : Cnfg_Gens_Config ''''''''''''''''''''''''''''''''''''''''''
         Catch ex As Exception
+            MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -225,7 +226,7 @@ Partial Public Class MainFrm_D501
 #Region " - - - Get Cnfg Mains Config() - - - "
     '-------------------------------------------
     Private Sub GetPageMainsConfig()
-        ' Packs the mains page. An exception from any conversion ends the method with no message,
+        ' Packs the mains page. An exception from any conversion ends the method with a message,
         ' and registers written before it keep their new values. Offset limits use value * 10 +
         ' 1000, so 180 becomes 2800. The two-speed pulse-failure timer uses * 2 instead of * 10.
         Try
@@ -289,6 +290,7 @@ Partial Public Class MainFrm_D501
             ''''''''''''''''''''''''''''''''''''''''' End Of Cnfg_Mains_Config ''''''''''''''''''''''''''''''''''''''''
 
         Catch ex As Exception
+            MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -298,7 +300,7 @@ Partial Public Class MainFrm_D501
     '--------------------------------------------
     Private Sub GetPageEngineConfig()
         ' Packs the engine page into the program and engine blocks. A failing conversion stops the
-        ' rest with no message. BitParam(3) is written only at the very end, so an early exception
+        ' rest with a message. BitParam(3) is written only at the very end, so an early exception
         ' leaves that word unchanged.
         Try
             Dim TempUShort0 As UShort
@@ -723,6 +725,7 @@ Partial Public Class MainFrm_D501
             '''''''''''''''''''''''' End : Cnfg_SrvcMask_Anlg ''''''''''''''''''''''''''''''''''''''''''''
 
         Catch ex As Exception
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

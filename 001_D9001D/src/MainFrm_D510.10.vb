@@ -12,7 +12,7 @@ Partial Public Class MainFrm_D510
 #Region "GETTERS AND SETTERS CONFIG VALUES"
 
     Private Sub GetPageGensConfig()
-        ' Any exception ends the routine without notice. Registers set before the failing line
+        ' Any exception ends the routine with a message. Registers set before the failing line
         ' keep their new values, and those after it keep their old ones.
         Try
             Dim bBitData As UInt16
@@ -100,12 +100,12 @@ Partial Public Class MainFrm_D510
             CnfgElcPrm.DRegParam(4) = CUShort(NumUpDwn_Cnfg_GnOvrLdWarnLimit.Value)
 
         Catch ex As Exception
-            If False Then [MsgBox]("GetPageGensConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
+            [MsgBox]("GetPageGensConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
         End Try
     End Sub
 
     Private Sub GetPageMainsConfig()
-        ' Any exception ends the routine without notice, leaving the tables partly updated.
+        ' Any exception ends the routine with a message, leaving the tables partly updated.
         Try
             Dim bBitData As UInt16
 
@@ -133,12 +133,12 @@ Partial Public Class MainFrm_D510
             CnfgElcPrm.SRegParam(52) = CUShort(NumUpDwn_Cnfg_CntcOpnClsFl_Tmr2.Value * 2)
 
         Catch ex As Exception
-            If False Then [MsgBox]("GetPageMainsConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
+            [MsgBox]("GetPageMainsConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
         End Try
     End Sub
 
     Private Sub GetPageEngineConfig()
-        ' Any exception ends the routine without notice. Bits and registers set before the failing
+        ' Any exception ends the routine with a message. Bits and registers set before the failing
         ' line are kept, and those after it are not.
         Try
             Dim fMtnCnBitDat As UInt16
@@ -303,7 +303,7 @@ Partial Public Class MainFrm_D510
             CnfgPrgPrm.BitParam(3) = fMtnCnBitDat
 
         Catch ex As Exception
-            If False Then [MsgBox]("GetPageEngineConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
+            [MsgBox]("GetPageEngineConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
         End Try
     End Sub
 
