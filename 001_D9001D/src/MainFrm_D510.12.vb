@@ -413,7 +413,7 @@ Partial Public Class MainFrm_D510
 
 
         Catch ex As Exception
-            ErrorTest = False
+            ErrorTest = True
             If ErrorTest = True Then _
             MsgBox("GetPageStdInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
