@@ -212,7 +212,7 @@ Partial Public Class MainFrm_D510
                 .InpDly = CmbBx_Cnfg_IDly_DigIN20.SelectedIndex
             End With
             ConvValUS = RevParseInputData(CnfgInPrm)
-            CnfgIOPrm.DigINParam(HarmChnIxMax) = ConvValUS
+            CnfgIOPrm.DigINParam(19) = ConvValUS
             If CmbBx_Cnfg_Fnc_DigIN20.SelectedIndex = 0 Then
                 'Convert the string into chars
                 ChrByteTmp = StrToChr(Mskd_TxtBx_Cnfg_DigIN20.Text)
