@@ -111,7 +111,7 @@ Partial Public Class MainFrm_D200
                         NumUpDwn_HighWarn_Snd1.Value = NumVal + 0.2
 
                     If NumVal >= Convert.ToDouble(NumUpDwn_HighAlrm_Snd1.Value) Then _
-                        NumUpDwn_HighAlrm_Snd1.Value = Math.Min(NumVal + 0.3, Convert.ToDouble(NumUpDwn_HighAlrm_Snd1.Maximum))
+                        NumUpDwn_HighAlrm_Snd1.Value = NumVal + 0.3
 
 
                 Case "NumUpDwn_LowWarn_Snd1"
@@ -158,7 +158,7 @@ Partial Public Class MainFrm_D200
                          NumUpDwn_LowWarn_Snd1.Value = NumVal - 0.2
 
                     If NumVal <= Convert.ToDouble(NumUpDwn_LowAlrm_Snd1.Value) Then _
-                        NumUpDwn_LowAlrm_Snd1.Value = Math.Max(NumVal - 0.3, Convert.ToDouble(NumUpDwn_LowAlrm_Snd1.Minimum))
+                        NumUpDwn_LowAlrm_Snd1.Value = NumVal - 0.3
             End Select
         End If
     End Sub
