@@ -372,9 +372,13 @@ Partial Public Class MainFrm_D300
                     MBVariable.DevLedSts((i * 8) + j) = (MBVariable.DevLedBytSts(i) >> (2 * j)) And &H3
                 Next
             Next
-            ' This always applies the D500 index mapping. An exception in the loop skips the
-            ' refresh and leaves the previous images showing.
-            RefreshD500KBLeds()
+            ' Device type 1 uses the D700 index mapping, all others the D500 mapping. An exception
+            ' in the loop skips the refresh and leaves the previous images showing.
+            If DeviceType = 1 Then
+                RefreshD700KBLeds()
+            Else
+                RefreshD500KBLeds()
+            End If
         Catch ex As Exception
 
         End Try
