@@ -203,6 +203,7 @@ Partial Public Class MainFrm_D300
                 TlStrp_ReadState.Text = languageDict("ReadPackageFail")
             End If
         Catch ex As Exception
+            TlStrp_ReadState.Text = languageDict("ReadPackageFail")
             AllConfgTbPgEnbDis(True)
         End Try
         ' Both read buttons are set to enabled, not restored. The SCADA buttons and the menu item
