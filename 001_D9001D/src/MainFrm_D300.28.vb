@@ -498,6 +498,7 @@ Partial Public Class MainFrm_D300
     'Save Eventlist to csv-File
     Public Function EventListSaveToCSV(ByVal filename As String, _
                                        ByVal Dgv As DataGridView) As Boolean
+        Dim sw As StreamWriter = Nothing
         Try
             Dim i As Int32
             Dim j As Int32
@@ -505,7 +506,6 @@ Partial Public Class MainFrm_D300
             Dim strLn As String
             Dim Mystr As String
             Dim myDeviderStr As String
-            Dim sw As StreamWriter
 
             Dim HeaderStr As String
             Dim RowsStr As String
@@ -584,6 +584,8 @@ Partial Public Class MainFrm_D300
             ' "WriteOK" message follows.
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MainControlModule.languageDict("EventsSaveToFile"))
             Return False
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
         Return True
     End Function

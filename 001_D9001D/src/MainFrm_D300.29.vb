@@ -71,9 +71,8 @@ Namespace D9001D
                 For RowIx As Integer = 0 To Dgv.RowCount - 2
                     Row_Line = ""
                     For ColIx As Integer = 0 To Dgv.Columns.Count - 1
-                        ' A cell whose Value is Nothing throws here. The Catch then shows a
-                        ' message and the function returns False.
-                        Linestring = Dgv.Rows(RowIx).Cells(ColIx).Value.ToString()
+                        ' A cell whose Value is Nothing is written as an empty field.
+                        Linestring = Convert.ToString(Dgv.Rows(RowIx).Cells(ColIx).Value)
                         Cell_String = Linestring
                         Curr_String = Dgv.Columns(ColIx).Name
                         'Remove CR LF
@@ -313,6 +312,7 @@ Namespace D9001D
 
             Catch ex As Exception
                 Call SetPrgrssBrVal(False, MaxEventPageSize, EvntPerPageSize, &H1, 0)
+                Btn_Scd_Evnt_Read.Enabled = True
                 Return 0
             End Try
 
