@@ -742,10 +742,11 @@ Partial Public Class MainFrm_D300
         Dim value As Double = 0
         Try
             'Check the value against the control's minimum and maximum values.
-            If val > numUpDown.Maximum Then
-                value = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
-                value = numUpDown.Minimum
+            value = val / Math.Pow(10, numUpDown.DecimalPlaces)
+            If value > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf value < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 ' val is a raw integer scaled by 10^DecimalPlaces: with one decimal place 235
                 ' shows 23.5, and with two it shows 2.35. More than two decimal places leaves the
