@@ -461,10 +461,11 @@ Partial Public Class MainFrm_D300
 
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
+        Dim FStream As System.IO.FileStream = Nothing
         Try
 
             Dim writer As System.IO.BinaryWriter
-            Dim FStream As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
+            FStream = New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             writer = New BinaryWriter(FStream)
 
 
@@ -490,6 +491,10 @@ Partial Public Class MainFrm_D300
             FStream.Close()
 
         Catch ex As Exception
+            Try
+                If FStream IsNot Nothing Then FStream.Close()
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MsgBxPrgTitleStr)
             Return False
         End Try
