@@ -73,7 +73,7 @@ Partial Public Class MainFrm_D300
                 CnfgSnd01Prm.Snd1HighAlrmStr(Indx) = StrToChr(MskdTxtBx_HighAlrm_Snd2.Text)(Indx)
             Next
         Catch ex As Exception
-            If (False) Then MsgBox("GetPageSnd2Config() : ---> " & ex.Message,
+            MsgBox("GetPageSnd2Config() : ---> " & ex.Message,
                                    MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
@@ -142,7 +142,7 @@ Partial Public Class MainFrm_D300
                 CnfgSnd23Prm.Snd2HighAlrmStr(Indx) = StrToChr(MskdTxtBx_HighAlrm_Snd3.Text)(Indx)
             Next
         Catch ex As Exception
-            If (False) Then MsgBox("GetPageSnd3Config() : ---> " & ex.Message,
+            MsgBox("GetPageSnd3Config() : ---> " & ex.Message,
                                    MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub

@@ -235,9 +235,9 @@ Partial Public Class MainFrm_D300
 
         Catch ex As Exception
 
-            ' The message box never shows, so any exception is swallowed. Fields assigned before
-            ' the failing line keep their new values and later fields keep their previous values.
-            If (False) Then MsgBox("GetPageCommConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            ' The message box reports any exception. Fields assigned before the failing line keep
+            ' their new values and later fields keep their previous values.
+            MsgBox("GetPageCommConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
         End Try
 
@@ -428,7 +428,7 @@ Partial Public Class MainFrm_D300
 
         Catch ex As Exception
 
-            If (False) Then MsgBox("GetPageStdInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageStdInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
         End Try
 
@@ -453,7 +453,7 @@ Partial Public Class MainFrm_D300
 
         Catch ex As Exception
 
-            If (False) Then MsgBox("GetPageStdOutConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageStdOutConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
         End Try
 
@@ -581,7 +581,7 @@ Partial Public Class MainFrm_D300
 
         Catch ex As Exception
 
-            If (False) Then MsgBox("GetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
         End Try
 
