@@ -259,8 +259,9 @@ Partial Public Class MainFrm_D300MK2
 
     ' writefile parameters with typeinfo from file - mp parameter buffer
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
+        Dim Savestream As FileStream = Nothing
         Try
-            Dim Savestream As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Savestream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim SaveBinStream As New BinaryWriter(Savestream)
             Dim ChckSumVal As Integer = 0
             Dim Ix As Integer = 0
@@ -271,7 +272,7 @@ Partial Public Class MainFrm_D300MK2
                 SaveBinStream.Write(PrmTypInfo(Ix))
             Next Ix
             ' This always writes 2048 words, whatever DataBuf's length. A shorter buffer throws,
-            ' and the method returns False after the message.
+            ' and the method closes the file and returns False after the message.
             For Ix = 0 To 2048 - 1          ' 2048 is max buff size
                 ChckSumVal += DataBuf(Ix)
                 SaveBinStream.Write(DataBuf(Ix))
@@ -282,6 +283,7 @@ Partial Public Class MainFrm_D300MK2
             SaveBinStream.Close()
             Savestream.Close()
         Catch ex As Exception
+            If Savestream IsNot Nothing Then Savestream.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
