@@ -551,17 +551,18 @@ Partial Public Class MainFrm_D300MK2
                     My.Settings.CnfgPrmPath = CnfgPrmPathStr
                 End If
             End With
-            SetWrRegBufChckSum(False)
-
-            Btn_WrToDev.Enabled = BtnWrToDevEnbSt
-            Btn_RdFrmDev.Enabled = BtnRdFrmDevEnbSt
-            Btn_RdFrmFile.Enabled = BtnRdFrmFileEnbSt
-            Btn_WrToFile.Enabled = BtnWrToFileEnbSt
-            Btn_Scd_Evnt_Read.Enabled = BtnScdReadEnbSts
-            Btn_Scd_Evnt_Write.Enabled = BtnScdWriteEnbSts
-            BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("ParametersSaveToFile"))
         End Try
+        SetWrRegBufChckSum(False)
+
+        Btn_WrToDev.Enabled = BtnWrToDevEnbSt
+        Btn_RdFrmDev.Enabled = BtnRdFrmDevEnbSt
+        Btn_RdFrmFile.Enabled = BtnRdFrmFileEnbSt
+        Btn_WrToFile.Enabled = BtnWrToFileEnbSt
+        Btn_Scd_Evnt_Read.Enabled = BtnScdReadEnbSts
+        Btn_Scd_Evnt_Write.Enabled = BtnScdWriteEnbSts
+        BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
 
 
     End Sub
@@ -643,6 +644,7 @@ Partial Public Class MainFrm_D300MK2
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
         ' Tab pages are re-enabled here on every path, after an exception as well.
         AllConfgTbPgEnbDis(True)
