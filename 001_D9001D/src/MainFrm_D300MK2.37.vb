@@ -224,9 +224,8 @@ Partial Public Class MainFrm_D300MK2
 
                 For j = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The catch shows the message
-                        ' and skips only that field, so the row comes out one field short.
-                        InputLine = Dgv.Rows(i).Cells(j).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field.
+                        InputLine = System.Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                         DataLine = InputLine
 
                         ' InStr is 1-based. Loc-1 is the CR index and Loc+1 is just past the LF.
@@ -328,9 +327,8 @@ Partial Public Class MainFrm_D300MK2
                 RowLine = ""
 
                 For Ix = 0 To Dgv.Columns.Count - 1
-                    ' There is no per-cell catch here, so a cell that is Nothing ends the whole
-                    ' export and returns False.
-                    InputLine = Dgv.Rows(Iy).Cells(Ix).Value.ToString
+                    ' There is no per-cell catch here. A cell that is Nothing is written as empty.
+                    InputLine = System.Convert.ToString(Dgv.Rows(Iy).Cells(Ix).Value)
                     InputSubLine = InputLine
 
                     DataString = Dgv.Columns(Ix).Name
@@ -362,6 +360,7 @@ Partial Public Class MainFrm_D300MK2
             MyWriter.Close()
 
         Catch exi As Exception
+            If MyWriter IsNot Nothing Then MyWriter.Close()
             MsgBox(exi.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
@@ -621,6 +620,7 @@ Partial Public Class MainFrm_D300MK2
             End If
 
             SetPrgrssBrVal(False, 64, 32, 1, 0)
+            Btn_Scd_Evnt_Read.Enabled = True
             Return 0
         End Try
 
