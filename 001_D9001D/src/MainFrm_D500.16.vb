@@ -365,8 +365,9 @@ Partial Public Class MainFrm_D500
     ''' hold at least 2048 entries. FileMode.Create replaces any existing file.
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
+        Dim BinFport As System.IO.FileStream = Nothing
         Try
-            Dim BinFport As New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            BinFport = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim DataToFile As New System.IO.BinaryWriter(BinFport)
             Dim xLop As Integer
             Dim DataChkSum As Integer
@@ -386,6 +387,12 @@ Partial Public Class MainFrm_D500
             DataToFile.Close()
             BinFport.Close()
         Catch ex As Exception
+            If BinFport IsNot Nothing Then
+                Try
+                    BinFport.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
