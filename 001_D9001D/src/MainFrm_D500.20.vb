@@ -305,6 +305,7 @@ Partial Public Class MainFrm_D500
         Catch ex
             ' Tab pages are re-enabled on an exception. They are also re-enabled unconditionally
             ' after the Try, so a failed read never leaves them locked.
+            TlStrp_ReadState.Text = MainControlModule.languageDict("ReadPackageFail")
             AllConfgTbPgEnbDis(True)
         End Try
 
@@ -398,18 +399,19 @@ Partial Public Class MainFrm_D500
 
             End With
 
-            SetWrRegBufChckSum(False)
-
-            Btn_WrToDev.Enabled = WriteToDevSts
-            Btn_RdFrmDev.Enabled = ReadFromDevSts
-            Btn_RdFrmFile.Enabled = ReadFromFileSts
-            Btn_WrToFile.Enabled = WriteToTofileSts
-            Btn_Scd_Evnt_Read.Enabled = ScdRdEvntSts
-            Btn_Scd_Evnt_Write.Enabled = ScdWrEvntSts
-            BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
-
         Catch ex
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MainControlModule.languageDict("ParametersSaveToFile"))
         End Try
+
+        SetWrRegBufChckSum(False)
+
+        Btn_WrToDev.Enabled = WriteToDevSts
+        Btn_RdFrmDev.Enabled = ReadFromDevSts
+        Btn_RdFrmFile.Enabled = ReadFromFileSts
+        Btn_WrToFile.Enabled = WriteToTofileSts
+        Btn_Scd_Evnt_Read.Enabled = ScdRdEvntSts
+        Btn_Scd_Evnt_Write.Enabled = ScdWrEvntSts
+        BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
 
 
     End Sub
@@ -525,6 +527,7 @@ Partial Public Class MainFrm_D500
 
 
         Catch ex
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             AllConfgTbPgEnbDis(True)
         End Try
 
