@@ -555,9 +555,10 @@ Partial Public Class MainFrm_D500
         ' File layout is three header words from PrmTypInfo, 16384 data words, then a UInt32 sum
         ' of all those words. LanguagesLoadToLang accepts only exactly 32778 bytes, so header
         ' entries must go out as 2-byte values for the two to agree.
+        Dim fs As FileStream = Nothing
         Try
 
-            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim bw As New BinaryWriter(fs)
             ' The sum of 16387 words is at most 16387 * 65535 = 1,073,922,045, which fits in an
             ' Integer; the And &HFFFFFFFF mask leaves the value unchanged.
@@ -580,6 +581,12 @@ Partial Public Class MainFrm_D500
 
         Catch ex As Exception
 
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return (False)
         End Try
