@@ -480,7 +480,7 @@ Partial Public Class MainFrm_D500
             End If
 
         Catch ex
-            If ErrMsg = 1 Then MsgBox("SetDeviceTime() : ---> " + ex.Message, vbInformation, MsgBxPrgTitleStr)
+            If ErrMsg Then MsgBox("SetDeviceTime() : ---> " + ex.Message, vbInformation, MsgBxPrgTitleStr)
 
         End Try
 
@@ -658,23 +658,21 @@ Partial Public Class MainFrm_D500
 
         Try
 
-            If val > numUpDown.Maximum Then
+            valD = val
+            ' The raw value is divided according to DecimalPlaces: 1234 with 2 places shows as
+            ' 12.34. More than two places leaves Value unchanged.
+            Select Case numUpDown.DecimalPlaces
+                Case 1
+                    valD = valD / 10
+                Case 2
+                    valD = valD / 100
+            End Select
+            If valD > numUpDown.Maximum Then
                 valD = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
+            ElseIf valD < numUpDown.Minimum Then
                 valD = numUpDown.Minimum
-            Else
-                valD = val
-                ' The raw value is divided according to DecimalPlaces: 1234 with 2 places shows as
-                ' 12.34. More than two places leaves Value unchanged.
-                Select Case numUpDown.DecimalPlaces
-                    Case 0
-                        numUpDown.Value = CDec(valD)
-                    Case 1
-                        numUpDown.Value = CDec(valD / 10)
-                    Case 2
-                        numUpDown.Value = CDec(valD / 100)
-                End Select
             End If
+            If numUpDown.DecimalPlaces <= 2 Then numUpDown.Value = CDec(valD)
 
         Catch err
             If ErrMsg = 1 Then MsgBox("SetNumUpDwnValue() : ---> " + err.Message, vbInformation, MsgBxPrgTitleStr)
