@@ -438,7 +438,7 @@ Partial Public Class MainFrm_D470
 
 
             ' Shorter files are rejected before anything is read.
-            If PrmFileStrem.Length >= (4096 + 4) Then
+            If PrmFileStrem.Length >= (6 + 4096 + 4) Then
 
                 For InitCnt = 0 To 2
                     DataCnt = PrmReadr.ReadUInt16()
