@@ -77,10 +77,10 @@ Partial Public Class MainFrm_D470
             For i As Integer = 0 To Dgv.RowCount - 2
                 strLine = ""
                 For J As Integer = 0 To Dgv.Columns.Count - 1
-                    ' A cell that fails, for example one whose value is Nothing, shows a message
-                    ' and the line goes on without that field.
+                    ' A cell whose value is Nothing is written as an empty field. A cell that
+                    ' fails shows a message and the line goes on without that field.
                     Try
-                        strData = Dgv.Rows(i).Cells(J).Value.ToString
+                        strData = Convert.ToString(Dgv.Rows(i).Cells(J).Value)
                         buffer = strData
                         ' Each CR LF pair becomes one space, so a multi-line cell stays on one CSV
                         ' line. InStr is 1-based: for "AB" CR LF "C" it returns 3, and the result
@@ -121,6 +121,7 @@ Partial Public Class MainFrm_D470
 
     '****************************************************************************************************
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
+        Dim RTF_File As StreamWriter = Nothing
         Try
             Dim strHdrLine As String = ""
             Dim strDatLine As String = ""
@@ -132,7 +133,7 @@ Partial Public Class MainFrm_D470
 
             Dim intStrInd As Integer
 
-            Dim RTF_File As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            RTF_File = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Labels are right-aligned in 20 characters and values are left-aligned in 25.
             strHdrLine = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
@@ -170,9 +171,10 @@ Partial Public Class MainFrm_D470
             For i As Integer = 0 To Dgv.RowCount - 2
                 strDatLine = ""
                 For J As Integer = 0 To Dgv.Columns.Count - 1
-                    ' There is no per-cell handler here: any failing cell ends the whole export
-                    ' through the outer handler, which returns False.
-                    strData = Dgv.Rows(i).Cells(J).Value.ToString
+                    ' A cell whose value is Nothing is written as an empty field. There is no
+                    ' per-cell handler here: any failing cell ends the whole export through the
+                    ' outer handler, which closes the file and returns False.
+                    strData = Convert.ToString(Dgv.Rows(i).Cells(J).Value)
                     strHdrLine = strData
                     DtGrdName = Dgv.Columns(J).Name
 
@@ -198,6 +200,7 @@ Partial Public Class MainFrm_D470
             RTF_File.Close()
 
         Catch ex As Exception
+            If RTF_File IsNot Nothing Then RTF_File.Close()
             MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
