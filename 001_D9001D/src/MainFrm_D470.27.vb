@@ -168,6 +168,9 @@ Partial Public Class MainFrm_D470
                 End If
             End With
 
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+        Finally
             Call SetWrRegBufChckSum(False)
             Btn_WrToDev.Enabled = Btn_WrToDevEn
             Btn_RdFrmDev.Enabled = Btn_RdFrmDevEn
@@ -177,7 +180,6 @@ Partial Public Class MainFrm_D470
             Btn_Scd_Evnt_Write.Enabled = Btn_WrEvntEn
             BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
 
-        Catch ex As Exception
         End Try
     End Sub
 
@@ -414,8 +416,9 @@ Partial Public Class MainFrm_D470
             End If
 
         Catch m As Exception
-            ' On an exception the controls are re-enabled here and again below, and the progress
-            ' bar is closed.
+            ' On an exception the error is shown, the controls are re-enabled here and again below,
+            ' and the progress bar is closed.
+            MsgBox(m.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Call AllConfgTbPgEnbDis(True)
             Call SetPrgrssBrVal(False, &H40, GnrlSer2TimeCntrRst, 1, 0)
         End Try
@@ -470,8 +473,8 @@ Partial Public Class MainFrm_D470
     Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
 
         Try
-            Dim fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
-            Dim w As BinaryWriter = New BinaryWriter(fs)
+            Using fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Using w As BinaryWriter = New BinaryWriter(fs)
             Dim crccheck, ix, ix1 As Integer
 
             crccheck = 0
@@ -494,8 +497,8 @@ Partial Public Class MainFrm_D470
             ' BinaryWriter writes each UShort as 2 little-endian bytes, which gives the 32778-byte
             ' length LanguagesLoadToLang checks.
             w.Write(Convert.ToUInt32(crccheck And &HFFFFFFFF))
-            w.Close()
-            fs.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
