@@ -283,8 +283,9 @@ Partial Public Class MainFrm_D500LiteMK2
     ''' hold at least 2048 elements, or the write stops partway and the function returns False.
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
+        Dim SvPrmFl As FileStream = Nothing
         Try
-            Dim SvPrmFl As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            SvPrmFl = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim SvPrmFlWr As New BinaryWriter(SvPrmFl)
             Dim ChckSum As Int32 = 0
 
@@ -305,6 +306,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            If SvPrmFl IsNot Nothing Then SvPrmFl.Close()
             Return False
         Finally
 
