@@ -401,6 +401,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
         Catch exep As Exception
 
+            If StrWriter IsNot Nothing Then StrWriter.Close()
             MsgBox(exep.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
 
