@@ -60,6 +60,7 @@ Partial Public Class MainFrm_D500LiteMK2
     Private Sub UploadLogoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UploadLogoToolStripMenuItem.Click
         ' A new dialog is created on each click, and ShowDialog blocks this form until the dialog
         ' closes.
+        If MBVariable.FrmLogo IsNot Nothing Then MBVariable.FrmLogo.Dispose()
         MBVariable.FrmLogo = New frmLogo
         MBVariable.FrmLogo.ShowDialog()
     End Sub
