@@ -73,9 +73,8 @@ Partial Public Class MainFrm_D500MK2
             For i As Integer = 0 To Dgv.RowCount - 2
                 RowLine = ""
                 For j As Integer = 0 To Dgv.Columns.Count - 1
-                    ' A cell whose Value is Nothing throws here. The Catch then shows the message
-                    ' and the method returns False.
-                    sdirline = Dgv.Rows(i).Cells(j).Value.ToString
+                    ' A cell whose Value is Nothing gives an empty field.
+                    sdirline = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                     CellStr = sdirline
                     IsAle = Dgv.Columns(j).Name
                     ' Each vbCrLf in a cell becomes one space, so a record stays on one line.

@@ -487,9 +487,9 @@ Partial Public Class MainFrm_D500MK2
 
 				For ctrlX = 0 To Dgv.Columns.Count - 1
 					Try
-						' A cell that throws, for example one with no value, is reported. The loop
+						' A cell with no value gives an empty field. A cell that throws is reported. The loop
 						' then goes on with the next cell and writes no field for the failed one.
-						tmpStr = Dgv.Rows(ctrlY).Cells(ctrlX).Value.ToString()
+						tmpStr = Convert.ToString(Dgv.Rows(ctrlY).Cells(ctrlX).Value)
 						Dim worker As String = tmpStr
 						' Each CRLF becomes a space so a cell stays on one CSV line. For "A" CRLF
 						' "B", InStr gives 2, and the parts "A" and "B" join as "A B". A lone CR
