@@ -47,8 +47,8 @@ Partial Public Class MainFrm_D500MK2
                 SetMBVars(Addr, 1, 1)
                 LclFuncRetValue = Glb_WriteSingleRegister()
 
-                ' The result is signed; zero or negative means failure.
-                If (LclFuncRetValue > 0) Then
+                ' Only 1 (MB_OK) means success; busy, no response and other codes are failures.
+                If (LclFuncRetValue = 1) Then
                     Return True
                 Else
                     Return False
@@ -88,7 +88,7 @@ Partial Public Class MainFrm_D500MK2
                     SetMBVars(&H2018, 1, 1)
                     LclFuncRetValue = Glb_WriteSingleRegister()
 
-                    If (LclFuncRetValue > 0) Then
+                    If (LclFuncRetValue = 1) Then
                         Return True
                     Else
                         Return False
@@ -118,7 +118,7 @@ Partial Public Class MainFrm_D500MK2
             SetMBVars(&H2005, 1, 1)
             LclFuncRetValue = Glb_WriteSingleRegister()
 
-            If (LclFuncRetValue > 0) Then
+            If (LclFuncRetValue = 1) Then
                 Return True
             Else
                 Return False

@@ -341,7 +341,7 @@ Partial Public Class MainFrm_D500MK2
                                 ' flash sector bit. Page 0 maps to 4 and page 7 to 11.
                                 MBVariable.MBRegisterDataVar = selctedPage + 4
                                 SetMBVars(&H2006, &H1, &H1)
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & selctedPage.ToString() ' "Device programming OK..."
                                     ' GUI_Wait keeps the form responsive while the device programs
                                     ' flash. Controls were disabled first, so clicks during this
@@ -468,7 +468,7 @@ exitLoop:
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
         Dim CmpltCS, cntr, cntigrs As Integer
-        Dim fstream As FileStream
+        Dim fstream As FileStream = Nothing
         Dim BnryWrtr As BinaryWriter
 
         Dim retOk As Boolean
@@ -499,6 +499,12 @@ exitLoop:
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            If fstream IsNot Nothing Then
+                Try
+                    fstream.Dispose()
+                Catch
+                End Try
+            End If
             retOk = False
             GoTo exitFunct
         End Try
