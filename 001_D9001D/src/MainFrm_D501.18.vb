@@ -285,8 +285,9 @@ Partial Public Class MainFrm_D501
     ''' bytes), then the UInt32 sum of all of them. DataBuf must hold at least 2048 entries.
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim w As New BinaryWriter(fs)
             Dim i, j, CheckSum32 As Integer
 
@@ -309,6 +310,10 @@ Partial Public Class MainFrm_D501
         Catch ex As Exception
             '---------------------->
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            Try
+                If fs IsNot Nothing Then fs.Close()
+            Catch
+            End Try
             Return False
             '------------------------>
         End Try
