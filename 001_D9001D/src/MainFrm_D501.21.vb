@@ -473,8 +473,6 @@ Partial Public Class MainFrm_D501
 
     Private Sub WriteToFile()
 
-        Try
-
             ' Prevent write/read while reading...
             MBVariable.BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled
             BtMdTlStrpMnItm.Enabled = False
@@ -491,6 +489,8 @@ Partial Public Class MainFrm_D501
             Btn_Scd_Evnt_Read.Enabled = False
             Dim ScrdWrite As Boolean = Btn_Scd_Evnt_Write.Enabled
             Btn_Scd_Evnt_Write.Enabled = False
+
+        Try
 
             ' Read pages...
             GetAllPageCnfgData()
@@ -532,6 +532,12 @@ Partial Public Class MainFrm_D501
                 End If
             End With
 
+        Catch ex As Exception
+
+            MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+
+        End Try
+
             SetWrRegBufChckSum(False)
             ' Re eneble the buttons...
             Btn_WrToDev.Enabled = WrToDev
@@ -541,14 +547,6 @@ Partial Public Class MainFrm_D501
             Btn_Scd_Evnt_Read.Enabled = ScrdRead
             Btn_Scd_Evnt_Write.Enabled = ScrdWrite
             BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
-
-        Catch ex As Exception
-
-            If False Then
-                MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
-
-        End Try
 
     End Sub
     Private Sub WriteToDevice()
