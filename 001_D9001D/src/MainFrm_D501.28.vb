@@ -330,8 +330,8 @@ Partial Public Class MainFrm_D501
             Dim RdSucssflg As Byte = 0
             Dim NoOfRdErr As Integer = 0
 
-            ' The device type is copied into PrmTypInfo before the read. A failed register read
-            ' clears it again.
+            ' The device type is copied into PrmTypInfo before the read. A failed unlock or
+            ' register read clears it again.
             PrmTypInfo(0) = DevTypInfo(0)
             PrmTypInfo(1) = DevTypInfo(1)
             PrmTypInfo(2) = DevTypInfo(2)
@@ -433,6 +433,7 @@ Partial Public Class MainFrm_D501
                     ReadSequenceSuccesfullyDone = False
                 End If
             Else
+                Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
                 SetPrgrssBrVal(False, &H40, 32, 1, 0)
                 TlStrp_ReadState.Text = languageDict("PasswordFail")
                 ReadSequenceSuccesfullyDone = False
@@ -446,7 +447,7 @@ Partial Public Class MainFrm_D501
                 MsgBox("GetDeviceCnfgAll() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
             SetPrgrssBrVal(False, &H40, 32, 1, 0)
-
+            Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             TlStrp_ReadState.Text = languageDict("ReadFail")
             Return 0
         End Try
