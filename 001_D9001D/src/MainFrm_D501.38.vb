@@ -213,9 +213,9 @@ Partial Public Class MainFrm_D501
                 For i = 0 To Dgv.Columns.Count - 1
                     Try
 
-                        ' A cell whose Value is Nothing throws here; the message is shown and that
-                        ' field is left out, which shifts the rest of the row.
-                        S2 = Dgv.Rows(j).Cells(i).Value.ToString
+                        ' A cell whose Value is Nothing gives an empty field, so the row keeps its
+                        ' columns.
+                        S2 = Convert.ToString(Dgv.Rows(j).Cells(i).Value)
                         S5 = S2
                         While S5.Contains(vbCrLf)
                             ' InStr is 1-based, so s16 is the CR position plus one. For "ab" CR LF
@@ -312,9 +312,8 @@ Partial Public Class MainFrm_D501
                 S3 = ""
                 For i = 0 To Dgv.Columns.Count - 1
 
-                    ' Unlike the CSV export, there is no per-cell Try here, so one Nothing cell
-                    ' ends the whole export with False.
-                    S1 = Dgv.Rows(j).Cells(i).Value.ToString
+                    ' A cell whose Value is Nothing gives an empty field, as in the CSV export.
+                    S1 = Convert.ToString(Dgv.Rows(j).Cells(i).Value)
                     S = S1
                     S5 = Dgv.Columns(i).Name
                     While S.Contains(vbCrLf)
@@ -647,6 +646,7 @@ Partial Public Class MainFrm_D501
             End If
 
             ' An exception ends the read with status 0; &H1 means success.
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             GetAllEvents = 0
         End Try

@@ -389,11 +389,10 @@ Partial Public Class MainFrm_D510
 
                 For indexNmb = 0 To Dgv.Columns.Count - 1
 
-                    ' If a cell cannot be read, for example because its Value is Nothing, a
-                    ' message is shown and that cell adds no field. The rest of that row then
-                    ' shifts one column left.
+                    ' A cell whose Value is Nothing gives an empty field, so the row keeps its
+                    ' columns.
                     Try
-                        texto = Dgv.Rows(RowNmb).Cells(indexNmb).Value.ToString
+                        texto = Convert.ToString(Dgv.Rows(RowNmb).Cells(indexNmb).Value)
                         texto2 = texto
 
                         ' Each CRLF becomes a single space. InStr is 1-based, so "ab" + CRLF +
@@ -507,10 +506,8 @@ Partial Public Class MainFrm_D510
 
                 For indexNmb = 0 To Dgv.Columns.Count - 1
 
-                    ' Unlike the CSV writer, there is no per-cell Try here. A cell whose Value is
-                    ' Nothing ends the whole save with False, after earlier lines have been
-                    ' written.
-                    texto = Dgv.Rows(RowNmb).Cells(indexNmb).Value.ToString
+                    ' A cell whose Value is Nothing gives an empty field, as in the CSV writer.
+                    texto = Convert.ToString(Dgv.Rows(RowNmb).Cells(indexNmb).Value)
 
                     texto2 = texto
 
