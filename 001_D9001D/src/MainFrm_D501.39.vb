@@ -129,6 +129,7 @@ UploadLogoToolStripMenuItem.Click
         ' ShowDialog blocks this form until the logo dialog closes. A new dialog is created on
         ' every click.
         FrmLogo.ShowDialog()
+        FrmLogo.Dispose()
 
     End Sub
 #End Region

@@ -504,6 +504,7 @@ Partial Public Class MainFrm_D510
     Private Sub UploadLogoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLogoToolStripMenuItem.Click
         MBVariable.FrmLogo = New frmLogo()
         MBVariable.FrmLogo.ShowDialog()
+        MBVariable.FrmLogo.Dispose()
     End Sub
 
     ''' <summary>
