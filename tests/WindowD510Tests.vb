@@ -53,6 +53,21 @@ Public Class WindowD510Tests
             End Sub)
     End Sub
 
+    ' A DNS user name shorter than its ten bytes; the mail password is packed after it.
+    <Fact>
+    Public Sub AShortDnsUserName_StillLetsTheLaterCommFieldsBeWritten()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.MskdTxtBx_Cnfg_DnsUsrNm.Text = "ab"
+                frm.MskdTxtBx_Cnfg_EMailPswrd.Text = "pw"
+                Assert.Equal("", Press(frm.Btn_WrToDev))
+                frm.MskdTxtBx_Cnfg_EMailPswrd.Text = ""
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal("pw", frm.MskdTxtBx_Cnfg_EMailPswrd.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SavesTheConfigurationToAPrmFile_AndOpensItAgainOnlineAndOffline()
         Dim prm As String = DialogFile("D510Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -166,6 +166,7 @@ Partial Public Class MainFrm_D510
             ' Same split as the APN name. The first part goes to CnfgInStr4Prm and the remainder
             ' goes to CnfgCommPrm.DNSDomainNameExtn.
             Chrz = StrToChr(CStr(MskdTxtBx_Cnfg_DnsDmnNm.Text))
+            ReDim Preserve Chrz(CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1)
             Chrz1 = New Byte((CnfgInStr4Prm.DNSDomainName.Length) - 1) {}
             For IdxV = 0 To CnfgInStr4Prm.DNSDomainName.Length - 1
                 Chrz1(IdxV) = Chrz(IdxV)
@@ -189,9 +190,10 @@ Partial Public Class MainFrm_D510
             CnfgCommPrm.PingAddress = Chrz
 
             ' Packs user name and password into one buffer: bytes 0-9 hold the name, byte 10 holds
-            ' ":", bytes 11-20 hold the password. Both texts must give at least 10 bytes, since
+            ' ":", bytes 11-20 hold the password. Each text is fitted to 10 bytes first, since
             ' Chrz is indexed directly.
             Chrz = StrToChr(CStr(MskdTxtBx_Cnfg_DnsUsrNm.Text))
+            ReDim Preserve Chrz(9)
             For IdxV = 0 To 9
                 CnfgInStr4Prm.DNSUsrNmPassWord(IdxV) = Chrz(IdxV)
             Next
@@ -199,6 +201,7 @@ Partial Public Class MainFrm_D510
             ' buffer.
             CnfgInStr4Prm.DNSUsrNmPassWord(10) = CByte(58) ' ":"
             Chrz = StrToChr(CStr(MskdTxtBx_Cnfg_DnsUsrPsw.Text))
+            ReDim Preserve Chrz(9)
             For IdxV = 0 To 9
                 CnfgInStr4Prm.DNSUsrNmPassWord(11 + IdxV) = Chrz(IdxV)
             Next
@@ -289,6 +292,7 @@ Partial Public Class MainFrm_D510
             CnfgElcPrm.EMailPswrd = Chrz
 
         Catch ex As Exception
+            [MsgBox]("GetPageCommConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
         End Try
     End Sub
 
