@@ -165,6 +165,7 @@ Partial Public Class MainFrm_D500MK2
             ' goes to CnfgInStr4Prm and the tail goes to CnfgCommPrm.DNSDomainNameExtn, so both
             ' records must be sent to keep the name whole.
             ByteArry = StrToChr(MskdTxtBx_Cnfg_DnsDmnNm.Text)
+            ReDim Preserve ByteArry(CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1)
             ReDim ByteArry2(CnfgInStr4Prm.DNSDomainName.Length - 1)
 
             For I = 0 To CnfgInStr4Prm.DNSDomainName.Length - 1
@@ -190,16 +191,17 @@ Partial Public Class MainFrm_D500MK2
             CnfgCommPrm.PingAddress = ByteArry
 
             ' DNS user name and password share one buffer in a fixed layout: bytes 0 to 9 hold the
-            ' user name, byte 10 the ':' separator and bytes 11 to 20 the password. Each text box
-            ' must supply at least 10 characters, because the loops index exactly 10 bytes with no
-            ' padding.
+            ' user name, byte 10 the ':' separator and bytes 11 to 20 the password. Each text is
+            ' padded with zeros or cut to the 10 bytes the loops index.
             ByteArry = StrToChr(MskdTxtBx_Cnfg_DnsUsrNm.Text)
+            ReDim Preserve ByteArry(9)
             For I = 0 To 9
                 CnfgInStr4Prm.DNSUsrNmPassWord(I) = ByteArry(I)
             Next
             CnfgInStr4Prm.DNSUsrNmPassWord(10) = &H3A       'ADD : SEPERATOR BETWEEN DNS USER NAME AND PASSWORD
 
             ByteArry = StrToChr(MskdTxtBx_Cnfg_DnsUsrPsw.Text)
+            ReDim Preserve ByteArry(9)
             ' The password starts at offset 11, one past the separator, so the separator at byte
             ' 10 is never overwritten.
             For I = 0 To 9
@@ -316,10 +318,10 @@ Partial Public Class MainFrm_D500MK2
 
             ' Destination enables occupy BitParam1 indexes 1 to 4, after the trap version at index
             ' 0.
-            If ChckBx_Cnfg_Trap_Dest1_Enable.Checked Then CnfgSnmpPrm.BitParam1(1) = 1
-            If ChckBx_Cnfg_Trap_Dest2_Enable.Checked Then CnfgSnmpPrm.BitParam1(2) = 1
-            If ChckBx_Cnfg_Trap_Dest3_Enable.Checked Then CnfgSnmpPrm.BitParam1(3) = 1
-            If ChckBx_Cnfg_Trap_Dest4_Enable.Checked Then CnfgSnmpPrm.BitParam1(4) = 1
+            If ChckBx_Cnfg_Trap_Dest1_Enable.Checked Then CnfgSnmpPrm.BitParam1(1) = 1 Else CnfgSnmpPrm.BitParam1(1) = 0
+            If ChckBx_Cnfg_Trap_Dest2_Enable.Checked Then CnfgSnmpPrm.BitParam1(2) = 1 Else CnfgSnmpPrm.BitParam1(2) = 0
+            If ChckBx_Cnfg_Trap_Dest3_Enable.Checked Then CnfgSnmpPrm.BitParam1(3) = 1 Else CnfgSnmpPrm.BitParam1(3) = 0
+            If ChckBx_Cnfg_Trap_Dest4_Enable.Checked Then CnfgSnmpPrm.BitParam1(4) = 1 Else CnfgSnmpPrm.BitParam1(4) = 0
 
             ByteArry = StrToChr(MskdTxtBx_Auth_Pass.Text)
             ReDim Preserve ByteArry(CnfgSnmpPrm.AuthPass.Length - 1)
