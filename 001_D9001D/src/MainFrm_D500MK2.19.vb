@@ -417,8 +417,9 @@ Partial Public Class MainFrm_D500MK2
     ''' written. The header comes from PrmTypInfo, so it must be set before saving.
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
+        Dim PrmFileStrm As FileStream = Nothing
         Try
-            Dim PrmFileStrm As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
+            PrmFileStrm = New FileStream(filename, FileMode.Create, FileAccess.Write)
 
             ' Create a BinaryWrite on the file stream.
             Dim PrmBinWriter As BinaryWriter = New BinaryWriter(PrmFileStrm)
@@ -455,6 +456,7 @@ Partial Public Class MainFrm_D500MK2
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
 
+            If PrmFileStrm IsNot Nothing Then PrmFileStrm.Close()
             Return False
 
         End Try
