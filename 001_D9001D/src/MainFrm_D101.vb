@@ -530,7 +530,7 @@ Partial Public Class MainFrm_D101
                     End If
                     ' Counters are 32-bit with the high word second, so high 1 and low 5 give
                     ' 65541. A disabled label shows "-----", but CounterData still gets the value.
-                    CounterData(m) = (CInt(MBVariable.MBRdRegBuf(2 * m + 1)) << 16) + MBVariable.MBRdRegBuf(2 * m)
+                    CounterData(m) = (CLng(MBVariable.MBRdRegBuf(2 * m + 1)) << 16) + MBVariable.MBRdRegBuf(2 * m)
                     dvalue = CounterData(m) / ModBusRam.DivConstCntrVars(m)
 
                     If CounterShdLbl(m).Enabled Then
@@ -552,7 +552,7 @@ Partial Public Class MainFrm_D101
             If RetVar = 1 Then
 
                 For m = 0 To 4
-                    CounterData(m + 15) = (CInt(MBVariable.MBRdRegBuf(2 * m + 1)) << 16) + MBVariable.MBRdRegBuf(2 * m)
+                    CounterData(m + 15) = (CLng(MBVariable.MBRdRegBuf(2 * m + 1)) << 16) + MBVariable.MBRdRegBuf(2 * m)
                     dvalue = CounterData(m + 15) / ModBusRam.DivConstCntrVars(m + 15)
 
                     If CounterShdLbl(m + 15).Enabled Then
@@ -571,7 +571,7 @@ Partial Public Class MainFrm_D101
             MBVariable.SetMBVars(ModBusRam.RDScdSequnce_D100, 9)
             RetVar = MBVariable.Glb_ReadHoldingRegister()
             If RetVar = 1 Then
-                CounterValue = (CInt(MBVariable.MBRdRegBuf(1)) << 16) + MBVariable.MBRdRegBuf(0)
+                CounterValue = (CLng(MBVariable.MBRdRegBuf(1)) << 16) + MBVariable.MBRdRegBuf(0)
                 dvalueS = CounterValue / ModBusRam.DivConstCntrVars(20)
 
                 If CounterShdLbl(20).Enabled Then
