@@ -32,6 +32,16 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    ' Genset runs (&H2978, two words, low word first) with the top bit of its high word set.
+    <Fact>
+    Public Sub Counters_ShowAHighWordFrom8000hUpAsPositive()
+        Run({"10617=32768"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "2147483648")
+                Assert.Equal("2147483648", frm.Lbl_Cntrs_GensRun_Val.Text)
+            End Sub)
+    End Sub
+
     ' Sender 1 reads 12.3 (&H2871); the analog input page shows it in its second unit too.
     <Fact>
     Public Sub AnalogInputPage_ShowsASendersReading()

@@ -544,7 +544,7 @@ Partial Public Class MainFrm_D200
 
                     ' 15 counters, each a 32-bit pair with the low word first, scaled by its own
                     ' divisor.
-                    CounterData(ScdDtIx) = ((CInt(MBRdRegBuf(ScdDtIx * 2 + 1)) << 16) + MBRdRegBuf(ScdDtIx * 2))
+                    CounterData(ScdDtIx) = ((CLng(MBRdRegBuf(ScdDtIx * 2 + 1)) << 16) + MBRdRegBuf(ScdDtIx * 2))
 
                     ScdDt = CounterData(ScdDtIx) / DivConstCntrVars(ScdDtIx)
 
@@ -566,7 +566,7 @@ Partial Public Class MainFrm_D200
             If (RxByts = 1) Then
                 For ScdDtIx = 0 To 4
                     ' The next five counters continue at indexes 15 to 19.
-                    CounterData(ScdDtIx + 15) = ((CInt(MBRdRegBuf(ScdDtIx * 2 + 1)) << 16) + MBRdRegBuf(ScdDtIx * 2))
+                    CounterData(ScdDtIx + 15) = ((CLng(MBRdRegBuf(ScdDtIx * 2 + 1)) << 16) + MBRdRegBuf(ScdDtIx * 2))
                     ScdDt = CounterData(ScdDtIx + 15) / DivConstCntrVars(ScdDtIx + 15)
                     If CounterShdLbl(ScdDtIx + 15).Enabled Then
                         CounterShdLbl(ScdDtIx + 15).Text = String.Format(ScdCntrValCalcFormat(ScdDtIx + 15), ScdDt)
@@ -585,7 +585,7 @@ Partial Public Class MainFrm_D200
             RxByts = Glb_ReadHoldingRegister()
 
             If (RxByts = 1) Then
-                Counter2Reg = ((CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
+                Counter2Reg = ((CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
                 CounterDat = Counter2Reg / DivConstCntrVars(20)
 
                 If CounterShdLbl(20).Enabled Then
@@ -602,7 +602,7 @@ Partial Public Class MainFrm_D200
             RxByts = Glb_ReadHoldingRegister()
 
             If (RxByts = 1) Then
-                EFFCntr = ((CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
+                EFFCntr = ((CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
                 ' This counter shows in label 21 but uses the divisor and format of index 20.
                 CounterDat = EFFCntr / DivConstCntrVars(20)
 
