@@ -463,7 +463,7 @@ Partial Public Class MainFrm_D200MK2
                     End If
                     ' Each counter takes two registers, low word first, at 2i and 2i+1. For
                     ' example, high 1 and low 10 give 65546 before division by its divisor.
-                    CounterData(Tmp2ReadIx) = (CInt(MBRdRegBuf(2 * Tmp2ReadIx + 1)) << 16) + MBRdRegBuf(2 * Tmp2ReadIx)
+                    CounterData(Tmp2ReadIx) = (CLng(MBRdRegBuf(2 * Tmp2ReadIx + 1)) << 16) + MBRdRegBuf(2 * Tmp2ReadIx)
 
                     PerVal = (CDbl(CounterData(Tmp2ReadIx)) / CDbl(ModBusRam.DivConstCntrVars(Tmp2ReadIx)))
 
@@ -486,7 +486,7 @@ Partial Public Class MainFrm_D200MK2
                 For Tmp2ReadIx = 0 To 4
                     ' Counters 15..19 come from a separate read, so their indices are offset by 15
                     ' into CounterData, the divisors and the labels.
-                    CounterData(Tmp2ReadIx + 15) = (CInt(MBRdRegBuf(2 * Tmp2ReadIx + 1)) << 16) + MBRdRegBuf(2 * Tmp2ReadIx)
+                    CounterData(Tmp2ReadIx + 15) = (CLng(MBRdRegBuf(2 * Tmp2ReadIx + 1)) << 16) + MBRdRegBuf(2 * Tmp2ReadIx)
 
                     PerVal = (CDbl(CounterData(Tmp2ReadIx + 15)) / CDbl(ModBusRam.DivConstCntrVars(Tmp2ReadIx + 15)))
 
@@ -504,7 +504,7 @@ Partial Public Class MainFrm_D200MK2
             Call SetMBVars(RDScdSequnce, 9)
             GblRtnVal = Glb_ReadHoldingRegister()
             If GblRtnVal = 1 Then
-                CounterValue5 = ((CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
+                CounterValue5 = ((CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
                 PerVal5 = (CDbl(CounterValue5) / CDbl(ModBusRam.DivConstCntrVars(20)))
 
                 If (CounterShdLbl(20).Enabled = True) Then
@@ -522,7 +522,7 @@ Partial Public Class MainFrm_D200MK2
             If GblRtnVal = 1 Then
                 Dim LossEnergyCounter As Int64
                 Dim LossEnergyPerVal As Double
-                LossEnergyCounter = ((CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
+                LossEnergyCounter = ((CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
                 LossEnergyPerVal = (CDbl(LossEnergyCounter) / CDbl(ModBusRam.DivConstCntrVars(20)))
 
                 If (CounterShdLbl(21).Enabled = True) Then
