@@ -195,10 +195,9 @@ Partial Public Class MainFrm_D100
                 Line = ""
                 For ix1 = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The message box appears and
-                        ' that field is left out of the line, which shifts the later fields one
-                        ' place left.
-                        StrVal = Dgv.Rows(iy).Cells(ix1).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message and that field is left out of the line.
+                        StrVal = Convert.ToString(Dgv.Rows(iy).Cells(ix1).Value)
                         LineStr = StrVal
 
 
@@ -316,9 +315,10 @@ Partial Public Class MainFrm_D100
                 Line = ""
                 For ix1 = 0 To Dgv.Columns.Count - 1
 
-                    ' Unlike the CSV writer there is no per-cell handler. A Nothing value ends the
-                    ' whole save through the outer Catch and returns False.
-                    LnStrLn = Dgv.Rows(iy).Cells(ix1).Value.ToString
+                    ' A Nothing value is written as an empty field. Unlike the CSV writer there is
+                    ' no per-cell handler: a failing cell ends the whole save through the outer
+                    ' Catch and returns False.
+                    LnStrLn = Convert.ToString(Dgv.Rows(iy).Cells(ix1).Value)
                     StrLnTxt = LnStrLn
                     Attribnm = Dgv.Columns(ix1).Name
 
