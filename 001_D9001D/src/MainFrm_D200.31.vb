@@ -484,9 +484,10 @@ Partial Public Class MainFrm_D200
             For j = 0 To Dgv.RowCount - 2
                 SubLine = ""
                 For k = 0 To Dgv.Columns.Count - 1
-                    ' Unlike the CSV writer, this loop has no per-cell catch, so a cell whose
-                    ' Value is Nothing ends the whole save and the function returns False.
-                    outputString = Dgv.Rows(j).Cells(k).Value.ToString
+                    ' A cell whose Value is Nothing is written as an empty field. Unlike the CSV
+                    ' writer, this loop has no per-cell catch, so a failing cell ends the whole save
+                    ' and the function returns False.
+                    outputString = Convert.ToString(Dgv.Rows(j).Cells(k).Value)
                     cellBuffer = outputString
                     Index = Dgv.Columns(k).Name
 
