@@ -60,7 +60,7 @@ Partial Public Class MainFrm_D200MK2
             For j As Integer = 0 To Dgv.RowCount - 2
                 ResStr = ""
                 For k = 0 To Dgv.Columns.Count - 1
-                    SrcStr = Dgv.Rows(j).Cells(k).Value.ToString()
+                    SrcStr = Convert.ToString(Dgv.Rows(j).Cells(k).Value)
                     CelStr = SrcStr
                     MyFrmt = Dgv.Columns(k).Name
                     ' InStr is 1-based, so i points at the CR and index i (0-based) is the LF. The
