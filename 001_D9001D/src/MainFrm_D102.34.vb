@@ -520,14 +520,12 @@ SaveExit:
     ''' 32768 + 4 = 32778 bytes, the exact length LanguagesLoadToLang accepts.
     ''' </summary>
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf As UInt16()) As Boolean
-        Dim writer As BinaryWriter
         Dim i As Integer
         Dim chkSumSign As Integer = 0
-        Dim f As FileStream
         Try
-            f = New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Using f As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
 
-            writer = New BinaryWriter(f)
+            Using writer As BinaryWriter = New BinaryWriter(f)
 
             For i = CInt(0) To CInt(2)
                 chkSumSign += MBVariable.PrmTypInfo(i)
@@ -539,8 +537,8 @@ SaveExit:
             Next
 
             writer.Write(Convert.ToUInt32(chkSumSign And -1))
-            writer.Close()
-            f.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
 
