@@ -505,13 +505,11 @@ Partial Public Class MainFrm_D200MK2
     ''' them.
     ''' </summary>
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf As UInt16()) As Boolean
-        Dim fs As FileStream
-        Dim bw As BinaryWriter
         Dim _hdr1 As Integer
         Dim _total As Integer
         Try
-            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
-            bw = New BinaryWriter(fs)
+            Using fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Using bw As BinaryWriter = New BinaryWriter(fs)
             _total = 0
 
             'LangName
@@ -532,8 +530,8 @@ Partial Public Class MainFrm_D200MK2
             ' 1,073,922,045, stays below Integer.MaxValue, so _total cannot overflow and the
             ' conversion to UInt32 never sees a negative number.
             bw.Write(Convert.ToUInt32(_total And &HFFFFFFFF))
-            bw.Close()
-            fs.Close()
+            End Using
+            End Using
         Catch error_Renamed As Exception
             MsgBox(error_Renamed.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
