@@ -772,7 +772,7 @@ Partial Public Class MainFrm_D10
     Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim BinWrite As BinaryWriter
         Dim CheckSumVal As Integer
-        Dim FStream As FileStream
+        Dim FStream As FileStream = Nothing
         Dim LenghtFile As Long
         Dim Index As Integer
         Dim ex As Exception
@@ -811,6 +811,12 @@ Partial Public Class MainFrm_D10
             FStream.Close()
 
         Catch ex
+            If FStream IsNot Nothing Then
+                Try
+                    FStream.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
