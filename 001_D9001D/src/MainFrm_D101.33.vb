@@ -172,7 +172,7 @@ Partial Public Class MainFrm_D101
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
         Dim flag As Boolean = False
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
         Dim r As BinaryWriter
         Dim Chck32BitSum As Integer = 0
 
@@ -199,6 +199,12 @@ Partial Public Class MainFrm_D101
             fs.Close()
 
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
 
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
