@@ -78,7 +78,7 @@ Partial Public Class MainFrm_D102
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
         Dim flag As Boolean = False
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
         Dim r As BinaryWriter
         Dim Chck32BitSum As Integer = 0
 
@@ -105,6 +105,12 @@ Partial Public Class MainFrm_D102
             fs.Close()
 
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
 
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
