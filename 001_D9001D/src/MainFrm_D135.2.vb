@@ -96,9 +96,10 @@ Partial Public Class MainFrm_D135
         Dim BinWriter As BinaryWriter
         Dim WChckSum As Integer = 0
         Dim FileLength As Long = 0
+        Dim MyFileStreams As System.IO.FileStream = Nothing
         Try
 
-            Dim MyFileStreams As New System.IO.FileStream(filename, FileMode.Create, FileAccess.Write)
+            MyFileStreams = New System.IO.FileStream(filename, FileMode.Create, FileAccess.Write)
 
             BinWriter = New System.IO.BinaryWriter(MyFileStreams)
             WChckSum = 0
@@ -127,6 +128,12 @@ Partial Public Class MainFrm_D135
             MyFileStreams.Close()
 
         Catch ex As Exception
+            If MyFileStreams IsNot Nothing Then
+                Try
+                    MyFileStreams.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
