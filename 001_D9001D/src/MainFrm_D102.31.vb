@@ -700,8 +700,9 @@ Partial Public Class MainFrm_D102
                 index = 0
                 Integer.TryParse(strinfindx, index)
 
-                ' InputBox returns an empty string on Cancel, so Cancel clears the stored name.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 strng = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(strng) Then Exit Try
 
                 Select Case index
                     Case 1
