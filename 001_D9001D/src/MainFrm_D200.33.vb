@@ -123,9 +123,9 @@ Partial Public Class MainFrm_D200
                 ' setting changes, but the labels are still refreshed.
                 index = 0 : Integer.TryParse(str, index)
                 Dim Str_Name As String
-                ' InputBox returns an empty string on Cancel, and that is stored as the name like
-                ' any other input.
+                ' Cancel in InputBox returns an empty string, and then nothing is stored.
                 Str_Name = InputBox(languageDict("UserOutputName"), "Rainbow Plus")
+                If String.IsNullOrEmpty(Str_Name) Then Exit Try
 
                 ' Only indices 1 to 16 map to a setting. Any other index is ignored. This handler
                 ' is wired to three labels only.
@@ -148,7 +148,7 @@ Partial Public Class MainFrm_D200
                     Case 16 : My.Settings.UserRelay16 = Str_Name
                 End Select
             End If
-            ' Runs on every double-click, even when no setting was changed.
+            ' Runs on every double-click that is not cancelled, even when no setting was changed.
             UserOutputsLabel_updateNames()
         Catch ex As Exception
             Dim DbgStr As Boolean = False
