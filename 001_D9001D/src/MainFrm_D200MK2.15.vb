@@ -490,7 +490,11 @@ Partial Public Class MainFrm_D200MK2
             Next
 
             'Refresh keyboard leds status
-            RefreshD500KBLeds()
+            If DeviceType = 1 Then
+                RefreshD700KBLeds()
+            Else
+                RefreshD500KBLeds()
+            End If
 
         Catch ex As Exception
         End Try
