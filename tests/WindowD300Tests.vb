@@ -37,6 +37,16 @@ Public Class WindowD300Tests
     End Sub
 
     <Fact>
+    Public Sub Counters_ShowAHighWordFrom8000hUpAsPositive()
+        ' Genset runs (&H2978, two words, low word first) with the top bit of its high word set.
+        Run({"10617=32768"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "2147483648")
+                Assert.Equal("2147483648", frm.Lbl_Cntrs_GensRun_Val.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Monitoring_ShowsTheLocalInputAndOutputStates()
         ' The scada word of the inputs (&H2885, two bits an input, every input in state 1) and the outputs' word (&H2B9C, outputs 1 and 3 on).
         Run({"10373=21845", "11164=5"},

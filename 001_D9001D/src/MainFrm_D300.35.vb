@@ -1587,7 +1587,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                     ' Each counter is two words, low word first. High 0x0001 and low 0x86A0 give
                     ' 65536 + 34464 = 100000, which with a divisor of 10 shows 10000.0. A disabled
                     ' label shows "-----" instead.
-                    CounterData(i) = (CInt(MBVariable.MBRdRegBuf(2 * i + &H1)) << &H10) + MBVariable.MBRdRegBuf(2 * i)
+                    CounterData(i) = (CLng(MBVariable.MBRdRegBuf(2 * i + &H1)) << &H10) + MBVariable.MBRdRegBuf(2 * i)
                     CalcData = CType(CounterData(i), Double) / CType(DivConstCntrVars(i), Double)
                     If CType(CounterShdLbl(i).Enabled, Boolean) Then
                         CounterShdLbl(i).Text = String.Format(ScdCntrValCalcFormat(i), CalcData)
@@ -1605,7 +1605,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
             RcvStatus = MBVariable.Glb_ReadHoldingRegister()
             If RcvStatus = &H1 Then
                 For i = 0 To 4
-                    CounterData(i + 15) = (CInt(MBVariable.MBRdRegBuf(2 * i + &H1)) << &H10) + MBVariable.MBRdRegBuf(2 * i)
+                    CounterData(i + 15) = (CLng(MBVariable.MBRdRegBuf(2 * i + &H1)) << &H10) + MBVariable.MBRdRegBuf(2 * i)
                     CalcData = CType(CounterData(i + 15), Double) / CType(DivConstCntrVars(i + 15), Double)
                     If CType(CounterShdLbl(i + 15).Enabled, Boolean) Then
                         CounterShdLbl(i + 15).Text = String.Format(ScdCntrValCalcFormat(i + 15), CalcData)
@@ -1624,7 +1624,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                 Dim tmpVar As Int64
                 Dim NewValue As Double
                 ' Counter 20 is shown but not kept in CounterData.
-                tmpVar = (CInt(MBVariable.MBRdRegBuf(&H1)) << &H10) + MBVariable.MBRdRegBuf(&H0)
+                tmpVar = (CLng(MBVariable.MBRdRegBuf(&H1)) << &H10) + MBVariable.MBRdRegBuf(&H0)
                 NewValue = CType(tmpVar, Double) / CType(DivConstCntrVars(20), Double)
                 If CType(CounterShdLbl(20).Enabled, Boolean) Then
                     CounterShdLbl(20).Text = String.Format(ScdCntrValCalcFormat(20), NewValue)
@@ -1642,7 +1642,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
             If RcvStatus = &H1 Then
                 Dim tmpVar As Int64
                 Dim NewValue As Double
-                tmpVar = (CInt(MBVariable.MBRdRegBuf(&H1)) << &H10) + MBVariable.MBRdRegBuf(&H0)
+                tmpVar = (CLng(MBVariable.MBRdRegBuf(&H1)) << &H10) + MBVariable.MBRdRegBuf(&H0)
                 NewValue = CType(tmpVar, Double) / CType(DivConstCntrVars(20), Double)
                 If CType(CounterShdLbl(21).Enabled, Boolean) Then
                     CounterShdLbl(21).Text = String.Format(ScdCntrValCalcFormat(20), NewValue)
