@@ -539,7 +539,7 @@ Partial Public Class MainFrm_D300MK2
                     End If
                     ' Each counter takes two words, low word first: counter n uses words 2n and
                     ' 2n+1.
-                    CounterData(ClrCntr) = (CInt(MBRdRegBuf((ClrCntr * 2) + 1)) << 16) + MBRdRegBuf(ClrCntr * 2)
+                    CounterData(ClrCntr) = (CLng(MBRdRegBuf((ClrCntr * 2) + 1)) << 16) + MBRdRegBuf(ClrCntr * 2)
                     CalcVal = CounterData(ClrCntr) / DivConstCntrVars(ClrCntr)
                     If CounterShdLbl(ClrCntr).Enabled Then
                         CounterShdLbl(ClrCntr).Text = String.Format(ScdCntrValCalcFormat(ClrCntr), CalcVal)
@@ -561,7 +561,7 @@ Partial Public Class MainFrm_D300MK2
 
                 For ClrCntr = 0 To 4
                     ' These are counters 15-19, read from word 0 of their own block.
-                    CounterData(ClrCntr + 15) = (CInt(MBRdRegBuf((ClrCntr * 2) + 1)) << 16) + MBRdRegBuf(ClrCntr * 2)
+                    CounterData(ClrCntr + 15) = (CLng(MBRdRegBuf((ClrCntr * 2) + 1)) << 16) + MBRdRegBuf(ClrCntr * 2)
                     CalcVal = CounterData(ClrCntr + 15) / DivConstCntrVars(ClrCntr + 15)
                     If CounterShdLbl(ClrCntr + 15).Enabled Then
                         CounterShdLbl(ClrCntr + 15).Text = String.Format(ScdCntrValCalcFormat(ClrCntr + 15), CalcVal)
@@ -580,7 +580,7 @@ Partial Public Class MainFrm_D300MK2
 
             If ModbusErr = 1 Then
 
-                Val32 = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                Val32 = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 CalcVal = Val32 / DivConstCntrVars(20)
                 If CounterShdLbl(20).Enabled Then
                     CounterShdLbl(20).Text = String.Format(ScdCntrValCalcFormat(20), CalcVal)
@@ -597,7 +597,7 @@ Partial Public Class MainFrm_D300MK2
             Call SetMBVars(RDScdSequnce, 10)
             ModbusErr = Glb_ReadHoldingRegister()
             If ModbusErr = 1 Then
-                Val32 = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                Val32 = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 CalcVal = Val32 / DivConstCntrVars(20)
                 If CounterShdLbl(21).Enabled Then
                     CounterShdLbl(21).Text = String.Format(ScdCntrValCalcFormat(20), CalcVal)
