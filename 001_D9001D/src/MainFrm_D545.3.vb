@@ -569,7 +569,7 @@ Partial Public Class MainFrm_D545
                     Return 250
                 End If
                 ' Each counter is two words, low word first, scaled by DivConstCntrVars.
-                CounterData(Lp) = (CInt(MBVariable.MBRdRegBuf(2 * Lp + 1)) << 16) + MBVariable.MBRdRegBuf(2 * Lp)
+                CounterData(Lp) = (CLng(MBVariable.MBRdRegBuf(2 * Lp + 1)) << 16) + MBVariable.MBRdRegBuf(2 * Lp)
                 CalcVal = CDbl(CounterData(Lp)) / CDbl(DivConstCntrVars(Lp))
                 If CounterShdLbl(Lp).Enabled = True Then
                     CounterShdLbl(Lp).Text = String.Format(ScdCntrValCalcFormat(Lp), CalcVal)
@@ -586,7 +586,7 @@ Partial Public Class MainFrm_D545
         fncReadSts = MBVariable.Glb_ReadHoldingRegister()
         If fncReadSts = 1 Then
             For Lp = 0 To 4 Step 1
-                CounterData(Lp + 15) = (CInt(MBVariable.MBRdRegBuf(2 * Lp + 1)) << 16) + MBVariable.MBRdRegBuf(2 * Lp)
+                CounterData(Lp + 15) = (CLng(MBVariable.MBRdRegBuf(2 * Lp + 1)) << 16) + MBVariable.MBRdRegBuf(2 * Lp)
                 CalcVal = CDbl(CounterData(Lp + 15)) / CDbl(DivConstCntrVars(Lp + 15))
                 If CounterShdLbl(Lp + 15).Enabled = True Then
                     CounterShdLbl(Lp + 15).Text = String.Format(ScdCntrValCalcFormat(Lp + 15), CalcVal)
@@ -602,7 +602,7 @@ Partial Public Class MainFrm_D545
         MBVariable.SetMBVars(RDScdSequnce, 9)
         fncReadSts = MBVariable.Glb_ReadHoldingRegister()
         If fncReadSts = 1 Then
-            TmpInt64 = (CInt(MBVariable.MBRdRegBuf(1)) << 16) + MBVariable.MBRdRegBuf(0)
+            TmpInt64 = (CLng(MBVariable.MBRdRegBuf(1)) << 16) + MBVariable.MBRdRegBuf(0)
             CalcVal = CDbl(TmpInt64) / CDbl(DivConstCntrVars(20))
             If CounterShdLbl(20).Enabled = True Then
                 CounterShdLbl(20).Text = String.Format(ScdCntrValCalcFormat(20), CalcVal)
@@ -616,7 +616,7 @@ Partial Public Class MainFrm_D545
         MBVariable.SetMBVars(RDScdSequnce, 10)
         fncReadSts = MBVariable.Glb_ReadHoldingRegister()
         If fncReadSts = 1 Then
-            TmpInt64 = (CInt(MBVariable.MBRdRegBuf(1)) << 16) + MBVariable.MBRdRegBuf(0)
+            TmpInt64 = (CLng(MBVariable.MBRdRegBuf(1)) << 16) + MBVariable.MBRdRegBuf(0)
             CalcVal = CDbl(TmpInt64) / CDbl(DivConstCntrVars(20))
             If CounterShdLbl(21).Enabled = True Then
                 CounterShdLbl(21).Text = String.Format(ScdCntrValCalcFormat(20), CalcVal)
