@@ -487,7 +487,7 @@ Partial Public Class MainFrm_D700MK2
                     ' Each counter takes two registers with the low word first. Counter 2 uses
                     ' registers 4 and 5, and is shown as that value divided by
                     ' DivConstCntrVars(2).
-                    CounterData(VarIX) = (CInt(MBRdRegBuf(2 * VarIX + 1)) << 16) + MBRdRegBuf(2 * VarIX)
+                    CounterData(VarIX) = (CLng(MBRdRegBuf(2 * VarIX + 1)) << 16) + MBRdRegBuf(2 * VarIX)
                     CounterVal = CDbl(CounterData(VarIX) / DivConstCntrVars(VarIX))
                     ' A disabled counter label shows "-----" in place of a value.
                     If CounterShdLbl(VarIX).Enabled = True Then
@@ -507,7 +507,7 @@ Partial Public Class MainFrm_D700MK2
                 For VarIX = 0 To 4
                     ' Block 8 supplies counters 15 to 19. Their registers start again at 0 in
                     ' MBRdRegBuf.
-                    CounterData(VarIX + 15) = (CInt(MBRdRegBuf(2 * VarIX + 1)) << 16) + MBRdRegBuf(2 * VarIX)
+                    CounterData(VarIX + 15) = (CLng(MBRdRegBuf(2 * VarIX + 1)) << 16) + MBRdRegBuf(2 * VarIX)
                     CounterVal = CDbl(CounterData(VarIX + 15) / DivConstCntrVars(VarIX + 15))
                     If CounterShdLbl(VarIX + 15).Enabled = True Then
                         CounterShdLbl(VarIX + 15).Text = String.Format(ScdCntrValCalcFormat(VarIX + 15), CounterVal)
@@ -524,7 +524,7 @@ Partial Public Class MainFrm_D700MK2
             SetMBVars(RdScdSequnce, 9)
             ReadStsResult = Glb_ReadHoldingRegister()
             If ReadStsResult = 1 Then
-                ThrPhCntr = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                ThrPhCntr = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 ThrPhCntrVal = CDbl(ThrPhCntr / DivConstCntrVars(20))
                 If CounterShdLbl(20).Enabled = True Then
                     CounterShdLbl(20).Text = String.Format(ScdCntrValCalcFormat(20), ThrPhCntrVal)
@@ -539,7 +539,7 @@ Partial Public Class MainFrm_D700MK2
             ReadStsResult = Glb_ReadHoldingRegister()
             If ReadStsResult = 1 Then
                 'EnThPhPosCntr
-                ThrPhPosCntr = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                ThrPhPosCntr = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 ' Both three-phase counters use divisor 20. Both labels also use format 20.
                 ThrPhPosVal = CDbl(ThrPhPosCntr / DivConstCntrVars(20))
                 If CounterShdLbl(21).Enabled = True Then
