@@ -477,7 +477,7 @@ Partial Public Class MainFrm_D710
                     End If
                     ' Each counter takes two words, low first. Low 3 and high 2 give 2*65536+3 =
                     ' 131075 before dividing. A disabled label shows dashes.
-                    CounterData(Cnt0) = (CInt(MBRdRegBuf(((Cnt0) * 2) + 1)) << 16) + MBRdRegBuf((Cnt0) * 2)
+                    CounterData(Cnt0) = (CLng(MBRdRegBuf(((Cnt0) * 2) + 1)) << 16) + MBRdRegBuf((Cnt0) * 2)
                     RefVar = CounterData(Cnt0) / DivConstCntrVars(Cnt0)
                     If CounterShdLbl(Cnt0).Enabled = True Then
                         CounterShdLbl(Cnt0).Text = String.Format(ScdCntrValCalcFormat(Cnt0), RefVar)
@@ -495,7 +495,7 @@ Partial Public Class MainFrm_D710
                 For Cnt0 = 0 To 4
                     ' Counters 15 to 19 come from a separate block, with the word pair index
                     ' restarting at 0.
-                    CounterData(Cnt0 + 15) = (CInt(MBRdRegBuf(((Cnt0) * 2) + 1)) << 16) + MBRdRegBuf((Cnt0) * 2)
+                    CounterData(Cnt0 + 15) = (CLng(MBRdRegBuf(((Cnt0) * 2) + 1)) << 16) + MBRdRegBuf((Cnt0) * 2)
                     RefVar = CounterData(Cnt0 + 15) / DivConstCntrVars(Cnt0 + 15)
                     If CounterShdLbl(Cnt0 + 15).Enabled = True Then
                         CounterShdLbl(Cnt0 + 15).Text = String.Format(ScdCntrValCalcFormat(Cnt0 + 15), RefVar)
@@ -511,7 +511,7 @@ Partial Public Class MainFrm_D710
             ReadSts = Glb_ReadHoldingRegister()
             If ReadSts = 1 Then
 
-                Dim tempCounter20 As Long = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                Dim tempCounter20 As Long = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 Dim tempCounter20_floatVal As Double = tempCounter20 / DivConstCntrVars(20)
                 If CounterShdLbl(20).Enabled = True Then
                     CounterShdLbl(20).Text = String.Format(ScdCntrValCalcFormat(20), tempCounter20_floatVal)
@@ -530,7 +530,7 @@ Partial Public Class MainFrm_D710
 
                 ' Label 21 shows the second page of counter 20, so it reuses counter 20's divisor
                 ' and format.
-                Dim tempCounter20 As Long = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                Dim tempCounter20 As Long = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 Dim tempCounter20_floatVal As Double = tempCounter20 / DivConstCntrVars(20)
                 If CounterShdLbl(21).Enabled = True Then
                     CounterShdLbl(21).Text = String.Format(ScdCntrValCalcFormat(20), tempCounter20_floatVal)
