@@ -538,7 +538,7 @@ Partial Public Class MainFrm_GB500
                         Exit Function
                     End If
 
-                    CounterData(I) = (CInt(MBVariable.MBRdRegBuf((2 * I) + 1)) << 16) + CInt(MBVariable.MBRdRegBuf(2 * I))
+                    CounterData(I) = (CLng(MBVariable.MBRdRegBuf((2 * I) + 1)) << 16) + CInt(MBVariable.MBRdRegBuf(2 * I))
                     yy = CounterData(I) / DivConstCntrVars(I)
                     If CounterShdLbl(I).Enabled = True Then
                         Me.CounterShdLbl(I).Text = String.Format(ScdCntrValCalcFormat(I), yy)
@@ -559,7 +559,7 @@ Partial Public Class MainFrm_GB500
             If Result = 1 Then
 
                 For I = 0 To 4
-                    CounterData(I + 15) = (CInt(MBVariable.MBRdRegBuf((2 * I) + 1)) << 16) + CInt(MBVariable.MBRdRegBuf(2 * I))
+                    CounterData(I + 15) = (CLng(MBVariable.MBRdRegBuf((2 * I) + 1)) << 16) + CInt(MBVariable.MBRdRegBuf(2 * I))
                     yy = CounterData(I + 15) / DivConstCntrVars(I + 15)
                     If CounterShdLbl(I + 15).Enabled = True Then
                         Me.CounterShdLbl(I + 15).Text = String.Format(ScdCntrValCalcFormat(I + 15), yy)
@@ -583,7 +583,7 @@ Partial Public Class MainFrm_GB500
             If Result = 1 Then
                 Dim UintData As Long
                 Dim UintVal As Double
-                UintData = (CInt(MBVariable.MBRdRegBuf(1)) << 16) + CInt(MBVariable.MBRdRegBuf(0))
+                UintData = (CLng(MBVariable.MBRdRegBuf(1)) << 16) + CInt(MBVariable.MBRdRegBuf(0))
                 UintVal = UintData / DivConstCntrVars(20)
                 If CounterShdLbl(20).Enabled = True Then
                     Me.CounterShdLbl(20).Text = String.Format(ScdCntrValCalcFormat(20), UintVal)
@@ -604,7 +604,7 @@ Partial Public Class MainFrm_GB500
             If Result = 1 Then
                 Dim UintData As Long
                 Dim UintVal As Double
-                UintData = (CInt(MBVariable.MBRdRegBuf(1)) << 16) + CInt(MBVariable.MBRdRegBuf(0))
+                UintData = (CLng(MBVariable.MBRdRegBuf(1)) << 16) + CInt(MBVariable.MBRdRegBuf(0))
                 UintVal = UintData / DivConstCntrVars(20)
                 If CounterShdLbl(21).Enabled = True Then
                     Me.CounterShdLbl(21).Text = String.Format(ScdCntrValCalcFormat(20), UintVal)
