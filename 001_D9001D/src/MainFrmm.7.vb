@@ -610,7 +610,7 @@ Partial Public Class MainFrmm
                     End If
                     ' Each counter is two words, low word first, so counter n uses words 2n and
                     ' 2n+1. Disabled labels show dashes whatever the value.
-                    CounterData(RdScdTbl) = (CInt(MBRdRegBuf(2 * RdScdTbl + 1)) << 16) + MBRdRegBuf(2 * RdScdTbl)
+                    CounterData(RdScdTbl) = (CLng(MBRdRegBuf(2 * RdScdTbl + 1)) << 16) + MBRdRegBuf(2 * RdScdTbl)
 
                     ScdPctFulScVal = CDbl(CounterData(RdScdTbl)) / CDbl(DivConstCntrVars(RdScdTbl))
                     If CounterShdLbl(RdScdTbl).Enabled = True Then
@@ -638,7 +638,7 @@ Partial Public Class MainFrmm
                 For RdScdTbl = 0 To 4
 
                     ' The next five counters fill slots 15..19, using the same two-word layout.
-                    CounterData(RdScdTbl + 15) = (CInt(MBRdRegBuf(2 * RdScdTbl + 1)) << 16) + MBRdRegBuf(2 * RdScdTbl)
+                    CounterData(RdScdTbl + 15) = (CLng(MBRdRegBuf(2 * RdScdTbl + 1)) << 16) + MBRdRegBuf(2 * RdScdTbl)
 
                     ScdPctFulScVal = CDbl(CounterData(RdScdTbl + 15)) / CDbl(DivConstCntrVars(RdScdTbl + 15))
                     If CounterShdLbl(RdScdTbl + 15).Enabled = True Then
@@ -664,7 +664,7 @@ Partial Public Class MainFrmm
             If ReadState = 1 Then
 
                 ' One two-word value, low word first, scaled by DivConstCntrVars(20).
-                ScdPctFulScVal = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                ScdPctFulScVal = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 SglIntScadaVal = CDbl(ScdPctFulScVal) / CDbl(DivConstCntrVars(20))
 
                 If CounterShdLbl(20).Enabled = True Then
@@ -686,7 +686,7 @@ Partial Public Class MainFrmm
 
             If ReadState = 1 Then
 
-                ScdPctFulScVal = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                ScdPctFulScVal = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 SglIntScadaVal = CDbl(ScdPctFulScVal) / CDbl(DivConstCntrVars(20))
 
                 If CounterShdLbl(21).Enabled = True Then
