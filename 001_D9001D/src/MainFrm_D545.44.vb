@@ -722,10 +722,10 @@ Partial Public Class MainFrm_D545
 
                     Try
 
-                        ' A cell whose Value is Nothing throws here. The message box then appears
-                        ' once per such cell, and that cell adds no field, so later fields in that
-                        ' row shift left.
-                        Colm = Dgv.Rows(j).Cells(k).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message and adds no field, so later fields in that row
+                        ' shift left.
+                        Colm = Convert.ToString(Dgv.Rows(j).Cells(k).Value)
 
                         DmpStr = Colm
 

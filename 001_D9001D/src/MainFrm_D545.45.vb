@@ -18,6 +18,7 @@ Partial Public Class MainFrm_D545
 
     '*****************************************************************
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
+        Dim objWriter As System.IO.StreamWriter = Nothing
         Try
             Dim textline As String = "", ssubline As String = "", s_msg As String = "", rowline As String = ""
             Dim htext As String = "", DtGrdName As String = "", sformat As String = ""
@@ -33,7 +34,7 @@ Partial Public Class MainFrm_D545
             s_msg = ""
 
             ' The second argument overwrites, so saving to an existing file replaces the file.
-            Dim objWriter As New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            objWriter = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             '*****************************************************
             '* Send Some Head data first.
@@ -80,12 +81,11 @@ Partial Public Class MainFrm_D545
             '*****************************************************
             ipos1 = 0
             ' RowCount - 2 leaves out the last grid row, which is the new-row entry when the grid
-            ' allows adding rows. Every written cell must hold a value: Value.ToString on an empty
-            ' cell throws and the save returns False.
+            ' allows adding rows. A cell whose Value is Nothing is written as an empty field.
             For erows = 0 To Dgv.RowCount - 2
                 rowline = ""
                 For ecols = 0 To Dgv.Columns.Count - 1
-                    s_msg = Dgv.Rows(erows).Cells(ecols).Value.ToString
+                    s_msg = Convert.ToString(Dgv.Rows(erows).Cells(ecols).Value)
                     strtx1 = s_msg
 
                     '*****************************************************
@@ -127,8 +127,9 @@ Partial Public Class MainFrm_D545
             Return True
 
         Catch vEx As Exception
-            ' Any failure, including a cell without a value or a file that cannot be opened, shows
-            ' the message and returns False.
+            ' Any failure, such as a file that cannot be opened, closes the file, shows the message
+            ' and returns False.
+            If objWriter IsNot Nothing Then objWriter.Close()
             MsgBox(vEx.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, languageDict("EventsSaveToFile"))
             Return False
         End Try
