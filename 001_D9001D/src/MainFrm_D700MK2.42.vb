@@ -666,10 +666,9 @@ Partial Public Class MainFrm_D700MK2
 
                     Try
 
-                        ' A cell whose Value is Nothing throws here. The inner Catch shows a
-                        ' message for that cell, leaves it out of the line and goes on with the
-                        ' next cell.
-                        Zeile1 = Dgv.Rows(i).Cells(j).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message, is left out of the line and the next cell follows.
+                        Zeile1 = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
 
                         Dist = Zeile1
                         While Dist.Contains(vbCrLf)

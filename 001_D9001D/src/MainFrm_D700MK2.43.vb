@@ -87,6 +87,7 @@ Partial Public Class MainFrm_D700MK2
         Dim CrLfPos As Integer = 0
         Dim Ix As Integer = 0
         Dim Jx As Integer = 0
+        Dim sw As StreamWriter = Nothing
 
         Try
             'Eventtble dosyalarını rapor klasörüne oluşturmak için kullanılır.
@@ -98,7 +99,7 @@ Partial Public Class MainFrm_D700MK2
 
             ' The file is opened in overwrite mode, so saving to an existing file replaces the old
             ' contents.
-            Dim sw As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            sw = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             'Cihaz tipi,
             Line = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
@@ -161,7 +162,8 @@ Partial Public Class MainFrm_D700MK2
                 For Ix = 0 To Dgv.Columns.Count - 1 Step 1
 
                     'Bir satırın bir hücresindeki deger string'e çevriliyor ve push ediliyor.
-                    Line = Dgv.Rows(Jx).Cells(Ix).Value.ToString
+                    ' A cell whose Value is Nothing is written as an empty field.
+                    Line = Convert.ToString(Dgv.Rows(Jx).Cells(Ix).Value)
 
                     'bu satırların içindeki \r \n karakterleri, tek satıra dönüştürülerek, yeni bir satıra geçilmemesi sağlanıyor, daha sonra rapor dosyasına yazılıyor.
                     PrevLine = Line
@@ -199,7 +201,8 @@ Partial Public Class MainFrm_D700MK2
             sw.Close()
 
         Catch ex As Exception
-            ' Errors are shown in a message box, and the caller only sees False.
+            ' Errors close the file and are shown in a message box, and the caller only sees False.
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
