@@ -583,10 +583,10 @@ Partial Public Class MainFrm_D710
                 LineString = ""
                 For ClmnPos = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The handler below shows a
-                        ' message box for that cell, and the field is left out, so later fields on
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message box, and the field is left out, so later fields on
                         ' that line move one column left.
-                        CellValString = Dgv.Rows(RowPos).Cells(ClmnPos).Value.ToString
+                        CellValString = Convert.ToString(Dgv.Rows(RowPos).Cells(ClmnPos).Value)
                         tempstring = CellValString
 
                         'replace crlf in text

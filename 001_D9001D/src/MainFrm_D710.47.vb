@@ -14,11 +14,12 @@ Partial Public Class MainFrm_D710
         Dim FrmtDummy As String = ""
         Dim SubLineDummy As String = ""
         Dim ClmInd As Integer, RowInd As Integer, CellStr As String
+        Dim wf As StreamWriter = Nothing
 
         Try
             ' Opened in overwrite mode, so saving to an existing file replaces the old content.
             ' UTF-8 keeps the ° signs of the temperature cells.
-            Dim wf As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            wf = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             FmtStr = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
             wf.WriteLine(FmtStr)
             FmtStr = String.Format("{0,20}{1,-25}", "Device Address : ", MBVariable.MBSlvAddrVar)
@@ -57,9 +58,8 @@ Partial Public Class MainFrm_D710
             For RowInd = 0 To Dgv.RowCount - 2
                 EvntDataLine = ""
                 For ClmInd = 0 To Dgv.Columns.Count - 1
-                    ' A cell with no Value throws here, and the Catch below ends the save with
-                    ' False.
-                    CellStr = Dgv.Rows(RowInd).Cells(ClmInd).Value.ToString
+                    ' A cell with no Value is written as an empty field.
+                    CellStr = Convert.ToString(Dgv.Rows(RowInd).Cells(ClmInd).Value)
                     Dim TestStr As String = CellStr
                     ColName = Dgv.Columns(ClmInd).Name
 
@@ -91,7 +91,9 @@ Partial Public Class MainFrm_D710
 
             wf.Close()
         Catch ex As Exception
-            ' Any failure shows the message and returns False; True means every row was written.
+            ' Any failure closes the file, shows the message and returns False; True means every row
+            ' was written.
+            If wf IsNot Nothing Then wf.Close()
             MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, MainControlModule.languageDict("EventsSaveToFile"))
             Return False
         End Try
