@@ -208,11 +208,11 @@ Partial Public Class MainFrm_GB500
                 strDgvCol = ""
                 For dgvColIx = 0 To Dgv.Columns.Count - 1
 
-                    ' A cell that fails, such as an empty Value, is reported and left out of the
-                    ' line. The rest of the row and file still write, and the function still
-                    ' returns True.
+                    ' An empty Value is written as an empty field. A cell that fails is reported
+                    ' and left out of the line. The rest of the row and file still write, and the
+                    ' function still returns True.
                     Try
-                        strComn_Line = Dgv.Rows(dgvRowIx).Cells(dgvColIx).Value.ToString
+                        strComn_Line = Convert.ToString(Dgv.Rows(dgvRowIx).Cells(dgvColIx).Value)
 
                         strSub_Line = strComn_Line
 
@@ -259,7 +259,7 @@ Partial Public Class MainFrm_GB500
 
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
 
-        Dim StreamFile As StreamWriter
+        Dim StreamFile As StreamWriter = Nothing
         Dim strComn_Line As String
         Dim strHeadLine As String
         Dim strDgvLine As String
@@ -317,13 +317,13 @@ Partial Public Class MainFrm_GB500
 
             chkstr = 0
 
-            ' Here Value.ToString has no per-cell Try. One empty cell ends the whole export, which
-            ' returns False and leaves the lines already written in the file.
+            ' Here there is no per-cell Try: an empty Value is written as an empty field, and any
+            ' other failing cell ends the whole export, which closes the file and returns False.
             For dgvRowIx = 0 To Dgv.RowCount - 1 - 1
                 strDgvLine = ""
                 For dgvColIx = 0 To Dgv.Columns.Count - 1
 
-                    strComn_Line = Dgv.Rows(dgvRowIx).Cells(dgvColIx).Value.ToString
+                    strComn_Line = Convert.ToString(Dgv.Rows(dgvRowIx).Cells(dgvColIx).Value)
                     strSub_Line = strComn_Line
                     strDgvCol = Dgv.Columns(dgvColIx).Name
 
@@ -353,6 +353,7 @@ Partial Public Class MainFrm_GB500
 
             StreamFile.Close()
         Catch ex As Exception
+            If StreamFile IsNot Nothing Then StreamFile.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict.Item("EventsSaveToFile"))
             EventListSaveToText = False
             Exit Function
