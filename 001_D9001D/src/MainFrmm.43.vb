@@ -512,9 +512,10 @@ Partial Public Class MainFrmm
                 DataStr = ""
                 For spaltenNr = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The message box is shown and
-                        ' that cell adds no field, so its row ends up one field short.
-                        EventPrint = Dgv.Rows(zeilenNr).Cells(spaltenNr).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message box and adds no field, so its row ends up one
+                        ' field short.
+                        EventPrint = Convert.ToString(Dgv.Rows(zeilenNr).Cells(spaltenNr).Value)
 
                         ColTxt = EventPrint
                         Do While ColTxt.Contains(vbCrLf)

@@ -17,6 +17,7 @@ Partial Public Class MainFrmm
         Dim Str_Out, EmptyOutTxt As String
         Dim EvntColNmStr As String
         Dim EvntLineNumLF, ii, jj As Integer
+        Dim EvntsLiFiss As StreamWriter = Nothing
 
         Try
             ''Default string
@@ -30,7 +31,7 @@ Partial Public Class MainFrmm
 
             ' The file is opened in overwrite mode, so saving twice to the same name keeps only the
             ' second report.
-            Dim EvntsLiFiss As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            EvntsLiFiss = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             'Write device info
             '------------------------
@@ -98,7 +99,8 @@ Partial Public Class MainFrmm
                 For ii = 0 To Dgv.Columns.Count - 1
                     'Previous string transfer
                     '' ############
-                    HeadlineStr = Dgv.Rows(jj).Cells(ii).Value.ToString
+                    ' A cell whose Value is Nothing is written as an empty field.
+                    HeadlineStr = Convert.ToString(Dgv.Rows(jj).Cells(ii).Value)
                     EmptyHedLnTxt = HeadlineStr
 
                     EvntColNmStr = Dgv.Columns(ii).Name
@@ -142,8 +144,8 @@ Partial Public Class MainFrmm
             EvntsLiFiss.Close()
 
         Catch ex As Exception
-            ' Any failure, including a cell whose value cannot be read, ends the save here and
-            ' returns False.
+            ' Any failure ends the save here, closes the file and returns False.
+            If EvntsLiFiss IsNot Nothing Then EvntsLiFiss.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
