@@ -387,7 +387,7 @@ Partial Public Class MainFrm_D500
     Public Function EventListSaveToText(ByVal filename As String, Dgv As DataGridView) As Boolean
         Dim strfmt As String
         Dim subInd As Integer
-        Dim objWriter As StreamWriter
+        Dim objWriter As StreamWriter = Nothing
         Dim subLine, headerLine, devAddrStr, fullLine, result, rowLine, devTypStr As String
         Dim col, row As Integer
 
@@ -463,6 +463,7 @@ Partial Public Class MainFrm_D500
             End With
             objWriter.Close()
         Catch ex As Exception
+            If objWriter IsNot Nothing Then objWriter.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile")) 'EventsSaveToFile
             Return False
         End Try
