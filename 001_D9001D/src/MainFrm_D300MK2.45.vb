@@ -537,8 +537,8 @@ Partial Public Class MainFrm_D300MK2
         ' entries must go out as 2-byte values for the two to agree.
         Try
 
-            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
-            Dim bw As New BinaryWriter(fs)
+            Using fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Using bw As New BinaryWriter(fs)
             ' The sum of 16387 words is at most 16387 * 65535 = 1,073,922,045, which fits in an
             ' Integer; the And &HFFFFFFFF mask leaves the value unchanged.
             Dim CheckSumTemp As Integer
@@ -555,8 +555,8 @@ Partial Public Class MainFrm_D300MK2
 
             Next
             bw.Write(CType(CheckSumTemp And &HFFFFFFFF, UInt32))
-            bw.Close()
-            fs.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
 
