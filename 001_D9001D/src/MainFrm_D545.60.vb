@@ -468,8 +468,8 @@ Partial Public Class MainFrm_D545
 #Region "Read and Write Lng from and to devices/files"
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Try
-            Dim fstream As New FileStream(filename, FileMode.Create, FileAccess.Write)
-            Dim fswriter As New BinaryWriter(fstream)
+            Using fstream As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Using fswriter As New BinaryWriter(fstream)
             ' The sum of 16387 words cannot exceed 16387 * 65535 = 1,073,922,045, which fits in
             ' Integer, so the sum never overflows.
             Dim ChckSum As Integer = 0
@@ -486,8 +486,8 @@ Partial Public Class MainFrm_D545
                 fswriter.Write(DataBuf(PrmDataIx))
             Next PrmDataIx
             fswriter.Write(System.Convert.ToUInt32(ChckSum And &HFFFFFFFF))
-            fswriter.Close()
-            fstream.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
