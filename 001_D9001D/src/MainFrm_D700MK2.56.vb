@@ -468,8 +468,8 @@ Partial Public Class MainFrm_D700MK2
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Try
 
-            Dim MyFils As New FileStream(filename, FileMode.Create, FileAccess.Write)
-            Dim MyBinaryWriter As New BinaryWriter(MyFils)
+            Using MyFils As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Using MyBinaryWriter As New BinaryWriter(MyFils)
 
             Dim i As Integer
             ' The checksum is the plain sum of the 3 header words and 16384 data words. At most
@@ -490,8 +490,8 @@ Partial Public Class MainFrm_D700MK2
             ' Stored as 4 bytes after the data. LanguagesLoadToLang sums the same 16387 words the
             ' same way and compares.
             MyBinaryWriter.Write(Convert.ToUInt32(cksum And -1))
-            MyBinaryWriter.Close()
-            MyFils.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
