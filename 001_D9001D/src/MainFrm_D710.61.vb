@@ -441,11 +441,9 @@ Partial Public Class MainFrm_D710
         ' Writes the contents of data in binary format to the specified file stream
 
         Try
-            Dim binWriter As BinaryWriter
-            Dim fs As FileStream
 
-            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)     'Open File
-            binWriter = New BinaryWriter(fs)                               'Written file
+            Using fs As New FileStream(filename, FileMode.Create, FileAccess.Write)     'Open File
+            Using binWriter As New BinaryWriter(fs)                        'Written file
 
             ' BinaryWriter writes each word little-endian. LanguagesLoadToLang reads back the same
             ' layout in the same order.
@@ -464,8 +462,8 @@ Partial Public Class MainFrm_D710
             ' at most 16387 × 65535 = 1,073,922,045, so the Integer never overflows and stays
             ' non-negative for the UInt32 conversion.
             binWriter.Write(Convert.ToUInt32(ChkSum And &HFFFFFFFF))
-            binWriter.Close()
-            fs.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation, MsgBxPrgTitleStr)
