@@ -555,12 +555,10 @@ Partial Public Class MainFrm_GB500
 
     Public Function LanguagesSaveToLang(filename As String, ByRef DataBuf() As UInt16) As Boolean
         Try
-            Dim fstream As FileStream
-            Dim binWriter As BinaryWriter
             Dim checkSum As Integer
 
-            fstream = New FileStream(filename, FileMode.Create, FileAccess.Write)
-            binWriter = New BinaryWriter(fstream)
+            Using fstream As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            Using binWriter As New BinaryWriter(fstream)
 
             ' The checksum is the plain sum of all 16387 words. At most 16387 × 65535 =
             ' 1,073,922,045, which fits in an Integer, so the value is never negative and
@@ -580,8 +578,8 @@ Partial Public Class MainFrm_GB500
 
             binWriter.Write(Convert.ToUInt32(checkSum And &HFFFFFFFF))
 
-            binWriter.Close()
-            fstream.Close()
+            End Using
+            End Using
 
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
