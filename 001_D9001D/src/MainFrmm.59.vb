@@ -491,15 +491,13 @@ Partial Public Class MainFrmm
     ''' </summary>
     Public Function LanguagesSaveToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
 
-        Dim Writer As IO.BinaryWriter
-        Dim FiSt As IO.FileStream
         Dim Chcksm As Integer
         Dim InfoTyp As Integer
         Dim DatBuf As Integer
         Try
 
-            FiSt = New IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
-            Writer = New IO.BinaryWriter(FiSt)
+            Using FiSt As New IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
+            Using Writer As New IO.BinaryWriter(FiSt)
 
             Chcksm = 0
 
@@ -521,8 +519,8 @@ Partial Public Class MainFrmm
             ' unsigned value after them.
             Writer.Write(Convert.ToUInt32(Chcksm And &HFFFFFFFF))
 
-            Writer.Close()
-            FiSt.Close()
+            End Using
+            End Using
 
 
         Catch ex As Exception
