@@ -484,7 +484,7 @@ Partial Public Class MainFrm_D470
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         ' Writes the layout PrmtrsLoadToPrm reads. Word order and widths here must stay matched to
         ' it, or saved files fail its length or checksum test.
-        Dim PrmFileStrem As System.IO.FileStream
+        Dim PrmFileStrem As System.IO.FileStream = Nothing
         Dim PrmWrtr As System.IO.BinaryWriter
         Dim Chcksum As Integer
         Dim CnfgCnt As Integer
@@ -513,6 +513,12 @@ Partial Public Class MainFrm_D470
             PrmWrtr.Close()
             PrmFileStrem.Close()
         Catch ex As Exception
+            If PrmFileStrem IsNot Nothing Then
+                Try
+                    PrmFileStrem.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             PrmtrsSaveToPrm = False
             Exit Function
