@@ -495,10 +495,11 @@ Partial Public Class MainFrm_D545
     'Save Parameters to PRM files
     '*****************************************************************************
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
+        Dim mySfW As FileStream = Nothing
         Try
             ' The written layout is 3 header words, 2048 data words and a UInt32 sum, in all 6 +
             ' 4096 + 4 = 4106 bytes. That passes the 3844-byte length check in PrmtrsLoadToPrm.
-            Dim mySfW As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            mySfW = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim myBW As New BinaryWriter(mySfW)
             Dim Sum As Integer = 0
             For n = 0 To 2
@@ -524,7 +525,13 @@ Partial Public Class MainFrm_D545
             myBW.Close()
             mySfW.Close()
         Catch ex As Exception
-            ' On any write error the message is shown and False is returned.
+            ' On any write error the file is closed, the message is shown and False is returned.
+            If mySfW IsNot Nothing Then
+                Try
+                    mySfW.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
