@@ -432,9 +432,10 @@ Partial Public Class MainFrm_D700MK2
         Dim TtlByt As Integer
         Dim IX2 As Integer
         Dim IX3 As Integer
+        Dim MdBusPrmFileStr As System.IO.FileStream = Nothing
 
         Try
-            Dim MdBusPrmFileStr As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
+            MdBusPrmFileStr = New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim FileWriter As New System.IO.BinaryWriter(MdBusPrmFileStr)
 
             TtlByt = 0
@@ -458,6 +459,12 @@ Partial Public Class MainFrm_D700MK2
             MdBusPrmFileStr.Close()
 
         Catch ex As Exception
+            If MdBusPrmFileStr IsNot Nothing Then
+                Try
+                    MdBusPrmFileStr.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
