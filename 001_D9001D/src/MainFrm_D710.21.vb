@@ -488,10 +488,11 @@ Return_point:
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
         ' This function saves parameter settings to a file
+        Dim fileStrm As System.IO.FileStream = Nothing
 
         Try
 
-            Dim fileStrm As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
+            fileStrm = New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim writer As New BinaryWriter(fileStrm)
             Dim Checksum As Integer = 0
 
@@ -512,6 +513,12 @@ Return_point:
             fileStrm.Close()
 
         Catch ex As Exception
+            If fileStrm IsNot Nothing Then
+                Try
+                    fileStrm.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
