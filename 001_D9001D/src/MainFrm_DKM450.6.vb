@@ -755,9 +755,10 @@ Partial Public Class MainFrm_DKM450
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim iChkSum As Integer
         Dim binWriter As BinaryWriter
+        Dim fls As FileStream = Nothing
         Try
 
-            Dim fls As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fls = New FileStream(filename, FileMode.Create, FileAccess.Write)
             binWriter = New BinaryWriter(fls)
 
             iChkSum = 0
@@ -777,6 +778,12 @@ Partial Public Class MainFrm_DKM450
             fls.Close()
 
         Catch ex As Exception
+            If fls IsNot Nothing Then
+                Try
+                    fls.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
