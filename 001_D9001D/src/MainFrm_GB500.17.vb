@@ -243,9 +243,10 @@ Partial Public Class MainFrm_GB500
     End Function
 
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
+        Dim fs As FileStream = Nothing
 
         Try
-            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim bw As New BinaryWriter(fs)
             Dim prmChckSum As Int32 = 0
 
@@ -265,6 +266,12 @@ Partial Public Class MainFrm_GB500
             bw.Close()
             fs.Close()
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
