@@ -421,10 +421,11 @@ Partial Public Class MainFrmm
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Dim reader As BinaryWriter
+        Dim fs As FileStream = Nothing
         Try
 
             ' FileMode.Create truncates an existing file of the same name.
-            Dim fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             reader = New BinaryWriter(fs)
             Dim KeyChcksm As Integer = 0
             Dim KeyCChrs As Integer = 0
@@ -445,6 +446,12 @@ Partial Public Class MainFrmm
             fs.Close()
 
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
