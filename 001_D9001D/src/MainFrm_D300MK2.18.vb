@@ -498,9 +498,14 @@ Partial Public Class MainFrm_D300MK2
                     DevLedSts((LpCntr1 * 8) + LpCntr2) = (DevLedBytSts(LpCntr1) >> (2 * LpCntr2)) And 3
                 Next
             Next
-            ' Runs only after all 32 states are unpacked. An exception inside the loop skips this
-            ' refresh and is swallowed without a message.
-            RefreshD500KBLeds()
+            ' Runs only after all 32 states are unpacked, with the D700 mapping for device type 1
+            ' and the D500 mapping for all others. An exception inside the loop skips this refresh
+            ' and is swallowed without a message.
+            If DeviceType = 1 Then
+                RefreshD700KBLeds()
+            Else
+                RefreshD500KBLeds()
+            End If
 
         Catch ex As Exception
 
