@@ -440,7 +440,12 @@ Partial Public Class MainFrm_D500
                     MBVariable.DevLedSts((Ix * 8) + Jy) = (MBVariable.DevLedBytSts(Ix) >> (2 * Jy)) And &H3
                 Next
             Next
-            RefreshD500KBLeds()
+            ' Device type 1 uses the D700 index mapping, all others the D500 mapping.
+            If DeviceType = [Enum].DeviceTypeName.D700 Then
+                RefreshD700KBLeds()
+            Else
+                RefreshD500KBLeds()
+            End If
 
         Catch ex As Exception
 
