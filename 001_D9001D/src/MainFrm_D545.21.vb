@@ -440,7 +440,12 @@ Partial Public Class MainFrm_D545
                     MBVariable.DevLedSts(i * 8 + j) = (MBVariable.DevLedBytSts(i) >> (2 * j)) And 3
                 Next
             Next
-            RefreshD500KBLeds()
+            ' Device type 1 uses the D700 index mapping, all others the D500 mapping.
+            If DeviceType = 1 Then
+                RefreshD700KBLeds()
+            Else
+                RefreshD500KBLeds()
+            End If
         Catch ex As Exception
 
         End Try
