@@ -89,14 +89,14 @@ Partial Public Class frmGlobalMain_124
                 'Sütun sayýsý kadar - kayýtlar
                 For v = 0 To Dgv.Columns.Count - 1
 
-                    ' A cell whose Value is Nothing throws on ToString. The message is shown and
-                    ' that field is left out of the line, but the remaining cells and rows are
-                    ' still written.
+                    ' A cell whose Value is Nothing is written as an empty field. A cell that
+                    ' fails shows a message and that field is left out of the line, but the
+                    ' remaining cells and rows are still written.
                     Try
 
                         'Dgv'deki row ve kolona yazılýyor.
 
-                        temp = Dgv.Rows(y).Cells(v).Value.ToString
+                        temp = Convert.ToString(Dgv.Rows(y).Cells(v).Value)
                         temp2 = temp
 
                         While temp2.Contains(vbCrLf)
@@ -164,7 +164,7 @@ Partial Public Class frmGlobalMain_124
         Dim tempstr2 As String
         Dim tempstr3 As String
 
-        Dim swr As IO.StreamWriter       'Yazýcý
+        Dim swr As IO.StreamWriter = Nothing       'Yazýcý
 
 
         Try
@@ -238,9 +238,10 @@ Partial Public Class frmGlobalMain_124
                 'Sütun sayýsý kadar - kayýtlar
                 For v = 0 To Dgv.Columns.Count - 1
 
-                    ' There is no per-cell handler here, so a Nothing cell value ends the whole
-                    ' save through the outer Catch, and the function returns False.
-                    temp = Dgv.Rows(y).Cells(v).Value.ToString
+                    ' A cell whose Value is Nothing is written as an empty field. There is no
+                    ' per-cell handler here, so a failing cell ends the whole save through the
+                    ' outer Catch, which closes the file, and the function returns False.
+                    temp = Convert.ToString(Dgv.Rows(y).Cells(v).Value)
                     temp2 = temp
 
                     'Okunan indexteki kolon adýný buluyoruz.
@@ -281,6 +282,7 @@ Partial Public Class frmGlobalMain_124
             swr.Close()
 
         Catch ex As Exception
+            If swr IsNot Nothing Then swr.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
