@@ -442,10 +442,9 @@ Partial Public Class frmGlobalMain_408
                 TmpStrgCellBdy2 = ""
                 For J = 0 To Dgv.Columns.Count - 1 '' Kolonlar - her kolon bir log kaydının kolonudur.
                     Try
-                        ' A cell whose Value is Nothing throws here. The catch shows a message box
-                        ' for that cell and leaves it out, so later columns in that line shift one
-                        ' place left. The method still returns True.
-                        TmpSaveData = Dgv.Rows(DatRecIndex).Cells(J).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message box and is left out. The method still returns True.
+                        TmpSaveData = Convert.ToString(Dgv.Rows(DatRecIndex).Cells(J).Value)
                         CellValue = TmpSaveData
                         While CellValue.Contains(vbCrLf)
                             IndexCommaLocation = InStr(CellValue, vbCrLf)

@@ -4,7 +4,7 @@ Partial Public Class frmGlobalMain_408
     Inherits System.Windows.Forms.Form
 
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
-
+        Dim Fs As StreamWriter = Nothing
         Try
             Dim FrmStrPart As String = ""
             Dim StrLinePart As String = ""
@@ -13,7 +13,6 @@ Partial Public Class frmGlobalMain_408
             Dim SubLineFormat As String = ""
             Dim StrLine As String = ""
             Dim RowLine As String = ""
-            Dim Fs As StreamWriter
             Dim CrLf_Handler As Integer = 0
             Dim StrLine_foCrLf As String = ""
             ' The second argument False overwrites an existing file, so exporting twice to the same
@@ -60,9 +59,9 @@ Partial Public Class frmGlobalMain_408
                 RowLine = ""
 
                 For y As Integer = 0 To Dgv.Columns.Count - 1   'TextFile
-                    ' A cell whose Value is Nothing throws here. The Catch then shows the message
-                    ' and the function returns False.
-                    StrLine = Dgv.Rows(x).Cells(y).Value.ToString   'Take data from RowCell and write to StrLine.
+                    ' A cell whose Value is Nothing is written as an empty field. A cell that fails
+                    ' ends the save in the Catch, which closes the file and returns False.
+                    StrLine = Convert.ToString(Dgv.Rows(x).Cells(y).Value)   'Take data from RowCell and write to StrLine.
                     StrLine_foCrLf = StrLine
                     ColName = Dgv.Columns(y).Name         'Get Column Name
 
@@ -93,6 +92,7 @@ Partial Public Class frmGlobalMain_408
             Fs.Close()
             Return True
         Catch ex As Exception
+            If Fs IsNot Nothing Then Fs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
