@@ -150,9 +150,9 @@ Partial Public Class frmGlobalMain_409Pro
                 '--- Columns Loop ------------------------------------------------------------------------
                 For ColCount = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose value cannot be read shows a message and is left out of
-                        ' this row. That row then has fewer fields, and the export goes on.
-                        TmpHdrLine_01 = Dgv.Rows(RowCount).Cells(ColCount).Value.ToString()
+                        ' A cell whose value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message and is left out of this row, and the export goes on.
+                        TmpHdrLine_01 = Convert.ToString(Dgv.Rows(RowCount).Cells(ColCount).Value)
                         TmpHdrLine_02 = TmpHdrLine_01
                         While TmpHdrLine_02.Contains(vbCrLf)
                             nip = InStr(TmpHdrLine_02, vbCrLf)
@@ -195,7 +195,7 @@ Partial Public Class frmGlobalMain_409Pro
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
         Dim TmpHdrLine_01, TmpHdrLine_02, TmpHdrLine_03, TmpSepStr As String
         Dim SubLine, TmpLine, TmpVal, ColName As String
         Dim RowCount, ColCount As Integer
@@ -241,9 +241,10 @@ Partial Public Class frmGlobalMain_409Pro
                 TmpLine = ""
                 '--- Columns Loop ------------------------------------------------------------------------
                 For ColCount = 0 To Dgv.Columns.Count - 1
-                    ' There is no per-cell Try here. One failing cell ends the whole text export
-                    ' through the outer Catch, which returns False.
-                    TmpHdrLine_01 = Dgv.Rows(RowCount).Cells(ColCount).Value.ToString()
+                    ' A cell whose value is Nothing is written as an empty field. There is no
+                    ' per-cell Try here. One failing cell ends the whole text export through the
+                    ' outer Catch, which closes the file and returns False.
+                    TmpHdrLine_01 = Convert.ToString(Dgv.Rows(RowCount).Cells(ColCount).Value)
                     TmpHdrLine_02 = TmpHdrLine_01
                     ColName = Dgv.Columns(ColCount).Name
 
@@ -271,6 +272,7 @@ Partial Public Class frmGlobalMain_409Pro
 
             sw.Close()
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
