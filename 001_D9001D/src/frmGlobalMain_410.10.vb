@@ -597,9 +597,9 @@ Partial Public Class frmGlobalMain_410
                 newRowStr = ""
                 For Indx2 = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The message box shows and the
-                        ' cell is left out, shifting later fields one column left in that line.
-                        Str3 = Dgv.Rows(Indx1).Cells(Indx2).Value.ToString()
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows the message box and is left out of that line.
+                        Str3 = Convert.ToString(Dgv.Rows(Indx1).Cells(Indx2).Value)
                         tmpSelect = Str3
 
                         ' Each CR+LF becomes one space so a cell stays on one CSV line. InStr is

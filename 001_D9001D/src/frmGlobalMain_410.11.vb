@@ -15,10 +15,9 @@ Partial Public Class frmGlobalMain_410
 #Region " User Fonctions Area "
 
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As System.Windows.Forms.DataGridView) As Boolean
-
+        Dim stm As StreamWriter = Nothing
         Try
             Dim BackSpcPstn As Integer
-            Dim stm As StreamWriter
             Dim LineString, tmpString, Underline, SubLine, ASubLine As String
             Dim ColName, FrmtString, EqLine As String
             Dim SubIdxPos, y, x As Integer
@@ -94,9 +93,10 @@ Partial Public Class frmGlobalMain_410
 
                 For x = 0 To Dgv.Columns.Count - 1
 
-                    ' A cell with no value throws here, and the whole save then ends in the
-                    ' message box and returns False.
-                    LineString = Dgv.Rows(y).Cells(x).Value.ToString
+                    ' A cell with no value is written as an empty field. A cell that fails ends
+                    ' the whole save in the Catch, which closes the file, shows the message box
+                    ' and returns False.
+                    LineString = Convert.ToString(Dgv.Rows(y).Cells(x).Value)
                     tmpString = LineString
                     ColName = Dgv.Columns(x).Name
 
@@ -134,7 +134,7 @@ Partial Public Class frmGlobalMain_410
             stm.Close()
 
         Catch ex As Exception
-
+            If stm IsNot Nothing Then stm.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             ' The Integer return values convert to False and True.
             Return 0
