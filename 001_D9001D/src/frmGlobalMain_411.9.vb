@@ -358,9 +358,9 @@ Partial Public Class frmGlobalMain_411
                 strcmnt = ""
                 For j As Integer = 0 To (Dgv.Columns.Count - 1)
                     Try
-                        ' A cell whose Value is Nothing throws here. The catch reports it and
-                        ' drops only that field, so later fields on the row move one column left.
-                        tmpstr = Dgv.Rows(i).Cells(j).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails is reported by the catch, which drops only that field.
+                        tmpstr = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                         [cstr] = tmpstr
                         While [cstr].Contains(Chr(13) & Chr(10))
                             ' InStr is 1-based. For "A" CR LF "B", nIndex is 2: the first
@@ -398,7 +398,7 @@ Partial Public Class frmGlobalMain_411
     Public Function EventListSaveToText(ByVal filename As String,
                                             ByVal Dgv As DataGridView) As Boolean
 
-        Dim myStreamWriter As StreamWriter
+        Dim myStreamWriter As StreamWriter = Nothing
         Dim ObjString As String
 
         Dim tmpline As String
@@ -457,9 +457,10 @@ Partial Public Class frmGlobalMain_411
             For i As Integer = 0 To (Dgv.RowCount - 2)
                 strcmnt = ""
                 For j As Integer = 0 To (Dgv.Columns.Count - 1)
-                    ' A Nothing cell is not caught per cell here. It ends the whole export through
-                    ' the outer catch, which returns False.
-                    tmpstr = Dgv.Rows(i).Cells(j).Value.ToString
+                    ' A Nothing cell is written as an empty field. A failing cell is not caught per
+                    ' cell here. It ends the whole export through the outer catch, which closes the
+                    ' file and returns False.
+                    tmpstr = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                     [cstr] = tmpstr
                     stritem = Dgv.Columns(j).Name
                     While [cstr].Contains(Chr(13) & Chr(10))
@@ -486,6 +487,7 @@ Partial Public Class frmGlobalMain_411
             myStreamWriter.Close()
 
         Catch ex
+            If myStreamWriter IsNot Nothing Then myStreamWriter.Close()
             MsgBox(ex.Message, vbExclamation, EvntSvFileTitle)
             Return False
         End Try
