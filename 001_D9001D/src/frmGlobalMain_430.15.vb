@@ -166,9 +166,10 @@ Partial Public Class frmGlobalMain_430
 
                 For j As Integer = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' An exception in one cell, for example a Nothing value, shows a message
-                        ' and adds nothing for that cell. The rest of the row is still written.
-                        Spr1 = Dgv.Rows(i).Cells(j).Value.ToString
+                        ' A Nothing value is written as an empty field. An exception in one cell
+                        ' shows a message and adds nothing for that cell. The rest of the row is
+                        ' still written.
+                        Spr1 = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                         Spr3 = Spr1
                         Do While (Spr3.Contains(vbNewLine))
                             nCnt = InStr(Spr3, vbNewLine)
@@ -211,6 +212,7 @@ Partial Public Class frmGlobalMain_430
     Public Function EventListSaveToText(ByVal filename As String, Dgv As DataGridView) As Boolean
 
         Dim nCnt As Integer
+        Dim file As StreamWriter = Nothing
 
         Try
             Dim Spr1 As String = ""
@@ -218,7 +220,7 @@ Partial Public Class frmGlobalMain_430
             Dim Spr3 As String = ""
             Dim Spr4 As String = ""
             Dim SpcSpl As String = ""
-            Dim file As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            file = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
 
             ' The label is right-aligned in 20 characters and the value left-aligned in 25. Longer
@@ -258,9 +260,10 @@ Partial Public Class frmGlobalMain_430
                 Spr4 = ""
 
                 For j As Integer = 0 To Dgv.Columns.Count - 1
-                    ' This loop has no per-cell Try, so a Nothing cell value aborts the whole save
-                    ' and returns False.
-                    Spr3 = Dgv.Rows(i).Cells(j).Value.ToString
+                    ' A Nothing cell value is written as an empty field. This loop has no per-cell
+                    ' Try, so a failing cell aborts the whole save, closes the file and returns
+                    ' False.
+                    Spr3 = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                     Spr2 = Spr3
                     StrCnt = Dgv.Columns(j).Name
                     Do While (Spr2.Contains(vbNewLine))
@@ -287,6 +290,7 @@ Partial Public Class frmGlobalMain_430
 
 
         Catch ex As Exception
+            If file IsNot Nothing Then file.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
