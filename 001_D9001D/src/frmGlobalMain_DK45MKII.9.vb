@@ -67,7 +67,7 @@ Partial Public Class frmGlobalMain_DK45MKII
                 For i As Integer = 0 To Dgv.Columns.Count - 1
                     Try
 
-                        valstr = Dgv.Rows(j).Cells(i).Value.ToString
+                        valstr = Convert.ToString(Dgv.Rows(j).Cells(i).Value)
                         Val2 = valstr
 
                         ' Each CR LF pair becomes a single space, so a multi-line cell stays on
@@ -82,8 +82,8 @@ Partial Public Class frmGlobalMain_DK45MKII
 
                         SubLine = SubLine & """" & String.Format("{0}", Val2) & """" & sepStr
                     Catch ex As Exception
-                        ' A cell that throws, such as one with no value, shows a message and adds
-                        ' no field, so the rest of that line sits one column to the left.
+                        ' A cell with no value is written as an empty field. A cell that throws
+                        ' shows a message and adds no field.
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                     End Try
                 Next
@@ -114,7 +114,7 @@ Partial Public Class frmGlobalMain_DK45MKII
     ''' </summary>
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
 
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
         Dim ln As String = ""
         Dim ln2 As String = ""
         Dim ln3 As String = ""
@@ -166,9 +166,10 @@ Partial Public Class frmGlobalMain_DK45MKII
             For j = 0 To Dgv.RowCount - 2
                 ln3 = ""
                 For i = 0 To Dgv.Columns.Count - 1
-                    ' This loop has no per-cell Try. A cell with no value ends the whole save
-                    ' through the outer Catch and returns False.
-                    valstr_Old = Dgv.Rows(j).Cells(i).Value.ToString
+                    ' A cell with no value is written as an empty field. This loop has no per-cell
+                    ' Try. A failing cell ends the whole save through the outer Catch, which
+                    ' closes the file and returns False.
+                    valstr_Old = Convert.ToString(Dgv.Rows(j).Cells(i).Value)
                     FormatStr = valstr_Old
 
                     ColName = Dgv.Columns(i).Name
@@ -200,7 +201,7 @@ Partial Public Class frmGlobalMain_DK45MKII
             sw.Close()
 
         Catch ex As Exception
-
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
