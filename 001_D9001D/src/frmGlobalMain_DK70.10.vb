@@ -93,10 +93,9 @@ Partial Public Class frmGlobalMain_DK70
                 tmpsubline = ""
                 For ColCnt = 0 To Dgv.Columns.Count - 1
                     Try
-                        ' A cell whose Value is Nothing throws here. The inner Catch shows a
-                        ' message and leaves that field out, so the rest of that row shifts one
-                        ' column left.
-                        tmpstring = Dgv.Rows(RowCnt).Cells(ColCnt).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message in the inner Catch and that field is left out.
+                        tmpstring = Convert.ToString(Dgv.Rows(RowCnt).Cells(ColCnt).Value)
                         tmpdatastr = tmpstring
                         '
                         Do While tmpdatastr.Contains(vbCrLf) = True
@@ -135,7 +134,7 @@ Partial Public Class frmGlobalMain_DK70
     ''' is padded to the width EvntWrFormatter gives for its column Name, not its HeaderText.
     ''' </summary>
     Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
-        Dim swf As StreamWriter
+        Dim swf As StreamWriter = Nothing
         Dim StrFrmt As String
         Dim tmpLine As String
         Dim tmpStr As String
@@ -202,10 +201,10 @@ Partial Public Class frmGlobalMain_DK70
             For RowCnt = 0 To Dgv.RowCount - 2
                 DataLine = ""
                 For ColCnt = 0 To Dgv.Columns.Count - 1
-                    ' Unlike the CSV save, there is no per-cell Try here. A Nothing cell value
-                    ' ends the whole save through the outer Catch and returns False, with the rows
-                    ' so far already in the file.
-                    tmpstring = Dgv.Rows(RowCnt).Cells(ColCnt).Value.ToString
+                    ' A Nothing cell value is written as an empty field. Unlike the CSV save, there
+                    ' is no per-cell Try here. A failing cell ends the whole save through the outer
+                    ' Catch, which closes the file with the rows so far in it and returns False.
+                    tmpstring = Convert.ToString(Dgv.Rows(RowCnt).Cells(ColCnt).Value)
                     tmpLine = tmpstring
                     CellNameSTR = Dgv.Columns(ColCnt).Name
                     '
@@ -232,6 +231,7 @@ Partial Public Class frmGlobalMain_DK70
             Next ' RowCnt
             swf.Close()
         Catch ex As Exception
+            If swf IsNot Nothing Then swf.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
