@@ -516,11 +516,11 @@ Partial Public Class frmGlobalMain_OG0201
 
                 For j As Integer = 0 To Dgv.Columns.Count - 1
 
-                    ' A failing cell is reported and left out of the line. The rest of the row is
-                    ' still written.
+                    ' A cell whose value is Nothing is written as an empty field. A failing cell is
+                    ' reported and left out of the line. The rest of the row is still written.
                     Try
 
-                        resultstr = Dgv.Rows(i).Cells(j).Value.ToString
+                        resultstr = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
                         tmpstr = resultstr
 
                         ' InStr is 1-based, so rowcount - 1 is the 0-based index of the CR and
@@ -573,7 +573,7 @@ Partial Public Class frmGlobalMain_OG0201
     End Function
 
     Public Function EventListSaveToText(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
-
+        Dim wroptr As StreamWriter = Nothing
         Try
 
             Dim resultstr As String = ""
@@ -586,7 +586,6 @@ Partial Public Class frmGlobalMain_OG0201
 
             Dim colname As String
 
-            Dim wroptr As StreamWriter
             wroptr = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Labels are right-aligned in 20 characters and values left-aligned in 25.
@@ -631,9 +630,10 @@ Partial Public Class frmGlobalMain_OG0201
 
                 For j As Integer = 0 To Dgv.Columns.Count - 1
 
-                    ' There is no per-cell catch here, so one failing cell ends the whole save
-                    ' with False.
-                    resultstr = Dgv.Rows(i).Cells(j).Value.ToString
+                    ' A cell whose value is Nothing is written as an empty field. There is no
+                    ' per-cell catch here, so one failing cell ends the whole save, which closes
+                    ' the file and returns False.
+                    resultstr = Convert.ToString(Dgv.Rows(i).Cells(j).Value)
 
                     tmpstr = resultstr
                     colname = Dgv.Columns(j).Name
@@ -668,6 +668,7 @@ Partial Public Class frmGlobalMain_OG0201
             wroptr.Close()
 
         Catch ex As Exception
+            If wroptr IsNot Nothing Then wroptr.Close()
 
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
 
