@@ -432,7 +432,7 @@ Partial Public Class frmGlobalMain_124
         Dim bw As BinaryWriter
         Dim FileCkSum32 As UInt32
         Dim CkSumSum As Integer
-        Dim fsOut As FileStream
+        Dim fsOut As FileStream = Nothing
         Dim i As Integer
 
         Try
@@ -461,6 +461,12 @@ Partial Public Class frmGlobalMain_124
             fsOut.Close()
 
         Catch ex As Exception
+            If fsOut IsNot Nothing Then
+                Try
+                    fsOut.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
