@@ -161,8 +161,9 @@ Partial Class frmGlobalMain_408
     ''' and returns False.
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
+        Dim pFile As System.IO.FileStream = Nothing
         Try
-            Dim pFile As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
+            pFile = New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim pd As New BinaryWriter(pFile)
             Dim DataSum As Integer = 0
             ' The loader reads each of these three entries back as a two-byte UInt16, so each
@@ -186,6 +187,12 @@ Partial Class frmGlobalMain_408
             pd.Close()
             pFile.Close()
         Catch ex As Exception
+            If pFile IsNot Nothing Then
+                Try
+                    pFile.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
