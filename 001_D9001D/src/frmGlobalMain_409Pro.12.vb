@@ -461,10 +461,11 @@ Partial Public Class frmGlobalMain_409Pro
 
         Dim i, j, sum As Integer
         Dim Checksum As UInt32
+        Dim fs As System.IO.FileStream = Nothing
 
         Try
 
-            Dim fs As New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            fs = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim binWriter As New System.IO.BinaryWriter(fs)
 
             sum = 0
@@ -483,6 +484,12 @@ Partial Public Class frmGlobalMain_409Pro
             fs.Close()
 
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
