@@ -182,9 +182,10 @@ Partial Public Class frmGlobalMain_410
     End Sub
 
     Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
+        Dim fs As FileStream = Nothing
         Try
             ' Create truncates, so no bytes of an older, longer file remain past the new end.
-            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim wrData As New BinaryWriter(fs)
             Dim i, j As Integer
             Dim sum32 As Int32 = 0
@@ -207,6 +208,12 @@ Partial Public Class frmGlobalMain_410
             wrData.Close()
             fs.Close()
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
