@@ -553,7 +553,7 @@ xx:
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Dim BinWr As BinaryWriter
         Dim ChkSum As Integer
-        Dim FlStrm As FileStream
+        Dim FlStrm As FileStream = Nothing
         Dim ChkSumU32 As UInteger
         Try
             FlStrm = New FileStream(filename, FileMode.Create, FileAccess.Write)
@@ -572,6 +572,12 @@ xx:
             BinWr.Close()
             FlStrm.Close()
         Catch ex As Exception
+            If FlStrm IsNot Nothing Then
+                Try
+                    FlStrm.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
