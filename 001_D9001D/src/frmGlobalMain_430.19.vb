@@ -300,8 +300,9 @@ Partial Public Class frmGlobalMain_430
         ' must keep these sizes, giving a 4106-byte file.
         Dim Chksum As UInt32
         Dim ChksumCalc As Int32
+        Dim fs As FileStream = Nothing
         Try
-            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim bw As New BinaryWriter(fs)
             ChksumCalc = 0
 
@@ -325,6 +326,12 @@ Partial Public Class frmGlobalMain_430
 
 
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
