@@ -668,9 +668,10 @@ Partial Public Class frmGlobalMain_440
     Public Function PrmtrsSaveToPrm(filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim tmp_u16 As Int32 = 0
         Dim Chk32 As UInt32
+        Dim fs As FileStream = Nothing
 
         Try
-            Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim file As New BinaryWriter(fs)
 
             ' The device words and configuration bytes are summed in the same order the loader
@@ -690,6 +691,12 @@ Partial Public Class frmGlobalMain_440
             fs.Close()
 
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
