@@ -655,7 +655,7 @@ Partial Public Class frmGlobalMain_D620
     End Sub
 
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
-        Dim frs As System.IO.FileStream
+        Dim frs As System.IO.FileStream = Nothing
         Dim bws As BinaryWriter
         Dim retChksm As UInt32
         Dim tmpChksm As Integer
@@ -685,6 +685,12 @@ Partial Public Class frmGlobalMain_D620
             bws.Close()
             frs.Close()
         Catch EX As Exception
+            If frs IsNot Nothing Then
+                Try
+                    frs.Close()
+                Catch
+                End Try
+            End If
             MsgBox(EX.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             PrmtrsSaveToPrm = False
             Exit Function
