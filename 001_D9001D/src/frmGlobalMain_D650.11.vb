@@ -606,10 +606,10 @@ Partial Public Class frmGlobalMain_D650
 
     'Byte dizisi olarak yüklenen ayar değerlerini dosya olarak kaydet
     Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
-
+        Dim fileStrHandle As System.IO.FileStream = Nothing
         Try
             'save the stream to a filestream
-            Dim fileStrHandle As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            fileStrHandle = New System.IO.FileStream(filename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
 
             'create a BinaryWriter for writing to the file
             Dim binwriter As System.IO.BinaryWriter = New System.IO.BinaryWriter(fileStrHandle)
@@ -640,6 +640,12 @@ Partial Public Class frmGlobalMain_D650
             fileStrHandle.Close()
 
         Catch ex As Exception
+            If fileStrHandle IsNot Nothing Then
+                Try
+                    fileStrHandle.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
