@@ -810,7 +810,7 @@ Partial Public Class frmGlobalMain_DK45MKII
     ''' </summary>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim bwriter As BinaryWriter
-        Dim fstream As FileStream
+        Dim fstream As FileStream = Nothing
         Dim cnt As Integer
         Dim check As UInt32
         Dim itemp As Integer
@@ -837,6 +837,12 @@ Partial Public Class frmGlobalMain_DK45MKII
             fstream.Close()
 
         Catch ex As Exception
+            If fstream IsNot Nothing Then
+                Try
+                    fstream.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Return False
         End Try
