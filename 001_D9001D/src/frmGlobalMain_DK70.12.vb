@@ -588,7 +588,7 @@ Partial Public Class frmGlobalMain_DK70
     ''' </summary>
     Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf As UInt16()) As Boolean
         Dim binwriter As BinaryWriter
-        Dim fstrm As FileStream
+        Dim fstrm As FileStream = Nothing
         Dim i As Integer
         Dim devTyp As UInt16
         Dim CheckSum As UInt32
@@ -616,6 +616,12 @@ Partial Public Class frmGlobalMain_DK70
             fstrm.Close()
 
         Catch e As Exception
+            If fstrm IsNot Nothing Then
+                Try
+                    fstrm.Close()
+                Catch
+                End Try
+            End If
 
             MsgBox(e.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
