@@ -730,8 +730,9 @@ Partial Public Class frmGlobalMain_DPR400
     ''' <remarks>Saved file's format is DK411 format. So it is written as sequential. 
     ''' Has to be compitable to file write of Engineering Program.</remarks>
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
+        Dim fstr As System.IO.FileStream = Nothing
         Try
-            Dim fstr As New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
+            fstr = New System.IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write)
             Dim bwrite As New System.IO.BinaryWriter(fstr)
 
             Dim variousData As Int32
@@ -768,6 +769,12 @@ Partial Public Class frmGlobalMain_DPR400
             fstr.Close()
 
         Catch ex As Exception
+            If fstr IsNot Nothing Then
+                Try
+                    fstr.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Return False
         End Try
