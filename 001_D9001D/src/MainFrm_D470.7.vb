@@ -175,9 +175,14 @@ Partial Public Class MainFrm_D470
                 ' An empty box stores 0.
                 CnfgPrgPrm.SRegParam(11) = 0 'SIMPinIx = 11
             Else
-                ' Convert.ToUInt16 throws on text that is not a whole number from 0 to 65535,
-                ' which abandons every write after this one.
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text) 'SIMPinIx = 11
+                ' Text that is not a whole number from 0 to 65535 is reported, the register keeps
+                ' its earlier value, and the writes after this one still run.
+                Dim SimPin As UShort
+                If UShort.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin 'SIMPinIx = 11
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
             ' The register counts steps of 5. Under Option Strict Off the quotient is rounded to
             ' the nearest whole on assignment, so 12 stores 2 and 13 stores 3.
