@@ -40,12 +40,17 @@ Partial Public Class MainFrm_D300
 
             CnfgPrgPrm.SRegParam(6) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
 
-            ' An empty PIN field is sent as 0. Text that is not a number throws FormatException,
-            ' and a value above 65535 throws OverflowException.
+            ' An empty PIN field is sent as 0. Text that is not a number, or a value above 65535, is
+            ' reported, the register keeps its earlier value, and the settings that follow are still read.
             If (MskdTxtBx_Cnfg_SimCPin.Text = "") Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UShort
+                If UShort.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
             ' The on and off times are stored in steps of 5, rounded to the nearest step. For
             ' example, 250 is stored as 50 and 12 as 2 (2.4 rounded).
