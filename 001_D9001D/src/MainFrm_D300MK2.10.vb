@@ -31,11 +31,17 @@ Partial Public Class MainFrm_D300MK2
             CnfgPrgPrm.SRegParam(5) = ToUInt16(NumUpDwn_Cnfg_AlrmRly.Value)
             CnfgPrgPrm.SRegParam(6) = ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
             ' An empty PIN is stored as 0. Leading zeros are not kept, so "0123" becomes 123. Text
-            ' that is not a number, or is above 65535, throws and ends the method in the Catch.
+            ' that is not a number, or is above 65535, is reported and the register keeps its earlier
+            ' value; the settings that follow are still read.
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UInt16
+                If UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
+                End If
             End If
             ' The relay on time is stored in steps of 5, rounded to the nearest step by ToUInt16.
             ' Example: 25 gives 5, 12 gives 2 (2.4) and 13 gives 3 (2.6).
