@@ -39,10 +39,14 @@ Partial Public Class MainFrm_GB500
             If (MskdTxtBx_Cnfg_SimCPin.Text = "") Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                ' Text that is not a plain decimal number makes Convert.ToUInt16 throw
-                ' FormatException, and a number above 65535 throws OverflowException. Either one
-                ' ends the method through the Catch.
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                ' Text that is not a plain number or is above 65535 is reported, the register keeps
+                ' its earlier value, and the settings that follow are still read.
+                Dim SimPin As UShort
+                If UShort.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
 
             ' The on and off flash times are stored in steps of 5. For example, 250 is stored as
