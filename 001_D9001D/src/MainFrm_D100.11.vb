@@ -42,11 +42,11 @@ Partial Public Class MainFrm_D100
             CnfgPrgPrm.SRegParam(4) = Convert.ToUInt16(NumUpDwn_Cnfg_FltHldOf.Value)
             CnfgPrgPrm.SRegParam(5) = Convert.ToUInt16(NumUpDwn_Cnfg_AlrmRly.Value)
             CnfgPrgPrm.SRegParam(6) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
-            ' An empty PIN is sent as 0. Any other text goes through Convert.ToUInt16, so leading
-            ' zeros are lost ("0123" becomes 123), non-digit text throws FormatException and
-            ' values above 65535 throw OverflowException. Either exception skips every setting
-            ' after this one.
-            If MskdTxtBx_Cnfg_SimCPin.Text = "" Then CnfgPrgPrm.SRegParam(11) = 0 Else CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+            ' An empty PIN is sent as 0. Leading zeros of other text are lost ("0123" becomes 123);
+            ' text that is not a number from 0 to 65535 is reported, the register keeps its earlier
+            ' value, and the settings after this one are still read.
+            Dim SimPin As UInt16 = 0
+            If MskdTxtBx_Cnfg_SimCPin.Text = "" OrElse UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then CnfgPrgPrm.SRegParam(11) = SimPin Else MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             ' Stored in steps of 5. Decimal conversion rounds to nearest, ties to even: 250
             ' becomes 50, 12 becomes 2 (2.4), 17.5 becomes 4 (3.5).
             CnfgPrgPrm.SRegParam(15) = Convert.ToUInt16(NumUpDwn_Cnfg_FlshRlyOn.Value / 5)
