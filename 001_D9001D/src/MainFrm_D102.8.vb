@@ -40,12 +40,17 @@ Partial Public Class MainFrm_D102
 
             CnfgPrgPrm.SRegParam(6) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
 
-            ' An empty PIN box is sent as 0. Any other text must parse as a whole number from 0 to
-            ' 65535, otherwise Convert.ToUInt16 throws and the rest of the page is not packed.
+            ' An empty PIN box is sent as 0. Other text that is not a whole number from 0 to 65535 is
+            ' reported, the register keeps its earlier value, and the rest of the page is still packed.
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then 'check to accept the empty value, transfer it as 0
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UInt16
+                If UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
 
             ' The flash relay on and off times are stored in steps of 5. Convert.ToUInt16 rounds
