@@ -42,12 +42,17 @@ Partial Public Class MainFrm_D500
             CnfgPrgPrm.SRegParam(4) = Convert.ToUInt16(NumUpDwn_Cnfg_FltHldOf.Value)
             CnfgPrgPrm.SRegParam(5) = Convert.ToUInt16(NumUpDwn_Cnfg_AlrmRly.Value)
             CnfgPrgPrm.SRegParam(6) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
-            ' An empty PIN is stored as 0. Text that is not a number, or a value above 65535,
-            ' makes Convert.ToUInt16 throw. That skips every register after this one.
+            ' An empty PIN is stored as 0. Text that is not a number, or a value above 65535, is
+            ' reported, the register keeps its earlier value, and the registers after it are still set.
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UInt16
+                If UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
 
             ' The register holds the count of 5-unit steps. Convert.ToUInt16 rounds the Decimal
