@@ -57,12 +57,17 @@ Partial Public Class MainFrm_D200MK2
 
             CnfgPrgPrm.SRegParam(6) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
 
-            ' An empty field is stored as 0. Text that is not a number throws, and so does a value
-            ' above 65535, and either one skips everything after this point.
+            ' An empty field is stored as 0. Text that is not a number, or a value above 65535, is
+            ' reported, the register keeps its earlier value, and the settings that follow are still read.
             If (MskdTxtBx_Cnfg_SimCPin.Text = "") Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UShort
+                If UShort.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
+                End If
             End If
 
             ' The register counts steps of 5, so 250 is stored as 50. Convert.ToUInt16 rounds a
