@@ -50,13 +50,18 @@ Partial Public Class MainFrm_D200
             ' rounded as described above.
             CnfgPrgPrm.SRegParam(6) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
 
-            ' An empty box is stored as 0 instead of being passed to Convert, which throws on
-            ' empty text. Text that is not a number, or is above 65535, still throws and stops the
-            ' method.
+            ' An empty box is stored as 0. Text that is not a number, or is above 65535, is
+            ' reported, the register keeps its earlier value, and the settings that follow are still
+            ' read.
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UInt16
+                If UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
+                End If
             End If
 
             'Table 13 - Flash System Settings , Row 1, Flash System Relay register group data address
