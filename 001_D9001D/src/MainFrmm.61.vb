@@ -25,9 +25,10 @@ Partial Public Class MainFrmm
             CnfgPrgPrm.SRegParam(4) = Convert.ToUInt16(NumUpDwn_Cnfg_FltHldOf.Value)
             CnfgPrgPrm.SRegParam(5) = Convert.ToUInt16(NumUpDwn_Cnfg_AlrmRly.Value)
             CnfgPrgPrm.SRegParam(6) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
-            ' An empty PIN is stored as 0. Text that is not a whole number from 0 to 65535 throws
-            ' and stops the remaining assignments.
-            If (MskdTxtBx_Cnfg_SimCPin.Text = "") Then CnfgPrgPrm.SRegParam(11) = 0 Else CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+            ' An empty PIN is stored as 0. Text that is not a whole number from 0 to 65535 is reported,
+            ' the register keeps its earlier value, and the remaining assignments still run.
+            Dim SimPin As UInt16 = 0
+            If MskdTxtBx_Cnfg_SimCPin.Text = "" OrElse UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then CnfgPrgPrm.SRegParam(11) = SimPin Else MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             ' The relay flash times are stored in steps of 5. Convert.ToUInt16 on a Decimal rounds
             ' to nearest with ties to even. For example 15 gives 3, 12 gives 2 (2.4), and 12.5
             ' gives 2 (2.5).
