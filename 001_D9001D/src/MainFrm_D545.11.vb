@@ -25,13 +25,17 @@ Partial Public Class MainFrm_D545
             CnfgPrgPrm.SRegParam(5) = NumUpDwn_Cnfg_AlrmRly.Value
             CnfgPrgPrm.SRegParam(6) = nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value
 
-            ' An empty box stores 0. Any other text that is not a whole number from 0 to 65535
-            ' throws from Convert.ToUInt16. That skips every later step, including all bit words,
-            ' schedules and time-server addresses.
+            ' An empty box stores 0. Any other text that is not a whole number from 0 to 65535 is
+            ' reported, the register keeps its earlier value, and every later step still runs.
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UInt16
+                If UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
 
             ' The register counts in steps of 5 of the control value, so 250 becomes 50. A value
