@@ -27,12 +27,17 @@ Partial Public Class MainFrm_D710
             CnfgPrgPrm.SRegParam(RgIx.AlrmRly) = Convert.ToUInt16(NumUpDwn_Cnfg_AlrmRly.Value)
             CnfgPrgPrm.SRegParam(RgIx.FuelVolumePerInputPulses) = Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value)
 
-            ' An empty box stores 0. Any other text must be digits only, within 0 to 65535, or
-            ' Convert.ToUInt16 throws and ends the copy here.
+            ' An empty box stores 0. Other text that is not a number from 0 to 65535 is reported, the
+            ' register keeps its earlier value, and the settings that follow are still read.
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then
                 CnfgPrgPrm.SRegParam(RgIx.SimPIN) = 0
             Else
-                CnfgPrgPrm.SRegParam(RgIx.SimPIN) = Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UInt16
+                If UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(RgIx.SimPIN) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
+                End If
             End If
 
             ' The register counts steps of 5. 25 is stored as 5, and 12 becomes 2.4, which rounds
