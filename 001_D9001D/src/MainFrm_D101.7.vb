@@ -32,11 +32,16 @@ Partial Public Class MainFrm_D101
             CnfgPrgPrm.SRegParam(6) = System.Convert.ToUInt16(nmUpDown_Cnfg_Eng_FuelVolumePerInputPulses.Value) 'FuelVolumePerInputPulses
             '
             If MskdTxtBx_Cnfg_SimCPin.Text = "" Then
-                ' An empty mask is stored as 0, because Convert.ToUInt16 would throw on an empty
-                ' string. Text that is not a number from 0 to 65535 still throws.
+                ' An empty mask is stored as 0. Text that is not a number from 0 to 65535 is reported,
+                ' the register keeps its earlier value, and the settings that follow are still read.
                 CnfgPrgPrm.SRegParam(11) = 0
             Else
-                CnfgPrgPrm.SRegParam(11) = System.Convert.ToUInt16(MskdTxtBx_Cnfg_SimCPin.Text)
+                Dim SimPin As UInt16
+                If UInt16.TryParse(MskdTxtBx_Cnfg_SimCPin.Text, SimPin) Then
+                    CnfgPrgPrm.SRegParam(11) = SimPin
+                Else
+                    MsgBox(languageDict("GSMSimCardPinNo") & " : " & languageDict("CntrsSetClearMsg3"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+                End If
             End If
             ' The relay flash times are stored in steps of 5. Convert.ToUInt16 on the Decimal
             ' quotient rounds to the nearest whole number, with halves going to the even value.
