@@ -243,10 +243,9 @@ Partial Public Class MainFrm_D500LiteMK2
                 For Ix = 0 To Dgv.Columns.Count - 1
                     Try
 
-                        ' A cell whose Value is Nothing throws here. The catch below shows the
-                        ' message and the line goes on without that cell, so later cells move one
-                        ' column left.
-                        EventValue = Dgv.Rows(Jy).Cells(Ix).Value.ToString
+                        ' A cell whose Value is Nothing is written as an empty field. A cell that
+                        ' fails shows a message and the line goes on without that cell.
+                        EventValue = Convert.ToString(Dgv.Rows(Jy).Cells(Ix).Value)
                         EventValue1 = EventValue
 
                         While EventValue1.Contains(vbCrLf)
@@ -367,9 +366,8 @@ Partial Public Class MainFrm_D500LiteMK2
 
                 For Ix = 0 To Dgv.Columns.Count - 1
 
-                    ' Here a cell whose Value is Nothing ends the whole save, and the function
-                    ' returns False.
-                    linStr = Dgv.Rows(Jy).Cells(Ix).Value.ToString
+                    ' A cell whose Value is Nothing is written as an empty field.
+                    linStr = Convert.ToString(Dgv.Rows(Jy).Cells(Ix).Value)
                     EventValue1 = linStr
                     ConsWdth = Dgv.Columns(Ix).Name
 
