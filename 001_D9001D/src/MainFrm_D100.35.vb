@@ -373,7 +373,7 @@ Partial Public Class MainFrm_D100
                                 ' 4 and page 7 to sector 11.
                                 MBVariable.MBRegisterDataVar = 4 + eCodeIx
                                 MBVariable.SetMBVars(8198, 1, 1)
-                                If MBVariable.Glb_WriteSingleRegister() > 0 Then
+                                If MBVariable.Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") + " : " + eCodeIx.ToString()  'SEND TO DEVICE IS APPROVED
                                     ' Gives the unit time to commit the sector before its status
                                     ' is read.

@@ -1970,9 +1970,7 @@ Partial Public Class MainFrm_D100
                 MBRegisterDataVar = &HAAAA
                 SetMBVars(Addr, 1, 1)
                 retVal = Glb_WriteSingleRegister()
-                ' This last step accepts any positive result, while the earlier steps require
-                ' exactly 1.
-                If retVal > 0 Then
+                If retVal = 1 Then
                     Return True
                 Else
                     Return False
@@ -2534,7 +2532,7 @@ Partial Public Class MainFrm_D100
                 If retVal = 1 Then
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(8216, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
