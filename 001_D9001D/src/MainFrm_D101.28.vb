@@ -125,9 +125,7 @@ Partial Public Class MainFrm_D101
                 MBRegisterDataVar = &HAAAA
                 SetMBVars(Addr, 1, 1)
                 retVal = Glb_WriteSingleRegister()
-                ' This last step accepts any positive result, while the earlier steps require
-                ' exactly 1.
-                If retVal > 0 Then
+                If retVal = 1 Then
                     Return True
                 Else
                     Return False
@@ -155,7 +153,7 @@ Partial Public Class MainFrm_D101
                 If retVal = 1 Then
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(8216, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -178,7 +176,7 @@ Partial Public Class MainFrm_D101
         Try
             MBRegisterDataVar = Hours
             SetMBVars(8197, 1, 1)
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False

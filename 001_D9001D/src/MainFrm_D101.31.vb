@@ -417,7 +417,7 @@ Partial Public Class MainFrm_D101
                                 MBRegisterDataVar = (4 + WrLngPageNum)
                                 SetMBVars(8198, 1, 1)
 
-                                If (Glb_WriteSingleRegister() > 0) Then
+                                If (Glb_WriteSingleRegister() = 1) Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & WrLngPageNum.ToString
 
                                     ' Messages are pumped during this wait, so the form keeps
