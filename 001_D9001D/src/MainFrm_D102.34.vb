@@ -373,7 +373,7 @@ Partial Public Class MainFrm_D102
                                 MBVariable.MBRegisterDataVar = CUShort(4 + lngsector)
                                 MBVariable.SetMBVars(&H2006S, CByte(1), CByte(1))
 
-                                If MBVariable.Glb_WriteSingleRegister > 0 Then
+                                If MBVariable.Glb_WriteSingleRegister = 1 Then
 
                                     TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg3") + " : " + lngsector.ToString
 

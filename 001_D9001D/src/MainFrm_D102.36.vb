@@ -2360,9 +2360,7 @@ LabelA:
                 MBRegisterDataVar = &HAAAA
                 SetMBVars(Addr, 1, 1)
                 retVal = Glb_WriteSingleRegister()
-                ' This last step accepts any positive result, while the earlier steps require
-                ' exactly 1.
-                If retVal > 0 Then
+                If retVal = 1 Then
                     Return True
                 Else
                     Return False
@@ -2390,7 +2388,7 @@ LabelA:
                 If retVal = 1 Then
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(8216, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -2413,7 +2411,7 @@ LabelA:
         Try
             MBRegisterDataVar = Hours
             SetMBVars(8197, 1, 1)
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False
