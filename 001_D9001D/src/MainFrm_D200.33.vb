@@ -413,9 +413,7 @@ Partial Public Class MainFrm_D200
                 MBRegisterDataVar = &HAAAA '43690
                 SetMBVars(Addr, 1, 1)
 
-                ' The single-register write counts any result above zero as success, while the
-                ' multi-register write above needs exactly 1.
-                If Glb_WriteSingleRegister() > 0 Then
+                If Glb_WriteSingleRegister() = 1 Then
                     Return True
                 Else
                     Return False
@@ -449,7 +447,7 @@ Partial Public Class MainFrm_D200
                     MBRegisterDataVar = &HAAAA '43690
                     SetMBVars(8216, 1, 1)
 
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -474,7 +472,7 @@ Partial Public Class MainFrm_D200
         Try
             MBRegisterDataVar = Hours
             SetMBVars(8197, 1, 1)
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False

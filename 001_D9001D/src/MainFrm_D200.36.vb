@@ -383,7 +383,7 @@ Partial Public Class MainFrm_D200
                             ' send values 4 to 11. CheckIAP_Status is given the same number.
                             Case 1 : MBRegisterDataVar = 4 + DevLngIx
                                 SetMBVars(&H2006, 1, 1) 'set language num then no wait
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict.Item("LngEditorMsg3") + " : " + DevLngIx.ToString
 
                                     ' GUI_Wait pumps the message queue while waiting, which is why
