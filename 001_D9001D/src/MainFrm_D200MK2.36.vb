@@ -374,7 +374,7 @@ Partial Public Class MainFrm_D200MK2
                                 ' passed to CheckIAP_Status.
                                 MBVariable.MBRegisterDataVar = IP_FLASH_PAGE + PageNum
                                 MBVariable.SetMBVars(MBVariable.IP_FLASH_Out_ADDR, 1, 1)
-                                If MBVariable.Glb_WriteSingleRegister > 0 Then
+                                If MBVariable.Glb_WriteSingleRegister = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & PageNum.ToString
 
                                     GUI_Wait(MaxEventNum)
