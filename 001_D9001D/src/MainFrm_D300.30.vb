@@ -688,9 +688,7 @@ Partial Public Class MainFrm_D300
             If Success = 1 Then
                 MBVariable.MBRegisterDataVar = &HAAAA
                 MBVariable.SetMBVars(Addr, 1, 1)
-                ' This final write is tested with > 0, while the unlock and staging steps need
-                ' exactly 1.
-                If MBVariable.Glb_WriteSingleRegister > 0 Then
+                If MBVariable.Glb_WriteSingleRegister = 1 Then
                     Retval = True
                 Else : Retval = False
                 End If
@@ -724,7 +722,7 @@ Partial Public Class MainFrm_D300
                     ' 8200 + 16 = 8216, which is &H2018, between fuel filling &H2017 and fuel
                     ' consumption &H2019.
                     MBVariable.SetMBVars(8200 + 16, 1, 1)
-                    If MBVariable.Glb_WriteSingleRegister > 0 Then
+                    If MBVariable.Glb_WriteSingleRegister = 1 Then
                         Return True
                     Else : Return False
                     End If
@@ -752,7 +750,7 @@ Partial Public Class MainFrm_D300
 
             MBVariable.MBRegisterDataVar = Hours
             MBVariable.SetMBVars(8200 - 3, 1, 1)
-            If MBVariable.Glb_WriteSingleRegister > 0 Then
+            If MBVariable.Glb_WriteSingleRegister = 1 Then
                 Return True
             Else : Return False
             End If

@@ -341,7 +341,7 @@ Partial Public Class MainFrm_D300
                                 ' 4–11), and CheckIAP_Status must be given the same number.
                                 MBRegisterDataVar = 4 + i
                                 SetMBVars(&H2006, &H1, &H1)
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & i.ToString
                                     GUI_Wait(MaxEventNum)
 
