@@ -297,8 +297,7 @@ Partial Public Class MainFrm_D300MK2
                 MBRegisterDataVar = &HAAAA
                 SetMBVars(Addr, 1, 1)
 
-                ' Any positive result is taken as success, unlike the exact-1 checks above.
-                If Glb_WriteSingleRegister() > 0 Then
+                If Glb_WriteSingleRegister() = 1 Then
                     Return True
                 Else
                     Return False
@@ -337,7 +336,7 @@ Partial Public Class MainFrm_D300MK2
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(8216, 1, 1)
 
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -367,7 +366,7 @@ Partial Public Class MainFrm_D300MK2
         Try
             MBRegisterDataVar = Hours
             SetMBVars(8197, 1, 1)
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False
