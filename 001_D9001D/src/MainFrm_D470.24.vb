@@ -669,7 +669,7 @@ Partial Public Class MainFrm_D470
 
                 MBRegisterDataVar = &HAAAA
                 SetMBVars(Addr, 1, 1)
-                If Glb_WriteSingleRegister > 0 Then
+                If Glb_WriteSingleRegister = 1 Then
                     Return True
                 Else
                     Return False
@@ -699,7 +699,7 @@ Partial Public Class MainFrm_D470
 
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(8216, 1, 1)
-                    If Glb_WriteSingleRegister > 0 Then
+                    If Glb_WriteSingleRegister = 1 Then
                         Return True
                     Else
                         Return False
@@ -724,7 +724,7 @@ Partial Public Class MainFrm_D470
         Try
             MBRegisterDataVar = Hours
             SetMBVars(8197, 1, 1)
-            If Glb_WriteSingleRegister > 0 Then
+            If Glb_WriteSingleRegister = 1 Then
                 Return True
             Else
                 Return False
