@@ -281,7 +281,7 @@ Partial Public Class MainFrm_D500LiteMK2
                 ' After staging, &HAAAA is written to the chosen counter address.
                 MBRegisterDataVar = &HAAAA
                 SetMBVars(Addr, 1, 1)
-                If Glb_WriteSingleRegister() > 0 Then
+                If Glb_WriteSingleRegister() = 1 Then
                     Return True
                 Else
                     Return False
@@ -320,7 +320,7 @@ Partial Public Class MainFrm_D500LiteMK2
                 If tmp = 1 Then
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(&H2018, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -343,7 +343,7 @@ Partial Public Class MainFrm_D500LiteMK2
             ' above 65535 cannot be passed here; WriteEngineRunHoursUint32 takes those.
             MBRegisterDataVar = Hours
             SetMBVars(&H2005, 1, 1)
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False
