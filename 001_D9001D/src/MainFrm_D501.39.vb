@@ -356,13 +356,12 @@ UploadLogoToolStripMenuItem.Click
 
             tmpshort = Glb_WriteMultiRegister()
 
-            ' The multi-register write must return exactly 1, but the final single write only
-            ' needs a result above 0.
+            ' The multi-register write and the final single write must both return exactly 1.
             If tmpshort = 1 Then
                 MBRegisterDataVar = &HAAAA  'to confirm password
                 SetMBVars(Addr, 1, 1)
 
-                If Glb_WriteSingleRegister() > 0 Then
+                If Glb_WriteSingleRegister() = 1 Then
 
                     Return True
                 Else
@@ -400,7 +399,7 @@ UploadLogoToolStripMenuItem.Click
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(8216, 1, 1)
 
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
 
                         Return True
                     Else
@@ -426,7 +425,7 @@ UploadLogoToolStripMenuItem.Click
             ' no staging at 3072. Only 0 to 65535 fits.
             SetMBVars(8197, 1, 1)
 
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
 
                 Return True
             Else

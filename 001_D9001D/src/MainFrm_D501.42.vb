@@ -394,7 +394,7 @@ Partial Public Class MainFrm_D501
                 '
                 MBVariable.MBRegisterDataVar = 4 + eventPage
                 MBVariable.SetMBVars(8198, 1, 1)
-                If MBVariable.Glb_WriteSingleRegister > 0 Then
+                If MBVariable.Glb_WriteSingleRegister = 1 Then
                   TlStrp_ReadState.Text = MainControlModule.languageDict("LngEditorMsg3") + " : " + eventPage.ToString
                   GUI_Wait(MaxEventNum)
                   ' If the status bit is still set, eventPage is not advanced and the same page is
