@@ -20,9 +20,8 @@ Partial Public Class MainFrm_D510
             MBRegisterDataVar = Hours
             SetMBVars(8197, 1, 1)
 
-            ' Only a positive result counts as written. Zero, a negative result or any exception
-            ' gives False.
-            If (Glb_WriteSingleRegister() > 0) Then
+            ' Only a result of 1 counts as written. Any other result or any exception gives False.
+            If (Glb_WriteSingleRegister() = 1) Then
                 Return True
             Else
                 Return False
