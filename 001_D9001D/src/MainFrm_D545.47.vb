@@ -40,7 +40,7 @@ Partial Public Class MainFrm_D545
                 ' two-word write and this single write all succeed.
                 SetMBVars(Addr, 1, 1)
 
-                If Glb_WriteSingleRegister() > 0 Then
+                If Glb_WriteSingleRegister() = 1 Then
                     WriteMainsCounters = True
                 Else
                     WriteMainsCounters = False
@@ -77,7 +77,7 @@ Partial Public Class MainFrm_D545
                     ' Do Write Reg=Address
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(&H2018, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         WriteEngineRunHoursUint32 = True
                     Else
                         WriteEngineRunHoursUint32 = False
@@ -104,7 +104,7 @@ Partial Public Class MainFrm_D545
             ' the 0xAAAA marker used by the 32-bit writes. Any exception returns False.
             MBRegisterDataVar = Hours
             SetMBVars(&H2005, 1, 1)
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 WriteEngineRunHours = True
             Else
                 WriteEngineRunHours = False

@@ -351,7 +351,7 @@ Partial Public Class MainFrm_D545
                                 ' about the same number.
                                 MBRegisterDataVar = CUShort(4 + BlkIndx)
                                 Call SetMBVars(&H2006, &H1, &H1)
-                                If Glb_WriteSingleRegister > 0 Then
+                                If Glb_WriteSingleRegister = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & BlkIndx.ToString
                                     ' Waits about MaxEventNum (400) milliseconds before polling
                                     ' the status register. Messages keep being processed in the
