@@ -68,7 +68,7 @@ Partial Public Class MainFrm_D700MK2
 
                 MBVariable.SetMBVars(Addr, CUShort(1), CByte(1))
 
-                If MBVariable.Glb_WriteSingleRegister() > 0 Then
+                If MBVariable.Glb_WriteSingleRegister() = 1 Then
                     Return True
                 Else
                     Return False
@@ -105,7 +105,7 @@ Partial Public Class MainFrm_D700MK2
                 If tmpret = 1 Then
                     MBVariable.MBRegisterDataVar = &HAAAA
                     MBVariable.SetMBVars(&H2018, CUShort(1), CByte(1))
-                    If MBVariable.Glb_WriteSingleRegister() > 0 Then
+                    If MBVariable.Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -130,7 +130,7 @@ Partial Public Class MainFrm_D700MK2
             MBVariable.MBRegisterDataVar = Hours
 
             MBVariable.SetMBVars(&H2005, CUShort(1), CUShort(1))
-            If MBVariable.Glb_WriteSingleRegister() > 0 Then
+            If MBVariable.Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False

@@ -337,7 +337,7 @@ Partial Public Class MainFrm_D700MK2
                                 ' checks bit 6 (mask &H40) of the IAP status register.
                                 MBRegisterDataVar = CUShort(4 + i)
                                 SetMBVars(MBStartAddress.ResetRegister, MBCoilQntty.SingleCoil, MBRegQntty.SingleReg)
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & i.ToString
                                     GUI_Wait(400)
 
