@@ -28,7 +28,7 @@ Partial Public Class MainFrm_D710
             If Result = 1 Then
                 MBRegisterDataVar = 43690 ' Reset Var time Erase Value
                 SetMBVars(Addr, 1, 1) ' Time RAZ Variable 
-                If Glb_WriteSingleRegister() > 0 Then
+                If Glb_WriteSingleRegister() = 1 Then
                     Return True
                 Else
                     Return False
@@ -59,7 +59,7 @@ Partial Public Class MainFrm_D710
                 If Result = 1 Then
                     MBRegisterDataVar = 43690 ' Reset Var time Erase Value
                     SetMBVars(8216, 1, 1) ' Time RAZ Variable 
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -86,7 +86,7 @@ Partial Public Class MainFrm_D710
         Try
             MBRegisterDataVar = Hours
             SetMBVars(8197, 1, 1) ' Run Hours to Variable 
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False

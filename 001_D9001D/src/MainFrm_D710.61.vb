@@ -323,7 +323,7 @@ Partial Public Class MainFrm_D710
                                 ' sector 11.
                                 MBRegisterDataVar = 4 + PageNum
                                 SetMBVars(8198, 1, 1)           'For Language Index Read Modbus Addr = 8198
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & PageNum.ToString
                                     ' Waits MaxEventNum (400) passes of a 1 ms sleep, so at least
                                     ' 400 ms, before polling the IAP status.
