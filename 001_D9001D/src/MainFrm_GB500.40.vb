@@ -281,7 +281,7 @@ Partial Public Class MainFrm_GB500
 
     ''' <summary>
     ''' Failure at any step returns False. The unlock must report exactly 1, the staging write
-    ''' exactly 1, and the trigger write any value above 0. There is no catch here, so exceptions
+    ''' exactly 1, and the trigger write exactly 1. There is no catch here, so exceptions
     ''' reach the caller.
     ''' </summary>
     Private Function WriteMainsCounters(ByVal Addr As UInt16, ByVal value As UInt32) As Boolean
@@ -304,7 +304,7 @@ Partial Public Class MainFrm_GB500
                 ' register.
                 MBVariable.MBRegisterDataVar = &HAAAA
                 MBVariable.SetMBVars(Addr, 1, 1) 'Registers address to set clear 
-                If MBVariable.Glb_WriteSingleRegister() > 0 Then
+                If MBVariable.Glb_WriteSingleRegister() = 1 Then
                     Return True
                 Else
                     Return False
@@ -337,7 +337,7 @@ Partial Public Class MainFrm_GB500
                 If tmp = 1 Then
                     MBVariable.MBRegisterDataVar = &HAAAA
                     MBVariable.SetMBVars(CountersRegsAddr.ENGINERUNHOURS_SET, 1, 1) 'Registers address to set clear 
-                    If MBVariable.Glb_WriteSingleRegister() > 0 Then
+                    If MBVariable.Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
@@ -365,7 +365,7 @@ Partial Public Class MainFrm_GB500
 
             MBVariable.MBRegisterDataVar = Hours  'Value 
             MBVariable.SetMBVars(CountersRegsAddr.ENGINERUNHOURS, 1, 1)  'Registers address to set 
-            If MBVariable.Glb_WriteSingleRegister() > 0 Then
+            If MBVariable.Glb_WriteSingleRegister() = 1 Then
                 Return True
             Else
                 Return False

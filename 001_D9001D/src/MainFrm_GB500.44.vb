@@ -420,7 +420,7 @@ Partial Public Class MainFrm_GB500
                                 ' is checked in CheckIAP_Status: page 0 gives 4, page 7 gives 11.
                                 MBRegisterDataVar = CUShort(4 + waitCnt)
                                 SetMBVars(8198, 1, 1)
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & waitCnt.ToString
                                     ' Pumps messages for roughly MaxEventNum milliseconds before
                                     ' the status register is read.
