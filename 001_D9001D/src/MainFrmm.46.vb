@@ -116,9 +116,7 @@ Partial Public Class MainFrmm
             If (ReturnValue = 1) Then
                 MBRegisterDataVar = &HAAAA
                 SetMBVars(Addr, 1, 1)
-                ' The single write counts any positive result as success, while the staging write
-                ' above needs exactly 1.
-                If Glb_WriteSingleRegister() > 0 Then
+                If Glb_WriteSingleRegister() = 1 Then
                     Return True
                 Else
                     Return False
@@ -153,7 +151,7 @@ Partial Public Class MainFrmm
                     ' Same staging sequence as WriteMainsCounters, with &HAAAA going to &H2018.
                     ' Exceptions return False.
                     SetMBVars(&H2018, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     End If
                     Return False
@@ -176,7 +174,7 @@ Partial Public Class MainFrmm
 
             SetMBVars(&H2005, 1, 1)
 
-            If Glb_WriteSingleRegister() > 0 Then
+            If Glb_WriteSingleRegister() = 1 Then
                 Return True
             End If
             Return False

@@ -367,7 +367,7 @@ Partial Public Class MainFrmm
                                 ' offsets must stay equal.
                                 MBRegisterDataVar = 4 + PageSelCntr
                                 SetMBVars(8198, 1, 1)
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & PageSelCntr.ToString
 
                                     GUI_Wait(400)
