@@ -645,8 +645,7 @@ Partial Public Class frmGlobalMain_124
     ''' <remarks></remarks>
     Private Function Write_CounterValueUint32(ByVal CVal As UInt32, ByVal Addr As UShort) As Boolean
         ' Holds the status codes returned by the unlock and the write calls. The function returns
-        ' True only if the unlock returns 1, the two-register write returns 1, and the single
-        ' write returns more than 0.
+        ' True only if the unlock, the two-register write and the single write all return 1.
         Dim RetValue As Integer
         Try
 
@@ -675,9 +674,7 @@ Partial Public Class frmGlobalMain_124
                     ' One register is written at the counter's own address, and it is written
                     ' second, after the value is staged at 0x1000.
                     SetMBVars(Addr, 1, 1)               'Counter Address = 0xAAAA
-                    ' Any positive status counts as success here, while the multi-register write
-                    ' above must return exactly 1.
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Write_CounterValueUint32 = True         ' = return true
                     Else
                         Write_CounterValueUint32 = False
