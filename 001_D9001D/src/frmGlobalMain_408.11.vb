@@ -351,9 +351,7 @@ Partial Public Class frmGlobalMain_408
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(Addr, 1, 1)
 
-                    ' Here any positive result counts as success, while the staging write above
-                    ' requires exactly 1.
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
 
                         Return True
                     Else
