@@ -58,7 +58,7 @@ Partial Public Class frmGlobalMain_409Pro
                 If Glb_WriteMultiRegister() = 1 Then
                     MBRegisterDataVar = &HAAAAUI
                     SetMBVars(Addr, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
