@@ -239,7 +239,7 @@ Partial Public Class frmGlobalMain_410
                     ' whatever the staging registers held before.
                     MBRegisterDataVar = 43690
                     SetMBVars(Addr, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
