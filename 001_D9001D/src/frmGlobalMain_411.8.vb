@@ -252,7 +252,7 @@ Partial Public Class frmGlobalMain_411
                 If R = 1 Then
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(Addr, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
