@@ -387,9 +387,7 @@ Partial Public Class frmGlobalMain_440
                 If Res = 1 Then
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(Addr, 1, 1)
-                    ' Any positive result counts as success here, whereas the reset functions
-                    ' require exactly 1.
-                    If (Glb_WriteSingleRegister() > 0) Then
+                    If (Glb_WriteSingleRegister() = 1) Then
                         Return True
                     Else
                         Return False
