@@ -78,7 +78,7 @@ Partial Public Class frmGlobalMain_D620
                                 ' Register &H2006 receives 4 + page index before the status is
                                 ' polled. The status check below uses the same 4 + iTmp number.
                                 SetMBVars((&H2006S), 1, 1)
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
                                     Me.TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & iTmp.ToString                                                                     'Preapre device for writting new page
                                     ' MaxEventNum also serves as the wait count: 400
                                     ' one-millisecond sleeps, so at least 400 ms pass before the

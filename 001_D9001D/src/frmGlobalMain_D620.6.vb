@@ -542,8 +542,7 @@ Partial Public Class frmGlobalMain_D620
 
     ''' <summary>
     ''' Returns True only if the unlock, the two-register write at 4096 and the write at Addr all
-    ''' succeed, and any exception gives False. Here any positive single-write result counts as
-    ''' success, while the reset routines require exactly 1.
+    ''' succeed (return 1), and any exception gives False.
     ''' </summary>
     Private Function Write_CounterValueUint32(ByVal CVal As UInt32, ByVal Addr As UInt16) As Boolean
         Try
@@ -563,7 +562,7 @@ Partial Public Class frmGlobalMain_D620
                     ' written.
                     MBRegisterDataVar = &HAAAA
                     SetMBVars(Addr, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Write_CounterValueUint32 = True
                     Else
                         Write_CounterValueUint32 = False
