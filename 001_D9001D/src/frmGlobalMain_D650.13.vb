@@ -65,7 +65,7 @@ Partial Public Class frmGlobalMain_D650
                                 ' moving to the next sector.
                                 MBRegisterDataVar = 4 + SectorNo
                                 SetMBVars(8198, 1, 1)
-                                If Glb_WriteSingleRegister() > 0 Then
+                                If Glb_WriteSingleRegister() = 1 Then
 
                                     TlStrp_ReadState.Text = languageDict("LngEditorMsg3") & " : " & SectorNo.ToString
                                     GUI_Wait(400)

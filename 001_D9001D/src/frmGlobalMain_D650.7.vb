@@ -427,7 +427,7 @@ Partial Public Class frmGlobalMain_D650
                     MBVariable.MBRegisterDataVar = &HAAAA
                     MBVariable.SetMBVars(Addr, CByte(1), CByte(1))
 
-                    If MBVariable.Glb_WriteSingleRegister() > 0 Then
+                    If MBVariable.Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
