@@ -222,7 +222,7 @@ Partial Public Class frmGlobalMain_DK70
                                 'Start Write Operator
                                 MBRegisterDataVar = 4 + Sector
                                 Call SetMBVars(&H2006, 1, 1)
-                                If (Glb_WriteSingleRegister() > 0) Then
+                                If (Glb_WriteSingleRegister() = 1) Then
                                     TlStrp_ReadState.Text = languageDict.Item("LngEditorMsg3") & " : " & Sector.ToString()
                                     ' Gives the device time before its status is read, while the
                                     ' form keeps responding.

@@ -63,7 +63,7 @@ Partial Public Class frmGlobalMain_DK70
                 If RetAckVar = 1 Then
                     MBRegisterDataVar = 43690
                     SetMBVars(Addr, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
