@@ -539,7 +539,7 @@ Partial Public Class frmGlobalMain_OG0201
                 If (tmpVal = 1) Then
                     MBRegisterDataVar = 43690
                     SetMBVars(Addr, 1, 1)
-                    If Glb_WriteSingleRegister() > 0 Then
+                    If Glb_WriteSingleRegister() = 1 Then
                         Return True
                     Else
                         Return False
