@@ -534,7 +534,7 @@ Partial Public Class MainFrm_D500LiteMK2
                         Return 250
                     End If
 
-                    CounterData(RdIX) = ((CInt(MBRdRegBuf(((RdIX * 2) + 1))) << 16) + MBRdRegBuf(RdIX * 2))
+                    CounterData(RdIX) = ((CLng(MBRdRegBuf(((RdIX * 2) + 1))) << 16) + MBRdRegBuf(RdIX * 2))
                     OutVar = CounterData(RdIX) / ModBusRam.DivConstCntrVars(RdIX)
                     ' A disabled counter label shows dashes but is still decoded into CounterData.
                     If CounterShdLbl(RdIX).Enabled Then
@@ -554,7 +554,7 @@ Partial Public Class MainFrm_D500LiteMK2
                 RdIX = 0
                 ' Counters 15–19 use the same two-register layout from block 8.
                 While RdIX <= (4)
-                    CounterData(RdIX + 15) = ((CInt(MBRdRegBuf(((RdIX * 2) + 1))) << 16) + MBRdRegBuf(RdIX * 2))
+                    CounterData(RdIX + 15) = ((CLng(MBRdRegBuf(((RdIX * 2) + 1))) << 16) + MBRdRegBuf(RdIX * 2))
                     OutVar = CounterData(RdIX + 15) / ModBusRam.DivConstCntrVars(RdIX + 15)
                     If CounterShdLbl(RdIX + 15).Enabled Then
                         CounterShdLbl(RdIX + 15).Text = String.Format(ModBusRam.ScdCntrValCalcFormat(RdIX + 15), OutVar)
@@ -571,7 +571,7 @@ Partial Public Class MainFrm_D500LiteMK2
             SetMBVars(ModBusRam.RDScdSequnce, 9)
             MBRes = Glb_ReadHoldingRegister()
             If MBRes = MBFunctionRes.SuccessOpr Then
-                TempLong1 = ((CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
+                TempLong1 = ((CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
 
                 TempSng1 = TempLong1 / ModBusRam.DivConstCntrVars(20)
 
@@ -587,7 +587,7 @@ Partial Public Class MainFrm_D500LiteMK2
             SetMBVars(ModBusRam.RDScdSequnce, 10)
             MBRes = Glb_ReadHoldingRegister()
             If MBRes = MBFunctionRes.SuccessOpr Then
-                TempLong = ((CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
+                TempLong = ((CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0))
 
                 TempSng = TempLong / ModBusRam.DivConstCntrVars(20)
 
