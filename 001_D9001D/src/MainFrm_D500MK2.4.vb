@@ -495,7 +495,7 @@ Partial Public Class MainFrm_D500MK2
                     End If
                     ' Two words per counter, low word first. Words 1000 and 2 give 2*65536+1000 =
                     ' 132072, shown as 13207.2 with a divisor of 10. Disabled labels show "-----".
-                    CounterData(DataIX) = (CInt(MBRdRegBuf(2 * DataIX + 1)) << 16) + MBRdRegBuf(2 * DataIX)
+                    CounterData(DataIX) = (CLng(MBRdRegBuf(2 * DataIX + 1)) << 16) + MBRdRegBuf(2 * DataIX)
                     CntrCalcValue = CounterData(DataIX) / DivConstCntrVars(DataIX)
                     If CounterShdLbl(DataIX).Enabled = True Then
                         CounterShdLbl(DataIX).Text = String.Format(ModBusRam.ScdCntrValCalcFormat(DataIX), CntrCalcValue)
@@ -517,7 +517,7 @@ Partial Public Class MainFrm_D500MK2
                 For i = 0 To 4
                     ' This block fills counters 15 to 19, counting again from word 0 of its own
                     ' read.
-                    CounterData(i + 15) = (CInt(MBRdRegBuf(2 * i + 1)) << 16) + MBRdRegBuf(2 * i)
+                    CounterData(i + 15) = (CLng(MBRdRegBuf(2 * i + 1)) << 16) + MBRdRegBuf(2 * i)
                     CntrCalcValue = CounterData(i + 15) / DivConstCntrVars(i + 15)
                     If CounterShdLbl(i + 15).Enabled = True Then
                         CounterShdLbl(i + 15).Text = String.Format(ModBusRam.ScdCntrValCalcFormat(i + 15), CntrCalcValue)
@@ -536,7 +536,7 @@ Partial Public Class MainFrm_D500MK2
             Call SetMBVars(ModBusRam.RDScdSequnce, 9)
             Sts = Glb_ReadHoldingRegister()
             If Sts = 1 Then
-                TempLongCounterValue1 = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                TempLongCounterValue1 = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 TempDoubleCounterCalcValue1 = TempLongCounterValue1 / DivConstCntrVars(20)
 
                 If CounterShdLbl(20).Enabled = True Then
@@ -553,7 +553,7 @@ Partial Public Class MainFrm_D500MK2
             Call SetMBVars(ModBusRam.RDScdSequnce, 10)
             Sts = Glb_ReadHoldingRegister()
             If Sts = 1 Then
-                TempLongCounterValue1 = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                TempLongCounterValue1 = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 TempDoubleCounterCalcValue1 = TempLongCounterValue1 / DivConstCntrVars(20)
 
                 If CounterShdLbl(21).Enabled = True Then
