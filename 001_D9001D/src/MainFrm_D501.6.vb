@@ -541,7 +541,7 @@ Partial Public Class MainFrm_D501
 
                     ' Counters are low word first: words 0x0010 and 0x0001 give 65552, which is
                     ' then divided by that counter's constant.
-                    CounterData(i) = (CInt(MBRdRegBuf((2 * i) + 1)) << 16) + MBRdRegBuf(2 * i)
+                    CounterData(i) = (CLng(MBRdRegBuf((2 * i) + 1)) << 16) + MBRdRegBuf(2 * i)
                     Dblvalue = CDbl(CounterData(i)) / CDbl(DivConstCntrVars(i))
 
                     ' A disabled counter label always shows dashes, whatever the device returns.
@@ -565,7 +565,7 @@ Partial Public Class MainFrm_D501
                 i = 0
                 While (i <= 4)
 
-                    CounterData(i + 15) = (CInt(MBRdRegBuf((2 * i) + 1)) << 16) + MBRdRegBuf(2 * i)
+                    CounterData(i + 15) = (CLng(MBRdRegBuf((2 * i) + 1)) << 16) + MBRdRegBuf(2 * i)
                     Dblvalue = CDbl(CounterData(i + 15)) / CDbl(DivConstCntrVars(i + 15))
 
                     If (CounterShdLbl(i + 15).Enabled = True) Then
@@ -584,7 +584,7 @@ Partial Public Class MainFrm_D501
 
             If (ScdSts = 1) Then
 
-                LngBufInt16 = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                LngBufInt16 = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 Dblvalue = CDbl(LngBufInt16) / CDbl(DivConstCntrVars(20))
 
                 If (CounterShdLbl(20).Enabled = True) Then
@@ -600,7 +600,7 @@ Partial Public Class MainFrm_D501
             ScdSts = Glb_ReadHoldingRegister()
 
             If (ScdSts = 1) Then
-                LngBufInt16 = (CInt(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
+                LngBufInt16 = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
                 Dblvalue = CDbl(LngBufInt16) / CDbl(DivConstCntrVars(20))
 
                 If (CounterShdLbl(21).Enabled = True) Then
