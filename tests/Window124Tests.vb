@@ -149,6 +149,7 @@ Public Class Window124Tests
     Public Sub Counters_SetAValueAndResetTheMinimumsAndMaximums()
         Run({},
             Sub(frm)
+                frm.Tmr_Scada.Stop()
                 Assert.Equal({"Counter Value Succesfully Updated"}, Answering("1234", Sub() Click(frm.Btn_Counters_kWImp1_Set)))
                 Assert.Equal({12340US, &HAAAAUS}, {Register(&H1000), Register(&H4008)})
                 Answering("", Sub() Click(frm.Btn_Reset_MinCounters))

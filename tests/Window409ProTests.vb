@@ -128,6 +128,7 @@ Public Class Window409ProTests
     Public Sub Counters_SetAValueAndResetTheMinimumsAndMaximums()
         Run({},
             Sub(frm)
+                frm.Tmr_Scada.Stop()
                 Open(frm, 5)
                 Assert.Equal({"Counter Value Succesfully Updated"}, Answering("1234", Sub() frm.Btn_Counters_kWImp1_Set.PerformClick()))
                 Assert.Equal({12340US, 0US, &HAAAAUS}, {Register(4096), Register(4097), Register(16392)})
