@@ -100,7 +100,7 @@ Partial Public Class MainFrm_D510
         SetCmbBxIndex(CmbBx_Cnfg_IDly_DigIN19, lDigInPrm.InpDly)
         Mskd_TxtBx_Cnfg_DigIN19.Text = ChrToStr(CnfgInStr2Prm.DigIN19Str)
         '********************************* DigitalInput 20 Parameters ********************
-        lDigInWord = CnfgIOPrm.DigINParam(HarmChnIxMax)
+        lDigInWord = CnfgIOPrm.DigINParam(19)
         lDigInPrm = ParseInputData(lDigInWord)
         SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigIN20, lDigInPrm.InpFunc)
         SetCmbBxIndex(CmbBx_Cnfg_Ltch_DigIN20, lDigInPrm.LatchTyp)
