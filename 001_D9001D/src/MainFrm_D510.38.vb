@@ -46,7 +46,7 @@ Partial Public Class MainFrm_D510
         SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigOUT17, Me.CnfgIOPrm.DigOUTParam(16))
         SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigOUT18, Me.CnfgIOPrm.DigOUTParam(17))
         SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigOUT19, Me.CnfgIOPrm.DigOUTParam(18))
-        SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigOUT20, Me.CnfgIOPrm.DigOUTParam(HarmChnIxMax))
+        SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigOUT20, Me.CnfgIOPrm.DigOUTParam(19))
 
         'set all selected items
         SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigOUT21, Me.CnfgIOPrm.DigOUTParam(20))  'index = 20
