@@ -618,7 +618,7 @@ Partial Public Class MainFrm_D510
             DtGrdVw_Event.Columns(16).HeaderText = languageDict("CanopyTemperature")
             DtGrdVw_Event.Columns(17).HeaderText = languageDict("AmbientTemperature")
             DtGrdVw_Event.Columns(18).HeaderText = languageDict("EngineSpeed")
-            DtGrdVw_Event.Columns(HarmChnIxMax).HeaderText = languageDict("BatteryVoltage")
+            DtGrdVw_Event.Columns(19).HeaderText = languageDict("BatteryVoltage")
             DtGrdVw_Event.Columns(20).HeaderText = languageDict("ChargeVoltage")
             DtGrdVw_Event.Columns(21).HeaderText = languageDict("EngineHours")
             DtGrdVw_Event.Columns(22).HeaderText = languageDict("AirFilterDiff.Pressure")
