@@ -218,7 +218,7 @@ Partial Public Class MainFrm_D510
             For TmpIx = 0 To 15
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(TmpIx, ChckBitOnValue(TmpReg, TmpIx))
             Next
-            TmpReg = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            TmpReg = CnfgExtrPrm.SRegParam(19)
             For TmpIx = 0 To 7
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(TmpIx + 16, ChckBitOnValue(TmpReg, TmpIx))
             Next
