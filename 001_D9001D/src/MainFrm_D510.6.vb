@@ -96,7 +96,7 @@ Partial Public Class MainFrm_D510
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, tmp)
             tmp = CDec((CnfgElcPrm.SRegParam(17) - 1000) / 10D)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, tmp)
-            tmp = CDec((CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10D)
+            tmp = CDec((CnfgElcPrm.SRegParam(19) - 1000) / 10D)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, tmp)
             tmp = CDec((CnfgElcPrm.SRegParam(20) - 1000) / 10D)
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, tmp)
