@@ -19,7 +19,7 @@ Partial Public Class MainFrm_D510
       SetNumUpDwnValue(NumUpDwn_Cnfg_StrtNum, CnfgEngPrm.SRegParam(22))
 
       ' Zero selects the timer method. Any other value selects the temperature method.
-      If CnfgEngPrm.SRegParam(HarmChnIxMax) = 0 Then
+      If CnfgEngPrm.SRegParam(19) = 0 Then
         RdBtn_Cnfg_HtMth_Tmr.Checked = True
       Else
         RdBtn_Cnfg_HtMth_Tmp.Checked = True
