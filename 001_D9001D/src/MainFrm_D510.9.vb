@@ -568,7 +568,7 @@ Partial Public Class MainFrm_D510
                 End If
                 i = i + 1
             End While
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = TempByt
+            CnfgExtrPrm.SRegParam(19) = TempByt
 
 
             TempByt = 0
