@@ -522,7 +522,7 @@ Partial Public Class MainFrm_D545
                 End If
             Next
 
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = WrdVal
+            CnfgExtrPrm.SRegParam(19) = WrdVal
 
             'Wednesday
 
