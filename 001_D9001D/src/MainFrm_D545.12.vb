@@ -137,7 +137,7 @@ Partial Public Class MainFrm_D545
             'Save Low FREQUENCY WARNING NOMINAL SHUTDOWN (LIMIT)  as parcentage of Nominal Frequency 1 ( (85..99) % +1000) 
             CnfgElcPrm.SRegParam(18) = CType(NumUpDwn_Cnfg_GnLFrqShd.Value * 10 + 1000, UInt16)
             'Save HIGH FREQUENCY WARNING NOMINAL (LIMIT)  as parcentage of Nominal Frequency 1 ( (101..130) %+1000) 
-            CnfgElcPrm.SRegParam(HarmChnIxMax) = CType(NumUpDwn_Cnfg_GnHFrqWrn.Value * 10 + 1000, UInt16)
+            CnfgElcPrm.SRegParam(19) = CType(NumUpDwn_Cnfg_GnHFrqWrn.Value * 10 + 1000, UInt16)
             'Save HIGH FREQUENCY WARNING NOMINAL SHUTDOWN (LIMIT)  as parcentage of Nominal Frequency 1 ( (101..130) % +1000) 
             CnfgElcPrm.SRegParam(20) = CType(NumUpDwn_Cnfg_GnHFrqShd.Value * 10 + 1000, UInt16)
             'Save Generator frequency faults filter time constant T (0.00..10.00) s
@@ -237,7 +237,7 @@ Partial Public Class MainFrm_D545
 
         Catch frmEx As Exception
 
-            If False Then MsgBox("GetPageGensConfig() : ---> " & frmEx.Message, _
+            MsgBox("GetPageGensConfig() : ---> " & frmEx.Message, _
                                  MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         End Try
@@ -317,7 +317,7 @@ Partial Public Class MainFrm_D545
 
         Catch frmEx As Exception
 
-            If False Then MsgBox("GetPageMainsConfig() : ---> " & frmEx.Message, _
+            MsgBox("GetPageMainsConfig() : ---> " & frmEx.Message, _
                                  MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         End Try
