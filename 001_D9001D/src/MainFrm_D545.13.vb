@@ -264,11 +264,8 @@ Partial Public Class MainFrm_D545
             Me.CnfgPrgPrm.BitParam(3) = MrTBitsCnfg
 
         Catch ex As Exception
-            ' The exception is only shown when MsgBxDbgMainFrm is set. Otherwise the partly
-            ' updated structures are kept with no message to the user.
-            If MsgBxDbgMainFrm Then
-                MsgBox("GetPageEngineConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            ' The exception is always shown to the user. The partly updated structures are kept.
+            MsgBox("GetPageEngineConfig() : ---> " + ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
 
     End Sub
