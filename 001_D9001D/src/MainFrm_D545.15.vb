@@ -178,7 +178,7 @@ Partial Public Class MainFrm_D545
             tmp_InPar.InpDly = CmbBx_Cnfg_IDly_DigIN20.SelectedIndex
 
             Result = RevParseInputData(tmp_InPar)
-            CnfgIOPrm.DigINParam(HarmChnIxMax) = Result
+            CnfgIOPrm.DigINParam(19) = Result
             If (CmbBx_Cnfg_Fnc_DigIN20.SelectedIndex = 0) Then
                 ByteArray = (ComFunc.StrToChr(Mskd_TxtBx_Cnfg_DigIN20.Text))
                 ReDim Preserve ByteArray(CnfgInStr2Prm.DigIN20Str.Length - 1)
