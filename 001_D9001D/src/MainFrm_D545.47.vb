@@ -253,9 +253,9 @@ Partial Public Class MainFrm_D545
         Dim Lbl_Pi5_Sts As Control
         Dim Lbl_Pi5_Sts_Ctr As String
 
-        If ScadaInputControlArry.Count < 44 Then
+        If ScadaInputControlArry.Count < 39 Then
 
-            For i = 0 To 37
+            For i = 0 To 38
                 Lbl_Pi1_Fnc = New Control
                 Lbl_Pi1_Sts = New Control
                 ScadaInputControlArry.Add(Lbl_Pi1_Fnc)
@@ -364,8 +364,8 @@ Partial Public Class MainFrm_D545
                 Else
                     If i < 40 Then
                         ScadaInputControlArry(i + 1).Text = CheckDigitalInputScadaName(i + 4)
-                        ScadaInputControlState((i + 1) + 4).Text = ModBusRam.ExtDigIn_State_String(DigINSts(i))
-                        ScadaInputControlState((i + 1) + 4).BackColor = ModBusRam.ExtDigIn_State_Color(DigINSts(i))
+                        ScadaInputControlState(i + 1).Text = ModBusRam.ExtDigIn_State_String(DigINSts(i))
+                        ScadaInputControlState(i + 1).BackColor = ModBusRam.ExtDigIn_State_Color(DigINSts(i))
                     End If
 
                 End If
@@ -682,13 +682,18 @@ Partial Public Class MainFrm_D545
             ' 65535. That exception is caught below and 255 is returned.
             MBWrRegBuf(0) = CUShort(NumUpDwn_MultiLoadSubstract.Value)
             MBWrRegBuf(1) = CUShort(NumUpDwn_MultiLoadAdd.Value)
+            MBWrRegBuf(2) = CUShort(GensetMultiLoadParameters(2))
+            MBWrRegBuf(3) = CUShort(GensetMultiLoadParameters(3))
+            MBWrRegBuf(4) = CUShort(GensetMultiLoadParameters(4))
+            MBWrRegBuf(5) = CUShort(GensetMultiLoadParameters(5))
+            MBWrRegBuf(6) = CUShort(GensetMultiLoadParameters(6))
             MBWrRegBuf(7) = CUShort(NumUpDwn_MultiLoadSubstractionStart.Value)
             MBWrRegBuf(8) = CUShort(NumUpDwn_MultiLoadSubstractionWait.Value)
             MBWrRegBuf(9) = CUShort(NumUpDwn_MultiLoadAddStart.Value)
             MBWrRegBuf(10) = CUShort(NumUpDwn_MultiLoadAddWait.Value)
 
             ' Eleven registers are written, from 0x1DB (475) through 0x1E5 (485). Slots 2 to 6 are
-            ' not set here, so they carry whatever MBWrRegBuf already holds.
+            ' taken from the values last read into GensetMultiLoadParameters.
             SetMBVars(&H1DB, 11, 1)
             rdcode = Glb_WriteMultiRegister()
             If rdcode > 0 Then
