@@ -310,7 +310,7 @@ Partial Public Class MainFrm_D545
             SynchronizationGlobalParametersFileArray(8) = trcBr_ReversePower.Value
             SynchronizationGlobalParametersFileArray(17) = trcBr_SychronizationTimer.Value
             SynchronizationGlobalParametersFileArray(18) = trcBr_ContactorTimer.Value
-            SynchronizationGlobalParametersFileArray(HarmChnIxMax) = trcBr_MaxFrequencyDifferenc.Value
+            SynchronizationGlobalParametersFileArray(19) = trcBr_MaxFrequencyDifferenc.Value
             SynchronizationGlobalParametersFileArray(20) = trcBr_MaxVoltageDifference.Value
             SynchronizationGlobalParametersFileArray(21) = trcBr_MaxAngleDifference.Value
             SynchronizationGlobalParametersFileArray(81) = trcBr_PhaseOfset.Value
