@@ -181,7 +181,7 @@ Partial Public Class MainFrm_D545
             ''Fixed kW G Gain                    0 - 500		69
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWGGain, nmUpDown_FixedkWGGain, SynchronizationGlobalParametersFileArray(50), ModBusRam.D700SynchronizationParametersLimit(91, 4), "")
             ''Fixed kW P Gain                    0 - 500		70
-            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWIGain, nmUpDown_FixedkWPGain, SynchronizationGlobalParametersFileArray(51), ModBusRam.D700SynchronizationParametersLimit(92, 4), "")
+            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWPGain, nmUpDown_FixedkWPGain, SynchronizationGlobalParametersFileArray(51), ModBusRam.D700SynchronizationParametersLimit(92, 4), "")
             ''Fixed kW I Gain                    0 - 500		71
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWIGain, nmUpDown_FixedkWIGain, SynchronizationGlobalParametersFileArray(52), ModBusRam.D700SynchronizationParametersLimit(93, 4), "")
             ''Fixed kW D Gain                    0 - 500		72
