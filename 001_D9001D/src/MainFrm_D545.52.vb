@@ -33,7 +33,7 @@ Partial Public Class MainFrm_D545
         ' or unsupported read stores 0, which looks the same as a real zero setting.
         SynchronizationGlobalArray(17) = GetSynchronizationParameters_NmUpDown_Value(nmUpDown_SynchronizationTimer)
         SynchronizationGlobalArray(18) = GetSynchronizationParameters_NmUpDown_Value(nmUpDown_ContactorTimer)
-        SynchronizationGlobalArray(HarmChnIxMax) = GetSynchronizationParameters_NmUpDown_Value(nmUpDown_MaxFrequencyDifference)
+        SynchronizationGlobalArray(19) = GetSynchronizationParameters_NmUpDown_Value(nmUpDown_MaxFrequencyDifference)
         SynchronizationGlobalArray(20) = GetSynchronizationParameters_NmUpDown_Value(nmUpDown_MaxVoltageDifference)
         SynchronizationGlobalArray(21) = GetSynchronizationParameters_NmUpDown_Value(nmUpDown_MaxAngleDifference)
         ' The stored value is the scaled spinner value shifted up by 60. With 0 decimal places, a
