@@ -20,7 +20,7 @@ Partial Public Class MainFrm_D545
     ''' </summary>
     Private Sub LoadSynchroniztionParametersToGUIObjects()
         ' Any exception, whether from the copy, a limit lookup or a control setter, ends the
-        ' method with no message. Controls set before that point keep their new values, and the
+        ' method and shows its message to the user. Controls set before that point keep their new values, and the
         ' rest keep their old ones. A partly refreshed page is therefore possible, and it gives no
         ' sign of which step stopped.
         Try
@@ -351,6 +351,7 @@ Partial Public Class MainFrm_D545
             End If
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
