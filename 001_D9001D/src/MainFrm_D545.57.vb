@@ -240,7 +240,7 @@ Partial Public Class MainFrm_D545
         If AllEvntEnb Then Call SetTrackBar_SynchronizationValue(trcBr_GensetQuickStart, nmUpDown_GensetQuickStart.Value, nmUpDown_GensetQuickStart.DecimalPlaces)
     End Sub
     Private Sub nmUpDown_GensetDelayedStop_ValueChanged(sender As Object, e As EventArgs) Handles nmUpDown_GensetDelayedStop.ValueChanged
-        If AllEvntEnb Then Call SetTrackBar_SynchronizationValue(trcBr_GensetDelayedStop, nmUpDown_GensetDelayedStop.Value, nmUpDown_GensetDelayedStart.DecimalPlaces)
+        If AllEvntEnb Then Call SetTrackBar_SynchronizationValue(trcBr_GensetDelayedStop, nmUpDown_GensetDelayedStop.Value, nmUpDown_GensetDelayedStop.DecimalPlaces)
     End Sub
     Private Sub nmUpDown_GensetRunStopDelay_ValueChanged(sender As Object, e As EventArgs) Handles nmUpDown_GensetRunStopDelay.ValueChanged
         If AllEvntEnb Then Call SetTrackBar_SynchronizationValue(trcBr_GensetRunStopDelay, nmUpDown_GensetRunStopDelay.Value, nmUpDown_GensetRunStopDelay.DecimalPlaces)
