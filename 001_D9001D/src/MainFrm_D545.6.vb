@@ -524,22 +524,15 @@ Partial Public Class MainFrm_D545
         Dim DcmVlaue As Double
         Dim ex As Exception
         Try
-            If val > numUpDown.Maximum Then
-                DcmVlaue = CType(numUpDown.Maximum, Double)
-            ElseIf val < numUpDown.Minimum Then
-                DcmVlaue = CType(numUpDown.Minimum, Double)
-            Else
-                DcmVlaue = CType(val, Double)
-                Select Case numUpDown.DecimalPlaces
-                    Case 0
-                        numUpDown.Value = CDec(DcmVlaue)
-                    Case 1
-                        numUpDown.Value = CDec(DcmVlaue / 10)
-                    Case 2
-                        numUpDown.Value = CDec(DcmVlaue / 100)
-                End Select
-
-            End If
+            DcmVlaue = CType(val, Double)
+            Select Case numUpDown.DecimalPlaces
+                Case 0
+                    SetNumUpDwnValue(numUpDown, CDec(DcmVlaue))
+                Case 1
+                    SetNumUpDwnValue(numUpDown, CDec(DcmVlaue / 10))
+                Case 2
+                    SetNumUpDwnValue(numUpDown, CDec(DcmVlaue / 100))
+            End Select
         Catch ex
             If False Then
                 MsgBox("SetNumUpDwnValue() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
