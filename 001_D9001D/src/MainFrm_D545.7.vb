@@ -207,7 +207,7 @@ Partial Public Class MainFrm_D545
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(stIx, ChckBitOnValue(VarNum16BitSRegster, stIx))
             Next
 
-            VarNum16BitSRegster = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            VarNum16BitSRegster = CnfgExtrPrm.SRegParam(19)
             For stIx = 0 To 7
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(stIx + 16, ChckBitOnValue(VarNum16BitSRegster, stIx))
             Next
