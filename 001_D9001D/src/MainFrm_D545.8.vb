@@ -92,7 +92,7 @@ Partial Public Class MainFrm_D545
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnOvrLd_Tmr, CnfgElcPrm.SRegParam(39))
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLnWait_Tmr, CnfgElcPrm.SRegParam(45))
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLdAd_Dly, CnfgElcPrm.SRegParam(42))
-            SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 10)
+            SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 2)
 
             ' Limits are stored with an offset of 1000 and in tenths, so the shown value is (raw -
             ' 1000) / 10. For example, raw 1100 shows as 10.0 and raw 950 shows as -5.0.
@@ -123,7 +123,7 @@ Partial Public Class MainFrm_D545
             tmpVlt = CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLFrqWrn, tmpVlt)
 
-            tmpVlt = CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+            tmpVlt = CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnHFrqWrn, tmpVlt)
 
             tmpVlt = CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10
