@@ -21,7 +21,7 @@ Partial Public Class MainFrm_D700MK2
         '          sta arxikopoihthkan parametroi toy programmatos
         '---------------------------------------------------
         Try
-            ' Any exception ends the method through the empty Catch. Registers assigned before the
+            ' Any exception ends the method with a message. Registers assigned before the
             ' failing step keep their new values, and all later ones keep their previous values.
             CnfgPrgPrm.SRegParam(0) = Convert.ToUInt16(NumUpDwn_Cnfg_LcdCntrst.Value)
             CnfgPrgPrm.SRegParam(1) = Convert.ToUInt16(NumUpDwn_Cnfg_ScrnScrlTmr.Value)
@@ -315,6 +315,7 @@ Partial Public Class MainFrm_D700MK2
             CnfgPrgPrm.SNTPAddr2 = Stingg
             '---------------------------------------------------
         Catch ex As Exception
+            MsgBox("GetPageModuleConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
