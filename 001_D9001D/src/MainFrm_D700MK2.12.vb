@@ -31,7 +31,7 @@ Partial Public Class MainFrm_D700MK2
     ''' <summary>
     ''' Copies the generator settings from the page into the parameter registers. Each register is
     ''' filled in turn, so an exception stops the rest: registers already written keep their new
-    ''' values, later ones keep their old values, and the exception is swallowed by the Catch below.
+    ''' values, later ones keep their old values, and the exception is reported by the Catch below.
     ''' </summary>
     Private Sub GetPageGensConfig()
         Try
@@ -146,7 +146,7 @@ Partial Public Class MainFrm_D700MK2
             CnfgElcPrm.DRegParam(8) = Convert.ToUInt16(NumUpDwn_Cnfg_GnEarthCurFltDly.Value)
 
         Catch ex As Exception
-            If False Then MsgBox("GetPageGensConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageGensConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
     ''' <summary>
@@ -184,7 +184,7 @@ Partial Public Class MainFrm_D700MK2
             CnfgElcPrm.SRegParam(52) = Convert.ToUInt16(NumUpDwn_Cnfg_CntcOpnClsFl_Tmr2.Value * 2)
             CnfgElcPrm.DRegParam(3) = Convert.ToUInt16(NumUpDwn_Cnfg_MainsCTPrm.Value)
         Catch ex As Exception
-            If False Then MsgBox("GetPageMainsConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageMainsConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
