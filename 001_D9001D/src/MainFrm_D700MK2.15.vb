@@ -32,7 +32,7 @@ Partial Public Class MainFrm_D700MK2
         Dim Dum_StrByteArry() As Byte
 
 
-        ' Any exception ends the whole method silently. Inputs handled before the failing block
+        ' Any exception ends the whole method with a message. Inputs handled before the failing block
         ' are already written to CnfgIOPrm and CnfgInStr1Prm, and later inputs keep their previous
         ' values. A failure partway through can therefore leave a mix of new and old settings.
         Try
@@ -300,6 +300,7 @@ Partial Public Class MainFrm_D700MK2
                 CnfgInStr1Prm.DigIN12Str = Dum_StrByteArry
             End If
         Catch ex As Exception
+            MsgBox("GetPageStdInConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub
