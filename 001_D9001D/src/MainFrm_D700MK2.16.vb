@@ -166,7 +166,7 @@ Partial Public Class MainFrm_D700MK2
             DigINData.SwtchTyp = 0
             DigINData.InpDly = CmbBx_Cnfg_IDly_DigIN20.SelectedIndex
             DigINParam = RevParseInputData(DigINData)
-            CnfgIOPrm.DigINParam(HarmChnIxMax) = DigINParam
+            CnfgIOPrm.DigINParam(19) = DigINParam
             If CmbBx_Cnfg_Fnc_DigIN20.SelectedIndex = 0 Then
                 Dim TmpStr() As Byte
                 TmpStr = StrToChr(Mskd_TxtBx_Cnfg_DigIN20.Text)
