@@ -46,7 +46,7 @@ Partial Public Class MainFrm_D700MK2
 			CnfgIOPrm.DigOUTParam(16) = CmbBx_Cnfg_Fnc_DigOUT17.SelectedIndex
 			CnfgIOPrm.DigOUTParam(17) = CmbBx_Cnfg_Fnc_DigOUT18.SelectedIndex
 			CnfgIOPrm.DigOUTParam(18) = CmbBx_Cnfg_Fnc_DigOUT19.SelectedIndex
-			CnfgIOPrm.DigOUTParam(HarmChnIxMax) = CmbBx_Cnfg_Fnc_DigOUT20.SelectedIndex
+			CnfgIOPrm.DigOUTParam(19) = CmbBx_Cnfg_Fnc_DigOUT20.SelectedIndex
 			
 			CnfgIOPrm.DigOUTParam(20) = CmbBx_Cnfg_Fnc_DigOUT21.SelectedIndex
 			CnfgIOPrm.DigOUTParam(21) = CmbBx_Cnfg_Fnc_DigOUT22.SelectedIndex
