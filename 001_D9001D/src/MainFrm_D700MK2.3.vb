@@ -683,7 +683,7 @@ Partial Public Class MainFrm_D700MK2
                     ' division. For example, raw 5003 gives 500.3, which is stored as 500 and then
                     ' shown as 50.
                     If MBRdRegBuf(0) > 32768 Then 'it is two's compliment
-                        tmpFreqGen = CDec(MBRdRegBuf(0) - 65535) / 10
+                        tmpFreqGen = CDec(MBRdRegBuf(0) - 65536) / 10
                         GenFreqval = (tmpFreqGen / 10)
 
                     Else
@@ -708,7 +708,7 @@ Partial Public Class MainFrm_D700MK2
                 If ReadStsResult = 1 Then
                     tmpFreqMains = 0
                     If MBRdRegBuf(0) > 32768 Then 'it is two's compliment
-                        tmpFreqMains = CDec(MBRdRegBuf(0) - 65535) / 10
+                        tmpFreqMains = CDec(MBRdRegBuf(0) - 65536) / 10
                         MainFreqval = (tmpFreqMains / 10)
 
                     Else
@@ -738,6 +738,10 @@ Partial Public Class MainFrm_D700MK2
 
                 SetMBVars(10336, &H1, &H1)
                 ReadStsResult = Glb_ReadHoldingRegister()
+                If ReadStsResult <> 1 Then
+                    RdStatus = ReadStsResult
+                    GoTo EndReadScadaData
+                End If
                 If MBRdRegBuf(0) > 32768 Then
                     ' Registers above 32768 become negative angles: 65526 gives -(65536 - 65526) =
                     ' -10.
@@ -785,7 +789,7 @@ Partial Public Class MainFrm_D700MK2
 
                 SpdCorrSLDRval = 0
                 If MBRdRegBuf(0) > 32768 Then 'it is two's compliment
-                    SpdCorrSLDRval = Convert.ToInt16(CDec(MBRdRegBuf(0) - 65535) / 10)
+                    SpdCorrSLDRval = Convert.ToInt16(CDec(MBRdRegBuf(0) - 65536) / 10)
                     ' Speed correction is the midpoint plus half the slider value. For example,
                     ' midpoint 50 and slider 20 give 60.
                     SpeedCorrPercentval = Convert.ToInt16(CDec(SpdCorrMidVal) + (CDec(SpdCorrSLDRval) / 2))
@@ -830,7 +834,7 @@ Partial Public Class MainFrm_D700MK2
 
                 VoltCorrSLDRval = 0
                 If MBRdRegBuf(0) > 32768 Then 'it is two's compliment
-                    VoltCorrSLDRval = Convert.ToInt16(CDec(MBRdRegBuf(0) - 65535) / 10)
+                    VoltCorrSLDRval = Convert.ToInt16(CDec(MBRdRegBuf(0) - 65536) / 10)
                     ' The voltage correction subtracts half the slider value, the opposite of
                     ' speed: midpoint 50 and slider 20 give 40.
                     VoltCorrPercentval = Convert.ToInt16(CDec(VoltCorrMidVal) - (CDec(VoltCorrSLDRval) / 2))
