@@ -111,7 +111,7 @@ Partial Public Class MainFrm_D700MK2
         Mskd_TxtBx_Cnfg_DigIN19.Text = ChrToStr(CnfgInStr2Prm.DigIN19Str)
 
         'cmbin20
-        cmbIX = CnfgIOPrm.DigINParam(HarmChnIxMax)
+        cmbIX = CnfgIOPrm.DigINParam(19)
         prs = ParseInputData(cmbIX)
 
         SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigIN20, prs.InpFunc)
