@@ -147,7 +147,8 @@ Partial Public Class MainFrm_D700MK2
     ''' </summary>
     Private Sub UpdateDigitalOutputScadaState()
         For i As Integer = 0 To 39
-            ScadaOutputControlArry.Item(i + 1).BackColor = ModBusRam.ExtDigOut_State_Color(DigOUTSts(i))
+            ScadaOutputControlState.Item(i + 1).Text = ModBusRam.ExtDigOut_State_String(DigOUTSts(i))
+            ScadaOutputControlState.Item(i + 1).BackColor = ModBusRam.ExtDigOut_State_Color(DigOUTSts(i))
         Next
     End Sub
 
