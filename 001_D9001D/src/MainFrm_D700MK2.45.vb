@@ -18,6 +18,11 @@ Partial Public Class MainFrm_D700MK2
             ' step if one changes.
             MBVariable.MBWrRegBuf(0) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstract.Value)
             MBVariable.MBWrRegBuf(1) = Convert.ToUInt16(NumUpDwn_MultiLoadAdd.Value)
+            MBVariable.MBWrRegBuf(2) = Convert.ToUInt16(MBVariable.GensetMultiLoadParameters(2))
+            MBVariable.MBWrRegBuf(3) = Convert.ToUInt16(MBVariable.GensetMultiLoadParameters(3))
+            MBVariable.MBWrRegBuf(4) = Convert.ToUInt16(MBVariable.GensetMultiLoadParameters(4))
+            MBVariable.MBWrRegBuf(5) = Convert.ToUInt16(MBVariable.GensetMultiLoadParameters(5))
+            MBVariable.MBWrRegBuf(6) = Convert.ToUInt16(MBVariable.GensetMultiLoadParameters(6))
             MBVariable.MBWrRegBuf(7) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionStart.Value)
             MBVariable.MBWrRegBuf(8) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionWait.Value)
             MBVariable.MBWrRegBuf(9) = Convert.ToUInt16(NumUpDwn_MultiLoadAddStart.Value)
