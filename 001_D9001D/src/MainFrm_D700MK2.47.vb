@@ -504,7 +504,7 @@ Partial Public Class MainFrm_D700MK2
             ' in the scaled form the numeric boxes show.
             SynchronizationGlobalParametersFileArray(17) = trcBr_SychronizationTimer.Value
             SynchronizationGlobalParametersFileArray(18) = trcBr_ContactorTimer.Value
-            SynchronizationGlobalParametersFileArray(HarmChnIxMax) = trcBr_MaxFrequencyDifferenc.Value
+            SynchronizationGlobalParametersFileArray(19) = trcBr_MaxFrequencyDifferenc.Value
             SynchronizationGlobalParametersFileArray(20) = trcBr_MaxVoltageDifference.Value
             SynchronizationGlobalParametersFileArray(21) = trcBr_MaxAngleDifference.Value
             SynchronizationGlobalParametersFileArray(81) = trcBr_PhaseOfset.Value
@@ -582,7 +582,7 @@ Partial Public Class MainFrm_D700MK2
             SynchronizationGlobalParametersFileArray(64) = trcBr_kWShareIGain.Value
             SynchronizationGlobalParametersFileArray(65) = trcBr_kWShareDGain.Value
 
-            SynchronizationGlobalParametersFileArray(66) = trcBr_kVArSharePGain.Value
+            SynchronizationGlobalParametersFileArray(66) = trcBr_kVArShareGGain.Value
             SynchronizationGlobalParametersFileArray(67) = trcBr_kVArSharePGain.Value
             SynchronizationGlobalParametersFileArray(68) = trcBr_kVArShareIGain.Value
             SynchronizationGlobalParametersFileArray(69) = trcBr_kVArShareDGain.Value
