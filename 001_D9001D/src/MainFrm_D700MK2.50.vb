@@ -209,7 +209,7 @@ Partial Public Class MainFrm_D700MK2
             End If
 
         Catch ex As Exception
-            Dim QstPrmVal As Boolean = False
+            Dim QstPrmVal As Boolean = True
             If QstPrmVal Then MessageBox.Show("LoadSynchroniztionParametersToGUIObjects() --> " & vbCrLf & ex.Message,
                                               MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
