@@ -387,7 +387,7 @@ Partial Public Class MainFrm_D700MK2
     Private Sub nmUpDown_GensetDelayedStop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_GensetDelayedStop.ValueChanged
         If AllEvntEnb = True Then Call SetTrackBar_SynchronizationValue(Me.trcBr_GensetDelayedStop, _
                                                                         System.Convert.ToDouble(Me.nmUpDown_GensetDelayedStop.Value), _
-                                                                        Me.nmUpDown_GensetDelayedStart.DecimalPlaces)
+                                                                        Me.nmUpDown_GensetDelayedStop.DecimalPlaces)
     End Sub
 
     Private Sub nmUpDown_GensetRunStopDelay_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_GensetRunStopDelay.ValueChanged
