@@ -1855,9 +1855,7 @@ Partial Public Class MainFrm_D700MK2
             Lbl_VoltPulseMax.Text = languageDict("VoltPlsMax")
             Lbl_VoltPulseDelay.Text = languageDict("VoltPlsDelay")
         Catch ex As Exception
-            If False Then
-                MessageBox.Show("MainFrmm/ChangeComponentLanguage()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            MessageBox.Show("MainFrmm/ChangeComponentLanguage()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 #End Region
