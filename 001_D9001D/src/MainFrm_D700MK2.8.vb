@@ -104,7 +104,7 @@ Partial Public Class MainFrm_D700MK2
             TmpRegStatus = (CnfgElcPrm.SRegParam(17) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, TmpRegStatus)
 
-            TmpRegStatus = (CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+            TmpRegStatus = (CnfgElcPrm.SRegParam(19) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, TmpRegStatus)
 
             TmpRegStatus = (CnfgElcPrm.SRegParam(20) - 1000) / 10
