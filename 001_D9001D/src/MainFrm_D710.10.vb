@@ -250,7 +250,7 @@ Partial Public Class MainFrm_D710
             For Tmp = 0 To 15
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(Tmp, ChckBitOnValue(BitVal, Tmp))
             Next
-            BitVal = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            BitVal = CnfgExtrPrm.SRegParam(19)
             For Tmp = 0 To CType(7, Int32)
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(Tmp + 16, ChckBitOnValue(BitVal, Tmp))
             Next
