@@ -94,7 +94,7 @@ Partial Public Class MainFrm_D710
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, Parm_Val)
             Parm_Val = CDec(CnfgElcPrm.SRegParam(17) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, Parm_Val)
-            Parm_Val = CDec(CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10
+            Parm_Val = CDec(CnfgElcPrm.SRegParam(19) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, Parm_Val)
             Parm_Val = CDec(CnfgElcPrm.SRegParam(20) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, Parm_Val)
