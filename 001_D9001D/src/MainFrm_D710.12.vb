@@ -45,7 +45,7 @@ Partial Public Class MainFrm_D710
 
             ' A zero in this register selects the timer heating method. Any nonzero value selects
             ' the temperature method.
-            If CnfgEngPrm.SRegParam(HarmChnIxMax) = 0 Then
+            If CnfgEngPrm.SRegParam(19) = 0 Then
                 RdBtn_Cnfg_HtMth_Tmr.Checked = True
             Else
                 RdBtn_Cnfg_HtMth_Tmp.Checked = True
