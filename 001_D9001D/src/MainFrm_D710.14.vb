@@ -579,8 +579,8 @@ Partial Public Class MainFrm_D710
                     tmpW16 = tmpW16 And BCLR(ix)
                 End If
             Next
-            ' Tuesday items 16 to 23 are stored at index HarmChnIxMax.
-            CnfgExtrPrm.SRegParam(HarmChnIxMax) = tmpW16
+            ' Tuesday items 16 to 23.
+            CnfgExtrPrm.SRegParam(RgIx.MdExrDay_Tue2) = tmpW16
 
             tmpW16 = 0
             For ix As Integer = 0 To 15

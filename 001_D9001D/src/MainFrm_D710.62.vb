@@ -124,6 +124,7 @@ Partial Public Class MainFrm_D710
         MdExrDay_Mon1 = 16
         MdExrDay_Mon2 = 17
         MdExrDay_Tue1 = 18
+        MdExrDay_Tue2 = 19
         MdExrDay_Wed1 = 20
         MdExrDay_Wed2 = 21
         MdExrDay_Thu1 = 22
