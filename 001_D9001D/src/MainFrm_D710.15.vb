@@ -241,7 +241,7 @@ Partial Public Class MainFrm_D710
             End If
             CnfgPrgPrm.BitParam(3) = value2
         Catch ex As Exception
-            If (0) Then MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, _
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, _
              MsgBxPrgTitleStr)
         End Try
     End Sub
