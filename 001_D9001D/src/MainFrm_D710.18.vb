@@ -616,10 +616,9 @@ Partial Public Class MainFrm_D710
             End If
             '---------------------------------------------------------------------------------------------------
         Catch ex As Exception
-            ' The condition is the constant False, so the message box never appears and the
-            ' exception text is dropped. With True, only the first failure would be shown, because
+            ' The message box shows the exception text. Only the first failure is shown, because
             ' the Try ends at that point and the remaining inputs are skipped.
-            If (False) Then
+            If (True) Then
                 ' MsgBxPrgTitleStr is used as the box title, and the text starts with the method
                 ' name so the source of the failure can be found.
                 MsgBox("GetPageExtInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
