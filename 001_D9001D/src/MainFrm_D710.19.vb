@@ -43,7 +43,7 @@ Partial Public Class MainFrm_D710
             CnfgIOPrm.DigOUTParam(16) = CUShort(CmbBx_Cnfg_Fnc_DigOUT17.SelectedIndex)
             CnfgIOPrm.DigOUTParam(17) = CUShort(CmbBx_Cnfg_Fnc_DigOUT18.SelectedIndex)
             CnfgIOPrm.DigOUTParam(18) = CUShort(CmbBx_Cnfg_Fnc_DigOUT19.SelectedIndex)
-            CnfgIOPrm.DigOUTParam(HarmChnIxMax) = CUShort(CmbBx_Cnfg_Fnc_DigOUT20.SelectedIndex)
+            CnfgIOPrm.DigOUTParam(19) = CUShort(CmbBx_Cnfg_Fnc_DigOUT20.SelectedIndex)
             CnfgIOPrm.DigOUTParam(20) = CUShort(CmbBx_Cnfg_Fnc_DigOUT21.SelectedIndex)
             CnfgIOPrm.DigOUTParam(21) = CUShort(CmbBx_Cnfg_Fnc_DigOUT22.SelectedIndex)
             CnfgIOPrm.DigOUTParam(22) = CUShort(CmbBx_Cnfg_Fnc_DigOUT23.SelectedIndex)
