@@ -334,8 +334,8 @@ Partial Public Class MainFrm_D710
     End Sub
 
     ''' <summary>
-    ''' Saves the current page values to a .prm file from MBWrRegBuf. Any exception skips the button
-    ''' restore.
+    ''' Saves the current page values to a .prm file from MBWrRegBuf. Any exception is shown and the
+    ''' buttons are restored.
     ''' </summary>
     Private Sub WriteToFile()
         'slow one
@@ -405,7 +405,15 @@ Partial Public Class MainFrm_D710
             BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
         Catch ex As Exception
             PrmFilePrscsd = False
-            If PrmFilePrscsd Then MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("WriteToFile() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            SetWrRegBufChckSum(0)
+            Btn_WrToDev.Enabled = Btn_WrToDevSts
+            Btn_RdFrmDev.Enabled = Btn_RdFrmDevSts
+            Btn_RdFrmFile.Enabled = Btn_RdFrmFileSts
+            Btn_WrToFile.Enabled = Btn_WrToFileSts
+            Btn_Scd_Evnt_Read.Enabled = Btn_Scd_Evnt_ReadSts
+            Btn_Scd_Evnt_Write.Enabled = Btn_Scd_Evnt_WriteSts
+            BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
         End Try
     End Sub
 
