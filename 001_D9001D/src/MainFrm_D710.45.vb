@@ -152,9 +152,9 @@ Partial Public Class MainFrm_D710
                 NumUpDwn_HighWarn_Snd3.Value = SndAlrmVal / 10
             End If
         Catch ex As Exception
-            ' With the flag False, any exception is dropped without a message. The controls
+            ' With the flag True, any exception is shown in a message. The controls
             ' already set keep their new values and the rest keep their old ones.
-            Dim DbgBTestState As Boolean = False
+            Dim DbgBTestState As Boolean = True
             If (DbgBTestState) Then
                 MsgBox("SetPageSnd3Config() : ---> " & ex.Message, vbInformation + vbOKOnly, MsgBxPrgTitleStr)
             End If
@@ -279,7 +279,7 @@ Partial Public Class MainFrm_D710
                 NumUpDwn_HighWarn_Snd4.Value = SndAlrmVal / 10
             End If
         Catch ex As Exception
-            Dim DbgBTestState As Boolean = False
+            Dim DbgBTestState As Boolean = True
             If (DbgBTestState) Then
                 MsgBox("SetPageSnd4Config() : ---> " & ex.Message, vbInformation + vbOKOnly, MsgBxPrgTitleStr)
             End If
@@ -406,7 +406,7 @@ Partial Public Class MainFrm_D710
                 End If
             End If
         Catch ex As Exception
-            Dim DbgBTestState As Boolean = False
+            Dim DbgBTestState As Boolean = True
             If (DbgBTestState) Then
                 MsgBox("SetPageSnd5Config() : ---> " & ex.Message, vbInformation + vbOKOnly, MsgBxPrgTitleStr)
             End If
@@ -532,7 +532,7 @@ Partial Public Class MainFrm_D710
                 End If
             End If
         Catch ex As Exception
-            Dim DbgBTestState As Boolean = False
+            Dim DbgBTestState As Boolean = True
             If (DbgBTestState) Then
                 MsgBox("SetPageSnd6Config() : ---> " & ex.Message, vbInformation + vbOKOnly, MsgBxPrgTitleStr)
             End If
