@@ -362,7 +362,7 @@ Partial Public Class MainFrm_D710
             MBVariable.SetMBVars(ECM_USER_OUTPUTS_STS_REG_ADDR, 1, 1)
             Results = MBVariable.Glb_ReadHoldingRegister()
             ' On a failed read, both the LEDs and GlobalUserOutputState keep their old values.
-            If Results > 0 Then
+            If Results = 1 Then
                 brshName = MBVariable.MBRdRegBuf(0)
 
                 GlobalUserOutputState = MBVariable.MBRdRegBuf(0)
