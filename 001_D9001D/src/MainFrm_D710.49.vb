@@ -105,7 +105,7 @@ Partial Public Class MainFrm_D710
         Dim C As Integer = 0
 
         Do
-            ScadaOutputControlArry(C + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(C))
+            ScadaOutputControlState(C + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(C))
             C += 1
         Loop Until C > 39
     End Sub
