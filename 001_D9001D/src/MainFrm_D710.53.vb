@@ -418,7 +418,7 @@ Partial Public Class MainFrm_D710
                         ModBusRam.D700SynchronizationParametersLimit(91, 4), _
                         "")
 
-            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWIGain, nmUpDown_FixedkWPGain, _
+            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWPGain, nmUpDown_FixedkWPGain, _
                         SynchronizationGlobalParametersFileArray(51), _
                         ModBusRam.D700SynchronizationParametersLimit(92, 4), _
                         "")
