@@ -294,11 +294,7 @@ Partial Public Class MainFrm_D710
 
         Catch ex As Exception
 
-            If False Then
-
-                MessageBox.Show("LoadSynchroniztionParametersToGUIObjects() --> " & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-
-            End If
+            MessageBox.Show("LoadSynchroniztionParametersToGUIObjects() --> " & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
