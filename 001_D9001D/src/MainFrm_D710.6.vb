@@ -671,7 +671,7 @@ Partial Public Class MainFrm_D710
                     ' Integer. 5026 gives 502.6, which rounds to 503 and ends as 50.3. 0x8000
                     ' itself takes the positive branch.
                     If MBRdRegBuf(0) > &H8000 Then
-                        TempValFreGen = (MBRdRegBuf(0) - 65535) / 10D
+                        TempValFreGen = (MBRdRegBuf(0) - 65536) / 10D
                         GenFreqval = (TempValFreGen / 10)
 
                     Else
@@ -696,7 +696,7 @@ Partial Public Class MainFrm_D710
                 If ReadSts = 1 Then
                     Dim tmpValFrMain As Integer = 0
                     If MBRdRegBuf(0) > &H8000 Then
-                        tmpValFrMain = (MBRdRegBuf(0) - 65535) / 10D
+                        tmpValFrMain = (MBRdRegBuf(0) - 65536) / 10D
                         MainFreqval = (tmpValFrMain / 10)
                     Else
                         tmpValFrMain = (MBRdRegBuf(0)) / 10D
@@ -721,6 +721,7 @@ Partial Public Class MainFrm_D710
                 End If
                 SetMBVars(10336, 1, 1)
                 ReadSts = Glb_ReadHoldingRegister()
+                If ReadSts <> 1 Then GetScadaData = ReadSts : Exit Function
                 If MBRdRegBuf(0) > &H8000 Then
                     ' Values above 0x8000 wrap to negative, so 0xFFF6 (65526) gives -10.
                     MainPhaseval = ((65536 - MBRdRegBuf(0)) * -1)
@@ -759,7 +760,7 @@ Partial Public Class MainFrm_D710
             ReadSts = Glb_ReadHoldingRegister()
             If ReadSts = 1 Then
                 If MBRdRegBuf(0) > &H8000 Then
-                    FrizeSpeedCorr = (MBRdRegBuf(0) - 65535) / 10D
+                    FrizeSpeedCorr = (MBRdRegBuf(0) - 65536) / 10D
                     ' Half the correction is added to the offset. An offset of 50 and a correction
                     ' register of 100 (that is, 10) give 50 + 5 = 55.
                     SpeedCorrPercentval = (FreqOffsetValue + (FrizeSpeedCorr / 2D))
@@ -796,7 +797,7 @@ Partial Public Class MainFrm_D710
             ReadSts = Glb_ReadHoldingRegister()
             If ReadSts = 1 Then
                 If MBRdRegBuf(0) > &H8000 Then
-                    VoltCorrFrize = (MBRdRegBuf(0) - 65535) / 10D
+                    VoltCorrFrize = (MBRdRegBuf(0) - 65536) / 10D
                     ' The voltage correction is subtracted, not added. An offset of 50 and a
                     ' correction of 10 give 45.
                     VoltCorrPercentval = (VoltOffsetValue - (VoltCorrFrize / 2D))
