@@ -992,23 +992,23 @@ Partial Public Class MainFrm_D710
 
             Dim fValue As Double
 
-            If val > numUpDown.Maximum Then
-                fValue = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
-                fValue = numUpDown.Minimum
-            Else
-                fValue = val
+            fValue = val
 
-                ' The integer is divided by 10 per decimal place: 235 shows as 23.5 with one place
-                ' and 2.35 with two.
-                Select Case numUpDown.DecimalPlaces
-                    Case 0
-                        numUpDown.Value = fValue
-                    Case 1
-                        numUpDown.Value = (fValue / 10)
-                    Case 2
-                        numUpDown.Value = (fValue / 100)
-                End Select
+            ' The integer is divided by 10 per decimal place: 235 shows as 23.5 with one place
+            ' and 2.35 with two.
+            Select Case numUpDown.DecimalPlaces
+                Case 1
+                    fValue = (fValue / 10)
+                Case 2
+                    fValue = (fValue / 100)
+            End Select
+
+            If fValue > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf fValue < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
+            Else
+                numUpDown.Value = fValue
             End If
 
 
