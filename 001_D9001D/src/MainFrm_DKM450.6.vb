@@ -667,11 +667,11 @@ Partial Public Class MainFrm_DKM450
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
         Dim tempVal As Double
         Try
-            If val > numUpDown.Maximum Then
-                tempVal = numUpDown.Maximum
+            If CDec(val) / CDec(10 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
             Else
-                If val < numUpDown.Minimum Then
-                    tempVal = numUpDown.Minimum
+                If CDec(val) / CDec(10 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum Then
+                    numUpDown.Value = numUpDown.Minimum
                 Else
                     ' val is an integer scaled by 10^DecimalPlaces. Example: 235 with one decimal
                     ' place shows 23.5.
