@@ -111,18 +111,19 @@ Partial Public Class MainFrm_DKM450
 #Region "Get Page"
 
     ''' <summary>
-    ''' Each page reader traps its own exceptions and returns 0 or 1. Those results are not examined
-    ''' here, so this returns 1 whenever the four calls return.
+    ''' Each page reader traps its own exceptions and returns 0 or 1. All four are called, and this
+    ''' returns 1 only when every one of them returns 1.
     ''' </summary>
     Private Function GetPageAllConfig() As Byte
         Try
+            Dim result As Byte = 1
 
-            GetPageCommConfig()
-            GetPageTimeConfig()
-            GetPageRelayConfig()
-            GetPageGBOXConfig()
+            If GetPageCommConfig() = 0 Then result = 0
+            If GetPageTimeConfig() = 0 Then result = 0
+            If GetPageRelayConfig() = 0 Then result = 0
+            If GetPageGBOXConfig() = 0 Then result = 0
 
-            Return (1)
+            Return (result)
         Catch exc As Exception
             Return (0)
         End Try
@@ -324,8 +325,7 @@ Partial Public Class MainFrm_DKM450
     End Function
 
     ''' <summary>
-    ''' This follows the same pattern as GetPageAllConfig: only exceptions escaping the four Init
-    ''' calls produce 0.
+    ''' Only exceptions escaping the four Init calls produce 0.
     ''' </summary>
     Private Function InitGetCnfgAllPrm() As Byte
         Try
