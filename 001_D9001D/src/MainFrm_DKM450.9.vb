@@ -276,14 +276,15 @@ Partial Public Class MainFrm_DKM450
             ' Writes one register at address &HA0 from MBRegisterDataVar, which must be set first.
             MBVariable.SetMBVars(&HA0, 1, 1)
             ByteRcvd = MBVariable.Glb_WriteSingleRegister()
+            If ByteRcvd <> 1 Then
+                MsgBox("SetInputFlag() : ---> write to device failed", MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            End If
 
 
 
         Catch ex As Exception
 
-            If False Then
-                MsgBox("SetInputFlag() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetInputFlag() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
         End Try
 
