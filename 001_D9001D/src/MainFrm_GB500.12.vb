@@ -588,10 +588,10 @@ Partial Public Class MainFrm_GB500
             CnfgPrgPrm.WRegParam(6) = CUShort(TrackBar2.Value)
 
         Catch ex As Exception
-            If False Then MsgBox("GetPageModuleConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
+            MsgBox("GetPageModuleConfig() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
             ' After an exception, every register written before the failing step keeps its new
-            ' value and every register after it keeps its old one. The method returns normally, so
-            ' the caller sees no error.
+            ' value and every register after it keeps its old one. The operator is told, and the
+            ' caller goes on with the other pages.
             Return
         End Try
     End Sub
