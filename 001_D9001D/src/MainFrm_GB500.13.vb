@@ -132,9 +132,8 @@ Partial Public Class MainFrm_GB500
             CnfgElcPrm.DRegParam(4) = ToUInt16(NumUpDwn_Cnfg_GnOvrLdWarnLimit.Value)
 
         Catch ex As Exception
-            ' The condition is constant False, so this message is never shown and a failed
-            ' conversion ends the method without any notice to the operator.
-            If (False) Then MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' A failed conversion ends the method and the message is shown to the operator.
+            MsgBox("GetPageGensConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -175,7 +174,7 @@ Partial Public Class MainFrm_GB500
 
 
         Catch ex As Exception
-            If (False) Then MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("GetPageMainsConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -408,7 +407,7 @@ Partial Public Class MainFrm_GB500
             CnfgPrgPrm.BitParam(3) = bMask
 
         Catch ex As Exception
-            If (False) Then MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
