@@ -104,8 +104,8 @@ Partial Public Class MainFrm_GB500
                 MBVariable.MBWrRegBuf(StrtAdds + 125 + ctr) = CUShort((CUShort(CnfgCommPrm.UserIPNumber3(2 * ctr + 1)) << 8) And &HFF00)
                 MBVariable.MBWrRegBuf(StrtAdds + 125 + ctr) += CnfgCommPrm.UserIPNumber3(2 * ctr)
             Next
-            MBVariable.MBWrRegBuf(StrtAdds + 127 + ctr) = CUShort((CUShort(CnfgCommPrm.DummyByte2) << 8) And &HFF00)
-            MBVariable.MBWrRegBuf(StrtAdds + 127 + ctr) += CnfgCommPrm.DummyByte1
+            MBVariable.MBWrRegBuf(StrtAdds + 127) = CUShort((CUShort(CnfgCommPrm.DummyByte2) << 8) And &HFF00)
+            MBVariable.MBWrRegBuf(StrtAdds + 127) += CnfgCommPrm.DummyByte1
 
             ' The checksum adds the low and high byte of every register from 2 to 127 separately.
             ' Example: a register holding &H3231 adds &H31 + &H32 = &H63. The largest total, 126 *
