@@ -104,7 +104,7 @@ Partial Public Class MainFrm_GB500
         SetCmbBxIndex(CmbBx_Cnfg_IDly_DigIN19, inpPrms.InpDly)
         Mskd_TxtBx_Cnfg_DigIN19.Text = ChrToStr(CnfgInStr2Prm.DigIN19Str)
 
-        argInpPrms = CnfgIOPrm.DigINParam(HarmChnIxMax)
+        argInpPrms = CnfgIOPrm.DigINParam(19)
         inpPrms = ParseInputData(argInpPrms)
         SetCmbBxIndex(CmbBx_Cnfg_Fnc_DigIN20, inpPrms.InpFunc)
         SetCmbBxIndex(CmbBx_Cnfg_Ltch_DigIN20, inpPrms.LatchTyp)
