@@ -79,7 +79,8 @@ Partial Public Class MainFrm_GB500
     End Sub
     ''' <summary>
     ''' Loads stored sensor 1 settings (the Snd0 fields) into the page. Any exception stops the load
-    ''' silently, so every control after the failing step keeps whatever it showed before.
+    ''' and is shown to the operator, so every control after the failing step keeps whatever it
+    ''' showed before.
     ''' </summary>
     Private Sub SetPageSnd1Config()
         Dim Snd0TypPar As UInt16
@@ -189,7 +190,7 @@ Partial Public Class MainFrm_GB500
             End If
 
         Catch ex As Exception
-
+            MsgBox("SetPageSnd1Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -290,7 +291,7 @@ Partial Public Class MainFrm_GB500
             End If
 
         Catch ex As Exception
-
+            MsgBox("SetPageSnd2Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -393,7 +394,7 @@ Partial Public Class MainFrm_GB500
             End If
 
         Catch ex As Exception
-
+            MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
