@@ -195,9 +195,9 @@ Partial Public Class MainFrm_GB500
                 ' &H0F00, shift 8 and shift mask &H000F, the word &H0345 yields 3.
                 TmpVal = CUShort(CUInt(TmpVal) >> (ModBusRam.InCnfgShft(0) And &HF))
                 TmpVal = CUShort(CUInt(TmpVal) And CUInt(ModBusRam.InCnfgShftMask(0)))
-                ' A field value greater than the table length is replaced by the index of the last
+                ' A field value at or above the table length is replaced by the index of the last
                 ' entry. Such codes then show the last DigINDefStr text.
-                If TmpVal > ModBusRam.DigINDefStr.Length Then TmpVal = CUShort(ModBusRam.DigINDefStr.Length - 1)
+                If TmpVal >= ModBusRam.DigINDefStr.Length Then TmpVal = CUShort(ModBusRam.DigINDefStr.Length - 1)
                 InCnfgStrTbl(ChnIx, 0) = ModBusRam.DigINDefStr(CInt(TmpVal)).Trim
                 ' ====================================================== 
                 ' Extract other settings
@@ -258,9 +258,9 @@ Partial Public Class MainFrm_GB500
                 TmpVal = CUShort(SndCnfgPar(ChnIx) And ModBusRam.SndCnfgMask(0))
                 TmpVal = CUShort(CUInt(TmpVal) >> (ModBusRam.SndCnfgShft(0) And &HF))
                 TmpVal = CUShort(CUInt(TmpVal) And CUInt(ModBusRam.SndCnfgShftMask(0)))
-                ' As with digital inputs, a sender code greater than the table length uses the
+                ' As with digital inputs, a sender code at or above the table length uses the
                 ' last SenderNameStr entry.
-                If TmpVal > ModBusRam.SenderNameStr.Length Then TmpVal = CUShort(ModBusRam.SenderNameStr.Length - 1)
+                If TmpVal >= ModBusRam.SenderNameStr.Length Then TmpVal = CUShort(ModBusRam.SenderNameStr.Length - 1)
                 '== Only if Anolog Inputs are existed in device ==  
                 If TmpVal > 0 Then
                     ' Only a non-zero sender code shows the channel. A hidden channel keeps
@@ -312,10 +312,10 @@ Partial Public Class MainFrm_GB500
 
             Dim UsedIx As UShort
             ' Entries 0-39 are decoded. Each raw OutCnfgPar value is itself the DigOUTDefStr
-            ' index, and values above the table length map to the last entry.
+            ' index, and values at or above the table length map to the last entry.
             For i As Byte = 0 To 39
                 UsedIx = OutCnfgPar(i)
-                If UsedIx > ModBusRam.DigOUTDefStr.Length Then UsedIx = CUShort(ModBusRam.DigOUTDefStr.Length - 1)
+                If UsedIx >= ModBusRam.DigOUTDefStr.Length Then UsedIx = CUShort(ModBusRam.DigOUTDefStr.Length - 1)
                 OutCnfgStrTbl(i) = ModBusRam.DigOUTDefStr(CInt(UsedIx)).Trim
             Next i
 
