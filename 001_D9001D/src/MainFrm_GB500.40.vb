@@ -74,6 +74,7 @@ Partial Public Class MainFrm_GB500
 
         MBVariable.FrmLogo = New frmLogo()
         MBVariable.FrmLogo.ShowDialog()
+        MBVariable.FrmLogo.Dispose()
 
     End Sub
 #End Region
