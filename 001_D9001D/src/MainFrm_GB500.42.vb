@@ -29,9 +29,9 @@ Partial Public Class MainFrm_GB500
 
             DeviceName = FindDevice()
             ' InStr gives 0 when the text is absent, so the Or of the positions is nonzero if any
-            ' listed name appears anywhere in DeviceName. This list has no D509 and spells "D500
+            ' listed name appears anywhere in DeviceName. This list spells "D500
             ' Lite MK2" with a space.
-            If (InStr(DeviceName, "D300",) Or InStr(DeviceName, "D500") Or InStr(DeviceName, "D700") Or InStr(DeviceName, "D300 MK2") Or InStr(DeviceName, "D200 MK2") Or InStr(DeviceName, "D500 Lite MK2") Or InStr(DeviceName, "GB500") Or InStr(DeviceName, "D600") Or InStr(DeviceName, "D500 MK2")) Then
+            If (InStr(DeviceName, "D300",) Or InStr(DeviceName, "D500") Or InStr(DeviceName, "D700") Or InStr(DeviceName, "D509") Or InStr(DeviceName, "D300 MK2") Or InStr(DeviceName, "D200 MK2") Or InStr(DeviceName, "D500 Lite MK2") Or InStr(DeviceName, "GB500") Or InStr(DeviceName, "D600") Or InStr(DeviceName, "D500 MK2")) Then
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
                 NumUpDwn_Cnfg_ModBusAdr.Enabled = False
@@ -96,9 +96,8 @@ Partial Public Class MainFrm_GB500
         If MBVariable.ConnectStatus = True Then
 
             DeviceName = FindDevice()
-            ' GB500 is not in this list, and "GB500" does not contain "D500", so a GB500 on serial
-            ' takes the Else branch.
-            If (InStr(DeviceName, "D300",) Or InStr(DeviceName, "D500") Or InStr(DeviceName, "D700") Or InStr(DeviceName, "D509") Or InStr(DeviceName, "D300 MK2") Or InStr(DeviceName, "D200 MK2") Or InStr(DeviceName, "D500Lite MK2") Or InStr(DeviceName, "D600") Or InStr(DeviceName, "D500 MK2")) Then
+            ' GB500 is listed on its own, since "GB500" does not contain "D500".
+            If (InStr(DeviceName, "D300",) Or InStr(DeviceName, "D500") Or InStr(DeviceName, "D700") Or InStr(DeviceName, "D509") Or InStr(DeviceName, "D300 MK2") Or InStr(DeviceName, "D200 MK2") Or InStr(DeviceName, "D500Lite MK2") Or InStr(DeviceName, "GB500") Or InStr(DeviceName, "D600") Or InStr(DeviceName, "D500 MK2")) Then
                 NumUpDwn_Cnfg_ModBusAdr.Enabled = False        'Disable Set ModBus Adress
                 ChckBx_Cnfg_Rs485Enb.Enabled = False           'Disable Set RS485 Parameter Checkbox
                 CmbBx_Cnfg_Rs485_Baud.Enabled = False          'Disable Set RS485 Parameter Baud combo
