@@ -1570,7 +1570,7 @@ Partial Public Class MainFrm_GB500
             ChckBx_Cnfg_Rs485Enb.Text = languageDict("RS-485Enable")                                 ' Rs-485 Enable
             Lbl_Cnfg_Rs485_Baud.Text = languageDict("RS-485BaudRate")                                   ' Rs-485 Baud Rate
             ChckBx_Cnfg_MdbMstrAct.Text = languageDict("ModbusMasterActive")                         ' Modbus Master Active
-            TbPg_ComCnfgRS485.Text = languageDict("RS232")                                           ' RS232
+            TbPg_ComCnfgRS485.Text = languageDict("RS485RS232")                                      ' RS485RS232
             GrpBx_Cnfg_Comm_RS232.Text = languageDict("RS232")                                      ' RS232
 
             ' *** Communication Wifi Configuration Page Lables ***  '
