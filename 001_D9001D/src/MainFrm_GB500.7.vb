@@ -478,7 +478,7 @@ Partial Public Class MainFrm_GB500
         If (FrmtVal < 1) Then
             FactorMul = Math.Pow(10, DigAftrPnt)
         End If
-        Dim OrgValInt As Integer = Val * FactorMul
+        Dim OrgValInt As Integer = CInt(Math.Truncate(Val * FactorMul))
         Dim FrmtValInt As Integer = FrmtVal * FactorMul
         Dim RemVal As Integer = OrgValInt Mod FrmtValInt
         RetvalClmp = CDec((OrgValInt - RemVal) / FactorMul)
@@ -645,10 +645,10 @@ Partial Public Class MainFrm_GB500
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Int32)
         Try
             Dim FncVal As Double
-            If (val > numUpDown.Maximum) Then
-                FncVal = CDbl(numUpDown.Maximum)
-            ElseIf (val < numUpDown.Minimum) Then
-                FncVal = CDbl(numUpDown.Minimum)
+            If (val / (10 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum) Then
+                If (numUpDown.DecimalPlaces <= 2) Then numUpDown.Value = numUpDown.Maximum
+            ElseIf (val / (10 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum) Then
+                If (numUpDown.DecimalPlaces <= 2) Then numUpDown.Value = numUpDown.Minimum
             Else
 
                 FncVal = val
