@@ -87,7 +87,7 @@ Partial Public Class MainFrm_GB500
 
             'Load Share
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CnfgElcPrm.SRegParam(42))
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CnfgElcPrm.SRegParam(43) / 10D)
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CnfgElcPrm.SRegParam(43) / 2D)
 
             'GnLVltShd()
             ValueHolder = (CnfgElcPrm.SRegParam(13) - 1000) / 10D
@@ -125,7 +125,7 @@ Partial Public Class MainFrm_GB500
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, ValueHolder)
 
             'GnHFrqWrn()
-            ValueHolder = (CnfgElcPrm.SRegParam(HarmChnIxMax) - 1000) / 10D
+            ValueHolder = (CnfgElcPrm.SRegParam(19) - 1000) / 10D
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, ValueHolder)
 
             'GnHFrqShd()
