@@ -669,8 +669,8 @@ Partial Public Class MainFrmm
         Dim TempReg(6) As UShort                    ' Temp Register for Ethernet 
         Dim MBRsltVar As Byte
 
-        ' Any exception ends the method silently with nothing written. This includes a year before
-        ' 2000, which does not fit a UShort.
+        ' Any exception ends the method with nothing written and its message shown. This includes
+        ' a year before 2000, which does not fit a UShort.
         Try
             ' First Arrange the data to be in correct index 
             ' Then Write the Registers 
@@ -701,7 +701,7 @@ Partial Public Class MainFrmm
 
             MBRsltVar = 0
             ' The block write happens only when the unlock call returns exactly 1. Any other
-            ' result leaves the device clock untouched and reports nothing.
+            ' unlock or write result shows a message.
             MBRsltVar = UnLockDevCnfgRdPassWord()
 
             If MBRsltVar = &H1 Then
@@ -718,8 +718,10 @@ Partial Public Class MainFrmm
 
                 MBRsltVar = MBVariable.Glb_WriteMultiRegister()     '  Write the 7 Words (Ethernet)
             End If
+            If MBRsltVar <> &H1 Then MessageBox.Show("Device time not set.")
 
         Catch ex As Exception
+            MessageBox.Show("Device time not set: " & ex.Message)
         End Try
 
     End Sub
@@ -890,10 +892,12 @@ Partial Public Class MainFrmm
         Dim iValue As Double
 
         Try
-            If val > numUpDown.Maximum Then
+            If val / (10 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum Then
                 iValue = Convert.ToDouble(numUpDown.Maximum)
-            ElseIf val < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf val / (10 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum Then
                 iValue = Convert.ToDouble(numUpDown.Minimum)
+                numUpDown.Value = numUpDown.Minimum
             Else
                 ' val is the raw device integer, and DecimalPlaces sets the divisor: 1234 shows as
                 ' 1234, 123.4 or 12.34 for 0, 1 or 2 places. Any other DecimalPlaces value leaves
