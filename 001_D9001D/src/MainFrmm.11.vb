@@ -259,7 +259,7 @@ Partial Public Class MainFrmm
             For TmpInt = 0 To 15 Step 1
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(TmpInt, ChckBitOnValue(BtVl, TmpInt))
             Next
-            BtVl = CnfgExtrPrm.SRegParam(HarmChnIxMax)
+            BtVl = CnfgExtrPrm.SRegParam(19)
             For TmpInt = 0 To 7 Step 1
                 ChckdLBx_Cnfg_WklySch_Tue.SetItemChecked(TmpInt + 16, ChckBitOnValue(BtVl, TmpInt))
             Next
