@@ -88,7 +88,7 @@ Partial Public Class MainFrmm
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqShd, LclSingle)
             LclSingle = CDec(CInt(CnfgElcPrm.SRegParam(17)) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLFrqWrn, LclSingle)
-            LclSingle = CDec(CInt(CnfgElcPrm.SRegParam(HarmChnIxMax)) - 1000) / 10
+            LclSingle = CDec(CInt(CnfgElcPrm.SRegParam(19)) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqWrn, LclSingle)
             LclSingle = CDec(CInt(CnfgElcPrm.SRegParam(20)) - 1000) / 10
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnHFrqShd, LclSingle)
