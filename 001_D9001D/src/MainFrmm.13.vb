@@ -51,7 +51,7 @@ Partial Public Class MainFrmm
     Private Sub GetPageGensConfig()
         Dim MskSwtchRegNew As UInt16
         ' Any exception jumps to the Catch and ends the page: registers assigned before the
-        ' failing line keep their new values, later ones keep their old values, and nothing is
+        ' failing line keep their new values, later ones keep their old values, and the error is
         ' shown to the user.
         Try
             '------- FuGen ---------------------------
@@ -175,9 +175,7 @@ Partial Public Class MainFrmm
             CnfgElcPrm.DRegParam(8) = CUShort(NumUpDwn_Cnfg_GnEarthCurFltDly.Value)
 
         Catch ex As Exception
-            If False Then 'ExcMsgbEnbl
-                MsgBox("GetPageGensConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageGensConfig() : ---> " + ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -218,9 +216,7 @@ Partial Public Class MainFrmm
             CnfgElcPrm.DRegParam(3) = CUShort(NumUpDwn_Cnfg_MainsCTPrm.Value)
 
         Catch ex As Exception
-            If False Then 'ExcMsgbEnbl
-                MsgBox("GetPageMainsConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageMainsConfig() : ---> " + ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
     End Sub
 
