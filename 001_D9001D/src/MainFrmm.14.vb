@@ -359,11 +359,9 @@ Partial Public Class MainFrmm
             CnfgPrgPrm.BitParam(3) = LclPrgSeq
 
         Catch Ex As Exception
-            ' Exceptions end the method without a rethrow. Because the flag is cleared here, no
-            ' message box appears. Registers assigned before the failing step keep their new
-            ' values, and registers after it keep their old ones.
-            LclBoolParam = False
-            If LclBoolParam Then MsgBox(SubNam & " : ---> " & Ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' The error is shown in a message box. Registers assigned before the failing step keep
+            ' their new values, and registers after it keep their old ones.
+            MsgBox(SubNam & " : ---> " & Ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
 
     End Sub
