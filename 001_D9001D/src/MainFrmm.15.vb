@@ -20,7 +20,7 @@ Partial Public Class MainFrmm
     Private Sub GetPageStdOutConfig()
 
         ' Any exception ends the method at the failing line. Outputs before it keep their new
-        ' values, later ones keep the old ones, and nothing is reported.
+        ' values, later ones keep the old ones, and the error is shown in a message box.
         Try
 
             ' With no item selected, SelectedIndex is -1, which does not fit UInt16. Under the
@@ -37,11 +37,8 @@ Partial Public Class MainFrmm
             CnfgIOPrm.DigOUTParam(7) = CType(CmbBx_Cnfg_Fnc_DigOUT08.SelectedIndex, UInt16)
 
         Catch ex As Exception
-            ' The condition is constant False, so the message box never appears and the caught
-            ' exception is discarded.
-            If False Then
-                MsgBox("GetPageStdOutConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            ' The caught exception is reported to the user in a message box.
+            MsgBox("GetPageStdOutConfig() : ---> " + ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -54,8 +51,8 @@ Partial Public Class MainFrmm
     ''-------------------------------------------------------------
     Private Sub GetPageExtOutConfig()
 
-        ' Same silent stop at the first error as the standard outputs: slots before the failing
-        ' line are updated, later ones are not.
+        ' Same stop at the first error, with a message, as the standard outputs: slots before
+        ' the failing line are updated, later ones are not.
         Try
 
             ' Slots 8 to 39 continue the same array as the standard outputs, so output n lands in
@@ -95,10 +92,7 @@ Partial Public Class MainFrmm
             CnfgIOPrm.DigOUTParam(39) = CType(CmbBx_Cnfg_Fnc_DigOUT40.SelectedIndex, UInt16)
 
         Catch ex As Exception
-            ' The condition is constant False, so no message is ever shown.
-            If False Then
-                MsgBox("GetPageExtOutConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageExtOutConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -121,9 +115,7 @@ Partial Public Class MainFrmm
             CnfgIOPrm.LEDParam(3) = CType(CmbBx_Cnfg_Fnc_DigOUTLed04.SelectedIndex, UInt16)
 
         Catch ex As Exception
-            If False Then
-                MsgBox("GetPageLedOutConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageLedOutConfig() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -226,11 +218,7 @@ Partial Public Class MainFrmm
             Next
 
         Catch ex As Exception
-            ' The condition is constant False, so errors in this method are dropped silently and
-            ' the block keeps whatever was written before the failure.
-            If False Then
-                MsgBox("GetPageSnd1Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd1Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -311,9 +299,7 @@ Partial Public Class MainFrmm
             Next
 
         Catch ex As Exception
-            If False Then
-                MsgBox("GetPageSnd2Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd2Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -394,9 +380,7 @@ Partial Public Class MainFrmm
             Next
 
         Catch ex As Exception
-            If False Then
-                MsgBox("GetPageSnd3Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd3Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -477,9 +461,7 @@ Partial Public Class MainFrmm
             Next
 
         Catch ex As Exception
-            If False Then
-                MsgBox("GetPageSnd4Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd4Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -560,9 +542,7 @@ Partial Public Class MainFrmm
             Next
 
         Catch ex As Exception
-            If False Then
-                MsgBox("GetPageSnd5Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd5Config() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
