@@ -195,7 +195,8 @@ Partial Public Class MainFrmm
         For CntLoop = 0 To 39 Step 1
             ' The slot is the output number plus 1. InitDigitalOutputScadaNames must have run
             ' first so that slots 1 to 40 exist.
-            ScadaOutputControlArry(CntLoop + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(CntLoop))
+            ScadaOutputControlState(CntLoop + 1).Text = ExtDigOut_State_String(DigOUTSts(CntLoop))
+            ScadaOutputControlState(CntLoop + 1).BackColor = ExtDigOut_State_Color(DigOUTSts(CntLoop))
         Next
 
     End Sub
