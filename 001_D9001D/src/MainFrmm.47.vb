@@ -15,12 +15,17 @@ Partial Public Class MainFrmm
             ' OverflowException outside 0 to 65535. The Catch turns that into 255.
             MBWrRegBuf(0) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstract.Value)
             MBWrRegBuf(1) = Convert.ToUInt16(NumUpDwn_MultiLoadAdd.Value)
+            MBWrRegBuf(2) = CUShort(GensetMultiLoadParameters(2))
+            MBWrRegBuf(3) = CUShort(GensetMultiLoadParameters(3))
+            MBWrRegBuf(4) = CUShort(GensetMultiLoadParameters(4))
+            MBWrRegBuf(5) = CUShort(GensetMultiLoadParameters(5))
+            MBWrRegBuf(6) = CUShort(GensetMultiLoadParameters(6))
             MBWrRegBuf(7) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionStart.Value)
             MBWrRegBuf(8) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionWait.Value)
             MBWrRegBuf(9) = Convert.ToUInt16(NumUpDwn_MultiLoadAddStart.Value)
             MBWrRegBuf(10) = Convert.ToUInt16(NumUpDwn_MultiLoadAddWait.Value)
-            ' Only slots 0, 1 and 7 to 10 are set here. Slots 2 to 6 keep whatever MBWrRegBuf
-            ' already holds, so the block goes out in the same 0 to 10 layout as the read.
+            ' Slots 0, 1 and 7 to 10 come from the controls. Slots 2 to 6 take the values last read
+            ' into GensetMultiLoadParameters, so the block goes out in the same 0 to 10 layout as the read.
             SetMBVars(CUShort(475), CByte(11), CByte(1))
 
             Dim SetDeviceParamsError As Short = Glb_WriteMultiRegister()
