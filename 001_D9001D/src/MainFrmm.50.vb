@@ -116,7 +116,7 @@ Partial Public Class MainFrmm
             Set_SynchPrmGUI_Obj_Val(trcBr_ExportedPower, nmUpDown_ExportedPower, SynchronizationGlobalParametersFileArray(48), D700SynchronizationParametersLimit(89, 4), "")
             ' The fixed power and power-factor gains at file 50 to 57 map to limit rows 91 to 98.
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWGGain, nmUpDown_FixedkWGGain, SynchronizationGlobalParametersFileArray(50), D700SynchronizationParametersLimit(91, 4), "")
-            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWIGain, nmUpDown_FixedkWPGain, SynchronizationGlobalParametersFileArray(51), D700SynchronizationParametersLimit(92, 4), "")
+            Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWPGain, nmUpDown_FixedkWPGain, SynchronizationGlobalParametersFileArray(51), D700SynchronizationParametersLimit(92, 4), "")
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWIGain, nmUpDown_FixedkWIGain, SynchronizationGlobalParametersFileArray(52), D700SynchronizationParametersLimit(93, 4), "")
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedkWDGain, nmUpDown_FixedkWDGain, SynchronizationGlobalParametersFileArray(53), D700SynchronizationParametersLimit(94, 4), "")
             Set_SynchPrmGUI_Obj_Val(trcBr_FixedPowerFactorGGain, nmUpDown_FixedPowerFactorGGain, SynchronizationGlobalParametersFileArray(54), D700SynchronizationParametersLimit(95, 4), "")
