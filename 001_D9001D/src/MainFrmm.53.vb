@@ -13,7 +13,7 @@ Partial Public Class MainFrmm
     ''' </summary>
     Private Sub LoadSynchroniztionParametersToGUIObjects()
 
-        ' Any exception ends the fill at the failing call with no message. Every control after it
+        ' Any exception ends the fill at the failing call and shows its message. Every control after it
         ' keeps its previous value, and if the exception comes from the loop, the array copy is
         ' only partly done.
         Try
@@ -267,6 +267,7 @@ Partial Public Class MainFrmm
             End If
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
