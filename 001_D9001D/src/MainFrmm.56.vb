@@ -408,7 +408,7 @@ Partial Public Class MainFrmm
     Private Sub nmUpDown_GensetDelayedStop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_GensetDelayedStop.ValueChanged
         If AllEvntEnb Then
 
-            SetTrackBar_SynchronizationValue(Me.trcBr_GensetDelayedStop, CDbl(Me.nmUpDown_GensetDelayedStop.Value), Me.nmUpDown_GensetDelayedStart.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(Me.trcBr_GensetDelayedStop, CDbl(Me.nmUpDown_GensetDelayedStop.Value), Me.nmUpDown_GensetDelayedStop.DecimalPlaces)
         End If
     End Sub
 
