@@ -707,7 +707,7 @@ Partial Public Class MainFrmm
             Lbl_Cnfg_ScrnScrlTmr.Text = languageDict.Item("ScreenScrollTimer")
             Lbl_Cnfg_ScrnScrlTmr_Unt.Text = languageDict.Item("sec")
             Lbl_Cnfg_BckLghOffTmr.Text = languageDict.Item("BacklightOffTimer")
-            Lbl_Cnfg_BatVltFail_Tmr_Unt.Text = languageDict.Item("min")
+            Lbl_Cnfg_BckLghOffTmr_Unt.Text = languageDict.Item("min")
             GrpBx_Cnfg_Mdl_Scrn2.Text = languageDict.Item("Screen")
             Lbl_Cnfg_GDefDsply.Text = languageDict.Item("GensetDefaultDisplay")
             Lbl_Cnfg_Lng.Text = languageDict.Item("Language")
@@ -1397,8 +1397,7 @@ Partial Public Class MainFrmm
             Lbl_Cnfg__GsSlnd_Tmr.Text = languageDict.Item("GasSolenoid")
             Lbl_Cnfg_ColFnOvrRn_Tmr.Text = languageDict.Item("CoolantFanOverRun")
             Lbl_Cnfg_StrtReqTmOut_Tmr.Text = languageDict.Item("StrtReqTimeout")
-            ' This label is also given "min" on the Screen page earlier in this method. This later
-            ' assignment runs last, so the label ends as "sec".
+            ' The battery voltage fail timer unit reads "sec".
             Lbl_Cnfg_BatVltFail_Tmr_Unt.Text = languageDict.Item("sec")
             Lbl_Cnfg_RpmFail_Tmr_Unt.Text = languageDict.Item("sec")
             ' The engine start delay unit reads "min". All other engine timer units read "sec".
