@@ -203,9 +203,10 @@ Partial Public Class MainFrm_D510
     'This function helps saving the device parameter on disk as a file
     Public Function PrmtrsSaveToPrm(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
 
+        Dim DestinationFile_Stream As FileStream = Nothing
         Try
 
-            Dim DestinationFile_Stream As New FileStream(filename, FileMode.Create, FileAccess.Write)
+            DestinationFile_Stream = New FileStream(filename, FileMode.Create, FileAccess.Write)
             Dim DestinationFile_writer As New BinaryWriter(DestinationFile_Stream)
             Dim ixChkSum As Integer = 0               'generated check sum
             Dim ix As Integer = 0
@@ -242,6 +243,10 @@ Partial Public Class MainFrm_D510
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
+            Try
+                If DestinationFile_Stream IsNot Nothing Then DestinationFile_Stream.Close()
+            Catch
+            End Try
             Return False
 
         End Try
