@@ -378,15 +378,14 @@ Partial Public Class MainFrm_D510
                     ' maximum is 0.
                     If (PrgsChld > UsbMaxDataSize) Then
                         ' The USB bar counts chunks of UsbMaxDataSize registers. With the
-                        ' defaults, 64 * 32 = 2048 registers and 2048 \ 28 = 73. CByte throws
-                        ' OverflowException once the quotient passes 255, for example 256 * 256 \
-                        ' 28 = 2340.
-                        PrgsMax = CByte(PrgsChld \ UsbMaxDataSize) * Cfc
+                        ' defaults, 64 * 32 = 2048 registers and 2048 \ 28 = 73. The quotient
+                        ' may pass 255, for example 256 * 256 \ 28 = 2340.
+                        PrgsMax = (PrgsChld \ UsbMaxDataSize) * Cfc
 
                         If ((PrgsChld Mod UsbMaxDataSize) > 0) Then
                             ' With a remainder the maximum is quotient + 1. The defaults give 2048
                             ' Mod 28 = 4, so the maximum becomes 74.
-                            PrgsMax = CByte((PrgsChld \ UsbMaxDataSize) + 1) * Cfc
+                            PrgsMax = ((PrgsChld \ UsbMaxDataSize) + 1) * Cfc
                         End If
                     End If
 
