@@ -457,6 +457,7 @@ Partial Public Class MainFrm_D510
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            TlStrp_ReadState.Text = languageDict("ReadPackageFail")
             If (False) Then
                 MsgBox("ReadFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
@@ -528,23 +529,22 @@ Partial Public Class MainFrm_D510
                 My.Settings.CnfgPrmPath = CnfgPrmPathStr
             End If
 
-            SetWrRegBufChckSum(False)
-
-            Btn_WrToDev.Enabled = ButEnable3
-            Btn_RdFrmDev.Enabled = ButEnable1
-            Btn_RdFrmFile.Enabled = ButEnable2
-            Btn_WrToFile.Enabled = ButEnable4
-            Btn_Scd_Evnt_Read.Enabled = ButEnable5
-            Btn_Scd_Evnt_Write.Enabled = ButEnable6
-            BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
-
         Catch Ex As Exception
             Dim ShowMsgBx As Boolean = False
             If (ShowMsgBx) Then
                 MsgBox("WriteToFile() : ---> " & Ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
-            Exit Sub
         End Try
+
+        SetWrRegBufChckSum(False)
+
+        Btn_WrToDev.Enabled = ButEnable3
+        Btn_RdFrmDev.Enabled = ButEnable1
+        Btn_RdFrmFile.Enabled = ButEnable2
+        Btn_WrToFile.Enabled = ButEnable4
+        Btn_Scd_Evnt_Read.Enabled = ButEnable5
+        Btn_Scd_Evnt_Write.Enabled = ButEnable6
+        BtMdTlStrpMnItm.Enabled = MBVariable.BtMdTlStrpMnItmSts
 
     End Sub
 
