@@ -470,6 +470,9 @@ Partial Public Class MainFrm_D510
             ' window is never left showing a read in progress.
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             TlStrp_ReadState.Text = languageDict("ReadFail")
+            Btn_WrToDev.Enabled = False
+            Btn_WrToFile.Enabled = False
+            ReadSequenceSuccesfullyDone = False
 
             GetDeviceCnfgAll = 0
 
