@@ -48,7 +48,7 @@ Partial Public Class MainFrm_D510
             CnfgElcPrm.SRegParam(16) = CUShort(NumUpDwn_Cnfg_GnVltFlTmr.Value)
             CnfgElcPrm.SRegParam(17) = CUShort((NumUpDwn_Cnfg_GnLFrqWrn.Value * 10) + 1000)
             CnfgElcPrm.SRegParam(18) = CUShort((NumUpDwn_Cnfg_GnLFrqShd.Value * 10) + 1000)
-            CnfgElcPrm.SRegParam(HarmChnIxMax) = CUShort((NumUpDwn_Cnfg_GnHFrqWrn.Value * 10) + 1000)
+            CnfgElcPrm.SRegParam(19) = CUShort((NumUpDwn_Cnfg_GnHFrqWrn.Value * 10) + 1000)
             CnfgElcPrm.SRegParam(20) = CUShort((NumUpDwn_Cnfg_GnHFrqShd.Value * 10) + 1000)
             CnfgElcPrm.SRegParam(21) = CUShort(NumUpDwn_Cnfg_GnFrqFlTmr.Value)
             CnfgElcPrm.SRegParam(27) = CUShort(NumUpDwn_Cnfg_GnUnBlVlt.Value * 10)
@@ -197,9 +197,9 @@ Partial Public Class MainFrm_D510
             CnfgEngPrm.SRegParam(18) = CUShort(NumUpDwn_Cnfg_EngHt_Tmr.Value)
             If (RdBtn_Cnfg_HtMth_Tmr.Checked = True) Then
                 ' The timer method stores 0. Any other choice stores 1.
-                CnfgEngPrm.SRegParam(HarmChnIxMax) = CUShort(0)
+                CnfgEngPrm.SRegParam(19) = CUShort(0)
             Else
-                CnfgEngPrm.SRegParam(HarmChnIxMax) = CUShort(1)
+                CnfgEngPrm.SRegParam(19) = CUShort(1)
             End If
 
             CnfgEngPrm.SRegParam(20) = CUShort(NumUpDwn_Cnfg_ColDwn_Tmr.Value)
