@@ -35,6 +35,17 @@ Public Class WindowD510Tests
             End Sub)
     End Sub
 
+    ' The last shutdown alarm bit (word 15 bit 15 at &H2917) is alarm 256; the poll goes on to the counters.
+    <Fact>
+    Public Sub TheLastShutdownAlarm_IsShown_AndTheCountersStillCome()
+        Run({"10519=32768", "10616=1234"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                Assert.Equal(ModBusRam.AlarmDefStr(255).Trim() & vbNewLine, frm.Lbl_Alarm_Val_ShtDwn.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ReadsTheConfigurationFromTheDevice_AndWritesAChangeBack()
         Run(ConfigValues,
