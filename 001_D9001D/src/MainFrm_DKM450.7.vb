@@ -238,10 +238,12 @@ Partial Public Class MainFrm_DKM450
                 Btn_RdFrmFile.Enabled = True
 
             Else
-                ' After a failed read, only the read button is restored; the write and file
-                ' buttons stay disabled.
+                ' After a failed read, the read and file buttons are restored; write to device
+                ' stays disabled.
                 TlStrp_ReadState.Text = "ReadPackageFail"
                 Btn_RdFrmDev.Enabled = FirtBtnEnbSts
+                Btn_WrToFile.Enabled = FrthBtnEnbSts
+                Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
             End If
 
 
@@ -306,15 +308,19 @@ Partial Public Class MainFrm_DKM450
                 End If
             End With
 
-            ' These restores run only when no exception occurred; if one did, all four buttons
-            ' stay disabled.
+            ' These restores run when no exception occurred; the Catch block restores the same
+            ' states when one did.
             Btn_RdFrmDev.Enabled = FirtBtnEnbSts
             Btn_WrToDev.Enabled = SecBtnEnbSts
             Btn_WrToFile.Enabled = FrthBtnEnbSts
             Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
         Catch ex As Exception
 
-            If False Then MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            Btn_RdFrmDev.Enabled = FirtBtnEnbSts
+            Btn_WrToDev.Enabled = SecBtnEnbSts
+            Btn_WrToFile.Enabled = FrthBtnEnbSts
+            Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
 
         End Try
 
@@ -348,7 +354,7 @@ Partial Public Class MainFrm_DKM450
                 ' The block count 24 must match the BlckCnt passed to SetPrgrssBrVal on the next
                 ' line, so the bar reaches its end when the write completes.
                 MBVariable.SetMBVars(148, 32, 24)
-                SetPrgrssBrVal(True, 32, 24)
+                SetPrgrssBrVal(True, 32, 24, 1, 1)
                 TlStrp_ReadState.Text = MainControlModule.languageDict("WriteStarted")
                 RsltPrm = MBVariable.Glb_WriteMultiRegister()
                 TlStrp_ReadState.Text = If(RsltPrm = 1, "WriteDone", "WriteFail")
@@ -356,17 +362,24 @@ Partial Public Class MainFrm_DKM450
                 SetPrgrssBrVal(False)
                 Btn_RdFrmDev.Enabled = True
                 Btn_WrToDev.Enabled = True
+                Btn_WrToFile.Enabled = True
+                Btn_RdFrmFile.Enabled = True
             Else
                 MsgBox("Not connected", MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
-                ' When not connected, only the two device buttons are restored; the file buttons
-                ' stay disabled.
                 Btn_RdFrmDev.Enabled = FirtBtnEnbSts
                 Btn_WrToDev.Enabled = SecBtnEnbSts
+                Btn_WrToFile.Enabled = FrthBtnEnbSts
+                Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
             End If
 
         Catch ex As Exception
 
-            If False Then MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            SetPrgrssBrVal(False)
+            Btn_RdFrmDev.Enabled = FirtBtnEnbSts
+            Btn_WrToDev.Enabled = SecBtnEnbSts
+            Btn_WrToFile.Enabled = FrthBtnEnbSts
+            Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
 
         End Try
     End Sub
