@@ -257,10 +257,10 @@ Partial Public Class MainFrm_DKG255
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As System.Windows.Forms.NumericUpDown, ByVal val As Int32)
         Dim num As Double
         Try
-            If (val > numUpDown.Maximum) Then
-                num = CDbl(numUpDown.Maximum)
-            ElseIf (val < numUpDown.Minimum) Then
-                num = CDbl(numUpDown.Minimum)
+            If ((val / (10 ^ numUpDown.DecimalPlaces)) > numUpDown.Maximum) Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf ((val / (10 ^ numUpDown.DecimalPlaces)) < numUpDown.Minimum) Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 ' Val is a raw integer scaled by DecimalPlaces. For example, 235 shows as 23.5
                 ' with one decimal and 2.35 with two. Other DecimalPlaces values assign nothing.
@@ -580,8 +580,8 @@ Partial Public Class MainFrm_DKG255
     '------------------------------------------------------------
     '=====2=========================
     Private Sub WriteToFile()
+        Dim ReadPcPrpty, WrtPcPrpty, ReadFlPrpty, WrtFlPrpty As Boolean
         Try
-            Dim ReadPcPrpty, WrtPcPrpty, ReadFlPrpty, WrtFlPrpty As Boolean
             ReadPcPrpty = Btn_RdFrmDev.Enabled
             WrtPcPrpty = Btn_WrToDev.Enabled
             ReadFlPrpty = Btn_RdFrmFile.Enabled
@@ -625,7 +625,11 @@ Partial Public Class MainFrm_DKG255
             Btn_WrToFile.Enabled = WrtFlPrpty
             Btn_RdFrmFile.Enabled = ReadFlPrpty
         Catch ex As Exception
-            If (0) Then MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            Btn_RdFrmDev.Enabled = ReadPcPrpty
+            Btn_WrToDev.Enabled = WrtPcPrpty
+            Btn_WrToFile.Enabled = WrtFlPrpty
+            Btn_RdFrmFile.Enabled = ReadFlPrpty
         End Try
     End Sub
     '-------------------------------
@@ -656,10 +660,17 @@ Partial Public Class MainFrm_DKG255
                 SetPrgrssBrVal(False, 64, 32, 1, 0)
                 rslt = Glb_WriteMultiRegister()
                 TlStrp_ReadState.Text = If(rslt = 1, "WriteDone", "WriteFail")
-                Btn_RdFrmDev.Enabled = True
-                Btn_WrToDev.Enabled = True
-                Btn_WrToFile.Enabled = True
-                Btn_RdFrmFile.Enabled = True
+                If (rslt = 1) Then
+                    Btn_RdFrmDev.Enabled = True
+                    Btn_WrToDev.Enabled = True
+                    Btn_WrToFile.Enabled = True
+                    Btn_RdFrmFile.Enabled = True
+                Else
+                    Btn_RdFrmDev.Enabled = ReadPcPrpty
+                    Btn_WrToDev.Enabled = WrtPcPrpty
+                    Btn_WrToFile.Enabled = WrtFlPrpty
+                    Btn_RdFrmFile.Enabled = ReadFlPrpty
+                End If
             Else
                 MsgBox("Not connected", MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
                 Btn_RdFrmDev.Enabled = ReadPcPrpty
@@ -669,7 +680,11 @@ Partial Public Class MainFrm_DKG255
             End If
 
         Catch ex As Exception
-            If (0) Then MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            Btn_RdFrmDev.Enabled = ReadPcPrpty
+            Btn_WrToDev.Enabled = WrtPcPrpty
+            Btn_WrToFile.Enabled = WrtFlPrpty
+            Btn_RdFrmFile.Enabled = ReadFlPrpty
         End Try
     End Sub
 
