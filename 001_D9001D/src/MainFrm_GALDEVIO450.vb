@@ -514,13 +514,12 @@ Partial Public Class MainFrm_DKM450
                 MBWrRegBuf(i) = Bytes(i)
             Next
             SetMBVars(5120, 7, 1)
-            ' WriteStatus is not checked and no message is shown, so a failed time write goes
-            ' unreported.
             WriteStatus = Glb_WriteMultiRegister()
-        Catch ex As Exception
-            If False Then
-                MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If WriteStatus <> 1 Then
+                MsgBox("Write failed... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
+        Catch ex As Exception
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
     Private Sub Btn_Cnfg_Mdl_TimeGet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Cnfg_Mdl_TimeGet.Click
