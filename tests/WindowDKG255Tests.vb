@@ -146,6 +146,24 @@ Public Class WindowDKG255Tests
         IO.File.Delete(file)
     End Sub
 
+    ' Saving over a longer file leaves a file of the saved length, which opens again.
+    <Fact>
+    Public Sub SaveToFile_OverALongerFileOpensAgain()
+        Dim file As String = DialogFile("dkg255_over.prm")
+        IO.File.WriteAllBytes(file, New Byte(99) {})
+        Run({},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NumUpDwn_NominalSpeed.Value = 1800
+                Assert.EndsWith("WriteOK", Press(frm.Btn_WrToFile, file))
+                Assert.Equal(70, New FileInfo(file).Length)
+                frm.NumUpDwn_NominalSpeed.Value = 1500
+                Assert.Equal("ReadOK!", Press(frm.Btn_RdFrmFile, file))
+                Assert.Equal(1800D, frm.NumUpDwn_NominalSpeed.Value)
+            End Sub)
+        IO.File.Delete(file)
+    End Sub
+
     <Fact>
     Public Sub ResetAlarmsAndResetAll_WriteTheirCommandRegisters()
         Run({},

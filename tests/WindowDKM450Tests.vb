@@ -37,6 +37,19 @@ Public Class WindowDKM450Tests
             End Sub)
     End Sub
 
+    ' After a write to the device the file buttons are usable again.
+    <Fact>
+    Public Sub WriteToDevice_LeavesTheFileButtonsEnabled()
+        Run({},
+            Sub(frm)
+                frm.TbCntrl_MainsCnfg.SelectedIndex = 1
+                Press(frm.Btn_RdFrmDev)
+                Press(frm.Btn_WrToDev)
+                Assert.True(frm.Btn_WrToFile.Enabled)
+                Assert.True(frm.Btn_RdFrmFile.Enabled)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("DKM450Test_" & Guid.NewGuid().ToString("N") & ".prm")
