@@ -181,6 +181,7 @@ Partial Public Class MainFrm_D710
             CnfgInStr4Prm.DNSIpConfAddress = U8Ds
 
             U8Ds = StrToChr(MskdTxtBx_Cnfg_DnsDmnNm.Text)      'DNS Real Domain Name
+            ReDim Preserve U8Ds(CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1)
             ReDim U8Dots(CnfgInStr4Prm.DNSDomainName.Length - 1)
             For kk = 0 To CnfgInStr4Prm.DNSDomainName.Length - 1
                 U8Dots(kk) = U8Ds(kk)
@@ -191,8 +192,8 @@ Partial Public Class MainFrm_D710
             ' --------------- Resume Spliting the Domain Name 
             ReDim U8Dots(CnfgCommPrm.DNSDomainNameExtn.Length - 1)
             ' Domain name bytes from offset DNSDomainName.Length onward go to the extension, which
-            ' sits in CnfgCommPrm while the first part sits in CnfgInStr4Prm. The text must supply
-            ' both lengths combined.
+            ' sits in CnfgCommPrm while the first part sits in CnfgInStr4Prm. U8Ds is padded above
+            ' to both lengths combined.
             For kk = 0 To CnfgCommPrm.DNSDomainNameExtn.Length - 1
                 U8Dots(kk) = U8Ds(CnfgInStr4Prm.DNSDomainName.Length + kk)
             Next
@@ -208,8 +209,9 @@ Partial Public Class MainFrm_D710
             CnfgCommPrm.PingAddress = U8Ds
 
             U8Ds = StrToChr(MskdTxtBx_Cnfg_DnsUsrNm.Text)    'DNS User Name
-            ' The user name fills exactly bytes 0 to 9 of the shared field. U8Ds must hold at
-            ' least 10 bytes or this throws, and longer names are cut to 10.
+            ' The user name fills exactly bytes 0 to 9 of the shared field. Shorter names are
+            ' padded with zero bytes, and longer names are cut to 10.
+            ReDim Preserve U8Ds(9)
             For kk = 0 To 9
                 CnfgInStr4Prm.DNSUsrNmPassWord(kk) = U8Ds(kk)
             Next
@@ -217,6 +219,7 @@ Partial Public Class MainFrm_D710
             ' 10.
             CnfgInStr4Prm.DNSUsrNmPassWord(10) = 58
             U8Ds = CType(StrToChr(MskdTxtBx_Cnfg_DnsUsrPsw.Text), Byte())
+            ReDim Preserve U8Ds(9)
             ' The password fills bytes 11 to 20, again exactly 10 bytes taken from the text.
             For kk = 0 To 9
                 CnfgInStr4Prm.DNSUsrNmPassWord(11 + kk) = U8Ds(kk)
