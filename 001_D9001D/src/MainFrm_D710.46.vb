@@ -155,9 +155,9 @@ Partial Public Class MainFrm_D710
             End If
 
         Catch ex As Exception
-            ' This condition is never true, so any exception ends the fill silently. Controls set
-            ' before the failure keep their new values.
-            If (1 = 0) Then
+            ' Any exception ends the fill with a message. Controls set before the failure keep
+            ' their new values.
+            If (True) Then
                 MsgBox("SetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -291,8 +291,8 @@ Partial Public Class MainFrm_D710
             End If
 
         Catch ex As Exception
-            ' Never true, so errors here are swallowed as well.
-            If (1 = 0) Then
+            ' Errors here are reported in the same way.
+            If (True) Then
                 MsgBox("SetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -539,7 +539,7 @@ Partial Public Class MainFrm_D710
         Dim FrstClmnStr As String
         Dim CellValString As String
 
-        Dim objSw As System.IO.StreamWriter
+        Dim objSw As System.IO.StreamWriter = Nothing
         Dim Sep As String
 
         Try
@@ -617,6 +617,7 @@ Partial Public Class MainFrm_D710
             objSw.Close()
 
         Catch ex As Exception
+            If objSw IsNot Nothing Then objSw.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
             Return False
         End Try
