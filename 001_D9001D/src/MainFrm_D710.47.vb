@@ -285,6 +285,7 @@ Partial Public Class MainFrm_D710
             Dim TestMode As Boolean = False
             If TestMode Then MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MBVariable.MsgBxPrgTitleStr)
             SetPrgrssBrVal(False, 64, 32, 1, 0)
+            Btn_Scd_Evnt_Read.Enabled = True
             Return 0
         End Try
     End Function
@@ -509,7 +510,7 @@ Partial Public Class MainFrm_D710
                     DtGrdVw_Event.Rows(EvntNumOffs + RowLevelCnt).Cells("DtGrd_Col_OilPrs").Value = EvntString
                     ''-----------------------------------
                     EvntVal = EvntReadBuf(DataBufInd + 12)
-                    temp_sbyte = EvntVal And &HFF
+                    temp_sbyte = CSByte(((EvntVal And &HFF) Xor &H80) - &H80)
                     If temp_sbyte = &H7F Then
                         EvntString = ".... °C" + vbNewLine + ".... °F"
                     Else
@@ -531,7 +532,7 @@ Partial Public Class MainFrm_D710
                     DtGrdVw_Event.Rows(EvntNumOffs + RowLevelCnt).Cells("DtGrd_Col_FlLvl").Value = EvntString
                     ''-----------------------------------
                     EvntVal = EvntReadBuf(DataBufInd + 13)
-                    temp_sbyte = EvntVal And &HFF
+                    temp_sbyte = CSByte(((EvntVal And &HFF) Xor &H80) - &H80)
                     If temp_sbyte = &H7F Then
                         EvntString = ".... °C" + vbNewLine + ".... °F"
                     Else
@@ -559,7 +560,7 @@ Partial Public Class MainFrm_D710
                     DtGrdVw_Event.Rows(EvntNumOffs + RowLevelCnt).Cells("DtGrd_Col_ChrgVlt").Value = EvntString
                     ''-----------------------------------
                     EvntVal = EvntReadBuf(DataBufInd + 16)
-                    temp_sbyte = EvntVal And &HFF
+                    temp_sbyte = CSByte(((EvntVal And &HFF) Xor &H80) - &H80)
                     If temp_sbyte = &H7F Then
                         EvntString = ".... °C" + vbNewLine + ".... °F"
                     Else
@@ -569,7 +570,7 @@ Partial Public Class MainFrm_D710
                     End If
                     DtGrdVw_Event.Rows(EvntNumOffs + RowLevelCnt).Cells("DtGrd_Col_CnpyTemp").Value = EvntString
 
-                    temp_sbyte = (EvntVal >> 8) And &HFF
+                    temp_sbyte = CSByte((((EvntVal >> 8) And &HFF) Xor &H80) - &H80)
                     If temp_sbyte = &H7F Then
                         EvntString = ".... °C" + vbNewLine + ".... °F"
                     Else
