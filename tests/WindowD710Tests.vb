@@ -366,4 +366,29 @@ Public Class WindowD710Tests
             End Sub)
     End Sub
 
+    ' The DNS names left empty, as a device holds them unless they were set: the annunciator address
+    ' that follows them on the configuration page still goes to the device.
+    <Fact>
+    Public Sub WriteToDevice_TheAnnunciatorAddressIsSentWhileTheDnsNamesAreEmpty()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NumUpDwn_Cnfg_AnnIpOct1.Value = 10
+                Assert.Equal("", Press(frm.Btn_WrToDev))
+                frm.NumUpDwn_Cnfg_AnnIpOct1.Value = 1
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(10D, frm.NumUpDwn_Cnfg_AnnIpOct1.Value)
+            End Sub)
+    End Sub
+
+    ' An event record at &HC00 with an engine temperature byte of 251 (-5, in 2 degree steps) below zero.
+    <Fact>
+    Public Sub EventRecord_ABelowZeroEngineTemperatureIsShown()
+        Run({"11169=1", "3072=0", "3084=251"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Assert.Equal("-010 °C" & vbNewLine & "014 °F", frm.DtGrdVw_Event.Rows(0).Cells("DtGrd_Col_EngTemp").Value)
+            End Sub)
+    End Sub
+
 End Class
