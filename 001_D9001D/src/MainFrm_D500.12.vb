@@ -212,7 +212,8 @@ Partial Public Class MainFrm_D500
                 TmpPhnNumTxtArr = StrToChr(MskdTxtBx_Cnfg_DnsDmnNm.Text)
                 ' This split runs the other way from the APN split. The first part goes to
                 ' CnfgInStr4Prm.DNSDomainName and the rest goes to CnfgCommPrm.DNSDomainNameExtn.
-                ' The same minimum length rule applies to the StrToChr result.
+                ' The text is padded with zeros to both lengths combined.
+                ReDim Preserve TmpPhnNumTxtArr(0 To (CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1))
                 TmpPhnNumTxtArr1 = New Byte(0 To (CnfgInStr4Prm.DNSDomainName.Length - 1)) {}
                 For Idx1 = 0 To (CnfgInStr4Prm.DNSDomainName.Length - 1)
                     TmpPhnNumTxtArr1(Idx1) = TmpPhnNumTxtArr(Idx1)
@@ -240,13 +241,15 @@ Partial Public Class MainFrm_D500
                 TmpPhnNumTxtArr = StrToChr(MskdTxtBx_Cnfg_DnsUsrNm.Text)
                 ' The user name and password share one field laid out as "user:password". Bytes
                 ' 0-9 hold the name, byte 10 holds ':' and bytes 11-20 hold the password. Each
-                ' text must give at least 10 bytes from StrToChr. Bytes after 20 in
+                ' text is padded with zeros or cut to 10 bytes. Bytes after 20 in
                 ' DNSUsrNmPassWord are left unchanged.
+                ReDim Preserve TmpPhnNumTxtArr(0 To 9)
                 For Idx1 = 0 To 9
                     CnfgInStr4Prm.DNSUsrNmPassWord(Idx1) = TmpPhnNumTxtArr(Idx1)
                 Next
                 CnfgInStr4Prm.DNSUsrNmPassWord(10) = AscW(":"c)
                 TmpPhnNumTxtArr = StrToChr(MskdTxtBx_Cnfg_DnsUsrPsw.Text)
+                ReDim Preserve TmpPhnNumTxtArr(0 To 9)
                 For Idx1 = 0 To 9
                     CnfgInStr4Prm.DNSUsrNmPassWord(11 + Idx1) = TmpPhnNumTxtArr(Idx1)
                 Next

@@ -191,8 +191,9 @@ Partial Public Class MainFrm_D501
             'First the first part then the extension
             LclStrng = StrToChr(MskdTxtBx_Cnfg_DnsDmnNm.Text)
             ' The DNS domain name is split in the same way as the APN, but the other way round:
-            ' the first part goes to CnfgInStr4Prm and the extension to CnfgCommPrm. The text must
-            ' fill both fields.
+            ' the first part goes to CnfgInStr4Prm and the extension to CnfgCommPrm. The text is
+            ' padded with zeros to fill both fields.
+            ReDim Preserve LclStrng(CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1)
             ReDim PhnStrPktDgt(CnfgInStr4Prm.DNSDomainName.Length - 1)
             For LclCntr = 0 To CnfgInStr4Prm.DNSDomainName.Length - 1
                 PhnStrPktDgt(LclCntr) = LclStrng(LclCntr)
@@ -221,12 +222,12 @@ Partial Public Class MainFrm_D501
 
             'User Name and Password for the ISP
             LclStrng = StrToChr(MskdTxtBx_Cnfg_DnsUsrNm.Text)
+            ReDim Preserve LclStrng(9)
             'Get user name 
             For LclCntr = 0 To 9
                 ' DNSUsrNmPassWord has a fixed "user:password" layout. Bytes 0 to 9 hold the user
                 ' name, byte 10 holds the colon and bytes 11 to 20 hold the password. Each part
-                ' takes exactly ten bytes and is neither padded nor trimmed, so each text must be
-                ' at least ten bytes long.
+                ' takes exactly ten bytes: each text is padded with zeros or cut to ten.
                 CnfgInStr4Prm.DNSUsrNmPassWord(LclCntr) = LclStrng(LclCntr)
             Next LclCntr
 
@@ -234,6 +235,7 @@ Partial Public Class MainFrm_D501
             CnfgInStr4Prm.DNSUsrNmPassWord(10) = (Asc(":"))
 
             LclStrng = StrToChr(MskdTxtBx_Cnfg_DnsUsrPsw.Text)
+            ReDim Preserve LclStrng(9)
             'Get Password
             For LclCntr = 0 To 9
                 ' The password starts at byte 11, one past the colon. A longer user name would
