@@ -28,9 +28,7 @@ Partial Public Class MainFrm_D500MK2
             RowLine = ""
             ConCatString = ""
 
-            ' The file is opened in append mode, so saving to an existing file adds another header
-            ' and list after the old content instead of replacing it.
-            wr = New StreamWriter(filename, True, System.Text.Encoding.UTF8)
+            wr = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             sdirline = String.Format("{0,20}{1,-25}", "Device Type : ", DeviceTypNm(DeviceType))
             wr.WriteLine(sdirline)
