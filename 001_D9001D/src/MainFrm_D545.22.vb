@@ -391,17 +391,17 @@ Partial Public Class MainFrm_D545
                 End If
             End With
 
-            SetWrRegBufChckSum(False)
-            Btn_WrToDev.Enabled = Btn_WrDevSts
-            Btn_RdFrmDev.Enabled = DevConRdSts
-            Btn_RdFrmFile.Enabled = Btn_RdFileSts
-            Btn_WrToFile.Enabled = Btn_WrFileSts
-            Btn_Scd_Evnt_Read.Enabled = Btn_SavEvntRds
-            Btn_Scd_Evnt_Write.Enabled = Btn_SavEvntWrts
-            BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
         Catch ex As Exception
-            If False Then MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
+        SetWrRegBufChckSum(False)
+        Btn_WrToDev.Enabled = Btn_WrDevSts
+        Btn_RdFrmDev.Enabled = DevConRdSts
+        Btn_RdFrmFile.Enabled = Btn_RdFileSts
+        Btn_WrToFile.Enabled = Btn_WrFileSts
+        Btn_Scd_Evnt_Read.Enabled = Btn_SavEvntRds
+        Btn_Scd_Evnt_Write.Enabled = Btn_SavEvntWrts
+        BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
     End Sub
     Private Sub WriteToDevice()
         Dim Btn_SavEvntRds As Boolean
