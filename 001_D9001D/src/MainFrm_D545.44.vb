@@ -640,7 +640,7 @@ Partial Public Class MainFrm_D545
 
         Dim i As Integer, j As Integer, k As Integer, nmbr As Integer
 
-        Dim writer As System.IO.StreamWriter
+        Dim writer As System.IO.StreamWriter = Nothing
 
         Dim Row As String
         Dim Colm As String
@@ -777,6 +777,13 @@ Partial Public Class MainFrm_D545
             writer.Close()
 
         Catch ex As Exception
+
+            If writer IsNot Nothing Then
+                Try
+                    writer.Close()
+                Catch
+                End Try
+            End If
 
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
 
