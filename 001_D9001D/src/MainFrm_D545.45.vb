@@ -278,7 +278,7 @@ Partial Public Class MainFrm_D545
             '*****************************************
             DtGrdVw_Event.Rows.Clear()
 
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")
 
@@ -644,7 +644,7 @@ Partial Public Class MainFrm_D545
                     ' Ev Engine Temp
                     '---------------------------------------------------------------------------------------------
                     EvntVal = EvntReadBuf(EvntBIx + 12)
-                    MySignByte = EvntVal And &HFFS
+                    MySignByte = CSByte(((EvntVal And &HFF) Xor &H80) - &H80)
                     If MySignByte = &H7F Then
                         s_StrMsg = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -674,7 +674,7 @@ Partial Public Class MainFrm_D545
                     ' Ev Engine Oil Temp
                     '---------------------------------------------------------------------------------------------
                     EvntVal = EvntReadBuf(EvntBIx + 13)
-                    MySignByte = EvntVal And &HFFS
+                    MySignByte = CSByte(((EvntVal And &HFF) Xor &H80) - &H80)
                     If MySignByte = &H7F Then
                         s_StrMsg = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -723,7 +723,7 @@ Partial Public Class MainFrm_D545
                     '---------------------------------------------------------------------------------------------
 
                     EvntVal = EvntReadBuf(EvntBIx + 16)
-                    MySignByte = EvntVal And &HFFS
+                    MySignByte = CSByte(((EvntVal And &HFF) Xor &H80) - &H80)
                     If MySignByte = &H7F Then
                         s_StrMsg = ".... °C" + vbCrLf + ".... °F"
                     Else
@@ -734,7 +734,7 @@ Partial Public Class MainFrm_D545
 
                     Me.DtGrdVw_Event.Rows(EvntNumOffs + RdEvntCnt).Cells("DtGrd_Col_CnpyTemp").Value = s_StrMsg
 
-                    MySignByte = (EvntVal >> 8) And &HFFS
+                    MySignByte = CSByte((((EvntVal >> 8) And &HFF) Xor &H80) - &H80)
 
                     If MySignByte = &H7F Then
                         s_StrMsg = ".... °C" + vbCrLf + ".... °F"
@@ -850,6 +850,8 @@ Partial Public Class MainFrm_D545
             Next
 
         Catch vEx As Exception
+            Debug.Print("SetAllEvntDataGrid() : ---> " + vEx.Message)
+            If MainControlModule.DebugEnable Then MsgBox("SetAllEvntDataGrid() : ---> " + vEx.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
