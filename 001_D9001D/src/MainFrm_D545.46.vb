@@ -596,8 +596,8 @@ Partial Public Class MainFrm_D545
             Dim Txt_RegisterValue As String
             Txt_RegisterValue = InputBox(languageDict.Item("SetEngineRunHours") + " :", "Rainbow Plus")
             ' Checked with IsNumeric, then with IsUint32 for range. Unlike the counters below,
-            ' this writes straight away instead of queueing a request. Any exception is swallowed
-            ' without a message.
+            ' this writes straight away instead of queueing a request. Any exception shows the
+            ' failure message.
             If IsNumeric(Txt_RegisterValue) = True Then
                 If IsUint32(Txt_RegisterValue) = True Then
                     UInteger.TryParse(Txt_RegisterValue, registersToSet)
@@ -616,7 +616,7 @@ Partial Public Class MainFrm_D545
             End If
 
         Catch ex As Exception
-
+            MsgBox(languageDict.Item("CntrsSetClearMsg2"))
         End Try
 
     End Sub
