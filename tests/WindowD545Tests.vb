@@ -35,6 +35,19 @@ Public Class WindowD545Tests
                           End Sub)
     End Sub
 
+    ' The generator block's load add/substract delay (SRegParam 43, register 256 + 18 + 43) counts half seconds.
+    <Fact>
+    Public Sub LoadAddSubstractDelay_IsShownInHalfSeconds_AndWrittenBackUnchanged()
+        Run(ConfigValues.Concat({"317=7"}).ToArray(), Sub(frm)
+                                                          Press(frm.Btn_RdFrmDev)
+                                                          Assert.Equal(3.5D, frm.NumUpDwn_Cnfg_GnLdShAdSbDly.Value)
+                                                          Assert.Equal(3.5D, frm.NumUpDwn_Cnfg_GnLdAdSb_Dly.Value)
+                                                          Press(frm.Btn_WrToDev)
+                                                          frm.PollingTimer.Stop()
+                                                          Assert.Equal(7US, Register(317))
+                                                      End Sub)
+    End Sub
+
     <Fact>
     Public Sub SavesTheConfigurationToAPrmFile_AndOpensItAgainOnlineAndOffline()
         Dim prm As String = DialogFile("D545Test_" & Guid.NewGuid().ToString("N") & ".prm")
@@ -137,6 +150,15 @@ Public Class WindowD545Tests
                                          IO.File.Delete(csv)
                                          Assert.Contains("POWER_ON", text)
                                      End Sub)
+    End Sub
+
+    ' Word 12 of an event record is the engine temperature in 2 degree steps as a signed byte: &HFB is -10 degrees.
+    <Fact>
+    Public Sub Events_ShowAnEngineTemperatureBelowZero()
+        Run({"3072=2048", "3075=4", "3084=251"}, Sub(frm)
+                                                     Press(frm.Btn_Scd_Evnt_Read)
+                                                     Assert.Contains(frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("DtGrd_Col_EngTemp").Value).StartsWith("-010 "))
+                                                 End Sub)
     End Sub
 
     <Fact>
