@@ -160,8 +160,10 @@ Partial Public Class MainFrm_GB500
                     End If
                 End If
 
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
                 ' get data for 16 digital inputs     9/18/2012
                 For I = 0 To DigINNo - 1
