@@ -592,6 +592,7 @@ Partial Public Class MainFrm_GB500
 
         Catch ex As Exception
             If MsgBxOnOff = True Then MsgBox("GetAllEvents() : " + "---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             GetAllEvents = 0
         End Try
