@@ -476,6 +476,9 @@ Partial Public Class MainFrm_GB500
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            SetPrgrssBrVal(False, 64, 32, 1, 0)
+            TlStrp_ReadState.Text = ex.Message
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
         AllConfgTbPgEnbDis(True)
         Btn_WrToDev.Enabled = L_WrToDevSts
