@@ -68,6 +68,20 @@ Public Class WindowGB500Tests
                                     End Sub)
     End Sub
 
+    ' The load add/subtract delay is kept in half seconds (the electrical block's word 43, at 317).
+    <Fact>
+    Public Sub LoadAddSubtractDelay_WrittenToTheDevice_ReadsBackTheSame()
+        Run(ConfigValues, Sub(frm)
+                              Press(frm.Btn_RdFrmDev)
+                              frm.NumUpDwn_Cnfg_GnLdShAdSbDly.Value = 2.5D
+                              Press(frm.Btn_WrToDev)
+                              Press(frm.Btn_RdFrmDev)
+                              frm.PollingTimer.Stop()
+                              Assert.Equal(5US, Register(317))
+                              Assert.Equal(2.5D, frm.NumUpDwn_Cnfg_GnLdShAdSbDly.Value)
+                          End Sub)
+    End Sub
+
     <Fact>
     Public Sub PanelKey_IsSentToTheDevice()
         Run({}, Sub(frm)
@@ -183,6 +197,16 @@ Public Class WindowGB500Tests
                                WaitUntil(Function() frm.THDChart.Series(0).Points(3).YValues(0) = 25.0)
                                Assert.Equal(25.0, frm.THDChart.Series(0).Points(3).YValues(0))
                            End Sub)
+    End Sub
+
+    ' A selected harmonic channel (&H28A3) past the channel names leaves the name as it was; the
+    ' poll goes on to the counters.
+    <Fact>
+    Public Sub LiveMonitoring_GoesOnPastAHarmonicChannelWithNoName()
+        Run({"10403=20", "10616=1234"}, Sub(frm)
+                                            WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                                            Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                                        End Sub)
     End Sub
 
     <Fact>
