@@ -86,7 +86,7 @@ Partial Public Class MainFrm_D100
 
             'Delayed Load Adding
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CnfgElcPrm.SRegParam(42))
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CnfgElcPrm.SRegParam(43) / 10)
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CnfgElcPrm.SRegParam(43) / 2)
 
             'Decimal corr
             'Vlt shutdown limits

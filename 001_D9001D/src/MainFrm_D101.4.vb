@@ -62,7 +62,7 @@ Partial Public Class MainFrm_D101
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnOvrLd_Tmr, CDec(CnfgElcPrm.SRegParam(39))) 'sec
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLnWait_Tmr, CDec(CnfgElcPrm.SRegParam(45))) 'sec
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CDec(CnfgElcPrm.SRegParam(42))) 'sec
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 10) 'sec
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 2) 'sec
             ' Limits are stored as tenths offset by 1000, so raw 1000 shows as 0, raw 950 as -5.0
             ' and raw 1100 as 10.0. The 1000 is subtracted before dividing.
             regValueDecimal = CDec(CnfgElcPrm.SRegParam(13) - 1000) / 10

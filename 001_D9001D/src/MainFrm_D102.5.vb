@@ -57,7 +57,7 @@ Partial Public Class MainFrm_D102
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnOvrLd_Tmr, CnfgElcPrm.SRegParam(39))
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLnWait_Tmr, CnfgElcPrm.SRegParam(45))
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CnfgElcPrm.SRegParam(42))
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, (CDec(CnfgElcPrm.SRegParam(43)) / 10))
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, (CDec(CnfgElcPrm.SRegParam(43)) / 2))
 
             'Low Voltage Shutdown
             tmpdecVal = (CDec(CnfgElcPrm.SRegParam(13) - 1000) / 10)

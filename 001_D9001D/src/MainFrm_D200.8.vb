@@ -60,7 +60,7 @@ Partial Public Class MainFrm_D200
 
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLnWait_Tmr, CnfgElcPrm.SRegParam(45))
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CnfgElcPrm.SRegParam(42))
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 10)
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 2)
 
             ' Limits are stored offset by 1000 in tenths, so the value is (raw - 1000) / 10. For
             ' example, raw 1100 shows as 10.0 and raw 950 shows as -5.0. The same encoding is used

@@ -56,7 +56,7 @@ Partial Public Class MainFrm_D200MK2
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnOvrLd_Tmr, CnfgElcPrm.SRegParam(39))
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLnWait_Tmr, CnfgElcPrm.SRegParam(45))
             SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLdAd_Dly, CnfgElcPrm.SRegParam(42))
-            SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLdAdSb_Dly, CnfgElcPrm.SRegParam(43) / 10)
+            SetNumUpDwnValue(Me.NumUpDwn_Cnfg_GnLdAdSb_Dly, CnfgElcPrm.SRegParam(43) / 2)
 
             ' Limits are stored as tenths offset by 1000. A raw 900 shows as -10.0 and a raw 1100
             ' as 10.0. Raw values below 1000 give negative values.

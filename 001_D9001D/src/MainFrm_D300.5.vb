@@ -73,7 +73,7 @@ Partial Public Class MainFrm_D300
 
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLnWait_Tmr, CDec(CnfgElcPrm.SRegParam(45)))
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CDec(CnfgElcPrm.SRegParam(42)))
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, (CDec(CnfgElcPrm.SRegParam(43)) / 10D))
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, (CDec(CnfgElcPrm.SRegParam(43)) / 2D))
 
             ' Limits are stored with an offset of 1000 in tenths, e.g. 1105 becomes 10.5 and 900
             ' becomes -10.0, so raw values below 1000 display as negative.

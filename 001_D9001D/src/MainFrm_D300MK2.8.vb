@@ -69,7 +69,7 @@ Partial Public Class MainFrm_D300MK2
 
 			SetNumUpDwnValue(NumUpDwn_Cnfg_GnLnWait_Tmr, (CnfgElcPrm.SRegParam(45)))
 			SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, (CnfgElcPrm.SRegParam(42)))
-			SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, (CDec(CnfgElcPrm.SRegParam(43)) / 10))
+			SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, (CDec(CnfgElcPrm.SRegParam(43)) / 2))
 
 			' Limits are stored with an offset of 1000 in tenths: a raw 1100 shows as 10.0 and a
 			' raw 950 as -5.0. The same decoding is used for every limit below that subtracts

@@ -74,7 +74,7 @@ Partial Public Class MainFrm_D500MK2
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLnWait_Tmr, CDec(CnfgElcPrm.SRegParam(45)))            ' Register 46
 
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CDec(CnfgElcPrm.SRegParam(42)))              ' Register 43
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 10D)       ' Register 44
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CnfgElcPrm.SRegParam(43)) / 2D)       ' Register 44
 
             ' Voltage and frequency limits are stored with an offset of 1000 and in tenths, so
             ' negative values can be represented. A raw 1000 gives 0.0, 1150 gives 15.0 and 850

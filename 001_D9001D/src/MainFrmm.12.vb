@@ -63,7 +63,7 @@ Partial Public Class MainFrmm
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLnWait_Tmr, CInt(CnfgElcPrm.SRegParam(45)))
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAd_Dly, CInt(CnfgElcPrm.SRegParam(42)))
             ' The value is in tenths here, so a raw 15 shows as 1.5.
-            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CInt(CnfgElcPrm.SRegParam(43))) / 10)
+            SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdAdSb_Dly, CDec(CInt(CnfgElcPrm.SRegParam(43))) / 2)
 
             '----------------------------------------------------------------------------------------------
             LclSingle = CDec(CInt(CnfgElcPrm.SRegParam(13)) - 1000) / 10
