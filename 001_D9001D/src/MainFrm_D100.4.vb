@@ -340,10 +340,12 @@ Partial Public Class MainFrm_D100
                 End If
 
                 ' Display Hrm chn Name
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
 
-                ' Set THD. Str
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                    ' Set THD. Str
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
                 ' LAYER 4
                 ' -------

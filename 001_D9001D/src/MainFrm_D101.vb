@@ -204,7 +204,9 @@ Partial Public Class MainFrm_D101
                         End If
                     End If
                 End If
-                THDChrtTtlStr = ModBusRam.HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    THDChrtTtlStr = ModBusRam.HarmLableStr(ScdRdBuffer(114))
+                End If
 
                 For m = 0 To (DigINNo - 1)
 

@@ -222,10 +222,12 @@ Partial Public Class MainFrm_D200
                         End If
                     End If
                 End If
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
 
 
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
 
                 ' Each input takes two bits of ScdRdBuffer(89), so input n is bits 2n and 2n+1 (0

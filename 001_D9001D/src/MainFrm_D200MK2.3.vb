@@ -172,10 +172,10 @@ Partial Public Class MainFrm_D200MK2
                         End If
                     End If
                 End If
-                ' Unlike the selection above, this indexes HarmLableStr with the raw device value.
-                ' That value must be a valid index, or the exception ends the poll with 0.
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") + " : " + HarmLableStr(ScdRdBuffer(114))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") + " : " + HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
                 '''' For Digital Input 1 Byte Only
                 ScdDataCnt = 0

@@ -1289,8 +1289,10 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                     End If
                 End If
 
-                Lbl_Harm_Cap_Chn.Text = languageDict.Item("Channel") & " : " & HarmLableStr(ScdRdBuffer(&H72))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(&H72))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict.Item("Channel") & " : " & HarmLableStr(ScdRdBuffer(&H72))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(&H72))
+                End If
 
                 For j = 0 To DigINNo - 1
                     If (FastRqstRspns = True) Then

@@ -172,10 +172,10 @@ Partial Public Class MainFrm_D300MK2
 
                 End If
 
-                ' Unlike above, ScdRdBuffer(114) is not range-checked here. An index outside
-                ' HarmLableStr raises, and the Catch ends the poll with 0.
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
                 'Digital Input Status
                 '********************
                 For DigNo = 0 To DigINNo - 1     'Change in case of number of digital Input

@@ -175,8 +175,10 @@ Partial Public Class MainFrm_D500LiteMK2
                     End If
                 End If
 
-                Lbl_Harm_Cap_Chn.Text = MainControlModule.languageDict.Item("Channel") & " : " & ModBusRam.HarmLableStr(ScdRdBuffer(OpndStIX114))
-                THDChrtTtlStr = ModBusRam.HarmLableStr(ScdRdBuffer(OpndStIX114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = MainControlModule.languageDict.Item("Channel") & " : " & ModBusRam.HarmLableStr(ScdRdBuffer(OpndStIX114))
+                    THDChrtTtlStr = ModBusRam.HarmLableStr(ScdRdBuffer(OpndStIX114))
+                End If
 
                 'DI/DO Updating here
                 For RdIX = 0 To DigINNo - 1

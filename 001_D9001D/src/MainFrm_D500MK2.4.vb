@@ -184,8 +184,10 @@ Partial Public Class MainFrm_D500MK2
 
                 End If
 
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " + HarmLableStr(ScdRdBuffer(114))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " + HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
                 For DataIX = 0 To DigINNo - 1
                     If FastRqstRspns = True Then
                         PollingTimer.Interval = CalcPollTmrInterval(ioCntr)

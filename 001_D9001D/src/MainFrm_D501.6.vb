@@ -229,8 +229,10 @@ Partial Public Class MainFrm_D501
                     End If
                 End If
 
-                Me.Lbl_Harm_Cap_Chn.Text = (languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114)))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Me.Lbl_Harm_Cap_Chn.Text = (languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114)))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
 
                 'Dig IN define by 2 bits

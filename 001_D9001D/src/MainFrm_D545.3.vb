@@ -285,8 +285,10 @@ Partial Public Class MainFrm_D545
                     End If
                 End If
             End If
-            Lbl_Harm_Cap_Chn.Text = languageDict.Item("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
-            THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+            If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                Lbl_Harm_Cap_Chn.Text = languageDict.Item("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
+                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+            End If
             '------------------------------------------------------------------
             For Lp = 0 To (DigINNo - 1) Step 1
                 If FastRqstRspns Then

@@ -194,8 +194,10 @@ Partial Public Class MainFrm_D700MK2
                     End If
                 End If
 
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") + " : " + HarmLableStr(ScdRdBuffer(114))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") + " : " + HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
                 '=================  Decode Digital Input Value  =========================
                 ' all input digital signals are sent in one variable,2 bit represents one input

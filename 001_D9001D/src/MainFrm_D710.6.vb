@@ -161,9 +161,11 @@ Partial Public Class MainFrm_D710
                 '-------------------------- Sets Quick Loadable channel basic info -----------------
 
 
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") + " : " + HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") + " : " + HarmLableStr(ScdRdBuffer(114))
 
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
                 For Cnt0 = 0 To DigINNo - 1
                     If FastRqstRspns = True Then
