@@ -221,6 +221,7 @@ Partial Public Class MainFrm_D510
             RetVal = 1
         Catch ex As Exception
             If (False) Then MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             RetVal = 0
         End Try

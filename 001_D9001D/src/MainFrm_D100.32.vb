@@ -578,6 +578,7 @@ Partial Public Class MainFrm_D100
                 MsgBox("GetAllEvents() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
             End If
             'Reset progress bar
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, &H40I, &H20I, &H1UI, 0)
             Return 0
 

@@ -479,6 +479,7 @@ Partial Public Class MainFrm_D102
             If (OpResult = True) Then
                 MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
+            Btn_Scd_Evnt_Read.Enabled = True
             Call SetPrgrssBrVal(False, 64, 32, 1, 0)
             Return (0)
         End Try

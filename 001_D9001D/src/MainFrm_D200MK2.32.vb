@@ -294,6 +294,7 @@ Partial Public Class MainFrm_D200MK2
 
             Return (1)
         Catch ex As Exception
+            Btn_Scd_Evnt_Read.Enabled = True
             Call SetPrgrssBrVal(False, 64, 32, 1, 0)
             Return (0)
         End Try

@@ -443,6 +443,7 @@ Partial Public Class MainFrm_D470
             If ShowErrMsg Then
                 MsgBox("GetAllEvents() : ---> " + ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, GnrlSer2TimeCntrRst, 1, 0)
             Return 0
         End Try

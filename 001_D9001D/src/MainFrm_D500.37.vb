@@ -132,6 +132,7 @@ Partial Public Class MainFrm_D500
             Return (1)
 
         Catch ex As Exception
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
 
             Return (0)

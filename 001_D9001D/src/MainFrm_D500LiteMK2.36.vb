@@ -702,6 +702,7 @@ Partial Public Class MainFrm_D500LiteMK2
             Dim errBol As Boolean
             errBol = False
             If errBol Then MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             Return 0
 
