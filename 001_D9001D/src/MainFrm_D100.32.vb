@@ -488,7 +488,7 @@ Partial Public Class MainFrm_D100
             DtGrdVw_Event.Rows.Clear()
 
             'Set event number in each page
-            RdEvntNum = &H40US
+            RdEvntNum = &H1US
 
             'Set ProgressBar Config
             SetPrgrssBrVal(True, &H40I, &H20I, &H7I, 0)
@@ -644,7 +644,7 @@ Partial Public Class MainFrm_D100
             DtGrdVw_Event.Rows.Clear()
 
             'Set event number in each page
-            RdEvntNum = &H40US
+            RdEvntNum = &H1US
 
             'Set ProgressBar Config
             SetPrgrssBrVal(True, &H10I, &H20I, &H19I, 0)

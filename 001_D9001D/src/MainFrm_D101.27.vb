@@ -256,7 +256,7 @@ Partial Public Class MainFrm_D101
                 Return RetVal
             End If
             DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")
             For PageIx = 0 To 6
@@ -357,7 +357,7 @@ Partial Public Class MainFrm_D101
                 Return RetVal
             End If
             DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 16, 32, 25, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")
             For PageIx = 0 To 24

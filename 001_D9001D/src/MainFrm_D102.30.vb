@@ -413,7 +413,7 @@ Partial Public Class MainFrm_D102
             End If
 
             DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
             ' 7 is the page count of the loop below.
             Call SetPrgrssBrVal(True, 64, 32, 7, 0)
 
@@ -529,7 +529,7 @@ Partial Public Class MainFrm_D102
             ' The grid is cleared before the pages are read, and rows are only added after every
             ' page succeeds, so a failed read leaves an empty grid.
             DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
             ' 4 * 6 + 1 = 25, the number of pages in the loop below.
             Call SetPrgrssBrVal(True, 16, 32, 4 * 6 + 1, 0)
 

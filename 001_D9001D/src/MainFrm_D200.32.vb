@@ -50,7 +50,7 @@ Partial Public Class MainFrm_D200
 
             ' Cleared first so that row indexes match the slot walk below.
             DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")
             RdPage = 0

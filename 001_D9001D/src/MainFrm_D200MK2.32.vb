@@ -226,7 +226,7 @@ Partial Public Class MainFrm_D200MK2
             DtGrdVw_Event.Rows.Clear()
 
             ' Step2. Event Page Read.
-            RdEvntNum = 64
+            RdEvntNum = 1
             ' 1 Page(2048Byte) : 64Count
             Call SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")

@@ -532,7 +532,7 @@ Partial Public Class MainFrm_D300MK2
             ' SetDataGridRow adds for TryIx.
             DtGrdVw_Event.Rows.Clear()
 
-            RdEvntNum = 64
+            RdEvntNum = 1
 
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = MainControlModule.languageDict("EventReadStarted")

@@ -375,7 +375,7 @@ Partial Public Class MainFrm_D470
             'reading all events records
             DtGrdVw_Event.Rows.Clear()
 
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, GnrlSer2TimeCntrRst, 7, 0)
 
             TlStrp_ReadState.Text = languageDict("EventReadStarted")

@@ -50,7 +50,7 @@ Partial Public Class MainFrm_D500
             ' matching the row index.
             DtGrdVw_Event.Rows.Clear()
 
-            RdEvntNum = 64
+            RdEvntNum = 1
 
             SetPrgrssBrVal(True, 64, 32, 7, 0)
 

@@ -599,7 +599,7 @@ Partial Public Class MainFrm_D500LiteMK2
             '************************************************************************************
             DtGrdVw_Event.Rows.Clear()
 
-            RdEvntNum = 64
+            RdEvntNum = 1
 
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")

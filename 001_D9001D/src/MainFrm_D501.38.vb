@@ -547,7 +547,7 @@ Partial Public Class MainFrm_D501
             ' The grid is cleared only after the last-event index was read, so a failed first read
             ' keeps the previous rows.
             DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
 
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict("EventReadStarted")

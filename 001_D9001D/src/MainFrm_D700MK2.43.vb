@@ -334,7 +334,7 @@ Partial Public Class MainFrm_D700MK2
             ' to match the row count.
             DtGrdVw_Event.Rows.Clear()                                  'Clear event dgridvw!
 
-            RdEvntNum = 64
+            RdEvntNum = 1
 
             SetPrgrssBrVal(True, 64, LenOf.EvntBlcng, 7, 0)
 
@@ -422,6 +422,7 @@ Partial Public Class MainFrm_D700MK2
             ' on an exception.
             Return 1
         Catch ex As Exception
+            Btn_Scd_Evnt_Read.Enabled = True
             SetPrgrssBrVal(False, 64, LenOf.EvntBlcng, 1, 0)
             Return 0
         End Try

@@ -523,7 +523,7 @@ Partial Public Class MainFrm_GB500
             ' Rows are cleared first because SetDataGridRow addresses the new row by EvntIx. That
             ' works only when the grid already holds exactly EvntIx rows.
             Me.DtGrdVw_Event.Rows.Clear()
-            RdEvntNum = 64
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, 32, 7, 0)
             TlStrp_ReadState.Text = languageDict.Item("EventReadStarted")
 
