@@ -178,6 +178,7 @@ Partial Public Class MainFrm_D700MK2
 
             ' Hasil convert ke bentuk stream of ASCII Code
             tmpMsgN1N2N3Byte = StrToChr(MskdTxtBx_Cnfg_DnsDmnNm.Text)
+            ReDim Preserve tmpMsgN1N2N3Byte(CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1)
 
             ' Copy ASCII Code ke structure DNSDomainName
             ReDim Preserve CharConfig(CnfgInStr4Prm.DNSDomainName.Length - 1)
@@ -192,8 +193,8 @@ Partial Public Class MainFrm_D700MK2
             ' Copy ASCII Code ke structure DNSDomainNameExtn
             ReDim Preserve CharConfig(CnfgCommPrm.DNSDomainNameExtn.Length - 1)
             For JJJ = 0 To (CnfgCommPrm.DNSDomainNameExtn.Length - 1)
-                ' Needs at least DNSDomainName.Length + DNSDomainNameExtn.Length converted bytes,
-                ' otherwise the exception ends the method here.
+                ' The converted bytes were padded to DNSDomainName.Length + DNSDomainNameExtn.Length,
+                ' so this index is always in range.
                 CharConfig(JJJ) = tmpMsgN1N2N3Byte(CnfgInStr4Prm.DNSDomainName.Length + JJJ)
             Next
             ReDim Preserve CharConfig(CnfgCommPrm.DNSDomainNameExtn.Length - 1)
@@ -209,9 +210,10 @@ Partial Public Class MainFrm_D700MK2
             CnfgCommPrm.PingAddress = CharConfig
 
             CharConfig = StrToChr(MskdTxtBx_Cnfg_DnsUsrNm.Text)
+            ReDim Preserve CharConfig(9)
             ' The user name and password share one buffer laid out as 10 name bytes, ":" at index
-            ' 10, then 10 password bytes at 11 to 20. There is no ReDim here, so each converted
-            ' text must give at least 10 bytes. Longer text is cut to 10.
+            ' 10, then 10 password bytes at 11 to 20. Each converted text is padded with zero
+            ' bytes or cut to 10 bytes.
             For JJ = 0 To 9
                 ' Writes into the existing DNSUsrNmPassWord array instead of replacing it, so that
                 ' array needs at least 21 elements, and any bytes after index 20 keep their old
@@ -221,6 +223,7 @@ Partial Public Class MainFrm_D700MK2
             CnfgInStr4Prm.DNSUsrNmPassWord(10) = CByte(Asc(":"))
 
             CharConfig = StrToChr(MskdTxtBx_Cnfg_DnsUsrPsw.Text)
+            ReDim Preserve CharConfig(9)
             For JJ = 0 To 9
                 ' The password starts at offset 11, just after the separator.
                 CnfgInStr4Prm.DNSUsrNmPassWord(11 + JJ) = CharConfig(JJ)
