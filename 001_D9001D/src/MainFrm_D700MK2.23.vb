@@ -341,6 +341,9 @@ Partial Public Class MainFrm_D700MK2
                 End If
             End With
 
+        Catch ex As Exception
+            If MsgEnable Then MsgBox("WriteToFile() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
+        Finally
             SetWrRegBufChckSum(False)
 
             Btn_WrToDev.Enabled = WrToDevBtnEbl
@@ -351,8 +354,6 @@ Partial Public Class MainFrm_D700MK2
             Btn_Scd_Evnt_Write.Enabled = YncBtnVar
             BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
 
-        Catch ex As Exception
-            If MsgEnable Then MsgBox("WriteToFile() : ---> " & ex.Message, vbInformation, MsgBxPrgTitleStr)
         End Try
     End Sub 'WriteToFile
 
