@@ -103,12 +103,13 @@ Partial Public Class MainFrm_D700MK2
         Catch ex As Exception
             If False Then MsgBox("GetAllLanguage() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             SetPrgrssBrVal(False, 64, 32, 1)
+            Btn_Scd_Evnt_Read.Enabled = True
+            TlStrp_ReadState.Text = "Language Read Fail"
         End Try
     End Sub
     Private LangFilePathStr As String
     Private FileSaveTime As DateTime
     Private Sub WriteLngToFile()
-        Try
 
             ' Each button's state is saved and then restored after the dialog. BtMdTlStrpMnItmSts
             ' is a shared field, so another routine saving it in between overwrites this value.
@@ -128,6 +129,7 @@ Partial Public Class MainFrm_D700MK2
             Dim Btn_Scd_Evnt_WriteBt As Boolean = Btn_Scd_Evnt_Write.Enabled
             Btn_Scd_Evnt_Write.Enabled = False
 
+        Try
             Dim SaveToFileDialog = New SaveFileDialog
             With SaveToFileDialog
                 .Title = "Language Save To File"
@@ -157,6 +159,9 @@ Partial Public Class MainFrm_D700MK2
                 End If
             End With
 
+        Catch ex As Exception
+            If False Then MsgBox("WriteLngToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+        Finally
             SetWrRegBufChckSum(False)
             Btn_WrToDev.Enabled = BtnWrToDevPrv
             Btn_RdFrmDev.Enabled = Btn_RdFrmDevPr
@@ -166,10 +171,6 @@ Partial Public Class MainFrm_D700MK2
             Btn_Scd_Evnt_Read.Enabled = Btn_Scd_Evnt_ReadBt
             Btn_Scd_Evnt_Write.Enabled = Btn_Scd_Evnt_WriteBt
             BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
-
-
-        Catch ex As Exception
-            If False Then MsgBox("WriteLngToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -501,8 +502,8 @@ Partial Public Class MainFrm_D700MK2
     Public Function LanguagesLoadToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Dim rdFrmFileOk As Boolean = False
         Try
-            Dim MyFils As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim MyBinaryReader As New BinaryReader(MyFils)
+            Using MyFils As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using MyBinaryReader As New BinaryReader(MyFils)
 
             Dim cksum As Integer = 0
             Dim i As Integer
@@ -541,6 +542,8 @@ Partial Public Class MainFrm_D700MK2
 
             MyBinaryReader.Close()
             MyFils.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
