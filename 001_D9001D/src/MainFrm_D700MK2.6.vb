@@ -722,21 +722,23 @@ Partial Public Class MainFrm_D700MK2
         Try
             ' val is a raw integer scaled by DecimalPlaces; with one decimal place 1234 becomes
             ' 123.4. Only 0, 1 and 2 decimal places are handled.
-            If (val > numUpDown.Maximum) Then
-                ValDbl = numUpDown.Maximum
-            ElseIf (val < numUpDown.Minimum) Then
-                ValDbl = numUpDown.Minimum
-            Else
-                ValDbl = val
-                Select Case (numUpDown.DecimalPlaces)
-                    Case (0)
-                        numUpDown.Value = ValDbl
-                    Case (1)
-                        numUpDown.Value = ValDbl / 10
-                    Case (2)
-                        numUpDown.Value = ValDbl / 100
-                End Select
+            Select Case (numUpDown.DecimalPlaces)
+                Case (0)
+                    ValDbl = val
+                Case (1)
+                    ValDbl = val / 10
+                Case (2)
+                    ValDbl = val / 100
+                Case Else
+                    Return
+            End Select
 
+            If (ValDbl > numUpDown.Maximum) Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf (ValDbl < numUpDown.Minimum) Then
+                numUpDown.Value = numUpDown.Minimum
+            Else
+                numUpDown.Value = ValDbl
             End If
 
 
