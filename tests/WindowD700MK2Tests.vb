@@ -6,9 +6,10 @@ Imports Xunit
 <Collection("Program")>
 Public Class WindowD700MK2Tests
 
-    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
-    ' block's web refresh period (SRegParam 12) at 158.
-    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"158=7"}).ToArray()
+    ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920), the program
+    ' block's web refresh period (SRegParam 12) at 158 and the generator's voltage limits
+    ' (electrical block SRegParam 12 to 15 at 286 to 289: -10 %, -20 %, +10 %, +20 %).
+    Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"158=7", "286=900", "287=800", "288=1100", "289=1200"}).ToArray()
 
     Private Sub Run(ByVal values As String(), ByVal job As Action(Of MainFrm_D700MK2))
         RunOn(55042, values, job)
@@ -85,6 +86,23 @@ Public Class WindowD700MK2Tests
             device.Kill()
             IO.File.Delete(file)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavesToAPrmFile_TheSettingsAfterShortDnsNames()
+        ' The device's DNS domain, user name and password are blank, shorter than their fields; the
+        ' network address that follows them on the communication page is still saved.
+        Dim file As String = DialogFile("D700MK2Comm_" & Guid.NewGuid().ToString("N") & ".prm")
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NumUpDwn_Cnfg_NtwIpOct4.Value = 77
+                Press(frm.Btn_WrToFile, file)
+                frm.NumUpDwn_Cnfg_NtwIpOct4.Value = 1
+                Assert.Equal(MainControlModule.languageDict("ReadOK!"), Press(frm.Btn_RdFrmFile, file))
+                IO.File.Delete(file)
+                Assert.Equal(77D, frm.NumUpDwn_Cnfg_NtwIpOct4.Value)
+            End Sub)
     End Sub
 
     <Fact>
