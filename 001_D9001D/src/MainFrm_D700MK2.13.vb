@@ -18,7 +18,7 @@ Partial Public Class MainFrm_D700MK2
     ''' Copies every control on the engine settings page into the in-memory parameter structures.
     ''' Flag words are read, changed bit by bit and written back. An exception stops the copy at the
     ''' failing field: fields assigned before it keep their new values, later ones keep their old
-    ''' values, and no message reaches the user.
+    ''' values, and a message names the failure.
     ''' </summary>
     Private Sub GetPageEngineConfig()
 
@@ -231,7 +231,7 @@ Partial Public Class MainFrm_D700MK2
             End If
             CnfgPrgPrm.BitParam(3) = PrgCfgByte4
         Catch ex As Exception
-            If False Then MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -555,7 +555,7 @@ Partial Public Class MainFrm_D700MK2
             DigINData.InpDly = CmbBx_Cnfg_IDly_DigIN44.SelectedIndex
             DigINParam = RevParseInputData(DigINData)
             ' Input 44 at index 43 is the highest slot written. DigINParam needs at least 44
-            ' elements, or this assignment throws and the Catch below swallows it.
+            ' elements, or this assignment throws and the Catch below reports it.
             CnfgIOPrm.DigINParam(43) = DigINParam
             If CmbBx_Cnfg_Fnc_DigIN44.SelectedIndex = 0 Then
                 Dim TmpStr() As Byte
@@ -565,12 +565,9 @@ Partial Public Class MainFrm_D700MK2
             End If
         Catch ex As Exception
             ' An exception in any block skips all the inputs after it. Inputs already handled keep
-            ' their new values and later ones keep their old values. When PrgDebug is False the
-            ' error is dropped without a message, so the caller cannot tell the read stopped part
-            ' way.
-            If PrgDebug Then
-                MsgBox("GetPageExtInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            ' their new values and later ones keep their old values. The message tells that the
+            ' read stopped part way.
+            MsgBox("GetPageExtInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 

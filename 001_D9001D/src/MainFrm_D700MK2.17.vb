@@ -24,9 +24,7 @@ Partial Public Class MainFrm_D700MK2
 			CnfgIOPrm.DigOUTParam(7) = CmbBx_Cnfg_Fnc_DigOUT08.SelectedIndex
 			
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageStdOutConfig() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageStdOutConfig() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 	
@@ -69,9 +67,7 @@ Partial Public Class MainFrm_D700MK2
 			CnfgIOPrm.DigOUTParam(38) = CmbBx_Cnfg_Fnc_DigOUT39.SelectedIndex
 			CnfgIOPrm.DigOUTParam(39) = CmbBx_Cnfg_Fnc_DigOUT40.SelectedIndex
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageExtOutConfig() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageExtOutConfig() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 	
@@ -86,9 +82,7 @@ Partial Public Class MainFrm_D700MK2
 			CnfgIOPrm.LEDParam(2) = CmbBx_Cnfg_Fnc_DigOUTLed03.SelectedIndex
 			CnfgIOPrm.LEDParam(3) = CmbBx_Cnfg_Fnc_DigOUTLed04.SelectedIndex
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageLedOutConfig() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageLedOutConfig() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 	
@@ -173,9 +167,7 @@ Partial Public Class MainFrm_D700MK2
 				CnfgSnd01Prm.Snd0HighAlrmStr(SndNbr) = LclSndHighAlrmString(SndNbr)
 			Next SndNbr
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageSnd1Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageSnd1Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 	
@@ -245,9 +237,7 @@ Partial Public Class MainFrm_D700MK2
 				CnfgSnd01Prm.Snd1HighAlrmStr(SndNbr) = LclSndHighAlrmString(SndNbr)
 			Next SndNbr
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageSnd2Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageSnd2Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 	
@@ -317,9 +307,7 @@ Partial Public Class MainFrm_D700MK2
 				CnfgSnd23Prm.Snd2HighAlrmStr(SndNbr) = LclSndHighAlrmString(SndNbr)
 			Next SndNbr
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageSnd3Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageSnd3Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 	
@@ -389,9 +377,7 @@ Partial Public Class MainFrm_D700MK2
 				CnfgSnd23Prm.Snd3HighAlrmStr(SndNbr) = LclSndHighAlrmString(SndNbr)
 			Next SndNbr
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageSnd4Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageSnd4Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 	
@@ -461,9 +447,7 @@ Partial Public Class MainFrm_D700MK2
 				CnfgSnd45Prm.Snd4HighAlrmStr(SndNbr) = LclSndHighAlrmString(SndNbr)
 			Next SndNbr
 		Catch excep As System.Exception
-			If False Then
-				MsgBox("GetPageSnd5Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-			End If
+			MsgBox("GetPageSnd5Config() : ---> " & excep.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 		End Try
 	End Sub
 

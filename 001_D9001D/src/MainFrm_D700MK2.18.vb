@@ -109,9 +109,7 @@ Partial Public Class MainFrm_D700MK2
             Next i
 
         Catch ex As Exception
-            If (1 = 0) Then
-                MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -204,9 +202,7 @@ Partial Public Class MainFrm_D700MK2
             Next i
 
         Catch ex As Exception
-            If (1 = 0) Then
-                MsgBox("GetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -299,9 +295,7 @@ Partial Public Class MainFrm_D700MK2
             Next i
 
         Catch ex As Exception
-            If (1 = 0) Then
-                MsgBox("GetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
