@@ -375,7 +375,7 @@ Partial Public Class MainFrm_D545
             SynchronizationGlobalParametersFileArray(63) = trcBr_kWSharePGain.Value
             SynchronizationGlobalParametersFileArray(64) = trcBr_kWShareIGain.Value
             SynchronizationGlobalParametersFileArray(65) = trcBr_kWShareDGain.Value
-            SynchronizationGlobalParametersFileArray(66) = trcBr_kVArSharePGain.Value
+            SynchronizationGlobalParametersFileArray(66) = trcBr_kVArShareGGain.Value
             SynchronizationGlobalParametersFileArray(67) = trcBr_kVArSharePGain.Value
             SynchronizationGlobalParametersFileArray(68) = trcBr_kVArShareIGain.Value
             SynchronizationGlobalParametersFileArray(69) = trcBr_kVArShareDGain.Value
