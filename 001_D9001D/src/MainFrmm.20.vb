@@ -351,8 +351,7 @@ Partial Public Class MainFrmm
                 ResetDevCounters(CntrsResetBitsMsk)
             End If
         Catch ex As Exception
-            RstMsgBxEnbl = False
-            If RstMsgBxEnbl Then MsgBox("CountersReset() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("CountersReset() : ---> " + ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
