@@ -303,7 +303,7 @@ Partial Public Class MainFrmm
         Catch ex As Exception
             Call AllConfgTbPgEnbDis(True)
             flg_readseq = False
-            If (flg_readseq) Then
+            If (Not flg_readseq) Then
                 Call MsgBox("ReadFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
@@ -349,31 +349,35 @@ Partial Public Class MainFrmm
             ' The checksum is applied only for the file save and cleared again afterwards. These
             ' two calls must stay paired around PrmtrsSaveToPrm.
             Call SetWrRegBufChckSum(True)
-            Dim PrmFileSvDlg As New SaveFileDialog
-            With PrmFileSvDlg
-                .Title = languageDict("ParametersSaveToFile")
-                .AddExtension = True
-                .Filter = "Parameters File (*.prm)|*.prm"
-                .FilterIndex = 1
-                .RestoreDirectory = True
-                .InitialDirectory = CnfgPrmPathStr
+            Try
+                Dim PrmFileSvDlg As New SaveFileDialog
+                With PrmFileSvDlg
+                    .Title = languageDict("ParametersSaveToFile")
+                    .AddExtension = True
+                    .Filter = "Parameters File (*.prm)|*.prm"
+                    .FilterIndex = 1
+                    .RestoreDirectory = True
+                    .InitialDirectory = CnfgPrmPathStr
 
-                FileSaveTime = Now
-                ' The name is built from the type as 4 hex digits, the slave address as 3 digits,
-                ' then a ddMMyy_HHmmss stamp. For example, type 4660 and address 7 give
-                ' "Parameters_1234_ID007_" followed by the stamp.
-                .FileName = "Parameters_" & PrmTypInfo(0).ToString("X4") & "_ID" & String.Format("{0:000}", MBSlvAddrVar) & "_" & String.Format("{0:ddMMyy}_{1:HHmmss}", FileSaveTime, FileSaveTime)
-                If (.ShowDialog = DialogResult.OK) Then
-                    flg_wrttofileok = PrmtrsSaveToPrm(.FileName, MBWrRegBuf)
-                    If (flg_wrttofileok) Then
-                        Call MsgBox(languageDict("WriteOK"), MsgBoxStyle.Information, languageDict("ParametersSaveToFile"))
+                    FileSaveTime = Now
+                    ' The name is built from the type as 4 hex digits, the slave address as 3 digits,
+                    ' then a ddMMyy_HHmmss stamp. For example, type 4660 and address 7 give
+                    ' "Parameters_1234_ID007_" followed by the stamp.
+                    .FileName = "Parameters_" & PrmTypInfo(0).ToString("X4") & "_ID" & String.Format("{0:000}", MBSlvAddrVar) & "_" & String.Format("{0:ddMMyy}_{1:HHmmss}", FileSaveTime, FileSaveTime)
+                    If (.ShowDialog = DialogResult.OK) Then
+                        flg_wrttofileok = PrmtrsSaveToPrm(.FileName, MBWrRegBuf)
+                        If (flg_wrttofileok) Then
+                            Call MsgBox(languageDict("WriteOK"), MsgBoxStyle.Information, languageDict("ParametersSaveToFile"))
+                        End If
+
+                        Dim FileInf As New FileInfo(.FileName)
+                        CnfgPrmPathStr = FileInf.DirectoryName
+                        My.Settings.CnfgPrmPath = CnfgPrmPathStr
                     End If
-
-                    Dim FileInf As New FileInfo(.FileName)
-                    CnfgPrmPathStr = FileInf.DirectoryName
-                    My.Settings.CnfgPrmPath = CnfgPrmPathStr
-                End If
-            End With
+                End With
+            Catch ex As Exception
+                Call MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End Try
             Call SetWrRegBufChckSum(False)
 
             Btn_WrToDev.Enabled = flg_wrttodevena
@@ -468,7 +472,7 @@ Partial Public Class MainFrmm
         Catch ex As Exception
             Call AllConfgTbPgEnbDis(True)
             flg_wrttodeviceok = False
-            If (flg_wrttodeviceok) Then
+            If (Not flg_wrttodeviceok) Then
                 Call MsgBox("WriteToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
         End Try
