@@ -150,9 +150,7 @@ Partial Public Class MainFrmm
                 End If
             End If ' If DeviceType = 1 Then in SnD7 Tab
         Catch ex As Exception
-            If False Then
-                MsgBox("SetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
     Private Sub SetPageSnd8Config()
@@ -283,9 +281,7 @@ Partial Public Class MainFrmm
                 End If
             End If ' If DeviceType = 1 Then in SnD8 Tab
         Catch ex As Exception
-            If False Then
-                MsgBox("SetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -436,9 +432,8 @@ Partial Public Class MainFrmm
                 .Dispose()
             End With
         Catch ex As Exception
-            If False Then
-                MsgBox("EventWriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            MsgBox("EventWriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            If Savedialog IsNot Nothing Then Savedialog.Dispose()
         End Try
     End Sub
     Private Sub Btn_Scd_Evnt_Write_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_Scd_Evnt_Write.Click
@@ -468,9 +463,10 @@ Partial Public Class MainFrmm
         Dim ColCnt As Integer
         Const MaxRowCount As Integer = 25
 
+        Dim fileNew As StreamWriter = Nothing
         Try
             ' The file is opened for overwriting, so choosing an existing file replaces its content.
-            Dim fileNew As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            fileNew = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             ' Export Devicetype   
             EventPrint = "" & ControlChars.Quote & "Device Type : " & ControlChars.Quote & Sprtr & ControlChars.Quote & DeviceTypNm(DeviceType) & ControlChars.Quote & Sprtr
@@ -546,6 +542,7 @@ Partial Public Class MainFrmm
             fileNew.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, languageDict("EventsSaveToFile"))
+            If fileNew IsNot Nothing Then fileNew.Close()
             Return False
         End Try
         Return True
