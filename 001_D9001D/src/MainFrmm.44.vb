@@ -283,8 +283,9 @@ Partial Public Class MainFrmm
             ''
             DtGrdVw_Event.Rows.Clear()
 
-            ' RdEvntNum sets how many records SetAllEvntDataGrid walks in EvntReadBuf per call.
-            RdEvntNum = 64
+            ' RdEvntNum sets how many records SetAllEvntDataGrid walks in EvntReadBuf per call:
+            ' the one record loaded before each call.
+            RdEvntNum = 1
             SetPrgrssBrVal(True, 64, 32, 7, 0)   ''At start event Form 
             TlStrp_ReadState.Text = languageDict("EventReadStarted")
 
@@ -672,7 +673,7 @@ Partial Public Class MainFrmm
                     ''
                     EventVal = EvntReadBuf(EvntAddrShift + 12)
 
-                    ValSgd1 = EventVal And &HFF
+                    ValSgd1 = CSByte(((EventVal And &HFF) Xor &H80) - &H80)
                     If ValSgd1 = &H7F Then                  ''Engine Temperatur Sensor Error
                         Txt1 = ".... °C" & vbCrLf
                         Txt1 = Txt1 & ".... °F"
@@ -705,7 +706,7 @@ Partial Public Class MainFrmm
 
                     EventVal = EvntReadBuf(EvntAddrShift + 13)
 
-                    ValSgd1 = EventVal And &HFF
+                    ValSgd1 = CSByte(((EventVal And &HFF) Xor &H80) - &H80)
                     If ValSgd1 = &H7F Then                  ''Oil Temperatur Sensor Error
                         Txt1 = ".... °C" & vbCrLf
                         Txt1 = Txt1 & ".... °F"
@@ -757,7 +758,7 @@ Partial Public Class MainFrmm
 
                     EventVal = EvntReadBuf(EvntAddrShift + 16)
 
-                    ValSgd1 = EventVal And &HFF
+                    ValSgd1 = CSByte(((EventVal And &HFF) Xor &H80) - &H80)
 
                     If ValSgd1 = &H7F Then                  ''Cabinet Temperatur Sensor Error
                         Txt1 = ".... °C" & vbCrLf
@@ -769,7 +770,7 @@ Partial Public Class MainFrmm
                     End If
                     DtGrdVw_Event.Rows(EvntNumOffs + Ix1).Cells("DtGrd_Col_CnpyTemp").Value = Txt1     ''Gen Cabinet
 
-                    ValSgd1 = (EventVal >> 8) And &HFF
+                    ValSgd1 = CSByte((((EventVal >> 8) And &HFF) Xor &H80) - &H80)
 
                     If ValSgd1 = &H7F Then                  ''Ambient Temperatur Sensor Error
                         Txt1 = ".... °C" & vbCrLf
