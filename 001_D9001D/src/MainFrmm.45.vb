@@ -280,8 +280,8 @@ Partial Public Class MainFrmm
         Try
             SetMBVars(&H2D28US, 1, 1)
             Dim MBStatus As Short = Glb_ReadHoldingRegister()
-            ' Any positive status is accepted here, while the event reads accept only 1.
-            If MBStatus > 0 Then
+            ' Only status 1 is accepted here, as in the event reads.
+            If MBStatus = 1 Then
                 Dim UserOutputsStateReg As UInt16 = MBRdRegBuf(0)
                 GlobalUserOutputState = MBRdRegBuf(0)
                 For idx As Integer = 0 To 15
