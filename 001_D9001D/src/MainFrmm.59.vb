@@ -543,7 +543,7 @@ Partial Public Class MainFrmm
         Dim TmpUintVal As UShort
         Dim PrmInfTypCnt As Integer
         Dim UsrBufCnt As Integer
-        Dim FiSt As IO.FileStream
+        Dim FiSt As IO.FileStream = Nothing
 
         Try
 
@@ -599,6 +599,7 @@ Partial Public Class MainFrmm
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
+            If FiSt IsNot Nothing Then FiSt.Close()
             Return False
         End Try
 
