@@ -333,9 +333,7 @@ Partial Public Class MainFrmm
             MskdTxtBx_Cnfg_SNTPAdr1.Text = ChrToStr(CnfgPrgPrm.SNTPAddr1)
             MskdTxtBx_Cnfg_SNTPAdr2.Text = ChrToStr(CnfgPrgPrm.SNTPAddr2)
         Catch ex As Exception
-            If False Then
-                MessageBox.Show("SetPageModuleConfig() ---> : " & vbNewLine & ex.ToString, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            MessageBox.Show("SetPageModuleConfig() ---> : " & vbNewLine & ex.ToString, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
