@@ -94,8 +94,7 @@ Partial Public Class MainFrmm
                 CnfgSnd45Prm.Snd5HighAlrmStr(Index) = StrTmp(Index)
             Next
         Catch ex As Exception
-            ' The condition is always False, so the message box never shows.
-            If False Then MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -168,7 +167,7 @@ Partial Public Class MainFrmm
                 CnfgSnd67Prm.Snd6HighAlrmStr(Index) = StrTmp(Index)
             Next
         Catch ex As Exception
-            If False Then MsgBox("GetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -241,7 +240,7 @@ Partial Public Class MainFrmm
                 CnfgSnd67Prm.Snd7HighAlrmStr(Index) = StrTmp(Index)
             Next
         Catch ex As Exception
-            If False Then MsgBox("GetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 #Region "Funtions for Parsing Data into Sound and input config structures."
