@@ -145,6 +145,7 @@ Partial Public Class MainFrmm
             End If
 
         Catch ex As Exception
+            MsgBox("SetPageSnd3Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -258,6 +259,7 @@ Partial Public Class MainFrmm
             End If
 
         Catch ex As Exception
+            MsgBox("SetPageSnd4Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -380,6 +382,7 @@ Partial Public Class MainFrmm
             '--------------------------------------------------------------------------'
 
         Catch ex As Exception
+            MsgBox("SetPageSnd5Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -497,6 +500,7 @@ Partial Public Class MainFrmm
             '--------------------------------------------------------------------------'
 
         Catch ex As Exception
+            MsgBox("SetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
