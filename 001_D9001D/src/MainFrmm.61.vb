@@ -308,13 +308,14 @@ Partial Public Class MainFrmm
             CnfgPrgPrm.SNTPAddr2 = Stingg
             '---------------------------------------------------
         Catch ex As Exception
+            MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
     ''' <summary>
     ''' Copies every control on the communication page into the parameter structures; nothing is
     ''' sent here. One Try covers all steps, so the first exception stops the rest, keeps fields
-    ''' already written, and shows a message only when SysErrPopup is set.
+    ''' already written, and shows a message.
     ''' </summary>
     Private Sub GetPageCommConfig()
         Try
@@ -616,7 +617,7 @@ Partial Public Class MainFrmm
         Catch ex As Exception
             ' The message includes the method name, so the failing step can be located from the
             ' exception text.
-            If (SysErrPopup) Then MsgBox("GetPageCommConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("GetPageCommConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -637,7 +638,7 @@ Partial Public Class MainFrmm
         Dim Dum_StrByteArry() As Byte
 
 
-        ' Any exception ends the whole method silently. Inputs handled before the failing block
+        ' Any exception ends the whole method with a message. Inputs handled before the failing block
         ' are already written to CnfgIOPrm and CnfgInStr1Prm, and later inputs keep their previous
         ' values. A failure partway through can therefore leave a mix of new and old settings.
         Try
@@ -905,6 +906,7 @@ Partial Public Class MainFrmm
                 CnfgInStr1Prm.DigIN12Str = Dum_StrByteArry
             End If
         Catch ex As Exception
+            MsgBox("GetPageStdInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -1451,7 +1453,7 @@ Partial Public Class MainFrmm
             DigINData.InpDly = CmbBx_Cnfg_IDly_DigIN44.SelectedIndex
             DigINParam = RevParseInputData(DigINData)
             ' Input 44 at index 43 is the highest slot written. DigINParam needs at least 44
-            ' elements, or this assignment throws and the Catch below swallows it.
+            ' elements, or this assignment throws and the Catch below reports it.
             CnfgIOPrm.DigINParam(43) = DigINParam
             If CmbBx_Cnfg_Fnc_DigIN44.SelectedIndex = 0 Then
                 Dim TmpStr() As Byte
@@ -1461,12 +1463,9 @@ Partial Public Class MainFrmm
             End If
         Catch ex As Exception
             ' An exception in any block skips all the inputs after it. Inputs already handled keep
-            ' their new values and later ones keep their old values. When PrgDebug is False the
-            ' error is dropped without a message, so the caller cannot tell the read stopped part
-            ' way.
-            If PrgDebug Then
-                MsgBox("GetPageExtInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            ' their new values and later ones keep their old values. The error is shown in a
+            ' message box.
+            MsgBox("GetPageExtInConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
