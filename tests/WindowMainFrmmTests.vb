@@ -50,7 +50,8 @@ Public Class WindowMainFrmmTests
                 Assert.Equal("", Press(frm.Btn_RdFrmDev))
                 Assert.Equal(7D, frm.NumUpDwn_Cnfg_LcdCntrst.Value)
                 frm.NumUpDwn_Cnfg_LcdCntrst.Value = 4
-                Assert.Equal("", Press(frm.Btn_WrToDev))
+                ' The blank device's voltage and frequency limits (0, that is -100 %) do not go back whole: the pages say so.
+                Assert.Equal({"GetPageGensConfig()", "GetPageMainsConfig()"}, Press(frm.Btn_WrToDev).Split("|"c).Select(Function(m) m.Split(" "c)(0)))
                 frm.PollingTimer.Stop()
                 Assert.Equal(4US, Register(146))
             End Sub)
@@ -128,6 +129,17 @@ Public Class WindowMainFrmmTests
                 Dim text As String = File.ReadAllText(csv)
                 File.Delete(csv)
                 Assert.Contains("""" & CStr(powerOn.Cells("DtGrd_Col_EventNo").Value) & """;""POWER_ON"";", text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Events_ATemperatureBelowZeroIsShown()
+        ' The event record at &HC00 with an engine temperature byte (word 12) of -20, that is -40 degrees.
+        Run({"3072=2048", "3075=4", "3084=236"},
+            Sub(frm)
+                Press(frm.Btn_Scd_Evnt_Read)
+                Dim powerOn As DataGridViewRow = frm.DtGrdVw_Event.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("DtGrd_Col_Event").Value) = "POWER_ON")
+                Assert.StartsWith("-040", CStr(powerOn.Cells("DtGrd_Col_EngTemp").Value))
             End Sub)
     End Sub
 
@@ -229,6 +241,18 @@ Public Class WindowMainFrmmTests
                 frm.PollingTimer.Stop()
                 Assert.Equal(CUShort(Date.Now.Year - 2000), Register(&H1400))
                 Assert.Equal(CUShort(Date.Now.Month), Register(&H1401))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Clock_ADateTheDeviceCannotHoldIsNotSetAndSaysSo()
+        Run({},
+            Sub(frm)
+                frm.RdBtn_Cnfg_MdUsrTm.Checked = True
+                frm.DtTmPckr_Cnfg_MdDate.Value = New Date(1999, 6, 1)
+                Assert.Contains("Device time not set", Press(frm.Btn_Cnfg_Mdl_TimeAdj))
+                frm.PollingTimer.Stop()
+                Assert.Equal(0US, Register(&H1400))
             End Sub)
     End Sub
 
