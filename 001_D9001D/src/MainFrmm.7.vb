@@ -223,8 +223,10 @@ Partial Public Class MainFrmm
                     End If
                 End If
 
-                Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
-                THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                If HarmChnIxOnDev <= HarmChnIxMax And HarmChnIxOnDev >= 0 Then
+                    Lbl_Harm_Cap_Chn.Text = languageDict("Channel") & " : " & HarmLableStr(ScdRdBuffer(114))
+                    THDChrtTtlStr = HarmLableStr(ScdRdBuffer(114))
+                End If
 
                 '---------------------------------------------------------------------------
                 '1:  Processing received Scd on tbl using 2 bit read for each INput (low then high for each input)
@@ -846,7 +848,7 @@ Partial Public Class MainFrmm
                     ' then 50.1.
                     If MBRdRegBuf(0) > &H8000 Then
 
-                        RegScdVal = Convert.ToInt32((MBRdRegBuf(0) - 65535) / 10D)
+                        RegScdVal = Convert.ToInt32((MBRdRegBuf(0) - 65536) / 10D)
                         GenFreqval = RegScdVal / 10.0
 
                     Else
@@ -878,7 +880,7 @@ Partial Public Class MainFrmm
 
                     If MBRdRegBuf(0) > &H8000 Then
 
-                        RegScdVal = Convert.ToInt32((MBRdRegBuf(0) - 65535) / 10D)
+                        RegScdVal = Convert.ToInt32((MBRdRegBuf(0) - 65536) / 10D)
                         MainFreqval = RegScdVal / 10.0
 
                     Else
@@ -910,6 +912,7 @@ Partial Public Class MainFrmm
                 '----------------------------
                 SetMBVars(10336, 1, 1)
                 ReadState = Glb_ReadHoldingRegister()
+                If ReadState <> 1 Then Return ReadState
                 ' Words above 0x8000 are negative angles, so 0xFFF6 gives -10.
                 If MBRdRegBuf(0) > &H8000 Then
                     MainPhaseval = (&H10000 - MBRdRegBuf(0)) * -1
@@ -962,7 +965,7 @@ Partial Public Class MainFrmm
                 ' The correction is in tenths and only half of it moves the bar: nominal 50 with
                 ' raw 200 gives 50 + 10 = 60.
                 If MBRdRegBuf(0) > &H8000 Then
-                    GovValInt = Convert.ToInt16((MBRdRegBuf(0) - 65535) / 10D)
+                    GovValInt = Convert.ToInt16((MBRdRegBuf(0) - 65536) / 10D)
                     SpeedCorrPercentval = Convert.ToInt16((GovValIntNom + (GovValInt / 2D)))
 
                 Else
@@ -1006,7 +1009,7 @@ Partial Public Class MainFrmm
                 ' The AVR correction works the other way: nominal 50 with raw 200 gives 50 - 10 =
                 ' 40.
                 If MBRdRegBuf(0) > &H8000 Then
-                    VoltValInt = Convert.ToInt16((MBRdRegBuf(0) - 65535) / 10D)
+                    VoltValInt = Convert.ToInt16((MBRdRegBuf(0) - 65536) / 10D)
                     VoltCorrPercentval = Convert.ToInt16((VoltValIntNom - (VoltValInt / 2D)))
                 Else
                     PrgScdVal1 = MBRdRegBuf(0)
