@@ -478,6 +478,7 @@ Partial Public Class MainFrmm
 
             ' Hasil convert ke bentuk stream of ASCII Code
             tmpMsgN1N2N3Byte = StrToChr(MskdTxtBx_Cnfg_DnsDmnNm.Text)
+            ReDim Preserve tmpMsgN1N2N3Byte(CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1)
 
             ' Copy ASCII Code ke structure DNSDomainName
             ReDim Preserve CharConfig(CnfgInStr4Prm.DNSDomainName.Length - 1)
@@ -492,8 +493,6 @@ Partial Public Class MainFrmm
             ' Copy ASCII Code ke structure DNSDomainNameExtn
             ReDim Preserve CharConfig(CnfgCommPrm.DNSDomainNameExtn.Length - 1)
             For JJJ = 0 To (CnfgCommPrm.DNSDomainNameExtn.Length - 1)
-                ' Needs at least DNSDomainName.Length + DNSDomainNameExtn.Length converted bytes,
-                ' otherwise the exception ends the method here.
                 CharConfig(JJJ) = tmpMsgN1N2N3Byte(CnfgInStr4Prm.DNSDomainName.Length + JJJ)
             Next
             ReDim Preserve CharConfig(CnfgCommPrm.DNSDomainNameExtn.Length - 1)
@@ -509,9 +508,9 @@ Partial Public Class MainFrmm
             CnfgCommPrm.PingAddress = CharConfig
 
             CharConfig = StrToChr(MskdTxtBx_Cnfg_DnsUsrNm.Text)
+            ReDim Preserve CharConfig(9)
             ' The user name and password share one buffer laid out as 10 name bytes, ":" at index
-            ' 10, then 10 password bytes at 11 to 20. There is no ReDim here, so each converted
-            ' text must give at least 10 bytes. Longer text is cut to 10.
+            ' 10, then 10 password bytes at 11 to 20. Each text is padded with zeros or cut to 10.
             For JJ = 0 To 9
                 ' Writes into the existing DNSUsrNmPassWord array instead of replacing it, so that
                 ' array needs at least 21 elements, and any bytes after index 20 keep their old
@@ -521,6 +520,7 @@ Partial Public Class MainFrmm
             CnfgInStr4Prm.DNSUsrNmPassWord(10) = CByte(Asc(":"))
 
             CharConfig = StrToChr(MskdTxtBx_Cnfg_DnsUsrPsw.Text)
+            ReDim Preserve CharConfig(9)
             For JJ = 0 To 9
                 ' The password starts at offset 11, just after the separator.
                 CnfgInStr4Prm.DNSUsrNmPassWord(11 + JJ) = CharConfig(JJ)
