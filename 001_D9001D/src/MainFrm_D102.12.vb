@@ -84,7 +84,7 @@ Partial Public Class MainFrm_D102
 
         Try
 
-            fs = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
+            fs = New FileStream(filename, FileMode.Create, FileAccess.Write)
             r = New BinaryWriter(fs)
 
             Chck32BitSum = 0
