@@ -262,9 +262,10 @@ Partial Public Class MainFrm_D200MK2
             End If
 
         Catch ex As Exception
-            ' Exceptions end the read without any message. Tab pages are re-enabled here and again
-            ' after the handler, so they come back either way.
+            ' Exceptions end the read with the failure text in the status strip. Tab pages are
+            ' re-enabled here and again after the handler, so they come back either way.
             AllConfgTbPgEnbDis(True)
+            TlStrp_ReadState.Text = languageDict("ReadPackageFail")
             If False Then MsgBox("ReadFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 

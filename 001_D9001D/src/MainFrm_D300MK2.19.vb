@@ -478,6 +478,7 @@ Partial Public Class MainFrm_D300MK2
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            TlStrp_ReadState.Text = languageDict("ReadPackageFail")
         End Try
         ' The read buttons always end enabled here. The write buttons are not restored in this
         ' routine.

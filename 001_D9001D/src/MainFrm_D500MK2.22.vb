@@ -257,6 +257,7 @@ Partial Public Class MainFrm_D500MK2
             End If
         Catch Ex As Exception
             AllConfgTbPgEnbDis(True)
+            TlStrp_ReadState.Text = languageDict("ReadPackageFail")
             If False Then MsgBox("ReadFromDevice() : ---> " & Ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 

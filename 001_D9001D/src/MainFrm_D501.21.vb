@@ -455,6 +455,7 @@ Partial Public Class MainFrm_D501
         Catch ex As Exception
 
             AllConfgTbPgEnbDis(True)
+            TlStrp_ReadState.Text = languageDict("ReadPackageFail")
             If False Then
                 MsgBox("ReadFromDevice() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
