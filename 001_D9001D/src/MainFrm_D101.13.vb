@@ -325,6 +325,7 @@ Partial Public Class MainFrm_D101
             SetWrRegBufChckSum(False)
 
         Catch ex As Exception
+            SetWrRegBufChckSum(False)
             ' show error message
             WriteFlOk = False
             If Not WriteFlOk Then

@@ -413,6 +413,7 @@ Partial Public Class MainFrm_D500LiteMK2
             ' The checksum flag is reset after saving, whether or not the dialog was confirmed.
             SetWrRegBufChckSum(False)
         Catch ex As Exception
+            SetWrRegBufChckSum(False)
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
         Btn_WrToDev.Enabled = WrToDevSts

@@ -319,6 +319,7 @@ Partial Public Class MainFrm_D500MK2
             SetWrRegBufChckSum(False)
 
         Catch Ex As Exception
+            SetWrRegBufChckSum(False)
             MsgBox("WriteToFile() : ---> " & Ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         Finally
             Btn_WrToDev.Enabled = WrToDevSts
