@@ -412,6 +412,7 @@ Partial Public Class MainFrm_D100
                 ret = Glb_WriteMultiRegister()
 
             End If
+            If ret <> 1 Then MsgBox("Write to device failed.", MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
 
 
         Catch ex As Exception

@@ -550,7 +550,7 @@ Partial Public Class MainFrm_D102
             'first update the buffer
             If RdBtn_Cnfg_MdPcTm.Checked Then
                 ' The year is stored as an offset from 2000, so 2024 is sent as 24. A year before
-                ' 2000 goes negative and throws on conversion to UShort; the Catch swallows it and
+                ' 2000 goes negative and throws on conversion to UShort; the Catch shows it and
                 ' nothing is written.
                 NwTimeBuf(0) = CType(Now.Year - 2000, UShort)
                 NwTimeBuf(1) = CType(Now.Month, UShort)
@@ -586,10 +586,9 @@ Partial Public Class MainFrm_D102
                 MBVariable.MBNumOfBlckVar = 1
                 StsVal = MBVariable.Glb_WriteMultiRegister()
             End If
+            If StsVal <> 1 Then MsgBox("Write failed... ", vbInformation, MBVariable.MsgBxPrgTitleStr)
         Catch e As Exception
-            ' The condition is the constant False, so the message never shows and any exception is
-            ' silently dropped. The same applies to the other handlers below.
-            If False Then MsgBox("SetDeviceTime() : ---> " & e.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("SetDeviceTime() : ---> " & e.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub

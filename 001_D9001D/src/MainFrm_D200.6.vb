@@ -450,12 +450,11 @@ Partial Public Class MainFrm_D200
                 MBNumOfBlckVar = 1
                 RtrnStatus = Glb_WriteMultiRegister()
             End If
+            If RtrnStatus <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
 
         Catch ex As Exception
-            If (False) Then
-                MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -786,7 +786,7 @@ Partial Public Class MainFrm_D200MK2
                 '
                 While (Cntr2 <= 6)
                     ' Reached only when UnLockDevCnfgRdPassWord returned 1. Otherwise nothing is
-                    ' written and no message is shown.
+                    ' written and the failure is shown below.
                     MBVariable.MBWrRegBuf(Cntr2) = DeviceTimeBuff(Cntr2)
                     Cntr2 += 1
                 End While
@@ -800,13 +800,11 @@ Partial Public Class MainFrm_D200MK2
                 ReadSts = MBVariable.Glb_WriteMultiRegister()
                 '--
             End If
+            If ReadSts <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             '--
         Catch ex As Exception
-            ' The message box sits behind If False, so any exception here passes without notice.
             ' An example is a year before 2000 overflowing the UInt16 conversion.
-            If False Then
-                MsgBox("SetDeviceTime() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetDeviceTime() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
         '-----------------------------------------------------
     End Sub

@@ -549,13 +549,10 @@ Partial Public Class MainFrm_D300
 
 
             End If
+            If PassFlg <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         Catch ex As Exception
-            ' Exceptions are swallowed without a message, so a failed clock write is silent to the
-            ' user.
-            If False Then
-                MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
             Return
         End Try

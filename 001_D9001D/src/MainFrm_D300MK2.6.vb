@@ -597,7 +597,7 @@ Partial Public Class MainFrm_D300MK2
             ok = UnLockDevCnfgRdPassWord()              ' Read User Accessable Device Configuration Parameters
 
             ' The clock registers are written only when the unlock call returns 1. Otherwise the
-            ' request ends with no write and no message.
+            ' request ends with no write and the failure message below.
             If ok = 1 Then
                 ' Insert Data to MBWrBuff
 
@@ -613,12 +613,10 @@ Partial Public Class MainFrm_D300MK2
                 ok = MBVariable.Glb_WriteMultiRegister()
 
             End If
+            If ok <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
         Catch ex As Exception
-            ' StpWatch is always False, so the exception is dropped silently. The same pattern
-            ' appears in the helpers below.
-            Dim StpWatch As Boolean = False
-            If StpWatch Then MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 #End Region

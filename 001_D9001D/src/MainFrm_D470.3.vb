@@ -714,11 +714,10 @@ Partial Public Class MainFrm_D470
                 MBVariable.MBNumOfBlckVar = 1  ' LockBlock
                 RetErr = MBVariable.Glb_WriteMultiRegister()
             End If
+            If RetErr <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
 
         Catch ex As Exception
-            If (debugShowError) Then
-                MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -478,6 +478,7 @@ Partial Public Class MainFrm_D500
                 RetVal = Glb_WriteMultiRegister()
 
             End If
+            If RetVal <> 1 Then MsgBox("Write failed... ", vbInformation, MsgBxPrgTitleStr)
 
         Catch ex
             If ErrMsg Then MsgBox("SetDeviceTime() : ---> " + ex.Message, vbInformation, MsgBxPrgTitleStr)

@@ -612,12 +612,11 @@ Partial Public Class MainFrm_D500LiteMK2
                 MBNumOfBlckVar = 1
                 StatInit = Glb_WriteMultiRegister()
             End If
+            If StatInit <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
 
         Catch ex As Exception
-            If ShowErrors = True Then
-                MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

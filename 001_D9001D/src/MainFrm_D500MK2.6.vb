@@ -433,11 +433,11 @@ Partial Public Class MainFrm_D500MK2
                 MBNumOfBlckVar = 1
                 RetVal = Glb_WriteMultiRegister()
             End If
+            If RetVal <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
 
         Catch ex As Exception
-            ' The message box never shows, so every failure here is silent.
-            If False Then MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub

@@ -676,11 +676,11 @@ End Sub
 
                 ErrChk = Glb_WriteMultiRegister()
             End If
+            If ErrChk <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
 
         Catch ex As Exception
-            If 0 Then _
-             MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
 
         End Try
 
