@@ -373,13 +373,14 @@ Partial Public Class MainFrm_D100
             If RdBtn_Cnfg_MdPcTm.Checked = True Then
                 ' A year before 2000 goes negative and cannot convert to UShort. The exception is
                 ' caught below and nothing is sent.
-                Dt_TmBuf(0) = Now.Year - 2000
-                Dt_TmBuf(1) = Now.Month
-                Dt_TmBuf(2) = Now.Day
-                Dt_TmBuf(3) = Now.DayOfWeek
-                Dt_TmBuf(4) = Now.Hour
-                Dt_TmBuf(5) = Now.Minute
-                Dt_TmBuf(6) = Now.Second
+                Dim TmNow As DateTime = Now
+                Dt_TmBuf(0) = TmNow.Year - 2000
+                Dt_TmBuf(1) = TmNow.Month
+                Dt_TmBuf(2) = TmNow.Day
+                Dt_TmBuf(3) = TmNow.DayOfWeek
+                Dt_TmBuf(4) = TmNow.Hour
+                Dt_TmBuf(5) = TmNow.Minute
+                Dt_TmBuf(6) = TmNow.Second
             Else
                 ' The date fields come from the date picker and the time fields from the time
                 ' picker.

@@ -552,14 +552,15 @@ Partial Public Class MainFrm_D102
                 ' The year is stored as an offset from 2000, so 2024 is sent as 24. A year before
                 ' 2000 goes negative and throws on conversion to UShort; the Catch shows it and
                 ' nothing is written.
-                NwTimeBuf(0) = CType(Now.Year - 2000, UShort)
-                NwTimeBuf(1) = CType(Now.Month, UShort)
-                NwTimeBuf(2) = CType(Now.Day, UShort)
+                Dim TmNow As DateTime = Now
+                NwTimeBuf(0) = CType(TmNow.Year - 2000, UShort)
+                NwTimeBuf(1) = CType(TmNow.Month, UShort)
+                NwTimeBuf(2) = CType(TmNow.Day, UShort)
                 ' DayOfWeek counts from Sunday = 0.
-                NwTimeBuf(3) = CType(Now.DayOfWeek, UShort)
-                NwTimeBuf(4) = CType(Now.Hour, UShort)
-                NwTimeBuf(5) = CType(Now.Minute, UShort)
-                NwTimeBuf(6) = CType(Now.Second, UShort)
+                NwTimeBuf(3) = CType(TmNow.DayOfWeek, UShort)
+                NwTimeBuf(4) = CType(TmNow.Hour, UShort)
+                NwTimeBuf(5) = CType(TmNow.Minute, UShort)
+                NwTimeBuf(6) = CType(TmNow.Second, UShort)
             Else
                 ' In manual mode the date comes from the date picker and the time from the
                 ' separate time picker.

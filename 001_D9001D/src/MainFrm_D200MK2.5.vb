@@ -748,14 +748,15 @@ Partial Public Class MainFrm_D200MK2
             If (RdBtn_Cnfg_MdPcTm.Checked) Then
                 '-- GET PC Date and Time
                 '-------------
-                DeviceTimeBuff(0) = CType(Now.Year - 2000, UInt16)
-                DeviceTimeBuff(1) = CType(Now.Month, UInt16)
-                DeviceTimeBuff(2) = CType(Now.Day, UInt16)
-                DeviceTimeBuff(3) = CType((Now.DayOfWeek), UInt16) ' Limit 2010311300
+                Dim TmNow As DateTime = Now
+                DeviceTimeBuff(0) = CType(TmNow.Year - 2000, UInt16)
+                DeviceTimeBuff(1) = CType(TmNow.Month, UInt16)
+                DeviceTimeBuff(2) = CType(TmNow.Day, UInt16)
+                DeviceTimeBuff(3) = CType((TmNow.DayOfWeek), UInt16) ' Limit 2010311300
                 '-------------
-                DeviceTimeBuff(4) = CType(Now.Hour, UInt16)
-                DeviceTimeBuff(5) = CType(Now.Minute, UInt16)
-                DeviceTimeBuff(6) = CType(Now.Second, UInt16)
+                DeviceTimeBuff(4) = CType(TmNow.Hour, UInt16)
+                DeviceTimeBuff(5) = CType(TmNow.Minute, UInt16)
+                DeviceTimeBuff(6) = CType(TmNow.Second, UInt16)
                 '-------------
             Else
                 '-- GET user defined Date and Time
