@@ -532,6 +532,7 @@ Partial Public Class MainFrm_D135
 
         Dim DiaResult As DialogResult
         Dim ReadRslt As Byte
+        Dim WrFail As Boolean
         Try
 
             If ConnectStatus Then
@@ -597,6 +598,7 @@ Partial Public Class MainFrm_D135
                         MBRegisterDataVar = MBWrRegBuf(writeCtr)
                         MBVariable.SetMBVars(CUShort(writeCtr), 1, 1)
                         ReadRslt = Glb_WriteSingleRegister()
+                        If ReadRslt <> 1 Then WrFail = True
                         Thread.Sleep(50)
                         TlStrpPrgrssBr.Value += 6
                         If (TlStrpPrgrssBr.Value = 90) Then
@@ -605,7 +607,7 @@ Partial Public Class MainFrm_D135
                         End If
                     Next writeCtr
                     SetPrgrssBrVal(False)
-                    TlStrp_ReadState.Text = "WriteDone"
+                    TlStrp_ReadState.Text = If(WrFail, "WriteFail", "WriteDone")
 
                     Btn_RdFrmDev.Enabled = True
                     Btn_WrToDev.Enabled = True
