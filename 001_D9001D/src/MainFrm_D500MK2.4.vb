@@ -714,7 +714,7 @@ Partial Public Class MainFrm_D500MK2
                 ' rounded, then divided by 10 again: 4987 gives 498.7, then 499, then 49.9.
                 If MBRdRegBuf(0) > 32768 Then
 
-                    TempDataValue = Convert.ToInt32((MBRdRegBuf(0) - 65535) / 10D)
+                    TempDataValue = Convert.ToInt32((MBRdRegBuf(0) - 65536) / 10D)
                     GenFreqval = TempDataValue / 10
 
                 Else
@@ -739,7 +739,7 @@ Partial Public Class MainFrm_D500MK2
             If Sts = 1 Then
                 TempDataValue = 0
                 If MBRdRegBuf(0) > 32768 Then
-                    TempDataValue = Convert.ToInt32((MBRdRegBuf(0) - 65535) / 10D)
+                    TempDataValue = Convert.ToInt32((MBRdRegBuf(0) - 65536) / 10D)
                     MainFreqval = TempDataValue / 10
 
                 Else
@@ -818,7 +818,7 @@ LabelDisableAndSyncro:
             If Sts = 1 Then
                 TempDData2 = 0
                 If MBRdRegBuf(0) > 32768 Then
-                    TempDData2 = Convert.ToInt16((MBRdRegBuf(0) - 65535) / 10D)
+                    TempDData2 = Convert.ToInt16((MBRdRegBuf(0) - 65536) / 10D)
                     ' Governor output is the base plus half the correction. Base 50 and raw
                     ' correction 100 (10 after scaling) give 50 + 10/2 = 55.
                     SpeedCorrPercentval = Convert.ToInt16(TempDData1 + TempDData2 / 2D)
@@ -862,7 +862,7 @@ LabelDisableAndSyncro:
             If Sts = 1 Then
                 TempDData2 = 0
                 If MBRdRegBuf(0) > 32768 Then
-                    TempDData2 = Convert.ToInt16((MBRdRegBuf(0) - 65535) / 10D)
+                    TempDData2 = Convert.ToInt16((MBRdRegBuf(0) - 65536) / 10D)
                     ' Voltage output is the base minus half the correction. Base 50 and correction
                     ' 10 give 50 - 10/2 = 45.
                     VoltCorrPercentval = Convert.ToInt16(TempDData1 - TempDData2 / 2D)
