@@ -1175,7 +1175,7 @@ Partial Public Class frmDKM_210
             ' The node write uses 64 × 14 = 896 against the read's 66 × 13 = 858. The extra part
             ' comes from D210_ConfigBuffer2 beyond byte 1716, which node reads leave at zero.
             MBVariable.SetMBVars(&HA000, 64, 14)   'We MUST read any parameterfrom device to get it with a read command and check all of them one by one,
-            SetPrgrssBrVal(True, 64, 14)
+            SetPrgrssBrVal(True, 64, 14, 1, 1)
             TlStrp_ReadState.Text = "Write Started"
             ReadSequenceSuccesfullyDone = False
 
@@ -1209,7 +1209,7 @@ Partial Public Class frmDKM_210
         If WriteCode = 1 Then
 
             MBVariable.SetMBVars(0, 64, 32)   'We MUST read any parameterfrom device to get it with a read command and check all of them one by one,
-            SetPrgrssBrVal(True, 64, 32)
+            SetPrgrssBrVal(True, 64, 32, 1, 1)
             TlStrp_ReadState.Text = "Write Started"
             ReadSequenceSuccesfullyDone = False
 
