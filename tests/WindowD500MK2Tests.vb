@@ -35,6 +35,18 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' The governor output is the base (1437, 50.0) plus half the signed correction (11377): the word 65521 is -1.5,
+    ' rounded to -2, so 50 - 1 = 49 (decoded one unit high, -1.4, it came out 50).
+    <Fact>
+    Public Sub Synchroscope_GovernorOutputDecodesANegativeCorrection()
+        Run({"1437=500", "11377=65521"},
+            Sub(frm)
+                WaitUntil(Function() {"49", "50"}.Contains(frm.Lbl_SynchroscopeGovValue.Text))
+                frm.PollingTimer.Stop()
+                Assert.Equal("49", frm.Lbl_SynchroscopeGovValue.Text)
+            End Sub)
+    End Sub
+
     ' The sixteen blocks' marks at registers 128 * k, the generator voltage limits in their order (low warning -15.0,
     ' low shutdown -20.0, high warning 10.0, high shutdown 15.0 at 286-289), and the LCD contrast word (SRegParam 0) at 146.
     Private ReadOnly Marks() As String = Enumerable.Range(1, 16).Select(Function(k) (128 * k) & "=43690").Concat({"286=850", "287=800", "288=1100", "289=1150"}).ToArray()
