@@ -186,6 +186,26 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' With the device gone the clock write fails, and the window says so.
+    <Fact>
+    Public Sub Clock_AFailedWriteIsReported()
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(54530, port)
+        Try
+            Dim frm As MainFrm_D500MK2 = Connect(Of MainFrm_D500MK2)(port, conn)
+            device.Kill()
+            device.WaitForExit()
+            frm.RdBtn_Cnfg_MdPcTm.Checked = True
+            Assert.Contains("Write failed... ", Press(frm.Btn_Cnfg_Mdl_TimeAdj))
+            frm.PollingTimer.Stop()
+            Disconnect(frm, conn)
+            conn.Dispose()
+        Finally
+            If Not device.HasExited Then device.Kill()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ScopeAndHarmonicGraphs_ScaleStepsUpAndDown()
         Run({},
