@@ -773,6 +773,10 @@ Partial Public Class MainFrm_D500MK2
             'Read Phaseangle Main
             Call SetMBVars(10336, 1, 1) '>place
             Sts = Glb_ReadHoldingRegister()
+            If Sts <> 1 Then
+                GetScadaData = Sts
+                GoTo ExitGetScdData
+            End If
             ' Words above 32768 are negative two's complement: 65535 gives -1, and 32768 itself
             ' stays positive.
             If (MBRdRegBuf(0) > 32768) Then
