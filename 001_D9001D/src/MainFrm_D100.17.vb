@@ -294,6 +294,9 @@ Partial Public Class MainFrm_D100
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            SetPrgrssBrVal(False, 64, 32, 1, 0)
+            TlStrp_ReadState.Text = ex.Message
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
         End Try
 
         AllConfgTbPgEnbDis(True)

@@ -494,6 +494,9 @@ Partial Public Class MainFrm_D500LiteMK2
             End If
         Catch ex As Exception
             AllConfgTbPgEnbDis(True)
+            SetPrgrssBrVal(False, 64, 32, 1, 0)
+            TlStrp_ReadState.Text = ex.Message
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
         End Try
         ' Config pages and every button go back to their state before the call, including after an
         ' exception.
