@@ -479,11 +479,7 @@ Partial Public Class MainFrm_D200
             ' form. Changing one dictionary entry changes every unit label that uses it.
             Lbl_Cnfg_ScrnScrlTmr_Unt.Text = languageDict.Item("sec")
             Lbl_Cnfg_BckLghOffTmr.Text = languageDict.Item("BacklightOffTimer")
-            ' Lbl_Cnfg_BatVltFail_Tmr_Unt is set to "min" here and set again to "sec" in the
-            ' engine timers block. A full run leaves "sec" on screen, because that later line
-            ' wins. If the method stops anywhere between the two lines, this label keeps "min".
-            ' Moving either line changes which text remains.
-            Lbl_Cnfg_BatVltFail_Tmr_Unt.Text = languageDict.Item("min")
+            Lbl_Cnfg_BckLghOffTmr_Unt.Text = languageDict.Item("min")
             GrpBx_Cnfg_Mdl_Scrn2.Text = languageDict.Item("Screen")
             Lbl_Cnfg_GDefDsply.Text = languageDict.Item("GensetDefaultDisplay")
             Lbl_Cnfg_Lng.Text = languageDict.Item("Language")
@@ -1056,9 +1052,7 @@ Partial Public Class MainFrm_D200
             Lbl_Cnfg__GsSlnd_Tmr.Text = languageDict.Item("GasSolenoid")
             Lbl_Cnfg_ColFnOvrRn_Tmr.Text = languageDict.Item("CoolantFanOverRun")
             Lbl_Cnfg_StrtReqTmOut_Tmr.Text = languageDict.Item("StrtReqTimeout")
-            ' This is the second and last assignment to Lbl_Cnfg_BatVltFail_Tmr_Unt. Its "sec"
-            ' replaces the "min" set in the Screen block earlier, so this line decides the final
-            ' unit text.
+            ' The battery voltage fail timer unit reads "sec".
             Lbl_Cnfg_BatVltFail_Tmr_Unt.Text = languageDict.Item("sec")
             Lbl_Cnfg_RpmFail_Tmr_Unt.Text = languageDict.Item("sec")
             ' This timer unit is minutes, unlike the other engine timer units, which use "sec".

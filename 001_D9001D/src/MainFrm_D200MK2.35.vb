@@ -443,7 +443,7 @@ Partial Public Class MainFrm_D200MK2
             Lbl_Cnfg_ScrnScrlTmr.Text = languageDict("ScreenScrollTimer")
             Lbl_Cnfg_ScrnScrlTmr_Unt.Text = languageDict("sec")
             Lbl_Cnfg_BckLghOffTmr.Text = languageDict("BacklightOffTimer")
-            Lbl_Cnfg_BatVltFail_Tmr_Unt.Text = languageDict("min")
+            Lbl_Cnfg_BckLghOffTmr_Unt.Text = languageDict("min")
 
             GrpBx_Cnfg_Mdl_Scrn2.Text = languageDict("Screen")
             Lbl_Cnfg_GDefDsply.Text = languageDict("GensetDefaultDisplay")
