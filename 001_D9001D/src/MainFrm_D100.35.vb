@@ -556,8 +556,8 @@ Partial Public Class MainFrm_D100
 
         Try
 
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim m_binReader As New BinaryReader(fs)
+            Using fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using m_binReader As New BinaryReader(fs)
             Dim mainCmpPsRslt1, fileCntr1 As Integer, Buf16bitArr As UShort
             mainCmpPsRslt1 = 0
             Buf16bitArr = 0
@@ -595,6 +595,8 @@ Partial Public Class MainFrm_D100
 
             m_binReader.Close()  ' Close the file
             fs.Close()
+            End Using
+            End Using
 
         Catch ex As Exception                          'error condition
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)

@@ -627,7 +627,7 @@ Partial Public Class MainFrm_D101
         Dim bf As BinaryReader
 
         Dim RdVal As UInt16
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
 
         Try
 
@@ -685,6 +685,7 @@ Partial Public Class MainFrm_D101
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             Return False
+            If fs IsNot Nothing Then fs.Close()
         End Try
         Return ChckSumOK
     End Function

@@ -559,7 +559,7 @@ SaveExit:
         Dim chksumUIn32 As UInt32
         Dim chksumOk As Boolean = False
         Dim reader As BinaryReader
-        Dim f As FileStream
+        Dim f As FileStream = Nothing
 
         Try
 
@@ -615,6 +615,7 @@ SaveExit:
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
             Return False
+            If f IsNot Nothing Then f.Close()
 
         End Try
 

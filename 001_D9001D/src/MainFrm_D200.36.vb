@@ -575,7 +575,7 @@ Partial Public Class MainFrm_D200
     Public Function LanguagesLoadToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
 
         Dim IsRdOK As Boolean = False
-        Dim LngFileStream As FileStream
+        Dim LngFileStream As FileStream = Nothing
         Dim LngBR As BinaryReader
         Dim ByteSum As Integer 'uint
         Dim WordVar As UInt16
@@ -627,6 +627,7 @@ Partial Public Class MainFrm_D200
             MsgBox(ex.Message(), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             Return False
+            If LngFileStream IsNot Nothing Then LngFileStream.Close()
         End Try
 
         Return IsRdOK

@@ -542,7 +542,7 @@ Partial Public Class MainFrm_D200MK2
 
     Public Function LanguagesLoadToLang(ByVal filename As String, ByRef DataBuf As UInt16()) As Boolean
         Dim ret As Boolean = 0
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
         Dim br As BinaryReader
         Dim _total As Integer
         Dim _ships As UInt16
@@ -589,6 +589,7 @@ Partial Public Class MainFrm_D200MK2
             MsgBox(error_Renamed.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             System.Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)
             Return False
+            If fs IsNot Nothing Then fs.Close()
         End Try
         Return ret
     End Function

@@ -507,9 +507,8 @@ Partial Public Class MainFrm_D300
         Dim OutPut As Boolean = False
 
         Try
-            Dim reader As System.IO.BinaryReader
-            Dim FStream As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
-            reader = New BinaryReader(FStream)
+            Using FStream As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+            Using reader As New BinaryReader(FStream)
             Dim RevCheck_Sum As Integer = 0
             Dim Temp As UInt16 = 0
 
@@ -550,6 +549,8 @@ Partial Public Class MainFrm_D300
 
             reader.Close()
             FStream.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MsgBxPrgTitleStr)

@@ -512,8 +512,8 @@ Partial Public Class MainFrm_D470
     Function LanguagesLoadToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Dim fileisOK As Boolean = False
         Try
-            Dim fs As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim r As BinaryReader = New BinaryReader(fs)
+            Using fs As FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using r As BinaryReader = New BinaryReader(fs)
             Dim crccheck As Integer = 0, u16dd As UInt16 = 0
             Dim ix, ix1 As Integer
             ix = 0
@@ -556,6 +556,8 @@ Partial Public Class MainFrm_D470
             End If
             r.Close()
             fs.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)

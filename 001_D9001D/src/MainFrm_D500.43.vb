@@ -602,8 +602,8 @@ Partial Public Class MainFrm_D500
         Dim CheckSumTemp As Integer
         Dim FrReadOk As Boolean = False
         Try
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim br As New BinaryReader(fs)
+            Using fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using br As New BinaryReader(fs)
             Dim CheckSumFile As UInt32
             CheckSumTemp = 0
             CheckSumFile = 0
@@ -643,6 +643,8 @@ Partial Public Class MainFrm_D500
 
             br.Close()
             fs.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
 

@@ -518,7 +518,7 @@ exitFunct:
         Dim RetOk As Boolean = False
         Dim cntr, cntigrs As Integer
         Dim myUint16 As UInt16 = &H0
-        Dim fstream As FileStream
+        Dim fstream As FileStream = Nothing
         Dim binaryReader As BinaryReader
 
         Try
@@ -556,6 +556,7 @@ exitFunct:
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             LanguagesLoadToLang = False
+            If fstream IsNot Nothing Then fstream.Close()
             GoTo exitFunct
         End Try
         LanguagesLoadToLang = RetOk

@@ -573,8 +573,8 @@ Partial Public Class MainFrm_D501
     Dim rslt As Boolean = False
 
     Try
-      Dim istrm As New FileStream(filename, FileMode.Open, FileAccess.Read)
-      Dim r As New BinaryReader(istrm)
+      Using istrm As New FileStream(filename, FileMode.Open, FileAccess.Read)
+      Using r As New BinaryReader(istrm)
       Dim sum As Integer = 0
       Dim v As UInt16 = 0
       Dim x As Integer = 0
@@ -617,6 +617,8 @@ Partial Public Class MainFrm_D501
 
       r.Close()
       istrm.Close()
+      End Using
+      End Using
 
     Catch exc As Exception
       MsgBox(exc.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)

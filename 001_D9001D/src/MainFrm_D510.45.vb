@@ -2239,8 +2239,8 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
         Dim CheckSumTemp As Integer
         Dim FrReadOk As Boolean = False
         Try
-            Dim fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim br As New BinaryReader(fs)
+            Using fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using br As New BinaryReader(fs)
             Dim CheckSumFile As UInt32
             CheckSumTemp = 0
             CheckSumFile = 0
@@ -2280,6 +2280,8 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
 
             br.Close()
             fs.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
 

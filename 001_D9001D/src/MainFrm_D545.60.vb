@@ -498,8 +498,8 @@ Partial Public Class MainFrm_D545
     Public Function LanguagesLoadToLang(ByVal filename As String, ByRef DataBuf() As UInt16) As Boolean
         Dim fileLoadOK As Boolean = False
         Try
-            Dim fstream As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim frReader As New BinaryReader(fstream)
+            Using fstream As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using frReader As New BinaryReader(fstream)
             Dim ChcckSum As Integer = 0
             Dim rdDatTmp As UInt16 = 0
             Dim fileLngInfo As Long = 0
@@ -537,6 +537,8 @@ Partial Public Class MainFrm_D545
             End If
             frReader.Close()
             fstream.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)

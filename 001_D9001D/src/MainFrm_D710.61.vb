@@ -478,10 +478,8 @@ Partial Public Class MainFrm_D710
 
         Dim RetVal As Boolean = False
         Try
-            Dim binReader As BinaryReader
-            Dim fs As FileStream
-            fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
-            binReader = New BinaryReader(fs)
+            Using fs As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using binReader As New BinaryReader(fs)
             Dim ChkSum As Integer = 0
             Dim ReadDataBuf As UInt16 = 0
             Dim Ix As Integer = 0
@@ -519,6 +517,8 @@ Partial Public Class MainFrm_D710
 
             binReader.Close()
             fs.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation, MsgBxPrgTitleStr)

@@ -591,7 +591,7 @@ Partial Public Class MainFrm_GB500
     End Function
 
     Public Function LanguagesLoadToLang(filename As String, ByRef DataBuf() As UInt16) As Boolean
-        Dim fstream As FileStream
+        Dim fstream As FileStream = Nothing
         Dim binReader As BinaryReader
         Dim checkSum As Integer
         Dim rdDataU16 As UInt16
@@ -649,6 +649,7 @@ Partial Public Class MainFrm_GB500
             MsgBox(Ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
             Return False
+            If fstream IsNot Nothing Then fstream.Close()
 
         End Try
 

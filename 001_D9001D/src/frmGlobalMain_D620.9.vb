@@ -584,8 +584,8 @@ Partial Public Class frmGlobalMain_D620
         Dim tMem As UInt16 = 0
         Dim iCnt As Integer = 0
         Try
-            Dim FileLng As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim BinReader As New System.IO.BinaryReader(FileLng)
+            Using FileLng As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using BinReader As New System.IO.BinaryReader(FileLng)
             WordCheckSum = 0
             tMem = 0
             Dim ix As Integer = 0
@@ -627,6 +627,8 @@ Partial Public Class frmGlobalMain_D620
             End If
             BinReader.Close()
             FileLng.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)

@@ -566,8 +566,8 @@ Partial Public Class frmGlobalMain_D650
     Function LanguagesLoadToLang(ByVal filename As String, ByRef DataBuf() As UShort) As Boolean
         Dim RetVal As Boolean = False
         Try
-            Dim stream As System.IO.FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim reader As BinaryReader = New BinaryReader(stream)
+            Using stream As System.IO.FileStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using reader As BinaryReader = New BinaryReader(stream)
             Dim Chksum As Integer = 0
             Dim ChrUint16 As UShort = 0
             Dim intLpCntr As Integer = 0
@@ -613,6 +613,8 @@ Partial Public Class frmGlobalMain_D650
             End If
             reader.Close()
             stream.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)

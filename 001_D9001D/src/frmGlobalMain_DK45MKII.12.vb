@@ -215,8 +215,8 @@ Partial Public Class frmGlobalMain_DK45MKII
 
         Dim OpenFileBool As Boolean = False
         Try
-            Dim streamData As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim readData As New BinaryReader(streamData)
+            Using streamData As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using readData As New BinaryReader(streamData)
             '
             Dim TmpSum As Integer = 0
             Dim TmpVal As UInt16 = 0
@@ -253,6 +253,8 @@ Partial Public Class frmGlobalMain_DK45MKII
             End If
             readData.Close()
             streamData.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
             Array.Clear(MBVariable.PrmTypInfo, 0, MBVariable.PrmTypInfo.Length)

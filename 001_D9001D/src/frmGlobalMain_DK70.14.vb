@@ -94,8 +94,8 @@ Partial Public Class frmGlobalMain_DK70
         '************************************************************************************
         Dim CnfgPrmLoadFromPath As Boolean = False
         Try
-            Dim tmpFS As New FileStream(filename, FileMode.Open, FileAccess.Read)
-            Dim tmpBR As New BinaryReader(tmpFS)
+            Using tmpFS As New FileStream(filename, FileMode.Open, FileAccess.Read)
+            Using tmpBR As New BinaryReader(tmpFS)
             Dim tmpI, TmpUs, tmpCS As Integer
             Dim tmpBuf As UInt16
             tmpI = 0
@@ -136,6 +136,8 @@ Partial Public Class frmGlobalMain_DK70
             End If
             tmpBR.Close()
             tmpFS.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             Array.Clear(PrmTypInfo, 0, PrmTypInfo.Length)
