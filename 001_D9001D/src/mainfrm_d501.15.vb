@@ -149,9 +149,9 @@ Partial Public Class MainFrm_D501
 
             LclStrng = StrToChr(MskdTxtBx_Cnfg_ApnNm.Text)
             ' The APN text is split in two: the first APNName.Length bytes go to the communication
-            ' set, and the next APNNameExtn.Length bytes go to the IO set. The text must be at
-            ' least as long as both fields together. A shorter text throws when indexed, and the
-            ' catch then leaves every field from here down unwritten.
+            ' set, and the next APNNameExtn.Length bytes go to the IO set. The text is padded with
+            ' zeros to both fields together.
+            ReDim Preserve LclStrng(CnfgCommPrm.APNName.Length + CnfgIOPrm.APNNameExtn.Length - 1)
             ReDim PhnStrPktDgt(CnfgCommPrm.APNName.Length - 1)
             For LclCntr = 0 To CnfgCommPrm.APNName.Length - 1
                 PhnStrPktDgt(LclCntr) = LclStrng(LclCntr)
