@@ -620,17 +620,13 @@ Partial Public Class MainFrm_DKG255
                 End If
             End With
 
-            Btn_RdFrmDev.Enabled = ReadPcPrpty
-            Btn_WrToDev.Enabled = WrtPcPrpty
-            Btn_WrToFile.Enabled = WrtFlPrpty
-            Btn_RdFrmFile.Enabled = ReadFlPrpty
         Catch ex As Exception
             MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            Btn_RdFrmDev.Enabled = ReadPcPrpty
-            Btn_WrToDev.Enabled = WrtPcPrpty
-            Btn_WrToFile.Enabled = WrtFlPrpty
-            Btn_RdFrmFile.Enabled = ReadFlPrpty
         End Try
+        Btn_RdFrmDev.Enabled = ReadPcPrpty
+        Btn_WrToDev.Enabled = WrtPcPrpty
+        Btn_WrToFile.Enabled = WrtFlPrpty
+        Btn_RdFrmFile.Enabled = ReadFlPrpty
     End Sub
     '-------------------------------
     '========2===================================

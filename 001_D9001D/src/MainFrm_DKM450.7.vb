@@ -308,21 +308,16 @@ Partial Public Class MainFrm_DKM450
                 End If
             End With
 
-            ' These restores run when no exception occurred; the Catch block restores the same
-            ' states when one did.
-            Btn_RdFrmDev.Enabled = FirtBtnEnbSts
-            Btn_WrToDev.Enabled = SecBtnEnbSts
-            Btn_WrToFile.Enabled = FrthBtnEnbSts
-            Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
         Catch ex As Exception
 
             MsgBox("WriteToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            Btn_RdFrmDev.Enabled = FirtBtnEnbSts
-            Btn_WrToDev.Enabled = SecBtnEnbSts
-            Btn_WrToFile.Enabled = FrthBtnEnbSts
-            Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
 
         End Try
+
+        Btn_RdFrmDev.Enabled = FirtBtnEnbSts
+        Btn_WrToDev.Enabled = SecBtnEnbSts
+        Btn_WrToFile.Enabled = FrthBtnEnbSts
+        Btn_RdFrmFile.Enabled = ThrdBtnEnbSts
 
     End Sub
 
