@@ -194,7 +194,7 @@ Partial Public Class MainFrmm
             ' Adds 10% headroom. The product is an Integer and the division gives a Double, so a
             ' largest value of 50 gives 55, and a floor of 3 gives 3.3, which CShort rounds to 3.
             ' A floor of -7 (minimum -10) gives -7.7, which rounds to -8.
-            MxVal = CShort(110 * MxVal / 100)
+            MxVal = CShort(Math.Min(110 * MxVal / 100, Short.MaxValue))
             Return MxVal
         Catch ex As Exception
             If False Then MsgBox(" MaxValFnc() : ---> " & ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MBVariable.MsgBxPrgTitleStr)
