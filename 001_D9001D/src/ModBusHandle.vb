@@ -124,7 +124,11 @@ Public Class ModBusHandle
 
                         End If
 
-                        SRStatus = 6
+                        If ModBusDataLen = 0 Then
+                            SRStatus = 7
+                        Else
+                            SRStatus = 6
+                        End If
                     End If
 
 
@@ -336,7 +340,7 @@ Public Class ModBusHandle
                 ModBusCRC = CheckCRC(SRKey, ModBusCRC)
                 SRStatus = 5
             Case 5          'NumberOfHolding register/data length - function = 6 ; number of byte/data length - fuction code = 3
-                buf(5) = SRKey - 2
+                If buf(1) = 67 Then buf(5) = SRKey - 2 Else buf(5) = SRKey
                 ModBusCRC = CheckCRC(SRKey, ModBusCRC)
                 If buf(1) = 67 Then
                     ModBusBufPtr = 6
