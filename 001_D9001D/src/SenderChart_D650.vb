@@ -207,8 +207,8 @@ Public Class SenderChart_D650
                 ResValTbl(j).Minimum = 0
                 ' Each row's maximum is one above the previous row's, so the ordering loop can
                 ' always raise row k+1 to row k plus 1 without leaving its range. For example, row
-                ' 0 at 65520 lets row 1 reach 65521.
-                ResValTbl(j).Maximum = 65520 + j
+                ' 0 at 32752 lets row 1 reach 32753.
+                ResValTbl(j).Maximum = System.Int16.MaxValue - 15 + j
                 ResValBuf(j) = SndTblVal(j, 0)
 
                 ' Komma value: default: 0 komma
@@ -253,9 +253,9 @@ Public Class SenderChart_D650
                     PhyValSecLbl(j) = New Label
                     DivBy2Buf = SndTblVal(j, 1) / 10
 
-                    ' This chooses by page index, not by sender type. For any page other than 0 or
-                    ' 1 the secondary value equals the primary and the axis title is left empty.
-                    Select Case _senderPgNoIdx
+                    ' This chooses by sender type. For any type other than 0 or 1 the secondary
+                    ' value equals the primary and the axis title is left empty.
+                    Select Case SndTypIx(_senderPgNoIdx)
                         Case 0      ' D632.01
                             ' 1 bar = 14.503795 psi, so 2.0 bar shows 29.0.
                             DivBy2Buf = DivBy2Buf * 14.503795
@@ -299,11 +299,16 @@ Public Class SenderChart_D650
                 If CapTblCmb(0).SelectedIndex() = 0 Then
                     ' Rows are refilled from the ohm buffer, not from the shown values, so
                     ' switching units back and forth does not pile up rounding.
+                    ResValTbl(j).Maximum = System.Int16.MaxValue - 15 + j
                     ResValTbl(j).Value = ResValBuf(j)
                 ElseIf CapTblCmb(0).SelectedIndex() = 1 Then
+                    ResValTbl(j).Maximum = System.Int16.MaxValue - 15 + j
                     ResValTbl(j).Value = OhmToAmper(ResValBuf(j))
+                    ResValTbl(j).Maximum = OhmToAmper(System.Int16.MaxValue - 15 + j)
                 ElseIf CapTblCmb(0).SelectedIndex() = 2 Then
+                    ResValTbl(j).Maximum = System.Int16.MaxValue - 15 + j
                     ResValTbl(j).Value = OhmToVolt(ResValBuf(j))
+                    ResValTbl(j).Maximum = OhmToVolt(System.Int16.MaxValue - 15 + j)
                 End If
 
                 If CapTblCmb(0).SelectedIndex() = 0 Then
@@ -374,7 +379,7 @@ Public Class SenderChart_D650
             ValBuf = NumUpDwnTbl.Value()
 
             ' Parameters for D632.01 (Bar/Psi) and D650 (°C/°F)
-            Select Case _senderPgNoIdx
+            Select Case SndTypIx(_senderPgNoIdx)
                 Case 0      ' D632.01
                     ValBuf = ValBuf * 14.503795
                 Case 1      ' D650
@@ -629,7 +634,7 @@ Public Class SenderChart_D650
             If DeterCurvValid(1) Then
                 ' Need to view the table and write to CapBuf
                 For x = 0 To 15
-                    _senderTable(Me._senderPgNoIdx, x, 0) = CType(ResValTbl(x).Value, System.Int16)
+                    _senderTable(Me._senderPgNoIdx, x, 0) = CType(ResValBuf(x), System.Int16)
                     ' Stored back in tenths, so 12.3 becomes 123. The -100 to 2000 range gives
                     ' -1000 to 20000, inside Int16.
                     _senderTable(Me._senderPgNoIdx, x, 1) = CType(PhyValPriTbl(x).Value * 10, System.Int16)
@@ -684,8 +689,9 @@ Public Class SenderChart_D650
             Next
 
             ' SaveAs Next Window
-            Dim PopCurveWin As New AddNewCurveFrm(_senderPgNoIdx, OutNeedleIndex, ConvPot, ConvNeedle)
-            PopCurveWin.ShowDialog()
+            Using PopCurveWin As New AddNewCurveFrm(_senderPgNoIdx, OutNeedleIndex, ConvPot, ConvNeedle)
+                PopCurveWin.ShowDialog()
+            End Using
         Catch ex As Exception
             Dim DeviceSupportErrShow As Boolean = False
             If DeviceSupportErrShow = True Then
