@@ -173,13 +173,13 @@ Public Class SenderChart_Glb
                     PhyValSecLbl(i) = New Label
                     prozi = SndTblVal(i, 1) / 10
 
-                    ' The secondary unit depends on the page index, not on SndTypIx. Page 0: 2.0
-                    ' bar * 14.503795 = 29.0 psi. Page 1: 25.0 °C * 1.8 + 32 = 77.0 °F. Other
-                    ' pages repeat the primary value.
-                    If _senderPgNoIdx = 0 Then 'Druck
+                    ' The secondary unit depends on SndTypIx. Type 0: 2.0
+                    ' bar * 14.503795 = 29.0 psi. Type 1: 25.0 °C * 1.8 + 32 = 77.0 °F. Other
+                    ' types repeat the primary value.
+                    If SndTypIx(_senderPgNoIdx) = 0 Then 'Druck
                         prozi = prozi * 14.503795
                         SendName = "Y-Values (Bar)"
-                    ElseIf _senderPgNoIdx = 1 Then
+                    ElseIf SndTypIx(_senderPgNoIdx) = 1 Then
                         prozi = prozi * 1.8 + 32        '--grad celsius in Fahrenheit umrechen
                         SendName = "Y-Values (°C)"
                     End If
@@ -268,7 +268,7 @@ Public Class SenderChart_Glb
             Dim PhyValPriTG As NumericUpDown = sender
             Dim i As Integer = Val(PhyValPriTG.Name)
             Dim prozi As Double = PhyValPriTG.Value
-            Select Case _senderPgNoIdx
+            Select Case SndTypIx(_senderPgNoIdx)
                 Case 0
                     prozi = prozi * 14.503795
                 Case 1
@@ -473,6 +473,7 @@ Public Class SenderChart_Glb
             ' values.
             GetCurveSlope(1)
             If DeterCurvValid(1) Then
+                Dim ResOhmTbl(15) As Int16
                 For i = 0 To 15
                     Dim ResOhm As Decimal = ResValTbl(i).Value
                     If CapTblCmb(0).SelectedIndex = 1 Then 'mA
@@ -481,9 +482,12 @@ Public Class SenderChart_Glb
                         ResOhm = VoltToOhm(ResValTbl(i).Value)
                     End If
                     ' CType rounds a Decimal to the nearest integer, with halves going to even.
-                    ' Above 32767 ohm it throws OverflowException. Rows written before that stay
-                    ' changed, and the form stays open.
-                    _senderTable(_senderPgNoIdx, i, 0) = CType(ResOhm, Int16)
+                    ' Above 32767 ohm it throws OverflowException. No row is written then, and
+                    ' the form stays open.
+                    ResOhmTbl(i) = CType(ResOhm, Int16)
+                Next
+                For i = 0 To 15
+                    _senderTable(_senderPgNoIdx, i, 0) = ResOhmTbl(i)
                     ' One decimal place times 10 is always a whole number, so this is exact.
                     _senderTable(_senderPgNoIdx, i, 1) = CType(PhyValPriTbl(i).Value * 10, Int16)
                 Next
@@ -521,9 +525,7 @@ Public Class SenderChart_Glb
             Dim AddCurFrm As New AddNewCurveFrm(_senderPgNoIdx, SndTyp, ResVal, PhyVal_Prz)
             AddCurFrm.ShowDialog()
         Catch ex As Exception
-            If False Then
-                MessageBox.Show("SenderChart/Btn_SndChrt_SaveAs_Click()-->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            MessageBox.Show("SenderChart/Btn_SndChrt_SaveAs_Click()-->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub ChangeComponentLanguage()

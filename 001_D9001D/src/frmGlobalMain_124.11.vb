@@ -618,6 +618,8 @@ Partial Public Class frmGlobalMain_124
             pageView = 1
 
             objSenderChart_Glb.getSenderPgIdx = pageView
+            ' Page 1 holds the temperature sender, so the editor shows Celsius and Fahrenheit.
+            objSenderChart_Glb.SndTypIx(pageView) = 1
             objSenderChart_Glb.getSetSenderTable = SndTable
 
             objSenderChart_Glb.ShowDialog()
