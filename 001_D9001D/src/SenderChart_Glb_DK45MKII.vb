@@ -251,7 +251,7 @@ Public Class SenderChart_Glb_DK45MKII
 
             Dim PhyValSecInc As Double = CType(NumUpDown.Value, Double)
             PhyValSecInc = PhyValSecInc * 1.8 + 32
-            PhyValSecLbl(NumUpDownIx).Text = String.Format("{0:0.0}", PhyValSecInc)
+            If PhyValSecLbl(NumUpDownIx) IsNot Nothing Then PhyValSecLbl(NumUpDownIx).Text = String.Format("{0:0.0}", PhyValSecInc)
             PhyValPriBuf(NumUpDownIx) = PhyValPriTbl(NumUpDownIx).Value
             DrwChart()
         Catch ex As Exception
@@ -439,8 +439,12 @@ Public Class SenderChart_Glb_DK45MKII
                 ' The target is Short, so a result above 32767 throws OverflowException. The catch
                 ' then shows the message and the form stays open, with earlier rows already
                 ' written.
-                _senderTable(_senderPgNoIdx, idx, 0) = ResValTbl(idx).Value * 10 'convert to 16bit resistance value
-                _senderTable(_senderPgNoIdx, idx, 1) = PhyValPriTbl(idx).Value + 1
+                If _senderPgNoIdx = 0 Or _senderPgNoIdx = 1 Then
+                    _senderTable(_senderPgNoIdx, idx, 0) = ResValTbl(idx).Value
+                Else
+                    _senderTable(_senderPgNoIdx, idx, 0) = ResValTbl(idx).Value * 10 'convert to 16bit resistance value
+                End If
+                _senderTable(_senderPgNoIdx, idx, 1) = PhyValPriTbl(idx).Value
             Next
 
             Me.Close()
