@@ -217,8 +217,9 @@ Public Class SenderChart_Glb_DK70
                 If SndTypIx(_senderPgNoIdx) <> 2 Then
                     PhyValSecLbl(DataRowNo) = New Label
                     YValT = SndTblVal(DataRowNo, 1)
+                    If _senderPgNoIdx = 4 Or _senderPgNoIdx = 5 Or _senderPgNoIdx = 6 Or _senderPgNoIdx = 7 Then YValT = OhmToAmper(YValT)
                     YValT = YValT * 1.8 + 32
-                    YvalText = "Y-Values (°C)"
+                    YvalText = CapTblLbl(2).Text
                     Me.Snd1Chart.ChartAreas(0).AxisY.Title = YvalText
                     PhyValSecBuf(DataRowNo) = YValT
                     PhyValSecLbl(DataRowNo).Text = String.Format("{0:0.0}", YValT)
@@ -239,7 +240,7 @@ Public Class SenderChart_Glb_DK70
             If Is_CapTblCmb_Val_Change = False Then
                 Dim tmpm As NumericUpDown = CType(sender, NumericUpDown)
                 Dim rowNo As Integer = Val(tmpm.Name)
-                If _senderPgNoIdx = 0 Or _senderPgNoIdx = 1 Then
+                If _senderPgNoIdx = 0 Or _senderPgNoIdx = 1 Or _senderPgNoIdx = 2 Or _senderPgNoIdx = 3 Then
                     ResValBuf(rowNo) = ResValTbl(rowNo).Value
                 Else
                     ResValBuf(rowNo) = AmperToohm(ResValTbl(rowNo).Value)
@@ -250,7 +251,7 @@ Public Class SenderChart_Glb_DK70
                 ' values, not ResValBuf.
                 For DataRowsNo = 0 To 14
                     If ResValTbl(DataRowsNo).Value >= ResValTbl(DataRowsNo + 1).Value Then
-                        If _senderPgNoIdx = 0 Or _senderPgNoIdx = 1 Then
+                        If _senderPgNoIdx = 0 Or _senderPgNoIdx = 1 Or _senderPgNoIdx = 2 Or _senderPgNoIdx = 3 Then
                             ResValTbl(DataRowsNo + 1).Value = ResValTbl(DataRowsNo).Value + 1
                         Else
                             ResValTbl(DataRowsNo + 1).Value = ResValTbl(DataRowsNo).Value + 0.1
@@ -412,7 +413,7 @@ Public Class SenderChart_Glb_DK70
             CrtNumUpDwn()
             DrwChart()
         Catch ex As Exception
-            If False Then MsgBox(ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox(ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -493,7 +494,7 @@ Public Class SenderChart_Glb_DK70
             Dim restS(15) As Decimal
             Dim phyS(15) As Decimal
             For DataRowProp = 0 To 15
-                If _senderPgNoIdx = 0 Or _senderPgNoIdx = 1 Then
+                If _senderPgNoIdx = 0 Or _senderPgNoIdx = 1 Or _senderPgNoIdx = 2 Or _senderPgNoIdx = 3 Then
                     restS(DataRowProp) = ResValTbl(DataRowProp).Value
                     phyS(DataRowProp) = PhyValPriTbl(DataRowProp).Value * 10
                 Else
@@ -501,11 +502,12 @@ Public Class SenderChart_Glb_DK70
                     phyS(DataRowProp) = PhyValPriTbl(DataRowProp).Value * 10
                 End If
             Next
-            Dim AddNewCurveFrm_Instl As New AddNewCurveFrm(_senderPgNoIdx, SndTyp, restS, phyS)
-            AddNewCurveFrm_Instl.ShowDialog()
+            Using AddNewCurveFrm_Instl As New AddNewCurveFrm(_senderPgNoIdx, SndTyp, restS, phyS)
+                AddNewCurveFrm_Instl.ShowDialog()
+            End Using
         Catch ex As Exception
             Dim prgErroMsg As Boolean = False
-            If prgErroMsg = True Then MessageBox.Show("SenderChart/Btn_SndChrt_SaveAs_Click()-->" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("SenderChart/Btn_SndChrt_SaveAs_Click()-->" + vbCrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
