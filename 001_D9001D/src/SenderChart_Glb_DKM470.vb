@@ -551,14 +551,19 @@ Public Class SenderChart_Glb_DKM470
             GetCurveSlope(1)
 
             'Update _senderTable data
+            Dim NewTbl(15, 1) As Short
             For Idx = 0 To 15
                 ' X is taken from ResValBuf, so it is written in ohm tenths in every display mode.
                 ' CShort rounds to the nearest value, with ties going to even. Above 3276.7 ohm it
-                ' throws OverflowException, leaving earlier rows already written and the form
+                ' throws OverflowException before any row is written, and the form stays
                 ' open.
-                _senderTable(_senderPgNoIdx, Idx, 0) = CShort(ResValBuf(Idx) * 10)
+                NewTbl(Idx, 0) = CShort(ResValBuf(Idx) * 10)
                 ' The entry box allows up to 65535, but values above 32767 overflow CShort here.
-                _senderTable(_senderPgNoIdx, Idx, 1) = CShort(PhyValPriTbl(Idx).Value)
+                NewTbl(Idx, 1) = CShort(PhyValPriTbl(Idx).Value)
+            Next
+            For Idx = 0 To 15
+                _senderTable(_senderPgNoIdx, Idx, 0) = NewTbl(Idx, 0)
+                _senderTable(_senderPgNoIdx, Idx, 1) = NewTbl(Idx, 1)
             Next
 
 
@@ -600,6 +605,7 @@ Public Class SenderChart_Glb_DKM470
             saveAsCurve.ShowDialog()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -618,9 +624,12 @@ Public Class SenderChart_Glb_DKM470
     Private Function VoltToOhm(ByVal Vlt As Decimal) As Decimal
         Dim Ohm As Decimal
 
-        ' Inverse of OhmToVolt. An input of exactly 15.18 throws DivideByZeroException, and
-        ' anything above it gives a negative resistance. The Vdc entry box allows such values, so
+        ' Inverse of OhmToVolt. An input of 15.18 or above throws ArgumentOutOfRangeException.
+        ' The Vdc entry box allows such values, so
         ' the exception ends up in the caller's message box.
+        If Vlt >= 15.18 Then
+            Throw New ArgumentOutOfRangeException("Vlt")
+        End If
         Ohm = 666 * Vlt / (15.18 - Vlt)
 
         Return Ohm
@@ -630,8 +639,10 @@ Public Class SenderChart_Glb_DKM470
     Private Function AmperToohm(ByVal Amp As Decimal) As Decimal
         Dim Ohm As Decimal
 
-        ' An input of exactly 33 throws DivideByZeroException, and above 33 the result turns
-        ' negative.
+        ' An input of 33 or above throws ArgumentOutOfRangeException.
+        If Amp >= 33 Then
+            Throw New ArgumentOutOfRangeException("Amp")
+        End If
         Ohm = (666 * Amp) / (33 - Amp)
 
         Return Ohm
