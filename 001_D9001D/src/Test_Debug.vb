@@ -22,7 +22,7 @@ Public Class Test_Debug
     End Sub
 
     ''' <summary>
-    ''' Only the form's direct children are searched, not controls nested inside them. Returns
+    ''' The form's children are searched, including controls nested inside them. Returns
     ''' Nothing when no name matches, and the last match when names repeat.
     ''' </summary>
     Private Function AddControlToContainer(ByVal CntrlName As String) As Control
@@ -30,7 +30,7 @@ Public Class Test_Debug
         Dim rValue As Control = Nothing
 
 
-        For Each tmp As Control In Me.Controls
+        For Each tmp As Control In Me.Controls.Find(CntrlName, True)
             If tmp.Name = CntrlName Then
                 rValue = tmp
             End If
@@ -84,7 +84,7 @@ Public Class Test_Debug
 
                         .UpdateAll()
 
-                        ' Column 8 must name a direct child of the form, or tmpCntrl is Nothing
+                        ' Column 8 must name a control on the form, or tmpCntrl is Nothing
                         ' here.
                         tmpCntrl = AddControlToContainer(rfDataTable.Rows(i).Item(8))
                         ' Controls stack downward, e.g. two already present and MainHeight 30 give
