@@ -218,7 +218,7 @@ Partial Public Class frmGlobalMain_124
 
         If RetVal = 1 Then
             With DK411_Counters
-                .kWh1_Import = Convert_MBUshortToInt32(MBRdRegBuf, 0)
+                .kWh1_Import = Convert_MBUshortToUint32(MBRdRegBuf, 0)
                 .kWh1_Export = Convert_MBUshortToUint32(MBRdRegBuf, 2)
 
                 .kVArh1_Inductive = Convert_MBUshortToUint32(MBRdRegBuf, 4)

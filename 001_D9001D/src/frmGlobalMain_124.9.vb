@@ -399,7 +399,7 @@ Partial Public Class frmGlobalMain_124
     ''' Scales a raw integer reading by 10^dotplcindx and picks a unit label from the type. For
     ''' volts, amps and power, the transformer ratios also decide the label.
     ''' </summary>
-    Private Function Convert_CalcTypeWithType(ByVal Value As Integer, ByVal tmpType As MB411_CalcTypes) As String
+    Private Function Convert_CalcTypeWithType(ByVal Value As Long, ByVal tmpType As MB411_CalcTypes) As String
         'Bu bir özellik deðil, tamamen kendi çaplý bir fonksiyon
         Dim dotplcindx As Integer
         Dim indx As Integer
@@ -581,7 +581,7 @@ Partial Public Class frmGlobalMain_124
                 tempdbl = Value
                 FrmtdVal = tempdbl.ToString
             Case 1
-                ' "/" is floating-point division in VB, so the Integer Value is not truncated:
+                ' "/" is floating-point division in VB, so the Long Value is not truncated:
                 ' 2305 / 10 = 230.5.
                 tempdbl = Value / 10
                 FrmtdVal = tempdbl.ToString("#.0")
