@@ -279,7 +279,7 @@ Partial Public Class frmGlobalMain_124
     Private Function Convert_Uint16ToInt16(ByVal val As UInt16) As Int16
         Dim t_i32 As Int32
         If val > 32767 Then
-            t_i32 = val - 65535
+            t_i32 = val - 65536
         Else
             t_i32 = val
         End If
@@ -288,7 +288,7 @@ Partial Public Class frmGlobalMain_124
     Private Function Convert_Uint32ToInt32(ByVal val As UInt32) As Integer
         Dim t_i32 As Int32
         If val > 2147483647 Then
-            t_i32 = val - 4294967295
+            t_i32 = val - 4294967296
         Else
             t_i32 = val
         End If
@@ -361,7 +361,7 @@ Partial Public Class frmGlobalMain_124
         t_res = t_ui32H Or t_ui32L
 
         If t_res > 2147483647 Then
-            res = t_res - 4294967295
+            res = t_res - 4294967296
         Else
             res = t_res
         End If
@@ -373,7 +373,7 @@ Partial Public Class frmGlobalMain_124
         res = rdReg(indx)
 
         If res > 32767 Then
-            res32 = res - 65535
+            res32 = res - 65536
         Else
             res32 = res
         End If
