@@ -600,7 +600,7 @@ Partial Public Class frmGlobalMain_124
         ' UInt32 because the counter spans two 16-bit registers.
         Dim CValue As UInt32
 
-        ' The Catch is empty, so any exception ends the method with no message to the operator.
+        ' Any exception ends the method, and the Catch tells the operator the update failed.
         Try
             'take the input from the operator
             CValue = 0
@@ -617,8 +617,8 @@ Partial Public Class frmGlobalMain_124
                     ' The value is scaled before writing. With a multiplier of 10, typing 1234
                     ' writes 12340. UInt32 times Integer is computed as Long and then narrowed
                     ' back to UInt32. Above 429496729 with a multiplier of 10, the product exceeds
-                    ' UInt32.MaxValue and the narrowing throws an OverflowException. The empty
-                    ' Catch then swallows it, so no message is shown.
+                    ' UInt32.MaxValue and the narrowing throws an OverflowException. The
+                    ' Catch then reports the update as failed.
                     If Write_CounterValueUint32(CValue * tmpMultiply, tmpAddr) = True Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -631,7 +631,7 @@ Partial Public Class frmGlobalMain_124
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
-
+            MsgBox("Counter Value Update Failed")
         End Try
 
     End Sub
