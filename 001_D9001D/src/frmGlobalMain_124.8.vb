@@ -170,10 +170,16 @@ Partial Public Class frmGlobalMain_124
                     TlStrp_ReadState.Text = "Event Read Finished"
                 End If
 
+            Else
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                Btn_ReadEventLogFromDevice.Enabled = True
+                TlStrp_ReadState.Text = "Event Read Fail"
             End If
         Catch ex As Exception
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             Btn_ReadEventLogFromDevice.Enabled = True
+            TlStrp_ReadState.Text = "Event Read Fail"
+            MessageBox.Show("Event Read Fail" & vbNewLine & ex.Message)
         End Try
 
         Btn_RdFrmFile.Enabled = ReadAt411FrmFileSts
