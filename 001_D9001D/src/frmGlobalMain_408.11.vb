@@ -297,7 +297,7 @@ Partial Public Class frmGlobalMain_408
 
     ''' <summary>
     ''' Asks for a counter value and writes it scaled by tmpMultiply. With a multiplier of 10,
-    ''' typing 1234 writes 12340. Any exception ends the method without a message to the user.
+    ''' typing 1234 writes 12340. Any exception ends the method with a failure message to the user.
     ''' </summary>
     Private Sub Write_CounterValue(tmpMultiply As Integer, tmpAddr As UShort)
         Try
@@ -324,7 +324,7 @@ Partial Public Class frmGlobalMain_408
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
-
+            MsgBox("Counter Value Update Failed")
         End Try
     End Sub
 
@@ -589,6 +589,10 @@ Partial Public Class frmGlobalMain_408
                 End If
 
 
+            Else
+                Btn_ReadEventLogFromDevice.Enabled = True
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                TlStrp_ReadState.Text = "Event Read Fail"
             End If
         Catch ex As Exception
             If EXCEPTION_MSG_PERMISSION Then
