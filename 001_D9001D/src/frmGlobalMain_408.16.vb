@@ -246,6 +246,9 @@ Partial Public Class frmGlobalMain_408
                     Btn_WriteDataLogToFile.Enabled = True
                     Me.TlStrp_ReadState.Text = "Log Read Finished"
                 End If
+            Else
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                Btn_ReadDataLogFromDevice.Enabled = True
             End If
         Catch ex As Exception
             If False Then
