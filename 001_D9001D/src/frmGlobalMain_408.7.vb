@@ -62,11 +62,10 @@ Namespace D9001D
                     If (tmpRow(3) = "UNSIGNED") Then
                         .LowLimit = tmpRow(8)
                     Else
-                        ' The subtraction is done in ULong. A stored value of 65535 gives 0, and a
-                        ' larger value gives its distance above 65535. With integer overflow
-                        ' checks on, a stored value below 65535 throws; the Catch discards the
-                        ' error and HighLimit, DefaultValue and the later properties stay unset.
-                        .LowLimit = CUInt(tmpRow(8)) - 65535UL
+                        ' The subtraction is done in Long. A stored value of 65535 gives 0, a
+                        ' larger value gives its distance above 65535, and a smaller value gives
+                        ' a negative limit.
+                        .LowLimit = CLng(tmpRow(8)) - 65535L
                     End If
 
                     .HighLimit = tmpRow(9)
@@ -95,9 +94,9 @@ Namespace D9001D
                     If (tmpRow(3) = "UNSIGNED") Then
                         .LowLimit = tmpRow(8)
                     Else
-                        ' Same ULong subtraction as the alarm control. A stored value below 65535
-                        ' throws here, and the remaining properties stay unset.
-                        .LowLimit = CUInt(tmpRow(8)) - 65535UL
+                        ' Same Long subtraction as the alarm control. A stored value below 65535
+                        ' gives a negative limit.
+                        .LowLimit = CLng(tmpRow(8)) - 65535L
                     End If
 
                     .HighLimit = tmpRow(9)
@@ -524,6 +523,9 @@ Namespace D9001D
                 If (False) Then
                     MessageBox.Show("frmGlobalMain_410/ReadFromDevice() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
+                TlStrp_ReadState.Text = "Read Fail"
+                Main_TabLeft.Enabled = True
+                Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
             End Try
         End Sub
 
