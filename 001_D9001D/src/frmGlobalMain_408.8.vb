@@ -163,8 +163,8 @@ Partial Public Class frmGlobalMain_408
                 '**********************************************************************************
 
                 If dr(2) = "BYTE" Then
-                    ' BYTE rows take their value from offset +2, not from iAddr.
-                    ComboValue = DK124_ConfigBuffer(iAddr + 2)
+                    ' BYTE rows take their value from the single byte at iAddr.
+                    ComboValue = DK124_ConfigBuffer(iAddr)
                 Else
                     'For word Values
                     ComboValue = bytesToInt(DK124_ConfigBuffer(iAddr), _
@@ -388,10 +388,14 @@ Partial Public Class frmGlobalMain_408
                         Dim UserStr() As Char = DK_InputControl.GetUserString
                         ' This writes exactly as many bytes as the control returns, not a fixed
                         ' 22.
+                        Dim UserBytes(UserStr.Length - 1) As Byte
                         For j As Integer = 0 To UserStr.Length - 1
-                            ' A character above 255 makes CByte throw, and bytes written before it
-                            ' stay in the buffer.
-                            DK124_ConfigBuffer(iAddr_String + j) = CByte(AscW(UserStr(j)))
+                            ' A character above 255 makes CByte throw before any label byte is
+                            ' written, so the slot keeps its old contents.
+                            UserBytes(j) = CByte(AscW(UserStr(j)))
+                        Next
+                        For j As Integer = 0 To UserBytes.Length - 1
+                            DK124_ConfigBuffer(iAddr_String + j) = UserBytes(j)
                         Next
                     End If
                 End If
