@@ -208,6 +208,8 @@ Partial Public Class frmGlobalMain_409Pro
                 RndSize = funcDontWrite(MsgMeasurments, 3)
             Case 4
                 RndSize = funcDontWrite(MsgMeasurments, 4)
+            Case 5
+                RndSize = funcDontWrite(MsgMeasurments, 5)
             Case Else
                 RndSize = nDecimals
 
@@ -243,8 +245,8 @@ Partial Public Class frmGlobalMain_409Pro
 
 
     ''' <summary>
-    ''' The text must have at least caseValue characters, otherwise Substring throws
-    ''' ArgumentOutOfRangeException. If nothing is left the result is 0. If only "-" is left the
+    ''' Text with no more than caseValue characters leaves nothing after the cut.
+    ''' If nothing is left the result is 0. If only "-" is left the
     ''' uncut text is parsed, so "-5" cut by one returns -5.
     ''' </summary>
     Private Function funcDontWrite(ByRef tmpValueString As String, ByVal caseValue As Integer) As Double
@@ -252,7 +254,7 @@ Partial Public Class frmGlobalMain_409Pro
         Dim tmpCutString As String
 
         tmpLenght = tmpValueString.Length
-        tmpCutString = tmpValueString.Substring(0, tmpLenght - caseValue)
+        tmpCutString = tmpValueString.Substring(0, Math.Max(0, tmpLenght - caseValue))
 
         If tmpCutString = "" Then
             funcDontWrite = 0
@@ -334,20 +336,20 @@ Partial Public Class frmGlobalMain_409Pro
             DK411_Measurments.P_T = CInt(Convert_MBUshortToUint32(MBRdRegBuf, 26))
             Lbl_Mains_Val_kW_V3.Text = Convert_CalcType(DK411_Measurments.P_T, 12)
 
-            DK411_Measurments.MainTotalP = CUInt(Convert_MBUshortToInt32(MBRdRegBuf, 28))
+            DK411_Measurments.MainTotalP = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 28))
             Lbl_Mains_Val_kW_Tot.Text = Convert_CalcType(DK411_Measurments.MainTotalP, 13)
 
-            ' CUInt throws OverflowException if the signed register pair is negative.
-            DK411_Measurments.Q_R = CUInt(Convert_MBUshortToInt32(MBRdRegBuf, 30))
+            ' Reactive power keeps the sign of the signed register pair.
+            DK411_Measurments.Q_R = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 30))
             Lbl_Mains_Val_kVAr_V1.Text = Convert_CalcType(DK411_Measurments.Q_R, 14)
 
-            DK411_Measurments.Q_S = CUInt(Convert_MBUshortToInt32(MBRdRegBuf, 32))
+            DK411_Measurments.Q_S = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 32))
             Lbl_Mains_Val_kVAr_V2.Text = Convert_CalcType(DK411_Measurments.Q_S, 15)
 
-            DK411_Measurments.Q_T = CUInt(Convert_MBUshortToInt32(MBRdRegBuf, 34))
+            DK411_Measurments.Q_T = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 34))
             Lbl_Mains_Val_kVAr_V3.Text = Convert_CalcType(DK411_Measurments.Q_T, 16)
 
-            DK411_Measurments.MainTotalQ = CUInt(Convert_MBUshortToInt32(MBRdRegBuf, 36))
+            DK411_Measurments.MainTotalQ = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 36))
             Lbl_Mains_Val_kVAr_Tot.Text = Convert_CalcType(DK411_Measurments.MainTotalQ, 17)
 
             DK411_Measurments.S_R = CUInt(Convert_MBUshortToInt32(MBRdRegBuf, 38))

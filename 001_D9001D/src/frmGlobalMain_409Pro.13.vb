@@ -284,11 +284,11 @@ Partial Public Class frmGlobalMain_409Pro
         Public P_R As Int32 'R phase active power
         Public P_S As Int32 'S phase active power
         Public P_T As Int32 'T phase active power
-        Public MainTotalP As UInt32 'Total active power
-        Public Q_R As UInt32 'R phase reactive power
-        Public Q_S As UInt32 'S phase reactive power
-        Public Q_T As UInt32 'T phase reactive power
-        Public MainTotalQ As UInt32 'Total reactive power
+        Public MainTotalP As Int32 'Total active power
+        Public Q_R As Int32 'R phase reactive power
+        Public Q_S As Int32 'S phase reactive power
+        Public Q_T As Int32 'T phase reactive power
+        Public MainTotalQ As Int32 'Total reactive power
         Public S_R As UInt32 'R phase apperent power
         Public S_S As UInt32 'S phase apperent power
         Public S_T As UInt32 'T phase apperent power
