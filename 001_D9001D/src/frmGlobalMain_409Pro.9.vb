@@ -14,8 +14,9 @@ Partial Public Class frmGlobalMain_409Pro
 #Region "Reset Min/Max Counters"
     ''' <summary>
     ''' Asks for a counter value and writes it to the register at tmpAddr after scaling by
-    ''' tmpMultiply. With a multiplier of 10, an entry of 123 is sent as 1230. Any exception ends in
-    ''' the empty Catch, so no message is shown in that case.
+    ''' tmpMultiply. With a multiplier of 10, an entry of 123 is sent as 1230. A scaled value that
+    ''' does not fit reports a failed update; any other exception ends in the empty Catch, so no
+    ''' message is shown in that case.
     ''' </summary>
     Private Sub Write_CounterValue(ByVal tmpMultiply As Int32, ByVal tmpAddr As UInt16)
         Dim dirtystring As String
@@ -37,6 +38,8 @@ Partial Public Class frmGlobalMain_409Pro
             Else
                 MsgBox("Non Numeric Value Typed")
             End If
+        Catch ex As OverflowException
+            MsgBox("Counter Value Update Failed")
         Catch ex As Exception
         End Try
     End Sub
@@ -248,6 +251,10 @@ Partial Public Class frmGlobalMain_409Pro
                     Btn_WriteEventsToFile.Enabled = True
                     TlStrp_ReadState.Text = "Event Read Finished"
                 End If
+            Else
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                Btn_ReadEventLogFromDevice.Enabled = True
+                TlStrp_ReadState.Text = "Event Read Fail"
             End If
         Catch ex As Exception
             If False Then MsgBox("Read_EventsFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
