@@ -53,13 +53,13 @@ Partial Public Class frmGlobalMain_410
             ' 20-21 are not decoded.
             DK411_Measurments.I_NM_rms = Convert_MBUshortToUint32(MBRdRegBuf, 18)
 
-            ' Per-phase active power is decoded unsigned, while total active power and all
-            ' reactive and apparent values are decoded signed.
-            DK411_Measurments.P_R = Convert_MBUshortToUint32(MBRdRegBuf, 22)
+            ' Per-phase and total active power and all reactive and apparent values are decoded
+            ' signed.
+            DK411_Measurments.P_R = Convert_MBUshortToInt32(MBRdRegBuf, 22)
             Lbl_Mains_Val_kW_V1.Text = Convert_CalcType(DK411_Measurments.P_R, 10)
-            DK411_Measurments.P_S = Convert_MBUshortToUint32(MBRdRegBuf, 24)
+            DK411_Measurments.P_S = Convert_MBUshortToInt32(MBRdRegBuf, 24)
             Lbl_Mains_Val_kW_V2.Text = Convert_CalcType(DK411_Measurments.P_S, 11)
-            DK411_Measurments.P_T = Convert_MBUshortToUint32(MBRdRegBuf, 26)
+            DK411_Measurments.P_T = Convert_MBUshortToInt32(MBRdRegBuf, 26)
             Lbl_Mains_Val_kW_V3.Text = Convert_CalcType(DK411_Measurments.P_T, 12)
             DK411_Measurments.MainTotalP = Convert_MBUshortToInt32(MBRdRegBuf, 28)
             Lbl_Mains_Val_kW_Tot.Text = Convert_CalcType(CInt(DK411_Measurments.MainTotalP), 13)
