@@ -135,7 +135,9 @@ Partial Public Class frmGlobalMain_410
     Private Sub InitFormControls()
         LoadDeviceFilesForForms()
 
-        AddTabControls()
+        If DT_Tables IsNot Nothing Then
+            AddTabControls()
+        End If
         LoadTreeviews()
 
     End Sub
