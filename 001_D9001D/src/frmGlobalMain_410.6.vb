@@ -65,10 +65,10 @@ Partial Public Class frmGlobalMain_410
         For Each row As DataRow In DT_ParameterControls.Rows
             If row(7) = CPControl.Name Then
                 addr = row(1)
-                ' BYTE rows take the single byte at addr + 2, not at addr, and skip the 16-bit
+                ' BYTE rows take the single byte at addr and skip the 16-bit
                 ' decode.
                 If row(2) = "BYTE" Then
-                    value = DK124_ConfigBuffer(addr + 2)
+                    value = DK124_ConfigBuffer(addr)
                 Else
                     value = bytesToInt(DK124_ConfigBuffer(addr), DK124_ConfigBuffer(addr + 1))
                 End If
