@@ -200,8 +200,8 @@ Partial Public Class frmGlobalMain_410
                     UInt32.TryParse(strVal, CVal)
                     ' The typed value is scaled before it is sent, so typing 5 with a multiplier
                     ' of 10 writes 50. The product is computed as a Long and narrowed to UInt32,
-                    ' so a result above UInt32.MaxValue raises an overflow. The empty Catch then
-                    ' swallows it and no message is shown.
+                    ' so a result above UInt32.MaxValue raises an overflow. The Catch then
+                    ' reports the update as failed.
                     If Write_CounterValueUint32(CVal * tmpMultiply, tmpAddr) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -214,7 +214,7 @@ Partial Public Class frmGlobalMain_410
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
-
+            MsgBox("Counter Value Update Failed")
         End Try
     End Sub
 
@@ -454,6 +454,10 @@ Partial Public Class frmGlobalMain_410
                     Btn_WriteEventsToFile.Enabled = True
                     TlStrp_ReadState.Text = "Event Read Finished"
                 End If
+            Else
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                Btn_ReadEventLogFromDevice.Enabled = True
+                TlStrp_ReadState.Text = "Event Read Fail"
             End If
         Catch ex As Exception
             SetPrgrssBrVal(False, 64, 32, 1, 0)
