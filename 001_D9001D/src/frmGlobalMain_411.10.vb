@@ -175,6 +175,8 @@ Partial Public Class frmGlobalMain_411
                 tmpNum = tmpInt / 1000
             Case 4
                 tmpNum = tmpInt / 10000
+            Case 5
+                tmpNum = tmpInt / 100000
         End Select
 
         ' Convert Number to string.
@@ -367,8 +369,8 @@ Partial Public Class frmGlobalMain_411
 
             ' Fix the CT and VT Ratios
 
-            CurrTrfRatio = Convert.ToUInt16(DK411_ConfigBuffer(214)) Or Convert.ToUInt16(DK411_ConfigBuffer(215) << 0)
-            VoltTrfRatio = Convert.ToUInt16(DK411_ConfigBuffer(216)) Or Convert.ToUInt16(DK411_ConfigBuffer(217) << 0)
+            CurrTrfRatio = Convert.ToUInt16(DK411_ConfigBuffer(214)) Or (Convert.ToUInt16(DK411_ConfigBuffer(215)) << 8)
+            VoltTrfRatio = Convert.ToUInt16(DK411_ConfigBuffer(216)) Or (Convert.ToUInt16(DK411_ConfigBuffer(217)) << 8)
 
             ' Math.Round uses banker's rounding. VT 3 and CT 5 give 1.5, which rounds to 2. VT 5
             ' and CT 5 give 2.5, which also rounds to 2.
@@ -382,11 +384,13 @@ Partial Public Class frmGlobalMain_411
         Array.Clear(MBRdRegBuf, 0, MBRdRegBuf.Length)
         SetMBVars(107, 2, 1)
         tmpRes = Glb_ReadHoldingRegister()
-        CurrTrfRatio = Convert.ToUInt16(MBRdRegBuf(0))
-        VoltTrfRatio = Convert.ToUInt16(MBRdRegBuf(1))
-        ' ActRatio is recomputed here so the power ranges in Convert_CalcType match the ratios
-        ' just read.
-        ActRatio = Math.Round(VoltTrfRatio * CurrTrfRatio / 10)
+        If tmpRes = 1 Then
+            CurrTrfRatio = Convert.ToUInt16(MBRdRegBuf(0))
+            VoltTrfRatio = Convert.ToUInt16(MBRdRegBuf(1))
+            ' ActRatio is recomputed here so the power ranges in Convert_CalcType match the ratios
+            ' just read.
+            ActRatio = Math.Round(VoltTrfRatio * CurrTrfRatio / 10)
+        End If
 
         ' New Modbus Telegram
         Array.Clear(MBRdRegBuf, 0, MBRdRegBuf.Length)
