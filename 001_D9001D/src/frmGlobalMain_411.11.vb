@@ -330,7 +330,7 @@ Partial Public Class frmGlobalMain_411
             Case FourDots
                 FPNum = MskValint / 10000
         End Select
-        Select Case (3)
+        Select Case (afterPointNumbers)
             Case NoDots
                 CnvrtStrng = FPNum.ToString() & unit
             Case OneDots
@@ -641,6 +641,8 @@ xx:
         Dim FlStrm As FileStream
         Dim FileChkSum As UInteger
         Dim CalcChkSum As UInteger
+        Dim NewDevTyp(2) As UShort
+        Dim NewBuf(4095) As Byte
         Try
             FlStrm = New FileStream(filename, FileMode.Open, FileAccess.Read)
             BinRd = New BinaryReader(FlStrm)
@@ -653,7 +655,7 @@ xx:
                 For Idx As Integer = 0 To 2
                     RdVal = BinRd.ReadUInt16()
                     ChkSum += RdVal
-                    MBVariable.DevTypInfo(Idx) = RdVal
+                    NewDevTyp(Idx) = RdVal
                 Next
                 For Idx As Integer = 0 To 4095
                     ' The first 128 config bytes are read and counted in the checksum, but they
@@ -664,22 +666,27 @@ xx:
                     Else
                         RdVal = BinRd.ReadByte()
                         ChkSum += RdVal
-                        ' DataBuf is filled before the checksum and device type are checked. A
-                        ' rejected file therefore still leaves its bytes in the buffer from index
-                        ' 128 on.
-                        DataBuf(Idx) = CByte(RdVal)
+                        ' The bytes are held aside and copied into DataBuf only after the
+                        ' checksum and device type are accepted.
+                        NewBuf(Idx) = CByte(RdVal)
                     End If
                 Next
                 FileChkSum = BinRd.ReadUInt32()
                 CalcChkSum = Convert.ToUInt32(ChkSum And &HFFFFFFFF)
                 ' The file is accepted only if the sums match and the first device-type word is
-                ' &HD411. On any failure DevTypInfo is cleared, but it has already been
-                ' overwritten from the file.
-                If (FileChkSum = CalcChkSum) And (MBVariable.DevTypInfo(0) = &HD411) Then
+                ' &HD411. On this failure the values read are discarded, and DevTypInfo and
+                ' DataBuf keep their current values.
+                If (FileChkSum = CalcChkSum) And (NewDevTyp(0) = &HD411) Then
                     LoadOK = True
+                    For Idx As Integer = 0 To 2
+                        MBVariable.DevTypInfo(Idx) = NewDevTyp(Idx)
+                    Next
+                    For Idx As Integer = 128 To 4095
+                        DataBuf(Idx) = NewBuf(Idx)
+                    Next
                 Else
                     LoadOK = False
-                    Array.Clear(MBVariable.DevTypInfo, 0, MBVariable.DevTypInfo.Length)
+                    Array.Clear(NewDevTyp, 0, NewDevTyp.Length)
                     MsgBox("File is wrong or corrupt!", MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
                 End If
             Else
