@@ -21,8 +21,7 @@ Partial Public Class frmGlobalMain_411
     End Sub
 
     Private Sub frmGlobalMain_411_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' An exception in any step skips every later step, and no message is ever shown (If
-        ' False).
+        ' An exception in any step skips every later step, and an error message is shown.
         Try
             Main_TabLeft.SelectedIndex = 0
             ' SelectedIndex was set to 0 just above, so in effect this checks CancelMonitoring
@@ -60,7 +59,7 @@ Partial Public Class frmGlobalMain_411
             WorkOffLineBuffOp()
 
         Catch ex As Exception
-            If False Then MessageBox.Show("frmGlobalMain_411/frmGlobalMain_411_Load()" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("frmGlobalMain_411/frmGlobalMain_411_Load()" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
