@@ -416,6 +416,8 @@ Partial Public Class frmGlobalMain_411
     Catch ex As Exception
       Dim errST As Boolean = False
       If errST = True Then MessageBox.Show("frmGlobalMain_411/ReadUniqIDFromDevice() -->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Me.Main_TabLeft.Enabled = True
+      Me.Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
     End Try
 
   End Sub
@@ -488,11 +490,12 @@ Partial Public Class frmGlobalMain_411
             If (val = 1) Then
               tmp_val = 1
             End If
+            CurrentTrfRatioMul = tmp_val
           Else
             If ctrl.Name = "CBK_Cntrl_CurrentTrf.Ratio" Then
               If (CurrentTrfRatioMul = 0 Or CurrentTrfRatioMul = 5) Then
-                ' Uses the multiplier from the last Write pass, because the Read branch never
-                ' updates CurrentTrfRatioMul.
+                ' Uses the multiplier read earlier in this pass, so "Ratio_Mul" must be
+                ' processed before "Ratio".
                 tmp_val = val / 5
               End If
               If (CurrentTrfRatioMul = 1) Then
