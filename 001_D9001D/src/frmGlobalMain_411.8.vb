@@ -214,7 +214,7 @@ Partial Public Class frmGlobalMain_411
                     ' The typed value is multiplied before sending: with tmpMultiply 10, typing
                     ' 1234 sends 12340. The product must fit in UInt32, which means at most
                     ' 429,496,729 for a multiplier of 10. A larger product throws in the
-                    ' conversion and ends in the empty Catch with no message.
+                    ' conversion and ends in the Catch, which reports the failure.
                     If Write_CounterValueUint32(CVal * tmpMultiply, tmpAddr) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -227,6 +227,7 @@ Partial Public Class frmGlobalMain_411
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
+            MsgBox("Counter Value Update Failed")
         End Try
     End Sub
     ''' <summary>
@@ -491,11 +492,17 @@ Partial Public Class frmGlobalMain_411
                 End If
 
 
+            Else
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                TlStrp_ReadState.Text = "Event Read Fail"
+                Btn_ReadEventLogFromDevice.Enabled = True
+                Btn_WriteEventsToFile.Enabled = True
             End If
 
         Catch ex As Exception
-            If 0 Then MsgBox("Read_EventsFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("Read_EventsFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             SetPrgrssBrVal(False, 64, 32, 1, 0)
+            TlStrp_ReadState.Text = "Event Read Fail"
             Btn_ReadEventLogFromDevice.Enabled = True
         End Try
         ' This is reached after success, after a failed pointer read, or after a caught exception.
