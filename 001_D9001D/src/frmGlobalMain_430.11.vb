@@ -157,7 +157,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I4")
         With Chart1.Series("I4")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Orange
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -169,7 +169,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I5")
         With Chart1.Series("I5")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Purple
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -181,7 +181,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I6")
         With Chart1.Series("I6")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Brown
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -193,7 +193,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I7")
         With Chart1.Series("I7")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Magenta
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -205,7 +205,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I8")
         With Chart1.Series("I8")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Teal
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -217,7 +217,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I9")
         With Chart1.Series("I9")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Olive
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -229,7 +229,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I10")
         With Chart1.Series("I10")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Navy
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -241,7 +241,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I11")
         With Chart1.Series("I11")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Maroon
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -253,7 +253,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I12")
         With Chart1.Series("I12")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Gold
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -265,7 +265,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I13")
         With Chart1.Series("I13")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Coral
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -277,7 +277,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I14")
         With Chart1.Series("I14")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Crimson
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -289,7 +289,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I15")
         With Chart1.Series("I15")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkOrange
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -301,7 +301,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I16")
         With Chart1.Series("I16")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkViolet
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -313,7 +313,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I17")
         With Chart1.Series("I17")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkCyan
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -325,7 +325,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I18")
         With Chart1.Series("I18")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkMagenta
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -337,7 +337,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I19")
         With Chart1.Series("I19")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkOliveGreen
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -349,7 +349,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I20")
         With Chart1.Series("I20")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.SteelBlue
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -361,7 +361,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I21")
         With Chart1.Series("I21")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.SlateBlue
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -373,7 +373,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I22")
         With Chart1.Series("I22")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Chocolate
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -385,7 +385,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I23")
         With Chart1.Series("I23")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Indigo
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -397,7 +397,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I24")
         With Chart1.Series("I24")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.LimeGreen
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -409,7 +409,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I25")
         With Chart1.Series("I25")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DeepPink
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -421,7 +421,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I26")
         With Chart1.Series("I26")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DodgerBlue
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -433,7 +433,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I27")
         With Chart1.Series("I27")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.SeaGreen
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -445,7 +445,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I28")
         With Chart1.Series("I28")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Sienna
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -457,7 +457,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I29")
         With Chart1.Series("I29")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.OrangeRed
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -471,7 +471,7 @@ Partial Public Class frmGlobalMain_430
         Chart1.Series.Add("I30")
         With Chart1.Series("I30")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.MediumPurple
             .ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .XValueType = DataVisualization.Charting.ChartValueType.Int32
             .XAxisType = DataVisualization.Charting.AxisType.Primary
