@@ -261,8 +261,8 @@ Partial Public Class frmGlobalMain_430
                 If Mdl_Extensions.IsUint32(InpStr) Then
                     UInt32.TryParse(InpStr, UIntegerVal)
                     ' UInt32 times Integer gives a Long, and that Long is narrowed back to UInt32
-                    ' for the call. A product above UInt32.MaxValue throws, the empty Catch
-                    ' swallows it, and no message is shown.
+                    ' for the call. A product above UInt32.MaxValue throws, and the Catch
+                    ' reports the update as failed.
                     If Write_CounterValueUint32(UIntegerVal * tmpMultiply, tmpAddr) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -275,6 +275,7 @@ Partial Public Class frmGlobalMain_430
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
+            MsgBox("Counter Value Update Failed")
         End Try
     End Sub
 
@@ -407,16 +408,16 @@ Partial Public Class frmGlobalMain_430
 
         ' These raw words are stored unscaled. The transformer ratios are applied only when the
         ' row is built in Resolve_EventLogData.
-        eventLog.R_V1 = RawData(4)
-        eventLog.R_V2 = RawData(5)
-        eventLog.R_V3 = RawData(6)
-        eventLog.R_U12 = RawData(7)
-        eventLog.R_U23 = RawData(8)
-        eventLog.R_U31 = RawData(9)
-        eventLog.R_I1 = RawData(10)
-        eventLog.R_I2 = RawData(11)
-        eventLog.R_I3 = RawData(12)
-        eventLog.R_Freq = RawData(13)
+        eventLog.R_V1 = RawData(6)
+        eventLog.R_V2 = RawData(7)
+        eventLog.R_V3 = RawData(8)
+        eventLog.R_U12 = RawData(9)
+        eventLog.R_U23 = RawData(10)
+        eventLog.R_U31 = RawData(11)
+        eventLog.R_I1 = RawData(12)
+        eventLog.R_I2 = RawData(13)
+        eventLog.R_I3 = RawData(14)
+        eventLog.R_Freq = RawData(15)
         eventLog.R_TotP = RawData(16)
         eventLog.R_TotQ = RawData(17)
         eventLog.R_TotS = RawData(18)
