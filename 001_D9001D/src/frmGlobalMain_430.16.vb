@@ -81,11 +81,11 @@ Partial Public Class frmGlobalMain_430
                         numbers_after_comma = 2
                         len_before_zeroes = 1
                     Else
-                        If ActRatio < 15001 Then 'number of numbers after comma
+                        If ActRatio < 150001 Then 'number of numbers after comma
                             numbers_after_comma = 0
                             len_before_zeroes = 2
                         Else
-                            If ActRatio < 150001 Then 'number of numbers after comma
+                            If ActRatio < 1500001 Then 'number of numbers after comma
                                 If DisplayType = 2 Then
                                     mystring = "MW"
                                 ElseIf DisplayType = 3 Then
@@ -98,7 +98,7 @@ Partial Public Class frmGlobalMain_430
                                 numbers_after_comma = 5
                                 len_before_zeroes = 3
                             Else
-                                If ActRatio < 1500001 Then
+                                If ActRatio < 15000001 Then
                                     If DisplayType = 2 Then
                                         mystring = "MW"
                                     ElseIf DisplayType = 3 Then
@@ -237,7 +237,7 @@ Partial Public Class frmGlobalMain_430
             If newText = "" Then
                 Return 0
             ElseIf newText = "-" Then
-                Return Convert.ToDouble(tmpValueString)
+                Return 0
             Else
                 Return Convert.ToDouble(newText)
             End If
