@@ -40,6 +40,8 @@ Partial Public Class frmGlobalMain_430
                 ' channelCnfgVoltName and VoltTypeList, so the caption and the shown voltage come
                 ' from the same value.
                 channelCnfgVoltType(i) = DK124_ConfigBuffer(354 + i) And &H3
+                ' A type with no entry in VoltTypeList falls back to the first phase.
+                If channelCnfgVoltType(i) > VoltTypeList.Length - 1 Then channelCnfgVoltType(i) = 0
             Next
         End If
         ' The buffer is cleared before every read. Any entries the read does not fill therefore
