@@ -817,6 +817,12 @@ Partial Public Class frmGlobalMain_430
     ''' </summary>
     Private Sub Read_FlashDataLogFromDevice()
 
+        Dim Saved_Btn_RdFrmFile_State As Boolean = Btn_RdFrmFile.Enabled
+        Dim Saved_Btn_RdFrmDev_State As Boolean = Btn_RdFrmDev.Enabled
+        Dim Saved_Btn_WrToDev_State As Boolean = Btn_WrToDev.Enabled
+        Dim Saved_Btn_WrToFile_State As Boolean = Btn_WrToFile.Enabled
+        Dim Saved_Btn_WriteDataLogToFile_State As Boolean = Btn_WriteDataLogToFile.Enabled
+
         Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
 
         Btn_WriteDataLogToFile.Enabled = False
@@ -932,6 +938,16 @@ Partial Public Class frmGlobalMain_430
                 Btn_WriteDataLogToFile.Enabled = True
                 Btn_ReadDataLogFromDevice.Enabled = True
             End If
+        ElseIf Not Me.IsDisposed Then
+            SetPrgrssBrVal(False, 64, 32, 1, 0)
+
+            Btn_RdFrmFile.Enabled = Saved_Btn_RdFrmFile_State
+            Btn_RdFrmDev.Enabled = Saved_Btn_RdFrmDev_State
+            Btn_WrToDev.Enabled = Saved_Btn_WrToDev_State
+            Btn_WrToFile.Enabled = Saved_Btn_WrToFile_State
+
+            Btn_WriteDataLogToFile.Enabled = Saved_Btn_WriteDataLogToFile_State
+            Btn_ReadDataLogFromDevice.Enabled = True
         End If
 
     End Sub
@@ -972,9 +988,9 @@ Partial Public Class frmGlobalMain_430
         Me.BtMdTlStrpMnItm.Enabled = False
 
         ' Every exception is caught here, so the button restore below always runs.
-        Try
+        Dim savefile As New SaveFileDialog
 
-            Dim savefile As New SaveFileDialog
+        Try
 
             With savefile
                 .Title = Me.DtLgSvFileTitle
@@ -1022,14 +1038,16 @@ Partial Public Class frmGlobalMain_430
 
             End If
 
-            savefile.Dispose()
-            savefile = Nothing
-
         Catch ex As Exception
 
-            Dim Wrng As Boolean = False
+            Dim Wrng As Boolean = True
 
             If Wrng Then MsgBox("Write_FlashToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+
+        Finally
+
+            savefile.Dispose()
+            savefile = Nothing
 
         End Try
 
