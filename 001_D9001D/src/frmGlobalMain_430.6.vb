@@ -334,7 +334,7 @@ Partial Public Class frmGlobalMain_430
             If tmpRow(3) = "UNSIGNED" Then
                 .LowLimit = tmpRow(8)
             Else
-                .LowLimit = CUInt(tmpRow(8)) - &HFFFFUL
+                .LowLimit = CLng(tmpRow(8)) - &HFFFFL
             End If
             .HighLimit = tmpRow(9)
             .DefaultValue = tmpRow(10)
@@ -358,7 +358,7 @@ Partial Public Class frmGlobalMain_430
             If tmpRow(3) = "UNSIGNED" Then
                 .LowLimit = tmpRow(8)
             Else
-                .LowLimit = CUInt(tmpRow(8)) - &HFFFFUL
+                .LowLimit = CLng(tmpRow(8)) - &HFFFFL
             End If
             .HighLimit = tmpRow(9)
             .DefaultValue = tmpRow(10)
