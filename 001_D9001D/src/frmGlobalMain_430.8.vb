@@ -148,9 +148,7 @@ Partial Public Class frmGlobalMain_430
                 End If
             Next
         Catch ex As Exception
-            If False Then
-                MessageBox.Show("frmGlobalMain_430/SaveParameterToBuffer_IC() -->" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            MessageBox.Show("frmGlobalMain_430/SaveParameterToBuffer_IC() -->" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
