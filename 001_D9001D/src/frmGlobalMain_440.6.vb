@@ -354,7 +354,7 @@ Partial Public Class frmGlobalMain_440
                     UInteger.TryParse(tmpString, Value)
                     ' The typed value is multiplied by tmpMultiply before sending, so 1234 becomes
                     ' 12340. Input above 429496729 overflows UInteger after the x10, and the
-                    ' exception is caught below with no message shown.
+                    ' Catch below reports the update as failed.
                     If Write_CounterValueUint32(Value * tmpMultiply, tmpAddr) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -367,6 +367,7 @@ Partial Public Class frmGlobalMain_440
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
+            MsgBox("Counter Value Update Failed")
         End Try
     End Sub
 
