@@ -408,7 +408,7 @@ Partial Public Class frmGlobalMain_440
                 ResMod = Value
         End Select
 
-        ' Only power10 values 0 to 4 divide here. Any other value leaves ResDiv at its default of
+        ' Only power10 values 0 to 5 divide here. Any other value leaves ResDiv at its default of
         ' 0.
         Select Case power10
             Case 0
@@ -421,6 +421,8 @@ Partial Public Class frmGlobalMain_440
                 ResDiv = ResMod / 1000
             Case 4
                 ResDiv = ResMod / 10000
+            Case 5
+                ResDiv = ResMod / 100000
         End Select
         ' Double.ToString uses the current culture, so the decimal separator follows the user's
         ' regional settings.
