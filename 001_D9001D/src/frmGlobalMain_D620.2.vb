@@ -501,7 +501,7 @@ Partial Public Class frmGlobalMain_D620
         Me.DtGrdVw_Event.RowTemplate.DefaultCellStyle.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DtGrdVw_Event.RowTemplate.DefaultCellStyle.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DtGrdVw_Event.RowTemplate.Height = 50
-        Me.DtGrdVw_Event.Size = New System.Drawing.Size(836, MaxEventNum)
+        Me.DtGrdVw_Event.Size = New System.Drawing.Size(836, 400)
         Me.DtGrdVw_Event.TabIndex = 3
         '
         'DtGrd_Col_EventNo
