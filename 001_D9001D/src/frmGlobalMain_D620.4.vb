@@ -375,6 +375,8 @@ Partial Public Class frmGlobalMain_D620
             If DebugMode Then
                 MessageBox.Show("frmGlobalMain_411/ReadUniqIDFromDevice() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            Main_TabLeft.Enabled = True
+            Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
         End Try
     End Sub
 
