@@ -523,7 +523,7 @@ Partial Public Class frmGlobalMain_D620
 
                     UInt32.TryParse(InputStr, NewCounterVal)
                     ' The product is Long. Above UInt32.MaxValue the conversion throws
-                    ' OverflowException, and the empty Catch swallows it without a message.
+                    ' OverflowException, and the Catch reports the update as failed.
                     If Write_CounterValueUint32(NewCounterVal * tmpMultiply, tmpAddr) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -536,6 +536,7 @@ Partial Public Class frmGlobalMain_D620
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
+            MsgBox("Counter Value Update Failed")
         End Try
 
     End Sub
