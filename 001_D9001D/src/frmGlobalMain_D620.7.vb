@@ -65,7 +65,7 @@ Partial Public Class frmGlobalMain_D620
 
         If MBVariable.Glb_ReadHoldingRegister() = 1 Then
 
-            Dim varU16 As UInt32 = 0
+            Dim varU16 As Int32 = 0
             Dim varI32 As Int32 = 0
             Dim varI16 As Int16 = 0
 
@@ -150,7 +150,7 @@ Partial Public Class frmGlobalMain_D620
 
         If MBVariable.Glb_ReadHoldingRegister() = 1 Then
 
-            Dim varU16 As UInt32 = 0
+            Dim varU16 As Int32 = 0
             Dim varI32 As Int32 = 0
             Dim varI16 As Int16 = 0
 
@@ -221,7 +221,7 @@ Partial Public Class frmGlobalMain_D620
 
         If MBVariable.Glb_ReadHoldingRegister() = 1 Then
 
-            Dim varU16 As UInt32 = 0
+            Dim varU16 As Int32 = 0
             Dim varI32 As Int32 = 0
             Dim varI16 As Int16 = 0
 
@@ -292,7 +292,7 @@ Partial Public Class frmGlobalMain_D620
 
         If MBVariable.Glb_ReadHoldingRegister() = 1 Then
 
-            Dim varU16 As UInt32 = 0
+            Dim varU16 As Int32 = 0
             Dim varI32 As Int32 = 0
             Dim varI16 As Int16 = 0
 
@@ -365,7 +365,7 @@ Partial Public Class frmGlobalMain_D620
 
         If MBVariable.Glb_ReadHoldingRegister() = 1 Then
 
-            Dim varU32 As UInt32 = 0
+            Dim varU32 As Int32 = 0
             Dim varI32 As Int32 = 0
 
             varU32 = MBVariable.MBRdRegBuf(0)
