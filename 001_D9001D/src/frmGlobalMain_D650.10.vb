@@ -89,17 +89,17 @@ Partial Public Class frmGlobalMain_D650
             Lbl_Rec1_Val_Sva.Text = (iValueInt32 / 100D).ToString("0.##") & "VA"
 
             'PF Val Ntc1
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 27)
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 27)
             ' Temperatures are in tenths of a degree, e.g. 253 shows as "25.3°C".
-            Lbl_Val_Rec1_Ntc1.Text = (iValue / 10D).ToString("0.##") & "°C"
+            Lbl_Val_Rec1_Ntc1.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc2
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 28)
-            Lbl_Val_Rec1_Ntc2.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 28)
+            Lbl_Val_Rec1_Ntc2.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc3
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 29)
-            Lbl_Val_Rec1_Ntc3.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 29)
+            Lbl_Val_Rec1_Ntc3.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val %FanSpeed
             iValue = MBRdRegBuf(16)
