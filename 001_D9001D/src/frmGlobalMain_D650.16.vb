@@ -81,9 +81,9 @@ Partial Public Class frmGlobalMain_D650
                 LcTmp = CDec(LcSht) : cntrl.NumUpDwn_HighWarn_Snd.Value = LcTmp / 10
             End If
         Catch ex As Exception
-            ' This message is never shown. Any exception stops filling at the failing step, and
+            ' This message is shown to the user. Any exception stops filling at the failing step, and
             ' the page keeps whatever was set up to then.
-            If (False) Then MsgBox("SetPageSnd5Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd5Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
