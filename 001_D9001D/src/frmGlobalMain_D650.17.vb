@@ -413,8 +413,8 @@ Partial Public Class frmGlobalMain_D650
             CnfgSnd45Prm.Snd4TypParam = SndTypWrdVal
 
             For I = 0 To 15
-                CnfgSnd45Prm.Snd4Table(2 * I) = SndTable(3, I, 0)
-                CnfgSnd45Prm.Snd4Table(2 * I + 1) = SndTable(3, I, 1)
+                CnfgSnd45Prm.Snd4Table(2 * I) = SndTable(4, I, 0)
+                CnfgSnd45Prm.Snd4Table(2 * I + 1) = SndTable(4, I, 1)
             Next I
             'Get Data for Run Time Parameters
             FlushToChr(CnfgSnd45Prm.Snd4NameStr, " "c)
@@ -491,8 +491,8 @@ Partial Public Class frmGlobalMain_D650
             CnfgSnd45Prm.Snd5TypParam = SndTypWrdVal
 
             For I = 0 To 15
-                CnfgSnd45Prm.Snd5Table(2 * I) = SndTable(3, I, 0)
-                CnfgSnd45Prm.Snd5Table(2 * I + 1) = SndTable(3, I, 1)
+                CnfgSnd45Prm.Snd5Table(2 * I) = SndTable(5, I, 0)
+                CnfgSnd45Prm.Snd5Table(2 * I + 1) = SndTable(5, I, 1)
             Next I
             'Get Data for Run Time Parameters
             FlushToChr(CnfgSnd45Prm.Snd5NameStr, " "c)
