@@ -466,8 +466,8 @@ Partial Public Class frmGlobalMain_D650
         Dim indx As Integer
         Dim tempBuffer() As Byte
         Dim tmpU16Bfr(63) As UInt16
-        ' The record starts at byte 7 * 256 + 130 = 1922.
-        Dim buffIndx As UInt16 = 7*256 + 130
+        ' The record starts at byte 8 * 256 + 4 = 2052.
+        Dim buffIndx As UInt16 = 8*256 + 4
 
         Try
 
@@ -520,8 +520,8 @@ Partial Public Class frmGlobalMain_D650
         Dim indx As Integer
         Dim tempBuffer() As Byte
         Dim tmpU16Bfr(63) As UInt16
-        ' The record starts at byte 7 * 256 + 130 = 1922.
-        Dim buffIndx As UInt16 = 7*256 + 130
+        ' The record starts at byte 8 * 256 + 130 = 2178.
+        Dim buffIndx As UInt16 = 8*256 + 130
 
         Try
 
@@ -574,17 +574,17 @@ Partial Public Class frmGlobalMain_D650
         Dim indx As Integer
         Dim tempBuffer() As Byte
         Dim tmpU16Bfr(63) As UInt16
-        ' The record starts at byte 7 * 256 + 130 = 1922.
-        Dim buffIndx As UInt16 = 7*256 + 130
+        ' The record starts at byte 9 * 256 + 4 = 2308.
+        Dim buffIndx As UInt16 = 9*256 + 4
 
         Try
 
             tmpU16Bfr(0) = CnfgSnd67Prm.Snd6TypParam
 
-            tmpU16Bfr(1) = CnfgSnd67Prm.Snd6LowAlrmLim
-            tmpU16Bfr(2) = CnfgSnd67Prm.Snd6LowWarnLim
-            tmpU16Bfr(3) = CnfgSnd67Prm.Snd6HighAlrmLim
-            tmpU16Bfr(4) = CnfgSnd67Prm.Snd6HighWarnLim
+            tmpU16Bfr(1) = CUShort(CnfgSnd67Prm.Snd6LowAlrmLim And &HFFFF)
+            tmpU16Bfr(2) = CUShort(CnfgSnd67Prm.Snd6LowWarnLim And &HFFFF)
+            tmpU16Bfr(3) = CUShort(CnfgSnd67Prm.Snd6HighAlrmLim And &HFFFF)
+            tmpU16Bfr(4) = CUShort(CnfgSnd67Prm.Snd6HighWarnLim And &HFFFF)
 
 
             For indx = 0 To 31
