@@ -111,9 +111,6 @@ Partial Public Class frmGlobalMain_D650
                 End If
             End If
 
-            Main_TabLeft.Enabled = True
-            Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
-
         Catch ex As Exception
             Dim dK450 As Boolean = False
 
@@ -122,6 +119,9 @@ Partial Public Class frmGlobalMain_D650
                 MessageBox.Show("frmGlobalMain_411/ReadUniqIDFromDevice() -->" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
+
+        Main_TabLeft.Enabled = True
+        Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
     End Sub
 
 
@@ -545,7 +545,7 @@ Partial Public Class frmGlobalMain_D650
                         '--> From -50 to zero !!!!
                         If rowDatabase.Item(11) = "50" Or rowDatabase.Item(11) = "500" Then
                             If (paramValue > 32767) Then
-                                readControl.ReadValue = 65535 - paramValue
+                                readControl.ReadValue = paramValue - 65536
                             Else
                                 readControl.ReadValue = paramValue
                             End If
