@@ -310,7 +310,7 @@ Partial Public Class frmGlobalMain_D650
                         Me.DK411_ConfigBuffer(ADR + 8 + (i * 12)) = rdBYTE(0)
                         Me.DK411_ConfigBuffer(ADR + 9 + (i * 12)) = rdBYTE(1)
                         rdBYTE = Me.IntToByte(.StpPress * 10)
-                        Me.DK411_ConfigBuffer(ADR + RqstEvntScd + (i * 12)) = rdBYTE(0)
+                        Me.DK411_ConfigBuffer(ADR + 10 + (i * 12)) = rdBYTE(0)
                         Me.DK411_ConfigBuffer(ADR + 11 + (i * 12)) = rdBYTE(1)
                     End With
                 Next
