@@ -401,6 +401,7 @@ Partial Public Class frmGlobalMain_D650
                 MsgBox("Non Numeric Value Typed")
             End If
         Catch ex As Exception
+            MsgBox("Counter Value Update Failed")
         End Try
     End Sub
 
