@@ -525,7 +525,7 @@ Partial Public Class frmGlobalMain_D650
             Dim delimiter As String = ";"
             Dim MulNwLnChr As Integer = 0
             ' Create or overwrite the file.
-            Dim fs As StreamWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            Using fs As StreamWriter = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
             ' Add some text to the file.
             '************************************************
             strHead = """" & "Device Type : " & """" & delimiter & """" & DevTypInfo(0).ToString("X4") & """" & delimiter
@@ -584,6 +584,7 @@ Partial Public Class frmGlobalMain_D650
                 End If
             Next
             fs.Close()
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
