@@ -51,12 +51,13 @@ Partial Public Class frmGlobalMain_D650
         Select Case tmpType
             Case Module_DKM_411.MB411_CalcTypes.VOLTt
                 tmpunit = "V"
-                ' A ratio up to 100 shows volts in tenths, e.g. 2305 -> "230.5V". Anything larger
-                ' is shown in kV, with two low bits cleared up to ratio 10000 and three above it.
+                ' A ratio up to 100 shows volts in tenths, e.g. 2305 -> "230.5V". Up to 1000 the
+                ' value is shown unscaled with bit 0 cleared. Anything larger is shown in kV, with
+                ' two low bits cleared up to ratio 10000 and three above it.
                 If VoltTrfRatio < 101 Then
                     TmpDevider = 1
                     TmpRound = 0
-                ElseIf VoltTrfRatio < 100 Then
+                ElseIf VoltTrfRatio < 1001 Then
                     TmpDevider = 0
                     TmpRound = 1
                 Else
