@@ -309,10 +309,15 @@ Partial Public Class frmGlobalMain_DK45MKII
                     TlStrp_ReadState.Text = languageDict("Processing") & "..."
                     RetVal = MBVariable.Glb_WriteMultiRegister()
 
-                    If RetVal Then
+                    If True Then
                         Select Case RetVal
                             Case 0 'Device Respose Error
                                 MessageBox.Show(languageDict("LngEditorMsg2"), "Rainbow Plus", MessageBoxButtons.OK) '"Something is wrong with Device Response ..."
+                                ErrorCounter += 1
+                                If ErrorCounter > 5 Then
+                                    TlStrp_ReadState.Text() = languageDict("LngEditorMsg5") & " " & ErrorCounter.ToString & " " & languageDict("LngEditorMsg6")
+                                    GoTo TheEnd
+                                End If
                             Case 1 'Write To Flash
                                 If True Then
                                     ' The flash commit command for block n is n + 4, so blocks
@@ -349,6 +354,12 @@ Partial Public Class frmGlobalMain_DK45MKII
                                                 GoTo TheEnd
                                             End If
                                         End If
+                                    Else
+                                        ErrorCounter += 1
+                                        If ErrorCounter > 5 Then
+                                            TlStrp_ReadState.Text() = languageDict("LngEditorMsg5") & " " & ErrorCounter.ToString & " " & languageDict("LngEditorMsg6")
+                                            GoTo TheEnd
+                                        End If
                                     End If
                                 End If
                             Case 2 '
@@ -369,6 +380,12 @@ Partial Public Class frmGlobalMain_DK45MKII
                                                 "Rainbow Plus",
                                                 MessageBoxButtons.OK)
                                 GoTo TheEnd
+                            Case Else
+                                ErrorCounter += 1
+                                If ErrorCounter > 5 Then
+                                    TlStrp_ReadState.Text() = languageDict("LngEditorMsg5") & " " & ErrorCounter.ToString & " " & languageDict("LngEditorMsg6")
+                                    GoTo TheEnd
+                                End If
                         End Select
                     End If
 
@@ -414,6 +431,7 @@ TheEnd:
         ' until it closes.
         MBVariable.FrmLogo = New frmLogo
         MBVariable.FrmLogo.ShowDialog()
+        MBVariable.FrmLogo.Dispose()
     End Sub
 
     Private Sub UploadLanguageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadLanguageToolStripMenuItem.Click
@@ -506,7 +524,7 @@ TheEnd:
             Dim SetRTCData(6) As UInt16
             If RdBtn_Cnfg_MdPcTm.Checked Then
                 ' The device takes the year minus 2000. A picker year before 2000 makes this
-                ' negative, the UInt16 conversion throws, and the silent Catch skips the write.
+                ' negative, the UInt16 conversion throws, and the Catch reports it and skips the write.
                 Dim TmNow As DateTime = Now
                 SetRTCData(0) = TmNow.Year - 2000
                 SetRTCData(1) = TmNow.Month
@@ -530,13 +548,15 @@ TheEnd:
                 MBVariable.MBWrRegBuf(i) = SetRTCData(i)
             Next
             ' Seven words are written in one block: year, month, day, weekday, hour, minute,
-            ' second. The return value is not checked, so a failed write goes unreported.
+            ' second. A failed write is reported to the user.
             MBVariable.MBDtAddrVar = &H1400 'swapp
             MBVariable.MBWordOfBlckVar = 7
             MBVariable.MBNumOfBlckVar = 1
-            MBVariable.Glb_WriteMultiRegister()
+            If MBVariable.Glb_WriteMultiRegister() <> 1 Then
+                MsgBox(languageDict("Pleasechecktheconnection!"), MsgBoxStyle.Exclamation, MBVariable.MsgBxPrgTitleStr)
+            End If
         Catch ex As Exception
-            Dim showExceptionFlg As Boolean = False
+            Dim showExceptionFlg As Boolean = True
             If showExceptionFlg Then
                 MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
