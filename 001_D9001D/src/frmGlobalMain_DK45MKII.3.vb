@@ -42,6 +42,7 @@ Partial Public Class frmGlobalMain_DK45MKII
             ' fills those controls from the saved buffer.
             WorkOffLineBuffOp()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, MainControlModule.languageDict("Warning") & "!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
