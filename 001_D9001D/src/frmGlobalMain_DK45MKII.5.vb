@@ -513,11 +513,11 @@ Partial Public Class frmGlobalMain_DK45MKII
                     SetPrgrssBrVal(False, 64, 32, 1, 0)
                 End If
             End If
-            Main_TabLeft.Enabled = True
-            Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
         Catch ex As Exception
             If (0 = 1) = True Then MessageBox.Show("frmGlobalMain_411/ReadUniqIDFromDevice() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        Main_TabLeft.Enabled = True
+        Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
     End Sub
     ''' <summary>
     ''' Converts between raw register codes and the values shown for the current transformer ratio
