@@ -81,7 +81,9 @@ Partial Public Class frmGlobalMain_DK45MKII
                     UInt32.TryParse(strInput, tmpVal)
 
                     'Write counter Value
-                    If (Write_CounterValueUint32((tmpVal * tmpMultiply), tmpAddr)) Then
+                    If (CLng(tmpVal) * tmpMultiply > UInt32.MaxValue) Then
+                        MsgBox("Counter Value Out Of Range")
+                    ElseIf (Write_CounterValueUint32((tmpVal * tmpMultiply), tmpAddr)) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
                         MsgBox("Counter Value Update Failed")
@@ -377,6 +379,10 @@ Partial Public Class frmGlobalMain_DK45MKII
 
                     TlStrp_ReadState.Text = "Event Read Finished"
                 End If
+            Else
+                Btn_ReadEventLogFromDevice.Enabled = True
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                TlStrp_ReadState.Text = "Event Read Fail"
             End If
         Catch ex As Exception
             SetPrgrssBrVal(False, 64, 32, 1, 0)
@@ -422,8 +428,8 @@ Partial Public Class frmGlobalMain_DK45MKII
         eventLog.Sens1_P = RawData(20 + (&H20 * (Indx)))
         eventLog.Sens2_P = RawData(21 + (&H20 * (Indx)))
 
-        eventLog.Sens1_T = CType(RawData(18 + (&H20 * (Indx))), Int16)
-        eventLog.Sens2_T = CType(RawData(19 + (&H20 * (Indx))), Int16)
+        eventLog.Sens1_T = UShortToShort(RawData(18 + (&H20 * (Indx))))
+        eventLog.Sens2_T = UShortToShort(RawData(19 + (&H20 * (Indx))))
 
 
         eventLog.RunHourCnt = (Convert_MBUshortToUint32(RawData, 22 + (&H20 * (Indx))))
