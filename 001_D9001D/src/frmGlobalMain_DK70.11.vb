@@ -61,7 +61,7 @@ Partial Public Class frmGlobalMain_DK70
         End If
         'Mains measurement
         Array.Clear(MBVariable.MBRdRegBuf, 0, MBRdRegBuf.Length)            'clear global source buffer (use feedback parameter as source)
-        SetMBVars(10240, 67, 1)          'get data until the selected address
+        SetMBVars(10240, 69, 1)          'get data until the selected address
         read_ret = Glb_ReadHoldingRegister()
         If read_ret = 1 Then
             ' 32-bit values span two registers, so their offsets step by 2. Int16 values take a
