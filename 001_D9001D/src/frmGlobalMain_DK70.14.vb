@@ -98,6 +98,7 @@ Partial Public Class frmGlobalMain_DK70
             Using tmpBR As New BinaryReader(tmpFS)
             Dim tmpI, TmpUs, tmpCS As Integer
             Dim tmpBuf As UInt16
+            Dim tmpData(16383) As UInt16
             tmpI = 0
             tmpBuf = 0
             tmpCS = 0
@@ -116,13 +117,14 @@ Partial Public Class frmGlobalMain_DK70
                 Do While TmpUs <= 16383
                     tmpBuf = tmpBR.ReadUInt16
                     tmpCS = tmpCS + tmpBuf
-                    ' DataBuf is filled before the checksum is checked, so on a mismatch it still
-                    ' holds the rejected data; only PrmTypInfo is cleared.
-                    DataBuf(TmpUs) = tmpBuf
+                    ' The words are kept in tmpData and copied to DataBuf only when the checksum
+                    ' matches, so on a mismatch DataBuf keeps its previous contents.
+                    tmpData(TmpUs) = tmpBuf
                     TmpUs += 1
                 Loop
                 ' And -1 keeps all 32 bits, so the non-negative sum converts to UInt32 unchanged.
                 If tmpBR.ReadUInt32 = CType((tmpCS And -1), UInt32) Then
+                    Array.Copy(tmpData, DataBuf, 16384)
                     CnfgPrmLoadFromPath = True
                 Else
                     CnfgPrmLoadFromPath = False
@@ -237,13 +239,19 @@ Partial Public Class frmGlobalMain_DK70
                                         End If
                                     Else
                                         ' j is not reset when a sector succeeds, so it counts
-                                        ' failed status checks over the whole transfer; the sixth
+                                        ' failed attempts over the whole transfer; the sixth
                                         ' failure ends it.
                                         j = j + 1
                                         If (j > 5) Then
                                             TlStrp_ReadState.Text = languageDict.Item("LngEditorMsg5") & " " & j.ToString & " " & languageDict.Item("LngEditorMsg6")
                                             GoTo GoSkp
                                         End If
+                                    End If
+                                Else
+                                    j = j + 1
+                                    If (j > 5) Then
+                                        TlStrp_ReadState.Text = languageDict.Item("LngEditorMsg5") & " " & j.ToString & " " & languageDict.Item("LngEditorMsg6")
+                                        GoTo GoSkp
                                     End If
                                 End If
                             ' Return codes 2, 3 and 255 end the whole transfer without retrying
@@ -261,7 +269,19 @@ Partial Public Class frmGlobalMain_DK70
                                 TlStrp_ReadState.Text = languageDict.Item("LngEditorMsg9")
                                 MessageBox.Show(languageDict.Item("LngEditorMsg9"), "Rainbow Plus", MessageBoxButtons.OK)
                                 GoTo GoSkp
+                            Case Else
+                                j = j + 1
+                                If (j > 5) Then
+                                    TlStrp_ReadState.Text = languageDict.Item("LngEditorMsg5") & " " & j.ToString & " " & languageDict.Item("LngEditorMsg6")
+                                    GoTo GoSkp
+                                End If
                         End Select
+                    Else
+                        j = j + 1
+                        If (j > 5) Then
+                            TlStrp_ReadState.Text = languageDict.Item("LngEditorMsg5") & " " & j.ToString & " " & languageDict.Item("LngEditorMsg6")
+                            GoTo GoSkp
+                        End If
                     End If
                 Loop
 ' Reached both after the last sector and on any abort, so the progress bar is reset either way.
@@ -272,7 +292,7 @@ GoSkp:
             End If
         Catch ex As Exception
             Dim dummy As Boolean
-            dummy = 0
+            dummy = True
             If dummy = True Then
                 MsgBox("WriteLngToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End If
