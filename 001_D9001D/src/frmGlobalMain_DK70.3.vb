@@ -509,7 +509,7 @@ Partial Public Class frmGlobalMain_DK70
         Me.Lbl_Mains_Nm_C_T1_T3.Name = "Lbl_Mains_Nm_C_T1_T3"
         Me.Lbl_Mains_Nm_C_T1_T3.Size = New System.Drawing.Size(205, 23)
         Me.Lbl_Mains_Nm_C_T1_T3.TabIndex = 3
-        Me.Lbl_Mains_Nm_C_T1_T3.Text = "P1-P2"
+        Me.Lbl_Mains_Nm_C_T1_T3.Text = "T1-T3"
         Me.Lbl_Mains_Nm_C_T1_T3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Lbl_Mains_Val_C_T1_T2
