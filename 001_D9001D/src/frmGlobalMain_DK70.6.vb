@@ -654,14 +654,15 @@ Partial Public Class frmGlobalMain_DK70
                 End If
 
             End If
-            Main_TabLeft.Enabled = True
-
-            Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
         Catch ex As Exception
             If False Then MessageBox.Show("frmGlobalMain_411/ReadUniqIDFromDevice() -->" & vbNewLine & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
+
+        Main_TabLeft.Enabled = True
+
+        Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
     End Sub
 
