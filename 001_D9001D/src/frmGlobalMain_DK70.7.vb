@@ -95,10 +95,10 @@ Partial Public Class frmGlobalMain_DK70
                         ' The sign conversion runs only when column 11 holds "50" or "500". For
                         ' any other column 11 value a SIGNED row sets no ReadValue at all.
                         If (ArrayRowCC3(11) = "50" Or ArrayRowCC3(11) = "500") Then
-                            ' Words above 32767 are shown as 65535 minus the word, so a stored
-                            ' 65530 shows as 5.
+                            ' Words above 32767 are shown as the word minus 65536, so a stored
+                            ' 65530 shows as -6.
                             If Value > 32767 Then
-                                CC3.ReadValue = 65535 - Value
+                                CC3.ReadValue = Value - 65536
                             Else
                                 CC3.ReadValue = Value
                             End If
