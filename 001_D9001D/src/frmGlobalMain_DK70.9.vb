@@ -319,12 +319,13 @@ Partial Public Class frmGlobalMain_DK70
 
             Else
                 'value is zero means eventlog is empty
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                Btn_ReadEventLogFromDevice.Enabled = True
             End If
 
         Catch ex As Exception
-            If False Then
-                MsgBox("Read_EventsFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            TlStrp_ReadState.Text = "Event Read Fail"
+            MsgBox("Read_EventsFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             Btn_ReadEventLogFromDevice.Enabled = True
         End Try
@@ -675,9 +676,7 @@ Partial Public Class frmGlobalMain_DK70
             End With
 
         Catch ex As Exception
-            If False Then
-                MsgBox("Write_EventToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("Write_EventToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
         ' The two event buttons are always re-enabled here, whatever state they had before.
