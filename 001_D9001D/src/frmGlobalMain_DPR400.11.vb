@@ -436,16 +436,16 @@ Partial Class frmGlobalMain_DPR400
             DK411_ConfigBuffer(TStartAdress) = TStartValue(0)
             DK411_ConfigBuffer(TStartAdress + 1) = TStartValue(1)
 
-            TStartAdress = 3476
+            TStartAdress = 4372
             TStartValue = IntToByte(ComboBox151.SelectedIndex)
             DK411_ConfigBuffer(TStartAdress) = TStartValue(0)
             DK411_ConfigBuffer(TStartAdress + 1) = TStartValue(1)
-            TStartAdress = 3478
+            TStartAdress = 4374
             TStartValue = IntToByte(NumericUpDown259.Value * 100)
             DK411_ConfigBuffer(TStartAdress) = TStartValue(0)
             DK411_ConfigBuffer(TStartAdress + 1) = TStartValue(1)
 
-            TStartAdress = 3482
+            TStartAdress = 4378
             TStartValue = IntToByte(NumericUpDown260.Value * 100)
             DK411_ConfigBuffer(TStartAdress) = TStartValue(0)
             DK411_ConfigBuffer(TStartAdress + 1) = TStartValue(1)
