@@ -165,7 +165,7 @@ Partial Public Class frmGlobalMain_DPR400
             Label171.Top = topValue + 105
             TrackBar89.Top = topValue + 105
             NumericUpDown89.Top = topValue + 105
-            Label172.Top = topValue
+            Label172.Top = topValue + 105
             Label170.Top = topValue + 140
             TrackBar88.Top = topValue + 140
             NumericUpDown88.Top = topValue + 140
@@ -617,7 +617,7 @@ Partial Public Class frmGlobalMain_DPR400
             Label292.Top = topValue + 35
             TrackBar151.Top = topValue + 35
             NumericUpDown151.Top = topValue + 35
-            Label293.Top = topValue
+            Label293.Top = topValue + 35
             Label291.Top = topValue + 70
             TrackBar150.Top = topValue + 70
             NumericUpDown150.Top = topValue + 70
