@@ -376,9 +376,9 @@ Partial Public Class frmGlobalMain_DPR400
             Label326.Top = topValue + 35 : TrackBar176.Top = topValue + 35 : NumericUpDown176.Top = topValue + 35
             Label327.Top = topValue + 35
             'Water pump hot 10.3
-            Label325.Top = topValue + 35 : TrackBar175.Top = topValue + 35 : NumericUpDown175.Top = topValue + 35
+            Label325.Top = topValue + 70 : TrackBar175.Top = topValue + 70 : NumericUpDown175.Top = topValue + 70
             'Water pump cold 10.3
-            Label324.Top = topValue + 35 : TrackBar174.Top = topValue + 35 : NumericUpDown174.Top = topValue + 35
+            Label324.Top = topValue + 105 : TrackBar174.Top = topValue + 105 : NumericUpDown174.Top = topValue + 105
 
         Catch ex As Exception
             If SHOWDEVELOPERERRORMESSAGES Then MessageBox.Show("frmGlobalMain_OG0201/SetAllCompColdLoadC_GrpBx2_Height()" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
