@@ -530,7 +530,7 @@ Partial Public Class frmGlobalMain_DPR400
                         TrackBar163.Top = (rowCntr7 * acsIniDesnHghtLblTrckBr_u16) + acsIniDesnTopLabel3_u16
                         NumericUpDown163.Top = (rowCntr7 * acsIniDesnHghtLblTrckBr_u16) + acsIniDesnTopLabel3_u16
                         Label304.Top = (rowCntr7 * acsIniDesnHghtLblTrckBr_u16) + acsIniDesnTopLabel3_u16
-                        SetGrpBxLength(GroupBox41, acsIniDesnHghtTmpSns_u16 + (4 * acsIniDesnHghtLblTrckBr_u16))
+                        SetGrpBxLength(GroupBox41, acsIniDesnHghtTmpSns_u16 + (3 * acsIniDesnHghtLblTrckBr_u16))
                     ' Cases 8 to 12 match cases 2 to 6 except for the counter-2 row, which is
                     ' Label309/TrackBar165/NumericUpDown165 instead of the Label310 row. Each of
                     ' the five cases again has its own copy of the body.
