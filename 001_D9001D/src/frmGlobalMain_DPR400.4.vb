@@ -563,9 +563,9 @@ Partial Public Class frmGlobalMain_DPR400
 
             WorkStr = FindDevice()
 
-            ' Buttons are enabled only when the FindDevice text contains "0201"; any other text,
+            ' Buttons are enabled only when the FindDevice text contains "DPR400"; any other text,
             ' including "Device Not Found" or "", clears them.
-            If InStr(WorkStr, "0201") <> 0 Then
+            If InStr(WorkStr, "DPR400") <> 0 Then
 
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
@@ -599,7 +599,7 @@ Partial Public Class frmGlobalMain_DPR400
 
             WorkStr = FindDevice()
 
-            If InStr(WorkStr, "0201") <> 0 Then
+            If InStr(WorkStr, "DPR400") <> 0 Then
 
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
@@ -633,7 +633,7 @@ Partial Public Class frmGlobalMain_DPR400
 
             WorkStr = FindDevice()
 
-            If InStr(WorkStr, "0201") <> 0 Then
+            If InStr(WorkStr, "DPR400") <> 0 Then
 
                 SetMainFrmBtn()
                 BtMdTlStrpMnItm.Enabled = False
@@ -673,7 +673,7 @@ Partial Public Class frmGlobalMain_DPR400
 
             WorkStr = FindDevice()
 
-            If InStr(WorkStr, "0201") <> 0 Then
+            If InStr(WorkStr, "DPR400") <> 0 Then
 
                 SetMainFrmBtn()
                 TlStrpLbl_CnctType.BackgroundImage = CnctTypImg(0)
