@@ -344,11 +344,11 @@ Partial Public Class frmGlobalMain_DPR400
     End Sub
     Private Sub DataGridCreateLines()
         Try
-            Dim gfx As Graphics = DataGrid_Matix.CreateGraphics
-            Dim pen As New Pen(Color.Blue, 1)
+            Using gfx As Graphics = DataGrid_Matix.CreateGraphics, pen As New Pen(Color.Blue, 1)
             For i As Integer = 10 To 540 Step 20
                 gfx.DrawLine(pen, 1, i, DataGrid_Matix.Width - 1, i)
             Next
+            End Using
         Catch ex As Exception
             If False Then MessageBox.Show("frmGlobalMain_OG0201/DataGridCreateLines()-->")
         End Try
