@@ -7,6 +7,7 @@ Partial Public Class MainFrmm
         ' Reads the register blocks one after another and updates the screen after each. Returns
         ' the failing read's state when a checked read fails, 250 when a fast request cuts the
         ' poll short, 0 on an exception, and 1 when it reaches the end.
+        Dim TimerReArm As Boolean = False
         Try
             ' rd_num holds RDScdSequnce. The second argument of SetMBVars picks the step, and the
             ' steps are read here in the order 0, 1, 3, 5, 6, 8, 9, 10.
@@ -49,7 +50,8 @@ Partial Public Class MainFrmm
             Dim i_alarm As Int32
 
             ' The timer stays off while the poll runs, so no tick starts another poll over the
-            ' same buffers. The 250 exits and the end of the display update turn it back on.
+            ' same buffers. The 250 exits turn it back on, and after the display update it comes
+            ' back on when the poll ends.
             PollingTimer.Enabled = False
             I = 0
             RdScdCnt = 0
@@ -733,9 +735,9 @@ Partial Public Class MainFrmm
             UserOutputs_ReadFromDevice()
 
             ' The interval is worked out from StartTicks, so time spent on this poll counts toward
-            ' it. The reads after this point run with the timer already on.
+            ' it. The timer comes back on only once the reads after this point have finished.
             PollingTimer.Interval = CalcPollTmrInterval(StartTicks)
-            PollingTimer.Enabled = True
+            TimerReArm = True
 
             '################################################
             ' synchroscope    <Uint16 value below must be set equal to the value set in slave device>
@@ -1037,6 +1039,10 @@ Partial Public Class MainFrmm
             ' Any exception ends the poll with 0.
             GetScadaData = 0
 
+        Finally
+            If TimerReArm Then
+                PollingTimer.Enabled = True
+            End If
         End Try
 
     End Function
