@@ -40,6 +40,7 @@ Partial Public Class MainFrm_D500MK2
         Dim TempRdDataCntr As Integer
         Dim DetCalcCntr As Byte
         Dim DigINCntr As Integer
+        Dim TimerReArm As Boolean = False
 
         Try
 
@@ -598,10 +599,10 @@ Partial Public Class MainFrm_D500MK2
             'read output status
             Call UserOutputs_ReadFromDevice()
 
-            ' The timer restarts here, before the sync reads, so a later failure leaves polling
-            ' running.
+            ' The timer restarts once the sync reads have finished, so a later failure leaves
+            ' polling running.
             PollingTimer.Interval = CalcPollTmrInterval(ioCntr)
-            PollingTimer.Enabled = True
+            TimerReArm = True
 
             '------ Sync Voltage  ---- W0-----W2
             If Lbl_Mains_Val_V_L1N.Text = "0.0 V" Or Lbl_Mains_Val_V_L1N.Text = "0,0 V" Then
@@ -896,8 +897,12 @@ ExitGetScdData:
 
         Catch ex As Exception
             ' Any exception, including an out-of-range UI value, ends the poll with 0. The timer
-            ' is on only if the exception came after the restart above.
+            ' comes back on only if the exception came after the restart above.
             GetScadaData = 0
+        Finally
+            If TimerReArm Then
+                PollingTimer.Enabled = True
+            End If
         End Try
     End Function                                                  'Pas 6
     'END Measurements, GetScadaData.vb

@@ -12,6 +12,7 @@ Partial Public Class MainFrm_D700MK2
     ''' </summary>
     Public Function GetScadaData() As Byte
         Dim RdStatus As Byte
+        Dim TimerReArm As Boolean = False
         Try
             Dim VarWordSize As Int32
             Dim Rslt As Int32
@@ -580,7 +581,7 @@ Partial Public Class MainFrm_D700MK2
             'change the timer interval only if datareadstate is not error
 
             PollingTimer.Interval = CalcPollTmrInterval(ReadTime)
-            PollingTimer.Enabled = True
+            TimerReArm = True
 
 
             ' The text is compared with both decimal separators. While mains L1-N shows zero, the
@@ -861,8 +862,12 @@ Partial Public Class MainFrm_D700MK2
             Lbl_SynchroscopeAvrValue.Text = VoltCorrPercentval.ToString()
             RdStatus = ReadStsResult
         Catch ex As Exception
-            ' On an exception the timer is left in whatever state it had reached.
+            ' On an exception the timer comes back on only if it had been re-armed.
             RdStatus = 0
+        Finally
+            If TimerReArm Then
+                PollingTimer.Enabled = True
+            End If
         End Try
 ' Every early exit ends here. Code after the exit point does not run in that cycle.
 EndReadScadaData:

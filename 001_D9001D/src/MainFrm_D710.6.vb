@@ -26,6 +26,7 @@ Partial Public Class MainFrm_D710
         Dim AlarmStatus As UInt16
         Dim TempValPst5 As Byte
         Dim AlarmTmpStr As String
+        Dim TimerReArm As Boolean = False
 
 
         Try
@@ -574,10 +575,9 @@ Partial Public Class MainFrm_D710
 
             UserOutputs_ReadFromDevice()
 
-            ' The timer is re-armed here. The synchroscope and regulator reads below run while it
-            ' is already counting.
+            ' The timer is re-armed once the synchroscope and regulator reads below have finished.
             PollingTimer.Interval = CalcPollTmrInterval(TempInt64)
-            PollingTimer.Enabled = True
+            TimerReArm = True
 
             ' A zero mains voltage skips the synchroscope reads. Both decimal separators are
             ' checked because the label text follows the current culture.
@@ -824,9 +824,13 @@ Partial Public Class MainFrm_D710
             GetScadaData = ReadSts
 
         Catch ex As Exception
-            ' Any exception gives 0. The timer is running again only if the exception came after
-            ' it was re-armed.
+            ' Any exception gives 0. The timer comes back on only if the exception came after it
+            ' was re-armed.
             GetScadaData = 0
+        Finally
+            If TimerReArm Then
+                PollingTimer.Enabled = True
+            End If
         End Try
 
     End Function
