@@ -229,4 +229,20 @@ Public Class ConnectionJobsTests
         Next
     End Sub
 
+    ''' <summary>The serial reply parser: a read reply that counts no data bytes ends at its checksum.</summary>
+    <Fact>
+    Public Sub ReadReply_WithNoDataBytes_EndsAtItsChecksum()
+        Dim parser As New ModBusHandle
+        Dim buf(255) As Byte
+        Dim crc As Integer = &HFFFF
+        For Each b As Byte In {1, 3, 0}
+            crc = parser.CheckCRC(b, crc)
+        Next
+        Dim result As Byte = 0
+        For Each b As Byte In {1, 3, 0, CByte(crc And 255), CByte(crc >> 8)}
+            result = parser.ModBusReceiveDataHandle(b, buf, 1)
+        Next
+        Assert.Equal(1, result)
+    End Sub
+
 End Class
