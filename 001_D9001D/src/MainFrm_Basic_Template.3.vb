@@ -787,9 +787,8 @@ Partial Public Class MainFrm_Basic_Template
                 End If
             End If
             ' Adds 10% headroom with half-to-even rounding: 50 gives 55, 5 gives 6 (from 5.5) and
-            ' 15 gives 16 (from 16.5). A maximum above 29788 exceeds the Short range, the
-            ' conversion throws, and the catch returns 3.
-            TempVal = Math.Round(110 * (TempVal) / (100))
+            ' 15 gives 16 (from 16.5). A maximum above 29788 is held at Short.MaxValue.
+            TempVal = Math.Round(Math.Min(110 * (TempVal) / (100), Short.MaxValue))
             MaxValFnc = (TempVal)
         Catch ErrMsg
             If False = True Then MsgBox(" MaxValFnc() : ---> " & ErrMsg.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)

@@ -232,8 +232,8 @@ Partial Public Class MainFrm_D100
 
 			' Widens the top of the range by 10% and stores it back as Short, rounding to nearest
 			' (ties to even): 50 gives 55, 3 gives 3.3 and so 3. Above about 29788 the result
-			' overflows Short and the catch returns 3.
-			RetVal = (110 * RetVal) / 100   '110%
+			' is held at Short.MaxValue.
+			RetVal = Math.Min((110 * RetVal) / 100, Short.MaxValue)   '110%
 
 			Return RetVal
 		Catch ex As Exception

@@ -409,8 +409,8 @@ Partial Public Class MainFrm_D101
             End If
             ' This adds 10% headroom, rounded to the nearest Short. A largest value of 50 gives
             ' 55, and the floor of 3 stays 3 (3.3 rounds down). A largest value above 29788
-            ' overflows Short here, and the Catch returns 3.
-            MaxVal = CShort(110 * MaxVal / 100.0)
+            ' is held at Short.MaxValue.
+            MaxVal = CShort(Math.Min(110 * MaxVal / 100.0, Short.MaxValue))
             Return MaxVal
         Catch ex As Exception
             If DgbMsgEnbl Then

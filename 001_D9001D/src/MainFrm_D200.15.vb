@@ -210,9 +210,9 @@ Partial Public Class MainFrm_D200
                 End If
             End If
             ' The product is computed as Integer and divided as Double, then rounded back into
-            ' Short. So 50 becomes 55, and 7 becomes 8 (from 7.7). If the scaled result is over
-            ' 32767, the Short assignment throws and the Catch returns 3.
-            RtnVal = RtnVal * 110 / 100
+            ' Short. So 50 becomes 55, and 7 becomes 8 (from 7.7). A scaled result over 32767 is
+            ' held at Short.MaxValue.
+            RtnVal = Math.Min(RtnVal * 110 / 100, Short.MaxValue)
             Return RtnVal
         Catch ex As Exception
             If (False) Then

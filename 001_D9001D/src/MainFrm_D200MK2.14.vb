@@ -330,8 +330,8 @@ Partial Public Class MainFrm_D200MK2
             End If
 
             ' Adds 10% headroom, e.g. 50 -> 55. CShort rounds, so 3 -> 3.3 -> 3. Values above
-            ' 29788 overflow Short here, and the Catch then returns 3.
-            Max = CShort(110 * Max / 100)
+            ' 29788 are held at Short.MaxValue.
+            Max = CShort(Math.Min(110 * Max / 100, Short.MaxValue))
 
             Return Max
 

@@ -215,8 +215,8 @@ Partial Public Class MainFrm_D300
                 End If
             End If
             ' Adds 10% headroom. The Double result is rounded into Int16, e.g. 200 gives 220 and 5
-            ' gives 6. Values above 29788 overflow Int16, and the handler returns 3.
-            max = 110 * max / 100
+            ' gives 6. Values above 29788 are held at Int16's largest value.
+            max = Math.Min(110 * max / 100, Short.MaxValue)
             Return max
 
         Catch ex As Exception

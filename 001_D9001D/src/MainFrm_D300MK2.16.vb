@@ -523,8 +523,8 @@ Partial Public Class MainFrm_D300MK2
             End If
             ' Integer times Short gives Integer, and "/" yields a Double that is rounded back to
             ' Short with banker's rounding, e.g. 25 becomes 27.5 and then 28. A MaxVal above about
-            ' 29788 overflows the Short, and the catch returns 3.
-            MaxVal = (110 * MaxVal) / 100
+            ' 29788 is held at Short.MaxValue.
+            MaxVal = Math.Min((110 * MaxVal) / 100, Short.MaxValue)
             Return MaxVal
         Catch ex As Exception
             If (False) Then MsgBox(" MaxValFnc() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)

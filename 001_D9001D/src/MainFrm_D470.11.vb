@@ -167,9 +167,8 @@ Partial Public Class MainFrm_D470
                 If MaxVal < 3 Then MaxVal = 3
             End If
             ' Adds 10% headroom, and CShort rounds to even: a peak of 50 gives 55, while 15 gives
-            ' 16.5, which rounds to 16. A peak above 29788 overflows Short here, and the catch
-            ' returns 3.
-            MaxVal = CShort(110 * MaxVal / 100)
+            ' 16.5, which rounds to 16. A peak above 29788 is held at Short.MaxValue.
+            MaxVal = CShort(Math.Min(110 * MaxVal / 100, Short.MaxValue))
             Return MaxVal
 
         Catch ex As Exception

@@ -228,12 +228,12 @@ Partial Public Class MainFrm_D500
                 '
             End If
             '
-            ValBfr = CShort(110 * ValBfr / 100)
+            ValBfr = CShort(Math.Min(110 * ValBfr / 100, Short.MaxValue))
             ' The largest value in column 1 of the sixteen rows for this send index is taken.
             ' Because the scan starts at 0, it never goes below 0. It is then raised to at least
             ' 3, or to SndMinValBuf + 3 when that minimum is negative, and given 10% headroom. For
             ' example, 50 gives 55, and a largest value of 0 gives CShort(3.3) = 3. A largest
-            ' value above 29788 overflows Short on the CShort call, and the Catch then returns 3.
+            ' value above 29788 is held at Short.MaxValue.
             Return ValBfr
             '
         Catch ex As Exception

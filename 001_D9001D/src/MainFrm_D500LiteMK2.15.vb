@@ -550,7 +550,7 @@ Partial Public Class MainFrm_D500LiteMK2
 
             ' This adds 10% headroom, and CShort rounds half to even. For example, 50 becomes 55,
             ' 5 becomes 6 (5.5), and 15 becomes 16 (16.5).
-            MxMn = CShort(110 * MxMn / 100)
+            MxMn = CShort(Math.Min(110 * MxMn / 100, Short.MaxValue))
 
             Return MxMn
 

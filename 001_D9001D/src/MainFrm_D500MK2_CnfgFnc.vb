@@ -214,8 +214,8 @@ Partial Public Class MainFrm_D500MK2
 
             ' The product is computed as Integer and divided as Double, then narrowed to Short
             ' with banker's rounding. For example, 25 gives 27.5, which becomes 28, and 3 gives
-            ' 3.3, which becomes 3. A MaxVal above 29788 overflows Short, so the catch returns 3.
-            MaxVal = 110 * MaxVal / 100
+            ' 3.3, which becomes 3. A MaxVal above 29788 is held at Short.MaxValue.
+            MaxVal = Math.Min(110 * MaxVal / 100, Short.MaxValue)
             Return MaxVal
         Catch ex As Exception
             If False Then MsgBox(" MaxValFnc() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)

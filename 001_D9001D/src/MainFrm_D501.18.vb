@@ -519,8 +519,8 @@ Partial Public Class MainFrm_D501
                 If (MaxVal < 3) Then MaxVal = 3
             End If
             ' `/` gives a Double that is rounded back to Short. 250 becomes 275 and 3 becomes 3.3,
-            ' then 3. A column maximum above 29788 overflows Short here, and the catch returns 3.
-            MaxVal = 110 * MaxVal / 100
+            ' then 3. A column maximum above 29788 is held at Short.MaxValue.
+            MaxVal = Math.Min(110 * MaxVal / 100, Short.MaxValue)
             '-----------------------------------
             Return MaxVal
         Catch ex As Exception

@@ -543,8 +543,8 @@ Partial Public Class MainFrm_D510
 
             ' The 110 % scaling is done in Double, and CType to Short rounds half to even: 25
             ' gives 27.5, which becomes 28, and 15 gives 16.5, which becomes 16. A MaxLim above
-            ' 29788 no longer fits a Short, and the catch then returns 3.
-            MaxLim = CType(CType(MaxLim * 110, Double) / 100, Short)
+            ' 29788 is held at Short.MaxValue.
+            MaxLim = CType(Math.Min(CType(MaxLim * 110, Double) / 100, Short.MaxValue), Short)
 
             Return MaxLim
 

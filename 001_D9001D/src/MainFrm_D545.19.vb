@@ -235,9 +235,9 @@ Partial Public Class MainFrm_D545
             End If
 
             ' "/" is floating-point division and the result is narrowed back to Int16. For
-            ' example, 20 becomes 22 and 5.5 rounds to 6. Maxima above 29788 exceed the Int16
-            ' range, so the conversion throws and the catch returns 3.
-            RtnVal = 110 * RtnVal / 100 '10 % Extra
+            ' example, 20 becomes 22 and 5.5 rounds to 6. Maxima above 29788 are held at the
+            ' Int16 range's top.
+            RtnVal = Math.Min(110 * RtnVal / 100, Short.MaxValue) '10 % Extra
             Return RtnVal
 
         Catch ex As Exception

@@ -192,8 +192,8 @@ Partial Public Class MainFrm_D700MK2
             End If
             ' Scale the peak up by ten percent for chart headroom. The Double result is rounded
             ' back into Int16, so 20 gives 22 and 3 gives 3.3, shown as 3. A peak above 29788
-            ' overflows Int16, and the catch then returns 3.
-            MaxValFnc = (110 * MaxValFnc) / 100
+            ' is held at Int16's largest value.
+            MaxValFnc = Math.Min((110 * MaxValFnc) / 100, Short.MaxValue)
         Catch ex As Exception
             If False Then
                 MsgBox(" MaxValFnc() : ---> " & ex.Message, vbInformation, MBVariable.MsgBxPrgTitleStr)

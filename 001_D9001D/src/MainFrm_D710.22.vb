@@ -172,9 +172,9 @@ Partial Public Class MainFrm_D710
                 If VMax < 3 Then VMax = 3
             End If
             ' Scaling widens the range by 10% and CShort rounds to even on .5, so 3 stays 3 (3.3),
-            ' 15 gives 16 (16.5) and 25 gives 28 (27.5). A peak above 29788 overflows Short here,
-            ' which lands in the Catch and returns 3.
-            VMax = CShort(110 * VMax / 100)
+            ' 15 gives 16 (16.5) and 25 gives 28 (27.5). A peak above 29788 is held at
+            ' Short.MaxValue.
+            VMax = CShort(Math.Min(110 * VMax / 100, Short.MaxValue))
             Return VMax
         Catch ex As Exception
             If False Then MsgBox(" MaxValFnc() : ---> " + ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)

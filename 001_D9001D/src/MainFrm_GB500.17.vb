@@ -485,9 +485,8 @@ Partial Public Class MainFrm_GB500
                 If MaxRsValShrt < 3 Then MaxRsValShrt = 3
             End If
             ' This adds 10% headroom, and the result is rounded back to Short. For example, 200
-            ' becomes 220. Entries above 29788 scale past Short.MaxValue, which throws, so the
-            ' catch returns 3.
-            MaxRsValShrt = 110 * MaxRsValShrt / 100
+            ' becomes 220. Entries above 29788 are held at Short.MaxValue.
+            MaxRsValShrt = Math.Min(110 * MaxRsValShrt / 100, Short.MaxValue)
             Return MaxRsValShrt
 
         Catch ex As Exception
