@@ -133,8 +133,6 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I3")
             .IsVisibleInLegend = False
-            ' I3 and every later current series use the same DarkBlue, so those bars are told
-            ' apart by position rather than by colour.
             .Color = Color.DarkBlue
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
@@ -148,7 +146,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I4")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Orange
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -161,7 +159,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I5")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Purple
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -174,7 +172,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I6")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Brown
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -187,7 +185,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I7")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Magenta
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -200,7 +198,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I8")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Teal
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -213,7 +211,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I9")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Olive
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -226,7 +224,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I10")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Navy
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -239,7 +237,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I11")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Maroon
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -252,7 +250,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I12")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Gold
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -265,7 +263,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I13")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Coral
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -278,7 +276,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I14")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Crimson
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -291,7 +289,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I15")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkOrange
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -304,7 +302,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I16")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkViolet
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -317,7 +315,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I17")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkCyan
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -330,7 +328,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I18")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkMagenta
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -343,7 +341,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I19")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DarkOliveGreen
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -356,7 +354,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I20")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.SteelBlue
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -369,7 +367,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I21")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.SlateBlue
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -382,7 +380,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I22")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Chocolate
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -395,7 +393,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I23")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Indigo
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -408,7 +406,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I24")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.LimeGreen
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -421,7 +419,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I25")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DeepPink
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -434,7 +432,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I26")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.DodgerBlue
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -447,7 +445,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I27")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.SeaGreen
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -460,7 +458,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I28")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.Sienna
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -473,7 +471,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I29")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.OrangeRed
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
@@ -486,7 +484,7 @@ Partial Public Class frmGlobalMain_430
 
         With Chart_THD.Series("I30")
             .IsVisibleInLegend = False
-            .Color = Color.DarkBlue
+            .Color = Color.MediumPurple
             .ChartType = DataVisualization.Charting.SeriesChartType.Column
             .XValueType = DataVisualization.Charting.ChartValueType.String
             .XAxisType = DataVisualization.Charting.AxisType.Primary
