@@ -48,6 +48,18 @@ Public Class Window430Tests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_AChannelOfVoltageTypeThreeShowsV1()
+        ' Channel 1's settings byte 354 (word 177) holds voltage type 3, which the list V-1 to V-3
+        ' lacks; the poll still fills the channel's voltage.
+        Run({"177=3", "20480=2301"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Chn1_V_Val.Text = (230.1).ToString("0.0") & " V")
+                Assert.Equal((230.1).ToString("0.0") & " V", frm.Lbl_Chn1_V_Val.Text)
+                Assert.Equal("V-1", frm.Lbl_Chn1_V_Cap.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Configuration_ReadFromTheDeviceAndWrittenBack()
         ' Current ratio word 98, voltage ratio 129, channel 1: settings byte 354 (word 177, &H29 =
         ' analyser 2, Kl type 1, volt type V-2), ratio word 192, alarm word 222.
@@ -184,10 +196,11 @@ Public Class Window430Tests
     <Fact>
     Public Sub DataLog_ReadFromTheDeviceAndSavedToACsvFile()
         ' The log pointer (register 21842) stands at 2: records 1, 2 and 1753 to 2000 are read, every
-        ' one of the stand-in's holding event 1 with V1 230.1 V (voltage ratio 1, word 129).
+        ' one of the stand-in's holding event 1 with V1 230.1 V (record word 6; voltage ratio 1,
+        ' word 129).
         Dim csv As String = DialogFile("w430_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
-            Run({"21842=2", "4098=1", "4100=2301", "129=1"},
+            Run({"21842=2", "4098=1", "4102=2301", "129=1"},
                 Sub(frm)
                     Click(frm.Btn_ReadDataLogFromDevice)
                     WaitUntil(Function() frm.Dgv_DataLog.Rows.Count > 0)
