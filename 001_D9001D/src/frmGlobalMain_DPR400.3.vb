@@ -211,8 +211,8 @@ Partial Public Class frmGlobalMain_DPR400
     End Sub
 
     Private Sub RestartDeviceToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RestartDeviceToolStripMenuItem.Click
-        ' SCADA polling is paused during the prompt and the command. It is restored on every path,
-        ' including after Close.
+        ' SCADA polling is paused during the prompt and the command. It is restored on every path
+        ' except after Close.
         Dim PollingState As Boolean = Me.Tmr_Scada.Enabled
         Me.Tmr_Scada.Enabled = False
 
@@ -227,6 +227,7 @@ Partial Public Class frmGlobalMain_DPR400
                     frmMainConnection.TlStrp_Status.Text = "No Connection !"
                     ScanModeActive = False
                     Close()
+                    Exit Sub
                 Else
                     TlStrpLbl1_DataSts.Text = "Not sent to the re-start command !"
                 End If
