@@ -109,9 +109,9 @@ Partial Public Class frmGlobalMain_DPR400
                         Me.NumericUpDown141.Top = (intLop1 * 35) + 65
                         Me.Label276.Top = (intLop1 * 35) + 65
 
-                        ' 240 is passed whenever this box shows rows, against 100 when it shows
-                        ' none. Adding a fifth row would need a larger value here and in every
-                        ' case.
+                        ' 240 is passed whenever this box shows four rows (205 for function 7's
+                        ' three), against 100 when it shows none. Adding a fifth row would need a
+                        ' larger value here and in every case.
                         Call SetGrpBxLength(Me.GroupBox34, 240)
 
                     ' Cases 2 to 6 are identical line for line. A change to one of them has to be
@@ -355,8 +355,7 @@ Partial Public Class frmGlobalMain_DPR400
                         Call SetGrpBxLength(Me.GroupBox34, 240)
 
                     ' Function 7 has no second-row slider, so the Label288 row moves up to row 2
-                    ' (135) and the Label275 row to row 3 (170). The length passed for the box is
-                    ' still 240, the same as for four rows.
+                    ' (135) and the Label275 row to row 3 (170). The box is sized for three rows.
                     Case 7
 
                         Call AllCompColdLoadA_GrpBx1_UnVisible()
@@ -392,7 +391,7 @@ Partial Public Class frmGlobalMain_DPR400
                         Me.NumericUpDown141.Top = (intLop7 * 35) + 65
                         Me.Label276.Top = (intLop7 * 35) + 65
 
-                        Call SetGrpBxLength(Me.GroupBox34, 240)
+                        Call SetGrpBxLength(Me.GroupBox34, 205)
 
                     ' Cases 8 to 12 are identical to each other. They differ from cases 2 to 6
                     ' only in showing the Label282 / TrackBar146 / NumericUpDown146 row as row 2

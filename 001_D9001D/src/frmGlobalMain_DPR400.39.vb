@@ -326,8 +326,8 @@ Partial Public Class frmGlobalMain_DPR400
                             '//LOAD MACHINE COMMAND: END
                             SetGrpBxLength(GroupBox45, 240)
                         ' Case 7 shows three rows, not four. The Label337 set moves up to slot 2
-                        ' (135) and the Label329 set to slot 3 (170). The group length is still
-                        ' set to 240, the same as for four rows.
+                        ' (135) and the Label329 set to slot 3 (170). The group is sized for three
+                        ' rows.
                         Case 7
 
                             AllCompColdLoadC_GrpBx1_UnVisible()
@@ -363,7 +363,7 @@ Partial Public Class frmGlobalMain_DPR400
                             Label328.Top = (i * 35) + 65 'Component Trainer Cold Load Change Group Box 4 Forward Current Parameter Check Box
 
                             '//LOAD MACHINE COMMAND: END
-                            SetGrpBxLength(GroupBox45, 240)
+                            SetGrpBxLength(GroupBox45, 205)
                         ' Cases 8 to 12 are identical: the Label332 set in slot 1, the Label333
                         ' set at 135, the Label337 set at 170 and the Label329 set at 205, with
                         ' group length 240.
@@ -633,8 +633,8 @@ Partial Public Class frmGlobalMain_DPR400
     ''' <summary>
     ''' Shows and places the parameter rows of GroupBox44 for the chosen function index. There are
     ''' at most two rows, and the second uses the same formula: 2 * 35 + 65 = 135. Every index from
-    ''' 1 to 12 sets the group length to 200. Index 0 and negative indices set it to 100. Indices
-    ''' above 12 change nothing.
+    ''' 1 to 12 sets the group length to 200, except 7 (one row), which sets 150. Index 0 and
+    ''' negative indices set it to 100. Indices above 12 change nothing.
     ''' </summary>
     Private Sub ChngEnableCompColdLoadC_GrpBx2_Fnc(ByVal slctFncIdx As Integer)
         Dim i As Integer
@@ -786,8 +786,7 @@ Partial Public Class frmGlobalMain_DPR400
                             NumericUpDown175.Top = (i * 35) + 65 'Component Trainer Cold Load Change Group Box 3 Forward Current Minimum Limit
 
                             SetGrpBxLength(GroupBox44, 200)
-                        ' Case 7 shows only the first row, yet the group length is still set to
-                        ' 200, the same as for two rows.
+                        ' Case 7 shows only the first row, so the group is sized for one row.
                         Case 7
 
                             AllCompColdLoadC_GrpBx2_UnVisible()
@@ -799,7 +798,7 @@ Partial Public Class frmGlobalMain_DPR400
                             TrackBar173.Visible = True 'Component Trainer Cold Load Change Group Box 1 Forward Current Parameter Trackbar 2
                             NumericUpDown173.Visible = True 'Component Trainer Cold Load Change Group Box 1 Forward Current Minimum Limit
 
-                            SetGrpBxLength(GroupBox44, 200)
+                            SetGrpBxLength(GroupBox44, 150)
                         ' Cases 8 to 12 are identical: the Label323 set in slot 1 and the Label324
                         ' set at 2 * 35 + 65 = 135.
                         Case 8
