@@ -133,6 +133,39 @@ Public Class WindowDPR400Tests
     End Sub
 
     <Fact>
+    Public Sub RestartDevice_ConfirmedWhilePollingLeavesTheClosedWindowsTimerOff()
+        Run({},
+            Sub(frm)
+                Assert.True(frm.Tmr_Scada.Enabled)
+                Answering("", Sub() frm.RestartDeviceToolStripMenuItem.PerformClick())
+                Assert.True(frm.IsDisposed)
+                Assert.False(frm.Tmr_Scada.Enabled)
+                ConnectStatus = True   ' the window marks the link closed after the command
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ColdLoadPickup_ThirdSetIsWrittenToItsOwnWords()
+        ' Words 1739 and 2187 (bytes 3478 and 4374) hold the same field of cold load pickup sets
+        ' B and C, in hundredths.
+        Run({},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 1
+                ReadFromDevice(frm)
+                frm.NumericUpDown257.Value = 1.2D
+                frm.NumericUpDown259.Value = 3.4D
+                frm.Btn_WrToDev.PerformClick()
+                Assert.Equal("Write Successfull", frm.TlStrp_ReadState.Text)
+                Assert.Equal({120US, 340US}, {Register(1739), Register(2187)})
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Connection_OverTcpShowsItsTypeInTheStatusStrip()
+        Run({}, Sub(frm) Assert.Same(MBVariable.CnctTypImg(1), frm.TlStrpLbl_CnctType.BackgroundImage))
+    End Sub
+
+    <Fact>
     Public Sub Matrix_ReadFromTheDeviceClearedAndWrittenBack()
         ' Two inputs and one output; output 1 driven by input 1.
         Run({"20588=2", "20589=1", "4416=1"},
