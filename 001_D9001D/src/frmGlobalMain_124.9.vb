@@ -39,7 +39,7 @@ Partial Public Class frmGlobalMain_124
 
         Dim str As String = ";"
 
-        Dim swr As IO.StreamWriter
+        Dim swr As IO.StreamWriter = Nothing
 
         Try
 
@@ -114,7 +114,7 @@ Partial Public Class frmGlobalMain_124
 
                         ' Every field is wrapped in double quotes and followed by ";", so each
                         ' line, including the header lines, ends with a trailing separator.
-                        tempstr1 = tempstr1 + """" + String.Format("{0}", temp2) + """" + str
+                        tempstr1 = tempstr1 + """" + String.Format("{0}", temp2.Replace("""", """""")) + """" + str
 
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation)
@@ -138,6 +138,7 @@ Partial Public Class frmGlobalMain_124
             swr.Close()
 
         Catch ex As Exception
+            If swr IsNot Nothing Then swr.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
