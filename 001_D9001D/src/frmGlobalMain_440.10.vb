@@ -436,7 +436,7 @@ Partial Public Class frmGlobalMain_440
         TabPg_THD.Controls.Add(F9DkFiderTHDI440)
 
         F10DkFiderTHDI440 = New DK_MultiControls.DK_THD_440
-        F10DkFiderTHDI440.getName = "Fid 010"
+        F10DkFiderTHDI440.getName = "Fid 10"
         F10DkFiderTHDI440.Left = 200
         F10DkFiderTHDI440.Top = 420
         TabPg_THD.Controls.Add(F10DkFiderTHDI440)
