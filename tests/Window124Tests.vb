@@ -168,6 +168,37 @@ Public Class Window124Tests
             End Sub)
     End Sub
 
+    ' Imported kWh 1 at the signed 32-bit limit (&H80000000 = 2147483648 tenths) is an energy, not a
+    ' negative number; the other counters of the read are shown as well.
+    <Fact>
+    Public Sub Counters_AnImportAtTheSigned32BitLimitIsShownAsItIs()
+        Run({"12289=32768", "12290=55"},
+            Sub(frm)
+                WaitUntil(Function() frm.UsrCnt_kWhExp_1.CounterValue = (5.5).ToString())
+                Assert.Equal((214748364.8).ToString(), frm.UsrCnt_kWhImp_1.CounterValue)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AValueTooLargeForTheCounterIsReportedAndNothingWritten()
+        Run({},
+            Sub(frm)
+                frm.Tmr_Scada.Stop()
+                Assert.Equal({"Counter Value Update Failed"}, Answering("429496730", Sub() Click(frm.Btn_Counters_kWImp1_Set)))
+                Assert.Equal({0US, 0US}, {Register(&H1000), Register(&H4008)})
+            End Sub)
+    End Sub
+
+    ' A negative reading in two's complement: total cos &HFC18 is -1000 thousandths.
+    <Fact>
+    Public Sub Monitoring_ANegativeReadingIsShownExactly()
+        Run({"20527=64536"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Mains_Val_Pf_Tot.Text.StartsWith("-"))
+                Assert.Equal((-1.0).ToString() & " ", frm.Lbl_Mains_Val_Pf_Tot.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ScopeAndHarmonics_ScaledColouredAndTheCheckedChannelsReadFromTheDevice()
         Run({"20611=500", "20594=125"},
