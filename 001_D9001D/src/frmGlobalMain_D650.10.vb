@@ -186,16 +186,16 @@ Partial Public Class frmGlobalMain_D650
             Lbl_Rec2_Val_Sva.Text = (iValueInt32 / 100D).ToString("0.##") & "VA"
 
             'PF Val Ntc1
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 27)
-            Lbl_Val_Rec2_Ntc1.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 27)
+            Lbl_Val_Rec2_Ntc1.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc2 
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 28)
-            Lbl_Val_Rec2_Ntc2.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 28)
+            Lbl_Val_Rec2_Ntc2.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc3 
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 29)
-            Lbl_Val_Rec2_Ntc3.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 29)
+            Lbl_Val_Rec2_Ntc3.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val %FanSpeed
             iValue = MBRdRegBuf(16)
@@ -279,16 +279,16 @@ Partial Public Class frmGlobalMain_D650
             Lbl_Rec3_Val_Sva.Text = (iValueInt32 / 100D).ToString("0.##") & "VA"
 
             'PF Val Ntc1
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 27)
-            Lbl_Val_Rec3_Ntc1.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 27)
+            Lbl_Val_Rec3_Ntc1.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc2 
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 28)
-            Lbl_Val_Rec3_Ntc2.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 28)
+            Lbl_Val_Rec3_Ntc2.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc3
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 29)
-            Lbl_Val_Rec3_Ntc3.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 29)
+            Lbl_Val_Rec3_Ntc3.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val %FanSpeed
             iValue = MBRdRegBuf(16)
@@ -373,16 +373,16 @@ Partial Public Class frmGlobalMain_D650
             Lbl_Rec4_Val_Sva.Text = (iValueInt32 / 100D).ToString("0.##") & "VA"
 
             'PF Val Ntc1
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 27)
-            Lbl_Val_Rec4_Ntc1.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 27)
+            Lbl_Val_Rec4_Ntc1.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc2 
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 28)
-            Lbl_Val_Rec4_Ntc2.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 28)
+            Lbl_Val_Rec4_Ntc2.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val Ntc3
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 29)
-            Lbl_Val_Rec4_Ntc3.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt16 = Convert_MBUshortToInt16(MBRdRegBuf, 29)
+            Lbl_Val_Rec4_Ntc3.Text = (iValueInt16 / 10D).ToString("0.##") & "°C"
 
             'PF Val %FanSpeed
             iValue = MBRdRegBuf(16)
@@ -454,26 +454,26 @@ Partial Public Class frmGlobalMain_D650
             Lbl_RecG_Val_Qind.Text = (iValueInt32 / 100D).ToString("0.##") & "VAr"
 
             'Val Cos(cap)()
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 11)
+            iValueInt32 = Convert_MBUshortToInt16(MBRdRegBuf, 11)
             ' Both power factors are in ten-thousandths, like the per-rectifier value, but are
             ' shown without a suffix.
-            Lbl_RecG_Val_CosCap.Text = (iValue / 10000D).ToString("0.##")
+            Lbl_RecG_Val_CosCap.Text = (iValueInt32 / 10000D).ToString("0.##")
 
             'Val Cos(ind)()
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 12)
-            Lbl_RecG_Val_CosInd.Text = (iValue / 10000D).ToString("0.##")
+            iValueInt32 = Convert_MBUshortToInt16(MBRdRegBuf, 12)
+            Lbl_RecG_Val_CosInd.Text = (iValueInt32 / 10000D).ToString("0.##")
 
             'Val Ntc1
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 17)
-            Lbl_Val_RecG_Ntc1.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt32 = Convert_MBUshortToInt16(MBRdRegBuf, 17)
+            Lbl_Val_RecG_Ntc1.Text = (iValueInt32 / 10D).ToString("0.##") & "°C"
 
             'Val Ntc2 
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 18)
-            Lbl_Val_RecG_Ntc2.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt32 = Convert_MBUshortToInt16(MBRdRegBuf, 18)
+            Lbl_Val_RecG_Ntc2.Text = (iValueInt32 / 10D).ToString("0.##") & "°C"
 
             'Val Ntc3
-            iValue = Convert_MBUshortToInt16(MBRdRegBuf, 19)
-            Lbl_Val_RecG_Ntc3.Text = (iValue / 10D).ToString("0.##") & "°C"
+            iValueInt32 = Convert_MBUshortToInt16(MBRdRegBuf, 19)
+            Lbl_Val_RecG_Ntc3.Text = (iValueInt32 / 10D).ToString("0.##") & "°C"
 
         End If
 
