@@ -147,7 +147,7 @@ Partial Public Class frmGlobalMain_D650
                 LcTmp = CDec(LcSht) : cntrl.NumUpDwn_HighWarn_Snd.Value = LcTmp / 10
             End If
         Catch ex As Exception
-            If (False) Then MsgBox("SetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd6Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -211,7 +211,7 @@ Partial Public Class frmGlobalMain_D650
                 LcTmp = CDec(LcSht) : cntrl.NumUpDwn_HighWarn_Snd.Value = LcTmp / 10
             End If
         Catch ex As Exception
-            If (False) Then MsgBox("SetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd7Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -274,7 +274,7 @@ Partial Public Class frmGlobalMain_D650
                 LcTmp = CDec(LcSht) : cntrl.NumUpDwn_HighWarn_Snd.Value = LcTmp / 10
             End If
         Catch ex As Exception
-            If (False) Then MsgBox("SetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
+            MsgBox("SetPageSnd8Config() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
