@@ -248,10 +248,10 @@ Partial Public Class frmGlobalMain_D650
             ' first or stale values are packed.
             tmpU16Bfr(0) = CnfgSnd01Prm.Snd0TypParam
 
-            tmpU16Bfr(1) = CnfgSnd01Prm.Snd0LowAlrmLim
-            tmpU16Bfr(2) = CnfgSnd01Prm.Snd0LowWarnLim
-            tmpU16Bfr(3) = CnfgSnd01Prm.Snd0HighAlrmLim
-            tmpU16Bfr(4) = CnfgSnd01Prm.Snd0HighWarnLim
+            tmpU16Bfr(1) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            tmpU16Bfr(2) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            tmpU16Bfr(3) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            tmpU16Bfr(4) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
 
 
             ' The table takes 32 words, the 16 point pairs laid out as filled on the page read.
@@ -311,10 +311,10 @@ Partial Public Class frmGlobalMain_D650
 
             tmpU16Bfr(0) = CnfgSnd01Prm.Snd1TypParam
 
-            tmpU16Bfr(1) = CnfgSnd01Prm.Snd1LowAlrmLim
-            tmpU16Bfr(2) = CnfgSnd01Prm.Snd1LowWarnLim
-            tmpU16Bfr(3) = CnfgSnd01Prm.Snd1HighAlrmLim
-            tmpU16Bfr(4) = CnfgSnd01Prm.Snd1HighWarnLim
+            tmpU16Bfr(1) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            tmpU16Bfr(2) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            tmpU16Bfr(3) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            tmpU16Bfr(4) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
 
 
             For indx = 0 To 31
@@ -365,10 +365,10 @@ Partial Public Class frmGlobalMain_D650
 
             tmpU16Bfr(0) = CnfgSnd23Prm.Snd2TypParam
 
-            tmpU16Bfr(1) = CnfgSnd23Prm.Snd2LowAlrmLim
-            tmpU16Bfr(2) = CnfgSnd23Prm.Snd2LowWarnLim
-            tmpU16Bfr(3) = CnfgSnd23Prm.Snd2HighAlrmLim
-            tmpU16Bfr(4) = CnfgSnd23Prm.Snd2HighWarnLim
+            tmpU16Bfr(1) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            tmpU16Bfr(2) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            tmpU16Bfr(3) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            tmpU16Bfr(4) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
 
 
             For indx = 0 To 31
@@ -419,10 +419,10 @@ Partial Public Class frmGlobalMain_D650
 
             tmpU16Bfr(0) = CnfgSnd23Prm.Snd3TypParam
 
-            tmpU16Bfr(1) = CnfgSnd23Prm.Snd3LowAlrmLim
-            tmpU16Bfr(2) = CnfgSnd23Prm.Snd3LowWarnLim
-            tmpU16Bfr(3) = CnfgSnd23Prm.Snd3HighAlrmLim
-            tmpU16Bfr(4) = CnfgSnd23Prm.Snd3HighWarnLim
+            tmpU16Bfr(1) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            tmpU16Bfr(2) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            tmpU16Bfr(3) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            tmpU16Bfr(4) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
 
 
             For indx = 0 To 31
@@ -473,10 +473,10 @@ Partial Public Class frmGlobalMain_D650
 
             tmpU16Bfr(0) = CnfgSnd45Prm.Snd4TypParam
 
-            tmpU16Bfr(1) = CnfgSnd45Prm.Snd4LowAlrmLim
-            tmpU16Bfr(2) = CnfgSnd45Prm.Snd4LowWarnLim
-            tmpU16Bfr(3) = CnfgSnd45Prm.Snd4HighAlrmLim
-            tmpU16Bfr(4) = CnfgSnd45Prm.Snd4HighWarnLim
+            tmpU16Bfr(1) = CUShort(CnfgSnd45Prm.Snd4LowAlrmLim And &HFFFF)
+            tmpU16Bfr(2) = CUShort(CnfgSnd45Prm.Snd4LowWarnLim And &HFFFF)
+            tmpU16Bfr(3) = CUShort(CnfgSnd45Prm.Snd4HighAlrmLim And &HFFFF)
+            tmpU16Bfr(4) = CUShort(CnfgSnd45Prm.Snd4HighWarnLim And &HFFFF)
 
 
             For indx = 0 To 31
@@ -527,10 +527,10 @@ Partial Public Class frmGlobalMain_D650
 
             tmpU16Bfr(0) = CnfgSnd45Prm.Snd5TypParam
 
-            tmpU16Bfr(1) = CnfgSnd45Prm.Snd5LowAlrmLim
-            tmpU16Bfr(2) = CnfgSnd45Prm.Snd5LowWarnLim
-            tmpU16Bfr(3) = CnfgSnd45Prm.Snd5HighAlrmLim
-            tmpU16Bfr(4) = CnfgSnd45Prm.Snd5HighWarnLim
+            tmpU16Bfr(1) = CUShort(CnfgSnd45Prm.Snd5LowAlrmLim And &HFFFF)
+            tmpU16Bfr(2) = CUShort(CnfgSnd45Prm.Snd5LowWarnLim And &HFFFF)
+            tmpU16Bfr(3) = CUShort(CnfgSnd45Prm.Snd5HighAlrmLim And &HFFFF)
+            tmpU16Bfr(4) = CUShort(CnfgSnd45Prm.Snd5HighWarnLim And &HFFFF)
 
 
             For indx = 0 To 31
