@@ -369,7 +369,7 @@ Partial Public Class frmGlobalMain_D650
     Private Function Convert_Uint16ToInt16(ByVal val As UInt16) As Int16
         Dim dvdr As Integer
         If val > 32767 Then
-            dvdr = val - 65535
+            dvdr = val - 65536
         Else
             dvdr = val
         End If
@@ -380,7 +380,7 @@ Partial Public Class frmGlobalMain_D650
     Private Function Convert_Uint32ToInt32(ByVal val As UInt32) As Int32
         Dim dvdr As Integer
         If val > 2147483647 Then
-            dvdr = val - 4294967295
+            dvdr = val - 4294967296L
         Else
             dvdr = val
         End If
@@ -486,7 +486,7 @@ Partial Public Class frmGlobalMain_D650
         tmpUint32 = tmpUint32 Or tmpUint32L
 
         If tmpUint32 > 2147483647 Then
-            Return tmpUint32 - 4294967295
+            Return tmpUint32 - 4294967296L
         Else
             Return tmpUint32
         End If
@@ -502,7 +502,7 @@ Partial Public Class frmGlobalMain_D650
         tmpUint32 = tmpUint32 Or tmpUint32L
 
         If tmpUint32 > 2147483647 Then
-            Return tmpUint32 - 4294967295
+            Return tmpUint32 - 4294967296L
         Else
             Return tmpUint32
         End If
@@ -513,7 +513,7 @@ Partial Public Class frmGlobalMain_D650
         Dim tmp As UInt16
         tmp = rdReg(indx)
         If tmp > 32767 Then
-            Return tmp - 65535
+            Return tmp - 65536
         ElseIf tmp = 32767 Then
             Return 0
         Else
@@ -524,7 +524,7 @@ Partial Public Class frmGlobalMain_D650
     'Read Int16 and Convert
     Private Function Convert_UshortToInt16(ByVal val As UInt16) As Int32
         If val > 32767 Then
-            Return val - 65535
+            Return val - 65536
         ElseIf val = 32767 Then
             Return 0
         Else
@@ -537,7 +537,7 @@ Partial Public Class frmGlobalMain_D650
         Dim tmp As UInt16
         tmp = rdReg(indx)
         If tmp > 32767 Then
-            Return tmp - 65535
+            Return tmp - 65536
         End If
         Return tmp
     End Function
