@@ -46,6 +46,41 @@ Public Class WindowD650Tests
             End Sub)
     End Sub
 
+    ' Rectifier 1's NTC 1 (11204 + 27) and the average's (11176 + 17) at -5.0 and -1.0 °C.
+    <Fact>
+    Public Sub Monitoring_RectifierTemperaturesBelowZeroAreShown()
+        Run({"11231=65486", "11193=65526"},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 0
+                WaitUntil(Function() frm.Lbl_Val_RecG_Ntc1.Text = "-1°C")
+                Assert.Equal("-5°C", frm.Lbl_Val_Rec1_Ntc1.Text)
+                Assert.Equal("-1°C", frm.Lbl_Val_RecG_Ntc1.Text)
+            End Sub)
+    End Sub
+
+    ' The sender editor (no page of DeviceFiles/D650.xml opens it) on sender 5, a temperature sender:
+    ' OK with the unit switched to mA keeps the resistances in ohm.
+    <Fact>
+    Public Sub SenderEditor_OkInMilliampsKeepsTheTableInOhm()
+        InitializeProgram()
+        Dim table(7, 15, 1) As Short
+        For k = 0 To 15
+            table(4, k, 0) = CShort(100 * (k + 1))
+            table(4, k, 1) = CShort(10 * k)
+        Next
+        Using editor As New SenderChart_D650
+            editor.SndTypIx(4) = 1
+            editor.getSenderPgIdx = 4
+            editor.getSetSenderTable = table
+            editor.Show()
+            editor.TblLytPnl_SndChrt.Controls.OfType(Of ComboBox)().Single().SelectedIndex = 1
+            Assert.Empty(MessagesDuring(Sub() editor.Btn_Snd1Chrt_OK.PerformClick()))
+        End Using
+        Assert.Equal(100S, table(4, 0, 0))
+        Assert.Equal(1600S, table(4, 15, 0))
+        Assert.Equal(150S, table(4, 15, 1))
+    End Sub
+
     <Fact>
     Public Sub PanelKeys_AreSentToTheDevice()
         Run({},
