@@ -343,6 +343,9 @@ Partial Public Class frmGlobalMain_408
             Case 5
                 tmpValue = Value / (10 ^ 5)
                 tmpString = tmpValue.ToString("0.00000")
+            Case 6
+                tmpValue = Value / (10 ^ 6)
+                tmpString = tmpValue.ToString("0.000000")
         End Select
         ' Converting the trimmed text back to Double drops trailing zeros, so "12.30" is shown as
         ' 12.3.
@@ -358,6 +361,9 @@ Partial Public Class frmGlobalMain_408
                 OutputValue = tmpVal.ToString
             Case 4
                 tmpVal = funcDontWrite(tmpString, 4)
+                OutputValue = tmpVal.ToString
+            Case 5
+                tmpVal = funcDontWrite(tmpString, 5)
                 OutputValue = tmpVal.ToString
             Case Else
                 OutputValue = tmpString
@@ -519,6 +525,9 @@ Partial Public Class frmGlobalMain_408
             Case 5
                 tmpValue = Value / (10 ^ 5)
                 tmpString = tmpValue.ToString("0.00000")
+            Case 6
+                tmpValue = Value / (10 ^ 6)
+                tmpString = tmpValue.ToString("0.000000")
         End Select
         Select Case NumDigits
             Case 1
@@ -533,6 +542,9 @@ Partial Public Class frmGlobalMain_408
             Case 4
                 tmpVal = funcDontWrite(tmpString, 4)
                 OutputValue = tmpVal.ToString & UnitString
+            Case 5
+                tmpVal = funcDontWrite(tmpString, 5)
+                OutputValue = tmpVal.ToString & UnitString
             Case Else
                 OutputValue = tmpString & UnitString
         End Select
@@ -544,9 +556,9 @@ Partial Public Class frmGlobalMain_408
 
         Dim tmpLen As Integer = tmpValueString.Length
         ' Drops the last caseValue characters of the formatted text, which cuts off digits without
-        ' rounding. Example: "12.3456" with caseValue 2 gives "12.34". The string must be at least
-        ' caseValue characters long.
-        Dim tmpSubString As String = tmpValueString.Substring(0, tmpLen - caseValue)
+        ' rounding. Example: "12.3456" with caseValue 2 gives "12.34". A string shorter than
+        ' caseValue characters is trimmed entirely.
+        Dim tmpSubString As String = tmpValueString.Substring(0, Math.Max(tmpLen - caseValue, 0))
 
         ' Trimming the entire string leaves nothing, which is read as zero.
         If tmpSubString = "" Then
