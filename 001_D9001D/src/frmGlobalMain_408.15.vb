@@ -61,7 +61,7 @@ Partial Class frmGlobalMain_408
         lsb = Convert.ToUInt32(rdReg(indx))
         temp_ = msb Or lsb
         If (temp_ > Int32.MaxValue) Then
-            temp = CInt(temp_ - UInt64.MaxValue)
+            temp = CInt(CLng(temp_) - 4294967296L)
         Else
             temp = CInt(temp_)
         End If
@@ -75,7 +75,7 @@ Partial Class frmGlobalMain_408
         Dim temp As Int32
         value = rdReg(indx)
         If (value > 32767) Then
-            temp = value - 65535
+            temp = value - 65536
         Else
             temp = value
         End If
