@@ -611,6 +611,8 @@ Partial Public Class frmGlobalMain_409Pro
                 tmpReturn = funcDontWrite(tmpRounded, 3)
             Case 4
                 tmpReturn = funcDontWrite(tmpRounded, 4)
+            Case 5
+                tmpReturn = funcDontWrite(tmpRounded, 5)
             Case Else
                 tmpReturn = tmpVal
         End Select
