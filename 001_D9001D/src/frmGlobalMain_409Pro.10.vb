@@ -108,7 +108,7 @@ Partial Public Class frmGlobalMain_409Pro
     ''' <remarks></remarks>
     Public Function EventListSaveToCSV(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
         Dim NLstr As String
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
         Dim TmpHdrLine_01, TmpHdrLine_02 As String
         Dim SubLine, TmpLine, TmpVal As String
         Dim RowCount, ColCount As Integer
@@ -181,6 +181,12 @@ Partial Public Class frmGlobalMain_409Pro
 
             sw.Close()
         Catch ex As Exception
+            If sw IsNot Nothing Then
+                Try
+                    sw.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
