@@ -390,7 +390,7 @@ Partial Public Class frmGlobalMain_408
     Public Function EventListSaveToCSV(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
         Dim CommaChar As String
         Dim IndexCommaLocation As Integer
-        Dim FileWriter As StreamWriter
+        Dim FileWriter As StreamWriter = Nothing
         Dim TmpStrgColHdr As String
         Dim TmpStrg As String
         Dim TmpSaveData As String
@@ -469,6 +469,12 @@ Partial Public Class frmGlobalMain_408
             Next
             FileWriter.Close()
         Catch ex As Exception
+            If FileWriter IsNot Nothing Then
+                Try
+                    FileWriter.Close()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
