@@ -364,7 +364,7 @@ Partial Public Class frmGlobalMain_409Pro
                 Dim BufferNo As Integer = CInt(r(1))
 
                 If r(2) = "BYTE" Then
-                    ValueInt = DK124_ConfigBuffer(BufferNo + 2) 'the range of byte will be 255. so byte address (BufferNo) + 2
+                    ValueInt = DK124_ConfigBuffer(BufferNo) 'the range of byte will be 255. so the single byte at BufferNo, where SaveParameterToBuffer_CC writes it
 
                 Else
                     ValueInt = bytesToInt(DK124_ConfigBuffer(BufferNo), DK124_ConfigBuffer(BufferNo + 1))
