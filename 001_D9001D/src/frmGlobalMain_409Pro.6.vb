@@ -554,10 +554,15 @@ Partial Public Class frmGlobalMain_409Pro
 
                     Dim UserString As Char() = ib.GetUserString
 
+                    Dim UserBytes(UserString.Length - 1) As Byte
                     For ISC As Integer = 0 To UserString.Length - 1
                         ' The character code must fit in a byte. A code above 255 makes the
-                        ' conversion throw an OverflowException, and nothing here catches it.
-                        DK124_ConfigBuffer(BufferAddress + ISC) = CType(AscW(UserString(ISC)), Byte)
+                        ' conversion throw an OverflowException before any label byte is
+                        ' written, so the slot keeps its old contents; nothing here catches it.
+                        UserBytes(ISC) = CType(AscW(UserString(ISC)), Byte)
+                    Next
+                    For ISC As Integer = 0 To UserBytes.Length - 1
+                        DK124_ConfigBuffer(BufferAddress + ISC) = UserBytes(ISC)
                     Next
 
                 End If
