@@ -138,11 +138,11 @@ Partial Public Class frmGlobalMain_408
         Public P_R As Integer
         Public P_S As Integer
         Public P_T As Integer
-        Public MainTotalP As UInt32
-        Public Q_R As UInt32
-        Public Q_S As UInt32
-        Public Q_T As UInt32
-        Public MainTotalQ As UInt32
+        Public MainTotalP As Integer
+        Public Q_R As Integer
+        Public Q_S As Integer
+        Public Q_T As Integer
+        Public MainTotalQ As Integer
         Public S_R As UInt32
         Public S_S As UInt32
         Public S_T As UInt32
