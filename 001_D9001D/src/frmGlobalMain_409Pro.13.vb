@@ -479,6 +479,8 @@ Partial Public Class frmGlobalMain_409Pro
                 SetPrgrssBrVal(False, 64, 32, 1, 0)
                 LoadFlashData()
             End If
+        Else
+            SetPrgrssBrVal(False, 64, 32, 1, 0)
         End If
         Btn_RdFrmFile.Enabled = tmpRdFrmFileBtnSts
         Btn_RdFrmDev.Enabled = tmpRdFrmDevBtnSts
