@@ -44,6 +44,31 @@ Public Class Window408Tests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_NegativeReactivePowerAndPowerFactorAreShownSigned()
+        ' Reactive power -10 (two registers), power factor -0.950 (one register).
+        Run({"20510=65526", "20511=65535", "20526=64586", "20530=5000"},
+            Sub(frm)
+                Show(frm.Lbl_Mains_Val_V_V1N)
+                WaitUntil(Function() frm.Lbl_Mains_Val_Hz_NA.Text = "50.00Hz")
+                Assert.Equal("-0.1kVAr", frm.Lbl_Mains_Val_kVAr_V1.Text)
+                Assert.Equal("-0.950 ", frm.Lbl_Mains_Val_Pf_V1.Text)
+                Assert.Equal("50.00Hz", frm.Lbl_Mains_Val_Hz_NA.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Monitoring_ZeroPowerAtAPowerRatioOf150_IsShown()
+        ' Current ratio 50 and voltage ratio 30 give a power ratio of 150: powers are shown in whole kW.
+        RunOn(54280, {"21194=54280", "101=50", "102=30", "20530=5000"},
+            Sub(frm As frmGlobalMain_408)
+                Show(frm.Lbl_Mains_Val_V_V1N)
+                WaitUntil(Function() frm.Lbl_Mains_Val_Hz_NA.Text = "50.00Hz")
+                Assert.Equal("0kW", frm.Lbl_Mains_Val_kW_V1.Text)
+                Assert.Equal("50.00Hz", frm.Lbl_Mains_Val_Hz_NA.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Configuration_ReadFromTheDeviceAndWrittenBack()
         Run({},
             Sub(frm)
