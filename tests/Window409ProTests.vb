@@ -43,6 +43,18 @@ Public Class Window409ProTests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_NegativeReactivePowerIsShownSigned()
+        ' Reactive power -10 on the first phase (two registers), frequency 50.00 Hz after it.
+        Run({"20510=65526", "20511=65535", "20530=5000"},
+            Sub(frm)
+                Open(frm, 0)
+                WaitUntil(Function() frm.Lbl_Mains_Val_Hz_NA.Text.StartsWith("50"))
+                Assert.Equal("-0.1kVAr", frm.Lbl_Mains_Val_kVAr_V1.Text)
+                Assert.StartsWith("50", frm.Lbl_Mains_Val_Hz_NA.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Configuration_ReadFromTheDeviceAndWrittenBack()
         Run({"69=50"},
             Sub(frm)
