@@ -74,9 +74,8 @@ Partial Public Class frmGlobalMain_D620
             bitMsk = 3
             dicIndx = 0
 
-            ' The shifts add up: after these three shifts the labels read bits 0-1, 2-3 and 6-7 of
-            ' the register, and bits 4-5 are never read. For example, 198 gives indexes 2, 1 and
-            ' 3.
+            ' The shifts add up: after these three shifts the labels read bits 0-1, 2-3 and 4-5 of
+            ' the register. For example, 198 gives indexes 2, 1 and 0.
             bitShftVal = bitShftVal >> 0
             ' Each 2-bit field gives an index from 0 to 3 into the input state text and color
             ' tables.
@@ -87,7 +86,7 @@ Partial Public Class frmGlobalMain_D620
             dicIndx = bitShftVal And bitMsk
             Lbl_Input_stt_2.Text = D9001D.ModBusRam.DigInStsStrD650(dicIndx)
             Lbl_Input_stt_2.BackColor = D9001D.ModBusRam.DigInStsColorD650(dicIndx)
-            bitShftVal = bitShftVal >> 4
+            bitShftVal = bitShftVal >> 2
             dicIndx = bitShftVal And bitMsk
             Lbl_Input_stt_3.Text = D9001D.ModBusRam.DigInStsStrD650(dicIndx)
             Lbl_Input_stt_3.BackColor = D9001D.ModBusRam.DigInStsColorD650(dicIndx)
@@ -314,7 +313,7 @@ Partial Public Class frmGlobalMain_D620
         j = 0
         tmpUint = 1
         For i = 0 To 31
-            tmpUint = 1 << i
+            tmpUint = 1UI << i
             If (val And tmpUint) > 0 Then
                 retVal(j) = i
                 j += 1
@@ -357,7 +356,7 @@ Partial Public Class frmGlobalMain_D620
 
         tmpUint = 1
         For i = 0 To 31
-            tmpUint = 1 << i
+            tmpUint = 1UI << i
             If (val And tmpUint) > 0 Then
                 Return i
             End If
@@ -369,7 +368,7 @@ Partial Public Class frmGlobalMain_D620
     Private Function Convert_Uint16ToInt16(ByVal val As UInt16) As Int16
         Dim tmp As Integer
         If val > 32767 Then
-            tmp = val - 65535
+            tmp = val - 65536
         Else
             tmp = val
         End If
@@ -379,7 +378,7 @@ Partial Public Class frmGlobalMain_D620
     Private Function Convert_Uint32ToInt32(ByVal val As UInt32) As Int32
         Dim tmp As Int32
         If val > 2147483647 Then
-            tmp = val - &HFFFFFFFF
+            tmp = CInt(val - &H100000000L)
         Else
             tmp = val
         End If
@@ -508,7 +507,7 @@ Partial Public Class frmGlobalMain_D620
         retUInt = retValH Or retValL
 
         If retUInt > 2147483647 Then
-            ret = retUInt - &HFFFFFFFF
+            ret = CInt(retUInt - &H100000000L)
         Else
             ret = retUInt
         End If
@@ -529,7 +528,7 @@ Partial Public Class frmGlobalMain_D620
         retUInt = retValH Or retValL
 
         If retUInt > 2147483647 Then
-            ret = retUInt - &HFFFFFFFF
+            ret = CInt(retUInt - &H100000000L)
         Else
             ret = retUInt
         End If
@@ -544,7 +543,7 @@ Partial Public Class frmGlobalMain_D620
         retUint16 = rdReg(indx)
 
         If (retUint16 > 32767) Then
-            rtrnVal = retUint16 - 65535
+            rtrnVal = retUint16 - 65536
         ElseIf retUint16 = 32767 Then
             rtrnVal = 0
         Else
@@ -558,7 +557,7 @@ Partial Public Class frmGlobalMain_D620
         Dim rtrnVal As Int32
 
         If (val > 32767) Then
-            rtrnVal = val - 65535
+            rtrnVal = val - 65536
         ElseIf val = 32767 Then
             rtrnVal = 0
         Else
@@ -575,7 +574,7 @@ Partial Public Class frmGlobalMain_D620
         retUint16 = rdReg(indx)
 
         If (retUint16 > 32767) Then
-            rtrnVal = retUint16 - 65535
+            rtrnVal = retUint16 - 65536
         Else
             rtrnVal = retUint16
         End If
@@ -980,9 +979,11 @@ Partial Public Class frmGlobalMain_D620
                 If ReadResult = 1 Then
 
                 Else
+                    MessageBox.Show("Counter Reset Failed")
                 End If
 
             Catch ex As Exception
+                MessageBox.Show("Counter Reset Failed")
                 If 0 Then MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
 
