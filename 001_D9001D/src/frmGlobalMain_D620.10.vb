@@ -135,9 +135,8 @@ Partial Public Class frmGlobalMain_D620
                 Me.TlStrpLbl1_DataSts.Text = languageDict("Pleasechecktheconnection!")
             End If
         Catch ex As Exception
-            If False Then MsgBox("WriteLngToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            ' Exceptions end here with no message, because the MsgBox sits behind If False. Only
-            ' the progress bar reset is visible.
+            MsgBox("WriteLngToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            ' Exceptions end here: the message is shown and the progress bar is reset.
             SetPrgrssBrVal(False, 64, 32, 1, 0)
         End Try
 
