@@ -154,7 +154,7 @@ Partial Public Class frmGlobalMain_D620
             Next
 
         Catch ex As Exception
-            If False Then MsgBox("InitSetCnfgSnd0Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("InitSetCnfgSnd0Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -200,7 +200,7 @@ Partial Public Class frmGlobalMain_D620
             Next
 
         Catch ex As Exception
-            If False Then MsgBox("InitSetCnfgSnd1Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("InitSetCnfgSnd1Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -246,7 +246,7 @@ Partial Public Class frmGlobalMain_D620
             Next
 
         Catch ex As Exception
-            If False Then MsgBox("InitSetCnfgSnd2Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("InitSetCnfgSnd2Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -292,7 +292,7 @@ Partial Public Class frmGlobalMain_D620
             Next
 
         Catch ex As Exception
-            If False Then MsgBox("InitSetCnfgSnd3Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            MsgBox("InitSetCnfgSnd3Prm() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
