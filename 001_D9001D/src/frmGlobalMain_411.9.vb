@@ -387,6 +387,7 @@ Partial Public Class frmGlobalMain_411
             myStreamWriter.Close()
 
         Catch ex
+            If myStreamWriter IsNot Nothing Then myStreamWriter.Close()
             MsgBox(ex.Message, vbExclamation, EvntSvFileTitle)
             Return False
         End Try
