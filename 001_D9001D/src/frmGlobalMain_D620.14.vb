@@ -517,6 +517,7 @@ Partial Public Class frmGlobalMain_D620
     End Sub
 
     Function EventListSaveToCSV(ByVal filename As String, ByVal Dgv As DataGridView) As Boolean
+        Dim fs As IO.StreamWriter = Nothing
         Try
             Dim strHead As String = ""
             Dim strValue As String = ""
@@ -528,7 +529,7 @@ Partial Public Class frmGlobalMain_D620
             Dim delimiter As String = ";"
             Dim MulNwLnChr As Integer = 0
             ' Create or overwrite the file.
-            Dim fs As IO.StreamWriter = New IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            fs = New IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
             ' Add some text to the file.
             '************************************************
             strHead = """" & "Device Type : " & """" & delimiter & """" & DevTypInfo(0).ToString("X4") & """" & delimiter
@@ -588,6 +589,7 @@ Partial Public Class frmGlobalMain_D620
             Next
             fs.Close()
         Catch ex As Exception
+            If fs IsNot Nothing Then fs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
