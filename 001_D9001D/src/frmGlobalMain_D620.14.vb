@@ -37,8 +37,8 @@ Partial Public Class frmGlobalMain_D620
             EvntBaseIx = 0
 
             ' Both buttons stay off during the read because DoEvents below lets clicks through.
-            ' The read button comes back on at every exit except an exception; the file button
-            ' comes back on only after a full read.
+            ' The read button comes back on at every exit; the file button comes back on only
+            ' after a full read.
             Btn_WriteEventsToFile.Enabled = False
             Btn_ReadEventLogFromDevice.Enabled = False
 
@@ -125,11 +125,10 @@ Partial Public Class frmGlobalMain_D620
             Btn_WriteEventsToFile.Enabled = True
             Return 1
         Catch ex As Exception
-            Dim msg As Boolean = False
-            If msg Then
-                MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetAllEvents() : ---> " & ex.Message, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, MsgBxPrgTitleStr)
             SetPrgrssBrVal(False, 64, 32, 1, 0)
+            TlStrp_ReadState.Text = languageDict("EventReadFail") 'Event Okuma Basarisiz...
+            Btn_ReadEventLogFromDevice.Enabled = True
             Return 0
         End Try
     End Function
