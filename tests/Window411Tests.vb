@@ -197,6 +197,23 @@ Public Class Window411Tests
         End Try
     End Sub
 
+    ' The energy counters show the one decimal their code asks for: 1234 tenths of a kWh.
+    <Fact>
+    Public Sub Counters_ShownWithTheirOwnNumberOfDecimals()
+        Dim port As Integer
+        Dim dev As Process = StartDevice(54289, port, Values("12288=1234"))
+        Try
+            Dim w As frmGlobalMain_411 = Connect(port)
+            Dim tree As TreeView = Find(Of TreeView)(w, "TrVw_Scada")
+            tree.SelectedNode = tree.Nodes(0).Nodes(4)
+            Pump(2000)
+            Assert.Equal((123.4).ToString("0.0"), w.UsrCnt_kWhImp_1.CounterValue)
+        Finally
+            CloseAll()
+            dev.Kill()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Counters_SetAValueAndResetTheMinMaxValues()
         Dim port As Integer

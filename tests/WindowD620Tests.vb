@@ -32,6 +32,17 @@ Public Class WindowD620Tests
             End Sub)
     End Sub
 
+    ' Rectifier 1's first temperature (register 11231) below zero: &HFF06 is -25.0 degrees.
+    <Fact>
+    Public Sub Monitoring_ARectifierBelowZeroShowsItsNegativeTemperature()
+        Run({"11231=65286"},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 0
+                WaitUntil(Function() frm.Lbl_Val_Rec1_Ntc1.Text = "-25°C")
+                Assert.Equal("-25°C", frm.Lbl_Val_Rec1_Ntc1.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub Configuration_ReadFromTheDeviceAndWrittenBack()
         Run({"64=4660"},
