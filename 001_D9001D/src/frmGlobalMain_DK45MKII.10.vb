@@ -596,7 +596,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         Dim tempSample As Int32
 
         If val > Short.MaxValue Then
-            tempSample = val - 65535
+            tempSample = val - 65536
         Else
             tempSample = val
         End If
@@ -607,7 +607,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         Dim tempSample As Int32
 
         If val > Int32.MaxValue Then
-            tempSample = val - 4294967295
+            tempSample = val - 4294967296
         Else
             tempSample = val
         End If
@@ -709,7 +709,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         tempSample = Pti1 Or Pti2
 
         If tempSample > Int32.MaxValue Then
-            Return tempSample - 4294967295
+            Return tempSample - 4294967296
         Else
             Return tempSample
         End If
@@ -734,7 +734,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         tempSample = rdReg(indx)
 
         If (tempSample) > Short.MaxValue Then
-            Return tempSample - 65535
+            Return tempSample - 65536
         Else
             Return CInt(tempSample)
         End If
@@ -745,7 +745,7 @@ Partial Public Class frmGlobalMain_DK45MKII
         tempSample = rdReg(indx)
 
         If (tempSample) > Short.MaxValue Then
-            Return tempSample - 65535
+            Return tempSample - 65536
         Else
             Return CShort(tempSample)
         End If
