@@ -148,11 +148,11 @@ Partial Class frmGlobalMain_DK45MKII
                     intOutput = bytesToInt(DK411_ConfigBuffer(index), DK411_ConfigBuffer(index + 1))
                     If row.Item(3) = "SIGNED" Then '-ve value handling
                         ' Signed rows load only when column 11 is "50" or "500"; other signed rows
-                        ' leave the control unchanged. Words above 32767 load as 65535 minus the
-                        ' word, so raw 65530 loads as 5.
+                        ' leave the control unchanged. Words above 32767 load as the word minus
+                        ' 65536, so raw 65530 loads as -6.
                         If row.Item(11) = "50" Or row.Item(11) = "500" Then
                             If intOutput > 32767 Then
-                                cCntrl.ReadValue = 65535 - intOutput
+                                cCntrl.ReadValue = intOutput - 65536
                             Else
                                 cCntrl.ReadValue = CInt(intOutput)
                             End If
