@@ -96,7 +96,7 @@ Partial Public Class frmGlobalMain_DK45MKII
 
             ' The file is read as three 16-bit words, 4096 data bytes and a 32-bit checksum, all
             ' little-endian through BinaryReader, so a complete file is 6 + 4096 + 4 = 4106 bytes.
-            If fs.Length >= 4100 Then
+            If fs.Length >= 4106 Then
 
 
                 For i = 0 To 2
