@@ -92,9 +92,9 @@ Partial Public Class frmGlobalMain_DK45MKII
 
                         ' With the defaults on a read, TmpVar = 64 * 32 = 2048, and 2048 \ 28 = 73
                         ' with remainder 4. The remainder branch therefore applies and the maximum
-                        ' becomes (73 + 1) * Cfc = 74. When TmpVar is 28 or less, neither branch
-                        ' runs and the maximum is 0.
-                        If TmpVar > UsbMaxDataSize Then
+                        ' becomes (73 + 1) * Cfc = 74. When TmpVar fits in one packet, the maximum
+                        ' is 1 * Cfc.
+                        If TmpVar > 0 Then
                             ' CByte throws OverflowException for values above 255. The empty Catch
                             ' then leaves the bar and PrgrsBarCnt as they were.
                             PrgrssBrSzVar = CByte(TmpVar \ UsbMaxDataSize) * Cfc
@@ -306,7 +306,9 @@ Partial Public Class frmGlobalMain_DK45MKII
         ' other tables.
         Call LoadDeviceFilesForForms()
 
-        Call AddTabControls()
+        If DT_Tables IsNot Nothing AndAlso DT_GroupBoxes IsNot Nothing AndAlso DT_ParameterControls IsNot Nothing Then
+            Call AddTabControls()
+        End If
         Call LoadTreeviews()
     End Sub
 
