@@ -310,12 +310,13 @@ Partial Public Class frmGlobalMain_DK45MKII
             Case MB411_CalcTypes.VOLTt
                 AsVal = "V"
                 ' When VoltTrfRatio is 100 or less, the value is in tenths of a volt: 2305 gives
-                ' "230.5V". When it is above 100, the value is shown in kV with 2 or 3 low bits
+                ' "230.5V". From 101 to 1000 it is in whole volts with bit 0 cleared. When it is
+                ' above 1000, the value is shown in kV with 2 or 3 low bits
                 ' cleared, then divided by 10000. With a ratio of 5000, 110003 gives 110000, which
                 ' gives "11kV".
                 If VoltTrfRatio < 101 Then
                     AsMltp = 1 : AsDp = 0
-                ElseIf VoltTrfRatio < 100 Then
+                ElseIf VoltTrfRatio < 1001 Then
                     AsMltp = 0 : AsDp = 1
                 Else
                     AsVal = "kV"
@@ -564,6 +565,8 @@ Partial Public Class frmGlobalMain_DK45MKII
                 DetVal = cp / 1000
             Case 4
                 DetVal = cp / 10000
+            Case 5
+                DetVal = cp / 100000
 
         End Select
 
@@ -830,6 +833,8 @@ Partial Public Class frmGlobalMain_DK45MKII
                 DetVal = cp / 1000
             Case 4
                 DetVal = cp / 10000
+            Case 5
+                DetVal = cp / 100000
         End Select
 
         ReturnString = DetVal.ToString & AsVal
