@@ -337,12 +337,13 @@ Partial Public Class frmGlobalMain_DK70
             '
             Case Module_DKM_411.MB411_CalcTypes.VOLTt
                 UnitStr = "V"
-                ' Up to ratio 100, the value is tenths of a volt. Above that it is shown in kV as
-                ' value / 10000, with the low 2 bits cleared up to ratio 10000 and 3 bits above.
+                ' Up to ratio 100, the value is tenths of a volt. 101 to 1000 gives whole volts
+                ' with bit 0 cleared. Above that it is shown in kV as value / 10000, with the low
+                ' 2 bits cleared up to ratio 10000 and 3 bits above.
                 If VoltTrfRatio < 101 Then
                     MeasureSt = 1
                     DcplSt = 0
-                ElseIf VoltTrfRatio < 100 Then
+                ElseIf VoltTrfRatio < 1001 Then
                     MeasureSt = 0
                     DcplSt = 1
                 Else
@@ -497,6 +498,8 @@ Partial Public Class frmGlobalMain_DK70
                 tmpVal1 = tmpVal / 1000
             Case 4
                 tmpVal1 = tmpVal / 10000
+            Case 5
+                tmpVal1 = tmpVal / 100000
         End Select
         '
         tmpStr = tmpVal1.ToString & UnitStr
@@ -667,6 +670,8 @@ Partial Public Class frmGlobalMain_DK70
                 tmpVal1 = tmpVal / 1000
             Case 4
                 tmpVal1 = tmpVal / 10000
+            Case 5
+                tmpVal1 = tmpVal / 100000
         End Select
         '
         tmpStr = tmpVal1.ToString & UnitStr
