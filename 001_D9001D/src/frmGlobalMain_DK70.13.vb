@@ -13,7 +13,7 @@ Partial Public Class frmGlobalMain_DK70
             Dim BtnSnd As DK_ButtonSender
 
             ' The clicked control must sit directly inside a DK_ButtonSender. Any other parent
-            ' makes the cast throw, and the catch ends the handler without showing the chart.
+            ' makes the cast throw, and the catch reports it and the chart is not shown.
             BtnSnd = CType(CType(sender, Control).Parent, DK_ButtonSender)
 
             ' Page indices: temperature sensors 1 to 4 map to 0 to 3, pressure sensors 1 to 4 to 4
@@ -45,10 +45,10 @@ Partial Public Class frmGlobalMain_DK70
             objSenderChart_Glb.getSenderPgIdx = SndPgIx
             objSenderChart_Glb.getSetSenderTable = SndTableDK
             ' objSenderChart_Glb must exist before this handler runs. If it is Nothing, the access
-            ' throws and the catch hides it.
+            ' throws and the catch reports it.
             objSenderChart_Glb.ShowDialog()
         Catch ex As Exception
-
+            MsgBox("Btn_Snd_GrphEdit_Click() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -60,7 +60,7 @@ Partial Public Class frmGlobalMain_DK70
         msgBoxStr = "Service A" & " Counter Reset"
 
         ' Nothing is sent unless the user picks OK.
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -74,13 +74,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
 
@@ -90,7 +89,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Service B" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -100,13 +99,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -115,7 +113,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Service C" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -125,13 +123,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -140,7 +137,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Service D" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -149,13 +146,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -164,7 +160,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Service E" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -173,13 +169,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -188,7 +183,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "All Services" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -198,13 +193,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -213,7 +207,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Run Hour" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -225,13 +219,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -240,7 +233,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Load Hour" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -250,13 +243,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -265,7 +257,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Motor Start Hour" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -275,13 +267,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -290,7 +281,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim msgBoxStr As String, ErrCode As Byte
         msgBoxStr = "Fan Start Hour" & " Counter Reset"
 
-        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(msgBoxStr, MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
             Try
 
                 ErrCode = 0
@@ -300,13 +291,12 @@ Partial Public Class frmGlobalMain_DK70
                 ErrCode = Glb_WriteSingleRegister()
                 If ErrCode = 1 Then
                 Else
+                    MsgBox(msgBoxStr & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
                 End If
 
 
             Catch ex As Exception
-                If False Then
-                    MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-                End If
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
 
@@ -340,10 +330,13 @@ Partial Public Class frmGlobalMain_DK70
             MBVariable.MBRegisterDataVar = ButIx
             MBVariable.MBDtAddrVar = 8193 'CMF address
 
-            Glb_WriteSingleRegister()
+            If Glb_WriteSingleRegister() <> 1 Then
+                MsgBox("SendSimulateButton() : ---> write failed", MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End If
 
 
         Catch ex As Exception
+            MsgBox("SendSimulateButton() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
     Private Sub Btn_Pnl_Up_Click(sender As Object, e As EventArgs) Handles Btn_Pnl_Up.Click
@@ -508,7 +501,7 @@ Partial Public Class frmGlobalMain_DK70
                 DevTmBuf(6) = TmNow.Second
             Else
                 ' A year before 2000 gives a negative value, which UInt16 cannot hold. The
-                ' conversion throws, the catch swallows it and nothing is written to the device.
+                ' conversion throws, the catch reports it and nothing is written to the device.
                 DevTmBuf(0) = Me.DtTmPckr_Cnfg_MdDate.Value.Year - 2000
                 DevTmBuf(1) = Me.DtTmPckr_Cnfg_MdDate.Value.Month
                 DevTmBuf(2) = Me.DtTmPckr_Cnfg_MdDate.Value.Day
@@ -533,11 +526,11 @@ Partial Public Class frmGlobalMain_DK70
             ' above.
             MBVariable.MBWordOfBlckVar = 7
             MBVariable.MBNumOfBlckVar = 1
-            Glb_WriteMultiRegister()
-        Catch ex As Exception
-            If False Then
-                MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            If Glb_WriteMultiRegister() <> 1 Then
+                MsgBox(languageDict("Pleasechecktheconnection!"), MsgBoxStyle.Exclamation, MsgBxPrgTitleStr)
             End If
+        Catch ex As Exception
+            MsgBox("SetDeviceTime() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
