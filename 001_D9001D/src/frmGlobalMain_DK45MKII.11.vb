@@ -288,7 +288,7 @@ Partial Public Class frmGlobalMain_DK45MKII
             objSenderChart_Glb.ShowDialog()
 
         Catch ex As Exception
-
+            MsgBox("Btn_Snd_GrphEdit_Click() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -300,7 +300,7 @@ Partial Public Class frmGlobalMain_DK45MKII
     ''' </summary>
     Private Sub Btn_Counters_ServA_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_ServA_Reset.Click
         Dim CountMassage As String = "Service A Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -308,14 +308,16 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 2
                 SetMBVars(8197, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
     Private Sub Btn_Counters_ServB_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_ServB_Reset.Click
         Dim CountMassage As String = "Service B Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -323,14 +325,16 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 4
                 SetMBVars(8197, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
     Private Sub Btn_Counters_ServC_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_ServC_Reset.Click
         Dim CountMassage As String = "Service C Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -338,14 +342,16 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 8
                 SetMBVars(8197, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
     Private Sub Btn_Counters_ServD_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_ServD_Reset.Click
         Dim CountMassage As String = "Service D Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -353,14 +359,16 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 16
                 SetMBVars(8197, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
     Private Sub Btn_Counters_ServE_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_ServE_Reset.Click
         Dim CountMassage As String = "Service E Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -368,14 +376,16 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 32
                 SetMBVars(8197, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
     Private Sub Btn_Counters_ServicesAll_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_ServicesAll_Reset.Click
         Dim CountMassage As String = "All Services Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -383,8 +393,10 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 1
                 SetMBVars(8197, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -393,7 +405,7 @@ Partial Public Class frmGlobalMain_DK45MKII
     ''' </summary>
     Private Sub Btn_Counters_RunHour_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_RunHour_Reset.Click
         Dim CountMassage As String = "Run Hour Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -401,14 +413,16 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 1
                 SetMBVars(8196, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
     Private Sub Btn_Counters_LoadHour_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_LoadHour_Reset.Click
         Dim CountMassage As String = "Load Hour Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -416,14 +430,16 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 2
                 SetMBVars(8196, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
     Private Sub Btn_Counters_MotorStarHour_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Counters_MotorStarHour_Reset.Click
         Dim CountMassage As String = "Motor Start Hour Counter Reset"
-        If MsgBox(CountMassage, vbCritical + vbOKCancel + vbQuestion, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
+        If MsgBox(CountMassage, vbCritical + vbOKCancel, languageDict("CounterReset") & "!") = MsgBoxResult.Ok Then
 
             Try
                 Dim tmpByte As Byte = 0
@@ -431,8 +447,10 @@ Partial Public Class frmGlobalMain_DK45MKII
                 MBRegisterDataVar = 4
                 SetMBVars(8196, 1, 1)
                 tmpByte = Glb_WriteSingleRegister()
+                If tmpByte <> 1 Then MsgBox(CountMassage & " failed", MsgBoxStyle.Critical, MsgBxPrgTitleStr)
 
             Catch ex As Exception
+                MsgBox(" ResetDevCounters() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             End Try
         End If
     End Sub
@@ -462,9 +480,11 @@ Partial Public Class frmGlobalMain_DK45MKII
         Try
             MBRegisterDataVar = ButIx
             MBDtAddrVar = 8193
-            Glb_WriteSingleRegister()
+            If Glb_WriteSingleRegister() <> 1 Then
+                MsgBox("SendSimulateButton() : ---> write failed", MsgBoxStyle.Information, MsgBxPrgTitleStr)
+            End If
         Catch ex As Exception
-
+            MsgBox("SendSimulateButton() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
     Private Sub Btn_Pnl_Up_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Pnl_Up.Click
