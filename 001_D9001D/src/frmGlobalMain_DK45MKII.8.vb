@@ -385,6 +385,8 @@ Partial Public Class frmGlobalMain_DK45MKII
                 TlStrp_ReadState.Text = "Event Read Fail"
             End If
         Catch ex As Exception
+            TlStrp_ReadState.Text = "Event Read Fail"
+            MsgBox("Read_EventsFromDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
             SetPrgrssBrVal(False, 64, 32, 1, 0)
             Btn_ReadEventLogFromDevice.Enabled = True
 
@@ -726,6 +728,7 @@ Partial Public Class frmGlobalMain_DK45MKII
                 .Dispose()
             End With
         Catch ex As Exception
+            MsgBox("Write_EventToFile() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
         ' Both event buttons end enabled whatever their earlier state; the other buttons get their
