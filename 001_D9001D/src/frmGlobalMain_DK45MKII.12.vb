@@ -402,12 +402,12 @@ TheEnd:
             End If
 
         Catch ex As Exception
-            Dim StartWriteBlk As Boolean = False
+            Dim StartWriteBlk As Boolean = True
             If StartWriteBlk = True Then
                 MsgBox("WriteLngToDevice() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
             End If
-            ' An exception also ends the upload silently, and the progress bar is reset as on the
-            ' normal path.
+            ' An exception also ends the upload with a message, and the progress bar is reset as on
+            ' the normal path.
             SetPrgrssBrVal(False, 64, 32, 1, 0)
         End Try
         ' The menus are re-enabled unconditionally, but the buttons go back to the states saved
