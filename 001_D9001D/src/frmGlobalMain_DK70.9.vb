@@ -16,8 +16,8 @@ Partial Public Class frmGlobalMain_DK70
 
     ''' <summary>
     ''' Prompts for a value, scales it by tmpMultiply and writes it to the counter at tmpAddr. Every
-    ''' caller uses 10, so typing 12345 sends 123450. The scaled value must fit in UInt32; an
-    ''' overflow or any other exception ends in the Catch with no message shown.
+    ''' caller uses 10, so typing 12345 sends 123450. A scaled value that does not fit in UInt32
+    ''' is refused with a message; any other exception ends in the Catch with no message shown.
     ''' </summary>
     Private Sub Write_CounterValue(ByVal tmpMultiply As Integer, ByVal tmpAddr As UInt16)
         Try
@@ -26,7 +26,9 @@ Partial Public Class frmGlobalMain_DK70
             If IsNumeric(tmpStr) = True Then
                 If (tmpStr.IsUint32 = True) Then
                     UInt32.TryParse(tmpStr, tmpValue)
-                    If (Write_CounterValueUint32(tmpValue * tmpMultiply, tmpAddr) = True) Then
+                    If (CLng(tmpValue) * tmpMultiply > UInt32.MaxValue) Then
+                        MsgBox("Counter Value Out Of Range")
+                    ElseIf (Write_CounterValueUint32(tmpValue * tmpMultiply, tmpAddr) = True) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
                         MsgBox("Counter Value Update Failed")
