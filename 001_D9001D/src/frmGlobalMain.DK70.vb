@@ -19,7 +19,7 @@ Partial Public Class frmGlobalMain_DK70
     End Sub
 
     Private Sub frmGlobalMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Any exception here skips every later init step without a message.
+        ' Any exception here skips every later init step and is reported.
         Try
             ' Gives module code access to this form's polling timer.
             MainControlModule.PollingTimer = PollingTimer
@@ -47,7 +47,7 @@ Partial Public Class frmGlobalMain_DK70
             Init_EventsTable()
             WorkOffLineBuffOp()
         Catch ex As Exception
-            If False Then MessageBox.Show("frmGlobalMain_411/frmGlobalMain_411_Load()" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("frmGlobalMain_411/frmGlobalMain_411_Load()" + vbCrLf + ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
