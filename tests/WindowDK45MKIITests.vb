@@ -146,6 +146,26 @@ Public Class WindowDK45MKIITests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_ANegativeTemperatureShowsBelowZero()
+        ' Sensor 1 temperature (register 10280) holds the word 65535, that is -1.
+        Run({"10280=65535"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Mains_Val_C_T1.Text.StartsWith("-"))
+                Assert.Equal("-1°C", frm.Lbl_Mains_Val_C_T1.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EventLog_ARecordWithANegativeTemperatureIsListed()
+        ' Newest record 1, its sensor 1 temperature (record word 18) the word 65535, that is -1.
+        Run({"10392=1", "2050=0", "2066=65535"},
+            Sub(frm)
+                Press(frm.Btn_ReadEventLogFromDevice)
+                Assert.Single(frm.Dgv_Events.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Counters_ResetsAreSentToTheDevice()
         Run({},
             Sub(frm)

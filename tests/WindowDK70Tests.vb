@@ -45,6 +45,16 @@ Public Class WindowDK70Tests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_ShowsTheAverageCurrent()
+        ' The average current sits at offset 67 of the mains block (register 10307): 12.3 A.
+        Run({"10307=123"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Mains_Val_I_CurrAvg.Text = (12.3).ToString() & "A")
+                Assert.Equal((12.3).ToString() & "A", frm.Lbl_Mains_Val_I_CurrAvg.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Configuration_ReadFromTheDeviceEditedAndWrittenBack()
         ' The page's first parameter sits on register 128, the first one the window writes.
         Run({"128=42", "130=7"},
