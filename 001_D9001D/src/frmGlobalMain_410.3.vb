@@ -20,7 +20,7 @@ Partial Public Class frmGlobalMain_410
     End Sub
 
     Private Sub frmGlobalMain_410_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' An exception in any step skips the remaining initialisation without a message.
+        ' An exception in any step skips the remaining initialisation and shows its message.
         Try
             ' The module-level polling code drives this form's timer, so it must be handed over
             ' before the connection starts.
@@ -59,6 +59,7 @@ Partial Public Class frmGlobalMain_410
             Init_EventsTable()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 
