@@ -531,6 +531,7 @@ Partial Public Class frmGlobalMain_410
 
         Dim SpltChr As String
         Dim Indx3 As Integer
+        Dim outFile As StreamWriter = Nothing
 
         Try
             Dim Str3 As String = ""
@@ -543,7 +544,7 @@ Partial Public Class frmGlobalMain_410
             SpltChr = ";"
 
             ' Overwrite mode: saving to an existing file replaces its current contents.
-            Dim outFile As New StreamWriter(filename, False, System.Text.Encoding.UTF8)
+            outFile = New StreamWriter(filename, False, System.Text.Encoding.UTF8)
 
             Str3 = _
             """Device Type : """ & _
@@ -635,6 +636,12 @@ Partial Public Class frmGlobalMain_410
             outFile.Close()
         Catch ex As Exception
             ' Returning False makes callers skip "Write OK!" and keep the old folder.
+            If outFile IsNot Nothing Then
+                Try
+                    outFile.Dispose()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, EvntSvFileTitle)
             Return False
         End Try
