@@ -508,8 +508,8 @@ Partial Public Class frmGlobalMain_410
         End Select
 
         ' DispPoint is the number of characters then cut off by funcDontWrite. For example,
-        ' "12.3456" with 2 cut gives 12.34. Only 1 to 4 are handled, so the DispPoint of 5 from
-        ' the largest power band falls to Case Else and the value stays uncut.
+        ' "12.3456" with 2 cut gives 12.34. Only 1 to 5 are handled; any other DispPoint falls to
+        ' Case Else and the value stays uncut.
         Select Case DispPoint
 
             Case 1
@@ -530,6 +530,11 @@ Partial Public Class frmGlobalMain_410
             Case 4
 
                 tmpString = funcDontWrite(strDataString, 4).ToString
+                EndString = tmpString
+
+            Case 5
+
+                tmpString = funcDontWrite(strDataString, 5).ToString
                 EndString = tmpString
 
             Case Else
@@ -778,6 +783,11 @@ Partial Public Class frmGlobalMain_410
                 tmpString = funcDontWrite(strDataString, 4).ToString
                 EndString = tmpString & strUnitString
 
+            Case 5
+
+                tmpString = funcDontWrite(strDataString, 5).ToString
+                EndString = tmpString & strUnitString
+
             Case Else
 
                 EndString = strDataString & strUnitString
@@ -804,7 +814,7 @@ Partial Public Class frmGlobalMain_410
             Dim DoubleTemp As Double = 0
 
             ValueLength = tmpValueString.Length
-            ValueString = tmpValueString.Substring(0, ValueLength - caseValue)
+            ValueString = tmpValueString.Substring(0, Max(0, ValueLength - caseValue))
 
             If ValueString = "" Then
                 DoubleTemp = 0
@@ -818,8 +828,7 @@ Partial Public Class frmGlobalMain_410
 
         Catch ex As Exception
 
-            ' When caseValue is longer than the string, Substring throws and the whole uncut value
-            ' is returned instead.
+            ' When cutting or parsing fails, the whole uncut value is returned instead.
             Return Convert.ToDouble(tmpValueString)
 
         End Try
