@@ -278,6 +278,7 @@ Partial Public Class frmGlobalMain_410
     Function PrmtrsLoadToPrm(ByVal filename As String, ByRef DataBuf() As Byte) As Boolean
         Dim retval As Boolean = False
         Dim fs As FileStream = Nothing
+        Dim tmpBuf(4095) As Byte
         Try
             fs = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Dim rdData As New BinaryReader(fs)
@@ -293,14 +294,13 @@ Partial Public Class frmGlobalMain_410
                     tmp = rdData.ReadUInt16
                     sum32 += tmp
                     ' DevTypInfo is overwritten before validation, and every failing path below
-                    ' clears it back to zeros. DataBuf is not cleared and keeps whatever bytes
-                    ' were read.
+                    ' clears it back to zeros. DataBuf is only written once the file is accepted.
                     MBVariable.DevTypInfo(i) = tmp
                 Next
                 For j = 0 To 4095
                     tmp = rdData.ReadByte
                     sum32 += tmp
-                    DataBuf(j) = tmp
+                    tmpBuf(j) = tmp
                 Next
                 checksum1 = rdData.ReadUInt32
                 ' This is the same conversion as on the save side. Here the sum cannot go
@@ -310,6 +310,7 @@ Partial Public Class frmGlobalMain_410
                 ' DevTypInfo word equals 54288. The sum covers the three header words and all 4096
                 ' bytes, but not the checksum itself.
                 If ((checksum1 = checksum2) And (MBVariable.DevTypInfo(0) = 54288)) Then
+                    Array.Copy(tmpBuf, DataBuf, 4096)
                     retval = True
                 Else
                     retval = False
