@@ -168,7 +168,7 @@ Partial Public Class frmGlobalMain_410
 
     Private Sub Read_FlashDataLogFromDevice()
         ' After this call only the two data log buttons are enabled again on success, and only the
-        ' read log button after an exception; the other read and write buttons stay disabled.
+        ' read log button after a failure or an exception; the other read and write buttons stay disabled.
         Set_ReadWriteButtons(ReadWriteButtonsState.AllDisable)
         Try
 
@@ -179,9 +179,9 @@ Partial Public Class frmGlobalMain_410
             If getSwVersion() < 5 Then
                 ' Software versions below 5 take this count; version 5 and above use the larger
                 ' one.
-                NumberOfRecordToRead = 16385 '256 Events per block * 64 blocks of flash memory = 16384
+                NumberOfRecordToRead = 16384 '256 Events per block * 64 blocks of flash memory = 16384
             Else
-                NumberOfRecordToRead = 63489   '256 Events per block * 248 blocks of TE flash memory
+                NumberOfRecordToRead = 63488   '256 Events per block * 248 blocks of TE flash memory
             End If
 
             'clear the reading byte frame array
@@ -195,7 +195,7 @@ Partial Public Class frmGlobalMain_410
             TlStrpPrgrssBr.Size = New System.Drawing.Size(300, 20)
 
             ' Only a return of 1 counts as success. On any other result Records keeps its previous
-            ' content and no button is enabled again in this method.
+            ' content and only the read log button is enabled again.
             If RegError = 1 Then
 
                 ' The first register read from 21158 becomes EventIndexPointer, which writeData
@@ -204,16 +204,16 @@ Partial Public Class frmGlobalMain_410
                 'clear our list of record
                 Records.Clear()
 
-                ' The loop runs from 0 to NumberOfRecordToRead inclusive, one pass more than that
-                ' count. Each pass writes the record index to register 16402 before reading 32
+                ' The loop runs from 0 to NumberOfRecordToRead - 1, one pass per record. Each pass
+                ' writes the record index to register 16402 before reading 32
                 ' registers at &H1000, so the pointer write must stay first.
-                For counter As Integer = 0 To NumberOfRecordToRead
+                For counter As Integer = 0 To NumberOfRecordToRead - 1
 
                     'Load Reading pointer
                     MBVariable.MBRegisterDataVar = counter
                     MBVariable.SetMBVars(16402, 1, 1)
                     ' The status label changes only every 100 records and on the last one.
-                    If counter Mod 100 = 0 Or counter = NumberOfRecordToRead Then
+                    If counter Mod 100 = 0 Or counter = NumberOfRecordToRead - 1 Then
                         TlStrp_ReadState.Text = "Log Read Started-blck:" & counter
                     End If
 
@@ -256,14 +256,18 @@ Partial Public Class frmGlobalMain_410
 
                     SetPrgrssBrVal(False, 64, EventLogStartAddress, 1, 0)
 
-                    ' This passes the requested count, not Records.Count.
-                    LoadDataLog(NumberOfRecordToRead)
+                    ' This passes the last requested record index, not Records.Count - 1.
+                    LoadDataLog(NumberOfRecordToRead - 1)
                     Btn_ReadDataLogFromDevice.Enabled = True
                     Btn_WriteDataLogToFile.Enabled = True
 
                     TlStrp_ReadState.Text = "Log Read Finished"
                 End If
 
+            ElseIf Not Me.IsDisposed Then
+                SetPrgrssBrVal(False, 64, 32, 1, 0)
+                Btn_ReadDataLogFromDevice.Enabled = True
+                TlStrp_ReadState.Text = "Log Read Fail"
             End If
 
         Catch ex As Exception
