@@ -94,7 +94,7 @@ Partial Public Class frmGlobalMain_410
         Public P_R As Int32
         Public P_S As Int32
         Public P_T As Int32
-        Public MainTotalP As UInt32
+        Public MainTotalP As Int32
         Public Q_R As UInt32
         Public Q_S As UInt32
         Public Q_T As UInt32
