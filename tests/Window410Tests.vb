@@ -134,7 +134,7 @@ Public Class Window410Tests
     Public Sub DataLog_ReadFromTheDeviceAndSavedToAFile()
         Dim csv As String = DialogFile("w410log_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
-            ' Software 2.3 reads 16386 records, each a Periodic record (event code 36) here; 16385 are listed.
+            ' Software 2.3 reads the flash's 16384 records, each a Periodic record (event code 36) here; 16383 are listed.
             Run({"21158=1", "4098=36"},
                 Sub(frm)
                     ' The window may open on the configuration page (the page last chosen): back on the
@@ -145,7 +145,7 @@ Public Class Window410Tests
                     Pump(1000)
                     Click(frm.Btn_ReadDataLogFromDevice)
                     Assert.Equal("Log Read Finished", frm.TlStrp_ReadState.Text)
-                    Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                    Assert.Equal(16383, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                     Answering(csv, Sub()
                                        Click(frm.Btn_WriteDataLogToFile)
                                        WaitUntil(Function() File.Exists(csv) AndAlso File.ReadAllText(csv).Contains("Periodic"))
