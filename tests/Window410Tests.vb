@@ -41,6 +41,26 @@ Public Class Window410Tests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_APhaseExportingPowerShowsANegativeReading()
+        Run({"20502=64536", "20503=65535"},       ' phase 1 active power -1000 (low word first)
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 0
+                WaitUntil(Function() frm.Lbl_Mains_Val_kW_V1.Text = "-10kW")
+                Assert.Equal("-10kW", frm.Lbl_Mains_Val_kW_V1.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Monitoring_PowerOfTheLargestRatioBandIsShownInMW()
+        Run({"69=5000", "70=500", "20502=24910", "20503=188"},    ' ratios 5000 and 500; phase 1 active power 12345678
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 0
+                WaitUntil(Function() frm.Lbl_Mains_Val_kW_V1.Text.EndsWith("MW"))
+                Assert.Equal("123MW", frm.Lbl_Mains_Val_kW_V1.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Configuration_ReadFromTheDeviceAndWrittenBack()
         Run({"69=50"},
             Sub(frm)
@@ -111,6 +131,22 @@ Public Class Window410Tests
     End Sub
 
     <Fact>
+    Public Sub ParameterFile_OfAnotherDeviceLeavesTheBufferAsItWas()
+        Dim prm As String = Path.GetTempFileName()
+        Try
+            Dim frm As New frmGlobalMain_410
+            MBVariable.DevTypInfo(0) = &HD411
+            Assert.True(frm.PrmtrsSaveToPrm(prm, MBVariable.MBWrRegBuf))
+            Dim buf As Byte() = Enumerable.Repeat(CByte(7), 4096).ToArray()
+            MessagesDuring(Sub() frm.PrmtrsLoadToPrm(prm, buf))
+            Assert.True(buf.All(Function(b) b = 7))
+            frm.Dispose()
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EventLog_ReadFromTheDeviceAndSavedToAFile()
         Dim csv As String = DialogFile("w410_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
@@ -169,6 +205,17 @@ Public Class Window410Tests
                 Assert.Equal(121US, Register(16387))
                 Answering("", Sub() Click(frm.Btn_Reset_MinCounters))
                 Assert.Equal(106US, Register(16387))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Counters_AValuePast32BitsIsReportedAsFailed()
+        Run({},
+            Sub(frm)
+                frm.Tmr_Scada.Stop()
+                Pump(1000)
+                ' 500000000 times the multiplier 10 does not fit in 32 bits
+                Assert.Equal("Counter Value Update Failed", String.Join("|", Answering("500000000", Sub() Click(frm.Btn_Counters_kWImp1_Set))))
             End Sub)
     End Sub
 
