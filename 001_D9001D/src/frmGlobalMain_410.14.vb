@@ -95,10 +95,10 @@ Partial Public Class frmGlobalMain_410
         Public P_S As Int32
         Public P_T As Int32
         Public MainTotalP As Int32
-        Public Q_R As UInt32
-        Public Q_S As UInt32
-        Public Q_T As UInt32
-        Public MainTotalQ As UInt32
+        Public Q_R As Int32
+        Public Q_S As Int32
+        Public Q_T As Int32
+        Public MainTotalQ As Int32
         Public S_R As UInt32
         Public S_S As UInt32
         Public S_T As UInt32
