@@ -113,13 +113,13 @@ Partial Public Class frmGlobalMain_124
             Lbl_Mains_Val_A_NCur.Text = Convert_CalcType(DK411_Measurments.I_NM_rms, 9)
 
             'P
-            DK411_Measurments.P_R = Convert_MBUshortToUint32(MBRdRegBuf, 20)
+            DK411_Measurments.P_R = Convert_MBUshortToInt32(MBRdRegBuf, 20)
             Lbl_Mains_Val_kW_V1.Text = Convert_CalcType(DK411_Measurments.P_R, 10)
 
-            DK411_Measurments.P_S = Convert_MBUshortToUint32(MBRdRegBuf, 22)
+            DK411_Measurments.P_S = Convert_MBUshortToInt32(MBRdRegBuf, 22)
             Lbl_Mains_Val_kW_V2.Text = Convert_CalcType(DK411_Measurments.P_S, 11)
 
-            DK411_Measurments.P_T = Convert_MBUshortToUint32(MBRdRegBuf, 24)
+            DK411_Measurments.P_T = Convert_MBUshortToInt32(MBRdRegBuf, 24)
             Lbl_Mains_Val_kW_V3.Text = Convert_CalcType(DK411_Measurments.P_T, 12)
 
             DK411_Measurments.MainTotalP = Convert_MBUshortToInt32(MBRdRegBuf, 26)

@@ -326,14 +326,13 @@ Partial Public Class frmGlobalMain_409Pro
             DK411_Measurments.I_NM_rms = Convert_MBUshortToUint32(MBRdRegBuf, 18)
             Lbl_Mains_Val_A_NCur.Text = Convert_CalcType(DK411_Measurments.I_NM_rms, 9)
 
-            ' CInt throws OverflowException if the unsigned register pair exceeds Int32.MaxValue.
-            DK411_Measurments.P_R = CInt(Convert_MBUshortToUint32(MBRdRegBuf, 22))
+            DK411_Measurments.P_R = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 22))
             Lbl_Mains_Val_kW_V1.Text = Convert_CalcType(DK411_Measurments.P_R, 10)
 
-            DK411_Measurments.P_S = CInt(Convert_MBUshortToUint32(MBRdRegBuf, 24))
+            DK411_Measurments.P_S = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 24))
             Lbl_Mains_Val_kW_V2.Text = Convert_CalcType(DK411_Measurments.P_S, 11)
 
-            DK411_Measurments.P_T = CInt(Convert_MBUshortToUint32(MBRdRegBuf, 26))
+            DK411_Measurments.P_T = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 26))
             Lbl_Mains_Val_kW_V3.Text = Convert_CalcType(DK411_Measurments.P_T, 12)
 
             DK411_Measurments.MainTotalP = CInt(Convert_MBUshortToInt32(MBRdRegBuf, 28))

@@ -395,7 +395,7 @@ Partial Public Class frmGlobalMain_411
         ' New Modbus Telegram
         Array.Clear(MBRdRegBuf, 0, MBRdRegBuf.Length)
         ' Layout of this block: 32-bit values take two registers each, so offsets step by 2.
-        ' Voltages, currents and per-phase P are unsigned. Total P, Q and S are signed. Power
+        ' Voltages and currents are unsigned. Per-phase and total P, Q and S are signed. Power
         ' factors and frequency are single 16-bit registers at 44..48.
         SetMBVars(&H5000, &H40, &H1)
         tmpRes = Glb_ReadHoldingRegister()
@@ -424,11 +424,11 @@ Partial Public Class frmGlobalMain_411
             Lbl_Mains_Val_A_I3.Text = Convert_CalcType(DK411_Measurments.I_T_rms, 8)
             DK411_Measurments.I_NM_rms = Convert_MBUshortToUint32(MBRdRegBuf, 18)
             Lbl_Mains_Val_A_NCur.Text = Convert_CalcType(DK411_Measurments.I_NM_rms, 9)
-            DK411_Measurments.P_R = Convert_MBUshortToUint32(MBRdRegBuf, 20)
+            DK411_Measurments.P_R = Convert_MBUshortToInt32(MBRdRegBuf, 20)
             Lbl_Mains_Val_kW_V1.Text = Convert_CalcType(DK411_Measurments.P_R, 10)
-            DK411_Measurments.P_S = Convert_MBUshortToUint32(MBRdRegBuf, 22)
+            DK411_Measurments.P_S = Convert_MBUshortToInt32(MBRdRegBuf, 22)
             Lbl_Mains_Val_kW_V2.Text = Convert_CalcType(DK411_Measurments.P_S, 11)
-            DK411_Measurments.P_T = Convert_MBUshortToUint32(MBRdRegBuf, 24)
+            DK411_Measurments.P_T = Convert_MBUshortToInt32(MBRdRegBuf, 24)
             Lbl_Mains_Val_kW_V3.Text = Convert_CalcType(DK411_Measurments.P_T, 12)
             DK411_Measurments.MainTotalP = Convert_MBUshortToInt32(MBRdRegBuf, 26)
             Lbl_Mains_Val_kW_Tot.Text = Convert_CalcType(DK411_Measurments.MainTotalP, 13)

@@ -563,9 +563,9 @@ Partial Public Class frmGlobalMain_430
             Lbl_Mains_Val_V_Vavg.Text = Convert_CalcType(DK411_Measurments.I_NM_rms, 1)
             Lbl_Mains_Val_V_Uavg.Text = Convert_CalcType(Convert_MBUshortToUint32(MBVariable.MBRdRegBuf, 254), 1)
 
-            DK411_Measurments.P_R = CType(Convert_MBUshortToUint32(MBVariable.MBRdRegBuf, 22), Integer)
-            DK411_Measurments.P_S = CType(Convert_MBUshortToUint32(MBVariable.MBRdRegBuf, 24), Integer)
-            DK411_Measurments.P_T = CType(Convert_MBUshortToUint32(MBVariable.MBRdRegBuf, 26), Integer)
+            DK411_Measurments.P_R = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 22)
+            DK411_Measurments.P_S = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 24)
+            DK411_Measurments.P_T = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 26)
             DK411_Measurments.MainTotalP = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 28)
 
             DK411_Measurments.Q_R = CType(Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 30), UInteger)

@@ -111,13 +111,13 @@ Partial Public Class frmGlobalMain_DK70
             Lbl_GnrlInp_Val_Hz_NA.Text = Convert_CalcType(DK411_Measurments.MainFreq, ConvUintType.Hertz)
             'Total Aktive Power 
             'P-phase R
-            DK411_Measurments.P_R = Convert_MBUshortToUint32(MBVariable.MBRdRegBuf, 20)
+            DK411_Measurments.P_R = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 20)
             Lbl_Mains_Val_kW_L1.Text = Convert_CalcType(DK411_Measurments.P_R, ConvUintType.kWatt)
             'P-phase S
-            DK411_Measurments.P_S = Convert_MBUshortToUint32(MBVariable.MBRdRegBuf, 22)
+            DK411_Measurments.P_S = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 22)
             Lbl_Mains_Val_kW_L2.Text = Convert_CalcType(DK411_Measurments.P_S, ConvUintType.kWatt_L2)
             'P-phase T
-            DK411_Measurments.P_T = Convert_MBUshortToUint32(MBVariable.MBRdRegBuf, 24)
+            DK411_Measurments.P_T = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 24)
             Lbl_Mains_Val_kW_L3.Text = Convert_CalcType(DK411_Measurments.P_T, ConvUintType.kWatt_L3)
             'total P
             DK411_Measurments.MainTotalP = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 26)
