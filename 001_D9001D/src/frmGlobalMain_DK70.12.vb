@@ -363,7 +363,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim result As Integer
 
         If val > &H7FFF Then
-            result = val - &HFFFF
+            result = val - &H10000
 
         Else
             result = val
@@ -375,7 +375,7 @@ Partial Public Class frmGlobalMain_DK70
     Private Function Convert_Uint32ToInt32(ByVal val As UInteger) As Int32
         Dim result As Int32
         If val > &H7FFFFFFF Then
-            result = val - &HFFFFFFFF
+            result = val - &H100000000L
 
 
         Else
@@ -486,7 +486,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim val2 As UInt32 = Convert.ToUInt32(rdReg(indx))
         Dim val3 As UInt32 = val1 Or val2
         If val3 > &H7FFFFFFF Then
-            result = val3 - &HFFFFFFFF
+            result = val3 - &H100000000L
 
         Else
             result = val3
@@ -514,7 +514,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim val1 As UInt16 = rdReg(indx)
 
         If val1 > &H7FFF Then
-            result = val1 - &HFFFF
+            result = val1 - &H10000
 
         Else
             result = val1
@@ -526,7 +526,7 @@ Partial Public Class frmGlobalMain_DK70
         Dim result As Int16
         Dim val1 As UInt16 = rdReg(indx)
         If val1 > &H7FFF Then
-            result = val1 - &HFFFF
+            result = val1 - &H10000
 
         Else
             result = val1
