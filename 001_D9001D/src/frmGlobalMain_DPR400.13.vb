@@ -549,7 +549,7 @@ Partial Public Class frmGlobalMain_DPR400
     Private Function Convert_Uint16ToInt16(ByVal val As UInt16) As Int16
         Dim SVal As Integer
         If val > 32767 Then
-            SVal = CInt(val) - 65535
+            SVal = CInt(val) - 65536
             Return CType(SVal, Int16)
         Else
             Return CType(val, Int16)
@@ -560,7 +560,7 @@ Partial Public Class frmGlobalMain_DPR400
     Private Function Convert_Uint32ToInt32(ByVal val As UInt32) As Int32
         Dim SVal As Int32
         If val > 2147483647 Then
-            SVal = val - 4294967295
+            SVal = val - 4294967296
             Return CType(SVal, Int32)
         Else
             Return CType(val, Int32)
@@ -647,7 +647,7 @@ Partial Public Class frmGlobalMain_DPR400
         tmp = tmpVal Or tmpVal1
         If tmp > 2147483647 Then
 
-            Return CType(CType(tmp, Int64) - 4294967295, Int32)
+            Return CType(CType(tmp, Int64) - 4294967296, Int32)
         Else
             Return CType(tmp, Int32)
         End If
@@ -658,7 +658,7 @@ Partial Public Class frmGlobalMain_DPR400
         Dim tmpVal As UInt16
         tmpVal = rdReg(indx)
         If tmpVal > 32767 Then
-            Return CInt(tmpVal) - 65535
+            Return CInt(tmpVal) - 65536
         Else
             Return tmpVal
         End If
