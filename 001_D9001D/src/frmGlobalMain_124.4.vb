@@ -532,9 +532,8 @@ Partial Public Class frmGlobalMain_124
 				Dim Strtng As Integer = CInt(row.Item(1))
 				Dim ByteVal As Integer
 				If row.Item(2) = "BYTE" Then
-					' A BYTE parameter is taken from the third byte of its slot, not from the
-					' start offset.
-					ByteVal = DK124_ConfigBuffer(Strtng + 2)
+					' A BYTE parameter is taken from the single byte at its start offset.
+					ByteVal = DK124_ConfigBuffer(Strtng)
 				Else
 					ByteVal = bytesToInt(DK124_ConfigBuffer(Strtng), DK124_ConfigBuffer(Strtng + 1))
 				End If
