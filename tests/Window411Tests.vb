@@ -58,11 +58,13 @@ Public Class Window411Tests
     <Fact>
     Public Sub Monitoring_TheTimerShowsTheDevicesMeasurementsAndTheTreeSwitchesPages()
         Dim port As Integer
-        Dim dev As Process = StartDevice(54289, port, Values("20480=2301", "20492=123"))
+        Dim dev As Process = StartDevice(54289, port, Values("20480=2301", "20492=123", "20500=64536", "20501=65535"))
         Try
             Dim w As frmGlobalMain_411 = Connect(port)
             Pump(2000)
             Assert.Equal("230.1V", Find(Of Label)(w, "Lbl_Mains_Val_V_V1N").Text)
+            ' A phase exporting power reads below zero.
+            Assert.Equal((-10).ToString("0.00") & "kW", Find(Of Label)(w, "Lbl_Mains_Val_kW_V1").Text)
             Assert.Equal((12.3).ToString("0.00") & "A", Find(Of Label)(w, "Lbl_Mains_Val_A_I1").Text)
             Dim tree As TreeView = Find(Of TreeView)(w, "TrVw_Scada")
             tree.SelectedNode = tree.Nodes(0).Nodes(4)
