@@ -185,7 +185,7 @@ Partial Public Class frmGlobalMain_408
     ''' Converts a register value to its scaled text without a unit. The ranges must be kept in step
     ''' with Convert_CalcType.
     ''' </summary>
-    Private Function Convert_CalcTypeWithType(ByVal Value As Integer, ByVal tmpType As MB411_CalcTypes) As String
+    Private Function Convert_CalcTypeWithType(ByVal Value As Long, ByVal tmpType As MB411_CalcTypes) As String
 
         '**********************************************************
         ' Function    : Converts calculated register value to its real value.

@@ -167,7 +167,7 @@ Partial Public Class frmGlobalMain_408
         If result = 1 Then
             With DK411_Counters
                 ' Buffer offsets 8-9 and 18-19 are read but not stored.
-                .kWh1_Import = Convert_MBUshortToInt32(MBRdRegBuf, 0)
+                .kWh1_Import = Convert_MBUshortToUint32(MBRdRegBuf, 0)
                 .kWh1_Export = Convert_MBUshortToUint32(MBRdRegBuf, 2)
                 .kVArh1_Inductive = Convert_MBUshortToUint32(MBRdRegBuf, 4)
                 .kVArh1_Capacitive = Convert_MBUshortToUint32(MBRdRegBuf, 6)

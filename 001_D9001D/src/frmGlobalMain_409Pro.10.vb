@@ -378,12 +378,12 @@ Partial Public Class frmGlobalMain_409Pro
     ''' Convert Voltage, Current, Power Value
     ''' </summary>
     ''' <param name="Value">
-    ''' signed 32 bit integer
+    ''' signed 64 bit integer
     ''' </param>
     ''' <param name="tmpType"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function Convert_CalcTypeWithType(ByVal Value As Integer, ByVal tmpType As MB411_CalcTypes) As String
+    Private Function Convert_CalcTypeWithType(ByVal Value As Long, ByVal tmpType As MB411_CalcTypes) As String
         ' Value is the raw register integer. The first Select picks a unit label, a decimal shift
         ' and a rounding digit count. iUnitType n divides Value by 10 to the power n, and iRounded
         ' is passed to funcDontWrite.

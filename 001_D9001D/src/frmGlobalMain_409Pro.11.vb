@@ -461,8 +461,7 @@ Partial Public Class frmGlobalMain_409Pro
         ' The fields are written only when the read succeeds.
         If returnValue = 1 Then
             With DK411_Counters
-                ' CUInt throws OverflowException if the signed import pair is negative.
-                .kWh1_Import = CUInt(Convert_MBUshortToInt32(MBRdRegBuf, 0))
+                .kWh1_Import = Convert_MBUshortToUint32(MBRdRegBuf, 0)
                 .kWh1_Export = Convert_MBUshortToUint32(MBRdRegBuf, 2)
                 .kVArh1_Inductive = Convert_MBUshortToUint32(MBRdRegBuf, 4)
                 .kVArh1_Capacitive = Convert_MBUshortToUint32(MBRdRegBuf, 6)

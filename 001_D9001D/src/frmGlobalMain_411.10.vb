@@ -488,7 +488,6 @@ Partial Public Class frmGlobalMain_411
 
     ''' <summary>
     ''' The first block holds energy, daily and input counters. Offsets 8-9 and 18-37 are not read.
-    ''' kWh1_Import is read as signed and every other counter as unsigned.
     ''' </summary>
     Private Sub Read_Counters()
         Dim tmpStart As Integer
@@ -500,7 +499,7 @@ Partial Public Class frmGlobalMain_411
         tmpRes = Glb_ReadHoldingRegister()
         If tmpRes = 1 Then
             With DK411_Counters
-                .kWh1_Import = Convert_MBUshortToInt32(MBRdRegBuf, 0)
+                .kWh1_Import = Convert_MBUshortToUint32(MBRdRegBuf, 0)
                 .kWh1_Export = Convert_MBUshortToUint32(MBRdRegBuf, 2)
                 .kVArh1_Inductive = Convert_MBUshortToUint32(MBRdRegBuf, 4)
                 .kVArh1_Capacitive = Convert_MBUshortToUint32(MBRdRegBuf, 6)

@@ -296,11 +296,11 @@ Partial Public Class frmGlobalMain_411
     Private Const ThreeDots As Integer = 3
     Private Const FourDots As Integer = 4
 
-    Private Function Convert_CalcTypeWithArgs(ByVal Value As Integer, ByVal unit As String, ByVal Dot_Pos As Integer, ByVal Dont_Wr As Integer, ByVal afterPointNumbers As Integer) As String
+    Private Function Convert_CalcTypeWithArgs(ByVal Value As Long, ByVal unit As String, ByVal Dot_Pos As Integer, ByVal Dont_Wr As Integer, ByVal afterPointNumbers As Integer) As String
 
 
         Dim FPNum As Double
-        Dim MskValint As Integer
+        Dim MskValint As Long
         Dim CnvrtStrng As String = ""
         ' Dont_Wr clears the lowest 1 to 4 bits of the raw value. Example: 1237 becomes 1236 with
         ' Dont_Wr 1, and 1232 with Dont_Wr 3. Any other Dont_Wr value leaves the value as read.

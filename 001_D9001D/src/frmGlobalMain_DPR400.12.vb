@@ -125,7 +125,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' Like Convert_CalcType but selected by MB411_CalcTypes. Power bands here change at 101, 1001,
     ''' 10001 and 100001.
     ''' </summary>
-    Private Function Convert_CalcTypeWithType(ByVal Value As Integer, ByVal tmpType As MB411_CalcTypes) As String
+    Private Function Convert_CalcTypeWithType(ByVal Value As Long, ByVal tmpType As MB411_CalcTypes) As String
         Dim Maxint As Integer
         Dim accep As Integer
         Dim tmpStr As String

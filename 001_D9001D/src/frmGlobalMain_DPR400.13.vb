@@ -241,8 +241,7 @@ Partial Public Class frmGlobalMain_DPR400
         If tmpReadResult = 1 Then '1 = Modbus Operation OK
             With DK411_Counters
 
-                ' The import counter is decoded as signed, and the other counters as unsigned.
-                .kWh1_Import = Convert_MBUshortToInt32(MBRdRegBuf, 0)
+                .kWh1_Import = Convert_MBUshortToUint32(MBRdRegBuf, 0)
                 .kWh1_Export = Convert_MBUshortToUint32(MBRdRegBuf, 2)
                 .kVArh1_Inductive = Convert_MBUshortToUint32(MBRdRegBuf, 4)
                 .kVArh1_Capacitive = Convert_MBUshortToUint32(MBRdRegBuf, 6)
