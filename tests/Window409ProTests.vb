@@ -118,8 +118,8 @@ Public Class Window409ProTests
     Public Sub EventLog_ReadFromTheDeviceAndSavedToACsvFile()
         Dim csv As String = DialogFile("w409_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
-            ' Every slot answers a Periodic record (event code 36) with V1 = 231.0 V.
-            Run({"4098=36", "4100=2310"},
+            ' Every slot answers a Periodic record (event code 36) with V1 = 231.0 V (record word 6).
+            Run({"4098=36", "4102=2310"},
                 Sub(frm)
                     Open(frm, 6)
                     frm.Btn_ReadEventLogFromDevice.PerformClick()
@@ -184,7 +184,7 @@ Public Class Window409ProTests
     Public Sub DataLog_ReadFromTheDevice()
         ' The read walks all 16385 records (minutes against the stand-in); once 250 are in, the
         ' program's loop switch ends the remaining requests, and the window shows the 250 newest.
-        Run({"70=1", "4100=2310"},
+        Run({"70=1", "4102=2310"},
             Sub(frm)
                 ReadDataLog(frm)
                 Assert.Equal(250, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
@@ -239,7 +239,7 @@ Public Class Window409ProTests
     Public Sub DataLog_SavedToACsvFile_TheReadAndWriteButtonsWorkAgain()
         Dim csv As String = DialogFile("w409_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
-            Run({"70=1", "4098=36", "4100=2310"},
+            Run({"70=1", "4098=36", "4102=2310"},
                 Sub(frm)
                     ReadDataLog(frm)
                     Assert.Equal({True, True, True, True}, {frm.Btn_RdFrmDev.Enabled, frm.Btn_WrToDev.Enabled, frm.Btn_RdFrmFile.Enabled, frm.Btn_WrToFile.Enabled})

@@ -635,18 +635,17 @@ Partial Public Class frmGlobalMain_408
             eventLog.OutStates(1) = Convert_MBUshortToUint8(RawData, 4, 1)
             eventLog.OutStates(2) = Convert_MBUshortToUint8(RawData, 5, 0)
 
-            ' Registers 4 and 5 are read both as bytes for OutStates above and as whole words
-            ' here. Registers 14, 15 and 20 to 24 are not decoded.
-            eventLog.R_V1 = RawData(4)                  'Ushort   
-            eventLog.R_V2 = RawData(5)                  'Ushort 
-            eventLog.R_V3 = RawData(6)                  'Ushort
-            eventLog.R_U12 = RawData(7)                 'Ushort
-            eventLog.R_U23 = RawData(8)                 'Ushort
-            eventLog.R_U31 = RawData(9)                 'Ushort
-            eventLog.R_I1 = RawData(10)                  'Ushort
-            eventLog.R_I2 = RawData(11)                  'Ushort
-            eventLog.R_I3 = RawData(12)                  'Ushort
-            eventLog.R_Freq = RawData(13)                 'Short
+            ' Registers 20 to 24 are not decoded.
+            eventLog.R_V1 = RawData(6)                  'Ushort   
+            eventLog.R_V2 = RawData(7)                  'Ushort 
+            eventLog.R_V3 = RawData(8)                  'Ushort
+            eventLog.R_U12 = RawData(9)                 'Ushort
+            eventLog.R_U23 = RawData(10)                 'Ushort
+            eventLog.R_U31 = RawData(11)                 'Ushort
+            eventLog.R_I1 = RawData(12)                  'Ushort
+            eventLog.R_I2 = RawData(13)                  'Ushort
+            eventLog.R_I3 = RawData(14)                  'Ushort
+            eventLog.R_Freq = RawData(15)                 'Short
             eventLog.R_TotP = RawData(16)                  'Short
             eventLog.R_TotQ = RawData(17)                  'Short
             eventLog.R_TotS = RawData(18)                  'Short

@@ -272,7 +272,7 @@ Partial Public Class frmGlobalMain_409Pro
 
 
     ''' <summary>
-    ''' RawData must hold at least 32 registers. Registers 14–15 and 20–24 are not decoded.
+    ''' RawData must hold at least 32 registers. Registers 20–24 are not decoded.
     ''' </summary>
     Private Sub Resolve_EventLogRawData(ByRef eventLog As EventLog, ByRef RawData() As UInt16)
         eventLog.RecordTime = Convert_MBUshortToUint32(RawData, 0) ''Total = 4 Byte
@@ -282,16 +282,16 @@ Partial Public Class frmGlobalMain_409Pro
         eventLog.OutStates(0) = Convert_MBUshortToUint8(RawData, 4, 0) '''Total = 3 Byte
         eventLog.OutStates(1) = Convert_MBUshortToUint8(RawData, 4, 1)
         eventLog.OutStates(2) = Convert_MBUshortToUint8(RawData, 5, 0)
-        eventLog.R_V1 = RawData(4) ''Total = 3 Byte
-        eventLog.R_V2 = RawData(5)
-        eventLog.R_V3 = RawData(6)
-        eventLog.R_U12 = RawData(7) ''Total = 3 Byte
-        eventLog.R_U23 = RawData(8)
-        eventLog.R_U31 = RawData(9)
-        eventLog.R_I1 = RawData(10) ''Total = 3 Byte
-        eventLog.R_I2 = RawData(11)
-        eventLog.R_I3 = RawData(12)
-        eventLog.R_Freq = RawData(13) ''Total = 1 Byte
+        eventLog.R_V1 = RawData(6) ''Total = 3 Byte
+        eventLog.R_V2 = RawData(7)
+        eventLog.R_V3 = RawData(8)
+        eventLog.R_U12 = RawData(9) ''Total = 3 Byte
+        eventLog.R_U23 = RawData(10)
+        eventLog.R_U31 = RawData(11)
+        eventLog.R_I1 = RawData(12) ''Total = 3 Byte
+        eventLog.R_I2 = RawData(13)
+        eventLog.R_I3 = RawData(14)
+        eventLog.R_Freq = RawData(15) ''Total = 1 Byte
         eventLog.R_TotP = RawData(16) ''Total = 3 Byte
         eventLog.R_TotQ = RawData(17)
         eventLog.R_TotS = RawData(18)
