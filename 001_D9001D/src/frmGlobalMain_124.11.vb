@@ -187,12 +187,12 @@ Partial Public Class frmGlobalMain_124
         Public P_R As Integer
         Public P_S As Integer
         Public P_T As Integer
-        Public MainTotalP As UInteger
+        Public MainTotalP As Integer
 
-        Public Q_R As UInteger
-        Public Q_S As UInteger
-        Public Q_T As UInteger
-        Public MainTotalQ As UInteger
+        Public Q_R As Integer
+        Public Q_S As Integer
+        Public Q_T As Integer
+        Public MainTotalQ As Integer
 
         Public S_R As UInteger
         Public S_S As UInteger

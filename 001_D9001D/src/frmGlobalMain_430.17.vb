@@ -568,9 +568,9 @@ Partial Public Class frmGlobalMain_430
             DK411_Measurments.P_T = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 26)
             DK411_Measurments.MainTotalP = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 28)
 
-            DK411_Measurments.Q_R = CType(Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 30), UInteger)
-            DK411_Measurments.Q_S = CType(Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 32), UInteger)
-            DK411_Measurments.Q_T = CType(Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 34), UInteger)
+            DK411_Measurments.Q_R = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 30)
+            DK411_Measurments.Q_S = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 32)
+            DK411_Measurments.Q_T = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 34)
             DK411_Measurments.MainTotalQ = Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 36)
 
             DK411_Measurments.S_R = CType(Convert_MBUshortToInt32(MBVariable.MBRdRegBuf, 38), UInteger)

@@ -213,12 +213,12 @@ Partial Public Class frmGlobalMain_430
         Public P_R As Int32
         Public P_S As Int32 'Negatif güç için kullanılacak
         Public P_T As Int32
-        Public MainTotalP As UInt32
+        Public MainTotalP As Int32
 
-        Public Q_R As UInt32
-        Public Q_S As UInt32
-        Public Q_T As UInt32
-        Public MainTotalQ As UInt32
+        Public Q_R As Int32
+        Public Q_S As Int32
+        Public Q_T As Int32
+        Public MainTotalQ As Int32
 
         Public S_R As UInt32
         Public S_S As UInt32
