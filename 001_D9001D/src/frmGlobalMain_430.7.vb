@@ -478,11 +478,11 @@ Partial Public Class frmGlobalMain_430
 
                 Dim BufferAddress As Integer = Row.Item(1)
                 Dim Parameter As Integer
-                ' A BYTE parameter is read from the single byte at BufferAddress + 2. Every other
-                ' type is built by bytesToInt from the bytes at BufferAddress and BufferAddress +
-                ' 1.
+                ' A BYTE parameter is read from the single byte at BufferAddress, where
+                ' SaveParameterToBuffer_CC writes it. Every other type is built by bytesToInt from
+                ' the bytes at BufferAddress and BufferAddress + 1.
                 If Row.Item(2) = "BYTE" Then
-                    Parameter = DK124_ConfigBuffer(BufferAddress + 2)
+                    Parameter = DK124_ConfigBuffer(BufferAddress)
                 Else
                     Parameter = bytesToInt(DK124_ConfigBuffer(BufferAddress), DK124_ConfigBuffer(BufferAddress + 1))
                 End If
