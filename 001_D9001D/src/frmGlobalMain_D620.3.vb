@@ -548,7 +548,7 @@ Partial Public Class frmGlobalMain_D620
             If tmpRow(3) = "UNSIGNED" Then
                 .LowLimit = CInt(tmpRow(8))
             Else
-                .LowLimit = CInt(CUInt(tmpRow(8)) - &HFFFFUL)
+                .LowLimit = CInt(CLng(tmpRow(8)) - &HFFFFL)
             End If
             .HighLimit = CInt(tmpRow(9))
             .DefaultValue = CInt(tmpRow(10))

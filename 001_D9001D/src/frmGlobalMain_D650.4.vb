@@ -47,9 +47,9 @@ Partial Public Class frmGlobalMain_D650
                 .LowLimit = tmpRow(8)
             Else
                 If CInt(tmpRow(11)) = 50 Or CInt(tmpRow(11)) = 500 Then
-                    .LowLimit = 0UL - CUInt(tmpRow(9))
+                    .LowLimit = 0L - CLng(tmpRow(9))
                 Else
-                    .LowLimit = CUInt(tmpRow(8)) - 65535UL
+                    .LowLimit = CLng(tmpRow(8)) - 65535L
                 End If
             End If
             .HighLimit = tmpRow(9)
@@ -77,7 +77,7 @@ Partial Public Class frmGlobalMain_D650
             If tmpRow(3) = "UNSIGNED" Then
                 .LowLimit = tmpRow(8)
             Else
-                .LowLimit = CUInt(tmpRow(8)) - 65535UL
+                .LowLimit = CLng(tmpRow(8)) - 65535L
             End If
             .HighLimit = tmpRow(9)
             .DefaultValue = tmpRow(RqstEvntScd)

@@ -43,9 +43,9 @@ Partial Public Class frmGlobalMain_OG0201
         If tmpRow(3) = "UNSIGNED" Then
             PanelContrTemp.LowLimit = tmpRow(8)
         Else
-            ' Signed rows store the low limit offset by 65535. A cell of 65600 gives 65, and 65535
-            ' gives 0. The result is unsigned, so a signed row's cell must be at least 65535.
-            PanelContrTemp.LowLimit = CUInt(tmpRow(8)) - 65535UL
+            ' Signed rows store the low limit offset by 65535. A cell of 65600 gives 65, 65535
+            ' gives 0, and a smaller cell gives a negative limit.
+            PanelContrTemp.LowLimit = CLng(tmpRow(8)) - 65535L
         End If
         PanelContrTemp.HighLimit = tmpRow(9)
         PanelContrTemp.DefaultValue = tmpRow(10)
@@ -69,7 +69,7 @@ Partial Public Class frmGlobalMain_OG0201
         If tmpRow(3) = "UNSIGNED" Then
             PanelContrTemp.LowLimit = tmpRow(8)
         Else
-            PanelContrTemp.LowLimit = CUInt(tmpRow(8)) - 65535UL
+            PanelContrTemp.LowLimit = CLng(tmpRow(8)) - 65535L
         End If
         PanelContrTemp.HighLimit = tmpRow(9)
         PanelContrTemp.DefaultValue = tmpRow(10)

@@ -656,7 +656,7 @@ Partial Public Class frmDKM_210
                 .LowLimit = tmpRow(8)
             Else
                 ' Rows not marked "UNSIGNED" take the low limit as column 8 minus &HFFFF.
-                .LowLimit = CInt(CUInt(tmpRow(8)) - &HFFFFUL)
+                .LowLimit = CInt(CLng(tmpRow(8)) - &HFFFFL)
             End If
             .HighLimit = tmpRow(9)
             .DefaultValue = tmpRow(10)
@@ -680,7 +680,7 @@ Partial Public Class frmDKM_210
             If tmpRow(3) = "UNSIGNED" Then
                 .LowLimit = tmpRow(8)
             Else
-                .LowLimit = CInt(CUInt(tmpRow(8)) - &HFFFFUL)
+                .LowLimit = CInt(CLng(tmpRow(8)) - &HFFFFL)
             End If
             .HighLimit = tmpRow(9)
             .DefaultValue = tmpRow(10)
