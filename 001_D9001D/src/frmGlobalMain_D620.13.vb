@@ -379,10 +379,10 @@ Partial Public Class frmGlobalMain_D620
             StartBufferAdr = 1540     '----> $0604 = 1540
             '------------------------------------------------------------------------------------------------------
             TempArry(0) = CnfgSnd01Prm.Snd0TypParam
-            TempArry(1) = CnfgSnd01Prm.Snd0LowAlrmLim
-            TempArry(2) = CnfgSnd01Prm.Snd0LowWarnLim
-            TempArry(3) = CnfgSnd01Prm.Snd0HighAlrmLim
-            TempArry(4) = CnfgSnd01Prm.Snd0HighWarnLim
+            TempArry(1) = CUShort(CnfgSnd01Prm.Snd0LowAlrmLim And &HFFFF)
+            TempArry(2) = CUShort(CnfgSnd01Prm.Snd0LowWarnLim And &HFFFF)
+            TempArry(3) = CUShort(CnfgSnd01Prm.Snd0HighAlrmLim And &HFFFF)
+            TempArry(4) = CUShort(CnfgSnd01Prm.Snd0HighWarnLim And &HFFFF)
             For m = 0 To 31
                 TempArry(5 + m) = CnfgSnd01Prm.Snd0Table(m)
             Next
@@ -438,10 +438,10 @@ Partial Public Class frmGlobalMain_D620
             StartBufferAdr = 1666     '----> $0682 = 1666
             '------------------------------------------------------------------------------------------------------
             TempArry(0) = CnfgSnd01Prm.Snd1TypParam
-            TempArry(1) = CnfgSnd01Prm.Snd1LowAlrmLim
-            TempArry(2) = CnfgSnd01Prm.Snd1LowWarnLim
-            TempArry(3) = CnfgSnd01Prm.Snd1HighAlrmLim
-            TempArry(4) = CnfgSnd01Prm.Snd1HighWarnLim
+            TempArry(1) = CUShort(CnfgSnd01Prm.Snd1LowAlrmLim And &HFFFF)
+            TempArry(2) = CUShort(CnfgSnd01Prm.Snd1LowWarnLim And &HFFFF)
+            TempArry(3) = CUShort(CnfgSnd01Prm.Snd1HighAlrmLim And &HFFFF)
+            TempArry(4) = CUShort(CnfgSnd01Prm.Snd1HighWarnLim And &HFFFF)
             For m = 0 To 31
                 TempArry(5 + m) = CnfgSnd01Prm.Snd1Table(m)
             Next
@@ -493,10 +493,10 @@ Partial Public Class frmGlobalMain_D620
             StartBufferAdr = 1796     '----> $0704 = 1796
             '------------------------------------------------------------------------------------------------------
             TempArry(0) = CnfgSnd23Prm.Snd2TypParam
-            TempArry(1) = CnfgSnd23Prm.Snd2LowAlrmLim
-            TempArry(2) = CnfgSnd23Prm.Snd2LowWarnLim
-            TempArry(3) = CnfgSnd23Prm.Snd2HighAlrmLim
-            TempArry(4) = CnfgSnd23Prm.Snd2HighWarnLim
+            TempArry(1) = CUShort(CnfgSnd23Prm.Snd2LowAlrmLim And &HFFFF)
+            TempArry(2) = CUShort(CnfgSnd23Prm.Snd2LowWarnLim And &HFFFF)
+            TempArry(3) = CUShort(CnfgSnd23Prm.Snd2HighAlrmLim And &HFFFF)
+            TempArry(4) = CUShort(CnfgSnd23Prm.Snd2HighWarnLim And &HFFFF)
             For m = 0 To 31
                 TempArry(5 + m) = CnfgSnd23Prm.Snd2Table(m)
             Next
@@ -544,10 +544,10 @@ Partial Public Class frmGlobalMain_D620
             StartBufferAdr = 1922     '----> $0782 = 1922
             '------------------------------------------------------------------------------------------------------
             TempArry(0) = CnfgSnd23Prm.Snd3TypParam
-            TempArry(1) = CnfgSnd23Prm.Snd3LowAlrmLim
-            TempArry(2) = CnfgSnd23Prm.Snd3LowWarnLim
-            TempArry(3) = CnfgSnd23Prm.Snd3HighAlrmLim
-            TempArry(4) = CnfgSnd23Prm.Snd3HighWarnLim
+            TempArry(1) = CUShort(CnfgSnd23Prm.Snd3LowAlrmLim And &HFFFF)
+            TempArry(2) = CUShort(CnfgSnd23Prm.Snd3LowWarnLim And &HFFFF)
+            TempArry(3) = CUShort(CnfgSnd23Prm.Snd3HighAlrmLim And &HFFFF)
+            TempArry(4) = CUShort(CnfgSnd23Prm.Snd3HighWarnLim And &HFFFF)
             For m = 0 To 31
                 TempArry(5 + m) = CnfgSnd23Prm.Snd3Table(m)
             Next
