@@ -19,7 +19,7 @@ Partial Public Class frmGlobalMain_OG0201
 
     ''' <summary>
     ''' Scanning is paused so the timer cannot use the link while the restart command goes out. The
-    ''' previous timer state is put back on every path.
+    ''' previous timer state is put back on every path except after Close.
     ''' </summary>
     Private Sub RestartDeviceToolStripMenuItem_Click(ByVal sender As System.Object, e As EventArgs) Handles RestartDeviceToolStripMenuItem.Click
         Dim StrResult As String
@@ -39,6 +39,7 @@ Partial Public Class frmGlobalMain_OG0201
                     frmMainConnection.TlStrp_Status.Text = "No Connection !"
                     ScanModeActive = False
                     Me.Close()
+                    Exit Sub
                 Else
                     TlStrpLbl1_DataSts.Text = "Not sent to the re-start command !"
                 End If
