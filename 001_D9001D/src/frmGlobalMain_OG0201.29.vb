@@ -348,14 +348,13 @@ Partial Public Class frmGlobalMain_OG0201
     ''' </summary>
     Private Sub DataGridCreateLines()
         Try
-            Dim g As System.Drawing.Graphics
-            g = DataGrid_Matix.CreateGraphics
-            Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Blue, 1) 'create
+            Using g As System.Drawing.Graphics = DataGrid_Matix.CreateGraphics, myPen As New System.Drawing.Pen(System.Drawing.Color.Blue, 1) 'create
 
             ' y = 10, 30, ..., 530 gives 27 lines, 20 pixels apart.
             For y As Integer = 10 To 540 Step 20
                 g.DrawLine(myPen, 1, y, DataGrid_Matix.Width - 1, y)
             Next
+            End Using
         Catch ex As Exception
         End Try
     End Sub
