@@ -278,7 +278,7 @@ Partial Public Class frmGlobalMain_OG0201
             Label171.Top = topValue + 70
             TrackBar89.Top = topValue + 70
             NumericUpDown89.Top = topValue + 70
-            Label172.Top = topValue
+            Label172.Top = topValue + 70
             'Line-4
             Label170.Top = topValue + 105
             TrackBar88.Top = topValue + 105
@@ -466,7 +466,7 @@ Partial Public Class frmGlobalMain_OG0201
             Label292.Top = topValue + 35
             TrackBar151.Top = topValue + 35
             NumericUpDown151.Top = topValue + 35
-            Label293.Top = topValue
+            Label293.Top = topValue + 35
             'Line-3
             Label291.Top = topValue + 70
             TrackBar150.Top = topValue + 70
