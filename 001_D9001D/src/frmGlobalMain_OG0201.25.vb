@@ -74,7 +74,7 @@ Partial Public Class frmGlobalMain_OG0201
                         TrackBar141.Top = (NbrOfTrackBar * 35) + 65
                         NumericUpDown141.Top = (NbrOfTrackBar * 35) + 65
                         Label276.Top = (NbrOfTrackBar * 35) + 65
-                        ' Same value in every case with rows, even where fewer rows are shown.
+                        ' Same value in every case with four rows (205 for case 7's three).
                         SetGrpBxLength(GroupBox34, 240)
                     Case 2
                         'CtrVld & PrsDcy
@@ -305,13 +305,13 @@ Partial Public Class frmGlobalMain_OG0201
                         NumericUpDown141.Visible() = True
                         Label276.Visible() = True
                         ' This is the last row in this case, at 3 * 35 + 65 = 170. The group is
-                        ' still passed 240, the same as the four-row cases.
+                        ' sized for three rows.
                         Label275.Top = (NbrOfTrackBar * 35) + 65
                         TrackBar141.Top = (NbrOfTrackBar * 35) + 65
                         NumericUpDown141.Top = (NbrOfTrackBar * 35) + 65
                         Label276.Top = (NbrOfTrackBar * 35) + 65
 
-                        SetGrpBxLength(GroupBox34, 240)
+                        SetGrpBxLength(GroupBox34, 205)
                     ' Cases 8 to 12 use the Label282, TrackBar146 and NumericUpDown146 row as row
                     ' 2 in place of the Label283 set. The rest of the stacking is the same as
                     ' cases 2 to 6.
