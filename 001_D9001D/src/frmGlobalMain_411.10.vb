@@ -7,7 +7,7 @@ Partial Public Class frmGlobalMain_411
     ''' <summary>
     ''' Formats a raw register value for the given calculation type. tmpDiv is the power of ten to
     ''' divide by (1 is /10, 4 is /10000, 0 is none). tmpRnd clears the low tmpRnd bits before
-    ''' dividing. For example, V with VoltTrfRatio 200 and Value 115003 masks to 115000 and shows
+    ''' dividing. For example, V with VoltTrfRatio 2000 and Value 115003 masks to 115000 and shows
     ''' "11.5kV".
     ''' </summary>
     Private Function Convert_CalcTypeWithType(ByVal Value As Integer, ByVal tmpType As MB411_CalcTypes) As String
@@ -27,7 +27,7 @@ Partial Public Class frmGlobalMain_411
                 If VoltTrfRatio < 101 Then
                     tmpDiv = 1
                     tmpRnd = 0
-                ElseIf VoltTrfRatio < (100) Then
+                ElseIf VoltTrfRatio < (1001) Then
                     tmpDiv = 0
                     tmpRnd = 1
                 Else
@@ -210,7 +210,7 @@ Partial Public Class frmGlobalMain_411
                 If VoltTrfRatio < 101 Then
                     tmpDiv = 1
                     tmpRnd = 0
-                ElseIf VoltTrfRatio < (100) Then
+                ElseIf VoltTrfRatio < (1001) Then
                     tmpDiv = 0
                     tmpRnd = 1
                 Else
