@@ -75,6 +75,37 @@ Public Class Window411Tests
         End Try
     End Sub
 
+    ' A voltage transformer ratio of 200 shows volts unscaled (the last bit cleared), not kV.
+    <Fact>
+    Public Sub Monitoring_AVoltageAtRatio200IsShownInVolts()
+        Dim port As Integer
+        Dim dev As Process = StartDevice(54289, port, Values("108=200", "20480=2301"))
+        Try
+            Dim w As frmGlobalMain_411 = Connect(port)
+            Pump(2000)
+            Assert.Equal("2300V", Find(Of Label)(w, "Lbl_Mains_Val_V_V1N").Text)
+        Finally
+            CloseAll()
+            dev.Kill()
+        End Try
+    End Sub
+
+    ' A negative total active power (-1000 in two's complement) is shown, and so are the readings after it.
+    <Fact>
+    Public Sub Monitoring_ANegativeTotalPowerIsShown()
+        Dim port As Integer
+        Dim dev As Process = StartDevice(54289, port, Values("20506=64536", "20507=65535", "20528=500"))
+        Try
+            Dim w As frmGlobalMain_411 = Connect(port)
+            Pump(2000)
+            Assert.StartsWith("-", Find(Of Label)(w, "Lbl_Mains_Val_kW_Tot").Text)
+            Assert.NotEqual("0.0 Hz", Find(Of Label)(w, "Lbl_Mains_Val_Hz_NA").Text)
+        Finally
+            CloseAll()
+            dev.Kill()
+        End Try
+    End Sub
+
     ' A box of a parameter control built from DeviceFiles/DK411.xml, by the control's name and the box's.
     Private Shared Function Part(Of T As Control)(ByVal w As frmGlobalMain_411, ByVal parameter As String, ByVal box As String) As T
         Return Find(Of T)(Find(Of Control)(w, parameter), box)
