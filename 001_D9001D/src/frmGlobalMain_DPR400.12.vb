@@ -332,6 +332,8 @@ Partial Public Class frmGlobalMain_DPR400
                 tmpResult = funcDontWrite(tmpConvertStr, 3)
             Case 4
                 tmpResult = funcDontWrite(tmpConvertStr, 4)
+            Case 5
+                tmpResult = funcDontWrite(tmpConvertStr, 5)
             Case Else
         End Select
 
