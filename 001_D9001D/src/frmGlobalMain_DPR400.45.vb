@@ -68,6 +68,7 @@ Partial Public Class frmGlobalMain_DPR400
         Dim Btn_WrToFileState As Boolean = Btn_WrToFile.Enabled
         Dim Btn_ReadEventLogFromDeviceSts As Boolean = Btn_ReadEventLogFromDevice.Enabled
         Dim Btn_WriteEventsToFileSts As Boolean = Btn_WriteEventsToFile.Enabled
+        Dim readFailed As Boolean = False
 
         BtMdTlStrpMnItmSts = BtMdTlStrpMnItm.Enabled
 
@@ -174,6 +175,7 @@ Partial Public Class frmGlobalMain_DPR400
 
         Catch ex As Exception
             EndedWithException = True
+            readFailed = True
             If EndedWithException Then
                 ' Inside the loop, MBRegisterDataVar holds the record index last written. The
                 ' message therefore shows which record was being fetched, not a register address.
@@ -188,8 +190,8 @@ Partial Public Class frmGlobalMain_DPR400
         Btn_WrToDev.Enabled = Btn_WrToDevState
         Btn_WrToFile.Enabled = Btn_WrToFileState
         Btn_ReadEventLogFromDevice.Enabled = Btn_ReadEventLogFromDeviceSts
-        ' The write button ends enabled whatever its saved state was.
-        Btn_WriteEventsToFile.Enabled = True
+        ' The write button ends enabled unless the read ended in an exception.
+        Btn_WriteEventsToFile.Enabled = Not readFailed
         BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
     End Sub
 
