@@ -60,10 +60,10 @@ Partial Public Class frmGlobalMain_DPR400
                     value = InversePulseMeasure(value)
 
                     Readreg = BytesToUshort(DK411_ConfigBuffer(StartAddress), DK411_ConfigBuffer(StartAddress + 1))
-                    ' Keeps bits 7 to 15 of the stored word and replaces the low seven bits with
-                    ' the converted value, which must stay below 128. For example, a stored &HABCD
-                    ' becomes &HAB80, and merging a value of 5 gives &HAB85.
-                    TempValue = (CUShort(Readreg >> 7)) << 7
+                    ' Keeps bits 6 to 15 of the stored word and replaces the low six bits with
+                    ' the converted value, which must stay below 64. For example, a stored &HABCD
+                    ' becomes &HABC0, and merging a value of 5 gives &HABC5.
+                    TempValue = (CUShort(Readreg >> 6)) << 6
                     value = TempValue Or value
                     ByteBuffer = IntToByte(value)
 
@@ -255,12 +255,12 @@ Partial Public Class frmGlobalMain_DPR400
 
                     TempValue = ControlType.ReadValue
                     ' The value lands in bits 13 to 15 and must be 0 to 7, since the shift drops
-                    ' anything higher. The stored word keeps bits 0 to 11.
+                    ' anything higher. The stored word keeps bits 0 to 12.
                     TempValue = TempValue << 13
                     DataBuffer = BytesToUshort(DK411_ConfigBuffer(StartAddress), DK411_ConfigBuffer(StartAddress + 1))
 
-                    DataBuffer = DataBuffer << 4
-                    DataBuffer = DataBuffer >> 4
+                    DataBuffer = DataBuffer << 3
+                    DataBuffer = DataBuffer >> 3
                     TempValue = DataBuffer Or TempValue
                     ByteBuffer = IntToByte(TempValue)
 
@@ -322,6 +322,7 @@ Partial Public Class frmGlobalMain_DPR400
                     TempValue = ControlType.ReadValue
                     TempValue = TempValue << 15
                     DataBuffer = BytesToUshort(DK411_ConfigBuffer(StartAddress), DK411_ConfigBuffer(StartAddress + 1))
+                    DataBuffer = DataBuffer And &H7FFF
                     DataBuffer = DataBuffer Or TempValue
                     ByteBuffer = IntToByte(DataBuffer)
 
@@ -505,6 +506,7 @@ Partial Public Class frmGlobalMain_DPR400
                     SaveParameterToBuffer_CB(ControlObject)
 
                 ElseIf TypeOf ControlObject Is DK_MultiControls.DK_ComboBox_Std Then
+                    SaveParameterToBuffer_CB_STD(ControlObject)
 
                 ElseIf TypeOf ControlObject Is DK_MultiControls.DK_ComboControl Then
                     SaveParameterToBuffer_CC(ControlObject)
