@@ -544,9 +544,11 @@ Partial Public Class frmGlobalMain_DPR400
             value = bytesToInt(DK411_ConfigBuffer(address), DK411_ConfigBuffer(address + 1))
             NumericUpDown18.Value = New Decimal(value) / 100
 
-            address = 2160
+            address = 3056
             value = bytesToInt(DK411_ConfigBuffer(address), DK411_ConfigBuffer(address + 1))
-            NumericUpDown253.Value = value
+            value = Convert_Uint16ToInt16(value)
+            If value < 0 Then value = value - 1
+            NumericUpDown253.Value = value * 10
         Catch ex As Exception
             If 0 Then _
        MessageBox.Show("frmGlobalMain_OG0201/SetProcGUIComp_PhsOverCurrB" & vbNewLine & ex.Message,
