@@ -5,7 +5,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' <summary>
     ''' Copies the phase overcurrent C settings from DK411_ConfigBuffer into their controls. Each
     ''' setting is a two-byte field at MyAddr and MyAddr + 1, and the fields follow each other every
-    ''' two bytes from 3896 to 3950.
+    ''' two bytes from 3896 to 3952.
     ''' </summary>
     Private Sub SetProcGUIComp_PhsOverCurrC()
 
@@ -172,9 +172,9 @@ Partial Public Class frmGlobalMain_DPR400
             NumericUpDown36.Value = CDec(MyVal) / 100
 
             'Phase Over current C reset time
-            MyAddr = 2160
+            MyAddr = 3952
             MyVal = bytesToInt(DK411_ConfigBuffer(MyAddr), DK411_ConfigBuffer(MyAddr + 1))
-            ' This field sits at 2160, outside the 3896 to 3950 block read above, and is shown
+            ' This field sits at 3952, right after the 3896 to 3950 block read above, and is shown
             ' unscaled, so a stored 15 shows as 15. As the last step it is skipped whenever any
             ' earlier field fails.
             NumericUpDown254.Value = MyVal
