@@ -2,6 +2,9 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_DPR400
     Inherits System.Windows.Forms.Form
 
+    Private matrixBlockReadOk As Boolean
+    Private matrixWriteOk As Boolean
+
     Private Sub createMatrixTableColumns()
         Dim txtColmn As DataGridViewTextBoxColumn
         'Open Signals
@@ -52,8 +55,7 @@ Partial Public Class frmGlobalMain_DPR400
             ' An input row appears only when the device has that input and its enable entry is
             ' "1". The latch fill skips rows under these same conditions.
             If inputCount > index And IEC104ProtectionRowsEnableDisableTable(index) = "1" Then
-                DataGrid_Matix.Rows.Add("")
-                DataGrid_Matix.Rows(index).HeaderCell.Value = arrMatrixInputs(index)
+                DataGrid_Matix.Rows(DataGrid_Matix.Rows.Add("")).HeaderCell.Value = arrMatrixInputs(index)
             End If
         Next
 
@@ -70,7 +72,7 @@ Partial Public Class frmGlobalMain_DPR400
     Private Sub BtnReadMatrix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReadMatrix.Click
         Try
             ' The timer stays off until both reads and both fills finish. If an exception escapes
-            ' to the Catch below, it is not switched back on.
+            ' to the Catch below, it is switched back on there.
             Tmr_Scada.Enabled = False
             TlStrp_ReadState.Text = ""
             BtnClearScreen.Enabled = False
@@ -78,11 +80,21 @@ Partial Public Class frmGlobalMain_DPR400
             Me.DataGrid_Matix.DefaultCellStyle.SelectionForeColor = Color.Black
 
             Call ClearMatrix()
+            matrixBlockReadOk = False
             ReadFromDeviceMatrix()
+            If Not matrixBlockReadOk Then
+                ReportMatrixReadFail()
+                Exit Sub
+            End If
             FillDataGridMatrixData()
             ' The latch fill runs after the signal matrix fill because it combines with the marks
             ' that fill leaves.
+            matrixBlockReadOk = False
             ReadFromDeviceLatchMatrix()
+            If Not matrixBlockReadOk Then
+                ReportMatrixReadFail()
+                Exit Sub
+            End If
             FillDataGridLatchMatrixData()
             TlStrp_ReadState.Text = "Read Successfull"
 
@@ -102,11 +114,21 @@ Partial Public Class frmGlobalMain_DPR400
             Tmr_Scada.Enabled = True
 
         Catch Exp As Exception
+            ReportMatrixReadFail()
             If (0) Then
                 MessageBox.Show("frmGlobalMain_OG0201/BtnReadMatrix_Click" & vbNewLine & Exp.Message, MsgBxPrgTitleStr,
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
+    End Sub
+
+    Private Sub ReportMatrixReadFail()
+        TlStrp_ReadState.Text = "Read Fail"
+        If Not Me.IsDisposed Then
+            Call SetPrgrssBrVal(False, 64, 32, 1, 0)
+        End If
+        BtnClearScreen.Enabled = True
+        Tmr_Scada.Enabled = True
     End Sub
 
     Private Sub ReadFromDeviceMatrix()
@@ -128,6 +150,7 @@ Partial Public Class frmGlobalMain_DPR400
                     ' MBRdRegBuf is shared with the latch read, so the data must be copied into
                     ' Matrix_Buff here before ReadFromDeviceLatchMatrix clears it.
                     Call ConvertUshortArrayToUInteger(MBRdRegBuf, Matrix_Buff)
+                    matrixBlockReadOk = True
                     ParameterRead = True
                 Else
 
@@ -143,6 +166,9 @@ Partial Public Class frmGlobalMain_DPR400
             Main_TabLeft.Enabled = True
             Call Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
         Catch Exp As Exception
+            If Not Me.IsDisposed Then
+                Call SetPrgrssBrVal(False, 64, 32, 1, 0)
+            End If
 
             If (0) Then
                 MessageBox.Show("frmGlobalMain_OG0201/ReadFromDeviceMatrix() -->" & vbNewLine & Exp.Message, MsgBxPrgTitleStr,
@@ -242,6 +268,7 @@ Partial Public Class frmGlobalMain_DPR400
                 Result = Glb_ReadHoldingRegister()
                 If Result = 1 Then
                     Call ConvertUshortArrayToUInteger(MBRdRegBuf, LatchMatrix_Buff)
+                    matrixBlockReadOk = True
                     ParameterRead = True
 
                 End If
@@ -496,11 +523,15 @@ Partial Public Class frmGlobalMain_DPR400
         BtnClearScreen.Enabled = False
         BtnReadMatrix.Enabled = False
         GetMatrixDataFromDataGrid()
+        matrixWriteOk = False
         ' The matrix write finishes before GetLatchMatrixDataFromDataGrid, and
         ' WriteToDeviceLatchMatrix refills MBWrRegBuf, the buffer this write also uses.
         WriteToDeviceMatrix()
         GetLatchMatrixDataFromDataGrid()
         WriteToDeviceLatchMatrix()
+        If Not matrixWriteOk Then
+            TlStrp_ReadState.Text = "Write Fail"
+        End If
         BtnClearScreen.Enabled = True
         BtnReadMatrix.Enabled = True
         Tmr_Scada.Enabled = True
@@ -521,6 +552,7 @@ Partial Public Class frmGlobalMain_DPR400
                 TlStrp_ReadState.Text = "Write Started"
                 ReadSequenceSuccesfullyDone = False
                 Result = Glb_WriteMultiRegister()
+                matrixWriteOk = (Result = 1)
             End If
             Main_TabLeft.Enabled = True
             Call Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
@@ -546,7 +578,7 @@ Partial Public Class frmGlobalMain_DPR400
                 ReadSequenceSuccesfullyDone = False
                 Result = Glb_WriteMultiRegister()
                 ' The status text and progress reset here are driven only by the latch write's
-                ' Result. The Result of the matrix write is not examined.
+                ' Result. BtnWriteMatrix_Click checks the matrix write afterwards.
                 If Result = 1 Then
 
 
