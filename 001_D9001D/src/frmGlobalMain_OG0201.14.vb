@@ -503,8 +503,8 @@ Partial Public Class frmGlobalMain_OG0201
                 If (IsUint32(intputVal) = True) Then
                     UInt32.TryParse(intputVal, CVal)
                     ' CVal times tmpMultiply is computed in a wider type and narrowed back to
-                    ' UInt32 for the call. A product outside the UInt32 range throws, and the
-                    ' empty Catch then ends the sub without a message.
+                    ' UInt32 for the call. A product outside the UInt32 range throws and is
+                    ' reported as out of range.
                     If (Write_CounterValueUint32((CVal * tmpMultiply), tmpAddr) = True) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -517,6 +517,8 @@ Partial Public Class frmGlobalMain_OG0201
                 MsgBox("Non Numeric Value Typed")
             End If
 
+        Catch ex As OverflowException
+            MsgBox("Counter Value Out Of Range")
         Catch ex As Exception
         End Try
     End Sub
@@ -649,30 +651,30 @@ Partial Public Class frmGlobalMain_OG0201
         eventLog.R_ITs = RawData(36)
         eventLog.R_V2 = RawData(37)
         eventLog.R_I2 = RawData(38)
-        ' These fields are signed and are converted with CShort; the others are kept as unsigned
+        ' These fields are signed and are converted with UShortToShort; the others are kept as unsigned
         ' raw values.
-        eventLog.R_T32Q = CShort(RawData(39))
+        eventLog.R_T32Q = UShortToShort(RawData(39))
         eventLog.R_V1 = RawData(40)
         eventLog.R_I1 = RawData(41)
         eventLog.R_URS = RawData(42)
         eventLog.R_UST = RawData(43)
         eventLog.R_UTR = RawData(44)
-        eventLog.R_PR = CShort(RawData(45))
-        eventLog.R_PS = CShort(RawData(46))
-        eventLog.R_PT = CShort(RawData(47))
-        eventLog.R_TOTP = CShort(RawData(48))
-        eventLog.R_QR = CShort(RawData(49))
-        eventLog.R_QS = CShort(RawData(50))
-        eventLog.R_QT = CShort(RawData(51))
-        eventLog.R_TOTQ = CShort(RawData(52))
-        eventLog.R_SR = CShort(RawData(53))
-        eventLog.R_SS = CShort(RawData(54))
-        eventLog.R_ST = CShort(RawData(55))
-        eventLog.R_TOTS = CShort(RawData(56))
-        eventLog.R_COSR = CShort(RawData(57))
-        eventLog.R_COSS = CShort(RawData(58))
-        eventLog.R_COST = CShort(RawData(59))
-        eventLog.R_COS = CShort(RawData(60))
+        eventLog.R_PR = UShortToShort(RawData(45))
+        eventLog.R_PS = UShortToShort(RawData(46))
+        eventLog.R_PT = UShortToShort(RawData(47))
+        eventLog.R_TOTP = UShortToShort(RawData(48))
+        eventLog.R_QR = UShortToShort(RawData(49))
+        eventLog.R_QS = UShortToShort(RawData(50))
+        eventLog.R_QT = UShortToShort(RawData(51))
+        eventLog.R_TOTQ = UShortToShort(RawData(52))
+        eventLog.R_SR = UShortToShort(RawData(53))
+        eventLog.R_SS = UShortToShort(RawData(54))
+        eventLog.R_ST = UShortToShort(RawData(55))
+        eventLog.R_TOTS = UShortToShort(RawData(56))
+        eventLog.R_COSR = UShortToShort(RawData(57))
+        eventLog.R_COSS = UShortToShort(RawData(58))
+        eventLog.R_COST = UShortToShort(RawData(59))
+        eventLog.R_COS = UShortToShort(RawData(60))
         eventLog.R_FRQ = RawData(61)
         eventLog.Arq2 = Convert_MBUshortToUint8(RawData, 62, 0)
         ' The checksum is the sum of the 64 bytes in registers 0 to 31, kept to its low 8 bits. A
