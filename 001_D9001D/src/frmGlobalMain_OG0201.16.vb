@@ -246,6 +246,8 @@ Partial Public Class frmGlobalMain_OG0201
                 tmpValue = funcDontWrite(retString, 3)
             Case 4
                 tmpValue = funcDontWrite(retString, 4)
+            Case 5
+                tmpValue = funcDontWrite(retString, 5)
             Case Else
                 tmpValue = Totot
         End Select
@@ -275,13 +277,13 @@ Partial Public Class frmGlobalMain_OG0201
             If (tmpstring = "") Then
                 tmpValue = 0
             ElseIf (tmpstring = "-") Then
-                tmpValue = Convert.ToDouble(tmpValueString)
+                tmpValue = 0
             Else
                 tmpValue = Convert.ToDouble(tmpstring)
             End If
             Return tmpValue
         Else                      'String shorter than caseValue characters
-            Return CDbl(tmpValueString)
+            Return 0
         End If
 
     End Function
@@ -518,8 +520,8 @@ Partial Public Class frmGlobalMain_OG0201
         iCTval1 = MBRdRegBuf(0)
         iCTval2 = MBRdRegBuf(1)
         ' The ratio is scaled by 100 from the first two registers. Example: 11000 and 100 give
-        ' 11000; 400 and 100 give 400.
-        VoltTrfRatio = CInt((iCTval1 * 100) / iCTval2)
+        ' 11000; 400 and 100 give 400. A zero secondary leaves the voltage ratio as it was.
+        If iCTval2 <> 0 Then VoltTrfRatio = CInt((iCTval1 * 100) / iCTval2)
 
         iCTval1 = MBRdRegBuf(2)
         iCTval2 = MBRdRegBuf(3)
