@@ -10,6 +10,8 @@ Namespace D9001D
 Partial Public Class frmGlobalMain_OG0201
 	Inherits System.Windows.Forms.Form
 
+	Private matrixRdFailed As Boolean
+
 	Private Sub ChngEnableCompVoltProtec_GrpBx3(ByVal slctFncIdx As Integer)
 		Dim contrlIdx As Integer
 		Try
@@ -432,14 +434,13 @@ Partial Public Class frmGlobalMain_OG0201
 
 		For indxInputCntr As Byte = 0 To 31
 			' And evaluates both sides, so IEC104ProtectionRowsEnableDisableTable is read for all
-			' 32 indexes even past inputCount. Rows(indxInputCntr) names the row just added only
-			' while every earlier input row was added too.
+			' 32 indexes even past inputCount. The title is set on the index returned by Rows.Add.
 			If (MBVariable.inputCount > indxInputCntr) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(indxInputCntr) = "1") Then
 				'Add an empty row to the DataGrid
-				Me.DataGrid_Matix.Rows.Add("")
+				Dim addedRowIdx As Integer = Me.DataGrid_Matix.Rows.Add("")
 
 				'Set the title of the row
-				Me.DataGrid_Matix.Rows(indxInputCntr).HeaderCell.Value = arrMatrixInputs(indxInputCntr)
+				Me.DataGrid_Matix.Rows(addedRowIdx).HeaderCell.Value = arrMatrixInputs(indxInputCntr)
 
 
 			End If
@@ -467,22 +468,27 @@ Partial Public Class frmGlobalMain_OG0201
 			Tmr_Scada.Enabled = False
 			TlStrp_ReadState.Text = ""
 			BtnClearScreen.Enabled = False
-			' Cells show black while reading and switch to red after both fills.
+			' Cells show black while reading and switch to red after both reads succeed.
 			Me.DataGrid_Matix.DefaultCellStyle.ForeColor = Color.Black
 			Me.DataGrid_Matix.DefaultCellStyle.SelectionForeColor = Color.Black
 			ClearMatrix()
+			matrixRdFailed = False
 			ReadFromDeviceMatrix()
-			FillDataGridMatrixData()
+			If Not matrixRdFailed Then FillDataGridMatrixData()
 
 			' The latch read clears and refills MBRdRegBuf; the matrix words are already in
 			' Matrix_Buff by then.
 			ReadFromDeviceLatchMatrix()
-			FillDataGridLatchMatrixData()
+			If Not matrixRdFailed Then FillDataGridLatchMatrixData()
 
-			TlStrp_ReadState.Text = "Read Successfull"
-			DataGrid_Matix.DefaultCellStyle.ForeColor = Color.Red
-			DataGrid_Matix.DefaultCellStyle.SelectionForeColor = Color.Red
-			BtnWriteMatrix.Enabled = True
+			If matrixRdFailed Then
+				TlStrp_ReadState.Text = "Read Fail"
+			Else
+				TlStrp_ReadState.Text = "Read Successfull"
+				DataGrid_Matix.DefaultCellStyle.ForeColor = Color.Red
+				DataGrid_Matix.DefaultCellStyle.SelectionForeColor = Color.Red
+				BtnWriteMatrix.Enabled = True
+			End If
 			BtnClearScreen.Enabled = True
 			If Me.IsDisposed = False Then SetPrgrssBrVal(False, 64, 32, 1, 0)
 			Tmr_Scada.Enabled = True
@@ -516,16 +522,20 @@ Partial Public Class frmGlobalMain_OG0201
 					ConvertUshortArrayToUInteger(MBVariable.MBRdRegBuf, Matrix_Buff)
 				Else
 					TlStrp_ReadState.Text = "Read Fail"
+					matrixRdFailed = True
 					If Me.IsDisposed = False Then
 						SetPrgrssBrVal(False, 64, 32, 1, 0)
 					End If
 				End If
+			Else
+				matrixRdFailed = True
 			End If
 
 			Main_TabLeft.Enabled = True
 			Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
 		Catch ex As Exception
+			matrixRdFailed = True
 			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ReadFromDeviceMatrix() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
@@ -622,14 +632,18 @@ Partial Public Class frmGlobalMain_OG0201
 				RtrnVal = MBVariable.Glb_ReadHoldingRegister() ' Read in here
 				If RtrnVal = 1 Then
 					ConvertUshortArrayToUInteger(MBVariable.MBRdRegBuf, LatchMatrix_Buff)
-
+				Else
+					matrixRdFailed = True
 				End If
+			Else
+				matrixRdFailed = True
 			End If
 
 			Main_TabLeft.Enabled = True
 			Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
 		Catch ex As Exception
+			matrixRdFailed = True
 			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/ReadFromDeviceMatrix() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
