@@ -351,7 +351,7 @@ Partial Public Class frmGlobalMain_OG0201
         Try
 
             ' Access is unlocked separately for each write. Any result other than 1 skips the
-            ' write without changing the status text.
+            ' write and reports a failure.
             OpRez = UnLockDevCnfgRdPassWord()
 
             If OpRez = 1 Then
@@ -369,7 +369,7 @@ Partial Public Class frmGlobalMain_OG0201
                 OpRez = MBVariable.Glb_WriteMultiRegister()
 
                 If OpRez = 1 Then
-                    TlStrp_ReadState.Text = "Write Successfull"
+                    If TlStrp_ReadState.Text <> "Write Fail" Then TlStrp_ReadState.Text = "Write Successfull"
                     If Not Me.IsDisposed Then
                         ' Closes the progress bar opened by WriteToDeviceMatrix, whether this
                         ' write succeeded or failed.
@@ -382,6 +382,11 @@ Partial Public Class frmGlobalMain_OG0201
                     End If
                 End If
 
+            Else
+                TlStrp_ReadState.Text = "Write Fail"
+                If Not Me.IsDisposed Then
+                    SetPrgrssBrVal(False, 64, 32, 1, 0)
+                End If
             End If
 
             ' The tab and buttons are re-enabled even when the unlock failed.
@@ -424,12 +429,15 @@ Partial Public Class frmGlobalMain_OG0201
 
                 OpRez = MBVariable.Glb_WriteMultiRegister()
 
-                ' The matrix write result is not reported. The status keeps "Write Started" until
-                ' the latch write replaces it, so the final text reflects only the latch write.
+                ' A failed matrix write sets "Write Fail", which a successful latch write keeps.
+                ' Otherwise the status keeps "Write Started" until the latch write replaces it.
                 If OpRez = 1 Then
                 Else
+                    TlStrp_ReadState.Text = "Write Fail"
                 End If
 
+            Else
+                TlStrp_ReadState.Text = "Write Fail"
             End If
 
             ' The tab and buttons are re-enabled even when the unlock failed.
