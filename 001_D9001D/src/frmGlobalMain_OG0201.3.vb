@@ -703,7 +703,7 @@ Partial Public Class frmGlobalMain_OG0201
         Me.TrackBar267.TabIndex = 136
         Me.TrackBar267.TickFrequency = 5
         Me.TrackBar267.TickStyle = System.Windows.Forms.TickStyle.None
-        Me.TrackBar267.Value = 120
+        Me.TrackBar267.Value = 10
         '
         'Label664
         '
