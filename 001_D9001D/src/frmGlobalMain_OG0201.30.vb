@@ -137,6 +137,7 @@ Partial Public Class frmGlobalMain_OG0201
                     'Enable Controls
                     Btn_ReadEventLogFromDevice.Enabled = True
                     Btn_WriteEventsToFile.Enabled = True
+                    WrtEvntLogSts = True
 
                     TlStrp_ReadState.Text = "Event Read Finished"
                 End If
@@ -148,6 +149,8 @@ Partial Public Class frmGlobalMain_OG0201
 
             'Enable Controls
             Btn_ReadEventLogFromDevice.Enabled = True
+            TlStrp_ReadState.Text = "Event Read Fail"
+            MessageBox.Show(ex.Message)
         End Try
 
         'Enable buttons
@@ -156,7 +159,7 @@ Partial Public Class frmGlobalMain_OG0201
         Btn_WrToDev.Enabled = wrtdv
         Btn_WrToFile.Enabled = wrtfl
         Btn_ReadEventLogFromDevice.Enabled = ClckEvntLogSts
-        Btn_WriteEventsToFile.Enabled = True
+        Btn_WriteEventsToFile.Enabled = WrtEvntLogSts
         BtMdTlStrpMnItm.Enabled = BtMdTlStrpMnItmSts
     End Sub
 
