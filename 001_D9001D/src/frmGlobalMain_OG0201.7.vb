@@ -447,12 +447,12 @@ Partial Public Class frmGlobalMain_OG0201
                 If (dataREAL.Item(2).ToString() = "_BIT0d,_BIT9d") Then
 
                     ' CUShort rounds to the nearest integer, so 2.5 becomes 250. The shift pair
-                    ' keeps bits 11–15 of the stored word and clears bits 0–10 before the new
+                    ' keeps bits 10–15 of the stored word and clears bits 0–9 before the new
                     ' value is ORed in.
                     tmp2 = CUShort(CC.ReadValue * 100)
                     tmp3 = BytesToUshort(DK411_ConfigBuffer(buffer_ptr), DK411_ConfigBuffer(buffer_ptr + 1))
-                    tmp3 = tmp3 >> 11
-                    tmp3 = tmp3 << 11
+                    tmp3 = tmp3 >> 10
+                    tmp3 = tmp3 << 10
                     tmp3 = tmp3 Or tmp2
                     tmpB = IntToByte(tmp3)
                     DK411_ConfigBuffer(buffer_ptr) = tmpB(0)
