@@ -111,8 +111,10 @@ Partial Public Class frmGlobalMain_OG0201
                     Dim word As UInt16 = CB.ReadValue
                     word <<= 15
                     Dim res As UInt16 = BytesToUshort(DK411_ConfigBuffer(address), DK411_ConfigBuffer(address + 1))
-                    ' The stored word is not masked first. Only bit 0 of the value survives the
-                    ' shift, so an odd value sets bit 15 and an even value leaves it as it was.
+                    ' Shifting left and then right by 1 zeroes bit 15 of the stored word. Only bit 0
+                    ' of the value survives the shift, so an odd value sets bit 15 and an even value clears it.
+                    res <<= 1
+                    res >>= 1
                     res = res Or word
                     Dim resr() As Byte = IntToByte(res)
                     DK411_ConfigBuffer(address) = resr(0)
