@@ -182,8 +182,8 @@ Partial Public Class frmMainConnection
     End Sub
 
     ''' <summary>
-    ''' Any exception stops the remaining load steps. It is reported only in DebugMode, so the form
-    ''' can open half set up without any message.
+    ''' Any exception stops the remaining load steps. It is always reported in a message box, so the
+    ''' user is told when the form opens half set up.
     ''' </summary>
     Private Sub ConFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -270,7 +270,7 @@ Partial Public Class frmMainConnection
 
 
         Catch ex As Exception
-            If DebugMode Then MessageBox.Show("frmMainConnection/ConFrm_Load()" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("frmMainConnection/ConFrm_Load()" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
