@@ -358,6 +358,7 @@ Partial Public Class frmMainConnection
             Case 2
                 InitScadaFromVariables()
             Case 5
+                InitWebScadaFrmVars()
         End Select
     End Sub
 
@@ -669,6 +670,7 @@ Partial Public Class frmMainConnection
 
                 Catch ex As Exception
                     '  Could not load file or assembly 'System.Management, unable to launch Scada file!!
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
                     Return
                 End Try
             Case 5
@@ -677,6 +679,7 @@ Partial Public Class frmMainConnection
 
                 Catch ex As Exception
                     '  Could not load file or assembly 'System.Management, unable to launch Scada file!!
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
                     Return
                 End Try
         End Select
