@@ -49,11 +49,11 @@ Partial Public Class frmMainConnection
                 _ConnectionStructure.RTS = False
             End If
 
-            ' This uses MBSerPort's current settings, not the values assigned above. Start bit,
+            ' This uses the values assigned above. Start bit,
             ' data bits, stop bits and the parity enum value, times 1000, divided by the baud
             ' rate. For example, 8 data bits, 1 stop bit, no parity (0) at 9600 baud gives
             ' 1000*10/9600 = 1.04, and CUShort rounds that to 1.
-            _ConnectionStructure.OneBitTime = CUShort(1000 * (MBSerPort.DataBits + CInt(MBSerPort.StopBits) + CInt(MBSerPort.Parity) + 1) / MBSerPort.BaudRate)
+            _ConnectionStructure.OneBitTime = CUShort(1000 * (CInt(_ConnectionStructure.DataBits) + CInt(_ConnectionStructure.StopBits) + CInt(_ConnectionStructure.Parity) + 1) / CInt(_ConnectionStructure.BaudRate))
 
             ' The chosen port, baud rate and parity are saved before the search, so they are
             ' stored even when no device answers.
@@ -112,6 +112,7 @@ Partial Public Class frmMainConnection
         _ConnectionStructure.MaxRepeat = 5
         _ConnectionStructure.TCPIPAddr = TxtBx_ConMngr_MbIpAdr.Text
         _ConnectionStructure.ModBusPort = CUShort(NumUpDwn_MBPort.Value)
+        _ConnectionStructure.PackageDelay = CInt(NumUpDwn_NetworkDly_Tcp.Value)
 
         devicefind = FindDeviceType()
 
