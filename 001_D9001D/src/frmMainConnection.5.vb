@@ -221,7 +221,7 @@ Partial Public Class frmMainConnection
 
 #Region "Type of Connection Section"
     ''' <summary>
-    ''' Returns 1 when MbAsyncTcpConnect gives Nothing, 2 when it gives back a string, and -1 on an
+    ''' Returns 1 when MbAsyncTcpConnect gives Nothing, 0 when it gives back a string, and -1 on an
     ''' exception.
     ''' </summary>
     Public Function TCPIPConnect2Device() As Integer
@@ -244,7 +244,7 @@ Partial Public Class frmMainConnection
                 TCPIPConnected = 1
             Else
                 ConnectStatus = False
-                TCPIPConnected = 2
+                TCPIPConnected = 0
             End If
         Catch ex As Exception
             If (False) Then MsgBox("frmMainConnection/TCPIPConnect2Device() : ---> " & vbCrLf & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
@@ -338,10 +338,10 @@ Partial Public Class frmMainConnection
                 ' that actually opened; a failed Open goes straight to the catch.
                 .Open()
                 SaveSerStringSettings()
-                ' Byte time in ms is 1000 × (DataBits + StopBits + Parity + 1) / BaudRate, using
-                ' the enum values of StopBits and Parity. For 8 data bits, StopBits.One and
+                ' Byte time in ms is 1000 × (DataBits + StopBits + Parity + 1) / BaudRate, counting
+                ' one bit for any parity and 1.5 for StopBits.OnePointFive. For 8 data bits, StopBits.One and
                 ' Parity.None at 9600 baud: 1000 × 10 / 9600 ≈ 1.04, stored as 1.
-                bitTime = ((1000 * (.DataBits + .StopBits + .Parity + 1)) / .BaudRate)
+                bitTime = ((1000 * (.DataBits + If(.StopBits = System.IO.Ports.StopBits.OnePointFive, 1.5, CDbl(.StopBits)) + If(.Parity = System.IO.Ports.Parity.None, 0, 1) + 1)) / .BaudRate)
             End With
             ' Convert.ToUInt16 rounds to the nearest whole number, so the same frame at 115200
             ' baud gives 10000 / 115200 ≈ 0.09 and OneByteTime becomes 0.
