@@ -662,7 +662,7 @@ Partial Class frmMainConnection
         Me.NumericUpDown2.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "ConMngr_USB_DevAddr", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.NumericUpDown2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NumericUpDown2.Location = New System.Drawing.Point(123, 6)
-        Me.NumericUpDown2.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.NumericUpDown2.Maximum = New Decimal(New Integer() {247, 0, 0, 0})
         Me.NumericUpDown2.Name = "NumericUpDown2"
         Me.NumericUpDown2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.NumericUpDown2.Size = New System.Drawing.Size(71, 20)
