@@ -504,7 +504,7 @@ Partial Public Class MainFrm_D510
             End If
             RetVal = 0
             ' The clock block is written only when the unlock returns 1. Any other result leaves
-            ' the device clock unchanged.
+            ' the device clock unchanged and is reported.
             RetVal = UnLockDevCnfgRdPassWord()
             If RetVal = 1 Then
                 For j = 0 To 6
@@ -517,10 +517,9 @@ Partial Public Class MainFrm_D510
                 MBVariable.MBNumOfBlckVar = 1
                 RetVal = Glb_WriteMultiRegister()
             End If
+            If RetVal <> 1 Then MsgBox("Write failed... ", MsgBoxStyle.Information, MsgBxPrgTitleStr)
         Catch exp As Exception
-            If False Then
-                MsgBox("SetDeviceTime() : ---> " & exp.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
-            End If
+            MsgBox("SetDeviceTime() : ---> " & exp.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
@@ -637,15 +636,17 @@ Partial Public Class MainFrm_D510
 
     ''' <summary>
     ''' val is a raw integer holding DecimalPlaces implied decimals. For example, 1234 with 2
-    ''' decimal places shows 12.34. Only 0, 1 or 2 decimal places change the control.
+    ''' decimal places shows 12.34. A value outside the range shows the nearest limit; within it,
+    ''' only 0, 1 or 2 decimal places change the control.
     ''' </summary>
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
         Try
             Dim FndValueD As Double
-            If val > numUpDown.Maximum Then
-                FndValueD = CDbl(numUpDown.Maximum)
-            ElseIf val < numUpDown.Minimum Then
-                FndValueD = CDbl(numUpDown.Minimum)
+            Dim ScaledD As Double = CDbl(val) / (10 ^ numUpDown.DecimalPlaces)
+            If ScaledD > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf ScaledD < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 FndValueD = CDbl(val)
                 Select Case numUpDown.DecimalPlaces
