@@ -77,6 +77,7 @@ Public Class DK_AnalogOutputs_DK410
             For i As Integer = 0 To _fnctIndexListInt.Length - 1
                 If _fnctIndexListInt(i) = value Then
                     _fnctIndex = i
+                    Exit For
                 End If
             Next
 
@@ -99,9 +100,8 @@ Public Class DK_AnalogOutputs_DK410
             ' come from the current function.
             Dim tmpMiniValue As Double = value / 10 ^ _decimalNoListInt(_fnctIndex)
             Dim isValueValid As Boolean = False
-            ' The range check takes Integer arguments, so the fractional part is rounded away
-            ' before comparing.
-            isValueValid = CheckNumUpDownValues(tmpMiniValue, Convert.ToInt32(NumUpDwn_Min_Analog.Minimum), Convert.ToInt32(NumUpDwn_Min_Analog.Maximum))
+            ' The range check compares the unrounded value with the control's bounds.
+            isValueValid = CheckNumUpDownValues(tmpMiniValue, NumUpDwn_Min_Analog.Minimum, NumUpDwn_Min_Analog.Maximum)
             If isValueValid = True Then
                 _minValue = tmpMiniValue
             Else
@@ -119,7 +119,7 @@ Public Class DK_AnalogOutputs_DK410
             ' Uses the same scaling as the minimum, e.g. 3000 with 3 decimal places gives 3.0.
             Dim tmpMaxValue As Double = value / 10 ^ _decimalNoListInt(_fnctIndex)
             Dim isValueValid As Boolean = False
-            isValueValid = CheckNumUpDownValues(tmpMaxValue, Convert.ToInt32(NumUpDwn_Min_Analog.Minimum), Convert.ToInt32(NumUpDwn_Min_Analog.Maximum))
+            isValueValid = CheckNumUpDownValues(tmpMaxValue, NumUpDwn_Max_Analog.Minimum, NumUpDwn_Max_Analog.Maximum)
             If isValueValid = True Then
                 _maxValue = tmpMaxValue
             Else
@@ -281,7 +281,7 @@ Public Class DK_AnalogOutputs_DK410
         Next
     End Sub
 
-    Private Function CheckNumUpDownValues(ByVal argVal As Integer, ByVal numUpDwnMinValue As Integer, ByVal numUpDwnMaxValue As Integer) As Boolean
+    Private Function CheckNumUpDownValues(ByVal argVal As Decimal, ByVal numUpDwnMinValue As Decimal, ByVal numUpDwnMaxValue As Decimal) As Boolean
         Dim result As Boolean = False
         If argVal < numUpDwnMinValue Then
             Return False
