@@ -86,7 +86,7 @@ Public Class DK_ComboControl
         Get
             Dim Result As Integer = 0
             If _DivideRatio = 50 Or _DivideRatio = 500 Then
-                Result = CInt(trc_Prm.Value + (_HighLimit - _LowLimit) / 2)
+                Result = trc_Prm.Value + (_HighLimit - _LowLimit) \ 2
             Else
                 Result = trc_Prm.Value
             End If
@@ -96,7 +96,7 @@ Public Class DK_ComboControl
             ' Inverse of the getter. The shifted result must fall inside the slider's range or the
             ' slider throws.
             If _DivideRatio = 50 Or _DivideRatio = 500 Then
-                trc_Prm.Value = CInt(value - (_HighLimit - _LowLimit) / 2)
+                trc_Prm.Value = value - (_HighLimit - _LowLimit) \ 2
             Else
                 trc_Prm.Value = value
             End If
