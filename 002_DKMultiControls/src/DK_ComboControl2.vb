@@ -213,32 +213,32 @@ Public Class DK_ComboControl2
                 nmUpDw_Prm.DecimalPlaces = 1
                 ' From here the box range is the slider range scaled down, e.g. HighLimit 180 with
                 ' ratio 10 gives a maximum of 18.0.
-                nmUpDw_Prm.Minimum = CDec(_LowLimit) / 10
-                nmUpDw_Prm.Maximum = CDec(_HighLimit) / 10
+                nmUpDw_Prm.Minimum = CDec(trc_Prm.Minimum) / 10
+                nmUpDw_Prm.Maximum = CDec(trc_Prm.Maximum) / 10
                 nmUpDw_Prm.Value = CDec(_DefaultValue) / 10
                 nmUpDw_Prm.Increment = _Increment
             Case 100
                 nmUpDw_Prm.DecimalPlaces = 2
-                nmUpDw_Prm.Minimum = CDec(_LowLimit) / 100
-                nmUpDw_Prm.Maximum = CDec(_HighLimit) / 100
+                nmUpDw_Prm.Minimum = CDec(trc_Prm.Minimum) / 100
+                nmUpDw_Prm.Maximum = CDec(trc_Prm.Maximum) / 100
                 nmUpDw_Prm.Value = CDec(_DefaultValue) / 100
                 nmUpDw_Prm.Increment = _Increment
             Case 1000
                 nmUpDw_Prm.DecimalPlaces = 3
-                nmUpDw_Prm.Minimum = CDec(_LowLimit) / 1000
-                nmUpDw_Prm.Maximum = CDec(_HighLimit) / 1000
+                nmUpDw_Prm.Minimum = CDec(trc_Prm.Minimum) / 1000
+                nmUpDw_Prm.Maximum = CDec(trc_Prm.Maximum) / 1000
                 nmUpDw_Prm.Value = CDec(_DefaultValue) / 1000
                 nmUpDw_Prm.Increment = _Increment
             Case 10000
                 nmUpDw_Prm.DecimalPlaces = 4
-                nmUpDw_Prm.Minimum = CDec(_LowLimit) / 10000
-                nmUpDw_Prm.Maximum = CDec(_HighLimit) / 10000
+                nmUpDw_Prm.Minimum = CDec(trc_Prm.Minimum) / 10000
+                nmUpDw_Prm.Maximum = CDec(trc_Prm.Maximum) / 10000
                 nmUpDw_Prm.Value = CDec(_DefaultValue) / 10000
                 nmUpDw_Prm.Increment = _Increment
-            ' Other ratios keep the current DecimalPlaces and use the slider limits unscaled.
+            ' Other ratios keep the current DecimalPlaces and map the slider limits as the 0-decimal handlers do.
             Case Else
-                nmUpDw_Prm.Minimum = _LowLimit
-                nmUpDw_Prm.Maximum = _HighLimit
+                nmUpDw_Prm.Minimum = _LowLimitNumUpDwn + trc_Prm.Minimum * _Factor
+                nmUpDw_Prm.Maximum = _LowLimitNumUpDwn + trc_Prm.Maximum * _Factor
                 nmUpDw_Prm.Value = _DefaultValue
                 nmUpDw_Prm.Increment = _Increment
         End Select
