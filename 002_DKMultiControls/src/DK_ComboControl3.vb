@@ -236,6 +236,11 @@ Public Class DK_ComboControl3
                 nmUpDw_Prm.Increment = CDec(_Increment)
         End Select
 
+        ' Setting the box's range can clamp its value and push it to the slider, so the default
+        ' is applied again and then shown in the box.
+        trc_Prm.Value = _DefaultValue
+        ReadValue_Update()
+
         trc_Prm.TickFrequency = CInt(_Increment)
         lbl_PrmName.Text = _PrmName
         lbl_PrmUnit.Text = _PrmUnit
