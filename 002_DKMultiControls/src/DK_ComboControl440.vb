@@ -175,7 +175,7 @@ Public Class DK_ComboControl440
                 ' 10000.
                 trc_Prm.Minimum = _LowLimit * 100D
                 trc_Prm.Maximum = _HighLimit * 100D
-                trc_Prm.Value = _DefaultValue
+                trc_Prm.Value = _DefaultValue * 100D
                 trc_Prm.TickFrequency = 1
                 trc_Prm.LargeChange = 1
 
@@ -200,6 +200,9 @@ Public Class DK_ComboControl440
                 nmUpDw_Prm.Increment = 1
 
             Case Else
+                trc_Prm.Minimum = _LowLimit
+                trc_Prm.Maximum = _HighLimit
+
                 nmUpDw_Prm.DecimalPlaces = 0
                 nmUpDw_Prm.Minimum = _LowLimit
                 nmUpDw_Prm.Maximum = _HighLimit
