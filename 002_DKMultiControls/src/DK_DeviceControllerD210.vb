@@ -135,7 +135,7 @@ Public Class DK_DeviceControllerD210
         NumUpDwn_Node.Value = Node
         TxtBx_Serial.Text = Serial
         If Protocol >= 0 Then CmbBx_Proto.SelectedIndex = Protocol
-        If Password IsNot Nothing Then TxtBx_Password.Text = Password
+        If _password IsNot Nothing Then TxtBx_Password.Text = _password
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -156,6 +156,10 @@ Public Class DK_DeviceControllerD210
 
     Private Sub TxtBx_Serial_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtBx_Serial.TextChanged
         _serial = TxtBx_Serial.Text
+    End Sub
+
+    Private Sub TxtBx_Password_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtBx_Password.TextChanged
+        _password = TxtBx_Password.Text
     End Sub
 
     Private Sub CmbBx_DevModel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbBx_DevModel.SelectedIndexChanged
