@@ -93,9 +93,10 @@ Public Class DK_IPSelectControl
 
     Private Sub FindIPAddr(ByVal str As String)
         Try
-            ' Text that does not parse leaves all four fields at their previous values, because
-            ' the exception is caught below.
+            ' Text that does not parse (the exception is caught below) or is not an IPv4 address
+            ' leaves all four fields at their previous values.
             Dim ip As IPAddress = System.Net.IPAddress.Parse(str)
+            If ip.AddressFamily <> System.Net.Sockets.AddressFamily.InterNetwork Then Return
             Dim ipByte As Byte() = ip.GetAddressBytes
             Nm_IP1.Value = ipByte(0)
             Nm_IP2.Value = ipByte(1)
