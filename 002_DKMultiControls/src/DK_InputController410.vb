@@ -19,9 +19,9 @@ Public Class DK_InputController410
     Public Property IsInputStringSelected As Integer
         Get
             Dim result As Integer = -1
-            ' Only function indexes 0-6 count as string functions. Any other index, or no
+            ' Only function indexes 0-7 count as string functions. Any other index, or no
             ' selection, gives -1.
-            If Cmb_Functions.SelectedIndex > -1 And Cmb_Functions.SelectedIndex < 7 Then result = Cmb_Functions.SelectedIndex
+            If Cmb_Functions.SelectedIndex > -1 And Cmb_Functions.SelectedIndex < _InputStringsCount Then result = Cmb_Functions.SelectedIndex
 
             Return result
         End Get
@@ -262,7 +262,7 @@ Public Class DK_InputController410
     Private Sub Cmb_Functions_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Cmb_Functions.SelectedIndexChanged
         ' Only the first eight functions take a text label. Other functions disable the box and
         ' clear it.
-        If Cmb_Functions.SelectedIndex < _InputStringsCount Then
+        If Cmb_Functions.SelectedIndex > -1 And Cmb_Functions.SelectedIndex < _InputStringsCount Then
 
             Msk_String.Enabled = True
 
