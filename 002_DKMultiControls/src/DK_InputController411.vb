@@ -33,8 +33,8 @@ Public Class DK_InputController411
     Public Property IsInputStringSelected() As Integer
         Get
             Dim ind As Integer = -1
-            ' Only indices 0 to 6 are reported; anything else returns -1.
-            If ((Cmb_Functions.SelectedIndex > -1) And (Cmb_Functions.SelectedIndex < 7)) Then
+            ' Only indices 0 to 7 are reported; anything else returns -1.
+            If ((Cmb_Functions.SelectedIndex > -1) And (Cmb_Functions.SelectedIndex < _InputStringsCount)) Then
                 ind = Cmb_Functions.SelectedIndex
             End If
 
