@@ -347,7 +347,7 @@ Public Class DK_InputControllerDK45MKII
     Private Sub Cmb_Functions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmb_Functions.SelectedIndexChanged
 
         ' Leaving a user-string function clears the text, so switching back starts empty.
-        If (Me.Cmb_Functions.SelectedIndex < _InputStringsCount) Then
+        If ((Me.Cmb_Functions.SelectedIndex > -1) And (Me.Cmb_Functions.SelectedIndex < _InputStringsCount)) Then
 
             Me.Msk_String.Enabled = True
 
