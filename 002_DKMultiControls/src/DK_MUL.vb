@@ -147,6 +147,7 @@ Public Class DK_MUL
                     Label7.Visible = False
                     Label8.Visible = False
 
+                    arg3_btnADD.Height = arg4_btnHeight
                     'Output
                     Label9.Top = 30
                     Me.Height = 65
