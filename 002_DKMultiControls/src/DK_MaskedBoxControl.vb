@@ -6,6 +6,7 @@ Public Class DK_MaskedBoxControl
     Private _Length As Integer = 5
 
     Private _isExtended As Boolean
+    Private _Alignment As System.Drawing.ContentAlignment = System.Drawing.ContentAlignment.MiddleLeft
 
 #End Region
 
@@ -86,10 +87,19 @@ Public Class DK_MaskedBoxControl
 
     Public Property SetAlignment() As System.Drawing.ContentAlignment
         Get
-            Return Msk_txtAddr.TextAlign
+            If ToHorizontal(_Alignment) = Msk_txtAddr.TextAlign Then Return _Alignment
+            Select Case Msk_txtAddr.TextAlign
+                Case System.Windows.Forms.HorizontalAlignment.Center
+                    Return System.Drawing.ContentAlignment.MiddleCenter
+                Case System.Windows.Forms.HorizontalAlignment.Right
+                    Return System.Drawing.ContentAlignment.MiddleRight
+                Case Else
+                    Return System.Drawing.ContentAlignment.MiddleLeft
+            End Select
         End Get
         Set(ByVal value As System.Drawing.ContentAlignment)
-            Msk_txtAddr.TextAlign = value
+            _Alignment = value
+            Msk_txtAddr.TextAlign = ToHorizontal(value)
         End Set
     End Property
 
@@ -133,6 +143,17 @@ Public Class DK_MaskedBoxControl
         Msk_txtAddr.Mask = _Mask
         lbl_PrmName.Text = _PrmName
     End Sub
+
+    Private Shared Function ToHorizontal(ByVal value As System.Drawing.ContentAlignment) As System.Windows.Forms.HorizontalAlignment
+        Select Case value
+            Case System.Drawing.ContentAlignment.TopCenter, System.Drawing.ContentAlignment.MiddleCenter, System.Drawing.ContentAlignment.BottomCenter
+                Return System.Windows.Forms.HorizontalAlignment.Center
+            Case System.Drawing.ContentAlignment.TopRight, System.Drawing.ContentAlignment.MiddleRight, System.Drawing.ContentAlignment.BottomRight
+                Return System.Windows.Forms.HorizontalAlignment.Right
+            Case Else
+                Return System.Windows.Forms.HorizontalAlignment.Left
+        End Select
+    End Function
 
 #End Region
 
