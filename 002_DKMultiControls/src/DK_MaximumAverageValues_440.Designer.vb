@@ -65,11 +65,11 @@ Partial Class DK_MaximumAverageValues_440
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.lblQaValue, 0, 5)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblQaValue, 1, 5)
         Me.TableLayoutPanel1.Controls.Add(Me.lblQaTag, 0, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblL2QaValue, 0, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label6, 0, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblL3QaValue, 0, 5)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblL2QaValue, 2, 5)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label6, 4, 5)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblL3QaValue, 3, 5)
         Me.TableLayoutPanel1.Controls.Add(Me.Label25, 4, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.lblL3PaValue, 3, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.lblL2PaValue, 2, 4)
@@ -175,7 +175,7 @@ Partial Class DK_MaximumAverageValues_440
         Me.Label25.Name = "Label25"
         Me.Label25.Size = New System.Drawing.Size(39, 25)
         Me.Label25.TabIndex = 25
-        Me.Label25.Text = "kVar"
+        Me.Label25.Text = "kW"
         Me.Label25.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblL3PaValue
