@@ -59,7 +59,7 @@ Public Class DK_Measurements_Main_440
         End Get
         Set(ByVal value As Single)
             _TanL1Val = value
-            lblTan_L1.Text = (Math.Truncate(_TanL1Val * 100) / 100).ToString("F1") + "%"
+            lblTan_L1.Text = (Math.Truncate(_TanL1Val * 10) / 10).ToString("F1") + "%"
         End Set
     End Property
     Public Property TanL2Val() As Single
@@ -68,7 +68,7 @@ Public Class DK_Measurements_Main_440
         End Get
         Set(ByVal value As Single)
             _TanL2Val = value
-            lblTan_L2.Text = (Math.Truncate(_TanL2Val * 100) / 100).ToString("F1") + "%"
+            lblTan_L2.Text = (Math.Truncate(_TanL2Val * 10) / 10).ToString("F1") + "%"
         End Set
     End Property
     Public Property TanL3Val() As Single
@@ -77,7 +77,7 @@ Public Class DK_Measurements_Main_440
         End Get
         Set(ByVal value As Single)
             _TanL3Val = value
-            lblTan_L3.Text = (Math.Truncate(_TanL3Val * 100) / 100).ToString("F1") + "%"
+            lblTan_L3.Text = (Math.Truncate(_TanL3Val * 10) / 10).ToString("F1") + "%"
         End Set
     End Property
     Public Property SupplyVal() As Single
