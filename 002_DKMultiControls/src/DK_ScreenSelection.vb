@@ -200,7 +200,7 @@ Public Class DK_ScreenSelection
 
         ' Clears first so placement restarts at slot 0. Otherwise tiles would be appended after
         ' whatever is already on screen.
-        Call Btn_Clear.PerformClick()
+        Call CleanScreen()
         For idx = 0 To arry.Length - 2 Step 2
             If arry(idx + 1) <> 255 Then
                 Select Case arry(idx)
@@ -390,6 +390,7 @@ Public Class DK_ScreenSelection
 
     Private Sub Btn_Clear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Clear.Click
 
+        Call DisposeScreenObjects()
         Pnl_ScreenLook.Controls.Clear()
         _ItemSizeLimitsPointer = 0
         _ItemBufferPointer = 0
@@ -399,10 +400,21 @@ Public Class DK_ScreenSelection
 
     Private Sub CleanScreen()
 
+        Call DisposeScreenObjects()
         Pnl_ScreenLook.Controls.Clear()
         _ItemSizeLimitsPointer = 0
         _ItemBufferPointer = 0
         Array.Clear(_ItemBuffer, 0, _ItemBuffer.Length - 1)
         Call FillBufferFirstState()
+    End Sub
+
+    Private Sub DisposeScreenObjects()
+        For idx = Pnl_ScreenLook.Controls.Count - 1 To 0 Step -1
+            Dim oldCtrl = Pnl_ScreenLook.Controls(idx)
+            Dim oldFont = oldCtrl.Font
+            Dim ownFont = oldFont IsNot Pnl_ScreenLook.Font
+            oldCtrl.Dispose()
+            If ownFont Then oldFont.Dispose()
+        Next
     End Sub
 End Class
