@@ -36,7 +36,7 @@ Public Class DK_ScreenSelection_124
             Return _ItemBuffer
         End Get
         Set(ByVal value As [Byte]())
-            ' The input is copied first because loading clicks Clear, which overwrites
+            ' The input is copied first because loading runs the Clear handler, which overwrites
             ' _ItemBuffer. If a caller passed back the array from the getter, it would be wiped
             ' before it is read.
             Array.Resize(_tmpItemBuffer, value.Length)
@@ -182,7 +182,7 @@ Public Class DK_ScreenSelection_124
     Private Sub UpdateUserConfigScreenFromParameters(ByVal arry() As Byte)
         ' Resets the panel, both pointers and the buffer first, so loading replaces the layout
         ' instead of appending to it.
-        Btn_Clear.PerformClick()
+        Btn_Clear_Click(Btn_Clear, System.EventArgs.Empty)
         ' The bound stops at Length - 2 so that arry(i + 1) always exists. A trailing odd byte is
         ' ignored.
         For i = 0 To arry.Length - 2
