@@ -361,7 +361,7 @@ Partial Class DK_SenderD650
         Me.MskdTxtBx_HighAlrm_Snd.SkipLiterals = False
         Me.MskdTxtBx_HighAlrm_Snd.TabIndex = 2
         Me.MskdTxtBx_HighAlrm_Snd.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.MskdTxtBx_HighAlrm_Snd.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
+        Me.MskdTxtBx_HighAlrm_Snd.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         '
         'MskdTxtBx_LowAlrm_Snd
         '
