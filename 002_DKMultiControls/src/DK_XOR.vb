@@ -141,6 +141,7 @@ Public Class DK_XOR
                 Case 0
                     Label1.Visible = False
                     Label2.Visible = False
+                    arg3_btnADD.Height = (arg4_btnHeight)
                     Label9.Top = 30
                     Me.Height = 65
                 Case 1
