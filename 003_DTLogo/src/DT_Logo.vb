@@ -55,7 +55,7 @@ Public Class DT_Logo
             tmpObj = CType(myFormatter.Deserialize(myFile), DT_Logo_Memory)
             Return tmpObj
         Catch e As System.Exception
-            Return -1
+            Throw
         Finally
             ' Runs whether deserialization succeeded or threw, so the file is always closed.
             If myFile IsNot Nothing Then myFile.Close()
