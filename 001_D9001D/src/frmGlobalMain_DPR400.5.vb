@@ -575,9 +575,8 @@ Partial Public Class frmGlobalMain_DPR400
                     TempUserString = inputController.GetUserString()
                     For durden As Integer = 0 To TempUserString.Length - 1
                         ' Writes exactly as many bytes as the string has, while the load side
-                        ' reads back 22. A character above 255 makes CByte throw, and nothing in
-                        ' this method catches it.
-                        DK411_ConfigBuffer(InputControllerNumber + durden) = CByte(AscW(TempUserString(durden)))
+                        ' reads back 22. A character above 255 keeps only its low byte.
+                        DK411_ConfigBuffer(InputControllerNumber + durden) = CByte(AscW(TempUserString(durden)) And 255)
                     Next
                 End If
 
