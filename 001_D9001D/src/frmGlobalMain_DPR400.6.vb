@@ -392,8 +392,8 @@ Partial Public Class frmGlobalMain_DPR400
                             If i <= (TempArrayChar.Length - 1) Then
                                 ArrayChar(i) = TempArrayChar(i)
                                 ' AscW gives the UTF-16 code, and that code is stored in a byte,
-                                ' so only characters with codes 0 to 255 fit.
-                                DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i))
+                                ' so a character above 255 keeps only its low byte.
+                                DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i)) And 255
                             Else
                                 ArrayChar(i) = " "c
                                 DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i))
@@ -410,7 +410,7 @@ Partial Public Class frmGlobalMain_DPR400
                             For i As Integer = 0 To 14 ' In This Individual case the Long of each String is Fifteen characters divided in pairs because each string is Byte Format
                                 If i <= (TempArrayChar.Length - 1) Then
                                     ArrayChar(i) = TempArrayChar(i)
-                                    DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i))
+                                    DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i)) And 255
                                 Else
                                     ArrayChar(i) = " "c
                                     DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i))
@@ -426,7 +426,7 @@ Partial Public Class frmGlobalMain_DPR400
                             ' indexed past its end and the method throws.
                             For i As Integer = 0 To Value.Length - 1
                                 ArrayChar(i) = Value(i)
-                                DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i))
+                                DK411_ConfigBuffer(StartAddress + i) = AscW(ArrayChar(i)) And 255
                             Next
 
                             ' Shorter text is padded with "-" out to the column 9 length.
