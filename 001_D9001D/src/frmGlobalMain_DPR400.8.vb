@@ -174,10 +174,12 @@ Partial Public Class frmGlobalMain_DPR400
             'Phase Over current C reset time
             MyAddr = 3952
             MyVal = bytesToInt(DK411_ConfigBuffer(MyAddr), DK411_ConfigBuffer(MyAddr + 1))
-            ' This field sits at 3952, right after the 3896 to 3950 block read above, and is shown
-            ' unscaled, so a stored 15 shows as 15. As the last step it is skipped whenever any
-            ' earlier field fails.
-            NumericUpDown254.Value = MyVal
+            ' This field sits at 3952, right after the 3896 to 3950 block read above, and is read
+            ' signed and scaled as the A and B reset times are. As the last step it is skipped
+            ' whenever any earlier field fails.
+            MyVal = Convert_Uint16ToInt16(MyVal)
+            If MyVal < 0 Then MyVal = MyVal - 1
+            NumericUpDown254.Value = MyVal * 10
 
         Catch ex As Exception
 
