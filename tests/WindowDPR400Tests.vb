@@ -226,4 +226,26 @@ Public Class WindowDPR400Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Configuration_WritesTheActiveGroupComboAndAUserStringWithATurkishLetter()
+        ' Word 75 (byte 150) holds the active group combo; input 1 (word 76, 0: user function 1)
+        ' keeps its user string from byte 176 (word 88), one byte a character.
+        Run({},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 1
+                ReadFromDevice(frm)
+                MessagesDuring(Sub() Parameter(Of DK_MultiControls.DK_ComboBox_Std)(frm, "CB_Cntrl_ActiveParamGroup").ReadValue = 2)
+                Parameter(Of DK_MultiControls.DK_InputController411)(frm, "IC_Cntrl_Input1").GetUserString = "şA".ToCharArray()
+                frm.Btn_WrToDev.PerformClick()
+                Assert.Equal("Write Successfull", frm.TlStrp_ReadState.Text)
+                Assert.Equal({2US, &H415FUS}, {Register(75), Register(88)})
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Matrix_RowOfAnInputAfterADisabledOneCarriesItsOwnName()
+        ' Two inputs, only input 2 enabled in the row table.
+        Run({"20588=2", "5056=2"}, Sub(frm) Assert.Equal("INPUT02", frm.DataGrid_Matix.Rows(0).HeaderCell.Value))
+    End Sub
+
 End Class
