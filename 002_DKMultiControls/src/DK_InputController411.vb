@@ -237,8 +237,7 @@ Public Class DK_InputController411
     End Sub
 
     Private Sub Cmb_Functions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmb_Functions.SelectedIndexChanged
-        ' No selection (-1) is also below the count, so the text box is enabled then.
-        If Cmb_Functions.SelectedIndex < _InputStringsCount Then
+        If Cmb_Functions.SelectedIndex > -1 And Cmb_Functions.SelectedIndex < _InputStringsCount Then
             Msk_String.Enabled = True
         Else
             Msk_String.Enabled = False

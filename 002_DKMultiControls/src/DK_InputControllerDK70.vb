@@ -306,9 +306,9 @@ Public Class DK_InputControllerDK70
     End Sub
 
     Private Sub Cmb_Functions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmb_Functions.SelectedIndexChanged
-        ' Indexes below 8, and also no selection (-1), enable the label box. Any other function
-        ' disables it and clears its text.
-        If (Cmb_Functions.SelectedIndex < _InputStringsCount) Then
+        ' Indexes 0 to 7 enable the label box. Any other function, or no selection, disables it
+        ' and clears its text.
+        If (Cmb_Functions.SelectedIndex > -1) And (Cmb_Functions.SelectedIndex < _InputStringsCount) Then
             Me.Msk_String.Enabled = True
         Else
             Me.Msk_String.Enabled = False
