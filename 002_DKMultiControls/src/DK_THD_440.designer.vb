@@ -42,7 +42,7 @@ Partial Class DK_THD_440
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 77.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.lblL3, 0, 3)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblValL3, 0, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblValL3, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.lblValL2, 1, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.lblL2, 0, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.lblValL1, 1, 1)
