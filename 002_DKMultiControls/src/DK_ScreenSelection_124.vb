@@ -323,6 +323,11 @@ Public Class DK_ScreenSelection_124
     End Sub
 
     Private Sub Btn_Clear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_Clear.Click
+        For idx = Pnl_ScreenLook.Controls.Count - 1 To 0 Step -1
+            Dim oldFont = Pnl_ScreenLook.Controls(idx).Font
+            Pnl_ScreenLook.Controls(idx).Dispose()
+            oldFont.Dispose()
+        Next
         Pnl_ScreenLook.Controls.Clear()
         _ItemSizeLimitsPointer = 0
         _ItemBufferPointer = 0
