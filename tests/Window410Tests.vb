@@ -73,6 +73,32 @@ Public Class Window410Tests
             End Sub)
     End Sub
 
+    ' Analog output 22 (bytes 22-31, registers 43-47): function code 0, the only one of its list, maximum 400.
+    <Fact>
+    Public Sub Configuration_AnAnalogOutputOfFunctionCode0IsRead()
+        Run({"46=400"},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 1
+                frm.Btn_RdFrmDev.PerformClick()
+                Assert.Equal(400D, Find(Of DK_MultiControls.DK_AnalogOutputs_DK410)(frm, "OC_Cntrl_Output22").GetSetMaxValue)
+            End Sub)
+    End Sub
+
+    ' Input 1 on "User Functions 8": its text goes to the eighth 22-byte slot from byte 78, register 32 + 232 / 2.
+    <Fact>
+    Public Sub Configuration_TheEighthUserFunctionsTextIsWritten()
+        Run({},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 1
+                frm.Btn_RdFrmDev.PerformClick()
+                Dim input As DK_MultiControls.DK_InputController410 = Find(Of DK_MultiControls.DK_InputController410)(frm, "IC_Cntrl_Input1")
+                input.ReadParamterConfigValue = 7
+                input.GetUserString = "Pump".ToCharArray()
+                frm.Btn_WrToDev.PerformClick()
+                Assert.Equal(CUShort(AscW("P"c) + AscW("u"c) * 256), Register(148))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub Configuration_ItsRtcButtonSetsTheDeviceClock()
         Run({},
