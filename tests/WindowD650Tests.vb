@@ -81,6 +81,15 @@ Public Class WindowD650Tests
         Assert.Equal(150S, table(4, 15, 1))
     End Sub
 
+    ' A sender's high alarm text shorter than its 18 places is saved as typed, as its low alarm text is.
+    <Fact>
+    Public Sub Sender_AShortHighAlarmTextReadsBackAsTyped()
+        Using snd As New DK_MultiControls.DK_SenderD650
+            snd.MskdTxtBx_HighAlrm_Snd.Text = "Oil hot"
+            Assert.Equal("Oil hot", snd.MskdTxtBx_HighAlrm_Snd.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PanelKeys_AreSentToTheDevice()
         Run({},
