@@ -58,10 +58,12 @@ Partial Public Class frmGlobalMain_OG0201
 
     ''' <summary>
     ''' Puts the device into firmware update mode after the user confirms. Unlike a restart, this
-    ''' form stays open after the link is closed.
+    ''' form stays open after the link is closed. Scanning is paused while the command goes out and
+    ''' put back as it was.
     ''' </summary>
     Private Sub SetDeviceBootMode()
-
+        Dim TimerEnabled As Boolean = Tmr_Scada.Enabled
+        Tmr_Scada.Enabled = False
 
         Dim StrResult As String = ""
 
@@ -97,7 +99,7 @@ Partial Public Class frmGlobalMain_OG0201
 
         End If
 
-
+        Tmr_Scada.Enabled = TimerEnabled
     End Sub
 
     ''' <summary>
@@ -438,11 +440,9 @@ Partial Public Class frmGlobalMain_OG0201
 
         Catch ex As Exception
 
-            ' Load errors are always swallowed. The DataTables then keep their earlier values,
-            ' which are Nothing on the first load.
-            If False Then
-                MessageBox.Show("frmGlobalMain_OG0201/LoadDeviceFilesForForms()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            ' Load errors are reported. The DataTables then keep their earlier values, which are
+            ' Nothing on the first load, and no configuration pages are built.
+            MessageBox.Show("frmGlobalMain_OG0201/LoadDeviceFilesForForms()" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -485,6 +485,7 @@ Partial Public Class frmGlobalMain_OG0201
 
         Pnl_Main.Controls.Clear()
         ParameterControlsList.Clear()
+        If DT_Tables Is Nothing OrElse DT_GroupBoxes Is Nothing OrElse DT_ParameterControls Is Nothing Then Exit Sub
 
         Dim stringSplit() As String
         Dim tmp_Row As DataRow = DT_Tables.NewRow
