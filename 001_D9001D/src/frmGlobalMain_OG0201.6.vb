@@ -16,7 +16,7 @@ Partial Public Class frmGlobalMain_OG0201
         If tmpRow(3) = "UNSIGNED" Then
             PanelContrTemp.LowLimit = tmpRow(8)
         Else
-            PanelContrTemp.LowLimit = tmpRow(8)
+            PanelContrTemp.LowLimit = CLng(tmpRow(8)) - 65535L
         End If
         PanelContrTemp.HighLimit = tmpRow(9)
         PanelContrTemp.DefaultValue = tmpRow(10)
