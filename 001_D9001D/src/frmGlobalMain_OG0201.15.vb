@@ -158,11 +158,10 @@ Partial Public Class frmGlobalMain_OG0201
         Sts1 = ""
         Sts = ""
 
-        ' Each byte becomes its binary digits with no leading zeros, reversed so the lowest bit
-        ' comes first. A byte of value zero adds nothing to the result.
+        ' Each byte becomes its eight binary digits, reversed so the lowest bit comes first.
         For it = 0 To stateArr.Length - 1
 
-            Sts1 = Convert.ToString(stateArr(it), 2)
+            Sts1 = Convert.ToString(stateArr(it), 2).PadLeft(8, "0"c)
 
             Dim ch As Char() = Sts1.ToCharArray()
             Array.Reverse(ch)  ' Invert the order of our char array
@@ -184,8 +183,9 @@ Partial Public Class frmGlobalMain_OG0201
 
         Next
 
-        ' For a single byte the two reversals cancel. A byte 6 with stateCount 4 gives "110",
-        ' padded to "0110". PadLeft never shortens, so longer results are returned whole.
+        ' Only the lowest stateCount bits are kept, highest first: a byte 6 with stateCount 4
+        ' gives "0110".
+        If Sts.Length > stateCount Then Sts = Sts.Substring(0, stateCount)
         Dim tmpch As Char() = Sts.ToCharArray()
         Array.Reverse(tmpch)  ' Invert the order of our char array
         Sts = New String(tmpch)
@@ -430,9 +430,14 @@ Partial Public Class frmGlobalMain_OG0201
 
                 If .ShowDialog() = DialogResult.OK Then
 
-                    ' Both filter choices go through EventListSaveToCSV, so a .txt file also gets
-                    ' semicolon-separated content.
-                    Dim reslt As Boolean = EventListSaveToCSV(.FileName, Dgv_Events)
+                    ' The csv choice writes semicolon-separated content, the text choice the
+                    ' formatted text layout.
+                    Dim reslt As Boolean
+                    If .FilterIndex = 1 Then
+                        reslt = EventListSaveToCSV(.FileName, Dgv_Events)
+                    Else
+                        reslt = EventListSaveToText(.FileName, Dgv_Events)
+                    End If
 
                     If reslt = True Then
 
