@@ -49,6 +49,19 @@ Public Class WindowOG0201Tests
     End Sub
 
     <Fact>
+    Public Sub EventLog_ANegativePowerIsRead_LedsKeepTheirPlaces()
+        ' Every record: an alarm event, L1 active power -1 (word 45), leds 1 and 9 lit (word 8).
+        Run({"5123=1", "5165=65535", "5128=257"},
+            Sub(frm)
+                Assert.Empty(MessagesDuring(Sub() Click(frm.Btn_ReadEventLogFromDevice)))
+                Assert.Equal("Event Read Finished", frm.TlStrp_ReadState.Text)
+                Dim record As DataRow = frm.EventsDataSet.Tables(0).Rows(0)
+                Assert.StartsWith("P1 :-", CStr(record(8)))
+                Assert.EndsWith("Led :00100000001", CStr(record(16)))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Configuration_ReadFromTheDeviceEditedAndWrittenBack()
         ' Registers 65 and 67 (bytes 130 and 134 of the device file's rows) and parameter group B
         ' (register 75).
