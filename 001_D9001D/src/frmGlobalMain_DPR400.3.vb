@@ -245,6 +245,8 @@ Partial Public Class frmGlobalMain_DPR400
     End Sub
 
     Private Sub SetDeviceBootMode()
+        Dim TimerEnabled As Boolean = Tmr_Scada.Enabled
+        Tmr_Scada.Enabled = False
         Dim stpWrngMsg As String = ""
         stpWrngMsg = "  When you press the OK button, the device will re-start the software in update mode."
         stpWrngMsg += " During this process, unable to perform the main functions of the device and the connection will be lost."
@@ -270,7 +272,7 @@ Partial Public Class frmGlobalMain_DPR400
             End If
         End If
 
-
+        Tmr_Scada.Enabled = TimerEnabled
     End Sub
 
     Private Function SendBootCommand_411() As Boolean
@@ -596,9 +598,7 @@ Partial Public Class frmGlobalMain_DPR400
             DT_ParameterControls = DT_Config.Tables("ParameterControlObjects")
 
         Catch ex As Exception
-            If False Then
-                MessageBox.Show("frmGlobalMain_OG0201/LoadDeviceFilesForForms()" + ControlChars.CrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
+            MessageBox.Show("frmGlobalMain_OG0201/LoadDeviceFilesForForms()" + ControlChars.CrLf + ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -638,6 +638,7 @@ Partial Public Class frmGlobalMain_DPR400
         ' Both are cleared so a rebuild does not duplicate tabs or parameter controls.
         Me.Pnl_Main.Controls.Clear()
         ParameterControlsList.Clear()
+        If DT_Tables Is Nothing OrElse DT_GroupBoxes Is Nothing OrElse DT_ParameterControls Is Nothing Then Exit Sub
         Dim dRow As DataRow = DT_Tables.NewRow
 
         For i As Integer = 0 To DT_Tables.Rows.Count - 1
