@@ -150,12 +150,11 @@ Partial Public Class frmGlobalMain_DPR400
             .Name = CStr(tmpRow.Item(7))
             .ParameterUnit = CStr(tmpRow.Item(5))
             .ParameterName = CStr(tmpRow.Item(4))
-            ' Both branches read the low limit unchanged; only ComboControl2 and NumericUpDown
-            ' shift signed limits.
+            ' A signed low limit drops the 65535 offset, as ComboControl2 and NumericUpDown do.
             If tmpRow.Item(3) = "UNSIGNED" Then
                 .LowLimit = CInt(tmpRow.Item(8))
             Else
-                .LowLimit = CInt(tmpRow.Item(8))
+                .LowLimit = CInt(CUInt(tmpRow.Item(8)) - 65535)
             End If
             .HighLimit = CInt(tmpRow.Item(9))
             .DefaultValue = CInt(tmpRow.Item(10))
