@@ -490,8 +490,8 @@ Partial Public Class frmGlobalMain_DPR400
                 If (IsUint32(intputVal) = True) Then
                     UInt32.TryParse(intputVal, CVal)
                     ' CVal times tmpMultiply is computed in a wider type and narrowed back to
-                    ' UInt32 for the call. A product outside the UInt32 range throws, and the
-                    ' empty Catch then ends the sub without a message.
+                    ' UInt32 for the call. A product outside the UInt32 range throws and is
+                    ' reported as out of range.
                     If (Write_CounterValueUint32((CVal * tmpMultiply), tmpAddr) = True) Then
                         MsgBox("Counter Value Succesfully Updated")
                     Else
@@ -504,6 +504,8 @@ Partial Public Class frmGlobalMain_DPR400
                 MsgBox("Non Numeric Value Typed")
             End If
 
+        Catch ex As OverflowException
+            MsgBox("Counter Value Out Of Range")
         Catch ex As Exception
         End Try
     End Sub
@@ -582,30 +584,30 @@ Partial Public Class frmGlobalMain_DPR400
         eventLog.R_ITs = RawData(36)
         eventLog.R_V2 = RawData(37)
         eventLog.R_I2 = RawData(38)
-        ' These fields are signed and are converted with CShort; the others are kept as unsigned
+        ' These fields are signed and are converted with UShortToShort; the others are kept as unsigned
         ' raw values.
-        eventLog.R_T32Q = CShort(RawData(39))
+        eventLog.R_T32Q = frmGlobalMain_OG0201.UShortToShort(RawData(39))
         eventLog.R_V1 = RawData(40)
         eventLog.R_I1 = RawData(41)
         eventLog.R_URS = RawData(42)
         eventLog.R_UST = RawData(43)
         eventLog.R_UTR = RawData(44)
-        eventLog.R_PR = CShort(RawData(45))
-        eventLog.R_PS = CShort(RawData(46))
-        eventLog.R_PT = CShort(RawData(47))
-        eventLog.R_TOTP = CShort(RawData(48))
-        eventLog.R_QR = CShort(RawData(49))
-        eventLog.R_QS = CShort(RawData(50))
-        eventLog.R_QT = CShort(RawData(51))
-        eventLog.R_TOTQ = CShort(RawData(52))
-        eventLog.R_SR = CShort(RawData(53))
-        eventLog.R_SS = CShort(RawData(54))
-        eventLog.R_ST = CShort(RawData(55))
-        eventLog.R_TOTS = CShort(RawData(56))
-        eventLog.R_COSR = CShort(RawData(57))
-        eventLog.R_COSS = CShort(RawData(58))
-        eventLog.R_COST = CShort(RawData(59))
-        eventLog.R_COS = CShort(RawData(60))
+        eventLog.R_PR = frmGlobalMain_OG0201.UShortToShort(RawData(45))
+        eventLog.R_PS = frmGlobalMain_OG0201.UShortToShort(RawData(46))
+        eventLog.R_PT = frmGlobalMain_OG0201.UShortToShort(RawData(47))
+        eventLog.R_TOTP = frmGlobalMain_OG0201.UShortToShort(RawData(48))
+        eventLog.R_QR = frmGlobalMain_OG0201.UShortToShort(RawData(49))
+        eventLog.R_QS = frmGlobalMain_OG0201.UShortToShort(RawData(50))
+        eventLog.R_QT = frmGlobalMain_OG0201.UShortToShort(RawData(51))
+        eventLog.R_TOTQ = frmGlobalMain_OG0201.UShortToShort(RawData(52))
+        eventLog.R_SR = frmGlobalMain_OG0201.UShortToShort(RawData(53))
+        eventLog.R_SS = frmGlobalMain_OG0201.UShortToShort(RawData(54))
+        eventLog.R_ST = frmGlobalMain_OG0201.UShortToShort(RawData(55))
+        eventLog.R_TOTS = frmGlobalMain_OG0201.UShortToShort(RawData(56))
+        eventLog.R_COSR = frmGlobalMain_OG0201.UShortToShort(RawData(57))
+        eventLog.R_COSS = frmGlobalMain_OG0201.UShortToShort(RawData(58))
+        eventLog.R_COST = frmGlobalMain_OG0201.UShortToShort(RawData(59))
+        eventLog.R_COS = frmGlobalMain_OG0201.UShortToShort(RawData(60))
         eventLog.R_FRQ = RawData(61)
         eventLog.Arq2 = Convert_MBUshortToUint8(RawData, 62, 0)
         ' The checksum is the sum of the 64 bytes in registers 0 to 31, kept to its low 8 bits. A
@@ -769,11 +771,10 @@ Partial Public Class frmGlobalMain_DPR400
         Sts1 = ""
         Sts = ""
 
-        ' Each byte becomes its binary digits with no leading zeros, reversed so the lowest bit
-        ' comes first. A byte of value zero adds nothing to the result.
+        ' Each byte becomes its eight binary digits, reversed so the lowest bit comes first.
         For it = 0 To stateArr.Length - 1
 
-            Sts1 = Convert.ToString(stateArr(it), 2)
+            Sts1 = Convert.ToString(stateArr(it), 2).PadLeft(8, "0"c)
 
             Dim ch As Char() = Sts1.ToCharArray()
             Array.Reverse(ch)  ' Invert the order of our char array
@@ -795,8 +796,9 @@ Partial Public Class frmGlobalMain_DPR400
 
         Next
 
-        ' For a single byte the two reversals cancel. A byte 6 with stateCount 4 gives "110",
-        ' padded to "0110". PadLeft never shortens, so longer results are returned whole.
+        ' Only the lowest stateCount bits are kept, highest first: a byte 6 with stateCount 4
+        ' gives "0110".
+        If Sts.Length > stateCount Then Sts = Sts.Substring(0, stateCount)
         Dim tmpch As Char() = Sts.ToCharArray()
         Array.Reverse(tmpch)  ' Invert the order of our char array
         Sts = New String(tmpch)
@@ -1039,9 +1041,14 @@ Partial Public Class frmGlobalMain_DPR400
 
                 If .ShowDialog() = DialogResult.OK Then
 
-                    ' Both filter choices go through EventListSaveToCSV, so a .txt file also gets
-                    ' semicolon-separated content.
-                    Dim reslt As Boolean = EventListSaveToCSV(.FileName, Dgv_Events)
+                    ' The csv choice writes semicolon-separated content, the text choice the
+                    ' formatted text layout.
+                    Dim reslt As Boolean
+                    If .FilterIndex = 1 Then
+                        reslt = EventListSaveToCSV(.FileName, Dgv_Events)
+                    Else
+                        reslt = EventListSaveToText(.FileName, Dgv_Events)
+                    End If
 
                     If reslt = True Then
 
