@@ -397,11 +397,11 @@ Partial Public Class frmGlobalMain_OG0201
                 Dim nIndex As Integer = IC.IsInputStringSelected
                 If nIndex > -1 Then
                     ' This uses the same 22-byte slot layout as the load. Each character takes one
-                    ' byte, so a code above 255 fails the Byte conversion.
+                    ' byte, so a code above 255 keeps only its low byte.
                     actual_addr += nIndex * 22
                     Dim tmpA() As Char = IC.GetUserString
                     For n = 0 To tmpA.Length - 1
-                        DK411_ConfigBuffer(actual_addr + n) = AscW(tmpA(n))
+                        DK411_ConfigBuffer(actual_addr + n) = AscW(tmpA(n)) And 255
                     Next
                 End If
             End If

@@ -59,10 +59,10 @@ Partial Public Class frmGlobalMain_OG0201
                     ' Values above 7 lose their upper bits because the UInt16 shift discards them.
                     word <<= 13
                     Dim res As UInt16 = BytesToUshort(DK411_ConfigBuffer(address), DK411_ConfigBuffer(address + 1))
-                    ' Shifting left and then right by 4 zeroes bits 12-15 and keeps bits 0-11 of
-                    ' the stored word. This means bit 12 is also cleared before the OR.
-                    res <<= 4
-                    res >>= 4
+                    ' Shifting left and then right by 3 zeroes bits 13-15 and keeps bits 0-12 of
+                    ' the stored word, so the bit 12 field survives.
+                    res <<= 3
+                    res >>= 3
                     word = res Or word
                     Dim resr() As Byte = IntToByte(word)
                     DK411_ConfigBuffer(address) = resr(0)
@@ -172,7 +172,7 @@ Partial Public Class frmGlobalMain_OG0201
                         For f As Integer = 0 To 21
                             If f <= temp2.Length - 1 Then
                                 temp1(f) = temp2(f)
-                                DK411_ConfigBuffer(buff_index + f) = AscW(temp1(f))
+                                DK411_ConfigBuffer(buff_index + f) = AscW(temp1(f)) And 255
                             Else
                                 temp1(f) = " "c
                                 DK411_ConfigBuffer(buff_index + f) = AscW(temp1(f))
@@ -189,7 +189,7 @@ Partial Public Class frmGlobalMain_OG0201
                         For f As Integer = 0 To 14
                             If f <= temp2.Length - 1 Then
                                 temp1(f) = temp2(f)
-                                DK411_ConfigBuffer(buff_index + f) = AscW(temp1(f))
+                                DK411_ConfigBuffer(buff_index + f) = AscW(temp1(f)) And 255
                             Else
                                 temp1(f) = " "c
                                 DK411_ConfigBuffer(buff_index + f) = AscW(temp1(f))
@@ -202,7 +202,7 @@ Partial Public Class frmGlobalMain_OG0201
                         Dim str As Char() = New Char(strResponse_array1.Length - 1) {}
                         For J As Integer = 0 To s1.Length - 1
                             str(J) = s1(J)
-                            DK411_ConfigBuffer(buff_index + J) = AscW(str(J))
+                            DK411_ConfigBuffer(buff_index + J) = AscW(str(J)) And 255
                         Next
 
                         ' Pads the rest of the column 9 length with '-'. Text longer than that
