@@ -50,10 +50,10 @@ Partial Public Class frmMainConnection
             End If
 
             ' This uses the values assigned above. Start bit,
-            ' data bits, stop bits and the parity enum value, times 1000, divided by the baud
+            ' data bits, stop bits and one bit for any parity, times 1000, divided by the baud
             ' rate. For example, 8 data bits, 1 stop bit, no parity (0) at 9600 baud gives
             ' 1000*10/9600 = 1.04, and CUShort rounds that to 1.
-            _ConnectionStructure.OneBitTime = CUShort(1000 * (CInt(_ConnectionStructure.DataBits) + CInt(_ConnectionStructure.StopBits) + CInt(_ConnectionStructure.Parity) + 1) / CInt(_ConnectionStructure.BaudRate))
+            _ConnectionStructure.OneBitTime = CUShort(1000 * (CInt(_ConnectionStructure.DataBits) + CInt(_ConnectionStructure.StopBits) + If(_ConnectionStructure.Parity = 0, 0, 1) + 1) / CInt(_ConnectionStructure.BaudRate))
 
             ' The chosen port, baud rate and parity are saved before the search, so they are
             ' stored even when no device answers.

@@ -295,7 +295,7 @@ Partial Public Class frmMainConnection
             com.Open()
             com = Nothing
             SaveSerStringSettings()
-            Dim bitTime As Double = ((1000 * (MBSerPort.DataBits + MBSerPort.StopBits + MBSerPort.Parity + 1)) / MBSerPort.BaudRate)
+            Dim bitTime As Double = ((1000 * (MBSerPort.DataBits + If(MBSerPort.StopBits = System.IO.Ports.StopBits.OnePointFive, 1.5, CDbl(MBSerPort.StopBits)) + If(MBSerPort.Parity = System.IO.Ports.Parity.None, 0, 1) + 1)) / MBSerPort.BaudRate)
             OneByteTime = Convert.ToUInt16(bitTime) 'in mS
             ConnectStatus = True
             Return 1

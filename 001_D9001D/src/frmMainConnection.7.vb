@@ -738,10 +738,10 @@ Partial Public Class frmMainConnection
                 _ConnectionStructure.RTS = False
             End If
 
-            ' OneBitTime is computed from MBSerPort's current settings, not from the values just
-            ' read from the form, so it reflects the port as last configured. Example: DataBits 8,
-            ' StopBits 1, Parity 0 and BaudRate 9600 give 1000 * 10 / 9600, about 1.04.
-            _ConnectionStructure.OneBitTime = 1000 * (MBSerPort.DataBits + MBSerPort.StopBits + MBSerPort.Parity + 1) / MBSerPort.BaudRate 'serial port settings
+            ' OneBitTime is computed from the values just read from the form, counting one bit for
+            ' any parity. Example: DataBits 8, StopBits 1, Parity 0 and BaudRate 9600 give
+            ' 1000 * 10 / 9600, about 1.04.
+            _ConnectionStructure.OneBitTime = 1000 * (_ConnectionStructure.DataBits + _ConnectionStructure.StopBits + If(_ConnectionStructure.Parity = 0, 0, 1) + 1) / _ConnectionStructure.BaudRate 'serial port settings
 
             SaveSerStringSettings()
 
