@@ -21,6 +21,8 @@ Partial Public Class frmMainConnection
 
             _ConnectionStructure.ModBusPort = NumUpDwn_MBPort.Value
 
+            _ConnectionStructure.PackageDelay = NumUpDwn_NetworkDly_Tcp.Value
+
 
         Catch ex As Exception
 
