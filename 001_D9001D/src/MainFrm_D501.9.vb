@@ -52,10 +52,10 @@ Partial Public Class MainFrm_D501
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
         Try
             Dim valD As Double
-            If val > numUpDown.Maximum Then
-                valD = Convert.ToDouble(numUpDown.Maximum)
-            ElseIf val < numUpDown.Minimum Then
-                valD = Convert.ToDouble(numUpDown.Minimum)
+            If val / (10 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf val / (10 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 valD = val
                 ' With more than two decimal places no case matches and the control keeps its
