@@ -245,4 +245,20 @@ Public Class ConnectionJobsTests
         Assert.Equal(1, result)
     End Sub
 
+    <Fact>
+    Public Sub TcpConnect_StoresTheNetworkDelaySetOnTheForm()
+        Dim before As Integer = Global.My.Settings.MbIpNtwrkDly_UsrSet
+        Dim port As Integer
+        Dim device As Process = StartDevice(54289, port)
+        Try
+            conn.NumUpDwn_NetworkDly_Tcp.Value = 250
+            ConnectTcp("127.0.0.1", port)
+            conn.Close()
+            Assert.Equal(250, Global.My.Settings.MbIpNtwrkDly_UsrSet)
+        Finally
+            device.Kill()
+            Global.My.Settings.MbIpNtwrkDly_UsrSet = before
+        End Try
+    End Sub
+
 End Class
