@@ -344,10 +344,10 @@ Public Class ConFrm
             ' parity 0 instead.
             SaveSerStringSettings()
             '------------------------------------------------
-            word = (1000 * (MBSerPort.DataBits + MBSerPort.StopBits + MBSerPort.Parity + 1)) / MBSerPort.BaudRate
+            word = (1000 * (MBSerPort.DataBits + MBSerPort.StopBits + If(MBSerPort.Parity = System.IO.Ports.Parity.None, 0, 1) + 1)) / MBSerPort.BaudRate
 
 
-            ' Time of one character in milliseconds: 1000 × (data bits + stop bits + Parity value
+            ' Time of one character in milliseconds: 1000 × (data bits + stop bits + one bit for any parity
             ' + 1 start bit) / baud. With 8 data bits, one stop bit and parity None (0) at 9600
             ' baud: 1000 × 10 / 9600 ≈ 1.04 ms.
             OneByteTime = word
