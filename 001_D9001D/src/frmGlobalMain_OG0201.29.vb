@@ -39,7 +39,7 @@ Partial Public Class frmGlobalMain_OG0201
                     ' 1st 4bytes OUTPUTS1-4, 0x21 0x22
                     For outputs As Byte = 0 To 31
                         'Set new bit (+) with current line text
-                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) And ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
+                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) AndAlso ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
                             ' The grid row ("line") counts only enabled rows, but the bit keeps
                             ' the row's position in the full table. Example: if row 1 is disabled,
                             ' row 2 is read from grid row 1 but goes to bit 2.
@@ -63,7 +63,7 @@ Partial Public Class frmGlobalMain_OG0201
                         End If
 
                         'Set new bit (+) with current line text
-                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") And ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣"))) Then
+                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") AndAlso ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣"))) Then
                             Matrix_Buff(buff) = Matrix_Buff(buff) Or 1UI << bitPos
                         End If
 
@@ -97,7 +97,7 @@ Partial Public Class frmGlobalMain_OG0201
 
                     For outputs As Byte = 0 To 31
                         ' Set new bit (+) with current line text
-                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) And ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
+                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) AndAlso ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
                             Matrix_Buff(buff) = Matrix_Buff(buff) Or 1UI << bitPos
                         End If
                         If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) Then
@@ -114,7 +114,7 @@ Partial Public Class frmGlobalMain_OG0201
                         End If
 
                         ' Set new bit (+) with current line text
-                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(leds2) = "1") And ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣"))) Then
+                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(leds2) = "1") AndAlso ((DataGrid_Matix.Rows(line).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line).Cells(column).Value = "▣"))) Then
                             Matrix_Buff(buff) = Matrix_Buff(buff) Or 1UI << bitPos
                         End If
 
@@ -142,7 +142,7 @@ Partial Public Class frmGlobalMain_OG0201
                 For inputs2 As Byte = 0 To 31
                     ' As above, rows 0-31 need inputCount > row as well as the enable flag. Rows
                     ' 32-127 need only the flag.
-                    If ((MBVariable.inputCount > inputs2) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1")) And ((DataGrid_Matix.Rows(line2).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣")) Then
+                    If ((MBVariable.inputCount > inputs2) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1")) AndAlso ((DataGrid_Matix.Rows(line2).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣")) Then
                         Matrix_Buff(buff) = Matrix_Buff(buff) Or 1UI << bitCntr
                     End If
 
@@ -159,7 +159,7 @@ Partial Public Class frmGlobalMain_OG0201
                     End If
 
                     'Set new bit (+) with current line text
-                    If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") And ((DataGrid_Matix.Rows(line2).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣"))) Then
+                    If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") AndAlso ((DataGrid_Matix.Rows(line2).Cells(column).Value = "▪") Or (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣"))) Then
                         Matrix_Buff(buff) = Matrix_Buff(buff) Or 1UI << bitCntr
                     End If
 
@@ -202,7 +202,7 @@ Partial Public Class frmGlobalMain_OG0201
                     ' 1st 4bytes OUTPUTS1-4, 0x70 0x71
                     For outputs As Byte = 0 To 31
                         'Set new bit (+) with current line text
-                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) And (DataGrid_Matix.Rows(line).Cells(column).Value = "▣") Then
+                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) AndAlso (DataGrid_Matix.Rows(line).Cells(column).Value = "▣") Then
                             LatchMatrix_Buff(buff) = LatchMatrix_Buff(buff) Or 1UI << bitPos
                         End If
                         If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) Then
@@ -219,7 +219,7 @@ Partial Public Class frmGlobalMain_OG0201
                         End If
 
                         'Set new bit (+) with current line text
-                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") And (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
+                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") AndAlso (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
                             LatchMatrix_Buff(buff) = LatchMatrix_Buff(buff) Or 1UI << bitPos
                         End If
 
@@ -247,7 +247,7 @@ Partial Public Class frmGlobalMain_OG0201
 
                     For outputs As Byte = 0 To 31
                         'Set new bit (+) with current line text
-                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) And (DataGrid_Matix.Rows(line).Cells(column).Value = "▣") Then
+                        If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) AndAlso (DataGrid_Matix.Rows(line).Cells(column).Value = "▣") Then
                             LatchMatrix_Buff(buff) = LatchMatrix_Buff(buff) Or 1UI << bitPos
                         End If
                         If ((MBVariable.inputCount > outputs) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(outputs) = "1")) Then
@@ -264,7 +264,7 @@ Partial Public Class frmGlobalMain_OG0201
                         End If
 
                         'Set new bit (+) with current line text
-                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(leds2) = "1") And (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
+                        If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(leds2) = "1") AndAlso (DataGrid_Matix.Rows(line).Cells(column).Value = "▣")) Then
                             LatchMatrix_Buff(buff) = LatchMatrix_Buff(buff) Or 1UI << bitPos
                         End If
 
@@ -289,7 +289,7 @@ Partial Public Class frmGlobalMain_OG0201
                 Dim line2 As Byte = 0
 
                 For inputs2 As Byte = 0 To 31
-                    If ((MBVariable.inputCount > inputs2) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1")) And (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣") Then
+                    If ((MBVariable.inputCount > inputs2) And (MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1")) AndAlso (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣") Then
                         LatchMatrix_Buff(buff) = LatchMatrix_Buff(buff) Or 1UI << bitCntr
                     End If
 
@@ -307,7 +307,7 @@ Partial Public Class frmGlobalMain_OG0201
                     End If
 
                     'Set new bit (+) with current line text
-                    If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") And (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣")) Then
+                    If ((MBVariable.IEC104ProtectionRowsEnableDisableTable(inputs2) = "1") AndAlso (DataGrid_Matix.Rows(line2).Cells(column).Value = "▣")) Then
                         LatchMatrix_Buff(buff) = LatchMatrix_Buff(buff) Or 1UI << bitCntr
                     End If
 
@@ -363,7 +363,8 @@ Partial Public Class frmGlobalMain_OG0201
     ' Clear datagrid cell
     Private Sub DataGrid_Matix_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid_Matix.CellDoubleClick
         ' Clicks only fill empty cells. Clearing by double click is therefore the way to change a
-        ' cell between "▪" and "▣".
+        ' cell between "▪" and "▣". Header double-clicks arrive with an index of -1.
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
         DataGrid_Matix.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = ""
     End Sub
 
