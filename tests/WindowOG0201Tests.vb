@@ -219,4 +219,14 @@ Public Class WindowOG0201Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Monitoring_AZeroVoltageTransformerSecondaryStillShowsTheCurrent()
+        ' A voltage transformer left unset: its secondary (register 1036) reads 0.
+        Run({"1036=0", "20486=123"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Mains_Val_A_I1.Text = (12.3).ToString() & "A")
+                Assert.Equal((12.3).ToString() & "A", frm.Lbl_Mains_Val_A_I1.Text)
+            End Sub)
+    End Sub
+
 End Class
