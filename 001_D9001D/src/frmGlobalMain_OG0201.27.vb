@@ -463,8 +463,8 @@ Partial Public Class frmGlobalMain_OG0201
 
 	Private Sub BtnReadMatrix_Click(sender As Object, e As EventArgs) Handles BtnReadMatrix.Click
 		Try
-			' Tmr_Scada stays off through both reads and fills and is turned back on only at the
-			' end of this block; if an exception is caught it stays off.
+			' Tmr_Scada stays off through both reads and fills and is turned back on at the end
+			' of this block, or in the Catch below.
 			Tmr_Scada.Enabled = False
 			TlStrp_ReadState.Text = ""
 			BtnClearScreen.Enabled = False
@@ -495,6 +495,9 @@ Partial Public Class frmGlobalMain_OG0201
 
 
 		Catch ex As Exception
+			TlStrp_ReadState.Text = "Read Fail"
+			BtnClearScreen.Enabled = True
+			Tmr_Scada.Enabled = True
 			If EXCEPTION_MSG_PERMISSION Then
 				MessageBox.Show("frmGlobalMain_OG0201/BtnReadMatrix_Click" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End If
