@@ -350,7 +350,7 @@ Partial Public Class frmGlobalMain_DPR400
     ''' <summary>
     ''' Drops the last caseValue characters of the formatted text and parses the rest, so digits are
     ''' cut off rather than rounded. For example, "12.3456" with 2 gives "12.34", and "2305" with 1
-    ''' gives 230. Text shorter than caseValue is parsed whole.
+    ''' gives 230. Text shorter than caseValue gives 0.
     ''' </summary>
     Private Function funcDontWrite(ByRef tmpValueString As String, ByVal caseValue As Integer) As Double
         Dim tmpStr As String
@@ -364,7 +364,7 @@ Partial Public Class frmGlobalMain_DPR400
             If tmpStr = "" Then
                 tmpresult = 0
             ElseIf tmpStr = "-" Then
-                tmpresult = Convert.ToDouble(tmpValueString)
+                tmpresult = 0
             Else
                 tmpresult = Convert.ToDouble(tmpStr)
             End If
@@ -372,7 +372,7 @@ Partial Public Class frmGlobalMain_DPR400
             Return tmpresult
 
         Else
-            Return CDbl(tmpValueString)
+            Return 0
         End If
 
     End Function
@@ -624,9 +624,8 @@ Partial Public Class frmGlobalMain_DPR400
                 VT1_Pri = MBVariable.MBRdRegBuf(0)
                 VT1_Sec = MBVariable.MBRdRegBuf(1)
                 ' The ratio is kept times 100, so 11000/110 gives 10000. VB "/" divides as Double
-                ' and the Integer store rounds. A zero secondary gives infinity or NaN, and
-                ' storing that in an Integer throws OverflowException.
-                VoltTrfRatio = (VT1_Pri * 100 / VT1_Sec)
+                ' and the Integer store rounds. A zero secondary leaves the voltage ratio as it was.
+                If VT1_Sec <> 0 Then VoltTrfRatio = (VT1_Pri * 100 / VT1_Sec)
 
                 'Calculate Current Transformer Ratio
                 CT1_Pri = MBVariable.MBRdRegBuf(2)
