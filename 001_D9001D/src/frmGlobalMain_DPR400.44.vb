@@ -149,7 +149,7 @@ Partial Public Class frmGlobalMain_DPR400
                 Dim j As Byte = 0
                 If y < MBVariable.outputCount Then
                     For z As Byte = 0 To 31 'Input belonging to output NB. 0-31 8bits field
-                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             ' 1UI keeps the shift unsigned, so k = 31 gives &H80000000 as a UInt32
                             ' value.
                             Matrix_Buff(b) = Matrix_Buff(b) Or 1UI << k
@@ -162,7 +162,7 @@ Partial Public Class frmGlobalMain_DPR400
                             k = 0
                             b += 1
                         End If
-                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             Matrix_Buff(b) = Matrix_Buff(b) Or 1UI << k
                         End If
                         If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -180,7 +180,7 @@ Partial Public Class frmGlobalMain_DPR400
                 Dim j As Byte = 0
                 If y < MBVariable.ledCount Then
                     For z As Byte = 0 To 31 'Input belonging to output NB. 0-31 8bits field
-                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             Matrix_Buff(b) = Matrix_Buff(b) Or 1UI << k
                         End If
                         If z < MBVariable.inputCount And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -191,7 +191,7 @@ Partial Public Class frmGlobalMain_DPR400
                             k = 0
                             b += 1
                         End If
-                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             Matrix_Buff(b) = Matrix_Buff(b) Or 1UI << k
                         End If
                         If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -208,7 +208,7 @@ Partial Public Class frmGlobalMain_DPR400
                 Dim k As Byte = 0
                 Dim j As Byte = 0
                 For z As Byte = 0 To 31
-                    If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                    If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                         Matrix_Buff(b) = Matrix_Buff(b) Or 1UI << k
                     End If
                     If z < MBVariable.inputCount And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -219,7 +219,7 @@ Partial Public Class frmGlobalMain_DPR400
                         k = 0
                         b += 1
                     End If
-                    If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                    If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▪" Or DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                         Matrix_Buff(b) = Matrix_Buff(b) Or 1UI << k
                     End If
                     If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -247,7 +247,7 @@ Partial Public Class frmGlobalMain_DPR400
                 Dim j As Byte = 0
                 If y < MBVariable.outputCount Then
                     For z As Byte = 0 To 31 'Input belonging to output NB. 0-31 8bits field
-                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             LatchMatrix_Buff(b) = LatchMatrix_Buff(b) Or 1UI << k
                         End If
                         If z < MBVariable.inputCount And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -258,7 +258,7 @@ Partial Public Class frmGlobalMain_DPR400
                             k = 0
                             b += 1
                         End If
-                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             LatchMatrix_Buff(b) = LatchMatrix_Buff(b) Or 1UI << k
                         End If
                         If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -276,7 +276,7 @@ Partial Public Class frmGlobalMain_DPR400
                 Dim j As Byte = 0
                 If y < MBVariable.ledCount Then
                     For z As Byte = 0 To 31 'Input belonging to output NB. 0-31 8bits field
-                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             LatchMatrix_Buff(b) = LatchMatrix_Buff(b) Or 1UI << k
                         End If
                         If z < MBVariable.inputCount And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -287,7 +287,7 @@ Partial Public Class frmGlobalMain_DPR400
                             k = 0
                             b += 1
                         End If
-                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                        If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                             LatchMatrix_Buff(b) = LatchMatrix_Buff(b) Or 1UI << k
                         End If
                         If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -304,7 +304,7 @@ Partial Public Class frmGlobalMain_DPR400
                 Dim k As Byte = 0
                 Dim j As Byte = 0
                 For z As Byte = 0 To 31
-                    If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                    If MBVariable.inputCount > z And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                         LatchMatrix_Buff(b) = LatchMatrix_Buff(b) Or 1UI << k
                     End If
                     If z < MBVariable.inputCount And MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
@@ -315,7 +315,7 @@ Partial Public Class frmGlobalMain_DPR400
                         k = 0
                         b += 1
                     End If
-                    If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" And (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
+                    If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" AndAlso (DataGrid_Matix.Rows(j).Cells(ci).Value = "▣") Then
                         LatchMatrix_Buff(b) = LatchMatrix_Buff(b) Or 1UI << k
                     End If
                     If MBVariable.IEC104ProtectionRowsEnableDisableTable(z) = "1" Then j += 1
