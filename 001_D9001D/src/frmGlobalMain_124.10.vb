@@ -25,8 +25,7 @@ Partial Public Class frmGlobalMain_124
 
     ''' <summary>
     ''' Works like funcDontWr but on text. "0" is kept as 0, and a caseValue longer than the text is
-    ''' caught and returns 0. "-5" with caseValue 1 leaves "-", so the whole string is parsed and -5
-    ''' comes back.
+    ''' caught and returns 0. "-5" with caseValue 1 leaves "-", which gives 0 as well.
     ''' </summary>
     Private Function funcDontWrite(ByRef tmpValueString As String, caseValue As Integer) As Double
         Dim indx As Integer = tmpValueString.Length
@@ -44,7 +43,7 @@ Partial Public Class frmGlobalMain_124
         If tmpStrWrite = "" Then
             Return 0
         ElseIf tmpStrWrite = "-" Then
-            Return Convert.ToDouble(tmpValueString)
+            Return 0
         Else
             Return Convert.ToDouble(tmpStrWrite)
         End If

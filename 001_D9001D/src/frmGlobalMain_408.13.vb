@@ -564,7 +564,7 @@ Partial Public Class frmGlobalMain_408
         If tmpSubString = "" Then
             Return 0
         ElseIf tmpSubString = "-" Then
-            Return Convert.ToDouble(tmpValueString)
+            Return 0
         Else : Return Convert.ToDouble(tmpSubString)
         End If
 

@@ -246,8 +246,8 @@ Partial Public Class frmGlobalMain_409Pro
 
     ''' <summary>
     ''' Text with no more than caseValue characters leaves nothing after the cut.
-    ''' If nothing is left the result is 0. If only "-" is left the
-    ''' uncut text is parsed, so "-5" cut by one returns -5.
+    ''' If nothing is left the result is 0, and so if only "-" is left:
+    ''' "-5" cut by one returns 0.
     ''' </summary>
     Private Function funcDontWrite(ByRef tmpValueString As String, ByVal caseValue As Integer) As Double
         Dim tmpLenght As Integer
@@ -259,7 +259,7 @@ Partial Public Class frmGlobalMain_409Pro
         If tmpCutString = "" Then
             funcDontWrite = 0
         ElseIf tmpCutString = "-" Then
-            funcDontWrite = Convert.ToDouble(tmpValueString)
+            funcDontWrite = 0
         Else
             funcDontWrite = Convert.ToDouble(tmpCutString)
         End If

@@ -802,8 +802,8 @@ Partial Public Class frmGlobalMain_410
     ''' Cuts the last caseValue characters off the formatted number and parses what is left with the
     ''' current culture. This truncates rather than rounds, and the result comes back as a Double,
     ''' so trailing zeros are lost: "12.3000" with 2 cut becomes "12.30", which parses to 12.3. If
-    ''' only "-" is left, as with "-5" and 1 cut, the uncut value is parsed, giving -5. If nothing
-    ''' is left, as with "5" and 1 cut, the result is 0.
+    ''' only "-" is left, as with "-5" and 1 cut, or nothing, as with "5" and 1 cut, the result
+    ''' is 0.
     ''' </summary>
     Private Function funcDontWrite(ByRef tmpValueString As String, ByVal caseValue As Integer) As Double
 
@@ -819,7 +819,7 @@ Partial Public Class frmGlobalMain_410
             If ValueString = "" Then
                 DoubleTemp = 0
             ElseIf ValueString = "-" Then
-                DoubleTemp = Convert.ToDouble(tmpValueString)
+                DoubleTemp = 0
             Else
                 DoubleTemp = Convert.ToDouble(ValueString)
             End If
