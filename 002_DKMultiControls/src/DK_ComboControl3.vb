@@ -82,9 +82,9 @@ Public Class DK_ComboControl3
             If _DivideRatio = 50 Or _DivideRatio = 500 Then
                 ' For ratios 50 and 500 the slider holds an offset from the midpoint, and the read
                 ' value adds back half of (HighLimit - FirstLowLim). Example: HighLimit 100,
-                ' FirstLowLim 0, slider 10 gives 60. With an odd span the half is fractional and
-                ' CInt rounds to even: span 101, slider 10 gives 60.5, which reads as 60.
-                myVal = CInt(trc_Prm.Value + ((_HighLimit - _FirstLowLim) / 2))
+                ' FirstLowLim 0, slider 10 gives 60. With an odd span the half is rounded down:
+                ' span 101, slider 10 gives 60.
+                myVal = trc_Prm.Value + (_HighLimit - _FirstLowLim) \ 2
 
             Else
                 myVal = trc_Prm.Value
@@ -95,7 +95,7 @@ Public Class DK_ComboControl3
             If _DivideRatio = 50 Or _DivideRatio = 500 Then
                 ' This is the reverse of the getter's offset. The result must lie within the
                 ' slider's Minimum..Maximum, or TrackBar throws ArgumentOutOfRangeException.
-                trc_Prm.Value = CInt(value - ((_HighLimit - _FirstLowLim) / 2))
+                trc_Prm.Value = value - (_HighLimit - _FirstLowLim) \ 2
             Else
                 trc_Prm.Value = value
             End If
