@@ -30,6 +30,26 @@ Public Class ControlsTests
         Assert.Equal("127.1.2.30", ip.IPasString)
     End Sub
 
+    <Fact>
+    Public Sub ComboControl3_ShowsTheDefaultAboveARaisedLowLimit()
+        Dim cc As New DK_ComboControl3 With {.LowLimit = 10, .HighLimit = 100, .DefaultValue = 50, .DivideRatio = 1}
+        cc.UpdateAll()
+        Assert.Equal(50, cc.ReadValue)
+        Assert.Equal(50D, CType(cc.Controls.Find("nmUpDw_Prm", True)(0), NumericUpDown).Value)
+    End Sub
+
+    <Fact>
+    Public Sub ComboControl_HalfRatiosReadBackWhatWasWrittenOnAnOddRange()
+        Dim cc As New DK_ComboControl With {.LowLimit = 0, .HighLimit = 101, .DefaultValue = 0, .DivideRatio = 50}
+        cc.UpdateAll()
+        cc.ReadValue = 51
+        Assert.Equal(51, cc.ReadValue)
+        Dim cc3 As New DK_ComboControl3 With {.LowLimit = 0, .HighLimit = 101, .DefaultValue = 0, .DivideRatio = 50}
+        cc3.UpdateAll()
+        cc3.ReadValue = 51
+        Assert.Equal(51, cc3.ReadValue)
+    End Sub
+
 End Class
 
 ' Editing a logic gate: a double click on DK_AND opens its dialog, and what is confirmed there becomes
