@@ -163,6 +163,7 @@ Public Class DK_AND
                     Label6.Visible = False
                     Label7.Visible = False
                     Label8.Visible = False
+                    arg3_btnADD.Height = arg4_btnHeight
                     Label9.Top = 30
                     Me.Height = 65
                 ' Cases 1 and 2 keep the base button height and give a control 65 tall (45 + 20 in
