@@ -4,8 +4,8 @@ Imports System.Xml
 Imports D9001D
 Imports Xunit
 
-' The connection window's jobs (issue: program start and connection) and the device stand-in's
-' (issue: stand-ins): connect, disconnect, offline .prm files, the connection list, USB and the
+' The connection window's jobs and the device stand-in's:
+' connect, disconnect, offline .prm files, the connection list, USB and the
 ' device-list sync with the upgrade server, each through the connection window's own code.
 <Collection("Program")>
 Public Class ConnectionJobsTests

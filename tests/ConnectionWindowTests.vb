@@ -1,7 +1,7 @@
 Imports D9001D
 Imports Xunit
 
-' The program's start and the connection window's jobs (issue: program start and connection).
+' The program's start and the connection window's jobs.
 <Collection("Program")>
 Public Class ConnectionWindowTests
 

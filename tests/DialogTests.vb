@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' The dialogs the device windows share (issue: dialogs and helper windows), each opened as its
+' The dialogs the device windows share, each opened as its
 ' caller opens it and answered as a user would.
 <Collection("Program")>
 Public Class DialogTests

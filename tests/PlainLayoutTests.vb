@@ -1,7 +1,7 @@
 Imports D9001D
 Imports Xunit
 
-' The plain view of the windows with no designer layout (issue 13): X11 places no control further
+' The plain view of the windows with no designer layout: X11 places no control further
 ' than 32767 pixels into the panel that scrolls it, so every control stays within that range.
 <Collection("Program")>
 Public Class PlainLayoutTests

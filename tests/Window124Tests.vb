@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_124's jobs (issue 36), run against the device stand-in (type code 53540; the window
+' frmGlobalMain_124's jobs, run against the device stand-in (type code 53540; the window
 ' reads its device id from register 23378) and offline from a .prm file it saved itself.
 <Collection("Program")>
 Public Class Window124Tests
@@ -279,7 +279,7 @@ Public Class Window124Tests
 
     <Fact>
     Public Sub EventLog_WriteEventsToFile_ClickedWhileThePollWaitsForTheDevice_SavesTheFile()
-        ' A user's click is often taken inside the scada timer's pass, while the poll waits for the device (issue 58).
+        ' A user's click is often taken inside the scada timer's pass, while the poll waits for the device.
         Dim csv As String = DialogFile("w124_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
             Run({"4098=1"},

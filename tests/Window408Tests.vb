@@ -3,7 +3,7 @@ Imports D9001D
 Imports DK_MultiControls
 Imports Xunit
 
-' frmGlobalMain_408's jobs (issue 37), run against the device stand-in (type code 54280). The
+' frmGlobalMain_408's jobs, run against the device stand-in (type code 54280). The
 ' window's own device-ID register (21194) names the device D408; the ratios are registers 101 and 102.
 <Collection("Program")>
 Public Class Window408Tests

@@ -4,7 +4,7 @@ Imports D9001D
 Imports DK_MultiControls
 Imports Xunit
 
-' frmGlobalMain_409Pro's jobs (issue 38), run against the device stand-in (type code 54281) as the
+' frmGlobalMain_409Pro's jobs, run against the device stand-in (type code 54281) as the
 ' connection window opens it, and offline from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class Window409ProTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_410's jobs (issue 39), run against the device stand-in (type code 54288) and offline
+' frmGlobalMain_410's jobs, run against the device stand-in (type code 54288) and offline
 ' from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class Window410Tests

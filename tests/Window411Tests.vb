@@ -3,7 +3,7 @@ Imports D9001D
 Imports Xunit
 
 ' The device window frmGlobalMain_411 (type code 54289), opened by the connection window against the
-' device stand-in, or offline from a .prm file it saved itself (issue 7): one test per job.
+' device stand-in, or offline from a .prm file it saved itself: one test per job.
 <Collection("Program")>
 Public Class Window411Tests
 

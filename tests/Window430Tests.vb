@@ -3,7 +3,7 @@ Imports D9001D
 Imports DK_MultiControls
 Imports Xunit
 
-' frmGlobalMain_430's jobs (issue 40), run against the device stand-in (type code 54320; the window
+' frmGlobalMain_430's jobs, run against the device stand-in (type code 54320; the window
 ' reads its device id from register 21830) and offline from a .prm file it saved itself; its
 ' configuration page comes from DeviceFiles/DK430.xml.
 <Collection("Program")>

@@ -3,7 +3,7 @@ Imports D9001D
 Imports DK_MultiControls
 Imports Xunit
 
-' frmGlobalMain_440's job (issue 41), run against the device stand-in (type code 54336): the polled
+' frmGlobalMain_440's job, run against the device stand-in (type code 54336): the polled
 ' monitoring pages, and the configuration page its device file DeviceFiles/DKM440.xml builds.
 <Collection("Program")>
 Public Class Window440Tests

@@ -1,7 +1,7 @@
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D100 (issue 48): no selection opens it; created as the connection window creates its
+' MainFrm_D100: no selection opens it; created as the connection window creates its
 ' siblings, once the stand-in (type code 53504, whose window is MainFrm_D102) is connected.
 <Collection("Program")>
 Public Class WindowD100Tests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D101's jobs (issue 19), run against the device stand-in (type code 53505) and offline
+' MainFrm_D101's jobs, run against the device stand-in (type code 53505) and offline
 ' from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD101Tests

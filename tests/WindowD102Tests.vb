@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D102's jobs (issue 20), run against the device stand-in (type code 53504).
+' MainFrm_D102's jobs, run against the device stand-in (type code 53504).
 <Collection("Program")>
 Public Class WindowD102Tests
 

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D10's jobs (issue 17), run against the device stand-in (type code 53517). The window's
+' MainFrm_D10's jobs, run against the device stand-in (type code 53517). The window's
 ' controls are private: they are found by name, its menu items in its menu strip.
 <Collection("Program")>
 Public Class WindowD10Tests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D135's jobs (issue 21), run against the device stand-in (type code 53557).
+' MainFrm_D135's jobs, run against the device stand-in (type code 53557).
 <Collection("Program")>
 Public Class WindowD135Tests
 

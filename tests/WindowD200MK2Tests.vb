@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D200MK2's jobs (issue 23), run against the device stand-in (type code 53762) and offline
+' MainFrm_D200MK2's jobs, run against the device stand-in (type code 53762) and offline
 ' from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD200MK2Tests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D200's jobs (issue 22), run through the window's own code against the device stand-in
+' MainFrm_D200's jobs, run through the window's own code against the device stand-in
 ' (type code 53760) and offline from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD200Tests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D300MK2's jobs (issue 25), run against the device stand-in (type codes 54018, 54020, 54532)
+' MainFrm_D300MK2's jobs, run against the device stand-in (type codes 54018, 54020, 54532)
 ' and offline from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD300MK2Tests

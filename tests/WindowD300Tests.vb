@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D300's jobs (issue 24), run against the device stand-in (type code 54016) and offline
+' MainFrm_D300's jobs, run against the device stand-in (type code 54016) and offline
 ' from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD300Tests

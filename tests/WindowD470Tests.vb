@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D470's jobs (issue 26), run against the device stand-in (type code &HD470 = 54384).
+' MainFrm_D470's jobs, run against the device stand-in (type code &HD470 = 54384).
 <Collection("Program")>
 Public Class WindowD470Tests
 

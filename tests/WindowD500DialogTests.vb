@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' The dialogs of the device window MainFrm_D500 (issues 5 and 6), each opened from the window's
+' The dialogs of the device window MainFrm_D500, each opened from the window's
 ' own menu or button against the device stand-in, answered as a user would, and checked by what
 ' the window reads back from it.
 <Collection("Program")>

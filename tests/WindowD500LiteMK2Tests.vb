@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D500LiteMK2's jobs (issue 27), run against the device stand-in (type codes 54531, 54533)
+' MainFrm_D500LiteMK2's jobs, run against the device stand-in (type codes 54531, 54533)
 ' and offline from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD500LiteMK2Tests

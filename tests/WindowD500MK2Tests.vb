@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D500MK2's jobs (issue 28), run against the device stand-in (type code 54530) and offline
+' MainFrm_D500MK2's jobs, run against the device stand-in (type code 54530) and offline
 ' from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD500MK2Tests

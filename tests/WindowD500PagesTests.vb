@@ -1,7 +1,7 @@
 Imports D9001D
 Imports Xunit
 
-' The configuration pages of MainFrm_D500 (issue 6, "read the configuration from the device and
+' The configuration pages of MainFrm_D500 ("read the configuration from the device and
 ' write it back") load and store every field: the combo boxes hold the items the window's code
 ' indexes, and ModBusRam's sender and user page lists are filled, so no page stops at a throw.
 <Collection("Program")>
@@ -100,7 +100,7 @@ Public Class WindowD500PagesTests
                  End Sub)
     End Sub
 
-    ''' <summary>The synchronization block from register 1408 (issue 14): its mark, SRegParam(17) the synchronization timer at 1443, SRegParam(81) the phase offset, shown 60 below its register, at 1507.</summary>
+    ''' <summary>The synchronization block from register 1408: its mark, SRegParam(17) the synchronization timer at 1443, SRegParam(81) the phase offset, shown 60 below its register, at 1507.</summary>
     <Fact>
     Public Sub Synchronization_ReadFromDeviceAndWrittenBack()
         OnDevice(Sub(frm, port)

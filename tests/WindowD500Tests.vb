@@ -67,7 +67,7 @@ Public Module D500Window
 
 End Module
 
-' The jobs of the device window MainFrm_D500 (issue 6), run through the window's own code against
+' The jobs of the device window MainFrm_D500, run through the window's own code against
 ' the device stand-in (type code 54528) and offline from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD500Tests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D501's jobs (issue 29), run against the device stand-in (type code 54529).
+' MainFrm_D501's jobs, run against the device stand-in (type code 54529).
 <Collection("Program")>
 Public Class WindowD501Tests
 

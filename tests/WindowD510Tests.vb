@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D510's jobs (issue 30), run against the device stand-in (type code 54544) and offline
+' MainFrm_D510's jobs, run against the device stand-in (type code 54544) and offline
 ' from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD510Tests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D545's jobs (issue 31), run against the device stand-in (type code 54597) and offline
+' MainFrm_D545's jobs, run against the device stand-in (type code 54597) and offline
 ' from a .prm file the window saved itself.
 <Collection("Program")>
 Public Class WindowD545Tests

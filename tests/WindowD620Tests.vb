@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_D620's job (issue 42), run against the device stand-in (type code 54816), and the
+' frmGlobalMain_D620's job, run against the device stand-in (type code 54816), and the
 ' configuration page and .prm file it rests on, online and offline.
 <Collection("Program")>
 Public Class WindowD620Tests
@@ -114,7 +114,7 @@ Public Class WindowD620Tests
             End Sub)
     End Sub
 
-    ' The event log as frmGlobalMain_D650's (issue 64): the newest record is index 2, so slot 1 (the
+    ' The event log as frmGlobalMain_D650's: the newest record is index 2, so slot 1 (the
     ' stand-in answers every page from the same registers) is row 1, power on at 08.30.00 on
     ' 16.03.2024, and slot 0 row 2, input 36 at 17.19.30 on 15.03.2024 with the bus bar at 53.5 V.
     <Fact>

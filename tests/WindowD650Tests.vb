@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_D650's jobs (issue 43), run against the device stand-in (type code 54864), and the
+' frmGlobalMain_D650's jobs, run against the device stand-in (type code 54864), and the
 ' configuration page, .prm and language files they rest on.
 <Collection("Program")>
 Public Class WindowD650Tests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D700MK2's jobs (issue 32), run against the device stand-in (type code 55042).
+' MainFrm_D700MK2's jobs, run against the device stand-in (type code 55042).
 <Collection("Program")>
 Public Class WindowD700MK2Tests
 

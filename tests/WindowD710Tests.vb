@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_D710's jobs (issue 33), run against the device stand-in (type code 55056).
+' MainFrm_D710's jobs, run against the device stand-in (type code 55056).
 <Collection("Program")>
 Public Class WindowD710Tests
 

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_DK45MKII's jobs (issue 44), run against the device stand-in (type code 56390) as the
+' frmGlobalMain_DK45MKII's jobs, run against the device stand-in (type code 56390) as the
 ' connection window opens it, or offline from a .prm file it saved itself.
 <Collection("Program")>
 Public Class WindowDK45MKIITests

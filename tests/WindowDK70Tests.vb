@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_DK70's jobs (issue 45), run against the device stand-in (type code 56432, &HDC70,
+' frmGlobalMain_DK70's jobs, run against the device stand-in (type code 56432, &HDC70,
 ' the one its connect routine enables the window for) and offline from a .prm file it saved itself.
 <Collection("Program")>
 Public Class WindowDK70Tests

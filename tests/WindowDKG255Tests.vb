@@ -85,7 +85,7 @@ Public Module WindowJobs
 
 End Module
 
-' MainFrm_DKG255's jobs (issue 8), run against the device stand-in (type code 53845).
+' MainFrm_DKG255's jobs, run against the device stand-in (type code 53845).
 <Collection("Program")>
 Public Class WindowDKG255Tests
 

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports D9001D
 Imports Xunit
 
-' frmDKM_210's jobs (issue 16), run against the device stand-in (type code 53776) and offline from a
+' frmDKM_210's jobs, run against the device stand-in (type code 53776) and offline from a
 ' .prm file it saved itself. Its page is built from DeviceFiles/DK210_en.xml.
 <Collection("Program")>
 Public Class WindowDKM210Tests

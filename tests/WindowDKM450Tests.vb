@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_DKM450's jobs (issue 9), run against the device stand-in (type code 54352).
+' MainFrm_DKM450's jobs, run against the device stand-in (type code 54352).
 <Collection("Program")>
 Public Class WindowDKM450Tests
 

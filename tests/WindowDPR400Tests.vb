@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_DPR400's jobs (issue 46), run against the device stand-in (type code 54272) and
+' frmGlobalMain_DPR400's jobs, run against the device stand-in (type code 54272) and
 ' offline from a .prm file it saved itself.
 <Collection("Program")>
 Public Class WindowDPR400Tests

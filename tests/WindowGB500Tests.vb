@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrm_GB500's jobs (issue 34), run against the device stand-in (type code 54533, &HD505)
+' MainFrm_GB500's jobs, run against the device stand-in (type code 54533, &HD505)
 ' and from a .prm file the window saved itself (a file of this type code opens MainFrm_D500LiteMK2
 ' offline: frmMainConnection maps 54533 to window 22).
 <Collection("Program")>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' MainFrmm's jobs (issue 35), run against the device stand-in (type code 55040).
+' MainFrmm's jobs, run against the device stand-in (type code 55040).
 <Collection("Program")>
 Public Class WindowMainFrmmTests
 

@@ -2,7 +2,7 @@ Imports System.IO
 Imports D9001D
 Imports Xunit
 
-' frmGlobalMain_OG0201's jobs (issue 47), run against the device stand-in (type code 54273) and
+' frmGlobalMain_OG0201's jobs, run against the device stand-in (type code 54273) and
 ' offline from a .prm file it saved itself.
 <Collection("Program")>
 Public Class WindowOG0201Tests
