@@ -188,8 +188,10 @@ Public Class Window408Tests
     Public Sub Counters_SetAValue_ResetTheMinimumAndMaximum()
         Run({},
             Sub(frm)
-                frm.Tmr_Scada.Stop()   ' its polls would otherwise run inside the confirmations' message loops
                 Show(frm.Btn_Counters_kWImp1_Set)
+                ' Stopped once the scada page is shown (showing it from another page starts the timer): its polls
+                ' would otherwise run inside the confirmations' message loops.
+                frm.Tmr_Scada.Stop()
                 Assert.Equal({"Counter Value Succesfully Updated"}, Answering("1234", Sub() frm.Btn_Counters_kWImp1_Set.PerformClick()))
                 Assert.Equal({12340US, 0US, 43690US}, {Register(4096), Register(4097), Register(&H4008)})
                 Show(frm.Btn_Reset_MinCounters)
