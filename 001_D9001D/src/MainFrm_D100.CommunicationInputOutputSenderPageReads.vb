@@ -159,6 +159,8 @@ Partial Public Class MainFrm_D100
             CnfgCommPrm.APNPassword = ECICMsgStr
 
 
+            ' The page has no DNS box: the address read from the device is kept.
+            ECICMsgStr = CnfgInStr4Prm.DNSIpConfAddress
             ReDim Preserve ECICMsgStr(CnfgInStr4Prm.DNSIpConfAddress.Length - 1)
             CnfgInStr4Prm.DNSIpConfAddress = ECICMsgStr
 
