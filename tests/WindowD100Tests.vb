@@ -65,4 +65,40 @@ Public Class WindowD100Tests
             End Sub)
     End Sub
 
+    ' The last shutdown alarm bit (word 15 bit 15 at &H2917) is alarm 256; the poll goes on to the counters.
+    <Fact>
+    Public Sub TheLastShutdownAlarm_IsShown_AndTheCountersStillCome()
+        RunOn(53504, {"10519=32768", "10616=1234"},
+            Sub(sibling As MainFrm_D102)
+                sibling.PollingTimer.Stop()
+                sibling.Hide()
+                Using frm As New MainFrm_D100
+                    frm.Show()
+                    WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                    frm.PollingTimer.Stop()
+                    Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                    Assert.Equal(ModBusRam.AlarmDefStr_D100(255).Trim() & vbCrLf, frm.Lbl_Alarm_Val_ShtDwn.Text)
+                End Using
+            End Sub)
+    End Sub
+
+    ' The page has no DNS box: a write keeps the DNS address read from the device (block 13, word 86).
+    <Fact>
+    Public Sub WriteToDevice_KeepsTheDnsAddressRead()
+        RunOn(53504, Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"1750=12849"}).ToArray(),
+            Sub(sibling As MainFrm_D102)
+                sibling.PollingTimer.Stop()
+                sibling.Hide()
+                Using frm As New MainFrm_D100
+                    frm.Show()
+                    WaitUntil(Function() AllEvntEnb)
+                    Press(frm.Btn_RdFrmDev)
+                    frm.MskdTxtBx_Cnfg_ApnUsrPsw.Text = "pw"
+                    Press(frm.Btn_WrToDev)
+                    frm.PollingTimer.Stop()
+                    Assert.Equal(12849US, Register(1750))
+                End Using
+            End Sub)
+    End Sub
+
 End Class
