@@ -51,6 +51,15 @@ Public Class WindowD500LiteMK2Tests
                          End Sub)
     End Sub
 
+    ' The last shutdown alarm bit (word 15, bit 15 at 10519), alarm number 256, is named and the poll goes on to the counters.
+    <Fact>
+    Public Sub LiveMonitoring_TheLastAlarmBitIsShown()
+        Run({"10519=32768", "10616=1234"}, Sub(frm)
+                                               WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                                               Assert.Equal(ModBusRam.AlarmDefStr(255).Trim(), frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+                                           End Sub)
+    End Sub
+
     ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
     ' block's LCD contrast word (SRegParam 0) at 146.
     Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()

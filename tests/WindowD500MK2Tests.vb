@@ -35,6 +35,17 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' The last shutdown alarm bit (word 15, bit 15 at 10519), alarm number 256, is named and the poll goes on to the counters.
+    <Fact>
+    Public Sub LiveMonitoring_TheLastAlarmBitIsShown()
+        Run({"10519=32768", "10616=1234"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                frm.PollingTimer.Stop()
+                Assert.Equal(ModBusRam.AlarmDefStr(255).Trim(), frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+            End Sub)
+    End Sub
+
     ' The governor output is the base (1437, 50.0) plus half the signed correction (11377): the word 65521 is -1.5,
     ' rounded to -2, so 50 - 1 = 49 (decoded one unit high, -1.4, it came out 50).
     <Fact>

@@ -315,6 +315,15 @@ Public Class WindowD500Tests
                  End Sub, ScadaValues)
     End Sub
 
+    ' The last shutdown alarm bit (word 15, bit 15 at 10519), alarm number 256, is named and the poll goes on to the counters.
+    <Fact>
+    Public Sub LiveMonitoring_TheLastAlarmBitIsShown()
+        OnDevice(Sub(frm, port)
+                     WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                     Assert.Equal(ModBusRam.AlarmDefStr(255).Trim(), frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+                 End Sub, "10519=32768", "10616=1234")
+    End Sub
+
     <Fact>
     Public Sub ConfigurationTree_OpensThePageOfEachNode()
         OnDevice(Sub(frm, port)

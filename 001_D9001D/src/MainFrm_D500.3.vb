@@ -28,7 +28,7 @@ Partial Public Class MainFrm_D500
     ''' <summary>
     ''' Rows are 0 shutdown, 1 load dump and 2 warning; entries are 1-based alarm numbers.
     ''' </summary>
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As Integer
 
     Public CalcShdLbl() As Label
     Public CounterShdLbl() As Label
@@ -530,7 +530,7 @@ Partial Public Class MainFrm_D500
                             ' AlarmIxTbl stores a 1-based alarm number (word times 16, plus bit,
                             ' plus 1), and AlarmDefStr is read at that number minus 1. Word 5, bit
                             ' 2 gives 83 and the text AlarmDefStr(82).
-                            AlarmIxTbl(0, ShtDwnAlrmCntr) = CByte(((tempUInt8) * 16) + j + 1)
+                            AlarmIxTbl(0, ShtDwnAlrmCntr) = CInt(((tempUInt8) * 16) + j + 1)
                             tempStrA = AlarmDefStr(AlarmIxTbl(0, ShtDwnAlrmCntr) - 1).Trim
                             Lbl_Alarm_Val_ShtDwn.Text = Lbl_Alarm_Val_ShtDwn.Text & tempStrA & vbCrLf
                             ShtDwnAlrmCntr = ShtDwnAlrmCntr + 1
@@ -538,7 +538,7 @@ Partial Public Class MainFrm_D500
 
                         tempUInt16 = CType((ScdRdBuffer(&H83 + tempUInt8) >> j) And &H1, UInt16)
                         If tempUInt16 = &H1 Then
-                            AlarmIxTbl(1, LdDmpAlrmCntr) = CByte(((tempUInt8) * 16) + j + 1)
+                            AlarmIxTbl(1, LdDmpAlrmCntr) = CInt(((tempUInt8) * 16) + j + 1)
                             tempStrA = AlarmDefStr(AlarmIxTbl(1, LdDmpAlrmCntr) - 1).Trim
                             Lbl_Alarm_Val_LdDmp.Text = Lbl_Alarm_Val_LdDmp.Text & tempStrA & vbCrLf
                             LdDmpAlrmCntr = LdDmpAlrmCntr + 1
@@ -546,7 +546,7 @@ Partial Public Class MainFrm_D500
 
                         tempUInt16 = CType((ScdRdBuffer(&H93 + tempUInt8) >> j) And &H1, UInt16)
                         If tempUInt16 = &H1 Then
-                            AlarmIxTbl(2, WrnAlrmCntr) = CByte(((tempUInt8) * 16) + j + 1)
+                            AlarmIxTbl(2, WrnAlrmCntr) = CInt(((tempUInt8) * 16) + j + 1)
                             tempStrA = AlarmDefStr(AlarmIxTbl(2, WrnAlrmCntr) - 1).Trim
                             Lbl_Alarm_Val_Wrn.Text = Lbl_Alarm_Val_Wrn.Text & tempStrA & vbCrLf
                             WrnAlrmCntr = WrnAlrmCntr + 1

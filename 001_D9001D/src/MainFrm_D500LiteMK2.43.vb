@@ -108,7 +108,7 @@ Partial Public Class MainFrm_D500LiteMK2
         DinInp9001A243
     End Enum
 
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As Integer
     Private BCLR() As UInt16
     Dim BSET As UShort()
     Public CnfgCalibPrm As ConfigStrctr.CalibCoeffsStrctr

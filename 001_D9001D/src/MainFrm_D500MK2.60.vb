@@ -63,7 +63,7 @@ Partial Public Class MainFrm_D500MK2
     Public SndMaxValBuf() As Short
     Private Const CoefPhNTPhPh As Double = 1.732
     Private ModbusMasterActiveIx As Int32
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As Integer
     Public AlarmsStringForOutPuts As New List(Of String)
     Public BaudSet As Integer 'Variable to store the Baud Rate setting of Connected Device
     Public CnfgCalibPrm As ConfigStrctr.CalibCoeffsStrctr
