@@ -219,8 +219,8 @@ Partial Public Class MainFrm_D510
         Dim tmpDecimal As Decimal
         Try
             Select Case nmUpDown.DecimalPlaces
-                Case 0  'ModBusRam.Display_Int_Var
-                    tmpDecimal = Math.Round(nmUpDown.Value, 0, MidpointRounding.AwayFromZero)
+                Case 0  'ModBusRam.Display_Int_Var, or BX10 (steps of 10), whose box shows ten times the register
+                    tmpDecimal = Math.Round(nmUpDown.Value / If(nmUpDown.Increment = 10, 10, 1), 0, MidpointRounding.AwayFromZero)
                     tmpInt = Convert.ToInt32(tmpDecimal)
                 Case 1  ' ModBusRam.Display_0_0 "." Word);
                     tmpDecimal = Math.Round(nmUpDown.Value * 10, 0, MidpointRounding.AwayFromZero)
