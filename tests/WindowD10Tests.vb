@@ -48,6 +48,24 @@ Public Class WindowD10Tests
             End Sub)
     End Sub
 
+    ' The device stops answering before Write To Device: the status says the write failed.
+    <Fact>
+    Public Sub WriteToADeviceThatNoLongerAnswers_ShowsWriteFail()
+        Dim port As Integer
+        Dim conn As frmMainConnection = Nothing
+        Dim device As Process = StartDevice(53517, port)
+        Dim frm As MainFrm_D10 = Connect(Of MainFrm_D10)(port, conn)
+        Press(Find(Of Button)(frm, "Btn_RdFrmDev"))
+        device.Kill()
+        device.WaitForExit()
+        Press(Find(Of Button)(frm, "Btn_WrToDev"))
+        frm.PollingTimer.Stop()
+        Dim state As ToolStripItem = frm.Controls.OfType(Of ToolStrip)().SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Name = "TlStrp_ReadState")
+        Assert.Equal("WriteFail", state.Text)
+        Disconnect(frm, conn)
+        conn.Dispose()
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("d10_saved.prm")
