@@ -59,6 +59,17 @@ Public Class WindowD101Tests
     End Sub
 
     <Fact>
+    Public Sub ReadFromDevice_TheGatewayBoxShowsTheGatewayBitNotGprs()
+        ' The program block's flag words at 248 (bit 6: GPRS on) and 250 (bit 6: gateway, off).
+        Run(Marks.Concat({"248=64", "250=0"}).ToArray(),
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.True(frm.ChckBx_Cnfg_GprsEnb.Checked)
+                Assert.False(frm.ChckBx_Cnfg_EthrntGtwyEnb.Checked)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WriteToDevice_AShortApnKeepsTheSettingsAfterIt()
         ' The comm block's mark at 1024 (among the marks); the APN user name's first two bytes at 1107.
         Run(Marks,

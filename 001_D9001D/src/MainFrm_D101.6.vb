@@ -90,7 +90,7 @@ Partial Public Class MainFrm_D101
             MskdTxtBx_Cnfg_WifiPass.Text = ChrToStr(CnfgExtrPrm.WifiPassword)
 
             ChckBx_Cnfg_EthrntEnb.Checked = ChckBitOnValue(BitFlgRegList, 8)
-            ChckBx_Cnfg_EthrntGtwyEnb.Checked = ChckBitOnValue(BitFlgRegList, 6)
+            ChckBx_Cnfg_EthrntGtwyEnb.Checked = ChckBitOnValue(CnfgPrgPrm.BitParam(2), 6)
 
             ' Unlike the SetNumUpDwnValue calls, these octets go straight to NumericUpDown.Value,
             ' which throws ArgumentOutOfRangeException outside the control's Minimum and Maximum.

@@ -75,7 +75,7 @@ Partial Public Class MainFrm_D101
             ChckBx_Cnfg_EvntLdDmp.Checked = ChckBitOnValue(BitData, 10)
             ChckBx_Cnfg_EvntWrn.Checked = ChckBitOnValue(BitData, 11)
             ChckBx_Cnfg_EvntPgmEnt.Checked = ChckBitOnValue(BitData, 15)
-            ChckBx_Cnfg_EthrntGtwyEnb.Checked = ChckBitOnValue(BitData, 6)
+            ChckBx_Cnfg_EthrntGtwyEnb.Checked = ChckBitOnValue(CnfgPrgPrm.BitParam(2), 6)
 
             ' Exactly one of the two radio buttons is set. A clear bit 3 selects the generator
             ' side.
