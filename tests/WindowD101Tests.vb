@@ -46,6 +46,16 @@ Public Class WindowD101Tests
     End Sub
 
     <Fact>
+    Public Sub Monitoring_ShowsShutdownAlarm256()
+        ' The shutdown alarm words start at 10504: word 15 bit 15 is alarm 256.
+        Run({"10519=32768"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Alarm_Val_ShtDwn.Text <> "")
+                Assert.Equal(ModBusRam.AlarmDefStr_D100(255).Trim() & vbCrLf, frm.Lbl_Alarm_Val_ShtDwn.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReadFromDevice_AndWriteAChangeBack()
         Run(ConfigValues,
             Sub(frm)

@@ -93,7 +93,7 @@ Partial Public Class MainFrm_D101
     Public OutCnfgPar() As UInt16
     Public ScopeData() As Int32
     Public ScopeDataEnable As Boolean
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UInt16
     Public HarmChnIxOnDev As Integer
     Public CounterData() As Int64
     Public CntrsEngSrvVisual() As Boolean
