@@ -54,6 +54,20 @@ Public Class WindowD102Tests
             End Sub)
     End Sub
 
+    ' Each register holds two characters of the e-mail address: "ab" is &H6261 at 734 (the IO
+    ' block's offset 94; the window's buffer holds register 128 + n at n).
+    <Fact>
+    Public Sub WriteToDevice_StoresEveryCharacterOfTheEMailAddress()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.MskdTxtBx_Cnfg_EMailAdr1a.Text = "ab"
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H6261US, Register(734))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D102Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -138,20 +138,20 @@ Partial Public Class MainFrm_D102
             ' E-Mail Address-1a -                            Relative Address     -----
             For j = 0 To 9
                 MBVariable.MBWrRegBuf(i + 94 + j) = CUInt(CnfgIOPrm.EMailAddress1a(2 * j) And &HFF)
-                MBVariable.MBWrRegBuf(i + 94 + j) += CUInt((CnfgIOPrm.EMailAddress1a(2 * j + 1) << 8) And &HFF00)
+                MBVariable.MBWrRegBuf(i + 94 + j) += CUInt((CUShort(CnfgIOPrm.EMailAddress1a(2 * j + 1)) << 8) And &HFF00)
 
                 ' This uses the same split as the read side: 1b indices 1 to 20 go to registers
                 ' 105 to 114, and index 0 shares register 104 with 1a index 20.
                 MBVariable.MBWrRegBuf(i + 105 + j) = CUInt(CnfgIOPrm.EMailAddress1b(2 * j + 1) And &HFF)
-                MBVariable.MBWrRegBuf(i + 105 + j) += CUInt((CnfgIOPrm.EMailAddress1b(2 * j + 2) << 8) And &HFF00)
+                MBVariable.MBWrRegBuf(i + 105 + j) += CUInt((CUShort(CnfgIOPrm.EMailAddress1b(2 * j + 2)) << 8) And &HFF00)
             Next
             MBVariable.MBWrRegBuf(i + 104) = CUInt(CnfgIOPrm.EMailAddress1a(20) And &HFF)
-            MBVariable.MBWrRegBuf(i + 104) += CUInt((CnfgIOPrm.EMailAddress1b(0) << 8) And &HFF00)
+            MBVariable.MBWrRegBuf(i + 104) += CUInt((CUShort(CnfgIOPrm.EMailAddress1b(0)) << 8) And &HFF00)
 
             ' APN Name Extension-1 -                         Relative Address     -----
             For j = 0 To 7
                 MBVariable.MBWrRegBuf(i + 115 + j) = CUInt(CnfgIOPrm.APNNameExtn(2 * j) And &HFF)
-                MBVariable.MBWrRegBuf(i + 115 + j) += CUInt((CnfgIOPrm.APNNameExtn(2 * j + 1) << 8) And &HFF00)
+                MBVariable.MBWrRegBuf(i + 115 + j) += CUInt((CUShort(CnfgIOPrm.APNNameExtn(2 * j + 1)) << 8) And &HFF00)
             Next
 
             ' Block Check Sum
