@@ -25,6 +25,17 @@ Public Class WindowD102Tests
             End Sub)
     End Sub
 
+    ' Alarm 256, the last one, is bit 15 of the sixteenth shutdown word (10504 + 15).
+    <Fact>
+    Public Sub Monitoring_ShowsShutdownAlarm256()
+        Dim text As String = ModBusRam.AlarmDefStr_D100(255).Trim()
+        Run({"10519=32768"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Alarm_Val_ShtDwn.Text.Contains(text))
+                Assert.Contains(text, frm.Lbl_Alarm_Val_ShtDwn.Text)
+            End Sub)
+    End Sub
+
     ' The marks of the fifteen blocks a read takes (registers 128, 256, ... 1920) and the program
     ' block's LCD contrast word (SRegParam 0) at 146.
     Private ReadOnly ConfigValues() As String = Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").Concat({"146=7"}).ToArray()

@@ -680,7 +680,7 @@ LabelA:
     Public DigOUTSts() As UShort
     Public ScopeData() As Integer
     Public ScopeDataEnable As Boolean
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UShort
     Public ScdRdBuffer() As Integer
     Public DelayCount As Integer
     Public PollCancel As Boolean
