@@ -63,6 +63,19 @@ Public Class WindowD470Tests
             End Sub)
     End Sub
 
+    ' The electrical block (at 256): frequency low and high limits and alarm time (SRegParam 22 to 24,
+    ' 296 to 298).
+    <Fact>
+    Public Sub WriteBack_KeepsTheFrequencyAlarmTime()
+        Run(ConfigValues.Concat({"296=45", "297=55", "298=5"}).ToArray(),
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NumUpDwn_Cnfg_Elc_FreqAlrmTime1.Value = 7
+                Assert.Equal("", Press(frm.Btn_WrToDev))
+                Assert.Equal(7US, Register(298))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D470Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -122,7 +122,7 @@ Partial Public Class MainFrm_D470
 
                 .SRegParam(22) = NumUpDwn_Cnfg_Elc_FreqLowAlrm1.Value
                 .SRegParam(23) = NumUpDwn_Cnfg_Elc_FreqHighAlrm1.Value
-                .SRegParam(24) = NumUpDwn_Cnfg_Elc_FreqHighAlrm1.Value
+                .SRegParam(24) = NumUpDwn_Cnfg_Elc_FreqAlrmTime1.Value
 
                 ' BitParam(1) is read again after the store above, so bits 4 and 7 set there
                 ' survive. Only bit 10 changes.
