@@ -64,15 +64,18 @@ Public Class WindowD470Tests
     End Sub
 
     ' The electrical block (at 256): frequency low and high limits and alarm time (SRegParam 22 to 24,
-    ' 296 to 298).
+    ' 296 to 298), the connection type (SRegParam 56, 330); the engine block's THD flags (SRegParam 56, 458).
     <Fact>
-    Public Sub WriteBack_KeepsTheFrequencyAlarmTime()
-        Run(ConfigValues.Concat({"296=45", "297=55", "298=5"}).ToArray(),
+    Public Sub WriteBack_KeepsTheFrequencyAlarmTimeConnectionTypeAndThdFlags()
+        Run(ConfigValues.Concat({"296=45", "297=55", "298=5", "330=1"}).ToArray(),
             Sub(frm)
                 Press(frm.Btn_RdFrmDev)
                 frm.NumUpDwn_Cnfg_Elc_FreqAlrmTime1.Value = 7
+                frm.ChckBx_Elc_THDVAlrmLock.Checked = True
                 Assert.Equal("", Press(frm.Btn_WrToDev))
                 Assert.Equal(7US, Register(298))
+                Assert.Equal(1US, Register(330))
+                Assert.Equal(2US Or 16US, Register(458))
             End Sub)
     End Sub
 

@@ -261,8 +261,8 @@ Partial Public Class MainFrm_D470
     End Sub
 
     ''' <summary>
-    ''' Copies the engine page into CnfgEngPrm and CnfgPrgPrm, and also rewrites flag bits in
-    ''' electrical register 56.
+    ''' Copies the engine page into CnfgEngPrm and CnfgPrgPrm, and also rewrites the THD flag
+    ''' bits of the electrical page in engine register 56.
     ''' </summary>
     Private Sub GetPageEngineConfig()
         Try
@@ -309,11 +309,10 @@ Partial Public Class MainFrm_D470
 
                 .SRegParam(50) = ChckBx_Cnfg_Eng_SerWarnEn.Checked
 
-                ' Electrical register 56 is edited here, not an engine register. Bits 0 to 6 are
-                ' rewritten from the THD checkboxes on the electrical page. Every higher bit keeps
-                ' the value the register held before, so this must run after GetPageElcConfig
-                ' stores 56 or that store replaces these flags.
-                LTmpVrbl = CnfgElcPrm.SRegParam(56)
+                ' Engine register 56, which SetPageEngConfig reads, holds flags from the electrical
+                ' page. Bits 0 to 6 are rewritten from the THD checkboxes. Every higher bit keeps
+                ' the value the register held before.
+                LTmpVrbl = .SRegParam(56)
 
                 'GEN CNFG/ALRM CNFG:      THD VOLTAGE >
                 '                                       ALRM TMR (90-102)
@@ -366,9 +365,9 @@ Partial Public Class MainFrm_D470
                     LTmpVrbl = LTmpVrbl And BCLR(6)
                 End If
 
-                ' The result goes back to the electrical block, so the next send of CnfgElcPrm
+                ' The result goes back to the engine block, so the next send of CnfgEngPrm
                 ' carries these flags.
-                CnfgElcPrm.SRegParam(56) = LTmpVrbl
+                .SRegParam(56) = LTmpVrbl
                 '=======================================================================
                 .SRegParam(51) = NumUpDwn_Cnfg_Eng_Mot1SerTime.Value
                 .SRegParam(52) = NumUpDwn_Cnfg_Eng_Mot2SerTime.Value
