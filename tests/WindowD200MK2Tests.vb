@@ -55,6 +55,18 @@ Public Class WindowD200MK2Tests
             End Sub)
     End Sub
 
+    ' Digital input 13's name "AB" (&H4241 at 1666, in the block at 1664) is written back whole.
+    <Fact>
+    Public Sub ReadFromDevice_AndWriteBack_KeepsAnInputName()
+        Run({"1664=43690", "1666=16961"},
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H4241US, Register(1666))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D200MK2Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -58,17 +58,17 @@ Partial Public Class MainFrm_D200
                 ' its low half and EMailAddress1a(7) in its high half. The plain assignment clears
                 ' the register before the high byte is added.
                 MBVariable.MBWrRegBuf(BLck + 94 + I01) = CnfgIOPrm.EMailAddress1a(2 * I01) And &HFF
-                MBVariable.MBWrRegBuf(BLck + 94 + I01) += (CnfgIOPrm.EMailAddress1a(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 94 + I01) += (CInt(CnfgIOPrm.EMailAddress1a(2 * I01 + 1)) << 8) And &HFF00
                 ' Because byte 0 sits in register 104, the second address starts at index 1 here:
                 ' register 105 holds bytes 1 and 2, and register 114 holds bytes 19 and 20.
                 MBVariable.MBWrRegBuf(BLck + 105 + I01) = CnfgIOPrm.EMailAddress1b(2 * I01 + 1) And &HFF
-                MBVariable.MBWrRegBuf(BLck + 105 + I01) += (CnfgIOPrm.EMailAddress1b(2 * I01 + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 105 + I01) += (CInt(CnfgIOPrm.EMailAddress1b(2 * I01 + 2)) << 8) And &HFF00
             Next
 
             ' Register 104 is shared: byte 20 of the first address goes in the low half and byte 0
             ' of the second address in the high half. Each address therefore spans 21 bytes.
             MBVariable.MBWrRegBuf(BLck + 104) = CnfgIOPrm.EMailAddress1a(20) And &HFF
-            MBVariable.MBWrRegBuf(BLck + 104) += (CnfgIOPrm.EMailAddress1b(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(BLck + 104) += (CInt(CnfgIOPrm.EMailAddress1b(0)) << 8) And &HFF00
 
             '.... APNNameExtn[2 * 8] -----------------------> WrReg[BLck + 115 - BLck + 122]
 
@@ -76,7 +76,7 @@ Partial Public Class MainFrm_D200
                 ' APN text, 16 bytes in registers 115 to 122, using the same low-byte-first
                 ' packing.
                 MBVariable.MBWrRegBuf(BLck + 115 + I01) = CnfgIOPrm.APNNameExtn(2 * I01) And &HFF
-                MBVariable.MBWrRegBuf(BLck + 115 + I01) += (CnfgIOPrm.APNNameExtn(2 * I01 + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(BLck + 115 + I01) += (CInt(CnfgIOPrm.APNNameExtn(2 * I01 + 1)) << 8) And &HFF00
             Next
 
             '................ Calculate & Assign Check Sum ---> WrReg[BLck + 1]

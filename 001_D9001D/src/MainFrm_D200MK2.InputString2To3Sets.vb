@@ -58,64 +58,64 @@ Partial Public Class MainFrm_D200MK2
                 ' 12 is shared, and registers 13..22 take DigIN14Str bytes 1..20. The later pairs
                 ' start 21 registers on, at 23, 44, 65, 86 and 107, so the six pairs fill exactly
                 ' registers 2..127.
-                MBWrRegBuf(RegIdx + 2 + i) += CType((CnfgInStr2Prm.DigIN13Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 2 + i) += CType((CUShort(CnfgInStr2Prm.DigIN13Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 13 + i) = CType(CnfgInStr2Prm.DigIN14Str(2 * i + 1) And &HFF&, UInt16)
                 ' The second label of a pair starts at byte 1 because its byte 0 is already in the
                 ' shared register. Any change to the offsets must match InitSetCnfgInStr3Prm or
                 ' labels come back shifted by one byte.
-                MBWrRegBuf(RegIdx + 13 + i) += CType((CnfgInStr2Prm.DigIN14Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 13 + i) += CType((CUShort(CnfgInStr2Prm.DigIN14Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 23 + i) = CType(CnfgInStr2Prm.DigIN15Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 23 + i) += CType((CnfgInStr2Prm.DigIN15Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 23 + i) += CType((CUShort(CnfgInStr2Prm.DigIN15Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 34 + i) = CType(CnfgInStr2Prm.DigIN16Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 34 + i) += CType((CnfgInStr2Prm.DigIN16Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 34 + i) += CType((CUShort(CnfgInStr2Prm.DigIN16Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 44 + i) = CType(CnfgInStr2Prm.DigIN17Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 44 + i) += CType((CnfgInStr2Prm.DigIN17Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 44 + i) += CType((CUShort(CnfgInStr2Prm.DigIN17Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 55 + i) = CType(CnfgInStr2Prm.DigIN18Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 55 + i) += CType((CnfgInStr2Prm.DigIN18Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 55 + i) += CType((CUShort(CnfgInStr2Prm.DigIN18Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 65 + i) = CType(CnfgInStr2Prm.DigIN19Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 65 + i) += CType((CnfgInStr2Prm.DigIN19Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 65 + i) += CType((CUShort(CnfgInStr2Prm.DigIN19Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 76 + i) = CType(CnfgInStr2Prm.DigIN20Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 76 + i) += CType((CnfgInStr2Prm.DigIN20Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 76 + i) += CType((CUShort(CnfgInStr2Prm.DigIN20Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 86 + i) = CType(CnfgInStr2Prm.DigIN21Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 86 + i) += CType((CnfgInStr2Prm.DigIN21Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 86 + i) += CType((CUShort(CnfgInStr2Prm.DigIN21Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 97 + i) = CType(CnfgInStr2Prm.DigIN22Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 97 + i) += CType((CnfgInStr2Prm.DigIN22Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 97 + i) += CType((CUShort(CnfgInStr2Prm.DigIN22Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 107 + i) = CType(CnfgInStr2Prm.DigIN23Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 107 + i) += CType((CnfgInStr2Prm.DigIN23Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 107 + i) += CType((CUShort(CnfgInStr2Prm.DigIN23Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 118 + i) = CType(CnfgInStr2Prm.DigIN24Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 118 + i) += CType((CnfgInStr2Prm.DigIN24Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 118 + i) += CType((CUShort(CnfgInStr2Prm.DigIN24Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
             Next i
             '############################################################
             MBWrRegBuf(RegIdx + 12) = CType(CnfgInStr2Prm.DigIN13Str(20) And &HFF&, UInt16)
             ' This register holds the last byte of one label and the first byte of the next. It
             ' sits outside the loop, and leaving it out breaks both labels.
-            MBWrRegBuf(RegIdx + 12) += CType((CnfgInStr2Prm.DigIN14Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 12) += CType((CUShort(CnfgInStr2Prm.DigIN14Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 33) = CType(CnfgInStr2Prm.DigIN15Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 33) += CType((CnfgInStr2Prm.DigIN16Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 33) += CType((CUShort(CnfgInStr2Prm.DigIN16Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 54) = CType(CnfgInStr2Prm.DigIN17Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 54) += CType((CnfgInStr2Prm.DigIN18Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 54) += CType((CUShort(CnfgInStr2Prm.DigIN18Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 75) = CType(CnfgInStr2Prm.DigIN19Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 75) += CType((CnfgInStr2Prm.DigIN20Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 75) += CType((CUShort(CnfgInStr2Prm.DigIN20Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 96) = CType(CnfgInStr2Prm.DigIN21Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 96) += CType((CnfgInStr2Prm.DigIN22Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 96) += CType((CUShort(CnfgInStr2Prm.DigIN22Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 117) = CType(CnfgInStr2Prm.DigIN23Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 117) += CType((CnfgInStr2Prm.DigIN24Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 117) += CType((CUShort(CnfgInStr2Prm.DigIN24Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             '############################################################
             ChckSum = 0
@@ -302,59 +302,59 @@ Partial Public Class MainFrm_D200MK2
             For i = 0 To 9 Step 1
                 '############################################################
                 MBWrRegBuf(RegIdx + 2 + i) = CType(CnfgInStr3Prm.DigIN25Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 2 + i) += CType((CnfgInStr3Prm.DigIN25Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 2 + i) += CType((CUShort(CnfgInStr3Prm.DigIN25Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 13 + i) = CType(CnfgInStr3Prm.DigIN26Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 13 + i) += CType((CnfgInStr3Prm.DigIN26Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 13 + i) += CType((CUShort(CnfgInStr3Prm.DigIN26Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 23 + i) = CType(CnfgInStr3Prm.DigIN27Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 23 + i) += CType((CnfgInStr3Prm.DigIN27Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 23 + i) += CType((CUShort(CnfgInStr3Prm.DigIN27Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 34 + i) = CType(CnfgInStr3Prm.DigIN28Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 34 + i) += CType((CnfgInStr3Prm.DigIN28Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 34 + i) += CType((CUShort(CnfgInStr3Prm.DigIN28Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 44 + i) = CType(CnfgInStr3Prm.DigIN29Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 44 + i) += CType((CnfgInStr3Prm.DigIN29Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 44 + i) += CType((CUShort(CnfgInStr3Prm.DigIN29Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 55 + i) = CType(CnfgInStr3Prm.DigIN30Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 55 + i) += CType((CnfgInStr3Prm.DigIN30Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 55 + i) += CType((CUShort(CnfgInStr3Prm.DigIN30Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 65 + i) = CType(CnfgInStr3Prm.DigIN31Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 65 + i) += CType((CnfgInStr3Prm.DigIN31Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 65 + i) += CType((CUShort(CnfgInStr3Prm.DigIN31Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 76 + i) = CType(CnfgInStr3Prm.DigIN32Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 76 + i) += CType((CnfgInStr3Prm.DigIN32Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 76 + i) += CType((CUShort(CnfgInStr3Prm.DigIN32Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 86 + i) = CType(CnfgInStr3Prm.DigIN33Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 86 + i) += CType((CnfgInStr3Prm.DigIN33Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 86 + i) += CType((CUShort(CnfgInStr3Prm.DigIN33Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 97 + i) = CType(CnfgInStr3Prm.DigIN34Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 97 + i) += CType((CnfgInStr3Prm.DigIN34Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 97 + i) += CType((CUShort(CnfgInStr3Prm.DigIN34Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 107 + i) = CType(CnfgInStr3Prm.DigIN35Str(2 * i + 0) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 107 + i) += CType((CnfgInStr3Prm.DigIN35Str(2 * i + 1) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 107 + i) += CType((CUShort(CnfgInStr3Prm.DigIN35Str(2 * i + 1)) << 8) And &HFF00&, UInt16)
                 '############################################################
                 MBWrRegBuf(RegIdx + 118 + i) = CType(CnfgInStr3Prm.DigIN36Str(2 * i + 1) And &HFF&, UInt16)
-                MBWrRegBuf(RegIdx + 118 + i) += CType((CnfgInStr3Prm.DigIN36Str(2 * i + 2) << 8) And &HFF00&, UInt16)
+                MBWrRegBuf(RegIdx + 118 + i) += CType((CUShort(CnfgInStr3Prm.DigIN36Str(2 * i + 2)) << 8) And &HFF00&, UInt16)
             Next i
             '############################################################
             MBWrRegBuf(RegIdx + 12) = CType(CnfgInStr3Prm.DigIN25Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 12) += CType((CnfgInStr3Prm.DigIN26Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 12) += CType((CUShort(CnfgInStr3Prm.DigIN26Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 33) = CType(CnfgInStr3Prm.DigIN27Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 33) += CType((CnfgInStr3Prm.DigIN28Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 33) += CType((CUShort(CnfgInStr3Prm.DigIN28Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 54) = CType(CnfgInStr3Prm.DigIN29Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 54) += CType((CnfgInStr3Prm.DigIN30Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 54) += CType((CUShort(CnfgInStr3Prm.DigIN30Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 75) = CType(CnfgInStr3Prm.DigIN31Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 75) += CType((CnfgInStr3Prm.DigIN32Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 75) += CType((CUShort(CnfgInStr3Prm.DigIN32Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 96) = CType(CnfgInStr3Prm.DigIN33Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 96) += CType((CnfgInStr3Prm.DigIN34Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 96) += CType((CUShort(CnfgInStr3Prm.DigIN34Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             MBWrRegBuf(RegIdx + 117) = CType(CnfgInStr3Prm.DigIN35Str(20) And &HFF&, UInt16)
-            MBWrRegBuf(RegIdx + 117) += CType((CnfgInStr3Prm.DigIN36Str(0) << 8) And &HFF00&, UInt16)
+            MBWrRegBuf(RegIdx + 117) += CType((CUShort(CnfgInStr3Prm.DigIN36Str(0)) << 8) And &HFF00&, UInt16)
             '############################################################
             '############################################################
             ChckSum = 0
