@@ -93,6 +93,19 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    ' The DNS address "AB" (&H4241 at 2006, in the block at 1920) stays as read when an APN password is entered and written.
+    <Fact>
+    Public Sub CommunicationPage_TheApnPasswordIsWrittenAndTheDnsAddressKept()
+        Run(ConfigValues.Concat({"2006=16961"}).ToArray(),
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.MskdTxtBx_Cnfg_ApnUsrPsw.Text = "XY"
+                Press(frm.Btn_WrToDev)
+                Assert.Equal(&H5958US, Register(1371))
+                Assert.Equal(&H4241US, Register(2006))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D200Test_" & Guid.NewGuid().ToString("N") & ".prm")

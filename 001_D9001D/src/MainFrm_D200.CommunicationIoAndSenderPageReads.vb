@@ -151,6 +151,7 @@ Partial Public Class MainFrm_D200
             ReDim Preserve cAsciiStr1(CnfgCommPrm.APNPassword.Length - 1)
             CnfgCommPrm.APNPassword = cAsciiStr1
             ''----------------------------------------------------------------
+            cAsciiStr1 = CnfgInStr4Prm.DNSIpConfAddress
             ReDim Preserve cAsciiStr1(CnfgInStr4Prm.DNSIpConfAddress.Length - 1)
             CnfgInStr4Prm.DNSIpConfAddress = cAsciiStr1
             ''----------------------------------------------------------------
