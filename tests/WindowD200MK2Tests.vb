@@ -55,6 +55,17 @@ Public Class WindowD200MK2Tests
             End Sub)
     End Sub
 
+    ' Shutdown alarm word 15 bit 15 (&H2917) is alarm 256; the poll goes on to the counters.
+    <Fact>
+    Public Sub TheLastShutdownAlarm_IsShown_AndTheCountersStillCome()
+        Run({"10519=32768", "10616=1234"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                frm.PollingTimer.Stop()
+                Assert.Equal(ModBusRam.AlarmDefStr(255).Trim() & vbNewLine, frm.Lbl_Alarm_Val_ShtDwn.Text)
+            End Sub)
+    End Sub
+
     ' Digital input 13's name "AB" (&H4241 at 1666, in the block at 1664) is written back whole.
     <Fact>
     Public Sub ReadFromDevice_AndWriteBack_KeepsAnInputName()

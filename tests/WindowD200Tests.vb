@@ -106,6 +106,16 @@ Public Class WindowD200Tests
             End Sub)
     End Sub
 
+    ' Shutdown alarm word 15 bit 15 (&H2917) is alarm 256; the poll goes on to the counters.
+    <Fact>
+    Public Sub TheLastShutdownAlarm_IsShown_AndTheCountersStillCome()
+        Run({"10519=32768", "10616=1234"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                Assert.Equal(ModBusRam.AlarmDefStr(255).Trim() & vbNewLine, frm.Lbl_Alarm_Val_ShtDwn.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SaveToFile_OpensAgainOnlineAndOffline()
         Dim file As String = DialogFile("D200Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -25,7 +25,7 @@ Partial Public Class MainFrm_D200
     Public CounterData() As Int64
     Public CntrsEngSrvVisual() As Boolean
     ' Rows are 0 shutdown, 1 load dump and 2 warning; entries are 1-based alarm numbers.
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As Integer
     Public CalcShdLbl() As Label
     Public CounterShdLbl() As Label
     Public UsrPgShdLbl() As Label

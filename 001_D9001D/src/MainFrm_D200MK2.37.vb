@@ -16,7 +16,7 @@ Partial Public Class MainFrm_D200MK2
     ' The language pages are written to flash pages 4 to 11 (page 0 to 7 plus this offset).
     Private Const IP_FLASH_PAGE As Integer = 4
 
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As Integer
     Public AlarmsStringForOutPuts As New List(Of String)
     Friend WithEvents ChckBx_Cnfg_EthrntGtwyEnb As System.Windows.Forms.CheckBox
     Public CnfgCalibPrm As ConfigStrctr.CalibCoeffsStrctr

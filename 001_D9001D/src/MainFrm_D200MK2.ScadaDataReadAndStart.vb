@@ -356,7 +356,7 @@ Partial Public Class MainFrm_D200MK2
                             ' row 3 bit 2 is number 51 and reads AlarmDefStr(50). The counters
                             ' carry over from the first loop, so these entries go after as many
                             ' slots as first-loop alarms were found.
-                            AlarmIxTbl(0, AlarmSrlArrIx) = CByte((SRalarmrow * 16) + ScdDataCnt + 1)
+                            AlarmIxTbl(0, AlarmSrlArrIx) = CInt((SRalarmrow * 16) + ScdDataCnt + 1)
                             AlarmStrLine = AlarmDefStr(AlarmIxTbl(0, AlarmSrlArrIx) - 1).Trim()
                             Lbl_Alarm_Val_ShtDwn.Text = Lbl_Alarm_Val_ShtDwn.Text + AlarmStrLine + vbNewLine
                             AlarmSrlArrIx = AlarmSrlArrIx + 1
@@ -364,7 +364,7 @@ Partial Public Class MainFrm_D200MK2
 
                         Tmp16 = (ScdRdBuffer(131 + SRalarmrow) >> ScdDataCnt) And &H1
                         If Tmp16 = 1 Then  ' &H8000 = 2byte
-                            AlarmIxTbl(1, LdRelayDouble) = CByte((SRalarmrow * 16) + ScdDataCnt + 1)
+                            AlarmIxTbl(1, LdRelayDouble) = CInt((SRalarmrow * 16) + ScdDataCnt + 1)
                             AlarmStrLine = AlarmDefStr(AlarmIxTbl(1, LdRelayDouble) - 1).Trim()
                             Lbl_Alarm_Val_LdDmp.Text = Lbl_Alarm_Val_LdDmp.Text + AlarmStrLine + vbNewLine
                             LdRelayDouble = LdRelayDouble + 1
@@ -372,7 +372,7 @@ Partial Public Class MainFrm_D200MK2
 
                         Tmp16 = (ScdRdBuffer(147 + SRalarmrow) >> ScdDataCnt) And &H1
                         If Tmp16 = 1 Then  ' &H8000 = 2 byte
-                            AlarmIxTbl(2, WrnRelayDouble) = CByte((SRalarmrow * 16) + ScdDataCnt + 1)
+                            AlarmIxTbl(2, WrnRelayDouble) = CInt((SRalarmrow * 16) + ScdDataCnt + 1)
                             AlarmStrLine = AlarmDefStr(AlarmIxTbl(2, WrnRelayDouble) - 1).Trim()
                             Lbl_Alarm_Val_Wrn.Text = Lbl_Alarm_Val_Wrn.Text + AlarmStrLine + vbNewLine
                             WrnRelayDouble = WrnRelayDouble + 1
