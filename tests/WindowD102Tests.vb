@@ -12,12 +12,12 @@ Public Class WindowD102Tests
 
     <Fact>
     Public Sub Monitoring_ShowsTheMeasurements_AndTheTreesSwitchPages()
-        Run({"10246=2301", "10247=0", "10616=1234"},
+        Run({"10246=2301", "10247=0", "10616=1234", "10617=1"},
             Sub(frm)
                 WaitUntil(Function() frm.Lbl_Gen_Val_V_L1N.Text = "230.1")
                 Assert.Contains("D100MKII", frm.TlStrpLbl1_DeviceID.Text)
                 Assert.Equal("230.1", frm.Lbl_Gen_Val_V_L1N.Text)
-                Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                Assert.Equal("66770", frm.Lbl_Cntrs_GensRun_Val.Text)   ' 1 * 65536 + 1234
                 frm.TrVw_MainScd.SelectedNode = frm.TrVw_MainScd.Nodes(3)
                 Assert.Same(frm.TbPg_EngineScd, frm.TbCntrl_AllViewScd.TabPages(frm.TbCntrl_AllViewScd.SelectedIndex))
                 Answering("x", Sub() frm.TrVw_MainConfig.SelectedNode = frm.TrVw_MainConfig.Nodes(1).Nodes(2))   ' its password is refused

@@ -1555,7 +1555,7 @@ LabelA:
                     End If
 
                     ' Read Raw Data
-                    CounterData(CouCnt) = (MBRdRegBuf((2 * CouCnt) + 1) << 16) + MBRdRegBuf(2 * CouCnt)
+                    CounterData(CouCnt) = (CLng(MBRdRegBuf((2 * CouCnt) + 1)) << 16) + MBRdRegBuf(2 * CouCnt)
 
                     ' Calculate Value
                     ScdValCalc = CounterData(CouCnt) / ModBusRam.DivConstCntrVars(CouCnt)
@@ -1592,7 +1592,7 @@ LabelA:
                 For CouCnt As Byte = 0 To 4
 
                     ' Read Raw Data
-                    CounterData(CouCnt + 15) = (MBRdRegBuf((2 * CouCnt) + 1) << 16) + MBRdRegBuf(2 * CouCnt)
+                    CounterData(CouCnt + 15) = (CLng(MBRdRegBuf((2 * CouCnt) + 1)) << 16) + MBRdRegBuf(2 * CouCnt)
 
                     ' Calculate Value
                     ScdValCalc = CounterData(CouCnt + 15) / ModBusRam.DivConstCntrVars(CouCnt + 15)
@@ -1626,7 +1626,7 @@ LabelA:
             If RetVar = 1 Then
 
                 ' Initial Data
-                ShortWrd = (MBRdRegBuf(1) << 16) + MBRdRegBuf(0)
+                ShortWrd = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
 
                 ' Calculate Value
                 ScdValCalc = ShortWrd / ModBusRam.DivConstCntrVars(20)
@@ -1654,7 +1654,7 @@ LabelA:
 
             If RetVar = 1 Then
 
-                ShortWrd = (MBRdRegBuf(1) << 16) + MBRdRegBuf(0)
+                ShortWrd = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
 
                 ' Counter 21 uses the divisor and format entries of counter 20.
                 ScdValCalc = ShortWrd / ModBusRam.DivConstCntrVars(20)
