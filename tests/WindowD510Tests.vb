@@ -64,6 +64,19 @@ Public Class WindowD510Tests
             End Sub)
     End Sub
 
+    ' Input 25's name goes to the device two letters a register, low byte first (its first at 1794).
+    <Fact>
+    Public Sub AnInputName_IsWrittenWithBothLettersOfARegister()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.Mskd_TxtBx_Cnfg_DigIN25.Text = "ab"
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H6261US, Register(1794))
+            End Sub)
+    End Sub
+
     ' A DNS user name shorter than its ten bytes; the mail password is packed after it.
     <Fact>
     Public Sub AShortDnsUserName_StillLetsTheLaterCommFieldsBeWritten()

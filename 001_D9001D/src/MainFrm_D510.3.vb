@@ -481,7 +481,7 @@ Partial Public Class MainFrm_D510
                     End If
                     ' Each counter is two words, low first, so words 0x0010 and 0x0001 give 65552.
                     ' Counters are stored even when their label is disabled.
-                    CounterData(Ii) = (MBRdRegBuf(2 * Ii + 1) << 16) + (MBRdRegBuf(2 * Ii))
+                    CounterData(Ii) = (CLng(MBRdRegBuf(2 * Ii + 1)) << 16) + (MBRdRegBuf(2 * Ii))
                     CalcValDouble = CounterData(Ii) / DivConstCntrVars(Ii)
                     If CounterShdLbl(Ii).Enabled = True Then
                         CounterShdLbl(Ii).Text = String.Format(ScdCntrValCalcFormat(Ii), CalcValDouble)
@@ -498,7 +498,7 @@ Partial Public Class MainFrm_D510
             Res = Glb_ReadHoldingRegister()
             If Res = 1 Then
                 For Ii = 0 To 4
-                    CounterData(Ii + 15) = (MBRdRegBuf(2 * Ii + 1) << 16) + (MBRdRegBuf(2 * Ii))
+                    CounterData(Ii + 15) = (CLng(MBRdRegBuf(2 * Ii + 1)) << 16) + (MBRdRegBuf(2 * Ii))
                     CalcValDouble = CounterData(Ii + 15) / DivConstCntrVars(Ii + 15)
                     If CounterShdLbl(Ii + 15).Enabled = True Then
                         CounterShdLbl(Ii + 15).Text = String.Format(ScdCntrValCalcFormat(Ii + 15), CalcValDouble)
@@ -517,7 +517,7 @@ Partial Public Class MainFrm_D510
             Res = Glb_ReadHoldingRegister()
             If Res = 1 Then
                 Dim FanCounter As Int64
-                FanCounter = (MBRdRegBuf(1) << 16) + (MBRdRegBuf(0))
+                FanCounter = (CLng(MBRdRegBuf(1)) << 16) + (MBRdRegBuf(0))
                 Dim CalcFanCntrVal As Double
                 CalcFanCntrVal = FanCounter / DivConstCntrVars(20)
                 If CounterShdLbl(20).Enabled = True Then
@@ -534,7 +534,7 @@ Partial Public Class MainFrm_D510
             Res = Glb_ReadHoldingRegister()
             If Res = 1 Then
                 Dim FanCounter As Int64
-                FanCounter = (MBRdRegBuf(1) << 16) + (MBRdRegBuf(0))
+                FanCounter = (CLng(MBRdRegBuf(1)) << 16) + (MBRdRegBuf(0))
                 Dim CalcFanCntrVal As Double
                 CalcFanCntrVal = FanCounter / DivConstCntrVars(20)
                 If CounterShdLbl(21).Enabled = True Then

@@ -34,45 +34,45 @@ Partial Public Class MainFrm_D510
                 ' then fill registers 13-22. The next pair starts at 23, so six pairs cover
                 ' registers 2-127.
                 MBVariable.MBWrRegBuf(mystart + 2 + d) = CnfgInStr3Prm.DigIN25Str(2 * d) And &HFF ' StrIN25[]
-                MBVariable.MBWrRegBuf(mystart + 2 + d) += (CnfgInStr3Prm.DigIN25Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 2 + d) += (CUShort(CnfgInStr3Prm.DigIN25Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 13 + d) = CnfgInStr3Prm.DigIN26Str(2 * d + 1) And &HFF ' StrIN26[]
-                MBVariable.MBWrRegBuf(mystart + 13 + d) += (CnfgInStr3Prm.DigIN26Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 13 + d) += (CUShort(CnfgInStr3Prm.DigIN26Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 23 + d) = CnfgInStr3Prm.DigIN27Str(2 * d) And &HFF ' StrIN27[]
-                MBVariable.MBWrRegBuf(mystart + 23 + d) += (CnfgInStr3Prm.DigIN27Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 23 + d) += (CUShort(CnfgInStr3Prm.DigIN27Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 34 + d) = CnfgInStr3Prm.DigIN28Str(2 * d + 1) And &HFF ' StrIN28[]
-                MBVariable.MBWrRegBuf(mystart + 34 + d) += (CnfgInStr3Prm.DigIN28Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 34 + d) += (CUShort(CnfgInStr3Prm.DigIN28Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 44 + d) = CnfgInStr3Prm.DigIN29Str(2 * d) And &HFF ' StrIN29[]
-                MBVariable.MBWrRegBuf(mystart + 44 + d) += (CnfgInStr3Prm.DigIN29Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 44 + d) += (CUShort(CnfgInStr3Prm.DigIN29Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 55 + d) = CnfgInStr3Prm.DigIN30Str(2 * d + 1) And &HFF ' StrIN30[]
-                MBVariable.MBWrRegBuf(mystart + 55 + d) += (CnfgInStr3Prm.DigIN30Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 55 + d) += (CUShort(CnfgInStr3Prm.DigIN30Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 65 + d) = CnfgInStr3Prm.DigIN31Str(2 * d) And &HFF ' StrIN31[]
-                MBVariable.MBWrRegBuf(mystart + 65 + d) += (CnfgInStr3Prm.DigIN31Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 65 + d) += (CUShort(CnfgInStr3Prm.DigIN31Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 76 + d) = CnfgInStr3Prm.DigIN32Str(2 * d + 1) And &HFF ' StrIN32[]
-                MBVariable.MBWrRegBuf(mystart + 76 + d) += (CnfgInStr3Prm.DigIN32Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 76 + d) += (CUShort(CnfgInStr3Prm.DigIN32Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 86 + d) = CnfgInStr3Prm.DigIN33Str(2 * d) And &HFF ' StrIN33[]
-                MBVariable.MBWrRegBuf(mystart + 86 + d) += (CnfgInStr3Prm.DigIN33Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 86 + d) += (CUShort(CnfgInStr3Prm.DigIN33Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 97 + d) = CnfgInStr3Prm.DigIN34Str(2 * d + 1) And &HFF ' StrIN34[]
-                MBVariable.MBWrRegBuf(mystart + 97 + d) += (CnfgInStr3Prm.DigIN34Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 97 + d) += (CUShort(CnfgInStr3Prm.DigIN34Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 107 + d) = CnfgInStr3Prm.DigIN35Str(2 * d) And &HFF ' StrIN35[]
-                MBVariable.MBWrRegBuf(mystart + 107 + d) += (CnfgInStr3Prm.DigIN35Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 107 + d) += (CUShort(CnfgInStr3Prm.DigIN35Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 118 + d) = CnfgInStr3Prm.DigIN36Str(2 * d + 1) And &HFF ' StrIN36[]
-                MBVariable.MBWrRegBuf(mystart + 118 + d) += (CnfgInStr3Prm.DigIN36Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 118 + d) += (CUShort(CnfgInStr3Prm.DigIN36Str(2 * d + 2)) << 8) And &HFF00
             Next
             ' Each pair has one seam register (12, 33, 54, 75, 96, 117) that holds the last byte
             ' of one string and the first byte of the next. The loop only covers the ten full
             ' registers on each side, so the seams are written here.
             MBVariable.MBWrRegBuf(mystart + 12) = CnfgInStr3Prm.DigIN25Str(20) And &HFF ' StrIN25[20]
-            MBVariable.MBWrRegBuf(mystart + 12) += (CnfgInStr3Prm.DigIN26Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 12) += (CUShort(CnfgInStr3Prm.DigIN26Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 33) = CnfgInStr3Prm.DigIN27Str(20) And &HFF ' StrIN27[20]
-            MBVariable.MBWrRegBuf(mystart + 33) += (CnfgInStr3Prm.DigIN28Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 33) += (CUShort(CnfgInStr3Prm.DigIN28Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 54) = CnfgInStr3Prm.DigIN29Str(20) And &HFF ' StrIN29[20]
-            MBVariable.MBWrRegBuf(mystart + 54) += (CnfgInStr3Prm.DigIN30Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 54) += (CUShort(CnfgInStr3Prm.DigIN30Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 75) = CnfgInStr3Prm.DigIN31Str(20) And &HFF ' StrIN31[20]
-            MBVariable.MBWrRegBuf(mystart + 75) += (CnfgInStr3Prm.DigIN32Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 75) += (CUShort(CnfgInStr3Prm.DigIN32Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 96) = CnfgInStr3Prm.DigIN33Str(20) And &HFF ' StrIN33[20]
-            MBVariable.MBWrRegBuf(mystart + 96) += (CnfgInStr3Prm.DigIN34Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 96) += (CUShort(CnfgInStr3Prm.DigIN34Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 117) = CnfgInStr3Prm.DigIN35Str(20) And &HFF ' StrIN35[20]
-            MBVariable.MBWrRegBuf(mystart + 117) += (CnfgInStr3Prm.DigIN36Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 117) += (CUShort(CnfgInStr3Prm.DigIN36Str(0)) << 8) And &HFF00
 
             ChkSumVal = 0
             ' This sums every byte of registers 2-127, 252 bytes in all. Registers 0 and 1 are
@@ -182,42 +182,42 @@ Partial Public Class MainFrm_D510
             End If
             For d = 0 To 9
                 MBVariable.MBWrRegBuf(mystart + 2 + d) = CnfgInStr4Prm.DigIN37Str(2 * d) And &HFF ' StrIN37[]
-                MBVariable.MBWrRegBuf(mystart + 2 + d) += (CnfgInStr4Prm.DigIN37Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 2 + d) += (CUShort(CnfgInStr4Prm.DigIN37Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 13 + d) = CnfgInStr4Prm.DigIN38Str(2 * d + 1) And &HFF ' StrIN38[]
-                MBVariable.MBWrRegBuf(mystart + 13 + d) += (CnfgInStr4Prm.DigIN38Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 13 + d) += (CUShort(CnfgInStr4Prm.DigIN38Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 23 + d) = CnfgInStr4Prm.DigIN39Str(2 * d) And &HFF ' StrIN39[]
-                MBVariable.MBWrRegBuf(mystart + 23 + d) += (CnfgInStr4Prm.DigIN39Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 23 + d) += (CUShort(CnfgInStr4Prm.DigIN39Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 34 + d) = CnfgInStr4Prm.DigIN40Str(2 * d + 1) And &HFF ' StrIN40[]
-                MBVariable.MBWrRegBuf(mystart + 34 + d) += (CnfgInStr4Prm.DigIN40Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 34 + d) += (CUShort(CnfgInStr4Prm.DigIN40Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 44 + d) = CnfgInStr4Prm.DigIN41Str(2 * d) And &HFF ' StrIN41[]
-                MBVariable.MBWrRegBuf(mystart + 44 + d) += (CnfgInStr4Prm.DigIN41Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 44 + d) += (CUShort(CnfgInStr4Prm.DigIN41Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 55 + d) = CnfgInStr4Prm.DigIN42Str(2 * d + 1) And &HFF ' StrIN42[]
-                MBVariable.MBWrRegBuf(mystart + 55 + d) += (CnfgInStr4Prm.DigIN42Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 55 + d) += (CUShort(CnfgInStr4Prm.DigIN42Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 65 + d) = CnfgInStr4Prm.DigIN43Str(2 * d) And &HFF ' StrIN43[]
-                MBVariable.MBWrRegBuf(mystart + 65 + d) += (CnfgInStr4Prm.DigIN43Str(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 65 + d) += (CUShort(CnfgInStr4Prm.DigIN43Str(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 76 + d) = CnfgInStr4Prm.DigIN44Str(2 * d + 1) And &HFF ' StrIN44[]
-                MBVariable.MBWrRegBuf(mystart + 76 + d) += (CnfgInStr4Prm.DigIN44Str(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 76 + d) += (CUShort(CnfgInStr4Prm.DigIN44Str(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 86 + d) = CnfgInStr4Prm.DNSIpConfAddress(2 * d) And &HFF ' StrIP[]
-                MBVariable.MBWrRegBuf(mystart + 86 + d) += (CnfgInStr4Prm.DNSIpConfAddress(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 86 + d) += (CUShort(CnfgInStr4Prm.DNSIpConfAddress(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 97 + d) = CnfgInStr4Prm.DNSMmbrshpAddress(2 * d + 1) And &HFF ' StrMs[]
-                MBVariable.MBWrRegBuf(mystart + 97 + d) += (CnfgInStr4Prm.DNSMmbrshpAddress(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 97 + d) += (CUShort(CnfgInStr4Prm.DNSMmbrshpAddress(2 * d + 2)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 107 + d) = CnfgInStr4Prm.DNSDomainName(2 * d) And &HFF ' StrDO[]
-                MBVariable.MBWrRegBuf(mystart + 107 + d) += (CnfgInStr4Prm.DNSDomainName(2 * d + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 107 + d) += (CUShort(CnfgInStr4Prm.DNSDomainName(2 * d + 1)) << 8) And &HFF00
                 MBVariable.MBWrRegBuf(mystart + 118 + d) = CnfgInStr4Prm.DNSUsrNmPassWord(2 * d + 1) And &HFF ' StrUs[]
-                MBVariable.MBWrRegBuf(mystart + 118 + d) += (CnfgInStr4Prm.DNSUsrNmPassWord(2 * d + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(mystart + 118 + d) += (CUShort(CnfgInStr4Prm.DNSUsrNmPassWord(2 * d + 2)) << 8) And &HFF00
             Next
             MBVariable.MBWrRegBuf(mystart + 12) = CnfgInStr4Prm.DigIN37Str(20) And &HFF ' StrIN37[20]
-            MBVariable.MBWrRegBuf(mystart + 12) += (CnfgInStr4Prm.DigIN38Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 12) += (CUShort(CnfgInStr4Prm.DigIN38Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 33) = CnfgInStr4Prm.DigIN39Str(20) And &HFF ' StrIN39[20]
-            MBVariable.MBWrRegBuf(mystart + 33) += (CnfgInStr4Prm.DigIN40Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 33) += (CUShort(CnfgInStr4Prm.DigIN40Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 54) = CnfgInStr4Prm.DigIN41Str(20) And &HFF ' StrIN41[20]
-            MBVariable.MBWrRegBuf(mystart + 54) += (CnfgInStr4Prm.DigIN42Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 54) += (CUShort(CnfgInStr4Prm.DigIN42Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 75) = CnfgInStr4Prm.DigIN43Str(20) And &HFF ' StrIN43[20]
-            MBVariable.MBWrRegBuf(mystart + 75) += (CnfgInStr4Prm.DigIN44Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 75) += (CUShort(CnfgInStr4Prm.DigIN44Str(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 96) = CnfgInStr4Prm.DNSIpConfAddress(20) And &HFF ' StrIP[20]
-            MBVariable.MBWrRegBuf(mystart + 96) += (CnfgInStr4Prm.DNSMmbrshpAddress(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 96) += (CUShort(CnfgInStr4Prm.DNSMmbrshpAddress(0)) << 8) And &HFF00
             MBVariable.MBWrRegBuf(mystart + 117) = CnfgInStr4Prm.DNSDomainName(20) And &HFF ' StrDO[20]
-            MBVariable.MBWrRegBuf(mystart + 117) += (CnfgInStr4Prm.DNSUsrNmPassWord(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(mystart + 117) += (CUShort(CnfgInStr4Prm.DNSUsrNmPassWord(0)) << 8) And &HFF00
 
             ChkSumVal = 0
             For d = 2 To 127
