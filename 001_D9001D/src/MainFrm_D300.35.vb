@@ -166,7 +166,7 @@ Partial Public Class MainFrm_D300
     Public SndUntStrTbl() As String ' Senders Unit Table
     Public SndScndUntStrTbl() As String
     Public CounterData() As Int64
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UShort
     Public ScdRdBuffer() As Int32
     Public UsrPgShdLbl() As Label
     Public DevicePswrdBuf() As UInt16
@@ -1484,7 +1484,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
                             ' AlarmIxTbl stores a 1-based alarm number (word times 16, plus bit,
                             ' plus 1), and AlarmDefStr is read at that number minus 1. Word 5, bit
                             ' 2 gives 83 and the text AlarmDefStr(82).
-                            AlarmIxTbl(0, ShtDwnAlrmCntr) = CByte(((tempUInt8) * 16) + j + 1)
+                            AlarmIxTbl(0, ShtDwnAlrmCntr) = CUShort(((tempUInt8) * 16) + j + 1)
                             tempStrA = AlarmDefStr(AlarmIxTbl(0, ShtDwnAlrmCntr) - 1).Trim
                             Lbl_Alarm_Val_ShtDwn.Text = Lbl_Alarm_Val_ShtDwn.Text & tempStrA & vbCrLf
                             ShtDwnAlrmCntr = ShtDwnAlrmCntr + 1
@@ -1492,7 +1492,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
 
                         tempUInt16 = CType((ScdRdBuffer(&H83 + tempUInt8) >> j) And &H1, UInt16)
                         If tempUInt16 = &H1 Then
-                            AlarmIxTbl(1, LdDmpAlrmCntr) = CByte(((tempUInt8) * 16) + j + 1)
+                            AlarmIxTbl(1, LdDmpAlrmCntr) = CUShort(((tempUInt8) * 16) + j + 1)
                             tempStrA = AlarmDefStr(AlarmIxTbl(1, LdDmpAlrmCntr) - 1).Trim
                             Lbl_Alarm_Val_LdDmp.Text = Lbl_Alarm_Val_LdDmp.Text & tempStrA & vbCrLf
                             LdDmpAlrmCntr = LdDmpAlrmCntr + 1
@@ -1500,7 +1500,7 @@ CmbBx_Cnfg_Fnc_DigIN01.SelectedIndexChanged, CmbBx_Cnfg_Fnc_DigIN02.SelectedInde
 
                         tempUInt16 = CType((ScdRdBuffer(&H93 + tempUInt8) >> j) And &H1, UInt16)
                         If tempUInt16 = &H1 Then
-                            AlarmIxTbl(2, WrnAlrmCntr) = CByte(((tempUInt8) * 16) + j + 1)
+                            AlarmIxTbl(2, WrnAlrmCntr) = CUShort(((tempUInt8) * 16) + j + 1)
                             tempStrA = AlarmDefStr(AlarmIxTbl(2, WrnAlrmCntr) - 1).Trim
                             Lbl_Alarm_Val_Wrn.Text = Lbl_Alarm_Val_Wrn.Text & tempStrA & vbCrLf
                             WrnAlrmCntr = WrnAlrmCntr + 1

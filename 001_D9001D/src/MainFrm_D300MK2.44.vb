@@ -108,7 +108,7 @@ Partial Public Class MainFrm_D300MK2
         DinInp9001A243
     End Enum
 
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UShort
     Public CnfgModeEnable As Boolean    ' Configuration Model Enable or Disable
     Dim CnfgPrmPathStr As String
     Dim LangFilePathStr As String

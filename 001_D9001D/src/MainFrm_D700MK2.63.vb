@@ -86,7 +86,7 @@ Partial Public Class MainFrm_D700MK2
     Public CounterShdLbl() As Label
     Public CounterData() As Int64
     Public ScopeData() As Int32
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UShort
     Public SndMaxValBuf() As Short
     Public InCnfgStrTbl(,) As String 'Digital Input Config String Table
     Public OutCnfgStrTbl() As String 'Digital Output Config String Table

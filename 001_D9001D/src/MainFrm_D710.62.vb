@@ -45,7 +45,7 @@ Partial Public Class MainFrm_D710
     Public ScadaOutputControlArry As IList(Of Control)
     Public ScadaOutputControlState As IList(Of Control)
     Public FirstTimeDataReady As Boolean 'Flag is used to know whether the data received is from device first time or later
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UShort
     Dim passForm As New PassFrm
     Public bool_ScadaDataCancel As Boolean 'Flag to check Scada_Data request has to be continue or stop
     Public PassPrtctEnbl As Boolean     ' Not to Show Password form if Disabled by User

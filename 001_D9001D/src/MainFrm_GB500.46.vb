@@ -5,7 +5,7 @@ Partial Public Class MainFrm_GB500
     Inherits System.Windows.Forms.Form
 
     ' Members the sibling windows (MainFrm_D500LiteMK2, MainFrm_D500) each hold for themselves.
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UShort
     Private BCLR() As UInt16
     Dim BSET As UShort()
     Public CnfgCalibPrm As ConfigStrctr.CalibCoeffsStrctr

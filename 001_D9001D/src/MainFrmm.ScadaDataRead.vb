@@ -480,7 +480,7 @@ Partial Public Class MainFrmm
                         RegOut = (ScdRdBuffer(115 + J1) >> J) And &H1
 
                         If RegOut = 1 Then
-                            AlarmIxTbl(0, OutputStates) = CByte(J1 * 16 + J + 1)
+                            AlarmIxTbl(0, OutputStates) = CUShort(J1 * 16 + J + 1)
                             VrtAlarmTxt = AlarmDefStr(AlarmIxTbl(0, OutputStates) - 1).Trim
                             Lbl_Alarm_Val_ShtDwn.Text = Lbl_Alarm_Val_ShtDwn.Text & VrtAlarmTxt & vbNewLine
                             OutputStates += 1
@@ -489,7 +489,7 @@ Partial Public Class MainFrmm
                         RegOut = (ScdRdBuffer(131 + J1) >> J) And &H1
 
                         If RegOut = 1 Then
-                            AlarmIxTbl(1, GenRealIx2) = CByte(J1 * 16 + J + 1)
+                            AlarmIxTbl(1, GenRealIx2) = CUShort(J1 * 16 + J + 1)
                             VrtAlarmTxt = AlarmDefStr(AlarmIxTbl(1, GenRealIx2) - 1).Trim
                             Lbl_Alarm_Val_LdDmp.Text = Lbl_Alarm_Val_LdDmp.Text & VrtAlarmTxt & vbNewLine
                             GenRealIx2 += 1
@@ -498,7 +498,7 @@ Partial Public Class MainFrmm
                         RegOut = (ScdRdBuffer(147 + J1) >> J) And &H1
 
                         If RegOut = 1 Then
-                            AlarmIxTbl(2, LdShShrIx) = CByte(J1 * 16 + J + 1)
+                            AlarmIxTbl(2, LdShShrIx) = CUShort(J1 * 16 + J + 1)
                             VrtAlarmTxt = AlarmDefStr(AlarmIxTbl(2, LdShShrIx) - 1).Trim
                             Lbl_Alarm_Val_Wrn.Text = Lbl_Alarm_Val_Wrn.Text & VrtAlarmTxt & vbNewLine
                             LdShShrIx += 1
