@@ -320,4 +320,15 @@ Public Class WindowD300Tests
             End Sub)
     End Sub
 
+    ' The top bit of the last shutdown alarm word (&H2917) is alarm 256, the table's last name; the poll goes on to the counters.
+    <Fact>
+    Public Sub LiveMonitoring_ShowsTheLastAlarmOfTheTable_AndTheCounters()
+        Run({"10519=32768", "10616=1234"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                Assert.Equal("Device Tilt Failure", frm.Lbl_Alarm_Val_ShtDwn.Text.Trim())
+            End Sub)
+    End Sub
+
 End Class
