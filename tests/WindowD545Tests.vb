@@ -225,6 +225,16 @@ Public Class WindowD545Tests
                                                        End Sub)
     End Sub
 
+    ' Bit 15 of the last shutdown word (&H2908 + 15) is alarm 256, the last name of AlarmDefStr.
+    <Fact>
+    Public Sub ShutdownAlarm256_IsShown_AndMonitoringGoesOn()
+        Run({"10519=32768", "10616=1234"}, Sub(frm)
+                                               WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "1234")
+                                               Assert.Equal("1234", frm.Lbl_Cntrs_GensRun_Val.Text)
+                                               Assert.Contains(ModBusRam.AlarmDefStr(255).Trim, frm.Lbl_Alarm_Val_ShtDwn.Text)
+                                           End Sub)
+    End Sub
+
     ' The digital inputs word (&H2885), two bits an input: 21845 puts every on-board input in state 1.
     <Fact>
     Public Sub InputStateLabels_ShowTheOnBoardInputsOfTheScadaWord()

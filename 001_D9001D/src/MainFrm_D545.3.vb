@@ -20,7 +20,7 @@ Partial Public Class MainFrm_D545
     ''' <summary>
     ''' Rows are 0 shutdown, 1 load dump, 2 warning; entries are 1-based alarm numbers.
     ''' </summary>
-    Public AlarmIxTbl(,) As Byte
+    Public AlarmIxTbl(,) As UShort
     Public CalcShdLbl() As Label
     Public CounterShdLbl() As Label
     ''' <summary>
