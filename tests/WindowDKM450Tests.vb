@@ -108,6 +108,23 @@ Public Class WindowDKM450Tests
             End Sub)
     End Sub
 
+    ' The device clock (5120: year, month, day, day of week, hour, minute, second) read on a PC whose calendar is not the Gregorian one.
+    <Fact>
+    Public Sub GetTheDeviceClock_UnderAnotherCulture()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Run({"5120=2024", "5121=5", "5122=6", "5123=1", "5124=7", "5125=8", "5126=9"},
+            Sub(frm)
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("th-TH")
+                Try
+                    Press(frm.Btn_Cnfg_Mdl_TimeGet)
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
+                Assert.Equal(New Date(2024, 5, 6), frm.DtTmPckr_Cnfg_DvDate.Value.Date)
+                Assert.Equal(New TimeSpan(7, 8, 9), frm.DtTmPckr_Cnfg_DvTime.Value.TimeOfDay)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ToolsMenu_WritesTheCommandRegisters()
         Run({},

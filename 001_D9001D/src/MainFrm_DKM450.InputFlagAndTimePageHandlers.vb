@@ -35,9 +35,9 @@ Partial Public Class MainFrm_DKM450
                 strTempDate = MBVariable.MBRdRegBuf(0).ToString() + "/" + MBVariable.MBRdRegBuf(1).ToString() + "/" + MBVariable.MBRdRegBuf(2).ToString()
                 strTempTime = MBVariable.MBRdRegBuf(4).ToString() + ":" + MBVariable.MBRdRegBuf(5).ToString() + ":" + MBVariable.MBRdRegBuf(6).ToString()
 
-                ' Convert.ToDateTime parses with the current culture, so the meaning of the three
-                ' date parts follows the machine's date format.
-                DtTmPckr_Cnfg_DvDate.Value = Convert.ToDateTime(strTempDate)
+                ' The date is parsed with the invariant culture, so year/month/day keep their order
+                ' and calendar whatever the machine's date format.
+                DtTmPckr_Cnfg_DvDate.Value = Convert.ToDateTime(strTempDate, InvariantCulture)
                 DtTmPckr_Cnfg_DvTime.Value = Convert.ToDateTime(strTempTime)
 
             End If
