@@ -35,6 +35,18 @@ Public Class WindowD545Tests
                           End Sub)
     End Sub
 
+    ' A device with no DNS domain name leaves its box empty; the Wi-Fi name, further down the page, is still written (extra block 512, word 2).
+    <Fact>
+    Public Sub CommunicationPage_WithNoDnsDomainName_WritesTheWifiName()
+        Run(ConfigValues, Sub(frm)
+                              Press(frm.Btn_RdFrmDev)
+                              frm.MskdTxtBx_Cnfg_SSID.Text = "zz"
+                              Press(frm.Btn_WrToDev)
+                              frm.PollingTimer.Stop()
+                              Assert.Equal(&H7A7AUS, Register(514))
+                          End Sub)
+    End Sub
+
     ' The generator block's load add/substract delay (SRegParam 43, register 256 + 18 + 43) counts half seconds.
     <Fact>
     Public Sub LoadAddSubstractDelay_IsShownInHalfSeconds_AndWrittenBackUnchanged()

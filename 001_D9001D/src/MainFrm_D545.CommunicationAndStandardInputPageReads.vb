@@ -169,8 +169,9 @@ Partial Public Class MainFrm_D545
             CnfgInStr4Prm.DNSIpConfAddress = TempStrArray
             ' The domain name is split like the APN. The first DNSDomainName.Length bytes go to
             ' CnfgInStr4Prm, and the remainder goes to CnfgCommPrm.DNSDomainNameExtn. The text
-            ' must cover both lengths.
+            ' is padded to the sum of both lengths.
             TempStrArray = StrToChr(MskdTxtBx_Cnfg_DnsDmnNm.Text)
+            ReDim Preserve TempStrArray(CnfgInStr4Prm.DNSDomainName.Length + CnfgCommPrm.DNSDomainNameExtn.Length - 1)
 
             ReDim TempPhnArray(CnfgInStr4Prm.DNSDomainName.Length - 1)
             For k As Int32 = 0 To (CnfgInStr4Prm.DNSDomainName.Length - 1)
@@ -195,9 +196,9 @@ Partial Public Class MainFrm_D545
             CnfgCommPrm.PingAddress = TempStrArray
 
             ' Fixed 21-byte layout: bytes 0-9 hold the user name, byte 10 holds the constant 58,
-            ' and bytes 11-20 hold the password. Each text must produce at least 10 bytes. Because
-            ' there is no resize here, longer text is cut off after 10 bytes.
+            ' and bytes 11-20 hold the password. Each text is padded or cut to 10 bytes.
             TempStrArray = StrToChr(MskdTxtBx_Cnfg_DnsUsrNm.Text)
+            ReDim Preserve TempStrArray(9)
             For k As Int32 = 0 To 9
                 CnfgInStr4Prm.DNSUsrNmPassWord(k) = TempStrArray(k)       ' MSKDTXTBX_CNFG_DNSUSRNM
             Next
@@ -206,6 +207,7 @@ Partial Public Class MainFrm_D545
             CnfgInStr4Prm.DNSUsrNmPassWord(10) = 58
 
             TempStrArray = StrToChr(MskdTxtBx_Cnfg_DnsUsrPsw.Text)
+            ReDim Preserve TempStrArray(9)
             For k As Int32 = 0 To 9
                 CnfgInStr4Prm.DNSUsrNmPassWord(11 + k) = TempStrArray(k)  ' MSKDTXTBX_CNFG_DNSUSRPSW
             Next
