@@ -35,15 +35,18 @@ Public Class WindowD545Tests
                           End Sub)
     End Sub
 
-    ' A device with no DNS domain name leaves its box empty; the Wi-Fi name, further down the page, is still written (extra block 512, word 2).
+    ' A device with no DNS domain name leaves its box empty; the Wi-Fi name, further down the page, is still written (extra block 512, word 2),
+    ' and the site ID keeps both letters of its register (communication block 1280, word 2).
     <Fact>
     Public Sub CommunicationPage_WithNoDnsDomainName_WritesTheWifiName()
         Run(ConfigValues, Sub(frm)
                               Press(frm.Btn_RdFrmDev)
                               frm.MskdTxtBx_Cnfg_SSID.Text = "zz"
+                              frm.MskdTxtBx_Cnfg_SiteId.Text = "ab"
                               Press(frm.Btn_WrToDev)
                               frm.PollingTimer.Stop()
                               Assert.Equal(&H7A7AUS, Register(514))
+                              Assert.Equal(&H6261US, Register(1282))
                           End Sub)
     End Sub
 

@@ -41,11 +41,11 @@ Partial Public Class MainFrm_D545
             ' &HFF00 mask and byte 2n is added below it. Eleven registers hold 22 bytes, so site
             ' ID uses 2-12, serial 13-23 and ping address 24-34.
             For RegCntr = 0 To 10
-                MBWrRegBuf(BaseOfs + 2 + RegCntr) = CType((CnfgCommPrm.EngineSiteID(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 2 + RegCntr) = CType((CUShort(CnfgCommPrm.EngineSiteID(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 2 + RegCntr) += CnfgCommPrm.EngineSiteID(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 13 + RegCntr) = CType((CnfgCommPrm.EngineSerialNo(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 13 + RegCntr) = CType((CUShort(CnfgCommPrm.EngineSerialNo(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 13 + RegCntr) += CnfgCommPrm.EngineSerialNo(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 24 + RegCntr) = CType((CnfgCommPrm.PingAddress(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 24 + RegCntr) = CType((CUShort(CnfgCommPrm.PingAddress(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 24 + RegCntr) += CnfgCommPrm.PingAddress(2 * RegCntr + 0)
             Next
 
@@ -53,30 +53,30 @@ Partial Public Class MainFrm_D545
             ' 51 and 59, the APN user, password and name at 83, 91 and 99, and the SMS centre
             ' number at 107.
             For RegCntr = 0 To 7
-                MBWrRegBuf(BaseOfs + 35 + RegCntr) = CType((CnfgCommPrm.PhoneNumber1(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 35 + RegCntr) = CType((CUShort(CnfgCommPrm.PhoneNumber1(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 35 + RegCntr) += CnfgCommPrm.PhoneNumber1(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 43 + RegCntr) = CType((CnfgCommPrm.PhoneNumber2(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 43 + RegCntr) = CType((CUShort(CnfgCommPrm.PhoneNumber2(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 43 + RegCntr) += CnfgCommPrm.PhoneNumber2(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 51 + RegCntr) = CType((CnfgCommPrm.PhoneNumber3(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 51 + RegCntr) = CType((CUShort(CnfgCommPrm.PhoneNumber3(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 51 + RegCntr) += CnfgCommPrm.PhoneNumber3(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 59 + RegCntr) = CType((CnfgCommPrm.PhoneNumber4(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 59 + RegCntr) = CType((CUShort(CnfgCommPrm.PhoneNumber4(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 59 + RegCntr) += CnfgCommPrm.PhoneNumber4(2 * RegCntr + 0)
 
-                MBWrRegBuf(BaseOfs + 83 + RegCntr) = CType((CnfgCommPrm.APNUserName(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 83 + RegCntr) = CType((CUShort(CnfgCommPrm.APNUserName(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 83 + RegCntr) += CnfgCommPrm.APNUserName(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 91 + RegCntr) = CType((CnfgCommPrm.APNPassword(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 91 + RegCntr) = CType((CUShort(CnfgCommPrm.APNPassword(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 91 + RegCntr) += CnfgCommPrm.APNPassword(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 99 + RegCntr) = CType((CnfgCommPrm.APNName(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 99 + RegCntr) = CType((CUShort(CnfgCommPrm.APNName(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 99 + RegCntr) += CnfgCommPrm.APNName(2 * RegCntr + 0)
 
-                MBWrRegBuf(BaseOfs + 107 + RegCntr) = CType((CnfgCommPrm.SMSServCenterNo(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 107 + RegCntr) = CType((CUShort(CnfgCommPrm.SMSServCenterNo(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 107 + RegCntr) += CnfgCommPrm.SMSServCenterNo(2 * RegCntr + 0)
             Next
 
             ' The DNS extension is 21 bytes long. Bytes 0-19 fill registers 67-76 and byte 20 goes
             ' alone into register 77.
             For RegCntr = 0 To 9
-                MBWrRegBuf(BaseOfs + 67 + RegCntr) = CType((CnfgCommPrm.DNSDomainNameExtn(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 67 + RegCntr) = CType((CUShort(CnfgCommPrm.DNSDomainNameExtn(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 67 + RegCntr) += CnfgCommPrm.DNSDomainNameExtn(2 * RegCntr + 0)
             Next
 
@@ -87,27 +87,27 @@ Partial Public Class MainFrm_D545
             ' Each of these fields is four bytes in two registers. For example, NetworkIP bytes 0
             ' and 1 go to register 115 and bytes 2 and 3 to register 116.
             For RegCntr = 0 To 1
-                MBWrRegBuf(BaseOfs + 115 + RegCntr) = CType((CnfgCommPrm.NetworkIP(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 115 + RegCntr) = CType((CUShort(CnfgCommPrm.NetworkIP(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 115 + RegCntr) += CnfgCommPrm.NetworkIP(2 * RegCntr + 0)
 
-                MBWrRegBuf(BaseOfs + 117 + RegCntr) = CType((CnfgCommPrm.GatewayIP(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 117 + RegCntr) = CType((CUShort(CnfgCommPrm.GatewayIP(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 117 + RegCntr) += CnfgCommPrm.GatewayIP(2 * RegCntr + 0)
 
-                MBWrRegBuf(BaseOfs + 119 + RegCntr) = CType((CnfgCommPrm.SubnetMask(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 119 + RegCntr) = CType((CUShort(CnfgCommPrm.SubnetMask(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 119 + RegCntr) += CnfgCommPrm.SubnetMask(2 * RegCntr + 0)
 
-                MBWrRegBuf(BaseOfs + 121 + RegCntr) = CType((CnfgCommPrm.UserIPNumber1(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 121 + RegCntr) = CType((CUShort(CnfgCommPrm.UserIPNumber1(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 121 + RegCntr) += CnfgCommPrm.UserIPNumber1(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 123 + RegCntr) = CType((CnfgCommPrm.UserIPNumber2(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 123 + RegCntr) = CType((CUShort(CnfgCommPrm.UserIPNumber2(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 123 + RegCntr) += CnfgCommPrm.UserIPNumber2(2 * RegCntr + 0)
-                MBWrRegBuf(BaseOfs + 125 + RegCntr) = CType((CnfgCommPrm.UserIPNumber3(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 125 + RegCntr) = CType((CUShort(CnfgCommPrm.UserIPNumber3(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 125 + RegCntr) += CnfgCommPrm.UserIPNumber3(2 * RegCntr + 0)
 
-                MBWrRegBuf(BaseOfs + 81 + RegCntr) = CType((CnfgCommPrm.AnnunciatorIP(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 81 + RegCntr) = CType((CUShort(CnfgCommPrm.AnnunciatorIP(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 81 + RegCntr) += CnfgCommPrm.AnnunciatorIP(2 * RegCntr + 0)
             Next
 
-            MBWrRegBuf(BaseOfs + 127) = CType((CnfgCommPrm.DummyByte2 << 8) And &HFF00, UShort)
+            MBWrRegBuf(BaseOfs + 127) = CType((CUShort(CnfgCommPrm.DummyByte2) << 8) And &HFF00, UShort)
             MBWrRegBuf(BaseOfs + 127) += CnfgCommPrm.DummyByte1
 
             ' The checksum is the plain sum of both bytes of registers 2 to 127, so it must run
@@ -331,52 +331,52 @@ Partial Public Class MainFrm_D545
 
             For RegCntr = 0 To 9
                 MBWrRegBuf(BaseOfs + 2 + RegCntr) = CType(CnfgInStr1Prm.DigIN01Str(2 * RegCntr + 0) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 2 + RegCntr) += CType((CnfgInStr1Prm.DigIN01Str(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 2 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN01Str(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 13 + RegCntr) = CType(CnfgInStr1Prm.DigIN02Str(2 * RegCntr + 1) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 13 + RegCntr) += CType((CnfgInStr1Prm.DigIN02Str(2 * RegCntr + 2) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 13 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN02Str(2 * RegCntr + 2)) << 8) And &HFF00, UShort)
 
                 MBWrRegBuf(BaseOfs + 23 + RegCntr) = CType(CnfgInStr1Prm.DigIN03Str(2 * RegCntr + 0) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 23 + RegCntr) += CType((CnfgInStr1Prm.DigIN03Str(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 23 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN03Str(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 34 + RegCntr) = CType(CnfgInStr1Prm.DigIN04Str(2 * RegCntr + 1) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 34 + RegCntr) += CType((CnfgInStr1Prm.DigIN04Str(2 * RegCntr + 2) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 34 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN04Str(2 * RegCntr + 2)) << 8) And &HFF00, UShort)
 
                 MBWrRegBuf(BaseOfs + 44 + RegCntr) = CType(CnfgInStr1Prm.DigIN05Str(2 * RegCntr + 0) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 44 + RegCntr) += CType((CnfgInStr1Prm.DigIN05Str(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 44 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN05Str(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 55 + RegCntr) = CType(CnfgInStr1Prm.DigIN06Str(2 * RegCntr + 1) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 55 + RegCntr) += CType((CnfgInStr1Prm.DigIN06Str(2 * RegCntr + 2) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 55 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN06Str(2 * RegCntr + 2)) << 8) And &HFF00, UShort)
 
                 MBWrRegBuf(BaseOfs + 65 + RegCntr) = CType(CnfgInStr1Prm.DigIN07Str(2 * RegCntr + 0) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 65 + RegCntr) += CType((CnfgInStr1Prm.DigIN07Str(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 65 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN07Str(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 76 + RegCntr) = CType(CnfgInStr1Prm.DigIN08Str(2 * RegCntr + 1) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 76 + RegCntr) += CType((CnfgInStr1Prm.DigIN08Str(2 * RegCntr + 2) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 76 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN08Str(2 * RegCntr + 2)) << 8) And &HFF00, UShort)
 
                 MBWrRegBuf(BaseOfs + 86 + RegCntr) = CType(CnfgInStr1Prm.DigIN09Str(2 * RegCntr + 0) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 86 + RegCntr) += CType((CnfgInStr1Prm.DigIN09Str(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 86 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN09Str(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 97 + RegCntr) = CType(CnfgInStr1Prm.DigIN10Str(2 * RegCntr + 1) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 97 + RegCntr) += CType((CnfgInStr1Prm.DigIN10Str(2 * RegCntr + 2) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 97 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN10Str(2 * RegCntr + 2)) << 8) And &HFF00, UShort)
 
                 MBWrRegBuf(BaseOfs + 107 + RegCntr) = CType(CnfgInStr1Prm.DigIN11Str(2 * RegCntr + 0) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 107 + RegCntr) += CType((CnfgInStr1Prm.DigIN11Str(2 * RegCntr + 1) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 107 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN11Str(2 * RegCntr + 1)) << 8) And &HFF00, UShort)
                 MBWrRegBuf(BaseOfs + 118 + RegCntr) = CType(CnfgInStr1Prm.DigIN12Str(2 * RegCntr + 1) And &HFF, UShort)
-                MBWrRegBuf(BaseOfs + 118 + RegCntr) += CType((CnfgInStr1Prm.DigIN12Str(2 * RegCntr + 2) << 8) And &HFF00, UShort)
+                MBWrRegBuf(BaseOfs + 118 + RegCntr) += CType((CUShort(CnfgInStr1Prm.DigIN12Str(2 * RegCntr + 2)) << 8) And &HFF00, UShort)
             Next
 
             ' These shared registers are written outside the loop because each one combines the
             ' end of one label with the start of the next.
             MBWrRegBuf(BaseOfs + 12) = CType(CnfgInStr1Prm.DigIN01Str(20) And &HFF, UShort)
-            MBWrRegBuf(BaseOfs + 12) += CType((CnfgInStr1Prm.DigIN02Str(0) << 8) And &HFF00, UShort)
+            MBWrRegBuf(BaseOfs + 12) += CType((CUShort(CnfgInStr1Prm.DigIN02Str(0)) << 8) And &HFF00, UShort)
             MBWrRegBuf(BaseOfs + 33) = CType(CnfgInStr1Prm.DigIN03Str(20) And &HFF, UShort)
-            MBWrRegBuf(BaseOfs + 33) += CType((CnfgInStr1Prm.DigIN04Str(0) << 8) And &HFF00, UShort)
+            MBWrRegBuf(BaseOfs + 33) += CType((CUShort(CnfgInStr1Prm.DigIN04Str(0)) << 8) And &HFF00, UShort)
 
             MBWrRegBuf(BaseOfs + 54) = CType(CnfgInStr1Prm.DigIN05Str(20) And &HFF, UShort)
-            MBWrRegBuf(BaseOfs + 54) += CType((CnfgInStr1Prm.DigIN06Str(0) << 8) And &HFF00, UShort)
+            MBWrRegBuf(BaseOfs + 54) += CType((CUShort(CnfgInStr1Prm.DigIN06Str(0)) << 8) And &HFF00, UShort)
             MBWrRegBuf(BaseOfs + 75) = CType(CnfgInStr1Prm.DigIN07Str(20) And &HFF, UShort)
-            MBWrRegBuf(BaseOfs + 75) += CType((CnfgInStr1Prm.DigIN08Str(0) << 8) And &HFF00, UShort)
+            MBWrRegBuf(BaseOfs + 75) += CType((CUShort(CnfgInStr1Prm.DigIN08Str(0)) << 8) And &HFF00, UShort)
 
             MBWrRegBuf(BaseOfs + 96) = CType(CnfgInStr1Prm.DigIN09Str(20) And &HFF, UShort)
-            MBWrRegBuf(BaseOfs + 96) += CType((CnfgInStr1Prm.DigIN10Str(0) << 8) And &HFF00, UShort)
+            MBWrRegBuf(BaseOfs + 96) += CType((CUShort(CnfgInStr1Prm.DigIN10Str(0)) << 8) And &HFF00, UShort)
             MBWrRegBuf(BaseOfs + 117) = CType(CnfgInStr1Prm.DigIN11Str(20) And &HFF, UShort)
-            MBWrRegBuf(BaseOfs + 117) += CType((CnfgInStr1Prm.DigIN12Str(0) << 8) And &HFF00, UShort)
+            MBWrRegBuf(BaseOfs + 117) += CType((CUShort(CnfgInStr1Prm.DigIN12Str(0)) << 8) And &HFF00, UShort)
 
             ' Every register from 2 to 127 is written above, so the sum covers only label bytes.
             ' Its maximum, 126 × 510, stays below 65535.
