@@ -75,6 +75,21 @@ Public Class WindowD300Tests
             End Sub)
     End Sub
 
+    ' The site ID and input 37's name go to the device two letters a register, low byte first (their
+    ' first registers at 1282 and 1922); input 37 has no box here, so its name read from the device is written back.
+    <Fact>
+    Public Sub ASiteIdAndAnInputName_AreWrittenWithBothLettersOfARegister()
+        Run(ConfigValues.Concat({"1922=25185"}).ToArray(),
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.MskdTxtBx_Cnfg_SiteId.Text = "ab"
+                Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Equal(&H6261US, Register(1282))
+                Assert.Equal(&H6261US, Register(1922))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SavesTheConfigurationToAPrmFile_AndOpensItAgainOnlineAndOffline()
         Dim prm As String = DialogFile("D300Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -193,55 +193,55 @@ Partial Public Class MainFrm_D300
             If CnfgCommPrm.BlockInitMark = &HAAAA Then                    'Read config parameters
                 ' Site ID, serial number and ping address take 11 registers each, at 2, 13 and 24.
                 For i = 0 To 10
-                    MBWrRegBuf(SlvRegIndx + 2 + i) = CnfgCommPrm.EngineSiteID(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 2 + i) = CUShort(CnfgCommPrm.EngineSiteID(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 2 + i) += CnfgCommPrm.EngineSiteID(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 13 + i) = CnfgCommPrm.EngineSerialNo(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 13 + i) = CUShort(CnfgCommPrm.EngineSerialNo(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 13 + i) += CnfgCommPrm.EngineSerialNo(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 24 + i) = CnfgCommPrm.PingAddress(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 24 + i) = CUShort(CnfgCommPrm.PingAddress(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 24 + i) += CnfgCommPrm.PingAddress(2 * i)
                 Next
                 For i = 0 To 7
-                    MBWrRegBuf(SlvRegIndx + 35 + i) = CnfgCommPrm.PhoneNumber1(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 35 + i) = CUShort(CnfgCommPrm.PhoneNumber1(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 35 + i) += CnfgCommPrm.PhoneNumber1(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 43 + i) = CnfgCommPrm.PhoneNumber2(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 43 + i) = CUShort(CnfgCommPrm.PhoneNumber2(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 43 + i) += CnfgCommPrm.PhoneNumber2(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 51 + i) = CnfgCommPrm.PhoneNumber3(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 51 + i) = CUShort(CnfgCommPrm.PhoneNumber3(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 51 + i) += CnfgCommPrm.PhoneNumber3(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 59 + i) = CnfgCommPrm.PhoneNumber4(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 59 + i) = CUShort(CnfgCommPrm.PhoneNumber4(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 59 + i) += CnfgCommPrm.PhoneNumber4(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 83 + i) = CnfgCommPrm.APNUserName(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 83 + i) = CUShort(CnfgCommPrm.APNUserName(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 83 + i) += CnfgCommPrm.APNUserName(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 91 + i) = CnfgCommPrm.APNPassword(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 91 + i) = CUShort(CnfgCommPrm.APNPassword(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 91 + i) += CnfgCommPrm.APNPassword(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 99 + i) = CnfgCommPrm.APNName(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 99 + i) = CUShort(CnfgCommPrm.APNName(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 99 + i) += CnfgCommPrm.APNName(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 107 + i) = CnfgCommPrm.SMSServCenterNo(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 107 + i) = CUShort(CnfgCommPrm.SMSServCenterNo(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 107 + i) += CnfgCommPrm.SMSServCenterNo(2 * i)
                 Next
                 For i = 0 To 9
-                    MBWrRegBuf(SlvRegIndx + 67 + i) = CnfgCommPrm.DNSDomainNameExtn(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 67 + i) = CUShort(CnfgCommPrm.DNSDomainNameExtn(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 67 + i) += CnfgCommPrm.DNSDomainNameExtn(2 * i)
                 Next
                 ' Register 77 carries only element 20 of DNSDomainNameExtn, and InitSetCnfgCommPrm
                 ' reads back only its low byte, so the extension spans 21 elements.
                 MBWrRegBuf(SlvRegIndx + 67 + 10) = CnfgCommPrm.DNSDomainNameExtn(10 + 10)
                 For i = 0 To 1
-                    MBWrRegBuf(SlvRegIndx + 115 + i) = CnfgCommPrm.NetworkIP(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 115 + i) = CUShort(CnfgCommPrm.NetworkIP(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 115 + i) += CnfgCommPrm.NetworkIP(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 117 + i) = CnfgCommPrm.GatewayIP(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 117 + i) = CUShort(CnfgCommPrm.GatewayIP(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 117 + i) += CnfgCommPrm.GatewayIP(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 119 + i) = CnfgCommPrm.SubnetMask(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 119 + i) = CUShort(CnfgCommPrm.SubnetMask(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 119 + i) += CnfgCommPrm.SubnetMask(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 121 + i) = CnfgCommPrm.UserIPNumber1(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 121 + i) = CUShort(CnfgCommPrm.UserIPNumber1(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 121 + i) += CnfgCommPrm.UserIPNumber1(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 123 + i) = CnfgCommPrm.UserIPNumber2(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 123 + i) = CUShort(CnfgCommPrm.UserIPNumber2(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 123 + i) += CnfgCommPrm.UserIPNumber2(2 * i)
-                    MBWrRegBuf(SlvRegIndx + 125 + i) = CnfgCommPrm.UserIPNumber3(2 * i + 1) << 8 And &HFF00
+                    MBWrRegBuf(SlvRegIndx + 125 + i) = CUShort(CnfgCommPrm.UserIPNumber3(2 * i + 1)) << 8 And &HFF00
                     MBWrRegBuf(SlvRegIndx + 125 + i) += CnfgCommPrm.UserIPNumber3(2 * i)
                 Next
                 ' Register 127 holds DummyByte2 in the high byte and DummyByte1 in the low byte,
                 ' matching InitSetCnfgCommPrm.
-                MBWrRegBuf(SlvRegIndx + 127) = CnfgCommPrm.DummyByte2 << 8 And &HFF00
+                MBWrRegBuf(SlvRegIndx + 127) = CUShort(CnfgCommPrm.DummyByte2) << 8 And &HFF00
                 MBWrRegBuf(SlvRegIndx + 127) += CnfgCommPrm.DummyByte1
 
                 WrUShort = 0

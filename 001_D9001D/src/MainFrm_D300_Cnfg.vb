@@ -49,53 +49,53 @@ Partial Public Class MainFrm_D300
                 ' second starts at byte 1 because its byte 0 shares the register before it, so
                 ' each pair of names uses exactly 21 registers (42 bytes).
                 MBVariable.MBWrRegBuf(StartIndx + 2 + indx) = CType(CnfgInStr4Prm.DigIN37Str(2 * indx) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 2 + indx) += CType((CnfgInStr4Prm.DigIN37Str(2 * indx + 1) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 2 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN37Str(2 * indx + 1)) << 8) And &HFF00, UInt16)
                 ' Offsets 13, 34, 55, 76, 97 and 118 are one past the shared register. The blocks
                 ' run 2..11, 13..22, 23..32 and so on up to 118..127, with no gaps.
                 MBVariable.MBWrRegBuf(StartIndx + 13 + indx) = CType(CnfgInStr4Prm.DigIN38Str(2 * indx + 1) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 13 + indx) += CType((CnfgInStr4Prm.DigIN38Str(2 * indx + 2) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 13 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN38Str(2 * indx + 2)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 23 + indx) = CType(CnfgInStr4Prm.DigIN39Str(2 * indx) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 23 + indx) += CType((CnfgInStr4Prm.DigIN39Str(2 * indx + 1) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 23 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN39Str(2 * indx + 1)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 34 + indx) = CType(CnfgInStr4Prm.DigIN40Str(2 * indx + 1) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 34 + indx) += CType((CnfgInStr4Prm.DigIN40Str(2 * indx + 2) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 34 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN40Str(2 * indx + 2)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 44 + indx) = CType(CnfgInStr4Prm.DigIN41Str(2 * indx) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 44 + indx) += CType((CnfgInStr4Prm.DigIN41Str(2 * indx + 1) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 44 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN41Str(2 * indx + 1)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 55 + indx) = CType(CnfgInStr4Prm.DigIN42Str(2 * indx + 1) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 55 + indx) += CType((CnfgInStr4Prm.DigIN42Str(2 * indx + 2) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 55 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN42Str(2 * indx + 2)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 65 + indx) = CType(CnfgInStr4Prm.DigIN43Str(2 * indx) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 65 + indx) += CType((CnfgInStr4Prm.DigIN43Str(2 * indx + 1) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 65 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN43Str(2 * indx + 1)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 76 + indx) = CType(CnfgInStr4Prm.DigIN44Str(2 * indx + 1) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 76 + indx) += CType((CnfgInStr4Prm.DigIN44Str(2 * indx + 2) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 76 + indx) += CType((CUShort(CnfgInStr4Prm.DigIN44Str(2 * indx + 2)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 86 + indx) = CType(CnfgInStr4Prm.DNSIpConfAddress(2 * indx) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 86 + indx) += CType((CnfgInStr4Prm.DNSIpConfAddress(2 * indx + 1) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 86 + indx) += CType((CUShort(CnfgInStr4Prm.DNSIpConfAddress(2 * indx + 1)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 97 + indx) = CType(CnfgInStr4Prm.DNSMmbrshpAddress(2 * indx + 1) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 97 + indx) += CType((CnfgInStr4Prm.DNSMmbrshpAddress(2 * indx + 2) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 97 + indx) += CType((CUShort(CnfgInStr4Prm.DNSMmbrshpAddress(2 * indx + 2)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 107 + indx) = CType(CnfgInStr4Prm.DNSDomainName(2 * indx) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 107 + indx) += CType((CnfgInStr4Prm.DNSDomainName(2 * indx + 1) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 107 + indx) += CType((CUShort(CnfgInStr4Prm.DNSDomainName(2 * indx + 1)) << 8) And &HFF00, UInt16)
                 MBVariable.MBWrRegBuf(StartIndx + 118 + indx) = CType(CnfgInStr4Prm.DNSUsrNmPassWord(2 * indx + 1) And &HFF, UInt16)
-                MBVariable.MBWrRegBuf(StartIndx + 118 + indx) += CType((CnfgInStr4Prm.DNSUsrNmPassWord(2 * indx + 2) << 8) And &HFF00, UInt16)
+                MBVariable.MBWrRegBuf(StartIndx + 118 + indx) += CType((CUShort(CnfgInStr4Prm.DNSUsrNmPassWord(2 * indx + 2)) << 8) And &HFF00, UInt16)
             Next
             'Digital Initialization 38
             MBVariable.MBWrRegBuf(StartIndx + 12) = CType(CnfgInStr4Prm.DigIN37Str(20) And &HFF, UInt16)
             ' The shared register holds byte 20 of the first name in the low half and byte 0 of
             ' the second in the high half. The same pattern repeats at offsets 33, 54, 75, 96 and
             ' 117. Changing one name length moves every later offset and the checksum range.
-            MBVariable.MBWrRegBuf(StartIndx + 12) += CType((CnfgInStr4Prm.DigIN38Str(0) << 8) And &HFF00, UInt16)
+            MBVariable.MBWrRegBuf(StartIndx + 12) += CType((CUShort(CnfgInStr4Prm.DigIN38Str(0)) << 8) And &HFF00, UInt16)
             'Digital Initialization 39
             MBVariable.MBWrRegBuf(StartIndx + 33) = CType(CnfgInStr4Prm.DigIN39Str(20) And &HFF, UInt16)
-            MBVariable.MBWrRegBuf(StartIndx + 33) += CType((CnfgInStr4Prm.DigIN40Str(0) << 8) And &HFF00, UInt16)
+            MBVariable.MBWrRegBuf(StartIndx + 33) += CType((CUShort(CnfgInStr4Prm.DigIN40Str(0)) << 8) And &HFF00, UInt16)
             'Digital Initialization 41
             MBVariable.MBWrRegBuf(StartIndx + 54) = CType(CnfgInStr4Prm.DigIN41Str(20) And &HFF, UInt16)
-            MBVariable.MBWrRegBuf(StartIndx + 54) += CType((CnfgInStr4Prm.DigIN42Str(0) << 8) And &HFF00, UInt16)
+            MBVariable.MBWrRegBuf(StartIndx + 54) += CType((CUShort(CnfgInStr4Prm.DigIN42Str(0)) << 8) And &HFF00, UInt16)
             'Digital Initialization 43
             MBVariable.MBWrRegBuf(StartIndx + 75) = CType(CnfgInStr4Prm.DigIN43Str(20) And &HFF, UInt16)
-            MBVariable.MBWrRegBuf(StartIndx + 75) += CType((CnfgInStr4Prm.DigIN44Str(0) << 8) And &HFF00, UInt16)
+            MBVariable.MBWrRegBuf(StartIndx + 75) += CType((CUShort(CnfgInStr4Prm.DigIN44Str(0)) << 8) And &HFF00, UInt16)
             'Ip Address For Convert Name To Ip 
             MBVariable.MBWrRegBuf(StartIndx + 96) = CType(CnfgInStr4Prm.DNSIpConfAddress(20) And &HFF, UInt16)
-            MBVariable.MBWrRegBuf(StartIndx + 96) += CType((CnfgInStr4Prm.DNSMmbrshpAddress(0) << 8) And &HFF00, UInt16)
+            MBVariable.MBWrRegBuf(StartIndx + 96) += CType((CUShort(CnfgInStr4Prm.DNSMmbrshpAddress(0)) << 8) And &HFF00, UInt16)
             'Ip DomainName 
             MBVariable.MBWrRegBuf(StartIndx + 117) = CType(CnfgInStr4Prm.DNSDomainName(20) And &HFF, UInt16)
-            MBVariable.MBWrRegBuf(StartIndx + 117) += CType((CnfgInStr4Prm.DNSUsrNmPassWord(0) << 8) And &HFF00, UInt16)
+            MBVariable.MBWrRegBuf(StartIndx + 117) += CType((CUShort(CnfgInStr4Prm.DNSUsrNmPassWord(0)) << 8) And &HFF00, UInt16)
 
             dmmyU16 = 0
             ' Sums every byte of registers 2 to 127, leaving out the block mark and register 1.
