@@ -41,6 +41,21 @@ Public Class WindowD300MK2Tests
                                     End Sub)
     End Sub
 
+    ' Input 1's name and the first e-mail server go to the device two letters a register, low byte
+    ' first (their first registers at 1538 and 334).
+    <Fact>
+    Public Sub AnInputNameAndTheMailServer_AreWrittenWithBothLettersOfARegister()
+        Run(ConfigValues, Sub(frm)
+                              Press(frm.Btn_RdFrmDev)
+                              frm.Mskd_TxtBx_Cnfg_DigIN01.Text = "ab"
+                              frm.MskdTxtBx_Cnfg_EMailServer1.Text = "ab"
+                              Press(frm.Btn_WrToDev)
+                              frm.PollingTimer.Stop()
+                              Assert.Equal(&H6261US, Register(1538))
+                              Assert.Equal(&H6261US, Register(334))
+                          End Sub)
+    End Sub
+
     <Fact>
     Public Sub PanelKey_IsSentToTheDevice()
         Run({}, Sub(frm)

@@ -179,12 +179,12 @@ Partial Public Class MainFrm_D300MK2
             ' address will not read back the same.
             For idx As Integer = 0 To 9
                 MBWrRegBuf(offst + &H4E + idx) = (CnfgPrgPrm.RbwSrvrAddr1(2 * idx) And &HFFUI)
-                MBWrRegBuf(offst + &H4E + idx) += ((CnfgPrgPrm.RbwSrvrAddr1(2 * idx + 1) << 8) And &HFF00)
+                MBWrRegBuf(offst + &H4E + idx) += ((CUShort(CnfgPrgPrm.RbwSrvrAddr1(2 * idx + 1)) << 8) And &HFF00)
                 MBWrRegBuf(offst + &H59 + idx) = (CnfgPrgPrm.RbwSrvrAddr2(2 * idx + 1) And &HFFUI)
-                MBWrRegBuf(offst + &H59 + idx) += ((CnfgPrgPrm.RbwSrvrAddr2(2 * idx + 2) << 8) And &HFF00)
+                MBWrRegBuf(offst + &H59 + idx) += ((CUShort(CnfgPrgPrm.RbwSrvrAddr2(2 * idx + 2)) << 8) And &HFF00)
             Next
             MBWrRegBuf(offst + &H58) = (CnfgPrgPrm.RbwSrvrAddr1(20) And &HFFUI)
-            MBWrRegBuf(offst + &H58) += ((CnfgPrgPrm.RbwSrvrAddr2(0) << 8) And &HFF00)
+            MBWrRegBuf(offst + &H58) += ((CUShort(CnfgPrgPrm.RbwSrvrAddr2(0)) << 8) And &HFF00)
 
 
             '' bit reg
@@ -299,21 +299,21 @@ Partial Public Class MainFrm_D300MK2
             ' and &H6D.
             For idx As Integer = 0 To 9
                 MBWrRegBuf(offst + &H4E + idx) = (CnfgElcPrm.EMailServerName1(2 * idx) And &HFFUI)
-                MBWrRegBuf(offst + &H4E + idx) += ((CnfgElcPrm.EMailServerName1(2 * idx + 1) << 8) And &HFF00)
+                MBWrRegBuf(offst + &H4E + idx) += ((CUShort(CnfgElcPrm.EMailServerName1(2 * idx + 1)) << 8) And &HFF00)
                 MBWrRegBuf(offst + &H59 + idx) = (CnfgElcPrm.EMailServerName2(2 * idx + 1) And &HFFUI)
-                MBWrRegBuf(offst + &H59 + idx) += ((CnfgElcPrm.EMailServerName2(2 * idx + 2) << 8) And &HFF00)
+                MBWrRegBuf(offst + &H59 + idx) += ((CUShort(CnfgElcPrm.EMailServerName2(2 * idx + 2)) << 8) And &HFF00)
 
                 MBWrRegBuf(offst + &H63 + idx) = (CnfgElcPrm.EMailAccntName(2 * idx) And &HFFUI)
-                MBWrRegBuf(offst + &H63 + idx) += ((CnfgElcPrm.EMailAccntName(2 * idx + 1) << 8) And &HFF00)
+                MBWrRegBuf(offst + &H63 + idx) += ((CUShort(CnfgElcPrm.EMailAccntName(2 * idx + 1)) << 8) And &HFF00)
                 MBWrRegBuf(offst + &H6E + idx) = (CnfgElcPrm.EMailPswrd(2 * idx + 1) And &HFFUI)
-                MBWrRegBuf(offst + &H6E + idx) += ((CnfgElcPrm.EMailPswrd(2 * idx + 2) << 8) And &HFF00)
+                MBWrRegBuf(offst + &H6E + idx) += ((CUShort(CnfgElcPrm.EMailPswrd(2 * idx + 2)) << 8) And &HFF00)
 
             Next
             MBWrRegBuf(offst + &H58) = (CnfgElcPrm.EMailServerName1(20) And &HFFUI)
-            MBWrRegBuf(offst + &H58) += ((CnfgElcPrm.EMailServerName2(0) << 8) And &HFF00)
+            MBWrRegBuf(offst + &H58) += ((CUShort(CnfgElcPrm.EMailServerName2(0)) << 8) And &HFF00)
 
             MBWrRegBuf(offst + &H6D) = (CnfgElcPrm.EMailAccntName(20) And &HFFUI)
-            MBWrRegBuf(offst + &H6D) += ((CnfgElcPrm.EMailPswrd(0) << 8) And &HFF00)
+            MBWrRegBuf(offst + &H6D) += ((CUShort(CnfgElcPrm.EMailPswrd(0)) << 8) And &HFF00)
 
             '' bit reg
             For idx As Integer = 0 To 7
