@@ -47,53 +47,53 @@ Partial Public Class MainFrm_D300MK2
             For I = 0 To 9
                 MBWrRegBuf(Indx + 2 + I) =
                            CUShort(CnfgInStr1Prm.DigIN01Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 2 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN01Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 2 + I) += CUShort(CnfgInStr1Prm.DigIN01Str(((2 * I) + 1))) << 8 And &HFF00
 
                 ' The odd names are shifted by one byte because their byte 0 sits in the high half
                 ' of the shared register. Their loop bytes therefore start at 1 and end at 20.
                 MBWrRegBuf(Indx + 13 + I) =
                            CUShort(CnfgInStr1Prm.DigIN02Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 13 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN02Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 13 + I) += CUShort(CnfgInStr1Prm.DigIN02Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 23 + I) =
                            CUShort(CnfgInStr1Prm.DigIN03Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 23 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN03Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 23 + I) += CUShort(CnfgInStr1Prm.DigIN03Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 34 + I) =
                            CUShort(CnfgInStr1Prm.DigIN04Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 34 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN04Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 34 + I) += CUShort(CnfgInStr1Prm.DigIN04Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 44 + I) =
                            CUShort(CnfgInStr1Prm.DigIN05Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 44 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN05Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 44 + I) += CUShort(CnfgInStr1Prm.DigIN05Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 55 + I) =
                            CUShort(CnfgInStr1Prm.DigIN06Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 55 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN06Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 55 + I) += CUShort(CnfgInStr1Prm.DigIN06Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 65 + I) =
                            CUShort(CnfgInStr1Prm.DigIN07Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 65 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN07Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 65 + I) += CUShort(CnfgInStr1Prm.DigIN07Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 76 + I) =
                           CUShort(CnfgInStr1Prm.DigIN08Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 76 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN08Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 76 + I) += CUShort(CnfgInStr1Prm.DigIN08Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 86 + I) =
                            CUShort(CnfgInStr1Prm.DigIN09Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 86 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN09Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 86 + I) += CUShort(CnfgInStr1Prm.DigIN09Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 97 + I) =
                            CUShort(CnfgInStr1Prm.DigIN10Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 97 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN10Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 97 + I) += CUShort(CnfgInStr1Prm.DigIN10Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 107 + I) =
                            CUShort(CnfgInStr1Prm.DigIN11Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 107 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN11Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 107 + I) += CUShort(CnfgInStr1Prm.DigIN11Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 118 + I) =
                            CUShort(CnfgInStr1Prm.DigIN12Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 118 + I) += CUShort(CUShort(CnfgInStr1Prm.DigIN12Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 118 + I) += CUShort(CnfgInStr1Prm.DigIN12Str(((2 * I) + 2))) << 8 And &HFF00
 
             Next
             ' Shared registers hold byte 20 of the first name in the low half and byte 0 of the
@@ -101,27 +101,27 @@ Partial Public Class MainFrm_D300MK2
             ' exactly.
             MBWrRegBuf(Indx + 12) =
                            CUShort(CnfgInStr1Prm.DigIN01Str(20) And &HFF)
-            MBWrRegBuf(Indx + 12) += CUShort(CUShort(CnfgInStr1Prm.DigIN02Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 12) += CUShort(CnfgInStr1Prm.DigIN02Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 33) =
                            CUShort(CnfgInStr1Prm.DigIN03Str(20) And &HFF)
-            MBWrRegBuf(Indx + 33) += CUShort(CUShort(CnfgInStr1Prm.DigIN04Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 33) += CUShort(CnfgInStr1Prm.DigIN04Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 54) =
                            CUShort(CnfgInStr1Prm.DigIN05Str(20) And &HFF)
-            MBWrRegBuf(Indx + 54) += CUShort(CUShort(CnfgInStr1Prm.DigIN06Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 54) += CUShort(CnfgInStr1Prm.DigIN06Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 75) =
                            CUShort(CnfgInStr1Prm.DigIN07Str(20) And &HFF)
-            MBWrRegBuf(Indx + 75) += CUShort(CUShort(CnfgInStr1Prm.DigIN08Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 75) += CUShort(CnfgInStr1Prm.DigIN08Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 96) =
                            CUShort(CnfgInStr1Prm.DigIN09Str(20) And &HFF)
-            MBWrRegBuf(Indx + 96) += CUShort(CUShort(CnfgInStr1Prm.DigIN10Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 96) += CUShort(CnfgInStr1Prm.DigIN10Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 117) =
                            CUShort(CnfgInStr1Prm.DigIN11Str(20) And &HFF)
-            MBWrRegBuf(Indx + 117) += CUShort(CUShort(CnfgInStr1Prm.DigIN12Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 117) += CUShort(CnfgInStr1Prm.DigIN12Str(0)) << 8 And &HFF00
 
             ' The sum adds every byte of offsets 2 to 127, which is 252 bytes. At most this is 252
             ' × 255 = 64260, so it fits in a UShort without overflow. For example, a register
@@ -264,77 +264,77 @@ Partial Public Class MainFrm_D300MK2
             For I = 0 To 9
                 MBWrRegBuf(Indx + 2 + I) =
                    CUShort(CnfgInStr2Prm.DigIN13Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 2 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN13Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 2 + I) += CUShort(CnfgInStr2Prm.DigIN13Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 13 + I) =
                    CUShort(CnfgInStr2Prm.DigIN14Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 13 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN14Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 13 + I) += CUShort(CnfgInStr2Prm.DigIN14Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 23 + I) =
                    CUShort(CnfgInStr2Prm.DigIN15Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 23 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN15Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 23 + I) += CUShort(CnfgInStr2Prm.DigIN15Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 34 + I) =
                    CUShort(CnfgInStr2Prm.DigIN16Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 34 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN16Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 34 + I) += CUShort(CnfgInStr2Prm.DigIN16Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 44 + I) =
                    CUShort(CnfgInStr2Prm.DigIN17Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 44 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN17Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 44 + I) += CUShort(CnfgInStr2Prm.DigIN17Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 55 + I) =
                    CUShort(CnfgInStr2Prm.DigIN18Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 55 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN18Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 55 + I) += CUShort(CnfgInStr2Prm.DigIN18Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 65 + I) =
                    CUShort(CnfgInStr2Prm.DigIN19Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 65 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN19Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 65 + I) += CUShort(CnfgInStr2Prm.DigIN19Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 76 + I) =
                    CUShort(CnfgInStr2Prm.DigIN20Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 76 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN20Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 76 + I) += CUShort(CnfgInStr2Prm.DigIN20Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 86 + I) =
                    CUShort(CnfgInStr2Prm.DigIN21Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 86 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN21Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 86 + I) += CUShort(CnfgInStr2Prm.DigIN21Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 97 + I) =
                    CUShort(CnfgInStr2Prm.DigIN22Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 97 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN22Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 97 + I) += CUShort(CnfgInStr2Prm.DigIN22Str(((2 * I) + 2))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 107 + I) =
                    CUShort(CnfgInStr2Prm.DigIN23Str((2 * I)) And &HFF)
-                MBWrRegBuf(Indx + 107 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN23Str(((2 * I) + 1))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 107 + I) += CUShort(CnfgInStr2Prm.DigIN23Str(((2 * I) + 1))) << 8 And &HFF00
 
                 MBWrRegBuf(Indx + 118 + I) =
                    CUShort(CnfgInStr2Prm.DigIN24Str(((2 * I) + 1)) And &HFF)
-                MBWrRegBuf(Indx + 118 + I) += CUShort(CUShort(CnfgInStr2Prm.DigIN24Str(((2 * I) + 2))) << 8) And &HFF00
+                MBWrRegBuf(Indx + 118 + I) += CUShort(CnfgInStr2Prm.DigIN24Str(((2 * I) + 2))) << 8 And &HFF00
 
             Next
 
             MBWrRegBuf(Indx + 12) =
                    CUShort(CnfgInStr2Prm.DigIN13Str(20) And &HFF)
-            MBWrRegBuf(Indx + 12) += CUShort(CUShort(CnfgInStr2Prm.DigIN14Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 12) += CUShort(CnfgInStr2Prm.DigIN14Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 33) =
                    CUShort(CnfgInStr2Prm.DigIN15Str(20) And &HFF)
-            MBWrRegBuf(Indx + 33) += CUShort(CUShort(CnfgInStr2Prm.DigIN16Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 33) += CUShort(CnfgInStr2Prm.DigIN16Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 54) =
                    CUShort(CnfgInStr2Prm.DigIN17Str(20) And &HFF)
-            MBWrRegBuf(Indx + 54) += CUShort(CUShort(CnfgInStr2Prm.DigIN18Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 54) += CUShort(CnfgInStr2Prm.DigIN18Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 75) =
                    CUShort(CnfgInStr2Prm.DigIN19Str(20) And &HFF)
-            MBWrRegBuf(Indx + 75) += CUShort(CUShort(CnfgInStr2Prm.DigIN20Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 75) += CUShort(CnfgInStr2Prm.DigIN20Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 96) =
                    CUShort(CnfgInStr2Prm.DigIN21Str(20) And &HFF)
-            MBWrRegBuf(Indx + 96) += CUShort(CUShort(CnfgInStr2Prm.DigIN22Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 96) += CUShort(CnfgInStr2Prm.DigIN22Str(0)) << 8 And &HFF00
 
             MBWrRegBuf(Indx + 117) =
                    CUShort(CnfgInStr2Prm.DigIN23Str(20) And &HFF)
-            MBWrRegBuf(Indx + 117) += CUShort(CUShort(CnfgInStr2Prm.DigIN24Str(0)) << 8) And &HFF00
+            MBWrRegBuf(Indx + 117) += CUShort(CnfgInStr2Prm.DigIN24Str(0)) << 8 And &HFF00
 
             ' Same byte sum as the first block, with a maximum of 64260, so a UShort cannot
             ' overflow.
