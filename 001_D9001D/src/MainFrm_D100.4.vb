@@ -893,7 +893,7 @@ Partial Public Class MainFrm_D100
                     End If
 
                     ' Read Raw Data
-                    CounterData(CouCnt) = (MBRdRegBuf((2 * CouCnt) + 1) << 16) + MBRdRegBuf(2 * CouCnt)
+                    CounterData(CouCnt) = (CLng(MBRdRegBuf((2 * CouCnt) + 1)) << 16) + MBRdRegBuf(2 * CouCnt)
 
                     ' Calculate Value
                     ScdValCalc = CounterData(CouCnt) / ModBusRam.DivConstCntrVars(CouCnt)
@@ -930,7 +930,7 @@ Partial Public Class MainFrm_D100
                 For CouCnt As Byte = 0 To 4
 
                     ' Read Raw Data
-                    CounterData(CouCnt + 15) = (MBRdRegBuf((2 * CouCnt) + 1) << 16) + MBRdRegBuf(2 * CouCnt)
+                    CounterData(CouCnt + 15) = (CLng(MBRdRegBuf((2 * CouCnt) + 1)) << 16) + MBRdRegBuf(2 * CouCnt)
 
                     ' Calculate Value
                     ScdValCalc = CounterData(CouCnt + 15) / ModBusRam.DivConstCntrVars(CouCnt + 15)
@@ -964,7 +964,7 @@ Partial Public Class MainFrm_D100
             If RetVar = 1 Then
 
                 ' Initial Data
-                ShortWrd = (MBRdRegBuf(1) << 16) + MBRdRegBuf(0)
+                ShortWrd = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
 
                 ' Calculate Value
                 ScdValCalc = ShortWrd / ModBusRam.DivConstCntrVars(20)
@@ -992,7 +992,7 @@ Partial Public Class MainFrm_D100
 
             If RetVar = 1 Then
 
-                ShortWrd = (MBRdRegBuf(1) << 16) + MBRdRegBuf(0)
+                ShortWrd = (CLng(MBRdRegBuf(1)) << 16) + MBRdRegBuf(0)
 
                 ' Counter 21 uses the divisor and format entries of counter 20.
                 ScdValCalc = ShortWrd / ModBusRam.DivConstCntrVars(20)

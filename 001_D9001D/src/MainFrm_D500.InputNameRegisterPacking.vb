@@ -47,64 +47,64 @@ Partial Public Class MainFrm_D500
                 ' Each register is set with = before the high byte is added with +=. This clears
                 ' what the buffer held before, so the order of the two lines matters.
                 MBVariable.MBWrRegBuf(Base + 2 + K) = CnfgInStr1Prm.DigIN01Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 2 + K) += (CnfgInStr1Prm.DigIN01Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 2 + K) += (CUShort(CnfgInStr1Prm.DigIN01Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 ' The second name of a pair starts in the high byte of the shared register. So its
                 ' registers hold characters (1,2), (3,4) and so on up to (19,20), ten registers in
                 ' all.
                 MBVariable.MBWrRegBuf(Base + 13 + K) = CnfgInStr1Prm.DigIN02Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 13 + K) += (CnfgInStr1Prm.DigIN02Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 13 + K) += (CUShort(CnfgInStr1Prm.DigIN02Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 23 + K) = CnfgInStr1Prm.DigIN03Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 23 + K) += (CnfgInStr1Prm.DigIN03Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 23 + K) += (CUShort(CnfgInStr1Prm.DigIN03Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 34 + K) = CnfgInStr1Prm.DigIN04Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 34 + K) += (CnfgInStr1Prm.DigIN04Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 34 + K) += (CUShort(CnfgInStr1Prm.DigIN04Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 44 + K) = CnfgInStr1Prm.DigIN05Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 44 + K) += (CnfgInStr1Prm.DigIN05Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 44 + K) += (CUShort(CnfgInStr1Prm.DigIN05Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 55 + K) = CnfgInStr1Prm.DigIN06Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 55 + K) += (CnfgInStr1Prm.DigIN06Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 55 + K) += (CUShort(CnfgInStr1Prm.DigIN06Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 65 + K) = CnfgInStr1Prm.DigIN07Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 65 + K) += (CnfgInStr1Prm.DigIN07Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 65 + K) += (CUShort(CnfgInStr1Prm.DigIN07Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 76 + K) = CnfgInStr1Prm.DigIN08Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 76 + K) += (CnfgInStr1Prm.DigIN08Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 76 + K) += (CUShort(CnfgInStr1Prm.DigIN08Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 86 + K) = CnfgInStr1Prm.DigIN09Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 86 + K) += (CnfgInStr1Prm.DigIN09Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 86 + K) += (CUShort(CnfgInStr1Prm.DigIN09Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 97 + K) = CnfgInStr1Prm.DigIN10Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 97 + K) += (CnfgInStr1Prm.DigIN10Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 97 + K) += (CUShort(CnfgInStr1Prm.DigIN10Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 107 + K) = CnfgInStr1Prm.DigIN11Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 107 + K) += (CnfgInStr1Prm.DigIN11Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 107 + K) += (CUShort(CnfgInStr1Prm.DigIN11Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 118 + K) = CnfgInStr1Prm.DigIN12Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 118 + K) += (CnfgInStr1Prm.DigIN12Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 118 + K) += (CUShort(CnfgInStr1Prm.DigIN12Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
             Next
             ' The loop never writes offsets 12, 33, 54, 75, 96 and 117, so each shared register is
             ' set here. The low byte holds the last character of the first name and the high byte
             ' holds the first character of the next name.
             MBVariable.MBWrRegBuf(Base + 12) = CnfgInStr1Prm.DigIN01Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 12) += (CnfgInStr1Prm.DigIN02Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 12) += (CUShort(CnfgInStr1Prm.DigIN02Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 33) = CnfgInStr1Prm.DigIN03Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 33) += (CnfgInStr1Prm.DigIN04Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 33) += (CUShort(CnfgInStr1Prm.DigIN04Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 54) = CnfgInStr1Prm.DigIN05Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 54) += (CnfgInStr1Prm.DigIN06Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 54) += (CUShort(CnfgInStr1Prm.DigIN06Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 75) = CnfgInStr1Prm.DigIN07Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 75) += (CnfgInStr1Prm.DigIN08Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 75) += (CUShort(CnfgInStr1Prm.DigIN08Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 96) = CnfgInStr1Prm.DigIN09Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 96) += (CnfgInStr1Prm.DigIN10Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 96) += (CUShort(CnfgInStr1Prm.DigIN10Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 117) = CnfgInStr1Prm.DigIN11Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 117) += (CnfgInStr1Prm.DigIN12Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 117) += (CUShort(CnfgInStr1Prm.DigIN12Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             ' Calculate Checksum
             RegVal = 0
@@ -262,58 +262,58 @@ Partial Public Class MainFrm_D500
 
             For K = 0 To 9
                 MBVariable.MBWrRegBuf(Base + 2 + K) = CnfgInStr2Prm.DigIN13Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 2 + K) += (CnfgInStr2Prm.DigIN13Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 2 + K) += (CUShort(CnfgInStr2Prm.DigIN13Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 13 + K) = CnfgInStr2Prm.DigIN14Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 13 + K) += (CnfgInStr2Prm.DigIN14Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 13 + K) += (CUShort(CnfgInStr2Prm.DigIN14Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 23 + K) = CnfgInStr2Prm.DigIN15Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 23 + K) += (CnfgInStr2Prm.DigIN15Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 23 + K) += (CUShort(CnfgInStr2Prm.DigIN15Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 34 + K) = CnfgInStr2Prm.DigIN16Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 34 + K) += (CnfgInStr2Prm.DigIN16Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 34 + K) += (CUShort(CnfgInStr2Prm.DigIN16Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 44 + K) = CnfgInStr2Prm.DigIN17Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 44 + K) += (CnfgInStr2Prm.DigIN17Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 44 + K) += (CUShort(CnfgInStr2Prm.DigIN17Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 55 + K) = CnfgInStr2Prm.DigIN18Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 55 + K) += (CnfgInStr2Prm.DigIN18Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 55 + K) += (CUShort(CnfgInStr2Prm.DigIN18Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 65 + K) = CnfgInStr2Prm.DigIN19Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 65 + K) += (CnfgInStr2Prm.DigIN19Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 65 + K) += (CUShort(CnfgInStr2Prm.DigIN19Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 76 + K) = CnfgInStr2Prm.DigIN20Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 76 + K) += (CnfgInStr2Prm.DigIN20Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 76 + K) += (CUShort(CnfgInStr2Prm.DigIN20Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 86 + K) = CnfgInStr2Prm.DigIN21Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 86 + K) += (CnfgInStr2Prm.DigIN21Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 86 + K) += (CUShort(CnfgInStr2Prm.DigIN21Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 97 + K) = CnfgInStr2Prm.DigIN22Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 97 + K) += (CnfgInStr2Prm.DigIN22Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 97 + K) += (CUShort(CnfgInStr2Prm.DigIN22Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
 
                 MBVariable.MBWrRegBuf(Base + 107 + K) = CnfgInStr2Prm.DigIN23Str(2 * K + 0) And &HFF ' Low Byte ' Characters 0,2,4,..
-                MBVariable.MBWrRegBuf(Base + 107 + K) += (CnfgInStr2Prm.DigIN23Str(2 * K + 1) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
+                MBVariable.MBWrRegBuf(Base + 107 + K) += (CUShort(CnfgInStr2Prm.DigIN23Str(2 * K + 1)) << 8) And &HFF00 ' High Byte ' Characters 1,3,5,..
 
                 MBVariable.MBWrRegBuf(Base + 118 + K) = CnfgInStr2Prm.DigIN24Str(2 * K + 1) And &HFF ' Low Byte ' Characters 1,3,5,..
-                MBVariable.MBWrRegBuf(Base + 118 + K) += (CnfgInStr2Prm.DigIN24Str(2 * K + 2) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
+                MBVariable.MBWrRegBuf(Base + 118 + K) += (CUShort(CnfgInStr2Prm.DigIN24Str(2 * K + 2)) << 8) And &HFF00 ' High Byte ' Characters 2,4,6,..
             Next
             MBVariable.MBWrRegBuf(Base + 12) = CnfgInStr2Prm.DigIN13Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 12) += (CnfgInStr2Prm.DigIN14Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 12) += (CUShort(CnfgInStr2Prm.DigIN14Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 33) = CnfgInStr2Prm.DigIN15Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 33) += (CnfgInStr2Prm.DigIN16Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 33) += (CUShort(CnfgInStr2Prm.DigIN16Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 54) = CnfgInStr2Prm.DigIN17Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 54) += (CnfgInStr2Prm.DigIN18Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 54) += (CUShort(CnfgInStr2Prm.DigIN18Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 75) = CnfgInStr2Prm.DigIN19Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 75) += (CnfgInStr2Prm.DigIN20Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 75) += (CUShort(CnfgInStr2Prm.DigIN20Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 96) = CnfgInStr2Prm.DigIN21Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 96) += (CnfgInStr2Prm.DigIN22Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 96) += (CUShort(CnfgInStr2Prm.DigIN22Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             MBVariable.MBWrRegBuf(Base + 117) = CnfgInStr2Prm.DigIN23Str(20) And &HFF ' Low Byte ' Character 20
-            MBVariable.MBWrRegBuf(Base + 117) += (CnfgInStr2Prm.DigIN24Str(0) << 8) And &HFF00 ' High Byte ' Character 0
+            MBVariable.MBWrRegBuf(Base + 117) += (CUShort(CnfgInStr2Prm.DigIN24Str(0)) << 8) And &HFF00 ' High Byte ' Character 0
 
             ' Calculate Checksum
             RegVal = 0

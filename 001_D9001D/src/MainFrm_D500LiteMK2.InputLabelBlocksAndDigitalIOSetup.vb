@@ -54,48 +54,48 @@ Partial Public Class MainFrm_D500LiteMK2
                 ' The even-indexed byte goes in the low half. For example, bytes &H41, &H42 give
                 ' register value &H4241.
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 2 + MB_RegCnt) = CnfgInStr3Prm.DigIN25Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 2 + MB_RegCnt) += (CnfgInStr3Prm.DigIN25Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 2 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN25Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 13 + MB_RegCnt) = CnfgInStr3Prm.DigIN26Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 13 + MB_RegCnt) += (CnfgInStr3Prm.DigIN26Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 13 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN26Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 23 + MB_RegCnt) = CnfgInStr3Prm.DigIN27Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 23 + MB_RegCnt) += (CnfgInStr3Prm.DigIN27Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 23 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN27Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 34 + MB_RegCnt) = CnfgInStr3Prm.DigIN28Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 34 + MB_RegCnt) += (CnfgInStr3Prm.DigIN28Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 34 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN28Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 44 + MB_RegCnt) = CnfgInStr3Prm.DigIN29Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 44 + MB_RegCnt) += (CnfgInStr3Prm.DigIN29Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 44 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN29Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 55 + MB_RegCnt) = CnfgInStr3Prm.DigIN30Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 55 + MB_RegCnt) += (CnfgInStr3Prm.DigIN30Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 55 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN30Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 65 + MB_RegCnt) = CnfgInStr3Prm.DigIN31Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 65 + MB_RegCnt) += (CnfgInStr3Prm.DigIN31Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 65 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN31Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 76 + MB_RegCnt) = CnfgInStr3Prm.DigIN32Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 76 + MB_RegCnt) += (CnfgInStr3Prm.DigIN32Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 76 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN32Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 86 + MB_RegCnt) = CnfgInStr3Prm.DigIN33Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 86 + MB_RegCnt) += (CnfgInStr3Prm.DigIN33Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 86 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN33Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 97 + MB_RegCnt) = CnfgInStr3Prm.DigIN34Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 97 + MB_RegCnt) += (CnfgInStr3Prm.DigIN34Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 97 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN34Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 107 + MB_RegCnt) = CnfgInStr3Prm.DigIN35Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 107 + MB_RegCnt) += (CnfgInStr3Prm.DigIN35Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 107 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN35Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 118 + MB_RegCnt) = CnfgInStr3Prm.DigIN36Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 118 + MB_RegCnt) += (CnfgInStr3Prm.DigIN36Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 118 + MB_RegCnt) += (CUShort(CnfgInStr3Prm.DigIN36Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
             Next
 
@@ -104,22 +104,22 @@ Partial Public Class MainFrm_D500LiteMK2
             ' 0 of the second name in its high byte. The loop never writes offsets 12, 33, 54, 75,
             ' 96 or 117, so these writes do not depend on running after it.
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 12) = CnfgInStr3Prm.DigIN25Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 12) += (CnfgInStr3Prm.DigIN26Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 12) += (CUShort(CnfgInStr3Prm.DigIN26Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 33) = CnfgInStr3Prm.DigIN27Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 33) += (CnfgInStr3Prm.DigIN28Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 33) += (CUShort(CnfgInStr3Prm.DigIN28Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 54) = CnfgInStr3Prm.DigIN29Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 54) += (CnfgInStr3Prm.DigIN30Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 54) += (CUShort(CnfgInStr3Prm.DigIN30Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 75) = CnfgInStr3Prm.DigIN31Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 75) += (CnfgInStr3Prm.DigIN32Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 75) += (CUShort(CnfgInStr3Prm.DigIN32Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 96) = CnfgInStr3Prm.DigIN33Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 96) += (CnfgInStr3Prm.DigIN34Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 96) += (CUShort(CnfgInStr3Prm.DigIN34Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 117) = CnfgInStr3Prm.DigIN35Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 117) += (CnfgInStr3Prm.DigIN36Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 117) += (CUShort(CnfgInStr3Prm.DigIN36Str(0)) << 8) And &HFF00
 
             ' Sums both bytes of registers 2..127, leaving out the mark and checksum registers.
             ' The maximum is 126 × 2 × 255 = 64260, so the UInt16 sum cannot overflow.
@@ -283,71 +283,71 @@ Partial Public Class MainFrm_D500LiteMK2
             For MB_RegCnt = 0 To 9
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 2 + MB_RegCnt) = CnfgInStr4Prm.DigIN37Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 2 + MB_RegCnt) += (CnfgInStr4Prm.DigIN37Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 2 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN37Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 13 + MB_RegCnt) = CnfgInStr4Prm.DigIN38Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 13 + MB_RegCnt) += (CnfgInStr4Prm.DigIN38Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 13 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN38Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 23 + MB_RegCnt) = CnfgInStr4Prm.DigIN39Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 23 + MB_RegCnt) += (CnfgInStr4Prm.DigIN39Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 23 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN39Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 34 + MB_RegCnt) = CnfgInStr4Prm.DigIN40Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 34 + MB_RegCnt) += (CnfgInStr4Prm.DigIN40Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 34 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN40Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 44 + MB_RegCnt) = CnfgInStr4Prm.DigIN41Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 44 + MB_RegCnt) += (CnfgInStr4Prm.DigIN41Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 44 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN41Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 55 + MB_RegCnt) = CnfgInStr4Prm.DigIN42Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 55 + MB_RegCnt) += (CnfgInStr4Prm.DigIN42Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 55 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN42Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 65 + MB_RegCnt) = CnfgInStr4Prm.DigIN43Str(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 65 + MB_RegCnt) += (CnfgInStr4Prm.DigIN43Str(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 65 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN43Str(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 76 + MB_RegCnt) = CnfgInStr4Prm.DigIN44Str(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 76 + MB_RegCnt) += (CnfgInStr4Prm.DigIN44Str(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 76 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DigIN44Str(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 ' The DNS fields use the same 21-byte pair layout, so indexes 0..20 of each are
                 ' packed. DNSIpConfAddress pairs with DNSMmbrshpAddress, and DNSDomainName pairs
                 ' with DNSUsrNmPassWord.
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 86 + MB_RegCnt) = CnfgInStr4Prm.DNSIpConfAddress(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 86 + MB_RegCnt) += (CnfgInStr4Prm.DNSIpConfAddress(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 86 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DNSIpConfAddress(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 97 + MB_RegCnt) = CnfgInStr4Prm.DNSMmbrshpAddress(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 97 + MB_RegCnt) += (CnfgInStr4Prm.DNSMmbrshpAddress(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 97 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DNSMmbrshpAddress(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 107 + MB_RegCnt) = CnfgInStr4Prm.DNSDomainName(2 * MB_RegCnt + 0) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 107 + MB_RegCnt) += (CnfgInStr4Prm.DNSDomainName(2 * MB_RegCnt + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 107 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DNSDomainName(2 * MB_RegCnt + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(MB_DatAddCnt + 118 + MB_RegCnt) = CnfgInStr4Prm.DNSUsrNmPassWord(2 * MB_RegCnt + 1) And &HFF
-                MBVariable.MBWrRegBuf(MB_DatAddCnt + 118 + MB_RegCnt) += (CnfgInStr4Prm.DNSUsrNmPassWord(2 * MB_RegCnt + 2) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(MB_DatAddCnt + 118 + MB_RegCnt) += (CUShort(CnfgInStr4Prm.DNSUsrNmPassWord(2 * MB_RegCnt + 2)) << 8) And &HFF00
 
             Next
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 12) = CnfgInStr4Prm.DigIN37Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 12) += (CnfgInStr4Prm.DigIN38Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 12) += (CUShort(CnfgInStr4Prm.DigIN38Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 33) = CnfgInStr4Prm.DigIN39Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 33) += (CnfgInStr4Prm.DigIN40Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 33) += (CUShort(CnfgInStr4Prm.DigIN40Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 54) = CnfgInStr4Prm.DigIN41Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 54) += (CnfgInStr4Prm.DigIN42Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 54) += (CUShort(CnfgInStr4Prm.DigIN42Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 75) = CnfgInStr4Prm.DigIN43Str(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 75) += (CnfgInStr4Prm.DigIN44Str(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 75) += (CUShort(CnfgInStr4Prm.DigIN44Str(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 96) = CnfgInStr4Prm.DNSIpConfAddress(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 96) += (CnfgInStr4Prm.DNSMmbrshpAddress(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 96) += (CUShort(CnfgInStr4Prm.DNSMmbrshpAddress(0)) << 8) And &HFF00
 
             MBVariable.MBWrRegBuf(MB_DatAddCnt + 117) = CnfgInStr4Prm.DNSDomainName(20) And &HFF
-            MBVariable.MBWrRegBuf(MB_DatAddCnt + 117) += (CnfgInStr4Prm.DNSUsrNmPassWord(0) << 8) And &HFF00
+            MBVariable.MBWrRegBuf(MB_DatAddCnt + 117) += (CUShort(CnfgInStr4Prm.DNSUsrNmPassWord(0)) << 8) And &HFF00
 
             ' This is the same byte sum as for the 1664 block, with the same 64260 ceiling.
             ci = 0

@@ -52,58 +52,58 @@ Partial Public Class MainFrm_D500MK2
             For i = 0 To (6 + 1) ' 7
 
                 MBVariable.MBWrRegBuf(RwADD + 5 + i) = CnfgSnmpPrm.AuthPass(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 5 + i) += (CnfgSnmpPrm.AuthPass(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 5 + i) += (CUShort(CnfgSnmpPrm.AuthPass(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 13 + i) = CnfgSnmpPrm.PrivacyPass(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 13 + i) += (CnfgSnmpPrm.PrivacyPass(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 13 + i) += (CUShort(CnfgSnmpPrm.PrivacyPass(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 21 + i) = CnfgSnmpPrm.UserName(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 21 + i) += (CnfgSnmpPrm.UserName(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 21 + i) += (CUShort(CnfgSnmpPrm.UserName(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 29 + i) = CnfgSnmpPrm.ContextName(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 29 + i) += (CnfgSnmpPrm.ContextName(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 29 + i) += (CUShort(CnfgSnmpPrm.ContextName(2 * i + 1)) << 8) And &HFF00
 
 
                 MBVariable.MBWrRegBuf(RwADD + 37 + i) = CnfgSnmpPrm.CommunityPass(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 37 + i) += (CnfgSnmpPrm.CommunityPass(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 37 + i) += (CUShort(CnfgSnmpPrm.CommunityPass(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 45 + i) = CnfgSnmpPrm.CommunityWritePass(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 45 + i) += (CnfgSnmpPrm.CommunityWritePass(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 45 + i) += (CUShort(CnfgSnmpPrm.CommunityWritePass(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 53 + i) = CnfgSnmpPrm.CommunityTrapPass(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 53 + i) += (CnfgSnmpPrm.CommunityTrapPass(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 53 + i) += (CUShort(CnfgSnmpPrm.CommunityTrapPass(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 70 + i) = CnfgSnmpPrm.SystemName(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 70 + i) += (CnfgSnmpPrm.SystemName(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 70 + i) += (CUShort(CnfgSnmpPrm.SystemName(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 78 + i) = CnfgSnmpPrm.SystemDescription(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 78 + i) += (CnfgSnmpPrm.SystemDescription(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 78 + i) += (CUShort(CnfgSnmpPrm.SystemDescription(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 86 + i) = CnfgSnmpPrm.SystemContact(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 86 + i) += (CnfgSnmpPrm.SystemContact(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 86 + i) += (CUShort(CnfgSnmpPrm.SystemContact(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 94 + i) = CnfgSnmpPrm.SystemContact1(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 94 + i) += (CnfgSnmpPrm.SystemContact1(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 94 + i) += (CUShort(CnfgSnmpPrm.SystemContact1(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 102 + i) = CnfgSnmpPrm.SystemLocation(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 102 + i) += (CnfgSnmpPrm.SystemLocation(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 102 + i) += (CUShort(CnfgSnmpPrm.SystemLocation(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 110 + i) = CnfgSnmpPrm.SystemLocation1(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 110 + i) += (CnfgSnmpPrm.SystemLocation1(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 110 + i) += (CUShort(CnfgSnmpPrm.SystemLocation1(2 * i + 1)) << 8) And &HFF00
 
             Next
             For i = 0 To 1 ' 1
                 MBVariable.MBWrRegBuf(RwADD + 61 + i) = CnfgSnmpPrm.TrapDestIP1(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 61 + i) += (CnfgSnmpPrm.TrapDestIP1(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 61 + i) += (CUShort(CnfgSnmpPrm.TrapDestIP1(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 63 + i) = CnfgSnmpPrm.TrapDestIP2(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 63 + i) += (CnfgSnmpPrm.TrapDestIP2(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 63 + i) += (CUShort(CnfgSnmpPrm.TrapDestIP2(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 65 + i) = CnfgSnmpPrm.TrapDestIP3(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 65 + i) += (CnfgSnmpPrm.TrapDestIP3(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 65 + i) += (CUShort(CnfgSnmpPrm.TrapDestIP3(2 * i + 1)) << 8) And &HFF00
 
                 MBVariable.MBWrRegBuf(RwADD + 67 + i) = CnfgSnmpPrm.TrapDestIP4(2 * i) And &HFF
-                MBVariable.MBWrRegBuf(RwADD + 67 + i) += (CnfgSnmpPrm.TrapDestIP4(2 * i + 1) << 8) And &HFF00
+                MBVariable.MBWrRegBuf(RwADD + 67 + i) += (CUShort(CnfgSnmpPrm.TrapDestIP4(2 * i + 1)) << 8) And &HFF00
             Next
 
             ' Checksum is the sum of both bytes of registers 2 to 127, so the mark and word 1 are
