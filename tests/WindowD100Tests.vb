@@ -101,4 +101,20 @@ Public Class WindowD100Tests
             End Sub)
     End Sub
 
+    ' Genset runs (10616/10617, low word first): high word 1 and low word 2 show 65538.
+    <Fact>
+    Public Sub Counters_ShowTheHighWord()
+        RunOn(53504, {"10616=2", "10617=1"},
+            Sub(sibling As MainFrm_D102)
+                sibling.PollingTimer.Stop()
+                sibling.Hide()
+                Using frm As New MainFrm_D100
+                    frm.Show()
+                    WaitUntil(Function() frm.Lbl_Cntrs_GensRun_Val.Text = "65538")
+                    frm.PollingTimer.Stop()
+                    Assert.Equal("65538", frm.Lbl_Cntrs_GensRun_Val.Text)
+                End Using
+            End Sub)
+    End Sub
+
 End Class

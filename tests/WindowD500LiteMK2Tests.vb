@@ -385,4 +385,16 @@ Public Class WindowD500LiteMK2Tests
             End Sub)
     End Sub
 
+    ' Input 25's name goes to its block at register 1792 two letters a register, the first in the low byte (register 1794).
+    <Fact>
+    Public Sub InputName_IsWrittenToTheDeviceWithBothLetters()
+        Run(ConfigValues, Sub(frm)
+                              Press(frm.Btn_RdFrmDev)
+                              frm.Mskd_TxtBx_Cnfg_DigIN25.Text = "AB"
+                              Press(frm.Btn_WrToDev)
+                              frm.PollingTimer.Stop()
+                              Assert.Equal(CUShort(AscW("B") * 256 + AscW("A")), Register(1794))
+                          End Sub)
+    End Sub
+
 End Class

@@ -448,4 +448,20 @@ Public Class WindowD500MK2Tests
             End Sub)
     End Sub
 
+    ' The SNMP user name "AB" read from the device (block at register 2048, register 2069) is saved in the .prm file two
+    ' letters a word, the first in the low byte (buffer word 1941, after the three header words).
+    <Fact>
+    Public Sub SnmpUserName_IsSavedWithBothLetters()
+        Dim file As String = DialogFile("D500MK2Snmp_" & Guid.NewGuid().ToString("N") & ".prm")
+        Run(Marks.Concat({"2069=16961"}).ToArray(),
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                Assert.Equal(languageDict("WriteOK"), Press(frm.Btn_WrToFile, file))
+                frm.PollingTimer.Stop()
+            End Sub)
+        Dim saved As Byte() = IO.File.ReadAllBytes(file)
+        IO.File.Delete(file)
+        Assert.Equal(CUShort(AscW("B") * 256 + AscW("A")), BitConverter.ToUInt16(saved, 6 + 2 * 1941))
+    End Sub
+
 End Class

@@ -393,4 +393,15 @@ Public Class WindowD500Tests
                  End Sub)
     End Sub
 
+    ' Input 1's name goes to its block at register 1536 two letters a register, the first in the low byte (register 1538).
+    <Fact>
+    Public Sub InputName_IsWrittenToTheDeviceWithBothLetters()
+        OnDevice(Sub(frm, port)
+                     Press(frm.Btn_RdFrmDev)
+                     frm.Mskd_TxtBx_Cnfg_DigIN01.Text = "AB"
+                     Press(frm.Btn_WrToDev)
+                     Assert.Equal(AscW("B") * 256 + AscW("A"), DeviceRegister(port, 1538))
+                 End Sub, Enumerable.Range(1, 15).Select(Function(k) (128 * k) & "=43690").ToArray())
+    End Sub
+
 End Class
