@@ -220,6 +220,24 @@ Public Class WindowOG0201Tests
     End Sub
 
     <Fact>
+    Public Sub Matrix_AParameterFileReplacesTheMarksOnTheScreen()
+        Dim prm As String = DialogFile("wog0201_" & Guid.NewGuid().ToString("N") & ".prm")
+        Try
+            Run({},
+                Sub(frm)
+                    Click(frm.Btn_RdFrmDev)
+                    Assert.Equal({"Write OK!"}, Answering(prm, Sub() Click(frm.Btn_WrToFile)))
+                    ' Marked after the save: input 1 drives output 1.
+                    frm.DataGrid_Matix.Rows(0).Cells(0).Value = "▪"
+                    Assert.Equal({"Read OK!"}, Answering(prm, Sub() Click(frm.Btn_RdFrmFile)))
+                    Assert.Equal("", frm.DataGrid_Matix.Rows(0).Cells(0).Value)
+                End Sub)
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Monitoring_AZeroVoltageTransformerSecondaryStillShowsTheCurrent()
         ' A voltage transformer left unset: its secondary (register 1036) reads 0.
         Run({"1036=0", "20486=123"},

@@ -188,9 +188,11 @@ Partial Public Class frmGlobalMain_OG0201
 
     ''' <summary>
     ''' Inverse of ConvertMatrixParametersToInt16ForFile: the word at the odd offset is the high
-    ''' half. The largest index, 319, still fits the Int16 loop variable.
+    ''' half. The largest index, 319, still fits the Int16 loop variable. The grid is cleared first,
+    ''' as the fill routines only ever set marks.
     ''' </summary>
     Private Sub ConvertMatrixParametersToIntForFile()
+        ClearMatrix()
         For i As Int16 = 0 To 160 - 1
             Matrix_Buff(i) = (CType((MBRdRegBuf(4416 + ((i * 2) + 1))), UInt32) << 16 Or CType(MBRdRegBuf(4416 + (i * 2)), UInt32))
         Next
