@@ -1416,6 +1416,9 @@ Partial Public Class frmDKM_210
                 If rw(7) = control.Name Then
                     Dim tmpAddress As Integer = rw(1)
                     Dim retVal As Integer = bytesToInt(DK411_ConfigBuffer(tmpAddress), DK411_ConfigBuffer(tmpAddress + 1))
+                    ' A signed row (as Create_ComboControl_FirstTime builds it) holds words above
+                    ' 32767 as negatives.
+                    If rw(3) <> "UNSIGNED" AndAlso retVal > 32767 Then retVal -= 65536
                     ComboCntrl.ReadValue = retVal
                 End If
             Next
@@ -1431,6 +1434,7 @@ Partial Public Class frmDKM_210
                 If rw(7) = control.Name Then
                     Dim tmpAddress As Integer = rw(1)
                     Dim retVal As Integer = bytesToInt(DK411_ConfigBuffer(tmpAddress), DK411_ConfigBuffer(tmpAddress + 1))
+                    If rw(3) <> "UNSIGNED" AndAlso retVal > 32767 Then retVal -= 65536
                     'Because of onvChange event method of the control we need a special filtering to not get errors
                     'Event will make a change in the font color and display problems if contorl see a value less than low limit
                     'this happens when u set high ampers to default F4 values 400 if other values depending on the value you have read.

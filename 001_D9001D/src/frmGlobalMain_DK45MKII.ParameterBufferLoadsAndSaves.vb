@@ -180,6 +180,9 @@ Partial Class frmGlobalMain_DK45MKII
             If row.Item(7) = cCntrl.Name Then
                 index = CInt(row.Item(1))
                 intOutput = bytesToInt(DK411_ConfigBuffer(index), DK411_ConfigBuffer(index + 1))
+                ' A signed row (as Create_NumericControl_FirstTime builds it) holds words above
+                ' 32767 as negatives: 65530 is -6.
+                If row.Item(3) <> "UNSIGNED" AndAlso intOutput > 32767 Then intOutput -= 65536
                 cCntrl.ReadValue = intOutput
             End If
         Next

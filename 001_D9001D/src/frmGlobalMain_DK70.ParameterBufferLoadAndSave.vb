@@ -118,8 +118,10 @@ Partial Public Class frmGlobalMain_DK70
         For Each ArrayRowNC In DT_ParameterControls.Rows
             If ArrayRowNC(7) = NC.Name Then ' PLCTagNameCol
                 bufferStartIndex = ArrayRowNC(1) 'PLCAddressRegCol'
-                ' The word is read from two bytes at the row address.
+                ' The word is read from two bytes at the row address. A signed row (as
+                ' Create_NumericControl_FirstTime builds it) holds words above 32767 as negatives.
                 Value = bytesToInt(DK411_ConfigBuffer(bufferStartIndex), DK411_ConfigBuffer(bufferStartIndex + 1))
+                If ArrayRowNC(3) <> "UNSIGNED" AndAlso Value > 32767 Then Value -= 65536
                 NC.ReadValue = Value
             End If
         Next
