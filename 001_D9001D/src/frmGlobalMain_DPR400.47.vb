@@ -302,18 +302,19 @@ Partial Public Class frmGlobalMain_DPR400
     End Sub
 
     ''' <summary>
-    ''' File layout: entry n of the matrix occupies registers 4416 + 2n (low word) and 4417 + 2n
-    ''' (high word), and the latch matrix uses the same scheme from 4736.
+    ''' File layout, as on the device: entry n of the 160 matrix entries occupies registers
+    ''' 4416 + 2n (low word) and 4417 + 2n (high word), and the 160 latch entries use the same
+    ''' scheme from 4736.
     ''' </summary>
     Private Sub ConvertMatrixParametersToInt16ForFile()
         GetMatrixDataFromDataGrid()
-        For i As Integer = 0 To 320 - 1
+        For i As Integer = 0 To 160 - 1
             MBWrRegBuf(4416 + (2 * i)) = CUShort(Matrix_Buff(i) And 65535)
             MBWrRegBuf(4416 + (2 * i) + 1) = CUShort(Matrix_Buff(i) >> 16)
         Next
 
         GetLatchMatrixDataFromDataGrid()
-        For i As Integer = 0 To 320 - 1
+        For i As Integer = 0 To 160 - 1
             MBWrRegBuf(4736 + (2 * i)) = CUShort(LatchMatrix_Buff(i) And 65535)
             MBWrRegBuf(4736 + (2 * i) + 1) = CUShort(LatchMatrix_Buff(i) >> 16)
         Next
@@ -339,15 +340,17 @@ Partial Public Class frmGlobalMain_DPR400
 
     ''' <summary>
     ''' Inverse of ConvertMatrixParametersToInt16ForFile: the word at the odd offset is the high
-    ''' half. The largest index, 639, still fits the Int16 loop variable.
+    ''' half. The largest index, 319, still fits the Int16 loop variable. The grid is cleared first,
+    ''' as the fill routines only ever set marks.
     ''' </summary>
     Private Sub ConvertMatrixParametersToIntForFile()
-        For i As Int16 = 0 To 320 - 1
+        ClearMatrix()
+        For i As Int16 = 0 To 160 - 1
             Matrix_Buff(i) = (CType((MBRdRegBuf(4416 + ((i * 2) + 1))), UInt32) << 16 Or CType(MBRdRegBuf(4416 + (i * 2)), UInt32))
         Next
         FillDataGridMatrixData()
 
-        For i As Int16 = 0 To 320 - 1
+        For i As Int16 = 0 To 160 - 1
             LatchMatrix_Buff(i) = (CType((MBRdRegBuf(4736 + ((i * 2) + 1))), UInt32) << 16 Or CType(MBRdRegBuf(4736 + (i * 2)), UInt32))
         Next
         FillDataGridLatchMatrixData()
