@@ -653,10 +653,10 @@ Partial Public Class MainFrm_D101
         Dim iPntNr As Int32
 
         Try
-            If val > numUpDown.Maximum Then
-                Val_Dbl = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
-                Val_Dbl = numUpDown.Minimum
+            If val / (10 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf val / (10 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 Val_Dbl = val
 
