@@ -19,7 +19,7 @@ Partial Public Class MainFrm_D510
         ' When AllEvntEnb is False, boxes and bars change without updating each other or the limit
         ' labels. This lets many values be loaded in one pass without cascading events.
         If AllEvntEnb Then
-            SetTrackBar_SynchronizationValue(trcBr_PhaseOfset, nmUpDown_PhaseOfset.Value, nmUpDown_PhaseOfset.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(trcBr_PhaseOfset, nmUpDown_PhaseOfset.Value / If(nmUpDown_PhaseOfset.Increment = 10, 10, 1), nmUpDown_PhaseOfset.DecimalPlaces)
         End If
     End Sub
 

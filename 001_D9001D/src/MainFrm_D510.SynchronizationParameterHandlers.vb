@@ -108,8 +108,8 @@ Partial Public Class MainFrm_D510
     ''' </summary>
     Private Sub SetNumUpDown_SynchronizationValue(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
         Select Case numUpDown.DecimalPlaces
-            Case 0  ' Display_Int_Var
-                numUpDown.Value = val
+            Case 0  ' Display_Int_Var, or BX10 (steps of 10), whose box shows ten times the slider
+                numUpDown.Value = val * If(numUpDown.Increment = 10, 10, 1)
             Case 1  ' Display_0_0 "." Word);
                 numUpDown.Value = CDec(val) / 10
             Case 2  ' Display_0_00 "." 00Word);
@@ -448,31 +448,31 @@ Partial Public Class MainFrm_D510
     ''' </summary>
     Private Sub nmUpDown_SynchronizationTimer_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_SynchronizationTimer.ValueChanged
         If AllEvntEnb Then
-            SetTrackBar_SynchronizationValue(trcBr_SychronizationTimer, nmUpDown_SynchronizationTimer.Value, nmUpDown_SynchronizationTimer.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(trcBr_SychronizationTimer, nmUpDown_SynchronizationTimer.Value / If(nmUpDown_SynchronizationTimer.Increment = 10, 10, 1), nmUpDown_SynchronizationTimer.DecimalPlaces)
         End If
     End Sub
 
     Private Sub nmUpDown_ContactorTimer_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_ContactorTimer.ValueChanged
         If AllEvntEnb Then
-            SetTrackBar_SynchronizationValue(trcBr_ContactorTimer, nmUpDown_ContactorTimer.Value, nmUpDown_ContactorTimer.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(trcBr_ContactorTimer, nmUpDown_ContactorTimer.Value / If(nmUpDown_ContactorTimer.Increment = 10, 10, 1), nmUpDown_ContactorTimer.DecimalPlaces)
         End If
     End Sub
 
     Private Sub nmUpDown_MaxFrequencyDifference_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_MaxFrequencyDifference.ValueChanged
         If AllEvntEnb Then
-            SetTrackBar_SynchronizationValue(trcBr_MaxFrequencyDifferenc, nmUpDown_MaxFrequencyDifference.Value, nmUpDown_MaxFrequencyDifference.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(trcBr_MaxFrequencyDifferenc, nmUpDown_MaxFrequencyDifference.Value / If(nmUpDown_MaxFrequencyDifference.Increment = 10, 10, 1), nmUpDown_MaxFrequencyDifference.DecimalPlaces)
         End If
     End Sub
 
     Private Sub nmUpDown_MaxVoltageDifference_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_MaxVoltageDifference.ValueChanged
         If AllEvntEnb Then
-            SetTrackBar_SynchronizationValue(trcBr_MaxVoltageDifference, nmUpDown_MaxVoltageDifference.Value, nmUpDown_MaxVoltageDifference.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(trcBr_MaxVoltageDifference, nmUpDown_MaxVoltageDifference.Value / If(nmUpDown_MaxVoltageDifference.Increment = 10, 10, 1), nmUpDown_MaxVoltageDifference.DecimalPlaces)
         End If
     End Sub
 
     Private Sub nmUpDown_MaxAngleDifference_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmUpDown_MaxAngleDifference.ValueChanged
         If AllEvntEnb Then
-            SetTrackBar_SynchronizationValue(trcBr_MaxAngleDifference, nmUpDown_MaxAngleDifference.Value, nmUpDown_MaxAngleDifference.DecimalPlaces)
+            SetTrackBar_SynchronizationValue(trcBr_MaxAngleDifference, nmUpDown_MaxAngleDifference.Value / If(nmUpDown_MaxAngleDifference.Increment = 10, 10, 1), nmUpDown_MaxAngleDifference.DecimalPlaces)
         End If
     End Sub
 
