@@ -166,6 +166,24 @@ Public Class WindowDPR400Tests
     End Sub
 
     <Fact>
+    Public Sub Matrix_AParameterFileReplacesTheMarksOnTheScreen()
+        Dim prm As String = DialogFile("wdpr400_" & Guid.NewGuid().ToString("N") & ".prm")
+        Try
+            Run({"20588=2", "20589=1"},
+                Sub(frm)
+                    frm.Btn_RdFrmDev.PerformClick()
+                    Assert.Equal({"Write OK!"}, Answering(prm, Sub() frm.Btn_WrToFile.PerformClick()))
+                    ' Marked after the save: input 1 drives output 1.
+                    frm.DataGrid_Matix.Rows(0).Cells(0).Value = "▪"
+                    Answering(prm, Sub() frm.Btn_RdFrmFile.PerformClick())
+                    Assert.Equal("", frm.DataGrid_Matix.Rows(0).Cells(0).Value)
+                End Sub)
+        Finally
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Matrix_ReadFromTheDeviceClearedAndWrittenBack()
         ' Two inputs and one output; output 1 driven by input 1.
         Run({"20588=2", "20589=1", "4416=1"},
