@@ -175,6 +175,28 @@ Public Class ConnectionJobsTests
     End Sub
 
     <Fact>
+    Public Sub ScadaConnect_ComesBackWithItsDeviceAddressAtTheNextStart()
+        Dim configFile As String = Path.Combine(Path.GetDirectoryName(GetType(frmMainConnection).Assembly.Location), "ConnConfig", "ConnConfig.xml")
+        Dim before As String = File.ReadAllText(configFile)
+        Dim port As Integer
+        Dim device As Process = StartDevice(54289, port)
+        Try
+            conn.RdBtn_Scada.Checked = True
+            conn.NumericUpDown3.Value = port
+            conn.NmUpDown_DevID_Scada.Value = 7
+            conn.Btn_Connect.PerformClick()
+            Pump(300)
+            Dim again As New frmMainConnection
+            again.Show()
+            Pump(200)
+            Assert.Equal(7D, again.NmUpDown_DevID_Scada.Value)
+        Finally
+            device.Kill()
+            File.WriteAllText(configFile, before)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UsbConnect_WithNoDevice_SaysSoAndStaysDisconnected()
         conn.RdBtn_Usb.Checked = True
         conn.Btn_Connect.PerformClick()

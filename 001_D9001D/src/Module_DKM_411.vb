@@ -378,8 +378,12 @@ Module Module_DKM_411
                             connConfigStructure = GetConnStructure_TCPIP(xmlDoc_ChildNodeList)
                             isGetStructureSuccesfull = True
 
-                        Case ConnectionTypes.SCADA ' Applies to RbwCloud connection
-                            connConfigStructure = GetConnStructure_WebScada(xmlDoc_ChildNodeList)
+                        Case ConnectionTypes.SCADA ' The flag at 3 picks plain SCADA (0) or RbwCloud
+                            If xmlDoc_ChildNodeList.Item(3).InnerText = "0" Then
+                                connConfigStructure = GetConnStructure_Scada(xmlDoc_ChildNodeList)
+                            Else
+                                connConfigStructure = GetConnStructure_WebScada(xmlDoc_ChildNodeList)
+                            End If
                             isGetStructureSuccesfull = True
 
                         Case ConnectionTypes.USB
@@ -492,8 +496,12 @@ Module Module_DKM_411
             Select Case argNodeList.Item(1).InnerText
                 Case ConnectionTypes.TCPIP
                     returnStructure = GetConnStructure_TCPIP(argNodeList)
-                Case ConnectionTypes.SCADA ' Applies to RbwCloud connection
-                    returnStructure = GetConnStructure_WebScada(argNodeList)
+                Case ConnectionTypes.SCADA ' The flag at 3 picks plain SCADA (0) or RbwCloud
+                    If argNodeList.Item(3).InnerText = "0" Then
+                        returnStructure = GetConnStructure_Scada(argNodeList)
+                    Else
+                        returnStructure = GetConnStructure_WebScada(argNodeList)
+                    End If
                 Case ConnectionTypes.USB
                     returnStructure = GetConnStructure_USB(argNodeList)
                 Case ConnectionTypes.SERIAL
