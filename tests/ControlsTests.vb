@@ -50,6 +50,14 @@ Public Class ControlsTests
         Assert.Equal(51, cc3.ReadValue)
     End Sub
 
+    ' Sampling 1, latching, function 3: the word read from the device comes back whole.
+    <Fact>
+    Public Sub InputController410_KeepsTheSamplingBitsOfTheConfigWord()
+        Dim ic As New DK_InputController410
+        ic.ReadParamterConfigValue = &H483US
+        Assert.Equal(&H483US, ic.ReadParamterConfigValue)
+    End Sub
+
 End Class
 
 ' Editing a logic gate: a double click on DK_AND opens its dialog, and what is confirmed there becomes

@@ -182,8 +182,7 @@ Public Class DK_InputController411
 
     Private Sub SetParemeterValue()
         ' Each decoded field must be below its combo's item count, since a larger SelectedIndex
-        ' raises ArgumentOutOfRangeException; Cmb_Sampling has only one item, so bits 10-11 must
-        ' be zero.
+        ' raises ArgumentOutOfRangeException; Cmb_Sampling lists all four values of bits 10-11.
         Cmb_InputDelay.SelectedIndex = Get_MaskedParameter(_ParameterValue, 13, 3)
         Cmb_Contact.SelectedIndex = Get_MaskedParameter(_ParameterValue, 12, 1)
         Cmb_Sampling.SelectedIndex = Get_MaskedParameter(_ParameterValue, 10, 2)
