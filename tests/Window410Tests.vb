@@ -73,6 +73,20 @@ Public Class Window410Tests
             End Sub)
     End Sub
 
+    ' Current ratio 40000 and voltage ratio 60000, both within the device file's 0-65535: their
+    ' product passes an Integer's range.
+    <Fact>
+    Public Sub Configuration_TheLargestRatiosAreReadAndLeaveTheWindowUsable()
+        Run({"69=40000", "70=60000"},
+            Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 1
+                frm.Btn_RdFrmDev.PerformClick()
+                Assert.Equal("Read Successfull", frm.TlStrp_ReadState.Text)
+                Assert.Equal(40000, Ratio(frm).ReadValue)
+                Assert.True(frm.Main_TabLeft.Enabled)
+            End Sub)
+    End Sub
+
     ' Analog output 22 (bytes 22-31, registers 43-47): function code 0, the only one of its list, maximum 400.
     <Fact>
     Public Sub Configuration_AnAnalogOutputOfFunctionCode0IsRead()

@@ -533,7 +533,7 @@ Partial Public Class frmGlobalMain_410
                     ' The voltage ratio is kept in tenths, so the product is divided by 10. For
                     ' example, VoltTrfRatio 35 and CurrTrfRatio 20 give 70. The Double result is
                     ' rounded when it is stored in the Integer.
-                    ActRatio = (VoltTrfRatio * CurrTrfRatio) / 10
+                    ActRatio = (CLng(VoltTrfRatio) * CurrTrfRatio) / 10
                     ' When the first tab is selected, the buffer is filled but the controls are
                     ' not refreshed. ParameterRead is still set to True.
                     If Main_TabLeft.SelectedIndex <> 0 Then
@@ -558,6 +558,9 @@ Partial Public Class frmGlobalMain_410
             If EXCEPTION_MSG_PERMISSION = True Then
                 MessageBox.Show("frmGlobalMain_410/ReadFromDevice() -->" & vbNewLine & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            TlStrp_ReadState.Text = "Read Fail"
+            Main_TabLeft.Enabled = True
+            Set_ReadWriteButtons(ReadWriteButtonsState.AllAvaible)
 
         End Try
 

@@ -17,7 +17,7 @@ Partial Public Class frmGlobalMain_410
             VoltTrfRatio = bytesToInt(DK124_ConfigBuffer(76), DK124_ConfigBuffer(77))
             ' CInt rounds half to even, so ratios 5 and 5 give 25 / 10 = 2.5 and ActRatio 2,
             ' ratios 3 and 5 give 1.5 and also 2, and ratios 10 and 20 give 20.
-            ActRatio = CInt(VoltTrfRatio * CurrTrfRatio / 10)
+            ActRatio = CInt(CLng(VoltTrfRatio) * CurrTrfRatio / 10)
             UpdateIOList()
         End If
 
