@@ -252,6 +252,7 @@ Public Class Window410Tests
     Public Sub Counters_AValuePast32BitsIsReportedAsFailed()
         Run({},
             Sub(frm)
+                frm.Main_TabLeft.SelectedIndex = 0      ' the window opens on the page last chosen
                 frm.Tmr_Scada.Stop()
                 Pump(1000)
                 ' 500000000 times the multiplier 10 does not fit in 32 bits
