@@ -218,4 +218,17 @@ Public Class Window430Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DataLog_ThePowerAtAnActiveRatioOf20000KeepsItsScale()
+        ' Current ratio word 98 (x 5) 40000 and voltage ratio 1 give the active ratio 20000; a record's
+        ' total P (word 16) of 100 is then 2000000 tens of watts, 20000 kW.
+        Run({"21842=2", "98=40000", "129=1", "4112=100"},
+            Sub(frm)
+                Click(frm.Btn_ReadDataLogFromDevice)
+                WaitUntil(Function() frm.Dgv_DataLog.Rows.Count > 0)
+                WaitUntil(Function() frm.Dgv_DataLog.Rows.Count > 0)
+                Assert.Equal("20000", frm.Dgv_DataLog.Rows(0).Cells(8).Value)
+            End Sub)
+    End Sub
+
 End Class

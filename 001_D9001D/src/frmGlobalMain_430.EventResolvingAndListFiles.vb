@@ -441,10 +441,10 @@ Partial Public Class frmGlobalMain_430
                 ElseIf (ActRatio < 15001) Then
                     DeciPnt = 2
                     multNo = 1
-                ElseIf (ActRatio < 15001) Then
+                ElseIf (ActRatio < 150001) Then
                     DeciPnt = 0
                     multNo = 2
-                ElseIf (ActRatio < 150001) Then
+                ElseIf (ActRatio < 1500001) Then
                     If (tmpType = MB411_CalcTypes.kWt) Then
                         unitStr = "MW"
                     ElseIf (tmpType = MB411_CalcTypes.kVArt) Then
@@ -454,7 +454,7 @@ Partial Public Class frmGlobalMain_430
                     End If
                     DeciPnt = 5
                     multNo = 3
-                ElseIf (ActRatio < 1500001) Then
+                ElseIf (ActRatio < 15000001) Then
                     If (tmpType = MB411_CalcTypes.kWt) Then
                         unitStr = "MW"
                     ElseIf (tmpType = MB411_CalcTypes.kVArt) Then
