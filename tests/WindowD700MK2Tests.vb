@@ -180,6 +180,25 @@ Public Class WindowD700MK2Tests
             End Sub)
     End Sub
 
+    ' SenderChart_Glb_D700 (no window opens it): OK saves the highest X its last row takes.
+    <Fact>
+    Public Sub SenderEditorD700_OkSavesTheHighestXOfTheLastRow()
+        InitializeProgram()
+        Dim table(7, 15, 1) As Short
+        For k = 0 To 15
+            table(0, k, 0) = CShort(100 * (k + 1))
+            table(0, k, 1) = CShort(10 * k)
+        Next
+        Using editor As New SenderChart_Glb_D700
+            editor.getSetSenderTable = table
+            editor.Show()
+            Dim lastX As NumericUpDown = CType(editor.TblLytPnl_SndChrt.GetControlFromPosition(1, 16), NumericUpDown)
+            lastX.Value = lastX.Maximum
+            Assert.Empty(MessagesDuring(Sub() editor.Btn_Snd1Chrt_OK.PerformClick()))
+            Assert.Equal(CShort(lastX.Maximum), table(0, 15, 0))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
         Dim upload As String = DialogFile("d700mk2_upload.lang")

@@ -157,9 +157,9 @@ Public Class SenderChart_Glb_D700
                 ResValTbl(Idx).Increment = CDec(1)
                 ResValTbl(Idx).Minimum = CDec(0)
                 ' Each row's ceiling is one above the previous row's, so pushing row i+1 to row i
-                ' + 1 never exceeds its Maximum. Row 0 tops out at 65520 and row 15 at 65535, the
-                ' UInt16 limit of ResValBuf.
-                ResValTbl(Idx).Maximum = CDec(65520 + Idx)
+                ' + 1 never exceeds its Maximum. Row 0 tops out at 32752 and row 15 at 32767, the
+                ' Short limit of the table that OK writes back.
+                ResValTbl(Idx).Maximum = CDec(System.Int16.MaxValue - 15 + Idx)
                 ResValBuf(Idx) = CType(SndTblVal(Idx, 0), UInt16)
                 ' Value is set before AddHandler so that filling the table does not fire
                 ' ResValTblValChng.
