@@ -58,6 +58,18 @@ Public Class ControlsTests
         Assert.Equal(&H483US, ic.ReadParamterConfigValue)
     End Sub
 
+    <Fact>
+    Public Sub InputControllerD650_EachAlarmTypeReadsAsItsOwnText()
+        Dim ic As New DK_InputControllerD650
+        Dim alarm As ComboBox = CType(ic.Controls.Find("Cmb_Alarm", True)(0), ComboBox)
+        Dim texts As New List(Of String)
+        For code = 0 To 3
+            ic.ReadParamterConfigValue = CUShort(code << 8)
+            texts.Add(alarm.Text)
+        Next
+        Assert.Equal(4, texts.Distinct().Count())
+    End Sub
+
 End Class
 
 ' Editing a logic gate: a double click on DK_AND opens its dialog, and what is confirmed there becomes
