@@ -44,7 +44,7 @@ Partial Class DK_InputController411
         'Cmb_Alarm
         '
         Me.Cmb_Alarm.FormattingEnabled = True
-        Me.Cmb_Alarm.Items.AddRange(New Object() {"Alarm", "Alarm", "Warning", "Not Used"})
+        Me.Cmb_Alarm.Items.AddRange(New Object() {"Shutdown", "Load-Dump", "Warning", "Not Used"})
         Me.Cmb_Alarm.Location = New System.Drawing.Point(539, 8)
         Me.Cmb_Alarm.Name = "Cmb_Alarm"
         Me.Cmb_Alarm.Size = New System.Drawing.Size(73, 21)
