@@ -59,6 +59,13 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub ComboControl2_TheTopOfTheBoxMovesTheSliderToItsEnd()
+        Dim cc As New DK_ComboControl2
+        CType(cc.Controls.Find("nmUpDw_Prm", True)(0), NumericUpDown).Value = 100
+        Assert.Equal(200, cc.ReadValue)
+    End Sub
+
+    <Fact>
     Public Sub InputControllerD650_EachAlarmTypeReadsAsItsOwnText()
         Dim ic As New DK_InputControllerD650
         Dim alarm As ComboBox = CType(ic.Controls.Find("Cmb_Alarm", True)(0), ComboBox)

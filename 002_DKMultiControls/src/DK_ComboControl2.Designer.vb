@@ -52,7 +52,7 @@ Partial Class DK_ComboControl2
         Me.trc_Prm.BackColor = System.Drawing.Color.White
         Me.trc_Prm.Cursor = System.Windows.Forms.Cursors.Default
         Me.trc_Prm.Location = New System.Drawing.Point(165, 5)
-        Me.trc_Prm.Maximum = 180
+        Me.trc_Prm.Maximum = 200
         Me.trc_Prm.Name = "trc_Prm"
         Me.trc_Prm.Size = New System.Drawing.Size(250, 45)
         Me.trc_Prm.TabIndex = 9
