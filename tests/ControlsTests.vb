@@ -66,6 +66,13 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub InputControllerD650_KeepsTheSamplingBitsOfTheConfigWord()
+        Dim ic As New DK_InputControllerD650
+        ic.ReadParamterConfigValue = &H483US
+        Assert.Equal(&H483US, ic.ReadParamterConfigValue)
+    End Sub
+
+    <Fact>
     Public Sub InputControllerD650_EachAlarmTypeReadsAsItsOwnText()
         Dim ic As New DK_InputControllerD650
         Dim alarm As ComboBox = CType(ic.Controls.Find("Cmb_Alarm", True)(0), ComboBox)

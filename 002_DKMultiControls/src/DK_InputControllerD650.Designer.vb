@@ -55,7 +55,7 @@ Partial Class DK_InputControllerD650
         '
         Me.Cmb_Sampling.Enabled = False
         Me.Cmb_Sampling.FormattingEnabled = True
-        Me.Cmb_Sampling.Items.AddRange(New Object() {"Always"})
+        Me.Cmb_Sampling.Items.AddRange(New Object() {"Always", "On Engine Running", "Loaded", "Unloaded"})
         Me.Cmb_Sampling.Location = New System.Drawing.Point(618, 8)
         Me.Cmb_Sampling.Name = "Cmb_Sampling"
         Me.Cmb_Sampling.Size = New System.Drawing.Size(96, 21)
