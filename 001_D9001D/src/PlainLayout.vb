@@ -687,6 +687,8 @@ Partial Class MainFrm_D500MK2
         ' and peak lopping boxes hold the items its code names.
         Dim Counts As Dictionary(Of String, Integer) = D500ComboCounts()
         Counts.Add("CmbBx_Cnfg_MdmConnectionType", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurAlmLvl", 2) : Counts.Add("CmbBx_Cnfg_GnEarthCurChn", 4) : Counts.Add("cmbBx_PeakLoppingPriority", 2)
+        ' The SNMP boxes hold as many items as their fields in the SNMP block have values (security level and trap version two bits, the algorithms one).
+        Counts.Add("CmbBx_Cnfg_Snmp_Security_Level", 4) : Counts.Add("CmbBx_Cnfg_Snmp_Auth_Algorithm", 2) : Counts.Add("CmbBx_Cnfg_Snmp_Privacy_Algorithm", 2) : Counts.Add("CmbBx_Cnfg_Snmp_Trap_Version", 4)
         AddNumberedItems(Me, Counts)
         SetTenths(Me, False)
         ' Each tab control holds its pages first, in the order its code names them: the scada pages in the order ChangeComponentLanguage
