@@ -359,22 +359,22 @@ Partial Public Class MainFrm_D500MK2
             ReDim Preserve ByteArry(CnfgSnmpPrm.SystemDescription.Length - 1)
             CnfgSnmpPrm.SystemDescription = ByteArry
 
-            ' Contact text is cut into two fixed 16-character halves for SystemContact and
-            ' SystemContact1. Substring needs at least 32 characters here, or it throws.
-            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Contact.Text.Substring(0, 16))
+            ' Contact text is padded with zero characters to 32 and cut into two fixed
+            ' 16-character halves for SystemContact and SystemContact1.
+            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Contact.Text.PadRight(32, ChrW(0)).Substring(0, 16))
             ReDim Preserve ByteArry(CnfgSnmpPrm.SystemContact.Length - 1)
             CnfgSnmpPrm.SystemContact = ByteArry
 
-            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Contact.Text.Substring(16, 16))
+            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Contact.Text.PadRight(32, ChrW(0)).Substring(16, 16))
             ReDim Preserve ByteArry(CnfgSnmpPrm.SystemContact1.Length - 1)
             CnfgSnmpPrm.SystemContact1 = ByteArry
 
             ' Location is split into 16 plus 16 characters in the same way as the contact.
-            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Location.Text.Substring(0, 16))
+            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Location.Text.PadRight(32, ChrW(0)).Substring(0, 16))
             ReDim Preserve ByteArry(CnfgSnmpPrm.SystemLocation.Length - 1)
             CnfgSnmpPrm.SystemLocation = ByteArry
 
-            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Location.Text.Substring(16, 16))
+            ByteArry = StrToChr(MskdTxtBx_Snmp_System_Location.Text.PadRight(32, ChrW(0)).Substring(16, 16))
             ReDim Preserve ByteArry(CnfgSnmpPrm.SystemLocation1.Length - 1)
             CnfgSnmpPrm.SystemLocation1 = ByteArry
 
