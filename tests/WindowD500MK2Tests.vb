@@ -464,4 +464,27 @@ Public Class WindowD500MK2Tests
         Assert.Equal(CUShort(AscW("B") * 256 + AscW("A")), BitConverter.ToUInt16(saved, 6 + 2 * 1941))
     End Sub
 
+    ' The SNMP block's checksum (buffer word 1921) is saved: the byte sum of its words 2 to 127, here the user name "AB".
+    <Fact>
+    Public Sub SnmpBlockChecksum_IsSaved()
+        Dim saved As Byte() = SavedFile(Marks.Concat({"2069=16961"}).ToArray(), Sub(frm)
+                                                                               End Sub)
+        Assert.Equal(CUShort(AscW("A") + AscW("B")), BitConverter.ToUInt16(saved, 6 + 2 * 1921))
+    End Sub
+
+    ''' <summary>The .prm file the window saves after a read from the device and the change given.</summary>
+    Private Function SavedFile(ByVal values As String(), ByVal change As Action(Of MainFrm_D500MK2)) As Byte()
+        Dim file As String = DialogFile("D500MK2Snmp_" & Guid.NewGuid().ToString("N") & ".prm")
+        Run(values,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                change(frm)
+                Assert.Equal(languageDict("WriteOK"), Press(frm.Btn_WrToFile, file))
+                frm.PollingTimer.Stop()
+            End Sub)
+        Dim saved As Byte() = IO.File.ReadAllBytes(file)
+        IO.File.Delete(file)
+        Return saved
+    End Function
+
 End Class
