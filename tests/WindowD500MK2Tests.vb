@@ -464,6 +464,13 @@ Public Class WindowD500MK2Tests
         Assert.Equal(CUShort(AscW("B") * 256 + AscW("A")), BitConverter.ToUInt16(saved, 6 + 2 * 1941))
     End Sub
 
+    ' An SNMP contact shorter than its two 16-letter fields is saved, padded with zeros (buffer word 2006).
+    <Fact>
+    Public Sub SnmpShortContact_IsSaved()
+        Dim saved As Byte() = SavedFile(Marks, Sub(frm) frm.MskdTxtBx_Snmp_System_Contact.Text = "Jo")
+        Assert.Equal(CUShort(AscW("o") * 256 + AscW("J")), BitConverter.ToUInt16(saved, 6 + 2 * 2006))
+    End Sub
+
     ' The SNMP block's checksum (buffer word 1921) is saved: the byte sum of its words 2 to 127, here the user name "AB".
     <Fact>
     Public Sub SnmpBlockChecksum_IsSaved()
