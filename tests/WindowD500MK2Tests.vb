@@ -471,12 +471,14 @@ Public Class WindowD500MK2Tests
         Assert.Equal(CUShort(AscW("o") * 256 + AscW("J")), BitConverter.ToUInt16(saved, 6 + 2 * 2006))
     End Sub
 
-    ' The SNMP block's checksum (buffer word 1921) is saved: the byte sum of its words 2 to 127, here the user name "AB".
+    ' The SNMP block's checksum (buffer word 1921) is saved: the byte sum of its words 2 to 127 (1922-2047), here with the user name "AB".
     <Fact>
     Public Sub SnmpBlockChecksum_IsSaved()
         Dim saved As Byte() = SavedFile(Marks.Concat({"2069=16961"}).ToArray(), Sub(frm)
                                                                                End Sub)
-        Assert.Equal(CUShort(AscW("A") + AscW("B")), BitConverter.ToUInt16(saved, 6 + 2 * 1921))
+        Dim sum As Integer = Enumerable.Range(6 + 2 * 1922, 2 * 126).Sum(Function(k) CInt(saved(k)))
+        Assert.True(sum >= AscW("A") + AscW("B"))
+        Assert.Equal(CUShort(sum), BitConverter.ToUInt16(saved, 6 + 2 * 1921))
     End Sub
 
     ''' <summary>The .prm file the window saves after a read from the device and the change given.</summary>
