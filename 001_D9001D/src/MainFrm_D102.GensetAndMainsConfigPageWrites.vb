@@ -116,8 +116,8 @@ Partial Public Class MainFrm_D102
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdShLLim, CnfgElcPrm.SRegParam(40))
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdShHLim, CnfgElcPrm.SRegParam(41))
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdShAdDly, CnfgElcPrm.SRegParam(42))
-            ' Register 43 is divided by 2 here but by 10 for NumUpDwn_Cnfg_GnLdAdSb_Dly, so raw 20
-            ' shows as 10 here and 2.0 there.
+            ' Register 43 is divided by 2 here as for NumUpDwn_Cnfg_GnLdAdSb_Dly, so raw 20 shows
+            ' as 10.0 in both.
             SetNumUpDwnValue(NumUpDwn_Cnfg_GnLdShAdSbDly, (CDec(CnfgElcPrm.SRegParam(43)) / 2))
 
             ' The multi-load settings come from the engine block CnfgEngPrm.
