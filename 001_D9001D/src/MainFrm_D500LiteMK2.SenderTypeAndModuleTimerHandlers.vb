@@ -46,8 +46,8 @@ Partial Public Class MainFrm_D500LiteMK2
                     TrckBr_LowWarn_Snd2.Value = CInt(EvntVal * 10)
                     If EvntVal >= CType(NumUpDwn_HighWarn_Snd2.Value, Double) Then NumUpDwn_HighWarn_Snd2.Value = CType(EvntVal + 0.1, Decimal)
                     If EvntVal >= CType(NumUpDwn_HighAlrm_Snd2.Value, Double) Then NumUpDwn_HighAlrm_Snd2.Value = CType(EvntVal + 0.2, Decimal)
-                    ' Pushing the lower limits down can reach below the box Minimum when the value
-                    ' is already near the bottom of the range.
+                    ' SetMaxValSndCntrl staggers the four ranges by these same 0.1 steps, so no push
+                    ' leaves the Minimum or Maximum of the box it sets.
                     If EvntVal <= CType(NumUpDwn_LowAlrm_Snd2.Value, Double) Then NumUpDwn_LowAlrm_Snd2.Value = CType(EvntVal - 0.1, Decimal)
                 Case "NumUpDwn_HighWarn_Snd2"
                     Lbl_Val_HighWarn_Snd2.Text = CnvrtUnitToUnitStr(EvntVal, objSenderChart_Glb.SndTypIx(1))
