@@ -51,6 +51,19 @@ Public Class Window440Tests
             End Sub)
     End Sub
 
+    ' The Main panel's tan values L1 to L3 (20.0, 24.0 and 28.0 %) follow the frequencies, at
+    ' registers 272 to 277; its current L1 (12.5 A) is no tan value.
+    <Fact>
+    Public Sub Monitoring_TheMainTanValuesShowTheirOwnRegisters()
+        RunOn(Of frmGlobalMain_440)(54336, {"61=4", "180=16712", "272=16800", "274=16832", "276=16864"},
+            Sub(frm)
+                WaitUntil(Function() Find(Of Label)(frm.TabPg_Measurements.Controls(0), "lbl_IL_1").Text = "12.50")
+                Assert.Equal("20.0%", Find(Of Label)(frm, "lblTan_L1").Text)
+                Assert.Equal("24.0%", Find(Of Label)(frm, "lblTan_L2").Text)
+                Assert.Equal("28.0%", Find(Of Label)(frm, "lblTan_L3").Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ConfigurationPage_ReadFromTheDeviceEditedAndWrittenBack()
         RunOn(Of frmGlobalMain_440)(54336, Device,

@@ -653,7 +653,7 @@ Partial Public Class frmGlobalMain_440
 
     ''' <summary>
     ''' Each value is a pair of 16-bit registers combined by Convert_MBUint32FloatBigEndian. In
-    ''' measurementsArray, phase voltages start at 0, currents at 80 and CL values at 250. In
+    ''' measurementsArray, phase voltages start at 0, currents at 80, tan values at 172 and CL values at 250. In
     ''' measurementsPowerArr, P, Q and S blocks start at 0, 104 and 208, each with the total first
     ''' and then L1 to L3.
     ''' </summary>
@@ -694,9 +694,9 @@ Partial Public Class frmGlobalMain_440
         M_DkMeasurement440.FreqL1Val = Convert_MBUint32FloatBigEndian(measurementsArray(166), measurementsArray(167))
         M_DkMeasurement440.FreqL2Val = Convert_MBUint32FloatBigEndian(measurementsArray(168), measurementsArray(169))
         M_DkMeasurement440.FreqL3Val = Convert_MBUint32FloatBigEndian(measurementsArray(170), measurementsArray(171))
-        M_DkMeasurement440.TanL1Val = Convert_MBUint32FloatBigEndian(measurementsArray(80), measurementsArray(81))
-        M_DkMeasurement440.TanL2Val = Convert_MBUint32FloatBigEndian(measurementsArray(80), measurementsArray(81))
-        M_DkMeasurement440.TanL3Val = Convert_MBUint32FloatBigEndian(measurementsArray(80), measurementsArray(81))
+        M_DkMeasurement440.TanL1Val = Convert_MBUint32FloatBigEndian(measurementsArray(172), measurementsArray(173))
+        M_DkMeasurement440.TanL2Val = Convert_MBUint32FloatBigEndian(measurementsArray(174), measurementsArray(175))
+        M_DkMeasurement440.TanL3Val = Convert_MBUint32FloatBigEndian(measurementsArray(176), measurementsArray(177))
         M_DkMeasurement440.SupplyVal = Convert_MBUint32FloatBigEndian(measurementsArray(160), measurementsArray(161))
         M_DkMeasurement440.BattVVal = Convert_MBUint32FloatBigEndian(measurementsArray(162), measurementsArray(163))
         M_DkMeasurement440.BattIVal = Convert_MBUint32FloatBigEndian(measurementsArray(164), measurementsArray(165))
