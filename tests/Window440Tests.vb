@@ -64,6 +64,17 @@ Public Class Window440Tests
             End Sub)
     End Sub
 
+    ' An energy counter spans four registers, low word first: 1 in its third register is 2^32.
+    <Fact>
+    Public Sub Monitoring_AnEnergyCounterPast32BitsKeepsItsHighWords()
+        RunOn(Of frmGlobalMain_440)(54336, {"61=4", "904=1234", "906=1"},
+            Sub(frm)
+                Dim energy As DK_Energy_440 = CType(frm.TabPg_Energy.Controls(0), DK_Energy_440)
+                WaitUntil(Function() energy.P_L1 <> 0UL)
+                Assert.Equal(4294968530UL, energy.P_L1)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ConfigurationPage_ReadFromTheDeviceEditedAndWrittenBack()
         RunOn(Of frmGlobalMain_440)(54336, Device,

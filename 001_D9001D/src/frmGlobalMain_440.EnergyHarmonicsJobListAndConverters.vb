@@ -628,7 +628,7 @@ Partial Public Class frmGlobalMain_440
 
         u_32_H = Convert_MBUshortToUint32(rdReg(indx + 2), rdReg(indx + 3))
         u_32_L = Convert_MBUshortToUint32(rdReg(indx), rdReg(indx + 1))
-        u_64 = (u_32_H << 0) Or (u_32_L)
+        u_64 = (CULng(u_32_H) << 32) Or (u_32_L)
         b64 = BitConverter.GetBytes(u_64)
         u_64 = BitConverter.ToUInt64(b64, 0)
         Return u_64
