@@ -1085,9 +1085,9 @@ Partial Public Class NewForm
             If dr(7) = cmbBx.Name Then
                 Dim index As Integer = dr(1)
                 If dr(2) = "BYTE" Then
-                    ' A BYTE row takes one byte at index + 2 rather than a 16-bit word at index
-                    ' and index + 1.
-                    value = DK124_ConfigBuffer(index + 2)
+                    ' A BYTE row takes the single byte at index, where SaveParameterToBuffer_CC
+                    ' writes it, rather than a 16-bit word at index and index + 1.
+                    value = DK124_ConfigBuffer(index)
                 Else
                     value = bytesToInt(DK124_ConfigBuffer(index), DK124_ConfigBuffer(index + 1))
                 End If
