@@ -199,6 +199,24 @@ Public Class WindowD700MK2Tests
         End Using
     End Sub
 
+    ' SenderChart_Glb_D700: a pressure sender on the second page shows its second column in psi, as captioned.
+    <Fact>
+    Public Sub SenderEditorD700_APressureSenderOnPage2ShowsPsi()
+        InitializeProgram()
+        Dim table(7, 15, 1) As Short
+        For k = 0 To 15
+            table(1, k, 0) = CShort(100 * (k + 1))
+            table(1, k, 1) = 20
+        Next
+        Using editor As New SenderChart_Glb_D700
+            editor.getSetSenderTable = table
+            editor.getSenderPgIdx = 1
+            editor.SndTypIx(1) = 0
+            editor.Show()
+            Assert.Equal("29.0", editor.TblLytPnl_SndChrt.GetControlFromPosition(3, 1).Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DeviceLanguage_UploadedFromAFileReadBackAndWrittenToAFile()
         Dim upload As String = DialogFile("d700mk2_upload.lang")

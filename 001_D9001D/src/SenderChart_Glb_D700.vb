@@ -196,13 +196,13 @@ Public Class SenderChart_Glb_D700
                 If Not SndTypIx(_senderPgNoIdx) = 2 Then    ' three percent curve has only one unit
                     PhyValSecLbl(Idx) = New Label
                     PhyValCal = SndTblVal(Idx, 1) / 10
-                    ' The conversion is chosen by page index. Page 0 converts bar to psi (2.0
-                    ' becomes 29.0), page 1 converts °C to °F (100.0 becomes 212.0), and other
-                    ' pages show the value unchanged with an empty axis title.
-                    If _senderPgNoIdx = 0 Then
+                    ' The conversion is chosen by the page's sender type, as the captions are. Type 0
+                    ' converts bar to psi (2.0 becomes 29.0), type 1 converts °C to °F (100.0 becomes
+                    ' 212.0), and other types show the value unchanged with an empty axis title.
+                    If SndTypIx(_senderPgNoIdx) = 0 Then
                         PhyValCal = PhyValCal * 14.503795
                         StrSrcY2Axis = "Y-Values (Bar)"
-                    ElseIf _senderPgNoIdx = 1 Then
+                    ElseIf SndTypIx(_senderPgNoIdx) = 1 Then
                         PhyValCal = (PhyValCal * 1.8) + 32
                         StrSrcY2Axis = "Y-Values (°C)"
                     End If
@@ -276,7 +276,7 @@ Public Class SenderChart_Glb_D700
             Sender_NumUpDown = CType(sender, NumericUpDown)
             ValIdx = CInt(Val(Sender_NumUpDown.Name))
             PhyValSecCal = CType(Sender_NumUpDown.Value, Double)
-            Select Case _senderPgNoIdx
+            Select Case SndTypIx(_senderPgNoIdx)
                 Case Is = 0
                     ' Uses the same factors as CrtNumUpDwn; both places must change together.
                     PhyValSecCal = PhyValSecCal * 14.503795
