@@ -34,10 +34,10 @@ Public Class SenderChart_Glb_D700
                                      {"Data No", "X-Values (Ohm)", "Y-Values (V)", "Y-Values (V)"},
                                      {"Data No", "X-Values (Ohm)", "Y-Values (mA)", "Y-Values (mA)"}}     'Table caption store temp.
     Dim CapTblLblStr_mA(,) As String = {{"Data No", "X-Values (mA)", "Y-Values (Bar)", "Y-Values (Psi)"},
-                                        {"Data No", "X-Values (mA)", "Y-Values (°C)", "Y-Values (Psi)"},
+                                        {"Data No", "X-Values (mA)", "Y-Values (°C)", "Y-Values (°F)"},
                                         {"Data No", "X-Values (mA)", "Y-Values (%)", "Y-Values (Psi)"}}    'Table caption for mA sensor store temp.
     Dim CapTblLblStr_V(,) As String = {{"Data No", "X-Values (V)", "Y-Values (Bar)", "Y-Values (Psi)"},
-                                       {"Data No", "X-Values (V)", "Y-Values (°C)", "Y-Values (Psi)"},
+                                       {"Data No", "X-Values (V)", "Y-Values (°C)", "Y-Values (°F)"},
                                        {"Data No", "X-Values (V)", "Y-Values (%)", "Y-Values (Psi)"}}      'Table caption for Voltage sensor store temp.
 
     '-----------------------------------------------------------------------------
