@@ -760,8 +760,12 @@ Partial Public Class MainFrm_D500MK2
             MBWrRegBuf(0) = System.Convert.ToUInt16(NumUpDwn_MultiLoadSubstract.Value)
             MBWrRegBuf(1) = System.Convert.ToUInt16(NumUpDwn_MultiLoadAdd.Value)
 
-            ' Slots 2 to 6 are not set here, yet the write below covers slots 0 to 10, so those
-            ' registers receive whatever the buffer already holds.
+            ' Slots 2 to 6 have no box here: they go back as last read into GensetMultiLoadParameters.
+            MBWrRegBuf(2) = System.Convert.ToUInt16(GensetMultiLoadParameters(2))
+            MBWrRegBuf(3) = System.Convert.ToUInt16(GensetMultiLoadParameters(3))
+            MBWrRegBuf(4) = System.Convert.ToUInt16(GensetMultiLoadParameters(4))
+            MBWrRegBuf(5) = System.Convert.ToUInt16(GensetMultiLoadParameters(5))
+            MBWrRegBuf(6) = System.Convert.ToUInt16(GensetMultiLoadParameters(6))
             MBWrRegBuf(7) = System.Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionStart.Value)
             MBWrRegBuf(8) = System.Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionWait.Value)
 
