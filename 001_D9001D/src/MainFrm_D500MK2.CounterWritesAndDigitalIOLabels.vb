@@ -776,9 +776,8 @@ Partial Public Class MainFrm_D500MK2
             SetMBVars(&H1DB, 11, 1)
             FuncRet = Glb_WriteMultiRegister()
 
-            ' Any positive result counts as success here, unlike the test for exactly 1 in the
-            ' counter writes.
-            If (FuncRet > 0) Then
+            ' Only 1 is success, as in the counter writes: 2, 3, 4, 9 and 255 are failures.
+            If (FuncRet = 1) Then
                 SetDeviceMultiLoadValuesToDevice = 1
             Else
                 SetDeviceMultiLoadValuesToDevice = 255
