@@ -566,6 +566,11 @@ Partial Public Class MainFrm_D710
             ' 255.
             MBWrRegBuf(0) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstract.Value)
             MBWrRegBuf(1) = Convert.ToUInt16(NumUpDwn_MultiLoadAdd.Value)
+            MBWrRegBuf(2) = Convert.ToUInt16(GensetMultiLoadParameters(2))
+            MBWrRegBuf(3) = Convert.ToUInt16(GensetMultiLoadParameters(3))
+            MBWrRegBuf(4) = Convert.ToUInt16(GensetMultiLoadParameters(4))
+            MBWrRegBuf(5) = Convert.ToUInt16(GensetMultiLoadParameters(5))
+            MBWrRegBuf(6) = Convert.ToUInt16(GensetMultiLoadParameters(6))
             MBWrRegBuf(7) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionStart.Value)
             MBWrRegBuf(8) = Convert.ToUInt16(NumUpDwn_MultiLoadSubstractionWait.Value)
             MBWrRegBuf(9) = Convert.ToUInt16(NumUpDwn_MultiLoadAddStart.Value)
@@ -575,7 +580,7 @@ Partial Public Class MainFrm_D710
             SetMBVars(475, 11, 1)
 
             result = Glb_WriteMultiRegister()
-            If result > 0 Then
+            If result = 1 Then
                 Return 1
             Else
                 Return 255
