@@ -696,7 +696,7 @@ Partial Public Class MainFrm_D545
             ' taken from the values last read into GensetMultiLoadParameters.
             SetMBVars(&H1DB, 11, 1)
             rdcode = Glb_WriteMultiRegister()
-            If rdcode > 0 Then
+            If rdcode = 1 Then
                 SetDeviceMultiLoadValuesToDevice = 1
             Else
                 SetDeviceMultiLoadValuesToDevice = 255

@@ -32,8 +32,8 @@ Partial Public Class MainFrm_D700MK2
 
             Dim state As Int16 = MBVariable.Glb_WriteMultiRegister()
 
-            ' Any positive status counts as written. Zero or a negative value is a failure.
-            If state > 0 Then : Return 1
+            ' Only status 1 counts as written. 2, 3, 4, 9 and 255 are failures.
+            If state = 1 Then : Return 1
             Else : Return 255
             End If
 

@@ -29,9 +29,9 @@ Partial Public Class MainFrmm
             SetMBVars(CUShort(475), CByte(11), CByte(1))
 
             Dim SetDeviceParamsError As Short = Glb_WriteMultiRegister()
-            ' A positive result from Glb_WriteMultiRegister returns 1. Zero, a negative result or
-            ' any exception returns 255.
-            If SetDeviceParamsError > 0 Then
+            ' A result of 1 from Glb_WriteMultiRegister returns 1. Any other result or any
+            ' exception returns 255.
+            If SetDeviceParamsError = 1 Then
                 Return 1
             End If
 
