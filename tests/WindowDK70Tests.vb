@@ -269,4 +269,28 @@ Public Class WindowDK70Tests
             End Sub)
     End Sub
 
+    ' The sender editor on a temperature page (0): an X raised to 40000, which the editor allows
+    ' and OK stores, opens again with its table built.
+    <Fact>
+    Public Sub SenderEditor_AnXAbove32767OpensAgain()
+        InitializeProgram()
+        Dim table(8, 15, 1) As Double
+        For k = 0 To 15
+            table(0, k, 0) = 100 * (k + 1)
+            table(0, k, 1) = 10 * k
+        Next
+        Using editor As New SenderChart_Glb_DK70
+            editor.getSetSenderTable = table
+            editor.Show()
+            CType(editor.TblLytPnl_SndChrt.GetControlFromPosition(1, 16), NumericUpDown).Value = 40000
+            editor.Btn_Snd1Chrt_OK.PerformClick()
+        End Using
+        Assert.Equal(40000.0, table(0, 15, 0))
+        Using editor As New SenderChart_Glb_DK70
+            editor.getSetSenderTable = table
+            Assert.Empty(MessagesDuring(Sub() editor.Show()))
+            Assert.Equal(40000D, CType(editor.TblLytPnl_SndChrt.GetControlFromPosition(1, 16), NumericUpDown).Value)
+        End Using
+    End Sub
+
 End Class

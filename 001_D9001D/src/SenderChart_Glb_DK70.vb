@@ -11,7 +11,7 @@ Public Class SenderChart_Glb_DK70
     ''' Copy of the current page's 16 rows from the sender table, with column 0 for X and column 1
     ''' for Y.
     ''' </summary>
-    Public SndTblVal(15, 1) As Short
+    Public SndTblVal(15, 1) As Integer
     Private ResValBuf(15) As Decimal
     Private PhyValPriBuf(15) As Double
     Private PhyValSecBuf(15) As Double
@@ -402,7 +402,7 @@ Public Class SenderChart_Glb_DK70
             For DataRowNo = 0 To 15
                 ' SndTblVal must be filled before GetCurveSlope(0) and CrtNumUpDwn read it.
                 ' CrtNumUpDwn then fills the buffers that DrwChart plots. The Double is converted
-                ' to Short here, so a value outside the Short range throws.
+                ' to Integer here, so an X up to 65535 on pages 0-3 is kept.
                 SndTblVal(DataRowNo, 0) = _senderTable(_senderPgNoIdx, DataRowNo, 0)
                 SndTblVal(DataRowNo, 1) = _senderTable(_senderPgNoIdx, DataRowNo, 1)
             Next
