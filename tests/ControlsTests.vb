@@ -21,6 +21,13 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub ComboControl440_FivefoldRatioScalesTheDefaultWithTheRange()
+        Dim cc As New DK_ComboControl440 With {.LowLimit = 20, .HighLimit = 100, .DefaultValue = 50, .DivideRatio = 5}
+        cc.UpdateAll()
+        Assert.Equal(250, cc.ReadValue)
+    End Sub
+
+    <Fact>
     Public Sub IPSelect_TextPackedWordAndBytesAgree()
         Dim ip As New DK_IPSelectControl
         ip.IPasString = "127.1.2.30"

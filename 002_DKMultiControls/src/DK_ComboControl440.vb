@@ -185,18 +185,18 @@ Public Class DK_ComboControl440
                 nmUpDw_Prm.Value = _DefaultValue
                 nmUpDw_Prm.Increment = 0.01D
             Case 5
-                ' The slider and the box both use the limits times five, so 0 to 100 becomes 0 to
-                ' 500 and both show the same number.
+                ' The slider and the box both use the limits and the default times five, so 0 to 100
+                ' becomes 0 to 500 and both show the same number.
                 trc_Prm.Minimum = _LowLimit * 5D
                 trc_Prm.Maximum = _HighLimit * 5D
-                trc_Prm.Value = _DefaultValue
+                trc_Prm.Value = _DefaultValue * 5D
                 trc_Prm.TickFrequency = 1
                 trc_Prm.LargeChange = 5
 
                 nmUpDw_Prm.DecimalPlaces = 0
                 nmUpDw_Prm.Minimum = _LowLimit * 5D
                 nmUpDw_Prm.Maximum = _HighLimit * 5D
-                nmUpDw_Prm.Value = _DefaultValue
+                nmUpDw_Prm.Value = _DefaultValue * 5D
                 nmUpDw_Prm.Increment = 1
 
             Case Else
