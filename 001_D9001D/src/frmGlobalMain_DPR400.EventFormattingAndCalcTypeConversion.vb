@@ -322,7 +322,7 @@ Partial Public Class frmGlobalMain_DPR400
             Case Else
         End Select
 
-        ' Only accep 1 to 4 trim digits here. Any other value leaves tmpResult as scaled above.
+        ' Only accep 1 to 5 trim digits here. Any other value leaves tmpResult as scaled above.
         Select Case accep
             Case 1
                 tmpResult = funcDontWrite(tmpConvertStr, 1)
