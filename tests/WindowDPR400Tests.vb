@@ -116,6 +116,19 @@ Public Class WindowDPR400Tests
         End Try
     End Sub
 
+    ' VT 11000/100 and CT 5000/1 A give an active ratio of 5500000, the top power band: five digits
+    ' are cut. A total power of 1234 on the screen is 0 MW; 123 in the event records is 6765 MW.
+    <Fact>
+    Public Sub TopPowerBand_CutsFiveDigitsOnTheScreenAndInTheEventLog()
+        Run({"1035=11000", "1036=100", "1037=5000", "1038=0", "20528=1234", "5123=5", "5168=123"},
+            Sub(frm)
+                WaitUntil(Function() frm.Lbl_Mains_Val_kW_Tot.Text.EndsWith("MW"))
+                Assert.Equal("0MW", frm.Lbl_Mains_Val_kW_Tot.Text)
+                frm.Btn_ReadEventLogFromDevice.PerformClick()
+                Assert.EndsWith("Tot P :6765", CStr(frm.Dgv_Events.Rows(0).Cells(8).Value))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub RestartDevice_ConfirmedSendsTheCommandAndClosesTheWindow_RefusedSendsNothing()
         Run({},
