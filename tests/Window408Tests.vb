@@ -185,6 +185,27 @@ Public Class Window408Tests
     End Sub
 
     <Fact>
+    Public Sub EventLogAndDataLog_EachGridKeepsItsOwnRecords()
+        ' 250 event slots and 16385 data log blocks, each a Reset record: loading one log leaves the other's grid as read.
+        Run({"20839=3", "20838=3", "4098=34"},
+            Sub(frm)
+                Show(frm.Btn_ReadEventLogFromDevice)
+                WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)
+                frm.Btn_ReadEventLogFromDevice.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Event Read Finished")
+                Show(frm.Btn_ReadDataLogFromDevice)
+                frm.Btn_ReadDataLogFromDevice.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Log Read Finished")
+                Show(frm.Btn_ReadEventLogFromDevice)
+                Assert.Equal(250, frm.Dgv_Events.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                frm.Btn_ReadEventLogFromDevice.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Event Read Finished")
+                Show(frm.Btn_ReadDataLogFromDevice)
+                Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Counters_SetAValue_ResetTheMinimumAndMaximum()
         Run({},
             Sub(frm)

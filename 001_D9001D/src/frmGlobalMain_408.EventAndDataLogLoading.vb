@@ -52,9 +52,9 @@ Partial Public Class frmGlobalMain_408
     Private Sub LoadDataLog(ByVal blockNumber As Integer)
         'EventIndexPointer ile indexi tutulan kayıttan başlayarak önceki kayıtları RecordsSorted isimli liste içerisine ekliyoruz.
         'Ardından blockNumber'a kadar kalan kayıtları da yine RecordsSorted listesine ekliyoruz.
-        'Listleri oluşturduktan sonra DataGrid ile EventsDataSet isimli DataTable ı ilişkilendiriyoruz.
-        'Record listesindeki kayıtları DataTable ın satırları halinde bir For Döngüsü ile EventsDataSet e ekliyoruz.
-        'EventsDataSet, DataGridView'ın DataSource ı olduğu için DataLog tablosunda (DataGridView) değerler gözükmüş oluyor.
+        'Listleri oluşturduktan sonra DataGrid ile dataLogTable isimli DataTable ı ilişkilendiriyoruz.
+        'Record listesindeki kayıtları DataTable ın satırları halinde bir For Döngüsü ile dataLogTable e ekliyoruz.
+        'dataLogTable, DataGridView'ın DataSource ı olduğu için DataLog tablosunda (DataGridView) değerler gözükmüş oluyor.
         Dim tmpEventLogData As EventLog
         Dim i, J As Integer
         Dim tmpEventRow As EventLog
@@ -62,10 +62,9 @@ Partial Public Class frmGlobalMain_408
         Try
             Dgv_DataLog.DataSource = Nothing
             RecordsSorted.Clear()
-            ' Both grids are bound to this same EventsDataSet.Tables(0). Clearing and refilling it
-            ' here also changes what Dgv_Events shows while that grid is still bound, and
-            ' LoadEvents does the same to the data log grid.
-            EventsDataSet.Tables(0).Clear()
+            ' The data log gets its own table of the events table's columns, so the event log
+            ' grid, bound to EventsDataSet.Tables(0), keeps its records.
+            Dim dataLogTable As DataTable = EventsDataSet.Tables(0).Clone()
             For i = EventIndexPointer To 0 Step -1
                 tmpEventLogData = Records(i)
                 RecordsSorted.Add(tmpEventLogData)
@@ -80,11 +79,11 @@ Partial Public Class frmGlobalMain_408
             J = 0
             '*********** Kayıtları,EventsLog tablosunun satırları haline getiriyoruz.
             For Each tmpEventRow In RecordsSorted
-                Call Resolve_EventLogData(EventsDataSet.Tables(0), tmpEventRow, J)
+                Call Resolve_EventLogData(dataLogTable, tmpEventRow, J)
                 J = J + 1
             Next
             '*********** EventsLog tablosunu, DataLog DataGridView'e bağlıyoruz.
-            Dgv_DataLog.DataSource = EventsDataSet.Tables(0)
+            Dgv_DataLog.DataSource = dataLogTable
         Catch ex As Exception
             If False Then MessageBox.Show("frmGlobalMain_410/LoadDataLog() -->" & vbCrLf & ex.Message, MBVariable.MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
