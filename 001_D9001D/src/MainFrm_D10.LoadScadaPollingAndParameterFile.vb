@@ -655,8 +655,8 @@ Partial Public Class MainFrm_D10
 
     ''' <summary>
     ''' val is a raw scaled integer, so 1234 becomes 12.34 when DecimalPlaces is 2. The range check
-    ''' compares the raw value, and out-of-range values are not written. DecimalPlaces above 2 leave
-    ''' Value unchanged.
+    ''' compares the value as shown, and an out-of-range value sets the bound it passes. DecimalPlaces
+    ''' above 2 leave an in-range Value unchanged.
     ''' </summary>
     Private Sub SetNumUpDwnValuePoints(ByRef numUpDown As NumericUpDown, ByVal val As Integer)
 
@@ -664,10 +664,10 @@ Partial Public Class MainFrm_D10
         Dim ex As Exception
         Try
 
-            If val > numUpDown.Maximum Then
-                tmpVal = numUpDown.Maximum
-            ElseIf val < numUpDown.Minimum Then
-                tmpVal = numUpDown.Minimum
+            If val / (10 ^ numUpDown.DecimalPlaces) > numUpDown.Maximum Then
+                numUpDown.Value = numUpDown.Maximum
+            ElseIf val / (10 ^ numUpDown.DecimalPlaces) < numUpDown.Minimum Then
+                numUpDown.Value = numUpDown.Minimum
             Else
                 tmpVal = val
                 Select Case numUpDown.DecimalPlaces
