@@ -167,30 +167,11 @@ Public Class Window408Tests
     Public Sub DataLog_ReadFromTheDeviceAndSavedToACsvFile()
         Dim file As String = DialogFile("w408log_" & Guid.NewGuid().ToString("N") & ".csv")
         ' Every block the stand-in serves holds a Reset record (event code 34); it reads all 16385 blocks.
-        Run({"20838=3", "4098=34"},
-            Sub(frm)
-                Show(frm.Btn_ReadDataLogFromDevice)
-                WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)   ' off while the connect reads run
-                frm.Btn_ReadDataLogFromDevice.PerformClick()
-                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Log Read Finished")
-                Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
-                Dim said As List(Of String) = Answering(file, Sub()
-                                                                   frm.Btn_WriteDataLogToFile.PerformClick()
-                                                                   WaitUntil(Function() IO.File.Exists(file) AndAlso frm.Btn_WriteDataLogToFile.Enabled)
-                                                               End Sub)
-                Assert.Equal({"Write OK!"}, said)
-                Assert.Contains("Reset", IO.File.ReadAllText(file))
-            End Sub)
-        IO.File.Delete(file)
-    End Sub
-
-    <Fact>
-    Public Sub EventLogAndDataLog_EachGridKeepsItsOwnRecords()
-        ' 250 event slots and 16385 data log blocks, each a Reset record: loading one log leaves the other's grid as read.
+        ' The event log is read before and after it: each grid keeps its own records.
         Run({"20839=3", "20838=3", "4098=34"},
             Sub(frm)
                 Show(frm.Btn_ReadEventLogFromDevice)
-                WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)
+                WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)   ' off while the connect reads run
                 frm.Btn_ReadEventLogFromDevice.PerformClick()
                 WaitUntil(Function() frm.TlStrp_ReadState.Text = "Event Read Finished")
                 Show(frm.Btn_ReadDataLogFromDevice)
@@ -202,7 +183,14 @@ Public Class Window408Tests
                 WaitUntil(Function() frm.TlStrp_ReadState.Text = "Event Read Finished")
                 Show(frm.Btn_ReadDataLogFromDevice)
                 Assert.Equal(16385, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                Dim said As List(Of String) = Answering(file, Sub()
+                                                                   frm.Btn_WriteDataLogToFile.PerformClick()
+                                                                   WaitUntil(Function() IO.File.Exists(file) AndAlso frm.Btn_WriteDataLogToFile.Enabled)
+                                                               End Sub)
+                Assert.Equal({"Write OK!"}, said)
+                Assert.Contains("Reset", IO.File.ReadAllText(file))
             End Sub)
+        IO.File.Delete(file)
     End Sub
 
     <Fact>
