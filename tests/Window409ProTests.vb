@@ -184,11 +184,26 @@ Public Class Window409ProTests
     Public Sub DataLog_ReadFromTheDevice()
         ' The read walks all 16385 records (minutes against the stand-in); once 250 are in, the
         ' program's loop switch ends the remaining requests, and the window shows the 250 newest.
-        Run({"70=1", "4102=2310"},
+        ' The event log (Periodic records, code 36) is read before and after it, the stand-in's one
+        ' record block set to Reset (34) for the data log: each grid keeps its own records.
+        Run({"70=1", "4098=36", "4102=2310"},
             Sub(frm)
+                Open(frm, 6)
+                frm.Btn_ReadEventLogFromDevice.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Event Read Finished")
+                SetRecordCode(frm, 34)
                 ReadDataLog(frm)
                 Assert.Equal(250, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                 Assert.StartsWith("V1 :231", CStr(frm.Dgv_DataLog.Rows(0).Cells(4).Value))
+                Open(frm, 6)
+                Assert.Equal("Periodic", CStr(frm.Dgv_Events.Rows(0).Cells(2).Value))
+                SetRecordCode(frm, 36)
+                frm.TlStrp_ReadState.Text = ""   ' so the wait below sees this read finish
+                frm.Btn_ReadEventLogFromDevice.PerformClick()
+                WaitUntil(Function() frm.TlStrp_ReadState.Text = "Event Read Finished")
+                Open(frm, 7)
+                Assert.Equal(250, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                Assert.Equal("Reset", CStr(frm.Dgv_DataLog.Rows(0).Cells(2).Value))
             End Sub)
     End Sub
 
@@ -221,18 +236,33 @@ Public Class Window409ProTests
             End Sub)
     End Sub
 
-    ' Reads the data log from the Data Log page; once 250 records are in, the program's loop switch
-    ' ends the remaining requests.
+    ' Reads the data log from the Data Log page; once 250 records are in (after the read has
+    ' cleared the ones an event log read left), the program's loop switch ends the remaining requests.
     Private Shared Sub ReadDataLog(ByVal frm As frmGlobalMain_409Pro)
         Open(frm, 7)
         Dim records As IList = CType(GetType(frmGlobalMain_409Pro).GetField("Records", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), IList)
+        Dim cleared As Boolean = False
         Dim enough As New Timer With {.Interval = 200}
-        AddHandler enough.Tick, Sub() If records.Count >= 250 Then AllLoopEnable = False
+        AddHandler enough.Tick, Sub()
+                                    cleared = cleared OrElse records.Count < 250
+                                    If cleared AndAlso records.Count >= 250 Then AllLoopEnable = False
+                                End Sub
         enough.Start()
         frm.Btn_ReadDataLogFromDevice.PerformClick()
         WaitUntil(Function() frm.Dgv_DataLog.Rows.Count > 0)
         enough.Stop()
         AllLoopEnable = True
+    End Sub
+
+    ' The record block's event code (&H1002), written through the program's own Modbus code while
+    ' the timer that runs the window's jobs is stopped.
+    Private Shared Sub SetRecordCode(ByVal frm As frmGlobalMain_409Pro, ByVal code As Integer)
+        Dim running As Boolean = frm.Tmr_Scada.Enabled
+        frm.Tmr_Scada.Stop()
+        MBRegisterDataVar = code
+        SetMBVars(4098, 1, 1)
+        Assert.Equal(1, CInt(Glb_WriteSingleRegister()))
+        frm.Tmr_Scada.Enabled = running
     End Sub
 
     <Fact>

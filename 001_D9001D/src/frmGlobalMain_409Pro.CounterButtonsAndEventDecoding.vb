@@ -380,9 +380,9 @@ Partial Public Class frmGlobalMain_409Pro
 
 
     ''' <summary>
-    ''' This uses the same ordering as LoadEvents, and it shares RecordsSorted and
-    ''' EventsDataSet.Tables(0) with it. Clearing that table here also empties Dgv_Events while that
-    ''' grid is bound to it.
+    ''' This uses the same ordering as LoadEvents, and it shares RecordsSorted with it. The data log
+    ''' fills a table of its own of the events table's columns, so Dgv_Events, bound to
+    ''' EventsDataSet.Tables(0), keeps its records.
     ''' </summary>
     Private Sub LoadFlashData()
         Try
@@ -391,7 +391,7 @@ Partial Public Class frmGlobalMain_409Pro
             Dim tmpRecord As EventLog
             Dgv_DataLog.DataSource = Nothing
             RecordsSorted.Clear()
-            EventsDataSet.Tables(0).Clear()
+            Dim dataLogTable As DataTable = EventsDataSet.Tables(0).Clone()
             For Indx = EventIndexPointer To 0 Step -1
                 tmpRecord = CType(Records.Item(Indx), EventLog)
                 RecordsSorted.Add(tmpRecord)
@@ -402,10 +402,10 @@ Partial Public Class frmGlobalMain_409Pro
             Next Subindx
             Indx = 0
             For Each Item As EventLog In RecordsSorted
-                Resolve_EventLogData(EventsDataSet.Tables(0), Item, Indx)
+                Resolve_EventLogData(dataLogTable, Item, Indx)
                 Indx += 1
             Next
-            Dgv_DataLog.DataSource = EventsDataSet.Tables(0)
+            Dgv_DataLog.DataSource = dataLogTable
         Catch ex As Exception
             If False Then MessageBox.Show("frmGlobalMain_409Pro/LoadFlashData()-->" & vbCrLf & ex.Message, MsgBxPrgTitleStr, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
