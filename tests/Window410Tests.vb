@@ -19,12 +19,16 @@ Public Class Window410Tests
 
     ' A button is pressed as a user does: the tab pages it sits on are opened first.
     Private Shared Sub Click(ByVal b As Button)
-        Dim c As Control = b
+        Show(b)
+        b.PerformClick()
+    End Sub
+
+    ' Opens the tab pages a control sits on.
+    Private Shared Sub Show(ByVal c As Control)
         While c IsNot Nothing
             If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
             c = c.Parent
         End While
-        b.PerformClick()
     End Sub
 
     <Fact>
@@ -211,7 +215,8 @@ Public Class Window410Tests
         Dim csv As String = DialogFile("w410log_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
             ' Software 2.3 reads the flash's 16384 records, each a Periodic record (event code 36) here; 16383 are listed.
-            Run({"21158=1", "4098=36"},
+            ' The event log's 35 slots are read before and after it: each grid keeps its own records.
+            Run({"21158=1", "21159=1", "4098=36"},
                 Sub(frm)
                     ' The window may open on the configuration page (the page last chosen): back on the
                     ' scada page its first poll reads the configuration, which enables the button.
@@ -219,8 +224,13 @@ Public Class Window410Tests
                     WaitUntil(Function() frm.Btn_ReadDataLogFromDevice.Enabled)
                     frm.Tmr_Scada.Stop()   ' a poll still waiting for its answer would take the read's first request
                     Pump(1000)
+                    Click(frm.Btn_ReadEventLogFromDevice)
                     Click(frm.Btn_ReadDataLogFromDevice)
                     Assert.Equal("Log Read Finished", frm.TlStrp_ReadState.Text)
+                    Show(frm.Dgv_Events)
+                    Assert.Equal(35, frm.Dgv_Events.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                    Click(frm.Btn_ReadEventLogFromDevice)
+                    Show(frm.Dgv_DataLog)
                     Assert.Equal(16383, frm.Dgv_DataLog.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
                     Answering(csv, Sub()
                                        Click(frm.Btn_WriteDataLogToFile)

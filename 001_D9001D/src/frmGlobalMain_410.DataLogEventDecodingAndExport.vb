@@ -31,14 +31,17 @@ Partial Public Class frmGlobalMain_410
 
             Dim Dst As EventLog
 
-            ' The grid is unbound before the table is cleared, so it does not react to each
-            ' removed row. It is bound again once all rows are added.
+            Dim dataLogTable As DataTable
+
+            ' The grid is unbound while its new table is filled, and bound to it once all rows
+            ' are added. The data log gets its own table of the events table's columns, so the
+            ' event log grid, bound to EventsDataSet.Tables(0), keeps its records.
             Dgv_DataLog.DataSource = Nothing
             SyncLock RecordsSorted
                 RecordsSorted.Clear()
             End SyncLock
             SyncLock EventsDataSet
-                EventsDataSet.Tables(0).Clear()
+                dataLogTable = EventsDataSet.Tables(0).Clone()
             End SyncLock
 
             Array.Clear(MBRdRegBuf, 0, MBRdRegBuf.Length)
@@ -93,12 +96,12 @@ Partial Public Class frmGlobalMain_410
             Indx = 0
             For Each Dst In RecordsSorted
                 SyncLock EventsDataSet
-                    Call Resolve_EventLogData(EventsDataSet.Tables(0), Dst, Indx, LogType.DataLog)
+                    Call Resolve_EventLogData(dataLogTable, Dst, Indx, LogType.DataLog)
                     Indx = Indx + 1
                 End SyncLock
             Next
 
-            Dgv_DataLog.DataSource = EventsDataSet.Tables(0)
+            Dgv_DataLog.DataSource = dataLogTable
 
         Catch ex As Exception
             If EXCEPTION_MSG_PERMISSION Then
