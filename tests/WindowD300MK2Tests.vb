@@ -41,6 +41,19 @@ Public Class WindowD300MK2Tests
                                     End Sub)
     End Sub
 
+    ' A negative clock coefficient, which the module page can't put in its register (type 54018
+    ' has no offset), stops the page's copy, and the write says so.
+    <Fact>
+    Public Sub APageValueItsRegisterCantHold_IsReportedOnWrite()
+        Run(ConfigValues, Sub(frm)
+                              Press(frm.Btn_RdFrmDev)
+                              frm.NumUpDwn_Cnfg_RtcCoef.Value = -10
+                              Dim said As String = Press(frm.Btn_WrToDev)
+                              frm.PollingTimer.Stop()
+                              Assert.Contains("GetPageModuleConfig() : ---> ", said)
+                          End Sub)
+    End Sub
+
     ' Input 1's name and the first e-mail server go to the device two letters a register, low byte
     ' first (their first registers at 1538 and 334).
     <Fact>

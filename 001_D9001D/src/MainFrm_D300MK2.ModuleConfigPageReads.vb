@@ -391,10 +391,10 @@ Partial Public Class MainFrm_D300MK2
             CnfgPrgPrm.WRegParam(6) = CType(TrackBar2.Value, UInt16)
 
         Catch ex As Exception
-            ' Exceptions stop here, and the message box appears only when DbgBoxEnbl is set.
-            ' Registers assigned before the failing line keep their new values and later ones keep
-            ' their old values, so the parameter sets can be left partly updated.
-            If MBVariable.EXCEPTION_MSG_PERMISSION Then : MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr) : End If
+            ' Exceptions stop here and are shown. Registers assigned before the failing line keep
+            ' their new values and later ones keep their old values, so the parameter sets can be
+            ' left partly updated.
+            MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
     End Sub
 End Class
