@@ -21,9 +21,9 @@ Partial Public Class MainFrm_D300MK2
     ''' strings, and the IP settings. It writes only to the in-memory records.
     ''' </summary>
     Private Sub GetPageCommConfig()
-        ' Any exception is swallowed by the empty Catch and skips every later step. Records
-        ' written before the failing line keep their new values, and records after it keep their
-        ' old ones, so reordering these blocks changes what survives a bad field.
+        ' Any exception is shown by the Catch and skips every later step. Records written before
+        ' the failing line keep their new values, and records after it keep their old ones, so
+        ' reordering these blocks changes what survives a bad field.
         Try
 
             ' Combo indexes are stored as the raw parameter value, so item order in each list must
@@ -183,6 +183,7 @@ Partial Public Class MainFrm_D300MK2
             CnfgCommPrm.SubnetMask(0) = NumUpDwn_Cnfg_SubMskOct1.Value : CnfgCommPrm.SubnetMask(1) = NumUpDwn_Cnfg_SubMskOct2.Value : CnfgCommPrm.SubnetMask(2) = NumUpDwn_Cnfg_SubMskOct3.Value : CnfgCommPrm.SubnetMask(3) = NumUpDwn_Cnfg_SubMskOct4.Value
 
         Catch ex As Exception
+            MsgBox("GetPageCommConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
     End Sub
 
