@@ -299,7 +299,7 @@ Partial Public Class MainFrm_D500LiteMK2
         Dim bitEngPrmVar As UInt16
 
 
-        ' Any exception ends this method at that step and is swallowed without a report. Registers
+        ' Any exception ends this method at that step and is shown by the Catch. Registers
         ' already assigned keep their new values; later ones, and bit words not yet written back,
         ' keep their old ones. Likely causes are a scaled result below 0 or above 65535
         ' (OverflowException from Convert.ToUInt16) or a combo box with no selection
@@ -634,6 +634,7 @@ Partial Public Class MainFrm_D500LiteMK2
             CnfgPrgPrm.BitParam(3) = bitPrgPrmVar
 
         Catch ex As Exception
+            MsgBox("GetPageEngineConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
