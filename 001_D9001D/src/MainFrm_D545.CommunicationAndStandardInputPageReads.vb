@@ -11,8 +11,8 @@ Partial Public Class MainFrm_D545
 
     ''' <summary>
     ''' Copies the communication page controls into the parameter tables. Any exception ends the
-    ''' method silently. Fields assigned before the failing step keep their new values, and fields
-    ''' after it keep their old ones.
+    ''' method and is shown. Fields assigned before the failing step keep their new values, and
+    ''' fields after it keep their old ones.
     ''' </summary>
     Private Sub GetPageCommConfig()
         Try
@@ -307,6 +307,7 @@ Partial Public Class MainFrm_D545
 
 #End Region
         Catch ex As Exception
+            MsgBox("GetPageCommConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MsgBxPrgTitleStr)
         End Try
 
     End Sub
@@ -317,8 +318,8 @@ Partial Public Class MainFrm_D545
 
     ''' <summary>
     ''' Copies the settings of digital inputs 01-06 into CnfgIOPrm.DigINParam(0-5).
-    ''' RevParseInputData packs each input's seven combo indices into one UInt16. As in the
-    ''' communication page, an exception ends the method silently and leaves later inputs unchanged.
+    ''' RevParseInputData packs each input's seven combo indices into one UInt16. An exception
+    ''' ends the method silently and leaves later inputs unchanged.
     ''' </summary>
     Private Sub GetPageStdInConfig()
         Try
