@@ -47,6 +47,19 @@ Public Class WindowD710Tests
             End Sub)
     End Sub
 
+    ' A negative clock coefficient stops the module page's copy, and the write says so.
+    <Fact>
+    Public Sub AModuleValueItsRegisterCantHold_IsReportedOnWrite()
+        Run(ConfigValues,
+            Sub(frm)
+                Press(frm.Btn_RdFrmDev)
+                frm.NumUpDwn_Cnfg_RtcCoef.Value = -10
+                Dim said As String = Press(frm.Btn_WrToDev)
+                frm.PollingTimer.Stop()
+                Assert.Contains("GetPageModuleConfig() : ---> ", said)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub SavesToAPrmFile_OpensItAgainOnlineAndOffline()
         Dim file As String = DialogFile("D710Test_" & Guid.NewGuid().ToString("N") & ".prm")

@@ -726,11 +726,7 @@ Partial Public Class MainFrm_D710
 
 
         Catch ex As Exception
-            ' Errors are only shown when SysOpt.DbgAct is set. Otherwise the method returns
-            ' normally, and the caller cannot tell that part of the page was not copied.
-            If SysOpt.DbgAct Then
-                MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
-            End If
+            MsgBox("GetPageModuleConfig() : ---> " & ex.Message, MsgBoxStyle.Information, MBVariable.MsgBxPrgTitleStr)
         End Try
 
     End Sub
